@@ -1,0 +1,4 @@
+Partial Class dsImport
+End Class
+Namespace dsImportTableAdapters
+End Namespace

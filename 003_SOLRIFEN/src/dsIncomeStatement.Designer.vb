@@ -1,0 +1,2048 @@
+Option Strict Off
+Option Explicit On
+
+'''<summary>
+'''Represents a strongly typed in-memory cache of data.
+'''</summary>
+<Global.System.Serializable(), _
+ Global.System.ComponentModel.DesignerCategoryAttribute("code"), _
+ Global.System.ComponentModel.ToolboxItem(True), _
+ Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedDataSetSchema"), _
+ Global.System.Xml.Serialization.XmlRootAttribute("dsIncomeStatement"), _
+ Global.System.ComponentModel.Design.HelpKeywordAttribute("vs.data.DataSet"), _
+ Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")> _
+Public Class dsIncomeStatement
+    Inherits Global.System.Data.DataSet
+
+    Private tablespRpt_CompanyInfo As spRpt_CompanyInfoDataTable
+
+    Private tablespRpt_IncomeStatement As spRpt_IncomeStatementDataTable
+
+    Private _schemaSerializationMode As Global.System.Data.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Public Sub New()
+        MyBase.New()
+        Me.BeginInit()
+        Me.InitClass()
+        Dim schemaChangedHandler As Global.System.ComponentModel.CollectionChangeEventHandler = AddressOf Me.SchemaChanged
+        AddHandler MyBase.Tables.CollectionChanged, schemaChangedHandler
+        AddHandler MyBase.Relations.CollectionChanged, schemaChangedHandler
+        Me.EndInit()
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+        MyBase.New(info, context, False)
+        If (Me.IsBinarySerialized(info, context) = True) Then
+            Me.InitVars(False)
+            Dim schemaChangedHandler1 As Global.System.ComponentModel.CollectionChangeEventHandler = AddressOf Me.SchemaChanged
+            AddHandler Me.Tables.CollectionChanged, schemaChangedHandler1
+            AddHandler Me.Relations.CollectionChanged, schemaChangedHandler1
+            Return
+        End If
+        Dim strSchema As String = CType(info.GetValue("XmlSchema", GetType(String)), String)
+        If (Me.DetermineSchemaSerializationMode(info, context) = Global.System.Data.SchemaSerializationMode.IncludeSchema) Then
+            Dim ds As Global.System.Data.DataSet = New Global.System.Data.DataSet()
+            ds.ReadXmlSchema(New Global.System.Xml.XmlTextReader(New Global.System.IO.StringReader(strSchema)))
+            If (Not (ds.Tables("spRpt_CompanyInfo")) Is Nothing) Then
+                MyBase.Tables.Add(New spRpt_CompanyInfoDataTable(ds.Tables("spRpt_CompanyInfo")))
+            End If
+            If (Not (ds.Tables("spRpt_IncomeStatement")) Is Nothing) Then
+                MyBase.Tables.Add(New spRpt_IncomeStatementDataTable(ds.Tables("spRpt_IncomeStatement")))
+            End If
+            Me.DataSetName = ds.DataSetName
+            Me.Prefix = ds.Prefix
+            Me.Namespace = ds.Namespace
+            Me.Locale = ds.Locale
+            Me.CaseSensitive = ds.CaseSensitive
+            Me.EnforceConstraints = ds.EnforceConstraints
+            Me.Merge(ds, False, Global.System.Data.MissingSchemaAction.Add)
+            Me.InitVars()
+        Else
+            Me.ReadXmlSchema(New Global.System.Xml.XmlTextReader(New Global.System.IO.StringReader(strSchema)))
+        End If
+        Me.GetSerializationData(info, context)
+        Dim schemaChangedHandler As Global.System.ComponentModel.CollectionChangeEventHandler = AddressOf Me.SchemaChanged
+        AddHandler MyBase.Tables.CollectionChanged, schemaChangedHandler
+        AddHandler Me.Relations.CollectionChanged, schemaChangedHandler
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.ComponentModel.Browsable(False), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)> _
+    Public ReadOnly Property spRpt_CompanyInfo() As spRpt_CompanyInfoDataTable
+        Get
+            Return Me.tablespRpt_CompanyInfo
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.ComponentModel.Browsable(False), _
+     Global.System.ComponentModel.DesignerSerializationVisibility(Global.System.ComponentModel.DesignerSerializationVisibility.Content)> _
+    Public ReadOnly Property spRpt_IncomeStatement() As spRpt_IncomeStatementDataTable
+        Get
+            Return Me.tablespRpt_IncomeStatement
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.ComponentModel.BrowsableAttribute(True), _
+     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Visible)> _
+    Public Overrides Property SchemaSerializationMode() As Global.System.Data.SchemaSerializationMode
+        Get
+            Return Me._schemaSerializationMode
+        End Get
+        Set(ByVal value As Global.System.Data.SchemaSerializationMode)
+            Me._schemaSerializationMode = value
+        End Set
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    Public Shadows ReadOnly Property Tables() As Global.System.Data.DataTableCollection
+        Get
+            Return MyBase.Tables
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+     Global.System.ComponentModel.DesignerSerializationVisibilityAttribute(Global.System.ComponentModel.DesignerSerializationVisibility.Hidden)> _
+    Public Shadows ReadOnly Property Relations() As Global.System.Data.DataRelationCollection
+        Get
+            Return MyBase.Relations
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Protected Overrides Sub InitializeDerivedDataSet()
+        Me.BeginInit()
+        Me.InitClass()
+        Me.EndInit()
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Public Overrides Function Clone() As Global.System.Data.DataSet
+        Dim cln As dsIncomeStatement = CType(MyBase.Clone, dsIncomeStatement)
+        cln.InitVars()
+        cln.SchemaSerializationMode = Me.SchemaSerializationMode
+        Return cln
+    End Function
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Protected Overrides Function ShouldSerializeTables() As Boolean
+        Return False
+    End Function
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Protected Overrides Function ShouldSerializeRelations() As Boolean
+        Return False
+    End Function
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Protected Overrides Sub ReadXmlSerializable(ByVal reader As Global.System.Xml.XmlReader)
+        If (Me.DetermineSchemaSerializationMode(reader) = Global.System.Data.SchemaSerializationMode.IncludeSchema) Then
+            Me.Reset()
+            Dim ds As Global.System.Data.DataSet = New Global.System.Data.DataSet()
+            ds.ReadXml(reader)
+            If (Not (ds.Tables("spRpt_CompanyInfo")) Is Nothing) Then
+                MyBase.Tables.Add(New spRpt_CompanyInfoDataTable(ds.Tables("spRpt_CompanyInfo")))
+            End If
+            If (Not (ds.Tables("spRpt_IncomeStatement")) Is Nothing) Then
+                MyBase.Tables.Add(New spRpt_IncomeStatementDataTable(ds.Tables("spRpt_IncomeStatement")))
+            End If
+            Me.DataSetName = ds.DataSetName
+            Me.Prefix = ds.Prefix
+            Me.Namespace = ds.Namespace
+            Me.Locale = ds.Locale
+            Me.CaseSensitive = ds.CaseSensitive
+            Me.EnforceConstraints = ds.EnforceConstraints
+            Me.Merge(ds, False, Global.System.Data.MissingSchemaAction.Add)
+            Me.InitVars()
+        Else
+            Me.ReadXml(reader)
+            Me.InitVars()
+        End If
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Protected Overrides Function GetSchemaSerializable() As Global.System.Xml.Schema.XmlSchema
+        Dim stream As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+        Me.WriteXmlSchema(New Global.System.Xml.XmlTextWriter(stream, Nothing))
+        stream.Position = 0
+        Return Global.System.Xml.Schema.XmlSchema.Read(New Global.System.Xml.XmlTextReader(stream), Nothing)
+    End Function
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Friend Overloads Sub InitVars()
+        Me.InitVars(True)
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Friend Overloads Sub InitVars(ByVal initTable As Boolean)
+        Me.tablespRpt_CompanyInfo = CType(MyBase.Tables("spRpt_CompanyInfo"), spRpt_CompanyInfoDataTable)
+        If (initTable = True) Then
+            If (Not (Me.tablespRpt_CompanyInfo) Is Nothing) Then
+                Me.tablespRpt_CompanyInfo.InitVars()
+            End If
+        End If
+        Me.tablespRpt_IncomeStatement = CType(MyBase.Tables("spRpt_IncomeStatement"), spRpt_IncomeStatementDataTable)
+        If (initTable = True) Then
+            If (Not (Me.tablespRpt_IncomeStatement) Is Nothing) Then
+                Me.tablespRpt_IncomeStatement.InitVars()
+            End If
+        End If
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Sub InitClass()
+        Me.DataSetName = "dsIncomeStatement"
+        Me.Prefix = ""
+        Me.Namespace = "http://tempuri.org/dsIncomeStatement.xsd"
+        Me.EnforceConstraints = True
+        Me.SchemaSerializationMode = Global.System.Data.SchemaSerializationMode.IncludeSchema
+        Me.tablespRpt_CompanyInfo = New spRpt_CompanyInfoDataTable()
+        MyBase.Tables.Add(Me.tablespRpt_CompanyInfo)
+        Me.tablespRpt_IncomeStatement = New spRpt_IncomeStatementDataTable()
+        MyBase.Tables.Add(Me.tablespRpt_IncomeStatement)
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function ShouldSerializespRpt_CompanyInfo() As Boolean
+        Return False
+    End Function
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Function ShouldSerializespRpt_IncomeStatement() As Boolean
+        Return False
+    End Function
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Private Sub SchemaChanged(ByVal sender As Object, ByVal e As Global.System.ComponentModel.CollectionChangeEventArgs)
+        If (e.Action = Global.System.ComponentModel.CollectionChangeAction.Remove) Then
+            Me.InitVars()
+        End If
+    End Sub
+
+    <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+    Public Shared Function GetTypedDataSetSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+        Dim ds As dsIncomeStatement = New dsIncomeStatement()
+        Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+        Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+        Dim any As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+        any.Namespace = ds.Namespace
+        sequence.Items.Add(any)
+        type.Particle = sequence
+        Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+        If xs.Contains(dsSchema.TargetNamespace) Then
+            Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+            Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+            Try
+                Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                dsSchema.Write(s1)
+                Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                Do While schemas.MoveNext
+                    schema = CType(schemas.Current, Global.System.Xml.Schema.XmlSchema)
+                    s2.SetLength(0)
+                    schema.Write(s2)
+                    If (s1.Length = s2.Length) Then
+                        s1.Position = 0
+                        s2.Position = 0
+
+                        Do While ((s1.Position <> s1.Length) _
+                                    AndAlso (s1.ReadByte = s2.ReadByte))
+
+
+                        Loop
+                        If (s1.Position = s1.Length) Then
+                            Return type
+                        End If
+                    End If
+
+                Loop
+            Finally
+                If (Not (s1) Is Nothing) Then
+                    s1.Close()
+                End If
+                If (Not (s2) Is Nothing) Then
+                    s2.Close()
+                End If
+            End Try
+        End If
+        xs.Add(dsSchema)
+        Return type
+    End Function
+
+    Public Delegate Sub spRpt_CompanyInfoRowChangeEventHandler(ByVal sender As Object, ByVal e As spRpt_CompanyInfoRowChangeEvent)
+
+    Public Delegate Sub spRpt_IncomeStatementRowChangeEventHandler(ByVal sender As Object, ByVal e As spRpt_IncomeStatementRowChangeEvent)
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0"), _
+     Global.System.Serializable(), _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")> _
+    Public Class spRpt_CompanyInfoDataTable
+        Inherits Global.System.Data.DataTable
+        Implements Global.System.Collections.IEnumerable
+
+        Private columnTen_cong_ty As Global.System.Data.DataColumn
+
+        Private columnTen_don_vi_chu_quan As Global.System.Data.DataColumn
+
+        Private columnTen_giam_doc As Global.System.Data.DataColumn
+
+        Private columnTen_ke_toan_truong As Global.System.Data.DataColumn
+
+        Private columnTen_lap_bieu As Global.System.Data.DataColumn
+
+        Private columnQuan_huyen As Global.System.Data.DataColumn
+
+        Private columnTinh_thanh As Global.System.Data.DataColumn
+
+        Private columnTen_co_quan_thue As Global.System.Data.DataColumn
+
+        Private columnDia_chi As Global.System.Data.DataColumn
+
+        Private columnDien_thoai As Global.System.Data.DataColumn
+
+        Private columnEmail As Global.System.Data.DataColumn
+
+        Private columnFax As Global.System.Data.DataColumn
+
+        Private columnWebSite As Global.System.Data.DataColumn
+
+        Private columnTen_thu_quy As Global.System.Data.DataColumn
+
+        Private columnTen_thu_kho As Global.System.Data.DataColumn
+
+        Private columnLogo As Global.System.Data.DataColumn
+
+        Private columnMa_so_thue As Global.System.Data.DataColumn
+
+        Private columnNgay_in As Global.System.Data.DataColumn
+
+        Private columnTu_ngay As Global.System.Data.DataColumn
+
+        Private columnDen_ngay As Global.System.Data.DataColumn
+
+        Private columnLogo_image As Global.System.Data.DataColumn
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "spRpt_CompanyInfo"
+            Me.BeginInit()
+            Me.InitClass()
+            Me.EndInit()
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New()
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars()
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ten_cong_tyColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTen_cong_ty
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ten_don_vi_chu_quanColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTen_don_vi_chu_quan
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ten_giam_docColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTen_giam_doc
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ten_ke_toan_truongColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTen_ke_toan_truong
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ten_lap_bieuColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTen_lap_bieu
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Quan_huyenColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnQuan_huyen
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Tinh_thanhColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTinh_thanh
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ten_co_quan_thueColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTen_co_quan_thue
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Dia_chiColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDia_chi
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Dien_thoaiColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDien_thoai
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property EmailColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnEmail
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property FaxColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnFax
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property WebSiteColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnWebSite
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ten_thu_quyColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTen_thu_quy
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ten_thu_khoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTen_thu_kho
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property LogoColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLogo
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ma_so_thueColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMa_so_thue
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ngay_inColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnNgay_in
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Tu_ngayColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTu_ngay
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Den_ngayColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnDen_ngay
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Logo_imageColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnLogo_image
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.ComponentModel.Browsable(False)> _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Default Public ReadOnly Property Item(ByVal index As Integer) As spRpt_CompanyInfoRow
+            Get
+                Return CType(Me.Rows(index), spRpt_CompanyInfoRow)
+            End Get
+        End Property
+
+        Public Event spRpt_CompanyInfoRowChanging As spRpt_CompanyInfoRowChangeEventHandler
+
+        Public Event spRpt_CompanyInfoRowChanged As spRpt_CompanyInfoRowChangeEventHandler
+
+        Public Event spRpt_CompanyInfoRowDeleting As spRpt_CompanyInfoRowChangeEventHandler
+
+        Public Event spRpt_CompanyInfoRowDeleted As spRpt_CompanyInfoRowChangeEventHandler
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Overloads Sub AddspRpt_CompanyInfoRow(ByVal row As spRpt_CompanyInfoRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Overloads Function AddspRpt_CompanyInfoRow(ByVal Ten_cong_ty As String, ByVal Ten_don_vi_chu_quan As String, ByVal Ten_giam_doc As String, ByVal Ten_ke_toan_truong As String, ByVal Ten_lap_bieu As String, ByVal Quan_huyen As String, ByVal Tinh_thanh As String, ByVal Ten_co_quan_thue As String, ByVal Dia_chi As String, ByVal Dien_thoai As String, ByVal Email As String, ByVal Fax As String, ByVal WebSite As String, ByVal Ten_thu_quy As String, ByVal Ten_thu_kho As String, ByVal Logo As String, ByVal Ma_so_thue As String, ByVal Ngay_in As Date, ByVal Tu_ngay As Date, ByVal Den_ngay As Date, ByVal Logo_image() As Byte) As spRpt_CompanyInfoRow
+            Dim rowspRpt_CompanyInfoRow As spRpt_CompanyInfoRow = CType(Me.NewRow, spRpt_CompanyInfoRow)
+            Dim columnValuesArray() As Object = New Object() {Ten_cong_ty, Ten_don_vi_chu_quan, Ten_giam_doc, Ten_ke_toan_truong, Ten_lap_bieu, Quan_huyen, Tinh_thanh, Ten_co_quan_thue, Dia_chi, Dien_thoai, Email, Fax, WebSite, Ten_thu_quy, Ten_thu_kho, Logo, Ma_so_thue, Ngay_in, Tu_ngay, Den_ngay, Logo_image}
+            rowspRpt_CompanyInfoRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowspRpt_CompanyInfoRow)
+            Return rowspRpt_CompanyInfoRow
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Overridable Function GetEnumerator() As Global.System.Collections.IEnumerator Implements Global.System.Collections.IEnumerable.GetEnumerator
+            Return Me.Rows.GetEnumerator
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As spRpt_CompanyInfoDataTable = CType(MyBase.Clone, spRpt_CompanyInfoDataTable)
+            cln.InitVars()
+            Return cln
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New spRpt_CompanyInfoDataTable()
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub InitVars()
+            Me.columnTen_cong_ty = MyBase.Columns("Ten_cong_ty")
+            Me.columnTen_don_vi_chu_quan = MyBase.Columns("Ten_don_vi_chu_quan")
+            Me.columnTen_giam_doc = MyBase.Columns("Ten_giam_doc")
+            Me.columnTen_ke_toan_truong = MyBase.Columns("Ten_ke_toan_truong")
+            Me.columnTen_lap_bieu = MyBase.Columns("Ten_lap_bieu")
+            Me.columnQuan_huyen = MyBase.Columns("Quan_huyen")
+            Me.columnTinh_thanh = MyBase.Columns("Tinh_thanh")
+            Me.columnTen_co_quan_thue = MyBase.Columns("Ten_co_quan_thue")
+            Me.columnDia_chi = MyBase.Columns("Dia_chi")
+            Me.columnDien_thoai = MyBase.Columns("Dien_thoai")
+            Me.columnEmail = MyBase.Columns("Email")
+            Me.columnFax = MyBase.Columns("Fax")
+            Me.columnWebSite = MyBase.Columns("WebSite")
+            Me.columnTen_thu_quy = MyBase.Columns("Ten_thu_quy")
+            Me.columnTen_thu_kho = MyBase.Columns("Ten_thu_kho")
+            Me.columnLogo = MyBase.Columns("Logo")
+            Me.columnMa_so_thue = MyBase.Columns("Ma_so_thue")
+            Me.columnNgay_in = MyBase.Columns("Ngay_in")
+            Me.columnTu_ngay = MyBase.Columns("Tu_ngay")
+            Me.columnDen_ngay = MyBase.Columns("Den_ngay")
+            Me.columnLogo_image = MyBase.Columns("Logo_image")
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Private Sub InitClass()
+            Me.columnTen_cong_ty = New Global.System.Data.DataColumn("Ten_cong_ty", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTen_cong_ty)
+            Me.columnTen_don_vi_chu_quan = New Global.System.Data.DataColumn("Ten_don_vi_chu_quan", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTen_don_vi_chu_quan)
+            Me.columnTen_giam_doc = New Global.System.Data.DataColumn("Ten_giam_doc", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTen_giam_doc)
+            Me.columnTen_ke_toan_truong = New Global.System.Data.DataColumn("Ten_ke_toan_truong", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTen_ke_toan_truong)
+            Me.columnTen_lap_bieu = New Global.System.Data.DataColumn("Ten_lap_bieu", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTen_lap_bieu)
+            Me.columnQuan_huyen = New Global.System.Data.DataColumn("Quan_huyen", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnQuan_huyen)
+            Me.columnTinh_thanh = New Global.System.Data.DataColumn("Tinh_thanh", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTinh_thanh)
+            Me.columnTen_co_quan_thue = New Global.System.Data.DataColumn("Ten_co_quan_thue", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTen_co_quan_thue)
+            Me.columnDia_chi = New Global.System.Data.DataColumn("Dia_chi", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDia_chi)
+            Me.columnDien_thoai = New Global.System.Data.DataColumn("Dien_thoai", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDien_thoai)
+            Me.columnEmail = New Global.System.Data.DataColumn("Email", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnEmail)
+            Me.columnFax = New Global.System.Data.DataColumn("Fax", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnFax)
+            Me.columnWebSite = New Global.System.Data.DataColumn("WebSite", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnWebSite)
+            Me.columnTen_thu_quy = New Global.System.Data.DataColumn("Ten_thu_quy", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTen_thu_quy)
+            Me.columnTen_thu_kho = New Global.System.Data.DataColumn("Ten_thu_kho", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTen_thu_kho)
+            Me.columnLogo = New Global.System.Data.DataColumn("Logo", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLogo)
+            Me.columnMa_so_thue = New Global.System.Data.DataColumn("Ma_so_thue", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMa_so_thue)
+            Me.columnNgay_in = New Global.System.Data.DataColumn("Ngay_in", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnNgay_in)
+            Me.columnTu_ngay = New Global.System.Data.DataColumn("Tu_ngay", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTu_ngay)
+            Me.columnDen_ngay = New Global.System.Data.DataColumn("Den_ngay", GetType(Date), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnDen_ngay)
+            Me.columnLogo_image = New Global.System.Data.DataColumn("Logo_image", GetType(Byte()), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnLogo_image)
+            Me.columnTen_cong_ty.ReadOnly = True
+            Me.columnTen_cong_ty.MaxLength = 100
+            Me.columnTen_don_vi_chu_quan.ReadOnly = True
+            Me.columnTen_don_vi_chu_quan.MaxLength = 100
+            Me.columnTen_giam_doc.ReadOnly = True
+            Me.columnTen_giam_doc.MaxLength = 100
+            Me.columnTen_ke_toan_truong.ReadOnly = True
+            Me.columnTen_ke_toan_truong.MaxLength = 100
+            Me.columnTen_lap_bieu.ReadOnly = True
+            Me.columnTen_lap_bieu.MaxLength = 100
+            Me.columnQuan_huyen.ReadOnly = True
+            Me.columnQuan_huyen.MaxLength = 100
+            Me.columnTinh_thanh.ReadOnly = True
+            Me.columnTinh_thanh.MaxLength = 100
+            Me.columnTen_co_quan_thue.ReadOnly = True
+            Me.columnTen_co_quan_thue.MaxLength = 100
+            Me.columnDia_chi.ReadOnly = True
+            Me.columnDia_chi.MaxLength = 100
+            Me.columnDien_thoai.ReadOnly = True
+            Me.columnDien_thoai.MaxLength = 100
+            Me.columnEmail.ReadOnly = True
+            Me.columnEmail.MaxLength = 100
+            Me.columnFax.ReadOnly = True
+            Me.columnFax.MaxLength = 100
+            Me.columnWebSite.ReadOnly = True
+            Me.columnWebSite.MaxLength = 100
+            Me.columnTen_thu_quy.ReadOnly = True
+            Me.columnTen_thu_quy.MaxLength = 100
+            Me.columnTen_thu_kho.ReadOnly = True
+            Me.columnTen_thu_kho.MaxLength = 100
+            Me.columnLogo.ReadOnly = True
+            Me.columnLogo.MaxLength = 1
+            Me.columnMa_so_thue.ReadOnly = True
+            Me.columnMa_so_thue.MaxLength = 100
+            Me.columnNgay_in.ReadOnly = True
+            Me.columnTu_ngay.ReadOnly = True
+            Me.columnDen_ngay.ReadOnly = True
+            Me.columnLogo_image.ReadOnly = True
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function NewspRpt_CompanyInfoRow() As spRpt_CompanyInfoRow
+            Return CType(Me.NewRow, spRpt_CompanyInfoRow)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New spRpt_CompanyInfoRow(builder)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(spRpt_CompanyInfoRow)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent spRpt_CompanyInfoRowChanged(Me, New spRpt_CompanyInfoRowChangeEvent(CType(e.Row, spRpt_CompanyInfoRow), e.Action))
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent spRpt_CompanyInfoRowChanging(Me, New spRpt_CompanyInfoRowChangeEvent(CType(e.Row, spRpt_CompanyInfoRow), e.Action))
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent spRpt_CompanyInfoRowDeleted(Me, New spRpt_CompanyInfoRowChangeEvent(CType(e.Row, spRpt_CompanyInfoRow), e.Action))
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent spRpt_CompanyInfoRowDeleting(Me, New spRpt_CompanyInfoRowChangeEvent(CType(e.Row, spRpt_CompanyInfoRow), e.Action))
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub RemovespRpt_CompanyInfoRow(ByVal row As spRpt_CompanyInfoRow)
+            Me.Rows.Remove(row)
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As dsIncomeStatement = New dsIncomeStatement()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "spRpt_CompanyInfoDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current, Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+
+                            Do While ((s1.Position <> s1.Length) _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+
+
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close()
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close()
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0"), _
+     Global.System.Serializable(), _
+     Global.System.Xml.Serialization.XmlSchemaProviderAttribute("GetTypedTableSchema")> _
+    Public Class spRpt_IncomeStatementDataTable
+        Inherits Global.System.Data.DataTable
+        Implements Global.System.Collections.IEnumerable
+
+        Private columnstt As Global.System.Data.DataColumn
+
+        Private columnitem As Global.System.Data.DataColumn
+
+        Private columnamount As Global.System.Data.DataColumn
+
+        Private columnaccumulate As Global.System.Data.DataColumn
+
+        Private columnfontStyle As Global.System.Data.DataColumn
+
+        Private columnMa_cua_hang As Global.System.Data.DataColumn
+
+        Private columnTen_cua_hang As Global.System.Data.DataColumn
+
+        Private columnunitID As Global.System.Data.DataColumn
+
+        Private columnunitID2 As Global.System.Data.DataColumn
+
+        Private columnquantity As Global.System.Data.DataColumn
+
+        Private columnquantity2 As Global.System.Data.DataColumn
+
+        Private columncostAmount As Global.System.Data.DataColumn
+
+        Private columnprofit As Global.System.Data.DataColumn
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub New()
+            MyBase.New()
+            Me.TableName = "spRpt_IncomeStatement"
+            Me.BeginInit()
+            Me.InitClass()
+            Me.EndInit()
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub New(ByVal table As Global.System.Data.DataTable)
+            MyBase.New()
+            Me.TableName = table.TableName
+            If (table.CaseSensitive <> table.DataSet.CaseSensitive) Then
+                Me.CaseSensitive = table.CaseSensitive
+            End If
+            If (table.Locale.ToString <> table.DataSet.Locale.ToString) Then
+                Me.Locale = table.Locale
+            End If
+            If (table.Namespace <> table.DataSet.Namespace) Then
+                Me.Namespace = table.Namespace
+            End If
+            Me.Prefix = table.Prefix
+            Me.MinimumCapacity = table.MinimumCapacity
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Sub New(ByVal info As Global.System.Runtime.Serialization.SerializationInfo, ByVal context As Global.System.Runtime.Serialization.StreamingContext)
+            MyBase.New(info, context)
+            Me.InitVars()
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property sttColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnstt
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property itemColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnitem
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property amountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnamount
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property accumulateColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnaccumulate
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property fontStyleColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnfontStyle
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ma_cua_hangColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnMa_cua_hang
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Ten_cua_hangColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnTen_cua_hang
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property unitIDColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnunitID
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property unitID2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnunitID2
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property quantityColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnquantity
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property quantity2Column() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnquantity2
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property costAmountColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columncostAmount
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property profitColumn() As Global.System.Data.DataColumn
+            Get
+                Return Me.columnprofit
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.ComponentModel.Browsable(False)> _
+        Public ReadOnly Property Count() As Integer
+            Get
+                Return Me.Rows.Count
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Default ReadOnly Property Item(ByVal index As Integer) As spRpt_IncomeStatementRow
+            Get
+                Return CType(Me.Rows(index), spRpt_IncomeStatementRow)
+            End Get
+        End Property
+
+        Public Event spRpt_IncomeStatementRowChanging As spRpt_IncomeStatementRowChangeEventHandler
+
+        Public Event spRpt_IncomeStatementRowChanged As spRpt_IncomeStatementRowChangeEventHandler
+
+        Public Event spRpt_IncomeStatementRowDeleting As spRpt_IncomeStatementRowChangeEventHandler
+
+        Public Event spRpt_IncomeStatementRowDeleted As spRpt_IncomeStatementRowChangeEventHandler
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Overloads Sub AddspRpt_IncomeStatementRow(ByVal row As spRpt_IncomeStatementRow)
+            Me.Rows.Add(row)
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Overloads Function AddspRpt_IncomeStatementRow(ByVal item As String, ByVal amount As Decimal, ByVal accumulate As Decimal, ByVal fontStyle As Byte, ByVal Ma_cua_hang As String, ByVal Ten_cua_hang As String, ByVal unitID As String, ByVal unitID2 As String, ByVal quantity As Decimal, ByVal quantity2 As Decimal, ByVal costAmount As Decimal, ByVal profit As Decimal) As spRpt_IncomeStatementRow
+            Dim rowspRpt_IncomeStatementRow As spRpt_IncomeStatementRow = CType(Me.NewRow, spRpt_IncomeStatementRow)
+            Dim columnValuesArray() As Object = New Object() {Nothing, item, amount, accumulate, fontStyle, Ma_cua_hang, Ten_cua_hang, unitID, unitID2, quantity, quantity2, costAmount, profit}
+            rowspRpt_IncomeStatementRow.ItemArray = columnValuesArray
+            Me.Rows.Add(rowspRpt_IncomeStatementRow)
+            Return rowspRpt_IncomeStatementRow
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Overridable Function GetEnumerator() As Global.System.Collections.IEnumerator Implements Global.System.Collections.IEnumerable.GetEnumerator
+            Return Me.Rows.GetEnumerator
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Overrides Function Clone() As Global.System.Data.DataTable
+            Dim cln As spRpt_IncomeStatementDataTable = CType(MyBase.Clone, spRpt_IncomeStatementDataTable)
+            cln.InitVars()
+            Return cln
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Function CreateInstance() As Global.System.Data.DataTable
+            Return New spRpt_IncomeStatementDataTable()
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub InitVars()
+            Me.columnstt = MyBase.Columns("stt")
+            Me.columnitem = MyBase.Columns("item")
+            Me.columnamount = MyBase.Columns("amount")
+            Me.columnaccumulate = MyBase.Columns("accumulate")
+            Me.columnfontStyle = MyBase.Columns("fontStyle")
+            Me.columnMa_cua_hang = MyBase.Columns("Ma_cua_hang")
+            Me.columnTen_cua_hang = MyBase.Columns("Ten_cua_hang")
+            Me.columnunitID = MyBase.Columns("unitID")
+            Me.columnunitID2 = MyBase.Columns("unitID2")
+            Me.columnquantity = MyBase.Columns("quantity")
+            Me.columnquantity2 = MyBase.Columns("quantity2")
+            Me.columncostAmount = MyBase.Columns("costAmount")
+            Me.columnprofit = MyBase.Columns("profit")
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Private Sub InitClass()
+            Me.columnstt = New Global.System.Data.DataColumn("stt", GetType(Integer), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnstt)
+            Me.columnitem = New Global.System.Data.DataColumn("item", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnitem)
+            Me.columnamount = New Global.System.Data.DataColumn("amount", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnamount)
+            Me.columnaccumulate = New Global.System.Data.DataColumn("accumulate", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnaccumulate)
+            Me.columnfontStyle = New Global.System.Data.DataColumn("fontStyle", GetType(Byte), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnfontStyle)
+            Me.columnMa_cua_hang = New Global.System.Data.DataColumn("Ma_cua_hang", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnMa_cua_hang)
+            Me.columnTen_cua_hang = New Global.System.Data.DataColumn("Ten_cua_hang", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnTen_cua_hang)
+            Me.columnunitID = New Global.System.Data.DataColumn("unitID", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnunitID)
+            Me.columnunitID2 = New Global.System.Data.DataColumn("unitID2", GetType(String), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnunitID2)
+            Me.columnquantity = New Global.System.Data.DataColumn("quantity", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnquantity)
+            Me.columnquantity2 = New Global.System.Data.DataColumn("quantity2", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnquantity2)
+            Me.columncostAmount = New Global.System.Data.DataColumn("costAmount", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columncostAmount)
+            Me.columnprofit = New Global.System.Data.DataColumn("profit", GetType(Decimal), Nothing, Global.System.Data.MappingType.Element)
+            MyBase.Columns.Add(Me.columnprofit)
+            Me.columnstt.AutoIncrement = True
+            Me.columnstt.AllowDBNull = False
+            Me.columnstt.ReadOnly = True
+            Me.columnitem.MaxLength = 100
+            Me.columnMa_cua_hang.ReadOnly = True
+            Me.columnMa_cua_hang.MaxLength = 50
+            Me.columnTen_cua_hang.ReadOnly = True
+            Me.columnTen_cua_hang.MaxLength = 100
+            Me.columnunitID.MaxLength = 15
+            Me.columnunitID2.MaxLength = 15
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function NewspRpt_IncomeStatementRow() As spRpt_IncomeStatementRow
+            Return CType(Me.NewRow, spRpt_IncomeStatementRow)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Function NewRowFromBuilder(ByVal builder As Global.System.Data.DataRowBuilder) As Global.System.Data.DataRow
+            Return New spRpt_IncomeStatementRow(builder)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Function GetRowType() As Global.System.Type
+            Return GetType(spRpt_IncomeStatementRow)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Sub OnRowChanged(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanged(e)
+            RaiseEvent spRpt_IncomeStatementRowChanged(Me, New spRpt_IncomeStatementRowChangeEvent(CType(e.Row, spRpt_IncomeStatementRow), e.Action))
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Sub OnRowChanging(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowChanging(e)
+            RaiseEvent spRpt_IncomeStatementRowChanging(Me, New spRpt_IncomeStatementRowChangeEvent(CType(e.Row, spRpt_IncomeStatementRow), e.Action))
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Sub OnRowDeleted(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleted(e)
+            RaiseEvent spRpt_IncomeStatementRowDeleted(Me, New spRpt_IncomeStatementRowChangeEvent(CType(e.Row, spRpt_IncomeStatementRow), e.Action))
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Protected Overrides Sub OnRowDeleting(ByVal e As Global.System.Data.DataRowChangeEventArgs)
+            MyBase.OnRowDeleting(e)
+            RaiseEvent spRpt_IncomeStatementRowDeleting(Me, New spRpt_IncomeStatementRowChangeEvent(CType(e.Row, spRpt_IncomeStatementRow), e.Action))
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub RemovespRpt_IncomeStatementRow(ByVal row As spRpt_IncomeStatementRow)
+            Me.Rows.Remove(row)
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Shared Function GetTypedTableSchema(ByVal xs As Global.System.Xml.Schema.XmlSchemaSet) As Global.System.Xml.Schema.XmlSchemaComplexType
+            Dim type As Global.System.Xml.Schema.XmlSchemaComplexType = New Global.System.Xml.Schema.XmlSchemaComplexType()
+            Dim sequence As Global.System.Xml.Schema.XmlSchemaSequence = New Global.System.Xml.Schema.XmlSchemaSequence()
+            Dim ds As dsIncomeStatement = New dsIncomeStatement()
+            Dim any1 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any1.Namespace = "http://www.w3.org/2001/XMLSchema"
+            any1.MinOccurs = New Decimal(0)
+            any1.MaxOccurs = Decimal.MaxValue
+            any1.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any1)
+            Dim any2 As Global.System.Xml.Schema.XmlSchemaAny = New Global.System.Xml.Schema.XmlSchemaAny()
+            any2.Namespace = "urn:schemas-microsoft-com:xml-diffgram-v1"
+            any2.MinOccurs = New Decimal(1)
+            any2.ProcessContents = Global.System.Xml.Schema.XmlSchemaContentProcessing.Lax
+            sequence.Items.Add(any2)
+            Dim attribute1 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute1.Name = "namespace"
+            attribute1.FixedValue = ds.Namespace
+            type.Attributes.Add(attribute1)
+            Dim attribute2 As Global.System.Xml.Schema.XmlSchemaAttribute = New Global.System.Xml.Schema.XmlSchemaAttribute()
+            attribute2.Name = "tableTypeName"
+            attribute2.FixedValue = "spRpt_IncomeStatementDataTable"
+            type.Attributes.Add(attribute2)
+            type.Particle = sequence
+            Dim dsSchema As Global.System.Xml.Schema.XmlSchema = ds.GetSchemaSerializable
+            If xs.Contains(dsSchema.TargetNamespace) Then
+                Dim s1 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Dim s2 As Global.System.IO.MemoryStream = New Global.System.IO.MemoryStream()
+                Try
+                    Dim schema As Global.System.Xml.Schema.XmlSchema = Nothing
+                    dsSchema.Write(s1)
+                    Dim schemas As Global.System.Collections.IEnumerator = xs.Schemas(dsSchema.TargetNamespace).GetEnumerator
+                    Do While schemas.MoveNext
+                        schema = CType(schemas.Current, Global.System.Xml.Schema.XmlSchema)
+                        s2.SetLength(0)
+                        schema.Write(s2)
+                        If (s1.Length = s2.Length) Then
+                            s1.Position = 0
+                            s2.Position = 0
+
+                            Do While ((s1.Position <> s1.Length) _
+                                        AndAlso (s1.ReadByte = s2.ReadByte))
+
+
+                            Loop
+                            If (s1.Position = s1.Length) Then
+                                Return type
+                            End If
+                        End If
+
+                    Loop
+                Finally
+                    If (Not (s1) Is Nothing) Then
+                        s1.Close()
+                    End If
+                    If (Not (s2) Is Nothing) Then
+                        s2.Close()
+                    End If
+                End Try
+            End If
+            xs.Add(dsSchema)
+            Return type
+        End Function
+    End Class
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")> _
+    Public Class spRpt_CompanyInfoRow
+        Inherits Global.System.Data.DataRow
+
+        Private tablespRpt_CompanyInfo As spRpt_CompanyInfoDataTable
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tablespRpt_CompanyInfo = CType(Me.Table, spRpt_CompanyInfoDataTable)
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ten_cong_ty() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ten_cong_tyColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ten_cong_ty' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Ten_cong_tyColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ten_don_vi_chu_quan() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ten_don_vi_chu_quanColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ten_don_vi_chu_quan' in table 'spRpt_CompanyInfo' is DBN" & _
+                            "ull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Ten_don_vi_chu_quanColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ten_giam_doc() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ten_giam_docColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ten_giam_doc' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Ten_giam_docColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ten_ke_toan_truong() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ten_ke_toan_truongColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ten_ke_toan_truong' in table 'spRpt_CompanyInfo' is DBNu" & _
+                            "ll.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Ten_ke_toan_truongColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ten_lap_bieu() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ten_lap_bieuColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ten_lap_bieu' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Ten_lap_bieuColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Quan_huyen() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Quan_huyenColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Quan_huyen' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Quan_huyenColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Tinh_thanh() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Tinh_thanhColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Tinh_thanh' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Tinh_thanhColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ten_co_quan_thue() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ten_co_quan_thueColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ten_co_quan_thue' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Ten_co_quan_thueColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Dia_chi() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Dia_chiColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Dia_chi' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Dia_chiColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Dien_thoai() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Dien_thoaiColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Dien_thoai' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Dien_thoaiColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Email() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.EmailColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Email' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.EmailColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Fax() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.FaxColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Fax' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.FaxColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property WebSite() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.WebSiteColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'WebSite' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.WebSiteColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ten_thu_quy() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ten_thu_quyColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ten_thu_quy' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Ten_thu_quyColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ten_thu_kho() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ten_thu_khoColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ten_thu_kho' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Ten_thu_khoColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Logo() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.LogoColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Logo' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.LogoColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ma_so_thue() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ma_so_thueColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ma_so_thue' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_CompanyInfo.Ma_so_thueColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ngay_in() As Date
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Ngay_inColumn), Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ngay_in' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Date)
+                Me(Me.tablespRpt_CompanyInfo.Ngay_inColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Tu_ngay() As Date
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Tu_ngayColumn), Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Tu_ngay' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Date)
+                Me(Me.tablespRpt_CompanyInfo.Tu_ngayColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Den_ngay() As Date
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Den_ngayColumn), Date)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Den_ngay' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Date)
+                Me(Me.tablespRpt_CompanyInfo.Den_ngayColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Logo_image() As Byte()
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_CompanyInfo.Logo_imageColumn), Byte())
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Logo_image' in table 'spRpt_CompanyInfo' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Byte())
+                Me(Me.tablespRpt_CompanyInfo.Logo_imageColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTen_cong_tyNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ten_cong_tyColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTen_cong_tyNull()
+            Me(Me.tablespRpt_CompanyInfo.Ten_cong_tyColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTen_don_vi_chu_quanNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ten_don_vi_chu_quanColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTen_don_vi_chu_quanNull()
+            Me(Me.tablespRpt_CompanyInfo.Ten_don_vi_chu_quanColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTen_giam_docNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ten_giam_docColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTen_giam_docNull()
+            Me(Me.tablespRpt_CompanyInfo.Ten_giam_docColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTen_ke_toan_truongNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ten_ke_toan_truongColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTen_ke_toan_truongNull()
+            Me(Me.tablespRpt_CompanyInfo.Ten_ke_toan_truongColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTen_lap_bieuNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ten_lap_bieuColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTen_lap_bieuNull()
+            Me(Me.tablespRpt_CompanyInfo.Ten_lap_bieuColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsQuan_huyenNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Quan_huyenColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetQuan_huyenNull()
+            Me(Me.tablespRpt_CompanyInfo.Quan_huyenColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTinh_thanhNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Tinh_thanhColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTinh_thanhNull()
+            Me(Me.tablespRpt_CompanyInfo.Tinh_thanhColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTen_co_quan_thueNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ten_co_quan_thueColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTen_co_quan_thueNull()
+            Me(Me.tablespRpt_CompanyInfo.Ten_co_quan_thueColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsDia_chiNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Dia_chiColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetDia_chiNull()
+            Me(Me.tablespRpt_CompanyInfo.Dia_chiColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsDien_thoaiNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Dien_thoaiColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetDien_thoaiNull()
+            Me(Me.tablespRpt_CompanyInfo.Dien_thoaiColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsEmailNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.EmailColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetEmailNull()
+            Me(Me.tablespRpt_CompanyInfo.EmailColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsFaxNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.FaxColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetFaxNull()
+            Me(Me.tablespRpt_CompanyInfo.FaxColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsWebSiteNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.WebSiteColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetWebSiteNull()
+            Me(Me.tablespRpt_CompanyInfo.WebSiteColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTen_thu_quyNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ten_thu_quyColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTen_thu_quyNull()
+            Me(Me.tablespRpt_CompanyInfo.Ten_thu_quyColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTen_thu_khoNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ten_thu_khoColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTen_thu_khoNull()
+            Me(Me.tablespRpt_CompanyInfo.Ten_thu_khoColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsLogoNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.LogoColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetLogoNull()
+            Me(Me.tablespRpt_CompanyInfo.LogoColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsMa_so_thueNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ma_so_thueColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetMa_so_thueNull()
+            Me(Me.tablespRpt_CompanyInfo.Ma_so_thueColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsNgay_inNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Ngay_inColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetNgay_inNull()
+            Me(Me.tablespRpt_CompanyInfo.Ngay_inColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTu_ngayNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Tu_ngayColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTu_ngayNull()
+            Me(Me.tablespRpt_CompanyInfo.Tu_ngayColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsDen_ngayNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Den_ngayColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetDen_ngayNull()
+            Me(Me.tablespRpt_CompanyInfo.Den_ngayColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsLogo_imageNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_CompanyInfo.Logo_imageColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetLogo_imageNull()
+            Me(Me.tablespRpt_CompanyInfo.Logo_imageColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")> _
+    Public Class spRpt_IncomeStatementRow
+        Inherits Global.System.Data.DataRow
+
+        Private tablespRpt_IncomeStatement As spRpt_IncomeStatementDataTable
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Friend Sub New(ByVal rb As Global.System.Data.DataRowBuilder)
+            MyBase.New(rb)
+            Me.tablespRpt_IncomeStatement = CType(Me.Table, spRpt_IncomeStatementDataTable)
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property stt() As Integer
+            Get
+                Return CType(Me(Me.tablespRpt_IncomeStatement.sttColumn), Integer)
+            End Get
+            Set(ByVal value As Integer)
+                Me(Me.tablespRpt_IncomeStatement.sttColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property item() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.itemColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'item' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_IncomeStatement.itemColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property amount() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.amountColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'amount' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tablespRpt_IncomeStatement.amountColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property accumulate() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.accumulateColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'accumulate' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tablespRpt_IncomeStatement.accumulateColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property fontStyle() As Byte
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.fontStyleColumn), Byte)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'fontStyle' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Byte)
+                Me(Me.tablespRpt_IncomeStatement.fontStyleColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ma_cua_hang() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.Ma_cua_hangColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ma_cua_hang' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_IncomeStatement.Ma_cua_hangColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property Ten_cua_hang() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.Ten_cua_hangColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'Ten_cua_hang' in table 'spRpt_IncomeStatement' is DBNu" & _
+                            "ll.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_IncomeStatement.Ten_cua_hangColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property unitID() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.unitIDColumn), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'unitID' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_IncomeStatement.unitIDColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property unitID2() As String
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.unitID2Column), String)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'unitID2' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As String)
+                Me(Me.tablespRpt_IncomeStatement.unitID2Column) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property quantity() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.quantityColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'quantity' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tablespRpt_IncomeStatement.quantityColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property quantity2() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.quantity2Column), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'quantity2' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tablespRpt_IncomeStatement.quantity2Column) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property costAmount() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.costAmountColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'costAmount' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tablespRpt_IncomeStatement.costAmountColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Property profit() As Decimal
+            Get
+                Try
+                    Return CType(Me(Me.tablespRpt_IncomeStatement.profitColumn), Decimal)
+                Catch e As Global.System.InvalidCastException
+                    Throw New Global.System.Data.StrongTypingException("The value for column 'profit' in table 'spRpt_IncomeStatement' is DBNull.", e)
+                End Try
+            End Get
+            Set(ByVal value As Decimal)
+                Me(Me.tablespRpt_IncomeStatement.profitColumn) = value
+            End Set
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsitemNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.itemColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetitemNull()
+            Me(Me.tablespRpt_IncomeStatement.itemColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsamountNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.amountColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetamountNull()
+            Me(Me.tablespRpt_IncomeStatement.amountColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsaccumulateNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.accumulateColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetaccumulateNull()
+            Me(Me.tablespRpt_IncomeStatement.accumulateColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsfontStyleNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.fontStyleColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetfontStyleNull()
+            Me(Me.tablespRpt_IncomeStatement.fontStyleColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsMa_cua_hangNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.Ma_cua_hangColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetMa_cua_hangNull()
+            Me(Me.tablespRpt_IncomeStatement.Ma_cua_hangColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsTen_cua_hangNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.Ten_cua_hangColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetTen_cua_hangNull()
+            Me(Me.tablespRpt_IncomeStatement.Ten_cua_hangColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsunitIDNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.unitIDColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetunitIDNull()
+            Me(Me.tablespRpt_IncomeStatement.unitIDColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsunitID2Null() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.unitID2Column)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetunitID2Null()
+            Me(Me.tablespRpt_IncomeStatement.unitID2Column) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsquantityNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.quantityColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetquantityNull()
+            Me(Me.tablespRpt_IncomeStatement.quantityColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function Isquantity2Null() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.quantity2Column)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub Setquantity2Null()
+            Me(Me.tablespRpt_IncomeStatement.quantity2Column) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IscostAmountNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.costAmountColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetcostAmountNull()
+            Me(Me.tablespRpt_IncomeStatement.costAmountColumn) = Global.System.Convert.DBNull
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Function IsprofitNull() As Boolean
+            Return Me.IsNull(Me.tablespRpt_IncomeStatement.profitColumn)
+        End Function
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub SetprofitNull()
+            Me(Me.tablespRpt_IncomeStatement.profitColumn) = Global.System.Convert.DBNull
+        End Sub
+    End Class
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")> _
+    Public Class spRpt_CompanyInfoRowChangeEvent
+        Inherits Global.System.EventArgs
+
+        Private eventRow As spRpt_CompanyInfoRow
+
+        Private eventAction As Global.System.Data.DataRowAction
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub New(ByVal row As spRpt_CompanyInfoRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New()
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Row() As spRpt_CompanyInfoRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Design.TypedDataSetGenerator", "2.0.0.0")> _
+    Public Class spRpt_IncomeStatementRowChangeEvent
+        Inherits Global.System.EventArgs
+
+        Private eventRow As spRpt_IncomeStatementRow
+
+        Private eventAction As Global.System.Data.DataRowAction
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public Sub New(ByVal row As spRpt_IncomeStatementRow, ByVal action As Global.System.Data.DataRowAction)
+            MyBase.New()
+            Me.eventRow = row
+            Me.eventAction = action
+        End Sub
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Row() As spRpt_IncomeStatementRow
+            Get
+                Return Me.eventRow
+            End Get
+        End Property
+
+        <Global.System.Diagnostics.DebuggerNonUserCodeAttribute()> _
+        Public ReadOnly Property Action() As Global.System.Data.DataRowAction
+            Get
+                Return Me.eventAction
+            End Get
+        End Property
+    End Class
+End Class

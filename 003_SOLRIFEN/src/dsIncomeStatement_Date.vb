@@ -1,0 +1,7 @@
+Partial Class dsIncomeStatement_Date
+
+    Partial Class spRpt_CompanyInfoDataTable
+
+    End Class
+
+End Class

@@ -1,0 +1,6 @@
+Partial Class dsReceivableSummaryBook
+    Partial Class spRpt_CompanyInfoDataTable
+
+    End Class
+
+End Class

@@ -1,0 +1,555 @@
+Imports DataAccessTier
+Imports BussinessTier
+Imports EntityTier
+Imports SMmodule.SMmodule
+Imports SMcommon.SM
+Imports UserCtr
+
+Partial Public Class frmImExportDirect
+    Inherits System.Windows.Forms.Form
+    Private mstrAction As String
+    Private mstrNumber As String
+    Private mstrID As String
+    Private mintidx As Integer
+    Private mstrActionCaptionEdit As String
+    Private mstrActionDescEdit As String
+    Private mstrActionCaptionSave As String
+    Private mstrActionDescSave As String
+    Private mstrBtnDeleteCaption As String
+    Private mstrBtnDeleteDesc As String
+    Private mstrBtnCancelCaption As String
+    Private mstrBtnCancelDesc As String
+    Private mintYear As Integer
+    Private mintMonth As Integer
+    Private mobjArray As ArrayList
+    Private mstrSplit As String
+    Private mstrPrefixNumber As String
+    Private mdtbData As DataTable
+
+    ''' <summary>
+    ''' Fills the employee picker. Each item keeps the bare ID as its value and shows the ID,
+    ''' then mstrSplit, then the name, so a typed ID still matches an entry. Any failure is
+    ''' reported rather than thrown, which leaves the picker unfilled.
+    ''' </summary>
+    Private Sub LoadData()
+        Try
+
+            Dim colList As ArrayList = EmployeeBus.GetListArr()
+            Dim colListShow As New ArrayList
+            Dim colListObj As New ArrayList
+            For Each en As EmployeeEntity In colList
+                Dim obj As New ObjectForListBox(en.ID, en.ID & mstrSplit & en.Name)
+                colListObj.Add(obj)
+            Next
+
+            Me.txtEmployeeID.SetArrSoucre = colListObj
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows one voucher and its detail lines. If the key is not found it returns at once, so
+    ''' the fields keep whatever the previous voucher put in them.
+    ''' </summary>
+    Public Sub LoadInfo(ByVal ID As String)
+        Try
+            Dim entImExportDirect As ImExportDirectEntity = ImExportDirectBus.GetItemByKey(ID)
+            If entImExportDirect Is Nothing Then Exit Sub
+            With entImExportDirect
+
+                Me.txtDescription.Text = .Description
+                Me.txtDeliverer.Text = .Deliverer
+                Me.txtDoccument.Text = .Doccument
+                ' Chr(47) is "/", so Sign "NK" and Number "0001" show as "NK/0001". mstrNumber
+                ' keeps only the number part.
+                Me.txtNumber.Text = .Sign & Chr(47) & .Number
+
+                Me.txtVendorID.Text = .VendorID
+                Dim entVendor As VendorEntity = VendorBus.GetItemByKey(.VendorID)
+                If (Not entVendor Is Nothing) Then
+                    Me.txtVendorAddr.Text = entVendor.Address
+                    Me.txtVendorName.Text = entVendor.Name
+                    Me.txtVendorTaxCode.Text = entVendor.TaxCode
+                Else
+                    Me.txtVendorAddr.Text = String.Empty
+                    Me.txtVendorName.Text = String.Empty
+                    Me.txtVendorTaxCode.Text = String.Empty
+                End If
+
+                Me.txtCustomerID.Text = .CustomerID
+                Me.txtCustomerAddr.Text = .CustomerAddress
+                Me.txtCustomerName.Text = .CustomerName
+
+                Me.txtReceiver.Text = .Receiver
+
+                ' A due-day quantity of zero shows as a blank box, not "0". A value CDbl
+                ' cannot convert throws and is reported by the outer Catch.
+                If CDbl(.DueDayQuantity) = 0 Then
+                    Me.txtDueDayQty.Text = String.Empty
+                Else
+                    Me.txtDueDayQty.Text = mFormatNumber(.DueDayQuantity, 0)
+                End If
+
+                Me.txtDiscountAmount.Text = mFormatNumber(.DiscountAmount, 0)
+                Me.txtDiscountAmountVendor.Text = mFormatNumber(.DiscountAmountVendor, 0)
+
+                Me.txtDate.Text = .Date.ToString("dd/MM/yyyy")
+                mstrNumber = .Number
+                mstrID = .ID
+
+                Me.txtDriverID.Text = .DriverID
+                Me.txtDriverTel.Text = .DriverTel
+                Me.txtNumberPlate.Text = .NumberPlate
+                Me.txtTelContact.Text = .TelContact
+
+                Me.txtEmployeeID.Text = .EmployeeID
+                Dim entEmployee As EmployeeEntity = EmployeeBus.GetItemByKey(.EmployeeID)
+                If Not entEmployee Is Nothing Then
+                    Me.lblEmployeeName.Text = entEmployee.Name
+                Else
+                    Me.lblEmployeeName.Text = String.Empty
+                End If
+                Me.chkIsCompareInvoice.Checked = .IsCompareInvoice
+
+            End With
+            ' Syncs mintidx with the list so that next and previous move from this voucher. If
+            ' the ID is not in mobjArray, mintidx keeps its old value and the buttons are not
+            ' refreshed.
+            Dim entTest As ImExportDirectEntity
+            For Each entTest In mobjArray
+                If entTest.ID = ID Then
+                    Me.mintidx = mobjArray.IndexOf(entTest)
+                    ShowButtonMoveNextAndPrevious()
+                    DoKeySearchChanging(Me.mstrAction)
+                    Exit For
+                End If
+            Next
+
+            '------------ LoadDetail ----------------
+            mdtbData = ImExportDirectDetailBus.ListByImExportDirectID(ID)
+            ' With no detail table the method stops here, so the grid keeps its old source and
+            ' totals are not recomputed.
+            If mdtbData Is Nothing Then Exit Sub
+            With Me.dtgDetail
+                .AutoGenerateColumns = False
+                .DataSource = mdtbData
+                .Refresh()
+            End With
+            SumAmountInGrid()
+            SetFormatCurrencyCols()
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+    Private Sub SetFormatCurrencyCols()
+        Try
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+    Private Sub ShowButtonMoveNextAndPrevious()
+        ' A form opened with history text never allows browsing, whatever mobjArray holds.
+        If Me.strHistory <> String.Empty Then
+            btnNext.Enabled = False
+            btnPrevious.Enabled = False
+            Exit Sub
+        End If
+        If Me.mobjArray.Count = 0 Then
+            btnNext.Enabled = False
+            btnPrevious.Enabled = False
+            Me.btnAddParent.Enabled = False
+            Me.btnDetailForm.Enabled = False
+            Me.btnPrintForm.Enabled = False
+            Me.btnSaveFormat.Enabled = False
+            Me.btnExportExcel.Enabled = False
+            Me.btnPrintFormSmall.Enabled = False
+        ElseIf Me.mobjArray.Count = 1 Then
+            btnNext.Enabled = False
+            btnPrevious.Enabled = False
+            Me.btnSaveFormat.Enabled = True
+            Me.btnExportExcel.Enabled = True
+        ElseIf Me.mintidx = 0 Then '-- first record
+            btnNext.Enabled = False
+            btnPrevious.Enabled = True
+        ElseIf Me.mintidx = (Me.mobjArray.Count - 1) Then '-- last record
+            btnNext.Enabled = True
+            btnPrevious.Enabled = False
+            Me.btnSaveFormat.Enabled = True
+            Me.btnExportExcel.Enabled = True
+        Else
+            btnNext.Enabled = True
+            btnPrevious.Enabled = True
+            Me.btnSaveFormat.Enabled = True
+            Me.btnExportExcel.Enabled = True
+        End If
+    End Sub
+    ''' <summary>
+    ''' The date resets to the default for mintMonth and mintYear, not to today. mdtbData must
+    ''' already be set: calling Rows.Clear on Nothing raises NullReferenceException.
+    ''' </summary>
+    Private Sub ClearData()
+        Me.txtVendorAddr.Text = Trim("")
+        Me.txtDescription.Text = Trim("")
+        Me.txtDeliverer.Text = Trim("")
+        Me.txtDoccument.Text = Trim("")
+        Me.txtNumber.Text = Trim("")
+        Me.txtVendorName.Text = Trim("")
+        Me.txtVendorID.Text = Trim("")
+        Me.txtVendorTaxCode.Text = Trim("")
+
+        Me.txtDueDayQty.Text = String.Empty
+        Me.txtCustomerID.Text = String.Empty
+        Me.txtCustomerAddr.Text = String.Empty
+        Me.txtCustomerName.Text = String.Empty
+        Me.txtReceiver.Text = String.Empty
+
+        Me.txtDate.Text = mStrDefaultDateByMonthYear(mintMonth, mintYear)
+        Me.dtpDateRegister.Text = gc_STR_Default_Date
+        Me.dtpDateCheck.Text = gc_STR_Default_Date
+        Me.txtDiscountAmount.Text = String.Empty
+        Me.txtDiscountAmountVendor.Text = String.Empty
+        Me.cboStatusID.SelectedValue = String.Empty
+
+        Me.txtDriverID.Text = String.Empty
+        Me.txtDriverName.Text = String.Empty
+        Me.txtDriverTel.Text = String.Empty
+        Me.txtNumberPlate.Text = String.Empty
+        Me.txtTelContact.Text = String.Empty
+        Me.txtEmployeeID.Text = String.Empty
+        Me.lblEmployeeName.Text = String.Empty
+        Me.chkIsCompareInvoice.Checked = False
+        Me.mdtbData.Rows.Clear()
+    End Sub
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            Me.mstrAction = gc_ACTION_Add
+
+            ' ClearData must run before numbering below, because the new number reads the
+            ' reset txtDate.
+            ClearData()
+            mdtbData.Rows.Clear()
+
+            With Me.dtgDetail
+                .ReadOnly = False
+                .AllowUserToAddRows = False
+                .Columns(Me.DATA_TO_STOCK_ID_COL.Name).ReadOnly = False
+                .Columns(Me.DATA_FROM_STOCK_ID_COL.Name).ReadOnly = False
+                .Columns(Me.DATA_PRODUCT_ID_COL.Name).ReadOnly = True
+                .Columns(Me.DATA_PRODUCT_NAME_COL.Name).ReadOnly = True
+
+                .Columns(Me.DATA_QUANTITY_COL.Name).ReadOnly = True
+                .Columns(Me.DATA_BONUS_COL.Name).ReadOnly = True
+
+                Me.dtgCoef.ReadOnly = True
+            End With
+            DoKeySearchChanging(Me.mstrAction)
+            mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionSave, Me.mstrActionDescSave)
+            mSetIconButton(Me.btnAddParent, 2)
+            Me.btnAddParent.Enabled = True
+            mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnCancelCaption, Me.mstrBtnCancelDesc)
+            mSetIconButton(Me.btnDeleteParent, 2)
+            ' The sequence comes from mintMonth and mintYear, while the yyMM part comes from
+            ' txtDate. For example, prefix "PN", yy 24, MM 03 and sequence "005" give
+            ' "PN/2403005". CDate parses with the current culture, so the "dd/MM/yyyy" text
+            ' depends on it.
+            Me.mstrNumber = ImExportDirectBus.GetNewNumberImExportDirect(mintMonth, mintYear)
+            Me.txtNumber.Text = Me.mstrPrefixNumber & Chr(47) & CDate(Me.txtDate.Text).ToString("yyMM").Replace("/", String.Empty) & mstrNumber
+            dtgDetail.Refresh()
+            Me.txtDate.Focus()
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+
+    Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            Select Case mstrAction.ToUpper
+                Case gc_ACTION_REVIEW
+                    ' The development user bypasses the invoice-matched lock. Everyone else is
+                    ' stopped before the grid becomes editable. If the key no longer exists,
+                    ' GetItemByKey's result is Nothing and the outer Catch reports it.
+                    If mUserID.ToLower <> gc_USERNAME_DEVELOPMENT Then
+                        Dim entImExportDirect As ImExportDirectEntity = BussinessTier.ImExportDirectBus.GetItemByKey(Me.mstrID)
+                        If entImExportDirect.IsCompareInvoice = True Then
+                            mShowMessage(String.Empty, gc_MESSAGE_DO_NOT_FIX, gc_MESSAGE_ClientObject, String.Empty)
+                            Exit Sub
+                        End If
+                    End If
+
+                    If ImExportDirectBus.GetExportVendorID(Me.mstrID) <> String.Empty Then
+                        mShowMessage(String.Empty, gc_MESSAGE_DO_NOT_FIX, gc_MESSAGE_Export_Vendor, String.Empty)
+                    End If
+
+                    With Me.dtgDetail
+                        .ReadOnly = False
+                        .AllowUserToAddRows = False
+                        .Columns(Me.DATA_TO_STOCK_ID_COL.Name).ReadOnly = False
+                        .Columns(Me.DATA_FROM_STOCK_ID_COL.Name).ReadOnly = False
+                        .Columns(Me.DATA_PRODUCT_ID_COL.Name).ReadOnly = True
+                        .Columns(Me.DATA_PRODUCT_NAME_COL.Name).ReadOnly = True
+
+                        .Columns(Me.DATA_QUANTITY_COL.Name).ReadOnly = True
+                        .Columns(Me.DATA_BONUS_COL.Name).ReadOnly = True
+
+                        Me.dtgCoef.ReadOnly = True
+                    End With
+                    ' User-added rows are off, so this blank row is the only way to enter a
+                    ' new line. It is added only when the voucher already has lines.
+                    If Me.mdtbData.Rows.Count > 0 Then
+                        Me.mdtbData.Rows.Add(Me.mdtbData.NewRow)
+                    End If
+
+                    Me.mstrAction = gc_ACTION_Update
+                    DoKeySearchChanging(Me.mstrAction)
+                    mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionSave, Me.mstrActionDescSave)
+                    mSetIconButton(Me.btnAddParent, 2)
+
+                    mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnCancelCaption, Me.mstrBtnCancelDesc)
+                    mSetIconButton(Me.btnDeleteParent, 2)
+
+                    Me.txtVendorAddr.Focus()
+
+                Case gc_ACTION_Update, gc_ACTION_Add
+                    Try
+                        ' One waiting form is reused for every save and created only the first
+                        ' time.
+                        If Not mFrmWaiting Is Nothing Then
+                            mFrmWaiting.Show()
+                        Else
+                            mFrmWaiting = New frmWaiting
+                            mFrmWaiting.Show()
+                        End If
+                        ' Lets the waiting form paint before DoUpdate blocks the UI thread.
+                        Application.DoEvents()
+
+                        Dim check As Boolean
+                        check = Me.DoUpdate()
+                        ' On a failed save the form stays in add or update mode with its
+                        ' edits. The Finally block still hides the waiting form after Exit
+                        ' Sub.
+                        If check = False Then Exit Sub
+                        ' The list is reloaded before returning to review, so a new voucher
+                        ' can be reached by next and previous.
+                        LoadListArray()
+                        Me.mstrAction = gc_ACTION_REVIEW
+                        DoKeySearchChanging(Me.mstrAction)
+                        mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionEdit, Me.mstrActionDescEdit)
+                        mSetIconButton(Me.btnAddParent, 1)
+
+                        mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnDeleteCaption, Me.mstrBtnDeleteDesc)
+                        mSetIconButton(Me.btnDeleteParent, 1)
+                        ShowButtonMoveNextAndPrevious()
+
+                        Application.DoEvents()
+                    Catch ex As Exception
+                        mShowException(ex)
+                    Finally
+                        If Not mFrmWaiting Is Nothing Then
+                            mFrmWaiting.Hide()
+                        End If
+                    End Try
+            End Select
+
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            ' The same invoice-matched lock as in editing, with the same exemption for the
+            ' development user.
+            If mUserID.ToLower <> gc_USERNAME_DEVELOPMENT Then
+                Dim entImExportDirect As ImExportDirectEntity = BussinessTier.ImExportDirectBus.GetItemByKey(Me.mstrID)
+                If entImExportDirect.IsCompareInvoice = True Then
+                    mShowMessage(String.Empty, gc_MESSAGE_DO_NOT_FIX, gc_MESSAGE_DO_NOT_DELETE, String.Empty)
+                    Exit Sub
+                End If
+            End If
+
+            ' A voucher linked to a vendor export is never deleted here. The message names
+            ' that export by its sign and number.
+            If ImExportDirectBus.GetExportVendorID(Me.mstrID) <> String.Empty Then
+                Dim entExportVendor As ExportVendorEntity
+                entExportVendor = BussinessTier.ExportVendorBus.GetItemByKey(ImExportDirectBus.GetExportVendorID(Me.mstrID))
+                mShowMessage(String.Empty, gc_MESSAGE_NOTIFY_CANNOT_DELETE, gc_MESSAGE_Export_Vendor & entExportVendor.Sign & entExportVendor.Number & gc_STR_Paren_End, String.Empty)
+                Exit Sub
+            Else
+                Dim result As DialogResult = mShowMessage(gc_MESSAGE_CLOSE_SAVE_DEFAULT, gc_MESSAGE_CONFIRM_DELETE_EXPORT_INPUT, gc_MESSAGE_CONFIRM_DELETE_RECORD & Me.txtNumber.Text, mStrCaptionMessage)
+                If result = Windows.Forms.DialogResult.Yes Then
+                    ImExportDirectBus.UpdateStatus(mstrID, 0)
+                    '-- delete ok --
+                    mobjArray.RemoveAt(mintidx)
+                    If mobjArray.Count > 0 Then
+                        If (mintidx > 0) Then
+                            mintidx = mintidx - 1
+                        Else
+                            mintidx = 0
+                        End If
+                    Else
+                        Me.mintidx = -1
+                        ClearData()
+                    End If
+                    If Me.mintidx >= 0 Then LoadInfo(CType(Me.mobjArray.Item(mintidx), ImExportDirectEntity).ID)
+                    ShowButtonMoveNextAndPrevious()
+                End If
+            End If
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+
+    Private Sub btnCloseForm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' In review mode this closes the form. In add or update mode it discards the edits and
+        ' reloads the voucher at mintidx, or leaves the form cleared when mintidx is -1.
+        Dim iCase As String = Me.mstrAction.ToUpper
+
+        Select Case iCase
+            Case gc_ACTION_REVIEW
+                Me.Close()
+            Case gc_ACTION_Update, gc_ACTION_Add
+                Me.mstrAction = gc_ACTION_REVIEW
+                DoKeySearchChanging(Me.mstrAction)
+                mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionEdit, Me.mstrActionDescEdit)
+                mSetIconButton(Me.btnAddParent, 1)
+
+                mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnDeleteCaption, Me.mstrBtnDeleteDesc)
+                mSetIconButton(Me.btnDeleteParent, 1)
+                ClearData()
+                If mintidx >= 0 Then LoadInfo(CType(Me.mobjArray.Item(mintidx), ImExportDirectEntity).ID)
+                ShowButtonMoveNextAndPrevious()
+        End Select
+
+    End Sub
+
+    Private Sub btnPrevious_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The bounds check means a click at the first voucher only refreshes the buttons.
+        If mintidx > 0 Then
+            mintidx = mintidx - 1
+            LoadInfo(CType(Me.mobjArray.Item(mintidx), ImExportDirectEntity).ID)
+        End If
+        ShowButtonMoveNextAndPrevious()
+    End Sub
+
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        If mintidx < (Me.mobjArray.Count - 1) Then
+            mintidx = mintidx + 1
+            LoadInfo(CType(Me.mobjArray.Item(mintidx), ImExportDirectEntity).ID)
+        End If
+        ShowButtonMoveNextAndPrevious()
+    End Sub
+
+    Private Sub ChangeDate(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' A date in a closed period blocks starting a new voucher. The form then stays in its
+        ' current mode.
+        Dim entCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(Me.txtDate.Text))
+        If Not entCloseDate Is Nothing AndAlso entCloseDate.IsClosed Then
+            mShowMessage(String.Empty, String.Empty, gc_CONTENT_MESSAGE_CANNOT_CREAT_DOC & entCloseDate.Date.ToString("dd/MM/yyyy") & gc_MESSAGE_ClonseDateObject, mStrCaptionMessage)
+            Exit Sub
+        End If
+
+        Me.mstrAction = gc_ACTION_Add
+        With Me.dtgDetail
+            .ReadOnly = False
+            .AllowUserToAddRows = False
+            .Columns(Me.DATA_TO_STOCK_ID_COL.Name).ReadOnly = False
+            .Columns(Me.DATA_FROM_STOCK_ID_COL.Name).ReadOnly = False
+            ' Unlike adding or editing, the product name column is editable here. Quantity and
+            ' bonus columns keep their previous read-only state.
+            .Columns(Me.DATA_PRODUCT_NAME_COL.Name).ReadOnly = False
+            .Columns(Me.DATA_PRODUCT_ID_COL.Name).ReadOnly = True
+            Me.dtgCoef.ReadOnly = True
+        End With
+
+        If Me.mdtbData.Rows.Count > 0 Then
+            Me.mdtbData.Rows.Add(Me.mdtbData.NewRow)
+        End If
+        DoKeySearchChanging(Me.mstrAction)
+        mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionSave, Me.mstrActionDescSave)
+        mSetIconButton(Me.btnAddParent, 2)
+        Me.btnAddParent.Enabled = True
+
+        mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnCancelCaption, Me.mstrBtnCancelDesc)
+        mSetIconButton(Me.btnDeleteParent, 2)
+
+        Me.mstrNumber = ImExportDirectBus.GetNewNumberImExportDirect(mintMonth, mintYear)
+        ' Unlike btnAdd_Click, no "/" goes between the prefix and yyMM here.
+        Me.txtNumber.Text = Me.mstrPrefixNumber & CDate(Me.txtDate.Text).ToString("yyMM").Replace("/", String.Empty) & mstrNumber
+        Me.txtDate.Focus()
+    End Sub
+
+    Private Sub btnPrintForm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Call ExportImExportForm()
+    End Sub
+    Private Sub ExportImExportForm()
+        Dim strReportIDExport As String = gc_Report_ID_ImportDirectForm
+        Dim strGroupIDExport As String = gc_Group_ID_ImportDirectForm
+        ' The report is selected by mstrID, the last loaded or saved voucher, with the date
+        ' currently in the box.
+        Dim frmView As New frmPrintGeneral(strReportIDExport, Me.mstrID, strGroupIDExport, CDate(Me.txtDate.Text))
+        frmView.MdiParent = Me.ParentForm
+        mShowForm(frmView)
+    End Sub
+    Private Sub frmExportActionAddNew_CustomerName_Change(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            Dim entMenu As MenuEntity = MenuBus.GetItemByCommand(gc_ACTION_CUSTOMER)
+            Dim frmAction As New frmCustomerList(entMenu.itemID)
+            mShowFromDialog(frmAction)
+            ' Customers are reloaded after the dialog closes so that entries added there can
+            ' be picked.
+            Call LoadCustomer()
+            Me.txtVendorID.Focus()
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+    ''' <summary>
+    ''' An unknown vendor ID is cleared, and the name, address and tax code are unlocked for
+    ''' manual entry.
+    ''' </summary>
+    Private Sub LoadVendorFromProductGroup(ByVal vendorID As String)
+        Dim entVendor As VendorEntity = VendorBus.GetItemByKey(vendorID)
+        If Not entVendor Is Nothing Then
+            Me.txtVendorName.Text = entVendor.Name
+            Me.txtVendorAddr.Text = entVendor.Address
+            Me.txtVendorTaxCode.Text = entVendor.TaxCode
+        Else
+            Me.txtVendorID.Text = String.Empty
+            Me.txtVendorName.Text = String.Empty
+            Me.txtVendorAddr.Text = String.Empty
+            Me.txtVendorTaxCode.Text = String.Empty
+            Me.txtVendorName.ReadOnly = False
+            Me.txtVendorAddr.ReadOnly = False
+            Me.txtVendorTaxCode.ReadOnly = False
+            Me.txtVendorName.BackColor = SMmodule.SMmodule.mColorEnable
+            Me.txtVendorAddr.BackColor = SMmodule.SMmodule.mColorEnable
+            Me.txtVendorTaxCode.BackColor = SMmodule.SMmodule.mColorEnable
+        End If
+    End Sub
+
+    Private Sub txtVendorID_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
+            ' Suppressing the key stops Enter and arrow keys from acting inside the box, so
+            ' they only move focus.
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Up Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+    End Sub
+    Private Sub txtNumber_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
+            ' The key is not suppressed here, so the grid also receives it after taking focus.
+            Me.dtgDetail.Focus()
+        ElseIf e.KeyCode = Keys.Up Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+    End Sub
+    Private Sub RefreshAmount(ByVal sender As Object, ByVal e As System.EventArgs)
+        SumAmountInGrid()
+    End Sub
+
+End Class

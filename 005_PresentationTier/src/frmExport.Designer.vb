@@ -1,0 +1,54 @@
+Partial Class frmExport
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents miDBF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miExcel2003 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miExcel2007 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miXML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miTXT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miCSV As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents miHTML As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbkeysrch As System.Windows.Forms.TextBox
+    Friend WithEvents lblSearchDetail As System.Windows.Forms.Label
+    Friend WithEvents btnSearchDetail As System.Windows.Forms.Button
+    Friend WithEvents miSaveControlSetting As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtTongTien As System.Windows.Forms.TextBox
+    Friend WithEvents dtTuNgay As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtLocBy As System.Windows.Forms.TextBox
+    Friend WithEvents lstgroup As UserCtr.ListTextBox
+    Friend WithEvents lblTongTien As System.Windows.Forms.Label
+    Friend WithEvents chkLuuDuLieu As System.Windows.Forms.CheckBox
+    Friend WithEvents lblLuuDuLieu As System.Windows.Forms.Label
+    Friend WithEvents txtSearchGroup As System.Windows.Forms.TextBox
+    Friend WithEvents cbotenbandoc As System.Windows.Forms.ComboBox
+    Friend WithEvents lbltenbandoc As System.Windows.Forms.Label
+    Friend WithEvents chktotalgroup As System.Windows.Forms.CheckBox
+    Friend WithEvents numseldot As UserCtr.NumBerTextBox
+    Friend WithEvents lblSelDot As System.Windows.Forms.Label
+    Friend WithEvents lbltoNgay As System.Windows.Forms.Label
+    Friend WithEvents lblNam As System.Windows.Forms.Label
+    Friend WithEvents miSelectReport As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents numTuDot As UserCtr.NumBerTextBox
+    Friend WithEvents lblTuDot As System.Windows.Forms.Label
+    Friend WithEvents numDenDot As UserCtr.NumBerTextBox
+    Friend WithEvents lblDenDot As System.Windows.Forms.Label
+    Friend WithEvents lblSearchOrder As System.Windows.Forms.Label
+    Friend WithEvents lblSearchGroup As System.Windows.Forms.Label
+    Friend WithEvents btnSearchOrder As System.Windows.Forms.Button
+    Friend WithEvents lblSearchCustomer As System.Windows.Forms.Label
+    Friend WithEvents lblSearchArea As System.Windows.Forms.Label
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents miSelConTrolLock As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblThang As System.Windows.Forms.Label
+    Friend WithEvents lblCntQuery As System.Windows.Forms.Label
+    Friend WithEvents lblDenNgay As System.Windows.Forms.Label
+    Friend WithEvents lblStatus As System.Windows.Forms.Label
+    Friend WithEvents txtSearchCustomer As System.Windows.Forms.TextBox
+    Friend WithEvents txtSearchArea As System.Windows.Forms.TextBox
+    Friend WithEvents lblnamve As System.Windows.Forms.Label
+    Friend WithEvents miquarter As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblQuy As System.Windows.Forms.Label
+    Friend WithEvents numTuNamVe As UserCtr.NumBerTextBox
+    Friend WithEvents numTuquy As UserCtr.NumBerTextBox
+End Class

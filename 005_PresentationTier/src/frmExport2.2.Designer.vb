@@ -1,0 +1,54 @@
+Partial Class frmExport2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cpi As System.Windows.Forms.Label
+    Friend WithEvents cpj As System.Windows.Forms.Label
+    Friend WithEvents cpk As System.Windows.Forms.Label
+    Friend WithEvents cpl As System.Windows.Forms.Label
+    Friend WithEvents cpm As System.Windows.Forms.Panel
+    Friend WithEvents cpn As System.Windows.Forms.Label
+    Friend WithEvents cpo As System.Windows.Forms.Button
+    Friend WithEvents cpp As System.Windows.Forms.Button
+    Friend WithEvents cpq As System.Windows.Forms.Button
+    Friend WithEvents cpr As System.Windows.Forms.Button
+    Friend WithEvents cps As System.Windows.Forms.Button
+    Friend WithEvents cpt As System.Windows.Forms.Button
+    Friend WithEvents cpu As System.Windows.Forms.Button
+    Friend WithEvents cpv As System.Windows.Forms.Button
+    Friend WithEvents cpw As System.Windows.Forms.Button
+    Friend WithEvents cpx As System.Windows.Forms.Button
+    Friend WithEvents cpy As System.Windows.Forms.TabControl
+    Friend WithEvents cpz As System.Windows.Forms.TabPage
+    Friend WithEvents cqa As UserCtr.DataGridView
+    Friend WithEvents cqb As System.Windows.Forms.Panel
+    Friend WithEvents cqc As System.Windows.Forms.TextBox
+    Friend WithEvents cqd As UserCtr.DateTextBox
+    Friend WithEvents cqe As UserCtr.ListTextBox
+    Friend WithEvents cqf As System.Windows.Forms.TextBox
+    Friend WithEvents cqg As System.Windows.Forms.TextBox
+    Friend WithEvents cqh As System.Windows.Forms.Label
+    Friend WithEvents cqi As System.Windows.Forms.TextBox
+    Friend WithEvents cqj As System.Windows.Forms.Label
+    Friend WithEvents cqk As System.Windows.Forms.Label
+    Friend WithEvents cql As System.Windows.Forms.TextBox
+    Friend WithEvents cqm As System.Windows.Forms.Label
+    Friend WithEvents cqn As System.Windows.Forms.Label
+    Friend WithEvents cqo As System.Windows.Forms.Label
+    Friend WithEvents cqp As System.Windows.Forms.Panel
+    Friend WithEvents cqq As System.Windows.Forms.PictureBox
+    Friend WithEvents cqr As System.Windows.Forms.Label
+    Friend WithEvents cqs As System.Windows.Forms.Label
+    Friend WithEvents cqt As System.Windows.Forms.Label
+    Friend WithEvents cqu As System.Windows.Forms.Label
+    Friend WithEvents cqv As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cqw As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cqx As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents cqy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cqz As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cra As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents crb As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents crc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents crd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cre As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents crf As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmExport2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuViewPL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewPS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewBS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewTB As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewTS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewCF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewFA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewCE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCrpName As System.Windows.Forms.TextBox
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents cmdPeriodSetting As System.Windows.Forms.Button
+    Friend WithEvents mnuViewCNC As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtFAfirstOpeningDate As System.Windows.Forms.TextBox
+    Friend WithEvents txtFirstOpeningDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtCrpCnt As System.Windows.Forms.TextBox
+    Friend WithEvents lsrCrp As UserCtr.ListTextBox
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents chkClosingStock As System.Windows.Forms.CheckBox
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents txtFormatNote As System.Windows.Forms.TextBox
+    Friend WithEvents cboFormat As System.Windows.Forms.ComboBox
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents chkAdjustRemain As System.Windows.Forms.CheckBox
+    Friend WithEvents numOption As UserCtr.NumBerTextBox
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents mnuViewCPpercent As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents numTop As UserCtr.NumBerTextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents numClosingID As UserCtr.NumBerTextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents cmdPeriodSettingBS As System.Windows.Forms.Button
+    Friend WithEvents lab10 As System.Windows.Forms.Label
+    Friend WithEvents lab4 As System.Windows.Forms.Label
+    Friend WithEvents cmdClosePeriod4BS As System.Windows.Forms.Button
+    Friend WithEvents toolAddNewRowNormal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lab2a As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents txtPrpCnt As System.Windows.Forms.TextBox
+    Friend WithEvents txtPrpName As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents mnuViewREformat As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dgvItemID As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvItemName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvFomular As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvFomularKind As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgvCrpID As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmExportTransfer
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents lblSumWeight As System.Windows.Forms.Label
+    Friend WithEvents lblSumQty As System.Windows.Forms.Label
+    Friend WithEvents lblAvgPrice As System.Windows.Forms.Label
+    Friend WithEvents PanelSum As System.Windows.Forms.Panel
+    Friend WithEvents lblAvgPriceDescription As System.Windows.Forms.Label
+    Friend WithEvents btnLow As System.Windows.Forms.Button
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnRemove As System.Windows.Forms.Button
+    Friend WithEvents btnAllow As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnFind As System.Windows.Forms.Button
+    Friend WithEvents TabCtrlTransfer As System.Windows.Forms.TabControl
+    Friend WithEvents TabExportPage As System.Windows.Forms.TabPage
+    Friend WithEvents DgvTransfer As UserCtr.DataGridView
+    Friend WithEvents pnlFooter As System.Windows.Forms.Panel
+    Friend WithEvents dtpDateIn As UserCtr.DateTextBox
+    Friend WithEvents txtCodeVou As System.Windows.Forms.TextBox
+    Friend WithEvents txtSumCostFreightDeclare As System.Windows.Forms.TextBox
+    Friend WithEvents lblSumCostFreightDeclare As System.Windows.Forms.Label
+    Friend WithEvents txtSumVatInv As System.Windows.Forms.TextBox
+    Friend WithEvents lblSumVatInv As System.Windows.Forms.Label
+    Friend WithEvents lblSumFreightTransfer As System.Windows.Forms.Label
+    Friend WithEvents txtSumFreightTransfer As System.Windows.Forms.TextBox
+    Friend WithEvents lblSumCostBeforeVat As System.Windows.Forms.Label
+    Friend WithEvents lblSumCostAfterVat As System.Windows.Forms.Label
+    Friend WithEvents pnlHint As System.Windows.Forms.Panel
+    Friend WithEvents picHint As System.Windows.Forms.PictureBox
+    Friend WithEvents lblNoteHint As System.Windows.Forms.Label
+    Friend WithEvents cmsListMode As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ListModeMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCodeInv As System.Windows.Forms.TextBox
+    Friend WithEvents lblCodeInv As System.Windows.Forms.Label
+    Friend WithEvents lblCodeVou As System.Windows.Forms.Label
+    Friend WithEvents lblDateIn As System.Windows.Forms.Label
+    Friend WithEvents cmsAllowdecreate As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tmsReceivedDecreased As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsChangePrice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsFinancialAdjustment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsOut As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsBuyOutside As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsExchangeSell As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsSell As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsReceivedFinancialAdjustment As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsFinancialIncrease As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsLow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tmsDead As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,53 @@
+Partial Public Class frmExportVendor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblTong As System.Windows.Forms.Label
+    Friend WithEvents lblbuoi As System.Windows.Forms.Label
+    Friend WithEvents lblNgay As System.Windows.Forms.Label
+    Friend WithEvents lblCa As System.Windows.Forms.Label
+    Friend WithEvents pnEstablishResult As System.Windows.Forms.Panel
+    Friend WithEvents lblVotes As System.Windows.Forms.Label
+    Friend WithEvents btneRecord As System.Windows.Forms.Button
+    Friend WithEvents btneCancel As System.Windows.Forms.Button
+    Friend WithEvents btneDelete As System.Windows.Forms.Button
+    Friend WithEvents btneInsert As System.Windows.Forms.Button
+    Friend WithEvents btneEdit As System.Windows.Forms.Button
+    Friend WithEvents btneSearch As System.Windows.Forms.Button
+    Friend WithEvents btneExport As System.Windows.Forms.Button
+    Friend WithEvents btnePrint As System.Windows.Forms.Button
+    Friend WithEvents btneClose As System.Windows.Forms.Button
+    Friend WithEvents tabCotrol As System.Windows.Forms.TabControl
+    Friend WithEvents tabVote As System.Windows.Forms.TabPage
+    Friend WithEvents dtgVote As UserCtr.DataGridView
+    Friend WithEvents pnVote As System.Windows.Forms.Panel
+    Friend WithEvents txtT1Fee As System.Windows.Forms.TextBox
+    Friend WithEvents txteNgayThu As UserCtr.DateTextBox
+    Friend WithEvents txteVoteCode As UserCtr.ListTextBox
+    Friend WithEvents txteLunchFee As System.Windows.Forms.TextBox
+    Friend WithEvents txteNumCus As System.Windows.Forms.TextBox
+    Friend WithEvents lblR1Fee As System.Windows.Forms.Label
+    Friend WithEvents lblLunchFee As System.Windows.Forms.Label
+    Friend WithEvents txteOtherFee As System.Windows.Forms.TextBox
+    Friend WithEvents lblNum As System.Windows.Forms.Label
+    Friend WithEvents lblOtherFee As System.Windows.Forms.Label
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents pnGoBack As System.Windows.Forms.Panel
+    Friend WithEvents picGoBack As System.Windows.Forms.PictureBox
+    Friend WithEvents lblGoBack As System.Windows.Forms.Label
+    Friend WithEvents ctxVote As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuInsertVote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txteNote As System.Windows.Forms.TextBox
+    Friend WithEvents lblNote As System.Windows.Forms.Label
+    Friend WithEvents lblPriClass As System.Windows.Forms.Label
+    Friend WithEvents cboePriClass As System.Windows.Forms.ComboBox
+    Friend WithEvents ctxvotewMenu As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnueCopyVote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnueInsertVote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnueDeleteVote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnueInsertIRByVoteCode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnueDeleteByVoteCode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnueInsertVoteContract As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDeleteVoteByContract As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExport As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,54 @@
+Partial Class frmImExportDirect
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents dlw As System.Windows.Forms.Label
+    Friend WithEvents dlx As System.Windows.Forms.Label
+    Friend WithEvents dly As System.Windows.Forms.Label
+    Friend WithEvents dlz As System.Windows.Forms.Label
+    Friend WithEvents dma As System.Windows.Forms.Panel
+    Friend WithEvents dmb As System.Windows.Forms.Label
+    Friend WithEvents dmc As System.Windows.Forms.Button
+    Friend WithEvents dmd As System.Windows.Forms.Button
+    Friend WithEvents dme As System.Windows.Forms.Button
+    Friend WithEvents dmf As System.Windows.Forms.Button
+    Friend WithEvents dmg As System.Windows.Forms.Button
+    Friend WithEvents dmh As System.Windows.Forms.Button
+    Friend WithEvents dmi As System.Windows.Forms.Button
+    Friend WithEvents dmj As System.Windows.Forms.Button
+    Friend WithEvents dmk As System.Windows.Forms.Button
+    Friend WithEvents dml As System.Windows.Forms.Button
+    Friend WithEvents dmm As System.Windows.Forms.TabControl
+    Friend WithEvents dmn As System.Windows.Forms.TabPage
+    Friend WithEvents dmo As UserCtr.DataGridView
+    Friend WithEvents dmp As System.Windows.Forms.Panel
+    Friend WithEvents dmq As System.Windows.Forms.TextBox
+    Friend WithEvents dmr As UserCtr.DateTextBox
+    Friend WithEvents solrifen As UserCtr.ListTextBox
+    Friend WithEvents dmt As System.Windows.Forms.TextBox
+    Friend WithEvents dmu As System.Windows.Forms.TextBox
+    Friend WithEvents dmv As System.Windows.Forms.Label
+    Friend WithEvents dmw As System.Windows.Forms.TextBox
+    Friend WithEvents dmx As System.Windows.Forms.Label
+    Friend WithEvents dmy As System.Windows.Forms.Label
+    Friend WithEvents dmz As System.Windows.Forms.TextBox
+    Friend WithEvents dna As System.Windows.Forms.Label
+    Friend WithEvents dnb As System.Windows.Forms.Label
+    Friend WithEvents dnc As System.Windows.Forms.Label
+    Friend WithEvents dnd As System.Windows.Forms.Panel
+    Friend WithEvents dne As System.Windows.Forms.PictureBox
+    Friend WithEvents dnf As System.Windows.Forms.Label
+    Friend WithEvents dng As System.Windows.Forms.Label
+    Friend WithEvents dnh As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents dni As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dnj As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents dnk As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dnl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dnm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dnn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dno As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dnp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dnq As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dnr As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dns As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents dnt As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class frmInnerExport
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents erc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents erd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ere As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents erf As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents erg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents erh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents eri As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents erj As System.Windows.Forms.TextBox
+    Friend WithEvents erk As System.Windows.Forms.Label
+    Friend WithEvents erl As System.Windows.Forms.Button
+    Friend WithEvents erm As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ern As System.Windows.Forms.TextBox
+    Friend WithEvents ero As System.Windows.Forms.DateTimePicker
+    Friend WithEvents erp As System.Windows.Forms.TextBox
+    Friend WithEvents erq As UserCtr.ListTextBox
+    Friend WithEvents err As System.Windows.Forms.Label
+    Friend WithEvents ers As System.Windows.Forms.CheckBox
+    Friend WithEvents ert As System.Windows.Forms.Label
+    Friend WithEvents eru As System.Windows.Forms.TextBox
+    Friend WithEvents erv As System.Windows.Forms.ComboBox
+    Friend WithEvents erw As System.Windows.Forms.Label
+    Friend WithEvents erx As System.Windows.Forms.CheckBox
+    Friend WithEvents ery As UserCtr.NumBerTextBox
+    Friend WithEvents erz As System.Windows.Forms.Label
+    Friend WithEvents esa As System.Windows.Forms.Label
+    Friend WithEvents esb As System.Windows.Forms.Label
+    Friend WithEvents esc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents esd As UserCtr.NumBerTextBox
+    Friend WithEvents ese As System.Windows.Forms.Label
+    Friend WithEvents esf As UserCtr.NumBerTextBox
+    Friend WithEvents esg As System.Windows.Forms.Label
+    Friend WithEvents esh As System.Windows.Forms.Label
+    Friend WithEvents esi As System.Windows.Forms.Label
+    Friend WithEvents esj As System.Windows.Forms.Button
+    Friend WithEvents esk As System.Windows.Forms.Label
+    Friend WithEvents esl As System.Windows.Forms.Label
+    Friend WithEvents esm As System.Windows.Forms.TabPage
+    Friend WithEvents esn As UserCtr.DataGridView
+    Friend WithEvents eso As System.Windows.Forms.TextBox
+    Friend WithEvents esp As System.Windows.Forms.Label
+    Friend WithEvents esq As System.Windows.Forms.Label
+    Friend WithEvents esr As System.Windows.Forms.Label
+    Friend WithEvents ess As System.Windows.Forms.Label
+    Friend WithEvents est As System.Windows.Forms.Label
+    Friend WithEvents esu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents esv As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents esw As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents esx As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents esy As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents esz As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents eta As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

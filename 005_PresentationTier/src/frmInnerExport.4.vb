@@ -1,0 +1,241 @@
+Imports Microsoft.VisualBasic
+Imports SMmodule.SMmodule
+Imports DataAccessTier
+Imports BussinessTier
+Imports EntityTier
+
+Partial Public Class frmInnerExport
+    Inherits System.Windows.Forms.Form
+
+#Region "Declare variable"
+
+    ' Status  form like: Edit, AddNew, View
+    Dim euu, eua, eub, euc, euh, eui, eul, eum As String
+
+    Dim eun As Integer
+    Dim euo As Integer
+    Dim euq As Integer
+
+    Dim euv, euw As DataTable
+
+    Dim eux As Boolean
+
+#End Region
+
+    Private Sub btnEdit_Click(ByVal e As System.Object, ByVal s As System.EventArgs)
+
+        ' Check close date
+        Dim closeDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtVocherDate.Text))
+        ' A day with no close-date record counts as open.
+        If closeDate IsNot Nothing Then
+            If closeDate.IsClosed Then
+                mShowMessage(String.Empty, String.Empty, "Ng vĂ y " & closeDate.Date.ToString("dd/MM/yyyy") & " ä ÷Ñc khoĂ sÄ", mStrCaptionMessage)
+                Exit Sub
+            End If
+        End If
+
+        eua = EDIT
+        dgv.ReadOnly = False
+        ' The grid's own new-row line is switched off, so the only extra entry row is the blank
+        ' DataRow added below.
+        dgv.AllowUserToAddRows = False
+        dgv.Columns(col_Product_Name.Name).ReadOnly = False
+        dgv.Columns(col_Qty.Name).ReadOnly = False
+        dgv.Columns(col_Note.Name).ReadOnly = False
+        dgv.Columns(col_Sno.Name).ReadOnly = True
+
+        ' A blank row is appended only when the table already holds rows. Validation skips the
+        ' last row, so this row must stay last.
+        If euv.Rows.Count > 0 Then euv.Rows.Add(euv.NewRow)
+        If euw.Rows.Count > 0 Then euw.Rows.Add(euw.NewRow)
+
+        evb(eua)
+
+        mSetCaptionForButton(btnSave, euh, eui)
+        mSetIconButton(btnSave, 2)
+        btnSave.Enabled = True
+
+        mSetCaptionForButton(btnPrint, eul, eum)
+        mSetIconButton(btnPrint, 2)
+
+        ' These arguments must match the ones passed to IsExistNumber in IsValidData, or the
+        ' uniqueness check tests a different number sequence.
+        eub = InnerExportBus.GetNewNumberInnerExport(euo, eun, CStr(euq))
+
+        txtSignerUnitName.Text = euu + "PXNB"
+        ' The number is the voucher year followed by eub, so year 2024 with eub "0012" gives
+        ' "20240012".
+        txtVoucherNumber.Text = CDate(txtVocherDate.Text).ToString("yyyy").Replace("-", String.Empty) + eub
+
+        evp()
+        txtVocherDate.Focus()
+    End Sub
+
+    Private Sub btnPrint_Click(ByVal e As System.Object, ByVal s As System.EventArgs)
+        PrintVoucher()
+    End Sub
+
+    Private Sub PrintVoucher()
+        Dim _voucherCode As String
+        Dim _frmPrintGeneral As frmPrintGeneral
+        Dim signer As String = "PNB"
+        _voucherCode = "PNB"
+
+        _frmPrintGeneral = New frmPrintGeneral(_voucherCode, euc, signer, CDate(txtVocherDate.Text))
+        _frmPrintGeneral.MdiParent = Me.ParentForm
+        mShowForm(_frmPrintGeneral)
+    End Sub
+
+    Private Sub btnCustomerList_Click(ByVal e As System.Object, ByVal s As System.EventArgs)
+        Try
+            Dim _menu As MenuEntity = MenuBus.GetItemByCommand(MCommandValue.CustomerList)
+            ' A missing menu entry fails here and is reported by the Catch below.
+            Dim _frmCustomerList As New frmCustomerList(_menu.itemID)
+
+            mShowFromDialog(_frmCustomerList)
+            evc()
+            txtCustomerCode.Focus()
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+
+    Private Sub FillCustomerInfo(ByVal _key As String)
+        Dim _customerEntity As CustomerEntity = CustomerBus.GetItemByKey(_key)
+        If _customerEntity IsNot Nothing Then
+            txtCustomerName.Text = _customerEntity.Name
+            txtCustomerAddress.Text = _customerEntity.Address
+            txtCustomerTaxCode.Text = _customerEntity.TaxCode
+            ' A receiver name the user already typed is kept.
+            If txtReceiverName.Text = String.Empty Then txtReceiverName.Text = _customerEntity.Name
+        Else
+            ' An unknown code unlocks the customer fields so they can be typed by hand.
+            txtCustomerName.ReadOnly = False
+            txtCustomerAddress.ReadOnly = False
+            txtCustomerTaxCode.ReadOnly = False
+
+            txtCustomerName.BackColor = mColorEnable
+            txtCustomerAddress.BackColor = mColorEnable
+            txtCustomerTaxCode.BackColor = mColorEnable
+        End If
+    End Sub
+
+    Private Sub NextControl_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+        If s.KeyCode = Keys.Enter Or s.KeyCode = Keys.Down Then
+            ' Suppressing the key stops Enter or Down from also acting inside the control before
+            ' focus moves.
+            s.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf s.KeyCode = Keys.Up Then
+            s.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+    End Sub
+
+    Private Sub SignerUnit_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs)
+        If s.KeyCode = Keys.Enter Or s.KeyCode = Keys.Down Then
+            ' Enter or Down here jumps straight to the grid instead of the next control in tab
+            ' order.
+            dgv.Focus()
+        ElseIf s.KeyCode = Keys.Up Then
+            s.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+    End Sub
+
+    Private Sub VoucherDate_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs)
+        If s.KeyCode = Keys.Enter Or s.KeyCode = Keys.Down Then
+            dgv.Focus()
+        ElseIf s.KeyCode = Keys.Up Then
+            s.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+    End Sub
+
+    Private Sub VoucherNumber_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs)
+        If s.KeyCode = Keys.Enter Or s.KeyCode = Keys.Down Then
+            s.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf s.KeyCode = Keys.Up Then
+            s.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+    End Sub
+
+    Private Function IsValidData() As Boolean
+        ' eux is True only while the grid refreshes, so pending cell state is pushed through
+        ' before the rows are read.
+        eux = True
+        dgv.Refresh()
+        eux = False
+
+        Dim tableIsClosed As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtVocherDate.Text))
+        If tableIsClosed IsNot Nothing Then
+            If tableIsClosed.IsClosed Then
+                mShowMessage(String.Empty, String.Empty, "Ng vĂ y " & tableIsClosed.Date.ToString("dd/MM/yyyy") & " ä ÷Ñc khoĂ sÄ", mStrCaptionMessage)
+                Return False
+            End If
+        End If
+
+        ' A month or year that differs from the picker only warns. Answering No cancels the save;
+        ' any other answer continues.
+        If CDate(txtVocherDate.Text).Month <> dtPicVoucherDate.Value.Month Or CDate(txtVocherDate.Text).Year <> dtPicVoucherDate.Value.Year Then
+            If mShowMessage(mMsg00006, mstrCaptiontest, mMsg00017, mStrCaptionMessage) = DialogResult.No Then
+                txtVocherDate.Focus()
+                Return False
+            End If
+        End If
+
+        ' With no customer code, receiver contact is forced on so the voucher still names a
+        ' receiver.
+        If txtCustomerCode.Text = String.Empty And Not chkReceiverContact.Checked Then chkReceiverContact.Checked = True
+        If eua = EDIT Or eua = VIEW Then
+            Dim _drster As DataRow
+            ' The loop stops one row short, so the trailing blank row added when editing starts is
+            ' never checked. An empty table runs no iterations.
+            For i As Integer = 0 To euv.Rows.Count - 2
+                _drster = euv.Rows(i)
+                ' Concatenating with String.Empty makes a DBNull cell fail the same way as an
+                ' empty one.
+                If _drster("Product_Name") & String.Empty = String.Empty Then
+                    mShowMessage("ThĂ´ng Bao", mMsg00001, "Chşa nhập tĂªn vŒt tư, hĂ ng hoĂ", mStrCaptionMessage)
+                    cboIsStockOrder.SelectedIndex = 0
+                    dgv.Focus()
+                    dgv.CurrentCell = dgv.Rows(i).Cells(col_ProductID.Name)
+                    Return False
+                End If
+
+                If _drster("UnitName") & String.Empty = String.Empty Then
+                    mShowMessage("ThĂ´ng Bao", mMsg00001, "Chşa nhập ÷Ên vẴ tĂnh", mStrCaptionMessage)
+                    cboIsStockOrder.SelectedIndex = 0
+                    dgv.Focus()
+                    dgv.CurrentCell = dgv.Rows(i).Cells(col_UnitName.Name)
+                    Return False
+                End If
+
+                If _drster("Quantity") & String.Empty = String.Empty Then
+                    mShowMessage("ThĂ´ng Bao", mMsg00001, "Chşa nhập số lư÷Ñng", mStrCaptionMessage)
+                    cboIsStockOrder.SelectedIndex = 0
+                    dgv.Focus()
+                    dgv.CurrentCell = dgv.Rows(i).Cells(col_Qty.Name)
+                    Return False
+                End If
+            Next
+        End If
+
+        If eua = EDIT Then
+            ' A number already taken is replaced with a fresh one using the same three arguments
+            ' as the numbering call. Validation still returns True, so the save goes ahead with
+            ' the new number.
+            If InnerExportBus.IsExistNumber(eub, euo, eun, CStr(euq)) Then
+                mShowMessage(mMsg00003, mMsg00016, "Số phiếu " + txtVoucherNumber.Text + " ThĂ´ng tin sß sśng trong hệ thống", mStrCaptionMessage)
+                eub = InnerExportBus.GetNewNumberInnerExport(euo, eun, CStr(euq))
+                txtSignerUnitName.Text = euu + "PXNB"
+                txtVoucherNumber.Text = CDate(txtVocherDate.Text).ToString("yyyy").Replace("-", String.Empty) + eub
+            End If
+        End If
+
+        Return True
+    End Function
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmInnerExport2
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuCutFDT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCutFCT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCutPLD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCutFTE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCutCLS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCutCBO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCutHLG As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCutExtra1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCutExtra2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtPoint As System.Windows.Forms.TextBox
+    Friend WithEvents lblPoint As System.Windows.Forms.Label
+    Friend WithEvents btnApply As System.Windows.Forms.Button
+    Friend WithEvents mnuInvoice As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtCMonth As System.Windows.Forms.TextBox
+    Friend WithEvents Dtp As System.Windows.Forms.DateTimePicker
+    Friend WithEvents txtBHang As System.Windows.Forms.TextBox
+    Friend WithEvents txtmaker_name As UserCtr.ListTextBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents chkIntax As System.Windows.Forms.CheckBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents txtCode As System.Windows.Forms.TextBox
+    Friend WithEvents cboomrange As System.Windows.Forms.ComboBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents chkomrange_flg As System.Windows.Forms.CheckBox
+    Friend WithEvents txtNum2Code As UserCtr.NumBerTextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents txtDeadline As UserCtr.NumBerTextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents txtCarriage As UserCtr.NumBerTextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents btnSet As System.Windows.Forms.Button
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents mnuAddNewRow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbpYoshiToriInfo As System.Windows.Forms.TabPage
+    Friend WithEvents grdShiireList As UserCtr.DataGridView
+    Friend WithEvents txtcasenum As System.Windows.Forms.TextBox
+    Friend WithEvents lblCaseNum As System.Windows.Forms.Label
+    Friend WithEvents lblcategory_code As System.Windows.Forms.Label
+    Friend WithEvents lblknsj_code As System.Windows.Forms.Label
+    Friend WithEvents lblcategory_name As System.Windows.Forms.Label
+    Friend WithEvents lblknsj_name As System.Windows.Forms.Label
+    Friend WithEvents mnuAddNewRow2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn4 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn3 As System.Windows.Forms.DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,438 @@
+Imports System.Windows.Forms
+Imports BussinessTier
+Imports EntityTier
+Imports SMmodule.SMmodule
+Imports CrystalDecisions.CrystalReports.Engine
+Imports System.Data.SqlClient
+Imports DataAccessTier
+Partial Public Class frmOrder
+    Inherits System.Windows.Forms.Form
+
+    Dim gfg As String
+    Dim gfh As String
+    Dim gfj As Integer
+    Dim gfk As String
+    Dim gfl As String
+    Dim gfm As String
+    Dim gfn As String
+    Dim gfo As String
+    Dim gfp As String
+    Dim gfq As String
+    Dim gfr As String
+    Dim gfs As String
+    Dim gft As String    '-Used for add new invoice
+    Dim gfu As ArrayList
+    Dim gga As DataTable
+    Dim ggd As Date
+    Private Sub ggj()
+        txtCustomerAddress.Text = String.Empty
+        txtInvoiceRefer.Text = String.Empty
+        txtOpposite.Text = String.Empty
+        txtNumberInvoice.Text = String.Empty
+        txtNumberOrder.Text = String.Empty
+        txtCustomerName.Text = String.Empty
+        txtCustomerID.Text = String.Empty
+        txtTaxCode.Text = String.Empty
+        txtDueTo.Text = String.Empty
+        txtDateDueTo.Text = String.Empty
+        chkExchange.Checked = False
+        ' Resets the invoice date to ggd, and the exchange date follows it.
+        txtInvoiceDate.Text = ggd
+        txtExchangeDate.Text = txtInvoiceDate.Text
+
+        txtTotalMoney.Text = g.ax(736420043)
+        txtDescription.Text = String.Empty
+
+        ' Clearing gga empties the grid bound to it.
+        gga.Rows.Clear()
+        chkCloseInvoice.Checked = False
+    End Sub
+    Public Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            'Define pre status
+            gfg = g.ax(736421666)
+            'Set invoice default
+            ggj()
+            ' When mStoreID is empty, txtStore and gft keep their earlier values.
+            If mStoreID <> String.Empty Then
+                txtStore.Text = StoreBus.GetItemByKey(mStoreID).Name
+                ' Appending String.Empty makes a Nothing config value compare as an empty string.
+                If ConfigBus.GetItemByKey(g.ax(736421691)).Value & String.Empty = g.ax(736422086) Then
+                    gft = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty  '-Used for add new invoice
+                Else
+                    gft = String.Empty  '-Used for add new invoice
+                End If
+            End If
+            gga.Rows.Clear()
+            '------------------------------------
+            Dim grid As UserCtr.DataGridView = Me.grdDatagrid
+            grid.ReadOnly = False
+            grid.AllowUserToAddRows = False
+            grid.Columns(colProductID.Name).ReadOnly = False
+            grid.Columns(colQty.Name).ReadOnly = False
+            grid.Columns(ColDescription.Name).ReadOnly = True
+            grid.Columns(colNote.Name).ReadOnly = True
+            grid = Nothing
+
+            Dim employee As EmployeeEntity = EmployeeBus.GetItemByKey(mUserID)
+            If (employee IsNot Nothing) Then
+                txtCreatorID.Text = employee.ID
+                txtCreator.Text = employee.Name
+            End If
+            'Defind status for input control...
+            gge(gfg)
+
+            mSetCaptionForButton(Me.btnAdd, gfm, gfn)
+            mSetIconButton(Me.btnAdd, 2)
+            Me.btnAdd.Enabled = True
+            '----------------------------			
+            mSetCaptionForButton(Me.btnDuplicate, gfq, gfr)
+            mSetIconButton(Me.btnDuplicate, 2)
+            '----------------------------------------------------
+            gfh = OrderBus.GetNewNumberOrder(month, year, mStoreID)
+            ' The store-sign segment and its separator are added only when gft is non-empty. The
+            ' date part comes from txtInvoiceDate, but the counter gfh is requested for the form's
+            ' month and year fields.
+            txtNumberOrder.Text = gfs & g.ax(736421853) & IIf(gft = String.Empty, String.Empty, gft & g.ax(736421853)) & CDate(txtInvoiceDate.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & gfh
+            grdDatagrid.Refresh()
+            txtInvoiceDate.Focus()
+            '----------------------------------------------------------------------------------------
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+    Private Sub ggf(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+
+
+            Select Case gfg.ToUpper
+                Case g.ax(736423642)
+                    Dim closeDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtInvoiceDate.Text, Date))
+                    If closeDate IsNot Nothing Then
+                        If closeDate.IsClosed = True Then
+                            mShowMessage(String.Empty, String.Empty, g.ax(736421817) & closeDate.Date.ToString(g.ax(736422815)) & g.ax(736421813), mStrCaptionMessage)
+                            Exit Sub
+                        End If
+                    End If
+                    ' Users whose lowercased ID starts with the five-character value here skip the
+                    ' store ownership check.
+                    If strIDMaster <> String.Empty And Strings.Left(mUserID.ToLower, 5) <> g.ax(736408253) Then
+                        ' An order from another store is blocked. An order with an empty StoreID
+                        ' can be edited from any store.
+                        If OrderBus.GetItemByKey(strIDMaster).StoreID & String.Empty <> mStoreID And OrderBus.GetItemByKey(strIDMaster).StoreID & String.Empty <> String.Empty Then
+                            mShowMessage(String.Empty, String.Empty, g.ax(736421458), mStrCaptionMessage)
+                            Exit Sub
+                        End If
+                    End If
+                    ' In edit this only warns and editing continues. Cancel stops on the same
+                    ' condition.
+                    If OrderBus.IsInExport(strIDMaster) = True Then
+                        mShowMessage(String.Empty, String.Empty, g.ax(736380188), mStrCaptionMessage)
+                    End If
+                    Dim grid As UserCtr.DataGridView = Me.grdDatagrid
+                    grid.ReadOnly = False
+                    grid.AllowUserToAddRows = False
+                    grid.Columns(colProductID.Name).ReadOnly = False
+                    grid.Columns(colQty.Name).ReadOnly = False
+                    grid.Columns(ColDescription.Name).ReadOnly = True
+                    grid.Columns(colNote.Name).ReadOnly = True
+                    grid = Nothing
+
+                    ' A blank entry row is appended only when rows already exist, because
+                    ' AllowUserToAddRows is off.
+                    If gga.Rows.Count > 0 Then gga.Rows.Add(gga.NewRow)
+                    'Gan trang thai form khai bao..
+
+                    gfg = g.ax(736421660)
+                    gge(gfg)
+                    '-gan lai trang thai cho cac button
+                    mSetCaptionForButton(Me.btnAdd, gfm, gfn)
+                    mSetIconButton(Me.btnAdd, 2)
+                    mSetCaptionForButton(Me.btnDuplicate, gfq, gfr)
+                    mSetIconButton(Me.btnDuplicate, 2)
+                    '------------------------------------------------------
+                    ggr()
+                    '----------------------------------------------------
+                    txtInvoiceRefer.Focus()
+
+                Case g.ax(736421660), g.ax(736421666)
+
+                    Try
+                        If mFrmWaiting Is Nothing Then
+                            mFrmWaiting = New frmWaiting
+                            mFrmWaiting.Show()
+                        Else
+                            mFrmWaiting.Show()
+                        End If
+                        ' Lets the waiting form paint before the save work blocks the UI thread.
+                        Application.DoEvents()
+                        ' If kwz returns False, nothing is saved and the form stays in its add or
+                        ' edit state. The Finally block still hides the waiting form.
+                        If kwz() = False Then Exit Sub
+                        ggl()
+                        '-Gan lai trang thai cua form
+                        gfg = g.ax(736423642)
+                        gge(gfg)
+                        '--Set enabled and text to button..
+                        mSetCaptionForButton(Me.btnAdd, gfk, gfl)
+                        mSetIconButton(Me.btnAdd, 1)
+                        mSetCaptionForButton(Me.btnDuplicate, gfo, gfp)
+                        mSetIconButton(Me.btnDuplicate, 1)
+                        '------------------------------------
+                        ggi()
+                        Application.DoEvents()
+                    Catch ex As Exception
+                        mShowException(ex)
+                    Finally
+                        If mFrmWaiting IsNot Nothing Then
+                            mFrmWaiting.Hide()
+                        End If
+                    End Try
+
+            End Select
+        Catch ex As Exception : mShowException(ex)
+        End Try
+    End Sub
+    Private Sub ggg(ByVal sender As Object, ByVal e As System.EventArgs)
+
+
+        Try
+            Dim closeDate As CloseDateEntity
+            closeDate = CloseDateBus.GetItemByKey(CType(txtInvoiceDate.Text, Date))
+            If closeDate IsNot Nothing Then
+                If closeDate.IsClosed = True Then
+                    mShowMessage(String.Empty, String.Empty, g.ax(736421817) & closeDate.Date.ToString(g.ax(736422815)) & g.ax(736421813), mStrCaptionMessage)
+                    Exit Sub
+                End If
+            End If
+            ' Unlike edit, cancel has no user-ID exemption from the store check.
+            If strIDMaster <> String.Empty Then
+                If OrderBus.GetItemByKey(strIDMaster).StoreID & String.Empty <> mStoreID And OrderBus.GetItemByKey(strIDMaster).StoreID & String.Empty <> String.Empty Then
+                    mShowMessage(String.Empty, String.Empty, g.ax(736421595), mStrCaptionMessage)
+                    Exit Sub
+                End If
+            End If
+            If OrderBus.IsInExport(strIDMaster) = True Then
+                mShowMessage(String.Empty, String.Empty, g.ax(736380365), mStrCaptionMessage)
+                Exit Sub
+            End If
+            If mShowMessage(g.ax(736425201), g.ax(736420190), g.ax(736379956) & txtNumberOrder.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+                ' Cancelling sets the order's status to 0, and the order is then removed from the
+                ' browse list gfu.
+                OrderBus.UpdateStatus(strIDMaster, 0)
+                gfu.RemoveAt(gfj)
+                '---Set con tro hien tai.!
+                If gfu.Count > 0 Then
+                    If gfj > 0 Then
+                        gfj = gfj - 1
+                    Else
+                        gfj = 0
+                    End If
+                Else
+                    ' An empty list is marked by gfj = -1 and cleared fields, and no order is
+                    ' loaded.
+                    gfj = -1
+                    ggj()
+
+                End If
+                If gfj >= 0 Then
+                    LoadInfo(CType(gfu(gfj), OrderEntity).ID)
+                End If
+                '------------------------------------------
+                ggi()
+            End If
+
+        Catch ex As Exception : mShowException(ex)
+        End Try
+    End Sub
+    Private Sub ggh(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' In view state this closes the form. In add or edit it drops the changes and reloads the
+        ' current order.
+        Select Case gfg.ToUpper
+            Case g.ax(736423642)
+                Me.Close()
+            Case g.ax(736421660), g.ax(736421666)
+                gfg = g.ax(736423642)
+                gge(gfg)
+                mSetCaptionForButton(Me.btnAdd, gfk, gfl)
+                mSetIconButton(Me.btnAdd, 1)
+                mSetCaptionForButton(Me.btnDuplicate, gfo, gfp)
+                mSetIconButton(Me.btnDuplicate, 1)
+                ggj()
+                If gfj >= 0 Then
+                    LoadInfo(CType(gfu(gfj), OrderEntity).ID)
+                End If
+                ggi()
+        End Select
+    End Sub
+    Private Sub ggi(ByVal sender As Object, ByVal e As System.EventArgs) ' Back
+
+        ' Back never moves below index 0.
+        If gfj > 0 Then
+            gfj = gfj - 1
+            LoadInfo(CType(gfu(gfj), OrderEntity).ID)
+        End If
+        ggi()
+    End Sub
+    Private Sub ggj(ByVal sender As Object, ByVal e As System.EventArgs) ' Next
+        ' With an empty list, gfj = -1 and Count - 1 = -1, so Next does nothing.
+        If gfj < gfu.Count - 1 Then
+            gfj = gfj + 1
+            LoadInfo(CType(gfu(gfj), OrderEntity).ID)
+        End If
+        ggi()
+    End Sub
+    Private Sub ggk(ByVal sender As Object, ByVal e As System.EventArgs)
+
+
+        Dim closeDate As CloseDateEntity
+        closeDate = CloseDateBus.GetItemByKey(CType(txtInvoiceDate.Text, Date))
+        If closeDate IsNot Nothing Then
+            If closeDate.IsClosed = True Then
+                mShowMessage(String.Empty, String.Empty, g.ax(736421817) & closeDate.Date.ToString(g.ax(736422815)) & g.ax(736420335), mStrCaptionMessage)
+                Exit Sub
+            End If
+        End If
+        ' Duplicate works in the add state, so saving it creates a new order with a fresh number.
+        gfg = g.ax(736421666)
+        Dim grid As UserCtr.DataGridView = Me.grdDatagrid
+        grid.ReadOnly = False
+        grid.AllowUserToAddRows = False
+        grid.Columns(colProductID.Name).ReadOnly = False
+        grid.Columns(colQty.Name).ReadOnly = False
+        ' Here the description column becomes editable, while add and edit lock it. colNote keeps
+        ' whatever state it had before.
+        grid.Columns(ColDescription.Name).ReadOnly = False
+        grid = Nothing
+        If gga.Rows.Count > 0 Then gga.Rows.Add(gga.NewRow)
+        'Gan lai trang thai cua form
+        gge(gfg)
+        '-gan lai trang thai cho cac button
+        mSetCaptionForButton(Me.btnAdd, gfm, gfn)
+        mSetIconButton(Me.btnAdd, 2)
+        Me.btnAdd.Enabled = True
+        mSetCaptionForButton(Me.btnDuplicate, gfq, gfr)
+        mSetIconButton(Me.btnDuplicate, 2)
+        gfh = OrderBus.GetNewNumberOrder(month, year, mStoreID)
+        ' Same number layout as in Add, but gft keeps whatever value the last Add set.
+        txtNumberOrder.Text = gfs & g.ax(736421853) & IIf(gft = String.Empty, String.Empty, gft & g.ax(736421853)) & CDate(txtInvoiceDate.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & gfh
+        txtInvoiceDate.Focus()
+    End Sub
+    Private Sub ggl(ByVal sender As Object, ByVal e As System.EventArgs)
+        ggk()
+    End Sub
+    Private Sub ggk()
+        Dim reportName As String
+        Dim printForm As frmPrintGeneral
+        Dim reportTitle As String = g.ax(736400809)
+        reportName = g.ax(736400809)
+        ' Prints the order held in strIDMaster. The report name and title use the same value.
+        printForm = New frmPrintGeneral(reportName, Me.strIDMaster, reportTitle, CType(txtInvoiceDate.Text, Date))
+        printForm.MdiParent = Me.ParentForm
+        mShowForm(printForm)
+    End Sub
+    Private Sub ggm(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            Dim menu As MenuEntity = MenuBus.GetItemByCommand(g.ax(736419993))
+            Dim customerList As New frmCustomerList(menu.itemID)
+            mShowFromDialog(customerList)
+            ggf()
+            txtCustomerID.Focus()
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+    Private Sub ggf(ByVal strID As String)
+        Dim customer As CustomerEntity = CustomerBus.GetItemByKey(strID)
+        If customer IsNot Nothing Then
+            txtCustomerName.Text = customer.Name
+            txtCustomerAddress.Text = customer.Address
+            txtTaxCode.Text = customer.TaxCode
+            ' The opposite-party name is filled only when empty, so a typed value is kept.
+            If txtOpposite.Text = String.Empty Then
+                txtOpposite.Text = customer.Name
+            End If
+        Else
+            ' When the customer is not found, the customer fields are unlocked for manual entry.
+            txtCustomerName.ReadOnly = False
+            txtCustomerAddress.ReadOnly = False
+            txtTaxCode.ReadOnly = False
+            txtCustomerName.BackColor = mColorEnable
+            txtCustomerAddress.BackColor = mColorEnable
+            txtTaxCode.BackColor = mColorEnable
+        End If
+    End Sub
+    Private Sub ggn(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Checking exchange clears close-invoice. Checking close-invoice does not clear exchange.
+        If chkExchange.Checked = True Then
+            chkCloseInvoice.Checked = False
+        End If
+    End Sub
+    Private Sub ggo(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Selects the first two characters of the date text so they can be overtyped.
+        txtInvoiceDate.Select(0, 2)
+    End Sub
+    Private Sub gge(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Up Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+
+    End Sub
+    Private Sub ggf(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+
+
+    End Sub
+    Private Sub ggg(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+
+        If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
+            grdDatagrid.Focus()
+        ElseIf e.KeyCode = Keys.Up Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+
+    End Sub
+    Private Sub ggh(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Down And txtCreatorID.blnShowList = False Then
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Up And txtCreatorID.blnShowList = False Then
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        ElseIf e.KeyCode = Keys.F4 Then
+            ' Employee lookup is disabled in view state.
+            If gfg = g.ax(736423642) Then Exit Sub
+            Dim menu As MenuEntity = MenuBus.GetItemByCommand(g.ax(736427120))
+            Dim employeeList As New frmEmployeeList(menu.itemID)
+            mShowFromDialog(employeeList)
+            ggg()
+        ElseIf e.KeyCode = Keys.F5 Then
+            If gfg = g.ax(736423642) Then Exit Sub
+            ggg()
+        End If
+    End Sub
+    Private Sub ggp(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            ' No lookup while the list is open or the form is in view state. Clearing the ID
+            ' clears the name.
+            If txtCreatorID.blnShowList = True Then Exit Sub 'Kiem tra form hien thi co mo khong...
+            If gfg = g.ax(736423642) Then Exit Sub
+            If txtCreatorID.Text.Trim = String.Empty Then
+                If gfg <> g.ax(736423642) Then
+                    txtCreator.Text = String.Empty
+                End If
+                Exit Sub
+            End If
+            Dim creatorID As String = txtCreatorID.Text
+            ' If no employee matches, the cast yields Nothing, and reading Name throws into the
+            ' Catch below.
+            txtCreator.Text = CType(EmployeeBus.GetItemByKey(creatorID), BaseEntity).Name
+        Catch ex As Exception : mShowException(ex)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmOrder
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gbm As System.Windows.Forms.Label
+    Friend WithEvents gbn As System.Windows.Forms.Label
+    Friend WithEvents gbo As System.Windows.Forms.Label
+    Friend WithEvents gbp As System.Windows.Forms.Label
+    Friend WithEvents gbq As System.Windows.Forms.Panel
+    Friend WithEvents gbr As System.Windows.Forms.Label
+    Friend WithEvents gbs As System.Windows.Forms.Button
+    Friend WithEvents gbt As System.Windows.Forms.Button
+    Friend WithEvents gbu As System.Windows.Forms.Button
+    Friend WithEvents gbv As System.Windows.Forms.Button
+    Friend WithEvents gbw As System.Windows.Forms.Button
+    Friend WithEvents gbx As System.Windows.Forms.Button
+    Friend WithEvents gby As System.Windows.Forms.Button
+    Friend WithEvents gbz As System.Windows.Forms.Button
+    Friend WithEvents gca As System.Windows.Forms.Button
+    Friend WithEvents gcb As System.Windows.Forms.Button
+    Friend WithEvents gcc As System.Windows.Forms.TabControl
+    Friend WithEvents gcd As System.Windows.Forms.TabPage
+    Friend WithEvents gce As UserCtr.DataGridView
+    Friend WithEvents gcf As System.Windows.Forms.Panel
+    Friend WithEvents gcg As System.Windows.Forms.TextBox
+    Friend WithEvents gch As UserCtr.DateTextBox
+    Friend WithEvents gci As UserCtr.ListTextBox
+    Friend WithEvents gcj As System.Windows.Forms.TextBox
+    Friend WithEvents gck As System.Windows.Forms.TextBox
+    Friend WithEvents gcl As System.Windows.Forms.Label
+    Friend WithEvents gcm As System.Windows.Forms.TextBox
+    Friend WithEvents gcn As System.Windows.Forms.Label
+    Friend WithEvents gco As System.Windows.Forms.Label
+    Friend WithEvents gcp As System.Windows.Forms.TextBox
+    Friend WithEvents gcq As System.Windows.Forms.Label
+    Friend WithEvents gcr As System.Windows.Forms.Label
+    Friend WithEvents gcs As System.Windows.Forms.Label
+    Friend WithEvents gct As System.Windows.Forms.Panel
+    Friend WithEvents gcu As System.Windows.Forms.PictureBox
+    Friend WithEvents gcv As System.Windows.Forms.Label
+    Friend WithEvents gcw As System.Windows.Forms.Label
+    Friend WithEvents gcx As System.Windows.Forms.Label
+    Friend WithEvents gcy As System.Windows.Forms.Label
+    Friend WithEvents gcz As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents gda As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gdb As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents gdc As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gdd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gde As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gdf As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gdg As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gdh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gdi As System.Windows.Forms.ToolStripMenuItem
+End Class

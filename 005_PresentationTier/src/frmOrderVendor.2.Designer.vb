@@ -1,0 +1,56 @@
+Partial Class frmOrderVendor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuIsDropShip As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDropShip As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNum1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNum2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNum3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNum4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNum5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtProjID As System.Windows.Forms.TextBox
+    Friend WithEvents lblNumOfProject As System.Windows.Forms.Label
+    Friend WithEvents cmdUnApproved As System.Windows.Forms.Button
+    Friend WithEvents mnuIssueLog As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtTaxNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtTaxDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents lblTaxDate As System.Windows.Forms.Label
+    Friend WithEvents chkExchangeRate As System.Windows.Forms.CheckBox
+    Friend WithEvents txtTaxRate As UserCtr.NumBerTextBox
+    Friend WithEvents mnuCopy As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtDiscAmt As UserCtr.NumBerTextBox
+    Friend WithEvents lblTaxRate As System.Windows.Forms.Label
+    Friend WithEvents lblDiscAmt As System.Windows.Forms.Label
+    Friend WithEvents lblExchangeRate As System.Windows.Forms.Label
+    Friend WithEvents txtOrderDueDT As UserCtr.DateTextBox
+    Friend WithEvents lblOrderDueDT As System.Windows.Forms.Label
+    Friend WithEvents dgcExtCost As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colProjQuantity As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcProjDocTltCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcProjNumCol As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcProjOrderDate As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcProjDeliverCol As System.Windows.Forms.DataGridViewButtonColumn
+    Friend WithEvents colProjOrdQty As UserCtr.NumberCol_Quantity
+    Friend WithEvents colProjCost As UserCtr.NumberCol_Price
+    Friend WithEvents colProjExCost As UserCtr.NumberCol_Amount
+    Friend WithEvents colProjPrice As UserCtr.NumberCol_Quantity
+    Friend WithEvents dgcORCode As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents dgcQty As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colProjCompName As System.Windows.Forms.Label
+    Friend WithEvents lblDocTitle As System.Windows.Forms.Label
+    Friend WithEvents lblDocNumber As System.Windows.Forms.Label
+    Friend WithEvents lblProjOrderDate As System.Windows.Forms.Label
+    Friend WithEvents txtDelivery As System.Windows.Forms.TextBox
+    Friend WithEvents lblDelivery As System.Windows.Forms.Label
+    Friend WithEvents lblProjComName As System.Windows.Forms.Label
+    Friend WithEvents txtFOB As System.Windows.Forms.TextBox
+    Friend WithEvents txtShipVia As System.Windows.Forms.TextBox
+    Friend WithEvents lblFOB As System.Windows.Forms.Label
+    Friend WithEvents lblShipVia As System.Windows.Forms.Label
+    Friend WithEvents txtPurNum As System.Windows.Forms.TextBox
+    Friend WithEvents txtTerms As System.Windows.Forms.TextBox
+    Friend WithEvents lblPurNum As System.Windows.Forms.Label
+    Friend WithEvents txtReqior As System.Windows.Forms.TextBox
+    Friend WithEvents lblReqior As System.Windows.Forms.Label
+    Friend WithEvents txtRemark As System.Windows.Forms.TextBox
+End Class

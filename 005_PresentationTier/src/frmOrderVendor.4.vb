@@ -1,0 +1,250 @@
+Imports SMmodule.SMmodule
+Imports EntityTier
+Imports BussinessTier
+Imports PresentationTier.clsReportController
+Partial Public Class frmOrderVendor
+    Inherits System.Windows.Forms.Form
+
+    Dim mFunction As String
+
+    '============Grid===============
+    Dim mOrderVendorMaster As String
+    Dim mOrderVendorNumber As String
+
+    Dim mCurrentRow As Integer
+    Dim mSign As String
+    Dim mListMasterVendor As ArrayList
+    Dim mTableVendorDetail As DataTable
+    ''' <summary>
+    ''' Writes the form to storage. In one mode it adds a new order. In the other it saves an edit
+    ''' as a new revision with its own ID and detail rows. Nothing is written in any other mode.
+    ''' </summary>
+    Private Sub SaveDetailTable()
+        Dim mIDDetails As String = String.Empty
+
+        ' The grid keeps one trailing row for new entry, added by the edit handlers below. That
+        ' last row is removed from the table before the rows are read.
+        If mTableVendorDetail.Rows.Count > 0 Then mTableVendorDetail.Rows.RemoveAt(mTableVendorDetail.Rows.Count - 1)
+        If mFunction.ToUpper = s156 Then
+            'Master
+            Dim mItem As New OrderVendorEntity
+            With mItem
+                If radTrue.Checked = True Then
+                    .DeliveryStatus = 1
+                Else
+                    .DeliveryStatus = 0
+                End If
+
+                .ID = mGetNewID(0)
+                .Date = dtpDate.Text
+                .Note = txtNoteMaster.Text
+                .Receiver = txtNameReceived.Text
+                .Sign = mSign
+                .Number = mOrderVendorNumber
+                .VendorID = txtVendorCode.Text
+                .VendorName = txtVendorName.Text
+                .VendorAddress = txtVendorAddress.Text
+
+                .Deposit = mGetNumBerSQL(txtDeposit.Text)
+                .Extras = mGetNumBerSQL(txtExtras.Text)
+
+                .Status = 1
+                .UserID = mUserID
+                .UpdateTime = GlobalBus.getServerDatetime
+                ' A new order is its own root. Later revisions copy this RootID, so all revisions
+                ' of one order share it.
+                .RootID = .ID
+
+                If txtDeliveryDate.Text <> String.Empty Then
+                    .DeliveryDate = txtDeliveryDate.Text
+                Else
+                    ' An empty delivery date is stored as DateTime.MinValue rather than left
+                    ' unset.
+                    .DeliveryDate = DateTime.MinValue
+                End If
+
+                .StoreID = mStoreID
+                .DeliveryTime = txtTimeDelivery.Text
+                .DeliveryAddress = txtDeliveryAddress.Text
+                .ReceiverTel = txtReceiverTel.Text
+                .ReceiverIDNumber = txtReceiverIDNumber.Text
+                .ReceiverIDDate = txtReceiverIDDate.Text
+                .ReceiverIDAddress = txtReceiverIDAddress.Text
+                .NoteOther = txtInformation.Text
+
+            End With
+
+            OrderVendorBus.AddNew(mItem)
+            mOrderVendorMaster = mItem.ID
+            mListMasterVendor.Add(mItem)
+            ' Points mCurrentRow at the order just added, so a following edit replaces this list
+            ' entry.
+            mCurrentRow = mListMasterVendor.Count - 1
+            'Master detail
+
+
+            'Grid
+            Dim mNumberRow As Integer = 0
+            For Each mRow As DataRow In mTableVendorDetail.Rows
+                ' Rows without a product ID are skipped, and they do not advance the row number
+                ' passed to mGetNewID.
+                If mRow(cProductID) & String.Empty = String.Empty Then
+                    'Do nothing
+                Else
+                    mNumberRow += 1
+                    'Insert tables here
+                    Dim mItemDT As New OrderVendorDetailEntity
+                    With mItemDT
+                        .ProductID = mRow(cProductID) & String.Empty
+                        .Note = mRow(cDetailClassify) & String.Empty
+                        .Description = mRow(cDescription) & String.Empty
+                        .Spec = mRow(cDetailSpec) & String.Empty
+                        .Quantity = mGetNumBerSQL(mRow(cDetailQuantity1))
+                        .Quantity2 = mGetNumBerSQL(mRow(cDetailQuantity2))
+                        .UnitPrice = mGetNumBerSQL(mRow(cDetailPrice))
+                        .Amount = mGetNumBerSQL(mRow(cDetailAmount))
+                        .TaxAmount = mGetNumBerSQL(mRow(cDetailTax))
+                        .TaxRate = mGetNumBerSQL(mRow(cDetailTaxRate))
+                        .UnitID = mRow(cDetailUnit) & String.Empty
+                        .UnitID2 = mRow(cDetailUnit2) & String.Empty
+                        .TaxAmount = 0
+                        .OrderVendorID = mItem.ID
+
+                        .ID = mGetNewID(mNumberRow)
+                        ' mIDDetails joins every detail ID issued in this save. A new ID is drawn
+                        ' again while it appears anywhere in that string, so no two details saved
+                        ' together share an ID.
+                        Do While mIDDetails.IndexOf(.ID) > -1
+                            .ID = mGetNewID(mNumberRow)
+                        Loop
+                        mIDDetails &= .ID
+                    End With
+
+                    OrderVendorDetailBus.AddNew(mItemDT)
+                End If
+
+            Next
+
+        ElseIf mFunction.ToUpper = s155 Then
+            'Grid
+            If mCurrentRow < 0 Then Exit Sub
+            ' Marks the current revision as edited before the new one is added. The edit needs a
+            ' selected row in mListMasterVendor.
+            OrderVendorBus.UpdateStatus(mOrderVendorMaster, OrderStatus.VoucherEdit)
+            'Master 
+            Dim mItemNew As New OrderVendorEntity
+            With mItemNew
+                If radTrue.Checked = True Then
+                    .DeliveryStatus = 1
+                Else
+                    .DeliveryStatus = 0
+                End If
+                .ID = mGetNewID(0)
+                .Date = dtpDate.Text
+                .Note = txtNoteMaster.Text
+                .Receiver = txtNameReceived.Text
+                .Sign = mSign
+                .Number = mOrderVendorNumber
+                .VendorID = txtVendorCode.Text
+                .VendorName = txtVendorName.Text
+                .VendorAddress = txtVendorAddress.Text
+
+                .Deposit = mGetNumBerSQL(txtDeposit.Text)
+                .Extras = mGetNumBerSQL(txtExtras.Text)
+
+                .Status = 1
+                .UserID = mUserID
+                .UpdateTime = GlobalBus.getServerDatetime
+                ' mOrderVendorMaster must still hold the previous revision's ID here and at the
+                ' StoreID and receipt updates below. It is switched to the new ID only afterwards.
+                .RootID = OrderVendorBus.GetItemByKey(mOrderVendorMaster).RootID
+
+                If txtDeliveryDate.Text <> String.Empty Then
+                    .DeliveryDate = txtDeliveryDate.Text
+                Else
+                    .DeliveryDate = DateTime.MinValue
+                End If
+                .StoreID = OrderVendorBus.GetItemByKey(mOrderVendorMaster).StoreID
+                .DeliveryTime = txtTimeDelivery.Text
+                .DeliveryAddress = txtDeliveryAddress.Text
+                .ReceiverTel = txtReceiverTel.Text
+                .ReceiverIDNumber = txtReceiverIDNumber.Text
+                .ReceiverIDDate = txtReceiverIDDate.Text
+                .ReceiverIDAddress = txtReceiverIDAddress.Text
+                .NoteOther = txtInformation.Text
+
+            End With
+
+            ' Goods receipts linked to the previous revision are moved to the new ID once the new
+            ' revision has been added.
+            OrderVendorBus.AddNew(mItemNew)
+            ' Change OrderVendorID in ImportTable
+            ImportBus.UpdateOrderVendorID(mOrderVendorMaster, mItemNew.ID)
+
+            ' The list keeps only the latest revision at mCurrentRow.
+            mListMasterVendor.Item(mCurrentRow) = mItemNew
+            mOrderVendorMaster = mItemNew.ID
+            'Grid
+            Dim nNumberRow As Integer = 0
+            For Each xRow As DataRow In mTableVendorDetail.Rows
+                If xRow(cProductID) & String.Empty = String.Empty Then
+                    'Do nothing
+                Else
+                    nNumberRow += 1
+                    'Insert tables here
+                    Dim mItemDT As New OrderVendorDetailEntity
+                    With mItemDT
+                        .ProductID = xRow(cProductID) & String.Empty
+                        .Note = xRow(cDetailClassify) & String.Empty
+                        .Description = xRow(cDescription) & String.Empty
+                        .Spec = xRow(cDetailSpec) & String.Empty
+                        .Quantity = mGetNumBerSQL(xRow(cDetailQuantity1))
+                        .Quantity2 = mGetNumBerSQL(xRow(cDetailQuantity2))
+                        .UnitPrice = mGetNumBerSQL(xRow(cDetailPrice))
+                        .Amount = mGetNumBerSQL(xRow(cDetailAmount))
+                        .TaxAmount = mGetNumBerSQL(xRow(cDetailTax))
+                        .TaxRate = mGetNumBerSQL(xRow(cDetailTaxRate))
+                        .UnitID = xRow(cDetailUnit) & String.Empty
+                        .UnitID2 = xRow(cDetailUnit2) & String.Empty
+                        .TaxAmount = 0
+                        .OrderVendorID = mItemNew.ID
+                        .ID = mGetNewID(nNumberRow)
+                        Do While mIDDetails.IndexOf(.ID) > -1
+                            .ID = mGetNewID(nNumberRow)
+                        Loop
+                        mIDDetails &= .ID
+                    End With
+                    OrderVendorDetailBus.AddNew(mItemDT)
+                End If
+            Next
+        End If
+
+    End Sub
+
+    Private Sub grdVendorDetail_CellBeginEdit(ByVal e As Object, ByVal E1 As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+        ' In mode s13 no blank row is added.
+        If mFunction = s13 Then Exit Sub
+        ' Starting an edit on the last row appends another row, so a spare row always stays at the
+        ' bottom.
+        If E1.RowIndex = mTableVendorDetail.Rows.Count - 1 Then
+            AddNewRowGridDetail()
+        End If
+    End Sub
+
+    Private Sub grdVendorDetail_Enter(ByVal e As Object, ByVal E1 As System.EventArgs)
+        If mFunction = s13 Then Exit Sub
+        ' On entering the grid, a first row is added only when the table is empty.
+        If mTableVendorDetail.Rows.Count <> 0 Then Exit Sub
+        AddNewRowGridDetail()
+    End Sub
+
+    Private Sub grdVendorDetail_CellEndEdit(ByVal e As Object, ByVal E1 As System.Windows.Forms.DataGridViewCellEventArgs)
+        Try
+            Dim mColumnName As String = grdVendorDetail.Columns(E1.ColumnIndex).Name
+            GridDetailCellEndEdit(mColumnName)
+        Catch ex As Exception
+            ' Errors from the column handler are shown to the user and not rethrown.
+            mShowException(ex)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,366 @@
+Imports EntityTier
+Imports BussinessTier
+Imports SMmodule.SMmodule
+Imports Protect
+
+Partial Public Class frmOrderVendor
+    Inherits System.Windows.Forms.Form
+
+#Region "Khai bao bien"
+    Dim mFunctionCode As String
+    Dim mID As String
+    Dim mIndex As Integer
+    Dim mAllowToMPR As Integer
+    Dim mAllowToPO As Integer
+
+    Dim DataInfoList As System.Collections.ArrayList
+    Dim _Det_Select As System.Data.DataTable
+
+#End Region
+
+    ''' <summary>
+    ''' Recalculates the current row after one of its cells is edited. Column names are matched
+    ''' case-insensitively, names not listed do nothing, and errors are shown rather than raised.
+    ''' </summary>
+    Private Sub ValidateGridCell(ByVal columnName As String)
+        Dim dblAmount As Double
+        Dim dblQuantity As Double
+        Dim dr As DataGridViewRow
+        Dim functionCode As String
+        Dim productID As String
+        Dim objProduct As ProductEntity
+        Dim objCategory As CategoriesEntity
+        Dim frmProduct As frmProductChoice
+        Dim convQuantity As Double
+        Dim price As Double
+        Dim quantity As Double
+        Dim amount As Double
+        Dim productList As ArrayList
+        Dim objProductUnit As ProductEntity
+        Dim unitID As String
+        Dim frmUnit As frmUnitChoice
+        Dim convQuantityUnit As Double
+        Dim priceUnit As Double
+        Dim quantityUnit As Double
+        Dim amountUnit As Double
+        Dim priceEdit As Double
+        Dim quantityEdit As Double
+        Dim amountEdit As Double
+        Dim quantityChange As Double
+        Dim priceChange As Double
+        Dim amountChange As Double
+        Dim objProductQuantity As ProductEntity
+        Dim unitQuantity As String
+        Dim unit2Quantity As String
+        Dim convQuantityChange As Double
+
+        Try
+            dblAmount = 0
+            dblQuantity = 0
+            dr = Me._GridView.CurrentRow
+            functionCode = "FUNCTION_CODE"
+            Select Case columnName.ToLower
+                Case Me._ProductID.Name.ToLower
+                    productID = CStr(dr.Cells(columnName).Value & String.Empty)
+                    If productID.Trim = String.Empty Then Exit Sub
+                    ' An unknown ID opens the chooser prefilled with the typed text; if it returns
+                    ' nothing, the product, name and unit cells are cleared.
+                    If Not ProductBus.isExist(productID.ToUpper) Then
+                        frmProduct = New frmProductChoice(functionCode, productID)
+                        mShowFromDialog(frmProduct)
+                        productID = frmProduct.retProductID
+                        If productID = String.Empty Then
+                            dr.Cells(columnName).Value = productID
+                            dr.Cells(Me._ProductName.Name).Value = String.Empty
+                            dr.Cells(Me._UnitID.Name).Value = String.Empty
+                            dr.Cells(Me._UnitID2.Name).Value = String.Empty
+                            Exit Sub
+                        End If
+                    End If
+                    objProduct = ProductBus.GetItemByKey(productID)
+                    ' The ID is written back from the entity, so the cell holds the stored form
+                    ' even when the typed text was only a matching key.
+                    dr.Cells(columnName).Value = objProduct.ID
+                    dr.Cells(Me._ProductName.Name).Value = objProduct.Name & IIf(objProduct.Spec <> String.Empty, "SPEC_PREFIX" & objProduct.Spec & "SPEC_SUFFIX", String.Empty)
+                    dr.Cells(Me._UnitID.Name).Value = objProduct.UnitIn
+                    objCategory = CategoriesBus.GetItemByKey(objProduct.CategoryID)
+                    If objCategory.IsExportBySpec Then
+                        dr.Cells(Me._ExportBySpec.Name).Value = "SPEC_FLAG"
+                    Else
+                        dr.Cells(Me._ExportBySpec.Name).Value = String.Empty
+                    End If
+                    ' Both branches set the same buy price; if the unit matches neither product
+                    ' unit, the price cell keeps its old value.
+                    If objProduct.UnitID = dr.Cells(Me._UnitID.Name).Value & String.Empty Then
+                        dr.Cells(Me._Price.Name).Value = mFormatNumber(CDbl(objProduct.BuyPrice), mIntDigit_Price)
+                    ElseIf objProduct.UnitID2 = dr.Cells(Me._UnitID.Name).Value & String.Empty Then
+                        dr.Cells(Me._Price.Name).Value = mFormatNumber(CDbl(objProduct.BuyPrice), mIntDigit_Price)
+                    End If
+                    ' A product with a single unit gets no second unit, and its converted quantity
+                    ' is not recalculated.
+                    If objProduct.UnitID = objProduct.UnitID2 Then
+                        dr.Cells(Me._UnitID2.Name).Value = String.Empty
+                    ElseIf objProduct.UnitID <> objProduct.UnitID2 Then
+                        ' The second unit is whichever one is not the outgoing unit; with UnitID
+                        ' "BOX", UnitID2 "PCS" and UnitOut "BOX" it becomes "PCS".
+                        dr.Cells(Me._UnitID2.Name).Value = IIf(objProduct.UnitID = objProduct.UnitOut, objProduct.UnitID2, objProduct.UnitID)
+                        ' The unit and second unit cells must be filled before this call. A
+                        ' txtDate that CDate cannot parse throws, and the handler below reports
+                        ' it.
+                        convQuantity = mGetConvertionQuantity(objProduct.ID, Nothing, mGetNumberDouble(dr.Cells(Me._Quantity.Name).Value), CStr(dr.Cells(Me._UnitID.Name).Value), CStr(dr.Cells(Me._UnitID2.Name).Value), CDate(Me.txtDate.Text))
+                        dr.Cells(Me._ConvertQuantity.Name).Value = mFormatNumber(convQuantity, mIntDigit_Quantity)
+                    End If
+                    price = mGetNumberDouble(dr.Cells(Me._Price.Name).Value)
+                    quantity = mGetNumberDouble(dr.Cells(Me._Quantity.Name).Value)
+                    ' Amount is price times quantity before rounding, e.g. 12.5 x 4 = 50.
+                    amount = price * quantity
+                    dr.Cells(Me._PrepayAmount.Name).Value = mFormatNumber(amount, mIntDigit_Amount)
+                    ' Totals are re-summed over every row, not updated incrementally.
+                    SetSumColumn()
+
+                Case Me._ProductName.Name.ToLower
+                    If dr.Cells(columnName).Value & String.Empty = String.Empty Then Exit Sub
+                    productList = New ArrayList
+                    productList = ProductBus.SearchByName(CStr(dr.Cells(columnName).Value))
+                    ' Each match overwrites the ID, so the last product returned wins, and an
+                    ' empty result leaves the ID cell unchanged.
+                    For Each objItem As ProductEntity In productList
+                        dr.Cells(Me._ProductID.Name).Value = objItem.ID
+                    Next
+
+                Case Me._UnitID.Name.ToLower
+                    If dr.Cells(Me._ProductID.Name).Value & String.Empty = String.Empty Then
+                        dr.Cells(Me._UnitID.Name).Value = String.Empty
+                        dr.Cells(Me._UnitID2.Name).Value = String.Empty
+                        Exit Sub
+                    End If
+                    objProductUnit = ProductBus.GetItemByKey(CStr(dr.Cells(Me._ProductID.Name).Value & String.Empty))
+                    ' The typed unit is uppercased before it is compared with the product's units.
+                    unitID = (dr.Cells(Me._UnitID.Name).Value & String.Empty).ToString.ToUpper
+                    ' A unit that matches neither product unit opens the chooser, and its result
+                    ' is stored even when empty.
+                    If objProductUnit.UnitID <> unitID And objProductUnit.UnitID2 <> unitID Then
+                        frmUnit = New frmUnitChoice(functionCode, objProductUnit.ID)
+                        mShowFromDialog(frmUnit)
+                        unitID = frmUnit.retUnitID
+                        dr.Cells(Me._UnitID.Name).Value = unitID
+                    Else
+                        dr.Cells(Me._UnitID.Name).Value = unitID
+                    End If
+                    If unitID = String.Empty Then
+                        dr.Cells(Me._UnitID.Name).Value = String.Empty
+                        dr.Cells(Me._UnitID2.Name).Value = String.Empty
+                        Exit Sub
+                    End If
+                    If objProductUnit.UnitID = dr.Cells(Me._UnitID.Name).Value & String.Empty Then
+                        dr.Cells(Me._Price.Name).Value = mFormatNumber(CDbl(objProductUnit.BuyPrice), mIntDigit_Price)
+                    ElseIf objProductUnit.UnitID2 = dr.Cells(Me._UnitID.Name).Value & String.Empty Then
+                        dr.Cells(Me._Price.Name).Value = mFormatNumber(CDbl(objProductUnit.BuyPrice), mIntDigit_Price)
+                    End If
+                    If objProductUnit.UnitID <> objProductUnit.UnitID2 Then
+                        ' Here the second unit is simply the other one of the pair from the chosen
+                        ' unit, not chosen by the outgoing unit.
+                        dr.Cells(Me._UnitID2.Name).Value = IIf(objProductUnit.UnitID = unitID, objProductUnit.UnitID2, objProductUnit.UnitID)
+                        convQuantityUnit = mGetConvertionQuantity(objProductUnit.ID, Nothing, mGetNumberDouble(dr.Cells(Me._Quantity.Name).Value), CStr(dr.Cells(Me._UnitID.Name).Value), CStr(dr.Cells(Me._UnitID2.Name).Value), CDate(Me.txtDate.Text))
+                        dr.Cells(Me._ConvertQuantity.Name).Value = mFormatNumber(convQuantityUnit, mIntDigit_Quantity)
+                    End If
+                    priceUnit = mGetNumberDouble(dr.Cells(Me._Price.Name).Value)
+                    quantityUnit = mGetNumberDouble(dr.Cells(Me._Quantity.Name).Value)
+                    amountUnit = priceUnit * quantityUnit
+                    dr.Cells(Me._PrepayAmount.Name).Value = mFormatNumber(amountUnit, mIntDigit_Amount)
+                    SetSumColumn()
+
+                Case Me._Price.Name.ToLower
+                    priceEdit = mGetNumberDouble(dr.Cells(columnName).Value)
+                    quantityEdit = mGetNumberDouble(dr.Cells(Me._Quantity.Name).Value)
+                    amountEdit = priceEdit * quantityEdit
+                    dr.Cells(Me._PrepayAmount.Name).Value = mFormatNumber(amountEdit, mIntDigit_Amount)
+                    SetSumColumn()
+
+                Case Me._Quantity.Name.ToLower
+                    quantityChange = mGetNumberDouble(dr.Cells(columnName).Value)
+                    priceChange = mGetNumberDouble(dr.Cells(Me._Price.Name).Value)
+                    amountChange = priceChange * quantityChange
+                    dr.Cells(Me._PrepayAmount.Name).Value = mFormatNumber(amountChange, mIntDigit_Amount)
+                    objProductQuantity = ProductBus.GetItemByKey(CStr(dr.Cells(Me._ProductID.Name).Value & String.Empty))
+                    unitQuantity = (dr.Cells(Me._UnitID.Name).Value & String.Empty).ToString.ToUpper
+                    unit2Quantity = CStr(dr.Cells(Me._UnitID2.Name).Value & String.Empty)
+                    ' Without a product or unit, only the amount and totals are refreshed; no
+                    ' conversion is done.
+                    If objProductQuantity Is Nothing Or unitQuantity = String.Empty Then
+                        SetSumColumn()
+                        Exit Sub
+                    End If
+                    If objProductQuantity.UnitID <> objProductQuantity.UnitID2 Then
+                        dr.Cells(Me._UnitID2.Name).Value = IIf(objProductQuantity.UnitID = unitQuantity, objProductQuantity.UnitID2, objProductQuantity.UnitID)
+                        ' The second unit passed here is the value read before the cell was
+                        ' rewritten above, so the conversion uses the row's previous second unit.
+                        convQuantityChange = mGetConvertionQuantity(objProductQuantity.ID, Nothing, quantityChange, unitQuantity, unit2Quantity, CDate(Me.txtDate.Text))
+                        dr.Cells(Me._ConvertQuantity.Name).Value = mFormatNumber(convQuantityChange, mIntDigit_Quantity)
+                    End If
+                    SetSumColumn()
+
+                ' Editing the converted quantity changes nothing, and the totals are left as they
+                ' were.
+                Case Me._ConvertQuantity.Name.ToLower
+                    Exit Sub
+            End Select
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs on form Load and merges the headers of grid columns 9 and 10 under one "Search"
+    ''' caption.
+    ''' </summary>
+    Private Sub PictureBox3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Load
+        Try
+            mMergeHeader(Me._GridView, sender, e, 9, 10, mGetStringByLang("Search", "Search"), mBackColorString, mColorString, True)
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+    Private Sub SetSumColumn()
+        Dim moneyErr As Double = 0
+        Dim moneyInCome As Double = 0
+        Dim quantityErr As Double = 0
+        Dim quantityInCome As Double = 0
+        Dim dr As DataGridViewRow
+
+
+        Try
+            For Each dr In Me._GridView.Rows
+                moneyErr += mGetNumberDouble(dr.Cells(Me._PrepayAmount.Name).Value)
+                quantityErr += mGetNumberDouble(dr.Cells(Me._Quantity.Name).Value)
+                quantityInCome += mGetNumberDouble(dr.Cells(Me._ConvertQuantity.Name).Value)
+
+            Next
+            ' Net amount is the grand total less the two deductions, e.g. 1000 - 100 - 50 = 850.
+            moneyInCome = moneyErr - mGetNumberDouble(Me.TextBox1.Text) - mGetNumberDouble(Me.TextBox2.Text)
+
+            Me.TextBox5.Text = mFormatNumber(moneyErr, mIntDigit_Amount)
+            Me.TextBox3.Text = mFormatNumber(moneyInCome, mIntDigit_Amount)
+            Me.TextBox4.Text = mFormatNumber(quantityErr, mIntDigit_Quantity)
+            Me.TextBox6.Text = mFormatNumber(quantityInCome, mIntDigit_Quantity)
+
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+    Private Sub txtQuantity_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Down And Me.txtID.blnShowList = False Then
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Up And Me.txtID.blnShowList = False Then
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        ElseIf e.KeyCode = Keys.F4 Then
+            ' Vendor lookup keys are ignored while the form is in new mode.
+            If Me.mID = ConstNew Then Exit Sub
+            Dim mList As frmVendorList
+            Dim objMenu As MenuEntity
+            objMenu = MenuBus.GetItemByCommand("VendorList")
+            mList = New frmVendorList(objMenu.itemID)
+            mShowFromDialog(mList)
+            LoadVendor()
+        ElseIf e.KeyCode = Keys.F5 Then
+            If Me.mID = ConstNew Then Exit Sub
+            LoadVendor()
+        End If
+    End Sub
+
+    Private Sub txtID_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            ' No vendor lookup while the list is open, in new mode or for blank text.
+            If Me.txtID.blnShowList = True Then Exit Sub
+            If Me.mID = ConstNew Then Exit Sub
+            If txtID.Text.Trim = String.Empty Then Exit Sub
+
+            Dim s As String = txtID.Text
+            Me.LoadVendor(s)
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+
+    End Sub
+
+    Private Sub Txtdate_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.mID = ConstNew Then Exit Sub
+        If Me.txtDate.Text.Trim = String.Empty Then
+            mShowMessage("10005", "10035", "SMERPOrderVendor", mStrCaptionMessage)
+            Me.txtDate.Focus()
+            Exit Sub
+        End If
+        ' The close date field mirrors the voucher date before the closed-period check.
+        Me.txtVoucherDateClose.Text = Me.txtDate.Text
+
+        Dim clsKey As New KeyNew
+        clsKey.testOK(Me.txtDate.Text)
+        Dim sDate As Date = GlobalBus.GetCloseBookByDate()
+
+        ' The Date is compared with the text box string through implicit conversion; any date on
+        ' or before the close-book date is rejected.
+        If sDate >= Me.txtDate.Text Then
+            mShowMessage(String.Empty, String.Empty, "10009", mStrCaptionMessage)
+            txtDate_KeyDown(sender, e)
+        End If
+    End Sub
+     
+
+#Region "Control"
+    Private Sub FindVoucher(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim frm As New frmSearchVoucher("SMERPOrderVendor", 0, mAllowToPO, mAllowToMPR)
+        mShowFromDialog(frm)
+        If frm.retID <> String.Empty Then
+            mFunctionCode = frm.retID
+            LoadInfo(mFunctionCode)
+
+            'Tim vi tri phieu
+            For Each objVoucher As OrderVendorEntity In DataInfoList
+                If objVoucher.ID = mFunctionCode Then
+                    mIndex = DataInfoList.IndexOf(objVoucher)
+                    Exit For
+                End If
+            Next
+            DM_SetModStatus()
+        End If
+    End Sub
+    Private Sub DeleteRow(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.mID.ToUpper = ConstNew Then Exit Sub
+        DeleteRecord()
+    End Sub
+    Private Sub DeleteRecord()
+        Dim tabName As String = String.Empty
+        Try
+            ' Only the extra details tab deletes anything; on other tabs the totals are still
+            ' recomputed.
+            tabName = POVendorTabCtr.SelectedTab.Name.ToLower
+            Select Case tabName.ToLower
+                Case Me._TDet_Extral.Name.ToLower
+                    ' The last grid row is never deleted, and the index is checked against
+                    ' _Det_Select because the grid can hold more rows than the table.
+                    If Me._GridView.CurrentCell IsNot Nothing AndAlso _
+                    Me._GridView.CurrentCell.RowIndex <> Me._GridView.RowCount - 1 Then
+                        If mShowMessage("10015", "10014", "10034", mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+                            If Me._GridView.CurrentCell.RowIndex < _Det_Select.Rows.Count Then
+                                _Det_Select.Rows.RemoveAt(Me._GridView.CurrentCell.RowIndex)
+                            End If
+                        End If
+                    End If
+            End Select
+            SetSumColumn()
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+
+    End Sub
+
+    Private Sub _ShortDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Me.mID.ToUpper = ConstNew Then Exit Sub
+        DM_SaveData()
+    End Sub
+#End Region
+
+End Class

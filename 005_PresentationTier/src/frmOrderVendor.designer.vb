@@ -1,0 +1,54 @@
+Partial Class frmOrderVendor
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblDepCodeFr As System.Windows.Forms.Label
+    Friend WithEvents lblDepCodeTo As System.Windows.Forms.Label
+    Friend WithEvents lblTime As System.Windows.Forms.Label
+    Friend WithEvents lblDate As System.Windows.Forms.Label
+    Friend WithEvents Panel12 As System.Windows.Forms.Panel
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
+    Friend WithEvents btnFedEx As System.Windows.Forms.Button
+    Friend WithEvents btnUPS As System.Windows.Forms.Button
+    Friend WithEvents btnSoftSolution As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnRefresh As System.Windows.Forms.Button
+    Friend WithEvents btnSelectPO As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents btnExport As System.Windows.Forms.Button
+    Friend WithEvents btnLoad As System.Windows.Forms.Button
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents grdInvoice As UserCtr.DataGridView
+    Friend WithEvents Panel10 As System.Windows.Forms.Panel
+    Friend WithEvents txtNo As System.Windows.Forms.TextBox
+    Friend WithEvents txtReceiptDate As UserCtr.DateTextBox
+    Friend WithEvents txtSelPONo As UserCtr.ListTextBox
+    Friend WithEvents txtLoadID As System.Windows.Forms.TextBox
+    Friend WithEvents txtTotalContainer As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents txtSODep As System.Windows.Forms.TextBox
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents txtDispatchDep As System.Windows.Forms.TextBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents pic As System.Windows.Forms.PictureBox
+    Friend WithEvents lblSPTable As System.Windows.Forms.Label
+    Friend WithEvents lblSPRecord As System.Windows.Forms.Label
+    Friend WithEvents lblSPCaption As System.Windows.Forms.Label
+    Friend WithEvents lblSPMessage As System.Windows.Forms.Label
+    Friend WithEvents mnuSOShortPack As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuSOPack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSOSort As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuSOSort1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPaidFreight As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFont As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSiteCallList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLastDate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSortByLoadSO As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSortByOrderVendor As System.Windows.Forms.ToolStripMenuItem
+End Class

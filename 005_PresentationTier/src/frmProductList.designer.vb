@@ -1,0 +1,56 @@
+Partial Class frmProductList
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents hpd As System.Windows.Forms.Panel
+    Friend WithEvents hpe As System.Windows.Forms.Label
+    Friend WithEvents hpf As System.Windows.Forms.Label
+    Friend WithEvents hpg As System.Windows.Forms.Label
+    Friend WithEvents hph As System.Windows.Forms.Label
+    Friend WithEvents hpi As System.Windows.Forms.Label
+    Friend WithEvents hpj As System.Windows.Forms.Panel
+    Friend WithEvents hpk As System.Windows.Forms.GroupBox
+    Friend WithEvents hpl As System.Windows.Forms.Button
+    Friend WithEvents hpm As System.Windows.Forms.Button
+    Friend WithEvents hpn As System.Windows.Forms.Button
+    Friend WithEvents hpo As System.Windows.Forms.Button
+    Friend WithEvents hpp As System.Windows.Forms.TextBox
+    Friend WithEvents hpq As System.Windows.Forms.Label
+    Friend WithEvents hpr As System.Windows.Forms.TextBox
+    Friend WithEvents hps As System.Windows.Forms.Label
+    Friend WithEvents hpt As System.Windows.Forms.TextBox
+    Friend WithEvents hpu As System.Windows.Forms.Label
+    Friend WithEvents hpv As System.Windows.Forms.TextBox
+    Friend WithEvents hpw As System.Windows.Forms.Label
+    Friend WithEvents hpx As System.Windows.Forms.Panel
+    Friend WithEvents hpy As System.Windows.Forms.ComboBox
+    Friend WithEvents hpz As System.Windows.Forms.ListView
+    Friend WithEvents hqa As System.Windows.Forms.ColumnHeader
+    Friend WithEvents hqb As System.Windows.Forms.ColumnHeader
+    Friend WithEvents hqc As System.Windows.Forms.Button
+    Friend WithEvents hqd As System.Windows.Forms.TextBox
+    Friend WithEvents hqe As UserCtr.NumBerTextBox
+    Friend WithEvents hqf As UserCtr.NumBerTextBox
+    Friend WithEvents hqg As System.Windows.Forms.Label
+    Friend WithEvents hqh As System.Windows.Forms.TextBox
+    Friend WithEvents hqi As System.Windows.Forms.Label
+    Friend WithEvents hqj As System.Windows.Forms.Label
+    Friend WithEvents hqk As UserCtr.NumBerTextBox
+    Friend WithEvents hql As System.Windows.Forms.Label
+    Friend WithEvents hqm As UserCtr.NumBerTextBox
+    Friend WithEvents hqn As UserCtr.NumBerTextBox
+    Friend WithEvents hqo As System.Windows.Forms.Label
+    Friend WithEvents hqp As System.Windows.Forms.Label
+    Friend WithEvents hqq As System.Windows.Forms.ComboBox
+    Friend WithEvents hqr As System.Windows.Forms.Label
+    Friend WithEvents hqs As System.Windows.Forms.ComboBox
+    Friend WithEvents hqt As System.Windows.Forms.Label
+    Friend WithEvents hqu As System.Windows.Forms.Button
+    Friend WithEvents hqv As UserCtr.ListTextBox
+    Friend WithEvents hqw As System.Windows.Forms.Label
+    Friend WithEvents hqx As System.Windows.Forms.Label
+    Friend WithEvents hqy As System.Windows.Forms.Label
+    Friend WithEvents hqz As System.Windows.Forms.Label
+    Friend WithEvents hra As System.Windows.Forms.Label
+    Friend WithEvents hrb As System.Windows.Forms.Label
+    Friend WithEvents hrc As UserCtr.NumBerTextBox
+End Class

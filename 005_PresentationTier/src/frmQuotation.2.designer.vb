@@ -1,0 +1,56 @@
+Partial Class frmQuotation
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblMainLogo As System.Windows.Forms.Label
+    Friend WithEvents lblSubLogo As System.Windows.Forms.Label
+    Friend WithEvents lblSubLogoNotUsing As System.Windows.Forms.Label
+    Friend WithEvents lblAddress As System.Windows.Forms.Label
+    Friend WithEvents pnlHeader As System.Windows.Forms.Panel
+    Friend WithEvents lblPageInfo As System.Windows.Forms.Label
+    Friend WithEvents Button2 As System.Windows.Forms.Button
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Button6 As System.Windows.Forms.Button
+    Friend WithEvents Button7 As System.Windows.Forms.Button
+    Friend WithEvents Button8 As System.Windows.Forms.Button
+    Friend WithEvents Button9 As System.Windows.Forms.Button
+    Friend WithEvents Button10 As System.Windows.Forms.Button
+    Friend WithEvents Button11 As System.Windows.Forms.Button
+    Friend WithEvents tbcInfo As System.Windows.Forms.TabControl
+    Friend WithEvents tbpGeneral As System.Windows.Forms.TabPage
+    Friend WithEvents pnlGeneral As System.Windows.Forms.Panel
+    Friend WithEvents BirtdateTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents ProductionDateTextBox1 As UserCtr.DateTextBox
+    Friend WithEvents ProductNameTextBox1 As UserCtr.ListTextBox
+    Friend WithEvents PriceTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents ShortNameTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblPrice1 As System.Windows.Forms.Label
+    Friend WithEvents ApproxOrderTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblPieces1 As System.Windows.Forms.Label
+    Friend WithEvents lblBranching1 As System.Windows.Forms.Label
+    Friend WithEvents TotalOrderTextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents lblApproxOrder1 As System.Windows.Forms.Label
+    Friend WithEvents lblTotalOrder1 As System.Windows.Forms.Label
+    Friend WithEvents lblShortName1 As System.Windows.Forms.Label
+    Friend WithEvents pnlGeneral1 As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents lblMainMeaning As System.Windows.Forms.Label
+    Friend WithEvents lblSubMeaning As System.Windows.Forms.Label
+    Friend WithEvents lblSubMeaning1 As System.Windows.Forms.Label
+    Friend WithEvents lblSubMeaning2 As System.Windows.Forms.Label
+    Friend WithEvents cmrClickHeader As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents UndoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmrClickGeneral As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AddNewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveRowUpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveRowDownToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PasteBelowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoveCopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClearOrdersInCopyModeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CustomSizeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

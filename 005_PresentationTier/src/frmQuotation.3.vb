@@ -1,0 +1,377 @@
+Imports EntityTier
+Imports SMmodule.SMmodule
+Imports SMcommon.SMCommon
+Imports BussinessTier
+Partial Public Class frmQuotation
+    Inherits System.Windows.Forms.Form
+
+#Region " Fields "
+    Private mState As String
+    Private mStrQuotationNumber As String
+    Private mQuotationID As String
+    Private m1stCaptionNew As String
+    Private m1stHelpNew As String
+    Private m1stCaptionSave As String
+    Private m1stHelpSave As String
+    Private m1stCaptionEdit As String
+    Private m1stHelpEdit As String
+    Private m1stCaptionDelete As String
+    Private m1stHelpDelete As String
+    Private mStrSalePoint As String
+    Private mStrDepartment As String
+    Private mlstQuotation As System.Collections.ArrayList
+    Private mTbl As System.Data.DataTable
+    Private mCheckValidate As Boolean
+#End Region
+#Region "Method"
+
+    ''' <summary>
+    ''' Puts the form into insert mode with no lines, a new number, default terms and the current
+    ''' user's contact details.
+    ''' </summary>
+    Private Sub SetEnableControl(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            mState = ENUM_STATE.INSERT
+            Call SetDisableControl()
+            mTbl.Rows.Clear()
+            With dtgQuotation
+                .ReadOnly = False
+                .AllowUserToAddRows = False
+                .Columns(colCodeProduct.Name).ReadOnly = False
+                .Columns(colQuantity.Name).ReadOnly = False
+                .Columns(colUnitPrice.Name).ReadOnly = False
+
+            End With
+            Call SetState(mState)
+
+
+            Call mSetCaptionForButton(btnNew, m1stCaptionSave, m1stHelpSave)
+            Call mSetIconButton(btnNew, 2)
+            btnNew.Enabled = True
+            Call mSetCaptionForButton(btnEdit, m1stCaptionDelete, m1stHelpDelete)
+            Call mSetIconButton(btnEdit, 2)
+            mStrQuotationNumber = BussinessTier.QuotationBus.GetNewNumberQuotation(mMonth, mYear)
+            ' Builds the displayed number from its parts. For example, sale point "HN", department
+            ' "SALES" and number "0012" give "HN/SALES/0012". With an empty department the result
+            ' is "HN/0012".
+            txtQuotationNumber.Text = mStrSalePoint & "/" & IIf(mStrDepartment = String.Empty, String.Empty, mStrDepartment & "/") & mStrQuotationNumber
+            txtValidity.Text = "Validity"
+            txtDelivery.Text = "Delivery"
+            txtPayment.Text = "Payment"
+
+            ' When no employee matches the user, the issuer fields keep their previous text.
+            Dim mEntity = BussinessTier.EmployeeBus.GetItemByKey(mUserID)
+            If mEntity IsNot Nothing Then
+                txtIssuer.Text = mEntity.Name
+                txtEmail.Text = mEntity.Email
+                txtTel.Text = mEntity.Tel
+            End If
+            dtgQuotation.Refresh()
+            LMquotation_date.Focus()
+
+
+        Catch ex As Exception
+            Call mShowException(ex)
+        End Try
+
+    End Sub
+    Private Sub bbiDelete_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+
+        ' mState must already be set, because ToUpper on Nothing throws.
+        Select Case mState.ToUpper()
+            Case ENUM_STATE.VIEW
+                Me.Close()
+            Case ENUM_STATE.EDIT, ENUM_STATE.INSERT
+                mState = ENUM_STATE.VIEW
+                Call SetState(mState)
+                Call mSetCaptionForButton(btnNew, m1stCaptionNew, m1stHelpNew)
+                Call mSetIconButton(btnNew, 1)
+                Call mSetCaptionForButton(btnEdit, m1stCaptionEdit, m1stHelpEdit)
+                Call mSetIconButton(btnEdit, 1)
+                SetDisableControl()
+                ' mCurrentRow is -1 when the list is empty, so no record is reloaded.
+                If mCurrentRow >= 0 Then
+                    LoadInfo(CType(mlstQuotation.Item(mCurrentRow), QuotationEntity).ID)
+                End If
+                Call LoadToolBar()
+        End Select
+    End Sub
+    Private Sub bbiMoveBackward_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If mCurrentRow > 0 Then
+            mCurrentRow = mCurrentRow - 1
+            LoadInfo(CType(mlstQuotation.Item(mCurrentRow), QuotationEntity).ID)
+        End If
+        Call LoadToolBar()
+    End Sub
+    Private Sub bbiMoveForward_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        If mCurrentRow < mlstQuotation.Count - 1 Then
+            mCurrentRow = mCurrentRow + 1
+            LoadInfo(CType(mlstQuotation.Item(mCurrentRow), QuotationEntity).ID)
+        End If
+        Call LoadToolBar()
+    End Sub
+    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        mState = ENUM_STATE.INSERT
+        With dtgQuotation
+            .ReadOnly = False
+            .AllowUserToAddRows = False
+            .Columns(colCodeProduct.Name).ReadOnly = False
+            .Columns(colQuantity.Name).ReadOnly = False
+        End With
+        If mTbl.Rows.Count > 0 Then
+            ' Adds an empty row for new input only when lines already exist. An empty table gets
+            ' no extra row.
+            mTbl.Rows.Add(mTbl.NewRow)
+        End If
+        Call SetState(mState)
+        Call mSetCaptionForButton(btnNew, m1stCaptionSave, m1stHelpSave)
+        Call mSetIconButton(btnNew, 2)
+        btnNew.Enabled = True
+        Call mSetCaptionForButton(btnEdit, m1stCaptionDelete, m1stHelpDelete)
+        Call mSetIconButton(btnEdit, 2)
+        mStrQuotationNumber = BussinessTier.QuotationBus.GetNewNumberQuotation(mMonth, mYear)
+        txtQuotationNumber.Text = mStrSalePoint & "/" & IIf(mStrDepartment = String.Empty, String.Empty, mStrDepartment & "/") & mStrQuotationNumber
+        dtgQuotation.Refresh()
+        LMquotation_date.Focus()
+
+    End Sub
+    Private Sub btnDeleted_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            If mShowMessage("mDeleteRecord", "mCaptionConfirm", "mMessageDeleteRecord" & txtQuotationNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+                ' Deletion goes through a status update with 0. The entry is then dropped from the
+                ' local list as well.
+                BussinessTier.QuotationBus.UpdateStatus(mQuotationID, 0)
+                ' The position moves to the previous quotation. At the first entry it stays at 0,
+                ' and with an empty list it becomes -1 and controls are disabled.
+                mlstQuotation.RemoveAt(mCurrentRow)
+                If mlstQuotation.Count > 0 Then
+                    If mCurrentRow > 0 Then
+                        mCurrentRow = mCurrentRow - 1
+                    Else : mCurrentRow = 0
+                    End If
+                Else
+                    mCurrentRow = -1
+                    SetDisableControl()
+                End If
+                ' -1 means there is nothing left to load.
+                If mCurrentRow >= 0 Then
+                    LoadInfo(CType(mlstQuotation.Item(mCurrentRow), QuotationEntity).ID)
+
+                End If
+                Call LoadToolBar()
+            End If
+
+        Catch ex As Exception
+            Call mShowException(ex)
+        End Try
+    End Sub
+    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Select Case mState.ToUpper()
+                Case ENUM_STATE.VIEW
+                    With dtgQuotation
+                        .ReadOnly = False
+                        .AllowUserToAddRows = False
+                        .Columns(colCodeProduct.Name).ReadOnly = False
+                        .Columns(colQuantity.Name).ReadOnly = False
+                        .Columns(colUnit.Name).ReadOnly = True
+                        .Columns(colUnitPrice.Name).ReadOnly = False
+
+                    End With
+
+                    If mTbl.Rows.Count > 0 Then
+                        mTbl.Rows.Add(mTbl.NewRow)
+                    End If
+                    mState = ENUM_STATE.EDIT
+                    Call SetState(mState)
+                    Call mSetCaptionForButton(btnNew, m1stCaptionSave, m1stHelpSave)
+                    Call mSetIconButton(btnNew, 2)
+                    Call mSetCaptionForButton(btnEdit, m1stCaptionDelete, m1stHelpDelete)
+                    Call mSetIconButton(btnEdit, 2)
+                    EnableEditControl()
+                    LMquotation_date.Focus()
+                Case ENUM_STATE.EDIT, ENUM_STATE.INSERT
+                    Try
+                        ' One waiting form is reused across saves. It is hidden, not closed, in
+                        ' the Finally block so it can be shown again.
+                        If mFrmWaiting Is Nothing Then
+                            mFrmWaiting = New frmWaiting()
+                            mFrmWaiting.Show()
+                        Else
+                            mFrmWaiting.Show()
+                        End If
+                        ' Lets the waiting form paint before validation and saving block the UI
+                        ' thread.
+                        Application.DoEvents()
+                        ' When validation fails, the form stays in edit or insert mode with the
+                        ' save and cancel captions.
+                        If CheckValidate() Then
+                            SaveQuotation()
+                            mState = ENUM_STATE.VIEW
+                            Call SetState(mState)
+                            Call mSetCaptionForButton(btnNew, m1stCaptionNew, m1stHelpNew)
+                            Call mSetIconButton(btnNew, 1)
+                            Call mSetCaptionForButton(btnEdit, m1stCaptionEdit, m1stHelpEdit)
+                            Call mSetIconButton(btnEdit, 1)
+                            Call LoadToolBar()
+                            Application.DoEvents()
+                        End If
+                    Catch ex As Exception
+                        Call mShowException(ex)
+                    Finally
+                        If mFrmWaiting IsNot Nothing Then
+                            mFrmWaiting.Hide()
+                        End If
+                    End Try
+            End Select
+        Catch ex As Exception
+            Call mShowException(ex)
+        End Try
+
+    End Sub
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        PrintQuotation()
+    End Sub
+    Private Sub PrintQuotation()
+        Dim objReportSource As String
+        objReportSource = "rptQuotation"
+        Dim strOrderBy As String
+        strOrderBy = "rptQuotation"
+        ' The report is built for the quotation currently loaded, through mQuotationID, and the
+        ' date text shown.
+        Dim mRpt As New frmPrintGeneral(objReportSource, mQuotationID, strOrderBy, LMquotation_date.Text)
+        mRpt.MdiParent = Me.ParentForm
+        Call mShowForm(mRpt)
+    End Sub
+    Private Sub btnSearchCustomerNameInsure_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Try
+            Dim mMenu As MenuEntity
+            mMenu = BussinessTier.MenuBus.GetItemByCommand("System.MenuCustomer")
+            Dim frmCusList As New frmCustomerList(mMenu.itemID)
+            mShowFromDialog(frmCusList)
+            SetEnableControl()
+
+            txtCustomerCode.Focus()
+        Catch ex As Exception
+            Call mShowException(ex)
+        End Try
+
+    End Sub
+    ''' <summary>
+    ''' A known customer fills the contact fields. An unknown ID unlocks name, address, phone and
+    ''' fax for manual entry.
+    ''' </summary>
+    Private Sub LoadCustomer(ByVal pCustomerID As String)
+        Dim cus As CustomerEntity
+
+        cus = BussinessTier.CustomerBus.GetItemByKey(pCustomerID)
+        If cus IsNot Nothing Then
+            txtCuCustomerName.Text = cus.Name
+            txtCuAddress.Text = cus.Address
+            txtCuTel.Text = cus.Tel
+            txtCickIdContactName.Text = cus.Contact
+            txtCuContactEmail.Text = cus.ContactEmail
+            txtContactPhone.Text = cus.ContactPhone
+            txtCuFax.Text = cus.Fax
+        Else
+            txtCuCustomerName.ReadOnly = False
+            txtCuAddress.ReadOnly = False
+            txtCuTel.ReadOnly = False
+            txtCuFax.ReadOnly = False
+            txtCuCustomerName.BackColor = mColorEnable
+            txtCuAddress.BackColor = mColorEnable
+            txtCuTel.BackColor = mColorEnable
+            txtCuFax.BackColor = mColorEnable
+        End If
+
+    End Sub
+    Private Sub ProcessEnterKey(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        ' Enter and Down move forward and Up moves back. The key press is suppressed so the
+        ' control itself does not act on it.
+        If e.KeyCode = System.Windows.Forms.Keys.Enter Or e.KeyCode = System.Windows.Forms.Keys.Down Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = System.Windows.Forms.Keys.Up Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+    End Sub
+    Private Sub ProcessEnterKeyINDataGridview(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        ' In the grid variant, Enter and Down only move focus into the grid, and the key is not
+        ' suppressed.
+        If e.KeyCode = System.Windows.Forms.Keys.Enter Or e.KeyCode = System.Windows.Forms.Keys.Down Then
+            dtgQuotation.Focus()
+        ElseIf e.KeyCode = System.Windows.Forms.Keys.Up Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        End If
+    End Sub
+
+    Private Function CheckValidate() As Boolean
+        Dim i As Integer
+        Dim row As DataRow
+        Dim mdat As DateTime
+
+        ' The flag is true only for the duration of this Refresh and is false again for all checks
+        ' that follow.
+        mCheckValidate = True
+        dtgQuotation.Refresh()
+        mCheckValidate = False
+        ' The date text is converted implicitly. Text that is not a date throws here, and the
+        ' caller's handler shows the exception.
+        mdat = LMquotation_date.Text
+        ' A date outside the system month and year is allowed only when the user confirms.
+        ' Answering No keeps the form in its current state.
+        If mdat.Month <> dtpSystemDate.Value.Month Or mdat.Year <> dtpSystemDate.Value.Year Then
+            If mShowMessage("mWarning", "mCaptionConfirm", "mMonthDataNotSameMonthOfSystem", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
+                LMquotation_date.Focus()
+                Return False
+            End If
+        End If
+        ' The contact phone is the only customer field required before saving.
+        If txtContactPhone.Text = String.Empty Then
+            mShowMessage("mWarning", "mCaptionMessage", "mMessageCustomer", mStrCaptionMessage)
+            txtContactPhone.Focus()
+            Return False
+        End If
+        If mState = "INSERT" Or mState = "EDIT" Then
+
+            ' The loop stops one short of the last row. In insert and edit mode a blank row is
+            ' appended to a non-empty table for new input, so that trailing row is never checked.
+            For i = 0 To mTbl.Rows.Count - 2
+                row = mTbl.Rows.Item(i)
+                ' Appending an empty string lets a DBNull or Nothing cell compare equal to an
+                ' empty string instead of failing the comparison.
+                If (row.Item("ProductCode") & String.Empty) = String.Empty Then
+                    mShowMessage("mMessageBusine", "mCaptionBusine", "mMessageProductCode", mStrCaptionMessage)
+                    ' Resets the search field to its first entry before focus moves to the faulty
+                    ' cell.
+                    cmbSearchField.SelectedIndex = 0
+                    dtgQuotation.Focus()
+                    dtgQuotation.CurrentCell = dtgQuotation.Rows(i).Cells(ProductCode.Name)
+                    Return False
+                ElseIf (row.Item("Name") & String.Empty) = String.Empty Then
+                    mShowMessage("mMessageBusine", "mCaptionBusine", "mMessageQuaName", mStrCaptionMessage)
+                    cmbSearchField.SelectedIndex = 0
+                    dtgQuotation.Focus()
+                    dtgQuotation.CurrentCell = dtgQuotation.Rows(i).Cells(colQuantity.Name)
+                    Return False
+                End If
+            Next
+
+        End If
+
+        ' If the number was taken meanwhile, a fresh one is fetched and shown, and validation
+        ' still returns True. The replaced number is the one held when saving continues.
+        If mState = ENUM_STATE.INSERT Then
+            If BussinessTier.QuotationBus.IsExistNumber(mStrQuotationNumber, mMonth, mYear) Then
+                mShowMessage("mMessageBusine", "mCaptionMessage", "mMessageExistRecord" & txtQuotationNumber.Text & "mMessageSuggestNumber", mStrCaptionMessage)
+                mStrQuotationNumber = BussinessTier.QuotationBus.GetNewNumberQuotation(mMonth, mYear)
+                txtQuotationNumber.Text = mStrSalePoint & "/" & IIf(mStrDepartment = String.Empty, String.Empty, mStrDepartment & "/") & mStrQuotationNumber
+            End If
+        End If
+        Return True
+    End Function
+
+#End Region
+End Class

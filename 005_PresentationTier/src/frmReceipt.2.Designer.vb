@@ -1,0 +1,57 @@
+Partial Class frmReceipt
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents GroupBox1 As System.Windows.Forms.Panel
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.Panel
+    Friend WithEvents dtgBillDate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents txtTenDBank As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents txtSoChungTu As System.Windows.Forms.TextBox
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents txtPhatSinh As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents txtDienGiai As System.Windows.Forms.TextBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents txtTKDebit As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtCashBankNcl As UserCtr.NumBerTextBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox9 As System.Windows.Forms.GroupBox
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnEdit As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+    Friend WithEvents Button5 As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents lvwResult As System.Windows.Forms.ListView
+    Friend WithEvents colTKNo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colKHNo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colPhatSinh As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colDienGiai As System.Windows.Forms.ColumnHeader
+    Friend WithEvents colKHDebic As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+    Friend WithEvents dtgBillDate2 As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox111 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label621 As System.Windows.Forms.Label
+    Friend WithEvents Label622 As System.Windows.Forms.Label
+    Friend WithEvents Label1111 As System.Windows.Forms.Label
+    Friend WithEvents Label623 As System.Windows.Forms.Label
+    Friend WithEvents cboDeptCodeC As UserCtr.ListTextBox
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ThêmMớiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XóaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ThêmMớiHợpĐồngCủaNgườiBánToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XóaHợpĐồngCủaNgườiBánToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ThêmMớiHợpĐồngCủaNgườiMuaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XóaHợpĐồngCủaNgườiMuaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ThêmMớiVụViệcToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XóaVụViệcToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ThêmMớiĐơnĐặtHàngToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XóaĐơnĐặtHàngToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ThêmMớiThôngTinNgânHàngChoChỉThị3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents XóaThôngTinNgânHàngChoChỉThị3ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ThêmMớiNhàCungCấpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,336 @@
+Imports EntityTier
+Imports DataAccessTier
+Imports BussinessTier
+Imports SMmodule.SMmodule
+
+Partial Public Class frmReceipt
+    Inherits System.Windows.Forms.Form
+
+#Region "Local"
+    Dim iip As String
+    Dim iiq As String
+    Dim iis As String
+    Dim iit As String
+    Dim ijc As String
+    Dim ijd As System.Drawing.Color
+    Dim ije As System.Drawing.Color
+    Dim ijg As Boolean
+    Dim ijh As Boolean
+
+#End Region
+
+#Region "Private Function"
+    Private Sub LoadExportCombo(ByVal e As System.DateTime)
+        Try
+            ijg = False
+            Dim table As DataTable = BussinessTier.ExportBus.ListForReceipt(1, e, SMmodule.SMmodule.mUserID)
+            Dim items As New ArrayList
+            For Each row As DataRow In table.Rows
+                Dim key As String = row(g.ax(736422635)) & String.Empty
+                Dim display As String = row(g.ax(736378423)) & g.ax(736421853) & _
+                    row(g.ax(736413020)) & _
+                        ijc & CType(row(g.ax(736395424)), Date).ToString(g.ax(736422815)) & _
+                        ijc & mFormatNumber(row(g.ax(736378402)), mIntDigit_Amount) & ijc & _
+                        row(g.ax(736378386))
+                Dim item As New ObjectForComboBox(key, display, key)
+                items.Add(item)
+            Next
+
+            Dim emptyItem As New ObjectForComboBox(String.Empty, String.Empty, String.Empty)
+            ' The blank first item lets the selection be cleared, and an empty value unlocks
+            ' txtNumber and txtName below.
+            items.Insert(0, emptyItem)
+            With cboExport
+                mLoadComboBox(cboExport, items, g.ax(736407298), g.ax(736425232), g.ax(736425229))
+                .SelectedIndex = -1
+                ijg = True
+            End With
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+    Private Sub Control_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then
+            ' SuppressKeyPress keeps Enter from reaching the control, so it acts like Tab, moving
+            ' through tab-stop controls and wrapping at the end.
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        End If
+    End Sub
+    Private Sub cboExport_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
+        ' ijg is False while LoadExportCombo refills the list, so selections raised by the reload
+        ' do not load invoice details.
+        If Not ijg Or iip = g.ax(736423642) Then Exit Sub
+        Dim exportID As String = cboExport.SelectedValue & String.Empty
+        If exportID <> String.Empty Then
+            txtNumber.ReadOnly = True
+            txtNumber.BackColor = ijd
+            txtName.ReadOnly = True
+            txtName.BackColor = ijd
+            ShowExportInfo(exportID)
+            txtNumber.Focus()
+            txtReference.Focus()
+        Else
+            ' With rbExport checked, clearing the invoice keeps number and name read-only.
+            If rbExport.Checked Then Exit Sub
+            txtNumber.ReadOnly = False
+            txtNumber.BackColor = ije
+            txtName.ReadOnly = False
+            txtName.BackColor = ije
+        End If
+    End Sub
+    Private Sub ShowExportInfo(ByVal e As String)
+        Try
+            Dim export As ExportEntity = BussinessTier.ExportBus.GetItemByKey(e)
+            Dim totalAmount As Double = BussinessTier.ExportBus.GetAmountByKey(e)
+            Dim returnAmount As Double = BussinessTier.ExportBus.GetSaleReturnAmount(e)
+            txtName.Text = export.CustomerName
+            ' Outstanding balance is invoice total minus received amount, sale returns and order
+            ' deposit. For example, 1,000 - 300 - 100 - 200 = 400, shown with no decimals.
+            Dim balance As Double = totalAmount - export.ReceivedAmount - returnAmount
+            Dim deposit As Double = 0
+            If Not BussinessTier.OrderBus.GetItemByKey(export.OrderID) Is Nothing Then _
+                deposit = BussinessTier.OrderBus.GetItemByKey(export.OrderID).Deposit
+            balance = balance - deposit
+            txtAmount.Text = SMmodule.SMmodule.mFormatNumber(balance, 0)
+            Dim reference As String = BussinessTier.ExportTypeBus.GetItemByKey(1).Name _
+                    & g.ax(736421853) & export.Sign & g.ax(736421853) & export.Number & ijc & export.Date.ToString(g.ax(736422815))
+            txtReference.Text = reference
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+    Private Sub dtpDate_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If iip = g.ax(736421666) Then LoadExportCombo(dtpDate.Value.Date)
+        If iip = g.ax(736421666) Then
+            Dim closeDate As CloseDateEntity = BussinessTier.CloseDateBus.GetItemByKey(dtpDate.Value.Date)
+            If Not closeDate Is Nothing AndAlso closeDate.IsClosed Then
+                mShowMessage(String.Empty, String.Empty, g.ax(736421817) _
+                    & closeDate.Date.ToString(g.ax(736422815)) & g.ax(736419983), SMmodule.SMmodule.mStrCaptionMessage)
+                ' Assigning Value raises ValueChanged again, so the next day is checked the same
+                ' way. Each closed day in a row gives its own message, and the slip number is
+                ' rebuilt on each pass.
+                dtpDate.Value = dtpDate.Value.AddDays(1)
+                dtpDate.Focus()
+            End If
+
+            ' The slip number is iis, then iit and a separator when iit is set, then the formatted
+            ' date with every occurrence of one string removed. It ends with the next number for
+            ' the month and year fields and the user's store.
+            txtSlipNo.Text = iis & IIf(iit = String.Empty, String.Empty, iit _
+                    & g.ax(736421853)) & dtpDate.Value.ToString(g.ax(736421845)).Replace(g.ax(736421825), _
+                    String.Empty) & BussinessTier.ReceiptBus.GetNewNumberReceipt(month, year, SMmodule.SMmodule.mStoreID)
+
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The Changed handlers act only in the iip mode tested here, and the Edited handlers only
+    ''' outside it. A disabled combo never triggers a reload.
+    ''' </summary>
+    Private Sub OnInvoiceChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If iip = g.ax(736423642) And cboInvoice.Enabled Then _
+            ijk(sender, e)
+    End Sub
+    Private Sub OnEmployeeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If iip = g.ax(736423642) And cboEmployee.Enabled Then _
+            ijl(sender, e)
+    End Sub
+    Private Sub OnCustomerChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If iip = g.ax(736423642) And cboCustomer.Enabled Then _
+            ijn(sender, e)
+    End Sub
+    Private Sub OnSupplierChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If iip = g.ax(736423642) And cboSupplier.Enabled Then _
+            ijo(sender, e)
+    End Sub
+    Private Sub OnEmployeeEdited(ByVal sender As Object, ByVal e As EventArgs)
+        If iip <> g.ax(736423642) And cboEmployee.Enabled Then _
+            ijl(sender, e)
+    End Sub
+    Private Sub OnContactEdited(ByVal sender As Object, ByVal e As EventArgs)
+        If iip <> g.ax(736423642) And cboContact.Enabled Then _
+            ijm(sender, e)
+    End Sub
+    Private Sub OnContactChanged(ByVal sender As Object, ByVal e As EventArgs)
+        If iip = g.ax(736423642) And cboContact.Enabled Then _
+            ijm(sender, e)
+    End Sub
+    Private Sub ObjectType_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Changing the object type does nothing in this mode.
+        If iip = g.ax(736423642) Then Exit Sub
+        ' Each branch clears number, name, description and amount. Only Pay enables cboExport, and
+        ' only Export enables cboObject, keeping its selection.
+        If rbPay.Checked Then
+            ijm()
+            txtNumber.ReadOnly = False
+            txtNumber.Text = String.Empty
+            txtName.Text = String.Empty
+            txtDescription.Text = String.Empty
+            cboExport.Enabled = True
+            txtAmount.Text = String.Empty
+            cboObject.Enabled = False
+            cboObject.SelectedIndex = -1
+        ElseIf rbReceive.Checked Then
+            ijn()
+            txtNumber.ReadOnly = False
+            txtNumber.Text = String.Empty
+            txtName.Text = String.Empty
+            txtDescription.Text = String.Empty
+            cboExport.Enabled = False
+            cboExport.SelectedIndex = -1
+            txtAmount.Text = String.Empty
+            cboObject.Enabled = False
+            cboObject.SelectedIndex = -1
+        ElseIf rbExport.Checked Then
+            txtNumber.ReadOnly = True
+            txtNumber.Text = String.Empty
+            txtName.Text = String.Empty
+            txtDescription.Text = String.Empty
+            cboExport.Enabled = False
+            cboExport.SelectedIndex = -1
+            cboObject.Enabled = True
+            txtAmount.Text = String.Empty
+        ElseIf rbImport.Checked Then
+            txtNumber.ReadOnly = True
+            txtNumber.Text = String.Empty
+            txtName.Text = String.Empty
+            txtDescription.Text = String.Empty
+            cboExport.Enabled = False
+            cboExport.SelectedIndex = -1
+            txtAmount.Text = String.Empty
+            cboObject.Enabled = False
+            cboObject.SelectedIndex = -1
+        ElseIf rbEmployee.Checked Then
+            ijo()
+            txtNumber.ReadOnly = False
+            txtNumber.Text = String.Empty
+            txtName.Text = String.Empty
+            txtDescription.Text = String.Empty
+            cboExport.Enabled = False
+            cboExport.SelectedIndex = -1
+            txtAmount.Text = String.Empty
+            cboObject.Enabled = False
+            cboObject.SelectedIndex = -1
+        End If
+    End Sub
+    Private Sub LoadStoreCombo()
+        Dim stores As ArrayList = BussinessTier.StoreBus.ListByUserID(SMmodule.SMmodule.mUserID)
+        Dim allStore As New StoreEntity
+        allStore.ID = g.ax(736420043)
+        allStore.Name = g.ax(736404356)
+        allStore.Name2 = g.ax(736404067)
+        stores.Insert(0, allStore)
+        With cboStore
+            'Load combobox 
+            mLoadComboBox(cboStore, stores, g.ax(736422635), g.ax(736427615), g.ax(736404051))
+            ' Going through -1 makes the change to 0 raise SelectionChanged even when index 0 was
+            ' already selected. The user's store then replaces it when one is set.
+            .SelectedIndex = -1
+            .SelectedIndex = 0
+            If .Items.Count > 0 AndAlso SMmodule.SMmodule.mStoreID <> String.Empty Then
+                .SelectedValue = SMmodule.SMmodule.mStoreID
+            End If
+        End With
+    End Sub
+
+    Private Sub cboStore_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        If Not ijh Then Exit Sub
+        Dim storeID As String
+
+        ' The allStore entry inserted at index 0 is passed on as an empty store ID, not as its own
+        ' ID.
+        If cboStore.SelectedIndex = 0 Then
+            storeID = String.Empty
+        Else
+            storeID = cboStore.SelectedValue & String.Empty
+        End If
+
+        iji(month, year, storeID)
+    End Sub
+    Private Sub CalculateCloseAmount()
+        Try
+            Dim closeAmount As Double
+            Dim balance As Double = 0
+            Dim amountAfter As Double = 0
+            Dim amount As Double = 0
+            amount = mGetNumberDouble(txtAmount.Text)
+            ' With no object number the label keeps its previous text.
+            If txtNumber.Text <> String.Empty Then
+                ' Receive reads the payable balance and Pay the receivable one. With none of the
+                ' three checked, balance stays 0.
+                If rbReceive.Checked Then
+                    balance = GlobalBus.GetClosePayableObject(txtNumber.Text, dtpDate.Value)
+                ElseIf rbPay.Checked Then
+                    balance = GlobalBus.GetCloseReceivableObject(txtNumber.Text, dtpDate.Value)
+                ElseIf rbEmployee.Checked Then
+                    balance = GlobalBus.GetCloseEmpolyee(txtNumber.Text, dtpDate.Value)
+                End If
+                If iip = g.ax(736421660) Then
+                    If rbReceive.Checked Then
+                        amountAfter = BussinessTier.GlobalBus.GetSumAmountPaymentAfter(iiq)
+                    ElseIf rbPay.Checked Then
+                        amountAfter = BussinessTier.GlobalBus.GetSumAmountReceiptAfter(iiq)
+                    ElseIf rbEmployee.Checked Then
+                        amountAfter = 0
+                    End If
+                    ' Payments or receipts after voucher iiq are taken off, then the amount is
+                    ' added at 275. For example, balance 1,000, later 300 and amount 200 give 900.
+                    balance = balance - amountAfter
+                ElseIf iip = g.ax(736421666) Then
+                    If rbPay.Checked Or rbEmployee.Checked Then
+                        ' In this mode Pay and Employee prefill the amount with the whole balance,
+                        ' as an unformatted number.
+                        txtAmount.Text = CStr(balance)
+                    End If
+                    lblCloseAmount.Text = SMmodule.SMmodule.mFormatNumber(balance, 0)
+                    amountAfter = 0
+                    ' Subtracting the amount here and adding it back at 275 leaves the label equal
+                    ' to the balance. For example, balance 500 and amount 200 give 500 - 0 - 200 =
+                    ' 300, then 300 + 200 = 500.
+                    balance = balance - amountAfter - amount
+                Else
+                    If iiq <> String.Empty Then
+                        If rbReceive.Checked Then
+                            amountAfter = BussinessTier.GlobalBus.GetSumAmountPaymentAfter(iiq)
+                        ElseIf rbPay.Checked Then
+                            amountAfter = BussinessTier.GlobalBus.GetSumAmountReceiptAfter(iiq)
+                        ElseIf rbEmployee.Checked Then
+                            amountAfter = 0
+                        End If
+                    End If
+                    ' Here later amounts are added instead. For example, balance 1,000, later 300
+                    ' and amount 200 give 1,500. With iiq empty nothing is added.
+                    balance = balance + amountAfter
+                End If
+                closeAmount = balance + amount
+                lblCloseAmount.Text = SMmodule.SMmodule.mFormatNumber(closeAmount, 0)
+            End If
+            If iip.ToUpper = g.ax(736423642) Or iip.ToUpper = g.ax(736397586) Then Exit Sub
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Load Listing"
+    Public Sub SelectListViewItem(ByVal ID As String)
+        Dim receipt As ReceiptEntity
+        receipt = BussinessTier.ReceiptBus.GetItemByKey(ID)
+        ' The listing date follows the voucher only when it exists. iiq is set either way, and
+        ' every row whose first column matches is selected.
+        If Not receipt Is Nothing Then
+            dtpListingDate.Value = receipt.Date
+        End If
+
+        iiq = ID
+        For Each item As ListViewItem In lsvListing.Items
+            If item.SubItems(0).Text = ID Then
+                lsvListing.Focus()
+                item.Selected = True
+            End If
+        Next
+    End Sub
+#End Region
+End Class

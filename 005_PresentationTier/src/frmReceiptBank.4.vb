@@ -1,0 +1,514 @@
+Imports BussinessTier
+Imports SMModule
+Imports EntityTier
+Imports DataAccessTier
+Imports UserCtr
+Imports System.Windows.Forms.ListView
+Partial Public Class frmReceiptBank
+    Inherits System.Windows.Forms.Form
+
+    Dim inl As System.Drawing.Color
+    Dim inm As System.Drawing.Color
+
+
+    Dim ino As Boolean
+    Private Sub inw()
+        Try
+
+            Dim V As VendorEntity
+            Dim arr As ArrayList = VendorBus.GetListArr
+            Dim arrItem As New ArrayList
+            Dim arrsearch As New ArrayList
+            For Each V In arr
+                ' Search entries show the ID and name joined by ink; the ID is the value that is
+                ' stored.
+                Dim o As New ObjectForListBox(V.ID, V.ID & ink & V.Name)
+                arrsearch.Add(o)
+            Next
+            cboCustomerCode.ValueMember = "ID"
+            cboCustomerCode.DisplayMember = "FullName"
+            cboCustomerCode.SetArrSoucre = arrsearch
+
+        Catch ex As Exception
+            SMModule.mShowException(ex)
+        End Try
+    End Sub
+
+    Dim inp As Boolean
+    Private Sub inx()
+        Try
+
+            Dim E As EmployeeEntity
+            Dim arr As ArrayList = EmployeeBus.GetListArr
+            Dim arrItem As New ArrayList
+            Dim arrsearch As New ArrayList
+            For Each E In arr
+                Dim o As New ObjectForListBox(E.ID, E.ID & ink & E.Name)
+                arrsearch.Add(o)
+            Next
+            cboCustomerCode.ValueMember = "ID"
+            cboCustomerCode.DisplayMember = "FullName"
+            cboCustomerCode.SetArrSoucre = arrsearch
+
+        Catch ex As Exception
+            SMModule.mShowException(ex)
+        End Try
+    End Sub
+
+    Private Sub iny()
+        Try
+            Dim arrIncome As ArrayList = IncomeBus.GetListArr
+            ' An empty income list leaves the department combo bound to whatever it held before.
+            If arrIncome.Count > 0 Then
+                cboDepartment.DataSource = arrIncome
+                cboDepartment.DisplayMember = "KeyFullName"
+                cboDepartment.ValueMember = "ID"
+                cboDepartment.SelectedIndex = -1
+            End If
+
+        Catch ex As Exception
+            SMModule.mShowException(ex)
+        End Try
+    End Sub
+
+    Private Sub inz()
+        Try
+
+            Dim V As BankEntity
+            Dim arr As ArrayList = BankBus.GetListArr
+            Dim arrItem As New ArrayList
+            Dim arrsearch As New ArrayList
+            For Each V In arr
+                Dim o As New ObjectForListBox(V.ID, V.ID & ink & V.Name)
+                arrsearch.Add(o)
+            Next
+            cboBankCode.ValueMember = "ID"
+            cboBankCode.DisplayMember = "FullName"
+            cboBankCode.SetArrSoucre = arrsearch
+
+        Catch ex As Exception
+            SMModule.mShowException(ex)
+        End Try
+    End Sub
+
+    Private Sub ins(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        ' Enter moves to the next control, and suppressing the key stops the Enter key from also
+        ' reaching the combo.
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Down And Not Me.cboCustomerCode.blnShowList Then
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Up And Not Me.cboCustomerCode.blnShowList Then
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        ElseIf e.KeyCode = Keys.F4 Then
+            ' F4 opens the master list for the chosen payer type, then reloads the combo so
+            ' entries added there can be picked. F5 only reloads. Neither works in VIEW mode.
+            If imx = "VIEW" Then Exit Sub
+            If rdbCustomer.Checked Then
+                Dim item As MenuEntity = MenuBus.GetItemByCommand("Customer")
+                Dim frm As New frmCustomerList(item.itemID)
+                mShowFromDialog(frm)
+                inv()
+            ElseIf rdbEmployee.Checked Then
+                Dim item As MenuEntity = MenuBus.GetItemByCommand("Employee")
+                Dim frm As New frmEmployeeList(item.itemID)
+                mShowFromDialog(frm)
+                inx()
+            ElseIf rdbVendor.Checked Then
+                Dim item As MenuEntity = MenuBus.GetItemByCommand("Vendor")
+                Dim frm As New frmVendorList(item.itemID)
+                mShowFromDialog(frm)
+                inw()
+            ElseIf rdbMisc.Checked Then
+                iny()
+            End If
+
+        ElseIf e.KeyCode = Keys.F5 Then
+            If imx = "VIEW" Then Exit Sub
+            If rdbCustomer.Checked Then
+                inv()
+            ElseIf rdbEmployee.Checked Then
+                inx()
+            ElseIf rdbVendor.Checked Then
+                inw()
+            ElseIf rdbMisc.Checked Then
+                iny()
+            ElseIf rdbOther.Checked Then
+            End If
+        End If
+    End Sub
+
+    Private Sub inz(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+            ' No lookup runs while the drop-down list is open, so the name is filled only after a
+            ' code is chosen.
+            If cboCustomerCode.blnShowList Then Exit Sub
+            If imx = "VIEW" Then Exit Sub
+            inr(cboCustomerCode.Text)
+        Catch ex As Exception
+            SMModule.mShowException(ex)
+        End Try
+    End Sub
+
+    Private Sub inr(ByVal CustomerID As String)
+        If rdbCustomer.Checked Then
+            Dim Customer As CustomerEntity
+            Customer = CustomerBus.GetItemByKey(CustomerID)
+            If Customer IsNot Nothing Then
+                txtCustomerName.Text = Customer.Name
+
+                txtCustomerAddress.Text = Customer.Address
+
+            Else
+                ' A code that is not found is cleared; the name and address fields are left as
+                ' they were.
+                cboCustomerCode.Text = [String].Empty
+
+            End If
+        ElseIf rdbEmployee.Checked Then
+            Dim E As EmployeeEntity
+            E = EmployeeBus.GetItemByKey(CustomerID)
+
+            If E IsNot Nothing Then
+                txtCustomerName.Text = E.Name
+
+                txtCustomerAddress.Text = E.Address
+
+            Else
+
+                cboCustomerCode.Text = [String].Empty
+
+            End If
+        ElseIf rdbVendor.Checked Then
+            Dim V As VendorEntity
+            V = VendorBus.GetItemByKey(CustomerID)
+            If V IsNot Nothing Then
+                txtCustomerName.Text = V.Name
+
+                txtCustomerAddress.Text = V.Address
+            Else
+
+                cboCustomerCode.Text = [String].Empty
+
+            End If
+        ElseIf rdbOtherEmployee.Checked Then
+            Dim E As EmployeeEntity
+            E = EmployeeBus.GetItemByKey(CustomerID)
+            If E IsNot Nothing Then
+                txtCustomerName.Text = E.Name
+
+                txtCustomerAddress.Text = E.Address
+            Else
+                cboCustomerCode.Text = [String].Empty
+
+            End If
+        ElseIf rdbMisc.Checked Then
+
+        End If
+    End Sub
+
+    Private Sub inu(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Down And Not Me.cboBankCode.blnShowList Then
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        ElseIf e.KeyCode = Keys.Up And Not Me.cboBankCode.blnShowList Then
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
+        ElseIf e.KeyCode = Keys.F4 Then
+            If imx = "VIEW" Then Exit Sub
+            Dim item As MenuEntity = MenuBus.GetItemByCommand("Bank")
+
+            Dim frm As New frmBankList(item.itemID)
+            mShowFromDialog(frm)
+            inz()
+
+        ElseIf e.KeyCode = Keys.F5 Then
+            If imx = "VIEW" Then Exit Sub
+            inz()
+        End If
+    End Sub
+
+    Private Sub ioa(ByVal sender As Object, ByVal e As System.EventArgs)
+        Try
+
+            If cboBankCode.blnShowList Then Exit Sub
+            If imx = "VIEW" Then Exit Sub
+            Dim bank As BankEntity
+            bank = BankBus.GetItemByKey(cboBankCode.Text)
+            If bank IsNot Nothing Then
+                txtBankName.Text = bank.Name
+            Else
+                ' An unknown bank code clears both the code and the bank name.
+                cboBankCode.Text = [String].Empty
+                txtBankName.Text = [String].Empty
+            End If
+        Catch ex As Exception
+            SMModule.mShowException(ex)
+        End Try
+    End Sub
+
+
+
+
+    Private Sub iob(ByVal sender As Object, ByVal e As System.EventArgs)
+        If imx = "VIEW" Then Exit Sub
+        ' Each payer type clears the payer fields and the serial. The receivable account combo is
+        ' enabled only for customers, the department combo only for miscellaneous income.
+        ' Miscellaneous and other make the code read-only.
+        If rdbCustomer.Checked Then
+            inv()
+
+            cboCustomerCode.ReadOnly = False
+            cboCustomerCode.Text = [String].Empty
+            txtCustomerName.Text = [String].Empty
+            txtCustomerAddress.Text = [String].Empty
+            cboArccount.Enabled = True
+            txtSerial.Text = [String].Empty
+            cboDepartment.Enabled = False
+            cboDepartment.SelectedIndex = -1
+        ElseIf rdbVendor.Checked Then
+            inw()
+            cboCustomerCode.ReadOnly = False
+            cboCustomerCode.Text = [String].Empty
+            txtCustomerName.Text = [String].Empty
+            txtCustomerAddress.Text = [String].Empty
+            cboArccount.Enabled = False
+            cboArccount.SelectedIndex = -1
+            txtSerial.Text = [String].Empty
+            cboDepartment.Enabled = False
+            cboDepartment.SelectedIndex = -1
+        ElseIf rdbMisc.Checked Then
+            cboCustomerCode.ReadOnly = True
+            cboCustomerCode.Text = [String].Empty
+            txtCustomerName.Text = [String].Empty
+            txtCustomerAddress.Text = [String].Empty
+            cboArccount.Enabled = False
+            cboArccount.SelectedIndex = -1
+            txtSerial.Text = [String].Empty
+            cboDepartment.Enabled = True
+
+        ElseIf rdbOther.Checked Then
+            cboCustomerCode.ReadOnly = True
+            cboCustomerCode.Text = [String].Empty
+            txtCustomerName.Text = [String].Empty
+            txtCustomerAddress.Text = [String].Empty
+            cboArccount.Enabled = False
+            cboArccount.SelectedIndex = -1
+            txtSerial.Text = [String].Empty
+            cboDepartment.Enabled = False
+            cboDepartment.SelectedIndex = -1
+
+        ElseIf rdbEmployee.Checked Then
+            inx()
+            cboCustomerCode.ReadOnly = False
+            cboCustomerCode.Text = [String].Empty
+            txtCustomerName.Text = [String].Empty
+            txtCustomerAddress.Text = [String].Empty
+            cboArccount.Enabled = False
+            cboArccount.SelectedIndex = -1
+            txtSerial.Text = [String].Empty
+            cboDepartment.Enabled = False
+            cboDepartment.SelectedIndex = -1
+        ElseIf rdbOtherEmployee.Checked Then
+            inx()
+            cboCustomerCode.ReadOnly = False
+            cboCustomerCode.Text = [String].Empty
+            txtCustomerName.Text = [String].Empty
+            txtCustomerAddress.Text = [String].Empty
+            cboArccount.Enabled = False
+            cboArccount.SelectedIndex = -1
+            txtSerial.Text = [String].Empty
+            cboDepartment.Enabled = False
+            cboDepartment.SelectedIndex = -1
+        End If
+    End Sub
+
+    Private Sub ioa()
+        Dim _moneyForListView As Double = 0
+        For Each _lvItem As ListViewItem In lvwMaster.Items
+            ' Column 5 holds the amount. The sum is shown with no decimals, so 1200.4 and 300.3
+            ' display as 1501 (rounded by mFormatNumber).
+            _moneyForListView += mGetNumberDouble(_lvItem.SubItems(5).Text)
+        Next
+        lblTotalAmountUSD.Text = mFormatNumber(_moneyForListView, 0)
+    End Sub
+    Private Sub ioc(ByVal sender As Object, ByVal e As System.EventArgs)
+        If imx = "VIEW" And lblCustomerCode.Enabled Then ins(sender, e)
+    End Sub
+
+    Private Sub iod(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        If imx = "VIEW" And lblBankCode.Enabled Then inu(sender, e)
+    End Sub
+
+    Private Sub ioe(ByVal sender As Object, ByVal e As System.EventArgs)
+
+        If imx = "VIEW" And cboVendor.Enabled Then inw(sender, e)
+    End Sub
+
+    Private Sub iof(ByVal sender As Object, ByVal e As System.EventArgs)
+        If imx = "VIEW" And cboEmployee.Enabled Then inx(sender, e)
+    End Sub
+
+    Private Sub iog(ByVal sender As Object, ByVal e As System.EventArgs)
+        If imx <> "VIEW" And lblBankCode.Enabled Then inu(sender, e)
+    End Sub
+
+    Private Sub ioh(ByVal sender As Object, ByVal e As System.EventArgs)
+        If imx <> "VIEW" And cboAccountID.Enabled Then inv(sender, e)
+    End Sub
+
+    Private Sub ioi(ByVal sender As Object, ByVal e As System.EventArgs)
+        If imx = "VIEW" And cboAccountID.Enabled Then inv(sender, e)
+    End Sub
+
+    Private Sub ioj(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' The number and the account list are rebuilt only while adding; in other modes a date
+        ' change keeps the existing number.
+        If imx = "ADD" Then
+            ' The closed-period lookup uses only the date part, so the time on the picker has no
+            ' effect.
+            Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(dtpInvoiceDate.Value.Date)
+            If objCloseDate IsNot Nothing Then
+                If objCloseDate.IsClosed Then
+                    mShowMessage([String].Empty, [String].Empty, "NgÃ y ch»n tี: " & objCloseDate.Date.ToString("MM/yyyy") & " ฤ ฦฐแปฃc kแบฟt sแป kแบฟ toรกn. Mแปi bแบกn chแปn ngรy khรกc.", mStrCaptionMessage)
+
+                    ' A date in a closed period is moved forward one day and focus returns to the
+                    ' picker, so the user has to choose again.
+                    dtpInvoiceDate.Value = dtpInvoiceDate.Value.AddDays(1)
+                    dtpInvoiceDate.Focus()
+                End If
+
+            End If
+
+            ' The receipt number is the prefix ina, then inb with a trailing "." only when inb is
+            ' not empty, then the picked date as yyMM, then the next number for the form's month,
+            ' year and store. With ina "PT", inb empty, a two-digit year 24 and month 03, the
+            ' result is "PT2403" followed by the sequence value.
+            txtInvoiceNumber.Text = ina & IIf(inb = String.Empty, String.Empty, inb & ".") & dtpInvoiceDate.Value.ToString("yyMM").Replace(".", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
+            inq(dtpInvoiceDate.Value.Date)
+
+        End If
+    End Sub
+
+    Private Sub iob()
+        Dim arr As ArrayList = StoreBus.ListByUserID(mUserID)
+        Dim item As New StoreEntity
+        ' This "0000" item is not a real store; it is inserted first to stand for all stores.
+        item.ID = "0000"
+        item.Name = "Tแบฅt cแบฃ"
+        item.Name2 = "  All"
+        arr.Insert(0, item)
+        mLoadComboBox(cboStore, arr, "ID", "FullName", "Name2")
+        ' Setting -1 and then 0 raises the selection change even when index 0 was already
+        ' selected.
+        cboStore.SelectedIndex = -1
+        cboStore.SelectedIndex = 0
+
+        If cboStore.Items.Count > 0 Then
+            ' When the user has a current store, it replaces the "All" default.
+            If mStoreID <> String.Empty Then
+                cboStore.SelectedValue = mStoreID
+            End If
+        End If
+    End Sub
+
+    Private Sub iok(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Store changes are ignored until ino is True, so filling the combo does not reload the
+        ' list.
+        If Not ino Then Exit Sub
+        Dim storeID As String
+        ' Index 0 is the "All" entry added in iob; an empty store ID lists every store.
+        If cboStore.SelectedIndex = 0 Then
+            storeID = String.Empty
+        Else
+            storeID = cboStore.SelectedValue & String.Empty
+        End If
+        inq(Me.month, Me.year, storeID)
+    End Sub
+
+    Public Sub SelectListViewItem(ByVal ID As String)
+        Dim BankReceipt As ReceiptBankEntity
+        BankReceipt = ReceiptBankBus.GetItemByKey(ID)
+        If BankReceipt IsNot Nothing Then
+            ' The month picker is moved to the receipt's date before its row is searched for.
+            dtpMonth.Value = BankReceipt.Date
+        End If
+        imy = ID
+        For Each item As ListViewItem In lvwMaster.Items
+            ' Every row whose first column equals the ID is selected, not only the first one.
+            If item.SubItems(0).Text = ID Then
+                lvwMaster.Focus()
+                item.Selected = True
+            End If
+        Next
+
+    End Sub
+
+    Private Sub inq(ByVal e As Date)
+        Try
+            ' inp stays False while the account combo is reloaded, so iol ignores the selection
+            ' changes that the reload raises.
+            inp = False
+            Dim dttbl As DataTable = ExportBus.ListForReceipt(1, e, mUserID)
+
+            Dim arrAccuontID As New ArrayList
+            For Each r As DataRow In dttbl.Rows
+                Dim str1 As String = r("AccountID") & String.Empty
+                ' The display text joins Contra, InvoiceNumber, the invoice date as dd/MM/yyyy and
+                ' CustomerID, with ink between the parts.
+                Dim str2 As String = r("Contra") & " - " & r("InvoiceNumber") & ink & "NgÃ y ch»n tี: " & CDate(r("InvoiceDate")).ToString("dd/MM/yyyy") & ink & r("CustomerID")
+
+                Dim o As New ObjectForComboBox(str1, str2, str2)
+                arrAccuontID.Add(o)
+            Next
+            ' The blank first entry lets the user choose no linked account, which unlocks the
+            ' customer fields in iol.
+            Dim o1 As New ObjectForComboBox(String.Empty, String.Empty, String.Empty)
+            arrAccuontID.Insert(0, o1)
+            mLoadComboBox(cboArccount, arrAccuontID, "TextDisplay", "ID", "Value")
+            cboArccount.SelectedIndex = -1
+            inp = True
+        Catch ex As Exception
+            mShowException(ex)
+        End Try
+    End Sub
+
+    Private Sub inv(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+        If e.KeyCode = Keys.Enter Then
+            e.SuppressKeyPress = True
+            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+        End If
+
+    End Sub
+
+    Private Sub iol(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Nothing happens before the account list has finished loading, or in VIEW mode.
+        If Not inp Or imx = "VIEW" Then Exit Sub
+        ' Appending String.Empty turns a Nothing SelectedValue into "", so the empty check below
+        ' also covers no selection.
+        Dim AccountID As String = cboArccount.SelectedValue & String.Empty
+
+        ' With no account, the customer code and name become editable again, except for
+        ' miscellaneous income. With an account, they are filled from it and locked.
+        If AccountID = String.Empty Then
+            If Not rdbMisc.Checked Then
+                cboCustomerCode.ReadOnly = False
+                cboCustomerCode.BackColor = inm
+                txtCustomerName.ReadOnly = False
+                txtCustomerName.BackColor = inm
+            End If
+        Else
+            ins(AccountID)
+            cboCustomerCode.ReadOnly = True
+            cboCustomerCode.BackColor = inl
+            txtCustomerName.ReadOnly = True
+            txtCustomerName.BackColor = inl
+        End If
+
+
+    End Sub
+
+End Class

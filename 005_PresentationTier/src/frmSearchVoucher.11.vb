@@ -1,0 +1,230 @@
+Imports BussinessTier
+Imports EntityTier
+Imports DataAccessTier
+Imports SMmodule
+
+
+Partial Public Class frmSearchVoucher
+    Inherits Form
+
+#Region "Field"
+    Private _currentVoucher As String
+    Private _typeOfPrint As Integer
+    Private _formIsLoaded As Boolean
+    Private _beginLoadForm As Boolean
+#End Region
+
+
+#Region "Method"
+    Private Sub ExportOrPrint(ByVal sender As Object, ByVal e As EventArgs)
+        If _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Export_General Then
+            ' Only print types 1 and 3 open a form; any other value opens none, but the list is
+            ' still refreshed below.
+            If _typeOfPrint = 1 Then
+
+                Dim frm = New frmExport(SMmodule.SMmodule.mItemID)
+                ' Month and year are set before btnAdd_Click so the new voucher starts in the
+                ' period being viewed.
+                frm.Month = CInt(cboMonth.SelectedValue)
+                frm.Year = CInt(cboYear.SelectedValue)
+                frm.btnAdd_Click(sender, e)
+                mShowFromDialog(frm)
+
+            ElseIf _typeOfPrint = 3 Then
+
+                Dim frm = New frmExport2(SMmodule.SMmodule.mItemID)
+                frm.Month = CInt(cboMonth.SelectedValue)
+                frm.Year = CInt(cboYear.SelectedValue)
+                frm.btnAdd_Click(sender, e)
+                mShowFromDialog(frm)
+            End If
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Import_General Then
+            Dim frm = New frmImport(SMmodule.SMmodule.mItemID)
+            frm.Month = CInt(cboMonth.SelectedValue)
+            frm.Year = CInt(cboYear.SelectedValue)
+
+            frm.btnAdd_Click(sender, e)
+
+            mShowFromDialog(frm)
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Order Then
+            Dim frm As New frmOrder(SMmodule.SMmodule.mItemID)
+            frm.Month = CInt(cboMonth.SelectedValue)
+            frm.Year = CInt(cboYear.SelectedValue)
+
+            frm.btnAdd_Click(sender, e)
+
+            mShowFromDialog(frm)
+        End If
+        ' Runs after the dialog closes, whichever branch ran, so new vouchers appear in the list.
+        mUpdate_Form(sender, e)
+    End Sub
+
+    Private Sub mPrint()
+        Dim _Row As DataGridViewRow
+        Dim _code As String
+        _Row = Me.dgvVoucher.CurrentRow
+        ' Column 0 holds the voucher code and column 2 its date. Appending String.Empty turns a
+        ' null cell into an empty code.
+        _code = CStr(_Row.Cells(0).Value & String.Empty)
+
+        If _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Export_General Then
+            Dim _storeID, _type As String
+            _type = VoucherTypeEntity.Voucher_Export_General
+            _storeID = VoucherTypeEntity.Voucher_Export_General
+            Dim _frm As New frmPrintGeneral(_storeID, _code, _type, CDate(_Row.Cells(2).Value))
+            _frm.MdiParent = Me.ParentForm
+            mShowForm(_frm)
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Import_General Then
+            Dim _storeID, _type As String
+            _type = VoucherTypeEntity.Voucher_Import_General
+            _storeID = VoucherTypeEntity.Voucher_Import_General
+            Dim _frm As New frmPrintGeneral(_storeID, _code, _type, CDate(_Row.Cells(2).Value))
+            _frm.MdiParent = Me.ParentForm
+            mShowForm(_frm)
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Order Then
+
+            Dim _storeID, _type As String
+            _type = VoucherTypeEntity.Voucher_Order
+            _storeID = VoucherTypeEntity.Voucher_Order
+            Dim _frm As New frmPrintGeneral(_storeID, _code, _type, CDate(_Row.Cells(2).Value))
+            _frm.MdiParent = Me.ParentForm
+            mShowForm(_frm)
+        End If
+    End Sub
+    Private Sub LoadComboBoxStore()
+        Dim _list = StoreBus.ListByUserID(SMmodule.SMmodule.mUserID)
+
+        Dim _obj As New StoreEntity
+        _obj.ID = String.Empty
+
+        _obj.Name = "<Tất cả các kho>"
+        _obj.Name2 = "<>"
+
+        ' Index 0 is an "all stores" entry whose empty ID stands for no store filter.
+        _list.Insert(0, _obj)
+
+        Dim cbo = cboStore
+        mLoadComboBox(cbo, _list, StoreEntity.pro_Name2, StoreEntity.pro_ID, StoreEntity.pro_Name)
+        cboStore = cbo
+        ' Going through -1 makes the change to index 0 raise SelectedIndexChanged even when 0 was
+        ' already selected.
+        cboStore.SelectedIndex = -1
+        cboStore.SelectedIndex = 0
+        If cboStore.Items.Count > 0 Then
+            ' With no preset store, the "all stores" entry stays selected.
+            If SMmodule.SMmodule.mStoreID = String.Empty Then
+            Else
+                cboStore.SelectedValue = SMmodule.SMmodule.mStoreID
+            End If
+        End If
+    End Sub
+    Private Sub cboMonthYear_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        ' Month and year changes before the form has loaded do not query anything.
+        If _formIsLoaded = False Then
+            Return
+        End If
+
+        ' Only the left side is lowercased, so each constant matches only if it is itself
+        ' lowercase. An unknown type loads nothing.
+        If _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Export_General Then
+            mLoadExportGeneral()
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Import_General Then
+            mLoadImportGeneral()
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Change_Out Then
+            mLoadChangeOut()
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Change_In Then
+            mLoadChangeIn()
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Move Then
+            mLoadMove()
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Order Then
+            mLoadOrder()
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Revoke Then
+            mLoadRevoke()
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Bug Then
+            mLoadBug()
+        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Inventory Then
+            mLoadInventory()
+        End If
+    End Sub
+    Private Sub _currentVoucher_Changed()
+        ' The store-import button and the status filter apply only to orders.
+        Select Case _currentVoucher.ToLower
+            Case VoucherTypeEntity.Voucher_Order
+                btnImportStore.Visible = True
+                cboStatus.Visible = True
+            Case Else
+                btnImportStore.Visible = False
+                cboStatus.Visible = False
+        End Select
+    End Sub
+    Private Sub cboStatus_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+        ' Ignores changes made while loadStatus is filling the combo.
+        If _beginLoadForm Then
+            mUpdate_Form(sender, e)
+        End If
+
+    End Sub
+
+    Private Sub loadStatus()
+        Dim list As New ArrayList
+
+        ' Cleared while the combo is bound, so the SelectedIndexChanged events that binding raises
+        ' do not reload the form. It is set again only once the list is in place.
+        _beginLoadForm = False
+
+        Dim obj As New ObjectForComboBox(ObjectForComboBox.ALL, "Tất cả", "0")
+        list.Add(obj)
+
+        obj = New ObjectForComboBox(ObjectForComboBox.ENTER, "Nhập", "Nhập")
+        list.Add(obj)
+
+        obj = New ObjectForComboBox(ObjectForComboBox.Export, "Xuất", "Xuất")
+        list.Add(obj)
+
+        obj = New ObjectForComboBox(ObjectForComboBox.Status_NO_Export, "Chưa", "Chưa")
+        list.Add(obj)
+
+        Dim cbo = cboStatus
+        mLoadComboBox(cbo, list, ObjectForComboBox.pro_Value, ObjectForComboBox.pro_Text, ObjectForComboBox.pro_Value)
+        cboStatus = cbo
+
+        _beginLoadForm = True
+    End Sub
+
+    Private Function filterByStatus(ByVal dt As DataTable) As DataTable
+        Dim dr As DataRow
+        Dim drs As DataRow()
+        Dim dt1 As DataTable = dt.Clone
+
+        ' A missing selection or "all" returns the input table itself, not a copy. Clone copies
+        ' only the schema, so any other unmatched status value returns an empty table.
+        If CBool(cboStatus.SelectedValue = ObjectForComboBox.ALL Or cboStatus.SelectedIndex < 0) Then
+            dt1 = dt
+        ElseIf cboStatus.SelectedValue = ObjectForComboBox.ENTER Then
+            'filter
+            drs = dt.Select(OrderEntity.pro_TypeEnter & " = " & 0 & " and " & OrderEntity.pro_Status & " = " & 0)
+            For Each dr In drs
+                dt1.ImportRow(dr)
+            Next
+
+        ElseIf cboStatus.SelectedValue = ObjectForComboBox.Export Then
+            'filter
+            drs = dt.Select(OrderEntity.pro_TypeEnter & " = " & 1 & " and " & OrderEntity.pro_Status & " = " & 0)
+            For Each dr In drs
+                dt1.ImportRow(dr)
+            Next
+
+        ElseIf cboStatus.SelectedValue = ObjectForComboBox.Status_NO_Export Then
+            'filter
+            drs = dt.Select(OrderEntity.pro_Status & " = " & 1)
+            For Each dr In drs
+                dt1.ImportRow(dr)
+            Next
+        End If
+
+        Return dt1
+    End Function
+#End Region
+
+
+End Class

@@ -1,0 +1,53 @@
+Partial Class frmSearchVoucher
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents dgList As UserCtr.DataGridView
+    Friend WithEvents cboLoaiChungTu As System.Windows.Forms.ComboBox
+    Friend WithEvents txtSearchText As System.Windows.Forms.TextBox
+    Friend WithEvents btnQuickSearch As System.Windows.Forms.Button
+    Friend WithEvents btnSahre As System.Windows.Forms.Button
+    Friend WithEvents btnDetail As System.Windows.Forms.Button
+    Friend WithEvents txtToDay As UserCtr.NumBerTextBox
+    Friend WithEvents txtFromDay As UserCtr.DateTextBox
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuExpxcel As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuViewDetail As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRefresh As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSelectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUnselectAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSummary As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPost As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReconcile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOmit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuView As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuReGen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cbLockDate As System.Windows.Forms.CheckBox
+    Friend WithEvents cboReport As System.Windows.Forms.ComboBox
+    Friend WithEvents cboYear As System.Windows.Forms.ComboBox
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents btnHide As System.Windows.Forms.Button
+    Friend WithEvents cboType As System.Windows.Forms.ComboBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents cboRestorePeriod As System.Windows.Forms.ComboBox
+    Friend WithEvents strMaHD As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents strNgay As System.Windows.Forms.DataGridViewLinkColumn
+    Friend WithEvents strNguoiNopTien As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents strDienGiai As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents strSoTien As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents strNoiDung As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents strTinhTrang As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents strUserName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents strGhiChu As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents colCheckAll As System.Windows.Forms.DataGridViewCheckBoxColumn
+End Class

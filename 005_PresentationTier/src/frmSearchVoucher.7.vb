@@ -1,0 +1,257 @@
+Imports BussinessTier
+Imports EntityTier
+Partial Public Class frmSearchVoucher
+    Inherits Form
+
+#Region " Member Variables "
+    ''' <summary>
+    ''' Table bound to the grid. The filtered branches clear it and import rows into it, so it must
+    ''' already exist with the columns of the search results before a voucher-type or voucher-number
+    ''' filter runs.
+    ''' </summary>
+    Dim m_DT_Master As DataTable
+    ''' <summary>
+    ''' Unfiltered search result. Rows are picked from it and copied into m_DT_Master.
+    ''' </summary>
+    Dim m_DT_AllData As DataTable
+    ''' <summary>
+    ''' Matched against the selected value of cboSortBy to choose which field the search uses.
+    ''' </summary>
+    Dim m_Voucher As String
+    Dim m_Date As String
+    Dim m_ObjectName As String
+    Dim m_TotalAmount As String
+    Dim m_DetailAmount As String
+    Dim m_Description As String
+    Dim m_DetailDescription As String
+    ''' <summary>
+    ''' Date range bounds passed unchanged to every StockTransferBus search.
+    ''' </summary>
+    Dim mDateFrom, mDateTo As Integer
+#End Region
+
+#Region " Searching "
+
+#Region " Local Methods "
+    ''' <summary>
+    ''' Reloads the grid for the current user and date range. It applies the search text to the
+    ''' field chosen in cboSortBy, and to the voucher type in cboSortType unless its first entry is
+    ''' selected.
+    ''' </summary>
+    Private Sub LocalSearching()
+        Try
+            Dim dr As DataRow
+            Dim drs As DataRow()
+            Dim sortString As String
+            Dim SortType As String = String.Empty
+
+            ' The first entry means no voucher-type filter.
+            If Me.cboSortType.SelectedIndex = 0 Then
+                SortType = String.Empty
+            Else
+                ' Concatenating with String.Empty turns a Nothing SelectedValue into an empty
+                ' string, which then also means no type filter.
+                SortType = Me.cboSortType.SelectedValue & String.Empty
+            End If
+
+            sortString = Me.cboSortBy.SelectedValue & String.Empty
+
+            ' Select Case True runs only the first true case. An empty visible input box therefore
+            ' loads all vouchers in the range before any field-specific search is tried.
+            Select Case True
+                Case Me.txtSearch.Visible = True And Me.txtSearch.Text.Trim = String.Empty
+                    If SortType = String.Empty Then
+                        m_DT_Master = StockTransferBus.SearchAll(mDateFrom, mDateTo, SMmodule.mUserID)
+                        ' Turning auto-generation off before binding keeps only the grid's
+                        ' designer columns. Otherwise every result column would be added.
+                        Me.dgvList.AutoGenerateColumns = False
+                        Me.dgvList.DataSource = m_DT_Master
+                    Else
+                        m_DT_AllData = StockTransferBus.SearchAll(mDateFrom, mDateTo, SMmodule.mUserID)
+                        drs = m_DT_AllData.Select("SortType='" & SortType & "'")
+                        ' The grid stays bound to this same table, so clearing it and importing
+                        ' rows refreshes the grid in place. ImportRow copies only values whose
+                        ' columns exist in m_DT_Master.
+                        m_DT_Master.Clear()
+                        For Each dr In drs
+                            m_DT_Master.ImportRow(dr)
+                        Next
+                        Me.dgvList.AutoGenerateColumns = False
+                        Me.dgvList.DataSource = m_DT_Master
+                    End If
+                Case Me.txtNumber.Visible = True And Me.txtNumber.Text.Trim = String.Empty
+                    If SortType = String.Empty Then
+                        m_DT_Master = StockTransferBus.SearchAll(mDateFrom, mDateTo, SMmodule.mUserID)
+                        Me.dgvList.AutoGenerateColumns = False
+                        Me.dgvList.DataSource = m_DT_Master
+                    Else
+                        m_DT_AllData = StockTransferBus.SearchAll(mDateFrom, mDateTo, SMmodule.mUserID)
+                        drs = m_DT_AllData.Select("SortType='" & SortType & "'")
+                        m_DT_Master.Clear()
+                        For Each dr In drs
+                            m_DT_Master.ImportRow(dr)
+                        Next
+                        Me.dgvList.AutoGenerateColumns = False
+                        Me.dgvList.DataSource = m_DT_Master
+                    End If
+                Case Me.cboSearch.Visible = True And Me.cboSearch.Text.Trim = String.Empty
+                    If SortType = String.Empty Then
+                        m_DT_Master = StockTransferBus.SearchAll(mDateFrom, mDateTo, SMmodule.mUserID)
+                        Me.dgvList.AutoGenerateColumns = False
+                        Me.dgvList.DataSource = m_DT_Master
+                    Else
+                        m_DT_AllData = StockTransferBus.SearchAll(mDateFrom, mDateTo, SMmodule.mUserID)
+                        drs = m_DT_AllData.Select("SortType='" & SortType & "'")
+                        m_DT_Master.Clear()
+                        For Each dr In drs
+                            m_DT_Master.ImportRow(dr)
+                        Next
+                        Me.dgvList.AutoGenerateColumns = False
+                        Me.dgvList.DataSource = m_DT_Master
+                    End If
+                Case Else
+                    ' Each field reads a different input: the voucher number, object name and
+                    ' descriptions use txtSearch, the date uses cboSearch, and the amounts use
+                    ' txtNumber.
+                    Select Case sortString
+                        Case m_Voucher
+                            If SortType = String.Empty Then
+                                ' The voucher number is filtered locally rather than by a
+                                ' dedicated bus search.
+                                m_DT_AllData = StockTransferBus.SearchAll(mDateFrom, mDateTo, SMmodule.mUserID)
+                                m_DT_Master.Clear()
+                                ' Doubling single quotes keeps the text inside the filter's string
+                                ' literal. For example, A'B becomes 'A''B', and the filter becomes
+                                ' VoucherNo like '%A''B%'.
+                                drs = m_DT_AllData.Select("VoucherNo like " & "'%" & Me.txtSearch.Text.Trim.Replace("'", "''") & "%'")
+                                For Each dr In drs
+                                    m_DT_Master.ImportRow(dr)
+                                Next
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            Else
+                                m_DT_AllData = StockTransferBus.SearchAll(mDateFrom, mDateTo, SMmodule.mUserID)
+                                m_DT_Master.Clear()
+                                drs = m_DT_AllData.Select("VoucherNo like " & "'%" & Me.txtSearch.Text.Trim.Replace("'", "''") _
+                                                          & "%' and SortType='" & SortType & "'")
+                                For Each dr In drs
+                                    m_DT_Master.ImportRow(dr)
+                                Next
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            End If
+                        Case m_Date
+                            ' Text that is not a date leaves the grid and m_DT_Master as they
+                            ' were.
+                            If IsDate(Me.cboSearch.Text) Then
+                                If SortType = String.Empty Then
+                                    ' Assigning the bus result replaces m_DT_Master, and its
+                                    ' schema becomes the one later filtered searches import into.
+                                    m_DT_Master = StockTransferBus. _
+                                                    SearchByDate(mDateFrom, mDateTo, CDate(SMmodule.mGetDateSQL(Me.cboSearch.Text)), SMmodule.mUserID)
+                                    Me.dgvList.AutoGenerateColumns = False
+                                    Me.dgvList.DataSource = m_DT_Master
+                                Else
+                                    m_DT_AllData = StockTransferBus. _
+                                                    SearchByDate(mDateFrom, mDateTo, CDate(SMmodule.mGetDateSQL(Me.cboSearch.Text)), SMmodule.mUserID)
+                                    ' The voucher type is applied after the bus search, on the
+                                    ' rows it returned.
+                                    drs = m_DT_AllData.Select("SortType='" & SortType & "'")
+                                    m_DT_Master.Clear()
+                                    For Each dr In drs
+                                        m_DT_Master.ImportRow(dr)
+                                    Next
+                                    Me.dgvList.AutoGenerateColumns = False
+                                    Me.dgvList.DataSource = m_DT_Master
+                                End If
+                            End If
+                        Case m_ObjectName
+                            If SortType = String.Empty Then
+                                m_DT_Master = StockTransferBus.SearchByObjectName(mDateFrom, mDateTo, Me.txtSearch.Text.Trim, SMmodule.mUserID)
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            Else
+                                m_DT_AllData = StockTransferBus.SearchByObjectName(mDateFrom, mDateTo, Me.txtSearch.Text.Trim, SMmodule.mUserID)
+                                drs = m_DT_AllData.Select("SortType='" & SortType & "'")
+                                m_DT_Master.Clear()
+                                For Each dr In drs
+                                    m_DT_Master.ImportRow(dr)
+                                Next
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            End If
+                        Case m_TotalAmount
+                            If SortType = String.Empty Then
+                                ' The amount is converted by SMmodule.mGetNumBerSQL before the
+                                ' search.
+                                m_DT_Master = StockTransferBus.SearchByTotalAmount(mDateFrom, mDateTo, SMmodule.mGetNumBerSQL(Me.txtNumber.Text.Trim), SMmodule.mUserID)
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            Else
+                                m_DT_AllData = StockTransferBus.SearchByTotalAmount(mDateFrom, mDateTo, SMmodule.mGetNumBerSQL(Me.txtNumber.Text.Trim), SMmodule.mUserID)
+                                drs = m_DT_AllData.Select("SortType='" & SortType & "'")
+                                m_DT_Master.Clear()
+                                For Each dr In drs
+                                    m_DT_Master.ImportRow(dr)
+                                Next
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            End If
+                        Case m_DetailAmount
+                            If SortType = String.Empty Then
+                                m_DT_Master = StockTransferBus.SearchByDetailAmount(mDateFrom, mDateTo, SMmodule.mGetNumBerSQL(Me.txtNumber.Text.Trim), SMmodule.mUserID)
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            Else
+                                m_DT_AllData = StockTransferBus.SearchByDetailAmount(mDateFrom, mDateTo, SMmodule.mGetNumBerSQL(Me.txtNumber.Text.Trim), SMmodule.mUserID)
+                                drs = m_DT_AllData.Select("SortType='" & SortType & "'")
+                                m_DT_Master.Clear()
+                                For Each dr In drs
+                                    m_DT_Master.ImportRow(dr)
+                                Next
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            End If
+                        Case m_Description
+                            If SortType = String.Empty Then
+                                m_DT_Master = StockTransferBus.SearchByDescription(mDateFrom, mDateTo, Me.txtSearch.Text.Trim, SMmodule.mUserID)
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            Else
+                                m_DT_AllData = StockTransferBus.SearchByDescription(mDateFrom, mDateTo, Me.txtSearch.Text.Trim, SMmodule.mUserID)
+                                drs = m_DT_AllData.Select("SortType='" & SortType & "'")
+                                m_DT_Master.Clear()
+                                For Each dr In drs
+                                    m_DT_Master.ImportRow(dr)
+                                Next
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            End If
+                        Case m_DetailDescription
+                            If SortType = String.Empty Then
+                                m_DT_Master = StockTransferBus.SearchByDetailDescription(mDateFrom, mDateTo, Me.txtSearch.Text.Trim, SMmodule.mUserID)
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            Else
+                                m_DT_AllData = StockTransferBus.SearchByDetailDescription(mDateFrom, mDateTo, Me.txtSearch.Text.Trim, SMmodule.mUserID)
+                                drs = m_DT_AllData.Select("SortType='" & SortType & "'")
+                                m_DT_Master.Clear()
+                                For Each dr In drs
+                                    m_DT_Master.ImportRow(dr)
+                                Next
+                                Me.dgvList.AutoGenerateColumns = False
+                                Me.dgvList.DataSource = m_DT_Master
+                            End If
+                    End Select
+            End Select
+        Catch ex As Exception
+            ' Any failure, including a missing m_DT_Master or a bad filter expression, is reported
+            ' here. The grid keeps whatever state it reached before the failure.
+            SMmodule.mShowException(ex)
+        End Try
+    End Sub
+#End Region
+
+#End Region
+
+End Class

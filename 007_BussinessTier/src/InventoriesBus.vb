@@ -1,0 +1,151 @@
+Imports System.Data
+Imports System.Data.SqlClient
+Imports EntityTier
+
+Public Class InventoriesBus
+
+    ''' <summary>
+    ''' Shared parameter entity rebuilt by each keyed call, so every caller and thread works on the
+    ''' same instance.
+    ''' </summary>
+    Private Shared eu As InventoriesEntity
+    ''' <summary>
+    ''' Holds the name of the last procedure called by any method of this class.
+    ''' </summary>
+    Private Shared et As String = String.Empty
+
+    ''' <summary>
+    ''' Expects a DataSet that is not Nothing to have at least one table. Rows keep the order the
+    ''' procedure returns.
+    ''' </summary>
+    Public Shared Function GetListArr() As ArrayList
+        Dim ds As DataSet, dr As DataRow, rtn As New ArrayList, obj As InventoriesEntity
+        et = "sp_Inventories_GetAction"
+        ds = DataAccessTier.InventoriesDataAccess.GetAction(et, Nothing)
+        If (Not ds Is Nothing) Then
+            For Each dr In ds.Tables(0).Rows
+                obj = New InventoriesEntity(dr)
+                rtn.Add(obj)
+            Next
+        End If
+        Return rtn
+    End Function
+
+    ''' <summary>
+    ''' Keys are the upper-cased StoreID and ProductID followed by Year, so "a", "b", 7 gives "AB7".
+    ''' Hashtable.Add throws on a repeated key.
+    ''' </summary>
+    Public Shared Function GetListHash() As Hashtable
+        Dim ds As DataSet, dr As DataRow, rtn As New Hashtable, obj As InventoriesEntity
+        et = "sp_Inventories_GetAction"
+        ds = DataAccessTier.InventoriesDataAccess.GetAction("sp_Inventories_GetAction", Nothing)
+        If (Not ds Is Nothing) Then
+            For Each dr In ds.Tables(0).Rows
+                obj = New InventoriesEntity(dr)
+                rtn.Add(obj.StoreID.ToUpper() & obj.ProductID.ToUpper() & obj.Year, obj)
+            Next
+        End If
+        Return rtn
+    End Function
+
+    ''' <summary>
+    ''' Returns the DataSet's own first table renamed "Inventories", or an empty table with no
+    ''' columns when nothing comes back.
+    ''' </summary>
+    Public Shared Function GetListTable() As DataTable
+        Dim rtn As New DataTable, ds As DataSet
+        et = "sp_Inventories_GetAction"
+        ds = DataAccessTier.InventoriesDataAccess.GetAction(et, Nothing)
+        If (Not ds Is Nothing AndAlso ds.Tables.Count > 0) Then
+            rtn = ds.Tables(0)
+            rtn.TableName = "Inventories"
+            Return rtn
+        Else
+            Return rtn
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Returns the first matching row only, or Nothing when the result set is empty.
+    ''' </summary>
+    Public Shared Function GetItemByKey(ByVal StoreID As String, ByVal ProductID As String, ByVal year As Integer, ByVal code As String) As InventoriesEntity
+        eu = New InventoriesEntity
+        eu.StoreID = StoreID
+        eu.ProductID = ProductID
+        eu.Year = year
+        eu.Code = code
+        Dim ds As DataSet = DataAccessTier.InventoriesDataAccess.GetAction("sp_Inventories_GetByKey", eu)
+        If (Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0) Then
+            Return New InventoriesEntity(ds.Tables(0).Rows(0))
+        End If
+        Return Nothing
+    End Function
+
+
+    ''' <summary>
+    ''' Like Update, Delete and Save, always returns 1, whatever the procedure did.
+    ''' </summary>
+    Public Shared Function AddNew(ByVal obj As InventoriesEntity) As Integer
+        et = "sp_Inventories_AddNew"
+        DataAccessTier.InventoriesDataAccess.GetAction(et, obj)
+        Return 1
+    End Function
+
+    Public Shared Function Update(ByVal obj As InventoriesEntity) As Integer
+        et = "sp_Inventories_Update"
+        DataAccessTier.InventoriesDataAccess.GetAction(et, obj)
+        Return 1
+    End Function
+
+    Public Shared Function Delete(ByVal obj As InventoriesEntity) As Integer
+        et = "sp_Inventories_Delete"
+        DataAccessTier.InventoriesDataAccess.GetAction(et, obj)
+        Return 1
+    End Function
+
+    Public Shared Function Save(ByVal obj As InventoriesEntity) As Integer
+        et = "sp_Inventories_Save"
+        DataAccessTier.InventoriesDataAccess.GetAction(et, obj)
+        Return 1
+    End Function
+
+    ''' <summary>
+    ''' Returns an empty table when no result set comes back, so callers need no null check.
+    ''' </summary>
+    Public Shared Function ListByStoreID(ByVal storeID As String, ByVal year As Integer) As DataTable
+        et = "stp_inventories_listByStoreID"
+        eu = New InventoriesEntity
+        eu.StoreID = storeID
+        eu.Year = year
+        Dim ds As DataSet = DataAccessTier.InventoriesDataAccess.GetAction("stp_inventories_listByStoreID", eu)
+        If (Not ds Is Nothing) AndAlso ds.Tables.Count > 0 Then
+            Return ds.Tables(0)
+        End If
+        Return New DataTable
+    End Function
+
+    Public Shared Function ListForExportExcel(ByVal storeID As String, ByVal year As Integer) As DataTable
+        et = "sp_Inventories_ForExportExcel"
+        eu = New InventoriesEntity
+        eu.StoreID = storeID
+        eu.Year = year
+        Dim ds As DataSet = DataAccessTier.InventoriesDataAccess.GetAction("sp_Inventories_ForExportExcel", eu)
+        If (Not ds Is Nothing) AndAlso ds.Tables.Count > 0 Then
+            Return ds.Tables(0)
+        End If
+        Return New DataTable
+    End Function
+
+
+    Public Shared Function DeleteInventoriesTemp() As Integer
+        et = "del_inventoriesTemp"
+        DataAccessTier.InventoriesDataAccess.GetAction(et, Nothing)
+        Return 1
+    End Function
+
+    Public Shared Function TempToInventories() As Integer
+        et = "stp_inventories_tempToInventories"
+        DataAccessTier.InventoriesDataAccess.GetAction(et, Nothing)
+        Return 1
+    End Function
+End Class

@@ -1,0 +1,168 @@
+Imports System
+Imports System.Collections
+Imports System.Data
+Imports EntityTier
+Imports DataAccessTier
+
+''' <summary>
+''' Uses the same action-based pattern as QuotationBus, over QuotationDetail2DataAccess.
+''' </summary>
+Public Class QuotationDetail2Bus
+
+#Region " Members "
+
+    ''' <summary>
+    ''' This is shared across all callers. Each method that uses it builds a new one.
+    ''' </summary>
+    Private Shared _ge As QuotationDetail2Entity
+    Private Shared _strAction As String = String.Empty
+
+#End Region
+
+
+    ''' <summary>
+    ''' Returns an empty list when the data layer returns Nothing. A DataSet with no tables throws
+    ''' at Tables(0).
+    ''' </summary>
+    Public Shared Function GetListArr() As ArrayList
+        Dim arr As New ArrayList
+        Dim row As DataRow
+        Dim I As QuotationDetail2Entity
+        _strAction = "EntityList"
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction(_strAction, Nothing)
+        If Not ds Is Nothing Then
+            For Each row In ds.Tables(0).Rows
+                I = New QuotationDetail2Entity(row)
+                arr.Add(I)
+            Next
+        End If
+        Return arr
+    End Function
+
+    ''' <summary>
+    ''' Never returns Nothing. The rename applies to the table instance inside the DataSet it came
+    ''' from.
+    ''' </summary>
+    Public Shared Function GetListTable() As DataTable
+        Dim tbl As New DataTable
+        Dim ds As DataSet
+        _strAction = "EntityList"
+        ds = QuotationDetail2DataAccess.GetAction(_strAction, Nothing)
+        If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
+            tbl = ds.Tables(0)
+            tbl.TableName = "QuotationDetail2"
+            Return tbl
+        Else
+            Return tbl
+        End If
+    End Function
+
+    ''' <summary>
+    ''' The table is keyed by ID. Hashtable.Add throws on a duplicate or Nothing ID.
+    ''' </summary>
+    Public Shared Function GetListHash() As Hashtable
+        Dim hs As New Hashtable
+        Dim row As DataRow
+        Dim I As QuotationDetail2Entity
+        _strAction = "EntityList"
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction("EntityList", Nothing)
+
+        If Not ds Is Nothing Then
+            For Each row In ds.Tables(0).Rows
+                I = New QuotationDetail2Entity(row)
+                hs.Add(I.ID, I)
+            Next
+        End If
+        Return hs
+    End Function
+
+    ''' <summary>
+    ''' Unlike GetListTable, this returns Nothing when there is no result table, so callers must
+    ''' check before use.
+    ''' </summary>
+    Public Shared Function ListByQuotationDetailID(ByVal QuotationDetailID As String) As DataTable
+        Dim arr As New ArrayList
+        _strAction = "ListByQuotationDetailID"
+        _ge = New QuotationDetail2Entity
+        _ge.QuotationDetailID = QuotationDetailID
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction(_strAction, _ge)
+        If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
+            Return ds.Tables(0)
+        End If
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Only the first returned row is used. Returns Nothing when no row comes back.
+    ''' </summary>
+    Public Shared Function GetItemByKey(ByVal ID As String) As QuotationDetail2Entity
+        _ge = New QuotationDetail2Entity
+        _ge.ID = ID
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction("ItemByKey", _ge)
+        If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
+            Return New QuotationDetail2Entity(ds.Tables(0).Rows(0))
+        End If
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' Always returns 1, as do Update, Save and Delete.
+    ''' </summary>
+    Public Shared Function AddNew(ByVal obj As QuotationDetail2Entity) As Integer
+        _strAction = "AddNew"
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction(_strAction, obj)
+        Return 1
+    End Function
+
+    Public Shared Function Update(ByVal obj As QuotationDetail2Entity) As Integer
+        _strAction = "Update"
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction(_strAction, obj)
+        Return 1
+    End Function
+
+    Public Shared Function Save(ByVal obj As QuotationDetail2Entity) As Integer
+        _strAction = "Save"
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction(_strAction, obj)
+        Return 1
+    End Function
+
+    Public Shared Function Delete(ByVal obj As QuotationDetail2Entity) As Integer
+        _strAction = "Delete"
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction(_strAction, obj)
+        Return 1
+    End Function
+
+    ''' <summary>
+    ''' Loads the whole list on every call, so a duplicate ID in the table makes this throw.
+    ''' </summary>
+    Public Shared Function isExist(ByVal ID As String) As Boolean
+        If GetListHash.ContainsKey(ID) Then
+            Return True
+        End If
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Follows the same empty-table and renaming rules as GetListTable.
+    ''' </summary>
+    Public Shared Function ListInTimePeriod(ByVal fromDate As Date, ByVal toDate As Date) As DataTable
+        Dim tbl As New DataTable
+        Dim ds As DataSet
+        _strAction = "ListInTimePeriod"
+
+        Dim arrPr As ArrayList
+        arrPr = New ArrayList
+        arrPr.Add(New SqlParamValueEntity("@FromDate", fromDate))
+        arrPr.Add(New SqlParamValueEntity("@ToDate", toDate))
+
+        ds = QuotationDetail2DataAccess.GetActionByAr(_strAction, arrPr)
+        If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
+            tbl = ds.Tables(0)
+            tbl.TableName = "QuotationDetail2"
+            Return tbl
+        Else
+            Return tbl
+        End If
+    End Function
+
+End Class
