@@ -1,0 +1,8 @@
+#!/bin/bash
+# Builds the solution and runs the test project under Mono and Xvfb.
+set -e
+cd "$(dirname "$0")/.."
+dotnet build SOLRIFEN.sln -nologo -v q
+export MONO_IOMAP=all
+xvfb-run -a mono ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe \
+  tests/bin/Debug/SOLRIFEN.Tests.dll --noresult --workers=1 "$@"
