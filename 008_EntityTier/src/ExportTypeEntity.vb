@@ -24,22 +24,21 @@ Public Class ExportTypeEntity
     End Sub
 
     ''' <summary>
-    ''' Column positions come from the export type grid, so the row must list its columns in the
-    ''' same order as that grid.
+    ''' Each cell is read by its column name (ColName), as the sibling entities read theirs.
     ''' </summary>
     Public Sub New(ByVal dr As DataRow)
-        Me._ID = IIf(IsDBNull(dr(frmExportType.flexGrid.Cols(ColName.ExType_ID.SYSName).Index)) = True, Nothing, dr(frmExportType.flexGrid.Cols(ColName.ExType_ID.SYSName).Index))
-        Me._name = IIf(IsDBNull(dr(frmExportType.flexGrid.Cols(ColName.ExType_Name.SYSName).Index)) = True, Nothing, dr(frmExportType.flexGrid.Cols(ColName.ExType_Name.SYSName).Index))
-        Me._note = IIf(IsDBNull(dr(frmExportType.flexGrid.Cols(ColName.ExType_Note.SYSName).Index)) = True, Nothing, dr(frmExportType.flexGrid.Cols(ColName.ExType_Note.SYSName).Index))
+        Me._ID = IIf(IsDBNull(dr(ColName.ExType_ID.SYSName)) = True, Nothing, dr(ColName.ExType_ID.SYSName))
+        Me._name = IIf(IsDBNull(dr(ColName.ExType_Name.SYSName)) = True, Nothing, dr(ColName.ExType_Name.SYSName))
+        Me._note = IIf(IsDBNull(dr(ColName.ExType_Note.SYSName)) = True, Nothing, dr(ColName.ExType_Note.SYSName))
     End Sub
 
     ''' <summary>
     ''' Same mapping as the DataRow overload; keep the two in step.
     ''' </summary>
     Public Sub New(ByVal dr As DataRowView)
-        Me._ID = IIf(IsDBNull(dr(frmExportType.flexGrid.Cols(ColName.ExType_ID.SYSName).Index)) = True, Nothing, dr(frmExportType.flexGrid.Cols(ColName.ExType_ID.SYSName).Index))
-        Me._name = IIf(IsDBNull(dr(frmExportType.flexGrid.Cols(ColName.ExType_Name.SYSName).Index)) = True, Nothing, dr(frmExportType.flexGrid.Cols(ColName.ExType_Name.SYSName).Index))
-        Me._note = IIf(IsDBNull(dr(frmExportType.flexGrid.Cols(ColName.ExType_Note.SYSName).Index)) = True, Nothing, dr(frmExportType.flexGrid.Cols(ColName.ExType_Note.SYSName).Index))
+        Me._ID = IIf(IsDBNull(dr(ColName.ExType_ID.SYSName)) = True, Nothing, dr(ColName.ExType_ID.SYSName))
+        Me._name = IIf(IsDBNull(dr(ColName.ExType_Name.SYSName)) = True, Nothing, dr(ColName.ExType_Name.SYSName))
+        Me._note = IIf(IsDBNull(dr(ColName.ExType_Note.SYSName)) = True, Nothing, dr(ColName.ExType_Note.SYSName))
     End Sub
 #End Region
 

@@ -77,45 +77,43 @@ Public Class ExportVendorDetailEntity
     End Sub
 
     ''' <summary>
-    ''' Each column index is looked up by name in the detail grid and then applied to this row. The
-    ''' row's column order must match the grid's column order, or values can land in the wrong
-    ''' fields.
+    ''' Each cell is read by its column name (ColName), as the sibling entities read theirs.
     ''' </summary>
     Public Sub New(ByVal dr As DataRow)
         ' IIf is an ordinary function, so the cell is read whether or not it is DBNull; only the
         ' returned result depends on the test. A non-null value is converted implicitly to the
         ' field's type, so a numeric ID arrives as its text form.
-        Me._ID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ID.SYSName).Index))
-        Me._ExportVendorID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ExportVendorID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ExportVendorID.SYSName).Index))
-        Me._storeID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_StoreID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_StoreID.SYSName).Index))
-        Me._productID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ProductID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ProductID.SYSName).Index))
+        Me._ID = IIf(IsDBNull(dr(ColName.Exdt_ID.SYSName)) = True, Nothing, dr(ColName.Exdt_ID.SYSName))
+        Me._ExportVendorID = IIf(IsDBNull(dr(ColName.Exdt_ExportVendorID.SYSName)) = True, Nothing, dr(ColName.Exdt_ExportVendorID.SYSName))
+        Me._storeID = IIf(IsDBNull(dr(ColName.Exdt_StoreID.SYSName)) = True, Nothing, dr(ColName.Exdt_StoreID.SYSName))
+        Me._productID = IIf(IsDBNull(dr(ColName.Exdt_ProductID.SYSName)) = True, Nothing, dr(ColName.Exdt_ProductID.SYSName))
         ' Code, UnitID, UnitID2, Quantity2 and QtyInven are filled only by the two row overloads.
-        Me._code = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Code.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Code.SYSName).Index))
-        Me._unitID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitID.SYSName).Index))
-        Me._unitID2 = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitID2.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitID2.SYSName).Index))
-        Me._description = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Description.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Description.SYSName).Index))
-        Me._note = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Note.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Note.SYSName).Index))
+        Me._code = IIf(IsDBNull(dr(ColName.Exdt_Code.SYSName)) = True, Nothing, dr(ColName.Exdt_Code.SYSName))
+        Me._unitID = IIf(IsDBNull(dr(ColName.Exdt_UnitID.SYSName)) = True, Nothing, dr(ColName.Exdt_UnitID.SYSName))
+        Me._unitID2 = IIf(IsDBNull(dr(ColName.Exdt_UnitID2.SYSName)) = True, Nothing, dr(ColName.Exdt_UnitID2.SYSName))
+        Me._description = IIf(IsDBNull(dr(ColName.Exdt_Description.SYSName)) = True, Nothing, dr(ColName.Exdt_Description.SYSName))
+        Me._note = IIf(IsDBNull(dr(ColName.Exdt_Note.SYSName)) = True, Nothing, dr(ColName.Exdt_Note.SYSName))
         ' Quantities, price, amount and tax fields stay as Object, so a DBNull cell leaves Nothing
         ' and callers can tell a blank cell from a zero.
-        Me._quantity = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Quantity.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Quantity.SYSName).Index))
-        Me._quantity2 = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Quantity2.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Quantity2.SYSName).Index))
-        Me._price = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitPrice.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitPrice.SYSName).Index))
+        Me._quantity = IIf(IsDBNull(dr(ColName.Exdt_Quantity.SYSName)) = True, Nothing, dr(ColName.Exdt_Quantity.SYSName))
+        Me._quantity2 = IIf(IsDBNull(dr(ColName.Exdt_Quantity2.SYSName)) = True, Nothing, dr(ColName.Exdt_Quantity2.SYSName))
+        Me._price = IIf(IsDBNull(dr(ColName.Exdt_UnitPrice.SYSName)) = True, Nothing, dr(ColName.Exdt_UnitPrice.SYSName))
 
-        Me._amount = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Amount.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Amount.SYSName).Index))
+        Me._amount = IIf(IsDBNull(dr(ColName.Exdt_Amount.SYSName)) = True, Nothing, dr(ColName.Exdt_Amount.SYSName))
 
-        Me._taxRate = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_TaxRate.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_TaxRate.SYSName).Index))
-        Me._taxAmount = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_TaxAmount.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_TaxAmount.SYSName).Index))
+        Me._taxRate = IIf(IsDBNull(dr(ColName.Exdt_TaxRate.SYSName)) = True, Nothing, dr(ColName.Exdt_TaxRate.SYSName))
+        Me._taxAmount = IIf(IsDBNull(dr(ColName.Exdt_TaxAmount.SYSName)) = True, Nothing, dr(ColName.Exdt_TaxAmount.SYSName))
 
         ' UpdateTime is a Date, not Object. A DBNull cell gives Nothing, which converts to the
         ' default Date value (Date.MinValue), so a blank time cannot be told apart from that
         ' value.
-        Me._updateTime = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UpdateTime.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UpdateTime.SYSName).Index))
+        Me._updateTime = IIf(IsDBNull(dr(ColName.Exdt_UpdateTime.SYSName)) = True, Nothing, dr(ColName.Exdt_UpdateTime.SYSName))
 
         ' String fields get Nothing, not an empty string, for DBNull. VB's "=" comparison with ""
         ' still matches Nothing, but methods called on the value need a null check.
-        Me._userID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UserID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UserID.SYSName).Index))
+        Me._userID = IIf(IsDBNull(dr(ColName.Exdt_UserID.SYSName)) = True, Nothing, dr(ColName.Exdt_UserID.SYSName))
 
-        Me._QtyInven = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_QtyInven.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_QtyInven.SYSName).Index))
+        Me._QtyInven = IIf(IsDBNull(dr(ColName.Exdt_QtyInven.SYSName)) = True, Nothing, dr(ColName.Exdt_QtyInven.SYSName))
 
     End Sub
 
@@ -124,29 +122,29 @@ Public Class ExportVendorDetailEntity
     ''' overload must be added to the other.
     ''' </summary>
     Public Sub New(ByVal dr As DataRowView)
-        Me._ID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ID.SYSName).Index))
-        Me._ExportVendorID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ExportVendorID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ExportVendorID.SYSName).Index))
-        Me._storeID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_StoreID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_StoreID.SYSName).Index))
-        Me._productID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ProductID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_ProductID.SYSName).Index))
-        Me._code = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Code.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Code.SYSName).Index))
-        Me._unitID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitID.SYSName).Index))
-        Me._unitID2 = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitID2.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitID2.SYSName).Index))
-        Me._description = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Description.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Description.SYSName).Index))
-        Me._note = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Note.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Note.SYSName).Index))
-        Me._quantity = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Quantity.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Quantity.SYSName).Index))
-        Me._quantity2 = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Quantity2.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Quantity2.SYSName).Index))
-        Me._price = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitPrice.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UnitPrice.SYSName).Index))
+        Me._ID = IIf(IsDBNull(dr(ColName.Exdt_ID.SYSName)) = True, Nothing, dr(ColName.Exdt_ID.SYSName))
+        Me._ExportVendorID = IIf(IsDBNull(dr(ColName.Exdt_ExportVendorID.SYSName)) = True, Nothing, dr(ColName.Exdt_ExportVendorID.SYSName))
+        Me._storeID = IIf(IsDBNull(dr(ColName.Exdt_StoreID.SYSName)) = True, Nothing, dr(ColName.Exdt_StoreID.SYSName))
+        Me._productID = IIf(IsDBNull(dr(ColName.Exdt_ProductID.SYSName)) = True, Nothing, dr(ColName.Exdt_ProductID.SYSName))
+        Me._code = IIf(IsDBNull(dr(ColName.Exdt_Code.SYSName)) = True, Nothing, dr(ColName.Exdt_Code.SYSName))
+        Me._unitID = IIf(IsDBNull(dr(ColName.Exdt_UnitID.SYSName)) = True, Nothing, dr(ColName.Exdt_UnitID.SYSName))
+        Me._unitID2 = IIf(IsDBNull(dr(ColName.Exdt_UnitID2.SYSName)) = True, Nothing, dr(ColName.Exdt_UnitID2.SYSName))
+        Me._description = IIf(IsDBNull(dr(ColName.Exdt_Description.SYSName)) = True, Nothing, dr(ColName.Exdt_Description.SYSName))
+        Me._note = IIf(IsDBNull(dr(ColName.Exdt_Note.SYSName)) = True, Nothing, dr(ColName.Exdt_Note.SYSName))
+        Me._quantity = IIf(IsDBNull(dr(ColName.Exdt_Quantity.SYSName)) = True, Nothing, dr(ColName.Exdt_Quantity.SYSName))
+        Me._quantity2 = IIf(IsDBNull(dr(ColName.Exdt_Quantity2.SYSName)) = True, Nothing, dr(ColName.Exdt_Quantity2.SYSName))
+        Me._price = IIf(IsDBNull(dr(ColName.Exdt_UnitPrice.SYSName)) = True, Nothing, dr(ColName.Exdt_UnitPrice.SYSName))
 
-        Me._amount = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Amount.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_Amount.SYSName).Index))
+        Me._amount = IIf(IsDBNull(dr(ColName.Exdt_Amount.SYSName)) = True, Nothing, dr(ColName.Exdt_Amount.SYSName))
 
-        Me._taxRate = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_TaxRate.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_TaxRate.SYSName).Index))
-        Me._taxAmount = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_TaxAmount.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_TaxAmount.SYSName).Index))
+        Me._taxRate = IIf(IsDBNull(dr(ColName.Exdt_TaxRate.SYSName)) = True, Nothing, dr(ColName.Exdt_TaxRate.SYSName))
+        Me._taxAmount = IIf(IsDBNull(dr(ColName.Exdt_TaxAmount.SYSName)) = True, Nothing, dr(ColName.Exdt_TaxAmount.SYSName))
 
-        Me._updateTime = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UpdateTime.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UpdateTime.SYSName).Index))
+        Me._updateTime = IIf(IsDBNull(dr(ColName.Exdt_UpdateTime.SYSName)) = True, Nothing, dr(ColName.Exdt_UpdateTime.SYSName))
 
-        Me._userID = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UserID.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_UserID.SYSName).Index))
+        Me._userID = IIf(IsDBNull(dr(ColName.Exdt_UserID.SYSName)) = True, Nothing, dr(ColName.Exdt_UserID.SYSName))
 
-        Me._QtyInven = IIf(IsDBNull(dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_QtyInven.SYSName).Index)) = True, Nothing, dr(frmExportVendorDetail.flexGrid.Cols(ColName.Exdt_QtyInven.SYSName).Index))
+        Me._QtyInven = IIf(IsDBNull(dr(ColName.Exdt_QtyInven.SYSName)) = True, Nothing, dr(ColName.Exdt_QtyInven.SYSName))
     End Sub
 #End Region
 

@@ -44,11 +44,11 @@ Public Class ReceiptBankEntity
                    ByVal _objectName As String,
                    ByVal _objectAddress As String,
                    ByVal _description As String,
-                   ByVal _amount,
+                   ByVal _amount As Object,
                    ByVal _doccument As String,
                    ByVal _updateTime As Date,
                    ByVal _userID As String,
-                   ByVal _status,
+                   ByVal _status As Object,
                    ByVal _rootID As String)
         ID = _ID
         Number = _number
