@@ -14,8 +14,9 @@ Public Class BaseData
     ''' </summary>
     Public Shared strConnect As String
 
-    Private Shared filePath As String = Application.StartupPath & "<CONFIG_FILE>"
-    Private Shared passstr As String = "<DECRYPTION_KEY>"
+    ' The same connection file and key that InstallDB's BaseData writes.
+    Private Shared filePath As String = Application.StartupPath & "\conn.txt"
+    Private Shared passstr As String = "YOUR_ENCRYPTION_KEY"
 
     Public Shared strServer As String
     Public Shared strDatabase As String

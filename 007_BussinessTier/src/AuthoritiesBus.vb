@@ -145,7 +145,7 @@ Public Class AuthoritiesBus
     ''' </summary>
     Public Shared Function ListData() As DataSet
         sqlAction = "SP_AUTHORITIES_GETLIST"
-        Return AuthoritiesDataAccess.GetAction(sqlAction, Nothing)
+        Return AuthoritiesDataAccess.GetAction(sqlAction)
     End Function
 
     Public Shared Function ListDataByKey(ByVal userID As String, ByVal itemID As String) As DataSet

@@ -136,7 +136,7 @@ Public Class IncomeVoucherBus
         IncomeVoucherDataAccess.GetAction(el, obj)
         Return 1
     End Function
-    Public Shared Function UpdateStatus(ByVal ID As String, ByVal Status) As Integer
+    Public Shared Function UpdateStatus(ByVal ID As String, ByVal Status As Object) As Integer
         el = "UpdateStatus"
         em = New IncomeVoucherEntity
         em.ID = ID
