@@ -304,3 +304,20 @@ Partial Public Class ProductSalePriceBus
     Private Const _para_Date1 As String = "@Date1"
     Private Const _para_ProductID As String = "@ProductID"
 End Class
+
+''' <summary>
+''' Columns of the rptReceivableDetailBook result that frmReceivableDetailBook_View reads; the
+''' grid binds the same names (DataPropertyName).
+''' </summary>
+Partial Public Class ReportBus
+    Public Const colRpt_ReceivableDetailBook_ID As String = "ID"
+    Public Const colRpt_ReceivableDetailBook_IDCode As String = "IDCode"
+    Public Const colRpt_ReceivableDetailBook_AccDate As String = "AccDate"
+    Public Const colRpt_ReceivableDetailBook_Debit As String = "Debit"
+    Public Const colRpt_ReceivableDetailBook_Credit As String = "Credit"
+    Public Const colRpt_ReceivableDetailBook_OpenDebit As String = "OpenDebit"
+    Public Const colRpt_ReceivableDetailBook_OpenCredit As String = "OpenCredit"
+    Public Const colRpt_ReceivableDetailBook_CloseDebit As String = "CloseDebit"
+    Public Const colRpt_ReceivableDetailBook_CloseCredit As String = "CloseCredit"
+    Public Const colRpt_ReceivableDetailBook_IsTypeCode As String = "IsTypeCode"
+End Class

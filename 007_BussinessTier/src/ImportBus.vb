@@ -445,4 +445,21 @@ Public Class ImportBus
         End If
         Return New DataTable
     End Function
+    ''' <summary>
+    ''' Every import of the month, one ImportEntity per row (frmImport).
+    ''' </summary>
+    Public Shared Function ListByMonthYear(ByVal month As Integer, ByVal year As Integer) As ArrayList
+        Dim arr As New ArrayList
+        strAction = "ListByMonthYear"
+        Dim params As New ArrayList
+        params.Add(New SqlParamValueEntity("@Month", month))
+        params.Add(New SqlParamValueEntity("@Year", year))
+        Dim ds As DataSet = ImportDataAccess.GetActionByAr(strAction, params)
+        If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
+            For Each dr As DataRow In ds.Tables(0).Rows
+                arr.Add(New ImportEntity(dr))
+            Next
+        End If
+        Return arr
+    End Function
 End Class
