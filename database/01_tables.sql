@@ -47,7 +47,7 @@ CREATE TABLE `PARENT_Code` (
   `Text_ES` VARCHAR(255) AS (IFNULL(NULLIF(`Prompt2`, ''), `prompt`)) VIRTUAL,
   `Image` VARCHAR(255) NOT NULL DEFAULT '',
   `Function` VARCHAR(100) NOT NULL DEFAULT '',
-  `ImageButton` VARCHAR(10) NOT NULL DEFAULT '0',
+  `ImageButton` VARCHAR(50) NOT NULL DEFAULT '0',
   `TEXT` INT NOT NULL DEFAULT 0,
   `ActionValue` INT NOT NULL DEFAULT 15,
   `Limit` TINYINT(1) NOT NULL DEFAULT 0,
@@ -63,6 +63,13 @@ CREATE TABLE `PARENT_Language` (
   PRIMARY KEY (`CODE`, `AD`),
   KEY (`AD`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+-- PARENT_Code under MenuEntity's column names (read by MenuProcedure).
+CREATE VIEW `vw_Menu` AS
+SELECT `AD` AS `ItemID`, IF(`Item_Number` = '0', '', `Item_Number`) AS `ParentID`, `FormID`,
+       `prompt` AS `Prompt`, `Prompt2`, `Image` AS `Picture`, `Function` AS `Command`,
+       `ImageButton` AS `Type`, `TEXT` AS `OrderDisplay`, `ActionValue`, `Limit`
+FROM `PARENT_Code`;
 
 CREATE TABLE `Rights` (
   `ItemID` VARCHAR(20) NOT NULL,
