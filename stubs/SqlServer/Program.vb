@@ -197,7 +197,7 @@ Class Session
         Dim ok As Boolean = True, ret As Integer = 0
         Try
             Dim names As New List(Of String), values As New List(Of Object)
-            While Not r.AtEnd AndAlso names.Count < 2100
+            While Not r.AtEnd
                 names.Add(r.Str(r.U8()).TrimStart("@"c))
                 Dim flags As Integer = r.U8()
                 Dim v As Object = r.Value()
