@@ -53,12 +53,13 @@ Public Class LowerTierTests
         Dim path = Application.StartupPath & "\conn.txt"
         Dim old As String = If(File.Exists(path), File.ReadAllText(path), Nothing)
         Dim u As New Utility()
+        Dim savedConnect = BaseData.strConnect
         Try
             File.WriteAllLines(path, {"127.0.0.1,1433", "solrifen", "usr", "pw"}.Select(Function(s) CStr(u.EncryptMD5(s, "YOUR_ENCRYPTION_KEY"))))
             BaseData.strConnect = String.Empty
             Assert.AreEqual("server=127.0.0.1,1433;database=solrifen;uid=usr;pwd=pw", BaseData.getConnectString())
         Finally
-            BaseData.strConnect = String.Empty
+            BaseData.strConnect = savedConnect
             If old Is Nothing Then File.Delete(path) Else File.WriteAllText(path, old)
         End Try
     End Sub
