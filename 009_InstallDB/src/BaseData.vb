@@ -15,8 +15,8 @@ Public Class BaseData
     ''' The settings file is always read from the folder that holds the executable, not from the
     ''' current directory.
     ''' </summary>
-    Shared conFileName As String = Application.StartupPath & "\conn.txt"
-    Private Shared cKey As String = "YOUR_ENCRYPTION_KEY"
+    Friend Shared conFileName As String = Application.StartupPath & "\conn.txt"
+    Friend Shared cKey As String = "YOUR_ENCRYPTION_KEY"
     ''' <summary>
     ''' Each new instance rereads the settings file and overwrites the shared connection string for
     ''' every caller.

@@ -56,7 +56,7 @@ Public Module mInit
     'Thông báo
     Public mStrCaptionMessage As String = "VELRIVIA 2013"
     Public mStrSignBranch As String = ""
-    Public mKey As String = "YOUR_KEY_HERE"
+    Public mKey As String = "Elbeza"
 
     Public mStrReportFolder As String = ""
 
@@ -284,7 +284,7 @@ Public Module mInit
     ''' <param name="backgroundColor">màu nền</param>
     ''' <param name="fontColor">màu font</param>
     ''' <remarks></remarks>
-    Public Sub mMergeHeader(ByRef dg As VELRIVIA.UserCtr.DataGridView, _
+    Public Sub mMergeHeader(ByRef dg As UserCtr.DataGridView, _
                             ByVal sender As System.Object, _
                             ByVal e As System.Windows.Forms.PaintEventArgs, _
                             ByVal fromColumn As Integer, _
