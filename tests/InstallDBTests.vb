@@ -1,8 +1,9 @@
 Imports System.IO
 
 ''' <summary>
-''' InstallDB's setup: the connection file frmInstallDB writes, read back as BaseData reads it, and
-''' a server that refuses the connection.
+''' InstallDB's setup through frmInstallDB.Install, against the database of setup.sh through the
+''' SQL Server stand-in: the connection file it writes is the one the program's BaseData reads, and
+''' the user it adds passes frmLogin's check.
 ''' </summary>
 <TestFixture>
 Public Class InstallDBTests
@@ -15,14 +16,24 @@ Public Class InstallDBTests
     End Sub
 
     <Test>
-    Public Sub WriteConnectionFile_IsReadBackByBaseData()
-        InstallDB.frmInstallDB.WriteConnectionFile("127.0.0.1", "solrifen", "solrifen", "pw")
-        Assert.AreEqual("data source=127.0.0.1;initial catalog=solrifen;user id=solrifen;Password=pw", InstallDB.BaseData.getConnectString())
+    Public Sub Install_WritesTheFileTheProgramReads_AndAUserWhoCanLogIn()
+        Dim saved = DataAccessTier.BaseData.strConnect
+        Try
+            Assert.IsTrue(New InstallDB.frmInstallDB().Install("127.0.0.1", "solrifen", "solrifen", "solrifen", "inst1", "pw"))
+            DataAccessTier.BaseData.strConnect = String.Empty
+            DataAccessTier.BaseData.con = Nothing
+            Assert.AreEqual("server=127.0.0.1;database=solrifen;uid=solrifen;pwd=solrifen", DataAccessTier.BaseData.getConnectString())
+            Dim pass = New SMcommon.Utility().EncryptMD5("pw", SMmodule.SMmodule.mKey)
+            Assert.AreNotEqual(0, New DataAccessTier.BaseData().CallStoreProcedure("spCheckUser", {"@cUser", "@cPass"}, {"inst1", pass}))
+        Finally
+            DataAccessTier.BaseData.strConnect = saved
+            DataAccessTier.BaseData.con = Nothing
+        End Try
     End Sub
 
     <Test>
     Public Sub Install_ServerRefusing_WritesNothing()
-        Assert.IsFalse(New InstallDB.frmInstallDB().Install("127.0.0.1,1", "solrifen", "solrifen", "solrifen", "inst1", "pw"))
+        Assert.IsFalse(New InstallDB.frmInstallDB().Install("127.0.0.1,1", "solrifen", "solrifen", "solrifen", "inst2", "pw"))
         Assert.IsFalse(File.Exists(connFile))
     End Sub
 
