@@ -1353,7 +1353,10 @@ CREATE TABLE `Vendor_Store` (
 -- the table), then moved by the *TempTo* actions.  Same columns as the table they feed, no keys.
 -- SM_ProductTemp, SM_VendorTemp and CustomerTemp are the names the forms use; the names of the
 -- others are hidden strings in the forms, so they are named after their actions.
-CREATE TABLE `SM_ProductTemp` AS SELECT * FROM `Product` WHERE 1 = 0;
+-- SM_ProductTemp holds the ten columns frmProductList reads from its sheet (spProduct's
+-- _listForExportExcelSQL writes them in this order).
+CREATE TABLE `SM_ProductTemp` AS SELECT `ID`, `Name`, `Name2`, `CategoryID`, `UnitID`, `UnitID2`, `Spec`,
+  `BuyPrice`, `SalePrice`, `SalePrice2` FROM `Product` WHERE 1 = 0;
 CREATE TABLE `SM_VendorTemp` AS SELECT * FROM `Vendor` WHERE 1 = 0;
 CREATE TABLE `CustomerTemp` AS SELECT * FROM `Customer` WHERE 1 = 0;
 CREATE TABLE `InventoriesTemp` AS SELECT * FROM `Inventories` WHERE 1 = 0;
