@@ -1,8 +1,11 @@
 #!/bin/bash
-# Builds the solution and runs the test project under Mono and Xvfb.
+# Builds the solution, (re)creates the database, starts the SQL Server stand-in and runs the test
+# project under Mono and Xvfb.
 set -e
 cd "$(dirname "$0")/.."
 dotnet build SOLRIFEN.sln -nologo -v q
+bash setup.sh
+bash stubs/SqlServer/start.sh
 export MONO_IOMAP=all
 xvfb-run -a mono ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe \
   tests/bin/Debug/SOLRIFEN.Tests.dll --noresult --workers=1 "$@"
