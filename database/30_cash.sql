@@ -7,18 +7,30 @@
 -- Voucher rows: Status 1 = the current version, 2 = an older version (an edit adds a new row with
 -- the same RootID and sets the others to 2), 0 = deleted (the row stays, spd_RecoverVoucherDeleted
 -- sets it back to 1).  Voucher numbers are a prefix and four digits; GetNewNumber actions return
--- the highest number of the month, year and store and the Bus class adds one.
+-- the number of the month, year and store with the highest four digits; the Bus class adds one.
+-- Stock figures (spd_Global, month close of Inventories, average price) come from 20_vouchers.sql:
+-- vw_StockMovement, fn_StockQty, fn_StockQty2, fn_StockAmount, fn_UnitCostPrice.
 -- Voucher types (set by the forms): Receipt.ReceiptType 1 customer, 2 employee, 3 vendor,
 -- 4 income, 5 capital; Payment.Ph_Pay_ID (PaymentType) 1 vendor, 2 customer, 3 expense,
 -- 4 employee, 5 contractor; ReceiptBank.ReceiptBankType and PaymentBank.PaymentBankType are read
--- the same way for customers, employees and vendors (ReceiptBank 1/2/3, PaymentBank 1 vendor,
+-- alike for the debts (ReceiptBank 1 customer, 2 employee, 3 vendor; PaymentBank 1 vendor,
 -- 3 customer, 4 employee).
 
 DELIMITER $$
 
+-- 1 when user p_UserID sees the vouchers of store p_StoreID: no user given, a voucher without store,
+-- a user without stores (User_Store), or one of his stores (as fn_UserSeesStore, 20_vouchers.sql).
+CREATE OR REPLACE FUNCTION `fn_cash_UserStore`(p_UserID VARCHAR(100), p_StoreID VARCHAR(100))
+RETURNS TINYINT READS SQL DATA
+BEGIN
+  RETURN IFNULL(p_UserID, '') = '' OR IFNULL(p_StoreID, '') = ''
+    OR NOT EXISTS (SELECT 1 FROM `User_Store` WHERE `UserID` = p_UserID)
+    OR EXISTS (SELECT 1 FROM `User_Store` WHERE `UserID` = p_UserID AND `StoreID` = p_StoreID);
+END$$
+
 -- The actions every voucher procedure shares, on table p_Table whose id, number, date, status,
 -- root and store columns are named by p_IdC .. p_StoreC.  p_Kind: all, active, month (of a user:
--- fn_UserSeesStore, 20_vouchers.sql), key, exist (a current voucher with this number in the month,
+-- fn_cash_UserStore), key, exist (a current voucher with this number in the month,
 -- year and store), newnum (the number of the month, year and store with the highest last four
 -- digits; none: no row), period (current vouchers between two days), status, statusroot, delete.
 -- p_Cols is the select list (the entity's columns).
@@ -39,7 +51,7 @@ BEGIN
   WHEN 'all' THEN EXECUTE IMMEDIATE CONCAT(v_sel, v_order);
   WHEN 'active' THEN EXECUTE IMMEDIATE CONCAT(v_sel, v_active, v_order);
   WHEN 'month' THEN
-    EXECUTE IMMEDIATE CONCAT(v_sel, v_active, v_month, ' AND fn_UserSeesStore(?, t.`', p_StoreC, '`)', v_order)
+    EXECUTE IMMEDIATE CONCAT(v_sel, v_active, v_month, ' AND fn_cash_UserStore(?, t.`', p_StoreC, '`)', v_order)
       USING p_Month, p_Year, p_UserID;
   WHEN 'key' THEN EXECUTE IMMEDIATE CONCAT(v_sel, 'WHERE t.`', p_IdC, '` = ?') USING p_ID;
   WHEN 'exist' THEN
@@ -703,19 +715,20 @@ BEGIN
   CREATE OR REPLACE TEMPORARY TABLE `tmp_cash_Cost` AS
   SELECT t.`StoreID`, t.`ProductID`, t.`Code`, fn_UnitCostPrice(t.`StoreID`, t.`ProductID`, t.`Code`, p_To) AS `Price`
   FROM (SELECT DISTINCT v.`StoreID`, v.`ProductID`, v.`Code` FROM `vw_StockMovement` v
-        WHERE v.`VoucherType` IN ('Export', 'InnerExport', 'SaleReturn') AND fn_InPeriod(v.`VoucherDate`, p_From, p_To)) t;
+        WHERE v.`VoucherType` IN ('Export', 'InnerExport', 'SaleReturn') AND v.`VoucherDate` >= DATE(p_From)
+          AND v.`VoucherDate` < DATE(p_To) + INTERVAL 1 DAY) t;
   UPDATE `ExportDetail` d JOIN `Export` m ON m.`ID` = d.`ExportID` JOIN `tmp_cash_Cost` c
     ON c.`StoreID` = COALESCE(NULLIF(d.`StoreID`, ''), m.`StoreID`) AND c.`ProductID` = d.`ProductID` AND c.`Code` = IFNULL(d.`Code`, '')
   SET d.`UnitCostPrice` = c.`Price`, d.`CostAmount` = ROUND(IFNULL(d.`Quantity`, 0) * c.`Price`, 2)
-  WHERE m.`Status` = 1 AND fn_InPeriod(m.`Date`, p_From, p_To);
+  WHERE m.`Status` = 1 AND m.`Date` >= DATE(p_From) AND m.`Date` < DATE(p_To) + INTERVAL 1 DAY;
   UPDATE `InnerExportDetail` d JOIN `InnerExport` m ON m.`iID` = d.`InnerExportID` JOIN `tmp_cash_Cost` c
     ON c.`StoreID` = COALESCE(NULLIF(d.`StoreID`, ''), m.`vStoreID`) AND c.`ProductID` = d.`ProductID` AND c.`Code` = IFNULL(d.`Code`, '')
   SET d.`UnitCostPrice` = c.`Price`, d.`CostAmount` = ROUND(IFNULL(d.`Quantity`, 0) * c.`Price`, 2)
-  WHERE m.`iStatus` = 1 AND fn_InPeriod(m.`dDate`, p_From, p_To);
+  WHERE m.`iStatus` = 1 AND m.`dDate` >= DATE(p_From) AND m.`dDate` < DATE(p_To) + INTERVAL 1 DAY;
   UPDATE `SaleReturnDetail` d JOIN `SaleReturn` m ON m.`ID` = d.`SaleReturnID` JOIN `tmp_cash_Cost` c
     ON c.`StoreID` = COALESCE(NULLIF(d.`StoreID`, ''), m.`storeID`) AND c.`ProductID` = d.`ProductID` AND c.`Code` = IFNULL(d.`Code`, '')
   SET d.`UnitCostPrice` = c.`Price`, d.`CostAmount` = ROUND(IFNULL(d.`Quantity`, 0) * c.`Price`, 2)
-  WHERE m.`status` = 1 AND fn_InPeriod(m.`date`, p_From, p_To);
+  WHERE m.`status` = 1 AND m.`date` >= DATE(p_From) AND m.`date` < DATE(p_To) + INTERVAL 1 DAY;
   DROP TEMPORARY TABLE `tmp_cash_Cost`;
 END$$
 
@@ -789,13 +802,15 @@ BEGIN
            IFNULL(p.`Name`, d.`Description`) AS `ProductName`
     FROM `Export` e JOIN `ExportDetail` d ON d.`ExportID` = e.`ID` LEFT JOIN `Customer` c ON c.`ID` = e.`CustomerID`
       LEFT JOIN `Product` p ON p.`ID` = d.`ProductID`
-    WHERE e.`Status` = 1 AND fn_InPeriod(e.`Date`, p_fromDate, p_toDate) ORDER BY e.`CustomerID`, d.`ProductID`;
+    WHERE e.`Status` = 1 AND e.`Date` >= DATE(p_fromDate) AND e.`Date` < DATE(p_toDate) + INTERVAL 1 DAY
+    ORDER BY e.`CustomerID`, d.`ProductID`;
   WHEN 'TableVendor_Product' THEN
     SELECT DISTINCT i.`ObjectID` AS `VendorID`, IFNULL(v.`Name`, i.`VendorName`) AS `VendorName`, d.`ProductID`,
            IFNULL(p.`Name`, d.`Description`) AS `ProductName`
     FROM `Import` i JOIN `ImportDetail` d ON d.`ImportID` = i.`ID` LEFT JOIN `Vendor` v ON v.`ID` = i.`ObjectID`
       LEFT JOIN `Product` p ON p.`ID` = d.`ProductID`
-    WHERE i.`Status` = 1 AND fn_InPeriod(i.`Date`, p_fromDate, p_toDate) ORDER BY i.`ObjectID`, d.`ProductID`;
+    WHERE i.`Status` = 1 AND i.`Date` >= DATE(p_fromDate) AND i.`Date` < DATE(p_toDate) + INTERVAL 1 DAY
+    ORDER BY i.`ObjectID`, d.`ProductID`;
   WHEN 'UpdateCloseBalance' THEN
     CALL sp_cash_CloseDebt('R', p_month, p_year);
     CALL sp_cash_CloseDebt('P', p_month, p_year);
@@ -911,7 +926,8 @@ BEGIN
            IFNULL(u.`userName`, v.`UserID`) AS `Full_Name`, v.`UpdateTime` AS `HasEditTime`, v.`UserID`,
            v.`TableName`, v.`VoucherCode`, v.`Date` AS `VoucherDate`
     FROM `vw_cash_Voucher` v LEFT JOIN `Users` u ON u.`userID` = v.`UserID`
-    WHERE v.`Status` = 1 AND fn_InMonth(v.`Date`, p_Month, p_Year) AND (v_table IS NULL OR v.`TableName` = v_table)
+    WHERE v.`Status` = 1 AND MONTH(v.`Date`) = p_Month AND YEAR(v.`Date`) = p_Year
+      AND (v_table IS NULL OR v.`TableName` = v_table)
       AND (SELECT COUNT(*) FROM `vw_cash_Voucher` w WHERE w.`TableName` = v.`TableName` AND w.`RootID` = v.`RootID`) > 1
     ORDER BY v.`Date`, v.`Number`;
   ELSE
@@ -949,7 +965,8 @@ BEGIN
            v.`Date` AS `reference_document_doc_date`, v.`Description` AS `VoucherName`, v.`Amount`, v.`ObjectName`,
            v.`Address` AS `address`, v.`UserID` AS `revision_user_id_create`, v.`UpdateTime` AS `revision_update_time`
     FROM `vw_cash_Voucher` v
-    WHERE v.`Status` = 0 AND fn_InMonth(v.`Date`, p_month, p_year) AND (v_table IS NULL OR v.`TableName` = v_table)
+    WHERE v.`Status` = 0 AND MONTH(v.`Date`) = p_month AND YEAR(v.`Date`) = p_year
+      AND (v_table IS NULL OR v.`TableName` = v_table)
     ORDER BY v.`Date`, v.`Number`;
   ELSE
     CALL sp_UnknownAction('spd_RecoverVoucherDeleted', p_Action);
@@ -967,7 +984,8 @@ BEGIN
   CREATE OR REPLACE TEMPORARY TABLE `tmp_cash_Number` (`ID` VARCHAR(100) PRIMARY KEY, `Number` VARCHAR(100));
   EXECUTE IMMEDIATE CONCAT('INSERT INTO `tmp_cash_Number` SELECT `', p_IdC, '`, CONCAT(', v_pre, ', LPAD(ROW_NUMBER() ',
     'OVER (PARTITION BY ', v_pre, ' ORDER BY `', p_DateC, '`, `', p_NumC, '`, `', p_IdC, '`), 4, ''0'')) FROM `', p_Table,
-    '` WHERE `', p_StatusC, '` = 1 AND fn_InMonth(`', p_DateC, '`, ?, ?) AND (IFNULL(?, '''') = '''' OR `',
+    '` WHERE `', p_StatusC, '` = 1 AND MONTH(`', p_DateC, '`) = ? AND YEAR(`', p_DateC, '`) = ?',
+    ' AND (IFNULL(?, '''') = '''' OR `',
     IFNULL(p_StoreC, p_IdC), '` = ?)') USING p_month, p_year, IF(p_StoreC IS NULL, NULL, p_storeID), p_storeID;
   EXECUTE IMMEDIATE CONCAT('UPDATE `', p_Table, '` t JOIN `tmp_cash_Number` n ON n.`ID` = t.`', p_IdC,
     '` SET t.`', p_NumC, '` = n.`Number`');
