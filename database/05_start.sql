@@ -1,6 +1,7 @@
 -- 05_start.sql: the routines the start runs (frmFlash, frmLogin, frmMain) and the admin tables
 -- they share: login, config, control texts and icons, company info, users, user stores,
--- employees, menu, rights, spd_Global's start actions, the import reminder.
+-- employees, menu, rights, the import reminder (spd_Global, with the start's
+-- actions, is in 30_cash.sql).
 -- Conventions (as every database/*.sql): a parameter @X of the client is p_X here; every parameter
 -- any caller sends is declared (unsent ones arrive NULL); a read returns exactly one result set
 -- with every column its entity reads; a write returns nothing; an action the procedure does not
@@ -309,28 +310,6 @@ BEGIN
     SELECT `ItemID`, `ItemName`, `Value` FROM `Rights` ORDER BY `Value`;
   ELSE
     CALL sp_UnknownAction('spd_Right', p_Action);
-  END IF;
-END$$
-
--- GlobalBus (action "Action"): every parameter its actions send is declared here; this file
--- answers the actions of the start (GETDATE, insertHistoryUpdate, BackupDatabase).
--- BackupDatabase (frmMain, on closing) does nothing: MariaDB cannot write a backup file from a
--- procedure.
-CREATE OR REPLACE PROCEDURE `spd_Global`(
-  p_Action VARCHAR(100), p_ProductID VARCHAR(100), p_StoreID VARCHAR(100), p_code VARCHAR(100),
-  p_fromDate DATETIME, p_toDate DATETIME, p_ImportID VARCHAR(100), p_unitID VARCHAR(100),
-  p_ExportID VARCHAR(100), p_saleReturnID VARCHAR(100), p_ExportVendorID VARCHAR(100),
-  p_InnerExportID VARCHAR(100), p_receiptID VARCHAR(100), p_paymentID VARCHAR(100),
-  p_month INT, p_year INT, p_ObjectID VARCHAR(100), p_Date DATETIME, p_userID VARCHAR(100))
-BEGIN
-  IF p_Action = 'GETDATE' THEN
-    SELECT NOW() AS `ServerDate`;
-  ELSEIF p_Action = 'insertHistoryUpdate' THEN
-    INSERT IGNORE INTO `HistoryUpdate` (`Year`, `UpdateTime`) VALUES (p_year, NOW());
-  ELSEIF p_Action = 'BackupDatabase' THEN
-    DO 0;
-  ELSE
-    CALL sp_UnknownAction('spd_Global', p_Action);
   END IF;
 END$$
 

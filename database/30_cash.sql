@@ -736,7 +736,7 @@ END$$
 -- Stock figures come from 20_vouchers.sql (fn_StockQty, fn_StockQty2, fn_StockAmount,
 -- fn_UnitCostPrice, vw_StockMovement): at the end of @toDate, for the store (all when empty) and
 -- code (all when empty).  Debts at a date: fn_cash_Debt.  BackupDatabase does nothing: MariaDB
--- cannot write a backup file from a procedure.  Replaces the start-only spd_Global of 05_start.sql.
+-- cannot write a backup file from a procedure.
 CREATE OR REPLACE PROCEDURE `spd_Global`(
   p_Action VARCHAR(100), p_ProductID VARCHAR(100), p_StoreID VARCHAR(100), p_code VARCHAR(100),
   p_fromDate DATETIME, p_toDate DATETIME, p_ImportID VARCHAR(100), p_unitID VARCHAR(100),
