@@ -218,7 +218,7 @@ Public Class frmAreaList
 
         ' bFirstCboSearch is False only while the combo box is being loaded.
         bFirstCboSearch = False
-        mLoadComboBox(cboSearch, arrObjects, 1, "Name", "Hint")
+        mLoadComboBox(cboSearch, arrObjects, "TextVN", "ValueMember", "TextEN")
         bFirstCboSearch = True
     End Sub
 

@@ -177,7 +177,7 @@ Public Class frmBranchList
         ' The flag is kept false while the combo is filled.
         m_isSearching = False
         Dim cbo As ComboBox = Me.cboSearch
-        mLoadComboBox(cbo, m_arrSearch, False, g.COL_NAME_BEAUTIFY, g.COL_NAME)
+        mLoadComboBox(cbo, m_arrSearch, "ValueMember", "TextVN", "TextEN")
         Me.cboSearch = cbo
         m_isSearching = True
     End Sub

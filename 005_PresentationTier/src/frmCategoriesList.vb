@@ -248,7 +248,7 @@ Public Class frmCategoriesList
 
         'Add to combo box
         blnIsObjectForComboBoxLoadCompleted = False
-        mLoadComboBox(cboSearch, arrFormInputCboItems, "Value", "Title", "Name")
+        mLoadComboBox(cboSearch, arrFormInputCboItems, "ValueMember", "TextVN", "TextEN")
         blnIsObjectForComboBoxLoadCompleted = True
     End Sub
 

@@ -176,7 +176,7 @@ Public Class frmCodeChoice
         mResourcesManager.GetString("vc_txtName"), mResourcesManager.GetString("nm_name"))
         arlSearchType.Add(objOFC)
 
-        mLoadComboBox(cboSearch, arlSearchType, "ID", "Value", "Name")
+        mLoadComboBox(cboSearch, arlSearchType, "ValueMember", "TextVN", "TextEN")
     End Sub
 
     Private Sub btnSearch_Clicked(ByVal e As System.Object, ByVal ev As System.EventArgs) Handles btnSearch.Click

@@ -69,7 +69,7 @@ Public Class frmConfig
                     mSetIconButton(btnEdit, 1)
                     mSetCaptionForButton(btnExit, mbtnExitText, mbtnExittool_tiptext)
                     mSetIconButton(btnExit, 1)
-                    mShowMessage(mMessageCaption, _DaLuuThanhCong, mMessageType.Infomation, String.Empty)
+                    mShowMessage(mMessageCaption, mMessageType.Infomation, _DaLuuThanhCong, String.Empty)
             End Select
         Catch ex As Exception
             mShowException(ex)

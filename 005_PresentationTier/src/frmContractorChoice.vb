@@ -160,7 +160,7 @@ Public Class frmContractorChoice
         arrComboBox.Add(obj)
         obj = New ObjectForComboBox("Name", "Tên", "")
         arrComboBox.Add(obj)
-        SMmodule.mLoadComboBox(cboSearch, arrComboBox, "System", "Search Employee By", "")
+        SMmodule.mLoadComboBox(cboSearch, arrComboBox, "ValueMember", "TextVN", "TextEN")
     End Sub
     Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.Click
         Dim arr As ArrayList

@@ -101,7 +101,7 @@ Public Class frmContractorList
         objCombo = New ObjectForComboBox(STR_TAXCODE, Languages.GetTCAM0001_Caption().ToUpper, Languages.GetTCAM0001_Caption())
         arrComboBox.Add(objCombo)
         LoadedComboBox = False
-        mLoadComboBox(cboSearch, arrComboBox, "", "", "")
+        mLoadComboBox(cboSearch, arrComboBox, "ValueMember", "TextVN", "TextEN")
         LoadedComboBox = True
     End Sub
 

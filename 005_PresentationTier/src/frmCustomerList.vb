@@ -97,7 +97,7 @@ Partial Public Class frmCustomerList
 
         bIsLoadCbo = False
 
-        Call mLoadComboBox(cboSearch, mListArrData, "FieldID", "FieldText", "FieldText2")
+        Call mLoadComboBox(cboSearch, mListArrData, "ValueMember", "TextVN", "TextEN")
 
         bIsLoadCbo = True
 
@@ -815,8 +815,8 @@ Partial Public Class frmCustomerList
             mReleaseComObject(mExcel)
 
             'Giải phóng bộ nhớ đệm
-            GC.WaitForPendingFinalizers()
-            GC.Collect()
+            System.GC.WaitForPendingFinalizers()
+            System.GC.Collect()
             Application.DoEvents()
             'Kích hoạt tập tin sau khi được tạo
             Process.Start(destFile)

@@ -190,7 +190,7 @@ Public Class frmExpenseList
         ' mblnIsComboBox is False while the combo is being filled and True only afterwards.
         mblnIsComboBox = False
         ' The "ID" and "NAME" values here must match the keys tested in btnSearch_Click.
-        mLoadComboBox(cboSearch, marrDataSource, "VALUE", "DISPLAY", "TOOLTIP")
+        mLoadComboBox(cboSearch, marrDataSource, "ValueMember", "TextVN", "TextEN")
         mblnIsComboBox = True
     End Sub
 
@@ -266,7 +266,7 @@ Public Class frmExpenseList
     '----------------------------------------------
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         If txtID.Text.Trim = String.Empty Then Exit Sub
-        If mShowMessage("", "", "", mStrCaptionMessage) = DialogResult.Yes Then
+        If mShowMessage("", mCONST_YESNO, "", mStrCaptionMessage) = DialogResult.Yes Then
             Dim objExpense As ExpenseEntity = New ExpenseEntity
             objExpense.ID = txtID.Text
             ExpenseBus.Delete(objExpense)

@@ -160,7 +160,7 @@ Public Class frmIncomeChoice
         arrList.Add(obj)
         obj = New ObjectForComboBox(IncomeEntity.strName, LangMgr.GetString(SearchCodeEunm.NAME), SearchControlType.TextBox)
         arrList.Add(obj)
-        mLoadComboBox(cboSearch, arrList, IncomeEntity.strID, IncomeEntity.strName, IncomeEntity.strName)
+        mLoadComboBox(cboSearch, arrList, "ValueMember", "TextVN", "TextEN")
     End Sub
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click

@@ -541,8 +541,8 @@ Public Class frmProcessingType
             mReleaseComObject(xlApp)
             ' Finalizers are awaited and a collection is run after the COM references are
             ' released, so Excel can exit before the file is opened.
-            GC.WaitForPendingFinalizers()
-            GC.Collect()
+            System.GC.WaitForPendingFinalizers()
+            System.GC.Collect()
             Application.DoEvents()
             ' The saved copy is opened with its associated program only after Excel has quit.
             System.Diagnostics.Process.Start(strFilePath)

@@ -365,8 +365,8 @@ Public Class frmProductSalePrice
 
             excelApp.Quit()
             mReleaseComObject(excelApp)
-            GC.WaitForPendingFinalizers()
-            GC.Collect()
+            System.GC.WaitForPendingFinalizers()
+            System.GC.Collect()
             Application.DoEvents()
             ' Opens the filled copy with its associated program; the template itself is never
             ' modified.

@@ -202,7 +202,7 @@ Public Class frmStoreList
         mObjectForComboBox = New ObjectForComboBox("StoreName", "Name", "STORE_NAME") 'Load Combo Search theo Name
         mArrCombo.Add(mObjectForComboBox)
         mIsLoad = False
-        SMmodule.mLoadComboBox(cboSearch, mArrCombo, "FULLNAME", "VALUE", "DISPLAY") 'Load vao combo
+        SMmodule.mLoadComboBox(cboSearch, mArrCombo, "ValueMember", "TextVN", "TextEN") 'Load vao combo
         mIsLoad = True
     End Sub
 

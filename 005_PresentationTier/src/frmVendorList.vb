@@ -720,8 +720,8 @@ Public Class frmVendorList
             xlApp.Quit()
 
             mReleaseComObject(xlApp)
-            GC.WaitForPendingFinalizers()
-            GC.Collect()
+            System.GC.WaitForPendingFinalizers()
+            System.GC.Collect()
             Application.DoEvents()
 
             ' open result

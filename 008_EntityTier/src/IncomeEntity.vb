@@ -34,4 +34,7 @@ Public Class IncomeEntity
         Note = IIf(IsDBNull(dr.Item("Note")), Nothing, dr.Item("Note"))
     End Sub
 
+    ' Search keys frmIncomeChoice compares the chosen (upper-cased) search value with.
+    Public Const strID As String = "ID"
+    Public Const strName As String = "NAME"
 End Class
