@@ -323,7 +323,7 @@ Public Class frmStoreList
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         ' Nothing is deleted unless a store is shown.
         If txtID.Text.Trim = String.Empty Then Exit Sub
-        If mShowMessage("DELETE_MESSAGE", "DELETE_MESSAGE_CAPTION", "QUESTION", mStrCaptionMessage) = DialogResult.Yes Then
+        If mShowMessage("DELETE_MESSAGE", mCONST_YESNO, "QUESTION", mStrCaptionMessage) = DialogResult.Yes Then
             Dim entDel As StoreEntity = New StoreEntity
             entDel.ID = Me.txtID.Text
             StoreBus.Delete(entDel)

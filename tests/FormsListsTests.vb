@@ -1,0 +1,223 @@
+Imports System.IO
+Imports SMmodule.SMmodule
+
+''' <summary>
+''' The master-data lists through their forms, opened as Command opens them (inside an MDI main
+''' window, behind Session.LogIn): add a row with the form's boxes and its Save button, find it
+''' listed when the form opens again, edit it, search it, delete it. Keys of their own (T15...).
+''' </summary>
+<TestFixture>
+Public Class FormsListsTests
+    Private main As Form
+
+    <OneTimeSetUp>
+    Public Sub LogIn()
+        Call New DbSetup().PointAtTestDatabase()
+        DataAccessTier.BaseData.con = Nothing
+        ' Without AppConfigs.xml beside the runner the start says so in a message box.
+        Answering(DialogResult.OK, AddressOf Session.LogIn)
+        main = New Form With {.IsMdiContainer = True}
+        main.Show()
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub CloseMain()
+        main.Close()
+    End Sub
+
+    ''' <summary>As Command opens it: New X(mItemID) (mItemID = the menu item's code), inside the main window.</summary>
+    Private Function Open(ByVal formName As String) As Form
+        Dim frm As Form = CType(Activator.CreateInstance(GetType(PresentationTier.frmAreaList).Assembly.GetType("PresentationTier." & formName), mItemID), Form)
+        frm.MdiParent = main
+        frm.Show()
+        Application.DoEvents()
+        Return frm
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>
+    ''' As a mouse click: the button takes the focus (the box left is validated), then clicks; the
+    ''' messages it shows are answered Yes. Gives their texts.
+    ''' </summary>
+    Private Shared Function Click(ByVal frm As Form, ByVal name As String) As List(Of String)
+        Return Answering(DialogResult.Yes, Sub()
+                                               Ctl(Of Button)(frm, name).Focus()
+                                               Application.DoEvents()
+                                               Ctl(Of Button)(frm, name).PerformClick()
+                                               Application.DoEvents()
+                                           End Sub)
+    End Function
+
+    ''' <summary>Runs action, answering every message box it shows with answer; gives their texts.</summary>
+    Private Shared Function Answering(ByVal answer As DialogResult, ByVal action As Action) As List(Of String)
+        Dim shown As New List(Of String)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If box.GetType().Name <> "MessageBoxForm" Then Continue For
+                                       shown.Add(CStr(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box)))
+                                       box.DialogResult = answer
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+        End Using
+        Return shown
+    End Function
+
+    ''' <summary>The list view's rows as "ID|Name".</summary>
+    Private Shared Function Rows(ByVal frm As Form) As List(Of String)
+        Dim lsv As ListView = FindList(frm)
+        Return lsv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(0).Text & "|" & i.SubItems(1).Text).ToList()
+    End Function
+
+    Private Shared Function FindList(ByVal ctl As Control) As ListView
+        For Each c As Control In ctl.Controls
+            If TypeOf c Is ListView Then Return CType(c, ListView)
+            Dim inner As ListView = FindList(c)
+            If inner IsNot Nothing Then Return inner
+        Next
+        Return Nothing
+    End Function
+
+    Private Shared Sub SelectRow(ByVal frm As Form, ByVal id As String)
+        Dim lsv As ListView = FindList(frm)
+        Dim row As ListViewItem = lsv.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(0).Text = id)
+        row.Focused = True
+        row.Selected = True
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' Add (Add, the boxes, Save), listed again when the form opens anew, edit (Edit, the name,
+    ''' Save), search by code (the search box's first kind), delete (answered Yes).
+    ''' </summary>
+    <TestCase("frmAreaList", "0201")>
+    <TestCase("frmBankList", "0214")>
+    <TestCase("frmBranchList", "0202")>
+    <TestCase("frmCategoriesList", "0205")>
+    <TestCase("frmContractorList", "0211")>
+    <TestCase("frmEmployeeList", "0213")>
+    <TestCase("frmExpenseList", "0215")>
+    <TestCase("frmStoreList", "0203")>
+    <TestCase("frmUnitList", "0204")>
+    Public Sub List_AddReopenEditSearchDelete(ByVal formName As String, ByVal menuItem As String)
+        mItemID = menuItem
+        Dim id As String = "T15" & formName.Substring(3, 4).ToUpper()
+        Dim frm As Form = Open(formName)
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtID").Text = id
+        Ctl(Of TextBox)(frm, "txtName").Text = "Tên một"
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        frm.Close()
+
+        frm = Open(formName)
+        CollectionAssert.Contains(Rows(frm), id & "|Tên một")
+        SelectRow(frm, id)
+        Click(frm, "btnEdit")
+        Ctl(Of TextBox)(frm, "txtName").Text = "Tên hai"
+        Click(frm, "btnEdit")
+        CollectionAssert.Contains(Rows(frm), id & "|Tên hai")
+
+        If frm.Controls.Find("btnSearch", True).Length > 0 Then
+            Ctl(Of ComboBox)(frm, "cboSearch").SelectedIndex = 0
+            Ctl(Of TextBox)(frm, "txtSearch").Text = id
+            Click(frm, "btnSearch")
+            CollectionAssert.AreEqual({id & "|Tên hai"}, Rows(frm))
+        End If
+
+        SelectRow(frm, id)
+        Assert.AreEqual(1, Click(frm, "btnDelete").Count)
+        frm.Close()
+        frm = Open(formName)
+        Assert.IsFalse(Rows(frm).Any(Function(r) r.StartsWith(id & "|")))
+        frm.Close()
+    End Sub
+    ''' <summary>frmIncomeList: its modes rest on hidden strings, so a row added through IncomeBus is listed, searched and deleted.</summary>
+    <Test>
+    Public Sub IncomeList_ListsSearchesDeletes()
+        mItemID = "0216"
+        BussinessTier.IncomeBus.AddNew(New EntityTier.IncomeEntity With {.ID = "T15INCO", .Name = "Thu khác"})
+        Dim frm As Form = Open("frmIncomeList")
+        CollectionAssert.Contains(Rows(frm), "T15INCO|Thu khác")
+        Ctl(Of ComboBox)(frm, "cboSearch").SelectedIndex = 1
+        Ctl(Of TextBox)(frm, "txtSearch").Text = "khác"
+        Click(frm, "btnSearch")
+        CollectionAssert.AreEqual({"T15INCO|Thu khác"}, Rows(frm))
+        SelectRow(frm, "T15INCO")
+        Assert.AreEqual(1, Click(frm, "btnDelete").Count)
+        frm.Close()
+        Assert.IsNull(BussinessTier.IncomeBus.GetItemByKey("T15INCO"))
+    End Sub
+
+    ''' <summary>frmCloseDateList: a closing date added, listed when the form opens again, its "closed" changed, deleted.</summary>
+    <Test>
+    Public Sub CloseDateList_AddReopenEditDelete()
+        mItemID = "0217"
+        Dim frm As Form = Open("frmCloseDateList")
+        Click(frm, "btnAdd")
+        Ctl(Of DateTimePicker)(frm, "dtpDate").Value = New Date(2031, 5, 5)
+        Ctl(Of CheckBox)(frm, "chkIsClosed").Checked = True
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        frm.Close()
+        frm = Open("frmCloseDateList")
+        CollectionAssert.Contains(Rows(frm), "05/05/2031|Có")
+        SelectRow(frm, "05/05/2031")
+        Click(frm, "btnEdit")
+        Ctl(Of CheckBox)(frm, "chkIsClosed").Checked = False
+        Click(frm, "btnEdit")
+        Assert.IsFalse(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 5, 5)).IsClosed)
+        Assert.AreEqual(1, Click(frm, "btnDelete").Count)
+        frm.Close()
+        Assert.IsNull(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 5, 5)))
+    End Sub
+
+    ''' <summary>frmLogo: a picture saved in edit mode is shown when the form opens again.</summary>
+    <Test>
+    Public Sub Logo_SavedPictureShownAgain()
+        mItemID = "0108"
+        Dim frm As Form = Open("frmLogo")
+        Click(frm, "btnEdit")
+        Ctl(Of PictureBox)(frm, "picTopLogo").Image = New Bitmap(4, 3)
+        Click(frm, "btnEdit")
+        frm.Close()
+        frm = Open("frmLogo")
+        Assert.AreEqual(4, Ctl(Of PictureBox)(frm, "picTopLogo").Image.Width)
+        frm.Close()
+    End Sub
+
+    ''' <summary>frmConfig: a value edited in the grid and saved is there when the form opens again.</summary>
+    <Test>
+    Public Sub Config_EditedValueShownAgain()
+        mItemID = "0103"
+        Dim frm As Form = Open("frmConfig")
+        Click(frm, "btnEdit")
+        Dim dg As DataGridView = Ctl(Of DataGridView)(frm, "dg")
+        Dim fax As DataGridViewRow = dg.Rows.Cast(Of DataGridViewRow).First(Function(r) CType(r.DataBoundItem, DataRowView)("Name").ToString() = "Fax")
+        fax.Cells("colValue").Value = "028 1234"
+        Assert.AreEqual(1, Click(frm, "btnEdit").Count)
+        frm.Close()
+        frm = Open("frmConfig")
+        dg = Ctl(Of DataGridView)(frm, "dg")
+        Assert.IsTrue(dg.Rows.Cast(Of DataGridViewRow).Any(Function(r) r.Cells("colValue").Value & "" = "028 1234"))
+        frm.Close()
+    End Sub
+
+    ''' <summary>frmSalePriceByCategories: the price typed for a group is saved on the group's products.</summary>
+    <Test>
+    Public Sub SalePriceByCategories_SetsTheGroupsProductsPrice()
+        mItemID = "0208"
+        BussinessTier.CategoriesBus.AddNew(New EntityTier.CategoriesEntity With {.ID = "T15G", .Name = "Nhóm", .UnitID = "KG"})
+        BussinessTier.ProductBus.AddNew(New EntityTier.ProductEntity With {.ID = "T15P", .Name = "Hàng", .CategoryID = "T15G", .UnitID = "KG"})
+        Dim frm As Form = Open("frmSalePriceByCategories")
+        Click(frm, "btnEdit")
+        Dim dg As DataGridView = Ctl(Of DataGridView)(frm, "dgDetail")
+        dg.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("colCategoryID").Value & "" = "T15G").Cells("colEditValue1").Value = "1500"
+        Click(frm, "btnEdit")
+        frm.Close()
+        Assert.AreEqual(1500, BussinessTier.ProductBus.GetItemByKey("T15P").SalePrice)
+    End Sub
+End Class
