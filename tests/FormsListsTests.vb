@@ -220,4 +220,26 @@ Public Class FormsListsTests
         frm.Close()
         Assert.AreEqual(1500, BussinessTier.ProductBus.GetItemByKey("T15P").SalePrice)
     End Sub
+    ''' <summary>The pickers (as the voucher and report forms open them, with their one-choice flag) list the rows and hand back the chosen one.</summary>
+    <TestCase("frmCategoriesChoice", "2", "retCategoriesID")>
+    <TestCase("frmContractorChoice", "getcontractorinfo", "retContractorID")>
+    <TestCase("frmExpenseChoice", "single", "retExpenseID")>
+    <TestCase("frmIncomeChoice", "1004", "retIncomeID")>
+    <TestCase("frmUnitChoice", "single", "retUnitID")>
+    Public Sub Picker_ListsAndReturnsTheChosenRow(ByVal formName As String, ByVal flag As String, ByVal result As String)
+        Select Case formName
+            Case "frmCategoriesChoice" : BussinessTier.CategoriesBus.AddNew(New EntityTier.CategoriesEntity With {.ID = "T15PICK", .Name = "n"})
+            Case "frmContractorChoice" : BussinessTier.ContractorBus.AddNew(New EntityTier.ContractorEntity With {.ID = "T15PICK", .Name = "n"})
+            Case "frmExpenseChoice" : BussinessTier.ExpenseBus.AddNew(New EntityTier.ExpenseEntity With {.ID = "T15PICK", .Name = "n"})
+            Case "frmIncomeChoice" : BussinessTier.IncomeBus.AddNew(New EntityTier.IncomeEntity With {.ID = "T15PICK", .Name = "n"})
+            Case "frmUnitChoice" : BussinessTier.UnitBus.AddNew(New EntityTier.UnitEntity With {.ID = "T15PICK", .Name = "n"})
+        End Select
+        Dim type As Type = GetType(PresentationTier.frmAreaList).Assembly.GetType("PresentationTier." & formName)
+        Dim frm As Form = CType(Activator.CreateInstance(type, flag), Form)
+        frm.Show()
+        Application.DoEvents()
+        SelectRow(frm, "T15PICK")
+        Click(frm, "btnAccept")
+        Assert.AreEqual("T15PICK", type.GetField(result).GetValue(frm))
+    End Sub
 End Class
