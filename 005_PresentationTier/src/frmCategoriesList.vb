@@ -749,23 +749,23 @@ Public Class frmCategoriesList
                 arrFormListBox.Add(objObjectForListBox)
             Next
 
-            txtUnit1.ValueMember = "Value"
+            txtUnit1.ValueMember = "ID"
             txtUnit1.DisplayMember = CONST_TITLE
             txtUnit1.SetArrSoucre = arrFormListBox
 
-            txtUnit2.ValueMember = "Value"
+            txtUnit2.ValueMember = "ID"
             txtUnit2.DisplayMember = CONST_TITLE
             txtUnit2.SetArrSoucre = arrFormListBox
 
-            txtUnitIDSpec.ValueMember = "Value"
+            txtUnitIDSpec.ValueMember = "ID"
             txtUnitIDSpec.DisplayMember = CONST_TITLE
             txtUnitIDSpec.SetArrSoucre = arrFormListBox
 
-            txtUnitIDlength.ValueMember = "Value"
+            txtUnitIDlength.ValueMember = "ID"
             txtUnitIDlength.DisplayMember = CONST_TITLE
             txtUnitIDlength.SetArrSoucre = arrFormListBox
 
-            txtUnitIDwidth.ValueMember = "Value"
+            txtUnitIDwidth.ValueMember = "ID"
             txtUnitIDwidth.DisplayMember = CONST_TITLE
             txtUnitIDwidth.SetArrSoucre = arrFormListBox
         Catch ex As Exception

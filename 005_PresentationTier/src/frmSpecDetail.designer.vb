@@ -437,14 +437,14 @@ Partial Class frmSpecDetail
         '
         'txtProcessingType
         '
-        Me.txtProcessingType.DisplayMember = "ProcessingName"
+        Me.txtProcessingType.DisplayMember = "Name"
         Me.txtProcessingType.ForeColor = System.Drawing.Color.Black
         Me.txtProcessingType.HeightOfList = 150
         Me.txtProcessingType.Location = New System.Drawing.Point(381, 37)
         Me.txtProcessingType.Name = "txtProcessingType"
         Me.txtProcessingType.Size = New System.Drawing.Size(140, 22)
         Me.txtProcessingType.TabIndex = 34
-        Me.txtProcessingType.ValueMember = "ProcessingID"
+        Me.txtProcessingType.ValueMember = "ID"
         Me.txtProcessingType.WidthOfList = 200
         '
         'frmSpecDetail

@@ -394,14 +394,14 @@ Partial Class frmSpecDetail2
         '
         'txtProcessingType
         '
-        Me.txtProcessingType.DisplayMember = "Text"
+        Me.txtProcessingType.DisplayMember = "Name"
         Me.txtProcessingType.ForeColor = System.Drawing.Color.Black
         Me.txtProcessingType.HeightOfList = 150
         Me.txtProcessingType.Location = New System.Drawing.Point(463, 37)
         Me.txtProcessingType.Name = "txtProcessingType"
         Me.txtProcessingType.Size = New System.Drawing.Size(58, 22)
         Me.txtProcessingType.TabIndex = 34
-        Me.txtProcessingType.ValueMember = "Value"
+        Me.txtProcessingType.ValueMember = "ID"
         Me.txtProcessingType.Visible = False
         Me.txtProcessingType.WidthOfList = 200
         '
