@@ -1450,7 +1450,7 @@ Public Module SMmodule
         ' A newly created CultureInfo is writable, so the changes below apply to the culture just
         ' installed. Both this and mSetSystemInfo_V keep ShortDatePattern "MM/dd/yyyy", so short
         ' dates read the same in either mode.
-        System.Windows.Forms.Application.CurrentCulture = New System.Globalization.CultureInfo("en-US")
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("en-US")
         System.Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator = ","
         System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = "."
         System.Globalization.DateTimeFormatInfo.CurrentInfo.ShortDatePattern = "MM/dd/yyyy"
@@ -1463,7 +1463,7 @@ Public Module SMmodule
     ''' -----------------------------------------------------------------------------
     Public Sub mSetSystemInfo_V()
         ' These separators match the defaults of mChrDigitGroup and mChrDecimal.
-        System.Windows.Forms.Application.CurrentCulture = New System.Globalization.CultureInfo("vi-VN")
+        System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("vi-VN")
         System.Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator = "."
         System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = ","
         System.Globalization.DateTimeFormatInfo.CurrentInfo.ShortDatePattern = "MM/dd/yyyy"
