@@ -31,7 +31,7 @@ Public Class frmCleanData
         Try
             ' Second confirmation: only a Yes answer wipes the data and closes; any other answer
             ' leaves this dialog open.
-            If mShowMessage("Se eiminaran todos los registros", LIM, "Desea continuar", String.Empty) = Windows.Forms.DialogResult.Yes Then
+            If mShowMessage("Se eiminaran todos los registros", mCONST_YESNO, "Desea continuar", String.Empty) = Windows.Forms.DialogResult.Yes Then
                 GlobalBus.CleanData()
                 Me.Close()
             End If

@@ -57,7 +57,7 @@ Public Class frmCloseBook
                 entObj = New ObjectForComboBox(I.ToString(), I.ToString(), I.ToString())
                 listYear.Add(entObj)
             Next
-            mLoadComboBox(Me.cboYear, listYear)
+            mLoadComboBox(Me.cboYear, listYear, "ValueMember", "TextVN", "TextEN")
 
             ' Set to True before the assignment below, so that selecting the year loads the grid.
             bolCbo = True

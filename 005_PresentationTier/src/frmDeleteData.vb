@@ -100,7 +100,7 @@ Public Class frmDeleteData
         Dim objConfirmDeleteData As frmConfirmDeleteData
         Try
             Dim strFolder As String = String.Empty
-            Dim strMessageKey As String = "MSG_CONFIRM"
+            Dim strMessageKey As String = mCONST_YESNO
             ' This is the first confirmation step. Only Yes leads to the second form, and the
             ' dates shown are the pickers' dd/MM/yyyy text.
             If (mShowMessage(strFolder, strMessageKey, "Hủy dữ liệu từ ngày " + _

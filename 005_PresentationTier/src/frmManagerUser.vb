@@ -8,7 +8,7 @@ Imports SMcommon
 
 Public Class frmManagerUser
     Private mFlag As String = String.Empty
-    Private mPassDefault As String = ax(736382446)
+    Private mPassDefault As String = mKey
     Private itemIdx As String
     Private idxLsv As Integer
 

@@ -65,7 +65,7 @@ Public Class frmReLogin
                 Else
                     Dim objUlti As New Utility
                     Dim item As UserEntity = UserBus.GetItemByKey(txtUser.Text)
-                    Dim pass As String = objUlti.EncryptMD5(txtPass.Text, g.ax(736382446))
+                    Dim pass As String = objUlti.EncryptMD5(txtPass.Text, mKey)
                     If item.userName Is Nothing Then
                         mShowMessage(g.ax(736376320), String.Empty, g.ax(736376565), g.ax(736416294))
                         Exit Sub

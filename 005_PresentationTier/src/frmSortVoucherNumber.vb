@@ -15,7 +15,7 @@ Public Class frmSortVoucherNumber
     Private strPaymentBank As String = IDS_SPaymentBank
     Private strImport As String = IDS_SImport
     Private strExport As String = IDS_SExport
-    Private strExchange As String = IDS_SExport
+    Private strExchange As String = IDS_SExportExchange
     Private strOrder As String = IDS_SOrder
     Private strOrderVendor As String = IDS_SOrderVendor
     Private strStockTransfer As String = IDS_SStockTransfer

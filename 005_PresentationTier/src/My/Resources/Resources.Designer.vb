@@ -43,5 +43,23 @@ Namespace My.Resources
                 resourceCulture = value
             End Set
         End Property
+
+        Friend ReadOnly Property ajax() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("ajax", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property Blue() As System.Drawing.Bitmap
+            Get
+                Return CType(ResourceManager.GetObject("Blue", resourceCulture), System.Drawing.Bitmap)
+            End Get
+        End Property
+
+        Friend ReadOnly Property MsgBox_PassInvalid() As String
+            Get
+                Return ResourceManager.GetString("MsgBox_PassInvalid", resourceCulture)
+            End Get
+        End Property
     End Module
 End Namespace
