@@ -40,7 +40,7 @@ Public Class UserBus
         Dim dtb As New DataTable
         If ds IsNot Nothing Then
             dtb = ds.Tables(0)
-            dtb.TableName = ""
+            dtb.TableName = "User"
             Return dtb
         End If
         Return dtb

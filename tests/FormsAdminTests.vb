@@ -1,0 +1,346 @@
+Imports System.Reflection
+Imports BussinessTier
+Imports EntityTier
+Imports PresentationTier
+Imports SMmodule.SMmodule
+
+''' <summary>
+''' The admin tools through their forms, behind the licence check (Session.LogIn), opened as
+''' Command opens them and driven through their controls. Each test uses keys of its own (T9...,
+''' the years 2019 (in the forms' year lists), 2032 and 2033).
+''' </summary>
+<TestFixture>
+Public Class FormsAdminTests
+    Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
+
+    ''' <summary>The texts of the message boxes (or the types of the dialogs) the last Answering call answered.</summary>
+    Private Shared seen As New List(Of String)
+
+    <OneTimeSetUp>
+    Public Sub LogIn()
+        Call New DbSetup().PointAtTestDatabase()
+        DataAccessTier.BaseData.con = Nothing
+        ' The start's AppConfigs.xml is not beside the test runner: mInitConfig says so in a message box.
+        Answering(AddressOf Session.LogIn)
+    End Sub
+
+    ''' <summary>
+    ''' Runs act and answers each modal window it opens: a message box with answer, another dialog
+    ''' through dialog (later, from the message loop) or with answer.
+    ''' </summary>
+    Private Shared Sub Answering(act As Action, Optional answer As DialogResult = DialogResult.OK, Optional dialog As Action(Of Form) = Nothing)
+        seen.Clear()
+        Dim done As New HashSet(Of Form)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick,
+                Sub()
+                    For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso done.Add(x)).ToArray()
+                        Dim text = f.GetType().GetField("msgbox_text", Flags)
+                        seen.Add(If(text Is Nothing, f.GetType().Name, CStr(text.GetValue(f))))
+                        If text Is Nothing AndAlso dialog IsNot Nothing Then
+                            f.BeginInvoke(dialog, f)
+                        Else
+                            f.DialogResult = answer
+                        End If
+                    Next
+                End Sub
+            t.Start()
+            act()
+        End Using
+    End Sub
+
+    ''' <summary>A control or component of a form by its designer name.</summary>
+    Private Shared Function C(Of T)(frm As Form, name As String) As T
+        Dim p = frm.GetType().GetProperty(name, Flags)
+        Return CType(If(p IsNot Nothing, p.GetValue(frm), frm.GetType().GetField(name, Flags).GetValue(frm)), T)
+    End Function
+
+    Private Shared Sub Click(frm As Form, button As String)
+        C(Of Button)(frm, button).PerformClick()
+    End Sub
+
+    ''' <summary>What a click on the menu item of this Command method leaves in mItemID (the item's ID).</summary>
+    Private Shared Sub FromMenu(command As String)
+        mItemID = MenuBus.GetItemByCommand(command).itemID
+    End Sub
+
+    Private Shared Function Opened(Of T As {Form})(frm As T) As T
+        Answering(Sub()
+                      frm.Show()
+                      Application.DoEvents()
+                  End Sub)
+        Return frm
+    End Function
+
+    Private Shared Function CheckUser(user As String, pass As String) As Integer
+        Return New DataAccessTier.BaseData().CallStoreProcedure("spCheckUser", {"@cUser", "@cPass"},
+                                                                 {user, New SMcommon.Utility().EncryptMD5(pass, mKey)})
+    End Function
+
+    ''' <summary>frmManagerUser sets a user's password (with mKey), and the user passes spCheckUser with it.</summary>
+    <Test>
+    Public Sub ManagerUser_SetsPassword_ThatPassesCheckUser()
+        UserBus.AddNew(New UserEntity With {.userID = "T9U1", .userName = "User 1", .passWord = "x"})
+        FromMenu("managerUser")
+        Dim frm = Opened(New frmManagerUser())
+        Answering(Sub() C(Of ListView)(frm, "lsv").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "T9U1").Selected = True)
+        Click(frm, "btnSetPass")
+        C(Of TextBox)(frm, "txtPass").Text = "pw1"
+        C(Of TextBox)(frm, "txtComfirm").Text = "pw1"
+        Click(frm, "btnSave")
+        frm.Close()
+        Assert.AreNotEqual(0, CheckUser("T9U1", "pw1"))
+    End Sub
+
+    ''' <summary>
+    ''' frmChangePassWord refuses a wrong old password and stores the new one (with mKey); frmReLogin
+    ''' then logs the user in with the new password only.
+    ''' </summary>
+    <Test>
+    Public Sub ChangePassWord_ThenReLogin()
+        UserBus.AddNew(New UserEntity With {.userID = "T9U3", .userName = "User 3", .passWord = New SMcommon.Utility().EncryptMD5("old", mKey)})
+        User_StoreBus.AddNew(New User_StoreEntity("T9U3", "CH01", True))
+        mUserID = "T9U3" : mPass = "old"
+        Try
+            Dim frm = Opened(New frmChangePassWord())
+            C(Of TextBox)(frm, "txtOldPass").Text = "bad"
+            C(Of TextBox)(frm, "txtNewPass").Text = "new"
+            C(Of TextBox)(frm, "txtComfirm").Text = "new"
+            Click(frm, "btnAccept")
+            Assert.AreNotEqual(0, CheckUser("T9U3", "old"))
+            C(Of TextBox)(frm, "txtOldPass").Text = "old"
+            Click(frm, "btnAccept")
+            Assert.AreEqual({True, False}, {CheckUser("T9U3", "new") <> 0, CheckUser("T9U3", "old") <> 0})
+
+            mUserID = "admin"
+            FromMenu("frmReLogin")
+            Dim relog = Opened(New frmReLogin())
+            C(Of TextBox)(relog, "txtUser").Text = "T9U3"
+            C(Of TextBox)(relog, "txtPass").Text = "old"
+            Answering(Sub() Click(relog, "btnLogin"))
+            Assert.IsFalse(relog.isOK)
+            C(Of TextBox)(relog, "txtPass").Text = "new"
+            Click(relog, "btnLogin")
+            Assert.AreEqual({"True", "T9U3", "new"}, {relog.isOK.ToString(), mUserID, mPass})
+        Finally
+            Answering(AddressOf Session.LogIn)
+        End Try
+    End Sub
+
+    ''' <summary>frmManagerMenu inserts a child item under the selected item.</summary>
+    <Test>
+    Public Sub ManagerMenu_InsertsAChildItem()
+        Dim frm = Opened(New frmManagerMenu())
+        Dim trv = C(Of TreeView)(frm, "trv")
+        Dim parent = trv.Nodes(0).Nodes(0)
+        Answering(Sub() trv.SelectedNode = parent)
+        C(Of ToolStripMenuItem)(frm, "InsertNewToolStripMenuItem").PerformClick()
+        C(Of TextBox)(frm, "txtPrompt").Text = "T9 item"
+        C(Of TextBox)(frm, "txtCommand").Text = "T9command"
+        Answering(Sub() Click(frm, "btnSave"))
+        frm.Close()
+        Dim item = MenuBus.GetItemByCommand("T9command")
+        Assert.AreEqual("T9 item", item.prompt)
+        Assert.AreEqual(CType(parent.Tag, MenuEntity).itemID, item.parentID)
+        Assert.AreEqual(1, parent.Nodes.Cast(Of TreeNode).Count(Function(n) n.Text = "T9 item"))
+    End Sub
+
+    ''' <summary>frmManagerUserRight stores the ticked menu items (a ticked item ticks its sub-items) for the user.</summary>
+    <Test>
+    Public Sub ManagerUserRight_SavesTickedItems()
+        UserBus.AddNew(New UserEntity With {.userID = "T9U4", .userName = "User 4", .passWord = "x"})
+        Dim frm = Opened(New frmManagerUserRight("T9U4"))
+        Dim node = C(Of TreeView)(frm, "trv").Nodes(0)
+        node.Checked = True
+        Answering(Sub() Click(frm, "btnSave"))
+        frm.Close()
+        Assert.AreEqual({"Lưu thành công"}, seen)
+        For Each item In {node, node.Nodes(0)}
+            Assert.IsNotNull(AuthoritiesBus.getItemByKey("T9U4", CType(item.Tag, MenuEntity).itemID))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' frmAbout and frmWaiting show their images, frmConnectionInfo the connection and user, and
+    ''' frmRegisterSoftWare opens the licence dialog.
+    ''' </summary>
+    <Test>
+    Public Sub InfoForms_Open()
+        Dim about = Opened(New frmAbout())
+        Assert.IsNotNull(about.BackgroundImage)
+        about.Close()
+        Dim waiting = Opened(New frmWaiting())
+        Assert.IsNotNull(C(Of PictureBox)(waiting, "PictureBox1").Image)
+        waiting.Close()
+        mServer = "T9server" : mDatabase = "T9db"
+        Dim info = Opened(New frmConnectionInfo())
+        Assert.AreEqual({"T9server", "T9db", "admin"}, {"lblServer", "lblDatabase", "lblUser"}.Select(Function(n) C(Of Control)(info, n).Text).ToArray())
+        info.Close()
+        Dim register = Opened(New frmRegisterSoftWare())
+        Assert.AreEqual({"frmRegister2"}, seen)
+        register.Close()
+    End Sub
+
+    ''' <summary>
+    ''' frmBalanceToNextMonth carries every month from its first to its last month; frmBalanceToNextYear
+    ''' opens the next year with the closing balances.
+    ''' </summary>
+    <Test>
+    Public Sub Balances_ToNextMonthsAndYear()
+        ReceivableBalanceBus.AddNew(New ReceivableBalanceEntity With {.CustomerID = "T9C1", .Year = 2032, .StoreID = "CH01", .OpenDebit = 1000})
+        For Each d In {(#10/10/2032#, 500), (#11/10/2032#, 300)}
+            AddDebitCustomerBus.AddNew(New AddDebitCustomerEntity With {.ID = "T9DC" & d.Item2, .RootID = "T9DC" & d.Item2, .Status = 1,
+                .CustomerID = "T9C1", .Amount = d.Item2, .Date = d.Item1, .StoreID = "CH01"})
+        Next
+        Dim month = Opened(New frmBalanceToNextMonth())
+        C(Of DateTimePicker)(month, "fromMonth").Value = #10/1/2032#
+        C(Of DateTimePicker)(month, "toMonth").Value = #11/1/2032#
+        Answering(Sub() Click(month, "btnAccept"))
+        Dim balance = ReceivableBalanceBus.GetItemByKey("T9C1", 2032, "CH01")
+        Assert.AreEqual({500.0, 300.0}, {CDbl(balance.Debit10), CDbl(balance.Debit11)})
+
+        Dim year = Opened(New frmBalanceToNextYear())
+        C(Of DateTimePicker)(year, "dtpYear").Value = #1/1/2032#
+        Answering(Sub() Click(year, "btnAccept"))
+        Assert.AreEqual(1800, CDbl(ReceivableBalanceBus.GetItemByKey("T9C1", 2033, "CH01").OpenDebit))
+    End Sub
+
+    ''' <summary>
+    ''' frmCloseBook closes the ticked months of the chosen year and opens them again; while the
+    ''' working month is closed, frmBalanceToNextMonth does not run.
+    ''' </summary>
+    <Test>
+    Public Sub CloseBook_ClosesAndOpensTickedMonths()
+        FromMenu("frmCloseBook")
+        Dim frm = Opened(New frmCloseBook(mItemID))
+        Answering(Sub() C(Of ComboBox)(frm, "cboYear").SelectedValue = "2019")
+        Dim grid = C(Of DataGridView)(frm, "dgDetail")
+        Dim tickJune = Sub() grid.Rows(5).Cells(C(Of DataGridViewColumn)(frm, "colSelect").Index).Value = True
+        Assert.AreEqual(12, grid.Rows.Count)
+        tickJune()
+        Answering(Sub() Click(frm, "btnCloseBook"))
+        Assert.IsTrue(CloseBookBus.GetItemByKey(6, 2019).Status)
+        Dim working = mDateWorking
+        mDateWorking = #6/15/2019#
+        Dim month = Opened(New frmBalanceToNextMonth())
+        mDateWorking = working
+        Assert.IsFalse(C(Of Button)(month, "btnAccept").Enabled)
+        month.Close()
+
+        tickJune()
+        Answering(Sub() Click(frm, "btnOpenBook"))
+        frm.Close()
+        Assert.IsFalse(CloseBookBus.GetItemByKey(6, 2019).Status)
+    End Sub
+
+    Private Shared Sub AddReceipt(id As String, day As Date, Optional number As String = "PT320001", Optional status As Integer = 1)
+        ReceiptBus.AddNew(New ReceiptEntity With {.ID = id, .RootID = id, .Status = status, .ReceiptType = "1", .CustomerID = "T9C2",
+            .Amount = 1, .Date = day, .Number = number, .StoreID = "CH01", .UpdateTime = Now, .UserID = "admin"})
+    End Sub
+
+    ''' <summary>frmSortVoucherNumber renumbers the ticked kind of voucher of the chosen month, by date.</summary>
+    <Test>
+    Public Sub SortVoucherNumber_RenumbersTheTickedKind()
+        AddReceipt("T9R1", #9/3/2019#, "PT190007")
+        AddReceipt("T9R2", #9/1/2019#, "PT190003")
+        FromMenu("frmSortVoucherNumber")
+        Dim frm = Opened(New frmSortVoucherNumber(mItemID))
+        C(Of ComboBox)(frm, "cboMonth").SelectedValue = "9"
+        C(Of ComboBox)(frm, "cboYear").SelectedValue = "2019"
+        C(Of DataGridView)(frm, "dgDetail").Rows(0).Cells(C(Of DataGridViewColumn)(frm, "colSelect").Index).Value = True
+        Answering(Sub() Click(frm, "btnAccept"))
+        frm.Close()
+        Assert.AreEqual({"PT190002", "PT190001"}, {ReceiptBus.GetItemByKey("T9R1").Number, ReceiptBus.GetItemByKey("T9R2").Number})
+    End Sub
+
+    ''' <summary>frmCleanData, answered Yes, removes deleted vouchers and keeps the current ones.</summary>
+    <Test>
+    Public Sub CleanData_RemovesDeletedVouchers()
+        AddReceipt("T9R3", #10/3/2032#, status:=0)
+        AddReceipt("T9R4", #10/3/2032#)
+        FromMenu("frmCleanData")
+        Dim frm = Opened(New frmCleanData(mItemID))
+        Answering(Sub() Click(frm, "btnAccept"), DialogResult.Yes)
+        Assert.AreEqual({True, False}, {ReceiptBus.GetItemByKey("T9R3") Is Nothing, ReceiptBus.GetItemByKey("T9R4") Is Nothing})
+    End Sub
+
+    ''' <summary>frmDeleteData asks; frmConfirmDeleteData takes the user's password and deletes the vouchers of the period only.</summary>
+    <Test>
+    Public Sub DeleteData_DeletesThePeriod_AfterThePassword()
+        AddReceipt("T9R5", #3/5/2033#)
+        AddReceipt("T9R6", #4/5/2033#)
+        Dim frm = Opened(New frmDeleteData())
+        C(Of RadioButton)(frm, "radByTime").Checked = True
+        C(Of DateTimePicker)(frm, "datFromDate").Value = #3/1/2033#
+        C(Of DateTimePicker)(frm, "datToDate").Value = #3/31/2033#
+        Answering(Sub() Click(frm, "btnAccept"), DialogResult.Yes,
+                  Sub(confirm)
+                      C(Of TextBox)(confirm, "txtPass").Text = mPass
+                      Click(confirm, "btnAccept")
+                  End Sub)
+        frm.Close()
+        Assert.Contains("frmConfirmDeleteData", seen)
+        Assert.AreEqual({True, False}, {ReceiptBus.GetItemByKey("T9R5") Is Nothing, ReceiptBus.GetItemByKey("T9R6") Is Nothing})
+    End Sub
+
+    ''' <summary>
+    ''' frmDeleteAllData compares the typed password with the logged-in user's: a wrong one is
+    ''' refused with the MsgBox_PassInvalid text, the right one deletes every voucher.
+    ''' </summary>
+    <Test>
+    Public Sub DeleteAllData_OnlyWithTheUsersPassword()
+        AddReceipt("T9R7", #5/5/2033#)
+        Dim frm = Opened(New frmDeleteAllData())
+        C(Of TextBox)(frm, "txtPass").Text = "wrong"
+        Answering(Sub() Click(frm, "btnAccept"))
+        Assert.AreEqual({"Mật khẩu không đúng/Password is invalid"}, seen)
+        Assert.IsNotNull(ReceiptBus.GetItemByKey("T9R7"))
+        C(Of TextBox)(frm, "txtPass").Text = mPass
+        Answering(Sub() Click(frm, "btnAccept"))
+        Assert.IsNull(ReceiptBus.GetItemByKey("T9R7"))
+    End Sub
+
+    ''' <summary>frmUpdateAvgPrice gives the sales of its period the unit cost of their stock.</summary>
+    <Test>
+    Public Sub UpdateAvgPrice_SetsTheSalesUnitCost()
+        InventoriesBus.AddNew(New InventoriesEntity With {.StoreID = "CH01", .ProductID = "T9P1", .Year = 2032, .Code = "", .OpenQty = 10, .OpenAmt = 70})
+        ExportBus.AddNew(New ExportEntity With {.ID = "T9E1", .ExportTypeID = "1", .Number = "T9E1", .Date = #2/10/2032#, .CustomerID = "T9C3",
+            .Status = 1, .RootID = "T9E1", .StoreID = "CH01", .UserID = "admin", .UpdateTime = Now})
+        ExportDetailBus.AddNew(New ExportDetailEntity With {.ID = "T9E1-1", .ExportID = "T9E1", .StoreID = "CH01", .ProductID = "T9P1",
+            .Code = "", .Quantity = 2, .Amount = 40})
+        FromMenu("frmUpdateAvgPrice")
+        Dim frm = Opened(New frmUpdateAvgPrice(mItemID))
+        C(Of DateTimePicker)(frm, "datFromDate").Value = #2/1/2032#
+        C(Of DateTimePicker)(frm, "datToDate").Value = #2/29/2032#
+        Answering(Sub() Click(frm, "btnAccept"))
+        Dim line = ExportDetailBus.ListByExportID("T9E1").Rows(0)
+        Assert.AreEqual({7.0, 14.0}, {CDbl(line("UnitCostPrice")), CDbl(line("CostAmount"))})
+    End Sub
+
+    ''' <summary>
+    ''' frmFromDataToFile writes a file per table into the chosen folder (up to the purchases, whose
+    ''' actions are hidden strings); frmFromFileToData reads such a file back into the database.
+    ''' </summary>
+    <Test>
+    Public Sub DataToFile_AndBack()
+        ConfigBus.Save(New ConfigEntity("T9KEY", "v1", "T9", "admin", Now))
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "T9data")
+        If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
+        IO.Directory.CreateDirectory(IO.Path.Combine(folder, "back"))
+        Dim toFile = Opened(New frmFromDataToFile())
+        C(Of FolderBrowserDialog)(toFile, "folderBrowser").SelectedPath = folder
+        Answering(Sub() Click(toFile, "btnSaveFolder"))
+        C(Of RadioButton)(toFile, "radAll").Checked = True
+        Answering(Sub() Click(toFile, "btnAccept"))
+        toFile.Close()
+
+        IO.File.Copy(IO.Path.Combine(folder, "Table_ConfigTable.xml"), IO.Path.Combine(folder, "back", "Table_ConfigTable.xml"))
+        ConfigBus.Save(New ConfigEntity("T9KEY", "v2", "T9", "admin", Now))
+        Dim fromFile = Opened(New frmFromFileToData())
+        C(Of FolderBrowserDialog)(fromFile, "folderBrowser").SelectedPath = IO.Path.Combine(folder, "back")
+        Answering(Sub() Click(fromFile, "btnFolderData"))
+        Answering(Sub() Click(fromFile, "btnAccept"))
+        fromFile.Close()
+        Assert.AreEqual("v1", ConfigBus.GetItemByKey("T9KEY").Value)
+    End Sub
+End Class
