@@ -233,8 +233,8 @@ Public Class FormsAdminTests
         Assert.IsFalse(CloseBookBus.GetItemByKey(6, 2019).Status)
     End Sub
 
-    Private Shared Sub AddReceipt(id As String, day As Date, Optional number As String = "PT320001", Optional status As Integer = 1)
-        ReceiptBus.AddNew(New ReceiptEntity With {.ID = id, .RootID = id, .Status = status, .ReceiptType = "1", .CustomerID = "T9C2",
+    Private Shared Sub AddReceipt(id As String, day As Date, Optional number As String = "PT320001", Optional status As Integer = 1, Optional rootID As String = Nothing)
+        ReceiptBus.AddNew(New ReceiptEntity With {.ID = id, .RootID = If(rootID, id), .Status = status, .ReceiptType = "1", .CustomerID = "T9C2",
             .Amount = 1, .Date = day, .Number = number, .StoreID = "CH01", .UpdateTime = Now, .UserID = "admin"})
     End Sub
 

@@ -145,7 +145,7 @@ Public Class frmHistoryVoucher
                 array.Add(objMonth)
             Next
 
-            Call mLoadComboBox(Me.cboMonth, array, "ID", "ValueMember", "Value")
+            Call mLoadComboBox(Me.cboMonth, array, "ValueMember", "TextVN", "TextEN")
             Me.blnIsVoucherMonth = True
             Me.cboMonth.SelectedValue = Me.month.ToString()
         Catch ex As Exception
@@ -165,7 +165,7 @@ Public Class frmHistoryVoucher
                 array.Add(objYear)
             Next
 
-            Call mLoadComboBox(Me.cboYear, array, "ID", "ValueMember", "Value")
+            Call mLoadComboBox(Me.cboYear, array, "ValueMember", "TextVN", "TextEN")
             Me.blnIsVoucherYear = True
             Me.cboYear.SelectedValue = Me.year.ToString()
         Catch ex As Exception
@@ -209,7 +209,7 @@ Public Class frmHistoryVoucher
             objVoucherType = New ObjectForComboBox(listExportVendorString, conVoucherTypeExportVendorHasModify, conVoucherCodeExportVendorHasModify)
             array.Add(objVoucherType)
 
-            Call mLoadComboBox(Me.cboVoucherType, array, "ID", "ValueMember", "Value")
+            Call mLoadComboBox(Me.cboVoucherType, array, "ValueMember", "TextVN", "TextEN")
 
             Me.blnIsVoucherType = True
 
@@ -236,7 +236,7 @@ Public Class frmHistoryVoucher
         objSearch = New ObjectForComboBox(listUserForSearching, SearchUserCd, SearchUserEn)
         array.Add(objSearch)
 
-        Call mLoadComboBox(Me.cboSearch, array, strMenuCode, "ValueMember", "Value")
+        Call mLoadComboBox(Me.cboSearch, array, "ValueMember", "TextVN", "TextEN")
         Me.blnIsSearchType = True
     End Sub
 
