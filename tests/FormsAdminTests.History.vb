@@ -1,0 +1,29 @@
+Imports BussinessTier
+Imports PresentationTier
+Imports SMmodule.SMmodule
+
+' Out of the test build (tests/SOLRIFEN.Tests.vbproj) while frmHistoryVoucher is out of
+' PresentationTier's: it opens the voucher forms (frmReceipt, frmImport, ...) that are not in yet.
+Partial Public Class FormsAdminTests
+    ''' <summary>
+    ''' frmHistoryVoucher lists the edited vouchers of the chosen month and the versions of the
+    ''' selected one, and searches the list by number.
+    ''' </summary>
+    <Test>
+    Public Sub HistoryVoucher_ListsEditedVouchersAndTheirVersions()
+        AddReceipt("T9H1", #7/3/2019#, "PT190001", status:=2)
+        AddReceipt("T9H1b", #7/3/2019#, "PT190001", rootID:="T9H1")
+        FromMenu("frmHistoryVoucher")
+        Dim frm = Opened(New frmHistoryVoucher(mItemID))
+        C(Of ComboBox)(frm, "cboMonth").SelectedValue = "7"
+        C(Of ComboBox)(frm, "cboYear").SelectedValue = "2019"
+        Dim master = C(Of DataGridView)(frm, "dgMaster")
+        Assert.AreEqual({"T9H1"}, master.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView)("ID")).ToArray())
+        master.CurrentCell = master.Rows(0).Cells(1)
+        Assert.AreEqual(2, C(Of DataGridView)(frm, "dgDetail").Rows.Count)
+        C(Of TextBox)(frm, "txtSearch").Text = "PT18"
+        Click(frm, "btnSearch")
+        Assert.AreEqual(0, master.Rows.Count)
+        frm.Close()
+    End Sub
+End Class
