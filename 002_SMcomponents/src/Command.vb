@@ -131,7 +131,7 @@ Public Class Command
     ''' open.
     ''' </summary>
     Public Sub exitApplication()
-        If mShowMessage(CommonMessage.mExitApplications, C3, CommonMessage.mExitApplication, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then Application.Exit()
+        If mShowMessage(CommonMessage.mExitApplications, mCONST_YESNO, CommonMessage.mExitApplication, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then Application.Exit()
     End Sub
     Public Sub frmHistoryVoucher()
         ' mItemID is read when the window is built, so it must be set before this call, and later
@@ -260,7 +260,7 @@ Public Class Command
     ''' with no prompt.
     ''' </summary>
     Public Sub deleteAllData()
-        If mShowMessage(CommonMessage.mDeleteAllData, C3, CommonMessage.mDeleteAllData_1, CommonMessage.mDeleteAllData_3) = Windows.Forms.DialogResult.Yes Then
+        If mShowMessage(CommonMessage.mDeleteAllData, mCONST_YESNO, CommonMessage.mDeleteAllData_1, CommonMessage.mDeleteAllData_3) = Windows.Forms.DialogResult.Yes Then
             Dim frm As New frmDeleteAllData
             fShowForm(frm)
         End If

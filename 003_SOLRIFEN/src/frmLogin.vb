@@ -8,7 +8,7 @@ Public Class frmLogin
 
 #Region "Ke Thua"
 
-    Private cKey As String = "<encryption-key>"
+    Private cKey As String = mKey
     Private isLogon As Boolean = False
 
     Public Sub New()

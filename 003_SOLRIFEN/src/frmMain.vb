@@ -53,7 +53,7 @@ Public Class frmMain
                              Handles MyBase.Load
         Try
             If mFrmWaiting Is Nothing Then
-                mFrmWaiting = New frmWaiting2
+                mFrmWaiting = New frmWaiting
                 mFrmWaiting.Show()
             Else
                 mFrmWaiting.Show()

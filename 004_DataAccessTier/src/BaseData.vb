@@ -15,8 +15,8 @@ Public Class BaseData
     Public Shared strConnect As String
 
     ' The same connection file and key that InstallDB's BaseData writes.
-    Private Shared filePath As String = Application.StartupPath & "\conn.txt"
-    Private Shared passstr As String = "YOUR_ENCRYPTION_KEY"
+    Public Shared filePath As String = Application.StartupPath & "\conn.txt"
+    Public Shared passstr As String = "YOUR_ENCRYPTION_KEY"
 
     Public Shared strServer As String
     Public Shared strDatabase As String
