@@ -74,11 +74,16 @@ Public Class CashTests
     Public Sub ClosedPeriod_RefusesVoucherDateInside()
         CloseBookBus.Save(New CloseBookEntity With {.Month = 5, .Year = 2030, .Status = True})
         CloseDateBus.Save(New CloseDateEntity With {.Date = #6/10/2030#, .IsClosed = True})
-
-        Assert.IsTrue(CloseBookBus.GetItemByKey(5, 2030).Status)
-        Assert.IsTrue(GlobalBus.GetCloseBookByDate() >= #5/15/2030#)
-        Assert.IsTrue(CloseDateBus.GetItemByKey(#6/10/2030#).IsClosed)
-        Assert.IsNull(CloseDateBus.GetItemByKey(#6/11/2030#))
+        Try
+            Assert.IsTrue(CloseBookBus.GetItemByKey(5, 2030).Status)
+            Assert.IsTrue(GlobalBus.GetCloseBookByDate() >= #5/15/2030#)
+            Assert.IsTrue(CloseDateBus.GetItemByKey(#6/10/2030#).IsClosed)
+            Assert.IsNull(CloseDateBus.GetItemByKey(#6/11/2030#))
+        Finally
+            ' Reopened, so that the voucher forms' tests can date vouchers in 2030.
+            CloseBookBus.Save(New CloseBookEntity With {.Month = 5, .Year = 2030, .Status = False})
+            CloseDateBus.Save(New CloseDateEntity With {.Date = #6/10/2030#, .IsClosed = False})
+        End Try
     End Sub
 
     <Test>

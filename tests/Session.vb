@@ -7,6 +7,11 @@ Imports SMmodule.SMmodule
 ''' </summary>
 Public Module Session
     Public Sub LogIn()
+        ' The program's settings file stands beside the program; here the program is the runner.
+        Dim config = Application.StartupPath & "\AppConfigs.xml"
+        If Not IO.File.Exists(config) Then
+            IO.File.Copy(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "003_SOLRIFEN", "src", "AppConfigs.xml"), config)
+        End If
         mInitHasControlText()
         mInitHasMessage()
         mInitHasIcon()
