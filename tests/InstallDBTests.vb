@@ -18,11 +18,12 @@ Public Class InstallDBTests
     <Test>
     Public Sub Install_WritesTheFileTheProgramReads_AndAUserWhoCanLogIn()
         Dim saved = DataAccessTier.BaseData.strConnect
+        Dim db = If(Environment.GetEnvironmentVariable("SOLRIFEN_DB"), "solrifen")
         Try
-            Assert.IsTrue(New InstallDB.frmInstallDB().Install("127.0.0.1", "solrifen", "solrifen", "solrifen", "inst1", "pw"))
+            Assert.IsTrue(New InstallDB.frmInstallDB().Install("127.0.0.1", db, "solrifen", "solrifen", "inst1", "pw"))
             DataAccessTier.BaseData.strConnect = String.Empty
             DataAccessTier.BaseData.con = Nothing
-            Assert.AreEqual("server=127.0.0.1;database=solrifen;uid=solrifen;pwd=solrifen", DataAccessTier.BaseData.getConnectString())
+            Assert.AreEqual("server=127.0.0.1;database=" & db & ";uid=solrifen;pwd=solrifen", DataAccessTier.BaseData.getConnectString())
             Dim pass = New SMcommon.Utility().EncryptMD5("pw", SMmodule.SMmodule.mKey)
             Assert.AreNotEqual(0, New DataAccessTier.BaseData().CallStoreProcedure("spCheckUser", {"@cUser", "@cPass"}, {"inst1", pass}))
         Finally
