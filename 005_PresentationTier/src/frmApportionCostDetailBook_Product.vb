@@ -126,7 +126,7 @@ Public Class frmApportionCostDetailBook_Product
                 End If
             End If
             rpt.SetDataSource(ds)
-            frm.ReportViewer1.ReportSource = rpt
+            frm.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, report, frm)
         Catch ex As Exception
             mShowException(ex)

@@ -121,7 +121,7 @@ Public Class frmApportionCostSummaryBook
             End If
 
             myRpt.SetDataSource(myDataSet)
-            myReportViewer.rptViewer.ReportSource = myRpt
+            myReportViewer.CrystalReportViewer1.ReportSource = myRpt
             mShowReportViewer(myRpt, strDetailReport, myReportViewer)
         Catch ex As Exception
             mShowException(ex)

@@ -83,7 +83,7 @@ Public Class frmCashBook
             RptDocO.Load(mStrReportFolder & "\Daily.rpt")
             RptDocO.SetDataSource(dtsReport)
 
-            Frm.crvReport.ReportSource = RptDocO
+            Frm.CrystalReportViewer1.ReportSource = RptDocO
 
             mShowReportViewer(RptDocO, strFilePath, Frm)
 

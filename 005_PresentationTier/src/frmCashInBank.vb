@@ -102,7 +102,7 @@ Public Class frmCashInBank
             strReportFile = "CashInBank.rpt"
             rpt.Load(mStrReportFolder & "\" & strReportFile)
             rpt.SetDataSource(ds)
-            frm.crv1.ReportSource = rpt
+            frm.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, _strFormulaGrouping, frm)
         Catch ex As Exception
             mShowException(ex)

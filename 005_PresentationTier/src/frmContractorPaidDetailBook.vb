@@ -92,7 +92,7 @@ Public Class frmContractorPaidDetailBook
             End If
             crp.Load(mStrReportFolder & FolderReport.ContractorReport & ReportFile)
             crp.SetDataSource(ds)
-            viewer.crptViewer.ReportSource = crp
+            viewer.CrystalReportViewer1.ReportSource = crp
             mShowReportViewer(crp, PrintChoice, viewer)
             Exit Sub
         Catch ex As Exception

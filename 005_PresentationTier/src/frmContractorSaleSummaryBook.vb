@@ -95,7 +95,7 @@ Public Class frmContractorSaleSummaryBook
             _rptFilePath = "rptContractorSaleSummaryBook.rpt"
             _rpt.Load(mStrReportFolder & "\" & _rptFilePath)
             _rpt.SetDataSource(_ds)
-            _frmView.crvViewer.ReportSource = _rpt
+            _frmView.CrystalReportViewer1.ReportSource = _rpt
             mShowReportViewer(_rpt, _formulaBalance, _frmView)
         Catch ex As Exception
             mShowException(ex)

@@ -104,7 +104,7 @@ Public Class frmExpenseSummaryBook
             rpt.Load(mStrReportFolder & "/" & rptName)
             rpt.SetDataSource(ds)
 
-            frmView.ReportViewerTP1.ReportSource = rpt
+            frmView.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, commandStr, frmView)
         Catch ex As Exception
             mShowException(ex)

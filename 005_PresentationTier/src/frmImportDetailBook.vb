@@ -131,7 +131,7 @@ Public Class frmImportDetailBook
             'Call Report
             myReportDocument.Load(mStrReportFolder & "\Inventory\" & mRptDesc)
             myReportDocument.SetDataSource(myDataSet)
-            myReport.ReportViewer1.ReportSource = myReportDocument
+            myReport.CrystalReportViewer1.ReportSource = myReportDocument
             mShowReportViewer(myReportDocument, mOutputPrint, myReport)
         Catch ex As Exception
             ' Hidden only on failure, so the error message is not covered by the waiting form.

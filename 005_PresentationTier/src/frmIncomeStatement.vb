@@ -106,7 +106,7 @@ Public Class frmIncomeStatement
             report = "rptIncomeStatement.rpt"
             rptIncomeStatement.Load(mStrReportFolder & "\" & report)
             rptIncomeStatement.SetDataSource(ds)
-            frmReportViewer.CrystalReportViewer.ReportSource = rptIncomeStatement
+            frmReportViewer.CrystalReportViewer1.ReportSource = rptIncomeStatement
             mShowReportViewer(rptIncomeStatement, RptName, frmReportViewer)
 
         Catch ex As Exception

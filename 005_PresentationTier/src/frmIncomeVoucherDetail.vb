@@ -101,7 +101,7 @@ Public Class frmIncomeVoucherDetail
 
             _mrpt.SetDataSource(_ds)
 
-            _rptViewer.crvMainReport.ReportSource = _mrpt
+            _rptViewer.CrystalReportViewer1.ReportSource = _mrpt
 
             mShowReportViewer(_mrpt, _pathFile, _rptViewer)
 

@@ -114,7 +114,7 @@ Public Class frmIncomeVoucherSummary
             mReportDocument.SetDataSource(mDataSet)
 
             ' connect ReportViewer to ReportDocument
-            mFrmReportViewer.crvShow.ReportSource = mReportDocument
+            mFrmReportViewer.CrystalReportViewer1.ReportSource = mReportDocument
 
             ' set some paper options
             mShowReportViewer(mReportDocument, mStrReportName, mFrmReportViewer)

@@ -109,7 +109,7 @@ Public Class frmInnerSaleDetailBook
             ' "Form_Inventory_InnerSaleDetailBookProduct" in the report folder.
             objReport.Load(mStrReportFolder & "\Form_Inventory_InnerSaleDetailBook" & strFileNameResource)
             objReport.SetDataSource(ds)
-            frmView.crvReportViewer.ReportSource = objReport
+            frmView.CrystalReportViewer1.ReportSource = objReport
             mShowReportViewer(objReport, strTitle, frmView)
         Catch ex As Exception
             If mFrmWaiting IsNot Nothing Then

@@ -77,7 +77,7 @@ Public Class frmInnerSaleSummaryBook
             End If
             repDocument.Load(SMmodule.mStrReportFolder & "\Revenues\" & _nameRpt)
             repDocument.SetDataSource(theDataSet)
-            repViewer.crvReportViewer.ReportSource = repDocument
+            repViewer.CrystalReportViewer1.ReportSource = repDocument
             SMmodule.mShowReportViewer(repDocument, printType, repViewer)
 
         Catch ex As Exception

@@ -165,7 +165,7 @@ Public Class frmInventoryDetail
             End If
 
             mReport.SetDataSource(ds)
-            frmReportViewer.rptViewer.ReportSource = mReport
+            frmReportViewer.CrystalReportViewer1.ReportSource = mReport
             SMmodule.mShowReportViewer(mReport, mDetailLine, frmReportViewer)
         Catch ex As Exception
             SMmodule.mShowException(ex)

@@ -77,7 +77,7 @@ Public Class frmJournalBook2
 
             mrptSoNhatKy.Load(mStrReportFolder & "\" & mReportName)
             mrptSoNhatKy.SetDataSource(mDatSet)
-            mfrmReportViewer.crvViewer.ReportSource = mrptSoNhatKy
+            mfrmReportViewer.CrystalReportViewer1.ReportSource = mrptSoNhatKy
 
             mShowReportViewer(mrptSoNhatKy, _reportType, mfrmReportViewer)
         Catch ex As Exception

@@ -71,7 +71,7 @@ Public Class frmOldDebt_Vendor
             ' mStrReportFolder or mStrLang.
             ReportDocument.Load(mStrReportFolder & mStrLang & NameReport)
             ReportDocument.SetDataSource(ds)
-            frmViewReportTmp.Viewer.ReportSource = ReportDocument
+            frmViewReportTmp.CrystalReportViewer1.ReportSource = ReportDocument
 
 
             mShowReportViewer(ReportDocument, TitleRpt, frmViewReportTmp)

@@ -101,7 +101,7 @@ Public Class frmPayableDetailBook
             End If
             cRpt.Load(mStrReportFolder & "\" & sSubReportPath)
             cRpt.SetDataSource(ds)
-            oFrm.rpt.ReportSource = cRpt
+            oFrm.CrystalReportViewer1.ReportSource = cRpt
             mShowReportViewer(cRpt, pOutput, oFrm)
         Catch ex As Exception
             mShowException(ex)

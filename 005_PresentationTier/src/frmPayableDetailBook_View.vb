@@ -522,7 +522,7 @@ Public Class frmPayableDetailBook_View
             reportDocument.SetDataSource(myDataSet)
 
             '' Gan report vao viewer
-            frm.crvReportViewer.ReportSource = reportDocument
+            frm.CrystalReportViewer1.ReportSource = reportDocument
 
             mShowReportViewer(reportDocument, strTitle, frm)
 

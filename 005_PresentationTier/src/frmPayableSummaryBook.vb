@@ -146,7 +146,7 @@ Public Class frmPayableSummaryBook
                 _reportDoc.Load(String.Concat(SMmodule.mStrReportFolder, SMmodule.mGetRPTNameByRPTid(SMmodule.RPTidEnum.rptPayableSummaryBook), _fileName))
                 _reportDoc.SetDataSource(_ds)
 
-                _frm.crptView.ReportSource = _reportDoc
+                _frm.CrystalReportViewer1.ReportSource = _reportDoc
                 SMmodule.mShowReportViewer(_reportDoc, _printType, _frm)
             End If
         Catch ex As Exception

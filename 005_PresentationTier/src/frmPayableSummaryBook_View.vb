@@ -225,7 +225,7 @@ Public Class frmPayableSummaryBook_View
             _rpt.Load(mStrReportFolder & "\" & strTypeExp)
 
             _rpt.SetDataSource(_ds)
-            _frm.CrystalReportViewer_Main.ReportSource = _rpt
+            _frm.CrystalReportViewer1.ReportSource = _rpt
             mShowReportViewer(_rpt, strReportName, _frm)
 
         Catch ex As Exception

@@ -82,7 +82,7 @@ Public Class frmProductSaleSlow
             lObjReportDocument.Load(mStrReportFolder & "\" & lStrReportName)
             lObjReportDocument.SetDataSource(lDstReport)
 
-            lFrmReportViewer.ReportViewer.ReportSource = lObjReportDocument
+            lFrmReportViewer.CrystalReportViewer1.ReportSource = lObjReportDocument
             Call mShowReportViewer(lObjReportDocument, lStrReportType, lFrmReportViewer)
 
         Catch ex As Exception

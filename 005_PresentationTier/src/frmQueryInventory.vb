@@ -277,7 +277,7 @@ Public Class frmQueryInventory
             End If
 
             myReportDocument.SetDataSource(dsReportResource)
-            frmReporter.rptDocument.ReportSource = myReportDocument
+            frmReporter.CrystalReportViewer1.ReportSource = myReportDocument
             mShowReportViewer(myReportDocument, g.ax(736424780), frmReporter)
 
         Catch ex As Exception

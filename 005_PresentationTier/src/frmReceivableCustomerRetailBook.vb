@@ -101,7 +101,7 @@ Public Class frmReceivableCustomerRetailBook
             _report.Load(mStrReportFolder & "\BKCNTK\" & _viewsName)
             _report.SetDataSource(_dsRpt_ReceivableCutomerRetailBook_Detail)
 
-            _views.rpView.ReportSource = _report
+            _views.CrystalReportViewer1.ReportSource = _report
             mShowReportViewer(_report, _outputType, _views)
         Catch ex As Exception
             mShowException(ex)

@@ -117,7 +117,7 @@ Public Class frmReceivableDetailBook
             objReceiveableDetailBook.Load(mStrReportFolder & "" & strReportName)
 
             objReceiveableDetailBook.SetDataSource(myDataSet)
-            frm.ReportViewer1.ReportSource = objReceiveableDetailBook
+            frm.CrystalReportViewer1.ReportSource = objReceiveableDetailBook
             mShowReportViewer(objReceiveableDetailBook, strPrintChoice, frm)
         Catch ex As Exception
             mShowException(ex)

@@ -127,7 +127,7 @@ Public Class frmReceivableSummaryBook
                 objReportDocument.Load(mStrReportFolder & "\" & strReportFileName)
                 objReportDocument.SetDataSource(objDataset)
 
-                objReportViewer.crvReportViewer.ReportSource = objReportDocument
+                objReportViewer.CrystalReportViewer1.ReportSource = objReportDocument
 
                 mShowReportViewer(objReportDocument, strTypeExport, objReportViewer)
             End If

@@ -217,7 +217,7 @@ Public Class frmReceivableSummaryBook_View
             ' reaches mShowException.
             rpt.Load(mStrReportFolder & "\" & strReportName)
             rpt.SetDataSource(dsData)
-            frmView.crvReportViewer.ReportSource = rpt
+            frmView.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, strReportMaterial, frmView)
         Catch ex As Exception
             mShowException(ex)

@@ -132,7 +132,7 @@ Public Class frmRemindImport_View
 
             rpt.Load(mStrReportFolder & "\" & sreportPath)
             rpt.SetDataSource(tbReport)
-            frmReport.crvView.ReportSource = rpt
+            frmReport.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, sreportName, frmReport)
         Catch ex As Exception
             mShowException(ex)

@@ -115,7 +115,7 @@ Public Class frmSaleSummaryBook
             End If
 
             rpt.SetDataSource(dsData)
-            frm.crv.ReportSource = rpt
+            frm.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, strReportTitle, frm)
         Catch ex As Exception
             ' On failure the waiting form is hidden here, since the viewer is never shown.
