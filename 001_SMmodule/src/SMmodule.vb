@@ -1238,7 +1238,7 @@ Public Module SMmodule
             Dim strFileExport As String = String.Empty
             ' typePrintout is matched case-insensitively. Any other value outputs nothing.
             Select Case typePrintout.ToLower
-                Case "screen"
+                Case "screen", "preview"
                     ' "screen" needs frmViewer. Without it the exception is caught and shown.
                     frmViewer.Show()
                 Case "printer"
@@ -1267,7 +1267,7 @@ Public Module SMmodule
                     End With
                     rpt.Export()
                     System.Diagnostics.Process.Start(strFileExport)
-                Case "pdf"
+                Case "pdf", "acrobat"
                     strFileExport = mTempFolder & "\" & strFilename & ".pdf"
                     DiskOpts.DiskFileName = strFileExport
                     ExportOpts = rpt.ExportOptions
