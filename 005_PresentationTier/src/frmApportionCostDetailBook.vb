@@ -141,15 +141,15 @@ Public Class frmApportionCostDetailBook
     Private Function GetChoicePrint() As String
         Dim strPrint As String = String.Empty
         If radScreen.Checked = True Then
-            strPrint = "DmaReportBook.vi"
+            strPrint = "screen"
         ElseIf radPrinter.Checked = True Then
-            strPrint = "DmaReportBook.en"
+            strPrint = "printer"
         ElseIf radExcel.Checked = True Then
-            strPrint = "DmaReportBook.vn"
+            strPrint = "excel"
         ElseIf radWord.Checked = True Then
-            strPrint = "DmaReportBook.kmc"
+            strPrint = "word"
         ElseIf radAcrobat.Checked = True Then
-            strPrint = "DmaReportBook.kmcN"
+            strPrint = "pdf"
         End If
         Return strPrint
     End Function

@@ -145,15 +145,15 @@ Public Class frmApportionCostDetailBook_Product
     Private Function mGetDetailChoice() As String
         Dim temp As String = String.Empty
         If radScreen.Checked = True Then
-            temp = radScreen.Text
+            temp = "screen"
         ElseIf radPrinter.Checked = True Then
-            temp = radPrinter.Text
+            temp = "printer"
         ElseIf radExcel.Checked = True Then
-            temp = radExcel.Text
+            temp = "excel"
         ElseIf radWord.Checked = True Then
-            temp = radWord.Text
+            temp = "word"
         ElseIf radAcrobat.Checked = True Then
-            temp = radAcrobat.Text
+            temp = "pdf"
         End If
 
         Return temp

@@ -136,15 +136,15 @@ Public Class frmApportionCostSummaryBook
     Private Function mGetDetailReport() As String
         Dim strResult As String = String.Empty
         If radScreen.Checked = True Then
-            strResult = "PRODUCT COST SUMMARY."
+            strResult = "screen"
         ElseIf radPrinter.Checked = True Then
-            strResult = "STOCKS COST SUMMARY."
+            strResult = "printer"
         ElseIf radExcel.Checked = True Then
-            strResult = "CATEGORIES COST SUMMARY."
+            strResult = "excel"
         ElseIf radWord.Checked = True Then
-            strResult = "APPORTION COST SUMMARY."
+            strResult = "word"
         ElseIf radAcrobat.Checked = True Then
-            strResult = "APPORTION COST SUMMARY BOOK."
+            strResult = "pdf"
         End If
         Return strResult
     End Function

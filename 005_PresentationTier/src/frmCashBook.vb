@@ -138,8 +138,8 @@ Public Class frmCashBook
         listIssueStore.Insert(0, objStore)
 
         Me.cboStore.DataSource = listIssueStore
-        Me.cboStore.DisplayMember = StoreEntity.Properties.Name.ToString
-        Me.cboStore.ValueMember = StoreEntity.Properties.ID.ToString
+        Me.cboStore.DisplayMember = NameOf(StoreEntity.Name)
+        Me.cboStore.ValueMember = NameOf(StoreEntity.ID)
 
         Me.cboStore.SelectedIndex = 0
     End Sub

@@ -139,7 +139,7 @@ Public Class frmCashInBank
 
         cboStore.DataSource = _listPro
         cboStore.DisplayMember = "Id"
-        cboStore.ValueMember = "Code"
+        cboStore.ValueMember = "ID"
         ' Reset while the flag is False so no refill runs. Setting index 0 after the flag is set
         ' triggers exactly one refill.
         cboStore.SelectedIndex = -1

@@ -111,17 +111,17 @@ Public Class frmContractorSaleSummaryBook
     Private Function mGetPrintFormulaBalance() As String
         Dim _retStr As String = String.Empty
         If radScreen.Checked = True Then
-            _retStr = "Report on Screen"
+            _retStr = "screen"
         ElseIf radPrinter.Checked = True Then
-            _retStr = "Report on Printer"
+            _retStr = "printer"
         ElseIf radExcel.Checked = True Then
-            _retStr = "Report on Excel"
+            _retStr = "excel"
         ElseIf radWord.Checked = True Then
-            _retStr = "Report on Word"
+            _retStr = "word"
         ElseIf radAcrobat.Checked = True Then
-            _retStr = "Report on PDF"
+            _retStr = "pdf"
         ElseIf radForm.Checked = True Then
-            _retStr = "Report on Form"
+            _retStr = "screen"
         End If
         Return _retStr
     End Function

@@ -101,7 +101,7 @@ Public Class frmExpenseSummaryBook
             End If
             ds.Tables.Add(TableRpt_ExpenseSummaryBook(datFromDate.Value.Date, datToDate.Value, Me.mcurExpenseID, listStr).Copy)
             rptName = "ExpenseSummaryBook.rpt"
-            rpt.Load(mStrReportFolder & "/" & rptName)
+            rpt.Load(mStrReportFolder & "\" & rptName)
             rpt.SetDataSource(ds)
 
             frmView.CrystalReportViewer1.ReportSource = rpt

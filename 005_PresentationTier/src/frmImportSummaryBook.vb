@@ -148,15 +148,15 @@ Public Class frmImportSummaryBook
         Dim strDateTime As String = String.Empty
 
         If Me.radScreen.Checked = True Then
-            strDateTime = ""
+            strDateTime = "screen"
         ElseIf Me.radPrinter.Checked = True Then
-            strDateTime = ""
+            strDateTime = "printer"
         ElseIf Me.radExcel.Checked = True Then
-            strDateTime = ""
+            strDateTime = "excel"
         ElseIf Me.radWord.Checked = True Then
-            strDateTime = ""
+            strDateTime = "word"
         ElseIf Me.radAcrobat.Checked = True Then
-            strDateTime = ""
+            strDateTime = "pdf"
         End If
 
         Return strDateTime

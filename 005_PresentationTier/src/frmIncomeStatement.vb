@@ -128,7 +128,7 @@ Public Class frmIncomeStatement
         If Me.radScreen.Checked = True Then
             strTypePrint = "Preview"
         ElseIf Me.radPrinter.Checked = True Then
-            strTypePrint = "DirectPrinter"
+            strTypePrint = "Printer"
         ElseIf Me.radExcel.Checked = True Then
             strTypePrint = "Excel"
         ElseIf Me.radWord.Checked = True Then

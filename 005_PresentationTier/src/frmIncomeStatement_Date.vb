@@ -101,7 +101,7 @@ Public Class frmIncomeStatement_Date
             ' is hidden and only feeds the company-info header.
             dtsReports.Tables.Add(ReportBus.TableRpt_IncomeStatement_Date(datToDate.Value, datToDate.Value, strStoreID).Copy)
 
-            strReportFileName = "rptGARDENOR_IncomeStatement_Date_Entry"
+            strReportFileName = "rptGARDENOR_IncomeStatement_Date_Entry.rpt"
 
             rptDocument.Load(mStrReportFolder & "\" & strReportFileName)
             rptDocument.SetDataSource(dtsReports)

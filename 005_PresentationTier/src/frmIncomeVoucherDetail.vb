@@ -123,15 +123,15 @@ Public Class frmIncomeVoucherDetail
         Dim _path As String
         _path = String.Empty
         If radScreen.Checked Then
-            _path = "Xem trước trên màn hình"
+            _path = "screen"
         ElseIf radPrinter.Checked Then
-            _path = "In trực tiếp ra giấy"
+            _path = "printer"
         ElseIf radExcel.Checked Then
-            _path = "Xuất thành file Excel"
+            _path = "excel"
         ElseIf radWord.Checked Then
-            _path = "Xuất thành file Word"
+            _path = "word"
         ElseIf radAcrobat.Checked Then
-            _path = "Xuất thành file pdf"
+            _path = "pdf"
         End If
         Return _path
     End Function

@@ -138,19 +138,19 @@ Public Class frmIncomeVoucherSummary
 
 
         If radScreen.Checked Then
-            result = "frmCustomerVoucherList"
+            result = "screen"
 
         ElseIf radPrinter.Checked Then
-            result = "frmIncomeVoucherList"
+            result = "printer"
 
         ElseIf radExcel.Checked Then
-            result = "frmIncomeCR"
+            result = "excel"
 
         ElseIf radWord.Checked Then
-            result = "frmIncomeCR"
+            result = "word"
 
         ElseIf radAcrobat.Checked Then
-            result = "frmIncomeCR"
+            result = "pdf"
 
         End If
 

@@ -107,7 +107,7 @@ Public Class frmInnerSaleDetailBook
 
             ' The file name is the fixed prefix plus the grouping suffix, e.g.
             ' "Form_Inventory_InnerSaleDetailBookProduct" in the report folder.
-            objReport.Load(mStrReportFolder & "\Form_Inventory_InnerSaleDetailBook" & strFileNameResource)
+            objReport.Load(mStrReportFolder & "\Form_Inventory_InnerSaleDetailBook" & strFileNameResource & ".rpt")
             objReport.SetDataSource(ds)
             frmView.CrystalReportViewer1.ReportSource = objReport
             mShowReportViewer(objReport, strTitle, frmView)
@@ -126,15 +126,15 @@ Public Class frmInnerSaleDetailBook
         ' An empty title is returned if no output target is checked; radScreen is checked by
         ' default.
         If radScreen.Checked Then
-            strTitle = "chidan"
+            strTitle = "screen"
         ElseIf radPrinter.Checked Then
-            strTitle = "chuyensangphanmeem"
+            strTitle = "printer"
         ElseIf radExcel.Checked Then
-            strTitle = "xuatramay2"
+            strTitle = "excel"
         ElseIf radWord.Checked Then
-            strTitle = "xuattrangword"
+            strTitle = "word"
         ElseIf radAcrobat.Checked Then
-            strTitle = "xuattrangpdf"
+            strTitle = "pdf"
         End If
         Return strTitle
     End Function

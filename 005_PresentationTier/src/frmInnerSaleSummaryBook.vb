@@ -98,9 +98,9 @@ Public Class frmInnerSaleSummaryBook
         ElseIf radPrinter.Checked = True Then
             _result = "PRINTER"
         ElseIf radExcel.Checked = True Then
-            _result = "XLS"
+            _result = "Excel"
         ElseIf radWord.Checked = True Then
-            _result = "DOC"
+            _result = "Word"
         ElseIf radAcrobat.Checked = True Then
             _result = "PDF"
         End If
