@@ -436,27 +436,25 @@ END$$
 CREATE OR REPLACE PROCEDURE `sp_rpt_IncomeStatement`(p_From DATETIME, p_To DATETIME, p_AccFrom DATETIME, p_Store_ID TEXT)
 BEGIN
   CREATE OR REPLACE TEMPORARY TABLE `tmp_rpt_Income` AS
-  SELECT IFNULL(SUM(IF(t.`k` = 1 AND t.`Date` >= DATE(p_From), t.`v`, 0)), 0) AS `a1`, IFNULL(SUM(IF(t.`k` = 1 AND t.`Date` >= DATE(p_AccFrom), t.`v`, 0)), 0) AS `c1`,
-         IFNULL(SUM(IF(t.`k` = 2 AND t.`Date` >= DATE(p_From), t.`v`, 0)), 0) AS `a2`, IFNULL(SUM(IF(t.`k` = 2 AND t.`Date` >= DATE(p_AccFrom), t.`v`, 0)), 0) AS `c2`,
-         IFNULL(SUM(IF(t.`k` = 4 AND t.`Date` >= DATE(p_From), t.`v`, 0)), 0) AS `a4`, IFNULL(SUM(IF(t.`k` = 4 AND t.`Date` >= DATE(p_AccFrom), t.`v`, 0)), 0) AS `c4`,
-         IFNULL(SUM(IF(t.`k` = 6 AND t.`Date` >= DATE(p_From), t.`v`, 0)), 0) AS `a6`, IFNULL(SUM(IF(t.`k` = 6 AND t.`Date` >= DATE(p_AccFrom), t.`v`, 0)), 0) AS `c6`,
-         IFNULL(SUM(IF(t.`k` = 7 AND t.`Date` >= DATE(p_From), t.`v`, 0)), 0) AS `a7`, IFNULL(SUM(IF(t.`k` = 7 AND t.`Date` >= DATE(p_AccFrom), t.`v`, 0)), 0) AS `c7`
-  FROM (SELECT 1 AS `k`, e.`Date`, IFNULL(d.`Amount`, 0) AS `v` FROM `Export` e JOIN `ExportDetail` d ON d.`ExportID` = e.`ID`
-        WHERE e.`Status` = 1 AND fn_rpt_InList(p_Store_ID, e.`StoreID`)
-        UNION ALL SELECT 4, e.`Date`, IFNULL(d.`CostAmount`, 0) FROM `Export` e JOIN `ExportDetail` d ON d.`ExportID` = e.`ID`
-        WHERE e.`Status` = 1 AND fn_rpt_InList(p_Store_ID, e.`StoreID`)
-        UNION ALL SELECT 2, `Date`, IFNULL(`DiscountAmount`, 0) FROM `Export` WHERE `Status` = 1 AND fn_rpt_InList(p_Store_ID, `StoreID`)
-        UNION ALL SELECT 2, s.`date`, IFNULL(d.`Amount`, 0) FROM `SaleReturn` s JOIN `SaleReturnDetail` d ON d.`SaleReturnID` = s.`ID`
-        WHERE s.`status` = 1 AND fn_rpt_InList(p_Store_ID, s.`storeID`)
-        UNION ALL SELECT 4, s.`date`, -IFNULL(d.`CostAmount`, 0) FROM `SaleReturn` s JOIN `SaleReturnDetail` d ON d.`SaleReturnID` = s.`ID`
-        WHERE s.`status` = 1 AND fn_rpt_InList(p_Store_ID, s.`storeID`)
-        UNION ALL SELECT 6, `Date`, IFNULL(`Amount`, 0) FROM `IncomeVoucher` WHERE `Status` = 1 AND fn_rpt_InList(p_Store_ID, `StoreID`)
-        UNION ALL SELECT 7, `Date`, `AmountOut` FROM `vw_rpt_Money` WHERE `ObjectType` = 'X' AND fn_rpt_InList(p_Store_ID, `StoreID`)
-       ) t
-  WHERE t.`Date` >= LEAST(DATE(p_From), DATE(p_AccFrom)) AND t.`Date` < DATE(p_To) + INTERVAL 1 DAY;
-  SELECT n.`stt`, n.`item`,
-         CAST(ELT(n.`stt`, a1, a2, a1 - a2, a4, a1 - a2 - a4, a6, a7, a1 - a2 - a4 + a6 - a7) AS DECIMAL(18,2)) AS `amount`,
-         CAST(ELT(n.`stt`, c1, c2, c1 - c2, c4, c1 - c2 - c4, c6, c7, c1 - c2 - c4 + c6 - c7) AS DECIMAL(18,2)) AS `accumulate`,
+  SELECT t.`k`, SUM(IF(t.`Date` >= DATE(p_From), t.`v`, 0)) AS `a`, SUM(IF(t.`Date` >= DATE(p_AccFrom), t.`v`, 0)) AS `c`
+  FROM (SELECT 1 AS `k`, e.`Date`, IFNULL(d.`Amount`, 0) AS `v`, e.`StoreID`
+        FROM `Export` e JOIN `ExportDetail` d ON d.`ExportID` = e.`ID` WHERE e.`Status` = 1
+        UNION ALL SELECT 4, e.`Date`, IFNULL(d.`CostAmount`, 0), e.`StoreID`
+        FROM `Export` e JOIN `ExportDetail` d ON d.`ExportID` = e.`ID` WHERE e.`Status` = 1
+        UNION ALL SELECT 2, `Date`, IFNULL(`DiscountAmount`, 0), `StoreID` FROM `Export` WHERE `Status` = 1
+        UNION ALL SELECT 2, s.`date`, IFNULL(d.`Amount`, 0), s.`storeID`
+        FROM `SaleReturn` s JOIN `SaleReturnDetail` d ON d.`SaleReturnID` = s.`ID` WHERE s.`status` = 1
+        UNION ALL SELECT 4, s.`date`, -IFNULL(d.`CostAmount`, 0), s.`storeID`
+        FROM `SaleReturn` s JOIN `SaleReturnDetail` d ON d.`SaleReturnID` = s.`ID` WHERE s.`status` = 1
+        UNION ALL SELECT 6, `Date`, IFNULL(`Amount`, 0), `StoreID` FROM `IncomeVoucher` WHERE `Status` = 1
+        UNION ALL SELECT 7, `Date`, `AmountOut`, `StoreID` FROM `vw_rpt_Money` WHERE `ObjectType` = 'X') t
+  WHERE fn_rpt_InList(p_Store_ID, t.`StoreID`) AND t.`Date` >= LEAST(DATE(p_From), DATE(p_AccFrom))
+    AND t.`Date` < DATE(p_To) + INTERVAL 1 DAY
+  GROUP BY t.`k`;
+  -- A line is its own figure; a total (3, 5, 8) adds the lines above it, sales and other income
+  -- counting up, the others down.
+  SELECT n.`stt`, n.`item`, CAST(IFNULL(SUM(IF(r.`k` = n.`stt` OR r.`k` IN (1, 6), 1, -1) * r.`a`), 0) AS DECIMAL(18,2)) AS `amount`,
+         CAST(IFNULL(SUM(IF(r.`k` = n.`stt` OR r.`k` IN (1, 6), 1, -1) * r.`c`), 0) AS DECIMAL(18,2)) AS `accumulate`,
          IF(n.`stt` IN (3, 5, 8), 1, 0) AS `fontStyle`, p_Store_ID AS `Ma_cua_hang`,
          (SELECT `Name` FROM `Store` WHERE `ID` = p_Store_ID) AS `Ten_cua_hang`, CAST(NULL AS CHAR) AS `unitID`,
          CAST(NULL AS CHAR) AS `unitID2`, CAST(NULL AS DECIMAL(18,4)) AS `quantity`, CAST(NULL AS DECIMAL(18,4)) AS `quantity2`,
@@ -464,8 +462,8 @@ BEGIN
   FROM (SELECT 1 AS `stt`, 'Doanh thu bán hàng' AS `item` UNION ALL SELECT 2, 'Các khoản giảm trừ doanh thu'
         UNION ALL SELECT 3, 'Doanh thu thuần' UNION ALL SELECT 4, 'Giá vốn hàng bán' UNION ALL SELECT 5, 'Lợi nhuận gộp'
         UNION ALL SELECT 6, 'Thu nhập khác' UNION ALL SELECT 7, 'Chi phí' UNION ALL SELECT 8, 'Lợi nhuận thuần') n
-    CROSS JOIN `tmp_rpt_Income` s
-  ORDER BY n.`stt`;
+    LEFT JOIN `tmp_rpt_Income` r ON r.`k` = n.`stt` OR (n.`stt` IN (3, 5, 8) AND r.`k` < n.`stt`)
+  GROUP BY n.`stt`, n.`item` ORDER BY n.`stt`;
   DROP TEMPORARY TABLE `tmp_rpt_Income`;
 END$$
 
