@@ -1,0 +1,202 @@
+Imports System.IO
+Imports EntityTier
+Imports BussinessTier
+Imports PresentationTier
+Imports SMmodule.SMmodule
+
+''' <summary>
+''' Report forms behind Session.LogIn, over a fixed set of vouchers of February 2041 (and their
+''' January openings) in store R1-S, saved through the Bus classes: each form's "screen" shows the
+''' report's rows in frmReportViewer (database/40_reports.sql computes them); "excel" writes them.
+''' </summary>
+<TestFixture>
+Public Class FormsReports1Tests
+    Const S As String = "R1-S"
+    Private main As Form
+    Private messages As List(Of String)
+    Private paper As ConfigEntity
+    Private tempFolder As String
+
+    <OneTimeSetUp>
+    Public Sub Vouchers()
+        Call New DbSetup().PointAtTestDatabase()
+        DataAccessTier.BaseData.con = Nothing
+        Session.LogIn()
+        main = New Form With {.IsMdiContainer = True}
+        main.Show()
+        StoreBus.AddNew(New StoreEntity With {.ID = S, .Name = "R1"})
+        User_StoreBus.AddNew(New User_StoreEntity With {.UserID = mUserID, .StoreID = S, .IsPrimary = False})
+        EmployeeBus.AddNew(New EmployeeEntity With {.ID = "R1-E", .Name = "R1 employee"})
+        ContractorBus.AddNew(New ContractorEntity With {.ID = "R1-K", .Name = "R1 contractor"})
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "R1-C", .Name = "R1 customer", .ContractorID = "R1-K"})
+        VendorBus.AddNew(New VendorEntity With {.ID = "R1-V", .Name = "R1 vendor"})
+        ProductBus.AddNew(New ProductEntity With {.ID = "R1-P", .Name = "R1 product", .UnitID = "KG"})
+        BankBus.AddNew(New BankEntity With {.ID = "R1-B", .Name = "R1 bank"})
+        ' Cash: 1000 in and 200 advanced in January; in February 300 + 50 in, 100 + 70 + 40 out.
+        AddCashBus.AddNew(New AddCashEntity With {.ID = "R1-AC", .RootID = "R1-AC", .Status = 1, .Number = "AC1", .Date = #1/5/2041#, .Amount = 1000, .StoreID = S})
+        Pay("R1-PC1", 4, "R1-E", 200, #1/20/2041#)
+        Receive("R1-RC1", "1", "R1-C", 300, #2/3/2041#)
+        Pay("R1-PC2", 4, "R1-E", 100, #2/5/2041#)
+        Pay("R1-PC3", 5, "R1-K", 70, #2/6/2041#)
+        Pay("R1-PC4", 3, "", 40, #2/7/2041#)
+        Receive("R1-RC2", "2", "R1-E", 50, #2/10/2041#)
+        ' Bank R1-B: 500 in January; 120 in and 80 out in February.
+        AddCashInBankBus.AddNew(New AddCashInBankEntity With {.ID = "R1-AB", .RootID = "R1-AB", .Status = 1, .Date = #1/6/2041#, .Amount = 500, .StoreID = S, .BankID = "R1-B"})
+        ReceiptBankBus.AddNew(New ReceiptBankEntity With {.ID = "R1-RB", .RootID = "R1-RB", .Status = 1, .ReceiptBankType = 1, .ObjectID = "R1-C", .Amount = 120, .Date = #2/11/2041#, .StoreID = S, .BankID = "R1-B"})
+        PaymentBankBus.AddNew(New PaymentBankEntity With {.ID = "R1-PB", .RootID = "R1-PB", .Status = 1, .PaymentBankType = "1", .ObjectID = "R1-V", .Amount = 80, .Date = #2/12/2041#, .StoreID = S, .BankID = "R1-B"})
+        ' Bought 10 at 50 (+ tax 50), the expense of 40 apportioned to it; sold 4 at 80 (cost 50 each,
+        ' discount 20), 2 sold internally at 90; other income 60.
+        ' ImportBus names its actions with hidden strings, so the purchase's header goes in by SQL.
+        Using cmd As New SqlClient.SqlCommand("INSERT INTO Import (ID, RootID, Status, Num, Date, ObjectID, StoreID) VALUES (@ID, @ID, 1, '0001', @Date, 'R1-V', @S)", DataAccessTier.BaseData.OpenConnection())
+            cmd.Parameters.AddWithValue("@ID", "R1-I")
+            cmd.Parameters.AddWithValue("@Date", #2/2/2041#)
+            cmd.Parameters.AddWithValue("@S", S)
+            cmd.ExecuteNonQuery()
+        End Using
+        ImportDetailBus.AddNew(New ImportDetailEntity With {.ID = "R1-ID", .ImportID = "R1-I", .StoreID = S, .ProductID = "R1-P", .Code = "", .Quantity = 10, .UnitPrice = 50, .Amount = 500, .TaxAmount = 50})
+        Payment_impdtBus.AddNew(New Payment_impdtEntity With {.PaymentID = "R1-PC4", .ImportDetailID = "R1-ID", .Amount = 40, .ApportionType = 1})
+        ExportBus.AddNew(New ExportEntity With {.ID = "R1-X", .RootID = "R1-X", .Status = 1, .Number = "0001", .Date = #2/4/2041#, .CustomerID = "R1-C", .StoreID = S, .DiscountAmount = 20, .ReceivedAmount = 0})
+        ExportDetailBus.AddNew(New ExportDetailEntity With {.ID = "R1-XD", .ExportID = "R1-X", .StoreID = S, .ProductID = "R1-P", .Code = "", .Quantity = 4, .UnitPrice = 80, .Amount = 320, .TaxAmount = 32, .CostAmount = 200})
+        IncomeVoucherBus.AddNew(New IncomeVoucherEntity With {.ID = "R1-IV", .RootID = "R1-IV", .Status = 1, .Date = #2/8/2041#, .ObjectID = "R1-C", .IncomeID = "R1-IN", .Amount = 60, .StoreID = S})
+        InnerExportBus.AddNew(New InnerExportEntity With {.ID = "R1-IE", .RootID = "R1-IE", .Status = 1, .Date = #2/15/2041#, .CustomerID = "R1-C", .EmployeeID = "R1-E", .StoreID = S})
+        InnerExportDetailBus.AddNew(New InnerExportDetailEntity With {.ID = "R1-IED", .InnerExportID = "R1-IE", .StoreID = S, .ProductID = "R1-P", .Code = "", .Quantity = 2, .UnitPrice = 90, .Amount = 180, .CostAmount = 100})
+        ' No printer here: a paper tray setting would make every output ask the printer for it.
+        paper = ConfigBus.GetItemByKey("Paper")
+        If paper IsNot Nothing Then ConfigBus.Delete(paper)
+        tempFolder = mTempFolder
+        mTempFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "solrifen-r1")).FullName
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub CloseMain()
+        If paper IsNot Nothing Then ConfigBus.AddNew(paper)
+        mTempFolder = tempFolder
+        main.Close()
+    End Sub
+
+    Private Shared Sub Pay(id As String, type As Integer, objectID As String, amount As Double, day As Date)
+        PaymentBus.AddNew(New PaymentEntity With {.ID = id, .RootID = id, .Status = 1, .PaymentType = type, .VendorID = objectID,
+            .ExpenseID = If(type = 3, "R1-EX", ""), .Amount = amount, .Date = day, .Number = id, .StoreID = S})
+    End Sub
+
+    Private Shared Sub Receive(id As String, type As String, objectID As String, amount As Double, day As Date)
+        ReceiptBus.AddNew(New ReceiptEntity With {.ID = id, .RootID = id, .Status = 1, .ReceiptType = type, .CustomerID = objectID,
+            .Amount = amount, .Date = day, .Number = id, .StoreID = S})
+    End Sub
+
+    ''' <summary>Runs action, answering OK to every message box it shows; gives their texts.</summary>
+    Private Shared Function Answering(action As Action) As List(Of String)
+        Dim texts As New List(Of String)
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If box.GetType().Name <> "MessageBoxForm" OrElse box.DialogResult = DialogResult.OK Then Continue For
+                                       texts.Add(String.Join(" ", box.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                                           .Where(Function(f) f.FieldType Is GetType(String)).Select(Function(f) f.GetValue(box))))
+                                       box.DialogResult = DialogResult.OK
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+        End Using
+        Return texts
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(frm As Control, name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>
+    ''' Opens the form as the menu does (Command, with the menu item of the form's command), sets the period, lets choose set its other boxes, checks the
+    ''' output option and clicks Print; gives the report table of the frmReportViewer shown.
+    ''' </summary>
+    Private Function Report(formName As String, from As Date, till As Date, Optional choose As Action(Of Form) = Nothing,
+                            Optional output As String = "radScreen") As DataTable
+        Dim frm As Form = CType(Activator.CreateInstance(GetType(frmReportViewer).Assembly.GetType("PresentationTier." & formName), MenuBus.GetItemByCommand(formName).itemID), Form)
+        frm.MdiParent = main
+        Assert.IsEmpty(Answering(AddressOf frm.Show), formName & " opens")
+        Application.DoEvents()
+        Ctl(Of DateTimePicker)(frm, "datFromDate").Value = from
+        Ctl(Of DateTimePicker)(frm, "datToDate").Value = till
+        If choose IsNot Nothing Then choose(frm)
+        Ctl(Of RadioButton)(frm, output).Checked = True
+        Dim before As Integer = Application.OpenForms.OfType(Of frmReportViewer)().Count()
+        messages = Answering(Sub() Ctl(Of Button)(frm, "btnPrint").PerformClick())
+        Application.DoEvents()
+        frm.Close()
+        Dim viewers = Application.OpenForms.OfType(Of frmReportViewer)().ToList()
+        If output <> "radScreen" Then Return Nothing
+        Assert.IsEmpty(messages, formName)
+        Assert.AreEqual(before + 1, viewers.Count, formName & " shows its report")
+        Dim viewer As frmReportViewer = viewers.Last()
+        Dim tabs As TabControl = CType(viewer.CrystalReportViewer1.Controls(0), TabControl)
+        Dim table As DataTable = CType(CType(tabs.TabPages(1).Controls(0), DataGridView).DataSource, DataTable)
+        viewer.Close()
+        Return table
+    End Function
+
+    Private Shared Function Sum(table As DataTable, column As String) As Decimal
+        Return table.Rows.Cast(Of DataRow).Sum(Function(r) CDec(r(column)))
+    End Function
+
+    Private Shared Sub InStore(frm As Form)
+        Ctl(Of ComboBox)(frm, "cboStore").SelectedValue = S
+    End Sub
+
+    <Test>
+    Public Sub CashAndBankBooks_CloseOnOpeningPlusInLessOut()
+        Dim cash As DataTable = Report("frmCashBook", #2/1/2041#, #2/28/2041#, AddressOf InStore)
+        Assert.AreEqual(5, cash.Rows.Count)
+        Assert.AreEqual(800D, CDec(cash.Rows(0)("ton_dau_ky")))
+        Assert.AreEqual({350D, 210D}, {Sum(cash, "so_tien_thu"), Sum(cash, "so_tien_chi")})
+        Assert.AreEqual(940D, CDec(cash.Rows(4)("ton")))
+        Assert.AreEqual(940D, CDec(cash.Rows(0)("ton_cuoi_ky")))
+
+        Dim bank As DataTable = Report("frmCashInBank", #2/1/2041#, #2/28/2041#, Sub(f) Ctl(Of ComboBox)(f, "cboObject").SelectedValue = "R1-B")
+        Assert.AreEqual(2, bank.Rows.Count)
+        Assert.AreEqual({500D, 540D}, {CDec(bank.Rows(0)("ton_dau_ky")), CDec(bank.Rows(1)("ton_cuoi_ky"))})
+    End Sub
+
+    ''' <summary>Sales 320 less discount 20, cost 200, other income 60, expense 40.</summary>
+    <Test>
+    Public Sub IncomeStatements_PeriodAndDay()
+        Dim month As DataTable = Report("frmIncomeStatement", #2/1/2041#, #2/28/2041#, AddressOf InStore)
+        Assert.AreEqual({320D, 20D, 300D, 200D, 100D, 60D, 40D, 120D}, month.Rows.Cast(Of DataRow).Select(Function(r) CDec(r("amount"))).ToArray())
+        Assert.AreEqual(120D, CDec(month.Rows(7)("accumulate")))
+
+        Dim day As DataTable = Report("frmIncomeStatement_Date", #2/4/2041#, #2/4/2041#, AddressOf InStore)
+        Assert.AreEqual({100D, 100D}, {CDec(day.Rows(7)("amount")), CDec(day.Rows(7)("accumulate"))})
+    End Sub
+
+    ''' <summary>Employee: 200 advanced in January, 100 more and 50 returned in February.</summary>
+    <Test>
+    Public Sub Advances_SummaryAndDetail()
+        Dim advance As DataRow = Report("frmAdvanceSummaryBook", #2/1/2041#, #2/28/2041#).Select("ma_nhan_vien = 'R1-E'")(0)
+        Assert.AreEqual({200D, 100D, 50D, 250D}, {CDec(advance("du_dau_ky")), CDec(advance("tam_ung")), CDec(advance("hoan_ung")), CDec(advance("du_cuoi_ky"))})
+        Dim detail As DataRow() = Report("frmAdvanceDetailBook", #2/1/2041#, #2/28/2041#).Select("ma_nhan_vien = 'R1-E'")
+        Assert.AreEqual({300D, 250D}, detail.Select(Function(r) CDec(r("du_cuoi_ky"))).ToArray())
+    End Sub
+
+    <Test>
+    Public Sub ExpensesOtherIncomeAndInternalSales()
+        Assert.AreEqual(40D, Report("frmExpenseDetail", #2/1/2041#, #2/28/2041#).Select("ma_kho = 'R1-S'").Sum(Function(r) CDec(r("so_tien"))))
+        Assert.AreEqual(60D, CDec(Report("frmIncomeVoucherSummary", #2/1/2041#, #2/28/2041#).Select("ma_doanh_thu = 'R1-IN'")(0)("so_tien")))
+        Dim inner As DataRow = Report("frmInnerSaleSummaryBook", #2/1/2041#, #2/28/2041#).Select("nhom = 'R1-P'")(0)
+        Assert.AreEqual({180D, 100D, 80D}, {CDec(inner("doanh_thu")), CDec(inner("tien_von")), CDec(inner("chenh_lech"))})
+    End Sub
+
+    ''' <summary>
+    ''' "excel" writes the report's tables to Temp\&lt;layout name&gt;.xls; opening it afterwards
+    ''' finds no program here and shows the error, which is answered.
+    ''' </summary>
+    <Test>
+    Public Sub Excel_WritesTheReportFile()
+        Dim file As String = mTempFolder & "\Daily.xls"
+        If IO.File.Exists(file) Then IO.File.Delete(file)
+        Report("frmCashBook", #2/1/2041#, #2/28/2041#, AddressOf InStore, "radExcel")
+        Assert.AreEqual(1, messages.Count)
+        Dim text As String = IO.File.ReadAllText(file)
+        StringAssert.Contains("R1-RC1", text)
+        StringAssert.Contains("940", text)
+    End Sub
+End Class
