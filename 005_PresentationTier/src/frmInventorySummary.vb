@@ -165,9 +165,9 @@ Public Class frmInventorySummary
             ' The same report file name is loaded from the report folder or from its
             ' ShowImportPrice subfolder, so each report must exist in both places.
             If mIsHideImportPrice Then
-                mRpt.Load(mStrReportFolder & "\" & mReportHeader)
+                mRpt.Load(mStrReportFolder & "\" & mReportHeader & ".rpt")
             Else
-                mRpt.Load(mStrReportFolder & "\ShowImportPrice\" & mReportHeader)
+                mRpt.Load(mStrReportFolder & "\ShowImportPrice\" & mReportHeader & ".rpt")
             End If
             mRpt.SetDataSource(myDataSet)
             mFrmViewRpt.CrystalReportViewer1.ReportSource = mRpt

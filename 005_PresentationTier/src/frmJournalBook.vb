@@ -80,15 +80,15 @@ Public Class frmJournalBook
     Private Function ReportTitle() As String
         Dim myTitle As String = String.Empty
         If radScreen.Checked = True Then
-            myTitle = "RpScreen"
+            myTitle = "screen"
         ElseIf radPrinter.Checked = True Then
-            myTitle = "RpPrinter"
+            myTitle = "printer"
         ElseIf radExcel.Checked = True Then
-            myTitle = "RpExcel"
+            myTitle = "excel"
         ElseIf radWord.Checked = True Then
-            myTitle = "RpWord"
+            myTitle = "word"
         ElseIf radAcrobat.Checked = True Then
-            myTitle = "RpAcrobat"
+            myTitle = "pdf"
         End If
         Return myTitle
     End Function
@@ -100,8 +100,8 @@ Public Class frmJournalBook
         If myList.Count = 0 Then Exit Sub
         With cboStore
             .DataSource = myList
-            .DisplayMember = "StoreName_"
-            .ValueMember = "StoreID"
+            .DisplayMember = "Name"
+            .ValueMember = "ID"
             .SelectedIndex = -1
             ' Going through -1 first makes index 0 a real change, so selection events fire for the
             ' first store.

@@ -115,9 +115,9 @@ Public Class frmJournalBook2
         End If
 
         cboStore.DataSource = _storeCol
-        cboStore.DisplayMember = String.Empty
+        cboStore.DisplayMember = "Name"
         ' With ValueMember empty, SelectedValue is the list item itself.
-        cboStore.ValueMember = String.Empty
+        cboStore.ValueMember = "ID"
         ' Going through -1 makes sure the index really changes, even when it was already 0.
         cboStore.SelectedIndex = -1
         cboStore.SelectedIndex = 0

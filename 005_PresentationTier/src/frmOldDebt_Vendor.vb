@@ -90,15 +90,15 @@ Public Class frmOldDebt_Vendor
     Private Function GetReportTitlePrintChoice() As String
         Dim TitleRpt As String = String.Empty
         If radScreen.Checked = True Then
-            TitleRpt = " trên màn hình "
+            TitleRpt = "screen"
         ElseIf radPrinter.Checked = True Then
-            TitleRpt = " trên máy in "
+            TitleRpt = "printer"
         ElseIf radExcel.Checked = True Then
-            TitleRpt = " trên Excel "
+            TitleRpt = "excel"
         ElseIf radWord.Checked = True Then
-            TitleRpt = " trên Word "
+            TitleRpt = "word"
         ElseIf radAcrobat.Checked = True Then
-            TitleRpt = " trên Acrobat "
+            TitleRpt = "pdf"
         End If
         Return TitleRpt
     End Function

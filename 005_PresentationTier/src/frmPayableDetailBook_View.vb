@@ -334,7 +334,7 @@ Public Class frmPayableDetailBook_View
         Dim arlResult As New ArrayList
         ' Each matching row adds its own entry, so a code that appears on several rows is listed
         ' more than once.
-        Dim drrResult() As DataRow = mDtbMaster.Select(gc_AND & gc_FieldDebitAccount & gc_equal & "1111" & gc_AND)
+        Dim drrResult() As DataRow = mDtbMaster.Select(gc_FieldDebitAccount & gc_equal & "1111")
         Dim itm As ObjectForComboBox
         Dim Name As String = String.Empty
         For Each drr As DataRow In drrResult
@@ -450,13 +450,13 @@ Public Class frmPayableDetailBook_View
             Case strType_Export
                 ' Doubling single quotes keeps a quote in the typed text inside the filter's
                 ' string literal.
-                For Each drrResult In mDtb.Select(gc_FieldUseExport & gc_equal & txtSearch.Text.Replace("'", "''") & gc_sq)
+                For Each drrResult In mDtb.Select(gc_FieldUseExport & gc_equal & gc_sq & txtSearch.Text.Replace("'", "''") & gc_sq)
                     mDtbCut.ImportRow(drrResult)
                 Next
                 dgResult.AutoGenerateColumns = False
                 dgResult.DataSource = mDtbCut
             Case strType_ExportVendor
-                For Each drrResult In mDtb.Select(gc_FieldUseExportVendor & gc_equal & txtSearch.Text.Replace("'", "''") & gc_sq)
+                For Each drrResult In mDtb.Select(gc_FieldUseExportVendor & gc_equal & gc_sq & txtSearch.Text.Replace("'", "''") & gc_sq)
                     mDtbCut.ImportRow(drrResult)
                 Next
                 dgResult.AutoGenerateColumns = False
@@ -524,7 +524,7 @@ Public Class frmPayableDetailBook_View
             '' Gan report vao viewer
             frm.CrystalReportViewer1.ReportSource = reportDocument
 
-            mShowReportViewer(reportDocument, strTitle, frm)
+            mShowReportViewer(reportDocument, "screen", frm)
 
         Catch ex As Exception
             mShowException(ex)

@@ -226,7 +226,7 @@ Public Class frmPayableSummaryBook_View
 
             _rpt.SetDataSource(_ds)
             _frm.CrystalReportViewer1.ReportSource = _rpt
-            mShowReportViewer(_rpt, strReportName, _frm)
+            mShowReportViewer(_rpt, "screen", _frm)
 
         Catch ex As Exception
             mShowException(ex)

@@ -116,9 +116,9 @@ Public Class frmReceivableCustomerRetailBook
         Dim _result As String = String.Empty
         ' Returns an empty string if no option is checked. Monitor is checked by default.
         If Me.radScreen.Checked Then
-            _result = "Monitor"
+            _result = "screen"
         ElseIf Me.radPrinter.Checked Then
-            _result = "Print"
+            _result = "printer"
         ElseIf Me.radExcel.Checked Then
             _result = "Excel"
         ElseIf Me.radWord.Checked Then

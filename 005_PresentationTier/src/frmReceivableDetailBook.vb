@@ -46,7 +46,7 @@ Public Class frmReceivableDetailBook
     End Sub
 
     Private Sub radSome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radSome.Click
-        Dim frm As New frmCustomerChoice(mStrLang.SelectCustomer)
+        Dim frm As New frmCustomerChoice(mStrLang)
         Call mShowFromDialog(frm)
         Me.retCustomerID = frm.retCustomerID
     End Sub
@@ -97,7 +97,7 @@ Public Class frmReceivableDetailBook
             myDataSet.Tables.Add(ReportBus.TableRpt_ReceivableDetailBook_Some(Me.datFromDate.Value.Date, Me.datToDate.Value.Date, Me.retCustomerID, mUserID, strStoreID).Copy)
 
             'Xac dinh report
-            strReportName = "ReceivableDetailBook_Some"
+            strReportName = "ReceivableDetailBook_Some.rpt"
             If Me.radExcel.Checked Then
                 strReportName = ""
             End If
@@ -142,7 +142,7 @@ Public Class frmReceivableDetailBook
         ElseIf Me.radWord.Checked Then
             strChoice = "word"
         ElseIf Me.radAcrobat.Checked Then
-            strChoice = "acrobate"
+            strChoice = "acrobat"
         ElseIf Me.radForm.Checked Then
             strChoice = "ac"
         End If

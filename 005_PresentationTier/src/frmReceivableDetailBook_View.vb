@@ -298,7 +298,7 @@ Public Class frmReceivableDetailBook_View
         item = New ObjectForComboBox(strTypeT, "Phiếu xuất kho", "Import") : lst.Add(item)
         item = New ObjectForComboBox(strTypeC, "Công nợ chi tiền", "CreateDebit") : lst.Add(item)
         item = New ObjectForComboBox(strTypeV, "Phiếu trả tiền", "ExportVendor") : lst.Add(item)
-        mLoadComboBox(cboSearch, lst, "", colComboBox_ID, colComboBox_Display)
+        mLoadComboBox(cboSearch, lst, colComboBox_ID, colComboBox_Display, colComboBox_Display)
         bLoad1 = True
     End Sub
     Private Sub cboSearch_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboSearch.KeyDown
@@ -361,7 +361,7 @@ Public Class frmReceivableDetailBook_View
             lst.Add(obj)
         Next
         If lst.Count > 0 Then
-            mLoadComboBox(cboObject, lst, "", colComboBox_ID, colComboBox_Display)
+            mLoadComboBox(cboObject, lst, colComboBox_ID, colComboBox_Display, colComboBox_Display)
 
         End If
         ' Going through -1 while bLoad2 is still False makes the switch to index 0 below a real
@@ -548,7 +548,7 @@ Public Class frmReceivableDetailBook_View
             rpt.Load(mStrReportFolder & "\" & strFileName)
             rpt.SetDataSource(ds)
             frm.CrystalReportViewer1.ReportSource = rpt
-            mShowReportViewer(rpt, strTitle, frm)
+            mShowReportViewer(rpt, "screen", frm)
         Catch ex As Exception
             mShowException(ex)
         Finally

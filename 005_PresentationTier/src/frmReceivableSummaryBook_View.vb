@@ -218,7 +218,7 @@ Public Class frmReceivableSummaryBook_View
             rpt.Load(mStrReportFolder & "\" & strReportName)
             rpt.SetDataSource(dsData)
             frmView.CrystalReportViewer1.ReportSource = rpt
-            mShowReportViewer(rpt, strReportMaterial, frmView)
+            mShowReportViewer(rpt, "screen", frmView)
         Catch ex As Exception
             mShowException(ex)
         Finally

@@ -133,7 +133,7 @@ Public Class frmRemindImport_View
             rpt.Load(mStrReportFolder & "\" & sreportPath)
             rpt.SetDataSource(tbReport)
             frmReport.CrystalReportViewer1.ReportSource = rpt
-            mShowReportViewer(rpt, sreportName, frmReport)
+            mShowReportViewer(rpt, "screen", frmReport)
         Catch ex As Exception
             mShowException(ex)
         Finally

@@ -220,15 +220,15 @@ Public Class frmSaleDetailBook
     Private Function _mShowSetting() As String
         Dim _result As String = String.Empty
         If radScreen.Checked Then
-            _result = " ra mn hnh "
+            _result = "screen"
         ElseIf radPrinter.Checked Then
-            _result = " ra my in "
+            _result = "printer"
         ElseIf radExcel.Checked Then
-            _result = " ra file excel "
+            _result = "excel"
         ElseIf radWord.Checked Then
-            _result = " ra file word "
+            _result = "word"
         ElseIf radAcrobat.Checked Then
-            _result = " ra file Acrobat "
+            _result = "pdf"
         End If
         Return _result
     End Function

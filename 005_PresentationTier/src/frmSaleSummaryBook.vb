@@ -134,13 +134,13 @@ Public Class frmSaleSummaryBook
     Private Function mGetReportTitleForm() As String
         Dim strResult As String = String.Empty
         If radScreen.Checked = True Then
-            strResult = "In Screen"
+            strResult = "screen"
         ElseIf radPrinter.Checked = True Then
-            strResult = "Printter"
+            strResult = "printer"
         ElseIf radExcel.Checked = True Then
             strResult = "Excel"
         ElseIf radWord.Checked = True Then
-            strResult = "Ms Word"
+            strResult = "word"
         ElseIf radAcrobat.Checked = True Then
             strResult = "Acrobat"
         End If
