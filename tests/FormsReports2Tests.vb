@@ -1,0 +1,186 @@
+Imports EntityTier
+Imports BussinessTier
+Imports PresentationTier
+Imports SMmodule.SMmodule
+
+''' <summary>
+''' The inventory, sales, receivable/payable and journal report forms and the voucher print behind
+''' Session.LogIn, over a fixed set of vouchers of March 2042 in store R2-S saved through the Bus
+''' classes: opening stock 10 (value 100) of R2-P, 4 added (40) on the 8th, sold 3 (at 30, cost 30,
+''' 20 paid at once) on the 5th and 2 (cost 20) on the 20th to R2-C, who owed 500 at the opening
+''' and paid 100 on the 10th; vendor R2-V owed 300 on the 2nd, paid 120 on the 15th.  Each form's
+''' "screen" shows the rows database/41_reports.sql computes in frmReportViewer.
+''' </summary>
+<TestFixture>
+Public Class FormsReports2Tests
+    Const S As String = "R2-S"
+    Private main As Form
+    Private paper As ConfigEntity
+    Private tempFolder As String
+
+    <OneTimeSetUp>
+    Public Sub Vouchers()
+        Call New DbSetup().PointAtTestDatabase()
+        DataAccessTier.BaseData.con = Nothing
+        ' The start's AppConfigs.xml is not beside the test runner: mInitConfig says so in a message box.
+        Answering(AddressOf Session.LogIn)
+        main = New Form With {.IsMdiContainer = True}
+        main.Show()
+        StoreBus.AddNew(New StoreEntity With {.ID = S, .Name = "R2"})
+        User_StoreBus.AddNew(New User_StoreEntity With {.UserID = mUserID, .StoreID = S, .IsPrimary = False})
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "R2-C", .Name = "R2 customer"})
+        VendorBus.AddNew(New VendorEntity With {.ID = "R2-V", .Name = "R2 vendor"})
+        ProductBus.AddNew(New ProductEntity With {.ID = "R2-P", .Name = "R2 product", .UnitID = "KG", .MinQuantity = 20})
+        InventoriesBus.AddNew(New InventoriesEntity With {.StoreID = S, .ProductID = "R2-P", .Year = 2042, .Code = "", .OpenQty = 10, .OpenAmt = 100})
+        AdjustInventoryBus.AddNew(New AdjustInventoryEntity With {.ID = "R2-A", .RootID = "R2-A", .Status = 1, .Number = "0001", .Date = #3/8/2042#, .StoreID = S})
+        AdjustInventoryDetailBus.Save(New AdjustInventoryDetailEntity With {.AdjustInventoryID = "R2-A", .ProductID = "R2-P", .Code = "", .Quantity = 4, .Amount = 40})
+        Sell("R2-E1", #3/5/2042#, 3, 20)
+        Sell("R2-E2", #3/20/2042#, 2, 0)
+        ReceivableBalanceBus.AddNew(New ReceivableBalanceEntity With {.CustomerID = "R2-C", .Year = 2042, .StoreID = S, .OpenDebit = 500})
+        ReceiptBus.AddNew(New ReceiptEntity With {.ID = "R2-R", .RootID = "R2-R", .Status = 1, .ReceiptType = "1", .CustomerID = "R2-C",
+            .Amount = 100, .Date = #3/10/2042#, .Number = "0001", .StoreID = S})
+        AddDebitVendorBus.AddNew(New AddDebitVendorEntity With {.ID = "R2-DV", .RootID = "R2-DV", .Status = 1, .VendorID = "R2-V",
+            .Amount = 300, .Date = #3/2/2042#, .Number = "0001", .StoreID = S})
+        PaymentBus.AddNew(New PaymentEntity With {.ID = "R2-PY", .RootID = "R2-PY", .Status = 1, .PaymentType = 1, .VendorID = "R2-V",
+            .Amount = 120, .Date = #3/15/2042#, .Number = "0001", .StoreID = S})
+        ' No printer here: a paper tray setting would make every output ask the printer for it.
+        paper = ConfigBus.GetItemByKey("Paper")
+        If paper IsNot Nothing Then ConfigBus.Delete(paper)
+        tempFolder = mTempFolder
+        mTempFolder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "solrifen-r2")).FullName
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub CloseMain()
+        If paper IsNot Nothing Then ConfigBus.AddNew(paper)
+        mTempFolder = tempFolder
+        main.Close()
+    End Sub
+
+    ''' <summary>A sale of R2-P at 30 (cost 10 each) to R2-C, as frmExport saves it.</summary>
+    Private Shared Sub Sell(id As String, day As Date, qty As Integer, paid As Integer)
+        ExportBus.AddNew(New ExportEntity With {.ID = id, .RootID = id, .Status = 1, .Number = id, .Date = day, .CustomerID = "R2-C",
+            .CustomerName = "R2 customer", .StoreID = S, .ReceivedAmount = paid})
+        ExportDetailBus.AddNew(New ExportDetailEntity With {.ID = id & "-1", .ExportID = id, .StoreID = S, .ProductID = "R2-P", .Code = "",
+            .Quantity = qty, .UnitPrice = 30, .Amount = qty * 30, .CostAmount = qty * 10})
+    End Sub
+
+    ''' <summary>Runs act, answering OK to the message boxes it shows.</summary>
+    Private Shared Sub Answering(act As Action)
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If box.GetType().Name = "MessageBoxForm" Then box.DialogResult = DialogResult.OK
+                                   Next
+                               End Sub
+            t.Start()
+            act()
+        End Using
+    End Sub
+
+    Private Shared Function Ctl(Of T As Control)(frm As Control, name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>The report table of the frmReportViewer that the last print showed (closed after).</summary>
+    Private Shared Function Shown() As DataTable
+        Dim viewer As frmReportViewer = Application.OpenForms.OfType(Of frmReportViewer)().Last()
+        Dim tabs As TabControl = CType(viewer.CrystalReportViewer1.Controls(0), TabControl)
+        Dim table As DataTable = CType(CType(tabs.TabPages(tabs.TabPages.Count - 1).Controls(0), DataGridView).DataSource, DataTable)
+        viewer.Close()
+        Return table
+    End Function
+
+    ''' <summary>
+    ''' Opens the form as Command does (with its menu item), sets March 2042, lets choose set its
+    ''' other boxes, checks the output and clicks Print.
+    ''' </summary>
+    Private Sub Print(formName As String, Optional choose As Action(Of Form) = Nothing, Optional output As String = "radScreen")
+        Dim item As String = MenuBus.GetItemByCommand(formName).itemID
+        Dim frm As Form = CType(Activator.CreateInstance(GetType(frmReportViewer).Assembly.GetType("PresentationTier." & formName), item), Form)
+        frm.MdiParent = main
+        frm.Show()
+        Application.DoEvents()
+        Ctl(Of DateTimePicker)(frm, "datFromDate").Value = #3/1/2042#
+        Ctl(Of DateTimePicker)(frm, "datToDate").Value = #3/31/2042#
+        If choose IsNot Nothing Then choose(frm)
+        Ctl(Of RadioButton)(frm, output).Checked = True
+        Ctl(Of Button)(frm, "btnPrint").PerformClick()
+        Application.DoEvents()
+        frm.Close()
+    End Sub
+
+    Private Function Report(formName As String, Optional choose As Action(Of Form) = Nothing) As DataTable
+        Print(formName, choose)
+        Return Shown()
+    End Function
+
+    Private Shared Sub RemainInStore(frm As Form)
+        Ctl(Of RadioButton)(frm, "radRemain").Checked = True
+        Ctl(Of ComboBox)(frm, "cboStore").SelectedValue = S
+    End Sub
+
+    Private Shared Function Values(row As DataRow, ParamArray columns() As String) As Decimal()
+        Return columns.Select(Function(c) CDec(row(c))).ToArray()
+    End Function
+
+    ''' <summary>The stock at the end of March, 10 + 4 - 5 = 9, is under the minimum 20: 11 to buy.</summary>
+    <Test>
+    Public Sub RemindImport_ListsWhatIsUnderItsMinimum()
+        Dim remind As DataRow = Report("frmRemindImport").Select("ProductID = 'R2-P'")(0)
+        Assert.AreEqual({9D, 11D}, Values(remind, "CloseQty", "ImportQty"))
+    End Sub
+
+    ''' <summary>Revenue 150, cost 50; the look-up's grid; what is left to pay on each sale.</summary>
+    <Test>
+    Public Sub Sales_TotalsByProductAndCustomer()
+        Dim row As DataRow = Report("frmSaleSummaryBook").Select("ma_hang = 'R2-P'")(0)
+        Assert.AreEqual({5D, 150D, 50D, 100D}, Values(row, "so_luong", "doanh_thu", "tien_von", "chenh_lech"))
+
+        Dim remain As DataRow() = Report("frmReceivableCustomerRetailBook", AddressOf RemainInStore).Select("ma_khach_hang = 'R2-C'", "so_chung_tu")
+        Assert.AreEqual({70D, 60D}, remain.Select(Function(r) CDec(r("con_lai"))).ToArray())
+
+        Dim lookup As New frmLookupSale(CInt(MenuBus.GetItemByCommand("frmLookupSale").itemID))
+        lookup.Show()
+        Ctl(Of DateTimePicker)(lookup, "dtpFromDate").Value = #3/1/2042#
+        Ctl(Of DateTimePicker)(lookup, "dtpToDate").Value = #3/31/2042#
+        Ctl(Of Button)(lookup, "btnExcute").PerformClick()
+        Dim found As DataRow = CType(Ctl(Of DataGridView)(lookup, "dgResult").DataSource, DataTable).Select("ID = 'R2-C'")(0)
+        lookup.Close()
+        Assert.AreEqual({150D, 50D, 100D}, Values(found, "Amount", "CostAmount", "PriceDiff"))
+    End Sub
+
+    ''' <summary>The customer owes 500 + 150 - (20 + 100) = 530; the store's vouchers by day.</summary>
+    <Test>
+    Public Sub OldDebtAndJournal()
+        Assert.AreEqual(530D, CDec(Report("frmOldDebt_Customer").Select("ma_doi_tuong = 'R2-C'")(0)("so_tien_no")))
+        Dim journal As DataTable = Report("frmJournalBook", Sub(f) Ctl(Of ComboBox)(f, "cboStore").SelectedValue = S)
+        Assert.AreEqual({"Export", "Receipt", "Payment", "Export"},
+                        journal.Select("loai_chung_tu IN ('Export', 'Receipt', 'Payment')", "ngay_chung_tu").Select(Function(r) r("loai_chung_tu").ToString()).ToArray())
+    End Sub
+
+    ''' <summary>The sale as frmPrintGeneral prints it: its line, total, paid and the debt before.</summary>
+    <Test>
+    Public Sub VoucherPrint_ShowsTheSale()
+        mItemID = MenuBus.GetItemByCommand("frmExport").itemID
+        Dim frm As New frmPrintGeneral("export", "R2-E1", "export")
+        frm.Show()
+        Ctl(Of Button)(frm, "btnAccept").PerformClick()
+        frm.Close()
+        Dim row As DataRow = Shown().Rows(0)
+        Assert.AreEqual("R2-P", row("Ma_hang"))
+        Assert.AreEqual({3D, 90D, 20D, 500D, 570D}, Values(row, "So_luong", "So_tien", "Tra_ky_nay", "No_ky_truoc", "So_du_no"))
+    End Sub
+
+    ''' <summary>
+    ''' "excel" writes the report's tables to Temp\&lt;layout name&gt;.xls; opening it afterwards
+    ''' finds no program here and shows the error, which is answered.
+    ''' </summary>
+    <Test>
+    Public Sub Excel_WritesTheReportFile()
+        Dim file As String = mTempFolder & "\SaleSummaryBook_Product.xls"
+        If IO.File.Exists(file) Then IO.File.Delete(file)
+        Answering(Sub() Print("frmSaleSummaryBook", Nothing, "radExcel"))
+        StringAssert.Contains("R2 product", IO.File.ReadAllText(file))
+    End Sub
+End Class
