@@ -505,12 +505,12 @@ BEGIN
          GREATEST(-s.`Closing`, 0) AS `DebitClose`, GREATEST(s.`Closing`, 0) AS `CreditClose`
   FROM (SELECT NULL AS `ID`, `ObjectID` AS `Number`, DATE(p_From_Date) AS `SignDate`, NULL AS `Description`,
                NULL AS `Unit`, NULL AS `Quantity`, NULL AS `UnitPrice`, 0 AS `Debit`, 0 AS `Credit`, `Opening` AS `Remain`,
-               `ObjectID` AS `Code`, '1111' AS `DebitAccount`, 0 AS `IsHistory`, NULL AS `VoucherType`, NULL AS `StoreID`
+               `ObjectID` AS `Code`, 1111 AS `DebitAccount`, 0 AS `IsHistory`, NULL AS `VoucherType`, NULL AS `StoreID`
         FROM `tmp_rpt2_DebtSum`
         UNION ALL
         SELECT l.`VoucherID`, l.`Number`, l.`Date`, l.`Description`, NULL, NULL, NULL, l.`Credit`, l.`Debit`,
                s.`Opening` + SUM(l.`Debit` - l.`Credit`) OVER (PARTITION BY l.`ObjectID` ORDER BY l.`Date`, l.`Number`, l.`VoucherID`),
-               l.`ObjectID`, '331', 1, l.`VoucherType`, l.`StoreID`
+               l.`ObjectID`, 331, 1, l.`VoucherType`, l.`StoreID`
         FROM `tmp_rpt2_DebtLine` l JOIN `tmp_rpt2_DebtSum` s ON s.`ObjectID` = l.`ObjectID`) r
   JOIN `tmp_rpt2_DebtSum` s ON s.`ObjectID` = r.`Code` JOIN `Vendor` v ON v.`ID` = r.`Code`
   ORDER BY r.`Code`, r.`IsHistory`, r.`SignDate`, r.`Number`;
