@@ -367,7 +367,7 @@ Public Class frmAddDebitCustomer
                 Exit Sub
             End If
         End If
-        If mShowMessage("Thông báo", "Xóa phiếu", "Bạn có chắc chắn muốn xóa phiếu " & txtNumber.Text & " không?", mStrCaptionMessage) = DialogResult.Yes Then
+        If mShowMessage("Thông báo", mCONST_YESNO, "Bạn có chắc chắn muốn xóa phiếu " & txtNumber.Text & " không?", mStrCaptionMessage) = DialogResult.Yes Then
             initControl()
             ' Status 0 marks the voucher deleted. The grid row is then removed by index without
             ' reloading the month.
@@ -394,8 +394,8 @@ Public Class frmAddDebitCustomer
 
 #Region "Printcase1"
     Private Sub printcase1()
-        Dim strDate As String = "PEXPENSE"
-        Dim strTitle As String = "PEXPENSE"
+        Dim strDate As String = "AddDebitCustomer"
+        Dim strTitle As String = "AddDebitCustomer"
         Dim formPrintDailyTransaction As New frmPrintGeneral(strTitle, strCurrentID, strDate, dtpDate.Value.Date)
         formPrintDailyTransaction.MdiParent = Me.ParentForm
         mShowForm(formPrintDailyTransaction)

@@ -442,7 +442,7 @@ Public Class frmAddDebitEmployee
             End If
         End If
 
-        If SMmodule.SMmodule.mShowMessage("Hỏi", "Thông báo", "Bạn có muốn xóa chứng từ này ra khỏi danh sách hay không ?" & Me.txtNumber.Text & Chr(13) & "Dữ liệu liên quan sẽ không còn.  Yes để xóa, No để bỏ qua.", SMmodule.SMmodule.mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+        If SMmodule.SMmodule.mShowMessage("Hỏi", SMmodule.SMmodule.mCONST_YESNO, "Bạn có muốn xóa chứng từ này ra khỏi danh sách hay không ?" & Me.txtNumber.Text & Chr(13) & "Dữ liệu liên quan sẽ không còn.  Yes để xóa, No để bỏ qua.", SMmodule.SMmodule.mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
             ' Delete is a status change to 0, not a physical removal. Rows with that status are
             ' expected to drop out of ListByMonthYear.
             AddDebitEmployeeBus.UpdateStatus(Me._itemIDSelected, 0)

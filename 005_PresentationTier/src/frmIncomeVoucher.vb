@@ -455,7 +455,7 @@ Public Class frmIncomeVoucher
             End If
         End If
 
-        If mShowMessage(g_TITLE_ERR, "Xác nhận xóa", _
+        If mShowMessage(g_TITLE_ERR, mCONST_YESNO, _
                         "Bạn có chắc muốn xóa phiếu " & txtNumber.Text & " không?", _
                         mStrCaptionMessage) = DialogResult.Yes Then
             ' Deleting only sets status 0 and the row stays in the table. Add writes status 1, and
@@ -482,8 +482,8 @@ Public Class frmIncomeVoucher
     Private Sub PrintVoucher()
         Dim strReportName As String
         Dim frm As frmPrintGeneral
-        Dim strTitle As String = "IncomeVoucher"
-        strReportName = "IncomeVoucher"
+        Dim strTitle As String = "IncomeVoucherLetter"
+        strReportName = "IncomeVoucherLetter"
         frm = New frmPrintGeneral(strReportName, Me.strCustomerID, strTitle, dtpDate.Value.Date)
         frm.MdiParent = Me.ParentForm
         mShowForm(frm)

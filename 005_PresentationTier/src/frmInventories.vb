@@ -851,8 +851,8 @@ Public Class frmInventories
             mReleaseComObject(xlBook)
             xlApp.Quit()
             mReleaseComObject(xlApp)
-            GC.WaitForPendingFinalizers()
-            GC.Collect()
+            System.GC.WaitForPendingFinalizers()
+            System.GC.Collect()
             System.Windows.Forms.Application.DoEvents()
             System.Diagnostics.Process.Start(strTempFile)
 

@@ -199,19 +199,19 @@ Public Class frmPrintGeneral
     Private Function createOutput() As String
         Dim _outputType As String = String.Empty
         If Me.radScreen.Checked Then
-            _outputType = "PrinterByVietnameseDong"
+            _outputType = "screen"
         ElseIf radPrinter.Checked Then
-            _outputType = "PrinterByCKNo"
+            _outputType = "printer"
             ' num has a minimum of 1, so at least one copy is requested. Only the printer target
             ' sets the copy count; the other targets leave the value that the Finally block last
             ' reset to 1.
             mIntNumberOfCopies = CInt(Me.num.Value)
         ElseIf radExcel.Checked Then
-            _outputType = "PrinterByCKHasVATInvoiceNo"
+            _outputType = "excel"
         ElseIf radWord.Checked Then
-            _outputType = "PrinterByAnyKn"
+            _outputType = "word"
         ElseIf radAcrobat.Checked Then
-            _outputType = "PrinterByKn"
+            _outputType = "pdf"
         End If
         Return _outputType
     End Function

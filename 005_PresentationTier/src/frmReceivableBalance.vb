@@ -188,22 +188,22 @@ Public Class frmReceivableBalance
         ' its own Save call. Rows whose ID was cleared are skipped, not deleted. If an ID appears
         ' twice, the later row is written last.
         For Each objRow In tblData.Rows
-            strCustomerID = objRow(EntityTier.ReceivableBalanceEntity.mc_CustomerID) & String.Empty
+            strCustomerID = objRow(colCustomerID.DataPropertyName) & String.Empty
             If strCustomerID <> String.Empty Then
                 ' The key is customer, year and store. loadStatus disables the year and store
                 ' pickers while editing, so intYear and the store here are the ones the grid was
                 ' loaded with.
                 objBody = BussinessTier.ReceivableBalanceBus.GetItemByKey(strCustomerID, intYear, strStoreID)
                 If Not objBody Is Nothing Then
-                    objBody.OpenDebit = SMmodule.mGetNumBerSQL(objRow(EntityTier.ReceivableBalanceEntity.mc_OpenDebit))
-                    objBody.OpenCredit = SMmodule.mGetNumBerSQL(objRow(EntityTier.ReceivableBalanceEntity.mc_OpenCredit))
+                    objBody.OpenDebit = SMmodule.mGetNumBerSQL(objRow(colReceivableBalance.DataPropertyName))
+                    objBody.OpenCredit = SMmodule.mGetNumBerSQL(objRow(colReceivedInAdvance.DataPropertyName))
                 Else
                     objBody = New EntityTier.ReceivableBalanceEntity
                     objBody.CustomerID = strCustomerID
                     objBody.Year = intYear
                     objBody.StoreID = strStoreID
-                    objBody.OpenDebit = SMmodule.mGetNumBerSQL(objRow(EntityTier.ReceivableBalanceEntity.mc_OpenDebit))
-                    objBody.OpenCredit = SMmodule.mGetNumBerSQL(objRow(EntityTier.ReceivableBalanceEntity.mc_OpenCredit))
+                    objBody.OpenDebit = SMmodule.mGetNumBerSQL(objRow(colReceivableBalance.DataPropertyName))
+                    objBody.OpenCredit = SMmodule.mGetNumBerSQL(objRow(colReceivedInAdvance.DataPropertyName))
                 End If
                 BussinessTier.ReceivableBalanceBus.Save(objBody)
             End If

@@ -72,6 +72,9 @@ Public Class StoreEntity
         End Set
     End Property
 #End Region
+    ' Column names of a store (frmReceivableBalance binds its store list by them).
+    Public Const mc_ID As String = "ID"
+    Public Const mc_Name As String = "Name"
 End Class
 
 ''' <summary>

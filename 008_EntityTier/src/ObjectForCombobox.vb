@@ -50,4 +50,9 @@ Public Class ObjectForComboBox
             _textEN = Value
         End Set
     End Property
+    ' Names frmReceivableBalance binds its search options by: the value of the by-ID option and
+    ' the display members (Vietnamese, English).
+    Public Const mc_ID As String = "ID"
+    Public Const mc_Value As String = "TextVN"
+    Public Const mc_Text As String = "TextEN"
 End Class
