@@ -48,6 +48,24 @@ Public Class FormsSmallVouchersTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>
+    ''' The tables frmReportViewer shows, after the print form's Accept. The paper setting goes first:
+    ''' with it mShowReportViewer looks up the printer's paper sources, and this machine has no printer.
+    ''' </summary>
+    Private Function Printed(print As Form) As List(Of DataTable)
+        ConfigBus.Delete(New ConfigEntity With {.Name = "Paper"})
+        print.Show()
+        Dim before = Application.OpenForms.OfType(Of frmReportViewer).ToList()
+        Click(print, "btnAccept")
+        Dim viewer = Application.OpenForms.OfType(Of frmReportViewer).Except(before).SingleOrDefault()
+        Assert.IsNotNull(viewer, String.Join(" | ", boxes.Texts))
+        Dim result = DirectCast(viewer.CrystalReportViewer1.Controls(0), TabControl).TabPages.Cast(Of TabPage) _
+            .Select(Function(p) DirectCast(DirectCast(p.Controls(0), DataGridView).DataSource, DataTable)).ToList()
+        viewer.Close()
+        print.Close()
+        Return result
+    End Function
+
     Private boxes As MessageBoxes
 
     <SetUp>
@@ -63,6 +81,47 @@ Public Class FormsSmallVouchersTests
             If f IsNot mFrmWaiting Then f.Close()
         Next
         boxes.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' An opening-balance form's jobs: Edit opens the listed amounts, Save stores the typed amount
+    ''' (the grid, loaded again, shows it); the print lists it; Delete (Yes) removes it. Without
+    ''' stored (the payable balance entity reads its row under hidden column names) the saved row is
+    ''' read through the grid and print only, and not deleted.
+    ''' </summary>
+    Private Sub BalanceJobs(f As Form, id As String, amountColumn As String, stored As Func(Of Object))
+        f.Show()
+        Application.DoEvents()
+        Dim dg = Find(Of DataGridView)(f, "dg")
+        Dim row = Function() dg.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = id)
+        Click(f, "btnEdit")
+        row().Cells(amountColumn).Value = 500
+        Click(f, "btnEdit")
+        Assert.AreEqual(500, CDbl(row().Cells(amountColumn).Value))
+
+        Click(f, "btnPrint")
+        Dim listed = Printed(Application.OpenForms.OfType(Of frmPrintGeneral).Single())(1).Rows.Cast(Of DataRow)
+        Assert.AreEqual(500, CDbl(listed.Single(Function(r) CStr(r("Ma_doi_tuong")) = id)("No_dau_ky")))
+        If stored Is Nothing Then Return
+
+        Assert.AreEqual(500, CDbl(stored().OpenDebit))
+        dg.CurrentCell = row().Cells(0)
+        Click(f, "btnDelete")
+        Assert.IsNull(stored())
+        Assert.AreEqual(1, boxes.Texts.Count)
+    End Sub
+
+    <Test>
+    Public Sub ReceivableBalance_Jobs()
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "SV-C3", .Name = "Customer"})
+        BalanceJobs(New frmReceivableBalance("0611"), "SV-C3", "colReceivableBalance",
+                    Function() ReceivableBalanceBus.GetItemByKey("SV-C3", Now.Year, "CH01"))
+    End Sub
+
+    <Test>
+    Public Sub PayableBalance_Jobs()
+        VendorBus.AddNew(New VendorEntity With {.ID = "SV-V3", .Name = "Vendor"})
+        BalanceJobs(New frmPayableBalance("0612"), "SV-V3", "colPayableBalance", Nothing)
     End Sub
 
     ''' <summary>
