@@ -22,8 +22,7 @@ Public Class FormsReports2Tests
     Public Sub Vouchers()
         Call New DbSetup().PointAtTestDatabase()
         DataAccessTier.BaseData.con = Nothing
-        ' The start's AppConfigs.xml is not beside the test runner: mInitConfig says so in a message box.
-        Answering(AddressOf Session.LogIn)
+        Session.LogIn()
         main = New Form With {.IsMdiContainer = True}
         main.Show()
         StoreBus.AddNew(New StoreEntity With {.ID = S, .Name = "R2"})
@@ -124,9 +123,13 @@ Public Class FormsReports2Tests
         Return columns.Select(Function(c) CDec(row(c))).ToArray()
     End Function
 
-    ''' <summary>The stock at the end of March, 10 + 4 - 5 = 9, is under the minimum 20: 11 to buy.</summary>
+    ''' <summary>Closing = opening + in - out, by store; under the minimum, 20 - 9 to buy.</summary>
     <Test>
-    Public Sub RemindImport_ListsWhatIsUnderItsMinimum()
+    Public Sub Inventory_ClosesOnOpeningPlusInLessOut()
+        Dim row As DataRow = Report("frmInventorySummary").Select("ma_kho = 'R2-S' AND ma_hang = 'R2-P'")(0)
+        Assert.AreEqual({10D, 4D, 5D, 9D}, Values(row, "so_luong_ton_dau", "so_luong_nhap", "so_luong_xuat", "so_luong_ton_cuoi"))
+        Assert.AreEqual({100D, 40D, 50D, 90D}, Values(row, "so_tien_ton_dau", "so_tien_nhap", "so_tien_xuat", "so_tien_ton_cuoi"))
+
         Dim remind As DataRow = Report("frmRemindImport").Select("ProductID = 'R2-P'")(0)
         Assert.AreEqual({9D, 11D}, Values(remind, "CloseQty", "ImportQty"))
     End Sub
