@@ -7,7 +7,7 @@ Imports UserCtr
 
 Partial Public Class frmImExportDirect
     Inherits System.Windows.Forms.Form
-    Private mstrAction As String
+    Private mstrAction As String = gc_ACTION_REVIEW
     Private mstrNumber As String
     Private mstrID As String
     Private mintidx As Integer
@@ -58,9 +58,9 @@ Partial Public Class frmImExportDirect
             If entImExportDirect Is Nothing Then Exit Sub
             With entImExportDirect
 
-                Me.txtDescription.Text = .Description
+                Me.txtContent.Text = .Description
                 Me.txtDeliverer.Text = .Deliverer
-                Me.txtDoccument.Text = .Doccument
+                Me.txtDocument.Text = .Doccument
                 ' Chr(47) is "/", so Sign "NK" and Number "0001" show as "NK/0001". mstrNumber
                 ' keeps only the number part.
                 Me.txtNumber.Text = .Sign & Chr(47) & .Number
@@ -68,17 +68,17 @@ Partial Public Class frmImExportDirect
                 Me.txtVendorID.Text = .VendorID
                 Dim entVendor As VendorEntity = VendorBus.GetItemByKey(.VendorID)
                 If (Not entVendor Is Nothing) Then
-                    Me.txtVendorAddr.Text = entVendor.Address
+                    Me.txtAddress.Text = entVendor.Address
                     Me.txtVendorName.Text = entVendor.Name
-                    Me.txtVendorTaxCode.Text = entVendor.TaxCode
+                    Me.txtTaxCode.Text = entVendor.TaxCode
                 Else
-                    Me.txtVendorAddr.Text = String.Empty
+                    Me.txtAddress.Text = String.Empty
                     Me.txtVendorName.Text = String.Empty
-                    Me.txtVendorTaxCode.Text = String.Empty
+                    Me.txtTaxCode.Text = String.Empty
                 End If
 
                 Me.txtCustomerID.Text = .CustomerID
-                Me.txtCustomerAddr.Text = .CustomerAddress
+                Me.txtCustomerAddress.Text = .CustomerAddress
                 Me.txtCustomerName.Text = .CustomerName
 
                 Me.txtReceiver.Text = .Receiver
@@ -86,15 +86,15 @@ Partial Public Class frmImExportDirect
                 ' A due-day quantity of zero shows as a blank box, not "0". A value CDbl
                 ' cannot convert throws and is reported by the outer Catch.
                 If CDbl(.DueDayQuantity) = 0 Then
-                    Me.txtDueDayQty.Text = String.Empty
+                    Me.txtDueDayQuantity.Text = String.Empty
                 Else
-                    Me.txtDueDayQty.Text = mFormatNumber(.DueDayQuantity, 0)
+                    Me.txtDueDayQuantity.Text = mFormatNumber(.DueDayQuantity, 0)
                 End If
 
                 Me.txtDiscountAmount.Text = mFormatNumber(.DiscountAmount, 0)
                 Me.txtDiscountAmountVendor.Text = mFormatNumber(.DiscountAmountVendor, 0)
 
-                Me.txtDate.Text = .Date.ToString("dd/MM/yyyy")
+                Me.txtDat.Text = .Date.ToString("dd/MM/yyyy")
                 mstrNumber = .Number
                 mstrID = .ID
 
@@ -106,9 +106,9 @@ Partial Public Class frmImExportDirect
                 Me.txtEmployeeID.Text = .EmployeeID
                 Dim entEmployee As EmployeeEntity = EmployeeBus.GetItemByKey(.EmployeeID)
                 If Not entEmployee Is Nothing Then
-                    Me.lblEmployeeName.Text = entEmployee.Name
+                    Me.txtEmployeeName.Text = entEmployee.Name
                 Else
-                    Me.lblEmployeeName.Text = String.Empty
+                    Me.txtEmployeeName.Text = String.Empty
                 End If
                 Me.chkIsCompareInvoice.Checked = .IsCompareInvoice
 
@@ -131,7 +131,7 @@ Partial Public Class frmImExportDirect
             ' With no detail table the method stops here, so the grid keeps its old source and
             ' totals are not recomputed.
             If mdtbData Is Nothing Then Exit Sub
-            With Me.dtgDetail
+            With Me.dgDetail
                 .AutoGenerateColumns = False
                 .DataSource = mdtbData
                 .Refresh()
@@ -152,36 +152,36 @@ Partial Public Class frmImExportDirect
         ' A form opened with history text never allows browsing, whatever mobjArray holds.
         If Me.strHistory <> String.Empty Then
             btnNext.Enabled = False
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             Exit Sub
         End If
         If Me.mobjArray.Count = 0 Then
             btnNext.Enabled = False
-            btnPrevious.Enabled = False
-            Me.btnAddParent.Enabled = False
-            Me.btnDetailForm.Enabled = False
-            Me.btnPrintForm.Enabled = False
-            Me.btnSaveFormat.Enabled = False
-            Me.btnExportExcel.Enabled = False
-            Me.btnPrintFormSmall.Enabled = False
+            btnPre.Enabled = False
+            Me.btnEdit.Enabled = False
+            Me.btnApportion.Enabled = False
+            Me.btnPrint.Enabled = False
+            Me.btnCopy.Enabled = False
+            Me.btnSearch.Enabled = False
+            Me.btnAddDetail1.Enabled = False
         ElseIf Me.mobjArray.Count = 1 Then
             btnNext.Enabled = False
-            btnPrevious.Enabled = False
-            Me.btnSaveFormat.Enabled = True
-            Me.btnExportExcel.Enabled = True
+            btnPre.Enabled = False
+            Me.btnCopy.Enabled = True
+            Me.btnSearch.Enabled = True
         ElseIf Me.mintidx = 0 Then '-- first record
             btnNext.Enabled = False
-            btnPrevious.Enabled = True
+            btnPre.Enabled = True
         ElseIf Me.mintidx = (Me.mobjArray.Count - 1) Then '-- last record
             btnNext.Enabled = True
-            btnPrevious.Enabled = False
-            Me.btnSaveFormat.Enabled = True
-            Me.btnExportExcel.Enabled = True
+            btnPre.Enabled = False
+            Me.btnCopy.Enabled = True
+            Me.btnSearch.Enabled = True
         Else
             btnNext.Enabled = True
-            btnPrevious.Enabled = True
-            Me.btnSaveFormat.Enabled = True
-            Me.btnExportExcel.Enabled = True
+            btnPre.Enabled = True
+            Me.btnCopy.Enabled = True
+            Me.btnSearch.Enabled = True
         End If
     End Sub
     ''' <summary>
@@ -189,27 +189,27 @@ Partial Public Class frmImExportDirect
     ''' already be set: calling Rows.Clear on Nothing raises NullReferenceException.
     ''' </summary>
     Private Sub ClearData()
-        Me.txtVendorAddr.Text = Trim("")
-        Me.txtDescription.Text = Trim("")
+        Me.txtAddress.Text = Trim("")
+        Me.txtContent.Text = Trim("")
         Me.txtDeliverer.Text = Trim("")
-        Me.txtDoccument.Text = Trim("")
+        Me.txtDocument.Text = Trim("")
         Me.txtNumber.Text = Trim("")
         Me.txtVendorName.Text = Trim("")
         Me.txtVendorID.Text = Trim("")
-        Me.txtVendorTaxCode.Text = Trim("")
+        Me.txtTaxCode.Text = Trim("")
 
-        Me.txtDueDayQty.Text = String.Empty
+        Me.txtDueDayQuantity.Text = String.Empty
         Me.txtCustomerID.Text = String.Empty
-        Me.txtCustomerAddr.Text = String.Empty
+        Me.txtCustomerAddress.Text = String.Empty
         Me.txtCustomerName.Text = String.Empty
         Me.txtReceiver.Text = String.Empty
 
-        Me.txtDate.Text = mStrDefaultDateByMonthYear(mintMonth, mintYear)
+        Me.txtDat.Text = mStrDefaultDateByMonthYear(mintMonth, mintYear)
         Me.dtpDateRegister.Text = gc_STR_Default_Date
         Me.dtpDateCheck.Text = gc_STR_Default_Date
         Me.txtDiscountAmount.Text = String.Empty
         Me.txtDiscountAmountVendor.Text = String.Empty
-        Me.cboStatusID.SelectedValue = String.Empty
+        Me.cboOrderVendor.SelectedValue = String.Empty
 
         Me.txtDriverID.Text = String.Empty
         Me.txtDriverName.Text = String.Empty
@@ -217,52 +217,52 @@ Partial Public Class frmImExportDirect
         Me.txtNumberPlate.Text = String.Empty
         Me.txtTelContact.Text = String.Empty
         Me.txtEmployeeID.Text = String.Empty
-        Me.lblEmployeeName.Text = String.Empty
+        Me.txtEmployeeName.Text = String.Empty
         Me.chkIsCompareInvoice.Checked = False
         Me.mdtbData.Rows.Clear()
     End Sub
-    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Try
             Me.mstrAction = gc_ACTION_Add
 
             ' ClearData must run before numbering below, because the new number reads the
-            ' reset txtDate.
+            ' reset txtDat.
             ClearData()
             mdtbData.Rows.Clear()
 
-            With Me.dtgDetail
+            With Me.dgDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
-                .Columns(Me.DATA_TO_STOCK_ID_COL.Name).ReadOnly = False
-                .Columns(Me.DATA_FROM_STOCK_ID_COL.Name).ReadOnly = False
-                .Columns(Me.DATA_PRODUCT_ID_COL.Name).ReadOnly = True
-                .Columns(Me.DATA_PRODUCT_NAME_COL.Name).ReadOnly = True
+                .Columns(Me.colStoreID.Name).ReadOnly = False
+                .Columns(Me.colProductID.Name).ReadOnly = False
+                .Columns(Me.colDensity.Name).ReadOnly = True
+                .Columns(Me.colUnit.Name).ReadOnly = True
 
-                .Columns(Me.DATA_QUANTITY_COL.Name).ReadOnly = True
-                .Columns(Me.DATA_BONUS_COL.Name).ReadOnly = True
+                .Columns(Me.colCostAmount.Name).ReadOnly = True
+                .Columns(Me.colUnitCostPrice.Name).ReadOnly = True
 
                 Me.dtgCoef.ReadOnly = True
             End With
             DoKeySearchChanging(Me.mstrAction)
-            mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionSave, Me.mstrActionDescSave)
-            mSetIconButton(Me.btnAddParent, 2)
-            Me.btnAddParent.Enabled = True
-            mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnCancelCaption, Me.mstrBtnCancelDesc)
-            mSetIconButton(Me.btnDeleteParent, 2)
+            mSetCaptionForButton(Me.btnEdit, Me.mstrActionCaptionSave, Me.mstrActionDescSave)
+            mSetIconButton(Me.btnEdit, 2)
+            Me.btnEdit.Enabled = True
+            mSetCaptionForButton(Me.btnDelete, Me.mstrBtnCancelCaption, Me.mstrBtnCancelDesc)
+            mSetIconButton(Me.btnDelete, 2)
             ' The sequence comes from mintMonth and mintYear, while the yyMM part comes from
-            ' txtDate. For example, prefix "PN", yy 24, MM 03 and sequence "005" give
+            ' txtDat. For example, prefix "PN", yy 24, MM 03 and sequence "005" give
             ' "PN/2403005". CDate parses with the current culture, so the "dd/MM/yyyy" text
             ' depends on it.
             Me.mstrNumber = ImExportDirectBus.GetNewNumberImExportDirect(mintMonth, mintYear)
-            Me.txtNumber.Text = Me.mstrPrefixNumber & Chr(47) & CDate(Me.txtDate.Text).ToString("yyMM").Replace("/", String.Empty) & mstrNumber
-            dtgDetail.Refresh()
-            Me.txtDate.Focus()
+            Me.txtNumber.Text = Me.mstrPrefixNumber & Chr(47) & CDate(Me.txtDat.Text).ToString("yyMM").Replace("/", String.Empty) & mstrNumber
+            dgDetail.Refresh()
+            Me.txtDat.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
             Select Case mstrAction.ToUpper
                 Case gc_ACTION_REVIEW
@@ -281,16 +281,16 @@ Partial Public Class frmImExportDirect
                         mShowMessage(String.Empty, gc_MESSAGE_DO_NOT_FIX, gc_MESSAGE_Export_Vendor, String.Empty)
                     End If
 
-                    With Me.dtgDetail
+                    With Me.dgDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
-                        .Columns(Me.DATA_TO_STOCK_ID_COL.Name).ReadOnly = False
-                        .Columns(Me.DATA_FROM_STOCK_ID_COL.Name).ReadOnly = False
-                        .Columns(Me.DATA_PRODUCT_ID_COL.Name).ReadOnly = True
-                        .Columns(Me.DATA_PRODUCT_NAME_COL.Name).ReadOnly = True
+                        .Columns(Me.colStoreID.Name).ReadOnly = False
+                        .Columns(Me.colProductID.Name).ReadOnly = False
+                        .Columns(Me.colDensity.Name).ReadOnly = True
+                        .Columns(Me.colUnit.Name).ReadOnly = True
 
-                        .Columns(Me.DATA_QUANTITY_COL.Name).ReadOnly = True
-                        .Columns(Me.DATA_BONUS_COL.Name).ReadOnly = True
+                        .Columns(Me.colCostAmount.Name).ReadOnly = True
+                        .Columns(Me.colUnitCostPrice.Name).ReadOnly = True
 
                         Me.dtgCoef.ReadOnly = True
                     End With
@@ -302,13 +302,13 @@ Partial Public Class frmImExportDirect
 
                     Me.mstrAction = gc_ACTION_Update
                     DoKeySearchChanging(Me.mstrAction)
-                    mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionSave, Me.mstrActionDescSave)
-                    mSetIconButton(Me.btnAddParent, 2)
+                    mSetCaptionForButton(Me.btnEdit, Me.mstrActionCaptionSave, Me.mstrActionDescSave)
+                    mSetIconButton(Me.btnEdit, 2)
 
-                    mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnCancelCaption, Me.mstrBtnCancelDesc)
-                    mSetIconButton(Me.btnDeleteParent, 2)
+                    mSetCaptionForButton(Me.btnDelete, Me.mstrBtnCancelCaption, Me.mstrBtnCancelDesc)
+                    mSetIconButton(Me.btnDelete, 2)
 
-                    Me.txtVendorAddr.Focus()
+                    Me.txtAddress.Focus()
 
                 Case gc_ACTION_Update, gc_ACTION_Add
                     Try
@@ -334,11 +334,11 @@ Partial Public Class frmImExportDirect
                         LoadListArray()
                         Me.mstrAction = gc_ACTION_REVIEW
                         DoKeySearchChanging(Me.mstrAction)
-                        mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionEdit, Me.mstrActionDescEdit)
-                        mSetIconButton(Me.btnAddParent, 1)
+                        mSetCaptionForButton(Me.btnEdit, Me.mstrActionCaptionEdit, Me.mstrActionDescEdit)
+                        mSetIconButton(Me.btnEdit, 1)
 
-                        mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnDeleteCaption, Me.mstrBtnDeleteDesc)
-                        mSetIconButton(Me.btnDeleteParent, 1)
+                        mSetCaptionForButton(Me.btnDelete, Me.mstrBtnDeleteCaption, Me.mstrBtnDeleteDesc)
+                        mSetIconButton(Me.btnDelete, 1)
                         ShowButtonMoveNextAndPrevious()
 
                         Application.DoEvents()
@@ -356,7 +356,7 @@ Partial Public Class frmImExportDirect
         End Try
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
             ' The same invoice-matched lock as in editing, with the same exemption for the
             ' development user.
@@ -400,7 +400,7 @@ Partial Public Class frmImExportDirect
         End Try
     End Sub
 
-    Private Sub btnCloseForm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCloseForm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' In review mode this closes the form. In add or update mode it discards the edits and
         ' reloads the voucher at mintidx, or leaves the form cleared when mintidx is -1.
         Dim iCase As String = Me.mstrAction.ToUpper
@@ -411,11 +411,11 @@ Partial Public Class frmImExportDirect
             Case gc_ACTION_Update, gc_ACTION_Add
                 Me.mstrAction = gc_ACTION_REVIEW
                 DoKeySearchChanging(Me.mstrAction)
-                mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionEdit, Me.mstrActionDescEdit)
-                mSetIconButton(Me.btnAddParent, 1)
+                mSetCaptionForButton(Me.btnEdit, Me.mstrActionCaptionEdit, Me.mstrActionDescEdit)
+                mSetIconButton(Me.btnEdit, 1)
 
-                mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnDeleteCaption, Me.mstrBtnDeleteDesc)
-                mSetIconButton(Me.btnDeleteParent, 1)
+                mSetCaptionForButton(Me.btnDelete, Me.mstrBtnDeleteCaption, Me.mstrBtnDeleteDesc)
+                mSetIconButton(Me.btnDelete, 1)
                 ClearData()
                 If mintidx >= 0 Then LoadInfo(CType(Me.mobjArray.Item(mintidx), ImExportDirectEntity).ID)
                 ShowButtonMoveNextAndPrevious()
@@ -423,7 +423,7 @@ Partial Public Class frmImExportDirect
 
     End Sub
 
-    Private Sub btnPrevious_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPrevious_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPre.Click
         ' The bounds check means a click at the first voucher only refreshes the buttons.
         If mintidx > 0 Then
             mintidx = mintidx - 1
@@ -432,7 +432,7 @@ Partial Public Class frmImExportDirect
         ShowButtonMoveNextAndPrevious()
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
         If mintidx < (Me.mobjArray.Count - 1) Then
             mintidx = mintidx + 1
             LoadInfo(CType(Me.mobjArray.Item(mintidx), ImExportDirectEntity).ID)
@@ -440,25 +440,25 @@ Partial Public Class frmImExportDirect
         ShowButtonMoveNextAndPrevious()
     End Sub
 
-    Private Sub ChangeDate(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ChangeDate(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         ' A date in a closed period blocks starting a new voucher. The form then stays in its
         ' current mode.
-        Dim entCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(Me.txtDate.Text))
+        Dim entCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(Me.txtDat.Text))
         If Not entCloseDate Is Nothing AndAlso entCloseDate.IsClosed Then
             mShowMessage(String.Empty, String.Empty, gc_CONTENT_MESSAGE_CANNOT_CREAT_DOC & entCloseDate.Date.ToString("dd/MM/yyyy") & gc_MESSAGE_ClonseDateObject, mStrCaptionMessage)
             Exit Sub
         End If
 
         Me.mstrAction = gc_ACTION_Add
-        With Me.dtgDetail
+        With Me.dgDetail
             .ReadOnly = False
             .AllowUserToAddRows = False
-            .Columns(Me.DATA_TO_STOCK_ID_COL.Name).ReadOnly = False
-            .Columns(Me.DATA_FROM_STOCK_ID_COL.Name).ReadOnly = False
+            .Columns(Me.colStoreID.Name).ReadOnly = False
+            .Columns(Me.colProductID.Name).ReadOnly = False
             ' Unlike adding or editing, the product name column is editable here. Quantity and
             ' bonus columns keep their previous read-only state.
-            .Columns(Me.DATA_PRODUCT_NAME_COL.Name).ReadOnly = False
-            .Columns(Me.DATA_PRODUCT_ID_COL.Name).ReadOnly = True
+            .Columns(Me.colUnit.Name).ReadOnly = False
+            .Columns(Me.colDensity.Name).ReadOnly = True
             Me.dtgCoef.ReadOnly = True
         End With
 
@@ -466,20 +466,20 @@ Partial Public Class frmImExportDirect
             Me.mdtbData.Rows.Add(Me.mdtbData.NewRow)
         End If
         DoKeySearchChanging(Me.mstrAction)
-        mSetCaptionForButton(Me.btnAddParent, Me.mstrActionCaptionSave, Me.mstrActionDescSave)
-        mSetIconButton(Me.btnAddParent, 2)
-        Me.btnAddParent.Enabled = True
+        mSetCaptionForButton(Me.btnEdit, Me.mstrActionCaptionSave, Me.mstrActionDescSave)
+        mSetIconButton(Me.btnEdit, 2)
+        Me.btnEdit.Enabled = True
 
-        mSetCaptionForButton(Me.btnDeleteParent, Me.mstrBtnCancelCaption, Me.mstrBtnCancelDesc)
-        mSetIconButton(Me.btnDeleteParent, 2)
+        mSetCaptionForButton(Me.btnDelete, Me.mstrBtnCancelCaption, Me.mstrBtnCancelDesc)
+        mSetIconButton(Me.btnDelete, 2)
 
         Me.mstrNumber = ImExportDirectBus.GetNewNumberImExportDirect(mintMonth, mintYear)
         ' Unlike btnAdd_Click, no "/" goes between the prefix and yyMM here.
-        Me.txtNumber.Text = Me.mstrPrefixNumber & CDate(Me.txtDate.Text).ToString("yyMM").Replace("/", String.Empty) & mstrNumber
-        Me.txtDate.Focus()
+        Me.txtNumber.Text = Me.mstrPrefixNumber & CDate(Me.txtDat.Text).ToString("yyMM").Replace("/", String.Empty) & mstrNumber
+        Me.txtDat.Focus()
     End Sub
 
-    Private Sub btnPrintForm_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPrintForm_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Call ExportImExportForm()
     End Sub
     Private Sub ExportImExportForm()
@@ -487,7 +487,7 @@ Partial Public Class frmImExportDirect
         Dim strGroupIDExport As String = gc_Group_ID_ImportDirectForm
         ' The report is selected by mstrID, the last loaded or saved voucher, with the date
         ' currently in the box.
-        Dim frmView As New frmPrintGeneral(strReportIDExport, Me.mstrID, strGroupIDExport, CDate(Me.txtDate.Text))
+        Dim frmView As New frmPrintGeneral(strReportIDExport, Me.mstrID, strGroupIDExport, CDate(Me.txtDat.Text))
         frmView.MdiParent = Me.ParentForm
         mShowForm(frmView)
     End Sub
@@ -512,23 +512,23 @@ Partial Public Class frmImExportDirect
         Dim entVendor As VendorEntity = VendorBus.GetItemByKey(vendorID)
         If Not entVendor Is Nothing Then
             Me.txtVendorName.Text = entVendor.Name
-            Me.txtVendorAddr.Text = entVendor.Address
-            Me.txtVendorTaxCode.Text = entVendor.TaxCode
+            Me.txtAddress.Text = entVendor.Address
+            Me.txtTaxCode.Text = entVendor.TaxCode
         Else
             Me.txtVendorID.Text = String.Empty
             Me.txtVendorName.Text = String.Empty
-            Me.txtVendorAddr.Text = String.Empty
-            Me.txtVendorTaxCode.Text = String.Empty
+            Me.txtAddress.Text = String.Empty
+            Me.txtTaxCode.Text = String.Empty
             Me.txtVendorName.ReadOnly = False
-            Me.txtVendorAddr.ReadOnly = False
-            Me.txtVendorTaxCode.ReadOnly = False
+            Me.txtAddress.ReadOnly = False
+            Me.txtTaxCode.ReadOnly = False
             Me.txtVendorName.BackColor = SMmodule.SMmodule.mColorEnable
-            Me.txtVendorAddr.BackColor = SMmodule.SMmodule.mColorEnable
-            Me.txtVendorTaxCode.BackColor = SMmodule.SMmodule.mColorEnable
+            Me.txtAddress.BackColor = SMmodule.SMmodule.mColorEnable
+            Me.txtTaxCode.BackColor = SMmodule.SMmodule.mColorEnable
         End If
     End Sub
 
-    Private Sub txtVendorID_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+    Private Sub txtVendorID_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtVendorID.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' Suppressing the key stops Enter and arrow keys from acting inside the box, so
             ' they only move focus.
@@ -539,10 +539,10 @@ Partial Public Class frmImExportDirect
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         End If
     End Sub
-    Private Sub txtNumber_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtNumber_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNumber.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' The key is not suppressed here, so the grid also receives it after taking focus.
-            Me.dtgDetail.Focus()
+            Me.dgDetail.Focus()
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)

@@ -23,11 +23,11 @@ Partial Public Class frmExportTransfer
 
         ' The month picker starts on the first day of the current month.
         dtpMonth.Value = New Date(Now.Year, Now.Month, 1)
-        mnuShortKey.Visible = False
-        Me.ContextMenuStrip = mnuShortKey
+        cMenuShortKey.Visible = False
+        Me.ContextMenuStrip = cMenuShortKey
         ' The shortcut menu stays attached as the form's context menu so its key shortcuts still
         ' work. Setting it to invisible and fully transparent keeps it from showing.
-        mnuShortKey.Opacity = 0
+        cMenuShortKey.Opacity = 0
         Me.addItems(DataCollection, DataCollectionByName)
     End Sub
 
@@ -39,98 +39,98 @@ Partial Public Class frmExportTransfer
         Select Case mCurrentState.ToUpper
             'Trạng thái không sửa dữ liệu được
             Case ActionName.CONS_STATE_VIEW_HISTORY
-                txtObject.ReadOnly = True
-                txtDescription.ReadOnly = True
+                txtAddress.ReadOnly = True
+                txtContent.ReadOnly = True
                 txtDocument.ReadOnly = True
                 txtNumber.ReadOnly = True
-                dtpDate.ReadOnly = True
-                txtStockKeeper.ReadOnly = True
+                txtDat.ReadOnly = True
+                txtReceiver.ReadOnly = True
                 dtpMonth.Enabled = True
-                With dgrDetails
+                With dgDetail
                     .ReadOnly = True
                     .AllowUserToAddRows = False
                     .AllowUserToDeleteRows = False
                 End With
-                txtObject.BackColor = mColorDisable
-                txtDescription.BackColor = mColorDisable
+                txtAddress.BackColor = mColorDisable
+                txtContent.BackColor = mColorDisable
                 txtDocument.BackColor = mColorDisable
                 txtNumber.BackColor = mColorDisable
-                dtpDate.BackColor = mColorDisable
-                txtStockKeeper.BackColor = mColorDisable
+                txtDat.BackColor = mColorDisable
+                txtReceiver.BackColor = mColorDisable
 
                 btnAdd.Enabled = True
                 btnEdit.Enabled = True
-                btnSave.Enabled = True
-                btnCancel.Enabled = True
-                btnSendAccounting.Enabled = True
+                btnEdit.Enabled = True
+                btnExit.Enabled = True
+                btnCopy.Enabled = True
                 btnDelete.Enabled = True
                 btnNext.Enabled = True
-                btnPrevious.Enabled = True
-                btnDisplaySanKho.Enabled = True
+                btnPre.Enabled = True
+                btnSearch.Enabled = True
                 btnEditCode.Enabled = True
 
             Case ActionName.CONS_STATE_NEW
-                txtObject.ReadOnly = False
-                txtDescription.ReadOnly = False
+                txtAddress.ReadOnly = False
+                txtContent.ReadOnly = False
                 txtDocument.ReadOnly = False
                 txtNumber.ReadOnly = True
-                dtpDate.ReadOnly = False
-                txtStockKeeper.ReadOnly = False
+                txtDat.ReadOnly = False
+                txtReceiver.ReadOnly = False
                 dtpMonth.Enabled = False
-                txtObject.BackColor = mColorEnable
-                txtDescription.BackColor = mColorEnable
+                txtAddress.BackColor = mColorEnable
+                txtContent.BackColor = mColorEnable
                 txtDocument.BackColor = mColorEnable
                 txtNumber.BackColor = mColorDisable
-                dtpDate.BackColor = mColorEnable
-                txtStockKeeper.BackColor = mColorEnable
+                txtDat.BackColor = mColorEnable
+                txtReceiver.BackColor = mColorEnable
 
                 btnAdd.Enabled = False
                 btnEdit.Enabled = False
-                btnSave.Enabled = True
-                btnCancel.Enabled = True
-                btnSendAccounting.Enabled = False
+                btnEdit.Enabled = True
+                btnExit.Enabled = True
+                btnCopy.Enabled = False
                 btnDelete.Enabled = False
                 btnNext.Enabled = False
-                btnPrevious.Enabled = False
-                btnDisplaySanKho.Enabled = False
+                btnPre.Enabled = False
+                btnSearch.Enabled = False
 
                 'Trạng thái sửa dữ liệu
             Case ActionName.CONS_STATE_UPDATE
-                txtObject.ReadOnly = False
-                txtDescription.ReadOnly = False
+                txtAddress.ReadOnly = False
+                txtContent.ReadOnly = False
                 txtDocument.ReadOnly = False
                 txtNumber.ReadOnly = True
-                dtpDate.ReadOnly = False
-                txtStockKeeper.ReadOnly = False
+                txtDat.ReadOnly = False
+                txtReceiver.ReadOnly = False
                 dtpMonth.Enabled = False
-                txtObject.BackColor = mColorEnable
-                txtDescription.BackColor = mColorEnable
+                txtAddress.BackColor = mColorEnable
+                txtContent.BackColor = mColorEnable
                 txtDocument.BackColor = mColorEnable
                 txtNumber.BackColor = mColorDisable
-                dtpDate.BackColor = mColorEnable
-                txtStockKeeper.BackColor = mColorEnable
+                txtDat.BackColor = mColorEnable
+                txtReceiver.BackColor = mColorEnable
 
                 btnAdd.Enabled = False
                 btnEdit.Enabled = False
-                btnSave.Enabled = True
-                btnCancel.Enabled = True
-                btnSendAccounting.Enabled = False
+                btnEdit.Enabled = True
+                btnExit.Enabled = True
+                btnCopy.Enabled = False
                 btnDelete.Enabled = False
                 btnNext.Enabled = False
-                btnPrevious.Enabled = False
-                btnDisplaySanKho.Enabled = False
+                btnPre.Enabled = False
+                btnSearch.Enabled = False
 
-            ' Here only the code column of the grid accepts input. The back colours of txtObject
-            ' and txtDescription keep whatever they had before.
+            ' Here only the code column of the grid accepts input. The back colours of txtAddress
+            ' and txtContent keep whatever they had before.
             Case ActionName.CONS_STATE_OPEN_FORM
-                txtObject.ReadOnly = True
-                txtDescription.ReadOnly = True
-                txtStockKeeper.ReadOnly = True
+                txtAddress.ReadOnly = True
+                txtContent.ReadOnly = True
+                txtReceiver.ReadOnly = True
                 txtDocument.ReadOnly = True
                 txtNumber.ReadOnly = True
-                dtpDate.ReadOnly = True
-                dgrDetails.ReadOnly = False
-                For Each col As DataGridViewColumn In dgrDetails.Columns
+                txtDat.ReadOnly = True
+                dgDetail.ReadOnly = False
+                For Each col As DataGridViewColumn In dgDetail.Columns
                     If col.Name = Me.colCode.Name Then
                         col.ReadOnly = False
                     Else
@@ -138,37 +138,37 @@ Partial Public Class frmExportTransfer
                     End If
                 Next
                 dtpMonth.Enabled = True
-                txtStockKeeper.BackColor = mColorDisable
+                txtReceiver.BackColor = mColorDisable
                 txtDocument.BackColor = mColorDisable
                 txtNumber.BackColor = mColorDisable
-                dtpDate.BackColor = mColorDisable
+                txtDat.BackColor = mColorDisable
 
                 btnAdd.Enabled = False
                 btnEdit.Enabled = False
-                btnSave.Enabled = True
-                btnCancel.Enabled = True
-                btnSendAccounting.Enabled = False
+                btnEdit.Enabled = True
+                btnExit.Enabled = True
+                btnCopy.Enabled = False
                 btnDelete.Enabled = False
                 btnNext.Enabled = False
-                btnPrevious.Enabled = False
-                btnDisplaySanKho.Enabled = False
+                btnPre.Enabled = False
+                btnSearch.Enabled = False
                 btnEditCode.Enabled = False
         End Select
         ' The menu container is driven by the form field Me.mCurrentState, not by the parameter of
         ' the same name, which shadows that field everywhere else in this method.
-        mSetButtonContainerEnableChanged(mnuMainShortCut_StripMenuFunction, Me.mCurrentState)
+        mSetButtonContainerEnableChanged(panDetail, Me.mCurrentState)
         ' This runs after the Select so that any non-empty strHistory overrides every state. Only
         ' Cancel stays usable.
         If Not strHistory = String.Empty Then
             btnAdd.Enabled = False
             btnEdit.Enabled = False
-            btnSave.Enabled = False
-            btnCancel.Enabled = True
-            btnSendAccounting.Enabled = False
+            btnEdit.Enabled = False
+            btnExit.Enabled = True
+            btnCopy.Enabled = False
             btnDelete.Enabled = False
             btnNext.Enabled = False
-            btnPrevious.Enabled = False
-            btnDisplaySanKho.Enabled = False
+            btnPre.Enabled = False
+            btnSearch.Enabled = False
         End If
 
         ' This comes last, so a closed period for mMonth/mYear blocks add, edit, save and delete
@@ -176,7 +176,7 @@ Partial Public Class frmExportTransfer
         If Not CloseBookBus.GetItemByKey(mMonth, mYear) Is Nothing AndAlso CloseBookBus.GetItemByKey(mMonth, mYear).Status = True Then
             btnAdd.Enabled = False
             btnEdit.Enabled = False
-            btnSave.Enabled = False
+            btnEdit.Enabled = False
             btnDelete.Enabled = False
         End If
 
@@ -186,8 +186,8 @@ Partial Public Class frmExportTransfer
         ' If no user is found, prices stay visible. Nothing in this method shows the columns again
         ' once they are hidden.
         If mUser IsNot Nothing AndAlso mUser.isHidePrice Then
-            dgrDetails.Columns(colAmount.Name).Visible = False
-            dgrDetails.Columns(colPrice.Name).Visible = False
+            dgDetail.Columns(colAmount.Name).Visible = False
+            dgDetail.Columns(colPrice.Name).Visible = False
         End If
     End Sub
     ''' <summary>
@@ -212,15 +212,15 @@ Partial Public Class frmExportTransfer
             ' An unknown ID returns at once and leaves the previous voucher's fields on screen.
             If mInfo Is Nothing Then Return
             With mInfo
-                txtDescription.Text = .Description
+                txtContent.Text = .Description
                 txtDocument.Text = .Doccument
                 ' The shown number is Sign, " - ", the date as ddMMyy, then Number with no
                 ' separator. For example, Sign N2C, day 05, month 03, year 24 and Number 12 give
                 ' "N2C - 05032412".
                 txtNumber.Text = .Sign & " - " & .Date.ToString("ddMMyy").Replace("/", String.Empty) & .Number
-                txtObject.Text = .ObjectAddress
-                dtpDate.Text = .Date.ToString("dd/MM/yyyy")
-                txtStockKeeper.Text = .Receiver
+                txtAddress.Text = .ObjectAddress
+                txtDat.Text = .Date.ToString("dd/MM/yyyy")
+                txtReceiver.Text = .Receiver
                 mNumber = .Number
                 mStockTransferID = .ID
             End With
@@ -238,9 +238,9 @@ Partial Public Class frmExportTransfer
             If mDtbDetail Is Nothing Then Return
             ' This is set before binding so that only the designer columns are shown, not one
             ' column per table field.
-            dgrDetails.AutoGenerateColumns = False
-            dgrDetails.DataSource = mDtbDetail
-            dgrDetails.Refresh()
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = mDtbDetail
+            dgDetail.Refresh()
             mSetTotalCell()
         Catch ex As Exception
             mShowException(ex)
@@ -251,25 +251,25 @@ Partial Public Class frmExportTransfer
         ' The checks go from most restrictive to least: history, empty list, single record, first,
         ' last, middle. Each one returns so that a later check cannot undo it.
         If strHistory <> String.Empty Then
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             btnNext.Enabled = False
             Return
         End If
         ' An empty month also disables the actions that need a current voucher.
         If mlstStockTransfer.Count = 0 Then
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             btnNext.Enabled = False
-            btnSave.Enabled = False
+            btnEdit.Enabled = False
             btnEdit.Enabled = False
             btnDelete.Enabled = False
-            btnSendAccounting.Enabled = False
-            btnDisplaySanKho.Enabled = False
+            btnCopy.Enabled = False
+            btnSearch.Enabled = False
             Return
         End If
         'nếu danh sách HOply chỉ có một bản ghi thì 2 nút previos và next đều disable
         '
         If mlstStockTransfer.Count = 1 Then
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             btnNext.Enabled = False
             Return
         End If
@@ -279,7 +279,7 @@ Partial Public Class frmExportTransfer
         'nếu bản ghi là bản ghi đầu tiên của danh sách HOply thì nút previous bị disable
         '
         If mIndex = 0 Then
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             btnNext.Enabled = True
             Return
         End If
@@ -287,14 +287,14 @@ Partial Public Class frmExportTransfer
         'nếu bản ghi là bản ghi cuối cùng của danh sách HOply thì nút next bị disable
         '
         If mIndex = mlstStockTransfer.Count - 1 Then
-            btnPrevious.Enabled = True
+            btnPre.Enabled = True
             btnNext.Enabled = False
             Return
         End If
         '
         'Nếu bản ghi nằm giữa hộp thì 2 nút previos và next đều enable
         '
-        btnPrevious.Enabled = True
+        btnPre.Enabled = True
         btnNext.Enabled = True
     End Sub
     ''' <summary>
@@ -302,15 +302,15 @@ Partial Public Class frmExportTransfer
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub mSetNew()
-        txtObject.Text = String.Empty
-        txtDescription.Text = String.Empty
+        txtAddress.Text = String.Empty
+        txtContent.Text = String.Empty
         txtDocument.Text = String.Empty
         txtNumber.Text = String.Empty
-        txtStockKeeper.Text = String.Empty
+        txtReceiver.Text = String.Empty
 
 
-        dtpDate.Text = mStrDefaultDate()
-        txtSignCode.Text = "N2C"
+        txtDat.Text = mStrDefaultDate()
+        mSign = "N2C"
         ' A new voucher starts counting at 1.
         mCurrentNumber = 1
         ' mDtbDetail must already be loaded by LoadInfo. Clearing its rows empties the bound grid,

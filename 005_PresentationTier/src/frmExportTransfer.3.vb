@@ -6,7 +6,7 @@ Partial Public Class frmExportTransfer
     Inherits System.Windows.Forms.Form
 
 #Region "Field"
-    Private mFormState As String
+    Private mFormState As String = g.mcnView
     Private mNewNumber As String
 
     Private mCurrentIndex As Integer
@@ -33,53 +33,53 @@ Partial Public Class frmExportTransfer
     ''' This resets the form to add-new state with an empty detail table and a freshly fetched
     ''' number.
     ''' </summary>
-    Private Sub BindData(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BindData(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
 
         Try
 
             mFormState = g.mcnAddNew
-            ClearInfo()
+            mSetNew()
 
             mDtbDetail.Rows.Clear()
 
-            Dim grd As UserCtr.DataGridView = DataGridView1
+            Dim grd As UserCtr.DataGridView = dgDetail
             grd.ReadOnly = False : grd.AllowUserToAddRows = False
-            grd.Columns(Me.ColView1.Name).ReadOnly = False
-            grd.Columns(Me.ColView2.Name).ReadOnly = False
-            grd.Columns(Me.ColView5.Name).ReadOnly = True
-            grd.Columns(Me.ColView11.Name).ReadOnly = False
+            grd.Columns(Me.colCode.Name).ReadOnly = False
+            grd.Columns(Me.colProductName.Name).ReadOnly = False
+            grd.Columns(Me.colUnit.Name).ReadOnly = True
+            grd.Columns(Me.colID.Name).ReadOnly = False
             grd = Nothing
 
-            Me.SetFormState(mFormState)
-            mSetCaptionForButton(cmdAddNew, mCaptionCancelOrDelete, mIconCancelOrDelete)
-            mSetIconButton(cmdAddNew, CaptionIcons.Cancel)
+            Me.mChangeStatusControl(mFormState)
+            mSetCaptionForButton(btnDelete, mCaptionCancelOrDelete, mIconCancelOrDelete)
+            mSetIconButton(btnDelete, CaptionIcons.Cancel)
 
-            Me.cmdAddNew.Enabled = True
+            Me.btnDelete.Enabled = True
 
-            mSetCaptionForButton(cmdSave, mCaptionCancelOrEscape, mIconCancelOrEscape)
-            mSetIconButton(cmdSave, CaptionIcons.Cancel)
+            mSetCaptionForButton(btnExit, mCaptionCancelOrEscape, mIconCancelOrEscape)
+            mSetIconButton(btnExit, CaptionIcons.Cancel)
 
-            mNewNumber = StockTransferBus.GetNewNumberStockTransfer(mObjectTypeID, mObjectID)
+            mNumber = StockTransferBus.GetNewNumberStockTransfer(mMonth, mYear)
 
             ' The voucher number is the sign, one ConGachCheo, the month/year of the voucher date
             ' with any ConGachCheo removed, and then the running number.
-            TextBox7.Text = mSign & ConGachCheo & CDate(txtDate.Text).ToString("MM/yy").Replace(ConGachCheo, String.Empty) & mNewNumber
+            txtNumber.Text = mSign & ConGachCheo & CDate(txtDat.Text).ToString("MM/yy").Replace(ConGachCheo, String.Empty) & mNumber
 
-            DataGridView1.Refresh()
+            dgDetail.Refresh()
 
-            txtDate.Focus()
+            txtDat.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub BindInfo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BindInfo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
             Select Case mFormState.ToUpper
 
                 ' In view mode this button switches to edit, unless the voucher's date is closed.
                 Case g.mcnView
-                    Dim mclose As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDate.Text))
+                    Dim mclose As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
                     If Not mclose Is Nothing Then
                         If mclose.IsClosed = True Then
                             mShowMessage(String.Empty, String.Empty, g.mcnDaySoHuan & mclose.Date.ToString("dd/MM/yyyy") & g.mcnDaKhoaSo, mStrCaptionMessage)
@@ -87,12 +87,12 @@ Partial Public Class frmExportTransfer
                         End If
                     End If
 
-                    Dim grd As UserCtr.DataGridView = DataGridView1
+                    Dim grd As UserCtr.DataGridView = dgDetail
                     grd.ReadOnly = False : grd.AllowUserToAddRows = False
-                    grd.Columns(Me.ColView1.Name).ReadOnly = False
-                    grd.Columns(Me.ColView2.Name).ReadOnly = False
-                    grd.Columns(Me.ColView5.Name).ReadOnly = True
-                    grd.Columns(Me.ColView11.Name).ReadOnly = False
+                    grd.Columns(Me.colCode.Name).ReadOnly = False
+                    grd.Columns(Me.colProductName.Name).ReadOnly = False
+                    grd.Columns(Me.colUnit.Name).ReadOnly = True
+                    grd.Columns(Me.colID.Name).ReadOnly = False
                     grd = Nothing
 
 
@@ -103,14 +103,14 @@ Partial Public Class frmExportTransfer
                     End If
 
                     mFormState = g.mcnEdit
-                    SetFormState(mFormState)
-                    mSetCaptionForButton(cmdAddNew, mCaptionCancelOrDelete, mIconCancelOrDelete)
-                    mSetIconButton(cmdAddNew, CaptionIcons.Cancel)
+                    mChangeStatusControl(mFormState)
+                    mSetCaptionForButton(btnDelete, mCaptionCancelOrDelete, mIconCancelOrDelete)
+                    mSetIconButton(btnDelete, CaptionIcons.Cancel)
 
-                    mSetCaptionForButton(cmdSave, mCaptionCancelOrEscape, mIconCancelOrEscape)
-                    mSetIconButton(cmdSave, CaptionIcons.Cancel)
+                    mSetCaptionForButton(btnExit, mCaptionCancelOrEscape, mIconCancelOrEscape)
+                    mSetIconButton(btnExit, CaptionIcons.Cancel)
 
-                    txtDate.Focus()
+                    txtDat.Focus()
                 Case g.mcnEdit, g.mcnAddNew, g.mcnXoaTam
 
                     Try
@@ -123,15 +123,15 @@ Partial Public Class frmExportTransfer
 
                             UpdateDataObject()
                             mFormState = g.mcnView
-                            SetFormState(mFormState)
+                            mChangeStatusControl(mFormState)
 
-                            mSetCaptionForButton(cmdAddNew, mCaptionDelete, mIconDelete)
-                            mSetIconButton(cmdAddNew, CaptionIcons.Delete)
+                            mSetCaptionForButton(btnDelete, mCaptionDelete, mIconDelete)
+                            mSetIconButton(btnDelete, CaptionIcons.Delete)
 
-                            mSetCaptionForButton(cmdSave, mCaptionEscape, mIconEscape)
-                            mSetIconButton(cmdSave, CaptionIcons.Escape)
+                            mSetCaptionForButton(btnExit, mCaptionEscape, mIconEscape)
+                            mSetIconButton(btnExit, CaptionIcons.Escape)
 
-                            BindData()
+                            mChangeNextPreviousButton()
                             LoadInfo(mItemID)
                             System.Windows.Forms.Application.DoEvents()
 
@@ -154,11 +154,11 @@ Partial Public Class frmExportTransfer
     ''' Deletion only sets the voucher's status to Deleted. The row stays in the store and is taken
     ''' out of the in-memory list.
     ''' </summary>
-    Private Sub BindCancelOrDeleteInfo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BindCancelOrDeleteInfo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
 
         Try
 
-            Dim mclose As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDate.Text))
+            Dim mclose As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
 
             If Not mclose Is Nothing Then
                 If mclose.IsClosed = True Then
@@ -167,25 +167,25 @@ Partial Public Class frmExportTransfer
                 End If
             End If
 
-            If mShowMessage(g.mcnChacChanXoa, g.mcnTitleChacChanXoa, g.mcnKhauTruThanhToanCuaPhieuThuTien & ConEnter & TextBox7.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+            If mShowMessage(g.mcnChacChanXoa, g.mcnTitleChacChanXoa, g.mcnKhauTruThanhToanCuaPhieuThuTien & ConEnter & txtNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
                 StockTransferBus.UpdateStatus(mItemID, TransactionStatus.Deleted)
                 ' This step focuses the previous voucher, or index 0 when the first one was
                 ' removed. Example: with 3 vouchers, deleting index 2 shows index 1 and deleting
                 ' index 0 shows the voucher that moved into slot 0. An emptied list gives -1 and
                 ' clears the form.
-                mListAll.RemoveAt(mCurrentIndex)
+                mlstStockTransfer.RemoveAt(mIndex)
 
-                If mListAll.Count > 0 Then
-                    If mCurrentIndex > 0 Then mCurrentIndex = mCurrentIndex - 1 Else : mCurrentIndex = 0
+                If mlstStockTransfer.Count > 0 Then
+                    If mIndex > 0 Then mIndex = mIndex - 1 Else : mIndex = 0
                 Else
-                    mCurrentIndex = -1
-                    Me.ClearInfo()
+                    mIndex = -1
+                    Me.mSetNew()
                 End If
 
-                If mCurrentIndex >= 0 Then
-                    LoadInfo(CType(Me.mListAll(mCurrentIndex), StockTransferEntity).ID)
+                If mIndex >= 0 Then
+                    LoadInfo(CType(Me.mlstStockTransfer(mIndex), StockTransferEntity).ID)
                 End If
-                BindData()
+                mChangeNextPreviousButton()
             End If
 
         Catch ex As Exception
@@ -197,7 +197,7 @@ Partial Public Class frmExportTransfer
     ''' In view mode this button closes the form. In edit or add mode it discards the changes and
     ''' reloads the current voucher from the list.
     ''' </summary>
-    Private Sub BindCancelOrEscapeInfo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BindCancelOrEscapeInfo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
 
         Select Case mFormState.ToUpper
             Case g.mcnView
@@ -205,21 +205,21 @@ Partial Public Class frmExportTransfer
 
             Case g.mcnEdit, g.mcnAddNew, g.mcnXoaTam
                 mFormState = g.mcnView
-                SetFormState(mFormState)
+                mChangeStatusControl(mFormState)
 
-                mSetCaptionForButton(cmdAddNew, mCaptionDelete, mIconDelete)
-                mSetCaptionForButton(cmdSave, mCaptionEscape, mIconEscape)
+                mSetCaptionForButton(btnDelete, mCaptionDelete, mIconDelete)
+                mSetCaptionForButton(btnExit, mCaptionEscape, mIconEscape)
 
-                mSetIconButton(cmdAddNew, CaptionIcons.Delete)
-                mSetIconButton(cmdSave, CaptionIcons.Escape)
+                mSetIconButton(btnDelete, CaptionIcons.Delete)
+                mSetIconButton(btnExit, CaptionIcons.Escape)
 
 
-                ClearInfo()
-                If mCurrentIndex >= 0 Then
-                    LoadInfo(CType(Me.mListAll(mCurrentIndex), StockTransferEntity).ID)
+                mSetNew()
+                If mIndex >= 0 Then
+                    LoadInfo(CType(Me.mlstStockTransfer(mIndex), StockTransferEntity).ID)
                 End If
 
-                BindData()
+                mChangeNextPreviousButton()
 
             Case Else
 
@@ -229,27 +229,27 @@ Partial Public Class frmExportTransfer
     ''' <summary>
     ''' The index stays within the list bounds, so at either end nothing new is loaded.
     ''' </summary>
-    Private Sub BindMovePrvInfo(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If mCurrentIndex > 0 Then
-            mCurrentIndex = mCurrentIndex - 1
-            LoadInfo(CType(Me.mListAll(mCurrentIndex), StockTransferEntity).ID)
+    Private Sub BindMovePrvInfo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPre.Click
+        If mIndex > 0 Then
+            mIndex = mIndex - 1
+            LoadInfo(CType(Me.mlstStockTransfer(mIndex), StockTransferEntity).ID)
 
         End If
-        BindData()
+        mChangeNextPreviousButton()
 
     End Sub
-    Private Sub BindMoveNextInfo(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub BindMoveNextInfo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
 
-        If mCurrentIndex < mListAll.Count - 1 Then
-            mCurrentIndex = mCurrentIndex + 1
-            LoadInfo(CType(mListAll(mCurrentIndex), StockTransferEntity).ID)
+        If mIndex < mlstStockTransfer.Count - 1 Then
+            mIndex = mIndex + 1
+            LoadInfo(CType(mlstStockTransfer(mIndex), StockTransferEntity).ID)
 
         End If
-        BindData()
+        mChangeNextPreviousButton()
     End Sub
 
-    Private Sub BindAddNewInfo(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim mclose As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDate.Text))
+    Private Sub BindAddNewInfo(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
+        Dim mclose As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
 
 
         If Not mclose Is Nothing Then
@@ -260,13 +260,13 @@ Partial Public Class frmExportTransfer
         End If
 
         mFormState = g.mcnAddNew
-        SetFormState(mFormState)
+        mChangeStatusControl(mFormState)
 
-        Dim grd As UserCtr.DataGridView = DataGridView1
+        Dim grd As UserCtr.DataGridView = dgDetail
         grd.ReadOnly = False : grd.AllowUserToAddRows = False
-        grd.Columns(Me.ColView1.Name).ReadOnly = False
-        ' In a new voucher ColView2 is read-only. In edit mode it is editable.
-        grd.Columns(Me.ColView2.Name).ReadOnly = True
+        grd.Columns(Me.colCode.Name).ReadOnly = False
+        ' In a new voucher colProductName is read-only. In edit mode it is editable.
+        grd.Columns(Me.colProductName.Name).ReadOnly = True
         grd = Nothing
 
         ' This adds the blank trailing entry row when lines are already present.
@@ -274,21 +274,21 @@ Partial Public Class frmExportTransfer
             mDtbDetail.Rows.Add(mDtbDetail.NewRow)
         End If
 
-        mSetCaptionForButton(cmdAddNew, mCaptionCancelOrDelete, mIconCancelOrDelete)
-        mSetIconButton(cmdAddNew, CaptionIcons.Cancel)
+        mSetCaptionForButton(btnDelete, mCaptionCancelOrDelete, mIconCancelOrDelete)
+        mSetIconButton(btnDelete, CaptionIcons.Cancel)
 
-        cmdAddNew.Enabled = True
+        btnDelete.Enabled = True
 
-        mSetCaptionForButton(cmdSave, mCaptionCancelOrEscape, mIconCancelOrEscape)
-        mSetIconButton(cmdSave, CaptionIcons.Cancel)
+        mSetCaptionForButton(btnExit, mCaptionCancelOrEscape, mIconCancelOrEscape)
+        mSetIconButton(btnExit, CaptionIcons.Cancel)
 
-        mNewNumber = StockTransferBus.GetNewNumberStockTransfer(mObjectTypeID, mObjectID)
+        mNumber = StockTransferBus.GetNewNumberStockTransfer(mMonth, mYear)
 
-        TextBox7.Text = mSign & ConGachCheo & CDate(txtDate.Text).ToString("MM/yy").Replace(ConGachCheo, String.Empty) & mNewNumber
-        txtDate.Focus()
+        txtNumber.Text = mSign & ConGachCheo & CDate(txtDat.Text).ToString("MM/yy").Replace(ConGachCheo, String.Empty) & mNumber
+        txtDat.Focus()
     End Sub
 
-    Private Sub BindPrintInfo(ByVal Sender As Object, ByVal e As System.EventArgs)
+    Private Sub BindPrintInfo(ByVal Sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         PrintOrder()
     End Sub
 
@@ -304,7 +304,7 @@ Partial Public Class frmExportTransfer
 
     End Sub
 
-    Private Sub ControlKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ControlKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNumber.KeyDown, txtAddress.KeyDown, txtReceiver.KeyDown, txtContent.KeyDown, txtDocument.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' SuppressKeyPress keeps the key from reaching the control, so Enter and the arrow
             ' keys only move focus.
@@ -318,11 +318,11 @@ Partial Public Class frmExportTransfer
         End If
     End Sub
 
-    Private Sub txtDate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtDate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDat.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             e.SuppressKeyPress = True
             ' Enter or Down on the date goes straight into the detail grid.
-            DataGridView1.Focus()
+            dgDetail.Focus()
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
@@ -336,7 +336,7 @@ Partial Public Class frmExportTransfer
 
         ' A closed accounting date for the voucher's date blocks saving. No close record for that
         ' date means the date is open.
-        Dim mclose As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDate.Text))
+        Dim mclose As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
 
         If Not mclose Is Nothing Then
             If mclose.IsClosed = True Then
@@ -356,10 +356,10 @@ Partial Public Class frmExportTransfer
                     If dtrTmp(g.ImportStore) & String.Empty = String.Empty Or dtrTmp(g.ExportStore) & String.Empty = String.Empty Then
 
                         mShowMessage(g.mcnKhongPhepDeTrongCot, g.mcnKhongPhepDeTrongCotTitle, g.mcnCanBoViTriTrong, mStrCaptionMessage)
-                        DataGridView1.Focus()
+                        dgDetail.Focus()
                         ' The table index is used as the grid row index, so the grid rows must
                         ' stay in table order.
-                        DataGridView1.CurrentCell = DataGridView1.Rows(mDtbDetail.Rows.IndexOf(dtrTmp)).Cells(0)
+                        dgDetail.CurrentCell = dgDetail.Rows(mDtbDetail.Rows.IndexOf(dtrTmp)).Cells(0)
                         Return False
                     End If
                 End If
@@ -369,12 +369,12 @@ Partial Public Class frmExportTransfer
 
         ' Another user may have taken the number fetched when the form entered add mode. On a
         ' clash the number is fetched again and shown, and UpdateDataObject stores the new
-        ' mNewNumber.
+        ' mNumber.
         If mFormState = g.mcnAddNew Then
-            If StockTransferBus.IsExistNumber(mNewNumber, mObjectTypeID, mObjectID) = True Then
-                mShowMessage(g.mcnSoPhieuChiDaDuocSuDung, g.mcnSoDaDuocSuDung, g.mcnSoPhieu & TextBox7.Text & g.mcnDaDuocSuDungLaBanKhongTheLuu, mStrCaptionMessage)
-                mNewNumber = StockTransferBus.GetNewNumberStockTransfer(mObjectTypeID, mObjectID)
-                TextBox7.Text = mSign & ConGachCheo & CDate(txtDate.Text).ToString("MM/yy").Replace(ConGachCheo, String.Empty) & mNewNumber
+            If StockTransferBus.IsExistNumber(mNumber, mMonth, mYear) = True Then
+                mShowMessage(g.mcnSoPhieuChiDaDuocSuDung, g.mcnSoDaDuocSuDung, g.mcnSoPhieu & txtNumber.Text & g.mcnDaDuocSuDungLaBanKhongTheLuu, mStrCaptionMessage)
+                mNumber = StockTransferBus.GetNewNumberStockTransfer(mMonth, mYear)
+                txtNumber.Text = mSign & ConGachCheo & CDate(txtDat.Text).ToString("MM/yy").Replace(ConGachCheo, String.Empty) & mNumber
             End If
 
         End If
@@ -398,17 +398,17 @@ Partial Public Class frmExportTransfer
                 ' A new voucher is the first version, so its RootID is its own ID. Later edits
                 ' carry this RootID forward.
                 .ID = mGetNewID(0)
-                .Date = CDate(txtDate.Text)
-                .Description = TextBox3.Text
+                .Date = CDate(txtDat.Text)
+                .Description = txtContent.Text
                 .Doccument = txtDocument.Text
-                .Number = mNewNumber
-                .ObjectAddress = TextBox2.Text
+                .Number = mNumber
+                .ObjectAddress = txtAddress.Text
                 .ObjectID = String.Empty
                 .ObjectName = String.Empty
                 .Status = TransactionStatus.Temp
                 .Sign = mSign
 
-                .Receiver = TextBox6.Text
+                .Receiver = txtReceiver.Text
 
                 .UserID = mUserID
                 .UpdateTime = GlobalBus.getServerDatetime
@@ -418,10 +418,10 @@ Partial Public Class frmExportTransfer
             End With
             StockTransferBus.AddNew(objOrder)
             mItemID = objOrder.ID
-            mListAll.Add(objOrder)
+            mlstStockTransfer.Add(objOrder)
             ' Lines without a product are skipped, so intCount counts only the lines that are
             ' saved. The header uses mGetNewID(0) and the details start at 1.
-            mCurrentIndex = mListAll.Count - 1
+            mIndex = mlstStockTransfer.Count - 1
 
             '-----------DETAIL------------ 
             Dim intCount As Integer = 0
@@ -462,7 +462,7 @@ Partial Public Class frmExportTransfer
 
         ElseIf mFormState.ToUpper = g.mcnEdit Or mFormState.ToUpper = g.mcnXoaTam Then
             ' With no voucher loaded there is nothing to replace, so the edit is not saved.
-            If mCurrentIndex < 0 Then Exit Sub
+            If mIndex < 0 Then Exit Sub
 
             '-----------EDIT------------ 
             StockTransferBus.UpdateStatus(mItemID, TransactionStatus.Hidden)
@@ -470,12 +470,12 @@ Partial Public Class frmExportTransfer
             Dim objOrder As New StockTransferEntity
             With objOrder
                 .ID = mGetNewID(0)
-                .Date = CDate(txtDate.Text)
-                .Description = TextBox3.Text
+                .Date = CDate(txtDat.Text)
+                .Description = txtContent.Text
                 .Doccument = txtDocument.Text
-                .Receiver = TextBox6.Text
-                .Number = mNewNumber
-                .ObjectAddress = TextBox2.Text
+                .Receiver = txtReceiver.Text
+                .Number = mNumber
+                .ObjectAddress = txtAddress.Text
                 .ObjectID = String.Empty
                 .ObjectName = String.Empty
                 .Status = TransactionStatus.Temp
@@ -491,7 +491,7 @@ Partial Public Class frmExportTransfer
 
             ' The list slot now holds the new version, and mItemID follows it. Printing and
             ' deleting therefore act on the latest version.
-            mListAll(mCurrentIndex) = objOrder
+            mlstStockTransfer(mIndex) = objOrder
 
             mItemID = objOrder.ID
 
@@ -535,30 +535,30 @@ Partial Public Class frmExportTransfer
 
 #Region "Cell"
 
-    Private Sub Datagridview1_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+    Private Sub Datagridview1_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
         If mFormState = g.mcnView Then Exit Sub
 
         ' Editing the last row appends another one. With AllowUserToAddRows off, this keeps one
         ' blank row at the end for entry.
         If e.RowIndex = mDtbDetail.Rows.Count - 1 Then
-            BindAddRow()
+            AddNewEmptyRow()
         End If
     End Sub
 
-    Private Sub Datagridview1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub Datagridview1_CellEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDetail.CellEnter
         Try
-            CellEnter(DataGridView1.Columns(e.ColumnIndex).Name)
+            ShowProductInfo(dgDetail.Columns(e.ColumnIndex).Name)
 
         Catch ex As System.Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub DataGridView1_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub DataGridView1_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDetail.RowEnter
         ' In view mode no rows are added. An empty table gets a first row so that lines can be
         ' typed in.
         If mFormState = g.mcnView Then Exit Sub
         If mDtbDetail.Rows.Count = 0 Then
-            BindAddRow()
+            AddNewEmptyRow()
         End If
     End Sub
 #End Region

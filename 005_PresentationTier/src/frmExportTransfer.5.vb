@@ -28,18 +28,18 @@ Partial Public Class frmExportTransfer
         Dim m_PreviousRow, m_CurrentRow As DataGridViewRow
         Dim i As Integer
         Try
-            m_TabName = tabMain.SelectedTab.Name
-            If m_TabName.ToLower = tabDetail.Name.ToLower AndAlso grvDetail.CurrentCell IsNot Nothing Then
-                If grvDetail.CurrentCell.RowIndex = 0 Then
+            m_TabName = tabDetail.SelectedTab.Name
+            If m_TabName.ToLower = tabExportDetail.Name.ToLower AndAlso dgDetail.CurrentCell IsNot Nothing Then
+                If dgDetail.CurrentCell.RowIndex = 0 Then
                     Exit Sub
                 End If
                 ' On the last line, a row is added to the table first, so one more line follows
                 ' the line being filled.
-                If grvDetail.CurrentCell.RowIndex = grvDetail.RowCount - 1 Then
+                If dgDetail.CurrentCell.RowIndex = dgDetail.RowCount - 1 Then
                     AddNewEmptyRow()
                 End If
-                m_CurrentRow = grvDetail.CurrentRow
-                m_PreviousRow = grvDetail.Rows(grvDetail.CurrentCell.RowIndex - 1)
+                m_CurrentRow = dgDetail.CurrentRow
+                m_PreviousRow = dgDetail.Rows(dgDetail.CurrentCell.RowIndex - 1)
                 ' Cells are copied by index, which relies on both rows coming from the same grid
                 ' with the same column order.
                 For i = 0 To m_PreviousRow.Cells.Count - 1
@@ -53,71 +53,71 @@ Partial Public Class frmExportTransfer
         End Try
     End Sub
 
-    Private Sub mnuAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Add.Click
         ' Each menu item goes ahead only in the matching mode and only while its button is
         ' enabled, so the menu can do no more than the toolbar allows.
-        If mActionType = mStrView And btnAdd.Enabled Then
-            btnAdd_Click(sender, e)
+        If mFormState = g.mcnView And btnAdd.Enabled Then
+            BindData(sender, e)
         End If
     End Sub
 
-    Private Sub mnuEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mActionType = mStrView And btnBOPOrder.Enabled Then
-            btnBOPOrder_Click(sender, e)
+    Private Sub mnuEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Edit.Click
+        If mFormState = g.mcnView And btnEdit.Enabled Then
+            BindInfo(sender, e)
         End If
     End Sub
 
-    Private Sub mnuDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mActionType = mStrView And btnDelete.Enabled Then
-            btnDelete_Click(sender, e)
+    Private Sub mnuDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Delete.Click
+        If mFormState = g.mcnView And btnDelete.Enabled Then
+            BindCancelOrDeleteInfo(sender, e)
         End If
     End Sub
 
     Private Sub mnuFirst_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mActionType = mStrView And btnFirst.Enabled Then
-            btnFirst_Click(sender, e)
+        If mFormState = g.mcnView And btnPre.Enabled Then
+            BindMovePrvInfo(sender, e)
         End If
     End Sub
 
-    Private Sub mnuPrevious_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mActionType = mStrView And btnPrevious.Enabled Then
-            btnPrevious_Click(sender, e)
+    Private Sub mnuPrevious_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Pre.Click
+        If mFormState = g.mcnView And btnPre.Enabled Then
+            BindMovePrvInfo(sender, e)
         End If
     End Sub
 
-    Private Sub mnuNext_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mActionType = mStrView And btnNext.Enabled Then
-            btnNext_Click(sender, e)
+    Private Sub mnuNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Next.Click
+        If mFormState = g.mcnView And btnNext.Enabled Then
+            BindMoveNextInfo(sender, e)
         End If
     End Sub
 
     Private Sub mnuLast_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mActionType = mStrView And btnLast.Enabled Then
-            btnLast_Click(sender, e)
+        If mFormState = g.mcnView And btnNext.Enabled Then
+            BindMoveNextInfo(sender, e)
         End If
     End Sub
 
-    Private Sub mnuPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mActionType = mStrView And btnPrint.Enabled Then
-            btnPrint_Click(sender, e)
+    Private Sub mnuPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Print.Click
+        If mFormState = g.mcnView And btnPrint.Enabled Then
+            BindPrintInfo(sender, e)
         End If
     End Sub
 
-    Private Sub mnuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not mActionType = mStrView And btnBOPOrder.Enabled Then
-            btnBOPOrder_Click(sender, e)
+    Private Sub mnuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Save.Click
+        If Not mFormState = g.mcnView And btnEdit.Enabled Then
+            BindInfo(sender, e)
         End If
     End Sub
 
-    Private Sub mnuCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not mActionType = mStrView And btnCancel.Enabled Then
-            btnCancel_Click(sender, e)
+    Private Sub mnuCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Cancel.Click
+        If Not mFormState = g.mcnView And btnExit.Enabled Then
+            BindCancelOrEscapeInfo(sender, e)
         End If
     End Sub
 
-    Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mActionType = mStrView And btnCancel.Enabled Then
-            btnCancel_Click(sender, e)
+    Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Exit.Click
+        If mFormState = g.mcnView And btnExit.Enabled Then
+            BindCancelOrEscapeInfo(sender, e)
         End If
     End Sub
 
@@ -130,21 +130,21 @@ Partial Public Class frmExportTransfer
     Private Sub ToolStripMenuItem3_Click(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub grvDetail_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub grvDetail_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDetail.CurrentCellChanged
         Try
-            If grvDetail.CurrentCell Is Nothing Then
+            If dgDetail.CurrentCell Is Nothing Then
                 Exit Sub
             End If
-            Dim m_ColumnName As String = grvDetail.Columns(grvDetail.CurrentCell.ColumnIndex).Name
+            Dim m_ColumnName As String = dgDetail.Columns(dgDetail.CurrentCell.ColumnIndex).Name
             ShowProductInfo(m_ColumnName)
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub grvInputGrid_EditingControl(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles MyBase.Load
+    Private Sub grvInputGrid_EditingControl(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgDetail.EditingControlShowing
         Dim m_ColumnName As String
-        m_ColumnName = grvDetail.Columns(grvDetail.CurrentCell.ColumnIndex).Name
+        m_ColumnName = dgDetail.Columns(dgDetail.CurrentCell.ColumnIndex).Name
 
         If m_ColumnName.Equals(mStrColumnProductID) Then
             Dim m_Textbox As TextBox = TryCast(e.Control, TextBox)
@@ -181,19 +181,19 @@ Partial Public Class frmExportTransfer
             ' Concatenating with String.Empty turns a Nothing cell value into an empty string, so
             ' the comparisons below need no null checks. m_CountryID holds the from-location
             ' value.
-            Dim m_CurrentRowID As String = grvDetail.CurrentRow.Cells(mStrColumnProductID).Value & String.Empty
-            Dim m_CountryID As String = grvDetail.CurrentRow.Cells(mStrColumnLocationFromID).Value & String.Empty
-            Dim m_LocationToID As String = grvDetail.CurrentRow.Cells(mStrColumnLocationToID).Value & String.Empty
-            Dim m_Quality As String = grvDetail.CurrentRow.Cells(mStrColumnQuality).Value & String.Empty
+            Dim m_CurrentRowID As String = dgDetail.CurrentRow.Cells(mStrColumnProductID).Value & String.Empty
+            Dim m_CountryID As String = dgDetail.CurrentRow.Cells(mStrColumnLocationFromID).Value & String.Empty
+            Dim m_LocationToID As String = dgDetail.CurrentRow.Cells(mStrColumnLocationToID).Value & String.Empty
+            Dim m_Quality As String = dgDetail.CurrentRow.Cells(mStrColumnQuality).Value & String.Empty
 
-            Dim m_CurrentValue As String = grvDetail.CurrentCell.Value & String.Empty
-            Dim m_ColumnIndex As Integer = grvDetail.CurrentCell.ColumnIndex
+            Dim m_CurrentValue As String = dgDetail.CurrentCell.Value & String.Empty
+            Dim m_ColumnIndex As Integer = dgDetail.CurrentCell.ColumnIndex
 
 
             ' An empty current cell shows the default text and skips the product and stock
             ' lookups.
             If m_CurrentValue = String.Empty Then
-                lblInfo.Text = mStrDefaultInfo
+                lblInformation.Text = mStrDefaultInfo
                 Exit Sub
             End If
 
@@ -210,15 +210,15 @@ Partial Public Class frmExportTransfer
                     ' date, but the year comes from mYear (the period picker at load), not from
                     ' the transfer date. A transfer date that is not a valid date makes CDate
                     ' throw, which the Catch below reports.
-                    Dim m_DateBegin As New DateTime(mYear, CDate(txtTransferDate.Text).Month, 1)
-                    Dim m_DateEnd As Date = CDate(txtTransferDate.Text)
+                    Dim m_DateBegin As New DateTime(mYear, CDate(txtDat.Text).Month, 1)
+                    Dim m_DateEnd As Date = CDate(txtDat.Text)
 
                     ' Stock is looked up only when both the product and the from-location are
                     ' filled in.
                     If m_CurrentRowID <> String.Empty And m_CountryID <> String.Empty Then
                         m_InventoryInfo = GetQuantityInventoryTransfer(m_CurrentRowID, m_CountryID, Nothing, m_DateBegin, m_DateEnd)
                     End If
-                    lblInfo.Text = mGetTextForLabelInfo(lblInfo, m_ProductInfo, m_InventoryInfo)
+                    lblInformation.Text = mGetTextForLabelInfo(lblInformation, m_ProductInfo, m_InventoryInfo)
 
                 ' For the quality column, the quality is added to the label text and passed to the
                 ' stock lookup, so the figure shown is for that quality only.
@@ -231,18 +231,18 @@ Partial Public Class frmExportTransfer
                         m_ProductInfo = CType(m_ProdObj, ProductEntity).ID & " - " & CType(m_ProdObj, ProductEntity).Name & " - " & m_Quality
                     End If
 
-                    Dim m_DateBegin As New DateTime(mYear, CDate(txtTransferDate.Text).Month, 1)
-                    Dim m_DateEnd As Date = CDate(txtTransferDate.Text)
+                    Dim m_DateBegin As New DateTime(mYear, CDate(txtDat.Text).Month, 1)
+                    Dim m_DateEnd As Date = CDate(txtDat.Text)
 
                     If m_CurrentRowID <> String.Empty And m_CountryID <> String.Empty Then
                         m_InventoryInfo = GetQuantityInventoryTransfer(m_CurrentRowID, m_CountryID, m_Quality, m_DateBegin, m_DateEnd)
                     End If
 
-                    lblInfo.Text = mGetTextForLabelInfo(lblInfo, m_ProductInfo, m_InventoryInfo)
+                    lblInformation.Text = mGetTextForLabelInfo(lblInformation, m_ProductInfo, m_InventoryInfo)
 
 
                 Case Else
-                    lblInfo.Text = mStrDefaultInfo
+                    lblInformation.Text = mStrDefaultInfo
             End Select
         Catch ex As Exception
             mShowException(ex)
@@ -252,15 +252,15 @@ Partial Public Class frmExportTransfer
 
     Private Sub AddNewEmptyRow()
         Try
-            If mStockTransferDetailTable.Rows.Count = 0 Then
-                Dim m_NewRow As DataRow = mStockTransferDetailTable.NewRow()
-                mStockTransferDetailTable.Rows.Add(m_NewRow)
-                grvDetail.Refresh()
+            If mDtbDetail.Rows.Count = 0 Then
+                Dim m_NewRow As DataRow = mDtbDetail.NewRow()
+                mDtbDetail.Rows.Add(m_NewRow)
+                dgDetail.Refresh()
 
             Else
-                Dim m_NewRow As DataRow = mStockTransferDetailTable.NewRow()
-                mStockTransferDetailTable.Rows.Add(m_NewRow)
-                grvDetail.Refresh()
+                Dim m_NewRow As DataRow = mDtbDetail.NewRow()
+                mDtbDetail.Rows.Add(m_NewRow)
+                dgDetail.Refresh()
             End If
         Catch ex As Exception
             mShowException(ex)
@@ -280,11 +280,11 @@ Partial Public Class frmExportTransfer
         Dim brcuntExp As Double = 0
         Dim mExport As Double = 0
 
-        Select Case mActionType
-            Case mStrView
+        Select Case mFormState
+            Case g.mcnView
                 mResult = mText & mFormatNumber(mQuantity, mIntDigit_Quantity)
-            Case mStrAdd
-                For Each item As DataGridViewRow In grvDetail.Rows
+            Case g.mcnAddNew
+                For Each item As DataGridViewRow In dgDetail.Rows
                     If (item.Cells(mStrColumnProductID).Value & String.Empty = prodID) And _
                        (item.Cells(mStrColumnLocationFromID).Value & String.Empty = StockIn) Then
                         mExport += mGetNumberDouble(item.Cells(mStrColumnQuantity).Value)
@@ -295,10 +295,10 @@ Partial Public Class frmExportTransfer
                 ' with lines of 30 and 20 shows 50.
                 mQuantity -= mExport
                 mResult = mText & mFormatNumber(mQuantity, mIntDigit_Quantity)
-            Case mStrEdit
+            Case g.mcnEdit
                 ' Edit mode also subtracts all matching grid lines, so the shown figure already
                 ' counts what is typed into this screen.
-                For Each item As DataGridViewRow In grvDetail.Rows
+                For Each item As DataGridViewRow In dgDetail.Rows
                     If (item.Cells(mStrColumnProductID).Value & String.Empty = prodID) And _
                        (item.Cells(mStrColumnLocationFromID).Value & String.Empty = StockIn) Then
                         mExport += mGetNumberDouble(item.Cells(mStrColumnQuantity).Value)
@@ -320,56 +320,56 @@ Partial Public Class frmExportTransfer
         End If
     End Sub
 
-    Private Sub frmExportOrder_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmExportOrder_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Khoi tao du lieu
         mKeyID = String.Empty
         ResetCurrentRowIndexInGrid()
-        mMonth = dtmPeriod.Value.Month
-        ' mYear and mMonth are read once here; later changes to dtmPeriod do not update them.
-        mYear = dtmPeriod.Value.Year
-        myPreviousRowIndex = -1
-        arrList = ListAllID()
-        LoadGridDeatails(mActionType)
-        If arrList.Count > 0 Then
+        mMonth = dtpMonth.Value.Month
+        ' mYear and mMonth are read once here; later changes to dtpMonth do not update them.
+        mYear = dtpMonth.Value.Year
+        mIndex = -1
+        mlstStockTransfer = mGetListStockTransfer()
+        mChangeStatusControl(mFormState)
+        If mlstStockTransfer.Count > 0 Then
             mSetRightForm(Me, mStrTitle)
-            ' The screen opens on the last entry of arrList, and myPreviousRowIndex keeps that
+            ' The screen opens on the last entry of mlstStockTransfer, and mIndex keeps that
             ' position. It stays -1 when the list is empty.
-            myPreviousRowIndex = arrList.Count - 1
-            LoadInfo(CType(arrList(myPreviousRowIndex), StockTransferEntity).ID)
+            mIndex = mlstStockTransfer.Count - 1
+            LoadInfo(CType(mlstStockTransfer(mIndex), StockTransferEntity).ID)
         Else
-            ' With no records, the grid is still bound, so mStockTransferDetailTable is not
+            ' With no records, the grid is still bound, so mDtbDetail is not
             ' Nothing when AddNewEmptyRow later adds rows to it.
-            mStockTransferDetailTable = StockTransferDetailBus.ListByStockTransferID(String.Empty)
-            grvDetail.AutoGenerateColumns = False
-            grvDetail.DataSource = mStockTransferDetailTable
+            mDtbDetail = StockTransferDetailBus.ListByStockTransferID(String.Empty)
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = mDtbDetail
         End If
 
         ShowInfo()
         LoadInfoIntoCurrentRow()
 
-        GlobalBus.UpdateCloseInventories2(dtmPeriod.Value.Month, dtmPeriod.Value.Year)
+        GlobalBus.UpdateCloseInventories2(dtpMonth.Value.Month, dtpMonth.Value.Year)
     End Sub
 
     Private Sub tbrTopMain_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             Dim m_Value As String
-            m_Value = mActionType.ToUpper
+            m_Value = mFormState.ToUpper
 
             ' Only view mode is handled here; in any other mode a click does nothing. The grid is
             ' reloaded for edit mode before the buttons change.
             Select Case m_Value
-                Case mStrView
-                    mActionType = mStrEdit
-                    LoadGridDeatails(mActionType)
-                    ' In edit mode btnBOPOrder becomes the save button, which is why mnuEdit and
-                    ' mnuSave both call btnBOPOrder_Click and differ only in the mode they
+                Case g.mcnView
+                    mFormState = g.mcnEdit
+                    mChangeStatusControl(mFormState)
+                    ' In edit mode btnEdit becomes the save button, which is why mnuEdit and
+                    ' mnuSave both call BindInfo and differ only in the mode they
                     ' require.
-                    mSetCaptionForButton(btnBOPOrder, mBOPOrderInvisible, mBOPOrderInvisibleCode)
-                    mSetIconButton(btnBOPOrder, PictureType.Save)
-                    btnBOPOrder.Enabled = True
-                    mSetCaptionForButton(btnCancel, mCancelButtonInvisible, mCancelButtonInvisibleCode)
-                    mSetIconButton(btnCancel, PictureType.Save)
-                    grvDetail.Focus()
+                    mSetCaptionForButton(btnEdit, mBOPOrderInvisible, mBOPOrderInvisibleCode)
+                    mSetIconButton(btnEdit, CaptionIcons.Save)
+                    btnEdit.Enabled = True
+                    mSetCaptionForButton(btnExit, mCancelButtonInvisible, mCancelButtonInvisibleCode)
+                    mSetIconButton(btnExit, CaptionIcons.Save)
+                    dgDetail.Focus()
             End Select
         Catch ex As Exception
             mShowException(ex)

@@ -5,7 +5,7 @@ Partial Class frmExportTransfer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
@@ -13,190 +13,190 @@ Partial Class frmExportTransfer
         Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
-        Me.Label11 = New System.Windows.Forms.Label
-        Me.Label12 = New System.Windows.Forms.Label
-        Me.Label13 = New System.Windows.Forms.Label
-        Me.Label14 = New System.Windows.Forms.Label
-        Me.pnlMaster = New System.Windows.Forms.Panel
-        Me.Button3 = New System.Windows.Forms.Button
-        Me.Label20 = New System.Windows.Forms.Label
-        Me.Label21 = New System.Windows.Forms.Label
-        Me.Label22 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.panDetail = New System.Windows.Forms.Panel
+        Me.btnEditCode = New System.Windows.Forms.Button
+        Me.lblSum_value = New System.Windows.Forms.Label
+        Me.lblSum = New System.Windows.Forms.Label
+        Me.lblInformation = New System.Windows.Forms.Label
         Me.btnDelete = New System.Windows.Forms.Button
         Me.btnAdd = New System.Windows.Forms.Button
-        Me.btnSwitch = New System.Windows.Forms.Button
-        Me.btnMemoProduct = New System.Windows.Forms.Button
-        Me.btnExcel = New System.Windows.Forms.Button
-        Me.btnPrintBlankPromotion = New System.Windows.Forms.Button
-        Me.btnPrintPromotion = New System.Windows.Forms.Button
-        Me.btnPrintAnnouncement = New System.Windows.Forms.Button
+        Me.btnExit = New System.Windows.Forms.Button
+        Me.btnNext = New System.Windows.Forms.Button
+        Me.btnPre = New System.Windows.Forms.Button
+        Me.btnEdit = New System.Windows.Forms.Button
+        Me.btnCopy = New System.Windows.Forms.Button
+        Me.btnSearch = New System.Windows.Forms.Button
         Me.btnPrint = New System.Windows.Forms.Button
-        Me.tapMaster = New System.Windows.Forms.TabControl
-        Me.tapGeneral = New System.Windows.Forms.TabPage
-        Me.grdDetail = New UserCtr.DataGridView
-        Me.col1 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ColSODetailID = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ColSOEntryDetailID = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ColUnit = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ColDetailDescription = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ColSOQuantity = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ColPrice = New UserCtr.NumberCol_Quantity
-        Me.ColAmount = New UserCtr.NumberCol_Price
-        Me.ColInStockQuantity = New UserCtr.NumberCol_Amount
-        Me.colDeliveryDate = New UserCtr.NumberCol_Quantity
-        Me.ColDeliveryQuantity = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ColPriceList = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.mnuGridDetail = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.mnuDeleteDetail = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuEditDetail = New System.Windows.Forms.ToolStripMenuItem
-        Me.Panel6 = New System.Windows.Forms.Panel
-        Me.txtSOOrder = New UserCtr.DateTextBox
-        Me.txtCompanyID = New System.Windows.Forms.TextBox
-        Me.txtBusinessPartnerID = New System.Windows.Forms.TextBox
-        Me.Label31 = New System.Windows.Forms.Label
-        Me.txtEmailCompany = New System.Windows.Forms.TextBox
-        Me.Label29 = New System.Windows.Forms.Label
-        Me.Label30 = New System.Windows.Forms.Label
-        Me.txtContactCompany = New System.Windows.Forms.TextBox
-        Me.txtPhoneCompany = New System.Windows.Forms.TextBox
-        Me.Label27 = New System.Windows.Forms.Label
-        Me.Label28 = New System.Windows.Forms.Label
-        Me.Label25 = New System.Windows.Forms.Label
-        Me.Panel2 = New System.Windows.Forms.Panel
-        Me.pnlDateTime = New System.Windows.Forms.DateTimePicker
-        Me.picSplitDate = New System.Windows.Forms.PictureBox
-        Me.Label1 = New System.Windows.Forms.Label
-        Me.mnuGridSumAmt = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.mnuSumAmtReceipt = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuSumAmtPurchaseOrder = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuSumAmtSalesOrder = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuSumAmtPurchaseReturn = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuSumAmtSalesReturn = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuAllDelete = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuAllEdit = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuPromotionProduct = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuPriceProduct = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuSwap = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuInterestSetting = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuExcel = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuAllDeleteDetail = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
-        Me.pnlMaster.SuspendLayout()
-        Me.tapMaster.SuspendLayout()
-        Me.tapGeneral.SuspendLayout()
-        CType(Me.grdDetail, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.mnuGridDetail.SuspendLayout()
-        Me.Panel6.SuspendLayout()
-        Me.Panel2.SuspendLayout()
-        CType(Me.picSplitDate, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.mnuGridSumAmt.SuspendLayout()
+        Me.tabDetail = New System.Windows.Forms.TabControl
+        Me.tabExportDetail = New System.Windows.Forms.TabPage
+        Me.dgDetail = New UserCtr.DataGridView
+        Me.colProductID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colCode = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colProductName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colFromStore = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colToStore = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colUnit = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colQuantity = New UserCtr.NumberCol_Quantity
+        Me.colPrice = New UserCtr.NumberCol_Price
+        Me.colAmount = New UserCtr.NumberCol_Amount
+        Me.colQuantity2 = New UserCtr.NumberCol_Quantity
+        Me.colUnit2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.cMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuItem_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_CopyRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.panMaster = New System.Windows.Forms.Panel
+        Me.txtDat = New UserCtr.DateTextBox
+        Me.txtDocument = New System.Windows.Forms.TextBox
+        Me.txtContent = New System.Windows.Forms.TextBox
+        Me.lblDocument = New System.Windows.Forms.Label
+        Me.txtReceiver = New System.Windows.Forms.TextBox
+        Me.lblContent = New System.Windows.Forms.Label
+        Me.lblReceiver = New System.Windows.Forms.Label
+        Me.txtAddress = New System.Windows.Forms.TextBox
+        Me.txtNumber = New System.Windows.Forms.TextBox
+        Me.lblDate = New System.Windows.Forms.Label
+        Me.lblAddress = New System.Windows.Forms.Label
+        Me.lblNumber = New System.Windows.Forms.Label
+        Me.panTop = New System.Windows.Forms.Panel
+        Me.dtpMonth = New System.Windows.Forms.DateTimePicker
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.lblExportTransfer = New System.Windows.Forms.Label
+        Me.cMenuShortKey = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuShortKey_Add = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Edit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Copy = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Pre = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Next = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Search = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_App = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Print = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Save = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Cancel = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Exit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_OK = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_AddDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_DeleteDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_InsertRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.panDetail.SuspendLayout()
+        Me.tabDetail.SuspendLayout()
+        Me.tabExportDetail.SuspendLayout()
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenu.SuspendLayout()
+        Me.panMaster.SuspendLayout()
+        Me.panTop.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenuShortKey.SuspendLayout()
         Me.SuspendLayout()
         '
-        'Label11
+        'Label4
         '
-        Me.Label11.BackColor = System.Drawing.Color.LightBlue
-        Me.Label11.Dock = System.Windows.Forms.DockStyle.Right
-        Me.Label11.Location = New System.Drawing.Point(1002, 6)
-        Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(6, 457)
-        Me.Label11.TabIndex = 15
+        Me.Label4.BackColor = System.Drawing.Color.LightBlue
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label4.Location = New System.Drawing.Point(1002, 6)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(6, 457)
+        Me.Label4.TabIndex = 15
         '
-        'Label12
+        'Label3
         '
-        Me.Label12.BackColor = System.Drawing.Color.LightBlue
-        Me.Label12.Dock = System.Windows.Forms.DockStyle.Left
-        Me.Label12.Location = New System.Drawing.Point(0, 6)
-        Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(6, 457)
-        Me.Label12.TabIndex = 14
+        Me.Label3.BackColor = System.Drawing.Color.LightBlue
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Label3.Location = New System.Drawing.Point(0, 6)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(6, 457)
+        Me.Label3.TabIndex = 14
         '
-        'Label13
+        'Label2
         '
-        Me.Label13.BackColor = System.Drawing.Color.LightBlue
-        Me.Label13.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Label13.Location = New System.Drawing.Point(0, 463)
-        Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(1008, 6)
-        Me.Label13.TabIndex = 13
+        Me.Label2.BackColor = System.Drawing.Color.LightBlue
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label2.Location = New System.Drawing.Point(0, 463)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(1008, 6)
+        Me.Label2.TabIndex = 13
         '
-        'Label14
+        'Label1
         '
-        Me.Label14.BackColor = System.Drawing.Color.LightBlue
-        Me.Label14.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Label14.Location = New System.Drawing.Point(0, 0)
-        Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(1008, 6)
-        Me.Label14.TabIndex = 12
+        Me.Label1.BackColor = System.Drawing.Color.LightBlue
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label1.Location = New System.Drawing.Point(0, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(1008, 6)
+        Me.Label1.TabIndex = 12
         '
-        'pnlMaster
+        'panDetail
         '
-        Me.pnlMaster.BackColor = System.Drawing.Color.Transparent
-        Me.pnlMaster.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.pnlMaster.Controls.Add(Me.Button3)
-        Me.pnlMaster.Controls.Add(Me.Label20)
-        Me.pnlMaster.Controls.Add(Me.Label21)
-        Me.pnlMaster.Controls.Add(Me.Label22)
-        Me.pnlMaster.Controls.Add(Me.btnDelete)
-        Me.pnlMaster.Controls.Add(Me.btnAdd)
-        Me.pnlMaster.Controls.Add(Me.btnSwitch)
-        Me.pnlMaster.Controls.Add(Me.btnMemoProduct)
-        Me.pnlMaster.Controls.Add(Me.btnExcel)
-        Me.pnlMaster.Controls.Add(Me.btnPrintBlankPromotion)
-        Me.pnlMaster.Controls.Add(Me.btnPrintPromotion)
-        Me.pnlMaster.Controls.Add(Me.btnPrintAnnouncement)
-        Me.pnlMaster.Controls.Add(Me.btnPrint)
-        Me.pnlMaster.Controls.Add(Me.tapMaster)
-        Me.pnlMaster.Location = New System.Drawing.Point(8, 196)
-        Me.pnlMaster.Name = "pnlMaster"
-        Me.pnlMaster.Size = New System.Drawing.Size(993, 266)
-        Me.pnlMaster.TabIndex = 18
+        Me.panDetail.BackColor = System.Drawing.Color.Transparent
+        Me.panDetail.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panDetail.Controls.Add(Me.btnEditCode)
+        Me.panDetail.Controls.Add(Me.lblSum_value)
+        Me.panDetail.Controls.Add(Me.lblSum)
+        Me.panDetail.Controls.Add(Me.lblInformation)
+        Me.panDetail.Controls.Add(Me.btnDelete)
+        Me.panDetail.Controls.Add(Me.btnAdd)
+        Me.panDetail.Controls.Add(Me.btnExit)
+        Me.panDetail.Controls.Add(Me.btnNext)
+        Me.panDetail.Controls.Add(Me.btnPre)
+        Me.panDetail.Controls.Add(Me.btnEdit)
+        Me.panDetail.Controls.Add(Me.btnCopy)
+        Me.panDetail.Controls.Add(Me.btnSearch)
+        Me.panDetail.Controls.Add(Me.btnPrint)
+        Me.panDetail.Controls.Add(Me.tabDetail)
+        Me.panDetail.Location = New System.Drawing.Point(8, 196)
+        Me.panDetail.Name = "panDetail"
+        Me.panDetail.Size = New System.Drawing.Size(993, 266)
+        Me.panDetail.TabIndex = 18
         '
-        'Button3
+        'btnEditCode
         '
-        Me.Button3.Location = New System.Drawing.Point(7, 201)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(143, 24)
-        Me.Button3.TabIndex = 61
-        Me.Button3.Text = "Fast Delete"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.btnEditCode.Location = New System.Drawing.Point(7, 201)
+        Me.btnEditCode.Name = "btnEditCode"
+        Me.btnEditCode.Size = New System.Drawing.Size(143, 24)
+        Me.btnEditCode.TabIndex = 61
+        Me.btnEditCode.Text = "Fast Delete"
+        Me.btnEditCode.UseVisualStyleBackColor = True
         '
-        'Label20
+        'lblSum_value
         '
-        Me.Label20.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label20.ForeColor = System.Drawing.Color.PaleVioletRed
-        Me.Label20.Location = New System.Drawing.Point(878, 201)
-        Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(111, 15)
-        Me.Label20.TabIndex = 24
-        Me.Label20.Text = "Enter Calculator"
-        Me.Label20.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblSum_value.Font = New System.Drawing.Font("Times New Roman", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSum_value.ForeColor = System.Drawing.Color.PaleVioletRed
+        Me.lblSum_value.Location = New System.Drawing.Point(878, 201)
+        Me.lblSum_value.Name = "lblSum_value"
+        Me.lblSum_value.Size = New System.Drawing.Size(111, 15)
+        Me.lblSum_value.TabIndex = 24
+        Me.lblSum_value.Text = "Enter Calculator"
+        Me.lblSum_value.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Label21
+        'lblSum
         '
-        Me.Label21.AutoSize = True
-        Me.Label21.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label21.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label21.Location = New System.Drawing.Point(798, 202)
-        Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(74, 14)
-        Me.Label21.TabIndex = 23
-        Me.Label21.Text = "Shortcut Key :"
+        Me.lblSum.AutoSize = True
+        Me.lblSum.Font = New System.Drawing.Font("Times New Roman", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSum.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblSum.Location = New System.Drawing.Point(798, 202)
+        Me.lblSum.Name = "lblSum"
+        Me.lblSum.Size = New System.Drawing.Size(74, 14)
+        Me.lblSum.TabIndex = 23
+        Me.lblSum.Text = "Shortcut Key :"
         '
-        'Label22
+        'lblInformation
         '
-        Me.Label22.BackColor = System.Drawing.Color.Transparent
-        Me.Label22.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label22.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
-        Me.Label22.Location = New System.Drawing.Point(125, 10)
-        Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(610, 13)
-        Me.Label22.TabIndex = 11
-        Me.Label22.Text = "LogToDelivery: Print Purchase Order logo and QR Code to distinguish Purchase Orde" & _
+        Me.lblInformation.BackColor = System.Drawing.Color.Transparent
+        Me.lblInformation.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblInformation.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
+        Me.lblInformation.Location = New System.Drawing.Point(125, 10)
+        Me.lblInformation.Name = "lblInformation"
+        Me.lblInformation.Size = New System.Drawing.Size(610, 13)
+        Me.lblInformation.TabIndex = 11
+        Me.lblInformation.Text = "LogToDelivery: Print Purchase Order logo and QR Code to distinguish Purchase Orde" & _
             "r come from SMS210 system. Don't print internal information such as prices, amou" & _
             "nt."
-        Me.Label22.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblInformation.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'btnDelete
         '
@@ -217,64 +217,64 @@ Partial Class frmExportTransfer
         Me.btnAdd.Text = "Add (F4)"
         Me.btnAdd.UseVisualStyleBackColor = True
         '
-        'btnSwitch
+        'btnExit
         '
-        Me.btnSwitch.Location = New System.Drawing.Point(746, 237)
-        Me.btnSwitch.Name = "btnSwitch"
-        Me.btnSwitch.Size = New System.Drawing.Size(82, 24)
-        Me.btnSwitch.TabIndex = 10
-        Me.btnSwitch.Text = "Cut (Ctrl+Q)"
-        Me.btnSwitch.UseVisualStyleBackColor = True
+        Me.btnExit.Location = New System.Drawing.Point(746, 237)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(82, 24)
+        Me.btnExit.TabIndex = 10
+        Me.btnExit.Text = "Cut (Ctrl+Q)"
+        Me.btnExit.UseVisualStyleBackColor = True
         '
-        'btnMemoProduct
+        'btnNext
         '
-        Me.btnMemoProduct.Location = New System.Drawing.Point(371, 237)
-        Me.btnMemoProduct.Name = "btnMemoProduct"
-        Me.btnMemoProduct.Size = New System.Drawing.Size(75, 24)
-        Me.btnMemoProduct.TabIndex = 4
-        Me.btnMemoProduct.Tag = "15"
-        Me.btnMemoProduct.Text = "Calc (F12)"
-        Me.btnMemoProduct.UseVisualStyleBackColor = True
+        Me.btnNext.Location = New System.Drawing.Point(371, 237)
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Size = New System.Drawing.Size(75, 24)
+        Me.btnNext.TabIndex = 4
+        Me.btnNext.Tag = "15"
+        Me.btnNext.Text = "Calc (F12)"
+        Me.btnNext.UseVisualStyleBackColor = True
         '
-        'btnExcel
+        'btnPre
         '
-        Me.btnExcel.Location = New System.Drawing.Point(296, 237)
-        Me.btnExcel.Name = "btnExcel"
-        Me.btnExcel.Size = New System.Drawing.Size(75, 24)
-        Me.btnExcel.TabIndex = 3
-        Me.btnExcel.Tag = "20"
-        Me.btnExcel.Text = "Excel (F9)"
-        Me.btnExcel.UseVisualStyleBackColor = True
+        Me.btnPre.Location = New System.Drawing.Point(296, 237)
+        Me.btnPre.Name = "btnPre"
+        Me.btnPre.Size = New System.Drawing.Size(75, 24)
+        Me.btnPre.TabIndex = 3
+        Me.btnPre.Tag = "20"
+        Me.btnPre.Text = "Excel (F9)"
+        Me.btnPre.UseVisualStyleBackColor = True
         '
-        'btnPrintBlankPromotion
+        'btnEdit
         '
-        Me.btnPrintBlankPromotion.Location = New System.Drawing.Point(521, 237)
-        Me.btnPrintBlankPromotion.Name = "btnPrintBlankPromotion"
-        Me.btnPrintBlankPromotion.Size = New System.Drawing.Size(75, 24)
-        Me.btnPrintBlankPromotion.TabIndex = 6
-        Me.btnPrintBlankPromotion.Tag = "35"
-        Me.btnPrintBlankPromotion.Text = "Print 102"
-        Me.btnPrintBlankPromotion.UseVisualStyleBackColor = True
+        Me.btnEdit.Location = New System.Drawing.Point(521, 237)
+        Me.btnEdit.Name = "btnEdit"
+        Me.btnEdit.Size = New System.Drawing.Size(75, 24)
+        Me.btnEdit.TabIndex = 6
+        Me.btnEdit.Tag = "35"
+        Me.btnEdit.Text = "Print 102"
+        Me.btnEdit.UseVisualStyleBackColor = True
         '
-        'btnPrintPromotion
+        'btnCopy
         '
-        Me.btnPrintPromotion.Location = New System.Drawing.Point(446, 237)
-        Me.btnPrintPromotion.Name = "btnPrintPromotion"
-        Me.btnPrintPromotion.Size = New System.Drawing.Size(75, 24)
-        Me.btnPrintPromotion.TabIndex = 5
-        Me.btnPrintPromotion.Tag = "35"
-        Me.btnPrintPromotion.Text = "Print 103"
-        Me.btnPrintPromotion.UseVisualStyleBackColor = True
+        Me.btnCopy.Location = New System.Drawing.Point(446, 237)
+        Me.btnCopy.Name = "btnCopy"
+        Me.btnCopy.Size = New System.Drawing.Size(75, 24)
+        Me.btnCopy.TabIndex = 5
+        Me.btnCopy.Tag = "35"
+        Me.btnCopy.Text = "Print 103"
+        Me.btnCopy.UseVisualStyleBackColor = True
         '
-        'btnPrintAnnouncement
+        'btnSearch
         '
-        Me.btnPrintAnnouncement.Location = New System.Drawing.Point(200, 237)
-        Me.btnPrintAnnouncement.Name = "btnPrintAnnouncement"
-        Me.btnPrintAnnouncement.Size = New System.Drawing.Size(96, 24)
-        Me.btnPrintAnnouncement.TabIndex = 2
-        Me.btnPrintAnnouncement.Tag = "35"
-        Me.btnPrintAnnouncement.Text = "Accessories"
-        Me.btnPrintAnnouncement.UseVisualStyleBackColor = True
+        Me.btnSearch.Location = New System.Drawing.Point(200, 237)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(96, 24)
+        Me.btnSearch.TabIndex = 2
+        Me.btnSearch.Tag = "35"
+        Me.btnSearch.Text = "Accessories"
+        Me.btnSearch.UseVisualStyleBackColor = True
         '
         'btnPrint
         '
@@ -286,32 +286,32 @@ Partial Class frmExportTransfer
         Me.btnPrint.Text = "Print (F7)"
         Me.btnPrint.UseVisualStyleBackColor = True
         '
-        'tapMaster
+        'tabDetail
         '
-        Me.tapMaster.Controls.Add(Me.tapGeneral)
-        Me.tapMaster.Location = New System.Drawing.Point(7, 6)
-        Me.tapMaster.Name = "tapMaster"
-        Me.tapMaster.SelectedIndex = 0
-        Me.tapMaster.Size = New System.Drawing.Size(989, 192)
-        Me.tapMaster.TabIndex = 0
+        Me.tabDetail.Controls.Add(Me.tabExportDetail)
+        Me.tabDetail.Location = New System.Drawing.Point(7, 6)
+        Me.tabDetail.Name = "tabDetail"
+        Me.tabDetail.SelectedIndex = 0
+        Me.tabDetail.Size = New System.Drawing.Size(989, 192)
+        Me.tabDetail.TabIndex = 0
         '
-        'tapGeneral
+        'tabExportDetail
         '
-        Me.tapGeneral.Controls.Add(Me.grdDetail)
-        Me.tapGeneral.Location = New System.Drawing.Point(4, 23)
-        Me.tapGeneral.Name = "tapGeneral"
-        Me.tapGeneral.Padding = New System.Windows.Forms.Padding(3)
-        Me.tapGeneral.Size = New System.Drawing.Size(981, 165)
-        Me.tapGeneral.TabIndex = 0
-        Me.tapGeneral.Text = "General"
-        Me.tapGeneral.UseVisualStyleBackColor = True
+        Me.tabExportDetail.Controls.Add(Me.dgDetail)
+        Me.tabExportDetail.Location = New System.Drawing.Point(4, 23)
+        Me.tabExportDetail.Name = "tabExportDetail"
+        Me.tabExportDetail.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabExportDetail.Size = New System.Drawing.Size(981, 165)
+        Me.tabExportDetail.TabIndex = 0
+        Me.tabExportDetail.Text = "General"
+        Me.tabExportDetail.UseVisualStyleBackColor = True
         '
-        'grdDetail
+        'dgDetail
         '
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.AliceBlue
-        Me.grdDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
-        Me.grdDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.grdDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(245, Byte), Integer))
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -319,441 +319,441 @@ Partial Class frmExportTransfer
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.grdDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
-        Me.grdDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.grdDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.col1, Me.ColSODetailID, Me.ColSOEntryDetailID, Me.ColUnit, Me.ColDetailDescription, Me.ColSOQuantity, Me.ColPrice, Me.ColAmount, Me.ColInStockQuantity, Me.colDeliveryDate, Me.ColDeliveryQuantity, Me.ColPriceList})
-        Me.grdDetail.ContextMenuStrip = Me.mnuGridDetail
-        Me.grdDetail.EnableHeadersVisualStyles = False
-        Me.grdDetail.Location = New System.Drawing.Point(-2, -2)
-        Me.grdDetail.MergeHeader = True
-        Me.grdDetail.Name = "grdDetail"
-        Me.grdDetail.OrderOfEnterKeys = ""
-        Me.grdDetail.RowHeadersWidth = 31
-        Me.grdDetail.Size = New System.Drawing.Size(984, 167)
-        Me.grdDetail.TabIndex = 9
+        Me.dgDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductID, Me.colCode, Me.colProductName, Me.colFromStore, Me.colToStore, Me.colUnit, Me.colQuantity, Me.colPrice, Me.colAmount, Me.colQuantity2, Me.colUnit2, Me.colID})
+        Me.dgDetail.ContextMenuStrip = Me.cMenu
+        Me.dgDetail.EnableHeadersVisualStyles = False
+        Me.dgDetail.Location = New System.Drawing.Point(-2, -2)
+        Me.dgDetail.MergeHeader = True
+        Me.dgDetail.Name = "dgDetail"
+        Me.dgDetail.OrderOfEnterKeys = ""
+        Me.dgDetail.RowHeadersWidth = 31
+        Me.dgDetail.Size = New System.Drawing.Size(984, 167)
+        Me.dgDetail.TabIndex = 9
         '
-        'col1
+        'colProductID
         '
-        Me.col1.DataPropertyName = "ProductID"
-        Me.col1.HeaderText = "Product ID"
-        Me.col1.Name = "col1"
+        Me.colProductID.DataPropertyName = "ProductID"
+        Me.colProductID.HeaderText = "Product ID"
+        Me.colProductID.Name = "colProductID"
         '
-        'ColSODetailID
+        'colCode
         '
-        Me.ColSODetailID.DataPropertyName = "Description"
-        Me.ColSODetailID.HeaderText = "Description"
-        Me.ColSODetailID.Name = "ColSODetailID"
-        Me.ColSODetailID.Width = 90
+        Me.colCode.DataPropertyName = "Code"
+        Me.colCode.HeaderText = "Description"
+        Me.colCode.Name = "colCode"
+        Me.colCode.Width = 90
         '
-        'ColSOEntryDetailID
+        'colProductName
         '
-        Me.ColSOEntryDetailID.DataPropertyName = "ProductName"
-        Me.ColSOEntryDetailID.HeaderText = "Standard Product Name"
-        Me.ColSOEntryDetailID.Name = "ColSOEntryDetailID"
-        Me.ColSOEntryDetailID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.ColSOEntryDetailID.Width = 200
+        Me.colProductName.DataPropertyName = "Description"
+        Me.colProductName.HeaderText = "Standard Product Name"
+        Me.colProductName.Name = "colProductName"
+        Me.colProductName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colProductName.Width = 200
         '
-        'ColUnit
+        'colFromStore
         '
-        Me.ColUnit.DataPropertyName = "Unit"
-        Me.ColUnit.HeaderText = "Unit"
-        Me.ColUnit.Name = "ColUnit"
-        Me.ColUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.ColUnit.Width = 80
+        Me.colFromStore.DataPropertyName = "ExportStore"
+        Me.colFromStore.HeaderText = "Unit"
+        Me.colFromStore.Name = "colFromStore"
+        Me.colFromStore.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colFromStore.Width = 80
         '
-        'ColDetailDescription
+        'colToStore
         '
-        Me.ColDetailDescription.DataPropertyName = "UnitSource"
-        Me.ColDetailDescription.HeaderText = "Unit Source"
-        Me.ColDetailDescription.Name = "ColDetailDescription"
-        Me.ColDetailDescription.Width = 80
+        Me.colToStore.DataPropertyName = "ImportStore"
+        Me.colToStore.HeaderText = "Unit Source"
+        Me.colToStore.Name = "colToStore"
+        Me.colToStore.Width = 80
         '
-        'ColSOQuantity
+        'colUnit
         '
-        Me.ColSOQuantity.DataPropertyName = "Origin"
-        Me.ColSOQuantity.HeaderText = "Origin"
-        Me.ColSOQuantity.Name = "ColSOQuantity"
-        Me.ColSOQuantity.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.ColSOQuantity.Width = 60
+        Me.colUnit.DataPropertyName = "UnitID"
+        Me.colUnit.HeaderText = "Origin"
+        Me.colUnit.Name = "colUnit"
+        Me.colUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit.Width = 60
         '
-        'ColPrice
+        'colQuantity
         '
-        Me.ColPrice.DataPropertyName = "Quantity"
+        Me.colQuantity.DataPropertyName = "Quantity"
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.ColPrice.DefaultCellStyle = DataGridViewCellStyle10
-        Me.ColPrice.Digital = 2
-        Me.ColPrice.HeaderText = "Quantity"
-        Me.ColPrice.Name = "ColPrice"
-        Me.ColPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.ColPrice.Width = 90
+        Me.colQuantity.DefaultCellStyle = DataGridViewCellStyle10
+        Me.colQuantity.Digital = 2
+        Me.colQuantity.HeaderText = "Quantity"
+        Me.colQuantity.Name = "colQuantity"
+        Me.colQuantity.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity.Width = 90
         '
-        'ColAmount
+        'colPrice
         '
-        Me.ColAmount.DataPropertyName = "Price"
+        Me.colPrice.DataPropertyName = "UnitPrice"
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.ColAmount.DefaultCellStyle = DataGridViewCellStyle11
-        Me.ColAmount.Digital = 2
-        Me.ColAmount.HeaderText = "Price"
-        Me.ColAmount.Name = "ColAmount"
-        Me.ColAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.ColAmount.Width = 90
+        Me.colPrice.DefaultCellStyle = DataGridViewCellStyle11
+        Me.colPrice.Digital = 2
+        Me.colPrice.HeaderText = "Price"
+        Me.colPrice.Name = "colPrice"
+        Me.colPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colPrice.Width = 90
         '
-        'ColInStockQuantity
+        'colAmount
         '
-        Me.ColInStockQuantity.DataPropertyName = "Amount"
+        Me.colAmount.DataPropertyName = "Amount"
         DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.ColInStockQuantity.DefaultCellStyle = DataGridViewCellStyle12
-        Me.ColInStockQuantity.Digital = 2
-        Me.ColInStockQuantity.HeaderText = "Amount"
-        Me.ColInStockQuantity.Name = "ColInStockQuantity"
-        Me.ColInStockQuantity.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.ColInStockQuantity.Width = 90
+        Me.colAmount.DefaultCellStyle = DataGridViewCellStyle12
+        Me.colAmount.Digital = 2
+        Me.colAmount.HeaderText = "Amount"
+        Me.colAmount.Name = "colAmount"
+        Me.colAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount.Width = 90
         '
-        'colDeliveryDate
+        'colQuantity2
         '
-        Me.colDeliveryDate.DataPropertyName = "VAT"
+        Me.colQuantity2.DataPropertyName = "Quantity2"
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colDeliveryDate.DefaultCellStyle = DataGridViewCellStyle13
-        Me.colDeliveryDate.Digital = 2
-        Me.colDeliveryDate.HeaderText = "Quantity"
-        Me.colDeliveryDate.Name = "colDeliveryDate"
-        Me.colDeliveryDate.Width = 90
-        '
-        'ColDeliveryQuantity
-        '
-        Me.ColDeliveryQuantity.DataPropertyName = "QuantityVAT"
-        Me.ColDeliveryQuantity.HeaderText = "Origin"
-        Me.ColDeliveryQuantity.Name = "ColDeliveryQuantity"
-        Me.ColDeliveryQuantity.Width = 60
-        '
-        'ColPriceList
-        '
-        Me.ColPriceList.DataPropertyName = "ProductAlloc"
-        Me.ColPriceList.HeaderText = "ProductAlloc"
-        Me.ColPriceList.Name = "ColPriceList"
-        Me.ColPriceList.Visible = False
-        '
-        'mnuGridDetail
-        '
-        Me.mnuGridDetail.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuDeleteDetail, Me.mnuEditDetail, Me.ToolStripMenuItem2})
-        Me.mnuGridDetail.Name = "mnuGridExpense"
-        Me.mnuGridDetail.Size = New System.Drawing.Size(157, 92)
-        '
-        'mnuDeleteDetail
-        '
-        Me.mnuDeleteDetail.Name = "mnuDeleteDetail"
-        Me.mnuDeleteDetail.ShortcutKeys = System.Windows.Forms.Keys.F8
-        Me.mnuDeleteDetail.Size = New System.Drawing.Size(156, 22)
-        Me.mnuDeleteDetail.Text = "Xóa sản phẩm"
-        Me.mnuDeleteDetail.Visible = False
-        '
-        'mnuEditDetail
-        '
-        Me.mnuEditDetail.Name = "mnuEditDetail"
-        Me.mnuEditDetail.ShortcutKeys = System.Windows.Forms.Keys.F3
-        Me.mnuEditDetail.Size = New System.Drawing.Size(156, 22)
-        Me.mnuEditDetail.Text = "Sửa sản phẩm"
-        '
-        'Panel6
-        '
-        Me.Panel6.BackColor = System.Drawing.Color.Transparent
-        Me.Panel6.Controls.Add(Me.txtSOOrder)
-        Me.Panel6.Controls.Add(Me.txtCompanyID)
-        Me.Panel6.Controls.Add(Me.txtBusinessPartnerID)
-        Me.Panel6.Controls.Add(Me.Label31)
-        Me.Panel6.Controls.Add(Me.txtEmailCompany)
-        Me.Panel6.Controls.Add(Me.Label29)
-        Me.Panel6.Controls.Add(Me.Label30)
-        Me.Panel6.Controls.Add(Me.txtContactCompany)
-        Me.Panel6.Controls.Add(Me.txtPhoneCompany)
-        Me.Panel6.Controls.Add(Me.Label27)
-        Me.Panel6.Controls.Add(Me.Label28)
-        Me.Panel6.Controls.Add(Me.Label25)
-        Me.Panel6.Location = New System.Drawing.Point(7, 44)
-        Me.Panel6.Name = "Panel6"
-        Me.Panel6.Size = New System.Drawing.Size(994, 146)
-        Me.Panel6.TabIndex = 17
-        '
-        'txtSOOrder
-        '
-        Me.txtSOOrder.Location = New System.Drawing.Point(386, 10)
-        Me.txtSOOrder.Name = "txtSOOrder"
-        Me.txtSOOrder.Size = New System.Drawing.Size(90, 22)
-        Me.txtSOOrder.TabIndex = 0
-        '
-        'txtCompanyID
-        '
-        Me.txtCompanyID.Location = New System.Drawing.Point(158, 94)
-        Me.txtCompanyID.Name = "txtCompanyID"
-        Me.txtCompanyID.Size = New System.Drawing.Size(578, 22)
-        Me.txtCompanyID.TabIndex = 8
-        '
-        'txtBusinessPartnerID
-        '
-        Me.txtBusinessPartnerID.Location = New System.Drawing.Point(158, 73)
-        Me.txtBusinessPartnerID.Name = "txtBusinessPartnerID"
-        Me.txtBusinessPartnerID.Size = New System.Drawing.Size(578, 22)
-        Me.txtBusinessPartnerID.TabIndex = 7
-        '
-        'Label31
-        '
-        Me.Label31.AutoSize = True
-        Me.Label31.BackColor = System.Drawing.Color.Transparent
-        Me.Label31.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label31.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label31.Location = New System.Drawing.Point(79, 98)
-        Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(66, 14)
-        Me.Label31.TabIndex = 0
-        Me.Label31.Text = "Phone No :"
-        '
-        'txtEmailCompany
-        '
-        Me.txtEmailCompany.Location = New System.Drawing.Point(158, 52)
-        Me.txtEmailCompany.Name = "txtEmailCompany"
-        Me.txtEmailCompany.Size = New System.Drawing.Size(578, 22)
-        Me.txtEmailCompany.TabIndex = 5
-        '
-        'Label29
-        '
-        Me.Label29.AutoSize = True
-        Me.Label29.BackColor = System.Drawing.Color.Transparent
-        Me.Label29.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label29.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label29.Location = New System.Drawing.Point(79, 77)
-        Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(62, 14)
-        Me.Label29.TabIndex = 0
-        Me.Label29.Text = "Contactor:"
-        '
-        'Label30
-        '
-        Me.Label30.AutoSize = True
-        Me.Label30.BackColor = System.Drawing.Color.Transparent
-        Me.Label30.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label30.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label30.Location = New System.Drawing.Point(79, 56)
-        Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(47, 14)
-        Me.Label30.TabIndex = 0
-        Me.Label30.Text = "Email :"
-        '
-        'txtContactCompany
-        '
-        Me.txtContactCompany.Location = New System.Drawing.Point(158, 31)
-        Me.txtContactCompany.Name = "txtContactCompany"
-        Me.txtContactCompany.Size = New System.Drawing.Size(578, 22)
-        Me.txtContactCompany.TabIndex = 2
-        '
-        'txtPhoneCompany
-        '
-        Me.txtPhoneCompany.Location = New System.Drawing.Point(158, 10)
-        Me.txtPhoneCompany.Name = "txtPhoneCompany"
-        Me.txtPhoneCompany.Size = New System.Drawing.Size(122, 22)
-        Me.txtPhoneCompany.TabIndex = 1
-        Me.txtPhoneCompany.TabStop = False
-        '
-        'Label27
-        '
-        Me.Label27.AutoSize = True
-        Me.Label27.BackColor = System.Drawing.Color.Transparent
-        Me.Label27.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label27.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label27.Location = New System.Drawing.Point(343, 14)
-        Me.Label27.Name = "Label27"
-        Me.Label27.Size = New System.Drawing.Size(37, 14)
-        Me.Label27.TabIndex = 0
-        Me.Label27.Text = "Order"
-        '
-        'Label28
-        '
-        Me.Label28.AutoSize = True
-        Me.Label28.BackColor = System.Drawing.Color.Transparent
-        Me.Label28.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label28.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label28.Location = New System.Drawing.Point(79, 34)
-        Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(77, 14)
-        Me.Label28.TabIndex = 0
-        Me.Label28.Text = "Business Unit"
-        '
-        'Label25
-        '
-        Me.Label25.AutoSize = True
-        Me.Label25.BackColor = System.Drawing.Color.Transparent
-        Me.Label25.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label25.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label25.Location = New System.Drawing.Point(79, 14)
-        Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(83, 14)
-        Me.Label25.TabIndex = 0
-        Me.Label25.Text = "Business Code"
-        '
-        'Panel2
-        '
-        Me.Panel2.BackColor = System.Drawing.Color.Transparent
-        Me.Panel2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.Panel2.Controls.Add(Me.pnlDateTime)
-        Me.Panel2.Controls.Add(Me.picSplitDate)
-        Me.Panel2.Controls.Add(Me.Label1)
-        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel2.Location = New System.Drawing.Point(6, 6)
-        Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(996, 40)
-        Me.Panel2.TabIndex = 16
-        '
-        'pnlDateTime
-        '
-        Me.pnlDateTime.CustomFormat = "dd/MM/yyyy"
-        Me.pnlDateTime.Font = New System.Drawing.Font("Times New Roman", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.pnlDateTime.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.pnlDateTime.Location = New System.Drawing.Point(477, 7)
-        Me.pnlDateTime.Name = "pnlDateTime"
-        Me.pnlDateTime.ShowUpDown = True
-        Me.pnlDateTime.Size = New System.Drawing.Size(92, 26)
-        Me.pnlDateTime.TabIndex = 2
-        '
-        'picSplitDate
-        '
-        Me.picSplitDate.BackColor = System.Drawing.Color.Gainsboro
-        Me.picSplitDate.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.picSplitDate.Location = New System.Drawing.Point(1, 34)
-        Me.picSplitDate.Name = "picSplitDate"
-        Me.picSplitDate.Size = New System.Drawing.Size(995, 1)
-        Me.picSplitDate.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.picSplitDate.TabIndex = 1
-        Me.picSplitDate.TabStop = False
-        '
-        'Label1
-        '
-        Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
-        Me.Label1.Location = New System.Drawing.Point(2, 1)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(470, 32)
-        Me.Label1.TabIndex = 0
-        Me.Label1.Text = "VAT Invoice"
-        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'mnuGridSumAmt
-        '
-        Me.mnuGridSumAmt.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
-        Me.mnuGridSumAmt.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuSumAmtReceipt, Me.mnuSumAmtPurchaseOrder, Me.mnuSumAmtSalesOrder, Me.mnuSumAmtPurchaseReturn, Me.mnuSumAmtSalesReturn, Me.ToolStripMenuItem1, Me.mnuAllDelete, Me.mnuAllEdit, Me.mnuPromotionProduct, Me.mnuPriceProduct, Me.mnuSwap, Me.mnuInterestSetting, Me.mnuToolStripMenuItem6, Me.mnuExcel, Me.mnuAllDeleteDetail})
-        Me.mnuGridSumAmt.Name = "mnuGridSumAmt"
-        Me.mnuGridSumAmt.Size = New System.Drawing.Size(175, 334)
-        '
-        'mnuSumAmtReceipt
-        '
-        Me.mnuSumAmtReceipt.Name = "mnuSumAmtReceipt"
-        Me.mnuSumAmtReceipt.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.mnuSumAmtReceipt.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSumAmtReceipt.Text = "Print (F7)"
-        '
-        'mnuSumAmtPurchaseOrder
-        '
-        Me.mnuSumAmtPurchaseOrder.Name = "mnuSumAmtPurchaseOrder"
-        Me.mnuSumAmtPurchaseOrder.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
-        Me.mnuSumAmtPurchaseOrder.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSumAmtPurchaseOrder.Text = "Calc (F12)"
-        '
-        'mnuSumAmtSalesOrder
-        '
-        Me.mnuSumAmtSalesOrder.Name = "mnuSumAmtSalesOrder"
-        Me.mnuSumAmtSalesOrder.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
-        Me.mnuSumAmtSalesOrder.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSumAmtSalesOrder.Text = "Excel (F9)"
-        '
-        'mnuSumAmtPurchaseReturn
-        '
-        Me.mnuSumAmtPurchaseReturn.Name = "mnuSumAmtPurchaseReturn"
-        Me.mnuSumAmtPurchaseReturn.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.mnuSumAmtPurchaseReturn.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSumAmtPurchaseReturn.Text = "Purchase Return"
-        '
-        'mnuSumAmtSalesReturn
-        '
-        Me.mnuSumAmtSalesReturn.Name = "mnuSumAmtSalesReturn"
-        Me.mnuSumAmtSalesReturn.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
-        Me.mnuSumAmtSalesReturn.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSumAmtSalesReturn.Text = "Sales Return"
-        '
-        'ToolStripMenuItem1
-        '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem1.Text = "ToolStripMenuItem1"
-        '
-        'mnuAllDelete
-        '
-        Me.mnuAllDelete.Name = "mnuAllDelete"
-        Me.mnuAllDelete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
-        Me.mnuAllDelete.Size = New System.Drawing.Size(174, 22)
-        Me.mnuAllDelete.Text = "Delete All"
-        '
-        'mnuAllEdit
-        '
-        Me.mnuAllEdit.Name = "mnuAllEdit"
-        Me.mnuAllEdit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
-        Me.mnuAllEdit.Size = New System.Drawing.Size(174, 22)
-        Me.mnuAllEdit.Text = "Edit All"
-        '
-        'mnuPromotionProduct
-        '
-        Me.mnuPromotionProduct.Name = "mnuPromotionProduct"
-        Me.mnuPromotionProduct.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
-        Me.mnuPromotionProduct.Size = New System.Drawing.Size(174, 22)
-        Me.mnuPromotionProduct.Text = "Delete (F8)"
-        '
-        'mnuPriceProduct
-        '
-        Me.mnuPriceProduct.Name = "mnuPriceProduct"
-        Me.mnuPriceProduct.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
-        Me.mnuPriceProduct.Size = New System.Drawing.Size(174, 22)
-        Me.mnuPriceProduct.Text = "Spell"
-        '
-        'mnuSwap
-        '
-        Me.mnuSwap.Name = "mnuSwap"
-        Me.mnuSwap.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
-        Me.mnuSwap.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSwap.Text = "Undo"
-        '
-        'mnuInterestSetting
-        '
-        Me.mnuInterestSetting.Name = "mnuInterestSetting"
-        Me.mnuInterestSetting.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
-        Me.mnuInterestSetting.Size = New System.Drawing.Size(174, 22)
-        Me.mnuInterestSetting.Text = "Cut (Ctrl+Q)"
-        '
-        'mnuToolStripMenuItem6
-        '
-        Me.mnuToolStripMenuItem6.Name = "mnuToolStripMenuItem6"
-        Me.mnuToolStripMenuItem6.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
-        Me.mnuToolStripMenuItem6.Size = New System.Drawing.Size(174, 22)
-        Me.mnuToolStripMenuItem6.Text = "Add New Product"
-        '
-        'mnuExcel
-        '
-        Me.mnuExcel.Name = "mnuExcel"
-        Me.mnuExcel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
-        Me.mnuExcel.Size = New System.Drawing.Size(174, 22)
-        Me.mnuExcel.Text = "Excel Export"
-        '
-        'mnuAllDeleteDetail
-        '
-        Me.mnuAllDeleteDetail.Name = "mnuAllDeleteDetail"
-        Me.mnuAllDeleteDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
-        Me.mnuAllDeleteDetail.Size = New System.Drawing.Size(174, 22)
-        Me.mnuAllDeleteDetail.Text = "Xóa hết"
-        '
-        'ToolStripMenuItem2
-        '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.ShortcutKeys = System.Windows.Forms.Keys.F6
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(156, 22)
-        Me.ToolStripMenuItem2.Text = "Enter From Excel"
+        Me.colQuantity2.DefaultCellStyle = DataGridViewCellStyle13
+        Me.colQuantity2.Digital = 2
+        Me.colQuantity2.HeaderText = "Quantity"
+        Me.colQuantity2.Name = "colQuantity2"
+        Me.colQuantity2.Width = 90
+        '
+        'colUnit2
+        '
+        Me.colUnit2.DataPropertyName = "UnitID2"
+        Me.colUnit2.HeaderText = "Origin"
+        Me.colUnit2.Name = "colUnit2"
+        Me.colUnit2.Width = 60
+        '
+        'colID
+        '
+        Me.colID.DataPropertyName = "ID"
+        Me.colID.HeaderText = "ProductAlloc"
+        Me.colID.Name = "colID"
+        Me.colID.Visible = False
+        '
+        'cMenu
+        '
+        Me.cMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuItem_Delete, Me.mnuItem_CopyRow, Me.mnuItem_InsertRow})
+        Me.cMenu.Name = "mnuGridExpense"
+        Me.cMenu.Size = New System.Drawing.Size(157, 92)
+        '
+        'mnuItem_Delete
+        '
+        Me.mnuItem_Delete.Name = "mnuItem_Delete"
+        Me.mnuItem_Delete.ShortcutKeys = System.Windows.Forms.Keys.F8
+        Me.mnuItem_Delete.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_Delete.Text = "Xóa sản phẩm"
+        Me.mnuItem_Delete.Visible = False
+        '
+        'mnuItem_CopyRow
+        '
+        Me.mnuItem_CopyRow.Name = "mnuItem_CopyRow"
+        Me.mnuItem_CopyRow.ShortcutKeys = System.Windows.Forms.Keys.F3
+        Me.mnuItem_CopyRow.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_CopyRow.Text = "Sửa sản phẩm"
+        '
+        'panMaster
+        '
+        Me.panMaster.BackColor = System.Drawing.Color.Transparent
+        Me.panMaster.Controls.Add(Me.txtDat)
+        Me.panMaster.Controls.Add(Me.txtDocument)
+        Me.panMaster.Controls.Add(Me.txtContent)
+        Me.panMaster.Controls.Add(Me.lblDocument)
+        Me.panMaster.Controls.Add(Me.txtReceiver)
+        Me.panMaster.Controls.Add(Me.lblContent)
+        Me.panMaster.Controls.Add(Me.lblReceiver)
+        Me.panMaster.Controls.Add(Me.txtAddress)
+        Me.panMaster.Controls.Add(Me.txtNumber)
+        Me.panMaster.Controls.Add(Me.lblDate)
+        Me.panMaster.Controls.Add(Me.lblAddress)
+        Me.panMaster.Controls.Add(Me.lblNumber)
+        Me.panMaster.Location = New System.Drawing.Point(7, 44)
+        Me.panMaster.Name = "panMaster"
+        Me.panMaster.Size = New System.Drawing.Size(994, 146)
+        Me.panMaster.TabIndex = 17
+        '
+        'txtDat
+        '
+        Me.txtDat.Location = New System.Drawing.Point(386, 10)
+        Me.txtDat.Name = "txtDat"
+        Me.txtDat.Size = New System.Drawing.Size(90, 22)
+        Me.txtDat.TabIndex = 0
+        '
+        'txtDocument
+        '
+        Me.txtDocument.Location = New System.Drawing.Point(158, 94)
+        Me.txtDocument.Name = "txtDocument"
+        Me.txtDocument.Size = New System.Drawing.Size(578, 22)
+        Me.txtDocument.TabIndex = 8
+        '
+        'txtContent
+        '
+        Me.txtContent.Location = New System.Drawing.Point(158, 73)
+        Me.txtContent.Name = "txtContent"
+        Me.txtContent.Size = New System.Drawing.Size(578, 22)
+        Me.txtContent.TabIndex = 7
+        '
+        'lblDocument
+        '
+        Me.lblDocument.AutoSize = True
+        Me.lblDocument.BackColor = System.Drawing.Color.Transparent
+        Me.lblDocument.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDocument.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDocument.Location = New System.Drawing.Point(79, 98)
+        Me.lblDocument.Name = "lblDocument"
+        Me.lblDocument.Size = New System.Drawing.Size(66, 14)
+        Me.lblDocument.TabIndex = 0
+        Me.lblDocument.Text = "Phone No :"
+        '
+        'txtReceiver
+        '
+        Me.txtReceiver.Location = New System.Drawing.Point(158, 52)
+        Me.txtReceiver.Name = "txtReceiver"
+        Me.txtReceiver.Size = New System.Drawing.Size(578, 22)
+        Me.txtReceiver.TabIndex = 5
+        '
+        'lblContent
+        '
+        Me.lblContent.AutoSize = True
+        Me.lblContent.BackColor = System.Drawing.Color.Transparent
+        Me.lblContent.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblContent.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblContent.Location = New System.Drawing.Point(79, 77)
+        Me.lblContent.Name = "lblContent"
+        Me.lblContent.Size = New System.Drawing.Size(62, 14)
+        Me.lblContent.TabIndex = 0
+        Me.lblContent.Text = "Contactor:"
+        '
+        'lblReceiver
+        '
+        Me.lblReceiver.AutoSize = True
+        Me.lblReceiver.BackColor = System.Drawing.Color.Transparent
+        Me.lblReceiver.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblReceiver.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblReceiver.Location = New System.Drawing.Point(79, 56)
+        Me.lblReceiver.Name = "lblReceiver"
+        Me.lblReceiver.Size = New System.Drawing.Size(47, 14)
+        Me.lblReceiver.TabIndex = 0
+        Me.lblReceiver.Text = "Email :"
+        '
+        'txtAddress
+        '
+        Me.txtAddress.Location = New System.Drawing.Point(158, 31)
+        Me.txtAddress.Name = "txtAddress"
+        Me.txtAddress.Size = New System.Drawing.Size(578, 22)
+        Me.txtAddress.TabIndex = 2
+        '
+        'txtNumber
+        '
+        Me.txtNumber.Location = New System.Drawing.Point(158, 10)
+        Me.txtNumber.Name = "txtNumber"
+        Me.txtNumber.Size = New System.Drawing.Size(122, 22)
+        Me.txtNumber.TabIndex = 1
+        Me.txtNumber.TabStop = False
+        '
+        'lblDate
+        '
+        Me.lblDate.AutoSize = True
+        Me.lblDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDate.Location = New System.Drawing.Point(343, 14)
+        Me.lblDate.Name = "lblDate"
+        Me.lblDate.Size = New System.Drawing.Size(37, 14)
+        Me.lblDate.TabIndex = 0
+        Me.lblDate.Text = "Order"
+        '
+        'lblAddress
+        '
+        Me.lblAddress.AutoSize = True
+        Me.lblAddress.BackColor = System.Drawing.Color.Transparent
+        Me.lblAddress.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAddress.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblAddress.Location = New System.Drawing.Point(79, 34)
+        Me.lblAddress.Name = "lblAddress"
+        Me.lblAddress.Size = New System.Drawing.Size(77, 14)
+        Me.lblAddress.TabIndex = 0
+        Me.lblAddress.Text = "Business Unit"
+        '
+        'lblNumber
+        '
+        Me.lblNumber.AutoSize = True
+        Me.lblNumber.BackColor = System.Drawing.Color.Transparent
+        Me.lblNumber.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNumber.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblNumber.Location = New System.Drawing.Point(79, 14)
+        Me.lblNumber.Name = "lblNumber"
+        Me.lblNumber.Size = New System.Drawing.Size(83, 14)
+        Me.lblNumber.TabIndex = 0
+        Me.lblNumber.Text = "Business Code"
+        '
+        'panTop
+        '
+        Me.panTop.BackColor = System.Drawing.Color.Transparent
+        Me.panTop.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panTop.Controls.Add(Me.dtpMonth)
+        Me.panTop.Controls.Add(Me.PictureBox1)
+        Me.panTop.Controls.Add(Me.lblExportTransfer)
+        Me.panTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panTop.Location = New System.Drawing.Point(6, 6)
+        Me.panTop.Name = "panTop"
+        Me.panTop.Size = New System.Drawing.Size(996, 40)
+        Me.panTop.TabIndex = 16
+        '
+        'dtpMonth
+        '
+        Me.dtpMonth.CustomFormat = "dd/MM/yyyy"
+        Me.dtpMonth.Font = New System.Drawing.Font("Times New Roman", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpMonth.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpMonth.Location = New System.Drawing.Point(477, 7)
+        Me.dtpMonth.Name = "dtpMonth"
+        Me.dtpMonth.ShowUpDown = True
+        Me.dtpMonth.Size = New System.Drawing.Size(92, 26)
+        Me.dtpMonth.TabIndex = 2
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BackColor = System.Drawing.Color.Gainsboro
+        Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.PictureBox1.Location = New System.Drawing.Point(1, 34)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(995, 1)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.PictureBox1.TabIndex = 1
+        Me.PictureBox1.TabStop = False
+        '
+        'lblExportTransfer
+        '
+        Me.lblExportTransfer.BackColor = System.Drawing.Color.Transparent
+        Me.lblExportTransfer.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblExportTransfer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
+        Me.lblExportTransfer.Location = New System.Drawing.Point(2, 1)
+        Me.lblExportTransfer.Name = "lblExportTransfer"
+        Me.lblExportTransfer.Size = New System.Drawing.Size(470, 32)
+        Me.lblExportTransfer.TabIndex = 0
+        Me.lblExportTransfer.Text = "VAT Invoice"
+        Me.lblExportTransfer.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cMenuShortKey
+        '
+        Me.cMenuShortKey.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!)
+        Me.cMenuShortKey.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShortKey_Add, Me.mnuShortKey_Edit, Me.mnuShortKey_Delete, Me.mnuShortKey_Copy, Me.mnuShortKey_Pre, Me.mnuShortKey_Next, Me.mnuShortKey_Search, Me.mnuShortKey_App, Me.mnuShortKey_Print, Me.mnuShortKey_Save, Me.mnuShortKey_Cancel, Me.mnuShortKey_Exit, Me.mnuShortKey_OK, Me.mnuShortKey_AddDetail, Me.mnuShortKey_DeleteDetail})
+        Me.cMenuShortKey.Name = "cMenuShortKey"
+        Me.cMenuShortKey.Size = New System.Drawing.Size(175, 334)
+        '
+        'mnuShortKey_Add
+        '
+        Me.mnuShortKey_Add.Name = "mnuShortKey_Add"
+        Me.mnuShortKey_Add.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Add.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Add.Text = "Print (F7)"
+        '
+        'mnuShortKey_Edit
+        '
+        Me.mnuShortKey_Edit.Name = "mnuShortKey_Edit"
+        Me.mnuShortKey_Edit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Edit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Edit.Text = "Calc (F12)"
+        '
+        'mnuShortKey_Delete
+        '
+        Me.mnuShortKey_Delete.Name = "mnuShortKey_Delete"
+        Me.mnuShortKey_Delete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Delete.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Delete.Text = "Excel (F9)"
+        '
+        'mnuShortKey_Copy
+        '
+        Me.mnuShortKey_Copy.Name = "mnuShortKey_Copy"
+        Me.mnuShortKey_Copy.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Copy.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Copy.Text = "Purchase Return"
+        '
+        'mnuShortKey_Pre
+        '
+        Me.mnuShortKey_Pre.Name = "mnuShortKey_Pre"
+        Me.mnuShortKey_Pre.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Pre.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Pre.Text = "Sales Return"
+        '
+        'mnuShortKey_Next
+        '
+        Me.mnuShortKey_Next.Name = "mnuShortKey_Next"
+        Me.mnuShortKey_Next.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Next.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Next.Text = "mnuShortKey_Next"
+        '
+        'mnuShortKey_Search
+        '
+        Me.mnuShortKey_Search.Name = "mnuShortKey_Search"
+        Me.mnuShortKey_Search.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Search.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Search.Text = "Delete All"
+        '
+        'mnuShortKey_App
+        '
+        Me.mnuShortKey_App.Name = "mnuShortKey_App"
+        Me.mnuShortKey_App.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.mnuShortKey_App.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_App.Text = "Edit All"
+        '
+        'mnuShortKey_Print
+        '
+        Me.mnuShortKey_Print.Name = "mnuShortKey_Print"
+        Me.mnuShortKey_Print.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Print.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Print.Text = "Delete (F8)"
+        '
+        'mnuShortKey_Save
+        '
+        Me.mnuShortKey_Save.Name = "mnuShortKey_Save"
+        Me.mnuShortKey_Save.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Save.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Save.Text = "Spell"
+        '
+        'mnuShortKey_Cancel
+        '
+        Me.mnuShortKey_Cancel.Name = "mnuShortKey_Cancel"
+        Me.mnuShortKey_Cancel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Cancel.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Cancel.Text = "Undo"
+        '
+        'mnuShortKey_Exit
+        '
+        Me.mnuShortKey_Exit.Name = "mnuShortKey_Exit"
+        Me.mnuShortKey_Exit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Exit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Exit.Text = "Cut (Ctrl+Q)"
+        '
+        'mnuShortKey_OK
+        '
+        Me.mnuShortKey_OK.Name = "mnuShortKey_OK"
+        Me.mnuShortKey_OK.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.mnuShortKey_OK.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_OK.Text = "Add New Product"
+        '
+        'mnuShortKey_AddDetail
+        '
+        Me.mnuShortKey_AddDetail.Name = "mnuShortKey_AddDetail"
+        Me.mnuShortKey_AddDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        Me.mnuShortKey_AddDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_AddDetail.Text = "Excel Export"
+        '
+        'mnuShortKey_DeleteDetail
+        '
+        Me.mnuShortKey_DeleteDetail.Name = "mnuShortKey_DeleteDetail"
+        Me.mnuShortKey_DeleteDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
+        Me.mnuShortKey_DeleteDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_DeleteDetail.Text = "Xóa hết"
+        '
+        'mnuItem_InsertRow
+        '
+        Me.mnuItem_InsertRow.Name = "mnuItem_InsertRow"
+        Me.mnuItem_InsertRow.ShortcutKeys = System.Windows.Forms.Keys.F6
+        Me.mnuItem_InsertRow.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_InsertRow.Text = "Enter From Excel"
         '
         'frmExportTransfer
         '
@@ -761,31 +761,31 @@ Partial Class frmExportTransfer
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(1008, 469)
-        Me.ContextMenuStrip = Me.mnuGridSumAmt
-        Me.Controls.Add(Me.Panel6)
-        Me.Controls.Add(Me.Panel2)
-        Me.Controls.Add(Me.pnlMaster)
-        Me.Controls.Add(Me.Label11)
-        Me.Controls.Add(Me.Label12)
-        Me.Controls.Add(Me.Label13)
-        Me.Controls.Add(Me.Label14)
+        Me.ContextMenuStrip = Me.cMenuShortKey
+        Me.Controls.Add(Me.panMaster)
+        Me.Controls.Add(Me.panTop)
+        Me.Controls.Add(Me.panDetail)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label1)
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.Name = "frmExportTransfer"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "frmExportTransfer"
-        Me.pnlMaster.ResumeLayout(False)
-        Me.pnlMaster.PerformLayout()
-        Me.tapMaster.ResumeLayout(False)
-        Me.tapGeneral.ResumeLayout(False)
-        CType(Me.grdDetail, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.mnuGridDetail.ResumeLayout(False)
-        Me.Panel6.ResumeLayout(False)
-        Me.Panel6.PerformLayout()
-        Me.Panel2.ResumeLayout(False)
-        CType(Me.picSplitDate, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.mnuGridSumAmt.ResumeLayout(False)
+        Me.panDetail.ResumeLayout(False)
+        Me.panDetail.PerformLayout()
+        Me.tabDetail.ResumeLayout(False)
+        Me.tabExportDetail.ResumeLayout(False)
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenu.ResumeLayout(False)
+        Me.panMaster.ResumeLayout(False)
+        Me.panMaster.PerformLayout()
+        Me.panTop.ResumeLayout(False)
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenuShortKey.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub

@@ -89,6 +89,9 @@ Partial Public Class frmExportTransfer
     Friend WithEvents colUnit2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents colID As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents mnuItem_InsertRow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
 
 #Region " var "
     Private mProduct_Code As String = ""

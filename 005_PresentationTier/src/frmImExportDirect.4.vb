@@ -24,10 +24,10 @@ Partial Public Class frmImExportDirect
         ' The flag is raised only while the grid refreshes and is cleared straight after, so
         ' anything that checks it sees true only during this refresh.
         _IsSelecting = True
-        dgrData.Refresh()
+        dgDetail.Refresh()
         _IsSelecting = False
         'Kiểm tra đã khóa sổ chưa
-        Dim obj As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDate.Text))
+        Dim obj As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
         If obj IsNot Nothing Then
             If obj.IsClosed = True Then
                 mShowMessage(String.Empty, String.Empty, "Ngày " & obj.Date.ToString("dd/MM/yyyy") & " đã phát sinh giao dịch. Bạn phải thay đổi ngày khác", mStrCaptionMessage)
@@ -36,33 +36,33 @@ Partial Public Class frmImExportDirect
         End If
         ' Month and year are compared separately, so the same month in different years still
         ' prompts. Or evaluates both sides, so CDate runs twice.
-        If CDate(txtDate.Text).Month <> dtpSourceDocument.Value.Month Or CDate(txtDate.Text).Year <> dtpSourceDocument.Value.Year Then
+        If CDate(txtDat.Text).Month <> dtpMonth.Value.Month Or CDate(txtDat.Text).Year <> dtpMonth.Value.Year Then
             ' Only an explicit No stops the save. Any other answer keeps the chosen date.
             If mShowMessage("Bạn có chắc chắn tháng, năm của chứng từ và tháng năm chứng từ gốc khác nhau", "Câu hỏi", "Bạn có chắc chắn ngày chọn là đúng", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
-                txtDate.Focus()
+                txtDat.Focus()
                 Return False
             End If
         End If
-        If (_Mode = ModeUpdate.xAddNew Or _Mode = ModeUpdate.xEdit) Then
+        If (mstrAction = ModeUpdate.xAddNew Or mstrAction = ModeUpdate.xEdit) Then
             Dim index As Integer = 0
             ' Stops at Count - 2, so the last row (the blank entry row) is never checked. With
             ' zero or one row, the loop does not run.
-            While (index <= _Details.Rows.Count - 2)
-                Dim dtrow As DataRow = _Details.Rows(index)
+            While (index <= mdtbData.Rows.Count - 2)
+                Dim dtrow As DataRow = mdtbData.Rows(index)
                 ' Appending String.Empty makes a DBNull cell compare as empty, so a null cell and
                 ' an empty cell both count as missing.
-                If (dtrow(clProductID.Name) & String.Empty = String.Empty) Then
+                If (dtrow(colProductID.Name) & String.Empty = String.Empty) Then
                     mShowMessage("Chi tiết", String.Empty, "Bạn phải chọn slà hàng", mStrCaptionMessage)
-                    cboWarehouse.SelectedIndex = 0
-                    dgrData.Focus()
-                    dgrData.CurrentCell = dgrData.Rows(index).Cells(clProductName.Name)
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    dgDetail.CurrentCell = dgDetail.Rows(index).Cells(colProductName.Name)
                     Return False
                 End If
-                If (dtrow(clStore.Name) & String.Empty = String.Empty) Then
+                If (dtrow(colStoreID.Name) & String.Empty = String.Empty) Then
                     mShowMessage("Chi tiết", String.Empty, "Bạn phải chọn số kho", mStrCaptionMessage)
-                    cboWarehouse.SelectedIndex = 0
-                    dgrData.Focus()
-                    dgrData.CurrentCell = dgrData.Rows(index).Cells(clStoreName.Name)
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    dgDetail.CurrentCell = dgDetail.Rows(index).Cells(colStoreID.Name)
                     Return False
                 End If
                 index = index + 1
@@ -70,53 +70,53 @@ Partial Public Class frmImExportDirect
         End If
         ' On a duplicate number, a fresh one is drawn and shown. Control then reaches Return True,
         ' so the caller goes on with the new number without asking again.
-        If _Mode = ModeUpdate.xAddNew Then
-            If ImExportDirectBus.IsExistNumber(_BillNo, _BillNoCategory, _SelectCount) = True Then
-                mShowMessage("Số phiếu đã được xử dụng cho chứng từ khác!", "Cảnh báo", "Số phiếu " & txtImExportDirectNumber.Text & " đã tồn tại. Bạn hãy tạo số phiếu mới cho phiếu nhập này", mStrCaptionMessage)
-                _BillNo = ImExportDirectBus.GetNewNumberImExportDirect(_BillNoCategory, _SelectCount)
-                txtImExportDirectNumber.Text = _Sign & "-" & _BillNo
+        If mstrAction = ModeUpdate.xAddNew Then
+            If ImExportDirectBus.IsExistNumber(mstrNumber, mintMonth, mintYear) = True Then
+                mShowMessage("Số phiếu đã được xử dụng cho chứng từ khác!", "Cảnh báo", "Số phiếu " & txtNumber.Text & " đã tồn tại. Bạn hãy tạo số phiếu mới cho phiếu nhập này", mStrCaptionMessage)
+                mstrNumber = ImExportDirectBus.GetNewNumberImExportDirect(mintMonth, mintYear)
+                txtNumber.Text = mstrPrefixNumber & "-" & mstrNumber
             End If
         End If
         Return True
     End Function
     Private Sub Update()
         Dim ImExportDirectDetailIDString As String = String.Empty       ' Chuỗi các ID chi tiết đã tạo
-        ' Drops the trailing blank entry row from _Details itself before saving. The grid no
+        ' Drops the trailing blank entry row from mdtbData itself before saving. The grid no
         ' longer has that row afterwards.
-        If _Details.Rows.Count > 0 Then
-            _Details.Rows.RemoveAt(_Details.Rows.Count - 1)
+        If mdtbData.Rows.Count > 0 Then
+            mdtbData.Rows.RemoveAt(mdtbData.Rows.Count - 1)
         End If
-        If _Mode.ToUpper() = ModeUpdate.xAddNew Then 'ADD
+        If mstrAction.ToUpper() = ModeUpdate.xAddNew Then 'ADD
             Dim objImExportDirect As New ImExportDirectEntity
             With objImExportDirect
                 ' The header takes seed 0. Detail IDs use seeds 1..n.
                 .ID = mGetNewID(0)
-                .Date = CDate(txtDate.Text)
-                .Description = txtDescription.Text
+                .Date = CDate(txtDat.Text)
+                .Description = txtContent.Text
                 .Deliverer = txtDeliverer.Text
-                .Doccument = txtDodumentNumber.Text
-                .Number = _BillNo
+                .Doccument = txtDocument.Text
+                .Number = mstrNumber
                 .VendorID = txtVendorID.Text
-                .CustomerID = txtID.Text
-                .CustomerName = txtCustomer.Text
-                .CustomerAddress = txtAddress.Text
+                .CustomerID = txtCustomerID.Text
+                .CustomerName = txtCustomerName.Text
+                .CustomerAddress = txtCustomerAddress.Text
                 .Receiver = txtReceiver.Text
                 .Status = ImExportDirectStatus.Accounted
-                .Sign = _Sign
+                .Sign = mstrPrefixNumber
                 .UserID = mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
                 ' A new voucher is its own root. Later edits copy this RootID so every version
                 ' stays linked.
                 .RootID = .ID
-                .DiscountAmount = mGetNumberDouble(txtTotalDiscountAmount.Text)
-                .DiscountAmountVendor = mGetNumberDouble(txtTotalDiscountVendor.Text)
-                .OrderVendorID = cboVendorOrder.SelectedValue & String.Empty
+                .DiscountAmount = mGetNumberDouble(txtDiscountAmount.Text)
+                .DiscountAmountVendor = mGetNumberDouble(txtDiscountAmountVendor.Text)
+                .OrderVendorID = cboOrderVendor.SelectedValue & String.Empty
                 ' Due days count only when greater than zero. For example, 30 days gives DueDate =
                 ' voucher date + 30 days. Zero, negative or non-numeric input stores 0 days and no
                 ' due date.
-                If mGetNumberDouble(txtDueday.Text) > 0 Then
-                    .DueDayQuantity = mGetNumBerSQL(txtDueday.Text)
-                    .DueDate = .Date.AddDays(mGetNumberDouble(txtDueday.Text))
+                If mGetNumberDouble(txtDueDayQuantity.Text) > 0 Then
+                    .DueDayQuantity = mGetNumBerSQL(txtDueDayQuantity.Text)
+                    .DueDate = .Date.AddDays(mGetNumberDouble(txtDueDayQuantity.Text))
                 Else
                     .DueDayQuantity = 0
                     .DueDate = Nothing
@@ -126,16 +126,16 @@ Partial Public Class frmImExportDirect
                 .NumberPlate = txtNumberPlate.Text
                 .TelContact = txtTelContact.Text
                 .EmployeeID = txtEmployeeID.Text
-                .IsCompareInvoice = chkCheckTaxable.Checked
+                .IsCompareInvoice = chkIsCompareInvoice.Checked
             End With
             ImExportDirectBus.AddNew(objImExportDirect)
-            _PKey = objImExportDirect.ID
-            ' _Index points at the record just added, so later edits replace this entry.
-            _Numbers.Add(objImExportDirect)
-            _Index = _Numbers.Count - 1
+            mstrID = objImExportDirect.ID
+            ' mintidx points at the record just added, so later edits replace this entry.
+            mobjArray.Add(objImExportDirect)
+            mintidx = mobjArray.Count - 1
             Dim index As Integer = 0
-            For Each dtrow As DataRow In _Details.Rows
-                If dtrow(clProductID.Name) & String.Empty = String.Empty Then
+            For Each dtrow As DataRow In mdtbData.Rows
+                If dtrow(colProductID.Name) & String.Empty = String.Empty Then
                     Continue For
                 End If
                 ' Counts only rows that have a product, so seeds run 1..n with no gaps for skipped
@@ -143,25 +143,25 @@ Partial Public Class frmImExportDirect
                 index += 1
                 Dim objImExportDirectDetail As New ImExportDirectDetailEntity
                 With objImExportDirectDetail
-                    .ProductID = dtrow(clProductID.Name) & String.Empty
-                    .StoreID = dtrow(clStore.Name) & String.Empty
-                    .Note = dtrow(clNote.Name) & String.Empty
-                    .Description = dtrow(clDescription.Name) & String.Empty
-                    .Spec = dtrow(clSpec.Name) & String.Empty
-                    .Quantity = mGetNumBerSQL(dtrow(clMainQuantity.Name))
-                    .Quantity2 = mGetNumBerSQL(dtrow(clSubQuantity.Name))
-                    .QuantityOut = mGetNumBerSQL(dtrow(clCost.Name))
-                    .UnitPrice = mGetNumBerSQL(dtrow(clMainPriceVendor.Name))
-                    .UnitPrice2 = mGetNumBerSQL(dtrow(clSubPriceVendor.Name))
-                    .Amount = mGetNumBerSQL(dtrow(clValueVendor.Name))
-                    .Amount2 = mGetNumBerSQL(dtrow(clSubValueVendor.Name))
-                    .UnitCostPrice = mGetNumBerSQL(dtrow(clMainPrice.Name))
-                    .UnitCostPrice2 = mGetNumBerSQL(dtrow(clSubPrice.Name))
-                    .CostAmount = mGetNumBerSQL(dtrow(clValue.Name))
-                    .CostAmount2 = mGetNumBerSQL(dtrow(clSubValue.Name))
-                    .TaxRate = mGetNumBerSQL(dtrow(clTaxRate.Name))
-                    .UnitID = dtrow(clMainUnitID.Name) & String.Empty
-                    .UnitID2 = dtrow(clSubUnitID.Name) & String.Empty
+                    .ProductID = dtrow(colProductID.Name) & String.Empty
+                    .StoreID = dtrow(colStoreID.Name) & String.Empty
+                    .Note = dtrow(colNote.Name) & String.Empty
+                    .Description = dtrow(colProductName.Name) & String.Empty
+                    .Spec = dtrow(colSpec.Name) & String.Empty
+                    .Quantity = mGetNumBerSQL(dtrow(colQuantity.Name))
+                    .Quantity2 = mGetNumBerSQL(dtrow(colQuantity2.Name))
+                    .QuantityOut = mGetNumBerSQL(dtrow(colQuantityOut.Name))
+                    .UnitPrice = mGetNumBerSQL(dtrow(colUnitPrice.Name))
+                    .UnitPrice2 = mGetNumBerSQL(dtrow(colUnitPrice2.Name))
+                    .Amount = mGetNumBerSQL(dtrow(colAmount.Name))
+                    .Amount2 = mGetNumBerSQL(dtrow(colAmount2.Name))
+                    .UnitCostPrice = mGetNumBerSQL(dtrow(colUnitCostPrice.Name))
+                    .UnitCostPrice2 = mGetNumBerSQL(dtrow(colUnitCostPrice2.Name))
+                    .CostAmount = mGetNumBerSQL(dtrow(colCostAmount.Name))
+                    .CostAmount2 = mGetNumBerSQL(dtrow(colCostAmount2.Name))
+                    .TaxRate = mGetNumBerSQL(dtrow(colTaxRate.Name))
+                    .UnitID = dtrow(colUnit.Name) & String.Empty
+                    .UnitID2 = dtrow(colUnit2.Name) & String.Empty
                     ' Tax amounts are always stored as zero, whatever TaxRate holds.
                     .TaxAmount = 0
                     .TaxAmount2 = 0
@@ -180,12 +180,12 @@ Partial Public Class frmImExportDirect
 
             Next
 
-        ElseIf _Mode.ToUpper() = ModeUpdate.xEdit Then
+        ElseIf mstrAction.ToUpper() = ModeUpdate.xEdit Then
             'update status
-            If _Index >= 0 Then
+            If mintidx >= 0 Then
                 ' Every earlier version sharing this root is marked Delete, not removed. A new
-                ' header row then becomes the current version. _PKey still holds the old ID here.
-                ImExportDirectBus.UpdateStatusByRootID(ImExportDirectBus.GetItemByKey(_PKey).RootID, ImExportDirectStatus.Delete)
+                ' header row then becomes the current version. mstrID still holds the old ID here.
+                ImExportDirectBus.UpdateStatusByRootID(ImExportDirectBus.GetItemByKey(mstrID).RootID, ImExportDirectStatus.Delete)
             Else
                 ' Nothing is written in this case, but the trailing row was already removed above.
                 Exit Sub
@@ -194,29 +194,29 @@ Partial Public Class frmImExportDirect
             Dim objImExportDirect As New ImExportDirectEntity
             With objImExportDirect
                 .ID = mGetNewID(0)
-                .Date = CDate(txtDate.Text)
-                .Description = txtDescription.Text
+                .Date = CDate(txtDat.Text)
+                .Description = txtContent.Text
                 .Deliverer = txtDeliverer.Text
-                .Doccument = txtDodumentNumber.Text
-                .Number = _BillNo
+                .Doccument = txtDocument.Text
+                .Number = mstrNumber
                 .VendorID = txtVendorID.Text
-                .CustomerID = txtID.Text
-                .CustomerName = txtCustomer.Text
-                .CustomerAddress = txtAddress.Text
+                .CustomerID = txtCustomerID.Text
+                .CustomerName = txtCustomerName.Text
+                .CustomerAddress = txtCustomerAddress.Text
                 .Receiver = txtReceiver.Text
                 .Status = ImExportDirectStatus.Accounted
-                .Sign = _Sign
+                .Sign = mstrPrefixNumber
                 .UserID = mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
                 ' Reads the RootID of the old version, which still exists after the status change,
                 ' so the new version joins the same chain.
-                .RootID = ImExportDirectBus.GetItemByKey(_PKey).RootID
-                .DiscountAmount = mGetNumberDouble(txtTotalDiscountAmount.Text)
-                .DiscountAmountVendor = mGetNumberDouble(txtTotalDiscountVendor.Text)
-                .OrderVendorID = cboVendorOrder.SelectedValue & String.Empty
-                If mGetNumberDouble(txtDueday.Text) > 0 Then
-                    .DueDayQuantity = mGetNumBerSQL(txtDueday.Text)
-                    .DueDate = .Date.AddDays(mGetNumberDouble(txtDueday.Text))
+                .RootID = ImExportDirectBus.GetItemByKey(mstrID).RootID
+                .DiscountAmount = mGetNumberDouble(txtDiscountAmount.Text)
+                .DiscountAmountVendor = mGetNumberDouble(txtDiscountAmountVendor.Text)
+                .OrderVendorID = cboOrderVendor.SelectedValue & String.Empty
+                If mGetNumberDouble(txtDueDayQuantity.Text) > 0 Then
+                    .DueDayQuantity = mGetNumBerSQL(txtDueDayQuantity.Text)
+                    .DueDate = .Date.AddDays(mGetNumberDouble(txtDueDayQuantity.Text))
                 Else
                     .DueDayQuantity = 0
                     .DueDate = Nothing
@@ -226,39 +226,39 @@ Partial Public Class frmImExportDirect
                 .NumberPlate = txtNumberPlate.Text
                 .TelContact = txtTelContact.Text
                 .EmployeeID = txtEmployeeID.Text
-                .IsCompareInvoice = chkCheckTaxable.Checked
+                .IsCompareInvoice = chkIsCompareInvoice.Checked
             End With
             ImExportDirectBus.AddNew(objImExportDirect)
-            ' Replaces the old version in place, so _Index stays valid for browsing.
-            _Numbers(_Index) = objImExportDirect
-            _PKey = objImExportDirect.ID
+            ' Replaces the old version in place, so mintidx stays valid for browsing.
+            mobjArray(mintidx) = objImExportDirect
+            mstrID = objImExportDirect.ID
             Dim index As Integer = 0
-            For Each dtrow As DataRow In _Details.Rows
-                If dtrow(clProductID.Name) & String.Empty = String.Empty Then
+            For Each dtrow As DataRow In mdtbData.Rows
+                If dtrow(colProductID.Name) & String.Empty = String.Empty Then
                     Continue For
                 End If
                 index += 1
                 Dim objImExportDirectDetail As New ImExportDirectDetailEntity
                 With objImExportDirectDetail
-                    .ProductID = dtrow(clProductID.Name) & String.Empty
-                    .StoreID = dtrow(clStore.Name) & String.Empty
-                    .Note = dtrow(clNote.Name) & String.Empty
-                    .Description = dtrow(clDescription.Name) & String.Empty
-                    .Spec = dtrow(clSpec.Name) & String.Empty
-                    .Quantity = mGetNumBerSQL(dtrow(clMainQuantity.Name))
-                    .Quantity2 = mGetNumBerSQL(dtrow(clSubQuantity.Name))
-                    .QuantityOut = mGetNumBerSQL(dtrow(clCost.Name))
-                    .UnitPrice = mGetNumBerSQL(dtrow(clMainPriceVendor.Name))
-                    .UnitPrice2 = mGetNumBerSQL(dtrow(clSubPriceVendor.Name))
-                    .Amount = mGetNumBerSQL(dtrow(clValueVendor.Name))
-                    .Amount2 = mGetNumBerSQL(dtrow(clSubValueVendor.Name))
-                    .UnitCostPrice = mGetNumBerSQL(dtrow(clMainPrice.Name))
-                    .UnitCostPrice2 = mGetNumBerSQL(dtrow(clSubPrice.Name))
-                    .CostAmount = mGetNumBerSQL(dtrow(clValue.Name))
-                    .CostAmount2 = mGetNumBerSQL(dtrow(clSubValue.Name))
-                    .TaxRate = mGetNumBerSQL(dtrow(clTaxRate.Name))
-                    .UnitID = dtrow(clMainUnitID.Name) & String.Empty
-                    .UnitID2 = dtrow(clSubUnitID.Name) & String.Empty
+                    .ProductID = dtrow(colProductID.Name) & String.Empty
+                    .StoreID = dtrow(colStoreID.Name) & String.Empty
+                    .Note = dtrow(colNote.Name) & String.Empty
+                    .Description = dtrow(colProductName.Name) & String.Empty
+                    .Spec = dtrow(colSpec.Name) & String.Empty
+                    .Quantity = mGetNumBerSQL(dtrow(colQuantity.Name))
+                    .Quantity2 = mGetNumBerSQL(dtrow(colQuantity2.Name))
+                    .QuantityOut = mGetNumBerSQL(dtrow(colQuantityOut.Name))
+                    .UnitPrice = mGetNumBerSQL(dtrow(colUnitPrice.Name))
+                    .UnitPrice2 = mGetNumBerSQL(dtrow(colUnitPrice2.Name))
+                    .Amount = mGetNumBerSQL(dtrow(colAmount.Name))
+                    .Amount2 = mGetNumBerSQL(dtrow(colAmount2.Name))
+                    .UnitCostPrice = mGetNumBerSQL(dtrow(colUnitCostPrice.Name))
+                    .UnitCostPrice2 = mGetNumBerSQL(dtrow(colUnitCostPrice2.Name))
+                    .CostAmount = mGetNumBerSQL(dtrow(colCostAmount.Name))
+                    .CostAmount2 = mGetNumBerSQL(dtrow(colCostAmount2.Name))
+                    .TaxRate = mGetNumBerSQL(dtrow(colTaxRate.Name))
+                    .UnitID = dtrow(colUnit.Name) & String.Empty
+                    .UnitID2 = dtrow(colUnit2.Name) & String.Empty
                     .TaxAmount = 0
                     .TaxAmount2 = 0
                     .UpdateTime = GlobalBus.getServerDatetime()
@@ -283,9 +283,9 @@ Partial Public Class frmImExportDirect
     ''' When the last row is left, a new blank row is appended so the table always ends with one
     ''' entry row. Skipped in xAddFromOder mode.
     ''' </summary>
-    Private Sub CancelData(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
-        If _Mode = ModeUpdate.xAddFromOder Then Exit Sub
-        If e.RowIndex = _Details.Rows.Count - 1 Then
+    Private Sub CancelData(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
+        If mstrAction = ModeUpdate.xAddFromOder Then Exit Sub
+        If e.RowIndex = mdtbData.Rows.Count - 1 Then
             AppendDetailRow()
         End If
     End Sub
@@ -298,18 +298,18 @@ Partial Public Class frmImExportDirect
     ''' Seeds the first blank row only when the table is empty. xAddFromOder mode never gets one
     ''' here.
     ''' </summary>
-    Private Sub dgrData_DefaultValuesNeeded(ByVal sender As Object, ByVal e As System.EventArgs)
-        If _Mode = ModeUpdate.xAddFromOder Then Exit Sub
-        If _Details.Rows.Count <> 0 Then Exit Sub
+    Private Sub dgrData_DefaultValuesNeeded(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDetail.DefaultValuesNeeded
+        If mstrAction = ModeUpdate.xAddFromOder Then Exit Sub
+        If mdtbData.Rows.Count <> 0 Then Exit Sub
         AppendDetailRow()
     End Sub
 
 
-    Private Sub dgrData_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgrData_CellDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDetail.CellDoubleClick
         Try
             ' Double-clicking a row header gives ColumnIndex -1. The lookup then throws, and the
             ' handler shows the error.
-            Dim columnName As String = dgrData.Columns(e.ColumnIndex).Name
+            Dim columnName As String = dgDetail.Columns(e.ColumnIndex).Name
             DoEventSelectDetail(columnName)
         Catch ex As Exception
             mShowException(ex)

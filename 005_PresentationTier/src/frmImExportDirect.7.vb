@@ -64,7 +64,7 @@ Partial Public Class frmImExportDirect
         unit2ID = Entity.UnitID2
 
         ' Any action type other than these three leaves the message empty.
-        Select Case mActionType
+        Select Case mstrAction
             Case LOCATION_IN
                 ' Two different units give both quantities and end with CONVERT_ENDLINE. One unit
                 ' gives a single quantity with no period or line break.
@@ -81,23 +81,23 @@ Partial Public Class frmImExportDirect
                 End If
             Case LOCATION_OUT
 
-                For Each row_i As DataGridViewRow In dataGridView_ProductList.Rows
+                For Each row_i As DataGridViewRow In dgDetail.Rows
                     ' Value & String.Empty turns an empty cell into "", so a blank product or
                     ' location never matches a real ID.
-                    If (row_i.Cells(col_ProductID.Name).Value & String.Empty = productID And row_i.Cells(col_LocationID.Name).Value & String.Empty = locationID) Then
+                    If (row_i.Cells(colProductID.Name).Value & String.Empty = productID And row_i.Cells(colStoreID.Name).Value & String.Empty = locationID) Then
                         ' A row counts toward unit 1 whether it holds that unit in its first or
                         ' second unit column. When both units are the same, each row adds to both
                         ' totals, but only the first total is shown.
-                        If (unit1ID = row_i.Cells(col_UnitID1.Name).Value & String.Empty) Then
-                            out_QUANTITY_UNIT1 = out_QUANTITY_UNIT1 + mGetNumberDouble(row_i.Cells(col_Quantity1.Name).Value)
-                        ElseIf (unit1ID = row_i.Cells(col_UnitID2.Name).Value & String.Empty) Then
-                            out_QUANTITY_UNIT1 = out_QUANTITY_UNIT1 + mGetNumberDouble(row_i.Cells(col_Quantity2.Name).Value)
+                        If (unit1ID = row_i.Cells(colUnit.Name).Value & String.Empty) Then
+                            out_QUANTITY_UNIT1 = out_QUANTITY_UNIT1 + mGetNumberDouble(row_i.Cells(colQuantity.Name).Value)
+                        ElseIf (unit1ID = row_i.Cells(colUnit2.Name).Value & String.Empty) Then
+                            out_QUANTITY_UNIT1 = out_QUANTITY_UNIT1 + mGetNumberDouble(row_i.Cells(colQuantity2.Name).Value)
                         End If
 
-                        If (unit2ID = row_i.Cells(col_UnitID1.Name).Value & String.Empty) Then
-                            out_QUANTITY_UNIT2 = out_QUANTITY_UNIT2 + mGetNumberDouble(row_i.Cells(col_Quantity1.Name).Value)
-                        ElseIf (unit2ID = row_i.Cells(col_UnitID2.Name).Value & String.Empty) Then
-                            out_QUANTITY_UNIT2 = out_QUANTITY_UNIT2 + mGetNumberDouble(row_i.Cells(col_Quantity2.Name).Value)
+                        If (unit2ID = row_i.Cells(colUnit.Name).Value & String.Empty) Then
+                            out_QUANTITY_UNIT2 = out_QUANTITY_UNIT2 + mGetNumberDouble(row_i.Cells(colQuantity.Name).Value)
+                        ElseIf (unit2ID = row_i.Cells(colUnit2.Name).Value & String.Empty) Then
+                            out_QUANTITY_UNIT2 = out_QUANTITY_UNIT2 + mGetNumberDouble(row_i.Cells(colQuantity2.Name).Value)
                         End If
 
                     End If
@@ -122,25 +122,25 @@ Partial Public Class frmImExportDirect
 
             Case LOCATION_OUTINTERNAL
 
-                For Each row_i As DataGridViewRow In dataGridView_ProductList.Rows
-                    If (row_i.Cells(col_ProductID.Name).Value & String.Empty = productID And row_i.Cells(col_LocationID.Name).Value & String.Empty = locationID) Then
-                        If (unit1ID = row_i.Cells(col_UnitID1.Name).Value & String.Empty) Then
-                            out_QUANTITY_UNIT1 = out_QUANTITY_UNIT1 + mGetNumberDouble(row_i.Cells(col_Quantity1.Name).Value)
-                        ElseIf (unit1ID = row_i.Cells(col_UnitID2.Name).Value & String.Empty) Then
-                            out_QUANTITY_UNIT1 = out_QUANTITY_UNIT1 + mGetNumberDouble(row_i.Cells(col_Quantity2.Name).Value)
+                For Each row_i As DataGridViewRow In dgDetail.Rows
+                    If (row_i.Cells(colProductID.Name).Value & String.Empty = productID And row_i.Cells(colStoreID.Name).Value & String.Empty = locationID) Then
+                        If (unit1ID = row_i.Cells(colUnit.Name).Value & String.Empty) Then
+                            out_QUANTITY_UNIT1 = out_QUANTITY_UNIT1 + mGetNumberDouble(row_i.Cells(colQuantity.Name).Value)
+                        ElseIf (unit1ID = row_i.Cells(colUnit2.Name).Value & String.Empty) Then
+                            out_QUANTITY_UNIT1 = out_QUANTITY_UNIT1 + mGetNumberDouble(row_i.Cells(colQuantity2.Name).Value)
                         End If
 
-                        If (unit2ID = row_i.Cells(col_UnitID1.Name).Value & String.Empty) Then
-                            out_QUANTITY_UNIT2 = out_QUANTITY_UNIT2 + mGetNumberDouble(row_i.Cells(col_Quantity1.Name).Value)
-                        ElseIf (unit2ID = row_i.Cells(col_UnitID2.Name).Value & String.Empty) Then
-                            out_QUANTITY_UNIT2 = out_QUANTITY_UNIT2 + mGetNumberDouble(row_i.Cells(col_Quantity2.Name).Value)
+                        If (unit2ID = row_i.Cells(colUnit.Name).Value & String.Empty) Then
+                            out_QUANTITY_UNIT2 = out_QUANTITY_UNIT2 + mGetNumberDouble(row_i.Cells(colQuantity.Name).Value)
+                        ElseIf (unit2ID = row_i.Cells(colUnit2.Name).Value & String.Empty) Then
+                            out_QUANTITY_UNIT2 = out_QUANTITY_UNIT2 + mGetNumberDouble(row_i.Cells(colQuantity2.Name).Value)
                         End If
 
                     End If
                 Next
 
-                in_QUANTITY_UNIT1 = BussinessTier.GlobalBus.getInQuantityByImportID_UnitID(productID, locationID, mImExportDirectID, unit1ID)
-                in_QUANTITY_UNIT2 = BussinessTier.GlobalBus.getInQuantityByImportID_UnitID(productID, locationID, mImExportDirectID, unit2ID)
+                in_QUANTITY_UNIT1 = BussinessTier.GlobalBus.getInQuantityByImportID_UnitID(productID, locationID, mstrID, unit1ID)
+                in_QUANTITY_UNIT2 = BussinessTier.GlobalBus.getInQuantityByImportID_UnitID(productID, locationID, mstrID, unit2ID)
 
                 ' Stock already holds this document's saved receipts, so they are taken out and
                 ' the rows in the grid are added. Example: stock 10, saved in 3, grid 4 gives 10 -
@@ -176,29 +176,29 @@ Partial Public Class frmImExportDirect
     End Sub
 
     Private Sub frmImExportDirect_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        mImExportDirectID = String.Empty
-        dataGridView_ProductList_Load()
+        mstrID = String.Empty
+        LoadData()
 
-        mMonth = datePicker_dateCreated.Value.Month
-        mYear = datePicker_dateCreated.Value.Year
+        mintMonth = dtpMonth.Value.Month
+        mintYear = dtpMonth.Value.Year
 
-        mIndex = -1
-        mListID = ListID()
-        ShowActionDetail(mActionType)
+        mintidx = -1
+        mobjArray = ListID()
+        DoKeySearchChanging(mstrAction)
 
-        If mListID.Count > 0 Then
+        If mobjArray.Count > 0 Then
             mSetRightForm(Me, mRightForm)
             ' The form opens on the last entry in the list.
-            mIndex = mListID.Count - 1
-            LoadInfo(CType(mListID.Item(mIndex), ImExportDirectEntity).ID)
+            mintidx = mobjArray.Count - 1
+            LoadInfo(CType(mobjArray.Item(mintidx), ImExportDirectEntity).ID)
         Else
             ' With no records, an empty detail table is bound so the grid still has its columns
             ' and can take new rows.
-            mTable = ImExportDirectDetailBus.ListByImExportDirectID(String.Empty)
+            mdtbData = ImExportDirectDetailBus.ListByImExportDirectID(String.Empty)
             ' This must be set before DataSource, otherwise the table's fields would show up as
             ' extra columns next to the designed ones.
-            dataGridView_ProductList.AutoGenerateColumns = False
-            dataGridView_ProductList.DataSource = mTable
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = mdtbData
         End If
 
         LoadHotKey()
@@ -237,8 +237,8 @@ Partial Public Class frmImExportDirect
 
     ' Hàm cho gợi ý
     Private Sub dataGridView_ProductList_EditingControlShowing(ByVal sender As Object, _
-    ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
-        Dim colname As String = dataGridView_ProductList.Columns(dataGridView_ProductList.CurrentCell.ColumnIndex).Name
+    ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgDetail.EditingControlShowing
+        Dim colname As String = dgDetail.Columns(dgDetail.CurrentCell.ColumnIndex).Name
 
         If colname.Equals(IMEP_PRODUCTID) = True Then
             ' TryCast skips editors that are not text boxes, such as combo box cells.

@@ -5,7 +5,7 @@ Partial Class frmImExportDirect
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim DataGridViewCellStyle5 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle
@@ -18,356 +18,356 @@ Partial Class frmImExportDirect
         Dim DataGridViewCellStyle12 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         DataGridViewCellStyle16 = New System.Windows.Forms.DataGridViewCellStyle
-        Me.Label24 = New System.Windows.Forms.Label
-        Me.Label25 = New System.Windows.Forms.Label
-        Me.Label26 = New System.Windows.Forms.Label
-        Me.Label30 = New System.Windows.Forms.Label
-        Me.Panel3 = New System.Windows.Forms.Panel
-        Me.Label29 = New System.Windows.Forms.Label
-        Me.Label28 = New System.Windows.Forms.Label
-        Me.Label13 = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
-        Me.Button10 = New System.Windows.Forms.Button
-        Me.Button9 = New System.Windows.Forms.Button
-        Me.Button7 = New System.Windows.Forms.Button
-        Me.Button8 = New System.Windows.Forms.Button
-        Me.Button2 = New System.Windows.Forms.Button
-        Me.btnPickWH = New System.Windows.Forms.Button
-        Me.Button3 = New System.Windows.Forms.Button
-        Me.Button6 = New System.Windows.Forms.Button
-        Me.Button5 = New System.Windows.Forms.Button
-        Me.Button4 = New System.Windows.Forms.Button
-        Me.TabControl1 = New System.Windows.Forms.TabControl
-        Me.TabPage1 = New System.Windows.Forms.TabPage
-        Me.dtgrDetail = New UserCtr.DataGridView
-        Me.colProductCode = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colProductName = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colPrice = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.coPriceVND = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colAmount = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colQuantity1 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.tQuantity1 = New UserCtr.NumberCol_Quantity
-        Me.tAmount = New UserCtr.NumberCol_Price
-        Me.tPriceVND = New UserCtr.NumberCol_Price
-        Me.tQuantity = New UserCtr.NumberCol_Quantity
-        Me.tPriceUSD = New UserCtr.NumberCol_Price
-        Me.tPriceExchange = New UserCtr.NumberCol_Amount
-        Me.tPrice = New UserCtr.NumberCol_Quantity
-        Me.colDetail = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colStaff = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.InsertRowsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.DeleteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.Panel2 = New System.Windows.Forms.Panel
-        Me.tToQuantity = New UserCtr.NumBerTextBox
-        Me.Label23 = New System.Windows.Forms.Label
-        Me.tTotal = New UserCtr.NumBerTextBox
-        Me.label6 = New System.Windows.Forms.Label
-        Me.btnTotal = New System.Windows.Forms.Button
-        Me.txtFinishSa = New System.Windows.Forms.TextBox
-        Me.Label44 = New System.Windows.Forms.Label
-        Me.txtTax = New System.Windows.Forms.TextBox
-        Me.Label8 = New System.Windows.Forms.Label
-        Me.tOutwardNo = New System.Windows.Forms.TextBox
-        Me.lblSa = New UserCtr.DateTextBox
-        Me.cmbDeliver = New UserCtr.ListTextBox
-        Me.tPriceList = New System.Windows.Forms.TextBox
-        Me.tInWardNo = New System.Windows.Forms.TextBox
-        Me.Label43 = New System.Windows.Forms.Label
-        Me.Label80 = New System.Windows.Forms.TextBox
-        Me.Label32 = New System.Windows.Forms.Label
-        Me.lblProType = New System.Windows.Forms.Label
-        Me.TextFinish = New System.Windows.Forms.TextBox
-        Me.Label33 = New System.Windows.Forms.Label
-        Me.Label7 = New System.Windows.Forms.Label
-        Me.Label1 = New System.Windows.Forms.Label
-        Me.Panel1 = New System.Windows.Forms.Panel
-        Me.dt1 = New System.Windows.Forms.DateTimePicker
-        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.Label3 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
-        Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuNew = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuSave = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuEdit = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuDelete = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuCopy = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuFind = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuPrint = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuClose = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuUndo = New System.Windows.Forms.ToolStripMenuItem
-        Me.lblBb = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuMove = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuCtrlK = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuCtrlF4 = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuCtrlF8 = New System.Windows.Forms.ToolStripMenuItem
-        Me.tVoucherTypeCode = New System.Windows.Forms.ComboBox
-        Me.Label17 = New System.Windows.Forms.Label
-        Me.chkIsOld = New System.Windows.Forms.CheckBox
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.panDetail = New System.Windows.Forms.Panel
+        Me.lblInformation = New System.Windows.Forms.Label
+        Me.lblDocument = New System.Windows.Forms.Label
+        Me.lblContent = New System.Windows.Forms.Label
+        Me.lblAddress = New System.Windows.Forms.Label
+        Me.btnPre = New System.Windows.Forms.Button
+        Me.btnExit = New System.Windows.Forms.Button
+        Me.btnEdit = New System.Windows.Forms.Button
+        Me.btnNext = New System.Windows.Forms.Button
+        Me.btnPrint = New System.Windows.Forms.Button
+        Me.btnDelete = New System.Windows.Forms.Button
+        Me.btnAdd = New System.Windows.Forms.Button
+        Me.btnApportion = New System.Windows.Forms.Button
+        Me.btnSearch = New System.Windows.Forms.Button
+        Me.btnCopy = New System.Windows.Forms.Button
+        Me.tabDetail = New System.Windows.Forms.TabControl
+        Me.tabImportDetail = New System.Windows.Forms.TabPage
+        Me.dgDetail = New UserCtr.DataGridView
+        Me.colProductID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colProductName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colSpec = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colDensity = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colStoreID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colUnit = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colQuantity = New UserCtr.NumberCol_Quantity
+        Me.colUnitCostPrice = New UserCtr.NumberCol_Price
+        Me.colCostAmount = New UserCtr.NumberCol_Price
+        Me.colQuantityOut = New UserCtr.NumberCol_Quantity
+        Me.colUnitPrice = New UserCtr.NumberCol_Price
+        Me.colAmount = New UserCtr.NumberCol_Amount
+        Me.colQuantity2 = New UserCtr.NumberCol_Quantity
+        Me.colUnit2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colNote = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.cMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuItem_Formula = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_CopyRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.panMaster = New System.Windows.Forms.Panel
+        Me.txtDueDayQuantity = New UserCtr.NumBerTextBox
+        Me.lblVendor = New System.Windows.Forms.Label
+        Me.txtDiscountAmount = New UserCtr.NumBerTextBox
+        Me.lblDate = New System.Windows.Forms.Label
+        Me.btnAddDetail1 = New System.Windows.Forms.Button
+        Me.txtVendorName = New System.Windows.Forms.TextBox
+        Me.lblNumber = New System.Windows.Forms.Label
+        Me.txtDocument = New System.Windows.Forms.TextBox
+        Me.lblImExportDirect = New System.Windows.Forms.Label
+        Me.txtContent = New System.Windows.Forms.TextBox
+        Me.txtDat = New UserCtr.DateTextBox
+        Me.txtVendorID = New UserCtr.ListTextBox
+        Me.txtAddress = New System.Windows.Forms.TextBox
+        Me.txtNumber = New System.Windows.Forms.TextBox
+        Me.lblTaxCode = New System.Windows.Forms.Label
+        Me.txtDeliverer = New System.Windows.Forms.TextBox
+        Me.lblDeliverer = New System.Windows.Forms.Label
+        Me.lblDueDayQuantity = New System.Windows.Forms.Label
+        Me.txtTaxCode = New System.Windows.Forms.TextBox
+        Me.lblSumAmount_value = New System.Windows.Forms.Label
+        Me.lblSumAmount = New System.Windows.Forms.Label
+        Me.lblOrder = New System.Windows.Forms.Label
+        Me.panTop = New System.Windows.Forms.Panel
+        Me.dtpMonth = New System.Windows.Forms.DateTimePicker
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.lblDeposit = New System.Windows.Forms.Label
+        Me.cMenuShortKey = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuShortKey_Add = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Edit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Copy = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Pre = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Next = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Search = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_App = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Print = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Save = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Cancel = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Exit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_OK = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_AddDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_DeleteDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.cboOrderVendor = New System.Windows.Forms.ComboBox
+        Me.lblCustomer_ = New System.Windows.Forms.Label
+        Me.chkIsDelivery = New System.Windows.Forms.CheckBox
+        Me.lblReceiver = New System.Windows.Forms.Label
+        Me.txtDeposit = New System.Windows.Forms.TextBox
+        Me.lblSumCostAmount_value = New System.Windows.Forms.Label
+        Me.txtCustomerAddress = New System.Windows.Forms.TextBox
+        Me.txtCustomerID = New UserCtr.ListTextBox
+        Me.txtReceiver = New System.Windows.Forms.TextBox
+        Me.txtCustomerName = New System.Windows.Forms.TextBox
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.txtTelContact = New System.Windows.Forms.TextBox
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.txtDriverTel = New System.Windows.Forms.TextBox
         Me.Label9 = New System.Windows.Forms.Label
-        Me.tEmployeeName = New System.Windows.Forms.TextBox
-        Me.Label5 = New System.Windows.Forms.Label
-        Me.tReferenceNo = New System.Windows.Forms.TextBox
-        Me.cmbEmployeeCode = New UserCtr.ListTextBox
-        Me.cmbWarehouseCodeTransfer = New System.Windows.Forms.TextBox
-        Me.tbDeadline = New System.Windows.Forms.TextBox
-        Me.Label19 = New System.Windows.Forms.Label
-        Me.Label21 = New System.Windows.Forms.Label
-        Me.tFee = New System.Windows.Forms.TextBox
-        Me.Label16 = New System.Windows.Forms.Label
-        Me.cmbTerm = New System.Windows.Forms.TextBox
+        Me.txtNumberPlate = New System.Windows.Forms.TextBox
+        Me.lblEmployee = New System.Windows.Forms.Label
+        Me.txtDriverName = New System.Windows.Forms.TextBox
+        Me.txtDriverID = New UserCtr.ListTextBox
         Me.Label11 = New System.Windows.Forms.Label
-        Me.tDueDate = New System.Windows.Forms.TextBox
-        Me.Label22 = New System.Windows.Forms.Label
-        Me.cmbConsignmentNo = New System.Windows.Forms.TextBox
-        Me.cmbConsignmentCode = New UserCtr.ListTextBox
-        Me.Label49 = New System.Windows.Forms.Label
-        Me.cmbCustomerCode = New System.Windows.Forms.TextBox
-        Me.tWarehouseCode = New UserCtr.ListTextBox
+        Me.txtEmployeeName = New System.Windows.Forms.TextBox
+        Me.txtEmployeeID = New UserCtr.ListTextBox
         Me.Label83 = New System.Windows.Forms.Label
-        Me.cmbExchangeRate = New System.Windows.Forms.CheckBox
-        Me.Label45 = New UserCtr.NumBerTextBox
+        Me.chkIsCompareInvoice = New System.Windows.Forms.CheckBox
+        Me.txtDiscountAmountVendor = New UserCtr.NumBerTextBox
         Me.tDeliverCode = New System.Windows.Forms.Label
-        Me.Panel3.SuspendLayout()
-        Me.TabControl1.SuspendLayout()
-        Me.TabPage1.SuspendLayout()
-        CType(Me.dtgrDetail, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.ContextMenuStrip1.SuspendLayout()
-        Me.Panel1.SuspendLayout()
+        Me.panDetail.SuspendLayout()
+        Me.tabDetail.SuspendLayout()
+        Me.tabImportDetail.SuspendLayout()
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenu.SuspendLayout()
+        Me.panTop.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.ContextMenuStrip2.SuspendLayout()
+        Me.cMenuShortKey.SuspendLayout()
         Me.SuspendLayout()
-        '
-        'Label24
-        '
-        Me.Label24.BackColor = System.Drawing.Color.LightBlue
-        Me.Label24.Dock = System.Windows.Forms.DockStyle.Right
-        Me.Label24.Location = New System.Drawing.Point(1002, 6)
-        Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(6, 513)
-        Me.Label24.TabIndex = 15
-        '
-        'Label25
-        '
-        Me.Label25.BackColor = System.Drawing.Color.LightBlue
-        Me.Label25.Dock = System.Windows.Forms.DockStyle.Left
-        Me.Label25.Location = New System.Drawing.Point(0, 6)
-        Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(6, 513)
-        Me.Label25.TabIndex = 0
-        '
-        'Label26
-        '
-        Me.Label26.BackColor = System.Drawing.Color.LightBlue
-        Me.Label26.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Label26.Location = New System.Drawing.Point(0, 519)
-        Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(1008, 6)
-        Me.Label26.TabIndex = 13
-        '
-        'Label30
-        '
-        Me.Label30.BackColor = System.Drawing.Color.LightBlue
-        Me.Label30.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Label30.Location = New System.Drawing.Point(0, 0)
-        Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(1008, 6)
-        Me.Label30.TabIndex = 0
-        '
-        'Panel3
-        '
-        Me.Panel3.BackColor = System.Drawing.Color.Transparent
-        Me.Panel3.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.Panel3.Controls.Add(Me.Label29)
-        Me.Panel3.Controls.Add(Me.Label28)
-        Me.Panel3.Controls.Add(Me.Label13)
-        Me.Panel3.Controls.Add(Me.Label4)
-        Me.Panel3.Controls.Add(Me.Button10)
-        Me.Panel3.Controls.Add(Me.Button9)
-        Me.Panel3.Controls.Add(Me.Button7)
-        Me.Panel3.Controls.Add(Me.Button8)
-        Me.Panel3.Controls.Add(Me.Button2)
-        Me.Panel3.Controls.Add(Me.btnPickWH)
-        Me.Panel3.Controls.Add(Me.Button3)
-        Me.Panel3.Controls.Add(Me.Button6)
-        Me.Panel3.Controls.Add(Me.Button5)
-        Me.Panel3.Controls.Add(Me.Button4)
-        Me.Panel3.Controls.Add(Me.TabControl1)
-        Me.Panel3.Location = New System.Drawing.Point(6, 228)
-        Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(995, 288)
-        Me.Panel3.TabIndex = 21
-        '
-        'Label29
-        '
-        Me.Label29.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label29.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.Label29.Location = New System.Drawing.Point(663, 225)
-        Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(120, 15)
-        Me.Label29.TabIndex = 30
-        Me.Label29.Text = "Tổng tiền hàng bằng chữ:"
-        Me.Label29.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'Label28
-        '
-        Me.Label28.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label28.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.Label28.Location = New System.Drawing.Point(846, 225)
-        Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(120, 15)
-        Me.Label28.TabIndex = 29
-        Me.Label28.Text = "Tổng tiền hàng bằng chữ:"
-        Me.Label28.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'Label13
-        '
-        Me.Label13.AutoSize = True
-        Me.Label13.Font = New System.Drawing.Font("Tahoma", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label13.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label13.Location = New System.Drawing.Point(564, 225)
-        Me.Label13.Name = "Label13"
-        Me.Label13.Size = New System.Drawing.Size(73, 13)
-        Me.Label13.TabIndex = 28
-        Me.Label13.Text = "Old document"
         '
         'Label4
         '
-        Me.Label4.BackColor = System.Drawing.Color.Transparent
-        Me.Label4.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
-        Me.Label4.Location = New System.Drawing.Point(138, 7)
+        Me.Label4.BackColor = System.Drawing.Color.LightBlue
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label4.Location = New System.Drawing.Point(1002, 6)
         Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(435, 13)
-        Me.Label4.TabIndex = 11
-        Me.Label4.Text = "PHÂN BỔ CHI PHÍ CHO GIÁ THỰC TẾ NẾU CÓ}"
-        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.Label4.Size = New System.Drawing.Size(6, 513)
+        Me.Label4.TabIndex = 15
         '
-        'Button10
+        'Label3
         '
-        Me.Button10.Location = New System.Drawing.Point(709, 256)
-        Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(75, 24)
-        Me.Button10.TabIndex = 9
-        Me.Button10.Tag = "2"
-        Me.Button10.Text = "Redirection"
-        Me.Button10.UseVisualStyleBackColor = True
+        Me.Label3.BackColor = System.Drawing.Color.LightBlue
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Label3.Location = New System.Drawing.Point(0, 6)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(6, 513)
+        Me.Label3.TabIndex = 0
         '
-        'Button9
+        'Label2
         '
-        Me.Button9.Location = New System.Drawing.Point(708, 256)
-        Me.Button9.Name = "Button9"
-        Me.Button9.Size = New System.Drawing.Size(75, 24)
-        Me.Button9.TabIndex = 8
-        Me.Button9.Text = "Cancel"
-        Me.Button9.UseVisualStyleBackColor = True
-        Me.Button9.Visible = False
+        Me.Label2.BackColor = System.Drawing.Color.LightBlue
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label2.Location = New System.Drawing.Point(0, 519)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(1008, 6)
+        Me.Label2.TabIndex = 13
         '
-        'Button7
+        'Label1
         '
-        Me.Button7.Location = New System.Drawing.Point(633, 256)
-        Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(75, 24)
-        Me.Button7.TabIndex = 7
-        Me.Button7.Text = "Fixing"
-        Me.Button7.UseVisualStyleBackColor = True
+        Me.Label1.BackColor = System.Drawing.Color.LightBlue
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label1.Location = New System.Drawing.Point(0, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(1008, 6)
+        Me.Label1.TabIndex = 0
         '
-        'Button8
+        'panDetail
         '
-        Me.Button8.Location = New System.Drawing.Point(784, 256)
-        Me.Button8.Name = "Button8"
-        Me.Button8.Size = New System.Drawing.Size(82, 24)
-        Me.Button8.TabIndex = 10
-        Me.Button8.Text = "Di chuyển"
-        Me.Button8.UseVisualStyleBackColor = True
+        Me.panDetail.BackColor = System.Drawing.Color.Transparent
+        Me.panDetail.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panDetail.Controls.Add(Me.lblInformation)
+        Me.panDetail.Controls.Add(Me.lblDocument)
+        Me.panDetail.Controls.Add(Me.lblContent)
+        Me.panDetail.Controls.Add(Me.lblAddress)
+        Me.panDetail.Controls.Add(Me.btnPre)
+        Me.panDetail.Controls.Add(Me.btnExit)
+        Me.panDetail.Controls.Add(Me.btnEdit)
+        Me.panDetail.Controls.Add(Me.btnNext)
+        Me.panDetail.Controls.Add(Me.btnPrint)
+        Me.panDetail.Controls.Add(Me.btnDelete)
+        Me.panDetail.Controls.Add(Me.btnAdd)
+        Me.panDetail.Controls.Add(Me.btnApportion)
+        Me.panDetail.Controls.Add(Me.btnSearch)
+        Me.panDetail.Controls.Add(Me.btnCopy)
+        Me.panDetail.Controls.Add(Me.tabDetail)
+        Me.panDetail.Location = New System.Drawing.Point(6, 228)
+        Me.panDetail.Name = "panDetail"
+        Me.panDetail.Size = New System.Drawing.Size(995, 288)
+        Me.panDetail.TabIndex = 21
         '
-        'Button2
+        'lblInformation
         '
-        Me.Button2.Location = New System.Drawing.Point(408, 256)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(75, 24)
-        Me.Button2.TabIndex = 4
-        Me.Button2.Tag = "1"
-        Me.Button2.Text = "Preview"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.lblInformation.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblInformation.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblInformation.Location = New System.Drawing.Point(663, 225)
+        Me.lblInformation.Name = "lblInformation"
+        Me.lblInformation.Size = New System.Drawing.Size(120, 15)
+        Me.lblInformation.TabIndex = 30
+        Me.lblInformation.Text = "Tổng tiền hàng bằng chữ:"
+        Me.lblInformation.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'btnPickWH
+        'lblDocument
         '
-        Me.btnPickWH.Location = New System.Drawing.Point(333, 256)
-        Me.btnPickWH.Name = "btnPickWH"
-        Me.btnPickWH.Size = New System.Drawing.Size(75, 24)
-        Me.btnPickWH.TabIndex = 3
-        Me.btnPickWH.Tag = "3"
-        Me.btnPickWH.Text = "Take out"
-        Me.btnPickWH.UseVisualStyleBackColor = True
+        Me.lblDocument.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDocument.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblDocument.Location = New System.Drawing.Point(846, 225)
+        Me.lblDocument.Name = "lblDocument"
+        Me.lblDocument.Size = New System.Drawing.Size(120, 15)
+        Me.lblDocument.TabIndex = 29
+        Me.lblDocument.Text = "Tổng tiền hàng bằng chữ:"
+        Me.lblDocument.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Button3
+        'lblContent
         '
-        Me.Button3.Location = New System.Drawing.Point(558, 256)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(75, 24)
-        Me.Button3.TabIndex = 6
-        Me.Button3.Tag = "2"
-        Me.Button3.Text = "Keep"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.lblContent.AutoSize = True
+        Me.lblContent.Font = New System.Drawing.Font("Tahoma", 8.25!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblContent.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblContent.Location = New System.Drawing.Point(564, 225)
+        Me.lblContent.Name = "lblContent"
+        Me.lblContent.Size = New System.Drawing.Size(73, 13)
+        Me.lblContent.TabIndex = 28
+        Me.lblContent.Text = "Old document"
         '
-        'Button6
+        'lblAddress
         '
-        Me.Button6.Location = New System.Drawing.Point(483, 256)
-        Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(75, 24)
-        Me.Button6.TabIndex = 5
-        Me.Button6.Tag = "2"
-        Me.Button6.Text = "Allocation"
-        Me.Button6.UseVisualStyleBackColor = True
+        Me.lblAddress.BackColor = System.Drawing.Color.Transparent
+        Me.lblAddress.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAddress.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
+        Me.lblAddress.Location = New System.Drawing.Point(138, 7)
+        Me.lblAddress.Name = "lblAddress"
+        Me.lblAddress.Size = New System.Drawing.Size(435, 13)
+        Me.lblAddress.TabIndex = 11
+        Me.lblAddress.Text = "PHÂN BỔ CHI PHÍ CHO GIÁ THỰC TẾ NẾU CÓ}"
+        Me.lblAddress.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'Button5
+        'btnPre
         '
-        Me.Button5.Location = New System.Drawing.Point(237, 256)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(96, 24)
-        Me.Button5.TabIndex = 2
-        Me.Button5.Tag = "2"
-        Me.Button5.Text = "Stock check"
-        Me.Button5.UseVisualStyleBackColor = True
+        Me.btnPre.Location = New System.Drawing.Point(709, 256)
+        Me.btnPre.Name = "btnPre"
+        Me.btnPre.Size = New System.Drawing.Size(75, 24)
+        Me.btnPre.TabIndex = 9
+        Me.btnPre.Tag = "2"
+        Me.btnPre.Text = "Redirection"
+        Me.btnPre.UseVisualStyleBackColor = True
         '
-        'Button4
+        'btnExit
         '
-        Me.Button4.Location = New System.Drawing.Point(162, 256)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(75, 24)
-        Me.Button4.TabIndex = 1
-        Me.Button4.Tag = "2"
-        Me.Button4.Text = "Copy"
-        Me.Button4.UseVisualStyleBackColor = True
+        Me.btnExit.Location = New System.Drawing.Point(708, 256)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(75, 24)
+        Me.btnExit.TabIndex = 8
+        Me.btnExit.Text = "Cancel"
+        Me.btnExit.UseVisualStyleBackColor = True
+        Me.btnExit.Visible = False
         '
-        'TabControl1
+        'btnEdit
         '
-        Me.TabControl1.Controls.Add(Me.TabPage1)
-        Me.TabControl1.Location = New System.Drawing.Point(6, 3)
-        Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.SelectedIndex = 0
-        Me.TabControl1.Size = New System.Drawing.Size(988, 219)
-        Me.TabControl1.TabIndex = 0
+        Me.btnEdit.Location = New System.Drawing.Point(633, 256)
+        Me.btnEdit.Name = "btnEdit"
+        Me.btnEdit.Size = New System.Drawing.Size(75, 24)
+        Me.btnEdit.TabIndex = 7
+        Me.btnEdit.Text = "Fixing"
+        Me.btnEdit.UseVisualStyleBackColor = True
         '
-        'TabPage1
+        'btnNext
         '
-        Me.TabPage1.Controls.Add(Me.dtgrDetail)
-        Me.TabPage1.Location = New System.Drawing.Point(4, 23)
-        Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(980, 192)
-        Me.TabPage1.TabIndex = 0
-        Me.TabPage1.Text = "Details information"
-        Me.TabPage1.UseVisualStyleBackColor = True
+        Me.btnNext.Location = New System.Drawing.Point(784, 256)
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Size = New System.Drawing.Size(82, 24)
+        Me.btnNext.TabIndex = 10
+        Me.btnNext.Text = "Di chuyển"
+        Me.btnNext.UseVisualStyleBackColor = True
         '
-        'dtgrDetail
+        'btnPrint
+        '
+        Me.btnPrint.Location = New System.Drawing.Point(408, 256)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(75, 24)
+        Me.btnPrint.TabIndex = 4
+        Me.btnPrint.Tag = "1"
+        Me.btnPrint.Text = "Preview"
+        Me.btnPrint.UseVisualStyleBackColor = True
+        '
+        'btnDelete
+        '
+        Me.btnDelete.Location = New System.Drawing.Point(333, 256)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(75, 24)
+        Me.btnDelete.TabIndex = 3
+        Me.btnDelete.Tag = "3"
+        Me.btnDelete.Text = "Take out"
+        Me.btnDelete.UseVisualStyleBackColor = True
+        '
+        'btnAdd
+        '
+        Me.btnAdd.Location = New System.Drawing.Point(558, 256)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(75, 24)
+        Me.btnAdd.TabIndex = 6
+        Me.btnAdd.Tag = "2"
+        Me.btnAdd.Text = "Keep"
+        Me.btnAdd.UseVisualStyleBackColor = True
+        '
+        'btnApportion
+        '
+        Me.btnApportion.Location = New System.Drawing.Point(483, 256)
+        Me.btnApportion.Name = "btnApportion"
+        Me.btnApportion.Size = New System.Drawing.Size(75, 24)
+        Me.btnApportion.TabIndex = 5
+        Me.btnApportion.Tag = "2"
+        Me.btnApportion.Text = "Allocation"
+        Me.btnApportion.UseVisualStyleBackColor = True
+        '
+        'btnSearch
+        '
+        Me.btnSearch.Location = New System.Drawing.Point(237, 256)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(96, 24)
+        Me.btnSearch.TabIndex = 2
+        Me.btnSearch.Tag = "2"
+        Me.btnSearch.Text = "Stock check"
+        Me.btnSearch.UseVisualStyleBackColor = True
+        '
+        'btnCopy
+        '
+        Me.btnCopy.Location = New System.Drawing.Point(162, 256)
+        Me.btnCopy.Name = "btnCopy"
+        Me.btnCopy.Size = New System.Drawing.Size(75, 24)
+        Me.btnCopy.TabIndex = 1
+        Me.btnCopy.Tag = "2"
+        Me.btnCopy.Text = "Copy"
+        Me.btnCopy.UseVisualStyleBackColor = True
+        '
+        'tabDetail
+        '
+        Me.tabDetail.Controls.Add(Me.tabImportDetail)
+        Me.tabDetail.Location = New System.Drawing.Point(6, 3)
+        Me.tabDetail.Name = "tabDetail"
+        Me.tabDetail.SelectedIndex = 0
+        Me.tabDetail.Size = New System.Drawing.Size(988, 219)
+        Me.tabDetail.TabIndex = 0
+        '
+        'tabImportDetail
+        '
+        Me.tabImportDetail.Controls.Add(Me.dgDetail)
+        Me.tabImportDetail.Location = New System.Drawing.Point(4, 23)
+        Me.tabImportDetail.Name = "tabImportDetail"
+        Me.tabImportDetail.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabImportDetail.Size = New System.Drawing.Size(980, 192)
+        Me.tabImportDetail.TabIndex = 0
+        Me.tabImportDetail.Text = "Details information"
+        Me.tabImportDetail.UseVisualStyleBackColor = True
+        '
+        'dgDetail
         '
         DataGridViewCellStyle5.BackColor = System.Drawing.Color.AliceBlue
-        Me.dtgrDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle5
-        Me.dtgrDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.dtgrDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle5
+        Me.dgDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
         DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle15.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(245, Byte), Integer))
         DataGridViewCellStyle15.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -375,442 +375,442 @@ Partial Class frmImExportDirect
         DataGridViewCellStyle15.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle15.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle15.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.dtgrDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle15
-        Me.dtgrDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dtgrDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductCode, Me.colProductName, Me.colPrice, Me.coPriceVND, Me.colAmount, Me.colQuantity1, Me.tQuantity1, Me.tAmount, Me.tPriceVND, Me.tQuantity, Me.tPriceUSD, Me.tPriceExchange, Me.tPrice, Me.colDetail, Me.colStaff})
-        Me.dtgrDetail.ContextMenuStrip = Me.ContextMenuStrip1
-        Me.dtgrDetail.EnableHeadersVisualStyles = False
-        Me.dtgrDetail.Location = New System.Drawing.Point(-2, -2)
-        Me.dtgrDetail.MergeHeader = True
-        Me.dtgrDetail.Name = "dtgrDetail"
-        Me.dtgrDetail.OrderOfEnterKeys = ""
-        Me.dtgrDetail.RowHeadersWidth = 31
-        Me.dtgrDetail.Size = New System.Drawing.Size(983, 193)
-        Me.dtgrDetail.TabIndex = 0
+        Me.dgDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle15
+        Me.dgDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductID, Me.colProductName, Me.colSpec, Me.colDensity, Me.colStoreID, Me.colUnit, Me.colQuantity, Me.colUnitCostPrice, Me.colCostAmount, Me.colQuantityOut, Me.colUnitPrice, Me.colAmount, Me.colQuantity2, Me.colUnit2, Me.colNote, Me.colUnitPrice2, Me.colAmount2, Me.colUnitCostPrice2, Me.colCostAmount2, Me.colTaxRate})
+        Me.dgDetail.ContextMenuStrip = Me.cMenu
+        Me.dgDetail.EnableHeadersVisualStyles = False
+        Me.dgDetail.Location = New System.Drawing.Point(-2, -2)
+        Me.dgDetail.MergeHeader = True
+        Me.dgDetail.Name = "dgDetail"
+        Me.dgDetail.OrderOfEnterKeys = ""
+        Me.dgDetail.RowHeadersWidth = 31
+        Me.dgDetail.Size = New System.Drawing.Size(983, 193)
+        Me.dgDetail.TabIndex = 0
         '
-        'colProductCode
+        'colProductID
         '
-        Me.colProductCode.DataPropertyName = "ProductCode"
-        Me.colProductCode.HeaderText = "Product code"
-        Me.colProductCode.Name = "colProductCode"
-        Me.colProductCode.Width = 150
+        Me.colProductID.DataPropertyName = "ProductID"
+        Me.colProductID.HeaderText = "Product code"
+        Me.colProductID.Name = "ProductID"
+        Me.colProductID.Width = 150
         '
         'colProductName
         '
-        Me.colProductName.DataPropertyName = "ProductName"
+        Me.colProductName.DataPropertyName = "Description"
         Me.colProductName.HeaderText = "Product name"
-        Me.colProductName.Name = "colProductName"
+        Me.colProductName.Name = "Description"
         Me.colProductName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.colProductName.Width = 200
         '
-        'colPrice
+        'colSpec
         '
-        Me.colPrice.DataPropertyName = "Price"
-        Me.colPrice.FillWeight = 90.0!
-        Me.colPrice.HeaderText = "Price"
-        Me.colPrice.Name = "colPrice"
-        Me.colPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.colPrice.Visible = False
-        Me.colPrice.Width = 80
+        Me.colSpec.DataPropertyName = "Spec"
+        Me.colSpec.FillWeight = 90.0!
+        Me.colSpec.HeaderText = "Price"
+        Me.colSpec.Name = "Spec"
+        Me.colSpec.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colSpec.Visible = False
+        Me.colSpec.Width = 80
         '
-        'coPriceVND
+        'colDensity
         '
-        Me.coPriceVND.DataPropertyName = "PriceVND"
+        Me.colDensity.DataPropertyName = "PriceVND"
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.coPriceVND.DefaultCellStyle = DataGridViewCellStyle10
-        Me.coPriceVND.HeaderText = "Don gia VND"
-        Me.coPriceVND.Name = "coPriceVND"
-        Me.coPriceVND.Visible = False
-        Me.coPriceVND.Width = 70
+        Me.colDensity.DefaultCellStyle = DataGridViewCellStyle10
+        Me.colDensity.HeaderText = "Don gia VND"
+        Me.colDensity.Name = "colDensity"
+        Me.colDensity.Visible = False
+        Me.colDensity.Width = 70
+        '
+        'colStoreID
+        '
+        Me.colStoreID.DataPropertyName = "StoreID"
+        Me.colStoreID.HeaderText = "Amount"
+        Me.colStoreID.Name = "StoreID"
+        Me.colStoreID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colStoreID.Width = 70
+        '
+        'colUnit
+        '
+        Me.colUnit.DataPropertyName = "UnitID"
+        Me.colUnit.HeaderText = "Qty"
+        Me.colUnit.Name = "UnitID"
+        Me.colUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit.Width = 50
+        '
+        'colQuantity
+        '
+        Me.colQuantity.DataPropertyName = "Quantity"
+        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colQuantity.DefaultCellStyle = DataGridViewCellStyle11
+        Me.colQuantity.Digital = 2
+        Me.colQuantity.HeaderText = "Số lượng"
+        Me.colQuantity.Name = "Quantity"
+        Me.colQuantity.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity.Width = 70
+        '
+        'colUnitCostPrice
+        '
+        Me.colUnitCostPrice.DataPropertyName = "UnitCostPrice"
+        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colUnitCostPrice.DefaultCellStyle = DataGridViewCellStyle9
+        Me.colUnitCostPrice.Digital = 2
+        Me.colUnitCostPrice.HeaderText = "Thành tiền"
+        Me.colUnitCostPrice.Name = "UnitCostPrice"
+        Me.colUnitCostPrice.Width = 90
+        '
+        'colCostAmount
+        '
+        Me.colCostAmount.DataPropertyName = "CostAmount"
+        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colCostAmount.DefaultCellStyle = DataGridViewCellStyle13
+        Me.colCostAmount.Digital = 2
+        Me.colCostAmount.HeaderText = "Đơn giá"
+        Me.colCostAmount.Name = "CostAmount"
+        Me.colCostAmount.Width = 90
+        '
+        'colQuantityOut
+        '
+        Me.colQuantityOut.DataPropertyName = "QuantityOut"
+        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colQuantityOut.DefaultCellStyle = DataGridViewCellStyle7
+        Me.colQuantityOut.Digital = 2
+        Me.colQuantityOut.HeaderText = "Số lượng"
+        Me.colQuantityOut.Name = "QuantityOut"
+        Me.colQuantityOut.Width = 70
+        '
+        'colUnitPrice
+        '
+        Me.colUnitPrice.DataPropertyName = "UnitPrice"
+        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
+        Me.colUnitPrice.DefaultCellStyle = DataGridViewCellStyle12
+        Me.colUnitPrice.Digital = 2
+        Me.colUnitPrice.HeaderText = "Thành tiền"
+        Me.colUnitPrice.Name = "UnitPrice"
+        Me.colUnitPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnitPrice.Width = 90
         '
         'colAmount
         '
         Me.colAmount.DataPropertyName = "Amount"
-        Me.colAmount.HeaderText = "Amount"
-        Me.colAmount.Name = "colAmount"
-        Me.colAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.colAmount.Width = 70
-        '
-        'colQuantity1
-        '
-        Me.colQuantity1.DataPropertyName = "Quantity"
-        Me.colQuantity1.HeaderText = "Qty"
-        Me.colQuantity1.Name = "colQuantity1"
-        Me.colQuantity1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.colQuantity1.Width = 50
-        '
-        'tQuantity1
-        '
-        Me.tQuantity1.DataPropertyName = "QuantityConvert"
-        DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.tQuantity1.DefaultCellStyle = DataGridViewCellStyle11
-        Me.tQuantity1.Digital = 2
-        Me.tQuantity1.HeaderText = "Số lượng"
-        Me.tQuantity1.Name = "tQuantity1"
-        Me.tQuantity1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.tQuantity1.Width = 70
-        '
-        'tAmount
-        '
-        Me.tAmount.DataPropertyName = "AmountConvert"
-        DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.tAmount.DefaultCellStyle = DataGridViewCellStyle9
-        Me.tAmount.Digital = 2
-        Me.tAmount.HeaderText = "Thành tiền"
-        Me.tAmount.Name = "tAmount"
-        Me.tAmount.Width = 90
-        '
-        'tPriceVND
-        '
-        Me.tPriceVND.DataPropertyName = "PriceList"
-        DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.tPriceVND.DefaultCellStyle = DataGridViewCellStyle13
-        Me.tPriceVND.Digital = 2
-        Me.tPriceVND.HeaderText = "Đơn giá"
-        Me.tPriceVND.Name = "tPriceVND"
-        Me.tPriceVND.Width = 90
-        '
-        'tQuantity
-        '
-        Me.tQuantity.DataPropertyName = "AmountList"
-        DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.tQuantity.DefaultCellStyle = DataGridViewCellStyle7
-        Me.tQuantity.Digital = 2
-        Me.tQuantity.HeaderText = "Số lượng"
-        Me.tQuantity.Name = "tQuantity"
-        Me.tQuantity.Width = 70
-        '
-        'tPriceUSD
-        '
-        Me.tPriceUSD.DataPropertyName = "Quantity1"
-        DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.tPriceUSD.DefaultCellStyle = DataGridViewCellStyle12
-        Me.tPriceUSD.Digital = 2
-        Me.tPriceUSD.HeaderText = "Thành tiền"
-        Me.tPriceUSD.Name = "tPriceUSD"
-        Me.tPriceUSD.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.tPriceUSD.Width = 90
-        '
-        'tPriceExchange
-        '
-        Me.tPriceExchange.DataPropertyName = "tPriceExchange"
         DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.tPriceExchange.DefaultCellStyle = DataGridViewCellStyle14
-        Me.tPriceExchange.Digital = 2
-        Me.tPriceExchange.HeaderText = "Đơn giá"
-        Me.tPriceExchange.Name = "tPriceExchange"
-        Me.tPriceExchange.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.tPriceExchange.Width = 90
+        Me.colAmount.DefaultCellStyle = DataGridViewCellStyle14
+        Me.colAmount.Digital = 2
+        Me.colAmount.HeaderText = "Đơn giá"
+        Me.colAmount.Name = "Amount"
+        Me.colAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount.Width = 90
         '
-        'tPrice
+        'colQuantity2
         '
-        Me.tPrice.DataPropertyName = "AmountList"
+        Me.colQuantity2.DataPropertyName = "Quantity2"
         DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.tPrice.DefaultCellStyle = DataGridViewCellStyle16
-        Me.tPrice.Digital = 2
-        Me.tPrice.HeaderText = "Số lượng"
-        Me.tPrice.Name = "tPrice"
-        Me.tPrice.ReadOnly = True
-        Me.tPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.tPrice.Width = 70
+        Me.colQuantity2.DefaultCellStyle = DataGridViewCellStyle16
+        Me.colQuantity2.Digital = 2
+        Me.colQuantity2.HeaderText = "Số lượng"
+        Me.colQuantity2.Name = "Quantity2"
+        Me.colQuantity2.ReadOnly = True
+        Me.colQuantity2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity2.Width = 70
         '
-        'colDetail
+        'colUnit2
         '
-        Me.colDetail.DataPropertyName = "Note"
-        Me.colDetail.HeaderText = "Qty"
-        Me.colDetail.Name = "colDetail"
-        Me.colDetail.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.colDetail.Width = 50
+        Me.colUnit2.DataPropertyName = "UnitID2"
+        Me.colUnit2.HeaderText = "Qty"
+        Me.colUnit2.Name = "UnitID2"
+        Me.colUnit2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit2.Width = 50
         '
-        'colStaff
+        'colNote
         '
-        Me.colStaff.DataPropertyName = "EmployeeCode"
-        Me.colStaff.HeaderText = "TP bán hàng"
-        Me.colStaff.Name = "colStaff"
-        Me.colStaff.Width = 80
+        Me.colNote.DataPropertyName = "Note"
+        Me.colNote.HeaderText = "TP bán hàng"
+        Me.colNote.Name = "Note"
+        Me.colNote.Width = 80
         '
-        'ContextMenuStrip1
+        'cMenu
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InsertRowsToolStripMenuItem, Me.ToolStripMenuItem1, Me.DeleteToolStripMenuItem})
-        Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
-        Me.ContextMenuStrip1.Size = New System.Drawing.Size(145, 70)
+        Me.cMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuItem_Formula, Me.mnuItem_CopyRow, Me.mnuItem_Delete})
+        Me.cMenu.Name = "cMenu"
+        Me.cMenu.Size = New System.Drawing.Size(145, 70)
         '
-        'InsertRowsToolStripMenuItem
+        'mnuItem_Formula
         '
-        Me.InsertRowsToolStripMenuItem.Name = "InsertRowsToolStripMenuItem"
-        Me.InsertRowsToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F8
-        Me.InsertRowsToolStripMenuItem.Size = New System.Drawing.Size(144, 22)
-        Me.InsertRowsToolStripMenuItem.Text = "Insert rows"
-        Me.InsertRowsToolStripMenuItem.Visible = False
+        Me.mnuItem_Formula.Name = "mnuItem_Formula"
+        Me.mnuItem_Formula.ShortcutKeys = System.Windows.Forms.Keys.F8
+        Me.mnuItem_Formula.Size = New System.Drawing.Size(144, 22)
+        Me.mnuItem_Formula.Text = "Insert rows"
+        Me.mnuItem_Formula.Visible = False
         '
-        'ToolStripMenuItem1
+        'mnuItem_CopyRow
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.ShortcutKeys = System.Windows.Forms.Keys.F3
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(144, 22)
-        Me.ToolStripMenuItem1.Text = "Copy rows"
+        Me.mnuItem_CopyRow.Name = "mnuItem_CopyRow"
+        Me.mnuItem_CopyRow.ShortcutKeys = System.Windows.Forms.Keys.F3
+        Me.mnuItem_CopyRow.Size = New System.Drawing.Size(144, 22)
+        Me.mnuItem_CopyRow.Text = "Copy rows"
         '
-        'DeleteToolStripMenuItem
+        'mnuItem_Delete
         '
-        Me.DeleteToolStripMenuItem.Name = "DeleteToolStripMenuItem"
-        Me.DeleteToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
-        Me.DeleteToolStripMenuItem.Size = New System.Drawing.Size(144, 22)
-        Me.DeleteToolStripMenuItem.Text = "Delete rows"
+        Me.mnuItem_Delete.Name = "mnuItem_Delete"
+        Me.mnuItem_Delete.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.mnuItem_Delete.Size = New System.Drawing.Size(144, 22)
+        Me.mnuItem_Delete.Text = "Delete rows"
         '
-        'Panel2
+        'panMaster
         '
-        Me.Panel2.BackColor = System.Drawing.Color.Transparent
-        Me.Panel2.Location = New System.Drawing.Point(7, 44)
-        Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(10, 143)
-        Me.Panel2.TabIndex = 17
+        Me.panMaster.BackColor = System.Drawing.Color.Transparent
+        Me.panMaster.Location = New System.Drawing.Point(7, 44)
+        Me.panMaster.Name = "panMaster"
+        Me.panMaster.Size = New System.Drawing.Size(10, 143)
+        Me.panMaster.TabIndex = 17
         '
-        'tToQuantity
+        'txtDueDayQuantity
         '
-        Me.tToQuantity.Location = New System.Drawing.Point(645, 116)
-        Me.tToQuantity.Name = "tToQuantity"
-        Me.tToQuantity.Size = New System.Drawing.Size(110, 22)
-        Me.tToQuantity.TabIndex = 10
-        Me.tToQuantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.tToQuantity.Visible = False
+        Me.txtDueDayQuantity.Location = New System.Drawing.Point(645, 116)
+        Me.txtDueDayQuantity.Name = "txtDueDayQuantity"
+        Me.txtDueDayQuantity.Size = New System.Drawing.Size(110, 22)
+        Me.txtDueDayQuantity.TabIndex = 10
+        Me.txtDueDayQuantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtDueDayQuantity.Visible = False
         '
-        'Label23
+        'lblVendor
         '
-        Me.Label23.AutoSize = True
-        Me.Label23.BackColor = System.Drawing.Color.Transparent
-        Me.Label23.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label23.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label23.Location = New System.Drawing.Point(616, 120)
-        Me.Label23.Name = "Label23"
-        Me.Label23.Size = New System.Drawing.Size(23, 14)
-        Me.Label23.TabIndex = 61
-        Me.Label23.Text = "To:"
-        Me.Label23.Visible = False
+        Me.lblVendor.AutoSize = True
+        Me.lblVendor.BackColor = System.Drawing.Color.Transparent
+        Me.lblVendor.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblVendor.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblVendor.Location = New System.Drawing.Point(616, 120)
+        Me.lblVendor.Name = "lblVendor"
+        Me.lblVendor.Size = New System.Drawing.Size(23, 14)
+        Me.lblVendor.TabIndex = 61
+        Me.lblVendor.Text = "To:"
+        Me.lblVendor.Visible = False
         '
-        'tTotal
+        'txtDiscountAmount
         '
-        Me.tTotal.Location = New System.Drawing.Point(696, 50)
-        Me.tTotal.Name = "tTotal"
-        Me.tTotal.Size = New System.Drawing.Size(59, 22)
-        Me.tTotal.TabIndex = 3
-        Me.tTotal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.tTotal.Visible = False
+        Me.txtDiscountAmount.Location = New System.Drawing.Point(696, 50)
+        Me.txtDiscountAmount.Name = "txtDiscountAmount"
+        Me.txtDiscountAmount.Size = New System.Drawing.Size(59, 22)
+        Me.txtDiscountAmount.TabIndex = 3
+        Me.txtDiscountAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtDiscountAmount.Visible = False
         '
-        'label6
+        'lblDate
         '
-        Me.label6.AutoSize = True
-        Me.label6.BackColor = System.Drawing.Color.Transparent
-        Me.label6.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.label6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.label6.Location = New System.Drawing.Point(580, 53)
-        Me.label6.Name = "label6"
-        Me.label6.Size = New System.Drawing.Size(105, 14)
-        Me.label6.TabIndex = 54
-        Me.label6.Text = "Product group :"
-        Me.label6.Visible = False
+        Me.lblDate.AutoSize = True
+        Me.lblDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblDate.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDate.Location = New System.Drawing.Point(580, 53)
+        Me.lblDate.Name = "lblDate"
+        Me.lblDate.Size = New System.Drawing.Size(105, 14)
+        Me.lblDate.TabIndex = 54
+        Me.lblDate.Text = "Product group :"
+        Me.lblDate.Visible = False
         '
-        'btnTotal
+        'btnAddDetail1
         '
-        Me.btnTotal.BackColor = System.Drawing.Color.Transparent
-        Me.btnTotal.FlatAppearance.BorderSize = 0
-        Me.btnTotal.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.btnTotal.Location = New System.Drawing.Point(761, 115)
-        Me.btnTotal.Name = "btnTotal"
-        Me.btnTotal.Size = New System.Drawing.Size(70, 21)
-        Me.btnTotal.TabIndex = 53
-        Me.btnTotal.Text = "( = F4 )"
-        Me.btnTotal.UseVisualStyleBackColor = False
+        Me.btnAddDetail1.BackColor = System.Drawing.Color.Transparent
+        Me.btnAddDetail1.FlatAppearance.BorderSize = 0
+        Me.btnAddDetail1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnAddDetail1.Location = New System.Drawing.Point(761, 115)
+        Me.btnAddDetail1.Name = "btnAddDetail1"
+        Me.btnAddDetail1.Size = New System.Drawing.Size(70, 21)
+        Me.btnAddDetail1.TabIndex = 53
+        Me.btnAddDetail1.Text = "( = F4 )"
+        Me.btnAddDetail1.UseVisualStyleBackColor = False
         '
-        'txtFinishSa
+        'txtVendorName
         '
-        Me.txtFinishSa.Location = New System.Drawing.Point(964, 198)
-        Me.txtFinishSa.Name = "txtFinishSa"
-        Me.txtFinishSa.Size = New System.Drawing.Size(25, 22)
-        Me.txtFinishSa.TabIndex = 8
-        Me.txtFinishSa.Visible = False
+        Me.txtVendorName.Location = New System.Drawing.Point(964, 198)
+        Me.txtVendorName.Name = "txtVendorName"
+        Me.txtVendorName.Size = New System.Drawing.Size(25, 22)
+        Me.txtVendorName.TabIndex = 8
+        Me.txtVendorName.Visible = False
         '
-        'Label44
+        'lblNumber
         '
-        Me.Label44.AutoSize = True
-        Me.Label44.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label44.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label44.Location = New System.Drawing.Point(916, 180)
-        Me.Label44.Name = "Label44"
-        Me.Label44.Size = New System.Drawing.Size(73, 14)
-        Me.Label44.TabIndex = 21
-        Me.Label44.Text = "Finish S/A:"
-        Me.Label44.Visible = False
+        Me.lblNumber.AutoSize = True
+        Me.lblNumber.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNumber.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblNumber.Location = New System.Drawing.Point(916, 180)
+        Me.lblNumber.Name = "lblNumber"
+        Me.lblNumber.Size = New System.Drawing.Size(73, 14)
+        Me.lblNumber.TabIndex = 21
+        Me.lblNumber.Text = "Finish S/A:"
+        Me.lblNumber.Visible = False
         '
-        'txtTax
+        'txtDocument
         '
-        Me.txtTax.Location = New System.Drawing.Point(933, 130)
-        Me.txtTax.Name = "txtTax"
-        Me.txtTax.Size = New System.Drawing.Size(25, 22)
-        Me.txtTax.TabIndex = 7
-        Me.txtTax.Visible = False
+        Me.txtDocument.Location = New System.Drawing.Point(933, 130)
+        Me.txtDocument.Name = "txtDocument"
+        Me.txtDocument.Size = New System.Drawing.Size(25, 22)
+        Me.txtDocument.TabIndex = 7
+        Me.txtDocument.Visible = False
         '
-        'Label8
+        'lblImExportDirect
         '
-        Me.Label8.AutoSize = True
-        Me.Label8.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label8.Location = New System.Drawing.Point(894, 133)
-        Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(33, 14)
-        Me.Label8.TabIndex = 19
-        Me.Label8.Text = "Tax:"
-        Me.Label8.Visible = False
+        Me.lblImExportDirect.AutoSize = True
+        Me.lblImExportDirect.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblImExportDirect.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblImExportDirect.Location = New System.Drawing.Point(894, 133)
+        Me.lblImExportDirect.Name = "lblImExportDirect"
+        Me.lblImExportDirect.Size = New System.Drawing.Size(33, 14)
+        Me.lblImExportDirect.TabIndex = 19
+        Me.lblImExportDirect.Text = "Tax:"
+        Me.lblImExportDirect.Visible = False
         '
-        'tOutwardNo
+        'txtContent
         '
-        Me.tOutwardNo.Location = New System.Drawing.Point(333, 94)
-        Me.tOutwardNo.Name = "tOutwardNo"
-        Me.tOutwardNo.Size = New System.Drawing.Size(276, 22)
-        Me.tOutwardNo.TabIndex = 6
+        Me.txtContent.Location = New System.Drawing.Point(333, 94)
+        Me.txtContent.Name = "txtContent"
+        Me.txtContent.Size = New System.Drawing.Size(276, 22)
+        Me.txtContent.TabIndex = 6
         '
-        'lblSa
+        'txtDat
         '
-        Me.lblSa.Location = New System.Drawing.Point(434, 50)
-        Me.lblSa.Name = "lblSa"
-        Me.lblSa.Size = New System.Drawing.Size(90, 22)
-        Me.lblSa.TabIndex = 2
+        Me.txtDat.Location = New System.Drawing.Point(434, 50)
+        Me.txtDat.Name = "txtDat"
+        Me.txtDat.Size = New System.Drawing.Size(90, 22)
+        Me.txtDat.TabIndex = 2
         '
-        'cmbDeliver
+        'txtVendorID
         '
-        Me.cmbDeliver.DisplayMember = "AccountCode"
-        Me.cmbDeliver.HeightOfList = 150
-        Me.cmbDeliver.Location = New System.Drawing.Point(212, 94)
-        Me.cmbDeliver.Name = "cmbDeliver"
-        Me.cmbDeliver.Size = New System.Drawing.Size(122, 22)
-        Me.cmbDeliver.TabIndex = 5
-        Me.cmbDeliver.ValueMember = "AccountCode"
-        Me.cmbDeliver.WidthOfList = 200
+        Me.txtVendorID.DisplayMember = "AccountCode"
+        Me.txtVendorID.HeightOfList = 150
+        Me.txtVendorID.Location = New System.Drawing.Point(212, 94)
+        Me.txtVendorID.Name = "txtVendorID"
+        Me.txtVendorID.Size = New System.Drawing.Size(122, 22)
+        Me.txtVendorID.TabIndex = 5
+        Me.txtVendorID.ValueMember = "AccountCode"
+        Me.txtVendorID.WidthOfList = 200
         '
-        'tPriceList
+        'txtAddress
         '
-        Me.tPriceList.Location = New System.Drawing.Point(964, 130)
-        Me.tPriceList.Name = "tPriceList"
-        Me.tPriceList.Size = New System.Drawing.Size(32, 22)
-        Me.tPriceList.TabIndex = 10
-        Me.tPriceList.Visible = False
+        Me.txtAddress.Location = New System.Drawing.Point(964, 130)
+        Me.txtAddress.Name = "txtAddress"
+        Me.txtAddress.Size = New System.Drawing.Size(32, 22)
+        Me.txtAddress.TabIndex = 10
+        Me.txtAddress.Visible = False
         '
-        'tInWardNo
+        'txtNumber
         '
-        Me.tInWardNo.Location = New System.Drawing.Point(212, 180)
-        Me.tInWardNo.Name = "tInWardNo"
-        Me.tInWardNo.Size = New System.Drawing.Size(543, 22)
-        Me.tInWardNo.TabIndex = 20
+        Me.txtNumber.Location = New System.Drawing.Point(212, 180)
+        Me.txtNumber.Name = "txtNumber"
+        Me.txtNumber.Size = New System.Drawing.Size(543, 22)
+        Me.txtNumber.TabIndex = 20
         '
-        'Label43
+        'lblTaxCode
         '
-        Me.Label43.AutoSize = True
-        Me.Label43.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label43.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label43.Location = New System.Drawing.Point(905, 155)
-        Me.Label43.Name = "Label43"
-        Me.Label43.Size = New System.Drawing.Size(66, 14)
-        Me.Label43.TabIndex = 0
-        Me.Label43.Text = "Refor by ."
-        Me.Label43.Visible = False
+        Me.lblTaxCode.AutoSize = True
+        Me.lblTaxCode.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTaxCode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblTaxCode.Location = New System.Drawing.Point(905, 155)
+        Me.lblTaxCode.Name = "lblTaxCode"
+        Me.lblTaxCode.Size = New System.Drawing.Size(66, 14)
+        Me.lblTaxCode.TabIndex = 0
+        Me.lblTaxCode.Text = "Refor by ."
+        Me.lblTaxCode.Visible = False
         '
-        'Label80
+        'txtDeliverer
         '
-        Me.Label80.Location = New System.Drawing.Point(932, 206)
-        Me.Label80.Name = "Label80"
-        Me.Label80.Size = New System.Drawing.Size(18, 22)
-        Me.Label80.TabIndex = 7
-        Me.Label80.Visible = False
+        Me.txtDeliverer.Location = New System.Drawing.Point(932, 206)
+        Me.txtDeliverer.Name = "txtDeliverer"
+        Me.txtDeliverer.Size = New System.Drawing.Size(18, 22)
+        Me.txtDeliverer.TabIndex = 7
+        Me.txtDeliverer.Visible = False
         '
-        'Label32
+        'lblDeliverer
         '
-        Me.Label32.AutoSize = True
-        Me.Label32.BackColor = System.Drawing.Color.Transparent
-        Me.Label32.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label32.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label32.Location = New System.Drawing.Point(108, 184)
-        Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(62, 14)
-        Me.Label32.TabIndex = 0
-        Me.Label32.Text = "Warehouse:"
+        Me.lblDeliverer.AutoSize = True
+        Me.lblDeliverer.BackColor = System.Drawing.Color.Transparent
+        Me.lblDeliverer.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeliverer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDeliverer.Location = New System.Drawing.Point(108, 184)
+        Me.lblDeliverer.Name = "lblDeliverer"
+        Me.lblDeliverer.Size = New System.Drawing.Size(62, 14)
+        Me.lblDeliverer.TabIndex = 0
+        Me.lblDeliverer.Text = "Warehouse:"
         '
-        'lblProType
+        'lblDueDayQuantity
         '
-        Me.lblProType.AutoSize = True
-        Me.lblProType.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblProType.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblProType.Location = New System.Drawing.Point(894, 210)
-        Me.lblProType.Name = "lblProType"
-        Me.lblProType.Size = New System.Drawing.Size(47, 14)
-        Me.lblProType.TabIndex = 0
-        Me.lblProType.Text = "Contract:"
-        Me.lblProType.Visible = False
+        Me.lblDueDayQuantity.AutoSize = True
+        Me.lblDueDayQuantity.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDueDayQuantity.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDueDayQuantity.Location = New System.Drawing.Point(894, 210)
+        Me.lblDueDayQuantity.Name = "lblDueDayQuantity"
+        Me.lblDueDayQuantity.Size = New System.Drawing.Size(47, 14)
+        Me.lblDueDayQuantity.TabIndex = 0
+        Me.lblDueDayQuantity.Text = "Contract:"
+        Me.lblDueDayQuantity.Visible = False
         '
-        'TextFinish
+        'txtTaxCode
         '
-        Me.TextFinish.Location = New System.Drawing.Point(212, 50)
-        Me.TextFinish.Name = "TextFinish"
-        Me.TextFinish.Size = New System.Drawing.Size(122, 22)
-        Me.TextFinish.TabIndex = 1
-        Me.TextFinish.TabStop = False
+        Me.txtTaxCode.Location = New System.Drawing.Point(212, 50)
+        Me.txtTaxCode.Name = "txtTaxCode"
+        Me.txtTaxCode.Size = New System.Drawing.Size(122, 22)
+        Me.txtTaxCode.TabIndex = 1
+        Me.txtTaxCode.TabStop = False
         '
-        'Label33
+        'lblSumAmount_value
         '
-        Me.Label33.AutoSize = True
-        Me.Label33.BackColor = System.Drawing.Color.Transparent
-        Me.Label33.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label33.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label33.Location = New System.Drawing.Point(108, 98)
-        Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(50, 14)
-        Me.Label33.TabIndex = 0
-        Me.Label33.Text = "Deliver:"
+        Me.lblSumAmount_value.AutoSize = True
+        Me.lblSumAmount_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblSumAmount_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumAmount_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblSumAmount_value.Location = New System.Drawing.Point(108, 98)
+        Me.lblSumAmount_value.Name = "lblSumAmount_value"
+        Me.lblSumAmount_value.Size = New System.Drawing.Size(50, 14)
+        Me.lblSumAmount_value.TabIndex = 0
+        Me.lblSumAmount_value.Text = "Deliver:"
         '
-        'Label7
+        'lblSumAmount
         '
-        Me.Label7.AutoSize = True
-        Me.Label7.BackColor = System.Drawing.Color.Transparent
-        Me.Label7.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label7.Location = New System.Drawing.Point(385, 53)
-        Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(37, 14)
-        Me.Label7.TabIndex = 0
-        Me.Label7.Text = "Date:"
+        Me.lblSumAmount.AutoSize = True
+        Me.lblSumAmount.BackColor = System.Drawing.Color.Transparent
+        Me.lblSumAmount.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumAmount.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblSumAmount.Location = New System.Drawing.Point(385, 53)
+        Me.lblSumAmount.Name = "lblSumAmount"
+        Me.lblSumAmount.Size = New System.Drawing.Size(37, 14)
+        Me.lblSumAmount.TabIndex = 0
+        Me.lblSumAmount.Text = "Date:"
         '
-        'Label1
+        'lblOrder
         '
-        Me.Label1.AutoSize = True
-        Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label1.Location = New System.Drawing.Point(108, 54)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(52, 14)
-        Me.Label1.TabIndex = 0
-        Me.Label1.Text = "S/A no:"
+        Me.lblOrder.AutoSize = True
+        Me.lblOrder.BackColor = System.Drawing.Color.Transparent
+        Me.lblOrder.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOrder.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblOrder.Location = New System.Drawing.Point(108, 54)
+        Me.lblOrder.Name = "lblOrder"
+        Me.lblOrder.Size = New System.Drawing.Size(52, 14)
+        Me.lblOrder.TabIndex = 0
+        Me.lblOrder.Text = "S/A no:"
         '
-        'Panel1
+        'panTop
         '
-        Me.Panel1.BackColor = System.Drawing.Color.Transparent
-        Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.Panel1.Controls.Add(Me.dt1)
-        Me.Panel1.Controls.Add(Me.PictureBox1)
-        Me.Panel1.Controls.Add(Me.Label2)
-        Me.Panel1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel1.Location = New System.Drawing.Point(6, 6)
-        Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(996, 40)
-        Me.Panel1.TabIndex = 0
+        Me.panTop.BackColor = System.Drawing.Color.Transparent
+        Me.panTop.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panTop.Controls.Add(Me.dtpMonth)
+        Me.panTop.Controls.Add(Me.PictureBox1)
+        Me.panTop.Controls.Add(Me.lblDeposit)
+        Me.panTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panTop.Location = New System.Drawing.Point(6, 6)
+        Me.panTop.Name = "panTop"
+        Me.panTop.Size = New System.Drawing.Size(996, 40)
+        Me.panTop.TabIndex = 0
         '
-        'dt1
+        'dtpMonth
         '
-        Me.dt1.CustomFormat = "dd/MM/yyyy"
-        Me.dt1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dt1.Location = New System.Drawing.Point(525, 7)
-        Me.dt1.Name = "dt1"
-        Me.dt1.ShowUpDown = True
-        Me.dt1.Size = New System.Drawing.Size(78, 22)
-        Me.dt1.TabIndex = 0
+        Me.dtpMonth.CustomFormat = "dd/MM/yyyy"
+        Me.dtpMonth.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpMonth.Location = New System.Drawing.Point(525, 7)
+        Me.dtpMonth.Name = "dtpMonth"
+        Me.dtpMonth.ShowUpDown = True
+        Me.dtpMonth.Size = New System.Drawing.Size(78, 22)
+        Me.dtpMonth.TabIndex = 0
         '
         'PictureBox1
         '
@@ -823,278 +823,332 @@ Partial Class frmImExportDirect
         Me.PictureBox1.TabIndex = 1
         Me.PictureBox1.TabStop = False
         '
-        'Label2
+        'lblDeposit
         '
-        Me.Label2.BackColor = System.Drawing.Color.Transparent
-        Me.Label2.Font = New System.Drawing.Font("Tahoma", 12.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
-        Me.Label2.Location = New System.Drawing.Point(2, 1)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(517, 32)
-        Me.Label2.TabIndex = 0
-        Me.Label2.Text = "Xuất trực tiếp"
-        Me.Label2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblDeposit.BackColor = System.Drawing.Color.Transparent
+        Me.lblDeposit.Font = New System.Drawing.Font("Tahoma", 12.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeposit.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
+        Me.lblDeposit.Location = New System.Drawing.Point(2, 1)
+        Me.lblDeposit.Name = "lblDeposit"
+        Me.lblDeposit.Size = New System.Drawing.Size(517, 32)
+        Me.lblDeposit.TabIndex = 0
+        Me.lblDeposit.Text = "Xuất trực tiếp"
+        Me.lblDeposit.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ContextMenuStrip2
+        'cMenuShortKey
         '
-        Me.ContextMenuStrip2.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuHelp, Me.mnuNew, Me.mnuSave, Me.mnuEdit, Me.mnuDelete, Me.mnuCopy, Me.mnuFind, Me.mnuPrint, Me.mnuClose, Me.mnuUndo, Me.lblBb, Me.mnuMove, Me.mnuCtrlK, Me.mnuCtrlF4, Me.mnuCtrlF8})
-        Me.ContextMenuStrip2.Name = "ContextMenuStrip2"
-        Me.ContextMenuStrip2.Size = New System.Drawing.Size(175, 334)
+        Me.cMenuShortKey.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.cMenuShortKey.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShortKey_Add, Me.mnuShortKey_Edit, Me.mnuShortKey_Delete, Me.mnuShortKey_Copy, Me.mnuShortKey_Pre, Me.mnuShortKey_Next, Me.mnuShortKey_Search, Me.mnuShortKey_App, Me.mnuShortKey_Print, Me.mnuShortKey_Save, Me.mnuShortKey_Cancel, Me.mnuShortKey_Exit, Me.mnuShortKey_OK, Me.mnuShortKey_AddDetail, Me.mnuShortKey_DeleteDetail})
+        Me.cMenuShortKey.Name = "cMenuShortKey"
+        Me.cMenuShortKey.Size = New System.Drawing.Size(175, 334)
         '
-        'mnuHelp
+        'mnuShortKey_Add
         '
-        Me.mnuHelp.Name = "mnuHelp"
-        Me.mnuHelp.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.mnuHelp.Size = New System.Drawing.Size(174, 22)
-        Me.mnuHelp.Text = "Copy"
+        Me.mnuShortKey_Add.Name = "mnuShortKey_Add"
+        Me.mnuShortKey_Add.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Add.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Add.Text = "Copy"
         '
-        'mnuNew
+        'mnuShortKey_Edit
         '
-        Me.mnuNew.Name = "mnuNew"
-        Me.mnuNew.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
-        Me.mnuNew.Size = New System.Drawing.Size(174, 22)
-        Me.mnuNew.Text = "Preview"
+        Me.mnuShortKey_Edit.Name = "mnuShortKey_Edit"
+        Me.mnuShortKey_Edit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Edit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Edit.Text = "Preview"
         '
-        'mnuSave
+        'mnuShortKey_Delete
         '
-        Me.mnuSave.Name = "mnuSave"
-        Me.mnuSave.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
-        Me.mnuSave.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSave.Text = "Take out"
+        Me.mnuShortKey_Delete.Name = "mnuShortKey_Delete"
+        Me.mnuShortKey_Delete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Delete.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Delete.Text = "Take out"
         '
-        'mnuEdit
+        'mnuShortKey_Copy
         '
-        Me.mnuEdit.Name = "mnuEdit"
-        Me.mnuEdit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.mnuEdit.Size = New System.Drawing.Size(174, 22)
-        Me.mnuEdit.Text = "Fixing"
+        Me.mnuShortKey_Copy.Name = "mnuShortKey_Copy"
+        Me.mnuShortKey_Copy.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Copy.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Copy.Text = "Fixing"
         '
-        'mnuDelete
+        'mnuShortKey_Pre
         '
-        Me.mnuDelete.Name = "mnuDelete"
-        Me.mnuDelete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
-        Me.mnuDelete.Size = New System.Drawing.Size(174, 22)
-        Me.mnuDelete.Text = "Agreement"
+        Me.mnuShortKey_Pre.Name = "mnuShortKey_Pre"
+        Me.mnuShortKey_Pre.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Pre.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Pre.Text = "Agreement"
         '
-        'mnuCopy
+        'mnuShortKey_Next
         '
-        Me.mnuCopy.Name = "mnuCopy"
-        Me.mnuCopy.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
-        Me.mnuCopy.Size = New System.Drawing.Size(174, 22)
-        Me.mnuCopy.Text = "Fixing draft"
+        Me.mnuShortKey_Next.Name = "mnuShortKey_Next"
+        Me.mnuShortKey_Next.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Next.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Next.Text = "Fixing draft"
         '
-        'mnuFind
+        'mnuShortKey_Search
         '
-        Me.mnuFind.Name = "mnuFind"
-        Me.mnuFind.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
-        Me.mnuFind.Size = New System.Drawing.Size(174, 22)
-        Me.mnuFind.Text = "Search"
+        Me.mnuShortKey_Search.Name = "mnuShortKey_Search"
+        Me.mnuShortKey_Search.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Search.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Search.Text = "Search"
         '
-        'mnuPrint
+        'mnuShortKey_App
         '
-        Me.mnuPrint.Name = "mnuPrint"
-        Me.mnuPrint.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
-        Me.mnuPrint.Size = New System.Drawing.Size(174, 22)
-        Me.mnuPrint.Text = "Rate"
+        Me.mnuShortKey_App.Name = "mnuShortKey_App"
+        Me.mnuShortKey_App.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.mnuShortKey_App.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_App.Text = "Rate"
         '
-        'mnuClose
+        'mnuShortKey_Print
         '
-        Me.mnuClose.Name = "mnuClose"
-        Me.mnuClose.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
-        Me.mnuClose.Size = New System.Drawing.Size(174, 22)
-        Me.mnuClose.Text = "Redirection"
+        Me.mnuShortKey_Print.Name = "mnuShortKey_Print"
+        Me.mnuShortKey_Print.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Print.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Print.Text = "Redirection"
         '
-        'mnuUndo
+        'mnuShortKey_Save
         '
-        Me.mnuUndo.Name = "mnuUndo"
-        Me.mnuUndo.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
-        Me.mnuUndo.Size = New System.Drawing.Size(174, 22)
-        Me.mnuUndo.Text = "Inventory"
+        Me.mnuShortKey_Save.Name = "mnuShortKey_Save"
+        Me.mnuShortKey_Save.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Save.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Save.Text = "Inventory"
         '
-        'lblBb
+        'mnuShortKey_Cancel
         '
-        Me.lblBb.Name = "lblBb"
-        Me.lblBb.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
-        Me.lblBb.Size = New System.Drawing.Size(174, 22)
-        Me.lblBb.Text = "Document list"
+        Me.mnuShortKey_Cancel.Name = "mnuShortKey_Cancel"
+        Me.mnuShortKey_Cancel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Cancel.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Cancel.Text = "Document list"
         '
-        'mnuMove
+        'mnuShortKey_Exit
         '
-        Me.mnuMove.Name = "mnuMove"
-        Me.mnuMove.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
-        Me.mnuMove.Size = New System.Drawing.Size(174, 22)
-        Me.mnuMove.Text = "Di chuyển"
+        Me.mnuShortKey_Exit.Name = "mnuShortKey_Exit"
+        Me.mnuShortKey_Exit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Exit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Exit.Text = "Di chuyển"
         '
-        'mnuCtrlK
+        'mnuShortKey_OK
         '
-        Me.mnuCtrlK.Name = "mnuCtrlK"
-        Me.mnuCtrlK.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
-        Me.mnuCtrlK.Size = New System.Drawing.Size(174, 22)
-        Me.mnuCtrlK.Text = ""
+        Me.mnuShortKey_OK.Name = "mnuShortKey_OK"
+        Me.mnuShortKey_OK.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.mnuShortKey_OK.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_OK.Text = ""
         '
-        'mnuCtrlF4
+        'mnuShortKey_AddDetail
         '
-        Me.mnuCtrlF4.Name = "mnuCtrlF4"
-        Me.mnuCtrlF4.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
-        Me.mnuCtrlF4.Size = New System.Drawing.Size(174, 22)
-        Me.mnuCtrlF4.Text = ""
+        Me.mnuShortKey_AddDetail.Name = "mnuShortKey_AddDetail"
+        Me.mnuShortKey_AddDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        Me.mnuShortKey_AddDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_AddDetail.Text = ""
         '
-        'mnuCtrlF8
+        'mnuShortKey_DeleteDetail
         '
-        Me.mnuCtrlF8.Name = "mnuCtrlF8"
-        Me.mnuCtrlF8.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
-        Me.mnuCtrlF8.Size = New System.Drawing.Size(174, 22)
-        Me.mnuCtrlF8.Text = ""
+        Me.mnuShortKey_DeleteDetail.Name = "mnuShortKey_DeleteDetail"
+        Me.mnuShortKey_DeleteDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
+        Me.mnuShortKey_DeleteDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_DeleteDetail.Text = ""
         '
-        'tVoucherTypeCode
+        'cboOrderVendor
         '
-        Me.tVoucherTypeCode.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.tVoucherTypeCode.FormattingEnabled = True
-        Me.tVoucherTypeCode.Location = New System.Drawing.Point(212, 72)
-        Me.tVoucherTypeCode.Name = "tVoucherTypeCode"
-        Me.tVoucherTypeCode.Size = New System.Drawing.Size(543, 22)
-        Me.tVoucherTypeCode.TabIndex = 4
+        Me.cboOrderVendor.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboOrderVendor.FormattingEnabled = True
+        Me.cboOrderVendor.Location = New System.Drawing.Point(212, 72)
+        Me.cboOrderVendor.Name = "cboOrderVendor"
+        Me.cboOrderVendor.Size = New System.Drawing.Size(543, 22)
+        Me.cboOrderVendor.TabIndex = 4
         '
-        'Label17
+        'lblCustomer_
         '
-        Me.Label17.AutoSize = True
-        Me.Label17.BackColor = System.Drawing.Color.Transparent
-        Me.Label17.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label17.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label17.Location = New System.Drawing.Point(108, 77)
-        Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(95, 14)
-        Me.Label17.TabIndex = 63
-        Me.Label17.Text = "Program type:"
+        Me.lblCustomer_.AutoSize = True
+        Me.lblCustomer_.BackColor = System.Drawing.Color.Transparent
+        Me.lblCustomer_.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCustomer_.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblCustomer_.Location = New System.Drawing.Point(108, 77)
+        Me.lblCustomer_.Name = "lblCustomer_"
+        Me.lblCustomer_.Size = New System.Drawing.Size(95, 14)
+        Me.lblCustomer_.TabIndex = 63
+        Me.lblCustomer_.Text = "Program type:"
         '
-        'chkIsOld
+        'chkIsDelivery
         '
-        Me.chkIsOld.AutoSize = True
-        Me.chkIsOld.BackColor = System.Drawing.Color.Transparent
-        Me.chkIsOld.Location = New System.Drawing.Point(792, 74)
-        Me.chkIsOld.Name = "chkIsOld"
-        Me.chkIsOld.Size = New System.Drawing.Size(120, 18)
-        Me.chkIsOld.TabIndex = 64
-        Me.chkIsOld.Text = "Old voucher"
-        Me.chkIsOld.UseVisualStyleBackColor = False
-        Me.chkIsOld.Visible = False
+        Me.chkIsDelivery.AutoSize = True
+        Me.chkIsDelivery.BackColor = System.Drawing.Color.Transparent
+        Me.chkIsDelivery.Location = New System.Drawing.Point(792, 74)
+        Me.chkIsDelivery.Name = "chkIsDelivery"
+        Me.chkIsDelivery.Size = New System.Drawing.Size(120, 18)
+        Me.chkIsDelivery.TabIndex = 64
+        Me.chkIsDelivery.Text = "Old voucher"
+        Me.chkIsDelivery.UseVisualStyleBackColor = False
+        Me.chkIsDelivery.Visible = False
+        '
+        'lblReceiver
+        '
+        Me.lblReceiver.AutoSize = True
+        Me.lblReceiver.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblReceiver.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblReceiver.Location = New System.Drawing.Point(811, 102)
+        Me.lblReceiver.Name = "lblReceiver"
+        Me.lblReceiver.Size = New System.Drawing.Size(81, 14)
+        Me.lblReceiver.TabIndex = 66
+        Me.lblReceiver.Text = "Transfer rate:"
+        Me.lblReceiver.Visible = False
+        '
+        'txtDeposit
+        '
+        Me.txtDeposit.Location = New System.Drawing.Point(897, 98)
+        Me.txtDeposit.Name = "txtDeposit"
+        Me.txtDeposit.Size = New System.Drawing.Size(30, 22)
+        Me.txtDeposit.TabIndex = 65
+        Me.txtDeposit.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtDeposit.Visible = False
+        '
+        'lblSumCostAmount_value
+        '
+        Me.lblSumCostAmount_value.AutoSize = True
+        Me.lblSumCostAmount_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblSumCostAmount_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumCostAmount_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblSumCostAmount_value.Location = New System.Drawing.Point(108, 120)
+        Me.lblSumCostAmount_value.Name = "lblSumCostAmount_value"
+        Me.lblSumCostAmount_value.Size = New System.Drawing.Size(79, 14)
+        Me.lblSumCostAmount_value.TabIndex = 67
+        Me.lblSumCostAmount_value.Text = "Reference no:"
+        '
+        'txtCustomerAddress
+        '
+        Me.txtCustomerAddress.Location = New System.Drawing.Point(212, 138)
+        Me.txtCustomerAddress.Name = "txtCustomerAddress"
+        Me.txtCustomerAddress.Size = New System.Drawing.Size(312, 22)
+        Me.txtCustomerAddress.TabIndex = 11
+        '
+        'txtCustomerID
+        '
+        Me.txtCustomerID.DisplayMember = "AccountCode"
+        Me.txtCustomerID.HeightOfList = 150
+        Me.txtCustomerID.Location = New System.Drawing.Point(212, 116)
+        Me.txtCustomerID.Name = "txtCustomerID"
+        Me.txtCustomerID.Size = New System.Drawing.Size(122, 22)
+        Me.txtCustomerID.TabIndex = 8
+        Me.txtCustomerID.ValueMember = "AccountCode"
+        Me.txtCustomerID.WidthOfList = 200
+        '
+        'txtReceiver
+        '
+        Me.txtReceiver.Location = New System.Drawing.Point(609, 138)
+        Me.txtReceiver.Name = "txtReceiver"
+        Me.txtReceiver.Size = New System.Drawing.Size(146, 22)
+        Me.txtReceiver.TabIndex = 12
+        '
+        'txtCustomerName
+        '
+        Me.txtCustomerName.Location = New System.Drawing.Point(333, 116)
+        Me.txtCustomerName.Name = "txtCustomerName"
+        Me.txtCustomerName.Size = New System.Drawing.Size(276, 22)
+        Me.txtCustomerName.TabIndex = 9
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.BackColor = System.Drawing.Color.Transparent
+        Me.Label10.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label10.Location = New System.Drawing.Point(108, 141)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(47, 14)
+        Me.Label10.TabIndex = 72
+        Me.Label10.Text = "Contract:"
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.BackColor = System.Drawing.Color.Transparent
+        Me.Label7.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label7.Location = New System.Drawing.Point(526, 140)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(82, 14)
+        Me.Label7.TabIndex = 73
+        Me.Label7.Text = "Trans Warehouse:"
+        '
+        'txtTelContact
+        '
+        Me.txtTelContact.Location = New System.Drawing.Point(792, 138)
+        Me.txtTelContact.Name = "txtTelContact"
+        Me.txtTelContact.Size = New System.Drawing.Size(99, 22)
+        Me.txtTelContact.TabIndex = 13
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.BackColor = System.Drawing.Color.Transparent
+        Me.Label8.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label8.Location = New System.Drawing.Point(763, 142)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(23, 14)
+        Me.Label8.TabIndex = 75
+        Me.Label8.Text = "Tiêu chí"
+        '
+        'txtDriverTel
+        '
+        Me.txtDriverTel.Location = New System.Drawing.Point(792, 202)
+        Me.txtDriverTel.Name = "txtDriverTel"
+        Me.txtDriverTel.Size = New System.Drawing.Size(99, 22)
+        Me.txtDriverTel.TabIndex = 19
+        Me.txtDriverTel.Visible = False
         '
         'Label9
         '
         Me.Label9.AutoSize = True
+        Me.Label9.BackColor = System.Drawing.Color.Transparent
         Me.Label9.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label9.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label9.Location = New System.Drawing.Point(811, 102)
+        Me.Label9.Location = New System.Drawing.Point(763, 207)
         Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(81, 14)
-        Me.Label9.TabIndex = 66
-        Me.Label9.Text = "Transfer rate:"
+        Me.Label9.Size = New System.Drawing.Size(23, 14)
+        Me.Label9.TabIndex = 82
+        Me.Label9.Text = "Tiêu chí"
         Me.Label9.Visible = False
         '
-        'tEmployeeName
+        'txtNumberPlate
         '
-        Me.tEmployeeName.Location = New System.Drawing.Point(897, 98)
-        Me.tEmployeeName.Name = "tEmployeeName"
-        Me.tEmployeeName.Size = New System.Drawing.Size(30, 22)
-        Me.tEmployeeName.TabIndex = 65
-        Me.tEmployeeName.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.tEmployeeName.Visible = False
+        Me.txtNumberPlate.Location = New System.Drawing.Point(609, 202)
+        Me.txtNumberPlate.Name = "txtNumberPlate"
+        Me.txtNumberPlate.Size = New System.Drawing.Size(146, 22)
+        Me.txtNumberPlate.TabIndex = 18
+        Me.txtNumberPlate.Visible = False
         '
-        'Label5
+        'lblEmployee
         '
-        Me.Label5.AutoSize = True
-        Me.Label5.BackColor = System.Drawing.Color.Transparent
-        Me.Label5.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label5.Location = New System.Drawing.Point(108, 120)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(79, 14)
-        Me.Label5.TabIndex = 67
-        Me.Label5.Text = "Reference no:"
+        Me.lblEmployee.AutoSize = True
+        Me.lblEmployee.BackColor = System.Drawing.Color.Transparent
+        Me.lblEmployee.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblEmployee.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblEmployee.Location = New System.Drawing.Point(549, 207)
+        Me.lblEmployee.Name = "lblEmployee"
+        Me.lblEmployee.Size = New System.Drawing.Size(41, 14)
+        Me.lblEmployee.TabIndex = 81
+        Me.lblEmployee.Text = "Đến hạn:"
+        Me.lblEmployee.Visible = False
         '
-        'tReferenceNo
+        'txtDriverName
         '
-        Me.tReferenceNo.Location = New System.Drawing.Point(212, 138)
-        Me.tReferenceNo.Name = "tReferenceNo"
-        Me.tReferenceNo.Size = New System.Drawing.Size(312, 22)
-        Me.tReferenceNo.TabIndex = 11
+        Me.txtDriverName.Location = New System.Drawing.Point(332, 202)
+        Me.txtDriverName.Name = "txtDriverName"
+        Me.txtDriverName.Size = New System.Drawing.Size(192, 22)
+        Me.txtDriverName.TabIndex = 17
+        Me.txtDriverName.Visible = False
         '
-        'cmbEmployeeCode
+        'txtDriverID
         '
-        Me.cmbEmployeeCode.DisplayMember = "AccountCode"
-        Me.cmbEmployeeCode.HeightOfList = 150
-        Me.cmbEmployeeCode.Location = New System.Drawing.Point(212, 116)
-        Me.cmbEmployeeCode.Name = "cmbEmployeeCode"
-        Me.cmbEmployeeCode.Size = New System.Drawing.Size(122, 22)
-        Me.cmbEmployeeCode.TabIndex = 8
-        Me.cmbEmployeeCode.ValueMember = "AccountCode"
-        Me.cmbEmployeeCode.WidthOfList = 200
-        '
-        'cmbWarehouseCodeTransfer
-        '
-        Me.cmbWarehouseCodeTransfer.Location = New System.Drawing.Point(609, 138)
-        Me.cmbWarehouseCodeTransfer.Name = "cmbWarehouseCodeTransfer"
-        Me.cmbWarehouseCodeTransfer.Size = New System.Drawing.Size(146, 22)
-        Me.cmbWarehouseCodeTransfer.TabIndex = 12
-        '
-        'tbDeadline
-        '
-        Me.tbDeadline.Location = New System.Drawing.Point(333, 116)
-        Me.tbDeadline.Name = "tbDeadline"
-        Me.tbDeadline.Size = New System.Drawing.Size(276, 22)
-        Me.tbDeadline.TabIndex = 9
-        '
-        'Label19
-        '
-        Me.Label19.AutoSize = True
-        Me.Label19.BackColor = System.Drawing.Color.Transparent
-        Me.Label19.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label19.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label19.Location = New System.Drawing.Point(108, 141)
-        Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(47, 14)
-        Me.Label19.TabIndex = 72
-        Me.Label19.Text = "Contract:"
-        '
-        'Label21
-        '
-        Me.Label21.AutoSize = True
-        Me.Label21.BackColor = System.Drawing.Color.Transparent
-        Me.Label21.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label21.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label21.Location = New System.Drawing.Point(526, 140)
-        Me.Label21.Name = "Label21"
-        Me.Label21.Size = New System.Drawing.Size(82, 14)
-        Me.Label21.TabIndex = 73
-        Me.Label21.Text = "Trans Warehouse:"
-        '
-        'tFee
-        '
-        Me.tFee.Location = New System.Drawing.Point(792, 138)
-        Me.tFee.Name = "tFee"
-        Me.tFee.Size = New System.Drawing.Size(99, 22)
-        Me.tFee.TabIndex = 13
-        '
-        'Label16
-        '
-        Me.Label16.AutoSize = True
-        Me.Label16.BackColor = System.Drawing.Color.Transparent
-        Me.Label16.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label16.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label16.Location = New System.Drawing.Point(763, 142)
-        Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(23, 14)
-        Me.Label16.TabIndex = 75
-        Me.Label16.Text = "Tiêu chí"
-        '
-        'cmbTerm
-        '
-        Me.cmbTerm.Location = New System.Drawing.Point(792, 202)
-        Me.cmbTerm.Name = "cmbTerm"
-        Me.cmbTerm.Size = New System.Drawing.Size(99, 22)
-        Me.cmbTerm.TabIndex = 19
-        Me.cmbTerm.Visible = False
+        Me.txtDriverID.DisplayMember = "AccountCode"
+        Me.txtDriverID.HeightOfList = 150
+        Me.txtDriverID.Location = New System.Drawing.Point(212, 202)
+        Me.txtDriverID.Name = "txtDriverID"
+        Me.txtDriverID.Size = New System.Drawing.Size(122, 22)
+        Me.txtDriverID.TabIndex = 16
+        Me.txtDriverID.ValueMember = "AccountCode"
+        Me.txtDriverID.Visible = False
+        Me.txtDriverID.WidthOfList = 200
         '
         'Label11
         '
@@ -1102,84 +1156,30 @@ Partial Class frmImExportDirect
         Me.Label11.BackColor = System.Drawing.Color.Transparent
         Me.Label11.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Label11.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label11.Location = New System.Drawing.Point(763, 207)
+        Me.Label11.Location = New System.Drawing.Point(108, 208)
         Me.Label11.Name = "Label11"
-        Me.Label11.Size = New System.Drawing.Size(23, 14)
-        Me.Label11.TabIndex = 82
-        Me.Label11.Text = "Tiêu chí"
+        Me.Label11.Size = New System.Drawing.Size(42, 14)
+        Me.Label11.TabIndex = 80
+        Me.Label11.Text = "Consign:"
         Me.Label11.Visible = False
         '
-        'tDueDate
+        'txtEmployeeName
         '
-        Me.tDueDate.Location = New System.Drawing.Point(609, 202)
-        Me.tDueDate.Name = "tDueDate"
-        Me.tDueDate.Size = New System.Drawing.Size(146, 22)
-        Me.tDueDate.TabIndex = 18
-        Me.tDueDate.Visible = False
+        Me.txtEmployeeName.Location = New System.Drawing.Point(333, 158)
+        Me.txtEmployeeName.Name = "txtEmployeeName"
+        Me.txtEmployeeName.Size = New System.Drawing.Size(422, 22)
+        Me.txtEmployeeName.TabIndex = 15
         '
-        'Label22
+        'txtEmployeeID
         '
-        Me.Label22.AutoSize = True
-        Me.Label22.BackColor = System.Drawing.Color.Transparent
-        Me.Label22.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label22.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label22.Location = New System.Drawing.Point(549, 207)
-        Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(41, 14)
-        Me.Label22.TabIndex = 81
-        Me.Label22.Text = "Đến hạn:"
-        Me.Label22.Visible = False
-        '
-        'cmbConsignmentNo
-        '
-        Me.cmbConsignmentNo.Location = New System.Drawing.Point(332, 202)
-        Me.cmbConsignmentNo.Name = "cmbConsignmentNo"
-        Me.cmbConsignmentNo.Size = New System.Drawing.Size(192, 22)
-        Me.cmbConsignmentNo.TabIndex = 17
-        Me.cmbConsignmentNo.Visible = False
-        '
-        'cmbConsignmentCode
-        '
-        Me.cmbConsignmentCode.DisplayMember = "AccountCode"
-        Me.cmbConsignmentCode.HeightOfList = 150
-        Me.cmbConsignmentCode.Location = New System.Drawing.Point(212, 202)
-        Me.cmbConsignmentCode.Name = "cmbConsignmentCode"
-        Me.cmbConsignmentCode.Size = New System.Drawing.Size(122, 22)
-        Me.cmbConsignmentCode.TabIndex = 16
-        Me.cmbConsignmentCode.ValueMember = "AccountCode"
-        Me.cmbConsignmentCode.Visible = False
-        Me.cmbConsignmentCode.WidthOfList = 200
-        '
-        'Label49
-        '
-        Me.Label49.AutoSize = True
-        Me.Label49.BackColor = System.Drawing.Color.Transparent
-        Me.Label49.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label49.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label49.Location = New System.Drawing.Point(108, 208)
-        Me.Label49.Name = "Label49"
-        Me.Label49.Size = New System.Drawing.Size(42, 14)
-        Me.Label49.TabIndex = 80
-        Me.Label49.Text = "Consign:"
-        Me.Label49.Visible = False
-        '
-        'cmbCustomerCode
-        '
-        Me.cmbCustomerCode.Location = New System.Drawing.Point(333, 158)
-        Me.cmbCustomerCode.Name = "cmbCustomerCode"
-        Me.cmbCustomerCode.Size = New System.Drawing.Size(422, 22)
-        Me.cmbCustomerCode.TabIndex = 15
-        '
-        'tWarehouseCode
-        '
-        Me.tWarehouseCode.DisplayMember = "AccountCode"
-        Me.tWarehouseCode.HeightOfList = 150
-        Me.tWarehouseCode.Location = New System.Drawing.Point(212, 158)
-        Me.tWarehouseCode.Name = "tWarehouseCode"
-        Me.tWarehouseCode.Size = New System.Drawing.Size(122, 22)
-        Me.tWarehouseCode.TabIndex = 14
-        Me.tWarehouseCode.ValueMember = "AccountCode"
-        Me.tWarehouseCode.WidthOfList = 200
+        Me.txtEmployeeID.DisplayMember = "AccountCode"
+        Me.txtEmployeeID.HeightOfList = 150
+        Me.txtEmployeeID.Location = New System.Drawing.Point(212, 158)
+        Me.txtEmployeeID.Name = "txtEmployeeID"
+        Me.txtEmployeeID.Size = New System.Drawing.Size(122, 22)
+        Me.txtEmployeeID.TabIndex = 14
+        Me.txtEmployeeID.ValueMember = "AccountCode"
+        Me.txtEmployeeID.WidthOfList = 200
         '
         'Label83
         '
@@ -1193,26 +1193,26 @@ Partial Class frmImExportDirect
         Me.Label83.TabIndex = 85
         Me.Label83.Text = "Object name:"
         '
-        'cmbExchangeRate
+        'chkIsCompareInvoice
         '
-        Me.cmbExchangeRate.AutoSize = True
-        Me.cmbExchangeRate.BackColor = System.Drawing.Color.Transparent
-        Me.cmbExchangeRate.Location = New System.Drawing.Point(792, 52)
-        Me.cmbExchangeRate.Name = "cmbExchangeRate"
-        Me.cmbExchangeRate.Size = New System.Drawing.Size(142, 18)
-        Me.cmbExchangeRate.TabIndex = 86
-        Me.cmbExchangeRate.Text = "Type of Exchange Rate :"
-        Me.cmbExchangeRate.UseVisualStyleBackColor = False
-        Me.cmbExchangeRate.Visible = False
+        Me.chkIsCompareInvoice.AutoSize = True
+        Me.chkIsCompareInvoice.BackColor = System.Drawing.Color.Transparent
+        Me.chkIsCompareInvoice.Location = New System.Drawing.Point(792, 52)
+        Me.chkIsCompareInvoice.Name = "chkIsCompareInvoice"
+        Me.chkIsCompareInvoice.Size = New System.Drawing.Size(142, 18)
+        Me.chkIsCompareInvoice.TabIndex = 86
+        Me.chkIsCompareInvoice.Text = "Type of Exchange Rate :"
+        Me.chkIsCompareInvoice.UseVisualStyleBackColor = False
+        Me.chkIsCompareInvoice.Visible = False
         '
-        'Label45
+        'txtDiscountAmountVendor
         '
-        Me.Label45.Location = New System.Drawing.Point(645, 94)
-        Me.Label45.Name = "Label45"
-        Me.Label45.Size = New System.Drawing.Size(110, 22)
-        Me.Label45.TabIndex = 7
-        Me.Label45.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.Label45.Visible = False
+        Me.txtDiscountAmountVendor.Location = New System.Drawing.Point(645, 94)
+        Me.txtDiscountAmountVendor.Name = "txtDiscountAmountVendor"
+        Me.txtDiscountAmountVendor.Size = New System.Drawing.Size(110, 22)
+        Me.txtDiscountAmountVendor.TabIndex = 7
+        Me.txtDiscountAmountVendor.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtDiscountAmountVendor.Visible = False
         '
         'tDeliverCode
         '
@@ -1233,78 +1233,78 @@ Partial Class frmImExportDirect
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(1008, 525)
-        Me.ContextMenuStrip = Me.ContextMenuStrip2
-        Me.Controls.Add(Me.Label45)
+        Me.ContextMenuStrip = Me.cMenuShortKey
+        Me.Controls.Add(Me.txtDiscountAmountVendor)
         Me.Controls.Add(Me.tDeliverCode)
-        Me.Controls.Add(Me.cmbExchangeRate)
-        Me.Controls.Add(Me.cmbCustomerCode)
-        Me.Controls.Add(Me.tWarehouseCode)
+        Me.Controls.Add(Me.chkIsCompareInvoice)
+        Me.Controls.Add(Me.txtEmployeeName)
+        Me.Controls.Add(Me.txtEmployeeID)
         Me.Controls.Add(Me.Label83)
-        Me.Controls.Add(Me.cmbTerm)
-        Me.Controls.Add(Me.Label11)
-        Me.Controls.Add(Me.tDueDate)
-        Me.Controls.Add(Me.Label22)
-        Me.Controls.Add(Me.cmbConsignmentNo)
-        Me.Controls.Add(Me.cmbConsignmentCode)
-        Me.Controls.Add(Me.Label49)
-        Me.Controls.Add(Me.tFee)
-        Me.Controls.Add(Me.Label16)
-        Me.Controls.Add(Me.Label19)
-        Me.Controls.Add(Me.Label21)
-        Me.Controls.Add(Me.Label5)
-        Me.Controls.Add(Me.tReferenceNo)
-        Me.Controls.Add(Me.cmbEmployeeCode)
-        Me.Controls.Add(Me.cmbWarehouseCodeTransfer)
-        Me.Controls.Add(Me.tbDeadline)
+        Me.Controls.Add(Me.txtDriverTel)
         Me.Controls.Add(Me.Label9)
-        Me.Controls.Add(Me.tEmployeeName)
-        Me.Controls.Add(Me.chkIsOld)
-        Me.Controls.Add(Me.tVoucherTypeCode)
-        Me.Controls.Add(Me.Label17)
-        Me.Controls.Add(Me.Panel3)
-        Me.Controls.Add(Me.Panel2)
-        Me.Controls.Add(Me.tTotal)
-        Me.Controls.Add(Me.tToQuantity)
-        Me.Controls.Add(Me.Panel1)
-        Me.Controls.Add(Me.Label23)
-        Me.Controls.Add(Me.label6)
-        Me.Controls.Add(Me.Label24)
-        Me.Controls.Add(Me.btnTotal)
-        Me.Controls.Add(Me.Label25)
-        Me.Controls.Add(Me.Label26)
-        Me.Controls.Add(Me.Label30)
-        Me.Controls.Add(Me.txtFinishSa)
-        Me.Controls.Add(Me.txtTax)
-        Me.Controls.Add(Me.Label44)
-        Me.Controls.Add(Me.lblSa)
+        Me.Controls.Add(Me.txtNumberPlate)
+        Me.Controls.Add(Me.lblEmployee)
+        Me.Controls.Add(Me.txtDriverName)
+        Me.Controls.Add(Me.txtDriverID)
+        Me.Controls.Add(Me.Label11)
+        Me.Controls.Add(Me.txtTelContact)
         Me.Controls.Add(Me.Label8)
-        Me.Controls.Add(Me.Label1)
-        Me.Controls.Add(Me.tOutwardNo)
+        Me.Controls.Add(Me.Label10)
         Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.Label33)
-        Me.Controls.Add(Me.cmbDeliver)
-        Me.Controls.Add(Me.TextFinish)
-        Me.Controls.Add(Me.tPriceList)
-        Me.Controls.Add(Me.Label43)
-        Me.Controls.Add(Me.tInWardNo)
-        Me.Controls.Add(Me.lblProType)
-        Me.Controls.Add(Me.Label32)
-        Me.Controls.Add(Me.Label80)
+        Me.Controls.Add(Me.lblSumCostAmount_value)
+        Me.Controls.Add(Me.txtCustomerAddress)
+        Me.Controls.Add(Me.txtCustomerID)
+        Me.Controls.Add(Me.txtReceiver)
+        Me.Controls.Add(Me.txtCustomerName)
+        Me.Controls.Add(Me.lblReceiver)
+        Me.Controls.Add(Me.txtDeposit)
+        Me.Controls.Add(Me.chkIsDelivery)
+        Me.Controls.Add(Me.cboOrderVendor)
+        Me.Controls.Add(Me.lblCustomer_)
+        Me.Controls.Add(Me.panDetail)
+        Me.Controls.Add(Me.panMaster)
+        Me.Controls.Add(Me.txtDiscountAmount)
+        Me.Controls.Add(Me.txtDueDayQuantity)
+        Me.Controls.Add(Me.panTop)
+        Me.Controls.Add(Me.lblVendor)
+        Me.Controls.Add(Me.lblDate)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.btnAddDetail1)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtVendorName)
+        Me.Controls.Add(Me.txtDocument)
+        Me.Controls.Add(Me.lblNumber)
+        Me.Controls.Add(Me.txtDat)
+        Me.Controls.Add(Me.lblImExportDirect)
+        Me.Controls.Add(Me.lblOrder)
+        Me.Controls.Add(Me.txtContent)
+        Me.Controls.Add(Me.lblSumAmount)
+        Me.Controls.Add(Me.lblSumAmount_value)
+        Me.Controls.Add(Me.txtVendorID)
+        Me.Controls.Add(Me.txtTaxCode)
+        Me.Controls.Add(Me.txtAddress)
+        Me.Controls.Add(Me.lblTaxCode)
+        Me.Controls.Add(Me.txtNumber)
+        Me.Controls.Add(Me.lblDueDayQuantity)
+        Me.Controls.Add(Me.lblDeliverer)
+        Me.Controls.Add(Me.txtDeliverer)
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.Name = "frmImExportDirect"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "frmImExportDirect"
-        Me.Panel3.ResumeLayout(False)
-        Me.Panel3.PerformLayout()
-        Me.TabControl1.ResumeLayout(False)
-        Me.TabPage1.ResumeLayout(False)
-        CType(Me.dtgrDetail, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ContextMenuStrip1.ResumeLayout(False)
-        Me.Panel1.ResumeLayout(False)
+        Me.panDetail.ResumeLayout(False)
+        Me.panDetail.PerformLayout()
+        Me.tabDetail.ResumeLayout(False)
+        Me.tabImportDetail.ResumeLayout(False)
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenu.ResumeLayout(False)
+        Me.panTop.ResumeLayout(False)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ContextMenuStrip2.ResumeLayout(False)
+        Me.cMenuShortKey.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

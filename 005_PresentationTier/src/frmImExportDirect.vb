@@ -235,5 +235,7 @@ Partial Public Class frmImExportDirect
     Friend WithEvents colQuantity2 As UserCtr.NumberCol_Quantity
     Friend WithEvents colUnit2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents colNote As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents tDeliverCode As System.Windows.Forms.Label
 #End Region
 End Class

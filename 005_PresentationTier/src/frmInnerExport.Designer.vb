@@ -5,7 +5,7 @@ Partial Class frmInnerExport
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
@@ -29,338 +29,338 @@ Partial Class frmInnerExport
         DataGridViewCellStyle5 = New System.Windows.Forms.DataGridViewCellStyle
         DataGridViewCellStyle6 = New System.Windows.Forms.DataGridViewCellStyle
         DataGridViewCellStyle7 = New System.Windows.Forms.DataGridViewCellStyle
-        Me.lblExportCol = New System.Windows.Forms.Label
-        Me.lblLeft = New System.Windows.Forms.Label
-        Me.lblBottom = New System.Windows.Forms.Label
-        Me.lblRight = New System.Windows.Forms.Label
-        Me.pnlArrow = New System.Windows.Forms.Panel
-        Me.lblMarking = New System.Windows.Forms.Label
-        Me.lblScrapQty = New System.Windows.Forms.Label
-        Me.btnRemove = New System.Windows.Forms.Button
-        Me.ntxtAmount = New UserCtr.NumBerTextBox
-        Me.lblSerial = New System.Windows.Forms.Label
-        Me.lblEventLog = New System.Windows.Forms.Label
-        Me.lblPrintingInv = New System.Windows.Forms.Label
-        Me.lblProductInv = New System.Windows.Forms.Label
-        Me.lblInvPur = New System.Windows.Forms.Label
-        Me.pnlProductTotle = New System.Windows.Forms.Label
-        Me.lblAmount = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.lblInformation = New System.Windows.Forms.Label
+        Me.lblDocument = New System.Windows.Forms.Label
+        Me.panDetail = New System.Windows.Forms.Panel
+        Me.lblContent = New System.Windows.Forms.Label
+        Me.lblAddress = New System.Windows.Forms.Label
+        Me.btnPre = New System.Windows.Forms.Button
+        Me.txtExtras = New UserCtr.NumBerTextBox
+        Me.lblCustomer = New System.Windows.Forms.Label
+        Me.lblDate = New System.Windows.Forms.Label
+        Me.lblNumber = New System.Windows.Forms.Label
+        Me.lblInnerExport = New System.Windows.Forms.Label
+        Me.lblTaxCode = New System.Windows.Forms.Label
+        Me.lblSumAmount_value = New System.Windows.Forms.Label
+        Me.lblSum = New System.Windows.Forms.Label
         Me.btnPrint = New System.Windows.Forms.Button
-        Me.txtSerial = New System.Windows.Forms.TextBox
-        Me.btnCheckBack = New System.Windows.Forms.Button
-        Me.btnExport = New System.Windows.Forms.Button
-        Me.btnClose = New System.Windows.Forms.Button
+        Me.txtObjectName = New System.Windows.Forms.TextBox
+        Me.btnSearch = New System.Windows.Forms.Button
+        Me.btnApportion = New System.Windows.Forms.Button
+        Me.btnExit = New System.Windows.Forms.Button
         Me.btnEdit = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
-        Me.btnCancel = New System.Windows.Forms.Button
-        Me.btnSave = New System.Windows.Forms.Button
-        Me.btnAddDetail = New System.Windows.Forms.Button
-        Me.btnNew = New System.Windows.Forms.Button
-        Me.tcExport = New System.Windows.Forms.TabControl
-        Me.tbViewDetail = New System.Windows.Forms.TabPage
-        Me.grdDetail = New UserCtr.DataGridView
-        Me.ctmDetail = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.EditWarehouseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
-        Me.SetSingleOrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.SetPackageToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.tbViewSum = New System.Windows.Forms.TabPage
-        Me.lblSumMarking = New System.Windows.Forms.Label
-        Me.lblSumProductInv = New System.Windows.Forms.Label
-        Me.lblSumScrapQty = New System.Windows.Forms.Label
-        Me.grdSum = New UserCtr.DataGridView
-        Me.lblSumAmount = New System.Windows.Forms.Label
-        Me.lblSumText = New System.Windows.Forms.Label
-        Me.pnlPrintInv = New System.Windows.Forms.Panel
-        Me.ntxtPrintInv = New UserCtr.NumBerTextBox
-        Me.ntxtPurInv = New UserCtr.NumBerTextBox
-        Me.lblPrintInvQty = New System.Windows.Forms.Label
-        Me.lblPurInvQty = New System.Windows.Forms.Label
-        Me.chkDebit = New System.Windows.Forms.CheckBox
-        Me.cboSTT = New System.Windows.Forms.ComboBox
-        Me.lblSTT = New System.Windows.Forms.Label
-        Me.chkSingle = New System.Windows.Forms.CheckBox
-        Me.txtCheckDate = New System.Windows.Forms.TextBox
-        Me.ltbSupplier = New UserCtr.ListTextBox
-        Me.lblSupplier = New System.Windows.Forms.Label
-        Me.btnSelect = New System.Windows.Forms.Button
-        Me.txtContainerNo = New System.Windows.Forms.TextBox
-        Me.lblContainerNo = New System.Windows.Forms.Label
-        Me.txtWorkingNo = New System.Windows.Forms.TextBox
-        Me.lblWorkingNo = New System.Windows.Forms.Label
-        Me.txtLocation = New System.Windows.Forms.TextBox
-        Me.txtDate = New UserCtr.DateTextBox
-        Me.ltbObject = New UserCtr.ListTextBox
-        Me.txtCapacity = New System.Windows.Forms.TextBox
-        Me.txtNote = New System.Windows.Forms.TextBox
-        Me.lblCapacity = New System.Windows.Forms.Label
-        Me.txtWeight = New System.Windows.Forms.TextBox
-        Me.lblNote = New System.Windows.Forms.Label
-        Me.lblWeight = New System.Windows.Forms.Label
-        Me.txtEventNo = New System.Windows.Forms.TextBox
-        Me.lblObject = New System.Windows.Forms.Label
-        Me.lblDate = New System.Windows.Forms.Label
-        Me.lblEvent = New System.Windows.Forms.Label
-        Me.pnlHeader = New System.Windows.Forms.Panel
-        Me.lblMode = New System.Windows.Forms.Label
-        Me.gdCalendar = New System.Windows.Forms.DateTimePicker
+        Me.btnNext = New System.Windows.Forms.Button
+        Me.btnCopy = New System.Windows.Forms.Button
+        Me.btnAddDetail1 = New System.Windows.Forms.Button
+        Me.btnAdd = New System.Windows.Forms.Button
+        Me.tabDetail = New System.Windows.Forms.TabControl
+        Me.tabExportDetail = New System.Windows.Forms.TabPage
+        Me.dgDetail = New UserCtr.DataGridView
+        Me.cMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuItem_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_CopyRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_Formula = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_InsertRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.tabImportDetail = New System.Windows.Forms.TabPage
+        Me.lblReceiver = New System.Windows.Forms.Label
+        Me.lblEmployee = New System.Windows.Forms.Label
+        Me.lblDeposit = New System.Windows.Forms.Label
+        Me.dgImportDetail = New UserCtr.DataGridView
+        Me.lblOrder = New System.Windows.Forms.Label
+        Me.lblExtras = New System.Windows.Forms.Label
+        Me.panMaster = New System.Windows.Forms.Panel
+        Me.txtDueDayQuantity = New UserCtr.NumBerTextBox
+        Me.txtReceivedAmount = New UserCtr.NumBerTextBox
+        Me.lblRemain_value = New System.Windows.Forms.Label
+        Me.lblRemain = New System.Windows.Forms.Label
+        Me.chkReceipt = New System.Windows.Forms.CheckBox
+        Me.cboOrder = New System.Windows.Forms.ComboBox
+        Me.lblDueDayQuantity = New System.Windows.Forms.Label
+        Me.chkIsDelivery = New System.Windows.Forms.CheckBox
+        Me.txtDocument = New System.Windows.Forms.TextBox
+        Me.txtObjectID = New UserCtr.ListTextBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.btnPayAll = New System.Windows.Forms.Button
+        Me.txtContent = New System.Windows.Forms.TextBox
+        Me.lblDebitOld_value = New System.Windows.Forms.Label
+        Me.txtNumber = New System.Windows.Forms.TextBox
+        Me.lblDebitOld = New System.Windows.Forms.Label
+        Me.txtReceiver = New System.Windows.Forms.TextBox
+        Me.txtDat = New UserCtr.DateTextBox
+        Me.txtEmployeeID = New UserCtr.ListTextBox
+        Me.txtTaxCode = New System.Windows.Forms.TextBox
+        Me.txtEmployeeName = New System.Windows.Forms.TextBox
+        Me.lblSumQty_value = New System.Windows.Forms.Label
+        Me.txtDeposit = New System.Windows.Forms.TextBox
+        Me.lblSumQty2_value = New System.Windows.Forms.Label
+        Me.lblQty2Import_value = New System.Windows.Forms.Label
+        Me.txtSign = New System.Windows.Forms.TextBox
+        Me.lblAmountImport_value = New System.Windows.Forms.Label
+        Me.lblQtyImport_value = New System.Windows.Forms.Label
+        Me.lblStoreName_value = New System.Windows.Forms.Label
+        Me.panTop = New System.Windows.Forms.Panel
+        Me.lblStore = New System.Windows.Forms.Label
+        Me.dtpMonth = New System.Windows.Forms.DateTimePicker
         Me.lblModeTitle = New System.Windows.Forms.Label
-        Me.picSumLine = New System.Windows.Forms.PictureBox
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
         Me.lblTitle = New System.Windows.Forms.Label
-        Me.CMSShortCut = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.NewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.EditToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.DeleteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.CopyToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.PreviousToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.NextToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.FindToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ApproveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.PrintToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.SaveToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.UndoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.CloseToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.LockToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ExportExcelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.ViewLogToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
+        Me.cMenuShortKey = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuShortKey_Add = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Edit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Copy = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Pre = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Next = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Search = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_App = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Print = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Save = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Cancel = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Exit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_OK = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_AddDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_DeleteDetail = New System.Windows.Forms.ToolStripMenuItem
         Me.txtEvent = New System.Windows.Forms.TextBox
-        Me.Column34 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column35 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column36 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column37 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column29 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column8 = New UserCtr.NumberCol_Quantity
-        Me.Column10 = New UserCtr.NumberCol_Price
-        Me.Column3 = New UserCtr.NumberCol_Amount
-        Me.Column12 = New UserCtr.NumberCol_Quantity
-        Me.Column15 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column17 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column19 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column11 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column30 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column6 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column14 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column7 = New UserCtr.NumberCol_Quantity
-        Me.Column18 = New System.Windows.Forms.DataGridViewButtonColumn
-        Me.Column16 = New UserCtr.NumberCol_Price
-        Me.Column13 = New UserCtr.NumberCol_Amount
-        Me.Column4 = New UserCtr.NumberCol_Quantity
-        Me.Column21 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column23 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column20 = New UserCtr.NumberCol_Quantity
-        Me.Column25 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column26 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Column27 = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.pnlArrow.SuspendLayout()
-        Me.tcExport.SuspendLayout()
-        Me.tbViewDetail.SuspendLayout()
-        CType(Me.grdDetail, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.ctmDetail.SuspendLayout()
-        Me.tbViewSum.SuspendLayout()
-        CType(Me.grdSum, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.pnlHeader.SuspendLayout()
-        CType(Me.picSumLine, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.CMSShortCut.SuspendLayout()
+        Me.colProductID_ = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colCode_ = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colProductName_ = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colSpec_ = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colStoreID_ = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colProductIDParent = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colUnit_ = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colQuantity_ = New UserCtr.NumberCol_Quantity
+        Me.colUnitPrice_ = New UserCtr.NumberCol_Price
+        Me.colAmount_ = New UserCtr.NumberCol_Amount
+        Me.colQuantity2_ = New UserCtr.NumberCol_Quantity
+        Me.colUnit2_ = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colNote_ = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colID_ = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colProductID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colCode = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colProductName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colSpec = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colStoreID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colUnit = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colQuantity = New UserCtr.NumberCol_Quantity
+        Me.colSpecDetail = New System.Windows.Forms.DataGridViewButtonColumn
+        Me.colUnitPrice = New UserCtr.NumberCol_Price
+        Me.colAmount = New UserCtr.NumberCol_Amount
+        Me.colQuantity2 = New UserCtr.NumberCol_Quantity
+        Me.colUnit2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colNote = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colQtyFinishedProduct = New UserCtr.NumberCol_Quantity
+        Me.colFinishedProductID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colFinishedProductName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.panDetail.SuspendLayout()
+        Me.tabDetail.SuspendLayout()
+        Me.tabExportDetail.SuspendLayout()
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenu.SuspendLayout()
+        Me.tabImportDetail.SuspendLayout()
+        CType(Me.dgImportDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.panTop.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenuShortKey.SuspendLayout()
         Me.SuspendLayout()
         '
-        'lblExportCol
+        'Label4
         '
-        Me.lblExportCol.BackColor = System.Drawing.Color.LightBlue
-        Me.lblExportCol.Dock = System.Windows.Forms.DockStyle.Right
-        Me.lblExportCol.Location = New System.Drawing.Point(1002, 6)
-        Me.lblExportCol.Name = "lblExportCol"
-        Me.lblExportCol.Size = New System.Drawing.Size(6, 513)
-        Me.lblExportCol.TabIndex = 15
+        Me.Label4.BackColor = System.Drawing.Color.LightBlue
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label4.Location = New System.Drawing.Point(1002, 6)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(6, 513)
+        Me.Label4.TabIndex = 15
         '
-        'lblLeft
+        'Label3
         '
-        Me.lblLeft.BackColor = System.Drawing.Color.LightBlue
-        Me.lblLeft.Dock = System.Windows.Forms.DockStyle.Left
-        Me.lblLeft.Location = New System.Drawing.Point(0, 6)
-        Me.lblLeft.Name = "lblLeft"
-        Me.lblLeft.Size = New System.Drawing.Size(6, 513)
-        Me.lblLeft.TabIndex = 14
+        Me.Label3.BackColor = System.Drawing.Color.LightBlue
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Label3.Location = New System.Drawing.Point(0, 6)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(6, 513)
+        Me.Label3.TabIndex = 14
         '
-        'lblBottom
+        'lblInformation
         '
-        Me.lblBottom.BackColor = System.Drawing.Color.LightBlue
-        Me.lblBottom.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.lblBottom.Location = New System.Drawing.Point(0, 519)
-        Me.lblBottom.Name = "lblBottom"
-        Me.lblBottom.Size = New System.Drawing.Size(1008, 6)
-        Me.lblBottom.TabIndex = 13
+        Me.lblInformation.BackColor = System.Drawing.Color.LightBlue
+        Me.lblInformation.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.lblInformation.Location = New System.Drawing.Point(0, 519)
+        Me.lblInformation.Name = "lblInformation"
+        Me.lblInformation.Size = New System.Drawing.Size(1008, 6)
+        Me.lblInformation.TabIndex = 13
         '
-        'lblRight
+        'lblDocument
         '
-        Me.lblRight.BackColor = System.Drawing.Color.LightBlue
-        Me.lblRight.Dock = System.Windows.Forms.DockStyle.Top
-        Me.lblRight.Location = New System.Drawing.Point(0, 0)
-        Me.lblRight.Name = "lblRight"
-        Me.lblRight.Size = New System.Drawing.Size(1008, 6)
-        Me.lblRight.TabIndex = 12
+        Me.lblDocument.BackColor = System.Drawing.Color.LightBlue
+        Me.lblDocument.Dock = System.Windows.Forms.DockStyle.Top
+        Me.lblDocument.Location = New System.Drawing.Point(0, 0)
+        Me.lblDocument.Name = "lblDocument"
+        Me.lblDocument.Size = New System.Drawing.Size(1008, 6)
+        Me.lblDocument.TabIndex = 12
         '
-        'pnlArrow
+        'panDetail
         '
-        Me.pnlArrow.BackColor = System.Drawing.Color.Transparent
-        Me.pnlArrow.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.pnlArrow.Controls.Add(Me.lblMarking)
-        Me.pnlArrow.Controls.Add(Me.lblScrapQty)
-        Me.pnlArrow.Controls.Add(Me.btnRemove)
-        Me.pnlArrow.Controls.Add(Me.ntxtAmount)
-        Me.pnlArrow.Controls.Add(Me.lblSerial)
-        Me.pnlArrow.Controls.Add(Me.lblEventLog)
-        Me.pnlArrow.Controls.Add(Me.lblPrintingInv)
-        Me.pnlArrow.Controls.Add(Me.lblProductInv)
-        Me.pnlArrow.Controls.Add(Me.lblInvPur)
-        Me.pnlArrow.Controls.Add(Me.pnlProductTotle)
-        Me.pnlArrow.Controls.Add(Me.lblAmount)
-        Me.pnlArrow.Controls.Add(Me.btnPrint)
-        Me.pnlArrow.Controls.Add(Me.txtSerial)
-        Me.pnlArrow.Controls.Add(Me.btnCheckBack)
-        Me.pnlArrow.Controls.Add(Me.btnExport)
-        Me.pnlArrow.Controls.Add(Me.btnClose)
-        Me.pnlArrow.Controls.Add(Me.btnEdit)
-        Me.pnlArrow.Controls.Add(Me.btnDelete)
-        Me.pnlArrow.Controls.Add(Me.btnCancel)
-        Me.pnlArrow.Controls.Add(Me.btnSave)
-        Me.pnlArrow.Controls.Add(Me.btnAddDetail)
-        Me.pnlArrow.Controls.Add(Me.btnNew)
-        Me.pnlArrow.Controls.Add(Me.tcExport)
-        Me.pnlArrow.Location = New System.Drawing.Point(6, 144)
-        Me.pnlArrow.Name = "pnlArrow"
-        Me.pnlArrow.Size = New System.Drawing.Size(995, 372)
-        Me.pnlArrow.TabIndex = 18
+        Me.panDetail.BackColor = System.Drawing.Color.Transparent
+        Me.panDetail.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panDetail.Controls.Add(Me.lblContent)
+        Me.panDetail.Controls.Add(Me.lblAddress)
+        Me.panDetail.Controls.Add(Me.btnPre)
+        Me.panDetail.Controls.Add(Me.txtExtras)
+        Me.panDetail.Controls.Add(Me.lblCustomer)
+        Me.panDetail.Controls.Add(Me.lblDate)
+        Me.panDetail.Controls.Add(Me.lblNumber)
+        Me.panDetail.Controls.Add(Me.lblInnerExport)
+        Me.panDetail.Controls.Add(Me.lblTaxCode)
+        Me.panDetail.Controls.Add(Me.lblSumAmount_value)
+        Me.panDetail.Controls.Add(Me.lblSum)
+        Me.panDetail.Controls.Add(Me.btnPrint)
+        Me.panDetail.Controls.Add(Me.txtObjectName)
+        Me.panDetail.Controls.Add(Me.btnSearch)
+        Me.panDetail.Controls.Add(Me.btnApportion)
+        Me.panDetail.Controls.Add(Me.btnExit)
+        Me.panDetail.Controls.Add(Me.btnEdit)
+        Me.panDetail.Controls.Add(Me.btnDelete)
+        Me.panDetail.Controls.Add(Me.btnNext)
+        Me.panDetail.Controls.Add(Me.btnCopy)
+        Me.panDetail.Controls.Add(Me.btnAddDetail1)
+        Me.panDetail.Controls.Add(Me.btnAdd)
+        Me.panDetail.Controls.Add(Me.tabDetail)
+        Me.panDetail.Location = New System.Drawing.Point(6, 144)
+        Me.panDetail.Name = "panDetail"
+        Me.panDetail.Size = New System.Drawing.Size(995, 372)
+        Me.panDetail.TabIndex = 18
         '
-        'lblMarking
+        'lblContent
         '
-        Me.lblMarking.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblMarking.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblMarking.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblMarking.Location = New System.Drawing.Point(850, 295)
-        Me.lblMarking.Name = "lblMarking"
-        Me.lblMarking.Size = New System.Drawing.Size(81, 18)
-        Me.lblMarking.TabIndex = 61
-        Me.lblMarking.Text = "-             -"
-        Me.lblMarking.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblContent.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblContent.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblContent.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblContent.Location = New System.Drawing.Point(850, 295)
+        Me.lblContent.Name = "lblContent"
+        Me.lblContent.Size = New System.Drawing.Size(81, 18)
+        Me.lblContent.TabIndex = 61
+        Me.lblContent.Text = "-             -"
+        Me.lblContent.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lblScrapQty
+        'lblAddress
         '
-        Me.lblScrapQty.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblScrapQty.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblScrapQty.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblScrapQty.Location = New System.Drawing.Point(592, 295)
-        Me.lblScrapQty.Name = "lblScrapQty"
-        Me.lblScrapQty.Size = New System.Drawing.Size(90, 18)
-        Me.lblScrapQty.TabIndex = 60
-        Me.lblScrapQty.Text = "-             -"
-        Me.lblScrapQty.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAddress.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblAddress.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAddress.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblAddress.Location = New System.Drawing.Point(592, 295)
+        Me.lblAddress.Name = "lblAddress"
+        Me.lblAddress.Size = New System.Drawing.Size(90, 18)
+        Me.lblAddress.TabIndex = 60
+        Me.lblAddress.Text = "-             -"
+        Me.lblAddress.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'btnRemove
+        'btnPre
         '
-        Me.btnRemove.Location = New System.Drawing.Point(112, 320)
-        Me.btnRemove.Name = "btnRemove"
-        Me.btnRemove.Size = New System.Drawing.Size(16, 24)
-        Me.btnRemove.TabIndex = 11
-        Me.btnRemove.Text = "<"
-        Me.btnRemove.UseVisualStyleBackColor = True
-        Me.btnRemove.Visible = False
+        Me.btnPre.Location = New System.Drawing.Point(112, 320)
+        Me.btnPre.Name = "btnPre"
+        Me.btnPre.Size = New System.Drawing.Size(16, 24)
+        Me.btnPre.TabIndex = 11
+        Me.btnPre.Text = "<"
+        Me.btnPre.UseVisualStyleBackColor = True
+        Me.btnPre.Visible = False
         '
-        'ntxtAmount
+        'txtExtras
         '
-        Me.ntxtAmount.Location = New System.Drawing.Point(85, 322)
-        Me.ntxtAmount.Name = "ntxtAmount"
-        Me.ntxtAmount.Size = New System.Drawing.Size(25, 22)
-        Me.ntxtAmount.TabIndex = 12
-        Me.ntxtAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.ntxtAmount.Visible = False
+        Me.txtExtras.Location = New System.Drawing.Point(85, 322)
+        Me.txtExtras.Name = "txtExtras"
+        Me.txtExtras.Size = New System.Drawing.Size(25, 22)
+        Me.txtExtras.TabIndex = 12
+        Me.txtExtras.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtExtras.Visible = False
         '
-        'lblSerial
+        'lblCustomer
         '
-        Me.lblSerial.AutoSize = True
-        Me.lblSerial.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSerial.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblSerial.Location = New System.Drawing.Point(7, 330)
-        Me.lblSerial.Name = "lblSerial"
-        Me.lblSerial.Size = New System.Drawing.Size(78, 14)
-        Me.lblSerial.TabIndex = 59
-        Me.lblSerial.Text = "Serial Number"
-        Me.lblSerial.Visible = False
+        Me.lblCustomer.AutoSize = True
+        Me.lblCustomer.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCustomer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblCustomer.Location = New System.Drawing.Point(7, 330)
+        Me.lblCustomer.Name = "lblCustomer"
+        Me.lblCustomer.Size = New System.Drawing.Size(78, 14)
+        Me.lblCustomer.TabIndex = 59
+        Me.lblCustomer.Text = "Serial Number"
+        Me.lblCustomer.Visible = False
         '
-        'lblEventLog
+        'lblDate
         '
-        Me.lblEventLog.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblEventLog.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblEventLog.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.lblEventLog.Location = New System.Drawing.Point(85, 344)
-        Me.lblEventLog.Name = "lblEventLog"
-        Me.lblEventLog.Size = New System.Drawing.Size(25, 15)
-        Me.lblEventLog.TabIndex = 23
-        Me.lblEventLog.Text = "-             -"
-        Me.lblEventLog.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblEventLog.Visible = False
+        Me.lblDate.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblDate.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblDate.Location = New System.Drawing.Point(85, 344)
+        Me.lblDate.Name = "lblDate"
+        Me.lblDate.Size = New System.Drawing.Size(25, 15)
+        Me.lblDate.TabIndex = 23
+        Me.lblDate.Text = "-             -"
+        Me.lblDate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblDate.Visible = False
         '
-        'lblPrintingInv
+        'lblNumber
         '
-        Me.lblPrintingInv.AutoSize = True
-        Me.lblPrintingInv.Font = New System.Drawing.Font("Calibri", 9.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblPrintingInv.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblPrintingInv.Location = New System.Drawing.Point(7, 350)
-        Me.lblPrintingInv.Name = "lblPrintingInv"
-        Me.lblPrintingInv.Size = New System.Drawing.Size(48, 14)
-        Me.lblPrintingInv.TabIndex = 22
-        Me.lblPrintingInv.Text = "Printing"
-        Me.lblPrintingInv.Visible = False
+        Me.lblNumber.AutoSize = True
+        Me.lblNumber.Font = New System.Drawing.Font("Calibri", 9.0!, CType((System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic), System.Drawing.FontStyle), System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNumber.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblNumber.Location = New System.Drawing.Point(7, 350)
+        Me.lblNumber.Name = "lblNumber"
+        Me.lblNumber.Size = New System.Drawing.Size(48, 14)
+        Me.lblNumber.TabIndex = 22
+        Me.lblNumber.Text = "Printing"
+        Me.lblNumber.Visible = False
         '
-        'lblProductInv
+        'lblInnerExport
         '
-        Me.lblProductInv.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblProductInv.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblProductInv.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.lblProductInv.Location = New System.Drawing.Point(730, 295)
-        Me.lblProductInv.Name = "lblProductInv"
-        Me.lblProductInv.Size = New System.Drawing.Size(119, 18)
-        Me.lblProductInv.TabIndex = 21
-        Me.lblProductInv.Text = "-             -"
-        Me.lblProductInv.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblInnerExport.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblInnerExport.Font = New System.Drawing.Font("Calibri", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblInnerExport.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblInnerExport.Location = New System.Drawing.Point(730, 295)
+        Me.lblInnerExport.Name = "lblInnerExport"
+        Me.lblInnerExport.Size = New System.Drawing.Size(119, 18)
+        Me.lblInnerExport.TabIndex = 21
+        Me.lblInnerExport.Text = "-             -"
+        Me.lblInnerExport.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lblInvPur
+        'lblTaxCode
         '
-        Me.lblInvPur.AutoSize = True
-        Me.lblInvPur.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblInvPur.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblInvPur.Location = New System.Drawing.Point(500, 297)
-        Me.lblInvPur.Name = "lblInvPur"
-        Me.lblInvPur.Size = New System.Drawing.Size(72, 14)
-        Me.lblInvPur.TabIndex = 20
-        Me.lblInvPur.Text = "Purchasing"
+        Me.lblTaxCode.AutoSize = True
+        Me.lblTaxCode.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTaxCode.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblTaxCode.Location = New System.Drawing.Point(500, 297)
+        Me.lblTaxCode.Name = "lblTaxCode"
+        Me.lblTaxCode.Size = New System.Drawing.Size(72, 14)
+        Me.lblTaxCode.TabIndex = 20
+        Me.lblTaxCode.Text = "Purchasing"
         '
-        'pnlProductTotle
+        'lblSumAmount_value
         '
-        Me.pnlProductTotle.BackColor = System.Drawing.Color.Transparent
-        Me.pnlProductTotle.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.pnlProductTotle.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
-        Me.pnlProductTotle.Location = New System.Drawing.Point(306, 7)
-        Me.pnlProductTotle.Name = "pnlProductTotle"
-        Me.pnlProductTotle.Size = New System.Drawing.Size(458, 13)
-        Me.pnlProductTotle.TabIndex = 11
-        Me.pnlProductTotle.Text = "Product Process Flow"
-        Me.pnlProductTotle.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblSumAmount_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblSumAmount_value.Font = New System.Drawing.Font("Calibri", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumAmount_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
+        Me.lblSumAmount_value.Location = New System.Drawing.Point(306, 7)
+        Me.lblSumAmount_value.Name = "lblSumAmount_value"
+        Me.lblSumAmount_value.Size = New System.Drawing.Size(458, 13)
+        Me.lblSumAmount_value.TabIndex = 11
+        Me.lblSumAmount_value.Text = "Product Process Flow"
+        Me.lblSumAmount_value.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'lblAmount
+        'lblSum
         '
-        Me.lblAmount.AutoSize = True
-        Me.lblAmount.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblAmount.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblAmount.Location = New System.Drawing.Point(7, 309)
-        Me.lblAmount.Name = "lblAmount"
-        Me.lblAmount.Size = New System.Drawing.Size(72, 14)
-        Me.lblAmount.TabIndex = 58
-        Me.lblAmount.Text = "Amount"
-        Me.lblAmount.Visible = False
+        Me.lblSum.AutoSize = True
+        Me.lblSum.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSum.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblSum.Location = New System.Drawing.Point(7, 309)
+        Me.lblSum.Name = "lblSum"
+        Me.lblSum.Size = New System.Drawing.Size(72, 14)
+        Me.lblSum.TabIndex = 58
+        Me.lblSum.Text = "Amount"
+        Me.lblSum.Visible = False
         '
         'btnPrint
         '
@@ -372,42 +372,42 @@ Partial Class frmInnerExport
         Me.btnPrint.Text = "Print"
         Me.btnPrint.UseVisualStyleBackColor = True
         '
-        'txtSerial
+        'txtObjectName
         '
-        Me.txtSerial.Location = New System.Drawing.Point(85, 301)
-        Me.txtSerial.Name = "txtSerial"
-        Me.txtSerial.Size = New System.Drawing.Size(25, 22)
-        Me.txtSerial.TabIndex = 57
-        Me.txtSerial.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.txtSerial.Visible = False
+        Me.txtObjectName.Location = New System.Drawing.Point(85, 301)
+        Me.txtObjectName.Name = "txtObjectName"
+        Me.txtObjectName.Size = New System.Drawing.Size(25, 22)
+        Me.txtObjectName.TabIndex = 57
+        Me.txtObjectName.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtObjectName.Visible = False
         '
-        'btnCheckBack
+        'btnSearch
         '
-        Me.btnCheckBack.Location = New System.Drawing.Point(685, 339)
-        Me.btnCheckBack.Name = "btnCheckBack"
-        Me.btnCheckBack.Size = New System.Drawing.Size(75, 24)
-        Me.btnCheckBack.TabIndex = 8
-        Me.btnCheckBack.Text = "Check Back"
-        Me.btnCheckBack.UseVisualStyleBackColor = True
-        Me.btnCheckBack.Visible = False
+        Me.btnSearch.Location = New System.Drawing.Point(685, 339)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(75, 24)
+        Me.btnSearch.TabIndex = 8
+        Me.btnSearch.Text = "Check Back"
+        Me.btnSearch.UseVisualStyleBackColor = True
+        Me.btnSearch.Visible = False
         '
-        'btnExport
+        'btnApportion
         '
-        Me.btnExport.Location = New System.Drawing.Point(610, 339)
-        Me.btnExport.Name = "btnExport"
-        Me.btnExport.Size = New System.Drawing.Size(75, 24)
-        Me.btnExport.TabIndex = 7
-        Me.btnExport.Text = "Export"
-        Me.btnExport.UseVisualStyleBackColor = True
+        Me.btnApportion.Location = New System.Drawing.Point(610, 339)
+        Me.btnApportion.Name = "btnApportion"
+        Me.btnApportion.Size = New System.Drawing.Size(75, 24)
+        Me.btnApportion.TabIndex = 7
+        Me.btnApportion.Text = "Export"
+        Me.btnApportion.UseVisualStyleBackColor = True
         '
-        'btnClose
+        'btnExit
         '
-        Me.btnClose.Location = New System.Drawing.Point(761, 339)
-        Me.btnClose.Name = "btnClose"
-        Me.btnClose.Size = New System.Drawing.Size(82, 24)
-        Me.btnClose.TabIndex = 10
-        Me.btnClose.Text = "Close"
-        Me.btnClose.UseVisualStyleBackColor = True
+        Me.btnExit.Location = New System.Drawing.Point(761, 339)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(82, 24)
+        Me.btnExit.TabIndex = 10
+        Me.btnExit.Text = "Close"
+        Me.btnExit.UseVisualStyleBackColor = True
         '
         'btnEdit
         '
@@ -429,73 +429,73 @@ Partial Class frmInnerExport
         Me.btnDelete.Text = "Delete"
         Me.btnDelete.UseVisualStyleBackColor = True
         '
-        'btnCancel
+        'btnNext
         '
-        Me.btnCancel.Location = New System.Drawing.Point(535, 339)
-        Me.btnCancel.Name = "btnCancel"
-        Me.btnCancel.Size = New System.Drawing.Size(75, 24)
-        Me.btnCancel.TabIndex = 6
-        Me.btnCancel.Tag = "add"
-        Me.btnCancel.Text = "Cancel"
-        Me.btnCancel.UseVisualStyleBackColor = True
+        Me.btnNext.Location = New System.Drawing.Point(535, 339)
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Size = New System.Drawing.Size(75, 24)
+        Me.btnNext.TabIndex = 6
+        Me.btnNext.Tag = "add"
+        Me.btnNext.Text = "Cancel"
+        Me.btnNext.UseVisualStyleBackColor = True
         '
-        'btnSave
+        'btnCopy
         '
-        Me.btnSave.Location = New System.Drawing.Point(460, 339)
-        Me.btnSave.Name = "btnSave"
-        Me.btnSave.Size = New System.Drawing.Size(75, 24)
-        Me.btnSave.TabIndex = 5
-        Me.btnSave.Tag = "add"
-        Me.btnSave.Text = "Update"
-        Me.btnSave.UseVisualStyleBackColor = True
+        Me.btnCopy.Location = New System.Drawing.Point(460, 339)
+        Me.btnCopy.Name = "btnCopy"
+        Me.btnCopy.Size = New System.Drawing.Size(75, 24)
+        Me.btnCopy.TabIndex = 5
+        Me.btnCopy.Tag = "add"
+        Me.btnCopy.Text = "Update"
+        Me.btnCopy.UseVisualStyleBackColor = True
         '
-        'btnAddDetail
+        'btnAddDetail1
         '
-        Me.btnAddDetail.Location = New System.Drawing.Point(214, 339)
-        Me.btnAddDetail.Name = "btnAddDetail"
-        Me.btnAddDetail.Size = New System.Drawing.Size(96, 24)
-        Me.btnAddDetail.TabIndex = 2
-        Me.btnAddDetail.Tag = "add"
-        Me.btnAddDetail.Text = "Add Detail"
-        Me.btnAddDetail.UseVisualStyleBackColor = True
+        Me.btnAddDetail1.Location = New System.Drawing.Point(214, 339)
+        Me.btnAddDetail1.Name = "btnAddDetail1"
+        Me.btnAddDetail1.Size = New System.Drawing.Size(96, 24)
+        Me.btnAddDetail1.TabIndex = 2
+        Me.btnAddDetail1.Tag = "add"
+        Me.btnAddDetail1.Text = "Add Detail"
+        Me.btnAddDetail1.UseVisualStyleBackColor = True
         '
-        'btnNew
+        'btnAdd
         '
-        Me.btnNew.Location = New System.Drawing.Point(139, 339)
-        Me.btnNew.Name = "btnNew"
-        Me.btnNew.Size = New System.Drawing.Size(75, 24)
-        Me.btnNew.TabIndex = 1
-        Me.btnNew.Tag = "add"
-        Me.btnNew.Text = "New"
-        Me.btnNew.UseVisualStyleBackColor = True
+        Me.btnAdd.Location = New System.Drawing.Point(139, 339)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(75, 24)
+        Me.btnAdd.TabIndex = 1
+        Me.btnAdd.Tag = "add"
+        Me.btnAdd.Text = "New"
+        Me.btnAdd.UseVisualStyleBackColor = True
         '
-        'tcExport
+        'tabDetail
         '
-        Me.tcExport.Controls.Add(Me.tbViewDetail)
-        Me.tcExport.Controls.Add(Me.tbViewSum)
-        Me.tcExport.Location = New System.Drawing.Point(6, 3)
-        Me.tcExport.Name = "tcExport"
-        Me.tcExport.SelectedIndex = 0
-        Me.tcExport.Size = New System.Drawing.Size(988, 292)
-        Me.tcExport.TabIndex = 0
+        Me.tabDetail.Controls.Add(Me.tabExportDetail)
+        Me.tabDetail.Controls.Add(Me.tabImportDetail)
+        Me.tabDetail.Location = New System.Drawing.Point(6, 3)
+        Me.tabDetail.Name = "tabDetail"
+        Me.tabDetail.SelectedIndex = 0
+        Me.tabDetail.Size = New System.Drawing.Size(988, 292)
+        Me.tabDetail.TabIndex = 0
         '
-        'tbViewDetail
+        'tabExportDetail
         '
-        Me.tbViewDetail.Controls.Add(Me.grdDetail)
-        Me.tbViewDetail.Location = New System.Drawing.Point(4, 23)
-        Me.tbViewDetail.Name = "tbViewDetail"
-        Me.tbViewDetail.Padding = New System.Windows.Forms.Padding(3)
-        Me.tbViewDetail.Size = New System.Drawing.Size(980, 265)
-        Me.tbViewDetail.TabIndex = 0
-        Me.tbViewDetail.Text = "Detail"
-        Me.tbViewDetail.UseVisualStyleBackColor = True
+        Me.tabExportDetail.Controls.Add(Me.dgDetail)
+        Me.tabExportDetail.Location = New System.Drawing.Point(4, 23)
+        Me.tabExportDetail.Name = "tabExportDetail"
+        Me.tabExportDetail.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabExportDetail.Size = New System.Drawing.Size(980, 265)
+        Me.tabExportDetail.TabIndex = 0
+        Me.tabExportDetail.Text = "Detail"
+        Me.tabExportDetail.UseVisualStyleBackColor = True
         '
-        'grdDetail
+        'dgDetail
         '
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.AliceBlue
-        Me.grdDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
-        Me.grdDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.grdDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(245, Byte), Integer))
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -503,109 +503,109 @@ Partial Class frmInnerExport
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.grdDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
-        Me.grdDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.grdDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column2, Me.Column11, Me.Column30, Me.Column6, Me.Column9, Me.Column14, Me.Column7, Me.Column18, Me.Column16, Me.Column13, Me.Column4, Me.Column21, Me.Column23, Me.Column20, Me.Column25, Me.Column26, Me.Column27})
-        Me.grdDetail.ContextMenuStrip = Me.ctmDetail
-        Me.grdDetail.EnableHeadersVisualStyles = False
-        Me.grdDetail.Location = New System.Drawing.Point(-2, 0)
-        Me.grdDetail.MergeHeader = True
-        Me.grdDetail.Name = "grdDetail"
-        Me.grdDetail.OrderOfEnterKeys = ""
-        Me.grdDetail.RowHeadersWidth = 31
-        Me.grdDetail.Size = New System.Drawing.Size(983, 268)
-        Me.grdDetail.TabIndex = 0
+        Me.dgDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductID, Me.colCode, Me.colProductName, Me.colSpec, Me.colStoreID, Me.colUnit, Me.colQuantity, Me.colSpecDetail, Me.colUnitPrice, Me.colAmount, Me.colQuantity2, Me.colUnit2, Me.colNote, Me.colQtyFinishedProduct, Me.colFinishedProductID, Me.colFinishedProductName, Me.colID})
+        Me.dgDetail.ContextMenuStrip = Me.cMenu
+        Me.dgDetail.EnableHeadersVisualStyles = False
+        Me.dgDetail.Location = New System.Drawing.Point(-2, 0)
+        Me.dgDetail.MergeHeader = True
+        Me.dgDetail.Name = "dgDetail"
+        Me.dgDetail.OrderOfEnterKeys = ""
+        Me.dgDetail.RowHeadersWidth = 31
+        Me.dgDetail.Size = New System.Drawing.Size(983, 268)
+        Me.dgDetail.TabIndex = 0
         '
-        'ctmDetail
+        'cMenu
         '
-        Me.ctmDetail.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.EditWarehouseToolStripMenuItem, Me.ToolStripMenuItem4, Me.SetSingleOrderToolStripMenuItem, Me.SetPackageToolStripMenuItem})
-        Me.ctmDetail.Name = "ctmDetail"
-        Me.ctmDetail.Size = New System.Drawing.Size(157, 92)
+        Me.cMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuItem_Delete, Me.mnuItem_CopyRow, Me.mnuItem_Formula, Me.mnuItem_InsertRow})
+        Me.cMenu.Name = "cMenu"
+        Me.cMenu.Size = New System.Drawing.Size(157, 92)
         '
-        'EditWarehouseToolStripMenuItem
+        'mnuItem_Delete
         '
-        Me.EditWarehouseToolStripMenuItem.Name = "EditWarehouseToolStripMenuItem"
-        Me.EditWarehouseToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F8
-        Me.EditWarehouseToolStripMenuItem.Size = New System.Drawing.Size(156, 22)
-        Me.EditWarehouseToolStripMenuItem.Text = "Edit Detail"
-        Me.EditWarehouseToolStripMenuItem.Visible = False
+        Me.mnuItem_Delete.Name = "mnuItem_Delete"
+        Me.mnuItem_Delete.ShortcutKeys = System.Windows.Forms.Keys.F8
+        Me.mnuItem_Delete.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_Delete.Text = "Edit Detail"
+        Me.mnuItem_Delete.Visible = False
         '
-        'ToolStripMenuItem4
+        'mnuItem_CopyRow
         '
-        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        Me.ToolStripMenuItem4.ShortcutKeys = System.Windows.Forms.Keys.F3
-        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(156, 22)
-        Me.ToolStripMenuItem4.Text = "Combine Detail"
+        Me.mnuItem_CopyRow.Name = "mnuItem_CopyRow"
+        Me.mnuItem_CopyRow.ShortcutKeys = System.Windows.Forms.Keys.F3
+        Me.mnuItem_CopyRow.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_CopyRow.Text = "Combine Detail"
         '
-        'SetSingleOrderToolStripMenuItem
+        'mnuItem_Formula
         '
-        Me.SetSingleOrderToolStripMenuItem.Name = "SetSingleOrderToolStripMenuItem"
-        Me.SetSingleOrderToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F1
-        Me.SetSingleOrderToolStripMenuItem.Size = New System.Drawing.Size(156, 22)
-        Me.SetSingleOrderToolStripMenuItem.Text = "Set Single Order"
+        Me.mnuItem_Formula.Name = "mnuItem_Formula"
+        Me.mnuItem_Formula.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.mnuItem_Formula.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_Formula.Text = "Set Single Order"
         '
-        'SetPackageToolStripMenuItem
+        'mnuItem_InsertRow
         '
-        Me.SetPackageToolStripMenuItem.Name = "SetPackageToolStripMenuItem"
-        Me.SetPackageToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F6
-        Me.SetPackageToolStripMenuItem.Size = New System.Drawing.Size(156, 22)
-        Me.SetPackageToolStripMenuItem.Text = "Set In A Package"
+        Me.mnuItem_InsertRow.Name = "mnuItem_InsertRow"
+        Me.mnuItem_InsertRow.ShortcutKeys = System.Windows.Forms.Keys.F6
+        Me.mnuItem_InsertRow.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_InsertRow.Text = "Set In A Package"
         '
-        'tbViewSum
+        'tabImportDetail
         '
-        Me.tbViewSum.Controls.Add(Me.lblSumMarking)
-        Me.tbViewSum.Controls.Add(Me.lblSumProductInv)
-        Me.tbViewSum.Controls.Add(Me.lblSumScrapQty)
-        Me.tbViewSum.Controls.Add(Me.grdSum)
-        Me.tbViewSum.Location = New System.Drawing.Point(4, 23)
-        Me.tbViewSum.Name = "tbViewSum"
-        Me.tbViewSum.Size = New System.Drawing.Size(980, 265)
-        Me.tbViewSum.TabIndex = 1
-        Me.tbViewSum.Text = "Summary"
-        Me.tbViewSum.UseVisualStyleBackColor = True
+        Me.tabImportDetail.Controls.Add(Me.lblReceiver)
+        Me.tabImportDetail.Controls.Add(Me.lblEmployee)
+        Me.tabImportDetail.Controls.Add(Me.lblDeposit)
+        Me.tabImportDetail.Controls.Add(Me.dgImportDetail)
+        Me.tabImportDetail.Location = New System.Drawing.Point(4, 23)
+        Me.tabImportDetail.Name = "tabImportDetail"
+        Me.tabImportDetail.Size = New System.Drawing.Size(980, 265)
+        Me.tabImportDetail.TabIndex = 1
+        Me.tabImportDetail.Text = "Summary"
+        Me.tabImportDetail.UseVisualStyleBackColor = True
         '
-        'lblSumMarking
+        'lblReceiver
         '
-        Me.lblSumMarking.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblSumMarking.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSumMarking.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblSumMarking.Location = New System.Drawing.Point(840, 243)
-        Me.lblSumMarking.Name = "lblSumMarking"
-        Me.lblSumMarking.Size = New System.Drawing.Size(81, 18)
-        Me.lblSumMarking.TabIndex = 62
-        Me.lblSumMarking.Text = "-             -"
-        Me.lblSumMarking.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblReceiver.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblReceiver.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblReceiver.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblReceiver.Location = New System.Drawing.Point(840, 243)
+        Me.lblReceiver.Name = "lblReceiver"
+        Me.lblReceiver.Size = New System.Drawing.Size(81, 18)
+        Me.lblReceiver.TabIndex = 62
+        Me.lblReceiver.Text = "-             -"
+        Me.lblReceiver.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lblSumProductInv
+        'lblEmployee
         '
-        Me.lblSumProductInv.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblSumProductInv.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSumProductInv.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.lblSumProductInv.Location = New System.Drawing.Point(720, 243)
-        Me.lblSumProductInv.Name = "lblSumProductInv"
-        Me.lblSumProductInv.Size = New System.Drawing.Size(119, 18)
-        Me.lblSumProductInv.TabIndex = 62
-        Me.lblSumProductInv.Text = "-             -"
-        Me.lblSumProductInv.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblEmployee.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblEmployee.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblEmployee.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblEmployee.Location = New System.Drawing.Point(720, 243)
+        Me.lblEmployee.Name = "lblEmployee"
+        Me.lblEmployee.Size = New System.Drawing.Size(119, 18)
+        Me.lblEmployee.TabIndex = 62
+        Me.lblEmployee.Text = "-             -"
+        Me.lblEmployee.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lblSumScrapQty
+        'lblDeposit
         '
-        Me.lblSumScrapQty.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblSumScrapQty.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSumScrapQty.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblSumScrapQty.Location = New System.Drawing.Point(582, 243)
-        Me.lblSumScrapQty.Name = "lblSumScrapQty"
-        Me.lblSumScrapQty.Size = New System.Drawing.Size(90, 18)
-        Me.lblSumScrapQty.TabIndex = 62
-        Me.lblSumScrapQty.Text = "-             -"
-        Me.lblSumScrapQty.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblDeposit.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblDeposit.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeposit.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblDeposit.Location = New System.Drawing.Point(582, 243)
+        Me.lblDeposit.Name = "lblDeposit"
+        Me.lblDeposit.Size = New System.Drawing.Size(90, 18)
+        Me.lblDeposit.TabIndex = 62
+        Me.lblDeposit.Text = "-             -"
+        Me.lblDeposit.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'grdSum
+        'dgImportDetail
         '
         DataGridViewCellStyle12.BackColor = System.Drawing.Color.AliceBlue
-        Me.grdSum.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle12
-        Me.grdSum.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.grdSum.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgImportDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle12
+        Me.dgImportDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgImportDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle13.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(245, Byte), Integer))
         DataGridViewCellStyle13.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -613,394 +613,394 @@ Partial Class frmInnerExport
         DataGridViewCellStyle13.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle13.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle13.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.grdSum.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle13
-        Me.grdSum.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.grdSum.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column34, Me.Column35, Me.Column36, Me.Column37, Me.Column1, Me.Column29, Me.Column5, Me.Column8, Me.Column10, Me.Column3, Me.Column12, Me.Column15, Me.Column17, Me.Column19})
-        Me.grdSum.ContextMenuStrip = Me.ctmDetail
-        Me.grdSum.EnableHeadersVisualStyles = False
-        Me.grdSum.Location = New System.Drawing.Point(-2, 0)
-        Me.grdSum.MergeHeader = True
-        Me.grdSum.Name = "grdSum"
-        Me.grdSum.OrderOfEnterKeys = ""
-        Me.grdSum.RowHeadersWidth = 31
-        Me.grdSum.Size = New System.Drawing.Size(983, 242)
-        Me.grdSum.TabIndex = 1
-        '
-        'lblSumAmount
-        '
-        Me.lblSumAmount.BackColor = System.Drawing.Color.Transparent
-        Me.lblSumAmount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblSumAmount.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSumAmount.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.lblSumAmount.Location = New System.Drawing.Point(661, 118)
-        Me.lblSumAmount.Name = "lblSumAmount"
-        Me.lblSumAmount.Size = New System.Drawing.Size(116, 16)
-        Me.lblSumAmount.TabIndex = 25
-        Me.lblSumAmount.Text = "-             -"
-        Me.lblSumAmount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblSumAmount.Visible = False
-        '
-        'lblSumText
-        '
-        Me.lblSumText.AutoSize = True
-        Me.lblSumText.BackColor = System.Drawing.Color.Transparent
-        Me.lblSumText.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSumText.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblSumText.Location = New System.Drawing.Point(596, 118)
-        Me.lblSumText.Name = "lblSumText"
-        Me.lblSumText.Size = New System.Drawing.Size(44, 14)
-        Me.lblSumText.TabIndex = 24
-        Me.lblSumText.Text = "Total:"
-        Me.lblSumText.Visible = False
-        '
-        'pnlPrintInv
-        '
-        Me.pnlPrintInv.BackColor = System.Drawing.Color.Transparent
-        Me.pnlPrintInv.Location = New System.Drawing.Point(7, 44)
-        Me.pnlPrintInv.Name = "pnlPrintInv"
-        Me.pnlPrintInv.Size = New System.Drawing.Size(10, 134)
-        Me.pnlPrintInv.TabIndex = 17
-        '
-        'ntxtPrintInv
-        '
-        Me.ntxtPrintInv.Location = New System.Drawing.Point(767, 47)
-        Me.ntxtPrintInv.Name = "ntxtPrintInv"
-        Me.ntxtPrintInv.Size = New System.Drawing.Size(17, 22)
-        Me.ntxtPrintInv.TabIndex = 2
-        Me.ntxtPrintInv.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.ntxtPrintInv.Visible = False
-        '
-        'ntxtPurInv
-        '
-        Me.ntxtPurInv.Location = New System.Drawing.Point(924, 69)
-        Me.ntxtPurInv.Name = "ntxtPurInv"
-        Me.ntxtPurInv.Size = New System.Drawing.Size(35, 22)
-        Me.ntxtPurInv.TabIndex = 5
-        Me.ntxtPurInv.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.ntxtPurInv.Visible = False
-        '
-        'lblPrintInvQty
-        '
-        Me.lblPrintInvQty.AutoSize = True
-        Me.lblPrintInvQty.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblPrintInvQty.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblPrintInvQty.Location = New System.Drawing.Point(679, 49)
-        Me.lblPrintInvQty.Name = "lblPrintInvQty"
-        Me.lblPrintInvQty.Size = New System.Drawing.Size(105, 14)
-        Me.lblPrintInvQty.TabIndex = 56
-        Me.lblPrintInvQty.Text = "Printing Inventory"
-        Me.lblPrintInvQty.Visible = False
-        '
-        'lblPurInvQty
-        '
-        Me.lblPurInvQty.AutoSize = True
-        Me.lblPurInvQty.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblPurInvQty.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblPurInvQty.Location = New System.Drawing.Point(858, 73)
-        Me.lblPurInvQty.Name = "lblPurInvQty"
-        Me.lblPurInvQty.Size = New System.Drawing.Size(57, 14)
-        Me.lblPurInvQty.TabIndex = 58
-        Me.lblPurInvQty.Text = "Purchase"
-        Me.lblPurInvQty.Visible = False
-        '
-        'chkDebit
-        '
-        Me.chkDebit.AutoSize = True
-        Me.chkDebit.BackColor = System.Drawing.Color.Transparent
-        Me.chkDebit.Location = New System.Drawing.Point(644, 66)
-        Me.chkDebit.Name = "chkDebit"
-        Me.chkDebit.Size = New System.Drawing.Size(117, 18)
-        Me.chkDebit.TabIndex = 19
-        Me.chkDebit.Text = "Debit"
-        Me.chkDebit.UseVisualStyleBackColor = False
-        Me.chkDebit.Visible = False
-        '
-        'cboSTT
-        '
-        Me.cboSTT.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboSTT.FormattingEnabled = True
-        Me.cboSTT.Location = New System.Drawing.Point(979, 96)
-        Me.cboSTT.Name = "cboSTT"
-        Me.cboSTT.Size = New System.Drawing.Size(14, 22)
-        Me.cboSTT.TabIndex = 3
-        Me.cboSTT.Visible = False
-        '
-        'lblSTT
-        '
-        Me.lblSTT.AutoSize = True
-        Me.lblSTT.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSTT.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblSTT.Location = New System.Drawing.Point(881, 97)
-        Me.lblSTT.Name = "lblSTT"
-        Me.lblSTT.Size = New System.Drawing.Size(92, 14)
-        Me.lblSTT.TabIndex = 55
-        Me.lblSTT.Text = "Order Number"
-        Me.lblSTT.Visible = False
-        '
-        'chkSingle
-        '
-        Me.chkSingle.AutoSize = True
-        Me.chkSingle.BackColor = System.Drawing.Color.Transparent
-        Me.chkSingle.Location = New System.Drawing.Point(716, 75)
-        Me.chkSingle.Name = "chkSingle"
-        Me.chkSingle.Size = New System.Drawing.Size(103, 18)
-        Me.chkSingle.TabIndex = 15
-        Me.chkSingle.Text = "Single Order"
-        Me.chkSingle.UseVisualStyleBackColor = False
-        Me.chkSingle.Visible = False
-        '
-        'txtCheckDate
-        '
-        Me.txtCheckDate.Location = New System.Drawing.Point(689, 91)
-        Me.txtCheckDate.Name = "txtCheckDate"
-        Me.txtCheckDate.Size = New System.Drawing.Size(18, 22)
-        Me.txtCheckDate.TabIndex = 5
-        Me.txtCheckDate.Visible = False
-        '
-        'ltbSupplier
-        '
-        Me.ltbSupplier.DisplayMember = "Name"
-        Me.ltbSupplier.HeightOfList = 150
-        Me.ltbSupplier.Location = New System.Drawing.Point(670, 95)
-        Me.ltbSupplier.Name = "ltbSupplier"
-        Me.ltbSupplier.Size = New System.Drawing.Size(13, 22)
-        Me.ltbSupplier.TabIndex = 4
-        Me.ltbSupplier.ValueMember = "ID"
-        Me.ltbSupplier.Visible = False
-        Me.ltbSupplier.WidthOfList = 200
-        '
-        'lblSupplier
-        '
-        Me.lblSupplier.AutoSize = True
-        Me.lblSupplier.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblSupplier.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblSupplier.Location = New System.Drawing.Point(713, 94)
-        Me.lblSupplier.Name = "lblSupplier"
-        Me.lblSupplier.Size = New System.Drawing.Size(85, 14)
-        Me.lblSupplier.TabIndex = 54
-        Me.lblSupplier.Text = "Supplier"
-        Me.lblSupplier.Visible = False
-        '
-        'btnSelect
-        '
-        Me.btnSelect.BackColor = System.Drawing.Color.Transparent
-        Me.btnSelect.FlatAppearance.BorderSize = 0
-        Me.btnSelect.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.btnSelect.Location = New System.Drawing.Point(612, 70)
-        Me.btnSelect.Name = "btnSelect"
-        Me.btnSelect.Size = New System.Drawing.Size(70, 21)
-        Me.btnSelect.TabIndex = 53
-        Me.btnSelect.Text = "Select"
-        Me.btnSelect.UseVisualStyleBackColor = False
-        Me.btnSelect.Visible = False
-        '
-        'txtContainerNo
-        '
-        Me.txtContainerNo.Location = New System.Drawing.Point(874, 52)
-        Me.txtContainerNo.Name = "txtContainerNo"
-        Me.txtContainerNo.Size = New System.Drawing.Size(12, 22)
-        Me.txtContainerNo.TabIndex = 9
-        Me.txtContainerNo.Visible = False
-        '
-        'lblContainerNo
-        '
-        Me.lblContainerNo.AutoSize = True
-        Me.lblContainerNo.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblContainerNo.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblContainerNo.Location = New System.Drawing.Point(786, 55)
-        Me.lblContainerNo.Name = "lblContainerNo"
-        Me.lblContainerNo.Size = New System.Drawing.Size(82, 14)
-        Me.lblContainerNo.TabIndex = 21
-        Me.lblContainerNo.Text = "Container No"
-        Me.lblContainerNo.Visible = False
-        '
-        'txtWorkingNo
-        '
-        Me.txtWorkingNo.Location = New System.Drawing.Point(924, 50)
-        Me.txtWorkingNo.Name = "txtWorkingNo"
-        Me.txtWorkingNo.Size = New System.Drawing.Size(40, 22)
-        Me.txtWorkingNo.TabIndex = 9
-        Me.txtWorkingNo.Visible = False
-        '
-        'lblWorkingNo
-        '
-        Me.lblWorkingNo.AutoSize = True
-        Me.lblWorkingNo.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblWorkingNo.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblWorkingNo.Location = New System.Drawing.Point(889, 54)
-        Me.lblWorkingNo.Name = "lblWorkingNo"
-        Me.lblWorkingNo.Size = New System.Drawing.Size(33, 14)
-        Me.lblWorkingNo.TabIndex = 19
-        Me.lblWorkingNo.Text = "No."
-        Me.lblWorkingNo.Visible = False
-        '
-        'txtLocation
-        '
-        Me.txtLocation.Location = New System.Drawing.Point(428, 69)
-        Me.txtLocation.Name = "txtLocation"
-        Me.txtLocation.Size = New System.Drawing.Size(279, 22)
-        Me.txtLocation.TabIndex = 7
-        Me.txtLocation.Visible = False
-        '
-        'txtDate
-        '
-        Me.txtDate.Location = New System.Drawing.Point(514, 47)
-        Me.txtDate.Name = "txtDate"
-        Me.txtDate.Size = New System.Drawing.Size(90, 22)
-        Me.txtDate.TabIndex = 1
-        '
-        'ltbObject
-        '
-        Me.ltbObject.DisplayMember = "Name"
-        Me.ltbObject.HeightOfList = 150
-        Me.ltbObject.Location = New System.Drawing.Point(307, 69)
-        Me.ltbObject.Name = "ltbObject"
-        Me.ltbObject.Size = New System.Drawing.Size(122, 22)
-        Me.ltbObject.TabIndex = 6
-        Me.ltbObject.ValueMember = "ID"
-        Me.ltbObject.Visible = False
-        Me.ltbObject.WidthOfList = 200
-        '
-        'txtCapacity
-        '
-        Me.txtCapacity.Location = New System.Drawing.Point(927, 114)
-        Me.txtCapacity.Name = "txtCapacity"
-        Me.txtCapacity.Size = New System.Drawing.Size(46, 22)
-        Me.txtCapacity.TabIndex = 11
-        Me.txtCapacity.Visible = False
-        '
-        'txtNote
-        '
-        Me.txtNote.Location = New System.Drawing.Point(307, 91)
-        Me.txtNote.Name = "txtNote"
-        Me.txtNote.Size = New System.Drawing.Size(548, 22)
-        Me.txtNote.TabIndex = 11
-        '
-        'lblCapacity
-        '
-        Me.lblCapacity.AutoSize = True
-        Me.lblCapacity.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblCapacity.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblCapacity.Location = New System.Drawing.Point(862, 118)
-        Me.lblCapacity.Name = "lblCapacity"
-        Me.lblCapacity.Size = New System.Drawing.Size(66, 14)
-        Me.lblCapacity.TabIndex = 0
-        Me.lblCapacity.Text = "Capacity"
-        Me.lblCapacity.Visible = False
-        '
-        'txtWeight
-        '
-        Me.txtWeight.Location = New System.Drawing.Point(830, 116)
-        Me.txtWeight.Name = "txtWeight"
-        Me.txtWeight.Size = New System.Drawing.Size(18, 22)
-        Me.txtWeight.TabIndex = 8
-        Me.txtWeight.Visible = False
-        '
-        'lblNote
-        '
-        Me.lblNote.AutoSize = True
-        Me.lblNote.BackColor = System.Drawing.Color.Transparent
-        Me.lblNote.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblNote.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblNote.Location = New System.Drawing.Point(217, 96)
-        Me.lblNote.Name = "lblNote"
-        Me.lblNote.Size = New System.Drawing.Size(62, 14)
-        Me.lblNote.TabIndex = 0
-        Me.lblNote.Text = "Note"
-        '
-        'lblWeight
-        '
-        Me.lblWeight.AutoSize = True
-        Me.lblWeight.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblWeight.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblWeight.Location = New System.Drawing.Point(777, 119)
-        Me.lblWeight.Name = "lblWeight"
-        Me.lblWeight.Size = New System.Drawing.Size(47, 14)
-        Me.lblWeight.TabIndex = 0
-        Me.lblWeight.Text = "Weight"
-        Me.lblWeight.Visible = False
-        '
-        'txtEventNo
-        '
-        Me.txtEventNo.Location = New System.Drawing.Point(363, 47)
-        Me.txtEventNo.Name = "txtEventNo"
-        Me.txtEventNo.Size = New System.Drawing.Size(66, 22)
-        Me.txtEventNo.TabIndex = 0
-        Me.txtEventNo.TabStop = False
-        '
-        'lblObject
-        '
-        Me.lblObject.AutoSize = True
-        Me.lblObject.BackColor = System.Drawing.Color.Transparent
-        Me.lblObject.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblObject.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblObject.Location = New System.Drawing.Point(216, 74)
-        Me.lblObject.Name = "lblObject"
-        Me.lblObject.Size = New System.Drawing.Size(79, 14)
-        Me.lblObject.TabIndex = 0
-        Me.lblObject.Text = "Object"
-        Me.lblObject.Visible = False
-        '
-        'lblDate
-        '
-        Me.lblDate.AutoSize = True
-        Me.lblDate.BackColor = System.Drawing.Color.Transparent
-        Me.lblDate.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblDate.Location = New System.Drawing.Point(469, 51)
-        Me.lblDate.Name = "lblDate"
-        Me.lblDate.Size = New System.Drawing.Size(37, 14)
-        Me.lblDate.TabIndex = 0
-        Me.lblDate.Text = "Date"
-        '
-        'lblEvent
-        '
-        Me.lblEvent.AutoSize = True
-        Me.lblEvent.BackColor = System.Drawing.Color.Transparent
-        Me.lblEvent.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblEvent.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblEvent.Location = New System.Drawing.Point(216, 51)
-        Me.lblEvent.Name = "lblEvent"
-        Me.lblEvent.Size = New System.Drawing.Size(52, 14)
-        Me.lblEvent.TabIndex = 0
-        Me.lblEvent.Text = "Export No"
-        '
-        'pnlHeader
-        '
-        Me.pnlHeader.BackColor = System.Drawing.Color.Transparent
-        Me.pnlHeader.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.pnlHeader.Controls.Add(Me.lblMode)
-        Me.pnlHeader.Controls.Add(Me.gdCalendar)
-        Me.pnlHeader.Controls.Add(Me.lblModeTitle)
-        Me.pnlHeader.Controls.Add(Me.picSumLine)
-        Me.pnlHeader.Controls.Add(Me.lblTitle)
-        Me.pnlHeader.Dock = System.Windows.Forms.DockStyle.Top
-        Me.pnlHeader.Location = New System.Drawing.Point(6, 6)
-        Me.pnlHeader.Name = "pnlHeader"
-        Me.pnlHeader.Size = New System.Drawing.Size(996, 40)
-        Me.pnlHeader.TabIndex = 16
-        '
-        'lblMode
-        '
-        Me.lblMode.AutoSize = True
-        Me.lblMode.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblMode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.lblMode.Location = New System.Drawing.Point(692, 11)
-        Me.lblMode.Name = "lblMode"
-        Me.lblMode.Size = New System.Drawing.Size(11, 14)
-        Me.lblMode.TabIndex = 62
-        Me.lblMode.Text = "-"
-        '
-        'gdCalendar
-        '
-        Me.gdCalendar.CustomFormat = "dd/MM/yyyy"
-        Me.gdCalendar.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.gdCalendar.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.gdCalendar.Location = New System.Drawing.Point(508, 5)
-        Me.gdCalendar.Name = "gdCalendar"
-        Me.gdCalendar.ShowUpDown = True
-        Me.gdCalendar.Size = New System.Drawing.Size(91, 26)
-        Me.gdCalendar.TabIndex = 0
+        Me.dgImportDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle13
+        Me.dgImportDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgImportDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductID_, Me.colCode_, Me.colProductName_, Me.colSpec_, Me.colStoreID_, Me.colProductIDParent, Me.colUnit_, Me.colQuantity_, Me.colUnitPrice_, Me.colAmount_, Me.colQuantity2_, Me.colUnit2_, Me.colNote_, Me.colID_})
+        Me.dgImportDetail.ContextMenuStrip = Me.cMenu
+        Me.dgImportDetail.EnableHeadersVisualStyles = False
+        Me.dgImportDetail.Location = New System.Drawing.Point(-2, 0)
+        Me.dgImportDetail.MergeHeader = True
+        Me.dgImportDetail.Name = "dgImportDetail"
+        Me.dgImportDetail.OrderOfEnterKeys = ""
+        Me.dgImportDetail.RowHeadersWidth = 31
+        Me.dgImportDetail.Size = New System.Drawing.Size(983, 242)
+        Me.dgImportDetail.TabIndex = 1
+        '
+        'lblOrder
+        '
+        Me.lblOrder.BackColor = System.Drawing.Color.Transparent
+        Me.lblOrder.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblOrder.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOrder.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblOrder.Location = New System.Drawing.Point(661, 118)
+        Me.lblOrder.Name = "lblOrder"
+        Me.lblOrder.Size = New System.Drawing.Size(116, 16)
+        Me.lblOrder.TabIndex = 25
+        Me.lblOrder.Text = "-             -"
+        Me.lblOrder.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblOrder.Visible = False
+        '
+        'lblExtras
+        '
+        Me.lblExtras.AutoSize = True
+        Me.lblExtras.BackColor = System.Drawing.Color.Transparent
+        Me.lblExtras.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblExtras.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblExtras.Location = New System.Drawing.Point(596, 118)
+        Me.lblExtras.Name = "lblExtras"
+        Me.lblExtras.Size = New System.Drawing.Size(44, 14)
+        Me.lblExtras.TabIndex = 24
+        Me.lblExtras.Text = "Total:"
+        Me.lblExtras.Visible = False
+        '
+        'panMaster
+        '
+        Me.panMaster.BackColor = System.Drawing.Color.Transparent
+        Me.panMaster.Location = New System.Drawing.Point(7, 44)
+        Me.panMaster.Name = "panMaster"
+        Me.panMaster.Size = New System.Drawing.Size(10, 134)
+        Me.panMaster.TabIndex = 17
+        '
+        'txtDueDayQuantity
+        '
+        Me.txtDueDayQuantity.Location = New System.Drawing.Point(767, 47)
+        Me.txtDueDayQuantity.Name = "txtDueDayQuantity"
+        Me.txtDueDayQuantity.Size = New System.Drawing.Size(17, 22)
+        Me.txtDueDayQuantity.TabIndex = 2
+        Me.txtDueDayQuantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtDueDayQuantity.Visible = False
+        '
+        'txtReceivedAmount
+        '
+        Me.txtReceivedAmount.Location = New System.Drawing.Point(924, 69)
+        Me.txtReceivedAmount.Name = "txtReceivedAmount"
+        Me.txtReceivedAmount.Size = New System.Drawing.Size(35, 22)
+        Me.txtReceivedAmount.TabIndex = 5
+        Me.txtReceivedAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtReceivedAmount.Visible = False
+        '
+        'lblRemain_value
+        '
+        Me.lblRemain_value.AutoSize = True
+        Me.lblRemain_value.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemain_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblRemain_value.Location = New System.Drawing.Point(679, 49)
+        Me.lblRemain_value.Name = "lblRemain_value"
+        Me.lblRemain_value.Size = New System.Drawing.Size(105, 14)
+        Me.lblRemain_value.TabIndex = 56
+        Me.lblRemain_value.Text = "Printing Inventory"
+        Me.lblRemain_value.Visible = False
+        '
+        'lblRemain
+        '
+        Me.lblRemain.AutoSize = True
+        Me.lblRemain.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemain.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblRemain.Location = New System.Drawing.Point(858, 73)
+        Me.lblRemain.Name = "lblRemain"
+        Me.lblRemain.Size = New System.Drawing.Size(57, 14)
+        Me.lblRemain.TabIndex = 58
+        Me.lblRemain.Text = "Purchase"
+        Me.lblRemain.Visible = False
+        '
+        'chkReceipt
+        '
+        Me.chkReceipt.AutoSize = True
+        Me.chkReceipt.BackColor = System.Drawing.Color.Transparent
+        Me.chkReceipt.Location = New System.Drawing.Point(644, 66)
+        Me.chkReceipt.Name = "chkReceipt"
+        Me.chkReceipt.Size = New System.Drawing.Size(117, 18)
+        Me.chkReceipt.TabIndex = 19
+        Me.chkReceipt.Text = "Debit"
+        Me.chkReceipt.UseVisualStyleBackColor = False
+        Me.chkReceipt.Visible = False
+        '
+        'cboOrder
+        '
+        Me.cboOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboOrder.FormattingEnabled = True
+        Me.cboOrder.Location = New System.Drawing.Point(979, 96)
+        Me.cboOrder.Name = "cboOrder"
+        Me.cboOrder.Size = New System.Drawing.Size(14, 22)
+        Me.cboOrder.TabIndex = 3
+        Me.cboOrder.Visible = False
+        '
+        'lblDueDayQuantity
+        '
+        Me.lblDueDayQuantity.AutoSize = True
+        Me.lblDueDayQuantity.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDueDayQuantity.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDueDayQuantity.Location = New System.Drawing.Point(881, 97)
+        Me.lblDueDayQuantity.Name = "lblDueDayQuantity"
+        Me.lblDueDayQuantity.Size = New System.Drawing.Size(92, 14)
+        Me.lblDueDayQuantity.TabIndex = 55
+        Me.lblDueDayQuantity.Text = "Order Number"
+        Me.lblDueDayQuantity.Visible = False
+        '
+        'chkIsDelivery
+        '
+        Me.chkIsDelivery.AutoSize = True
+        Me.chkIsDelivery.BackColor = System.Drawing.Color.Transparent
+        Me.chkIsDelivery.Location = New System.Drawing.Point(716, 75)
+        Me.chkIsDelivery.Name = "chkIsDelivery"
+        Me.chkIsDelivery.Size = New System.Drawing.Size(103, 18)
+        Me.chkIsDelivery.TabIndex = 15
+        Me.chkIsDelivery.Text = "Single Order"
+        Me.chkIsDelivery.UseVisualStyleBackColor = False
+        Me.chkIsDelivery.Visible = False
+        '
+        'txtDocument
+        '
+        Me.txtDocument.Location = New System.Drawing.Point(689, 91)
+        Me.txtDocument.Name = "txtDocument"
+        Me.txtDocument.Size = New System.Drawing.Size(18, 22)
+        Me.txtDocument.TabIndex = 5
+        Me.txtDocument.Visible = False
+        '
+        'txtObjectID
+        '
+        Me.txtObjectID.DisplayMember = "Name"
+        Me.txtObjectID.HeightOfList = 150
+        Me.txtObjectID.Location = New System.Drawing.Point(670, 95)
+        Me.txtObjectID.Name = "txtObjectID"
+        Me.txtObjectID.Size = New System.Drawing.Size(13, 22)
+        Me.txtObjectID.TabIndex = 4
+        Me.txtObjectID.ValueMember = "ID"
+        Me.txtObjectID.Visible = False
+        Me.txtObjectID.WidthOfList = 200
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label5.Location = New System.Drawing.Point(713, 94)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(85, 14)
+        Me.Label5.TabIndex = 54
+        Me.Label5.Text = "Supplier"
+        Me.Label5.Visible = False
+        '
+        'btnPayAll
+        '
+        Me.btnPayAll.BackColor = System.Drawing.Color.Transparent
+        Me.btnPayAll.FlatAppearance.BorderSize = 0
+        Me.btnPayAll.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnPayAll.Location = New System.Drawing.Point(612, 70)
+        Me.btnPayAll.Name = "btnPayAll"
+        Me.btnPayAll.Size = New System.Drawing.Size(70, 21)
+        Me.btnPayAll.TabIndex = 53
+        Me.btnPayAll.Text = "Select"
+        Me.btnPayAll.UseVisualStyleBackColor = False
+        Me.btnPayAll.Visible = False
+        '
+        'txtContent
+        '
+        Me.txtContent.Location = New System.Drawing.Point(874, 52)
+        Me.txtContent.Name = "txtContent"
+        Me.txtContent.Size = New System.Drawing.Size(12, 22)
+        Me.txtContent.TabIndex = 9
+        Me.txtContent.Visible = False
+        '
+        'lblDebitOld_value
+        '
+        Me.lblDebitOld_value.AutoSize = True
+        Me.lblDebitOld_value.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDebitOld_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDebitOld_value.Location = New System.Drawing.Point(786, 55)
+        Me.lblDebitOld_value.Name = "lblDebitOld_value"
+        Me.lblDebitOld_value.Size = New System.Drawing.Size(82, 14)
+        Me.lblDebitOld_value.TabIndex = 21
+        Me.lblDebitOld_value.Text = "Container No"
+        Me.lblDebitOld_value.Visible = False
+        '
+        'txtNumber
+        '
+        Me.txtNumber.Location = New System.Drawing.Point(924, 50)
+        Me.txtNumber.Name = "txtNumber"
+        Me.txtNumber.Size = New System.Drawing.Size(40, 22)
+        Me.txtNumber.TabIndex = 9
+        Me.txtNumber.Visible = False
+        '
+        'lblDebitOld
+        '
+        Me.lblDebitOld.AutoSize = True
+        Me.lblDebitOld.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDebitOld.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDebitOld.Location = New System.Drawing.Point(889, 54)
+        Me.lblDebitOld.Name = "lblDebitOld"
+        Me.lblDebitOld.Size = New System.Drawing.Size(33, 14)
+        Me.lblDebitOld.TabIndex = 19
+        Me.lblDebitOld.Text = "No."
+        Me.lblDebitOld.Visible = False
+        '
+        'txtReceiver
+        '
+        Me.txtReceiver.Location = New System.Drawing.Point(428, 69)
+        Me.txtReceiver.Name = "txtReceiver"
+        Me.txtReceiver.Size = New System.Drawing.Size(279, 22)
+        Me.txtReceiver.TabIndex = 7
+        Me.txtReceiver.Visible = False
+        '
+        'txtDat
+        '
+        Me.txtDat.Location = New System.Drawing.Point(514, 47)
+        Me.txtDat.Name = "txtDat"
+        Me.txtDat.Size = New System.Drawing.Size(90, 22)
+        Me.txtDat.TabIndex = 1
+        '
+        'txtEmployeeID
+        '
+        Me.txtEmployeeID.DisplayMember = "Name"
+        Me.txtEmployeeID.HeightOfList = 150
+        Me.txtEmployeeID.Location = New System.Drawing.Point(307, 69)
+        Me.txtEmployeeID.Name = "txtEmployeeID"
+        Me.txtEmployeeID.Size = New System.Drawing.Size(122, 22)
+        Me.txtEmployeeID.TabIndex = 6
+        Me.txtEmployeeID.ValueMember = "ID"
+        Me.txtEmployeeID.Visible = False
+        Me.txtEmployeeID.WidthOfList = 200
+        '
+        'txtTaxCode
+        '
+        Me.txtTaxCode.Location = New System.Drawing.Point(927, 114)
+        Me.txtTaxCode.Name = "txtTaxCode"
+        Me.txtTaxCode.Size = New System.Drawing.Size(46, 22)
+        Me.txtTaxCode.TabIndex = 11
+        Me.txtTaxCode.Visible = False
+        '
+        'txtEmployeeName
+        '
+        Me.txtEmployeeName.Location = New System.Drawing.Point(307, 91)
+        Me.txtEmployeeName.Name = "txtEmployeeName"
+        Me.txtEmployeeName.Size = New System.Drawing.Size(548, 22)
+        Me.txtEmployeeName.TabIndex = 11
+        '
+        'lblSumQty_value
+        '
+        Me.lblSumQty_value.AutoSize = True
+        Me.lblSumQty_value.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumQty_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblSumQty_value.Location = New System.Drawing.Point(862, 118)
+        Me.lblSumQty_value.Name = "lblSumQty_value"
+        Me.lblSumQty_value.Size = New System.Drawing.Size(66, 14)
+        Me.lblSumQty_value.TabIndex = 0
+        Me.lblSumQty_value.Text = "Capacity"
+        Me.lblSumQty_value.Visible = False
+        '
+        'txtDeposit
+        '
+        Me.txtDeposit.Location = New System.Drawing.Point(830, 116)
+        Me.txtDeposit.Name = "txtDeposit"
+        Me.txtDeposit.Size = New System.Drawing.Size(18, 22)
+        Me.txtDeposit.TabIndex = 8
+        Me.txtDeposit.Visible = False
+        '
+        'lblSumQty2_value
+        '
+        Me.lblSumQty2_value.AutoSize = True
+        Me.lblSumQty2_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblSumQty2_value.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumQty2_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblSumQty2_value.Location = New System.Drawing.Point(217, 96)
+        Me.lblSumQty2_value.Name = "lblSumQty2_value"
+        Me.lblSumQty2_value.Size = New System.Drawing.Size(62, 14)
+        Me.lblSumQty2_value.TabIndex = 0
+        Me.lblSumQty2_value.Text = "Note"
+        '
+        'lblQty2Import_value
+        '
+        Me.lblQty2Import_value.AutoSize = True
+        Me.lblQty2Import_value.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblQty2Import_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblQty2Import_value.Location = New System.Drawing.Point(777, 119)
+        Me.lblQty2Import_value.Name = "lblQty2Import_value"
+        Me.lblQty2Import_value.Size = New System.Drawing.Size(47, 14)
+        Me.lblQty2Import_value.TabIndex = 0
+        Me.lblQty2Import_value.Text = "Weight"
+        Me.lblQty2Import_value.Visible = False
+        '
+        'txtSign
+        '
+        Me.txtSign.Location = New System.Drawing.Point(363, 47)
+        Me.txtSign.Name = "txtSign"
+        Me.txtSign.Size = New System.Drawing.Size(66, 22)
+        Me.txtSign.TabIndex = 0
+        Me.txtSign.TabStop = False
+        '
+        'lblAmountImport_value
+        '
+        Me.lblAmountImport_value.AutoSize = True
+        Me.lblAmountImport_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblAmountImport_value.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAmountImport_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblAmountImport_value.Location = New System.Drawing.Point(216, 74)
+        Me.lblAmountImport_value.Name = "lblAmountImport_value"
+        Me.lblAmountImport_value.Size = New System.Drawing.Size(79, 14)
+        Me.lblAmountImport_value.TabIndex = 0
+        Me.lblAmountImport_value.Text = "Object"
+        Me.lblAmountImport_value.Visible = False
+        '
+        'lblQtyImport_value
+        '
+        Me.lblQtyImport_value.AutoSize = True
+        Me.lblQtyImport_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblQtyImport_value.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblQtyImport_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblQtyImport_value.Location = New System.Drawing.Point(469, 51)
+        Me.lblQtyImport_value.Name = "lblQtyImport_value"
+        Me.lblQtyImport_value.Size = New System.Drawing.Size(37, 14)
+        Me.lblQtyImport_value.TabIndex = 0
+        Me.lblQtyImport_value.Text = "Date"
+        '
+        'lblStoreName_value
+        '
+        Me.lblStoreName_value.AutoSize = True
+        Me.lblStoreName_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblStoreName_value.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStoreName_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblStoreName_value.Location = New System.Drawing.Point(216, 51)
+        Me.lblStoreName_value.Name = "lblStoreName_value"
+        Me.lblStoreName_value.Size = New System.Drawing.Size(52, 14)
+        Me.lblStoreName_value.TabIndex = 0
+        Me.lblStoreName_value.Text = "Export No"
+        '
+        'panTop
+        '
+        Me.panTop.BackColor = System.Drawing.Color.Transparent
+        Me.panTop.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panTop.Controls.Add(Me.lblStore)
+        Me.panTop.Controls.Add(Me.dtpMonth)
+        Me.panTop.Controls.Add(Me.lblModeTitle)
+        Me.panTop.Controls.Add(Me.PictureBox1)
+        Me.panTop.Controls.Add(Me.lblTitle)
+        Me.panTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panTop.Location = New System.Drawing.Point(6, 6)
+        Me.panTop.Name = "panTop"
+        Me.panTop.Size = New System.Drawing.Size(996, 40)
+        Me.panTop.TabIndex = 16
+        '
+        'lblStore
+        '
+        Me.lblStore.AutoSize = True
+        Me.lblStore.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStore.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lblStore.Location = New System.Drawing.Point(692, 11)
+        Me.lblStore.Name = "lblStore"
+        Me.lblStore.Size = New System.Drawing.Size(11, 14)
+        Me.lblStore.TabIndex = 62
+        Me.lblStore.Text = "-"
+        '
+        'dtpMonth
+        '
+        Me.dtpMonth.CustomFormat = "dd/MM/yyyy"
+        Me.dtpMonth.Font = New System.Drawing.Font("Calibri", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpMonth.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpMonth.Location = New System.Drawing.Point(508, 5)
+        Me.dtpMonth.Name = "dtpMonth"
+        Me.dtpMonth.ShowUpDown = True
+        Me.dtpMonth.Size = New System.Drawing.Size(91, 26)
+        Me.dtpMonth.TabIndex = 0
         '
         'lblModeTitle
         '
@@ -1013,16 +1013,16 @@ Partial Class frmInnerExport
         Me.lblModeTitle.TabIndex = 61
         Me.lblModeTitle.Text = "Export Date"
         '
-        'picSumLine
+        'PictureBox1
         '
-        Me.picSumLine.BackColor = System.Drawing.Color.Gainsboro
-        Me.picSumLine.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.picSumLine.Location = New System.Drawing.Point(1, 34)
-        Me.picSumLine.Name = "picSumLine"
-        Me.picSumLine.Size = New System.Drawing.Size(995, 1)
-        Me.picSumLine.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.picSumLine.TabIndex = 1
-        Me.picSumLine.TabStop = False
+        Me.PictureBox1.BackColor = System.Drawing.Color.Gainsboro
+        Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.PictureBox1.Location = New System.Drawing.Point(1, 34)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(995, 1)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.PictureBox1.TabIndex = 1
+        Me.PictureBox1.TabStop = False
         '
         'lblTitle
         '
@@ -1036,117 +1036,117 @@ Partial Class frmInnerExport
         Me.lblTitle.Text = "Internal Export"
         Me.lblTitle.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'CMSShortCut
+        'cMenuShortKey
         '
-        Me.CMSShortCut.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.CMSShortCut.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripMenuItem, Me.EditToolStripMenuItem, Me.DeleteToolStripMenuItem, Me.CopyToolStripMenuItem, Me.PreviousToolStripMenuItem, Me.NextToolStripMenuItem, Me.FindToolStripMenuItem, Me.ApproveToolStripMenuItem, Me.PrintToolStripMenuItem, Me.SaveToolStripMenuItem, Me.UndoToolStripMenuItem, Me.CloseToolStripMenuItem, Me.LockToolStripMenuItem, Me.ExportExcelToolStripMenuItem, Me.ViewLogToolStripMenuItem})
-        Me.CMSShortCut.Name = "CMSShortCut"
-        Me.CMSShortCut.Size = New System.Drawing.Size(175, 334)
+        Me.cMenuShortKey.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.cMenuShortKey.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShortKey_Add, Me.mnuShortKey_Edit, Me.mnuShortKey_Delete, Me.mnuShortKey_Copy, Me.mnuShortKey_Pre, Me.mnuShortKey_Next, Me.mnuShortKey_Search, Me.mnuShortKey_App, Me.mnuShortKey_Print, Me.mnuShortKey_Save, Me.mnuShortKey_Cancel, Me.mnuShortKey_Exit, Me.mnuShortKey_OK, Me.mnuShortKey_AddDetail, Me.mnuShortKey_DeleteDetail})
+        Me.cMenuShortKey.Name = "cMenuShortKey"
+        Me.cMenuShortKey.Size = New System.Drawing.Size(175, 334)
         '
-        'NewToolStripMenuItem
+        'mnuShortKey_Add
         '
-        Me.NewToolStripMenuItem.Name = "NewToolStripMenuItem"
-        Me.NewToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.NewToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.NewToolStripMenuItem.Text = "New"
+        Me.mnuShortKey_Add.Name = "mnuShortKey_Add"
+        Me.mnuShortKey_Add.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Add.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Add.Text = "New"
         '
-        'EditToolStripMenuItem
+        'mnuShortKey_Edit
         '
-        Me.EditToolStripMenuItem.Name = "EditToolStripMenuItem"
-        Me.EditToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
-        Me.EditToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.EditToolStripMenuItem.Text = "Edit"
+        Me.mnuShortKey_Edit.Name = "mnuShortKey_Edit"
+        Me.mnuShortKey_Edit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Edit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Edit.Text = "Edit"
         '
-        'DeleteToolStripMenuItem
+        'mnuShortKey_Delete
         '
-        Me.DeleteToolStripMenuItem.Name = "DeleteToolStripMenuItem"
-        Me.DeleteToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
-        Me.DeleteToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.DeleteToolStripMenuItem.Text = "Delete"
+        Me.mnuShortKey_Delete.Name = "mnuShortKey_Delete"
+        Me.mnuShortKey_Delete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Delete.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Delete.Text = "Delete"
         '
-        'CopyToolStripMenuItem
+        'mnuShortKey_Copy
         '
-        Me.CopyToolStripMenuItem.Name = "CopyToolStripMenuItem"
-        Me.CopyToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.CopyToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.CopyToolStripMenuItem.Text = "Copy"
+        Me.mnuShortKey_Copy.Name = "mnuShortKey_Copy"
+        Me.mnuShortKey_Copy.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Copy.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Copy.Text = "Copy"
         '
-        'PreviousToolStripMenuItem
+        'mnuShortKey_Pre
         '
-        Me.PreviousToolStripMenuItem.Name = "PreviousToolStripMenuItem"
-        Me.PreviousToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
-        Me.PreviousToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.PreviousToolStripMenuItem.Text = "Previous"
+        Me.mnuShortKey_Pre.Name = "mnuShortKey_Pre"
+        Me.mnuShortKey_Pre.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Pre.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Pre.Text = "Previous"
         '
-        'NextToolStripMenuItem
+        'mnuShortKey_Next
         '
-        Me.NextToolStripMenuItem.Name = "NextToolStripMenuItem"
-        Me.NextToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
-        Me.NextToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.NextToolStripMenuItem.Text = "Next"
+        Me.mnuShortKey_Next.Name = "mnuShortKey_Next"
+        Me.mnuShortKey_Next.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Next.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Next.Text = "Next"
         '
-        'FindToolStripMenuItem
+        'mnuShortKey_Search
         '
-        Me.FindToolStripMenuItem.Name = "FindToolStripMenuItem"
-        Me.FindToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
-        Me.FindToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.FindToolStripMenuItem.Text = "Find"
+        Me.mnuShortKey_Search.Name = "mnuShortKey_Search"
+        Me.mnuShortKey_Search.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Search.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Search.Text = "Find"
         '
-        'ApproveToolStripMenuItem
+        'mnuShortKey_App
         '
-        Me.ApproveToolStripMenuItem.Name = "ApproveToolStripMenuItem"
-        Me.ApproveToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
-        Me.ApproveToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.ApproveToolStripMenuItem.Text = "Approve"
+        Me.mnuShortKey_App.Name = "mnuShortKey_App"
+        Me.mnuShortKey_App.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.mnuShortKey_App.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_App.Text = "Approve"
         '
-        'PrintToolStripMenuItem
+        'mnuShortKey_Print
         '
-        Me.PrintToolStripMenuItem.Name = "PrintToolStripMenuItem"
-        Me.PrintToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
-        Me.PrintToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.PrintToolStripMenuItem.Text = "Print"
+        Me.mnuShortKey_Print.Name = "mnuShortKey_Print"
+        Me.mnuShortKey_Print.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Print.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Print.Text = "Print"
         '
-        'SaveToolStripMenuItem
+        'mnuShortKey_Save
         '
-        Me.SaveToolStripMenuItem.Name = "SaveToolStripMenuItem"
-        Me.SaveToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
-        Me.SaveToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.SaveToolStripMenuItem.Text = "Save"
+        Me.mnuShortKey_Save.Name = "mnuShortKey_Save"
+        Me.mnuShortKey_Save.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Save.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Save.Text = "Save"
         '
-        'UndoToolStripMenuItem
+        'mnuShortKey_Cancel
         '
-        Me.UndoToolStripMenuItem.Name = "UndoToolStripMenuItem"
-        Me.UndoToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
-        Me.UndoToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.UndoToolStripMenuItem.Text = "Undo"
+        Me.mnuShortKey_Cancel.Name = "mnuShortKey_Cancel"
+        Me.mnuShortKey_Cancel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Cancel.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Cancel.Text = "Undo"
         '
-        'CloseToolStripMenuItem
+        'mnuShortKey_Exit
         '
-        Me.CloseToolStripMenuItem.Name = "CloseToolStripMenuItem"
-        Me.CloseToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
-        Me.CloseToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.CloseToolStripMenuItem.Text = "Close"
+        Me.mnuShortKey_Exit.Name = "mnuShortKey_Exit"
+        Me.mnuShortKey_Exit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Exit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Exit.Text = "Close"
         '
-        'LockToolStripMenuItem
+        'mnuShortKey_OK
         '
-        Me.LockToolStripMenuItem.Name = "LockToolStripMenuItem"
-        Me.LockToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
-        Me.LockToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.LockToolStripMenuItem.Text = "Lock"
+        Me.mnuShortKey_OK.Name = "mnuShortKey_OK"
+        Me.mnuShortKey_OK.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.mnuShortKey_OK.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_OK.Text = "Lock"
         '
-        'ExportExcelToolStripMenuItem
+        'mnuShortKey_AddDetail
         '
-        Me.ExportExcelToolStripMenuItem.Name = "ExportExcelToolStripMenuItem"
-        Me.ExportExcelToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
-        Me.ExportExcelToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.ExportExcelToolStripMenuItem.Text = "Export Excel"
+        Me.mnuShortKey_AddDetail.Name = "mnuShortKey_AddDetail"
+        Me.mnuShortKey_AddDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        Me.mnuShortKey_AddDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_AddDetail.Text = "Export Excel"
         '
-        'ViewLogToolStripMenuItem
+        'mnuShortKey_DeleteDetail
         '
-        Me.ViewLogToolStripMenuItem.Name = "ViewLogToolStripMenuItem"
-        Me.ViewLogToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
-        Me.ViewLogToolStripMenuItem.Size = New System.Drawing.Size(174, 22)
-        Me.ViewLogToolStripMenuItem.Text = "View Log"
+        Me.mnuShortKey_DeleteDetail.Name = "mnuShortKey_DeleteDetail"
+        Me.mnuShortKey_DeleteDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
+        Me.mnuShortKey_DeleteDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_DeleteDetail.Text = "View Log"
         '
         'txtEvent
         '
@@ -1156,278 +1156,278 @@ Partial Class frmInnerExport
         Me.txtEvent.TabIndex = 59
         Me.txtEvent.TabStop = False
         '
-        'Column34
+        'colProductID_
         '
-        Me.Column34.DataPropertyName = "ProductID"
-        Me.Column34.HeaderText = "Product ID"
-        Me.Column34.Name = "Column34"
-        Me.Column34.Width = 130
+        Me.colProductID_.DataPropertyName = "ProductID"
+        Me.colProductID_.HeaderText = "Product ID"
+        Me.colProductID_.Name = "colProductID_"
+        Me.colProductID_.Width = 130
         '
-        'Column35
+        'colCode_
         '
-        Me.Column35.DataPropertyName = "ProductName"
-        Me.Column35.HeaderText = "Description"
-        Me.Column35.Name = "Column35"
-        Me.Column35.Width = 120
+        Me.colCode_.DataPropertyName = "ProductName"
+        Me.colCode_.HeaderText = "Description"
+        Me.colCode_.Name = "colCode_"
+        Me.colCode_.Width = 120
         '
-        'Column36
+        'colProductName_
         '
-        Me.Column36.DataPropertyName = "MadeBy"
-        Me.Column36.HeaderText = "Made By"
-        Me.Column36.Name = "Column36"
-        Me.Column36.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column36.Width = 200
+        Me.colProductName_.DataPropertyName = "MadeBy"
+        Me.colProductName_.HeaderText = "Made By"
+        Me.colProductName_.Name = "colProductName_"
+        Me.colProductName_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colProductName_.Width = 200
         '
-        'Column37
+        'colSpec_
         '
-        Me.Column37.DataPropertyName = "CartonCode"
-        Me.Column37.FillWeight = 90.0!
-        Me.Column37.HeaderText = "Carton"
-        Me.Column37.Name = "Column37"
-        Me.Column37.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column37.Visible = False
-        Me.Column37.Width = 80
+        Me.colSpec_.DataPropertyName = "CartonCode"
+        Me.colSpec_.FillWeight = 90.0!
+        Me.colSpec_.HeaderText = "Carton"
+        Me.colSpec_.Name = "colSpec_"
+        Me.colSpec_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colSpec_.Visible = False
+        Me.colSpec_.Width = 80
         '
-        'Column1
+        'colStoreID_
         '
-        Me.Column1.DataPropertyName = "SerialNumber"
-        Me.Column1.HeaderText = "Serial No"
-        Me.Column1.Name = "Column1"
-        Me.Column1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column1.Width = 60
+        Me.colStoreID_.DataPropertyName = "SerialNumber"
+        Me.colStoreID_.HeaderText = "Serial No"
+        Me.colStoreID_.Name = "colStoreID_"
+        Me.colStoreID_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colStoreID_.Width = 60
         '
-        'Column29
+        'colProductIDParent
         '
-        Me.Column29.DataPropertyName = "Marking"
-        Me.Column29.HeaderText = "Marking"
-        Me.Column29.Name = "Column29"
-        Me.Column29.Visible = False
+        Me.colProductIDParent.DataPropertyName = "Marking"
+        Me.colProductIDParent.HeaderText = "Marking"
+        Me.colProductIDParent.Name = "colProductIDParent"
+        Me.colProductIDParent.Visible = False
         '
-        'Column5
+        'colUnit_
         '
-        Me.Column5.DataPropertyName = "Lifetime"
-        Me.Column5.HeaderText = "Lifetime"
-        Me.Column5.Name = "Column5"
-        Me.Column5.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column5.Width = 50
+        Me.colUnit_.DataPropertyName = "Lifetime"
+        Me.colUnit_.HeaderText = "Lifetime"
+        Me.colUnit_.Name = "colUnit_"
+        Me.colUnit_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit_.Width = 50
         '
-        'Column8
+        'colQuantity_
         '
-        Me.Column8.DataPropertyName = "Quantity"
+        Me.colQuantity_.DataPropertyName = "Quantity"
         DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column8.DefaultCellStyle = DataGridViewCellStyle8
-        Me.Column8.Digital = 2
-        Me.Column8.HeaderText = "Quantity"
-        Me.Column8.Name = "Column8"
-        Me.Column8.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column8.Width = 80
+        Me.colQuantity_.DefaultCellStyle = DataGridViewCellStyle8
+        Me.colQuantity_.Digital = 2
+        Me.colQuantity_.HeaderText = "Quantity"
+        Me.colQuantity_.Name = "colQuantity_"
+        Me.colQuantity_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity_.Width = 80
         '
-        'Column10
+        'colUnitPrice_
         '
-        Me.Column10.DataPropertyName = "Price"
+        Me.colUnitPrice_.DataPropertyName = "Price"
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column10.DefaultCellStyle = DataGridViewCellStyle9
-        Me.Column10.Digital = 2
-        Me.Column10.HeaderText = "Price"
-        Me.Column10.Name = "Column10"
-        Me.Column10.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column10.Width = 80
+        Me.colUnitPrice_.DefaultCellStyle = DataGridViewCellStyle9
+        Me.colUnitPrice_.Digital = 2
+        Me.colUnitPrice_.HeaderText = "Price"
+        Me.colUnitPrice_.Name = "colUnitPrice_"
+        Me.colUnitPrice_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnitPrice_.Width = 80
         '
-        'Column3
+        'colAmount_
         '
-        Me.Column3.DataPropertyName = "Amount"
+        Me.colAmount_.DataPropertyName = "Amount"
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column3.DefaultCellStyle = DataGridViewCellStyle10
-        Me.Column3.Digital = 2
-        Me.Column3.HeaderText = "Amount"
-        Me.Column3.Name = "Column3"
-        Me.Column3.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column3.Width = 90
+        Me.colAmount_.DefaultCellStyle = DataGridViewCellStyle10
+        Me.colAmount_.Digital = 2
+        Me.colAmount_.HeaderText = "Amount"
+        Me.colAmount_.Name = "colAmount_"
+        Me.colAmount_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount_.Width = 90
         '
-        'Column12
+        'colQuantity2_
         '
-        Me.Column12.DataPropertyName = "StockQuantity"
+        Me.colQuantity2_.DataPropertyName = "StockQuantity"
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column12.DefaultCellStyle = DataGridViewCellStyle11
-        Me.Column12.Digital = 2
-        Me.Column12.HeaderText = "Quantity"
-        Me.Column12.Name = "Column12"
-        Me.Column12.ReadOnly = True
-        Me.Column12.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column12.Width = 80
+        Me.colQuantity2_.DefaultCellStyle = DataGridViewCellStyle11
+        Me.colQuantity2_.Digital = 2
+        Me.colQuantity2_.HeaderText = "Quantity"
+        Me.colQuantity2_.Name = "colQuantity2_"
+        Me.colQuantity2_.ReadOnly = True
+        Me.colQuantity2_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity2_.Width = 80
         '
-        'Column15
+        'colUnit2_
         '
-        Me.Column15.DataPropertyName = "LifetimeLeft"
-        Me.Column15.HeaderText = "Lifetime"
-        Me.Column15.Name = "Column15"
-        Me.Column15.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column15.Width = 50
+        Me.colUnit2_.DataPropertyName = "LifetimeLeft"
+        Me.colUnit2_.HeaderText = "Lifetime"
+        Me.colUnit2_.Name = "colUnit2_"
+        Me.colUnit2_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit2_.Width = 50
         '
-        'Column17
+        'colNote_
         '
-        Me.Column17.DataPropertyName = "StockOutDate"
-        Me.Column17.HeaderText = "Stock out date"
-        Me.Column17.Name = "Column17"
-        Me.Column17.Width = 80
+        Me.colNote_.DataPropertyName = "StockOutDate"
+        Me.colNote_.HeaderText = "Stock out date"
+        Me.colNote_.Name = "colNote_"
+        Me.colNote_.Width = 80
         '
-        'Column19
+        'colID_
         '
-        Me.Column19.DataPropertyName = "IDRow"
-        Me.Column19.HeaderText = "IDRow"
-        Me.Column19.Name = "Column19"
-        Me.Column19.Visible = False
+        Me.colID_.DataPropertyName = "IDRow"
+        Me.colID_.HeaderText = "IDRow"
+        Me.colID_.Name = "colID_"
+        Me.colID_.Visible = False
         '
-        'Column2
+        'colProductID
         '
-        Me.Column2.DataPropertyName = "ProductID"
-        Me.Column2.HeaderText = "Product ID"
-        Me.Column2.Name = "Column2"
-        Me.Column2.Width = 130
+        Me.colProductID.DataPropertyName = "ProductID"
+        Me.colProductID.HeaderText = "Product ID"
+        Me.colProductID.Name = "colProductID"
+        Me.colProductID.Width = 130
         '
-        'Column11
+        'colCode
         '
-        Me.Column11.DataPropertyName = "ProductName"
-        Me.Column11.HeaderText = "Description"
-        Me.Column11.Name = "Column11"
-        Me.Column11.Width = 120
+        Me.colCode.DataPropertyName = "ProductName"
+        Me.colCode.HeaderText = "Description"
+        Me.colCode.Name = "colCode"
+        Me.colCode.Width = 120
         '
-        'Column30
+        'colProductName
         '
-        Me.Column30.DataPropertyName = "MadeBy"
-        Me.Column30.HeaderText = "Made By"
-        Me.Column30.Name = "Column30"
-        Me.Column30.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column30.Width = 200
+        Me.colProductName.DataPropertyName = "MadeBy"
+        Me.colProductName.HeaderText = "Made By"
+        Me.colProductName.Name = "colProductName"
+        Me.colProductName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colProductName.Width = 200
         '
-        'Column6
+        'colSpec
         '
-        Me.Column6.DataPropertyName = "CartonCode"
-        Me.Column6.FillWeight = 90.0!
-        Me.Column6.HeaderText = "Carton"
-        Me.Column6.Name = "Column6"
-        Me.Column6.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column6.Visible = False
-        Me.Column6.Width = 80
+        Me.colSpec.DataPropertyName = "CartonCode"
+        Me.colSpec.FillWeight = 90.0!
+        Me.colSpec.HeaderText = "Carton"
+        Me.colSpec.Name = "colSpec"
+        Me.colSpec.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colSpec.Visible = False
+        Me.colSpec.Width = 80
         '
-        'Column9
+        'colStoreID
         '
-        Me.Column9.DataPropertyName = "SerialNumber"
-        Me.Column9.HeaderText = "Serial No"
-        Me.Column9.Name = "Column9"
-        Me.Column9.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column9.Width = 60
+        Me.colStoreID.DataPropertyName = "SerialNumber"
+        Me.colStoreID.HeaderText = "Serial No"
+        Me.colStoreID.Name = "colStoreID"
+        Me.colStoreID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colStoreID.Width = 60
         '
-        'Column14
+        'colUnit
         '
-        Me.Column14.DataPropertyName = "Lifetime"
-        Me.Column14.HeaderText = "Lifetime"
-        Me.Column14.Name = "Column14"
-        Me.Column14.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column14.Width = 50
+        Me.colUnit.DataPropertyName = "Lifetime"
+        Me.colUnit.HeaderText = "Lifetime"
+        Me.colUnit.Name = "colUnit"
+        Me.colUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit.Width = 50
         '
-        'Column7
+        'colQuantity
         '
-        Me.Column7.DataPropertyName = "Quantity"
+        Me.colQuantity.DataPropertyName = "Quantity"
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column7.DefaultCellStyle = DataGridViewCellStyle3
-        Me.Column7.Digital = 2
-        Me.Column7.HeaderText = "Quantity"
-        Me.Column7.Name = "Column7"
-        Me.Column7.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column7.Width = 80
+        Me.colQuantity.DefaultCellStyle = DataGridViewCellStyle3
+        Me.colQuantity.Digital = 2
+        Me.colQuantity.HeaderText = "Quantity"
+        Me.colQuantity.Name = "colQuantity"
+        Me.colQuantity.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity.Width = 80
         '
-        'Column18
+        'colSpecDetail
         '
-        Me.Column18.DataPropertyName = "ViewDetail"
-        Me.Column18.HeaderText = ""
-        Me.Column18.Name = "Column18"
-        Me.Column18.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column18.Visible = False
-        Me.Column18.Width = 30
+        Me.colSpecDetail.DataPropertyName = "ViewDetail"
+        Me.colSpecDetail.HeaderText = ""
+        Me.colSpecDetail.Name = "colSpecDetail"
+        Me.colSpecDetail.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colSpecDetail.Visible = False
+        Me.colSpecDetail.Width = 30
         '
-        'Column16
+        'colUnitPrice
         '
-        Me.Column16.DataPropertyName = "Price"
+        Me.colUnitPrice.DataPropertyName = "Price"
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column16.DefaultCellStyle = DataGridViewCellStyle4
-        Me.Column16.Digital = 2
-        Me.Column16.HeaderText = "Price"
-        Me.Column16.Name = "Column16"
-        Me.Column16.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column16.Width = 80
+        Me.colUnitPrice.DefaultCellStyle = DataGridViewCellStyle4
+        Me.colUnitPrice.Digital = 2
+        Me.colUnitPrice.HeaderText = "Price"
+        Me.colUnitPrice.Name = "colUnitPrice"
+        Me.colUnitPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnitPrice.Width = 80
         '
-        'Column13
+        'colAmount
         '
-        Me.Column13.DataPropertyName = "Amount"
+        Me.colAmount.DataPropertyName = "Amount"
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column13.DefaultCellStyle = DataGridViewCellStyle5
-        Me.Column13.Digital = 2
-        Me.Column13.HeaderText = "Amount"
-        Me.Column13.Name = "Column13"
-        Me.Column13.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column13.Width = 90
+        Me.colAmount.DefaultCellStyle = DataGridViewCellStyle5
+        Me.colAmount.Digital = 2
+        Me.colAmount.HeaderText = "Amount"
+        Me.colAmount.Name = "colAmount"
+        Me.colAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount.Width = 90
         '
-        'Column4
+        'colQuantity2
         '
-        Me.Column4.DataPropertyName = "StockQuantity"
+        Me.colQuantity2.DataPropertyName = "StockQuantity"
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column4.DefaultCellStyle = DataGridViewCellStyle6
-        Me.Column4.Digital = 2
-        Me.Column4.HeaderText = "Quantity"
-        Me.Column4.Name = "Column4"
-        Me.Column4.ReadOnly = True
-        Me.Column4.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column4.Width = 80
+        Me.colQuantity2.DefaultCellStyle = DataGridViewCellStyle6
+        Me.colQuantity2.Digital = 2
+        Me.colQuantity2.HeaderText = "Quantity"
+        Me.colQuantity2.Name = "colQuantity2"
+        Me.colQuantity2.ReadOnly = True
+        Me.colQuantity2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity2.Width = 80
         '
-        'Column21
+        'colUnit2
         '
-        Me.Column21.DataPropertyName = "LifetimeLeft"
-        Me.Column21.HeaderText = "Lifetime"
-        Me.Column21.Name = "Column21"
-        Me.Column21.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column21.Width = 50
+        Me.colUnit2.DataPropertyName = "LifetimeLeft"
+        Me.colUnit2.HeaderText = "Lifetime"
+        Me.colUnit2.Name = "colUnit2"
+        Me.colUnit2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit2.Width = 50
         '
-        'Column23
+        'colNote
         '
-        Me.Column23.DataPropertyName = "StockOutDate"
-        Me.Column23.HeaderText = "Stock out date"
-        Me.Column23.Name = "Column23"
-        Me.Column23.Width = 80
+        Me.colNote.DataPropertyName = "StockOutDate"
+        Me.colNote.HeaderText = "Stock out date"
+        Me.colNote.Name = "colNote"
+        Me.colNote.Width = 80
         '
-        'Column20
+        'colQtyFinishedProduct
         '
-        Me.Column20.DataPropertyName = "OldQuantity"
+        Me.colQtyFinishedProduct.DataPropertyName = "OldQuantity"
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column20.DefaultCellStyle = DataGridViewCellStyle7
-        Me.Column20.Digital = 2
-        Me.Column20.HeaderText = "Quantity"
-        Me.Column20.Name = "Column20"
-        Me.Column20.Visible = False
-        Me.Column20.Width = 70
+        Me.colQtyFinishedProduct.DefaultCellStyle = DataGridViewCellStyle7
+        Me.colQtyFinishedProduct.Digital = 2
+        Me.colQtyFinishedProduct.HeaderText = "Quantity"
+        Me.colQtyFinishedProduct.Name = "colQtyFinishedProduct"
+        Me.colQtyFinishedProduct.Visible = False
+        Me.colQtyFinishedProduct.Width = 70
         '
-        'Column25
+        'colFinishedProductID
         '
-        Me.Column25.DataPropertyName = "OldProductID"
-        Me.Column25.HeaderText = "Product ID"
-        Me.Column25.Name = "Column25"
-        Me.Column25.Visible = False
-        Me.Column25.Width = 80
+        Me.colFinishedProductID.DataPropertyName = "OldProductID"
+        Me.colFinishedProductID.HeaderText = "Product ID"
+        Me.colFinishedProductID.Name = "colFinishedProductID"
+        Me.colFinishedProductID.Visible = False
+        Me.colFinishedProductID.Width = 80
         '
-        'Column26
+        'colFinishedProductName
         '
-        Me.Column26.DataPropertyName = "OldMadeBy"
-        Me.Column26.HeaderText = "Made By"
-        Me.Column26.Name = "Column26"
-        Me.Column26.Visible = False
-        Me.Column26.Width = 120
+        Me.colFinishedProductName.DataPropertyName = "OldMadeBy"
+        Me.colFinishedProductName.HeaderText = "Made By"
+        Me.colFinishedProductName.Name = "colFinishedProductName"
+        Me.colFinishedProductName.Visible = False
+        Me.colFinishedProductName.Width = 120
         '
-        'Column27
+        'colID
         '
-        Me.Column27.DataPropertyName = "IDRow"
-        Me.Column27.HeaderText = "IDRow"
-        Me.Column27.Name = "Column27"
-        Me.Column27.Visible = False
+        Me.colID.DataPropertyName = "IDRow"
+        Me.colID.HeaderText = "IDRow"
+        Me.colID.Name = "colID"
+        Me.colID.Visible = False
         '
         'frmInnerExport
         '
@@ -1435,64 +1435,64 @@ Partial Class frmInnerExport
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(1008, 525)
-        Me.ContextMenuStrip = Me.CMSShortCut
+        Me.ContextMenuStrip = Me.cMenuShortKey
         Me.Controls.Add(Me.txtEvent)
-        Me.Controls.Add(Me.ntxtPrintInv)
-        Me.Controls.Add(Me.pnlArrow)
-        Me.Controls.Add(Me.ntxtPurInv)
-        Me.Controls.Add(Me.pnlPrintInv)
-        Me.Controls.Add(Me.pnlHeader)
-        Me.Controls.Add(Me.lblExportCol)
-        Me.Controls.Add(Me.lblLeft)
-        Me.Controls.Add(Me.lblPurInvQty)
-        Me.Controls.Add(Me.lblPrintInvQty)
-        Me.Controls.Add(Me.lblBottom)
-        Me.Controls.Add(Me.lblSumAmount)
-        Me.Controls.Add(Me.lblRight)
-        Me.Controls.Add(Me.chkDebit)
-        Me.Controls.Add(Me.lblSumText)
-        Me.Controls.Add(Me.txtEventNo)
-        Me.Controls.Add(Me.cboSTT)
-        Me.Controls.Add(Me.lblEvent)
-        Me.Controls.Add(Me.lblSTT)
-        Me.Controls.Add(Me.lblDate)
-        Me.Controls.Add(Me.chkSingle)
-        Me.Controls.Add(Me.lblWeight)
-        Me.Controls.Add(Me.txtCheckDate)
-        Me.Controls.Add(Me.lblObject)
-        Me.Controls.Add(Me.ltbSupplier)
-        Me.Controls.Add(Me.lblCapacity)
-        Me.Controls.Add(Me.lblSupplier)
-        Me.Controls.Add(Me.btnSelect)
-        Me.Controls.Add(Me.txtWeight)
-        Me.Controls.Add(Me.lblNote)
-        Me.Controls.Add(Me.txtWorkingNo)
-        Me.Controls.Add(Me.txtCapacity)
-        Me.Controls.Add(Me.txtNote)
-        Me.Controls.Add(Me.txtContainerNo)
-        Me.Controls.Add(Me.lblContainerNo)
-        Me.Controls.Add(Me.lblWorkingNo)
-        Me.Controls.Add(Me.txtDate)
-        Me.Controls.Add(Me.ltbObject)
-        Me.Controls.Add(Me.txtLocation)
+        Me.Controls.Add(Me.txtDueDayQuantity)
+        Me.Controls.Add(Me.panDetail)
+        Me.Controls.Add(Me.txtReceivedAmount)
+        Me.Controls.Add(Me.panMaster)
+        Me.Controls.Add(Me.panTop)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.lblRemain)
+        Me.Controls.Add(Me.lblRemain_value)
+        Me.Controls.Add(Me.lblInformation)
+        Me.Controls.Add(Me.lblOrder)
+        Me.Controls.Add(Me.lblDocument)
+        Me.Controls.Add(Me.chkReceipt)
+        Me.Controls.Add(Me.lblExtras)
+        Me.Controls.Add(Me.txtSign)
+        Me.Controls.Add(Me.cboOrder)
+        Me.Controls.Add(Me.lblStoreName_value)
+        Me.Controls.Add(Me.lblDueDayQuantity)
+        Me.Controls.Add(Me.lblQtyImport_value)
+        Me.Controls.Add(Me.chkIsDelivery)
+        Me.Controls.Add(Me.lblQty2Import_value)
+        Me.Controls.Add(Me.txtDocument)
+        Me.Controls.Add(Me.lblAmountImport_value)
+        Me.Controls.Add(Me.txtObjectID)
+        Me.Controls.Add(Me.lblSumQty_value)
+        Me.Controls.Add(Me.Label5)
+        Me.Controls.Add(Me.btnPayAll)
+        Me.Controls.Add(Me.txtDeposit)
+        Me.Controls.Add(Me.lblSumQty2_value)
+        Me.Controls.Add(Me.txtNumber)
+        Me.Controls.Add(Me.txtTaxCode)
+        Me.Controls.Add(Me.txtEmployeeName)
+        Me.Controls.Add(Me.txtContent)
+        Me.Controls.Add(Me.lblDebitOld_value)
+        Me.Controls.Add(Me.lblDebitOld)
+        Me.Controls.Add(Me.txtDat)
+        Me.Controls.Add(Me.txtEmployeeID)
+        Me.Controls.Add(Me.txtReceiver)
         Me.Font = New System.Drawing.Font("Calibri", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.Name = "frmInnerExport"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "frmInnerExport"
-        Me.pnlArrow.ResumeLayout(False)
-        Me.pnlArrow.PerformLayout()
-        Me.tcExport.ResumeLayout(False)
-        Me.tbViewDetail.ResumeLayout(False)
-        CType(Me.grdDetail, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ctmDetail.ResumeLayout(False)
-        Me.tbViewSum.ResumeLayout(False)
-        CType(Me.grdSum, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.pnlHeader.ResumeLayout(False)
-        Me.pnlHeader.PerformLayout()
-        CType(Me.picSumLine, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.CMSShortCut.ResumeLayout(False)
+        Me.panDetail.ResumeLayout(False)
+        Me.panDetail.PerformLayout()
+        Me.tabDetail.ResumeLayout(False)
+        Me.tabExportDetail.ResumeLayout(False)
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenu.ResumeLayout(False)
+        Me.tabImportDetail.ResumeLayout(False)
+        CType(Me.dgImportDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.panTop.ResumeLayout(False)
+        Me.panTop.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenuShortKey.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
