@@ -5,7 +5,7 @@ Imports SMmodule.SMmodule
 Partial Public Class frmExportVendor
     Inherits System.Windows.Forms.Form
 
-    Private strMode As String
+    Private strMode As String = "VIEW"
     Private strBusinessType As String
     Private strNumber As String
     Private intIndex As Integer
@@ -29,29 +29,29 @@ Partial Public Class frmExportVendor
             If obj Is Nothing Then Return
             Dim oCurrency As ExportVendorEntity = obj
 
-            txtDescription.Text = oCurrency.Description
-            txtDocNo.Text = oCurrency.Doccument
+            txtContent.Text = oCurrency.Description
+            txtDocument.Text = oCurrency.Doccument
             txtNumber.Text = oCurrency.Sign & "/" & oCurrency.Date.ToString("ddMMyy").Replace("/", String.Empty) & oCurrency.Number
-            txtObjectAddress.Text = oCurrency.ObjectAddress
+            txtAddress.Text = oCurrency.ObjectAddress
             txtObjectID.Text = oCurrency.ObjectID
             txtObjectName.Text = oCurrency.ObjectName
-            txtDate.Text = oCurrency.Date.ToString("dd/MM/yyyy")
+            txtDat.Text = oCurrency.Date.ToString("dd/MM/yyyy")
             txtDeliverer.Text = oCurrency.Deliverer
             ' The import-order list must be filled for this date and supplier before SelectedValue
             ' is set, or the stored ImportID would find no match.
             LoadImportOrder(oCurrency.Date, oCurrency.ObjectID)
             ' A voucher with no linked receipt leaves the combo with nothing selected.
             If oCurrency.ImportID Is Nothing Then
-                cboImportOrder.SelectedIndex = -1
+                cboImport.SelectedIndex = -1
             Else
-                cboImportOrder.SelectedValue = oCurrency.ImportID
+                cboImport.SelectedValue = oCurrency.ImportID
             End If
 
             strNumber = oCurrency.Number
             strIDMaster = oCurrency.ID
             ' The store name is looked up only when the voucher is tied to a store.
             If oCurrency.StoreID <> String.Empty Then
-                txtStoreName.Text = StoreBus.GetItemByKey(oCurrency.StoreID).Name
+                lblStoreName_value.Text = StoreBus.GetItemByKey(oCurrency.StoreID).Name
             End If
             oCurrency = Nothing
 
@@ -67,8 +67,8 @@ Partial Public Class frmExportVendor
             Next
             tbl = ExportVendorDetailBus.ListByExportVendorID(ID)
             If tbl Is Nothing Then Return
-            grdDetail.AutoGenerateColumns = False
-            grdDetail.DataSource = tbl
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = tbl
             SetDataGridView()
         Catch ex As Exception
             mShowException(ex)
@@ -79,96 +79,96 @@ Partial Public Class frmExportVendor
         ' When the form is opened with a history value, browsing is disabled whatever the list
         ' holds.
         If strHistory <> String.Empty Then
-            cmdPrevious.Enabled = False
-            cmdNext.Enabled = False
+            btnPre.Enabled = False
+            btnNext.Enabled = False
             Return
         End If
         ' With no vouchers, every action that needs a current voucher is disabled.
         If arrListExportVendor.Count = 0 Then
-            cmdPrevious.Enabled = False
-            cmdNext.Enabled = False
-            cmdCancel.Enabled = False
-            cmdDelete.Enabled = False
-            cmdPrint.Enabled = False
-            cmdSendMail.Enabled = False
-            cmdEdit.Enabled = False
+            btnPre.Enabled = False
+            btnNext.Enabled = False
+            btnExit.Enabled = False
+            btnDelete.Enabled = False
+            btnPrint.Enabled = False
+            btnSearch.Enabled = False
+            btnCopy.Enabled = False
         ElseIf arrListExportVendor.Count = 1 Then
-            cmdPrevious.Enabled = False
-            cmdNext.Enabled = False
+            btnPre.Enabled = False
+            btnNext.Enabled = False
         Else
             If intIndex = 0 Then
-                cmdPrevious.Enabled = False
-                cmdNext.Enabled = True
+                btnPre.Enabled = False
+                btnNext.Enabled = True
             ElseIf intIndex = arrListExportVendor.Count - 1 Then
-                cmdPrevious.Enabled = True
-                cmdNext.Enabled = False
+                btnPre.Enabled = True
+                btnNext.Enabled = False
             Else
-                cmdPrevious.Enabled = True
-                cmdNext.Enabled = True
+                btnPre.Enabled = True
+                btnNext.Enabled = True
             End If
         End If
     End Sub
 
     Private Sub ResetInfo()
-        txtObjectAddress.Text = String.Empty
-        txtDescription.Text = String.Empty
-        txtDocNo.Text = String.Empty
+        txtAddress.Text = String.Empty
+        txtContent.Text = String.Empty
+        txtDocument.Text = String.Empty
         txtNumber.Text = String.Empty
         txtObjectName.Text = String.Empty
         txtObjectID.Text = String.Empty
         txtDeliverer.Text = String.Empty
-        txtDate.Text = mStrDefaultDate
-        cboImportOrder.SelectedValue = -1
+        txtDat.Text = mStrDefaultDate
+        cboImport.SelectedValue = -1
         txtNote.Text = "."
         ' tbl must already be assigned, because it is cleared rather than replaced.
         tbl.Rows.Clear()
     End Sub
 
-    Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Try
             strMode = "ADD"
             ResetInfo()
             If mStoreID <> String.Empty Then
-                txtStoreName.Text = StoreBus.GetItemByKey(mStoreID).Name
+                lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
             End If
             tbl.Rows.Clear()
-            With grdDetail
+            With dgDetail
                 .ReadOnly = False
                 ' The spent column stays read-only in every editable mode, while the name column
                 ' is editable.
                 .AllowUserToAddRows = False
-                .Columns(txtNameDetail.Name).ReadOnly = False
-                .Columns(txtSpent.Name).ReadOnly = True
+                .Columns(colProductName.Name).ReadOnly = False
+                .Columns(colQtyInven.Name).ReadOnly = True
             End With
             SetControlsByMode(strMode)
-            mSetCaptionForButton(cmdCancel, strCaptionCancel, strIconCancel)
-            mSetIconButton(cmdCancel, 2)
-            cmdCancel.Enabled = True
-            mSetCaptionForButton(cmdSave, strCaptionSave, strIconSave)
-            mSetIconButton(cmdSave, 2)
+            mSetCaptionForButton(btnExit, strCaptionCancel, strIconCancel)
+            mSetIconButton(btnExit, 2)
+            btnExit.Enabled = True
+            mSetCaptionForButton(btnEdit, strCaptionSave, strIconSave)
+            mSetIconButton(btnEdit, 2)
 
             ' The number is reserved per accounting period, module and store. Another save can
             ' take it before this one, so CheckValidate checks it again.
-            strNumber = ExportVendorBus.GetNewNumberExportVendor(intPeriodAccount, intModuleID, mStoreID)
+            strNumber = ExportVendorBus.GetNewNumberExportVendor(intMonth, intYear, mStoreID)
             ' The format is strBusinessType "/" then strSign "/" (this part is left out when the
             ' sign is empty), then the date as ddMMyy, then the sequence number with no separator.
             txtNumber.Text = strBusinessType & "/" & _
                              IIf(strSign = String.Empty, "", (strSign & "/")) & _
-                             CType(txtDate.Text, Date).ToString("ddMMyy").Replace("/", String.Empty) & strNumber
-            grdDetail.Refresh()
-            txtDate.Focus()
+                             CType(txtDat.Text, Date).ToString("ddMMyy").Replace("/", String.Empty) & strNumber
+            dgDetail.Refresh()
+            txtDat.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
             Select Case strMode.ToUpper
                 Case "VIEW"
                     ' In view mode the Save button acts as Edit. A closed date blocks switching to
                     ' edit before anything else is checked.
-                    Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtDate.Text, Date))
+                    Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtDat.Text, Date))
 
                     If Not objCloseDate Is Nothing AndAlso objCloseDate.IsClosed Then
                         mShowMessage(String.Empty, String.Empty, "Ngày " & objCloseDate.Date.ToString("dd/MM/yyyy") & " đã chốt, vật tư này không thể bị loại bỏ", mStrCaptionMessage)
@@ -178,17 +178,17 @@ Partial Public Class frmExportVendor
                     ' A user whose ID starts with "admin" (any case) may edit any voucher. Anyone
                     ' else is blocked only when the voucher's store is non-empty and differs from
                     ' mStoreID.
-                    If strIDMaster <> String.Empty And Not Left(mUserID.ToLower, 5) = "admin" AndAlso (Not ExportVendorBus.GetItemByKey(strIDMaster).StoreID & String.Empty = mStoreID And Not ExportVendorBus.GetItemByKey(strIDMaster).StoreID & String.Empty = String.Empty) Then
+                    If strIDMaster <> String.Empty And Not Strings.Left(mUserID.ToLower, 5) = "admin" AndAlso (Not ExportVendorBus.GetItemByKey(strIDMaster).StoreID & String.Empty = mStoreID And Not ExportVendorBus.GetItemByKey(strIDMaster).StoreID & String.Empty = String.Empty) Then
                         mShowMessage(String.Empty, String.Empty, "Bạn không được phép sửa phiếu nhập này vì của kho khác hoặc không lưu kho cụ thể nào cả.", mStrCaptionMessage)
                         Return
                     End If
 
-                    With grdDetail
+                    With dgDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
-                        .Columns(txtNameDetail.Name).ReadOnly = False
+                        .Columns(colProductName.Name).ReadOnly = False
 
-                        .Columns(txtSpent.Name).ReadOnly = True
+                        .Columns(colQtyInven.Name).ReadOnly = True
                     End With
                     ' User row-adding is turned off, so one empty row is appended by code to act
                     ' as the entry line. This happens only when the voucher already has lines, and
@@ -196,11 +196,11 @@ Partial Public Class frmExportVendor
                     If tbl.Rows.Count > 0 Then tbl.Rows.Add(tbl.NewRow)
                     strMode = "EDIT"
                     SetControlsByMode(strMode)
-                    mSetCaptionForButton(cmdCancel, strCaptionCancel, strIconCancel)
-                    mSetIconButton(cmdCancel, 2)
-                    mSetCaptionForButton(cmdSave, strCaptionSave, strIconSave)
-                    mSetIconButton(cmdSave, 2)
-                    txtDate.Focus()
+                    mSetCaptionForButton(btnExit, strCaptionCancel, strIconCancel)
+                    mSetIconButton(btnExit, 2)
+                    mSetCaptionForButton(btnEdit, strCaptionSave, strIconSave)
+                    mSetIconButton(btnEdit, 2)
+                    txtDat.Focus()
                 Case "EDIT", "ADD"
                     Try
                         If mFrmWaiting Is Nothing Then
@@ -215,15 +215,15 @@ Partial Public Class frmExportVendor
                         ' when validation fails.
                         If Not CheckValidate() Then Return
 
-                        SaveExportVendor()
+                        SaveData()
 
                         strMode = "VIEW"
                         SetControlsByMode(strMode)
 
-                        mSetCaptionForButton(cmdCancel, strCaptionErase, strIconErase)
-                        mSetIconButton(cmdCancel, 1)
-                        mSetCaptionForButton(cmdSave, strCaptionEdit, strIconEdit)
-                        mSetIconButton(cmdSave, 1)
+                        mSetCaptionForButton(btnExit, strCaptionErase, strIconErase)
+                        mSetIconButton(btnExit, 1)
+                        mSetCaptionForButton(btnEdit, strCaptionEdit, strIconEdit)
+                        mSetIconButton(btnEdit, 1)
 
                         btnDisable()
                         Application.DoEvents()
@@ -238,10 +238,10 @@ Partial Public Class frmExportVendor
         End Try
     End Sub
 
-    Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
 
-            Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtDate.Text, Date))
+            Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtDat.Text, Date))
 
             If Not objCloseDate Is Nothing AndAlso objCloseDate.IsClosed Then
                 mShowMessage(String.Empty, String.Empty, "Ngày " & objCloseDate.Date.ToString("dd/MM/yyyy") & " đã chốt, vật tư này không thể bị loại bỏ", mStrCaptionMessage)
@@ -282,7 +282,7 @@ Partial Public Class frmExportVendor
         End Try
     End Sub
 
-    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' In view mode Cancel closes the form. In add or edit mode it drops the changes and
         ' reloads the current voucher, or leaves the form blank when the index is -1.
         Select Case strMode.ToUpper
@@ -292,8 +292,8 @@ Partial Public Class frmExportVendor
                 strMode = "VIEW"
                 SetControlsByMode(strMode)
 
-                mSetCaptionForButton(cmdCancel, strCaptionErase, strIconErase)
-                mSetCaptionForButton(cmdSave, strCaptionEdit, strIconEdit)
+                mSetCaptionForButton(btnExit, strCaptionErase, strIconErase)
+                mSetCaptionForButton(btnEdit, strCaptionEdit, strIconEdit)
                 ResetInfo()
                 If intIndex >= 0 Then
                     LoadInfo(CType(arrListExportVendor.Item(intIndex), ExportVendorEntity).ID)
@@ -302,7 +302,7 @@ Partial Public Class frmExportVendor
         End Select
     End Sub
 
-    Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPre.Click
         If intIndex > 0 Then
             intIndex -= 1
             LoadInfo(CType(arrListExportVendor.Item(intIndex), ExportVendorEntity).ID)
@@ -310,7 +310,7 @@ Partial Public Class frmExportVendor
         btnDisable()
     End Sub
 
-    Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         ' This guard keeps Next from moving past the last voucher, even if the button was left
         ' enabled.
         If intIndex < arrListExportVendor.Count - 1 Then
@@ -320,8 +320,8 @@ Partial Public Class frmExportVendor
         btnDisable()
     End Sub
 
-    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtDate.Text, Date))
+    Private Sub cmdEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
+        Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtDat.Text, Date))
 
         ' A voucher dated on a closed day cannot enter edit mode.
         If Not objCloseDate Is Nothing AndAlso objCloseDate.IsClosed Then
@@ -331,28 +331,28 @@ Partial Public Class frmExportVendor
 
         strMode = "ADD"
         SetControlsByMode(strMode)
-        With grdDetail
+        With dgDetail
             .ReadOnly = False
             .AllowUserToAddRows = False
-            .Columns(txtNameDetail.Name).ReadOnly = False
+            .Columns(colProductName.Name).ReadOnly = False
 
-            .Columns(txtSpent.Name).ReadOnly = True
+            .Columns(colQtyInven.Name).ReadOnly = True
         End With
         If tbl.Rows.Count > 0 Then tbl.Rows.Add(tbl.NewRow)
-        mSetCaptionForButton(cmdCancel, strCaptionCancel, strIconCancel)
-        mSetIconButton(cmdCancel, 2)
-        cmdCancel.Enabled = True
-        mSetCaptionForButton(cmdSave, strCaptionSave, strIconSave)
-        mSetIconButton(cmdSave, 2)
+        mSetCaptionForButton(btnExit, strCaptionCancel, strIconCancel)
+        mSetIconButton(btnExit, 2)
+        btnExit.Enabled = True
+        mSetCaptionForButton(btnEdit, strCaptionSave, strIconSave)
+        mSetIconButton(btnEdit, 2)
 
-        strNumber = ExportVendorBus.GetNewNumberExportVendor(intPeriodAccount, intModuleID, mStoreID)
+        strNumber = ExportVendorBus.GetNewNumberExportVendor(intMonth, intYear, mStoreID)
         txtNumber.Text = strBusinessType & "/" & _
                          IIf(strSign = String.Empty, "", (strSign & "/")) & _
-                         CType(txtDate.Text, Date).ToString("ddMMyy").Replace("/", String.Empty) & strNumber
-        txtDate.Focus()
+                         CType(txtDat.Text, Date).ToString("ddMMyy").Replace("/", String.Empty) & strNumber
+        txtDat.Focus()
     End Sub
 
-    Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         PrintExportVendor()
     End Sub
 
@@ -361,7 +361,7 @@ Partial Public Class frmExportVendor
         Dim strReportName As String = "ExportVendor"
 
         ' The report is driven by strIDMaster, so it prints the last loaded or saved voucher.
-        Dim frm As New frmPrintGeneral(strReportName, strIDMaster, strPrintTitle, CType(txtDate.Text, Date))
+        Dim frm As New frmPrintGeneral(strReportName, strIDMaster, strPrintTitle, CType(txtDat.Text, Date))
         frm.MdiParent = Me.ParentForm
 
         mShowForm(frm)
@@ -376,21 +376,21 @@ Partial Public Class frmExportVendor
         Dim oVendor As VendorEntity = VendorBus.GetItemByKey(e)
         If oVendor IsNot Nothing Then
             txtObjectName.Text = oVendor.Name
-            txtObjectAddress.Text = oVendor.Address
+            txtAddress.Text = oVendor.Address
             txtObjectName.ReadOnly = True
-            txtObjectAddress.ReadOnly = True
+            txtAddress.ReadOnly = True
             txtObjectName.BackColor = mColorDisable
-            txtObjectAddress.BackColor = mColorDisable
+            txtAddress.BackColor = mColorDisable
         Else
             txtObjectID.Text = String.Empty
             txtObjectName.ReadOnly = False
-            txtObjectAddress.ReadOnly = False
+            txtAddress.ReadOnly = False
             txtObjectName.BackColor = mColorEnable
-            txtObjectAddress.BackColor = mColorEnable
+            txtAddress.BackColor = mColorEnable
         End If
     End Sub
 
-    Private Sub txtPhieuNhapKho_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtPhieuNhapKho_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDat.KeyDown, txtObjectID.KeyDown, txtObjectName.KeyDown, txtAddress.KeyDown, txtDeliverer.KeyDown, txtContent.KeyDown, txtDocument.KeyDown, cboImport.KeyDown
         ' Enter and Down move to the next control and Up moves to the previous one.
         ' SuppressKeyPress keeps the key from also reaching the focused control.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
@@ -402,11 +402,11 @@ Partial Public Class frmExportVendor
         End If
     End Sub
 
-    Private Sub grdDetail_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub grdDetail_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgDetail.KeyDown
         ' Inside the grid, Enter and Down keep focus in the grid, and only Up leaves it backwards.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             e.SuppressKeyPress = True
-            grdDetail.Focus()
+            dgDetail.Focus()
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
@@ -414,7 +414,7 @@ Partial Public Class frmExportVendor
     End Sub
 
     Private Function CheckValidate() As Boolean
-        Dim oCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtDate.Text, Date))
+        Dim oCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtDat.Text, Date))
 
 
         If Not oCloseDate Is Nothing AndAlso oCloseDate.IsClosed Then
@@ -431,12 +431,12 @@ Partial Public Class frmExportVendor
 
                 ' Concatenating String.Empty turns DBNull or Nothing into "", so a null cell and a
                 ' blank cell count the same.
-                If (check.Item("DetailNanme") & String.Empty) <> String.Empty Then
+                If (check.Item("Description") & String.Empty) <> String.Empty Then
                     If (check.Item("Quantity") & String.Empty) = String.Empty Then
                         mShowMessage("Số lượng", "Vui lòng không để trống số lượng.", "ArisingInvalid,Param1,Param2", mStrCaptionMessage)
-                        grdDetail.Focus()
+                        dgDetail.Focus()
                         ' Focus goes to the first cell of the row that is missing its quantity.
-                        grdDetail.CurrentCell = grdDetail.Rows(tbl.Rows.IndexOf(check)).Cells(0)
+                        dgDetail.CurrentCell = dgDetail.Rows(tbl.Rows.IndexOf(check)).Cells(0)
                         Return False
                     End If
                 End If
@@ -444,18 +444,18 @@ Partial Public Class frmExportVendor
 
             ' A linked import receipt is required. A Nothing value becomes "" and fails this
             ' check.
-            If cboImportOrder.SelectedValue & String.Empty = String.Empty Then
+            If cboImport.SelectedValue & String.Empty = String.Empty Then
                 mShowMessage(String.Empty, "Vui lòng không để trống số lượng.", "ArisingInvalid,Param1,Param2", mStrCaptionMessage)
-                cboImportOrder.Focus()
+                cboImport.Focus()
                 Return False
             End If
         End If
         ' Only new vouchers are checked for a duplicate number. When one is found, the user is
         ' warned and a fresh number is fetched.
-        If strMode = "ADD" AndAlso ExportVendorBus.IsExistNumber(strNumber, intPeriodAccount, intModuleID, mStoreID) Then
+        If strMode = "ADD" AndAlso ExportVendorBus.IsExistNumber(strNumber, intMonth, intYear, mStoreID) Then
             mShowMessage("Lỗi", "kiểm tra số phiếu", "Số phiếu này " & txtNumber.Text & " đã tồn tại, Bạn vui lòng lưu lại để tạo số phiếu mới.", mStrCaptionMessage)
 
-            strNumber = ExportVendorBus.GetNewNumberExportVendor(intPeriodAccount, intModuleID, mStoreID)
+            strNumber = ExportVendorBus.GetNewNumberExportVendor(intMonth, intYear, mStoreID)
             txtNumber.Text = strBusinessType & "/" & _
                              IIf(strSign = String.Empty, "", (strSign & "/")) & _
                              strNumber

@@ -27,28 +27,28 @@ Partial Public Class frmExportVendor
         Dim strIdDetail As String = String.Empty
         ' The grid always ends with a blank entry row. It is dropped here so it is never saved;
         ' AcceptChanges then marks the remaining rows as unchanged.
-        If dtDetail.Rows.Count > 0 Then
-            dtDetail.Rows.RemoveAt(dtDetail.Rows.Count - 1)
-            dtDetail.AcceptChanges()
+        If tbl.Rows.Count > 0 Then
+            tbl.Rows.RemoveAt(tbl.Rows.Count - 1)
+            tbl.AcceptChanges()
         End If
-        If strAction.ToUpper = common.ADD_STATE Then
+        If strMode.ToUpper = common.ADD_STATE Then
             myInvoice = New ExportVendorEntity
 
             With myInvoice
                 .ID = mGetNewID(0)
-                .Date = CDate(txtDate.Text)
-                .Description = txtDescription.Text
+                .Date = CDate(txtDat.Text)
+                .Description = txtContent.Text
                 .Doccument = txtDocument.Text
-                .Number = strMaxNumberSO
+                .Number = strNumber
                 .ObjectAddress = txtAddress.Text
-                .ObjectID = cboObject.Text
-                .ObjectName = txtAccountingObjectName.Text
+                .ObjectID = txtObjectID.Text
+                .ObjectName = txtObjectName.Text
                 .Status = 1
                 ' The contact sign goes on its own line, and only when there is one. With no
                 ' contact, Sign is just strSign.
                 .Sign = strSign & IIf(strSignContact = String.Empty, String.Empty, vbCrLf & strSignContact)
                 .Deliverer = txtDeliverer.Text
-                .ImportID = cmbType.SelectedValue & String.Empty
+                .ImportID = cboImport.SelectedValue & String.Empty
                 .UserID = mUserID
                 .UpdateTime = getServerDatetime
                 ' A new voucher is its own root. Every later edited version copies this RootID.
@@ -58,13 +58,13 @@ Partial Public Class frmExportVendor
 
             ExportVendorBus.AddNew(myInvoice)
             strIDMaster = myInvoice.ID
-            lstExportVendor.Add(myInvoice)
+            arrListExportVendor.Add(myInvoice)
             ' The index points at the voucher just added, so an edit right after saving replaces
             ' this entry.
-            indexExportVendor = lstExportVendor.Count - 1
+            intIndex = arrListExportVendor.Count - 1
 
             Dim i As Integer = 0
-            For Each dataRowCur In dtDetail.Rows
+            For Each dataRowCur In tbl.Rows
                 ' Rows with no product are skipped and do not advance i. The detail ID seeds stay
                 ' consecutive only across saved rows.
                 If dataRowCur(colProductID.DataPropertyName) & String.Empty = String.Empty Then Continue For
@@ -73,11 +73,11 @@ Partial Public Class frmExportVendor
                 With myInvoiceDetail
                     .ProductID = dataRowCur(colProductID.DataPropertyName) & String.Empty
                     .Code = dataRowCur(colCode.DataPropertyName) & String.Empty
-                    .UnitID = dataRowCur(colUnitID.DataPropertyName) & String.Empty
-                    .UnitID2 = dataRowCur(colUnitID2.DataPropertyName) & String.Empty
+                    .UnitID = dataRowCur(colUnit.DataPropertyName) & String.Empty
+                    .UnitID2 = dataRowCur(colUnit2.DataPropertyName) & String.Empty
                     .StoreID = dataRowCur(colStoreID.DataPropertyName) & String.Empty
                     .Note = String.Empty
-                    .Description = dataRowCur(colDescription.DataPropertyName) & String.Empty
+                    .Description = dataRowCur(colProductName.DataPropertyName) & String.Empty
                     .Quantity = mGetNumBerSQL(dataRowCur(colQuantity.DataPropertyName))
                     .Quantity2 = mGetNumBerSQL(dataRowCur(colQuantity2.DataPropertyName))
                     .UnitPrice = mGetNumBerSQL(dataRowCur(colUnitPrice.DataPropertyName))
@@ -99,10 +99,10 @@ Partial Public Class frmExportVendor
                 ExportVendorDetailBus.AddNew(myInvoiceDetail)
             Next
 
-        ElseIf strAction.ToUpper = common.EDIT_STATE Then
+        ElseIf strMode.ToUpper = common.EDIT_STATE Then
 
             ' Editing needs a voucher loaded from the list. With no index, nothing is written.
-            If indexExportVendor < 0 Then Exit Sub
+            If intIndex < 0 Then Exit Sub
             ' The old version is kept but set to status 2 (replaced) before its successor is
             ' stored.
             ExportVendorBus.UpdateStatus(strIDMaster, 2)
@@ -111,18 +111,18 @@ Partial Public Class frmExportVendor
 
             With myInvoice
                 .ID = mGetNewID(0)
-                .Date = CDate(txtDate.Text)
-                .Description = txtDescription.Text
+                .Date = CDate(txtDat.Text)
+                .Description = txtContent.Text
                 .Doccument = txtDocument.Text
-                .Number = strMaxNumberSO
+                .Number = strNumber
                 .ObjectAddress = txtAddress.Text
-                .ObjectID = cboObject.Text
-                .ObjectName = txtAccountingObjectName.Text
+                .ObjectID = txtObjectID.Text
+                .ObjectName = txtObjectName.Text
                 .Status = 1
                 ' Sign, RootID and StoreID are read from the old version while strIDMaster still
                 ' names it. They must be read before strIDMaster is reassigned below.
                 .Sign = ExportVendorBus.GetItemByKey(strIDMaster).Sign
-                .ImportID = cmbType.SelectedValue & String.Empty
+                .ImportID = cboImport.SelectedValue & String.Empty
                 .UserID = mUserID
                 .UpdateTime = getServerDatetime
                 .RootID = ExportVendorBus.GetItemByKey(strIDMaster).RootID
@@ -132,11 +132,11 @@ Partial Public Class frmExportVendor
             ExportVendorBus.AddNew(myInvoice)
             ' The new version takes the old one's slot, so list navigation shows only the current
             ' version.
-            lstExportVendor(indexExportVendor) = myInvoice
+            arrListExportVendor(intIndex) = myInvoice
             strIDMaster = myInvoice.ID
 
             Dim i As Integer = 0
-            For Each dataRowCur In dtDetail.Rows
+            For Each dataRowCur In tbl.Rows
                 ' Detail lines are stored again under the new version's ID. The old version's
                 ' lines stay with the old header.
                 If dataRowCur(colProductID.DataPropertyName) & String.Empty = String.Empty Then Continue For
@@ -145,11 +145,11 @@ Partial Public Class frmExportVendor
                 With myInvoiceDetail
                     .ProductID = dataRowCur(colProductID.DataPropertyName) & String.Empty
                     .Code = dataRowCur(colCode.DataPropertyName) & String.Empty
-                    .UnitID = dataRowCur(colUnitID.DataPropertyName) & String.Empty
-                    .UnitID2 = dataRowCur(colUnitID2.DataPropertyName) & String.Empty
+                    .UnitID = dataRowCur(colUnit.DataPropertyName) & String.Empty
+                    .UnitID2 = dataRowCur(colUnit2.DataPropertyName) & String.Empty
                     .StoreID = dataRowCur(colStoreID.DataPropertyName) & String.Empty
                     .Note = String.Empty
-                    .Description = dataRowCur(colDescription.DataPropertyName) & String.Empty
+                    .Description = dataRowCur(colProductName.DataPropertyName) & String.Empty
                     .Quantity = mGetNumBerSQL(dataRowCur(colQuantity.DataPropertyName))
                     .Quantity2 = mGetNumBerSQL(dataRowCur(colQuantity2.DataPropertyName))
                     .UnitPrice = mGetNumBerSQL(dataRowCur(colUnitPrice.DataPropertyName))
@@ -176,21 +176,21 @@ Partial Public Class frmExportVendor
 
 #Region "Event Handle"
 
-    Private Sub grdDetail_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs)
+    Private Sub grdDetail_CellEndEdit(ByVal sender As Object, ByVal e As DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
 
-        If strAction = common.VIEW_STATE Then Exit Sub
+        If strMode = common.VIEW_STATE Then Exit Sub
         ' Finishing an edit in the last row adds a fresh blank row, so one always stays at the
         ' bottom.
-        If e.RowIndex = dtDetail.Rows.Count - 1 Then
+        If e.RowIndex = tbl.Rows.Count - 1 Then
             NewRow()
         End If
     End Sub
 
-    Private Sub grdDetail_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs)
+    Private Sub grdDetail_CellValueChanged(ByVal sender As Object, ByVal e As DataGridViewCellEventArgs) Handles dgDetail.CellValueChanged
 
         Try
             Dim strGetColumnName As String
-            strGetColumnName = grdDetail.Columns(e.ColumnIndex).Name
+            strGetColumnName = dgDetail.Columns(e.ColumnIndex).Name
             CellEndEditCommon(strGetColumnName)
 
         Catch ex As Exception
@@ -200,9 +200,9 @@ Partial Public Class frmExportVendor
     End Sub
 
     Private Sub frmNordInvoiceTax_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If strAction = common.VIEW_STATE Then Exit Sub
+        If strMode = common.VIEW_STATE Then Exit Sub
         ' A new, empty voucher starts with one blank entry row. Loaded rows get none here.
-        If dtDetail.Rows.Count = 0 Then
+        If tbl.Rows.Count = 0 Then
             NewRow()
         End If
 

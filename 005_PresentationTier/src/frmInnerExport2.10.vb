@@ -23,35 +23,35 @@ Partial Public Class frmInnerExport2
 
 #Region "Method"
     Private Sub frmInnerExport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        _tmpID = String.Empty
+        mInnerExportID = String.Empty
         getInfoFiscal()
-        _monthClose = dtpDate.Value.Month
-        _yearClose = dtpDate.Value.Year
-        _oldPositionIndex = -1
-        _listFlag = getListFlag()
-        addDataSource2DataGridView(_pageCaption)
-        If _listFlag.Count > 0 Then
+        mMonth = dtpMonth.Value.Month
+        mYear = dtpMonth.Value.Year
+        mCurIndex = -1
+        mListInnerExport = mList()
+        mSetAction(mAction)
+        If mListInnerExport.Count > 0 Then
             'Get info cua phieu xuat kho cuoi
             mSetRightForm(Me, _locationID)
             ' The last entry in the list is the one opened, which is the latest slip.
-            _oldPositionIndex = _listFlag.Count - 1
-            LoadInfo(CType(_listFlag(_oldPositionIndex), InnerExportEntity).ID)
+            mCurIndex = mListInnerExport.Count - 1
+            LoadInfo(CType(mListInnerExport(mCurIndex), InnerExportEntity).ID)
         Else
             ' An empty ID yields an empty table that still has the columns the grid binds to.
-            _detailTable = InnerExportDetailBus.ListByInnerExportID(String.Empty)
+            mDtbDetail = InnerExportDetailBus.ListByInnerExportID(String.Empty)
             ' With this off, only the designer's columns are shown.
-            dgrProduct.AutoGenerateColumns = False
-            dgrProduct.DataSource = _detailTable
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = mDtbDetail
 
-            _detailTable2 = InnerExportImportDetailBus.ListByInnerExportID(String.Empty)
-            dgrImport.AutoGenerateColumns = False
-            dgrImport.DataSource = _detailTable2
+            mDtbInnerExportImportDetail = InnerExportImportDetailBus.ListByInnerExportID(String.Empty)
+            dgImportDetail.AutoGenerateColumns = False
+            dgImportDetail.DataSource = mDtbInnerExportImportDetail
 
         End If
         loadComboBoxData()
         addColumnDetail()
-        ' Runs after the slip is loaded, for the month and year of dtpDate.
-        GlobalBus.UpdateCloseInventories2(dtpDate.Value.Month, dtpDate.Value.Year)
+        ' Runs after the slip is loaded, for the month and year of dtpMonth.
+        GlobalBus.UpdateCloseInventories2(dtpMonth.Value.Month, dtpMonth.Value.Year)
     End Sub
 
     Private Sub getListStockIn()
@@ -79,8 +79,8 @@ Partial Public Class frmInnerExport2
         tmpEntity.TextEN = String.Empty
         ' The blank first entry lets the user clear the choice, which empties the customer fields.
         listCustomerID.Insert(0, tmpEntity)
-        mLoadComboBox(cboStockIn, listCustomerID, gc_TextVN, gc_ValueMember, gc_TextEN)
-        cboStockIn.SelectedIndex = -1
+        mLoadComboBox(cboOrder, listCustomerID, gc_TextVN, gc_ValueMember, gc_TextEN)
+        cboOrder.SelectedIndex = -1
 
         _formLoadOK = True
 
@@ -88,7 +88,7 @@ Partial Public Class frmInnerExport2
 
 #End Region
 
-    Private Sub Control_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Control_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtContent.KeyDown, txtDocument.KeyDown, txtEmployeeID.KeyDown
         If e.KeyCode = Keys.Return Then
             ' Stops the Enter key from reaching the control, so it acts like Tab and wraps around
             ' past the last control.
@@ -97,50 +97,50 @@ Partial Public Class frmInnerExport2
         End If
     End Sub
 
-    Private Sub cboCustomer_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboCustomer_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboOrder.SelectedIndexChanged
         If _formLoadOK = False Then Exit Sub
         ' Appending String.Empty turns a missing SelectedValue into an empty string, so both count
         ' as "no order picked".
-        Dim tmpStockIn As String = cboStockIn.SelectedValue & String.Empty
+        Dim tmpStockIn As String = cboOrder.SelectedValue & String.Empty
         If tmpStockIn = String.Empty Then
-            chbSelectCustomer.Checked = False
+            chkReceipt.Checked = False
             txtDeposit.Text = String.Empty
-            txtDiscout.Text = String.Empty
+            txtExtras.Text = String.Empty
 
-            chbPayMeny.Checked = False
+            chkIsDelivery.Checked = False
             txtAddress.Text = String.Empty
-            txtCustomerID.Text = String.Empty
+            txtObjectID.Text = String.Empty
 
-            txtCustomer.Text = String.Empty
-            txtPatientName.Text = String.Empty
+            txtObjectName.Text = String.Empty
+            txtReceiver.Text = String.Empty
         Else
             Dim objCustomer As OrderEntity
             objCustomer = OrderBus.GetItemByKey(tmpStockIn)
             txtDeposit.Text = mFormatNumber(objCustomer.Deposit)
             ' The box is checked for any status other than not yet shipped.
             If objCustomer.DeliveryStatus = Enums.DeliveryStatus.CHUA_XUAT Then
-                chbPayMeny.Checked = False
+                chkIsDelivery.Checked = False
             Else
-                chbPayMeny.Checked = True
+                chkIsDelivery.Checked = True
             End If
 
             ' In view mode only the deposit and shipping box are filled. The customer and product
             ' lines stay as loaded.
-            If _pageCaption <> Consts.VIEW_INNER_EXPORT_ENG Then
+            If mAction <> Consts.VIEW_INNER_EXPORT_ENG Then
                 'bo sung 
-                txtCustomerID.ReadOnly = True
-                txtCustomerID.Text = objCustomer.CustomerID
+                txtObjectID.ReadOnly = True
+                txtObjectID.Text = objCustomer.CustomerID
 
                 ' ReadOnly is only held during the assignment, so the box is left editable
                 ' afterwards.
-                txtCustomerID.ReadOnly = False
+                txtObjectID.ReadOnly = False
 
                 'bổ sung
                 txtAddress.Text = objCustomer.CustomerAddress
-                txtCustomer.Text = objCustomer.CustomerName
-                txtPatientName.Text = objCustomer.CustomerName
+                txtObjectName.Text = objCustomer.CustomerName
+                txtReceiver.Text = objCustomer.CustomerName
 
-                txtDiscout.Text = mFormatNumber(objCustomer.Extras)
+                txtExtras.Text = mFormatNumber(objCustomer.Extras)
 
                 'lay gia theo ma
                 loadDetailByPatientName(tmpStockIn)
@@ -153,7 +153,7 @@ Partial Public Class frmInnerExport2
 
     Private Sub loadDetailByPatientName(ByVal e As String)
         ' Replaces every line with the order's lines, so any edits already in the grid are lost.
-        _detailTable.Rows.Clear()
+        mDtbDetail.Rows.Clear()
         Dim tmpOrderDetailTable As DataTable
         Dim tmpOrderRow As DataRow
         Dim tmpDetailRow As DataRow
@@ -169,7 +169,7 @@ Partial Public Class frmInnerExport2
         End If
 
         For Each tmpOrderRow In tmpOrderDetailTable.Rows
-            tmpDetailRow = _detailTable.NewRow
+            tmpDetailRow = mDtbDetail.NewRow
             tmpDetailRow(gc_ProductID) = tmpOrderRow(gc_ProductID)
             tmpDetailRow(gc_ProductName) = tmpOrderRow(gc_ProductName)
             tmpDetailRow(gc_Unit) = tmpOrderRow(gc_Unit)
@@ -183,12 +183,12 @@ Partial Public Class frmInnerExport2
             tmpDetailRow(gc_Vat) = tmpOrderRow.Item(gc_Vat)
             tmpDetailRow(gc_Discount) = tmpOrderRow.Item(gc_Discount)
             tmpDetailRow("Money") = tmpOrderRow.Item("Money")
-            _detailTable.Rows.Add(tmpDetailRow)
+            mDtbDetail.Rows.Add(tmpDetailRow)
         Next
 
         ' A trailing blank row is kept for typing a new line.
-        tmpDetailRow = _detailTable.NewRow
-        _detailTable.Rows.Add(tmpDetailRow)
+        tmpDetailRow = mDtbDetail.NewRow
+        mDtbDetail.Rows.Add(tmpDetailRow)
         addColumnDetail()
     End Sub
 
@@ -218,18 +218,18 @@ Partial Public Class frmInnerExport2
         _detailUnit = tmpProduct.UnitID
         If Not CategoriesBus.GetItemByKey(tmpProduct.CategoryID) Is Nothing AndAlso CategoriesBus.GetItemByKey(tmpProduct.CategoryID).IsService = True Then Exit Sub
 
-        Select Case _pageCaption
+        Select Case mAction
             Case Consts.ADD_INNER_EXPORT_ENG
                 ' Sums grid quantities for the same product and location, read in the product's
-                ' own unit: colQuantityType01 when colUnit matches it, colQuantityType02 when
+                ' own unit: colQuantity when colUnit matches it, colQuantity2 when
                 ' colUnit2 matches it. Rows in neither unit add nothing.
-                For Each tmpGridViewRow In dgrProduct.Rows
+                For Each tmpGridViewRow In dgDetail.Rows
                     If tmpGridViewRow.Cells(colProductID.Name).Value & String.Empty = productID _
-                    And tmpGridViewRow.Cells(colLocationID.Name).Value & String.Empty = locationID Then
+                    And tmpGridViewRow.Cells(colStoreID.Name).Value & String.Empty = locationID Then
                         If _detailUnit = tmpGridViewRow.Cells(colUnit.Name).Value & String.Empty Then
-                            countStepOther = countStepOther + mGetNumberDouble(tmpGridViewRow.Cells(colQuantityType01.Name).Value)
+                            countStepOther = countStepOther + mGetNumberDouble(tmpGridViewRow.Cells(colQuantity.Name).Value)
                         ElseIf _detailUnit = tmpGridViewRow.Cells(colUnit2.Name).Value & String.Empty Then
-                            countStepOther = countStepOther + mGetNumberDouble(tmpGridViewRow.Cells(colQuantityType02.Name).Value)
+                            countStepOther = countStepOther + mGetNumberDouble(tmpGridViewRow.Cells(colQuantity2.Name).Value)
                         End If
                     End If
                 Next
@@ -240,20 +240,20 @@ Partial Public Class frmInnerExport2
                     mShowMessage(String.Empty, String.Empty, gc_NotInInventory, mStrCaptionMessage)
                 End If
             Case Consts.EDIT_INNER_EXPORT_ENG
-                For Each tmpGridViewRow In dgrProduct.Rows
+                For Each tmpGridViewRow In dgDetail.Rows
                     If tmpGridViewRow.Cells(colProductID.Name).Value & String.Empty = productID _
-                    And tmpGridViewRow.Cells(colLocationID.Name).Value & String.Empty = locationID Then
+                    And tmpGridViewRow.Cells(colStoreID.Name).Value & String.Empty = locationID Then
                         If _detailUnit = tmpGridViewRow.Cells(colUnit.Name).Value & String.Empty Then
-                            countStepOther = countStepOther + mGetNumberDouble(tmpGridViewRow.Cells(colQuantityType01.Name).Value)
+                            countStepOther = countStepOther + mGetNumberDouble(tmpGridViewRow.Cells(colQuantity.Name).Value)
                         ElseIf _detailUnit = tmpGridViewRow.Cells(colUnit2.Name).Value & String.Empty Then
-                            countStepOther = countStepOther + mGetNumberDouble(tmpGridViewRow.Cells(colQuantityType02.Name).Value)
+                            countStepOther = countStepOther + mGetNumberDouble(tmpGridViewRow.Cells(colQuantity2.Name).Value)
                         End If
                     End If
                 Next
                 ' The stock figure already has this slip's saved export taken off, so it is added
                 ' back before the grid total is subtracted. Example: 10 in stock, 4 saved on this
                 ' slip, 12 in the grid gives 10 + 4 - 12 = 2, so there is no warning.
-                exportQuantityOther = GlobalBus.getOutQuantityByInnerExportID_UnitID(productID, locationID, _tmpID, _detailUnit)
+                exportQuantityOther = GlobalBus.getOutQuantityByInnerExportID_UnitID(productID, locationID, mInnerExportID, _detailUnit)
                 remainQuantity = remainQuantity + exportQuantityOther - countStepOther
                 If remainQuantity < 0 Then
                     mShowMessage(String.Empty, String.Empty, gc_NotInInventory, mStrCaptionMessage)
@@ -261,12 +261,12 @@ Partial Public Class frmInnerExport2
         End Select
     End Sub
 
-    Private Sub txtDiscount_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDiscount_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExtras.LostFocus
         ' A negative amount is reset to zero and focus goes back to the box.
-        If mGetNumberDouble(txtExport.Text) < 0 Then
+        If mGetNumberDouble(txtReceivedAmount.Text) < 0 Then
             mShowMessage(msg_import001, msg_import002, gc_msgInValidInputData, mStrCaptionMessage)
-            txtExport.Text = gc_ZeroInString
-            txtExport.Focus()
+            txtReceivedAmount.Text = gc_ZeroInString
+            txtReceivedAmount.Focus()
         End If
 
         addColumnDetail()
@@ -287,8 +287,8 @@ Partial Public Class frmInnerExport2
 
     Private Sub txtDebit_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Example: 500,000 debit less 200,000 deposit shows 300,000. The result can go negative.
-        Dim remainInnerExport As Double = mGetNumberDouble(txtDebit.Text) - mGetNumberDouble(txtDeposit.Text)
-        txtExport.Text = mFormatNumber(remainInnerExport)
+        Dim remainInnerExport As Double = mGetNumberDouble(txtDueDayQuantity.Text) - mGetNumberDouble(txtDeposit.Text)
+        txtReceivedAmount.Text = mFormatNumber(remainInnerExport)
         addColumnDetail()
     End Sub
 
@@ -303,8 +303,8 @@ Partial Public Class frmInnerExport2
         Next
     End Sub
 
-    Private Sub dgrProduct_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
-        Dim name As String = dgrProduct.Columns(dgrProduct.CurrentCell.ColumnIndex).Name
+    Private Sub dgrProduct_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgDetail.EditingControlShowing
+        Dim name As String = dgDetail.Columns(dgDetail.CurrentCell.ColumnIndex).Name
 
         If name.Equals(colNote.Name) Then
             Dim tb As TextBox = TryCast(e.Control, TextBox)
@@ -338,10 +338,10 @@ Partial Public Class frmInnerExport2
         End If
     End Sub
 
-    Private Sub dgrImport_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs)
-        Dim name As String = dgrImport.Columns(dgrImport.CurrentCell.ColumnIndex).Name
+    Private Sub dgrImport_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgImportDetail.EditingControlShowing
+        Dim name As String = dgImportDetail.Columns(dgImportDetail.CurrentCell.ColumnIndex).Name
 
-        If name.Equals(ColIMP_Note.Name) Then
+        If name.Equals(colNote_.Name) Then
             Dim tb As TextBox = TryCast(e.Control, TextBox)
             If Not tb Is Nothing Then
 
@@ -353,7 +353,7 @@ Partial Public Class frmInnerExport2
             Return
         End If
 
-        If name.Equals(ColIMP_Owner.Name) Then
+        If name.Equals(colProductID_.Name) Then
             Dim tb As TextBox = TryCast(e.Control, TextBox)
             If Not tb Is Nothing Then
 
@@ -365,7 +365,7 @@ Partial Public Class frmInnerExport2
             Return
         End If
 
-        If name.Equals(ColIMP_Person.Name) Then
+        If name.Equals(colProductName_.Name) Then
             Dim tb As TextBox = TryCast(e.Control, TextBox)
             If Not tb Is Nothing Then
 
@@ -383,23 +383,23 @@ Partial Public Class frmInnerExport2
         End If
     End Sub
 
-    Private Sub dgrProduct_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
-        If _pageCaption = Consts.VIEW_INNER_EXPORT_ENG Then Return
-        If e.RowIndex <> _detailTable2.Rows.Count - 1 Then Return
+    Private Sub dgrProduct_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
+        If mAction = Consts.VIEW_INNER_EXPORT_ENG Then Return
+        If e.RowIndex <> mDtbInnerExportImportDetail.Rows.Count - 1 Then Return
         addImportDetailRow()
     End Sub
 
-    Private Sub dgrImport_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-        If _pageCaption = Consts.VIEW_INNER_EXPORT_ENG Then Return
+    Private Sub dgrImport_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgImportDetail.Enter
+        If mAction = Consts.VIEW_INNER_EXPORT_ENG Then Return
         ' Adds a first row only when the import grid is empty, and not in view mode.
-        If _detailTable2.Rows.Count <> 0 Then Return
+        If mDtbInnerExportImportDetail.Rows.Count <> 0 Then Return
         addImportDetailRow()
     End Sub
 
-    Private Sub dgrImport_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgrImport_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgImportDetail.CellValueChanged
         ' Exceptions are shown to the user instead of escaping the grid event.
         Try
-            Dim columnName As String = dgrImport.Columns(e.ColumnIndex).Name
+            Dim columnName As String = dgImportDetail.Columns(e.ColumnIndex).Name
             calculateImportDetail(columnName)
         Catch ex As Exception
             mShowException(ex)

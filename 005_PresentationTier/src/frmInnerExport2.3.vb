@@ -7,7 +7,7 @@ Partial Public Class frmInnerExport2
     Inherits System.Windows.Forms.Form
 
 #Region "CONST"
-    Private mAction As String
+    Private mAction As String = gConstAction.None
     Private mNumber As String
     Private mInnerExportID As String
 
@@ -34,47 +34,47 @@ Partial Public Class frmInnerExport2
         Dim objUser As UserEntity
         Select Case e.ToUpper
             Case gConstAction.None.ToUpper
-                Me.txtCustomerAddress.ReadOnly = True
-                Me.txtDescription.ReadOnly = True
+                Me.txtAddress.ReadOnly = True
+                Me.txtContent.ReadOnly = True
                 Me.txtReceiver.ReadOnly = True
                 Me.txtDocument.ReadOnly = True
-                Me.txtNumeberVoucher_Sign.ReadOnly = True
-                Me.txtCustomerName.ReadOnly = True
-                Me.txtCustomerID.ReadOnly = True
-                Me.txtCustomerTaxCode.ReadOnly = True
-                Me.txtDate.ReadOnly = True
+                Me.txtNumber.ReadOnly = True
+                Me.txtObjectName.ReadOnly = True
+                Me.txtObjectID.ReadOnly = True
+                Me.txtTaxCode.ReadOnly = True
+                Me.txtDat.ReadOnly = True
                 Me.txtEmployeeID.ReadOnly = True
                 Me.txtEmployeeName.ReadOnly = True
                 Me.txtNumber.ReadOnly = True
                 Me.txtExtras.ReadOnly = True
                 Me.txtDueDayQuantity.ReadOnly = True
                 '------------------------------------------------
-                With Me.grvObject
+                With Me.dgDetail
                     .ReadOnly = True
                     .AllowUserToAddRows = False
                     .AllowUserToDeleteRows = False
                 End With
                 '------------------------------------------------
-                With Me.grvOTConfirm
+                With Me.dgImportDetail
                     .ReadOnly = True
                     .AllowUserToAddRows = False
                     .AllowUserToDeleteRows = False
                 End With
                 '------------------------------------------------
-                Me.dtpDate.Enabled = True
-                Me.chkDebt.Enabled = False
+                Me.dtpMonth.Enabled = True
+                Me.chkReceipt.Enabled = False
                 Me.cboOrder.Enabled = False
-                Me.btnStore.Enabled = False
+                Me.btnAddDetail1.Enabled = False
                 '================================================
-                Me.txtCustomerAddress.BackColor = mColorDisable
-                Me.txtDescription.BackColor = mColorDisable
+                Me.txtAddress.BackColor = mColorDisable
+                Me.txtContent.BackColor = mColorDisable
                 Me.txtReceiver.BackColor = mColorDisable
                 Me.txtDocument.BackColor = mColorDisable
-                Me.txtNumeberVoucher_Sign.BackColor = mColorDisable
-                Me.txtCustomerID.BackColor = mColorDisable
-                Me.txtCustomerName.BackColor = mColorDisable
-                Me.txtDate.BackColor = mColorDisable
-                Me.txtCustomerTaxCode.BackColor = mColorDisable
+                Me.txtNumber.BackColor = mColorDisable
+                Me.txtObjectID.BackColor = mColorDisable
+                Me.txtObjectName.BackColor = mColorDisable
+                Me.txtDat.BackColor = mColorDisable
+                Me.txtTaxCode.BackColor = mColorDisable
                 Me.txtEmployeeID.BackColor = mColorDisable
                 Me.txtEmployeeName.BackColor = mColorDisable
                 Me.txtNumber.BackColor = mColorDisable
@@ -85,31 +85,31 @@ Partial Public Class frmInnerExport2
                 Me.txtReceivedAmount.BackColor = mColorDisable
                 Me.txtSign.ReadOnly = True
                 Me.txtSign.BackColor = mColorDisable
-                Me.btnSignOK.Enabled = False
-                Me.btnApprove.Enabled = True
-                Me.btnCancel.Enabled = True
-                Me.btnReset.Enabled = True
+                Me.btnPayAll.Enabled = False
+                Me.btnAdd.Enabled = True
+                Me.btnDelete.Enabled = True
+                Me.btnExit.Enabled = True
                 Me.btnEdit.Enabled = True
-                Me.btnTerminate.Enabled = True
-                Me.btnComplete.Enabled = True
-                Me.btnPaymentHistory.Enabled = True
-                Me.btnReceiveHistory.Enabled = True
-                Me.btnRefresh.Enabled = True
-                Me.btnSignLoad.Enabled = True
+                Me.btnPrint.Enabled = True
+                Me.btnCopy.Enabled = True
+                Me.btnPre.Enabled = True
+                Me.btnNext.Enabled = True
+                Me.btnSearch.Enabled = True
+                Me.btnApportion.Enabled = True
                 Me.btnInnerExportDelete.Enabled = False
                 ' Only view mode re-applies the text-change handlers here.
                 mSetObjectTextChange()
             Case gConstAction.Add.ToUpper
                 ' Add and Edit set identical states. The voucher number fields are not touched, so
                 ' they keep the read-only state from view mode.
-                Me.txtCustomerAddress.ReadOnly = False
-                Me.txtDescription.ReadOnly = False
+                Me.txtAddress.ReadOnly = False
+                Me.txtContent.ReadOnly = False
                 Me.txtReceiver.ReadOnly = False
                 Me.txtDocument.ReadOnly = False
-                Me.txtCustomerID.ReadOnly = False
-                Me.txtCustomerName.ReadOnly = False
-                Me.txtDate.ReadOnly = False
-                Me.txtCustomerTaxCode.ReadOnly = False
+                Me.txtObjectID.ReadOnly = False
+                Me.txtObjectName.ReadOnly = False
+                Me.txtDat.ReadOnly = False
+                Me.txtTaxCode.ReadOnly = False
                 Me.txtEmployeeID.ReadOnly = False
                 ' The employee name is always read-only. It is filled from the employee ID, not
                 ' typed.
@@ -117,19 +117,19 @@ Partial Public Class frmInnerExport2
                 Me.txtExtras.ReadOnly = False
                 Me.txtDueDayQuantity.ReadOnly = False
                 '--------------------------------------------------------
-                Me.dtpDate.Enabled = False
-                Me.chkDebt.Enabled = True
+                Me.dtpMonth.Enabled = False
+                Me.chkReceipt.Enabled = True
                 Me.cboOrder.Enabled = True
-                Me.btnStore.Enabled = True
+                Me.btnAddDetail1.Enabled = True
                 '======================================================================
-                Me.txtCustomerAddress.BackColor = mColorEnable
-                Me.txtDescription.BackColor = mColorEnable
+                Me.txtAddress.BackColor = mColorEnable
+                Me.txtContent.BackColor = mColorEnable
                 Me.txtReceiver.BackColor = mColorEnable
                 Me.txtDocument.BackColor = mColorEnable
-                Me.txtCustomerID.BackColor = mColorEnable
-                Me.txtCustomerName.BackColor = mColorEnable
-                Me.txtDate.BackColor = mColorEnable
-                Me.txtCustomerTaxCode.BackColor = mColorEnable
+                Me.txtObjectID.BackColor = mColorEnable
+                Me.txtObjectName.BackColor = mColorEnable
+                Me.txtDat.BackColor = mColorEnable
+                Me.txtTaxCode.BackColor = mColorEnable
                 Me.txtEmployeeID.BackColor = mColorEnable
                 Me.txtEmployeeName.BackColor = mColorDisable
                 Me.txtExtras.BackColor = mColorEnable
@@ -139,45 +139,45 @@ Partial Public Class frmInnerExport2
                 Me.txtReceivedAmount.BackColor = mColorEnable
                 Me.txtSign.ReadOnly = True
                 Me.txtSign.BackColor = mColorDisable
-                Me.btnSignOK.Enabled = True
-                Me.btnApprove.Enabled = False
-                Me.btnCancel.Enabled = False
-                Me.btnReset.Enabled = True
+                Me.btnPayAll.Enabled = True
+                Me.btnAdd.Enabled = False
+                Me.btnDelete.Enabled = False
+                Me.btnExit.Enabled = True
                 Me.btnEdit.Enabled = True
-                Me.btnTerminate.Enabled = False
-                Me.btnComplete.Enabled = False
-                Me.btnPaymentHistory.Enabled = False
-                Me.btnReceiveHistory.Enabled = False
-                Me.btnRefresh.Enabled = False
-                Me.btnSignLoad.Enabled = False
+                Me.btnPrint.Enabled = False
+                Me.btnCopy.Enabled = False
+                Me.btnPre.Enabled = False
+                Me.btnNext.Enabled = False
+                Me.btnSearch.Enabled = False
+                Me.btnApportion.Enabled = False
                 Me.btnInnerExportDelete.Enabled = True
             Case gConstAction.Edit.ToUpper
-                Me.txtCustomerAddress.ReadOnly = False
-                Me.txtDescription.ReadOnly = False
+                Me.txtAddress.ReadOnly = False
+                Me.txtContent.ReadOnly = False
                 Me.txtReceiver.ReadOnly = False
                 Me.txtDocument.ReadOnly = False
-                Me.txtCustomerID.ReadOnly = False
-                Me.txtCustomerName.ReadOnly = False
-                Me.txtDate.ReadOnly = False
-                Me.txtCustomerTaxCode.ReadOnly = False
+                Me.txtObjectID.ReadOnly = False
+                Me.txtObjectName.ReadOnly = False
+                Me.txtDat.ReadOnly = False
+                Me.txtTaxCode.ReadOnly = False
                 Me.txtEmployeeID.ReadOnly = False
                 Me.txtEmployeeName.ReadOnly = True
                 Me.txtExtras.ReadOnly = False
                 Me.txtDueDayQuantity.ReadOnly = False
                 '--------------------------------------------------------
-                Me.dtpDate.Enabled = False
-                Me.chkDebt.Enabled = True
+                Me.dtpMonth.Enabled = False
+                Me.chkReceipt.Enabled = True
                 Me.cboOrder.Enabled = True
-                Me.btnStore.Enabled = True
+                Me.btnAddDetail1.Enabled = True
                 '======================================================================
-                Me.txtCustomerAddress.BackColor = mColorEnable
-                Me.txtDescription.BackColor = mColorEnable
+                Me.txtAddress.BackColor = mColorEnable
+                Me.txtContent.BackColor = mColorEnable
                 Me.txtReceiver.BackColor = mColorEnable
                 Me.txtDocument.BackColor = mColorEnable
-                Me.txtCustomerID.BackColor = mColorEnable
-                Me.txtCustomerName.BackColor = mColorEnable
-                Me.txtDate.BackColor = mColorEnable
-                Me.txtCustomerTaxCode.BackColor = mColorEnable
+                Me.txtObjectID.BackColor = mColorEnable
+                Me.txtObjectName.BackColor = mColorEnable
+                Me.txtDat.BackColor = mColorEnable
+                Me.txtTaxCode.BackColor = mColorEnable
                 Me.txtEmployeeID.BackColor = mColorEnable
                 Me.txtEmployeeName.BackColor = mColorDisable
                 Me.txtExtras.BackColor = mColorEnable
@@ -187,44 +187,44 @@ Partial Public Class frmInnerExport2
                 Me.txtReceivedAmount.BackColor = mColorEnable
                 Me.txtSign.ReadOnly = True
                 Me.txtSign.BackColor = mColorDisable
-                Me.btnSignOK.Enabled = True
-                Me.btnApprove.Enabled = False
-                Me.btnCancel.Enabled = False
-                Me.btnReset.Enabled = True
+                Me.btnPayAll.Enabled = True
+                Me.btnAdd.Enabled = False
+                Me.btnDelete.Enabled = False
+                Me.btnExit.Enabled = True
                 Me.btnEdit.Enabled = True
-                Me.btnTerminate.Enabled = False
-                Me.btnComplete.Enabled = False
-                Me.btnPaymentHistory.Enabled = False
-                Me.btnReceiveHistory.Enabled = False
-                Me.btnRefresh.Enabled = False
-                Me.btnSignLoad.Enabled = False
+                Me.btnPrint.Enabled = False
+                Me.btnCopy.Enabled = False
+                Me.btnPre.Enabled = False
+                Me.btnNext.Enabled = False
+                Me.btnSearch.Enabled = False
+                Me.btnApportion.Enabled = False
                 Me.btnInnerExportDelete.Enabled = True
         End Select
         '------------------------------------------------------------------------------
-        Call mSetButtonContainerEnableChanged(Me.pnlAction, mTabFocus)
+        Call mSetButtonContainerEnableChanged(Me.panDetail, mTabFocus)
         '------------------------------------------------------------------------------
         'neu trong qua trinh nhap, nguoi dung chuyen qua form khac doi xu ly, va quay lai
         'luc nay kiem tra xem,  neu strHistory nguoc voi bien cuc bo count neu lon ner4 la dang o trang thai edit, add
         If strHistory <> String.Empty Then
-            Me.btnApprove.Enabled = False
-            Me.btnCancel.Enabled = False
-            Me.btnReset.Enabled = False
+            Me.btnAdd.Enabled = False
+            Me.btnDelete.Enabled = False
+            Me.btnExit.Enabled = False
             Me.btnEdit.Enabled = True
-            Me.btnTerminate.Enabled = False
-            Me.btnComplete.Enabled = False
-            Me.btnPaymentHistory.Enabled = False
-            Me.btnReceiveHistory.Enabled = False
-            Me.btnRefresh.Enabled = False
-            Me.btnSignLoad.Enabled = False
-            Me.dtpDate.Enabled = False
+            Me.btnPrint.Enabled = False
+            Me.btnCopy.Enabled = False
+            Me.btnPre.Enabled = False
+            Me.btnNext.Enabled = False
+            Me.btnSearch.Enabled = False
+            Me.btnApportion.Enabled = False
+            Me.dtpMonth.Enabled = False
         End If
         '------------------------------------------------------------------------------
-        If Not CloseBookBus.GetItemByKey(Me.dtpDate.Value.Month, Me.dtpDate.Value.Year) Is Nothing Then
-            If CloseBookBus.GetItemByKey(Me.dtpDate.Value.Month, Me.dtpDate.Value.Year).Status = True Then
-                Me.btnApprove.Enabled = False
-                Me.btnCancel.Enabled = False
-                Me.btnReset.Enabled = False
-                Me.btnPaymentHistory.Enabled = False
+        If Not CloseBookBus.GetItemByKey(Me.dtpMonth.Value.Month, Me.dtpMonth.Value.Year) Is Nothing Then
+            If CloseBookBus.GetItemByKey(Me.dtpMonth.Value.Month, Me.dtpMonth.Value.Year).Status = True Then
+                Me.btnAdd.Enabled = False
+                Me.btnDelete.Enabled = False
+                Me.btnExit.Enabled = False
+                Me.btnPre.Enabled = False
             End If
         End If
         ' Price and amount columns are only ever hidden here, never shown again. Once hidden, they
@@ -232,8 +232,8 @@ Partial Public Class frmInnerExport2
         objUser = UserBus.GetItemByKey(mUserID)
         If Not objUser Is Nothing Then
             If objUser.isHidePrice Then
-                Me.grvObject.Columns(strPrice).Visible = False
-                Me.grvObject.Columns(strAmount).Visible = False
+                Me.dgDetail.Columns(strPrice).Visible = False
+                Me.dgDetail.Columns(strAmount).Visible = False
             End If
         End If
     End Sub
@@ -271,7 +271,7 @@ Partial Public Class frmInnerExport2
                 objObOrder = New ObjectForListBox(objEntity.ID, objEntity.ID & mKeyLabel & objEntity.Name)
                 lstCbo.Add(objObOrder)
             Next
-            Me.txtCustomerID.SetArrSoucre = lstCbo
+            Me.txtObjectID.SetArrSoucre = lstCbo
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -351,17 +351,17 @@ Partial Public Class frmInnerExport2
                 Else
                     Me.cboOrder.SelectedValue = String.Empty
                 End If
-                Me.txtDescription.Text = .Description
+                Me.txtContent.Text = .Description
                 Me.txtReceiver.Text = .Receiver
                 Me.txtDocument.Text = .Doccument
                 Me.txtSign.Text = .Sign & strSpace
                 ' The shown voucher number is the date text, with every strSlash removed, followed
                 ' by the number.
-                Me.txtNumeberVoucher_Sign.Text = .Date.ToString(strDateYMD).Replace(strSlash, String.Empty) & .Number
-                Me.txtCustomerID.Text = .CustomerID
-                Me.txtCustomerName.Text = .CustomerName
-                Me.txtCustomerAddress.Text = .CustomerAddress
-                Me.txtCustomerTaxCode.Text = .CustomerTaxCode
+                Me.txtNumber.Text = .Date.ToString(strDateYMD).Replace(strSlash, String.Empty) & .Number
+                Me.txtObjectID.Text = .CustomerID
+                Me.txtObjectName.Text = .CustomerName
+                Me.txtAddress.Text = .CustomerAddress
+                Me.txtTaxCode.Text = .CustomerTaxCode
                 Me.txtExtras.Text = mFormatNumber(.Extras, 0)
                 Me.txtReceivedAmount.Text = mFormatNumber(.ReceivedAmount, 0)
                 Me.txtEmployeeID.Text = .EmployeeID
@@ -374,9 +374,9 @@ Partial Public Class frmInnerExport2
                     Me.txtEmployeeName.Text = String.Empty
                 End If
                 If .Debt = True Then
-                    Me.chkDebt.Checked = True
+                    Me.chkReceipt.Checked = True
                 Else
-                    Me.chkDebt.Checked = False
+                    Me.chkReceipt.Checked = False
                 End If
                 ' Zero due days is shown as a blank box rather than 0.
                 If .DueDayQuantity = 0 Then
@@ -385,7 +385,7 @@ Partial Public Class frmInnerExport2
                     Me.txtDueDayQuantity.Text = mFormatNumber(.DueDayQuantity, 0)
                 End If
 
-                Me.txtDate.Text = .Date.ToString(strDateNumber)
+                Me.txtDat.Text = .Date.ToString(strDateNumber)
                 Me.txtImportDate.Text = .ImportDate.ToString(strDateNumber)
 
                 ' The number and ID are kept so later actions work on this voucher even if the
@@ -393,7 +393,7 @@ Partial Public Class frmInnerExport2
                 mNumber = .Number
                 mInnerExportID = .ID
                 If .StoreID <> String.Empty Then
-                    Me.txtStoreName.Text = StoreBus.GetItemByKey(.StoreID).Name
+                    Me.lblStoreName_value.Text = StoreBus.GetItemByKey(.StoreID).Name
                 End If
             End With
 
@@ -418,15 +418,15 @@ Partial Public Class frmInnerExport2
             ' A missing detail table returns before the import price, handler and delivery checks
             ' run. The same applies to the table below.
             If mDtbDetail Is Nothing Then Exit Sub
-            Me.grvObject.AutoGenerateColumns = False
-            Me.grvObject.DataSource = mDtbDetail
-            Me.grvObject.Refresh()
+            Me.dgDetail.AutoGenerateColumns = False
+            Me.dgDetail.DataSource = mDtbDetail
+            Me.dgDetail.Refresh()
 
             mDtbInnerExportImportDetail = InnerExportImportDetailBus.ListByInnerExportID(ID)
             If mDtbInnerExportImportDetail Is Nothing Then Exit Sub
-            Me.grvOTConfirm.AutoGenerateColumns = False
-            Me.grvOTConfirm.DataSource = mDtbInnerExportImportDetail
-            Me.grvOTConfirm.Refresh()
+            Me.dgImportDetail.AutoGenerateColumns = False
+            Me.dgImportDetail.DataSource = mDtbInnerExportImportDetail
+            Me.dgImportDetail.Refresh()
 
             ' mImportPrice is never reset in this method. If no row sets it, it keeps the value
             ' from the voucher loaded before.

@@ -33,54 +33,54 @@ Partial Public Class frmInnerExport2
         ' A non-empty strHistory disables navigation and returns early, leaving every other button
         ' unchanged.
         If strHistory <> String.Empty Then
-            btMoveFirst.Enabled = False
-            btMoveLast.Enabled = False
+            btnPre.Enabled = False
+            btnNext.Enabled = False
             Exit Sub
         End If
 
         ' With no vouchers, every button is disabled, including Close.
-        If lstObjects.Count = 0 Then
-            btMoveFirst.Enabled = False
-            btMoveLast.Enabled = False
-            btSave.Enabled = False
-            btAdd.Enabled = False
-            btPrint.Enabled = False
-            btEdit.Enabled = False
-            btDelete.Enabled = False
-            btClose.Enabled = False
+        If mListInnerExport.Count = 0 Then
+            btnPre.Enabled = False
+            btnNext.Enabled = False
+            btnEdit.Enabled = False
+            btnAdd.Enabled = False
+            btnPrint.Enabled = False
+            btnEdit.Enabled = False
+            btnDelete.Enabled = False
+            btnExit.Enabled = False
 
-        ElseIf lstObjects.Count = 1 Then
-            btMoveFirst.Enabled = False
-            btMoveLast.Enabled = False
-            btEdit.Enabled = True
-            btDelete.Enabled = True
+        ElseIf mListInnerExport.Count = 1 Then
+            btnPre.Enabled = False
+            btnNext.Enabled = False
+            btnEdit.Enabled = True
+            btnDelete.Enabled = True
         Else
             ' At index 0 with several vouchers, Edit and Delete are left in whatever state they
             ' already had.
-            If intCurrentObject = 0 Then
-                btMoveFirst.Enabled = False
-                btMoveLast.Enabled = True
-            ElseIf intCurrentObject = lstObjects.Count - 1 Then
-                btMoveFirst.Enabled = True
-                btMoveLast.Enabled = False
-                btEdit.Enabled = True
-                btDelete.Enabled = True
+            If mCurIndex = 0 Then
+                btnPre.Enabled = False
+                btnNext.Enabled = True
+            ElseIf mCurIndex = mListInnerExport.Count - 1 Then
+                btnPre.Enabled = True
+                btnNext.Enabled = False
+                btnEdit.Enabled = True
+                btnDelete.Enabled = True
             Else
-                btMoveFirst.Enabled = True
-                btMoveLast.Enabled = True
-                btEdit.Enabled = True
-                btDelete.Enabled = True
+                btnPre.Enabled = True
+                btnNext.Enabled = True
+                btnEdit.Enabled = True
+                btnDelete.Enabled = True
             End If
         End If
     End Sub
     Private Sub ClearInfo()
-        txtCompanyAddress.Text = String.Empty
-        txtPaymentCode.Text = String.Empty
-        txtPayTo.Text = String.Empty
-        txtExplain.Text = String.Empty
-        txtVoucherNumber.Text = String.Empty
-        txtCompany.Text = String.Empty
-        txtVendor.Text = String.Empty
+        txtAddress.Text = String.Empty
+        txtDocument.Text = String.Empty
+        txtReceiver.Text = String.Empty
+        txtContent.Text = String.Empty
+        txtNumber.Text = String.Empty
+        txtObjectName.Text = String.Empty
+        txtObjectID.Text = String.Empty
         txtTaxCode.Text = String.Empty
         txtCustomerCode.Text = String.Empty
         txtBudgetName.Text = String.Empty
@@ -88,13 +88,13 @@ Partial Public Class frmInnerExport2
         txtCurrencySymbol.Text = String.Empty
         txtExchangeRate.Text = String.Empty
         ' SelectedIndex 0 needs at least one item in the combo, otherwise the setter throws.
-        SlctCashAccount.SelectedIndex = 0
+        tabDetail.SelectedIndex = 0
         ' Both the voucher date and the document date reset to the default date of the working
         ' month and year. The fields below take the server's current date instead.
-        txtVoucherDate.Text = mStrDefaultDateByMonthYear(intYear, intMonth)
-        TxtDocumentDate.Text = txtVoucherDate.Text
+        txtDat.Text = mStrDefaultDateByMonthYear(mYear, mMonth)
+        txtImportDate.Text = txtDat.Text
         txtEmployeeName.Text = SERVER_TODAY.ToString(gc_ShortDateFormatString)
-        txtEmployeeCode.Text = String.Empty
+        txtEmployeeID.Text = String.Empty
         txtAreaCode.Text = String.Empty
 
         txtIsSalary.Text = SERVER_TODAY.ToString(gc_ShortDateFormatString)
@@ -104,116 +104,116 @@ Partial Public Class frmInnerExport2
         txtIsInternal.Text = SERVER_TODAY.ToString(gc_ShortDateFormatString)
         txtReference.Text = SERVER_TODAY.ToString(gc_ShortDateFormatString)
         ' Only the rows are removed. The table columns stay bound to the grids.
-        tblDetail.Rows.Clear()
-        tblVendor.Rows.Clear()
+        mDtbDetail.Rows.Clear()
+        mDtbInnerExportImportDetail.Rows.Clear()
 
 
     End Sub
 
-    Private Sub btAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Try
             ' Thao tac them
-            strMode = "ADDEDNEW"
+            mAction = "ADDEDNEW"
             ClearInfo()
 
-            tblDetail.Rows.Clear()
-            tblVendor.Rows.Clear()
+            mDtbDetail.Rows.Clear()
+            mDtbInnerExportImportDetail.Rows.Clear()
 
-            With dtgDetail
+            With dgDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
-                .Columns(Wh_ComboItemCode.Name).ReadOnly = False
-                .Columns(Wh_UnitPrice.Name).ReadOnly = False
-                .Columns(Wh_Amount.Name).ReadOnly = False
+                .Columns(colProductID.Name).ReadOnly = False
+                .Columns(colUnitPrice.Name).ReadOnly = False
+                .Columns(colQuantity.Name).ReadOnly = False
 
 
-                .Columns(Wh_TotalAmount.Name).ReadOnly = True
-                .Columns(Wh_OrderNumber.Name).ReadOnly = True
+                .Columns(colAmount.Name).ReadOnly = True
+                .Columns(colID.Name).ReadOnly = True
 
 
             End With
 
-            With dtgExpenseDetail
+            With dgImportDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
-                .Columns(col_ExpenseItemID.Name).ReadOnly = False
-                .Columns(col_CreditAccountID.Name).ReadOnly = False
-                .Columns(col_DebitAccountID.Name).ReadOnly = False
-                .Columns(col_CreditDetail.Name).ReadOnly = True
-                .Columns(col_Amount.Name).ReadOnly = False
-                .Columns(col_Amount1.Name).ReadOnly = True
+                .Columns(colProductID_.Name).ReadOnly = False
+                .Columns(colStoreID_.Name).ReadOnly = False
+                .Columns(colQuantity_.Name).ReadOnly = False
+                .Columns(colProductName_.Name).ReadOnly = True
+                .Columns(colUnitPrice_.Name).ReadOnly = False
+                .Columns(colAmount_.Name).ReadOnly = True
             End With
 
-            LockControl(strMode)
-            mSetCaptionForButton(btSave, strEditModeText1, strEditModeText2)
-            mSetIconButton(btSave, 2)
+            mSetAction(mAction)
+            mSetCaptionForButton(btnEdit, strEditModeText1, strEditModeText2)
+            mSetIconButton(btnEdit, 2)
             ' Save is enabled explicitly because an empty voucher list disables it.
-            btSave.Enabled = True
+            btnEdit.Enabled = True
 
-            mSetCaptionForButton(btCancel, strAddModeText1, strAddModeText2)
-            mSetIconButton(btCancel, 2)
+            mSetCaptionForButton(btnExit, strAddModeText1, strAddModeText2)
+            mSetIconButton(btnExit, 2)
             'Lấy số phiếu
-            strExportCode = InnerExportBus.GetNewNumberInnerExport(intYear, intMonth, CStr(intCompanyID))
-            txtExportCode.Text = strCompanyCode + "-XTN" + "/"
+            mNumber = InnerExportBus.GetNewNumberInnerExport(mYear, mMonth, CStr(mBandID))
+            txtSign.Text = strCompanyCode + "-XTN" + "/"
             ' The voucher number is the voucher date formatted with gc_ShortDateFormat, with every
             ' "/" removed, followed by the sequence from GetNewNumberInnerExport. An unparseable
             ' date text makes CType throw, and the Catch below shows the error.
-            txtVoucherNumber.Text = CType(txtVoucherDate.Text, Date).ToString(gc_ShortDateFormat).Replace("/", String.Empty) + strExportCode
-            dtgDetail.Refresh()
+            txtNumber.Text = CType(txtDat.Text, Date).ToString(gc_ShortDateFormat).Replace("/", String.Empty) + mNumber
+            dgDetail.Refresh()
 
 
             setControlForAddNew()
-            txtVoucherDate.Focus()
+            txtDat.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub btEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
             ' Thao tac sua
-            Dim ctr As String = strMode.ToUpper
+            Dim ctr As String = mAction.ToUpper
 
             If ctr = "INITED" Then
-                With dtgDetail
+                With dgDetail
                     .ReadOnly = False
                     .AllowUserToAddRows = False
-                    .Columns(Wh_ComboItemCode.Name).ReadOnly = False
-                    .Columns(Wh_UnitPrice.Name).ReadOnly = False
-                    .Columns(Wh_Amount.Name).ReadOnly = False
+                    .Columns(colProductID.Name).ReadOnly = False
+                    .Columns(colUnitPrice.Name).ReadOnly = False
+                    .Columns(colQuantity.Name).ReadOnly = False
 
-                    .Columns(Wh_TotalAmount.Name).ReadOnly = True
-                    .Columns(Wh_OrderNumber.Name).ReadOnly = True
+                    .Columns(colAmount.Name).ReadOnly = True
+                    .Columns(colID.Name).ReadOnly = True
 
                 End With
 
-                With dtgExpenseDetail
+                With dgImportDetail
                     .ReadOnly = False
                     .AllowUserToAddRows = False
-                    .Columns(col_ExpenseItemID.Name).ReadOnly = False
-                    .Columns(col_CreditAccountID.Name).ReadOnly = False
-                    .Columns(col_DebitAccountID.Name).ReadOnly = False
-                    .Columns(col_CreditDetail.Name).ReadOnly = True
-                    .Columns(col_Amount.Name).ReadOnly = False
-                    .Columns(col_Amount1.Name).ReadOnly = True
+                    .Columns(colProductID_.Name).ReadOnly = False
+                    .Columns(colStoreID_.Name).ReadOnly = False
+                    .Columns(colQuantity_.Name).ReadOnly = False
+                    .Columns(colProductName_.Name).ReadOnly = True
+                    .Columns(colUnitPrice_.Name).ReadOnly = False
+                    .Columns(colAmount_.Name).ReadOnly = True
                 End With
                 ' AllowUserToAddRows is False, so the grid has no new-row line. One blank row is
                 ' appended instead, but only when lines already exist.
-                If tblDetail.Rows.Count > 0 Then
-                    tblDetail.Rows.Add(tblDetail.NewRow)
+                If mDtbDetail.Rows.Count > 0 Then
+                    mDtbDetail.Rows.Add(mDtbDetail.NewRow)
                 End If
-                If tblVendor.Rows.Count > 0 Then
-                    tblVendor.Rows.Add(tblVendor.NewRow)
+                If mDtbInnerExportImportDetail.Rows.Count > 0 Then
+                    mDtbInnerExportImportDetail.Rows.Add(mDtbInnerExportImportDetail.NewRow)
                 End If
-                strMode = "EDITED"
-                LockControl(strMode)
-                mSetCaptionForButton(btSave, strEditModeText1, strEditModeText2)
-                mSetIconButton(btSave, 2)
+                mAction = "EDITED"
+                mSetAction(mAction)
+                mSetCaptionForButton(btnEdit, strEditModeText1, strEditModeText2)
+                mSetIconButton(btnEdit, 2)
 
-                mSetCaptionForButton(btCancel, strAddModeText1, strAddModeText2)
-                mSetIconButton(btCancel, 2)
+                mSetCaptionForButton(btnExit, strAddModeText1, strAddModeText2)
+                mSetIconButton(btnExit, 2)
 
                 setControlForEdit()
-                dtgDetail.Focus()
+                dgDetail.Focus()
             ElseIf ctr = "EDITED" OrElse ctr = "ADDEDNEW" Then
                 Try
                     If mFrmWaiting Is Nothing Then
@@ -230,17 +230,17 @@ Partial Public Class frmInnerExport2
                     If SaveInfo() Then
                         'Khóa ngày kế toán
                         LockAccountDate()
-                        strMode = "INITED"
+                        mAction = "INITED"
 
-                        LockControl(strMode)
-                        mSetCaptionForButton(btSave, strInitedText1, strInitedText2)
-                        mSetIconButton(btSave, 1)
+                        mSetAction(mAction)
+                        mSetCaptionForButton(btnEdit, strInitedText1, strInitedText2)
+                        mSetIconButton(btnEdit, 1)
 
-                        mSetCaptionForButton(btCancel, strInitedCloseText1, strInitedCloseText2)
-                        mSetIconButton(btCancel, 1)
+                        mSetCaptionForButton(btnExit, strInitedCloseText1, strInitedCloseText2)
+                        mSetIconButton(btnExit, 1)
 
                         EnableButtonNavigation()
-                        LoadInfo(strCurrentID)
+                        LoadInfo(mInnerExportID)
 
                         Application.DoEvents()
                     End If
@@ -256,34 +256,34 @@ Partial Public Class frmInnerExport2
             mShowException(ex)
         End Try
     End Sub
-    Private Sub btDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
             If mShowMessage(rs.GetString("RS_frmDeleteRecord1_Msg_Msg1"), _
                        rs.GetString("RS_frmAlert_Title"), _
-                       rs.GetString("RS_frmDeleteRecord1_Msg_Msg2") + strCompanyCode + "-XTN/" + txtVoucherNumber.Text, _
+                       rs.GetString("RS_frmDeleteRecord1_Msg_Msg2") + strCompanyCode + "-XTN/" + txtNumber.Text, _
                        mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
                 ' Thao tac xóa
-                InnerExportBus.UpdateStatus(strCurrentID, BooleanStatus.Deleted)
+                InnerExportBus.UpdateStatus(mInnerExportID, BooleanStatus.Deleted)
 
                 ' After removal the index moves to the previous voucher. Removing the first one
                 ' keeps index 0, which now points at the next voucher. For example, with 3
                 ' vouchers and index 2, deleting leaves index 1. An empty list gives -1.
-                lstObjects.RemoveAt(intCurrentObject)
-                If lstObjects.Count > 0 Then
-                    If intCurrentObject > 0 Then
-                        intCurrentObject = intCurrentObject - 1
+                mListInnerExport.RemoveAt(mCurIndex)
+                If mListInnerExport.Count > 0 Then
+                    If mCurIndex > 0 Then
+                        mCurIndex = mCurIndex - 1
                     Else
-                        intCurrentObject = 0
+                        mCurIndex = 0
                     End If
                 Else
-                    intCurrentObject = -1
+                    mCurIndex = -1
                     ClearInfo()
                 End If
 
 
                 ' The -1 check keeps LoadInfo from indexing an empty list.
-                If intCurrentObject >= 0 Then
-                    LoadInfo(CType(lstObjects(intCurrentObject), InnerExportEntity).ID)
+                If mCurIndex >= 0 Then
+                    LoadInfo(CType(mListInnerExport(mCurIndex), InnerExportEntity).ID)
                 End If
                 EnableButtonNavigation()
             End If
@@ -293,57 +293,57 @@ Partial Public Class frmInnerExport2
         End Try
 
     End Sub
-    Private Sub btClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' This button is Cancel in add or edit mode: it returns to INITED and reloads the current
         ' voucher, dropping unsaved input. In INITED mode it closes the form.
-        Dim ctr As String = strMode.ToUpper
+        Dim ctr As String = mAction.ToUpper
         If ctr = "INITED" Then
             Me.Close()
         ElseIf ctr = "EDITED" OrElse ctr = "ADDEDNEW" Then
-            strMode = "INITED"
+            mAction = "INITED"
 
-            LockControl(strMode)
-            mSetCaptionForButton(btSave, strInitedText1, strInitedText2)
-            mSetIconButton(btSave, 1)
+            mSetAction(mAction)
+            mSetCaptionForButton(btnEdit, strInitedText1, strInitedText2)
+            mSetIconButton(btnEdit, 1)
 
-            mSetCaptionForButton(btCancel, strInitedCloseText1, strInitedCloseText2)
-            mSetIconButton(btCancel, 1)
+            mSetCaptionForButton(btnExit, strInitedCloseText1, strInitedCloseText2)
+            mSetIconButton(btnExit, 1)
             ' The form is cleared first, so an empty list (index -1) leaves it blank rather than
             ' showing stale data.
             ClearInfo()
 
-            If intCurrentObject >= 0 Then
-                LoadInfo(CType(lstObjects(intCurrentObject), InnerExportEntity).ID)
+            If mCurIndex >= 0 Then
+                LoadInfo(CType(mListInnerExport(mCurIndex), InnerExportEntity).ID)
             End If
             EnableButtonNavigation()
         End If
     End Sub
 
-    Private Sub btMoveFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btMoveFirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPre.Click
         ' This moves back one voucher, not to the start. btMoveLast_Click likewise moves forward
         ' one.
-        If intCurrentObject > 0 Then
-            intCurrentObject = intCurrentObject - 1
-            LoadInfo(CType(lstObjects(intCurrentObject), InnerExportEntity).ID)
+        If mCurIndex > 0 Then
+            mCurIndex = mCurIndex - 1
+            LoadInfo(CType(mListInnerExport(mCurIndex), InnerExportEntity).ID)
         End If
         EnableButtonNavigation()
     End Sub
 
-    Private Sub btMoveLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If intCurrentObject < lstObjects.Count - 1 Then
-            intCurrentObject = intCurrentObject + 1
-            LoadInfo(CType(lstObjects(intCurrentObject), InnerExportEntity).ID)
+    Private Sub btMoveLast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
+        If mCurIndex < mListInnerExport.Count - 1 Then
+            mCurIndex = mCurIndex + 1
+            LoadInfo(CType(mListInnerExport(mCurIndex), InnerExportEntity).ID)
         End If
         EnableButtonNavigation()
     End Sub
 
-    Private Sub btAdd_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btAdd_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         ' Kiem tra ngay do da duoc khoa so chua
         Dim objAccDate As CloseDateEntity
-        ' The period check reads the date currently in txtVoucherDate. A date with no close record
+        ' The period check reads the date currently in txtDat. A date with no close record
         ' counts as open. If the period is closed, the handler exits before the mode or any
         ' control changes.
-        objAccDate = CloseDateBus.GetItemByKey(CDate(txtVoucherDate.Text))
+        objAccDate = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
         If Not objAccDate Is Nothing Then
             If objAccDate.IsClosed Then
                 mShowMessage(String.Empty, _
@@ -354,59 +354,59 @@ Partial Public Class frmInnerExport2
             End If
         End If
 
-        strMode = "ADDEDNEW"
+        mAction = "ADDEDNEW"
 
 
-        With dtgDetail
+        With dgDetail
             .ReadOnly = False
             .AllowUserToAddRows = False
-            .Columns(Wh_ComboItemCode.Name).ReadOnly = False
-            .Columns(Wh_UnitPrice.Name).ReadOnly = False
+            .Columns(colProductID.Name).ReadOnly = False
+            .Columns(colUnitPrice.Name).ReadOnly = False
 
 
-            .Columns(Wh_TotalAmount.Name).ReadOnly = True
-            .Columns(Wh_Amount.Name).ReadOnly = True
-            .Columns(Wh_OrderNumber.Name).ReadOnly = True
+            .Columns(colAmount.Name).ReadOnly = True
+            .Columns(colQuantity.Name).ReadOnly = True
+            .Columns(colID.Name).ReadOnly = True
 
         End With
 
-        With dtgExpenseDetail
+        With dgImportDetail
             .ReadOnly = False
             .AllowUserToAddRows = False
-            .Columns(col_ExpenseItemID.Name).ReadOnly = False
-            .Columns(col_CreditAccountID.Name).ReadOnly = False
-            .Columns(col_DebitAccountID.Name).ReadOnly = False
-            .Columns(col_CreditDetail.Name).ReadOnly = True
-            .Columns(col_Amount.Name).ReadOnly = False
-            .Columns(col_Amount1.Name).ReadOnly = True
+            .Columns(colProductID_.Name).ReadOnly = False
+            .Columns(colStoreID_.Name).ReadOnly = False
+            .Columns(colQuantity_.Name).ReadOnly = False
+            .Columns(colProductName_.Name).ReadOnly = True
+            .Columns(colUnitPrice_.Name).ReadOnly = False
+            .Columns(colAmount_.Name).ReadOnly = True
         End With
-        If tblDetail.Rows.Count > 0 Then
-            tblDetail.Rows.Add(tblDetail.NewRow)
+        If mDtbDetail.Rows.Count > 0 Then
+            mDtbDetail.Rows.Add(mDtbDetail.NewRow)
         End If
-        If tblVendor.Rows.Count > 0 Then
-            tblVendor.Rows.Add(tblVendor.NewRow)
+        If mDtbInnerExportImportDetail.Rows.Count > 0 Then
+            mDtbInnerExportImportDetail.Rows.Add(mDtbInnerExportImportDetail.NewRow)
         End If
 
-        LockControl(strMode)
-        mSetCaptionForButton(btSave, strEditModeText1, strEditModeText2)
-        mSetIconButton(btSave, 2)
-        btSave.Enabled = True
+        mSetAction(mAction)
+        mSetCaptionForButton(btnEdit, strEditModeText1, strEditModeText2)
+        mSetIconButton(btnEdit, 2)
+        btnEdit.Enabled = True
 
-        mSetCaptionForButton(btCancel, strAddModeText1, strAddModeText2)
-        mSetIconButton(btCancel, 2)
+        mSetCaptionForButton(btnExit, strAddModeText1, strAddModeText2)
+        mSetIconButton(btnExit, 2)
         'Lấy số phiếu
-        strExportCode = InnerExportBus.GetNewNumberInnerExport(intYear, intMonth, CStr(intCompanyID))
-        txtExportCode.Text = strCompanyCode + "-XTN" + "/"
+        mNumber = InnerExportBus.GetNewNumberInnerExport(mYear, mMonth, CStr(mBandID))
+        txtSign.Text = strCompanyCode + "-XTN" + "/"
         ' Here the tables and header fields are not cleared first. The shown voucher's values stay
         ' in place as the starting point for the new one.
-        txtVoucherNumber.Text = CType(txtVoucherDate.Text, Date).ToString(gc_ShortDateFormat).Replace("/", "") + strExportCode
+        txtNumber.Text = CType(txtDat.Text, Date).ToString(gc_ShortDateFormat).Replace("/", "") + mNumber
 
 
         setControlForAddNew()
-        txtVoucherDate.Focus()
+        txtDat.Focus()
     End Sub
 
-    Private Sub btPrint_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btPrint_Click1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         PrintReport()
     End Sub
     Private Sub PrintReport()
@@ -415,7 +415,7 @@ Partial Public Class frmInnerExport2
         Dim strReportName As String = gc_ButtonPrint
         ' The current voucher ID and its date go to the print form. gc_ButtonPrint serves as both
         ' report name and caption.
-        Dim frm As New frmPrintGeneral(strReportName, strCurrentID, strCaption, CDate(txtVoucherDate.Text))
+        Dim frm As New frmPrintGeneral(strReportName, mInnerExportID, strCaption, CDate(txtDat.Text))
         frm.MdiParent = Me.ParentForm
         mShowForm(frm)
     End Sub
@@ -430,9 +430,9 @@ Partial Public Class frmInnerExport2
             mShowFromDialog(frm)
             ' The vendor list is reloaded after the dialog closes, so vendors added there become
             ' selectable.
-            LoadVendorList()
+            mLoadCboVendor()
 
-            txtVendor.Focus()
+            txtObjectID.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -444,25 +444,25 @@ Partial Public Class frmInnerExport2
         Dim objVendor As VendorEntity
         objVendor = VendorBus.GetItemByKey(strVendorCode)
         If objVendor IsNot Nothing Then
-            txtCompany.Text = objVendor.Name
-            txtCompanyAddress.Text = objVendor.Address
+            txtObjectName.Text = objVendor.Name
+            txtAddress.Text = objVendor.Address
             txtTaxCode.Text = objVendor.TaxCode
             ' Pay-to is filled from the vendor name only when empty, so text typed by the user is
             ' kept.
-            If txtPayTo.Text = String.Empty Then
-                txtPayTo.Text = objVendor.Name
+            If txtReceiver.Text = String.Empty Then
+                txtReceiver.Text = objVendor.Name
             End If
         Else
-            txtCompany.ReadOnly = False
-            txtCompanyAddress.ReadOnly = False
+            txtObjectName.ReadOnly = False
+            txtAddress.ReadOnly = False
             txtTaxCode.ReadOnly = False
-            txtCompany.BackColor = mColorEnable
-            txtCompanyAddress.BackColor = mColorEnable
+            txtObjectName.BackColor = mColorEnable
+            txtAddress.BackColor = mColorEnable
             txtTaxCode.BackColor = mColorEnable
         End If
     End Sub
 
-    Private Sub txtCompanyAddress_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+    Private Sub txtCompanyAddress_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAddress.KeyDown, txtObjectName.KeyDown, txtObjectID.KeyDown, txtReceiver.KeyDown, txtDat.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' SuppressKeyPress stops the textbox from also handling the key after focus moves.
             e.SuppressKeyPress = True
@@ -473,24 +473,24 @@ Partial Public Class frmInnerExport2
         End If
     End Sub
 
-    Private Sub txtPaymentCode_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtPaymentCode_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDocument.KeyDown
         ' Enter and Down are not suppressed here, so the key still reaches the textbox before
         ' focus moves to the grid.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            dtgDetail.Focus()
+            dgDetail.Focus()
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         End If
     End Sub
-    Private Sub txtExplain_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtExplain_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtContent.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' Enter or Down goes to the item grid when the first currency entry is selected,
             ' otherwise to the expense grid.
             If cboCurrencyID.SelectedIndex = 0 Then
-                dtgDetail.Focus()
+                dgDetail.Focus()
             Else
-                dtgExpenseDetail.Focus()
+                dgImportDetail.Focus()
             End If
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True

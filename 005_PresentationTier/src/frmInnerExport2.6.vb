@@ -7,7 +7,6 @@ Partial Public Class frmInnerExport2
     Dim mInnerExportNumber As String
     Dim mInnerExportID1 As String
     Dim mInnerExportIndex As Integer
-    Dim mList As ArrayList
     Dim mTypeID As Integer
     Dim mSign As String
     Dim mRowTMP As DataTable
@@ -18,29 +17,29 @@ Partial Public Class frmInnerExport2
         Dim mProductList As String = String.Empty
         ' The last row is removed from the shared table itself, before either branch runs, so it
         ' is never saved. It stays removed even when the revised-save branch exits early.
-        If mRowTMP.Rows.Count > 0 Then mRowTMP.Rows.RemoveAt(mRowTMP.Rows.Count - 1) 'Bỏ Dòng Nhập Hàng Cuối Cùng
-        If mInnerExportColumnID.ToUpper = gc_AddNew Then
+        If mDtbDetail.Rows.Count > 0 Then mDtbDetail.Rows.RemoveAt(mDtbDetail.Rows.Count - 1) 'Bỏ Dòng Nhập Hàng Cuối Cùng
+        If mAction.ToUpper = gc_AddNew Then
             Dim mEntity As New EntityTier.InnerExportEntity
             With mEntity
-                .InnerExportTypeID = mTypeID
+                .InnerExportTypeID = mBandID
                 .ID = mGetNewID(0)
-                .Date = CDate(Me.dtpDate.Text)
-                .ImportDate = CDate(Me.dtpImportDate.Text)
-                .Description = Me.txtDescription.Text
+                .Date = CDate(Me.txtDat.Text)
+                .ImportDate = CDate(Me.txtImportDate.Text)
+                .Description = Me.txtContent.Text
                 .EmployeeID = Me.txtEmployeeID.Text
                 .Receiver = Me.txtReceiver.Text
                 .Doccument = Me.txtDocument.Text
-                .Number = mInnerExportNumber
-                .CustomerID = Me.txtCustomerID.Text
-                .CustomerName = Me.txtCustomerName.Text
-                .CustomerAddress = Me.txtCustomerAddress.Text
-                .CustomerTaxCode = Me.txtCustomerTaxCode.Text
+                .Number = mNumber
+                .CustomerID = Me.txtObjectID.Text
+                .CustomerName = Me.txtObjectName.Text
+                .CustomerAddress = Me.txtAddress.Text
+                .CustomerTaxCode = Me.txtTaxCode.Text
                 .Extras = mGetNumBerSQL(Me.txtExtras.Text)
                 .Status = 1
                 .Sign = mSign
                 ' Concatenating with String.Empty turns a Nothing selection into an empty string,
                 ' so no order gives an empty OrderID.
-                .OrderID = Me.cmbOrderNumber.SelectedValue & String.Empty
+                .OrderID = Me.cboOrder.SelectedValue & String.Empty
                 .Debt = False
                 .UserID = mUserID
                 .UpdateTime = BussinessTier.GlobalBus.getServerDatetime
@@ -65,15 +64,15 @@ Partial Public Class frmInnerExport2
 
             BussinessTier.InnerExportBus.AddNew(mEntity)
             ' Later steps and the next revised save read the header through this ID.
-            mInnerExportID1 = mEntity.ID
+            mInnerExportID = mEntity.ID
 
-            mList.Add(mEntity)
+            mListInnerExport.Add(mEntity)
             ' The index points at the appended entry, which the revised-save branch later
             ' replaces.
-            mInnerExportIndex = mList.Count - 1
+            mCurIndex = mListInnerExport.Count - 1
             'Nhập Hàng Chi Tiết
             Dim mCount As Integer = 0
-            For Each mRow As DataRow In mRowTMP.Rows
+            For Each mRow As DataRow In mDtbDetail.Rows
                 ' Khi Đối Tượng Bi Xoá
                 If mRow(col_ProductID) & String.Empty = String.Empty Then Continue For
                 ' The count rises only after blank rows are skipped, so seeds run 1, 2, 3 over
@@ -127,7 +126,7 @@ Partial Public Class frmInnerExport2
                 BussinessTier.InnerExportDetailBus.AddNew(miDetailBLE)
             Next
             'Nhập Hàng Chi Tiết Import
-            For Each mRow As DataRow In mRowTMPImport.Rows
+            For Each mRow As DataRow In mDtbInnerExportImportDetail.Rows
                 ' Khi Đối Tượng Bi Xoá
                 If mRow(col_ProductID) & String.Empty = String.Empty Then Continue For
                 ' mCount is not reset after the product loop, so imported lines continue the
@@ -169,38 +168,38 @@ Partial Public Class frmInnerExport2
                 End With
                 BussinessTier.InnerExportImportDetailBus.AddNew(miDetailBLE)
             Next
-        ElseIf mInnerExportColumnID.ToUpper = gc_Modify Then
+        ElseIf mAction.ToUpper = gc_Modify Then
             ' With no list entry to replace, nothing is saved, and the linked order is not updated
             ' either.
-            If mInnerExportIndex < 0 Then Exit Sub
+            If mCurIndex < 0 Then Exit Sub
             'Update Lịch Sử Phiếu Cũ
-            BussinessTier.InnerExportBus.UpdateStatusByRootID(BussinessTier.InnerExportBus.GetItemByKey(mInnerExportID1).RootID, 2)
+            BussinessTier.InnerExportBus.UpdateStatusByRootID(BussinessTier.InnerExportBus.GetItemByKey(mInnerExportID).RootID, 2)
             Dim mEntity As New EntityTier.InnerExportEntity
             With mEntity
-                .InnerExportTypeID = mTypeID
+                .InnerExportTypeID = mBandID
                 .ID = mGetNewID(0)
-                .Date = CDate(Me.dtpDate.Text)
-                .ImportDate = CDate(Me.dtpImportDate.Text)
-                .Description = Me.txtDescription.Text
+                .Date = CDate(Me.txtDat.Text)
+                .ImportDate = CDate(Me.txtImportDate.Text)
+                .Description = Me.txtContent.Text
                 .EmployeeID = Me.txtEmployeeID.Text
                 .Receiver = Me.txtReceiver.Text
                 .Doccument = Me.txtDocument.Text
-                .Number = mInnerExportNumber
-                .CustomerID = Me.txtCustomerID.Text
-                .CustomerName = Me.txtCustomerName.Text
-                .CustomerAddress = Me.txtCustomerAddress.Text
-                .CustomerTaxCode = Me.txtCustomerTaxCode.Text
+                .Number = mNumber
+                .CustomerID = Me.txtObjectID.Text
+                .CustomerName = Me.txtObjectName.Text
+                .CustomerAddress = Me.txtAddress.Text
+                .CustomerTaxCode = Me.txtTaxCode.Text
                 .Extras = mGetNumBerSQL(Me.txtExtras.Text)
                 .Status = 1
                 .Sign = mSign
-                .OrderID = Me.cmbOrderNumber.SelectedValue & String.Empty
+                .OrderID = Me.cboOrder.SelectedValue & String.Empty
                 .Debt = False
                 .UserID = mUserID
                 .UpdateTime = BussinessTier.GlobalBus.getServerDatetime
-                ' This reads the previous version through mInnerExportID1, so it must come before
+                ' This reads the previous version through mInnerExportID, so it must come before
                 ' that field is moved to the new ID. Every revision keeps the first version's
                 ' RootID.
-                .RootID = BussinessTier.InnerExportBus.GetItemByKey(mInnerExportID1).RootID
+                .RootID = BussinessTier.InnerExportBus.GetItemByKey(mInnerExportID).RootID
                 If mGetNumberDouble(Me.txtDueDayQuantity.Text) > 0 Then
                     .DueDayQuantity = mGetNumBerSQL(Me.txtDueDayQuantity.Text)
                     .DueDate = .Date.AddDays(mGetNumberDouble(Me.txtDueDayQuantity.Text))
@@ -215,12 +214,12 @@ Partial Public Class frmInnerExport2
             BussinessTier.InnerExportBus.AddNew(mEntity)
             ' The entry is replaced in place, so the list keeps one entry per voucher, holding its
             ' latest version.
-            mList(mInnerExportIndex) = mEntity
-            mInnerExportID1 = mEntity.ID
+            mListInnerExport(mCurIndex) = mEntity
+            mInnerExportID = mEntity.ID
 
             'Nhập Hàng Chi Tiết
             Dim mCount As Integer = 0
-            For Each mRow As DataRow In mRowTMP.Rows
+            For Each mRow As DataRow In mDtbDetail.Rows
                 ' Khi Đối Tượng Bi Xoá
                 If mRow(col_ProductID) & String.Empty = String.Empty Then Continue For
                 mCount += 1
@@ -264,7 +263,7 @@ Partial Public Class frmInnerExport2
                 BussinessTier.InnerExportDetailBus.AddNew(miDetailBLE)
             Next
             'Nhập Hàng Chi Tiết Import
-            For Each mRow As DataRow In mRowTMPImport.Rows
+            For Each mRow As DataRow In mDtbInnerExportImportDetail.Rows
                 ' Khi Đối Tượng Bi Xoá
                 If mRow(col_ProductID) & String.Empty = String.Empty Then Continue For
                 mCount += 1
@@ -305,9 +304,9 @@ Partial Public Class frmInnerExport2
         End If
         ' This runs after both branches. The order's DeliveryStatus is rewritten from the checkbox
         ' on every save, including back to 0.
-        If Me.cmbOrderNumber.SelectedValue & String.Empty <> String.Empty Then
-            Dim mEntity As EntityTier.OrderEntity = BussinessTier.OrderBus.GetItemByKey(Me.cmbOrderNumber.SelectedValue & String.Empty)
-            If Me.chkDeliveryStatus.Checked Then
+        If Me.cboOrder.SelectedValue & String.Empty <> String.Empty Then
+            Dim mEntity As EntityTier.OrderEntity = BussinessTier.OrderBus.GetItemByKey(Me.cboOrder.SelectedValue & String.Empty)
+            If Me.chkIsDelivery.Checked Then
                 mEntity.DeliveryStatus = 1
             Else
                 mEntity.DeliveryStatus = 0

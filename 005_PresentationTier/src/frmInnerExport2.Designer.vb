@@ -5,7 +5,7 @@ Partial Class frmInnerExport2
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
@@ -22,405 +22,405 @@ Partial Class frmInnerExport2
         Dim DataGridViewCellStyle13 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle14 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle15 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
-        Me.lblStep1 = New System.Windows.Forms.Label
-        Me.lblOC = New System.Windows.Forms.Label
-        Me.lblStep2 = New System.Windows.Forms.Label
-        Me.lblStep3 = New System.Windows.Forms.Label
-        Me.pnlStep1 = New System.Windows.Forms.Panel
-        Me.lblGD = New System.Windows.Forms.Label
-        Me.lblDoiTuong = New System.Windows.Forms.Label
-        Me.btnDelAtt = New System.Windows.Forms.Button
-        Me.nbrQuantity = New UserCtr.NumBerTextBox
-        Me.lblGDgia = New System.Windows.Forms.Label
-        Me.lblVAT2 = New System.Windows.Forms.Label
-        Me.lblkvh = New System.Windows.Forms.Label
-        Me.lblGT2 = New System.Windows.Forms.Label
-        Me.lblqd = New System.Windows.Forms.Label
-        Me.lblvat = New System.Windows.Forms.Label
-        Me.lblqd_gia = New System.Windows.Forms.Label
-        Me.lblkvh_gia = New System.Windows.Forms.Label
-        Me.lblgt = New System.Windows.Forms.Label
-        Me.btnAttachment = New System.Windows.Forms.Button
-        Me.txtFileName = New System.Windows.Forms.TextBox
-        Me.btnDaXuatMuaHang = New System.Windows.Forms.Button
-        Me.btnXemIn = New System.Windows.Forms.Button
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.panDetail = New System.Windows.Forms.Panel
+        Me.lblInformation = New System.Windows.Forms.Label
+        Me.lblToTal2 = New System.Windows.Forms.Label
+        Me.btnSearch = New System.Windows.Forms.Button
+        Me.txtExtras = New UserCtr.NumBerTextBox
+        Me.lblToTal2_Value = New System.Windows.Forms.Label
+        Me.lblDocument = New System.Windows.Forms.Label
+        Me.lblContent = New System.Windows.Forms.Label
+        Me.lblAddress = New System.Windows.Forms.Label
+        Me.lblCustomer2 = New System.Windows.Forms.Label
+        Me.lblExtras = New System.Windows.Forms.Label
+        Me.lblNumber = New System.Windows.Forms.Label
+        Me.lblInnerExport = New System.Windows.Forms.Label
+        Me.lblTaxCode = New System.Windows.Forms.Label
+        Me.btnApportion = New System.Windows.Forms.Button
+        Me.txtObjectName = New System.Windows.Forms.TextBox
+        Me.btnPayAll = New System.Windows.Forms.Button
+        Me.btnPrint = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
-        Me.btnUpdate = New System.Windows.Forms.Button
-        Me.btnAddNew = New System.Windows.Forms.Button
-        Me.btnLov = New System.Windows.Forms.Button
+        Me.btnEdit = New System.Windows.Forms.Button
+        Me.btnAdd = New System.Windows.Forms.Button
+        Me.btnPre = New System.Windows.Forms.Button
         Me.btnCopy = New System.Windows.Forms.Button
-        Me.btnSaveNew = New System.Windows.Forms.Button
-        Me.btnSave = New System.Windows.Forms.Button
-        Me.TabControl1 = New System.Windows.Forms.TabControl
-        Me.tabDetail = New System.Windows.Forms.TabPage
-        Me.fgrdGD = New UserCtr.DataGridView()
-        Me.ProductID = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ProductCode = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ProductName = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.OrderPriority = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Unit = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Quantity = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.UnitPrice = New UserCtr.NumberCol_Quantity
-        Me.SignOfUnitPrice = New System.Windows.Forms.DataGridViewButtonColumn()
-        Me.Amount = New UserCtr.NumberCol_Price
-        Me.VatPercent = New UserCtr.NumberCol_Amount
-        Me.VatTaxID = New UserCtr.NumberCol_Quantity
-        Me.VatAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.AmountIncludedVat = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ExchangeRate = New UserCtr.NumberCol_Quantity
-        Me.DoiTuong = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DeptID = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ExpenseItemID = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.MenuItem11 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem10 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem12 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem13 = New System.Windows.Forms.ToolStripMenuItem
-        Me.tabOther = New System.Windows.Forms.TabPage
-        Me.lblVATB = New System.Windows.Forms.Label
-        Me.lblDinhKhoan = New System.Windows.Forms.Label
-        Me.lblTK331 = New System.Windows.Forms.Label
-        Me.fGrdDinhKhoan = New UserCtr.DataGridView()
-        Me.OrderApprove = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.AccountingObjectCodeDK = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.AccountingObjectNameDK = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DescriptionDK = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DebitAccount = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.CreditAccount = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DKVatAccount = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.CurrencyID = New UserCtr.NumberCol_Quantity
-        Me.ExchangeRate_Gia = New UserCtr.NumberCol_Price
-        Me.DebitAmountOriginal = New UserCtr.NumberCol_Amount
-        Me.DebitAmount = New UserCtr.NumberCol_Price
-        Me.CreditAmountOriginal = New UserCtr.NumberCol_Amount
-        Me.CreditAmount = New UserCtr.NumberCol_Quantity
-        Me.BudgetItemID = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.CostSetID = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.ExpenseItemName = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.lblTDB = New System.Windows.Forms.Label
-        Me.lblTGNH = New System.Windows.Forms.Label
-        Me.fGrdDeptBudget = New System.Windows.Forms.Panel
-        Me.nbrBankAmount = New UserCtr.NumBerTextBox
-        Me.nbrCurrencyID = New UserCtr.NumBerTextBox
-        Me.lblTotalAmount = New System.Windows.Forms.Label
-        Me.lblVAT = New System.Windows.Forms.Label
-        Me.chkVAT = New System.Windows.Forms.CheckBox
-        Me.cboDropList = New System.Windows.Forms.ComboBox
-        Me.lblDropList = New System.Windows.Forms.Label
-        Me.chkGrid2 = New System.Windows.Forms.CheckBox
-        Me.txtCaculateCount = New System.Windows.Forms.TextBox
-        Me.nbrCLICHANGE = New UserCtr.ListTextBox
-        Me.lblInvoiceDate = New System.Windows.Forms.Label
-        Me.btnExchangeRate = New System.Windows.Forms.Button
-        Me.txtCaculatePrice = New System.Windows.Forms.TextBox
-        Me.lblCurrencyID = New System.Windows.Forms.Label
-        Me.txtInvoiceTemplate = New System.Windows.Forms.TextBox
-        Me.lblInvoiceNo = New System.Windows.Forms.Label
-        Me.txtHé_nop_thuê = New System.Windows.Forms.TextBox
-        Me.lblInvoiceDate1 = New UserCtr.DateTextBox
-        Me.cboAddNumber = New UserCtr.ListTextBox
-        Me.txtHa_thue = New System.Windows.Forms.TextBox
-        Me.txtlydothuhoi = New System.Windows.Forms.TextBox
-        Me.lblInvoiceSeries = New System.Windows.Forms.Label
-        Me.txtReason = New System.Windows.Forms.TextBox
-        Me.lblAnhEmPubac = New System.Windows.Forms.Label
-        Me.lblInvoiceSeries1 = New System.Windows.Forms.Label
-        Me.dtpNgayRaCA = New System.Windows.Forms.TextBox
-        Me.lblInvoiceForm = New System.Windows.Forms.Label
-        Me.lblGR = New System.Windows.Forms.Label
-        Me.lblInvoiceDate2 = New System.Windows.Forms.Label
-        Me.pnlTop = New System.Windows.Forms.Panel
-        Me.lblStep = New System.Windows.Forms.Label
-        Me.dtpgoal = New System.Windows.Forms.DateTimePicker
-        Me.lbSummary = New System.Windows.Forms.Label
-        Me.pcrLine = New System.Windows.Forms.PictureBox
-        Me.lblDescription = New System.Windows.Forms.Label
-        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.mnuAddRow = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuDelete = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuCopyRow = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuInsertRow = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuSummary = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuRowsDetail = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuRepresent = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuExpense = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.mnuAdvancePayment = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem2 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem3 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem4 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem5 = New System.Windows.Forms.ToolStripMenuItem
-        Me.MenuItem6 = New System.Windows.Forms.ToolStripMenuItem
-        Me.txtDesDescription = New System.Windows.Forms.TextBox
+        Me.btnNext = New System.Windows.Forms.Button
+        Me.btnExit = New System.Windows.Forms.Button
+        Me.tabDetail = New System.Windows.Forms.TabControl
+        Me.tabExportDetail = New System.Windows.Forms.TabPage
+        Me.dgDetail = New UserCtr.DataGridView()
+        Me.colProductID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colCode = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colProductName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colSpec = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colStoreID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colUnit = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colQuantity = New UserCtr.NumberCol_Quantity
+        Me.colSpecDetail = New System.Windows.Forms.DataGridViewButtonColumn()
+        Me.colUnitPrice = New UserCtr.NumberCol_Price
+        Me.colAmount = New UserCtr.NumberCol_Amount
+        Me.colQuantity2 = New UserCtr.NumberCol_Quantity
+        Me.colUnit2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colNote = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colQtyFinishedProduct = New UserCtr.NumberCol_Quantity
+        Me.colFinishedProductID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colFinishedProductName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.cMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuItem_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_CopyRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_Formula = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_InsertRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.tabImportDetail = New System.Windows.Forms.TabPage
+        Me.lblSumAmount_value = New System.Windows.Forms.Label
+        Me.lblSum = New System.Windows.Forms.Label
+        Me.lblReceiver = New System.Windows.Forms.Label
+        Me.dgImportDetail = New UserCtr.DataGridView()
+        Me.colProductID_ = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colCode_ = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colProductName_ = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colSpec_ = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colStoreID_ = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colProductIDParent = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colUnit_ = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colQuantity_ = New UserCtr.NumberCol_Quantity
+        Me.colUnitPrice_ = New UserCtr.NumberCol_Price
+        Me.colAmount_ = New UserCtr.NumberCol_Amount
+        Me.colUnitPrice2_ = New UserCtr.NumberCol_Price
+        Me.colAmount2_ = New UserCtr.NumberCol_Amount
+        Me.colQuantity2_ = New UserCtr.NumberCol_Quantity
+        Me.colUnit2_ = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colNote_ = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colID_ = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.lblEmployee = New System.Windows.Forms.Label
+        Me.lblDeposit = New System.Windows.Forms.Label
+        Me.panMaster = New System.Windows.Forms.Panel
+        Me.txtDueDayQuantity = New UserCtr.NumBerTextBox
+        Me.txtReceivedAmount = New UserCtr.NumBerTextBox
+        Me.lblOrder = New System.Windows.Forms.Label
+        Me.lblExtras = New System.Windows.Forms.Label
+        Me.chkReceipt = New System.Windows.Forms.CheckBox
+        Me.cboOrder = New System.Windows.Forms.ComboBox
+        Me.lblRemain_value = New System.Windows.Forms.Label
+        Me.chkIsDelivery = New System.Windows.Forms.CheckBox
+        Me.txtDocument = New System.Windows.Forms.TextBox
+        Me.txtObjectID = New UserCtr.ListTextBox
+        Me.lblRemain = New System.Windows.Forms.Label
+        Me.btnAddDetail1 = New System.Windows.Forms.Button
+        Me.txtContent = New System.Windows.Forms.TextBox
+        Me.lblDueDayQuantity = New System.Windows.Forms.Label
+        Me.txtAddress = New System.Windows.Forms.TextBox
+        Me.lblDebitOld_value = New System.Windows.Forms.Label
+        Me.txtNumber = New System.Windows.Forms.TextBox
+        Me.txtDat = New UserCtr.DateTextBox
+        Me.txtEmployeeID = New UserCtr.ListTextBox
+        Me.txtReceiver = New System.Windows.Forms.TextBox
+        Me.txtTaxCode = New System.Windows.Forms.TextBox
+        Me.lblDebitOld = New System.Windows.Forms.Label
+        Me.txtEmployeeName = New System.Windows.Forms.TextBox
+        Me.lblSumQty_value = New System.Windows.Forms.Label
+        Me.lblSumQty2_value = New System.Windows.Forms.Label
+        Me.txtDeposit = New System.Windows.Forms.TextBox
+        Me.lblQty2Import_value = New System.Windows.Forms.Label
+        Me.lblAmountImport_value = New System.Windows.Forms.Label
+        Me.lblQtyImport_value = New System.Windows.Forms.Label
+        Me.panTop = New System.Windows.Forms.Panel
+        Me.lblStoreName_value = New System.Windows.Forms.Label
+        Me.dtpMonth = New System.Windows.Forms.DateTimePicker
+        Me.lblStore = New System.Windows.Forms.Label
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.lblImportDate = New System.Windows.Forms.Label
+        Me.cMenuShortKey = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuShortKey_Add = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Edit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Copy = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Pre = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Next = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Search = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_App = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Print = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Save = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Cancel = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Exit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_OK = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_AddDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_DeleteDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.txtSign = New System.Windows.Forms.TextBox
         Me.lblTitle = New System.Windows.Forms.Label
-        Me.dtpRegisDate = New UserCtr.DateTextBox
-        Me.pnlStep1.SuspendLayout()
-        Me.TabControl1.SuspendLayout()
+        Me.txtImportDate = New UserCtr.DateTextBox
+        Me.panDetail.SuspendLayout()
         Me.tabDetail.SuspendLayout()
-        CType(Me.fgrdGD, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.ContextMenuStrip2.SuspendLayout()
-        Me.tabOther.SuspendLayout()
-        CType(Me.fGrdDinhKhoan, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.pnlTop.SuspendLayout()
-        CType(Me.pcrLine, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.ContextMenuStrip1.SuspendLayout()
+        Me.tabExportDetail.SuspendLayout()
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenu.SuspendLayout()
+        Me.tabImportDetail.SuspendLayout()
+        CType(Me.dgImportDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.panTop.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenuShortKey.SuspendLayout()
         Me.SuspendLayout()
         '
-        'lblStep1
+        'Label4
         '
-        Me.lblStep1.BackColor = System.Drawing.Color.LightBlue
-        Me.lblStep1.Dock = System.Windows.Forms.DockStyle.Right
-        Me.lblStep1.Location = New System.Drawing.Point(1002, 6)
-        Me.lblStep1.Name = "lblStep1"
-        Me.lblStep1.Size = New System.Drawing.Size(6, 513)
-        Me.lblStep1.TabIndex = 15
+        Me.Label4.BackColor = System.Drawing.Color.LightBlue
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label4.Location = New System.Drawing.Point(1002, 6)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(6, 513)
+        Me.Label4.TabIndex = 15
         '
-        'lblOC
+        'Label3
         '
-        Me.lblOC.BackColor = System.Drawing.Color.LightBlue
-        Me.lblOC.Dock = System.Windows.Forms.DockStyle.Left
-        Me.lblOC.Location = New System.Drawing.Point(0, 6)
-        Me.lblOC.Name = "lblOC"
-        Me.lblOC.Size = New System.Drawing.Size(6, 513)
-        Me.lblOC.TabIndex = 14
+        Me.Label3.BackColor = System.Drawing.Color.LightBlue
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Label3.Location = New System.Drawing.Point(0, 6)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(6, 513)
+        Me.Label3.TabIndex = 14
         '
-        'lblStep2
+        'Label2
         '
-        Me.lblStep2.BackColor = System.Drawing.Color.LightBlue
-        Me.lblStep2.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.lblStep2.Location = New System.Drawing.Point(0, 519)
-        Me.lblStep2.Name = "lblStep2"
-        Me.lblStep2.Size = New System.Drawing.Size(1008, 6)
-        Me.lblStep2.TabIndex = 13
+        Me.Label2.BackColor = System.Drawing.Color.LightBlue
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label2.Location = New System.Drawing.Point(0, 519)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(1008, 6)
+        Me.Label2.TabIndex = 13
         '
-        'lblStep3
+        'Label1
         '
-        Me.lblStep3.BackColor = System.Drawing.Color.LightBlue
-        Me.lblStep3.Dock = System.Windows.Forms.DockStyle.Top
-        Me.lblStep3.Location = New System.Drawing.Point(0, 0)
-        Me.lblStep3.Name = "lblStep3"
-        Me.lblStep3.Size = New System.Drawing.Size(1008, 6)
-        Me.lblStep3.TabIndex = 12
+        Me.Label1.BackColor = System.Drawing.Color.LightBlue
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label1.Location = New System.Drawing.Point(0, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(1008, 6)
+        Me.Label1.TabIndex = 12
         '
-        'pnlStep1
+        'panDetail
         '
-        Me.pnlStep1.BackColor = System.Drawing.Color.Transparent
-        Me.pnlStep1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.pnlStep1.Controls.Add(Me.lblGD)
-        Me.pnlStep1.Controls.Add(Me.lblDoiTuong)
-        Me.pnlStep1.Controls.Add(Me.btnDelAtt)
-        Me.pnlStep1.Controls.Add(Me.nbrQuantity)
-        Me.pnlStep1.Controls.Add(Me.lblGDgia)
-        Me.pnlStep1.Controls.Add(Me.lblVAT2)
-        Me.pnlStep1.Controls.Add(Me.lblkvh)
-        Me.pnlStep1.Controls.Add(Me.lblGT2)
-        Me.pnlStep1.Controls.Add(Me.lblqd)
-        Me.pnlStep1.Controls.Add(Me.lblvat)
-        Me.pnlStep1.Controls.Add(Me.lblqd_gia)
-        Me.pnlStep1.Controls.Add(Me.lblkvh_gia)
-        Me.pnlStep1.Controls.Add(Me.lblgt)
-        Me.pnlStep1.Controls.Add(Me.btnAttachment)
-        Me.pnlStep1.Controls.Add(Me.txtFileName)
-        Me.pnlStep1.Controls.Add(Me.btnDaXuatMuaHang)
-        Me.pnlStep1.Controls.Add(Me.btnXemIn)
-        Me.pnlStep1.Controls.Add(Me.btnDelete)
-        Me.pnlStep1.Controls.Add(Me.btnUpdate)
-        Me.pnlStep1.Controls.Add(Me.btnAddNew)
-        Me.pnlStep1.Controls.Add(Me.btnLov)
-        Me.pnlStep1.Controls.Add(Me.btnCopy)
-        Me.pnlStep1.Controls.Add(Me.btnSaveNew)
-        Me.pnlStep1.Controls.Add(Me.btnSave)
-        Me.pnlStep1.Controls.Add(Me.TabControl1)
-        Me.pnlStep1.Location = New System.Drawing.Point(6, 144)
-        Me.pnlStep1.Name = "pnlStep1"
-        Me.pnlStep1.Size = New System.Drawing.Size(995, 372)
-        Me.pnlStep1.TabIndex = 18
+        Me.panDetail.BackColor = System.Drawing.Color.Transparent
+        Me.panDetail.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panDetail.Controls.Add(Me.lblInformation)
+        Me.panDetail.Controls.Add(Me.lblToTal2)
+        Me.panDetail.Controls.Add(Me.btnSearch)
+        Me.panDetail.Controls.Add(Me.txtExtras)
+        Me.panDetail.Controls.Add(Me.lblToTal2_Value)
+        Me.panDetail.Controls.Add(Me.lblDocument)
+        Me.panDetail.Controls.Add(Me.lblContent)
+        Me.panDetail.Controls.Add(Me.lblAddress)
+        Me.panDetail.Controls.Add(Me.lblCustomer2)
+        Me.panDetail.Controls.Add(Me.lblExtras)
+        Me.panDetail.Controls.Add(Me.lblNumber)
+        Me.panDetail.Controls.Add(Me.lblInnerExport)
+        Me.panDetail.Controls.Add(Me.lblTaxCode)
+        Me.panDetail.Controls.Add(Me.btnApportion)
+        Me.panDetail.Controls.Add(Me.txtObjectName)
+        Me.panDetail.Controls.Add(Me.btnPayAll)
+        Me.panDetail.Controls.Add(Me.btnPrint)
+        Me.panDetail.Controls.Add(Me.btnDelete)
+        Me.panDetail.Controls.Add(Me.btnEdit)
+        Me.panDetail.Controls.Add(Me.btnAdd)
+        Me.panDetail.Controls.Add(Me.btnPre)
+        Me.panDetail.Controls.Add(Me.btnCopy)
+        Me.panDetail.Controls.Add(Me.btnNext)
+        Me.panDetail.Controls.Add(Me.btnExit)
+        Me.panDetail.Controls.Add(Me.tabDetail)
+        Me.panDetail.Location = New System.Drawing.Point(6, 144)
+        Me.panDetail.Name = "panDetail"
+        Me.panDetail.Size = New System.Drawing.Size(995, 372)
+        Me.panDetail.TabIndex = 18
         '
-        'lblGD
+        'lblInformation
         '
-        Me.lblGD.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblGD.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblGD.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblGD.Location = New System.Drawing.Point(850, 295)
-        Me.lblGD.Name = "lblGD"
-        Me.lblGD.Size = New System.Drawing.Size(81, 18)
-        Me.lblGD.TabIndex = 61
-        Me.lblGD.Text = "0"
-        Me.lblGD.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblInformation.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblInformation.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblInformation.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblInformation.Location = New System.Drawing.Point(850, 295)
+        Me.lblInformation.Name = "lblInformation"
+        Me.lblInformation.Size = New System.Drawing.Size(81, 18)
+        Me.lblInformation.TabIndex = 61
+        Me.lblInformation.Text = "0"
+        Me.lblInformation.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lblDoiTuong
+        'lblToTal2
         '
-        Me.lblDoiTuong.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblDoiTuong.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDoiTuong.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblDoiTuong.Location = New System.Drawing.Point(592, 295)
-        Me.lblDoiTuong.Name = "lblDoiTuong"
-        Me.lblDoiTuong.Size = New System.Drawing.Size(90, 18)
-        Me.lblDoiTuong.TabIndex = 60
-        Me.lblDoiTuong.Text = "0"
-        Me.lblDoiTuong.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblToTal2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblToTal2.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblToTal2.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblToTal2.Location = New System.Drawing.Point(592, 295)
+        Me.lblToTal2.Name = "lblToTal2"
+        Me.lblToTal2.Size = New System.Drawing.Size(90, 18)
+        Me.lblToTal2.TabIndex = 60
+        Me.lblToTal2.Text = "0"
+        Me.lblToTal2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'btnDelAtt
+        'btnSearch
         '
-        Me.btnDelAtt.Location = New System.Drawing.Point(112, 320)
-        Me.btnDelAtt.Name = "btnDelAtt"
-        Me.btnDelAtt.Size = New System.Drawing.Size(16, 24)
-        Me.btnDelAtt.TabIndex = 11
-        Me.btnDelAtt.Text = "..."
-        Me.btnDelAtt.UseVisualStyleBackColor = True
-        Me.btnDelAtt.Visible = False
+        Me.btnSearch.Location = New System.Drawing.Point(112, 320)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(16, 24)
+        Me.btnSearch.TabIndex = 11
+        Me.btnSearch.Text = "..."
+        Me.btnSearch.UseVisualStyleBackColor = True
+        Me.btnSearch.Visible = False
         '
-        'nbrQuantity
+        'txtExtras
         '
-        Me.nbrQuantity.Location = New System.Drawing.Point(85, 322)
-        Me.nbrQuantity.Name = "nbrQuantity"
-        Me.nbrQuantity.Size = New System.Drawing.Size(25, 22)
-        Me.nbrQuantity.TabIndex = 12
-        Me.nbrQuantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.nbrQuantity.Visible = False
+        Me.txtExtras.Location = New System.Drawing.Point(85, 322)
+        Me.txtExtras.Name = "txtExtras"
+        Me.txtExtras.Size = New System.Drawing.Size(25, 22)
+        Me.txtExtras.TabIndex = 12
+        Me.txtExtras.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtExtras.Visible = False
         '
-        'lblGDgia
+        'lblToTal2_Value
         '
-        Me.lblGDgia.AutoSize = True
-        Me.lblGDgia.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblGDgia.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblGDgia.Location = New System.Drawing.Point(7, 330)
-        Me.lblGDgia.Name = "lblGDgia"
-        Me.lblGDgia.Size = New System.Drawing.Size(78, 14)
-        Me.lblGDgia.TabIndex = 59
-        Me.lblGDgia.Text = "Giảm giá GD:"
-        Me.lblGDgia.Visible = False
+        Me.lblToTal2_Value.AutoSize = True
+        Me.lblToTal2_Value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblToTal2_Value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblToTal2_Value.Location = New System.Drawing.Point(7, 330)
+        Me.lblToTal2_Value.Name = "lblToTal2_Value"
+        Me.lblToTal2_Value.Size = New System.Drawing.Size(78, 14)
+        Me.lblToTal2_Value.TabIndex = 59
+        Me.lblToTal2_Value.Text = "Giảm giá GD:"
+        Me.lblToTal2_Value.Visible = False
         '
-        'lblVAT2
+        'lblDocument
         '
-        Me.lblVAT2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblVAT2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblVAT2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.lblVAT2.Location = New System.Drawing.Point(85, 344)
-        Me.lblVAT2.Name = "lblVAT2"
-        Me.lblVAT2.Size = New System.Drawing.Size(25, 15)
-        Me.lblVAT2.TabIndex = 23
-        Me.lblVAT2.Text = "0"
-        Me.lblVAT2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblVAT2.Visible = False
+        Me.lblDocument.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblDocument.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDocument.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblDocument.Location = New System.Drawing.Point(85, 344)
+        Me.lblDocument.Name = "lblDocument"
+        Me.lblDocument.Size = New System.Drawing.Size(25, 15)
+        Me.lblDocument.TabIndex = 23
+        Me.lblDocument.Text = "0"
+        Me.lblDocument.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblDocument.Visible = False
         '
-        'lblkvh
+        'lblContent
         '
-        Me.lblkvh.AutoSize = True
-        Me.lblkvh.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblkvh.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblkvh.Location = New System.Drawing.Point(7, 350)
-        Me.lblkvh.Name = "lblkvh"
-        Me.lblkvh.Size = New System.Drawing.Size(48, 14)
-        Me.lblkvh.TabIndex = 22
-        Me.lblkvh.Text = "Nguồn:"
-        Me.lblkvh.Visible = False
+        Me.lblContent.AutoSize = True
+        Me.lblContent.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblContent.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblContent.Location = New System.Drawing.Point(7, 350)
+        Me.lblContent.Name = "lblContent"
+        Me.lblContent.Size = New System.Drawing.Size(48, 14)
+        Me.lblContent.TabIndex = 22
+        Me.lblContent.Text = "Nguồn:"
+        Me.lblContent.Visible = False
         '
-        'lblGT2
+        'lblAddress
         '
-        Me.lblGT2.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblGT2.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblGT2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.lblGT2.Location = New System.Drawing.Point(730, 295)
-        Me.lblGT2.Name = "lblGT2"
-        Me.lblGT2.Size = New System.Drawing.Size(119, 18)
-        Me.lblGT2.TabIndex = 21
-        Me.lblGT2.Text = "0"
-        Me.lblGT2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblAddress.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblAddress.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAddress.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblAddress.Location = New System.Drawing.Point(730, 295)
+        Me.lblAddress.Name = "lblAddress"
+        Me.lblAddress.Size = New System.Drawing.Size(119, 18)
+        Me.lblAddress.TabIndex = 21
+        Me.lblAddress.Text = "0"
+        Me.lblAddress.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lblqd
+        'lblCustomer2
         '
-        Me.lblqd.AutoSize = True
-        Me.lblqd.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblqd.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblqd.Location = New System.Drawing.Point(500, 297)
-        Me.lblqd.Name = "lblqd"
-        Me.lblqd.Size = New System.Drawing.Size(72, 14)
-        Me.lblqd.TabIndex = 20
-        Me.lblqd.Text = "Quy đổi:"
+        Me.lblCustomer2.AutoSize = True
+        Me.lblCustomer2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCustomer2.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblCustomer2.Location = New System.Drawing.Point(500, 297)
+        Me.lblCustomer2.Name = "lblCustomer2"
+        Me.lblCustomer2.Size = New System.Drawing.Size(72, 14)
+        Me.lblCustomer2.TabIndex = 20
+        Me.lblCustomer2.Text = "Quy đổi:"
         '
-        'lblvat
+        'lblExtras
         '
-        Me.lblvat.BackColor = System.Drawing.Color.Transparent
-        Me.lblvat.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblvat.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
-        Me.lblvat.Location = New System.Drawing.Point(306, 7)
-        Me.lblvat.Name = "lblvat"
-        Me.lblvat.Size = New System.Drawing.Size(458, 13)
-        Me.lblvat.TabIndex = 11
-        Me.lblvat.Text = "THÔNG TIN NGUYÊN TỆ VÀ VAT"
-        Me.lblvat.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblExtras.BackColor = System.Drawing.Color.Transparent
+        Me.lblExtras.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblExtras.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
+        Me.lblExtras.Location = New System.Drawing.Point(306, 7)
+        Me.lblExtras.Name = "lblExtras"
+        Me.lblExtras.Size = New System.Drawing.Size(458, 13)
+        Me.lblExtras.TabIndex = 11
+        Me.lblExtras.Text = "THÔNG TIN NGUYÊN TỆ VÀ VAT"
+        Me.lblExtras.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'lblqd_gia
+        'lblNumber
         '
-        Me.lblqd_gia.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblqd_gia.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblqd_gia.Location = New System.Drawing.Point(808, 5)
-        Me.lblqd_gia.Name = "lblqd_gia"
-        Me.lblqd_gia.Size = New System.Drawing.Size(92, 16)
-        Me.lblqd_gia.TabIndex = 62
-        Me.lblqd_gia.Text = "Quy đổi:"
+        Me.lblNumber.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNumber.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblNumber.Location = New System.Drawing.Point(808, 5)
+        Me.lblNumber.Name = "lblNumber"
+        Me.lblNumber.Size = New System.Drawing.Size(92, 16)
+        Me.lblNumber.TabIndex = 62
+        Me.lblNumber.Text = "Quy đổi:"
         '
-        'lblkvh_gia
+        'lblInnerExport
         '
-        Me.lblkvh_gia.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblkvh_gia.ForeColor = System.Drawing.Color.Chocolate
-        Me.lblkvh_gia.Location = New System.Drawing.Point(894, 5)
-        Me.lblkvh_gia.Name = "lblkvh_gia"
-        Me.lblkvh_gia.Size = New System.Drawing.Size(100, 16)
-        Me.lblkvh_gia.TabIndex = 62
-        Me.lblkvh_gia.Text = "Giá DN:"
-        Me.lblkvh_gia.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblInnerExport.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblInnerExport.ForeColor = System.Drawing.Color.Chocolate
+        Me.lblInnerExport.Location = New System.Drawing.Point(894, 5)
+        Me.lblInnerExport.Name = "lblInnerExport"
+        Me.lblInnerExport.Size = New System.Drawing.Size(100, 16)
+        Me.lblInnerExport.TabIndex = 62
+        Me.lblInnerExport.Text = "Giá DN:"
+        Me.lblInnerExport.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lblgt
+        'lblTaxCode
         '
-        Me.lblgt.AutoSize = True
-        Me.lblgt.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblgt.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblgt.Location = New System.Drawing.Point(7, 309)
-        Me.lblgt.Name = "lblgt"
-        Me.lblgt.Size = New System.Drawing.Size(72, 14)
-        Me.lblgt.TabIndex = 58
-        Me.lblgt.Text = "_______"
-        Me.lblgt.Visible = False
+        Me.lblTaxCode.AutoSize = True
+        Me.lblTaxCode.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTaxCode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblTaxCode.Location = New System.Drawing.Point(7, 309)
+        Me.lblTaxCode.Name = "lblTaxCode"
+        Me.lblTaxCode.Size = New System.Drawing.Size(72, 14)
+        Me.lblTaxCode.TabIndex = 58
+        Me.lblTaxCode.Text = "_______"
+        Me.lblTaxCode.Visible = False
         '
-        'btnAttachment
+        'btnApportion
         '
-        Me.btnAttachment.Location = New System.Drawing.Point(686, 339)
-        Me.btnAttachment.Name = "btnAttachment"
-        Me.btnAttachment.Size = New System.Drawing.Size(75, 24)
-        Me.btnAttachment.TabIndex = 9
-        Me.btnAttachment.Tag = "invisible"
-        Me.btnAttachment.Text = "Đính kèm"
-        Me.btnAttachment.UseVisualStyleBackColor = True
+        Me.btnApportion.Location = New System.Drawing.Point(686, 339)
+        Me.btnApportion.Name = "btnApportion"
+        Me.btnApportion.Size = New System.Drawing.Size(75, 24)
+        Me.btnApportion.TabIndex = 9
+        Me.btnApportion.Tag = "invisible"
+        Me.btnApportion.Text = "Đính kèm"
+        Me.btnApportion.UseVisualStyleBackColor = True
         '
-        'txtFileName
+        'txtObjectName
         '
-        Me.txtFileName.Location = New System.Drawing.Point(85, 301)
-        Me.txtFileName.Name = "txtFileName"
-        Me.txtFileName.Size = New System.Drawing.Size(25, 22)
-        Me.txtFileName.TabIndex = 57
-        Me.txtFileName.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.txtFileName.Visible = False
+        Me.txtObjectName.Location = New System.Drawing.Point(85, 301)
+        Me.txtObjectName.Name = "txtObjectName"
+        Me.txtObjectName.Size = New System.Drawing.Size(25, 22)
+        Me.txtObjectName.TabIndex = 57
+        Me.txtObjectName.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtObjectName.Visible = False
         '
-        'btnDaXuatMuaHang
+        'btnPayAll
         '
-        Me.btnDaXuatMuaHang.Location = New System.Drawing.Point(685, 339)
-        Me.btnDaXuatMuaHang.Name = "btnDaXuatMuaHang"
-        Me.btnDaXuatMuaHang.Size = New System.Drawing.Size(75, 24)
-        Me.btnDaXuatMuaHang.TabIndex = 8
-        Me.btnDaXuatMuaHang.Text = "Đã xuất..."
-        Me.btnDaXuatMuaHang.UseVisualStyleBackColor = True
-        Me.btnDaXuatMuaHang.Visible = False
+        Me.btnPayAll.Location = New System.Drawing.Point(685, 339)
+        Me.btnPayAll.Name = "btnPayAll"
+        Me.btnPayAll.Size = New System.Drawing.Size(75, 24)
+        Me.btnPayAll.TabIndex = 8
+        Me.btnPayAll.Text = "Đã xuất..."
+        Me.btnPayAll.UseVisualStyleBackColor = True
+        Me.btnPayAll.Visible = False
         '
-        'btnXemIn
+        'btnPrint
         '
-        Me.btnXemIn.Location = New System.Drawing.Point(610, 339)
-        Me.btnXemIn.Name = "btnXemIn"
-        Me.btnXemIn.Size = New System.Drawing.Size(75, 24)
-        Me.btnXemIn.TabIndex = 7
-        Me.btnXemIn.Text = "Xem - In"
-        Me.btnXemIn.UseVisualStyleBackColor = True
+        Me.btnPrint.Location = New System.Drawing.Point(610, 339)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(75, 24)
+        Me.btnPrint.TabIndex = 7
+        Me.btnPrint.Text = "Xem - In"
+        Me.btnPrint.UseVisualStyleBackColor = True
         '
         'btnDelete
         '
@@ -431,35 +431,35 @@ Partial Class frmInnerExport2
         Me.btnDelete.Text = "Xóa bỏ"
         Me.btnDelete.UseVisualStyleBackColor = True
         '
-        'btnUpdate
+        'btnEdit
         '
-        Me.btnUpdate.Location = New System.Drawing.Point(385, 339)
-        Me.btnUpdate.Name = "btnUpdate"
-        Me.btnUpdate.Size = New System.Drawing.Size(75, 24)
-        Me.btnUpdate.TabIndex = 4
-        Me.btnUpdate.Tag = "invisible"
-        Me.btnUpdate.Text = "Cập nhật"
-        Me.btnUpdate.UseVisualStyleBackColor = True
+        Me.btnEdit.Location = New System.Drawing.Point(385, 339)
+        Me.btnEdit.Name = "btnEdit"
+        Me.btnEdit.Size = New System.Drawing.Size(75, 24)
+        Me.btnEdit.TabIndex = 4
+        Me.btnEdit.Tag = "invisible"
+        Me.btnEdit.Text = "Cập nhật"
+        Me.btnEdit.UseVisualStyleBackColor = True
         '
-        'btnAddNew
+        'btnAdd
         '
-        Me.btnAddNew.Location = New System.Drawing.Point(310, 339)
-        Me.btnAddNew.Name = "btnAddNew"
-        Me.btnAddNew.Size = New System.Drawing.Size(75, 24)
-        Me.btnAddNew.TabIndex = 3
-        Me.btnAddNew.Tag = "invisible"
-        Me.btnAddNew.Text = "Lưu qua..."
-        Me.btnAddNew.UseVisualStyleBackColor = True
+        Me.btnAdd.Location = New System.Drawing.Point(310, 339)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(75, 24)
+        Me.btnAdd.TabIndex = 3
+        Me.btnAdd.Tag = "invisible"
+        Me.btnAdd.Text = "Lưu qua..."
+        Me.btnAdd.UseVisualStyleBackColor = True
         '
-        'btnLov
+        'btnPre
         '
-        Me.btnLov.Location = New System.Drawing.Point(535, 339)
-        Me.btnLov.Name = "btnLov"
-        Me.btnLov.Size = New System.Drawing.Size(75, 24)
-        Me.btnLov.TabIndex = 6
-        Me.btnLov.Tag = "invisible"
-        Me.btnLov.Text = "Xuất hóa đơn"
-        Me.btnLov.UseVisualStyleBackColor = True
+        Me.btnPre.Location = New System.Drawing.Point(535, 339)
+        Me.btnPre.Name = "btnPre"
+        Me.btnPre.Size = New System.Drawing.Size(75, 24)
+        Me.btnPre.TabIndex = 6
+        Me.btnPre.Tag = "invisible"
+        Me.btnPre.Text = "Xuất hóa đơn"
+        Me.btnPre.UseVisualStyleBackColor = True
         '
         'btnCopy
         '
@@ -471,53 +471,53 @@ Partial Class frmInnerExport2
         Me.btnCopy.Text = ""
         Me.btnCopy.UseVisualStyleBackColor = True
         '
-        'btnSaveNew
+        'btnNext
         '
-        Me.btnSaveNew.Location = New System.Drawing.Point(214, 339)
-        Me.btnSaveNew.Name = "btnSaveNew"
-        Me.btnSaveNew.Size = New System.Drawing.Size(96, 24)
-        Me.btnSaveNew.TabIndex = 2
-        Me.btnSaveNew.Tag = "invisible"
-        Me.btnSaveNew.Text = ""
-        Me.btnSaveNew.UseVisualStyleBackColor = True
+        Me.btnNext.Location = New System.Drawing.Point(214, 339)
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Size = New System.Drawing.Size(96, 24)
+        Me.btnNext.TabIndex = 2
+        Me.btnNext.Tag = "invisible"
+        Me.btnNext.Text = ""
+        Me.btnNext.UseVisualStyleBackColor = True
         '
-        'btnSave
+        'btnExit
         '
-        Me.btnSave.Location = New System.Drawing.Point(139, 339)
-        Me.btnSave.Name = "btnSave"
-        Me.btnSave.Size = New System.Drawing.Size(75, 24)
-        Me.btnSave.TabIndex = 1
-        Me.btnSave.Tag = "invisible"
-        Me.btnSave.Text = "Lưu qua"
-        Me.btnSave.UseVisualStyleBackColor = True
-        '
-        'TabControl1
-        '
-        Me.TabControl1.Controls.Add(Me.tabDetail)
-        Me.TabControl1.Controls.Add(Me.tabOther)
-        Me.TabControl1.Location = New System.Drawing.Point(6, 3)
-        Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.SelectedIndex = 0
-        Me.TabControl1.Size = New System.Drawing.Size(988, 292)
-        Me.TabControl1.TabIndex = 0
+        Me.btnExit.Location = New System.Drawing.Point(139, 339)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(75, 24)
+        Me.btnExit.TabIndex = 1
+        Me.btnExit.Tag = "invisible"
+        Me.btnExit.Text = "Lưu qua"
+        Me.btnExit.UseVisualStyleBackColor = True
         '
         'tabDetail
         '
-        Me.tabDetail.Controls.Add(Me.fgrdGD)
-        Me.tabDetail.Location = New System.Drawing.Point(4, 23)
+        Me.tabDetail.Controls.Add(Me.tabExportDetail)
+        Me.tabDetail.Controls.Add(Me.tabImportDetail)
+        Me.tabDetail.Location = New System.Drawing.Point(6, 3)
         Me.tabDetail.Name = "tabDetail"
-        Me.tabDetail.Padding = New System.Windows.Forms.Padding(3)
-        Me.tabDetail.Size = New System.Drawing.Size(980, 265)
+        Me.tabDetail.SelectedIndex = 0
+        Me.tabDetail.Size = New System.Drawing.Size(988, 292)
         Me.tabDetail.TabIndex = 0
-        Me.tabDetail.Text = "Chi tiết"
-        Me.tabDetail.UseVisualStyleBackColor = True
         '
-        'fgrdGD
+        'tabExportDetail
+        '
+        Me.tabExportDetail.Controls.Add(Me.dgDetail)
+        Me.tabExportDetail.Location = New System.Drawing.Point(4, 23)
+        Me.tabExportDetail.Name = "tabExportDetail"
+        Me.tabExportDetail.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabExportDetail.Size = New System.Drawing.Size(980, 265)
+        Me.tabExportDetail.TabIndex = 0
+        Me.tabExportDetail.Text = "Chi tiết"
+        Me.tabExportDetail.UseVisualStyleBackColor = True
+        '
+        'dgDetail
         '
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.AliceBlue
-        Me.fgrdGD.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
-        Me.fgrdGD.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.fgrdGD.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(245, Byte), Integer))
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -525,260 +525,260 @@ Partial Class frmInnerExport2
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.fgrdGD.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
-        Me.fgrdGD.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.fgrdGD.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.ProductID, Me.ProductCode, Me.ProductName, Me.OrderPriority, Me.Unit, Me.Quantity, Me.UnitPrice, Me.SignOfUnitPrice, Me.Amount, Me.VatPercent, Me.VatTaxID, Me.VatAmount, Me.AmountIncludedVat, Me.ExchangeRate, Me.DoiTuong, Me.DeptID, Me.ExpenseItemID})
-        Me.fgrdGD.ContextMenuStrip = Me.ContextMenuStrip2
-        Me.fgrdGD.EnableHeadersVisualStyles = False
-        Me.fgrdGD.Location = New System.Drawing.Point(-2, 0)
-        Me.fgrdGD.MergeHeader = True
-        Me.fgrdGD.Name = "fgrdGD"
-        Me.fgrdGD.OrderOfEnterKeys = ""
-        Me.fgrdGD.RowHeadersWidth = 31
-        Me.fgrdGD.Size = New System.Drawing.Size(983, 268)
-        Me.fgrdGD.TabIndex = 0
+        Me.dgDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductID, Me.colCode, Me.colProductName, Me.colSpec, Me.colStoreID, Me.colUnit, Me.colQuantity, Me.colSpecDetail, Me.colUnitPrice, Me.colAmount, Me.colQuantity2, Me.colUnit2, Me.colNote, Me.colQtyFinishedProduct, Me.colFinishedProductID, Me.colFinishedProductName, Me.colID})
+        Me.dgDetail.ContextMenuStrip = Me.cMenu
+        Me.dgDetail.EnableHeadersVisualStyles = False
+        Me.dgDetail.Location = New System.Drawing.Point(-2, 0)
+        Me.dgDetail.MergeHeader = True
+        Me.dgDetail.Name = "dgDetail"
+        Me.dgDetail.OrderOfEnterKeys = ""
+        Me.dgDetail.RowHeadersWidth = 31
+        Me.dgDetail.Size = New System.Drawing.Size(983, 268)
+        Me.dgDetail.TabIndex = 0
         '
-        'ProductID
+        'colProductID
         '
-        Me.ProductID.DataPropertyName = "ProductID"
-        Me.ProductID.HeaderText = "ProductID"
-        Me.ProductID.Name = "ProductID"
-        Me.ProductID.Width = 130
+        Me.colProductID.DataPropertyName = "ProductID"
+        Me.colProductID.HeaderText = "colProductID"
+        Me.colProductID.Name = "colProductID"
+        Me.colProductID.Width = 130
         '
-        'ProductCode
+        'colCode
         '
-        Me.ProductCode.DataPropertyName = "ProductCode"
-        Me.ProductCode.HeaderText = "Mã VTHH"
-        Me.ProductCode.Name = "ProductCode"
-        Me.ProductCode.Width = 120
+        Me.colCode.DataPropertyName = "Code"
+        Me.colCode.HeaderText = "Mã VTHH"
+        Me.colCode.Name = "colCode"
+        Me.colCode.Width = 120
         '
-        'ProductName
+        'colProductName
         '
-        Me.ProductName.DataPropertyName = "ProductName"
-        Me.ProductName.HeaderText = "Tên VTHH"
-        Me.ProductName.Name = "ProductName"
-        Me.ProductName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.ProductName.Width = 200
+        Me.colProductName.DataPropertyName = "Description"
+        Me.colProductName.HeaderText = "Tên VTHH"
+        Me.colProductName.Name = "colProductName"
+        Me.colProductName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colProductName.Width = 200
         '
-        'OrderPriority
+        'colSpec
         '
-        Me.OrderPriority.DataPropertyName = "OrderPriority"
-        Me.OrderPriority.FillWeight = 90.0!
-        Me.OrderPriority.HeaderText = "Đối tượng"
-        Me.OrderPriority.Name = "OrderPriority"
-        Me.OrderPriority.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.OrderPriority.Visible = False
-        Me.OrderPriority.Width = 80
+        Me.colSpec.DataPropertyName = "Spec"
+        Me.colSpec.FillWeight = 90.0!
+        Me.colSpec.HeaderText = "Đối tượng"
+        Me.colSpec.Name = "colSpec"
+        Me.colSpec.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colSpec.Visible = False
+        Me.colSpec.Width = 80
         '
-        'Unit
+        'colStoreID
         '
-        Me.Unit.DataPropertyName = "Unit"
-        Me.Unit.HeaderText = "Đv tính"
-        Me.Unit.Name = "Unit"
-        Me.Unit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Unit.Width = 60
+        Me.colStoreID.DataPropertyName = "StoreID"
+        Me.colStoreID.HeaderText = "Đv tính"
+        Me.colStoreID.Name = "colStoreID"
+        Me.colStoreID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colStoreID.Width = 60
         '
-        'Quantity
+        'colUnit
         '
-        Me.Quantity.DataPropertyName = "Quantity"
-        Me.Quantity.HeaderText = "Số lượng"
-        Me.Quantity.Name = "Quantity"
-        Me.Quantity.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Quantity.Width = 50
+        Me.colUnit.DataPropertyName = "UnitID"
+        Me.colUnit.HeaderText = "Số lượng"
+        Me.colUnit.Name = "colUnit"
+        Me.colUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit.Width = 50
         '
-        'UnitPrice
+        'colQuantity
         '
-        Me.UnitPrice.DataPropertyName = "UnitPrice"
+        Me.colQuantity.DataPropertyName = "Quantity"
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.UnitPrice.DefaultCellStyle = DataGridViewCellStyle3
-        Me.UnitPrice.Digital = 2
-        Me.UnitPrice.HeaderText = "Đơn giá"
-        Me.UnitPrice.Name = "UnitPrice"
-        Me.UnitPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.UnitPrice.Width = 80
+        Me.colQuantity.DefaultCellStyle = DataGridViewCellStyle3
+        Me.colQuantity.Digital = 2
+        Me.colQuantity.HeaderText = "Đơn giá"
+        Me.colQuantity.Name = "colQuantity"
+        Me.colQuantity.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity.Width = 80
         '
-        'SignOfUnitPrice
+        'colSpecDetail
         '
-        Me.SignOfUnitPrice.DataPropertyName = "SignOfUnitPrice"
-        Me.SignOfUnitPrice.HeaderText = ""
-        Me.SignOfUnitPrice.Name = "SignOfUnitPrice"
-        Me.SignOfUnitPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.SignOfUnitPrice.Visible = False
-        Me.SignOfUnitPrice.Width = 30
+        Me.colSpecDetail.DataPropertyName = "colSpecDetail"
+        Me.colSpecDetail.HeaderText = ""
+        Me.colSpecDetail.Name = "colSpecDetail"
+        Me.colSpecDetail.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colSpecDetail.Visible = False
+        Me.colSpecDetail.Width = 30
         '
-        'Amount
+        'colUnitPrice
         '
-        Me.Amount.DataPropertyName = "Amount"
+        Me.colUnitPrice.DataPropertyName = "UnitPrice"
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Amount.DefaultCellStyle = DataGridViewCellStyle4
-        Me.Amount.Digital = 2
-        Me.Amount.HeaderText = "Thành tiền"
-        Me.Amount.Name = "Amount"
-        Me.Amount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Amount.Width = 80
+        Me.colUnitPrice.DefaultCellStyle = DataGridViewCellStyle4
+        Me.colUnitPrice.Digital = 2
+        Me.colUnitPrice.HeaderText = "Thành tiền"
+        Me.colUnitPrice.Name = "colUnitPrice"
+        Me.colUnitPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnitPrice.Width = 80
         '
-        'VatPercent
+        'colAmount
         '
-        Me.VatPercent.DataPropertyName = "VatPercent"
+        Me.colAmount.DataPropertyName = "Amount"
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.VatPercent.DefaultCellStyle = DataGridViewCellStyle5
-        Me.VatPercent.Digital = 2
-        Me.VatPercent.HeaderText = "%VAT"
-        Me.VatPercent.Name = "VatPercent"
-        Me.VatPercent.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.VatPercent.Width = 90
+        Me.colAmount.DefaultCellStyle = DataGridViewCellStyle5
+        Me.colAmount.Digital = 2
+        Me.colAmount.HeaderText = "%VAT"
+        Me.colAmount.Name = "colAmount"
+        Me.colAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount.Width = 90
         '
-        'VatTaxID
+        'colQuantity2
         '
-        Me.VatTaxID.DataPropertyName = "VATAccount"
+        Me.colQuantity2.DataPropertyName = "Quantity2"
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.VatTaxID.DefaultCellStyle = DataGridViewCellStyle6
-        Me.VatTaxID.Digital = 2
-        Me.VatTaxID.HeaderText = "Đơn giá"
-        Me.VatTaxID.Name = "VatTaxID"
-        Me.VatTaxID.ReadOnly = True
-        Me.VatTaxID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.VatTaxID.Width = 80
+        Me.colQuantity2.DefaultCellStyle = DataGridViewCellStyle6
+        Me.colQuantity2.Digital = 2
+        Me.colQuantity2.HeaderText = "Đơn giá"
+        Me.colQuantity2.Name = "colQuantity2"
+        Me.colQuantity2.ReadOnly = True
+        Me.colQuantity2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity2.Width = 80
         '
-        'VatAmount
+        'colUnit2
         '
-        Me.VatAmount.DataPropertyName = "VATAmount"
-        Me.VatAmount.HeaderText = "Số lượng"
-        Me.VatAmount.Name = "VatAmount"
-        Me.VatAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.VatAmount.Width = 50
+        Me.colUnit2.DataPropertyName = "UnitID2"
+        Me.colUnit2.HeaderText = "Số lượng"
+        Me.colUnit2.Name = "colUnit2"
+        Me.colUnit2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit2.Width = 50
         '
-        'AmountIncludedVat
+        'colNote
         '
-        Me.AmountIncludedVat.DataPropertyName = "AmountIncludedVAT"
-        Me.AmountIncludedVat.HeaderText = "Tổng tiền"
-        Me.AmountIncludedVat.Name = "AmountIncludedVat"
-        Me.AmountIncludedVat.Width = 80
+        Me.colNote.DataPropertyName = "Note"
+        Me.colNote.HeaderText = "Tổng tiền"
+        Me.colNote.Name = "colNote"
+        Me.colNote.Width = 80
         '
-        'ExchangeRate
+        'colQtyFinishedProduct
         '
-        Me.ExchangeRate.DataPropertyName = "ExchangeRate"
+        Me.colQtyFinishedProduct.DataPropertyName = "QtyFinishedProduct"
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.ExchangeRate.DefaultCellStyle = DataGridViewCellStyle7
-        Me.ExchangeRate.Digital = 2
-        Me.ExchangeRate.HeaderText = "Đơn giá"
-        Me.ExchangeRate.Name = "ExchangeRate"
-        Me.ExchangeRate.Visible = False
-        Me.ExchangeRate.Width = 70
+        Me.colQtyFinishedProduct.DefaultCellStyle = DataGridViewCellStyle7
+        Me.colQtyFinishedProduct.Digital = 2
+        Me.colQtyFinishedProduct.HeaderText = "Đơn giá"
+        Me.colQtyFinishedProduct.Name = "colQtyFinishedProduct"
+        Me.colQtyFinishedProduct.Visible = False
+        Me.colQtyFinishedProduct.Width = 70
         '
-        'DoiTuong
+        'colFinishedProductID
         '
-        Me.DoiTuong.DataPropertyName = "DoiTuong"
-        Me.DoiTuong.HeaderText = "ProductID"
-        Me.DoiTuong.Name = "DoiTuong"
-        Me.DoiTuong.Visible = False
-        Me.DoiTuong.Width = 80
+        Me.colFinishedProductID.DataPropertyName = "FinishedProductID"
+        Me.colFinishedProductID.HeaderText = "colProductID"
+        Me.colFinishedProductID.Name = "colFinishedProductID"
+        Me.colFinishedProductID.Visible = False
+        Me.colFinishedProductID.Width = 80
         '
-        'DeptID
+        'colFinishedProductName
         '
-        Me.DeptID.DataPropertyName = "DeptID"
-        Me.DeptID.HeaderText = "Tên VTHH"
-        Me.DeptID.Name = "DeptID"
-        Me.DeptID.Visible = False
-        Me.DeptID.Width = 120
+        Me.colFinishedProductName.DataPropertyName = "FinishedProductName"
+        Me.colFinishedProductName.HeaderText = "Tên VTHH"
+        Me.colFinishedProductName.Name = "colFinishedProductName"
+        Me.colFinishedProductName.Visible = False
+        Me.colFinishedProductName.Width = 120
         '
-        'ExpenseItemID
+        'colID
         '
-        Me.ExpenseItemID.DataPropertyName = "ExpenseItemID"
-        Me.ExpenseItemID.HeaderText = "ExpenseItemID"
-        Me.ExpenseItemID.Name = "ExpenseItemID"
-        Me.ExpenseItemID.Visible = False
+        Me.colID.DataPropertyName = "ID"
+        Me.colID.HeaderText = "colID"
+        Me.colID.Name = "colID"
+        Me.colID.Visible = False
         '
-        'ContextMenuStrip2
+        'cMenu
         '
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MenuItem11, Me.MenuItem10, Me.MenuItem12, Me.MenuItem13})
-        Me.ContextMenuStrip2.Name = "ContextMenuStrip1"
-        Me.ContextMenuStrip2.Size = New System.Drawing.Size(157, 92)
+        Me.cMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuItem_Delete, Me.mnuItem_CopyRow, Me.mnuItem_Formula, Me.mnuItem_InsertRow})
+        Me.cMenu.Name = "cMenuShortKey"
+        Me.cMenu.Size = New System.Drawing.Size(157, 92)
         '
-        'MenuItem11
+        'mnuItem_Delete
         '
-        Me.MenuItem11.Name = "MenuItem11"
-        Me.MenuItem11.ShortcutKeys = System.Windows.Forms.Keys.F8
-        Me.MenuItem11.Size = New System.Drawing.Size(156, 22)
-        Me.MenuItem11.Text = "Xóa hàng"
-        Me.MenuItem11.Visible = False
+        Me.mnuItem_Delete.Name = "mnuItem_Delete"
+        Me.mnuItem_Delete.ShortcutKeys = System.Windows.Forms.Keys.F8
+        Me.mnuItem_Delete.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_Delete.Text = "Xóa hàng"
+        Me.mnuItem_Delete.Visible = False
         '
-        'MenuItem10
+        'mnuItem_CopyRow
         '
-        Me.MenuItem10.Name = "MenuItem10"
-        Me.MenuItem10.ShortcutKeys = System.Windows.Forms.Keys.F3
-        Me.MenuItem10.Size = New System.Drawing.Size(156, 22)
-        Me.MenuItem10.Text = "Thêm hàng"
+        Me.mnuItem_CopyRow.Name = "mnuItem_CopyRow"
+        Me.mnuItem_CopyRow.ShortcutKeys = System.Windows.Forms.Keys.F3
+        Me.mnuItem_CopyRow.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_CopyRow.Text = "Thêm hàng"
         '
-        'MenuItem12
+        'mnuItem_Formula
         '
-        Me.MenuItem12.Name = "MenuItem12"
-        Me.MenuItem12.ShortcutKeys = System.Windows.Forms.Keys.F1
-        Me.MenuItem12.Size = New System.Drawing.Size(156, 22)
-        Me.MenuItem12.Text = "Chèn dòng phía trên"
+        Me.mnuItem_Formula.Name = "mnuItem_Formula"
+        Me.mnuItem_Formula.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.mnuItem_Formula.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_Formula.Text = "Chèn dòng phía trên"
         '
-        'MenuItem13
+        'mnuItem_InsertRow
         '
-        Me.MenuItem13.Name = "MenuItem13"
-        Me.MenuItem13.ShortcutKeys = System.Windows.Forms.Keys.F6
-        Me.MenuItem13.Size = New System.Drawing.Size(156, 22)
-        Me.MenuItem13.Text = "Nhân đôi hàng"
+        Me.mnuItem_InsertRow.Name = "mnuItem_InsertRow"
+        Me.mnuItem_InsertRow.ShortcutKeys = System.Windows.Forms.Keys.F6
+        Me.mnuItem_InsertRow.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_InsertRow.Text = "Nhân đôi hàng"
         '
-        'tabOther
+        'tabImportDetail
         '
-        Me.tabOther.Controls.Add(Me.lblVATB)
-        Me.tabOther.Controls.Add(Me.lblDinhKhoan)
-        Me.tabOther.Controls.Add(Me.lblTK331)
-        Me.tabOther.Controls.Add(Me.fGrdDinhKhoan)
-        Me.tabOther.Location = New System.Drawing.Point(4, 23)
-        Me.tabOther.Name = "tabOther"
-        Me.tabOther.Size = New System.Drawing.Size(980, 265)
-        Me.tabOther.TabIndex = 1
-        Me.tabOther.Text = "Dinh khoan"
-        Me.tabOther.UseVisualStyleBackColor = True
+        Me.tabImportDetail.Controls.Add(Me.lblSumAmount_value)
+        Me.tabImportDetail.Controls.Add(Me.lblSum)
+        Me.tabImportDetail.Controls.Add(Me.lblReceiver)
+        Me.tabImportDetail.Controls.Add(Me.dgImportDetail)
+        Me.tabImportDetail.Location = New System.Drawing.Point(4, 23)
+        Me.tabImportDetail.Name = "tabImportDetail"
+        Me.tabImportDetail.Size = New System.Drawing.Size(980, 265)
+        Me.tabImportDetail.TabIndex = 1
+        Me.tabImportDetail.Text = "Dinh khoan"
+        Me.tabImportDetail.UseVisualStyleBackColor = True
         '
-        'lblVATB
+        'lblSumAmount_value
         '
-        Me.lblVATB.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblVATB.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblVATB.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblVATB.Location = New System.Drawing.Point(840, 243)
-        Me.lblVATB.Name = "lblVATB"
-        Me.lblVATB.Size = New System.Drawing.Size(81, 18)
-        Me.lblVATB.TabIndex = 62
-        Me.lblVATB.Text = "0"
-        Me.lblVATB.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblSumAmount_value.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblSumAmount_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumAmount_value.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblSumAmount_value.Location = New System.Drawing.Point(840, 243)
+        Me.lblSumAmount_value.Name = "lblSumAmount_value"
+        Me.lblSumAmount_value.Size = New System.Drawing.Size(81, 18)
+        Me.lblSumAmount_value.TabIndex = 62
+        Me.lblSumAmount_value.Text = "0"
+        Me.lblSumAmount_value.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lblDinhKhoan
+        'lblSum
         '
-        Me.lblDinhKhoan.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblDinhKhoan.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDinhKhoan.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.lblDinhKhoan.Location = New System.Drawing.Point(720, 243)
-        Me.lblDinhKhoan.Name = "lblDinhKhoan"
-        Me.lblDinhKhoan.Size = New System.Drawing.Size(119, 18)
-        Me.lblDinhKhoan.TabIndex = 62
-        Me.lblDinhKhoan.Text = "0"
-        Me.lblDinhKhoan.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblSum.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblSum.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSum.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblSum.Location = New System.Drawing.Point(720, 243)
+        Me.lblSum.Name = "lblSum"
+        Me.lblSum.Size = New System.Drawing.Size(119, 18)
+        Me.lblSum.TabIndex = 62
+        Me.lblSum.Text = "0"
+        Me.lblSum.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lblTK331
+        'lblReceiver
         '
-        Me.lblTK331.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblTK331.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTK331.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblTK331.Location = New System.Drawing.Point(582, 243)
-        Me.lblTK331.Name = "lblTK331"
-        Me.lblTK331.Size = New System.Drawing.Size(90, 18)
-        Me.lblTK331.TabIndex = 62
-        Me.lblTK331.Text = "0"
-        Me.lblTK331.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblReceiver.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblReceiver.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblReceiver.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblReceiver.Location = New System.Drawing.Point(582, 243)
+        Me.lblReceiver.Name = "lblReceiver"
+        Me.lblReceiver.Size = New System.Drawing.Size(90, 18)
+        Me.lblReceiver.TabIndex = 62
+        Me.lblReceiver.Text = "0"
+        Me.lblReceiver.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'fGrdDinhKhoan
+        'dgImportDetail
         '
         DataGridViewCellStyle8.BackColor = System.Drawing.Color.AliceBlue
-        Me.fGrdDinhKhoan.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle8
-        Me.fGrdDinhKhoan.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.fGrdDinhKhoan.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgImportDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle8
+        Me.dgImportDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgImportDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle9.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(245, Byte), Integer))
         DataGridViewCellStyle9.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -786,686 +786,686 @@ Partial Class frmInnerExport2
         DataGridViewCellStyle9.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle9.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle9.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.fGrdDinhKhoan.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle9
-        Me.fGrdDinhKhoan.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.fGrdDinhKhoan.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.OrderApprove, Me.AccountingObjectCodeDK, Me.AccountingObjectNameDK, Me.DescriptionDK, Me.DebitAccount, Me.CreditAccount, Me.DKVatAccount, Me.CurrencyID, Me.ExchangeRate_Gia, Me.DebitAmountOriginal, Me.DebitAmount, Me.CreditAmountOriginal, Me.CreditAmount, Me.BudgetItemID, Me.CostSetID, Me.ExpenseItemName})
-        Me.fGrdDinhKhoan.ContextMenuStrip = Me.ContextMenuStrip2
-        Me.fGrdDinhKhoan.EnableHeadersVisualStyles = False
-        Me.fGrdDinhKhoan.Location = New System.Drawing.Point(-2, 0)
-        Me.fGrdDinhKhoan.MergeHeader = True
-        Me.fGrdDinhKhoan.Name = "fGrdDinhKhoan"
-        Me.fGrdDinhKhoan.OrderOfEnterKeys = ""
-        Me.fGrdDinhKhoan.RowHeadersWidth = 31
-        Me.fGrdDinhKhoan.Size = New System.Drawing.Size(983, 242)
-        Me.fGrdDinhKhoan.TabIndex = 1
+        Me.dgImportDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle9
+        Me.dgImportDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgImportDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductID_, Me.colCode_, Me.colProductName_, Me.colSpec_, Me.colStoreID_, Me.colProductIDParent, Me.colUnit_, Me.colQuantity_, Me.colUnitPrice_, Me.colAmount_, Me.colUnitPrice2_, Me.colAmount2_, Me.colQuantity2_, Me.colUnit2_, Me.colNote_, Me.colID_})
+        Me.dgImportDetail.ContextMenuStrip = Me.cMenu
+        Me.dgImportDetail.EnableHeadersVisualStyles = False
+        Me.dgImportDetail.Location = New System.Drawing.Point(-2, 0)
+        Me.dgImportDetail.MergeHeader = True
+        Me.dgImportDetail.Name = "dgImportDetail"
+        Me.dgImportDetail.OrderOfEnterKeys = ""
+        Me.dgImportDetail.RowHeadersWidth = 31
+        Me.dgImportDetail.Size = New System.Drawing.Size(983, 242)
+        Me.dgImportDetail.TabIndex = 1
         '
-        'OrderApprove
+        'colProductID_
         '
-        Me.OrderApprove.DataPropertyName = "ProductID"
-        Me.OrderApprove.HeaderText = "ProductID"
-        Me.OrderApprove.Name = "OrderApprove"
-        Me.OrderApprove.Width = 130
+        Me.colProductID_.DataPropertyName = "productID"
+        Me.colProductID_.HeaderText = "colProductID"
+        Me.colProductID_.Name = "colProductID_"
+        Me.colProductID_.Width = 130
         '
-        'AccountingObjectCodeDK
+        'colCode_
         '
-        Me.AccountingObjectCodeDK.DataPropertyName = "ProductCode"
-        Me.AccountingObjectCodeDK.HeaderText = "Mã VTHH"
-        Me.AccountingObjectCodeDK.Name = "AccountingObjectCodeDK"
-        Me.AccountingObjectCodeDK.Width = 120
+        Me.colCode_.DataPropertyName = "Code"
+        Me.colCode_.HeaderText = "Mã VTHH"
+        Me.colCode_.Name = "colCode_"
+        Me.colCode_.Width = 120
         '
-        'AccountingObjectNameDK
+        'colProductName_
         '
-        Me.AccountingObjectNameDK.DataPropertyName = "ProductName"
-        Me.AccountingObjectNameDK.HeaderText = "Tên VTHH"
-        Me.AccountingObjectNameDK.Name = "AccountingObjectNameDK"
-        Me.AccountingObjectNameDK.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.AccountingObjectNameDK.Width = 200
+        Me.colProductName_.DataPropertyName = "description"
+        Me.colProductName_.HeaderText = "Tên VTHH"
+        Me.colProductName_.Name = "colProductName_"
+        Me.colProductName_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colProductName_.Width = 200
         '
-        'DescriptionDK
+        'colSpec_
         '
-        Me.DescriptionDK.DataPropertyName = "OrderPriority"
-        Me.DescriptionDK.FillWeight = 90.0!
-        Me.DescriptionDK.HeaderText = "Đối tượng"
-        Me.DescriptionDK.Name = "DescriptionDK"
-        Me.DescriptionDK.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DescriptionDK.Visible = False
-        Me.DescriptionDK.Width = 80
+        Me.colSpec_.DataPropertyName = "Spec"
+        Me.colSpec_.FillWeight = 90.0!
+        Me.colSpec_.HeaderText = "Đối tượng"
+        Me.colSpec_.Name = "colSpec_"
+        Me.colSpec_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colSpec_.Visible = False
+        Me.colSpec_.Width = 80
         '
-        'DebitAccount
+        'colStoreID_
         '
-        Me.DebitAccount.DataPropertyName = "Unit"
-        Me.DebitAccount.HeaderText = "Đv tính"
-        Me.DebitAccount.Name = "DebitAccount"
-        Me.DebitAccount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DebitAccount.Width = 60
+        Me.colStoreID_.DataPropertyName = "storeID"
+        Me.colStoreID_.HeaderText = "Đv tính"
+        Me.colStoreID_.Name = "colStoreID_"
+        Me.colStoreID_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colStoreID_.Width = 60
         '
-        'CreditAccount
+        'colProductIDParent
         '
-        Me.CreditAccount.DataPropertyName = "CreditAccount"
-        Me.CreditAccount.HeaderText = "TK Có"
-        Me.CreditAccount.Name = "CreditAccount"
-        Me.CreditAccount.Visible = False
+        Me.colProductIDParent.DataPropertyName = "productIDParent"
+        Me.colProductIDParent.HeaderText = "TK Có"
+        Me.colProductIDParent.Name = "colProductIDParent"
+        Me.colProductIDParent.Visible = False
         '
-        'DKVatAccount
+        'colUnit_
         '
-        Me.DKVatAccount.DataPropertyName = "Quantity"
-        Me.DKVatAccount.HeaderText = "Số lượng"
-        Me.DKVatAccount.Name = "DKVatAccount"
-        Me.DKVatAccount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DKVatAccount.Width = 40
+        Me.colUnit_.DataPropertyName = "unitID"
+        Me.colUnit_.HeaderText = "Số lượng"
+        Me.colUnit_.Name = "colUnit_"
+        Me.colUnit_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit_.Width = 40
         '
-        'CurrencyID
+        'colQuantity_
         '
-        Me.CurrencyID.DataPropertyName = "UnitPrice"
+        Me.colQuantity_.DataPropertyName = "quantity"
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.CurrencyID.DefaultCellStyle = DataGridViewCellStyle10
-        Me.CurrencyID.Digital = 2
-        Me.CurrencyID.HeaderText = "Đơn giá"
-        Me.CurrencyID.Name = "CurrencyID"
-        Me.CurrencyID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.CurrencyID.Width = 60
+        Me.colQuantity_.DefaultCellStyle = DataGridViewCellStyle10
+        Me.colQuantity_.Digital = 2
+        Me.colQuantity_.HeaderText = "Đơn giá"
+        Me.colQuantity_.Name = "colQuantity_"
+        Me.colQuantity_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity_.Width = 60
         '
-        'ExchangeRate_Gia
+        'colUnitPrice_
         '
-        Me.ExchangeRate_Gia.DataPropertyName = "Amount"
+        Me.colUnitPrice_.DataPropertyName = "unitPrice"
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.ExchangeRate_Gia.DefaultCellStyle = DataGridViewCellStyle11
-        Me.ExchangeRate_Gia.Digital = 2
-        Me.ExchangeRate_Gia.HeaderText = "Thành tiền"
-        Me.ExchangeRate_Gia.Name = "ExchangeRate_Gia"
-        Me.ExchangeRate_Gia.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.ExchangeRate_Gia.Width = 80
+        Me.colUnitPrice_.DefaultCellStyle = DataGridViewCellStyle11
+        Me.colUnitPrice_.Digital = 2
+        Me.colUnitPrice_.HeaderText = "Thành tiền"
+        Me.colUnitPrice_.Name = "colUnitPrice_"
+        Me.colUnitPrice_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnitPrice_.Width = 80
         '
-        'DebitAmountOriginal
+        'colAmount_
         '
-        Me.DebitAmountOriginal.DataPropertyName = "VatPercent"
+        Me.colAmount_.DataPropertyName = "amount"
         DataGridViewCellStyle12.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.DebitAmountOriginal.DefaultCellStyle = DataGridViewCellStyle12
-        Me.DebitAmountOriginal.Digital = 2
-        Me.DebitAmountOriginal.HeaderText = "%VAT"
-        Me.DebitAmountOriginal.Name = "DebitAmountOriginal"
-        Me.DebitAmountOriginal.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DebitAmountOriginal.Width = 90
+        Me.colAmount_.DefaultCellStyle = DataGridViewCellStyle12
+        Me.colAmount_.Digital = 2
+        Me.colAmount_.HeaderText = "%VAT"
+        Me.colAmount_.Name = "colAmount_"
+        Me.colAmount_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount_.Width = 90
         '
-        'DebitAmount
+        'colUnitPrice2_
         '
-        Me.DebitAmount.DataPropertyName = "DebitAmount"
+        Me.colUnitPrice2_.DataPropertyName = "unitPrice2"
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.DebitAmount.DefaultCellStyle = DataGridViewCellStyle13
-        Me.DebitAmount.Digital = 2
-        Me.DebitAmount.HeaderText = "Giá DN"
-        Me.DebitAmount.Name = "DebitAmount"
-        Me.DebitAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DebitAmount.Width = 70
+        Me.colUnitPrice2_.DefaultCellStyle = DataGridViewCellStyle13
+        Me.colUnitPrice2_.Digital = 2
+        Me.colUnitPrice2_.HeaderText = "Giá DN"
+        Me.colUnitPrice2_.Name = "colUnitPrice2_"
+        Me.colUnitPrice2_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnitPrice2_.Width = 70
         '
-        'CreditAmountOriginal
+        'colAmount2_
         '
-        Me.CreditAmountOriginal.DataPropertyName = "CreditAmountOriginal"
+        Me.colAmount2_.DataPropertyName = "amount2"
         DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.CreditAmountOriginal.DefaultCellStyle = DataGridViewCellStyle14
-        Me.CreditAmountOriginal.Digital = 2
-        Me.CreditAmountOriginal.HeaderText = "Ghi Có (NT)"
-        Me.CreditAmountOriginal.Name = "CreditAmountOriginal"
-        Me.CreditAmountOriginal.Width = 80
+        Me.colAmount2_.DefaultCellStyle = DataGridViewCellStyle14
+        Me.colAmount2_.Digital = 2
+        Me.colAmount2_.HeaderText = "Ghi Có (NT)"
+        Me.colAmount2_.Name = "colAmount2_"
+        Me.colAmount2_.Width = 80
         '
-        'CreditAmount
+        'colQuantity2_
         '
-        Me.CreditAmount.DataPropertyName = "VATAccount"
+        Me.colQuantity2_.DataPropertyName = "quantity2"
         DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.CreditAmount.DefaultCellStyle = DataGridViewCellStyle15
-        Me.CreditAmount.Digital = 2
-        Me.CreditAmount.HeaderText = "Đơn giá"
-        Me.CreditAmount.Name = "CreditAmount"
-        Me.CreditAmount.ReadOnly = True
-        Me.CreditAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.CreditAmount.Width = 80
-        '
-        'BudgetItemID
-        '
-        Me.BudgetItemID.DataPropertyName = "VATAmount"
-        Me.BudgetItemID.HeaderText = "Số lượng"
-        Me.BudgetItemID.Name = "BudgetItemID"
-        Me.BudgetItemID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.BudgetItemID.Width = 50
-        '
-        'CostSetID
-        '
-        Me.CostSetID.DataPropertyName = "AmountIncludedVAT"
-        Me.CostSetID.HeaderText = "Tổng tiền"
-        Me.CostSetID.Name = "CostSetID"
-        Me.CostSetID.Width = 80
-        '
-        'ExpenseItemName
-        '
-        Me.ExpenseItemName.DataPropertyName = "ExpenseItemID"
-        Me.ExpenseItemName.HeaderText = "ExpenseItemID"
-        Me.ExpenseItemName.Name = "ExpenseItemName"
-        Me.ExpenseItemName.Visible = False
-        '
-        'lblTDB
-        '
-        Me.lblTDB.BackColor = System.Drawing.Color.Transparent
-        Me.lblTDB.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.lblTDB.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTDB.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.lblTDB.Location = New System.Drawing.Point(62, 52)
-        Me.lblTDB.Name = "lblTDB"
-        Me.lblTDB.Size = New System.Drawing.Size(116, 16)
-        Me.lblTDB.TabIndex = 25
-        Me.lblTDB.Text = "0"
-        Me.lblTDB.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.lblTDB.Visible = False
-        '
-        'lblTGNH
-        '
-        Me.lblTGNH.AutoSize = True
-        Me.lblTGNH.BackColor = System.Drawing.Color.Transparent
-        Me.lblTGNH.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTGNH.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblTGNH.Location = New System.Drawing.Point(29, 52)
-        Me.lblTGNH.Name = "lblTGNH"
-        Me.lblTGNH.Size = New System.Drawing.Size(44, 14)
-        Me.lblTGNH.TabIndex = 24
-        Me.lblTGNH.Text = "TGNH:"
-        Me.lblTGNH.Visible = False
-        '
-        'fGrdDeptBudget
-        '
-        Me.fGrdDeptBudget.BackColor = System.Drawing.Color.Transparent
-        Me.fGrdDeptBudget.Location = New System.Drawing.Point(7, 44)
-        Me.fGrdDeptBudget.Name = "fGrdDeptBudget"
-        Me.fGrdDeptBudget.Size = New System.Drawing.Size(10, 134)
-        Me.fGrdDeptBudget.TabIndex = 17
-        '
-        'nbrBankAmount
-        '
-        Me.nbrBankAmount.Location = New System.Drawing.Point(956, 40)
-        Me.nbrBankAmount.Name = "nbrBankAmount"
-        Me.nbrBankAmount.Size = New System.Drawing.Size(17, 22)
-        Me.nbrBankAmount.TabIndex = 2
-        Me.nbrBankAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.nbrBankAmount.Visible = False
-        '
-        'nbrCurrencyID
-        '
-        Me.nbrCurrencyID.Location = New System.Drawing.Point(924, 69)
-        Me.nbrCurrencyID.Name = "nbrCurrencyID"
-        Me.nbrCurrencyID.Size = New System.Drawing.Size(35, 22)
-        Me.nbrCurrencyID.TabIndex = 5
-        Me.nbrCurrencyID.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.nbrCurrencyID.Visible = False
-        '
-        'lblTotalAmount
-        '
-        Me.lblTotalAmount.AutoSize = True
-        Me.lblTotalAmount.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblTotalAmount.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblTotalAmount.Location = New System.Drawing.Point(845, 39)
-        Me.lblTotalAmount.Name = "lblTotalAmount"
-        Me.lblTotalAmount.Size = New System.Drawing.Size(105, 14)
-        Me.lblTotalAmount.TabIndex = 56
-        Me.lblTotalAmount.Text = "Tỷ giá % thuế GTGT"
-        Me.lblTotalAmount.Visible = False
-        '
-        'lblVAT
-        '
-        Me.lblVAT.AutoSize = True
-        Me.lblVAT.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblVAT.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblVAT.Location = New System.Drawing.Point(858, 73)
-        Me.lblVAT.Name = "lblVAT"
-        Me.lblVAT.Size = New System.Drawing.Size(57, 14)
-        Me.lblVAT.TabIndex = 58
-        Me.lblVAT.Text = "Tỷ giá %"
-        Me.lblVAT.Visible = False
-        '
-        'chkVAT
-        '
-        Me.chkVAT.AutoSize = True
-        Me.chkVAT.BackColor = System.Drawing.Color.Transparent
-        Me.chkVAT.Location = New System.Drawing.Point(876, 53)
-        Me.chkVAT.Name = "chkVAT"
-        Me.chkVAT.Size = New System.Drawing.Size(117, 18)
-        Me.chkVAT.TabIndex = 19
-        Me.chkVAT.Text = "Chuyển VAT thuế"
-        Me.chkVAT.UseVisualStyleBackColor = False
-        Me.chkVAT.Visible = False
-        '
-        'cboDropList
-        '
-        Me.cboDropList.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboDropList.FormattingEnabled = True
-        Me.cboDropList.Location = New System.Drawing.Point(979, 96)
-        Me.cboDropList.Name = "cboDropList"
-        Me.cboDropList.Size = New System.Drawing.Size(14, 22)
-        Me.cboDropList.TabIndex = 3
-        Me.cboDropList.Visible = False
-        '
-        'lblDropList
-        '
-        Me.lblDropList.AutoSize = True
-        Me.lblDropList.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDropList.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblDropList.Location = New System.Drawing.Point(881, 97)
-        Me.lblDropList.Name = "lblDropList"
-        Me.lblDropList.Size = New System.Drawing.Size(92, 14)
-        Me.lblDropList.TabIndex = 55
-        Me.lblDropList.Text = "FX/DropDownList"
-        Me.lblDropList.Visible = False
-        '
-        'chkGrid2
-        '
-        Me.chkGrid2.AutoSize = True
-        Me.chkGrid2.BackColor = System.Drawing.Color.Transparent
-        Me.chkGrid2.Location = New System.Drawing.Point(890, 69)
-        Me.chkGrid2.Name = "chkGrid2"
-        Me.chkGrid2.Size = New System.Drawing.Size(103, 18)
-        Me.chkGrid2.TabIndex = 15
-        Me.chkGrid2.Text = "Giảm giá nhóm"
-        Me.chkGrid2.UseVisualStyleBackColor = False
-        Me.chkGrid2.Visible = False
-        '
-        'txtCaculateCount
-        '
-        Me.txtCaculateCount.Location = New System.Drawing.Point(834, 65)
-        Me.txtCaculateCount.Name = "txtCaculateCount"
-        Me.txtCaculateCount.Size = New System.Drawing.Size(18, 22)
-        Me.txtCaculateCount.TabIndex = 5
-        Me.txtCaculateCount.Visible = False
-        '
-        'nbrCLICHANGE
-        '
-        Me.nbrCLICHANGE.DisplayMember = "CurrencyID"
-        Me.nbrCLICHANGE.HeightOfList = 150
-        Me.nbrCLICHANGE.Location = New System.Drawing.Point(890, 72)
-        Me.nbrCLICHANGE.Name = "nbrCLICHANGE"
-        Me.nbrCLICHANGE.Size = New System.Drawing.Size(13, 22)
-        Me.nbrCLICHANGE.TabIndex = 4
-        Me.nbrCLICHANGE.ValueMember = "Name"
-        Me.nbrCLICHANGE.Visible = False
-        Me.nbrCLICHANGE.WidthOfList = 200
-        '
-        'lblInvoiceDate
-        '
-        Me.lblInvoiceDate.AutoSize = True
-        Me.lblInvoiceDate.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblInvoiceDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblInvoiceDate.Location = New System.Drawing.Point(858, 97)
-        Me.lblInvoiceDate.Name = "lblInvoiceDate"
-        Me.lblInvoiceDate.Size = New System.Drawing.Size(85, 14)
-        Me.lblInvoiceDate.TabIndex = 54
-        Me.lblInvoiceDate.Text = "Khoản mục CP:"
-        Me.lblInvoiceDate.Visible = False
-        '
-        'btnExchangeRate
-        '
-        Me.btnExchangeRate.BackColor = System.Drawing.Color.Transparent
-        Me.btnExchangeRate.FlatAppearance.BorderSize = 0
-        Me.btnExchangeRate.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.btnExchangeRate.Location = New System.Drawing.Point(772, 70)
-        Me.btnExchangeRate.Name = "btnExchangeRate"
-        Me.btnExchangeRate.Size = New System.Drawing.Size(70, 21)
-        Me.btnExchangeRate.TabIndex = 53
-        Me.btnExchangeRate.Text = "Tỷ giá"
-        Me.btnExchangeRate.UseVisualStyleBackColor = False
-        '
-        'txtCaculatePrice
-        '
-        Me.txtCaculatePrice.Location = New System.Drawing.Point(874, 52)
-        Me.txtCaculatePrice.Name = "txtCaculatePrice"
-        Me.txtCaculatePrice.Size = New System.Drawing.Size(12, 22)
-        Me.txtCaculatePrice.TabIndex = 9
-        Me.txtCaculatePrice.Visible = False
-        '
-        'lblCurrencyID
-        '
-        Me.lblCurrencyID.AutoSize = True
-        Me.lblCurrencyID.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblCurrencyID.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblCurrencyID.Location = New System.Drawing.Point(858, 83)
-        Me.lblCurrencyID.Name = "lblCurrencyID"
-        Me.lblCurrencyID.Size = New System.Drawing.Size(82, 14)
-        Me.lblCurrencyID.TabIndex = 21
-        Me.lblCurrencyID.Text = "Đơn vị tiền tệ:"
-        Me.lblCurrencyID.Visible = False
-        '
-        'txtInvoiceTemplate
-        '
-        Me.txtInvoiceTemplate.Location = New System.Drawing.Point(924, 50)
-        Me.txtInvoiceTemplate.Name = "txtInvoiceTemplate"
-        Me.txtInvoiceTemplate.Size = New System.Drawing.Size(40, 22)
-        Me.txtInvoiceTemplate.TabIndex = 9
-        Me.txtInvoiceTemplate.Visible = False
-        '
-        'lblInvoiceNo
-        '
-        Me.lblInvoiceNo.AutoSize = True
-        Me.lblInvoiceNo.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblInvoiceNo.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblInvoiceNo.Location = New System.Drawing.Point(889, 54)
-        Me.lblInvoiceNo.Name = "lblInvoiceNo"
-        Me.lblInvoiceNo.Size = New System.Drawing.Size(33, 14)
-        Me.lblInvoiceNo.TabIndex = 19
-        Me.lblInvoiceNo.Text = "Mẫu:"
-        Me.lblInvoiceNo.Visible = False
-        '
-        'txtHé_nop_thuê
-        '
-        Me.txtHé_nop_thuê.Location = New System.Drawing.Point(428, 69)
-        Me.txtHé_nop_thuê.Name = "txtHé_nop_thuê"
-        Me.txtHé_nop_thuê.Size = New System.Drawing.Size(342, 22)
-        Me.txtHé_nop_thuê.TabIndex = 4
-        '
-        'lblInvoiceDate1
-        '
-        Me.lblInvoiceDate1.Location = New System.Drawing.Point(509, 47)
-        Me.lblInvoiceDate1.Name = "lblInvoiceDate1"
-        Me.lblInvoiceDate1.Size = New System.Drawing.Size(90, 22)
-        Me.lblInvoiceDate1.TabIndex = 1
-        '
-        'cboAddNumber
-        '
-        Me.cboAddNumber.DisplayMember = "CurrencyID"
-        Me.cboAddNumber.HeightOfList = 150
-        Me.cboAddNumber.Location = New System.Drawing.Point(292, 69)
-        Me.cboAddNumber.Name = "cboAddNumber"
-        Me.cboAddNumber.Size = New System.Drawing.Size(137, 22)
-        Me.cboAddNumber.TabIndex = 3
-        Me.cboAddNumber.ValueMember = "Name"
-        Me.cboAddNumber.WidthOfList = 200
-        '
-        'txtHa_thue
-        '
-        Me.txtHa_thue.Location = New System.Drawing.Point(927, 114)
-        Me.txtHa_thue.Name = "txtHa_thue"
-        Me.txtHa_thue.Size = New System.Drawing.Size(46, 22)
-        Me.txtHa_thue.TabIndex = 11
-        Me.txtHa_thue.Visible = False
-        '
-        'txtlydothuhoi
-        '
-        Me.txtlydothuhoi.Location = New System.Drawing.Point(292, 113)
-        Me.txtlydothuhoi.Name = "txtlydothuhoi"
-        Me.txtlydothuhoi.Size = New System.Drawing.Size(478, 22)
-        Me.txtlydothuhoi.TabIndex = 6
-        '
-        'lblInvoiceSeries
-        '
-        Me.lblInvoiceSeries.AutoSize = True
-        Me.lblInvoiceSeries.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblInvoiceSeries.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblInvoiceSeries.Location = New System.Drawing.Point(862, 118)
-        Me.lblInvoiceSeries.Name = "lblInvoiceSeries"
-        Me.lblInvoiceSeries.Size = New System.Drawing.Size(66, 14)
-        Me.lblInvoiceSeries.TabIndex = 0
-        Me.lblInvoiceSeries.Text = "Ký hiệu HĐ:"
-        Me.lblInvoiceSeries.Visible = False
-        '
-        'txtReason
-        '
-        Me.txtReason.Location = New System.Drawing.Point(292, 91)
-        Me.txtReason.Name = "txtReason"
-        Me.txtReason.Size = New System.Drawing.Size(478, 22)
-        Me.txtReason.TabIndex = 5
-        '
-        'lblAnhEmPubac
-        '
-        Me.lblAnhEmPubac.AutoSize = True
-        Me.lblAnhEmPubac.BackColor = System.Drawing.Color.Transparent
-        Me.lblAnhEmPubac.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblAnhEmPubac.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblAnhEmPubac.Location = New System.Drawing.Point(226, 118)
-        Me.lblAnhEmPubac.Name = "lblAnhEmPubac"
-        Me.lblAnhEmPubac.Size = New System.Drawing.Size(62, 14)
-        Me.lblAnhEmPubac.TabIndex = 0
-        Me.lblAnhEmPubac.Text = "Nhân viên:"
-        '
-        'lblInvoiceSeries1
-        '
-        Me.lblInvoiceSeries1.AutoSize = True
-        Me.lblInvoiceSeries1.BackColor = System.Drawing.Color.Transparent
-        Me.lblInvoiceSeries1.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblInvoiceSeries1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblInvoiceSeries1.Location = New System.Drawing.Point(225, 94)
-        Me.lblInvoiceSeries1.Name = "lblInvoiceSeries1"
-        Me.lblInvoiceSeries1.Size = New System.Drawing.Size(47, 14)
-        Me.lblInvoiceSeries1.TabIndex = 0
-        Me.lblInvoiceSeries1.Text = "Số CÁ:"
-        '
-        'dtpNgayRaCA
-        '
-        Me.dtpNgayRaCA.Location = New System.Drawing.Point(363, 47)
-        Me.dtpNgayRaCA.Name = "dtpNgayRaCA"
-        Me.dtpNgayRaCA.Size = New System.Drawing.Size(66, 22)
-        Me.dtpNgayRaCA.TabIndex = 0
-        Me.dtpNgayRaCA.TabStop = False
-        '
-        'lblInvoiceForm
-        '
-        Me.lblInvoiceForm.AutoSize = True
-        Me.lblInvoiceForm.BackColor = System.Drawing.Color.Transparent
-        Me.lblInvoiceForm.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblInvoiceForm.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblInvoiceForm.Location = New System.Drawing.Point(225, 74)
-        Me.lblInvoiceForm.Name = "lblInvoiceForm"
-        Me.lblInvoiceForm.Size = New System.Drawing.Size(46, 14)
-        Me.lblInvoiceForm.TabIndex = 0
-        Me.lblInvoiceForm.Text = "Kho HCS:"
-        '
-        'lblGR
-        '
-        Me.lblGR.AutoSize = True
-        Me.lblGR.BackColor = System.Drawing.Color.Transparent
-        Me.lblGR.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblGR.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblGR.Location = New System.Drawing.Point(437, 51)
-        Me.lblGR.Name = "lblGR"
-        Me.lblGR.Size = New System.Drawing.Size(69, 14)
-        Me.lblGR.TabIndex = 0
-        Me.lblGR.Text = "Từ kho HCS:"
-        '
-        'lblInvoiceDate2
-        '
-        Me.lblInvoiceDate2.AutoSize = True
-        Me.lblInvoiceDate2.BackColor = System.Drawing.Color.Transparent
-        Me.lblInvoiceDate2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblInvoiceDate2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lblInvoiceDate2.Location = New System.Drawing.Point(225, 51)
-        Me.lblInvoiceDate2.Name = "lblInvoiceDate2"
-        Me.lblInvoiceDate2.Size = New System.Drawing.Size(52, 14)
-        Me.lblInvoiceDate2.TabIndex = 0
-        Me.lblInvoiceDate2.Text = "Ngày cá:"
-        '
-        'pnlTop
-        '
-        Me.pnlTop.BackColor = System.Drawing.Color.Transparent
-        Me.pnlTop.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.pnlTop.Controls.Add(Me.lblStep)
-        Me.pnlTop.Controls.Add(Me.dtpgoal)
-        Me.pnlTop.Controls.Add(Me.lbSummary)
-        Me.pnlTop.Controls.Add(Me.pcrLine)
-        Me.pnlTop.Controls.Add(Me.lblDescription)
-        Me.pnlTop.Dock = System.Windows.Forms.DockStyle.Top
-        Me.pnlTop.Location = New System.Drawing.Point(6, 6)
-        Me.pnlTop.Name = "pnlTop"
-        Me.pnlTop.Size = New System.Drawing.Size(996, 40)
-        Me.pnlTop.TabIndex = 16
-        '
-        'lblStep
-        '
-        Me.lblStep.AutoSize = True
-        Me.lblStep.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblStep.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.lblStep.Location = New System.Drawing.Point(692, 11)
-        Me.lblStep.Name = "lblStep"
-        Me.lblStep.Size = New System.Drawing.Size(11, 14)
-        Me.lblStep.TabIndex = 62
-        Me.lblStep.Text = "/"
-        '
-        'dtpgoal
-        '
-        Me.dtpgoal.CustomFormat = "dd/MM/yyyy"
-        Me.dtpgoal.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.dtpgoal.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.dtpgoal.Location = New System.Drawing.Point(503, 5)
-        Me.dtpgoal.Name = "dtpgoal"
-        Me.dtpgoal.ShowUpDown = True
-        Me.dtpgoal.Size = New System.Drawing.Size(91, 26)
-        Me.dtpgoal.TabIndex = 0
-        '
-        'lbSummary
-        '
-        Me.lbSummary.AutoSize = True
-        Me.lbSummary.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbSummary.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.lbSummary.Location = New System.Drawing.Point(614, 12)
-        Me.lbSummary.Name = "lbSummary"
-        Me.lbSummary.Size = New System.Drawing.Size(71, 14)
-        Me.lbSummary.TabIndex = 61
-        Me.lbSummary.Text = "(100% Large)"
-        '
-        'pcrLine
-        '
-        Me.pcrLine.BackColor = System.Drawing.Color.Gainsboro
-        Me.pcrLine.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.pcrLine.Location = New System.Drawing.Point(1, 34)
-        Me.pcrLine.Name = "pcrLine"
-        Me.pcrLine.Size = New System.Drawing.Size(995, 1)
-        Me.pcrLine.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.pcrLine.TabIndex = 1
-        Me.pcrLine.TabStop = False
-        '
-        'lblDescription
-        '
-        Me.lblDescription.BackColor = System.Drawing.Color.Transparent
-        Me.lblDescription.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblDescription.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
-        Me.lblDescription.Location = New System.Drawing.Point(2, 1)
-        Me.lblDescription.Name = "lblDescription"
-        Me.lblDescription.Size = New System.Drawing.Size(495, 32)
-        Me.lblDescription.TabIndex = 0
-        Me.lblDescription.Text = "CHI NHÁNH"
-        Me.lblDescription.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'ContextMenuStrip1
-        '
-        Me.ContextMenuStrip1.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuAddRow, Me.mnuDelete, Me.mnuCopyRow, Me.mnuInsertRow, Me.mnuSummary, Me.mnuRowsDetail, Me.mnuRepresent, Me.mnuExpense, Me.MenuItem1, Me.mnuAdvancePayment, Me.MenuItem2, Me.MenuItem3, Me.MenuItem4, Me.MenuItem5, Me.MenuItem6})
-        Me.ContextMenuStrip1.Name = "cmpartial"
-        Me.ContextMenuStrip1.Size = New System.Drawing.Size(175, 334)
-        '
-        'mnuAddRow
-        '
-        Me.mnuAddRow.Name = "mnuAddRow"
-        Me.mnuAddRow.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.mnuAddRow.Size = New System.Drawing.Size(174, 22)
-        Me.mnuAddRow.Text = "Lưu qua"
-        '
-        'mnuDelete
-        '
-        Me.mnuDelete.Name = "mnuDelete"
-        Me.mnuDelete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
-        Me.mnuDelete.Size = New System.Drawing.Size(174, 22)
-        Me.mnuDelete.Text = "Cập nhật"
-        '
-        'mnuCopyRow
-        '
-        Me.mnuCopyRow.Name = "mnuCopyRow"
-        Me.mnuCopyRow.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
-        Me.mnuCopyRow.Size = New System.Drawing.Size(174, 22)
-        Me.mnuCopyRow.Text = "Lưu qua..."
-        '
-        'mnuInsertRow
-        '
-        Me.mnuInsertRow.Name = "mnuInsertRow"
-        Me.mnuInsertRow.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.mnuInsertRow.Size = New System.Drawing.Size(174, 22)
-        Me.mnuInsertRow.Text = "Đã xuất mua hàng"
-        '
-        'mnuSummary
-        '
-        Me.mnuSummary.Name = "mnuSummary"
-        Me.mnuSummary.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Space Or System.Windows.Forms.Keys.LButton Or System.Windows.Forms.Keys.MButton), System.Windows.Forms.Keys)
-        Me.mnuSummary.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSummary.Text = "Xem - In"
-        '
-        'mnuRowsDetail
-        '
-        Me.mnuRowsDetail.Name = "mnuRowsDetail"
-        Me.mnuRowsDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Space Or System.Windows.Forms.Keys.LButton Or System.Windows.Forms.Keys.MButton Or System.Windows.Forms.Keys.RButton), System.Windows.Forms.Keys)
-        Me.mnuRowsDetail.Size = New System.Drawing.Size(174, 22)
-        Me.mnuRowsDetail.Text = "Xóa bỏ"
-        '
-        'mnuRepresent
-        '
-        Me.mnuRepresent.Name = "mnuRepresent"
-        Me.mnuRepresent.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
-        Me.mnuRepresent.Size = New System.Drawing.Size(174, 22)
-        Me.mnuRepresent.Text = "Chèn thêm 1 dòng"
-        '
-        'mnuExpense
-        '
-        Me.mnuExpense.Name = "mnuExpense"
-        Me.mnuExpense.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
-        Me.mnuExpense.Size = New System.Drawing.Size(174, 22)
-        Me.mnuExpense.Text = "Chèn thêm 10 dòng"
-        '
-        'MenuItem1
-        '
-        Me.MenuItem1.Name = "MenuItem1"
-        Me.MenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
-        Me.MenuItem1.Size = New System.Drawing.Size(174, 22)
-        Me.MenuItem1.Text = "Đính kèm"
-        '
-        'mnuAdvancePayment
-        '
-        Me.mnuAdvancePayment.Name = "mnuAdvancePayment"
-        Me.mnuAdvancePayment.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
-        Me.mnuAdvancePayment.Size = New System.Drawing.Size(174, 22)
-        Me.mnuAdvancePayment.Text = "Lưu và thanh toán"
-        '
-        'MenuItem2
-        '
-        Me.MenuItem2.Name = "MenuItem2"
-        Me.MenuItem2.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
-        Me.MenuItem2.Size = New System.Drawing.Size(174, 22)
-        Me.MenuItem2.Text = ""
-        '
-        'MenuItem3
-        '
-        Me.MenuItem3.Name = "MenuItem3"
-        Me.MenuItem3.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
-        Me.MenuItem3.Size = New System.Drawing.Size(174, 22)
-        Me.MenuItem3.Text = "Xóa bỏ"
-        '
-        'MenuItem4
-        '
-        Me.MenuItem4.Name = "MenuItem4"
-        Me.MenuItem4.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
-        Me.MenuItem4.Size = New System.Drawing.Size(174, 22)
-        Me.MenuItem4.Text = ""
-        '
-        'MenuItem5
-        '
-        Me.MenuItem5.Name = "MenuItem5"
-        Me.MenuItem5.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
-        Me.MenuItem5.Size = New System.Drawing.Size(174, 22)
-        Me.MenuItem5.Text = ""
-        '
-        'MenuItem6
-        '
-        Me.MenuItem6.Name = "MenuItem6"
-        Me.MenuItem6.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
-        Me.MenuItem6.Size = New System.Drawing.Size(174, 22)
-        Me.MenuItem6.Text = ""
-        '
-        'txtDesDescription
-        '
-        Me.txtDesDescription.Location = New System.Drawing.Point(292, 47)
-        Me.txtDesDescription.Name = "txtDesDescription"
-        Me.txtDesDescription.Size = New System.Drawing.Size(72, 22)
-        Me.txtDesDescription.TabIndex = 59
-        Me.txtDesDescription.TabStop = False
+        Me.colQuantity2_.DefaultCellStyle = DataGridViewCellStyle15
+        Me.colQuantity2_.Digital = 2
+        Me.colQuantity2_.HeaderText = "Đơn giá"
+        Me.colQuantity2_.Name = "colQuantity2_"
+        Me.colQuantity2_.ReadOnly = True
+        Me.colQuantity2_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity2_.Width = 80
+        '
+        'colUnit2_
+        '
+        Me.colUnit2_.DataPropertyName = "unitID2"
+        Me.colUnit2_.HeaderText = "Số lượng"
+        Me.colUnit2_.Name = "colUnit2_"
+        Me.colUnit2_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit2_.Width = 50
+        '
+        'colNote_
+        '
+        Me.colNote_.DataPropertyName = "note"
+        Me.colNote_.HeaderText = "Tổng tiền"
+        Me.colNote_.Name = "colNote_"
+        Me.colNote_.Width = 80
+        '
+        'colID_
+        '
+        Me.colID_.DataPropertyName = "ID"
+        Me.colID_.HeaderText = "colID"
+        Me.colID_.Name = "colID_"
+        Me.colID_.Visible = False
+        '
+        'lblEmployee
+        '
+        Me.lblEmployee.BackColor = System.Drawing.Color.Transparent
+        Me.lblEmployee.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblEmployee.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblEmployee.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblEmployee.Location = New System.Drawing.Point(62, 52)
+        Me.lblEmployee.Name = "lblEmployee"
+        Me.lblEmployee.Size = New System.Drawing.Size(116, 16)
+        Me.lblEmployee.TabIndex = 25
+        Me.lblEmployee.Text = "0"
+        Me.lblEmployee.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblEmployee.Visible = False
+        '
+        'lblDeposit
+        '
+        Me.lblDeposit.AutoSize = True
+        Me.lblDeposit.BackColor = System.Drawing.Color.Transparent
+        Me.lblDeposit.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeposit.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDeposit.Location = New System.Drawing.Point(29, 52)
+        Me.lblDeposit.Name = "lblDeposit"
+        Me.lblDeposit.Size = New System.Drawing.Size(44, 14)
+        Me.lblDeposit.TabIndex = 24
+        Me.lblDeposit.Text = "TGNH:"
+        Me.lblDeposit.Visible = False
+        '
+        'panMaster
+        '
+        Me.panMaster.BackColor = System.Drawing.Color.Transparent
+        Me.panMaster.Location = New System.Drawing.Point(7, 44)
+        Me.panMaster.Name = "panMaster"
+        Me.panMaster.Size = New System.Drawing.Size(10, 134)
+        Me.panMaster.TabIndex = 17
+        '
+        'txtDueDayQuantity
+        '
+        Me.txtDueDayQuantity.Location = New System.Drawing.Point(956, 40)
+        Me.txtDueDayQuantity.Name = "txtDueDayQuantity"
+        Me.txtDueDayQuantity.Size = New System.Drawing.Size(17, 22)
+        Me.txtDueDayQuantity.TabIndex = 2
+        Me.txtDueDayQuantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtDueDayQuantity.Visible = False
+        '
+        'txtReceivedAmount
+        '
+        Me.txtReceivedAmount.Location = New System.Drawing.Point(924, 69)
+        Me.txtReceivedAmount.Name = "txtReceivedAmount"
+        Me.txtReceivedAmount.Size = New System.Drawing.Size(35, 22)
+        Me.txtReceivedAmount.TabIndex = 5
+        Me.txtReceivedAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtReceivedAmount.Visible = False
+        '
+        'lblOrder
+        '
+        Me.lblOrder.AutoSize = True
+        Me.lblOrder.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOrder.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblOrder.Location = New System.Drawing.Point(845, 39)
+        Me.lblOrder.Name = "lblOrder"
+        Me.lblOrder.Size = New System.Drawing.Size(105, 14)
+        Me.lblOrder.TabIndex = 56
+        Me.lblOrder.Text = "Tỷ giá % thuế GTGT"
+        Me.lblOrder.Visible = False
+        '
+        'lblExtras
+        '
+        Me.lblExtras.AutoSize = True
+        Me.lblExtras.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblExtras.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblExtras.Location = New System.Drawing.Point(858, 73)
+        Me.lblExtras.Name = "lblExtras"
+        Me.lblExtras.Size = New System.Drawing.Size(57, 14)
+        Me.lblExtras.TabIndex = 58
+        Me.lblExtras.Text = "Tỷ giá %"
+        Me.lblExtras.Visible = False
+        '
+        'chkReceipt
+        '
+        Me.chkReceipt.AutoSize = True
+        Me.chkReceipt.BackColor = System.Drawing.Color.Transparent
+        Me.chkReceipt.Location = New System.Drawing.Point(876, 53)
+        Me.chkReceipt.Name = "chkReceipt"
+        Me.chkReceipt.Size = New System.Drawing.Size(117, 18)
+        Me.chkReceipt.TabIndex = 19
+        Me.chkReceipt.Text = "Chuyển VAT thuế"
+        Me.chkReceipt.UseVisualStyleBackColor = False
+        Me.chkReceipt.Visible = False
+        '
+        'cboOrder
+        '
+        Me.cboOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboOrder.FormattingEnabled = True
+        Me.cboOrder.Location = New System.Drawing.Point(979, 96)
+        Me.cboOrder.Name = "cboOrder"
+        Me.cboOrder.Size = New System.Drawing.Size(14, 22)
+        Me.cboOrder.TabIndex = 3
+        Me.cboOrder.Visible = False
+        '
+        'lblRemain_value
+        '
+        Me.lblRemain_value.AutoSize = True
+        Me.lblRemain_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemain_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblRemain_value.Location = New System.Drawing.Point(881, 97)
+        Me.lblRemain_value.Name = "lblRemain_value"
+        Me.lblRemain_value.Size = New System.Drawing.Size(92, 14)
+        Me.lblRemain_value.TabIndex = 55
+        Me.lblRemain_value.Text = "FX/DropDownList"
+        Me.lblRemain_value.Visible = False
+        '
+        'chkIsDelivery
+        '
+        Me.chkIsDelivery.AutoSize = True
+        Me.chkIsDelivery.BackColor = System.Drawing.Color.Transparent
+        Me.chkIsDelivery.Location = New System.Drawing.Point(890, 69)
+        Me.chkIsDelivery.Name = "chkIsDelivery"
+        Me.chkIsDelivery.Size = New System.Drawing.Size(103, 18)
+        Me.chkIsDelivery.TabIndex = 15
+        Me.chkIsDelivery.Text = "Giảm giá nhóm"
+        Me.chkIsDelivery.UseVisualStyleBackColor = False
+        Me.chkIsDelivery.Visible = False
+        '
+        'txtDocument
+        '
+        Me.txtDocument.Location = New System.Drawing.Point(834, 65)
+        Me.txtDocument.Name = "txtDocument"
+        Me.txtDocument.Size = New System.Drawing.Size(18, 22)
+        Me.txtDocument.TabIndex = 5
+        Me.txtDocument.Visible = False
+        '
+        'txtObjectID
+        '
+        Me.txtObjectID.DisplayMember = "colQuantity_"
+        Me.txtObjectID.HeightOfList = 150
+        Me.txtObjectID.Location = New System.Drawing.Point(890, 72)
+        Me.txtObjectID.Name = "txtObjectID"
+        Me.txtObjectID.Size = New System.Drawing.Size(13, 22)
+        Me.txtObjectID.TabIndex = 4
+        Me.txtObjectID.ValueMember = "Name"
+        Me.txtObjectID.Visible = False
+        Me.txtObjectID.WidthOfList = 200
+        '
+        'lblRemain
+        '
+        Me.lblRemain.AutoSize = True
+        Me.lblRemain.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemain.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblRemain.Location = New System.Drawing.Point(858, 97)
+        Me.lblRemain.Name = "lblRemain"
+        Me.lblRemain.Size = New System.Drawing.Size(85, 14)
+        Me.lblRemain.TabIndex = 54
+        Me.lblRemain.Text = "Khoản mục CP:"
+        Me.lblRemain.Visible = False
+        '
+        'btnAddDetail1
+        '
+        Me.btnAddDetail1.BackColor = System.Drawing.Color.Transparent
+        Me.btnAddDetail1.FlatAppearance.BorderSize = 0
+        Me.btnAddDetail1.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnAddDetail1.Location = New System.Drawing.Point(772, 70)
+        Me.btnAddDetail1.Name = "btnAddDetail1"
+        Me.btnAddDetail1.Size = New System.Drawing.Size(70, 21)
+        Me.btnAddDetail1.TabIndex = 53
+        Me.btnAddDetail1.Text = "Tỷ giá"
+        Me.btnAddDetail1.UseVisualStyleBackColor = False
+        '
+        'txtContent
+        '
+        Me.txtContent.Location = New System.Drawing.Point(874, 52)
+        Me.txtContent.Name = "txtContent"
+        Me.txtContent.Size = New System.Drawing.Size(12, 22)
+        Me.txtContent.TabIndex = 9
+        Me.txtContent.Visible = False
+        '
+        'lblDueDayQuantity
+        '
+        Me.lblDueDayQuantity.AutoSize = True
+        Me.lblDueDayQuantity.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDueDayQuantity.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDueDayQuantity.Location = New System.Drawing.Point(858, 83)
+        Me.lblDueDayQuantity.Name = "lblDueDayQuantity"
+        Me.lblDueDayQuantity.Size = New System.Drawing.Size(82, 14)
+        Me.lblDueDayQuantity.TabIndex = 21
+        Me.lblDueDayQuantity.Text = "Đơn vị tiền tệ:"
+        Me.lblDueDayQuantity.Visible = False
+        '
+        'txtAddress
+        '
+        Me.txtAddress.Location = New System.Drawing.Point(924, 50)
+        Me.txtAddress.Name = "txtAddress"
+        Me.txtAddress.Size = New System.Drawing.Size(40, 22)
+        Me.txtAddress.TabIndex = 9
+        Me.txtAddress.Visible = False
+        '
+        'lblDebitOld_value
+        '
+        Me.lblDebitOld_value.AutoSize = True
+        Me.lblDebitOld_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDebitOld_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDebitOld_value.Location = New System.Drawing.Point(889, 54)
+        Me.lblDebitOld_value.Name = "lblDebitOld_value"
+        Me.lblDebitOld_value.Size = New System.Drawing.Size(33, 14)
+        Me.lblDebitOld_value.TabIndex = 19
+        Me.lblDebitOld_value.Text = "Mẫu:"
+        Me.lblDebitOld_value.Visible = False
+        '
+        'txtNumber
+        '
+        Me.txtNumber.Location = New System.Drawing.Point(428, 69)
+        Me.txtNumber.Name = "txtNumber"
+        Me.txtNumber.Size = New System.Drawing.Size(342, 22)
+        Me.txtNumber.TabIndex = 4
+        '
+        'txtDat
+        '
+        Me.txtDat.Location = New System.Drawing.Point(509, 47)
+        Me.txtDat.Name = "txtDat"
+        Me.txtDat.Size = New System.Drawing.Size(90, 22)
+        Me.txtDat.TabIndex = 1
+        '
+        'txtEmployeeID
+        '
+        Me.txtEmployeeID.DisplayMember = "colQuantity_"
+        Me.txtEmployeeID.HeightOfList = 150
+        Me.txtEmployeeID.Location = New System.Drawing.Point(292, 69)
+        Me.txtEmployeeID.Name = "txtEmployeeID"
+        Me.txtEmployeeID.Size = New System.Drawing.Size(137, 22)
+        Me.txtEmployeeID.TabIndex = 3
+        Me.txtEmployeeID.ValueMember = "Name"
+        Me.txtEmployeeID.WidthOfList = 200
+        '
+        'txtReceiver
+        '
+        Me.txtReceiver.Location = New System.Drawing.Point(927, 114)
+        Me.txtReceiver.Name = "txtReceiver"
+        Me.txtReceiver.Size = New System.Drawing.Size(46, 22)
+        Me.txtReceiver.TabIndex = 11
+        Me.txtReceiver.Visible = False
+        '
+        'txtTaxCode
+        '
+        Me.txtTaxCode.Location = New System.Drawing.Point(292, 113)
+        Me.txtTaxCode.Name = "txtTaxCode"
+        Me.txtTaxCode.Size = New System.Drawing.Size(478, 22)
+        Me.txtTaxCode.TabIndex = 6
+        '
+        'lblDebitOld
+        '
+        Me.lblDebitOld.AutoSize = True
+        Me.lblDebitOld.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDebitOld.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDebitOld.Location = New System.Drawing.Point(862, 118)
+        Me.lblDebitOld.Name = "lblDebitOld"
+        Me.lblDebitOld.Size = New System.Drawing.Size(66, 14)
+        Me.lblDebitOld.TabIndex = 0
+        Me.lblDebitOld.Text = "Ký hiệu HĐ:"
+        Me.lblDebitOld.Visible = False
+        '
+        'txtEmployeeName
+        '
+        Me.txtEmployeeName.Location = New System.Drawing.Point(292, 91)
+        Me.txtEmployeeName.Name = "txtEmployeeName"
+        Me.txtEmployeeName.Size = New System.Drawing.Size(478, 22)
+        Me.txtEmployeeName.TabIndex = 5
+        '
+        'lblSumQty_value
+        '
+        Me.lblSumQty_value.AutoSize = True
+        Me.lblSumQty_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblSumQty_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumQty_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblSumQty_value.Location = New System.Drawing.Point(226, 118)
+        Me.lblSumQty_value.Name = "lblSumQty_value"
+        Me.lblSumQty_value.Size = New System.Drawing.Size(62, 14)
+        Me.lblSumQty_value.TabIndex = 0
+        Me.lblSumQty_value.Text = "Nhân viên:"
+        '
+        'lblSumQty2_value
+        '
+        Me.lblSumQty2_value.AutoSize = True
+        Me.lblSumQty2_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblSumQty2_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumQty2_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblSumQty2_value.Location = New System.Drawing.Point(225, 94)
+        Me.lblSumQty2_value.Name = "lblSumQty2_value"
+        Me.lblSumQty2_value.Size = New System.Drawing.Size(47, 14)
+        Me.lblSumQty2_value.TabIndex = 0
+        Me.lblSumQty2_value.Text = "Số CÁ:"
+        '
+        'txtDeposit
+        '
+        Me.txtDeposit.Location = New System.Drawing.Point(363, 47)
+        Me.txtDeposit.Name = "txtDeposit"
+        Me.txtDeposit.Size = New System.Drawing.Size(66, 22)
+        Me.txtDeposit.TabIndex = 0
+        Me.txtDeposit.TabStop = False
+        '
+        'lblQty2Import_value
+        '
+        Me.lblQty2Import_value.AutoSize = True
+        Me.lblQty2Import_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblQty2Import_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblQty2Import_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblQty2Import_value.Location = New System.Drawing.Point(225, 74)
+        Me.lblQty2Import_value.Name = "lblQty2Import_value"
+        Me.lblQty2Import_value.Size = New System.Drawing.Size(46, 14)
+        Me.lblQty2Import_value.TabIndex = 0
+        Me.lblQty2Import_value.Text = "Kho HCS:"
+        '
+        'lblAmountImport_value
+        '
+        Me.lblAmountImport_value.AutoSize = True
+        Me.lblAmountImport_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblAmountImport_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAmountImport_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblAmountImport_value.Location = New System.Drawing.Point(437, 51)
+        Me.lblAmountImport_value.Name = "lblAmountImport_value"
+        Me.lblAmountImport_value.Size = New System.Drawing.Size(69, 14)
+        Me.lblAmountImport_value.TabIndex = 0
+        Me.lblAmountImport_value.Text = "Từ kho HCS:"
+        '
+        'lblQtyImport_value
+        '
+        Me.lblQtyImport_value.AutoSize = True
+        Me.lblQtyImport_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblQtyImport_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblQtyImport_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblQtyImport_value.Location = New System.Drawing.Point(225, 51)
+        Me.lblQtyImport_value.Name = "lblQtyImport_value"
+        Me.lblQtyImport_value.Size = New System.Drawing.Size(52, 14)
+        Me.lblQtyImport_value.TabIndex = 0
+        Me.lblQtyImport_value.Text = "Ngày cá:"
+        '
+        'panTop
+        '
+        Me.panTop.BackColor = System.Drawing.Color.Transparent
+        Me.panTop.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panTop.Controls.Add(Me.lblStoreName_value)
+        Me.panTop.Controls.Add(Me.dtpMonth)
+        Me.panTop.Controls.Add(Me.lblStore)
+        Me.panTop.Controls.Add(Me.PictureBox1)
+        Me.panTop.Controls.Add(Me.lblImportDate)
+        Me.panTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panTop.Location = New System.Drawing.Point(6, 6)
+        Me.panTop.Name = "panTop"
+        Me.panTop.Size = New System.Drawing.Size(996, 40)
+        Me.panTop.TabIndex = 16
+        '
+        'lblStoreName_value
+        '
+        Me.lblStoreName_value.AutoSize = True
+        Me.lblStoreName_value.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStoreName_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lblStoreName_value.Location = New System.Drawing.Point(692, 11)
+        Me.lblStoreName_value.Name = "lblStoreName_value"
+        Me.lblStoreName_value.Size = New System.Drawing.Size(11, 14)
+        Me.lblStoreName_value.TabIndex = 62
+        Me.lblStoreName_value.Text = "/"
+        '
+        'dtpMonth
+        '
+        Me.dtpMonth.CustomFormat = "dd/MM/yyyy"
+        Me.dtpMonth.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpMonth.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpMonth.Location = New System.Drawing.Point(503, 5)
+        Me.dtpMonth.Name = "dtpMonth"
+        Me.dtpMonth.ShowUpDown = True
+        Me.dtpMonth.Size = New System.Drawing.Size(91, 26)
+        Me.dtpMonth.TabIndex = 0
+        '
+        'lblStore
+        '
+        Me.lblStore.AutoSize = True
+        Me.lblStore.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStore.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblStore.Location = New System.Drawing.Point(614, 12)
+        Me.lblStore.Name = "lblStore"
+        Me.lblStore.Size = New System.Drawing.Size(71, 14)
+        Me.lblStore.TabIndex = 61
+        Me.lblStore.Text = "(100% Large)"
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BackColor = System.Drawing.Color.Gainsboro
+        Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.PictureBox1.Location = New System.Drawing.Point(1, 34)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(995, 1)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.PictureBox1.TabIndex = 1
+        Me.PictureBox1.TabStop = False
+        '
+        'lblImportDate
+        '
+        Me.lblImportDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblImportDate.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblImportDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
+        Me.lblImportDate.Location = New System.Drawing.Point(2, 1)
+        Me.lblImportDate.Name = "lblImportDate"
+        Me.lblImportDate.Size = New System.Drawing.Size(495, 32)
+        Me.lblImportDate.TabIndex = 0
+        Me.lblImportDate.Text = "CHI NHÁNH"
+        Me.lblImportDate.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cMenuShortKey
+        '
+        Me.cMenuShortKey.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.cMenuShortKey.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShortKey_Add, Me.mnuShortKey_Edit, Me.mnuShortKey_Delete, Me.mnuShortKey_Copy, Me.mnuShortKey_Pre, Me.mnuShortKey_Next, Me.mnuShortKey_Search, Me.mnuShortKey_App, Me.mnuShortKey_Print, Me.mnuShortKey_Save, Me.mnuShortKey_Cancel, Me.mnuShortKey_Exit, Me.mnuShortKey_OK, Me.mnuShortKey_AddDetail, Me.mnuShortKey_DeleteDetail})
+        Me.cMenuShortKey.Name = "cmpartial"
+        Me.cMenuShortKey.Size = New System.Drawing.Size(175, 334)
+        '
+        'mnuShortKey_Add
+        '
+        Me.mnuShortKey_Add.Name = "mnuShortKey_Add"
+        Me.mnuShortKey_Add.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Add.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Add.Text = "Lưu qua"
+        '
+        'mnuShortKey_Edit
+        '
+        Me.mnuShortKey_Edit.Name = "mnuShortKey_Edit"
+        Me.mnuShortKey_Edit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Edit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Edit.Text = "Cập nhật"
+        '
+        'mnuShortKey_Delete
+        '
+        Me.mnuShortKey_Delete.Name = "mnuShortKey_Delete"
+        Me.mnuShortKey_Delete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Delete.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Delete.Text = "Lưu qua..."
+        '
+        'mnuShortKey_Copy
+        '
+        Me.mnuShortKey_Copy.Name = "mnuShortKey_Copy"
+        Me.mnuShortKey_Copy.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Copy.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Copy.Text = "Đã xuất mua hàng"
+        '
+        'mnuShortKey_Pre
+        '
+        Me.mnuShortKey_Pre.Name = "mnuShortKey_Pre"
+        Me.mnuShortKey_Pre.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Space Or System.Windows.Forms.Keys.LButton Or System.Windows.Forms.Keys.MButton), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Pre.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Pre.Text = "Xem - In"
+        '
+        'mnuShortKey_Next
+        '
+        Me.mnuShortKey_Next.Name = "mnuShortKey_Next"
+        Me.mnuShortKey_Next.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Space Or System.Windows.Forms.Keys.LButton Or System.Windows.Forms.Keys.MButton Or System.Windows.Forms.Keys.RButton), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Next.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Next.Text = "Xóa bỏ"
+        '
+        'mnuShortKey_Search
+        '
+        Me.mnuShortKey_Search.Name = "mnuShortKey_Search"
+        Me.mnuShortKey_Search.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Search.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Search.Text = "Chèn thêm 1 dòng"
+        '
+        'mnuShortKey_App
+        '
+        Me.mnuShortKey_App.Name = "mnuShortKey_App"
+        Me.mnuShortKey_App.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.mnuShortKey_App.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_App.Text = "Chèn thêm 10 dòng"
+        '
+        'mnuShortKey_Print
+        '
+        Me.mnuShortKey_Print.Name = "mnuShortKey_Print"
+        Me.mnuShortKey_Print.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Print.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Print.Text = "Đính kèm"
+        '
+        'mnuShortKey_Save
+        '
+        Me.mnuShortKey_Save.Name = "mnuShortKey_Save"
+        Me.mnuShortKey_Save.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Save.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Save.Text = "Lưu và thanh toán"
+        '
+        'mnuShortKey_Cancel
+        '
+        Me.mnuShortKey_Cancel.Name = "mnuShortKey_Cancel"
+        Me.mnuShortKey_Cancel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Cancel.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Cancel.Text = ""
+        '
+        'mnuShortKey_Exit
+        '
+        Me.mnuShortKey_Exit.Name = "mnuShortKey_Exit"
+        Me.mnuShortKey_Exit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Exit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Exit.Text = "Xóa bỏ"
+        '
+        'mnuShortKey_OK
+        '
+        Me.mnuShortKey_OK.Name = "mnuShortKey_OK"
+        Me.mnuShortKey_OK.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.mnuShortKey_OK.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_OK.Text = ""
+        '
+        'mnuShortKey_AddDetail
+        '
+        Me.mnuShortKey_AddDetail.Name = "mnuShortKey_AddDetail"
+        Me.mnuShortKey_AddDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        Me.mnuShortKey_AddDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_AddDetail.Text = ""
+        '
+        'mnuShortKey_DeleteDetail
+        '
+        Me.mnuShortKey_DeleteDetail.Name = "mnuShortKey_DeleteDetail"
+        Me.mnuShortKey_DeleteDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
+        Me.mnuShortKey_DeleteDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_DeleteDetail.Text = ""
+        '
+        'txtSign
+        '
+        Me.txtSign.Location = New System.Drawing.Point(292, 47)
+        Me.txtSign.Name = "txtSign"
+        Me.txtSign.Size = New System.Drawing.Size(72, 22)
+        Me.txtSign.TabIndex = 59
+        Me.txtSign.TabStop = False
         '
         'lblTitle
         '
@@ -1479,12 +1479,12 @@ Partial Class frmInnerExport2
         Me.lblTitle.TabIndex = 60
         Me.lblTitle.Text = "Id nhân viên:"
         '
-        'dtpRegisDate
+        'txtImportDate
         '
-        Me.dtpRegisDate.Location = New System.Drawing.Point(680, 48)
-        Me.dtpRegisDate.Name = "dtpRegisDate"
-        Me.dtpRegisDate.Size = New System.Drawing.Size(90, 22)
-        Me.dtpRegisDate.TabIndex = 2
+        Me.txtImportDate.Location = New System.Drawing.Point(680, 48)
+        Me.txtImportDate.Name = "txtImportDate"
+        Me.txtImportDate.Size = New System.Drawing.Size(90, 22)
+        Me.txtImportDate.TabIndex = 2
         '
         'frmInnerExport2
         '
@@ -1492,66 +1492,66 @@ Partial Class frmInnerExport2
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(1008, 525)
-        Me.ContextMenuStrip = Me.ContextMenuStrip1
+        Me.ContextMenuStrip = Me.cMenuShortKey
         Me.Controls.Add(Me.lblTitle)
-        Me.Controls.Add(Me.dtpRegisDate)
-        Me.Controls.Add(Me.txtDesDescription)
-        Me.Controls.Add(Me.pnlStep1)
-        Me.Controls.Add(Me.nbrCurrencyID)
-        Me.Controls.Add(Me.fGrdDeptBudget)
-        Me.Controls.Add(Me.pnlTop)
-        Me.Controls.Add(Me.nbrBankAmount)
-        Me.Controls.Add(Me.lblStep1)
-        Me.Controls.Add(Me.lblOC)
-        Me.Controls.Add(Me.lblVAT)
-        Me.Controls.Add(Me.lblStep2)
-        Me.Controls.Add(Me.lblStep3)
-        Me.Controls.Add(Me.lblTDB)
-        Me.Controls.Add(Me.dtpNgayRaCA)
-        Me.Controls.Add(Me.chkVAT)
-        Me.Controls.Add(Me.cboDropList)
-        Me.Controls.Add(Me.lblTotalAmount)
-        Me.Controls.Add(Me.lblTGNH)
-        Me.Controls.Add(Me.lblInvoiceDate2)
-        Me.Controls.Add(Me.lblDropList)
-        Me.Controls.Add(Me.lblGR)
-        Me.Controls.Add(Me.lblInvoiceForm)
-        Me.Controls.Add(Me.chkGrid2)
-        Me.Controls.Add(Me.lblInvoiceSeries1)
-        Me.Controls.Add(Me.lblInvoiceSeries)
-        Me.Controls.Add(Me.txtCaculateCount)
-        Me.Controls.Add(Me.btnExchangeRate)
-        Me.Controls.Add(Me.nbrCLICHANGE)
-        Me.Controls.Add(Me.lblAnhEmPubac)
-        Me.Controls.Add(Me.txtInvoiceTemplate)
-        Me.Controls.Add(Me.txtReason)
-        Me.Controls.Add(Me.lblInvoiceDate)
-        Me.Controls.Add(Me.txtHa_thue)
-        Me.Controls.Add(Me.txtlydothuhoi)
-        Me.Controls.Add(Me.txtCaculatePrice)
-        Me.Controls.Add(Me.lblInvoiceNo)
-        Me.Controls.Add(Me.lblInvoiceDate1)
-        Me.Controls.Add(Me.lblCurrencyID)
-        Me.Controls.Add(Me.cboAddNumber)
-        Me.Controls.Add(Me.txtHé_nop_thuê)
+        Me.Controls.Add(Me.txtImportDate)
+        Me.Controls.Add(Me.txtSign)
+        Me.Controls.Add(Me.panDetail)
+        Me.Controls.Add(Me.txtReceivedAmount)
+        Me.Controls.Add(Me.panMaster)
+        Me.Controls.Add(Me.panTop)
+        Me.Controls.Add(Me.txtDueDayQuantity)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.lblExtras)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.lblEmployee)
+        Me.Controls.Add(Me.txtDeposit)
+        Me.Controls.Add(Me.chkReceipt)
+        Me.Controls.Add(Me.cboOrder)
+        Me.Controls.Add(Me.lblOrder)
+        Me.Controls.Add(Me.lblDeposit)
+        Me.Controls.Add(Me.lblQtyImport_value)
+        Me.Controls.Add(Me.lblRemain_value)
+        Me.Controls.Add(Me.lblAmountImport_value)
+        Me.Controls.Add(Me.lblQty2Import_value)
+        Me.Controls.Add(Me.chkIsDelivery)
+        Me.Controls.Add(Me.lblSumQty2_value)
+        Me.Controls.Add(Me.lblDebitOld)
+        Me.Controls.Add(Me.txtDocument)
+        Me.Controls.Add(Me.btnAddDetail1)
+        Me.Controls.Add(Me.txtObjectID)
+        Me.Controls.Add(Me.lblSumQty_value)
+        Me.Controls.Add(Me.txtAddress)
+        Me.Controls.Add(Me.txtEmployeeName)
+        Me.Controls.Add(Me.lblRemain)
+        Me.Controls.Add(Me.txtReceiver)
+        Me.Controls.Add(Me.txtTaxCode)
+        Me.Controls.Add(Me.txtContent)
+        Me.Controls.Add(Me.lblDebitOld_value)
+        Me.Controls.Add(Me.txtDat)
+        Me.Controls.Add(Me.lblDueDayQuantity)
+        Me.Controls.Add(Me.txtEmployeeID)
+        Me.Controls.Add(Me.txtNumber)
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.Name = "frmInnerExport"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "NHẬP HÀNG TẠM NHẬP"
-        Me.pnlStep1.ResumeLayout(False)
-        Me.pnlStep1.PerformLayout()
-        Me.TabControl1.ResumeLayout(False)
+        Me.panDetail.ResumeLayout(False)
+        Me.panDetail.PerformLayout()
         Me.tabDetail.ResumeLayout(False)
-        CType(Me.fgrdGD, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ContextMenuStrip2.ResumeLayout(False)
-        Me.tabOther.ResumeLayout(False)
-        CType(Me.fGrdDinhKhoan, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.pnlTop.ResumeLayout(False)
-        Me.pnlTop.PerformLayout()
-        CType(Me.pcrLine, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ContextMenuStrip1.ResumeLayout(False)
+        Me.tabExportDetail.ResumeLayout(False)
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenu.ResumeLayout(False)
+        Me.tabImportDetail.ResumeLayout(False)
+        CType(Me.dgImportDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.panTop.ResumeLayout(False)
+        Me.panTop.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenuShortKey.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

@@ -142,6 +142,7 @@ Partial Public Class frmInnerExport2
     Friend WithEvents colID_ As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents lblImportDate As System.Windows.Forms.Label
     Friend WithEvents txtImportDate As UserCtr.DateTextBox
+    Friend WithEvents lblTitle As System.Windows.Forms.Label
 
 #End Region
 
