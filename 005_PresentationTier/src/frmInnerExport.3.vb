@@ -15,7 +15,7 @@ Partial Public Class frmInnerExport
     '================================================
     ' *** Description   : Khai bao bien rieng
     '================================================
-    Private strState As String 'trang thai cua form : add, edit, view
+    Private strState As String = MODE_VIEW 'trang thai cua form : add, edit, view
     Private strInnerExportNumber As String
     Private mstrID As String
     ''' <summary>
@@ -85,7 +85,7 @@ Partial Public Class frmInnerExport
                 objInfo = New UserCtr.ObjectForListBox(Customer.ID, Customer.ID & mstrAnd & Customer.Name)
                 arrInfo.Add(objInfo)
             Next
-            txtCustomerID.SetArrSoucre = arrInfo
+            txtObjectID.SetArrSoucre = arrInfo
         Catch objException As Exception
             mShowException(objException)
         End Try
@@ -135,7 +135,7 @@ Partial Public Class frmInnerExport
                     If objOrder.DeliveryStatus = EnumOrderDeliveryStatus.Delivery Then
                         ' A delivered order can be missing from the combo's list. It is added here
                         ' so that setting SelectedValue below can find it.
-                        Dim arrDataSource As ArrayList = DirectCast(cboOrderID.DataSource, ArrayList)
+                        Dim arrDataSource As ArrayList = DirectCast(cboOrder.DataSource, ArrayList)
                         Dim objItem As New ObjectForComboBox
                         Dim boolNotExist As Boolean = True
                         For Each objItem In arrDataSource
@@ -157,28 +157,28 @@ Partial Public Class frmInnerExport
                             arrDataSource.Add(objItem)
                             ' The combo is bound to an ArrayList, which raises no change notice,
                             ' so it is bound again to make the added order selectable.
-                            mLoadComboBox(cboOrderID, arrDataSource, "TextVN", "ValueMember", "Text")
+                            mLoadComboBox(cboOrder, arrDataSource, "TextVN", "ValueMember", "Text")
                         End If
                     End If
                     ' Appending String.Empty turns a Nothing OrderID into an empty string before
                     ' it is assigned.
-                    cboOrderID.SelectedValue = .OrderID & String.Empty
+                    cboOrder.SelectedValue = .OrderID & String.Empty
                 Else
-                    cboOrderID.SelectedValue = String.Empty
+                    cboOrder.SelectedValue = String.Empty
                 End If
 
-                txtDescription.Text = .Description
+                txtContent.Text = .Description
                 txtReceiver.Text = .Receiver
-                txtDoccument.Text = .Doccument
-                txtSignInnerExportNumber.Text = .Sign & mstrSeparate
+                txtDocument.Text = .Doccument
+                txtSign.Text = .Sign & mstrSeparate
                 ' The shown number is the voucher date as four digits, year then month, followed
                 ' by Number.
-                txtInnerExportNumber.Text = .Date.ToString("yyMM").Replace(mstrSeparate, String.Empty) & .Number
+                txtNumber.Text = .Date.ToString("yyMM").Replace(mstrSeparate, String.Empty) & .Number
                 'customer
-                txtCustomerID.Text = .CustomerID
-                txtCustomerName.Text = .CustomerName
-                txtCustomerAddress.Text = .CustomerAddress
-                txtCustomerTaxCode.Text = .CustomerTaxCode
+                txtObjectID.Text = .CustomerID
+                txtObjectName.Text = .CustomerName
+                txtAddress.Text = .CustomerAddress
+                txtTaxCode.Text = .CustomerTaxCode
 
                 'tong chi phi khac
                 txtExtras.Text = mFormatNumber(.Extras, 0)
@@ -196,9 +196,9 @@ Partial Public Class frmInnerExport
 
                 'Debt
                 If .Debt = True Then
-                    chkDebt.Checked = True
+                    chkReceipt.Checked = True
                 Else
-                    chkDebt.Checked = False
+                    chkReceipt.Checked = False
                 End If
 
                 ' A due-day count of zero is shown as a blank box rather than 0.
@@ -208,14 +208,14 @@ Partial Public Class frmInnerExport
                     txtDueDayQuantity.Text = mFormatNumber(.DueDayQuantity, 0)
                 End If
 
-                txtDate.Text = .Date.ToString("dd/MM/yyyy")
+                txtDat.Text = .Date.ToString("dd/MM/yyyy")
                 strInnerExportNumber = .Number
                 mstrID = .ID
 
                 If .StoreID <> String.Empty Then
                     ' The store box is filled only when the voucher has a store. Otherwise it
                     ' keeps its previous text.
-                    txtStoreID.Text = StoreBus.GetItemByKey(.StoreID).Name
+                    lblStoreName_value.Text = StoreBus.GetItemByKey(.StoreID).Name
                 End If
 
             End With
@@ -244,17 +244,17 @@ Partial Public Class frmInnerExport
             ' of this method.
             If mdtbInnerExportDetail Is Nothing Then Exit Sub
 
-            dgvInnerExportDetail.AutoGenerateColumns = False
-            dgvInnerExportDetail.DataSource = mdtbInnerExportDetail
-            dgvInnerExportDetail.Refresh()
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = mdtbInnerExportDetail
+            dgDetail.Refresh()
 
             'san pham nhap kho :  ProductStatus : 1=> mua  0=>da sx
             mdtbInnerExportImportDetail = InnerExportImportDetailBus.ListByInnerExportID(ID)
 
             If mdtbInnerExportImportDetail Is Nothing Then Exit Sub
-            dgvInnerExportImportDetail.AutoGenerateColumns = False
-            dgvInnerExportImportDetail.DataSource = mdtbInnerExportImportDetail
-            dgvInnerExportImportDetail.Refresh()
+            dgImportDetail.AutoGenerateColumns = False
+            dgImportDetail.DataSource = mdtbInnerExportImportDetail
+            dgImportDetail.Refresh()
 
             ''hien thi don gia o luoi
             Dim objRow As DataRow
@@ -314,7 +314,7 @@ Partial Public Class frmInnerExport
         ' A non-empty strHistory disables only Previous and Next. No other button is changed in
         ' that case.
         If strHistory <> String.Empty Then
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             btnNext.Enabled = False
             Exit Sub
         End If
@@ -322,16 +322,16 @@ Partial Public Class frmInnerExport
         ' With an empty list, saving, copying and every detail or product button is disabled as
         ' well as navigation.
         If mlistInnerExport.Count = 0 Then
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             btnNext.Enabled = False
-            btnSave.Enabled = False
+            btnEdit.Enabled = False
             btnCopy.Enabled = False
-            btnAddDetail.Enabled = False
+            btnAddDetail1.Enabled = False
             btnAddProduct.Enabled = False
             btnDelProductDetail.Enabled = False
             btnDeleteDetail.Enabled = False
         ElseIf mlistInnerExport.Count = 1 Then
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             btnNext.Enabled = False
             btnAddProduct.Enabled = True
             btnDelProductDetail.Enabled = True
@@ -339,15 +339,15 @@ Partial Public Class frmInnerExport
             'bat dau enable = false nen neu la dau va cuoi thi can thiet
             'neu khong thi khong can nao xet
             If mintCurrentRecord = 0 Then
-                btnPrevious.Enabled = False
+                btnPre.Enabled = False
                 btnNext.Enabled = True
             ElseIf mintCurrentRecord = mlistInnerExport.Count - 1 Then
-                btnPrevious.Enabled = True
+                btnPre.Enabled = True
                 btnNext.Enabled = False
                 btnAddProduct.Enabled = True
                 btnDelProductDetail.Enabled = True
             Else
-                btnPrevious.Enabled = True
+                btnPre.Enabled = True
                 btnNext.Enabled = True
                 btnAddProduct.Enabled = True
                 btnDelProductDetail.Enabled = True
@@ -356,25 +356,25 @@ Partial Public Class frmInnerExport
     End Sub
 
     Private Sub mClearControl()
-        txtCustomerAddress.Text = String.Empty
-        txtDescription.Text = String.Empty
+        txtAddress.Text = String.Empty
+        txtContent.Text = String.Empty
         txtReceiver.Text = String.Empty
-        txtDoccument.Text = String.Empty
-        txtInnerExportNumber.Text = String.Empty
-        txtCustomerName.Text = String.Empty
-        txtCustomerID.Text = String.Empty
-        txtCustomerTaxCode.Text = String.Empty
+        txtDocument.Text = String.Empty
+        txtNumber.Text = String.Empty
+        txtObjectName.Text = String.Empty
+        txtObjectID.Text = String.Empty
+        txtTaxCode.Text = String.Empty
         txtEmployeeID.Text = String.Empty
         txtEmployeeName.Text = String.Empty
         ' A cleared voucher defaults to debt checked.
-        chkDebt.Checked = True
+        chkReceipt.Checked = True
         txtInvoiceNumber.Text = String.Empty
         txtDueDayQuantity.Text = String.Empty
 
-        ' This needs cboOrderID to hold at least one item. On an empty combo, setting
+        ' This needs cboOrder to hold at least one item. On an empty combo, setting
         ' SelectedIndex to 0 throws ArgumentOutOfRangeException.
-        cboOrderID.SelectedIndex = 0
-        txtDate.Text = mStrDefaultDateByMonthYear(mintMonth, mintYear)
+        cboOrder.SelectedIndex = 0
+        txtDat.Text = mStrDefaultDateByMonthYear(mintMonth, mintYear)
         dtpOrderDate.Text = mstrDefaultDate
         txtOrderNote.Text = String.Empty
         txtReceivedAmount.Text = String.Empty
@@ -400,7 +400,7 @@ Partial Public Class frmInnerExport
     ' *** Description   : Noi process cac event call sub, function
     '================================================
 
-    Private Sub evtAdd(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub evtAdd(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Try
 
             ' The state is set before the grids are prepared, because mEmtileDataGridView reads
@@ -413,78 +413,78 @@ Partial Public Class frmInnerExport
             mdtbInnerExportImportDetail.Rows.Clear()
 
             'enable grid
-            With Me.dgvInnerExportDetail
+            With Me.dgDetail
                 .ReadOnly = False
                 ' The grids never grow from user typing. Only the name, quantity and price columns
                 ' become editable, and Amount stays read-only.
                 .AllowUserToAddRows = False
-                .Columns(colInnerExportDetailUnitName.Name).ReadOnly = False
-                .Columns(colInnerExportDetailQuantity.Name).ReadOnly = False
-                .Columns(colInnerExportDetailUnitPrice.Name).ReadOnly = False
-                .Columns(colInnerExportDetailAmount.Name).ReadOnly = True
+                .Columns(colProductName.Name).ReadOnly = False
+                .Columns(colQuantity.Name).ReadOnly = False
+                .Columns(colUnitPrice.Name).ReadOnly = False
+                .Columns(colAmount.Name).ReadOnly = True
 
             End With
 
-            With dgvInnerExportImportDetail
+            With dgImportDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
-                .Columns(colInnerExportImportDetailProductName.Name).ReadOnly = False
-                .Columns(colInnerExportImportDetailQuantity.Name).ReadOnly = False
-                .Columns(colInnerExportImportDetailUnitPrice.Name).ReadOnly = False
-                .Columns(colInnerExportImportDetailAmount.Name).ReadOnly = True
+                .Columns(colProductName_.Name).ReadOnly = False
+                .Columns(colQuantity_.Name).ReadOnly = False
+                .Columns(colUnitPrice_.Name).ReadOnly = False
+                .Columns(colAmount_.Name).ReadOnly = True
             End With
 
             mEmtileDataGridView(strState)
 
             'set caption + icon
-            mSetCaptionForButton(btnSave, mstrEdit, mstrSave)
-            mSetIconButton(btnSave, EnumAction.Edit)
-            btnSave.Enabled = True
+            mSetCaptionForButton(btnEdit, mstrEdit, mstrSave)
+            mSetIconButton(btnEdit, EnumAction.Edit)
+            btnEdit.Enabled = True
 
-            mSetCaptionForButton(btnCancel, mstrExit, mstrClose)
-            mSetIconButton(btnCancel, EnumAction.Edit)
+            mSetCaptionForButton(btnExit, mstrExit, mstrClose)
+            mSetIconButton(btnExit, EnumAction.Edit)
 
             'load inner export number
             strInnerExportNumber = InnerExportBus.GetNewNumberInnerExport(mintMonth, mintYear, CStr(mintType))
 
-            txtSignInnerExportNumber.Text = mstrSignInnerExportNumber & mstrSeparate
-            ' This reads txtDate, so it depends on mClearControl having first filled it with the
+            txtSign.Text = mstrSignInnerExportNumber & mstrSeparate
+            ' This reads txtDat, so it depends on mClearControl having first filled it with the
             ' month's default date.
-            txtInnerExportNumber.Text = CDate(txtDate.Text).ToString("yyMM").Replace(mstrSeparate, String.Empty) & strInnerExportNumber
+            txtNumber.Text = CDate(txtDat.Text).ToString("yyMM").Replace(mstrSeparate, String.Empty) & strInnerExportNumber
 
-            dgvInnerExportDetail.Refresh()
+            dgDetail.Refresh()
             'set text button
             mSetTextButtonForInnerExportControl()
             'set focus cho textbox
-            txtDate.Focus()
+            txtDat.Focus()
         Catch objException As Exception
             mShowException(objException)
         End Try
     End Sub
 
-    Private Sub evtEdit(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub evtEdit(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
 
             ' strState must already be set, because ToUpper on Nothing throws. The mode constants
             ' are compared against the upper-cased state.
             Select Case strState.ToUpper
                 Case MODE_VIEW
-                    With Me.dgvInnerExportDetail
+                    With Me.dgDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
-                        .Columns(colInnerExportDetailUnitName.Name).ReadOnly = False
-                        .Columns(colInnerExportDetailQuantity.Name).ReadOnly = False
-                        .Columns(colInnerExportDetailUnitPrice.Name).ReadOnly = False
-                        .Columns(colInnerExportDetailAmount.Name).ReadOnly = True
+                        .Columns(colProductName.Name).ReadOnly = False
+                        .Columns(colQuantity.Name).ReadOnly = False
+                        .Columns(colUnitPrice.Name).ReadOnly = False
+                        .Columns(colAmount.Name).ReadOnly = True
                     End With
 
-                    With dgvInnerExportImportDetail
+                    With dgImportDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
-                        .Columns(colInnerExportImportDetailProductName.Name).ReadOnly = False
-                        .Columns(colInnerExportImportDetailQuantity.Name).ReadOnly = False
-                        .Columns(colInnerExportImportDetailUnitPrice.Name).ReadOnly = False
-                        .Columns(colInnerExportImportDetailAmount.Name).ReadOnly = True
+                        .Columns(colProductName_.Name).ReadOnly = False
+                        .Columns(colQuantity_.Name).ReadOnly = False
+                        .Columns(colUnitPrice_.Name).ReadOnly = False
+                        .Columns(colAmount_.Name).ReadOnly = True
                     End With
 
                     'khi bat dau an Edit thi old row phai la 1
@@ -503,13 +503,13 @@ Partial Public Class frmInnerExport
                     mEmtileDataGridView(strState)
 
                     'set caption + icon
-                    mSetCaptionForButton(btnSave, mstrEdit, mstrSave)
-                    mSetIconButton(btnSave, EnumAction.Edit)
-                    mSetCaptionForButton(btnCancel, mstrExit, mstrClose)
-                    mSetIconButton(btnCancel, EnumAction.Edit)
+                    mSetCaptionForButton(btnEdit, mstrEdit, mstrSave)
+                    mSetIconButton(btnEdit, EnumAction.Edit)
+                    mSetCaptionForButton(btnExit, mstrExit, mstrClose)
+                    mSetIconButton(btnExit, EnumAction.Edit)
                     mEnableButtonControlForNavigation()
                     'focus cho dgv
-                    dgvInnerExportDetail.Focus()
+                    dgDetail.Focus()
                 Case MODE_EDIT, MODE_ADD
                     Try
                         'tao form cho
@@ -533,11 +533,11 @@ Partial Public Class frmInnerExport
                         mEmtileDataGridView(strState)
 
                         'set caption + icon
-                        mSetCaptionForButton(btnSave, mstrList, mstrAdd)
-                        mSetIconButton(btnSave, EnumAction.Add)
+                        mSetCaptionForButton(btnEdit, mstrList, mstrAdd)
+                        mSetIconButton(btnEdit, EnumAction.Add)
 
-                        mSetCaptionForButton(btnCancel, mstrDelete, mstrCancel)
-                        mSetIconButton(btnCancel, EnumAction.Add)
+                        mSetCaptionForButton(btnExit, mstrDelete, mstrCancel)
+                        mSetIconButton(btnExit, EnumAction.Add)
                         mControlButtonNavigation()
 
 
@@ -562,14 +562,14 @@ Partial Public Class frmInnerExport
         End Try
     End Sub
 
-    Private Sub evtDelete(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub evtDelete(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         '================================================
         ' *** Description   : xoa mot item
         ' *** input         : ID
         '================================================
         Try
             If mShowMessage(mstrAskDelete, mstrMessageDeleteData, mstrSpace & _
-                            mstrSignInnerExportNumber & mstrSeparate & txtInnerExportNumber.Text, mStrCaptionMessage) = DialogResult.Yes Then
+                            mstrSignInnerExportNumber & mstrSeparate & txtNumber.Text, mStrCaptionMessage) = DialogResult.Yes Then
 
                 ' A delete only sets the voucher's status to cancel in storage. It is then removed
                 ' from the in-memory list, and the database row remains.
@@ -608,7 +608,7 @@ Partial Public Class frmInnerExport
         End Try
     End Sub
 
-    Private Sub evtCancel(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub evtCancel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         '================================================
         ' *** Description   : cancel every thing
         '================================================
@@ -622,11 +622,11 @@ Partial Public Class frmInnerExport
 
                 mEmtileDataGridView(strState)
 
-                mSetCaptionForButton(btnSave, mstrList, mstrAdd)
-                mSetIconButton(btnSave, EnumAction.Add)
+                mSetCaptionForButton(btnEdit, mstrList, mstrAdd)
+                mSetIconButton(btnEdit, EnumAction.Add)
 
-                mSetCaptionForButton(btnCancel, mstrDelete, mstrCancel)
-                mSetIconButton(btnCancel, EnumAction.Add)
+                mSetCaptionForButton(btnExit, mstrDelete, mstrCancel)
+                mSetIconButton(btnExit, EnumAction.Add)
 
                 ' Clearing before the reload means that when no current voucher exists, the screen
                 ' stays empty instead of showing unsaved input.
@@ -640,7 +640,7 @@ Partial Public Class frmInnerExport
         End Select
     End Sub
 
-    Private Sub evtPrevious(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub evtPrevious(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPre.Click
         '================================================
         ' *** Description   : xu ly nut truoc
         '================================================
@@ -652,7 +652,7 @@ Partial Public Class frmInnerExport
         mControlButtonNavigation()
     End Sub
 
-    Private Sub evtNext(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub evtNext(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         '================================================
         ' *** Description   : xu ly nut sau
         '================================================

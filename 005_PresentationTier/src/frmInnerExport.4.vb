@@ -22,10 +22,10 @@ Partial Public Class frmInnerExport
 
 #End Region
 
-    Private Sub btnEdit_Click(ByVal e As System.Object, ByVal s As System.EventArgs)
+    Private Sub btnEdit_Click(ByVal e As System.Object, ByVal s As System.EventArgs) Handles btnCopy.Click
 
         ' Check close date
-        Dim closeDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtVocherDate.Text))
+        Dim closeDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
         ' A day with no close-date record counts as open.
         If closeDate IsNot Nothing Then
             If closeDate.IsClosed Then
@@ -34,44 +34,44 @@ Partial Public Class frmInnerExport
             End If
         End If
 
-        eua = EDIT
-        dgv.ReadOnly = False
+        strState = EDIT
+        dgDetail.ReadOnly = False
         ' The grid's own new-row line is switched off, so the only extra entry row is the blank
         ' DataRow added below.
-        dgv.AllowUserToAddRows = False
-        dgv.Columns(col_Product_Name.Name).ReadOnly = False
-        dgv.Columns(col_Qty.Name).ReadOnly = False
-        dgv.Columns(col_Note.Name).ReadOnly = False
-        dgv.Columns(col_Sno.Name).ReadOnly = True
+        dgDetail.AllowUserToAddRows = False
+        dgDetail.Columns(colProductName.Name).ReadOnly = False
+        dgDetail.Columns(colQuantity.Name).ReadOnly = False
+        dgDetail.Columns(colNote.Name).ReadOnly = False
+        dgDetail.Columns(colID.Name).ReadOnly = True
 
         ' A blank row is appended only when the table already holds rows. Validation skips the
         ' last row, so this row must stay last.
-        If euv.Rows.Count > 0 Then euv.Rows.Add(euv.NewRow)
-        If euw.Rows.Count > 0 Then euw.Rows.Add(euw.NewRow)
+        If mdtbInnerExportDetail.Rows.Count > 0 Then mdtbInnerExportDetail.Rows.Add(mdtbInnerExportDetail.NewRow)
+        If mdtbInnerExportImportDetail.Rows.Count > 0 Then mdtbInnerExportImportDetail.Rows.Add(mdtbInnerExportImportDetail.NewRow)
 
-        evb(eua)
+        mEmtileDataGridView(strState)
 
-        mSetCaptionForButton(btnSave, euh, eui)
-        mSetIconButton(btnSave, 2)
-        btnSave.Enabled = True
+        mSetCaptionForButton(btnEdit, euh, eui)
+        mSetIconButton(btnEdit, 2)
+        btnEdit.Enabled = True
 
         mSetCaptionForButton(btnPrint, eul, eum)
         mSetIconButton(btnPrint, 2)
 
         ' These arguments must match the ones passed to IsExistNumber in IsValidData, or the
         ' uniqueness check tests a different number sequence.
-        eub = InnerExportBus.GetNewNumberInnerExport(euo, eun, CStr(euq))
+        strInnerExportNumber = InnerExportBus.GetNewNumberInnerExport(mintMonth, mintYear, CStr(mintType))
 
-        txtSignerUnitName.Text = euu + "PXNB"
-        ' The number is the voucher year followed by eub, so year 2024 with eub "0012" gives
+        txtSign.Text = mstrSignInnerExportNumber + "PXNB"
+        ' The number is the voucher year followed by strInnerExportNumber, so year 2024 with strInnerExportNumber "0012" gives
         ' "20240012".
-        txtVoucherNumber.Text = CDate(txtVocherDate.Text).ToString("yyyy").Replace("-", String.Empty) + eub
+        txtNumber.Text = CDate(txtDat.Text).ToString("yyyy").Replace("-", String.Empty) + strInnerExportNumber
 
-        evp()
-        txtVocherDate.Focus()
+        mSetTextButtonForInnerExportControl()
+        txtDat.Focus()
     End Sub
 
-    Private Sub btnPrint_Click(ByVal e As System.Object, ByVal s As System.EventArgs)
+    Private Sub btnPrint_Click(ByVal e As System.Object, ByVal s As System.EventArgs) Handles btnPrint.Click
         PrintVoucher()
     End Sub
 
@@ -81,7 +81,7 @@ Partial Public Class frmInnerExport
         Dim signer As String = "PNB"
         _voucherCode = "PNB"
 
-        _frmPrintGeneral = New frmPrintGeneral(_voucherCode, euc, signer, CDate(txtVocherDate.Text))
+        _frmPrintGeneral = New frmPrintGeneral(_voucherCode, mstrID, signer, CDate(txtDat.Text))
         _frmPrintGeneral.MdiParent = Me.ParentForm
         mShowForm(_frmPrintGeneral)
     End Sub
@@ -93,8 +93,8 @@ Partial Public Class frmInnerExport
             Dim _frmCustomerList As New frmCustomerList(_menu.itemID)
 
             mShowFromDialog(_frmCustomerList)
-            evc()
-            txtCustomerCode.Focus()
+            mCustomerLoad()
+            txtObjectID.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -103,24 +103,24 @@ Partial Public Class frmInnerExport
     Private Sub FillCustomerInfo(ByVal _key As String)
         Dim _customerEntity As CustomerEntity = CustomerBus.GetItemByKey(_key)
         If _customerEntity IsNot Nothing Then
-            txtCustomerName.Text = _customerEntity.Name
-            txtCustomerAddress.Text = _customerEntity.Address
-            txtCustomerTaxCode.Text = _customerEntity.TaxCode
+            txtObjectName.Text = _customerEntity.Name
+            txtAddress.Text = _customerEntity.Address
+            txtTaxCode.Text = _customerEntity.TaxCode
             ' A receiver name the user already typed is kept.
-            If txtReceiverName.Text = String.Empty Then txtReceiverName.Text = _customerEntity.Name
+            If txtReceiver.Text = String.Empty Then txtReceiver.Text = _customerEntity.Name
         Else
             ' An unknown code unlocks the customer fields so they can be typed by hand.
-            txtCustomerName.ReadOnly = False
-            txtCustomerAddress.ReadOnly = False
-            txtCustomerTaxCode.ReadOnly = False
+            txtObjectName.ReadOnly = False
+            txtAddress.ReadOnly = False
+            txtTaxCode.ReadOnly = False
 
-            txtCustomerName.BackColor = mColorEnable
-            txtCustomerAddress.BackColor = mColorEnable
-            txtCustomerTaxCode.BackColor = mColorEnable
+            txtObjectName.BackColor = mColorEnable
+            txtAddress.BackColor = mColorEnable
+            txtTaxCode.BackColor = mColorEnable
         End If
     End Sub
 
-    Private Sub NextControl_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+    Private Sub NextControl_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs) Handles txtObjectID.KeyDown, txtObjectName.KeyDown, txtAddress.KeyDown, txtReceiver.KeyDown, txtContent.KeyDown, txtDocument.KeyDown
         If s.KeyCode = Keys.Enter Or s.KeyCode = Keys.Down Then
             ' Suppressing the key stops Enter or Down from also acting inside the control before
             ' focus moves.
@@ -132,27 +132,27 @@ Partial Public Class frmInnerExport
         End If
     End Sub
 
-    Private Sub SignerUnit_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs)
+    Private Sub SignerUnit_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs) Handles txtSign.KeyDown
         If s.KeyCode = Keys.Enter Or s.KeyCode = Keys.Down Then
             ' Enter or Down here jumps straight to the grid instead of the next control in tab
             ' order.
-            dgv.Focus()
+            dgDetail.Focus()
         ElseIf s.KeyCode = Keys.Up Then
             s.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         End If
     End Sub
 
-    Private Sub VoucherDate_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs)
+    Private Sub VoucherDate_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs) Handles txtDat.KeyDown
         If s.KeyCode = Keys.Enter Or s.KeyCode = Keys.Down Then
-            dgv.Focus()
+            dgDetail.Focus()
         ElseIf s.KeyCode = Keys.Up Then
             s.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         End If
     End Sub
 
-    Private Sub VoucherNumber_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs)
+    Private Sub VoucherNumber_KeyDown(ByVal e As System.Object, ByVal s As System.Windows.Forms.KeyEventArgs) Handles txtNumber.KeyDown
         If s.KeyCode = Keys.Enter Or s.KeyCode = Keys.Down Then
             s.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -166,10 +166,10 @@ Partial Public Class frmInnerExport
         ' eux is True only while the grid refreshes, so pending cell state is pushed through
         ' before the rows are read.
         eux = True
-        dgv.Refresh()
+        dgDetail.Refresh()
         eux = False
 
-        Dim tableIsClosed As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtVocherDate.Text))
+        Dim tableIsClosed As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
         If tableIsClosed IsNot Nothing Then
             If tableIsClosed.IsClosed Then
                 mShowMessage(String.Empty, String.Empty, "Ng vĂ y " & tableIsClosed.Date.ToString("dd/MM/yyyy") & " ä ÷Ñc khoĂ sÄ", mStrCaptionMessage)
@@ -179,59 +179,59 @@ Partial Public Class frmInnerExport
 
         ' A month or year that differs from the picker only warns. Answering No cancels the save;
         ' any other answer continues.
-        If CDate(txtVocherDate.Text).Month <> dtPicVoucherDate.Value.Month Or CDate(txtVocherDate.Text).Year <> dtPicVoucherDate.Value.Year Then
+        If CDate(txtDat.Text).Month <> dtpMonth.Value.Month Or CDate(txtDat.Text).Year <> dtpMonth.Value.Year Then
             If mShowMessage(mMsg00006, mstrCaptiontest, mMsg00017, mStrCaptionMessage) = DialogResult.No Then
-                txtVocherDate.Focus()
+                txtDat.Focus()
                 Return False
             End If
         End If
 
         ' With no customer code, receiver contact is forced on so the voucher still names a
         ' receiver.
-        If txtCustomerCode.Text = String.Empty And Not chkReceiverContact.Checked Then chkReceiverContact.Checked = True
-        If eua = EDIT Or eua = VIEW Then
+        If txtObjectID.Text = String.Empty And Not chkReceiverContact.Checked Then chkReceiverContact.Checked = True
+        If strState = EDIT Or strState = VIEW Then
             Dim _drster As DataRow
             ' The loop stops one row short, so the trailing blank row added when editing starts is
             ' never checked. An empty table runs no iterations.
-            For i As Integer = 0 To euv.Rows.Count - 2
-                _drster = euv.Rows(i)
+            For i As Integer = 0 To mdtbInnerExportDetail.Rows.Count - 2
+                _drster = mdtbInnerExportDetail.Rows(i)
                 ' Concatenating with String.Empty makes a DBNull cell fail the same way as an
                 ' empty one.
-                If _drster("Product_Name") & String.Empty = String.Empty Then
+                If _drster("Description") & String.Empty = String.Empty Then
                     mShowMessage("ThĂ´ng Bao", mMsg00001, "Chşa nhập tĂªn vŒt tư, hĂ ng hoĂ", mStrCaptionMessage)
-                    cboIsStockOrder.SelectedIndex = 0
-                    dgv.Focus()
-                    dgv.CurrentCell = dgv.Rows(i).Cells(col_ProductID.Name)
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    dgDetail.CurrentCell = dgDetail.Rows(i).Cells(colProductID.Name)
                     Return False
                 End If
 
-                If _drster("UnitName") & String.Empty = String.Empty Then
+                If _drster("UnitID") & String.Empty = String.Empty Then
                     mShowMessage("ThĂ´ng Bao", mMsg00001, "Chşa nhập ÷Ên vẴ tĂnh", mStrCaptionMessage)
-                    cboIsStockOrder.SelectedIndex = 0
-                    dgv.Focus()
-                    dgv.CurrentCell = dgv.Rows(i).Cells(col_UnitName.Name)
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    dgDetail.CurrentCell = dgDetail.Rows(i).Cells(colProductName.Name)
                     Return False
                 End If
 
                 If _drster("Quantity") & String.Empty = String.Empty Then
                     mShowMessage("ThĂ´ng Bao", mMsg00001, "Chşa nhập số lư÷Ñng", mStrCaptionMessage)
-                    cboIsStockOrder.SelectedIndex = 0
-                    dgv.Focus()
-                    dgv.CurrentCell = dgv.Rows(i).Cells(col_Qty.Name)
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    dgDetail.CurrentCell = dgDetail.Rows(i).Cells(colQuantity.Name)
                     Return False
                 End If
             Next
         End If
 
-        If eua = EDIT Then
+        If strState = EDIT Then
             ' A number already taken is replaced with a fresh one using the same three arguments
             ' as the numbering call. Validation still returns True, so the save goes ahead with
             ' the new number.
-            If InnerExportBus.IsExistNumber(eub, euo, eun, CStr(euq)) Then
-                mShowMessage(mMsg00003, mMsg00016, "Số phiếu " + txtVoucherNumber.Text + " ThĂ´ng tin sß sśng trong hệ thống", mStrCaptionMessage)
-                eub = InnerExportBus.GetNewNumberInnerExport(euo, eun, CStr(euq))
-                txtSignerUnitName.Text = euu + "PXNB"
-                txtVoucherNumber.Text = CDate(txtVocherDate.Text).ToString("yyyy").Replace("-", String.Empty) + eub
+            If InnerExportBus.IsExistNumber(strInnerExportNumber, mintMonth, mintYear, CStr(mintType)) Then
+                mShowMessage(mMsg00003, mMsg00016, "Số phiếu " + txtNumber.Text + " ThĂ´ng tin sß sśng trong hệ thống", mStrCaptionMessage)
+                strInnerExportNumber = InnerExportBus.GetNewNumberInnerExport(mintMonth, mintYear, CStr(mintType))
+                txtSign.Text = mstrSignInnerExportNumber + "PXNB"
+                txtNumber.Text = CDate(txtDat.Text).ToString("yyyy").Replace("-", String.Empty) + strInnerExportNumber
             End If
         End If
 

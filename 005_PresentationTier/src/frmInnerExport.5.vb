@@ -11,7 +11,7 @@ Partial Public Class frmInnerExport
     Private SoPhieu As String
     Private ID As String
     ''' <summary>
-    ''' The position of the current record in ListObject. A negative value blocks a revision save.
+    ''' The position of the current record in mlistInnerExport. A negative value blocks a revision save.
     ''' </summary>
     Private Index As Integer
     Private ListObject As System.Collections.ArrayList
@@ -22,60 +22,60 @@ Partial Public Class frmInnerExport
     ''' </summary>
     Private dataTableMaster As DataTable
     ''' <summary>
-    ''' Import lines, saved as InnerExportImportDetailEntity with the same ID counter as the export
+    ''' Import lines, saved as InnerExportImportDetailEntity with the same mstrID counter as the export
     ''' lines.
     ''' </summary>
     Private dataTableMasterImport As DataTable
 
-    Private Sub grvList_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles MyBase.Load
+    Private Sub grvList_CellBeginEdit(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
         ' In view mode no rows are added.
-        If nameScreen = "View" Then Exit Sub
-        ' Beginning an edit in the last row of dataTableMaster calls grvList_AddNewRow. Save later
+        If strState = "View" Then Exit Sub
+        ' Beginning an edit in the last row of mdtbInnerExportDetail calls grvList_AddNewRow. Save later
         ' drops the last row.
-        If e.RowIndex = dataTableMaster.Rows.Count - 1 Then
+        If e.RowIndex = mdtbInnerExportDetail.Rows.Count - 1 Then
             grvList_AddNewRow()
         End If
     End Sub
 
     Private Sub Save()
         Dim oValue As String = String.Empty
-        If dataTableMaster.Rows.Count > 0 Then
+        If mdtbInnerExportDetail.Rows.Count > 0 Then
             ' The last row of the export table is always dropped before saving, even if it holds
             ' data. The import table is not trimmed and relies only on the empty-ProductID skip.
-            dataTableMaster.Rows.RemoveAt(dataTableMaster.Rows.Count - 1)
+            mdtbInnerExportDetail.Rows.RemoveAt(mdtbInnerExportDetail.Rows.Count - 1)
         End If
         ' This comparison ignores case, while the "View" check at the start of
         ' grvList_CellBeginEdit does not.
-        If nameScreen.ToUpper() = "EDITDRAFT" Then
+        If strState.ToUpper() = "EDITDRAFT" Then
             Dim InnerExportBO As InnerExportEntity = New InnerExportEntity()
             With InnerExportBO
-                .InnerExportTypeID = InnerExportTypeID
+                .InnerExportTypeID = mintType
                 .ID = mGetNewID(0)
-                .Date = dtpDate.Text
-                .Description = txtDescription.Text
+                .Date = txtDat.Text
+                .Description = txtContent.Text
                 .EmployeeID = txtEmployeeID.Text
                 .Receiver = txtReceiver.Text
-                .Doccument = txtDoccument.Text
-                .Number = SoPhieu
-                .CustomerID = txtCustomerID.Text
-                .CustomerName = txtCustomerName.Text
+                .Doccument = txtDocument.Text
+                .Number = strInnerExportNumber
+                .CustomerID = txtObjectID.Text
+                .CustomerName = txtObjectName.Text
                 .CustomerAddress = txtAddress.Text
                 .CustomerTaxCode = txtTaxCode.Text
-                .Extras = mGetNumBerSQL(txtExtra.Text)
+                .Extras = mGetNumBerSQL(txtExtras.Text)
                 .Status = 1 ''mode draft, mode waiting for approve
-                .Sign = Sign
+                .Sign = mstrSignInnerExportNumber
                 ' Concatenating with String.Empty turns a missing selection into an empty string,
                 ' which means no linked order.
-                .OrderID = cboMasterExport.SelectedValue & String.Empty
+                .OrderID = cboOrder.SelectedValue & String.Empty
                 .Debt = False
                 .UserID = mUserID
                 .UpdateTime = GlobalBus.getServerDatetime
                 ' A new document is the root of its own version chain.
                 .RootID = .ID
                 'Ngay dao han
-                If mGetNumberDouble(txtDueDay.Text) > 0 Then
-                    .DueDayQuantity = mGetNumBerSQL(txtDueDay.Text)
-                    .DueDate = .Date.AddDays(mGetNumberDouble(txtDueDay.Text))
+                If mGetNumberDouble(txtDueDayQuantity.Text) > 0 Then
+                    .DueDayQuantity = mGetNumBerSQL(txtDueDayQuantity.Text)
+                    .DueDate = .Date.AddDays(mGetNumberDouble(txtDueDayQuantity.Text))
                 Else
                     .DueDayQuantity = 0
                     .DueDate = DateTime.MinValue
@@ -84,43 +84,43 @@ Partial Public Class frmInnerExport
                 .StoreID = mStoreID
             End With
             InnerExportBus.AddNew(InnerExportBO)
-            ' ID and Index now point at the new record, so a later revision save finds it.
-            ID = InnerExportBO.ID
-            ListObject.Add(InnerExportBO)
-            Index = ListObject.Count - 1
+            ' mstrID and mintCurrentRecord now point at the new record, so a later revision save finds it.
+            mstrID = InnerExportBO.ID
+            mlistInnerExport.Add(InnerExportBO)
+            mintCurrentRecord = mlistInnerExport.Count - 1
             ' The counter is shared with the import loop, so import line IDs continue from it.
             ' With 3 export lines, the first import line uses 4.
             Dim iResult As Integer = 0
-            For Each dr As DataRow In dataTableMaster.Rows
-                ' Rows with no ProductID are skipped and do not advance the ID counter.
-                If dr(InnerExportDetailEntity.fldProductID) & String.Empty = String.Empty Then Continue For
+            For Each dr As DataRow In mdtbInnerExportDetail.Rows
+                ' Rows with no ProductID are skipped and do not advance the mstrID counter.
+                If dr(F.ProductID) & String.Empty = String.Empty Then Continue For
                 iResult += 1
                 Dim InnerExportDetailBO As InnerExportDetailEntity = New InnerExportDetailEntity()
                 With InnerExportDetailBO
-                    .ProductID = dr(InnerExportDetailEntity.fldProductID) & String.Empty
-                    .Code = dr(InventoryEntity.fldCode) & String.Empty
-                    .StoreID = dr(StoreEntity.fldID) & String.Empty
-                    .Note = dr(InnerExportDetailEntity.fldNote) & String.Empty
-                    .Description = dr(InnerExportDetailEntity.fldDescription) & String.Empty
-                    .Spec = dr(InnerExportDetailEntity.fldSpec) & String.Empty
-                    .Quantity = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQuantity))
-                    .Quantity2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQuantity2))
-                    .UnitPrice = mGetNumBerSQL(dr(InnerExportDetailEntity.fldUnitPrice))
-                    .UnitPrice2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldUnitPrice2))
-                    .Amount = mGetNumBerSQL(dr(InnerExportDetailEntity.fldAmount))
-                    .Amount2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldAmount2))
-                    .TaxAmount = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxAmount))
-                    .TaxAmount2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxAmount2))
+                    .ProductID = dr(F.ProductID) & String.Empty
+                    .Code = dr(F.Code) & String.Empty
+                    .StoreID = dr(F.storeID) & String.Empty
+                    .Note = dr(F.Note) & String.Empty
+                    .Description = dr(F.Description) & String.Empty
+                    .Spec = dr(F.Spec) & String.Empty
+                    .Quantity = mGetNumBerSQL(dr(F.Quantity))
+                    .Quantity2 = mGetNumBerSQL(dr(F.Quantity2))
+                    .UnitPrice = mGetNumBerSQL(dr(F.UnitPrice))
+                    .UnitPrice2 = mGetNumBerSQL(dr(F.UnitPrice2))
+                    .Amount = mGetNumBerSQL(dr(F.Amount))
+                    .Amount2 = mGetNumBerSQL(dr(F.Amount2))
+                    .TaxAmount = mGetNumBerSQL(dr(F.TaxAmount))
+                    .TaxAmount2 = mGetNumBerSQL(dr(F.TaxAmount2))
                     ' The cost price and cost amount are copied from the sale price and amount of
                     ' the same line.
                     .UnitCostPrice = .UnitPrice
                     .CostAmount = .Amount
-                    .TaxRate = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxRate))
-                    .QtyFinishedProduct = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQtyFinishedProduct))
-                    .FinishedProductID = dr(InnerExportDetailEntity.fldFinishedProductID) & String.Empty
-                    .FinishedProductName = dr(InnerExportDetailEntity.fldFinishedProductName) & String.Empty
-                    .UnitID = dr(UnitEntity.fldID) & String.Empty
-                    .UnitID2 = dr(InnerExportDetailEntity.fldUnitID2) & String.Empty
+                    .TaxRate = mGetNumBerSQL(dr(F.TaxRate))
+                    .QtyFinishedProduct = mGetNumBerSQL(dr(F.QtyFinishedProduct))
+                    .FinishedProductID = dr(F.FinishedProductID) & String.Empty
+                    .FinishedProductName = dr(F.FinishedProductName) & String.Empty
+                    .UnitID = dr(F.unitID) & String.Empty
+                    .UnitID2 = dr(F.UnitID2) & String.Empty
                     ' The tax amounts read above are overwritten, so every line is saved with zero
                     ' tax amounts. TaxRate keeps the grid value.
                     .TaxAmount = 0
@@ -129,10 +129,10 @@ Partial Public Class frmInnerExport
                     .UserID = mUserID
                     .InnerExportID = InnerExportBO.ID
                     .ID = mGetNewID(iResult)
-                    ' oValue holds every line ID issued in this save. IndexOf is a substring test,
-                    ' so an ID found anywhere in the joined text, even across two IDs, is
+                    ' oValue holds every line mstrID issued in this save. IndexOf is a substring test,
+                    ' so an mstrID found anywhere in the joined text, even across two IDs, is
                     ' rejected. The loop ends only once mGetNewID returns an unused value. The
-                    ' header ID is not part of oValue.
+                    ' header mstrID is not part of oValue.
                     While oValue.IndexOf(.ID) > -1
                         .ID = mGetNewID(iResult)
                     End While
@@ -140,31 +140,31 @@ Partial Public Class frmInnerExport
                 End With
                 InnerExportDetailBus.AddNew(InnerExportDetailBO)
             Next
-            For Each dr As DataRow In dataTableMasterImport.Rows
-                If dr(InnerExportDetailEntity.fldProductID) & String.Empty = String.Empty Then Continue For
+            For Each dr As DataRow In mdtbInnerExportImportDetail.Rows
+                If dr(F.ProductID) & String.Empty = String.Empty Then Continue For
                 iResult += 1
                 ' Unlike export lines, import lines also keep ProductIDParent and carry no cost or
                 ' finished-product fields.
                 Dim exportImportDetailBO As InnerExportImportDetailEntity = New InnerExportImportDetailEntity()
                 With exportImportDetailBO
-                    .ProductID = dr(InnerExportDetailEntity.fldProductID) & String.Empty
-                    .Code = dr(InventoryEntity.fldCode) & String.Empty
-                    .ProductIDParent = dr(InnerExportDetailEntity.fldProductIDParent) & String.Empty
-                    .StoreID = dr(StoreEntity.fldID) & String.Empty
-                    .Note = dr(InnerExportDetailEntity.fldNote) & String.Empty
-                    .Description = dr(InnerExportDetailEntity.fldDescription) & String.Empty
-                    .Spec = dr(InnerExportDetailEntity.fldSpec) & String.Empty
-                    .Quantity = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQuantity))
-                    .Quantity2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQuantity2))
-                    .UnitPrice = mGetNumBerSQL(dr(InnerExportDetailEntity.fldUnitPrice))
-                    .UnitPrice2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldUnitPrice2))
-                    .Amount = mGetNumBerSQL(dr(InnerExportDetailEntity.fldAmount))
-                    .Amount2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldAmount2))
-                    .TaxAmount = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxAmount))
-                    .TaxAmount2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxAmount2))
-                    .TaxRate = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxRate))
-                    .UnitID = dr(UnitEntity.fldID) & String.Empty
-                    .UnitID2 = dr(InnerExportDetailEntity.fldUnitID2) & String.Empty
+                    .ProductID = dr(F.ProductID) & String.Empty
+                    .Code = dr(F.Code) & String.Empty
+                    .ProductIDParent = dr(F.ProductIDParent) & String.Empty
+                    .StoreID = dr(F.storeID) & String.Empty
+                    .Note = dr(F.Note) & String.Empty
+                    .Description = dr(F.Description) & String.Empty
+                    .Spec = dr(F.Spec) & String.Empty
+                    .Quantity = mGetNumBerSQL(dr(F.Quantity))
+                    .Quantity2 = mGetNumBerSQL(dr(F.Quantity2))
+                    .UnitPrice = mGetNumBerSQL(dr(F.UnitPrice))
+                    .UnitPrice2 = mGetNumBerSQL(dr(F.UnitPrice2))
+                    .Amount = mGetNumBerSQL(dr(F.Amount))
+                    .Amount2 = mGetNumBerSQL(dr(F.Amount2))
+                    .TaxAmount = mGetNumBerSQL(dr(F.TaxAmount))
+                    .TaxAmount2 = mGetNumBerSQL(dr(F.TaxAmount2))
+                    .TaxRate = mGetNumBerSQL(dr(F.TaxRate))
+                    .UnitID = dr(F.unitID) & String.Empty
+                    .UnitID2 = dr(F.UnitID2) & String.Empty
                     .TaxAmount = 0
                     .TaxAmount2 = 0
                     .UpdateTime = GlobalBus.getServerDatetime
@@ -178,42 +178,42 @@ Partial Public Class frmInnerExport
                 End With
                 InnerExportImportDetailBus.AddNew(exportImportDetailBO)
             Next
-        ElseIf nameScreen.ToUpper() = "ADDNEW" Then
+        ElseIf strState.ToUpper() = "ADDNEW" Then
             ' With no current record there is nothing to revise. The trailing export row has
             ' already been removed by this point.
-            If Index < 0 Then Exit Sub
+            If mintCurrentRecord < 0 Then Exit Sub
             ' Every version sharing this RootID is set to status 2 before the new version is
             ' added. Keep this ahead of AddNew, or the new version would share the RootID and be
             ' retired with the rest.
-            InnerExportBus.UpdateStatusByRootID(InnerExportBus.GetItemByKey(ID).RootID, 2)
+            InnerExportBus.UpdateStatusByRootID(InnerExportBus.GetItemByKey(mstrID).RootID, 2)
             Dim InnerExportBO As InnerExportEntity = New InnerExportEntity()
             With InnerExportBO
-                .InnerExportTypeID = InnerExportTypeID
+                .InnerExportTypeID = mintType
                 .ID = mGetNewID(0)
-                .Date = dtpDate.Text
-                .Description = txtDescription.Text
+                .Date = txtDat.Text
+                .Description = txtContent.Text
                 .EmployeeID = txtEmployeeID.Text
                 .Receiver = txtReceiver.Text
-                .Doccument = txtDoccument.Text
-                .Number = SoPhieu
-                .CustomerID = txtCustomerID.Text
-                .CustomerName = txtCustomerName.Text
+                .Doccument = txtDocument.Text
+                .Number = strInnerExportNumber
+                .CustomerID = txtObjectID.Text
+                .CustomerName = txtObjectName.Text
                 .CustomerAddress = txtAddress.Text
                 .CustomerTaxCode = txtTaxCode.Text
-                .Extras = mGetNumBerSQL(txtExtra.Text)
+                .Extras = mGetNumBerSQL(txtExtras.Text)
                 .Status = 1 ''mode draft, mode waiting for approve
-                .Sign = Sign
-                .OrderID = cboMasterExport.SelectedValue & String.Empty
+                .Sign = mstrSignInnerExportNumber
+                .OrderID = cboOrder.SelectedValue & String.Empty
                 .Debt = False
                 .UserID = mUserID
                 .UpdateTime = GlobalBus.getServerDatetime
-                ' This reads the record that ID still points to, so it must stay before ID is
+                ' This reads the record that mstrID still points to, so it must stay before mstrID is
                 ' reassigned below.
-                .RootID = InnerExportBus.GetItemByKey(ID).RootID
+                .RootID = InnerExportBus.GetItemByKey(mstrID).RootID
                 'Ngay dao han
-                If mGetNumberDouble(txtDueDay.Text) > 0 Then
-                    .DueDayQuantity = mGetNumBerSQL(txtDueDay.Text)
-                    .DueDate = .Date.AddDays(mGetNumberDouble(txtDueDay.Text))
+                If mGetNumberDouble(txtDueDayQuantity.Text) > 0 Then
+                    .DueDayQuantity = mGetNumBerSQL(txtDueDayQuantity.Text)
+                    .DueDate = .Date.AddDays(mGetNumberDouble(txtDueDayQuantity.Text))
                 Else
                     .DueDayQuantity = 0
                     .DueDate = DateTime.MinValue
@@ -223,36 +223,36 @@ Partial Public Class frmInnerExport
             End With
             InnerExportBus.AddNew(InnerExportBO)
             ' A revision replaces its list entry in place instead of appending.
-            ListObject(Index) = InnerExportBO
-            ID = InnerExportBO.ID
+            mlistInnerExport(mintCurrentRecord) = InnerExportBO
+            mstrID = InnerExportBO.ID
             Dim iResult As Integer = 0
-            For Each dr As DataRow In dataTableMaster.Rows
-                If dr(InnerExportDetailEntity.fldProductID) & String.Empty = String.Empty Then Continue For
+            For Each dr As DataRow In mdtbInnerExportDetail.Rows
+                If dr(F.ProductID) & String.Empty = String.Empty Then Continue For
                 iResult += 1
                 Dim InnerExportDetailBO As InnerExportDetailEntity = New InnerExportDetailEntity()
                 With InnerExportDetailBO
-                    .ProductID = dr(InnerExportDetailEntity.fldProductID) & String.Empty
-                    .Code = dr(InventoryEntity.fldCode) & String.Empty
-                    .StoreID = dr(StoreEntity.fldID) & String.Empty
-                    .Note = dr(InnerExportDetailEntity.fldNote) & String.Empty
-                    .Description = dr(InnerExportDetailEntity.fldDescription) & String.Empty
-                    .Spec = dr(InnerExportDetailEntity.fldSpec) & String.Empty
-                    .Quantity = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQuantity))
-                    .Quantity2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQuantity2))
-                    .UnitPrice = mGetNumBerSQL(dr(InnerExportDetailEntity.fldUnitPrice))
-                    .UnitPrice2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldUnitPrice2))
-                    .Amount = mGetNumBerSQL(dr(InnerExportDetailEntity.fldAmount))
-                    .Amount2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldAmount2))
-                    .TaxAmount = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxAmount))
-                    .TaxAmount2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxAmount2))
+                    .ProductID = dr(F.ProductID) & String.Empty
+                    .Code = dr(F.Code) & String.Empty
+                    .StoreID = dr(F.storeID) & String.Empty
+                    .Note = dr(F.Note) & String.Empty
+                    .Description = dr(F.Description) & String.Empty
+                    .Spec = dr(F.Spec) & String.Empty
+                    .Quantity = mGetNumBerSQL(dr(F.Quantity))
+                    .Quantity2 = mGetNumBerSQL(dr(F.Quantity2))
+                    .UnitPrice = mGetNumBerSQL(dr(F.UnitPrice))
+                    .UnitPrice2 = mGetNumBerSQL(dr(F.UnitPrice2))
+                    .Amount = mGetNumBerSQL(dr(F.Amount))
+                    .Amount2 = mGetNumBerSQL(dr(F.Amount2))
+                    .TaxAmount = mGetNumBerSQL(dr(F.TaxAmount))
+                    .TaxAmount2 = mGetNumBerSQL(dr(F.TaxAmount2))
                     .UnitCostPrice = .UnitPrice
                     .CostAmount = .Amount
-                    .TaxRate = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxRate))
-                    .QtyFinishedProduct = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQtyFinishedProduct))
-                    .FinishedProductID = dr(InnerExportDetailEntity.fldFinishedProductID) & String.Empty
-                    .FinishedProductName = dr(InnerExportDetailEntity.fldFinishedProductName) & String.Empty
-                    .UnitID = dr(UnitEntity.fldID) & String.Empty
-                    .UnitID2 = dr(InnerExportDetailEntity.fldUnitID2) & String.Empty
+                    .TaxRate = mGetNumBerSQL(dr(F.TaxRate))
+                    .QtyFinishedProduct = mGetNumBerSQL(dr(F.QtyFinishedProduct))
+                    .FinishedProductID = dr(F.FinishedProductID) & String.Empty
+                    .FinishedProductName = dr(F.FinishedProductName) & String.Empty
+                    .UnitID = dr(F.unitID) & String.Empty
+                    .UnitID2 = dr(F.UnitID2) & String.Empty
                     .TaxAmount = 0
                     .TaxAmount2 = 0
                     .UpdateTime = GlobalBus.getServerDatetime
@@ -266,29 +266,29 @@ Partial Public Class frmInnerExport
                 End With
                 InnerExportDetailBus.AddNew(InnerExportDetailBO)
             Next
-            For Each dr As DataRow In dataTableMasterImport.Rows
-                If dr(InnerExportDetailEntity.fldProductID) & String.Empty = String.Empty Then Continue For
+            For Each dr As DataRow In mdtbInnerExportImportDetail.Rows
+                If dr(F.ProductID) & String.Empty = String.Empty Then Continue For
                 iResult += 1
                 Dim exportImportDetailBO As InnerExportImportDetailEntity = New InnerExportImportDetailEntity()
                 With exportImportDetailBO
-                    .ProductID = dr(InnerExportDetailEntity.fldProductID) & String.Empty
-                    .Code = dr(InventoryEntity.fldCode) & String.Empty
-                    .ProductIDParent = dr(InnerExportDetailEntity.fldProductIDParent) & String.Empty
-                    .StoreID = dr(StoreEntity.fldID) & String.Empty
-                    .Note = dr(InnerExportDetailEntity.fldNote) & String.Empty
-                    .Description = dr(InnerExportDetailEntity.fldDescription) & String.Empty
-                    .Spec = dr(InnerExportDetailEntity.fldSpec) & String.Empty
-                    .Quantity = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQuantity))
-                    .Quantity2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldQuantity2))
-                    .UnitPrice = mGetNumBerSQL(dr(InnerExportDetailEntity.fldUnitPrice))
-                    .UnitPrice2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldUnitPrice2))
-                    .Amount = mGetNumBerSQL(dr(InnerExportDetailEntity.fldAmount))
-                    .Amount2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldAmount2))
-                    .TaxAmount = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxAmount))
-                    .TaxAmount2 = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxAmount2))
-                    .TaxRate = mGetNumBerSQL(dr(InnerExportDetailEntity.fldTaxRate))
-                    .UnitID = dr(UnitEntity.fldID) & String.Empty
-                    .UnitID2 = dr(InnerExportDetailEntity.fldUnitID2) & String.Empty
+                    .ProductID = dr(F.ProductID) & String.Empty
+                    .Code = dr(F.Code) & String.Empty
+                    .ProductIDParent = dr(F.ProductIDParent) & String.Empty
+                    .StoreID = dr(F.storeID) & String.Empty
+                    .Note = dr(F.Note) & String.Empty
+                    .Description = dr(F.Description) & String.Empty
+                    .Spec = dr(F.Spec) & String.Empty
+                    .Quantity = mGetNumBerSQL(dr(F.Quantity))
+                    .Quantity2 = mGetNumBerSQL(dr(F.Quantity2))
+                    .UnitPrice = mGetNumBerSQL(dr(F.UnitPrice))
+                    .UnitPrice2 = mGetNumBerSQL(dr(F.UnitPrice2))
+                    .Amount = mGetNumBerSQL(dr(F.Amount))
+                    .Amount2 = mGetNumBerSQL(dr(F.Amount2))
+                    .TaxAmount = mGetNumBerSQL(dr(F.TaxAmount))
+                    .TaxAmount2 = mGetNumBerSQL(dr(F.TaxAmount2))
+                    .TaxRate = mGetNumBerSQL(dr(F.TaxRate))
+                    .UnitID = dr(F.unitID) & String.Empty
+                    .UnitID2 = dr(F.UnitID2) & String.Empty
                     .TaxAmount = 0
                     .TaxAmount2 = 0
                     .UpdateTime = GlobalBus.getServerDatetime
@@ -304,11 +304,11 @@ Partial Public Class frmInnerExport
             Next
         End If
 
-        ' This runs after either branch, and also when nameScreen matches neither. An unchecked
+        ' This runs after either branch, and also when strState matches neither. An unchecked
         ' box writes 0, so it clears an earlier delivered mark.
-        If cboMasterExport.SelectedValue & String.Empty <> String.Empty Then
-            Dim OrderBO As OrderEntity = OrderBus.GetItemByKey(cboMasterExport.SelectedValue & String.Empty)
-            If chkDeliveryStatus.Checked Then
+        If cboOrder.SelectedValue & String.Empty <> String.Empty Then
+            Dim OrderBO As OrderEntity = OrderBus.GetItemByKey(cboOrder.SelectedValue & String.Empty)
+            If chkIsDelivery.Checked Then
                 OrderBO.DeliveryStatus = 1
             Else
                 OrderBO.DeliveryStatus = 0

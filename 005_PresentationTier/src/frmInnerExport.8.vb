@@ -44,7 +44,7 @@ Partial Public Class frmInnerExport
             unitID = .UnitID
             unitID2 = .UnitID2
         End With
-        Select Case _Type
+        Select Case strState
             Case StringDecoder.Get(736423642)
                 If unitID <> unitID2 Then
                     ' Both amounts are shown only when the product has two different units. When
@@ -58,7 +58,7 @@ Partial Public Class frmInnerExport
                 ' Rows are matched on product and store together, so the same product sent from
                 ' another store is not subtracted. A row counts toward the first unit whichever
                 ' column holds that unit, and adds nothing if neither column does.
-                For Each row As DataGridViewRow In dtgEditor.Rows
+                For Each row As DataGridViewRow In dgDetail.Rows
                     ' Appending String.Empty lets an empty or DBNull cell, such as the blank last
                     ' row, compare as an empty string.
                     If (row.Cells(colProductID.Name).Value & String.Empty) = productID And (row.Cells(colStoreID.Name).Value & String.Empty) = storeID Then
@@ -76,7 +76,7 @@ Partial Public Class frmInnerExport
                     End If
                 Next
 
-                ' In this case nothing is added back for _InnerExportID; only the amounts in the
+                ' In this case nothing is added back for mstrID; only the amounts in the
                 ' grid are taken off the stock figure.
                 dblQuantity -= dblQuantityOutOfInnerExport
                 dblQuantity2 -= dblQuantityOutOfInnerExport2
@@ -89,7 +89,7 @@ Partial Public Class frmInnerExport
 
 
             Case StringDecoder.Get(736421660)
-                For Each row As DataGridViewRow In dtgEditor.Rows
+                For Each row As DataGridViewRow In dgDetail.Rows
                     If (row.Cells(colProductID.Name).Value & String.Empty) = productID And (row.Cells(colStoreID.Name).Value & String.Empty) = storeID Then
                         If unitID = (row.Cells(colUnit.Name).Value & String.Empty) Then
                             dblQuantityOutOfInnerExport += mGetNumberDouble(row.Cells(colQuantity.Name).Value)
@@ -106,10 +106,10 @@ Partial Public Class frmInnerExport
                 Next
                 ' Each unit is queried on its own, so each total stays in that unit and the two
                 ' are never mixed.
-                doubleQuantityin = BussinessTier.GlobalBus.getOutQuantityByInnerExportID_UnitID(productID, storeID, _InnerExportID, unitID)
-                doubleQuantityin2 = BussinessTier.GlobalBus.getOutQuantityByInnerExportID_UnitID(productID, storeID, _InnerExportID, unitID2)
+                doubleQuantityin = BussinessTier.GlobalBus.getOutQuantityByInnerExportID_UnitID(productID, storeID, mstrID, unitID)
+                doubleQuantityin2 = BussinessTier.GlobalBus.getOutQuantityByInnerExportID_UnitID(productID, storeID, mstrID, unitID2)
 
-                ' The amount already stored for _InnerExportID is added back and the grid's
+                ' The amount already stored for mstrID is added back and the grid's
                 ' current amounts are taken off, so the figure follows what the grid holds now.
                 ' For example, stock 100, stored for this export 30, grid now 40, gives 100 + 30 -
                 ' 40 = 90.
@@ -122,12 +122,12 @@ Partial Public Class frmInnerExport
                 End If
 
         End Select
-        ' A _Type that matches none of the cases gives an empty string.
+        ' A strState that matches none of the cases gives an empty string.
         Return string_
     End Function
 
 #Region "Event: Key Enter or Keydown => Focus Next Control"
-    Private Sub FocusNext_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub FocusNext_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtTaxCode.KeyDown, txtEmployeeID.KeyDown, txtDueDayQuantity.KeyDown, txtDeposit.KeyDown, txtExtras.KeyDown
         ' Enter and Down both move to the next control. SuppressKeyPress keeps the key from
         ' reaching the current control.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
@@ -138,40 +138,40 @@ Partial Public Class frmInnerExport
 
 #End Region
 
-    Private Sub LoadForm(ByVal sender As Object, ByVal e As System.EventArgs)
-        _InnerExportID = String.Empty
+    Private Sub LoadForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        mstrID = String.Empty
         InitControls()
         ' These are read after InitControls, so they take the picker's value once the controls are
         ' set up.
-        _InnerExportDateMonth = dtpDate.Value.Month
-        _InnerExportDateYear = dtpDate.Value.Year
+        mintMonth = dtpMonth.Value.Month
+        mintYear = dtpMonth.Value.Year
 
-        ' _Position stays -1 when no export exists for the chosen date.
-        _Position = -1
-        _ListInnerExports = ListByDate()
-        LoadByType(_Type)
-        If _ListInnerExports.Count > 0 Then
+        ' mintCurrentRecord stays -1 when no export exists for the chosen date.
+        mintCurrentRecord = -1
+        mlistInnerExport = mGetListInnerExport()
+        mEmtileDataGridView(strState)
+        If mlistInnerExport.Count > 0 Then
             mSetRightForm(Me, _ResourceFileName)
             ' The last export in the date list is the one shown first.
-            _Position = _ListInnerExports.Count - 1
-            LoadInfo(CType(_ListInnerExports(_Position), InnerExportEntity).ID)
+            mintCurrentRecord = mlistInnerExport.Count - 1
+            LoadInfo(CType(mlistInnerExport(mintCurrentRecord), InnerExportEntity).ID)
         Else
 
             ' With no export on this date, both grids are bound to the lists for an empty ID.
             ' AutoGenerateColumns is off so only the designed columns appear.
-            _ListDetailInnerExport = BussinessTier.InnerExportDetailBus.ListByInnerExportID(String.Empty)
-            dtgEditor.AutoGenerateColumns = False
-            dtgEditor.DataSource = _ListDetailInnerExport
+            mdtbInnerExportDetail = BussinessTier.InnerExportDetailBus.ListByInnerExportID(String.Empty)
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = mdtbInnerExportDetail
 
-            _ListInnerExport_InnerExportImport = BussinessTier.InnerExportImportDetailBus.ListByInnerExportID(String.Empty)
-            dtgImportList.AutoGenerateColumns = False
-            dtgImportList.DataSource = _ListInnerExport_InnerExportImport
+            mdtbInnerExportImportDetail = BussinessTier.InnerExportImportDetailBus.ListByInnerExportID(String.Empty)
+            dgImportDetail.AutoGenerateColumns = False
+            dgImportDetail.DataSource = mdtbInnerExportImportDetail
         End If
 
         BindDetail()
         UpdateTotal()
 
-        BussinessTier.GlobalBus.UpdateCloseInventories2(dtpDate.Value.Month, dtpDate.Value.Year)
+        BussinessTier.GlobalBus.UpdateCloseInventories2(dtpMonth.Value.Month, dtpMonth.Value.Year)
     End Sub
 
 #Region "Drop Down Order"
@@ -199,16 +199,16 @@ Partial Public Class frmInnerExport
         ' A blank entry at index 0 lets the user clear the reference. Choosing it takes the
         ' empty-ID branch of OrderReference_Changed and clears the order fields.
         listArr.Insert(0, objComboBoxNull)
-        mLoadComboBox(cboReferenceempty, listArr, StringDecoder.Get(736420035), StringDecoder.Get(736424710), StringDecoder.Get(736424947))
+        mLoadComboBox(cboOrder, listArr, StringDecoder.Get(736420035), StringDecoder.Get(736424710), StringDecoder.Get(736424947))
         ' Nothing is selected after loading, so no order is applied until the user picks one.
-        cboReferenceempty.SelectedIndex = -1
+        cboOrder.SelectedIndex = -1
         _IsHasEvent = True
     End Sub
 
 #End Region
 
 #Region "Get Order Info"
-    Private Sub Enter_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub Enter_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles cboOrder.KeyDown
         ' Only Enter moves focus here; Down keeps its normal behaviour in the control.
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
@@ -217,21 +217,21 @@ Partial Public Class frmInnerExport
     End Sub
 
 
-    Private Sub OrderReference_Changed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OrderReference_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboOrder.SelectedIndexChanged
         If _IsHasEvent = False Then Exit Sub
         ' A Nothing SelectedValue becomes an empty string here and is treated as no order.
-        Dim _OrderID As String = cboReferenceempty.SelectedValue & String.Empty
+        Dim _OrderID As String = cboOrder.SelectedValue & String.Empty
         If _OrderID = String.Empty Then
 
-            chkIsRefer.Checked = False
+            chkReceipt.Checked = False
             txtDeposit.Text = String.Empty
             txtExtras.Text = String.Empty
-            chkDeliveryStatus.Checked = False
-            nmrIDntroduce.Text = String.Empty
-            txtCustomerAddress1.Text = String.Empty
+            chkIsDelivery.Checked = False
+            txtAddress.Text = String.Empty
+            txtObjectID.Text = String.Empty
 
-            txtCusNameNew.Text = String.Empty
-            txtCustommerName.Text = String.Empty
+            txtObjectName.Text = String.Empty
+            txtReceiver.Text = String.Empty
 
         Else
             'Get Info Order
@@ -240,21 +240,21 @@ Partial Public Class frmInnerExport
 
             txtDeposit.Text = mFormatNumber(_OrderEntity.Deposit, 0)
             If _OrderEntity.DeliveryStatus = 0 Then
-                chkDeliveryStatus.Checked = False
+                chkIsDelivery.Checked = False
             Else
-                chkDeliveryStatus.Checked = True
+                chkIsDelivery.Checked = True
             End If
-            ' For the first _Type value only the deposit and delivery status are filled. Customer
+            ' For the first strState value only the deposit and delivery status are filled. Customer
             ' fields and order lines are not loaded.
-            If _Type <> StringDecoder.Get(736423642) Then
-                txtCustomerAddress1.ReadOnly = True
-                txtCustomerAddress1.Text = _OrderEntity.CustomerID
+            If strState <> StringDecoder.Get(736423642) Then
+                txtObjectID.ReadOnly = True
+                txtObjectID.Text = _OrderEntity.CustomerID
 
-                txtCustomerAddress1.ReadOnly = False
-                nmrIDntroduce.Text = _OrderEntity.CustomerAddress
+                txtObjectID.ReadOnly = False
+                txtAddress.Text = _OrderEntity.CustomerAddress
 
-                txtCusNameNew.Text = _OrderEntity.CustomerName
-                txtCustommerName.Text = _OrderEntity.CustomerName
+                txtObjectName.Text = _OrderEntity.CustomerName
+                txtReceiver.Text = _OrderEntity.CustomerName
 
                 txtExtras.Text = mFormatNumber(_OrderEntity.Extras, 0)
 
@@ -270,7 +270,7 @@ Partial Public Class frmInnerExport
     Private Sub LoadDetailFromOrder(ByVal InnerExportID As String)
         ' Existing lines are cleared first, so choosing an order replaces the grid's lines instead
         ' of adding to them.
-        _ListDetailInnerExport.Rows.Clear()
+        mdtbInnerExportDetail.Rows.Clear()
         Dim listDetail As DataTable
         listDetail = BussinessTier.OrderDetailBus.ListByOrderID(InnerExportID)
         Dim storeID As String = String.Empty
@@ -282,7 +282,7 @@ Partial Public Class frmInnerExport
 
         For Each drOrderDetail As DataRow In listDetail.Rows
             Dim drInnerExportDetail As DataRow
-            drInnerExportDetail = _ListDetailInnerExport.NewRow
+            drInnerExportDetail = mdtbInnerExportDetail.NewRow
             drInnerExportDetail(StringDecoder.Get(736422635)) = drOrderDetail(StringDecoder.Get(736422635))
             drInnerExportDetail(StringDecoder.Get(736426046)) = drOrderDetail(StringDecoder.Get(736426046))
             drInnerExportDetail(StringDecoder.Get(736413783)) = drOrderDetail(StringDecoder.Get(736413783))
@@ -295,13 +295,13 @@ Partial Public Class frmInnerExport
             drInnerExportDetail(StringDecoder.Get(736399001)) = drOrderDetail(StringDecoder.Get(736399001))
             drInnerExportDetail(StringDecoder.Get(736409507)) = drOrderDetail(StringDecoder.Get(736409507))
             drInnerExportDetail(StringDecoder.Get(736398892)) = drOrderDetail(StringDecoder.Get(736398892))
-            _ListDetailInnerExport.Rows.Add(drInnerExportDetail)
+            mdtbInnerExportDetail.Rows.Add(drInnerExportDetail)
         Next
         ' A blank row is added after the copied lines, so the grid ends with an empty line for
         ' entry.
         Dim drInnerExportDetailNull As DataRow
-        drInnerExportDetailNull = _ListDetailInnerExport.NewRow()
-        _ListDetailInnerExport.Rows.Add(drInnerExportDetailNull)
+        drInnerExportDetailNull = mdtbInnerExportDetail.NewRow()
+        mdtbInnerExportDetail.Rows.Add(drInnerExportDetailNull)
         ' Totals are worked out again because the lines were replaced.
         UpdateTotal()
     End Sub
@@ -327,9 +327,9 @@ Partial Public Class frmInnerExport
         ' Products whose category is flagged IsService are never checked. If the category lookup
         ' returns Nothing, the check still runs.
         If BussinessTier.CategoriesBus.GetItemByKey(product.CategoryID) IsNot Nothing AndAlso BussinessTier.CategoriesBus.GetItemByKey(product.CategoryID).IsService Then Return
-        Select Case _Type
+        Select Case strState
             Case StringDecoder.Get(736421666)
-                For Each row As DataGridViewRow In dtgEditor.Rows
+                For Each row As DataGridViewRow In dgDetail.Rows
                     If (row.Cells(colProductID.Name).Value & String.Empty) = productID And (row.Cells(colStoreID.Name).Value & String.Empty) = storeID Then
                         If unitID = (row.Cells(colUnit.Name).Value & String.Empty) Then
                             dblQuantityOutOfInnerExport += mGetNumberDouble(row.Cells(colQuantity.Name).Value)
@@ -346,7 +346,7 @@ Partial Public Class frmInnerExport
                 End If
 
             Case StringDecoder.Get(736421660)
-                For Each row As DataGridViewRow In dtgEditor.Rows
+                For Each row As DataGridViewRow In dgDetail.Rows
                     If (row.Cells(colProductID.Name).Value & String.Empty) = productID And (row.Cells(colStoreID.Name).Value & String.Empty) = storeID Then
                         If unitID = (row.Cells(colUnit.Name).Value & String.Empty) Then
                             dblQuantityOutOfInnerExport += mGetNumberDouble(row.Cells(colQuantity.Name).Value)
@@ -355,7 +355,7 @@ Partial Public Class frmInnerExport
                         End If
                     End If
                 Next
-                doubleQuantityin = BussinessTier.GlobalBus.getOutQuantityByInnerExportID_UnitID(productID, storeID, _InnerExportID, unitID)
+                doubleQuantityin = BussinessTier.GlobalBus.getOutQuantityByInnerExportID_UnitID(productID, storeID, mstrID, unitID)
                 ' Same rule as the display: the stored amount for this export is added back before
                 ' the grid's amounts are taken off.
                 dblQuantity = dblQuantity + doubleQuantityin - dblQuantityOutOfInnerExport
@@ -365,13 +365,13 @@ Partial Public Class frmInnerExport
         End Select
     End Sub
 
-    Private Sub CheckQuantity2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CheckQuantity2(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtReceivedAmount.Leave
         ' A negative value is refused, reset and given focus again. UpdateTotal runs in every
         ' case.
-        If mGetNumberDouble(txtQuantity2.Text) < 0 Then
+        If mGetNumberDouble(lblRemain_value.Text) < 0 Then
             mShowMessage(StringDecoder.Get(736420196), StringDecoder.Get(736419948), StringDecoder.Get(736397534), mStrCaptionMessage)
-            txtQuantity2.Text = StringDecoder.Get(736420043)
-            txtQuantity2.Focus()
+            lblRemain_value.Text = StringDecoder.Get(736420043)
+            lblRemain_value.Focus()
         End If
         UpdateTotal()
     End Sub
@@ -392,12 +392,12 @@ Partial Public Class frmInnerExport
 
 
 
-    Private Sub CalculateRemain(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CalculateRemain(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDeposit.TextChanged
         ' The remaining amount is the total less the deposit. For example, total 1,500,000 and
         ' deposit 500,000 give 1,000,000, shown with no decimals.
-        Dim total As Double = mGetNumberDouble(txtTotal.Text) - mGetNumberDouble(txtDeposit.Text)
+        Dim total As Double = mGetNumberDouble(lblSumAmount_value.Text) - mGetNumberDouble(txtDeposit.Text)
 
-        txtQuantity2.Text = mFormatNumber(total, 0)
+        lblRemain_value.Text = mFormatNumber(total, 0)
 
 
         UpdateTotal()

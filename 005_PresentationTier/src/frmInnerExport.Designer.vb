@@ -123,7 +123,7 @@ Partial Class frmInnerExport
         Me.mnuShortKey_OK = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuShortKey_AddDetail = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuShortKey_DeleteDetail = New System.Windows.Forms.ToolStripMenuItem
-        Me.txtEvent = New System.Windows.Forms.TextBox
+        Me.txtAddress = New System.Windows.Forms.TextBox
         Me.colProductID_ = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.colCode_ = New System.Windows.Forms.DataGridViewTextBoxColumn
         Me.colProductName_ = New System.Windows.Forms.DataGridViewTextBoxColumn
@@ -1148,31 +1148,31 @@ Partial Class frmInnerExport
         Me.mnuShortKey_DeleteDetail.Size = New System.Drawing.Size(174, 22)
         Me.mnuShortKey_DeleteDetail.Text = "View Log"
         '
-        'txtEvent
+        'txtAddress
         '
-        Me.txtEvent.Location = New System.Drawing.Point(307, 47)
-        Me.txtEvent.Name = "txtEvent"
-        Me.txtEvent.Size = New System.Drawing.Size(57, 22)
-        Me.txtEvent.TabIndex = 59
-        Me.txtEvent.TabStop = False
+        Me.txtAddress.Location = New System.Drawing.Point(307, 47)
+        Me.txtAddress.Name = "txtAddress"
+        Me.txtAddress.Size = New System.Drawing.Size(57, 22)
+        Me.txtAddress.TabIndex = 59
+        Me.txtAddress.TabStop = False
         '
         'colProductID_
         '
-        Me.colProductID_.DataPropertyName = "ProductID"
+        Me.colProductID_.DataPropertyName = "productID"
         Me.colProductID_.HeaderText = "Product ID"
         Me.colProductID_.Name = "colProductID_"
         Me.colProductID_.Width = 130
         '
         'colCode_
         '
-        Me.colCode_.DataPropertyName = "ProductName"
+        Me.colCode_.DataPropertyName = "Code"
         Me.colCode_.HeaderText = "Description"
         Me.colCode_.Name = "colCode_"
         Me.colCode_.Width = 120
         '
         'colProductName_
         '
-        Me.colProductName_.DataPropertyName = "MadeBy"
+        Me.colProductName_.DataPropertyName = "description"
         Me.colProductName_.HeaderText = "Made By"
         Me.colProductName_.Name = "colProductName_"
         Me.colProductName_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -1180,7 +1180,7 @@ Partial Class frmInnerExport
         '
         'colSpec_
         '
-        Me.colSpec_.DataPropertyName = "CartonCode"
+        Me.colSpec_.DataPropertyName = "Spec"
         Me.colSpec_.FillWeight = 90.0!
         Me.colSpec_.HeaderText = "Carton"
         Me.colSpec_.Name = "colSpec_"
@@ -1190,7 +1190,7 @@ Partial Class frmInnerExport
         '
         'colStoreID_
         '
-        Me.colStoreID_.DataPropertyName = "SerialNumber"
+        Me.colStoreID_.DataPropertyName = "storeID"
         Me.colStoreID_.HeaderText = "Serial No"
         Me.colStoreID_.Name = "colStoreID_"
         Me.colStoreID_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -1198,14 +1198,14 @@ Partial Class frmInnerExport
         '
         'colProductIDParent
         '
-        Me.colProductIDParent.DataPropertyName = "Marking"
+        Me.colProductIDParent.DataPropertyName = "productIDParent"
         Me.colProductIDParent.HeaderText = "Marking"
         Me.colProductIDParent.Name = "colProductIDParent"
         Me.colProductIDParent.Visible = False
         '
         'colUnit_
         '
-        Me.colUnit_.DataPropertyName = "Lifetime"
+        Me.colUnit_.DataPropertyName = "unitID"
         Me.colUnit_.HeaderText = "Lifetime"
         Me.colUnit_.Name = "colUnit_"
         Me.colUnit_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -1213,7 +1213,7 @@ Partial Class frmInnerExport
         '
         'colQuantity_
         '
-        Me.colQuantity_.DataPropertyName = "Quantity"
+        Me.colQuantity_.DataPropertyName = "quantity"
         DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.colQuantity_.DefaultCellStyle = DataGridViewCellStyle8
         Me.colQuantity_.Digital = 2
@@ -1224,7 +1224,7 @@ Partial Class frmInnerExport
         '
         'colUnitPrice_
         '
-        Me.colUnitPrice_.DataPropertyName = "Price"
+        Me.colUnitPrice_.DataPropertyName = "unitPrice"
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.colUnitPrice_.DefaultCellStyle = DataGridViewCellStyle9
         Me.colUnitPrice_.Digital = 2
@@ -1235,7 +1235,7 @@ Partial Class frmInnerExport
         '
         'colAmount_
         '
-        Me.colAmount_.DataPropertyName = "Amount"
+        Me.colAmount_.DataPropertyName = "amount"
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.colAmount_.DefaultCellStyle = DataGridViewCellStyle10
         Me.colAmount_.Digital = 2
@@ -1246,7 +1246,7 @@ Partial Class frmInnerExport
         '
         'colQuantity2_
         '
-        Me.colQuantity2_.DataPropertyName = "StockQuantity"
+        Me.colQuantity2_.DataPropertyName = "quantity2"
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.colQuantity2_.DefaultCellStyle = DataGridViewCellStyle11
         Me.colQuantity2_.Digital = 2
@@ -1258,7 +1258,7 @@ Partial Class frmInnerExport
         '
         'colUnit2_
         '
-        Me.colUnit2_.DataPropertyName = "LifetimeLeft"
+        Me.colUnit2_.DataPropertyName = "unitID2"
         Me.colUnit2_.HeaderText = "Lifetime"
         Me.colUnit2_.Name = "colUnit2_"
         Me.colUnit2_.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -1266,14 +1266,14 @@ Partial Class frmInnerExport
         '
         'colNote_
         '
-        Me.colNote_.DataPropertyName = "StockOutDate"
+        Me.colNote_.DataPropertyName = "note"
         Me.colNote_.HeaderText = "Stock out date"
         Me.colNote_.Name = "colNote_"
         Me.colNote_.Width = 80
         '
         'colID_
         '
-        Me.colID_.DataPropertyName = "IDRow"
+        Me.colID_.DataPropertyName = "ID"
         Me.colID_.HeaderText = "IDRow"
         Me.colID_.Name = "colID_"
         Me.colID_.Visible = False
@@ -1287,14 +1287,14 @@ Partial Class frmInnerExport
         '
         'colCode
         '
-        Me.colCode.DataPropertyName = "ProductName"
+        Me.colCode.DataPropertyName = "Code"
         Me.colCode.HeaderText = "Description"
         Me.colCode.Name = "colCode"
         Me.colCode.Width = 120
         '
         'colProductName
         '
-        Me.colProductName.DataPropertyName = "MadeBy"
+        Me.colProductName.DataPropertyName = "Description"
         Me.colProductName.HeaderText = "Made By"
         Me.colProductName.Name = "colProductName"
         Me.colProductName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -1302,7 +1302,7 @@ Partial Class frmInnerExport
         '
         'colSpec
         '
-        Me.colSpec.DataPropertyName = "CartonCode"
+        Me.colSpec.DataPropertyName = "Spec"
         Me.colSpec.FillWeight = 90.0!
         Me.colSpec.HeaderText = "Carton"
         Me.colSpec.Name = "colSpec"
@@ -1312,7 +1312,7 @@ Partial Class frmInnerExport
         '
         'colStoreID
         '
-        Me.colStoreID.DataPropertyName = "SerialNumber"
+        Me.colStoreID.DataPropertyName = "StoreID"
         Me.colStoreID.HeaderText = "Serial No"
         Me.colStoreID.Name = "colStoreID"
         Me.colStoreID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -1320,7 +1320,7 @@ Partial Class frmInnerExport
         '
         'colUnit
         '
-        Me.colUnit.DataPropertyName = "Lifetime"
+        Me.colUnit.DataPropertyName = "UnitID"
         Me.colUnit.HeaderText = "Lifetime"
         Me.colUnit.Name = "colUnit"
         Me.colUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -1348,7 +1348,7 @@ Partial Class frmInnerExport
         '
         'colUnitPrice
         '
-        Me.colUnitPrice.DataPropertyName = "Price"
+        Me.colUnitPrice.DataPropertyName = "UnitPrice"
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.colUnitPrice.DefaultCellStyle = DataGridViewCellStyle4
         Me.colUnitPrice.Digital = 2
@@ -1370,7 +1370,7 @@ Partial Class frmInnerExport
         '
         'colQuantity2
         '
-        Me.colQuantity2.DataPropertyName = "StockQuantity"
+        Me.colQuantity2.DataPropertyName = "Quantity2"
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.colQuantity2.DefaultCellStyle = DataGridViewCellStyle6
         Me.colQuantity2.Digital = 2
@@ -1382,7 +1382,7 @@ Partial Class frmInnerExport
         '
         'colUnit2
         '
-        Me.colUnit2.DataPropertyName = "LifetimeLeft"
+        Me.colUnit2.DataPropertyName = "UnitID2"
         Me.colUnit2.HeaderText = "Lifetime"
         Me.colUnit2.Name = "colUnit2"
         Me.colUnit2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
@@ -1390,14 +1390,14 @@ Partial Class frmInnerExport
         '
         'colNote
         '
-        Me.colNote.DataPropertyName = "StockOutDate"
+        Me.colNote.DataPropertyName = "Note"
         Me.colNote.HeaderText = "Stock out date"
         Me.colNote.Name = "colNote"
         Me.colNote.Width = 80
         '
         'colQtyFinishedProduct
         '
-        Me.colQtyFinishedProduct.DataPropertyName = "OldQuantity"
+        Me.colQtyFinishedProduct.DataPropertyName = "QtyFinishedProduct"
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.colQtyFinishedProduct.DefaultCellStyle = DataGridViewCellStyle7
         Me.colQtyFinishedProduct.Digital = 2
@@ -1408,7 +1408,7 @@ Partial Class frmInnerExport
         '
         'colFinishedProductID
         '
-        Me.colFinishedProductID.DataPropertyName = "OldProductID"
+        Me.colFinishedProductID.DataPropertyName = "FinishedProductID"
         Me.colFinishedProductID.HeaderText = "Product ID"
         Me.colFinishedProductID.Name = "colFinishedProductID"
         Me.colFinishedProductID.Visible = False
@@ -1416,7 +1416,7 @@ Partial Class frmInnerExport
         '
         'colFinishedProductName
         '
-        Me.colFinishedProductName.DataPropertyName = "OldMadeBy"
+        Me.colFinishedProductName.DataPropertyName = "FinishedProductName"
         Me.colFinishedProductName.HeaderText = "Made By"
         Me.colFinishedProductName.Name = "colFinishedProductName"
         Me.colFinishedProductName.Visible = False
@@ -1424,7 +1424,7 @@ Partial Class frmInnerExport
         '
         'colID
         '
-        Me.colID.DataPropertyName = "IDRow"
+        Me.colID.DataPropertyName = "ID"
         Me.colID.HeaderText = "IDRow"
         Me.colID.Name = "colID"
         Me.colID.Visible = False
@@ -1436,7 +1436,7 @@ Partial Class frmInnerExport
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(1008, 525)
         Me.ContextMenuStrip = Me.cMenuShortKey
-        Me.Controls.Add(Me.txtEvent)
+        Me.Controls.Add(Me.txtAddress)
         Me.Controls.Add(Me.txtDueDayQuantity)
         Me.Controls.Add(Me.panDetail)
         Me.Controls.Add(Me.txtReceivedAmount)

@@ -146,7 +146,7 @@ Partial Public Class frmInnerExport
     Friend WithEvents colNote_ As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents colID_ As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents tabDetail As System.Windows.Forms.TabControl
-    Friend WithEvents txtEvent As System.Windows.Forms.TextBox
+    Friend WithEvents txtAddress As System.Windows.Forms.TextBox
     Friend WithEvents lblModeTitle As System.Windows.Forms.Label
     Friend WithEvents lblTitle As System.Windows.Forms.Label
 

@@ -263,10 +263,10 @@ Partial Public Class frmInnerExport2
 
     Private Sub txtDiscount_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtExtras.LostFocus
         ' A negative amount is reset to zero and focus goes back to the box.
-        If mGetNumberDouble(txtReceivedAmount.Text) < 0 Then
+        If mGetNumberDouble(lblRemain_value.Text) < 0 Then
             mShowMessage(msg_import001, msg_import002, gc_msgInValidInputData, mStrCaptionMessage)
-            txtReceivedAmount.Text = gc_ZeroInString
-            txtReceivedAmount.Focus()
+            lblRemain_value.Text = gc_ZeroInString
+            lblRemain_value.Focus()
         End If
 
         addColumnDetail()
@@ -287,8 +287,8 @@ Partial Public Class frmInnerExport2
 
     Private Sub txtDebit_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Example: 500,000 debit less 200,000 deposit shows 300,000. The result can go negative.
-        Dim remainInnerExport As Double = mGetNumberDouble(txtDueDayQuantity.Text) - mGetNumberDouble(txtDeposit.Text)
-        txtReceivedAmount.Text = mFormatNumber(remainInnerExport)
+        Dim remainInnerExport As Double = mGetNumberDouble(lblSumAmount_value.Text) - mGetNumberDouble(txtDeposit.Text)
+        lblRemain_value.Text = mFormatNumber(remainInnerExport)
         addColumnDetail()
     End Sub
 

@@ -320,6 +320,7 @@ Public Class F
     Public Const finishedProductID As String = "FinishedProductID"
     Public Const finishedProductName As String = "FinishedProductName"
     Public Const qtyFinishedProduct As String = "QtyFinishedProduct"
+    Public Const productIDParent As String = "productIDParent"
     Public Shared Function ao(ByVal n As Integer) As String
         Return CStr(n)
     End Function
