@@ -103,7 +103,7 @@ Partial Public Class frmExportVendor
         Next
         colProductName.Width = 200
         dgDetail.Columns.AddRange(columns)
-        dgDetail.Dock = DockStyle.Fill : dgDetail.ContextMenuStrip = cMenu : dgDetail.Name = "dgDetail"
+        dgDetail.Dock = DockStyle.Fill : dgDetail.ContextMenuStrip = cMenu
         tabExportDetail.Controls.Add(dgDetail) : tabExportDetail.Text = "Lines"
         tabDetail.Controls.Add(tabExportDetail) : tabDetail.Location = New Point(7, 6) : tabDetail.Size = New Size(980, 200)
         panDetail.Location = New Point(8, 192) : panDetail.Size = New Size(993, 270)
@@ -133,6 +133,13 @@ Partial Public Class frmExportVendor
         Next
         cMenuShortKey.Items.AddRange(shortKeys)
 
+        ' Each control is named after its field, as the designer would name it.
+        For Each fld As Reflection.FieldInfo In GetType(frmExportVendor).GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            Dim obj As Object = fld.GetValue(Me)
+            If TypeOf obj Is Control Then CType(obj, Control).Name = fld.Name.TrimStart("_"c)
+            If TypeOf obj Is ToolStripItem Then CType(obj, ToolStripItem).Name = fld.Name.TrimStart("_"c)
+            If TypeOf obj Is DataGridViewColumn AndAlso CType(obj, DataGridViewColumn).Name = String.Empty Then CType(obj, DataGridViewColumn).Name = fld.Name.TrimStart("_"c)
+        Next
         ClientSize = New Size(1008, 469)
         Controls.AddRange(New Control() {panDetail, panMaster, panTop, Label4, Label3, Label2, Label1})
         Font = New Font("Microsoft Sans Serif", 9.0!)
@@ -198,6 +205,13 @@ Partial Public Class frmExportVendor
         cboImport.DisplayMember = "Number"
         cboImport.ValueMember = "ID"
         cboImport.DataSource = ImExportDirectBus.ListForExportVendor(dtmDate, strVendorID & String.Empty)
+    End Sub
+
+    ''' <summary>The vendor typed in fills its name and address and the purchases to return goods from.</summary>
+    Private Sub txtObjectID_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtObjectID.TextChanged
+        If strMode = common.VIEW_STATE Then Exit Sub
+        cboVendor_SelectedIndexChanged(txtObjectID.Text)
+        LoadImportOrder(CDate(txtDat.Text), txtObjectID.Text)
     End Sub
 
     Private Sub NewRow()

@@ -157,7 +157,7 @@ Partial Public Class frmInnerExport
                             arrDataSource.Add(objItem)
                             ' The combo is bound to an ArrayList, which raises no change notice,
                             ' so it is bound again to make the added order selectable.
-                            mLoadComboBox(cboOrder, arrDataSource, "TextVN", "ValueMember", "Text")
+                            mLoadComboBox(cboOrder, arrDataSource, "ValueMember", "TextVN", "Text")
                         End If
                     End If
                     ' Appending String.Empty turns a Nothing OrderID into an empty string before

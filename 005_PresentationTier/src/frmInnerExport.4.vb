@@ -78,7 +78,7 @@ Partial Public Class frmInnerExport
     Private Sub PrintVoucher()
         Dim _voucherCode As String
         Dim _frmPrintGeneral As frmPrintGeneral
-        Dim signer As String = "PNB"
+        Dim signer As String = "innerexport"
         _voucherCode = "PNB"
 
         _frmPrintGeneral = New frmPrintGeneral(_voucherCode, mstrID, signer, CDate(txtDat.Text))

@@ -79,7 +79,7 @@ Partial Public Class frmInnerExport2
         tmpEntity.TextEN = String.Empty
         ' The blank first entry lets the user clear the choice, which empties the customer fields.
         listCustomerID.Insert(0, tmpEntity)
-        mLoadComboBox(cboOrder, listCustomerID, gc_TextVN, gc_ValueMember, gc_TextEN)
+        mLoadComboBox(cboOrder, listCustomerID, gc_ValueMember, gc_TextVN, gc_TextEN)
         cboOrder.SelectedIndex = -1
 
         _formLoadOK = True

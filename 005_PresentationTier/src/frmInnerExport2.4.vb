@@ -91,7 +91,7 @@ Partial Public Class frmInnerExport2
         tabDetail.SelectedIndex = 0
         ' Both the voucher date and the document date reset to the default date of the working
         ' month and year. The fields below take the server's current date instead.
-        txtDat.Text = mStrDefaultDateByMonthYear(mYear, mMonth)
+        txtDat.Text = mStrDefaultDateByMonthYear(mMonth, mYear)
         txtImportDate.Text = txtDat.Text
         txtEmployeeName.Text = SERVER_TODAY.ToString(gc_ShortDateFormatString)
         txtEmployeeID.Text = String.Empty
@@ -153,7 +153,7 @@ Partial Public Class frmInnerExport2
             mSetCaptionForButton(btnExit, strAddModeText1, strAddModeText2)
             mSetIconButton(btnExit, 2)
             'Lấy số phiếu
-            mNumber = InnerExportBus.GetNewNumberInnerExport(mYear, mMonth, CStr(mBandID))
+            mNumber = InnerExportBus.GetNewNumberInnerExport(mMonth, mYear, CStr(mBandID))
             txtSign.Text = strCompanyCode + "-XTN" + "/"
             ' The voucher number is the voucher date formatted with gc_ShortDateFormat, with every
             ' "/" removed, followed by the sequence from GetNewNumberInnerExport. An unparseable
@@ -395,7 +395,7 @@ Partial Public Class frmInnerExport2
         mSetCaptionForButton(btnExit, strAddModeText1, strAddModeText2)
         mSetIconButton(btnExit, 2)
         'Lấy số phiếu
-        mNumber = InnerExportBus.GetNewNumberInnerExport(mYear, mMonth, CStr(mBandID))
+        mNumber = InnerExportBus.GetNewNumberInnerExport(mMonth, mYear, CStr(mBandID))
         txtSign.Text = strCompanyCode + "-XTN" + "/"
         ' Here the tables and header fields are not cleared first. The shown voucher's values stay
         ' in place as the starting point for the new one.

@@ -1,0 +1,219 @@
+Imports SMmodule.SMmodule
+Imports BussinessTier
+Imports PresentationTier
+
+''' <summary>
+''' The stock vouchers built from split pieces (transfer between stores, return to a vendor, direct
+''' purchase delivered to a customer, inner exports) through their forms, opened as Command opens
+''' them (inside an MDI main window, behind Session.LogIn): a new voucher gets a number, takes
+''' lines, is saved through the form's own buttons and read back from the database; shown again,
+''' edited, deleted and printed where the hidden strings allow (see each test). Message boxes are
+''' answered by the test. Keys and texts of their own (T17...).
+''' </summary>
+<TestFixture>
+Public Class FormsSplit2Tests
+    Private main As Form
+
+    <OneTimeSetUp>
+    Public Sub LogIn()
+        Call New DbSetup().PointAtTestDatabase()
+        DataAccessTier.BaseData.con = Nothing
+        ' Without AppConfigs.xml beside the runner the start says so in a message box.
+        Answering(DialogResult.OK, AddressOf Session.LogIn)
+        main = New Form With {.IsMdiContainer = True}
+        main.Show()
+    End Sub
+
+    <OneTimeTearDown>
+    Public Sub CloseMain()
+        main.Close()
+    End Sub
+
+    ''' <summary>Opens a voucher form as Command does, for the menu item that starts it.</summary>
+    Private Function Open(ByVal type As Type, ByVal itemID As String) As Form
+        mItemID = itemID
+        Dim frm As Form = CType(Activator.CreateInstance(type, itemID), Form)
+        frm.MdiParent = main
+        Answering(DialogResult.OK, Sub() frm.Show())
+        Return frm
+    End Function
+
+    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Sub Click(ByVal frm As Form, ByVal name As String, Optional ByVal answer As DialogResult = DialogResult.OK)
+        Answering(answer, Sub() Ctl(Of Button)(frm, name).PerformClick())
+    End Sub
+
+    ''' <summary>Runs action, answering every message box it shows with answer.</summary>
+    Private Shared Sub Answering(ByVal answer As DialogResult, ByVal action As Action)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If box.GetType().Name = "MessageBoxForm" Then box.DialogResult = answer
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+            Application.DoEvents()
+        End Using
+    End Sub
+
+    ''' <summary>The detail table bound to a grid, with one line and the blank entry row after it.</summary>
+    Private Shared Function AddLine(ByVal frm As Form, ByVal grid As String, ByVal values As Object(,)) As DataTable
+        Dim tbl As DataTable = CType(Ctl(Of DataGridView)(frm, grid).DataSource, DataTable)
+        Dim row As DataRow = tbl.NewRow()
+        For i As Integer = 0 To values.GetLength(0) - 1
+            row(CStr(values(i, 0))) = values(i, 1)
+        Next
+        tbl.Rows.Add(row)
+        tbl.Rows.Add(tbl.NewRow())
+        Return tbl
+    End Function
+
+    Private Shared Function Find(ByVal tbl As DataTable, ByVal column As String, ByVal value As String) As DataRow
+        Return tbl.Rows.Cast(Of DataRow).Single(Function(r) r(column) & String.Empty = value)
+    End Function
+
+    ''' <summary>
+    ''' A transfer: new number, a line from one store to another, saved; its lines are read back.
+    ''' Printing opens the transfer's print; deleting marks it deleted. The transfer header is read
+    ''' through StockTransferEntity, whose columns are hidden strings: showing it again fails (an
+    ''' error box) and the list of the month stays empty.
+    ''' </summary>
+    <Test>
+    Public Sub TransferIsAddedSavedPrintedAndDeleted()
+        Dim frm As Form = Open(GetType(frmExportTransfer), "0503")
+        Click(frm, "btnAdd")
+        Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, Does.EndWith("0001"))
+        Ctl(Of TextBox)(frm, "txtContent").Text = "T17 transfer"
+        AddLine(frm, "dgDetail", {{"ProductID", "T17P"}, {"ExportStore", "CH01"}, {"ImportStore", "T17S"},
+                                  {"Quantity", 2}, {"UnitPrice", 5}, {"Amount", 10}})
+        Click(frm, "btnEdit")
+        Dim head As DataRow = Find(StockTransferBus.GetListTable(), "Description", "T17 transfer")
+        Dim lines As DataTable = StockTransferDetailBus.ListByStockTransferID(head("ID").ToString())
+        Assert.That(lines.Rows.Count, [Is].EqualTo(1))
+        Assert.That(lines.Rows(0)("ImportStore"), [Is].EqualTo("T17S"))
+
+        Click(frm, "btnPrint")
+        Assert.That(Application.OpenForms.OfType(Of frmPrintGeneral).Count, [Is].EqualTo(1))
+        Application.OpenForms.OfType(Of frmPrintGeneral).First.Close()
+
+        Click(frm, "btnDelete", DialogResult.Yes)
+        Assert.That(Find(StockTransferBus.GetListTable(), "Description", "T17 transfer")("Status"), [Is].EqualTo(0))
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A direct purchase with its delivery to a customer, as the form's save writes its header (the
+    ''' lines of ImExportDirectDetailBus go through hidden-string actions, so the form's add, which
+    ''' starts from an empty line table, stops there): the form opens on it, shows it again, prints
+    ''' it and deletes it.
+    ''' </summary>
+    <Test>
+    Public Sub DirectVoucherIsShownAgainPrintedAndDeleted()
+        Dim today As Date = Date.Today
+        ImExportDirectBus.AddNew(New EntityTier.ImExportDirectEntity With {.ID = "T17D1", .Sign = "T17", .Number = "0007",
+            .Date = New Date(today.Year, today.Month, 1), .VendorID = "T17V", .CustomerName = "T17 customer", .Description = "T17 direct",
+            .Status = 1, .RootID = "T17D1", .UserID = mUserID, .UpdateTime = today})
+        Dim frm As Form = Open(GetType(frmImExportDirect), "0404")
+        Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, [Is].EqualTo("T17/0007"))
+        Assert.That(Ctl(Of TextBox)(frm, "txtCustomerName").Text, [Is].EqualTo("T17 customer"))
+
+        Click(frm, "btnPrint")
+        Assert.That(Application.OpenForms.OfType(Of frmPrintGeneral).Count, [Is].EqualTo(1))
+        Application.OpenForms.OfType(Of frmPrintGeneral).First.Close()
+
+        Click(frm, "btnDelete", DialogResult.Yes)
+        Assert.That(ImExportDirectBus.GetItemByKey("T17D1").Status, [Is].EqualTo(0))
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' A return to a vendor, from one of his direct purchases: new number, the vendor's purchases
+    ''' offered, a line, saved and read back, printed. Showing it again, editing and deleting read
+    ''' ExportVendorEntity, whose columns are hidden strings.
+    ''' </summary>
+    <Test>
+    Public Sub VendorReturnIsAddedSavedAndPrinted()
+        Dim today As Date = Date.Today
+        VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = "T17W", .Name = "T17 vendor", .Address = "T17 street"})
+        ImExportDirectBus.AddNew(New EntityTier.ImExportDirectEntity With {.ID = "T17D2", .Sign = "T17", .Number = "0008",
+            .Date = today, .VendorID = "T17W", .Status = 1, .RootID = "T17D2", .UserID = mUserID, .UpdateTime = today})
+        Dim frm As Form = Open(GetType(frmExportVendor), "0403")
+        Click(frm, "btnAdd")
+        Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, Does.EndWith("0001"))
+        Ctl(Of TextBox)(frm, "txtObjectID").Text = "T17W"
+        Assert.That(Ctl(Of TextBox)(frm, "txtObjectName").Text, [Is].EqualTo("T17 vendor"))
+        Assert.That(Ctl(Of ComboBox)(frm, "cboImport").SelectedValue, [Is].EqualTo("T17D2"))
+        Ctl(Of TextBox)(frm, "txtContent").Text = "T17 return"
+        AddLine(frm, "dgDetail", {{"ProductID", "T17P"}, {"Description", "T17 product"}, {"Quantity", 3}, {"UnitPrice", 4}, {"Amount", 12}})
+        Click(frm, "btnEdit")
+        Dim head As DataRow = Find(ExportVendorBus.GetListTable(), "Description", "T17 return")
+        Assert.That(head("ImportID"), [Is].EqualTo("T17D2"))
+        Dim lines As DataTable = ExportVendorDetailBus.ListByExportVendorID(head("ID").ToString())
+        Assert.That(lines.Rows.Count, [Is].EqualTo(1))
+        Assert.That(lines.Rows(0)("Amount"), [Is].EqualTo(12))
+
+        Click(frm, "btnPrint")
+        Assert.That(Application.OpenForms.OfType(Of frmPrintGeneral).Count, [Is].EqualTo(1))
+        Application.OpenForms.OfType(Of frmPrintGeneral).First.Close()
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' An inner export through frmInnerExport2: new number, a line, saved and read back, shown again,
+    ''' edited (a new version of the same root), printed and deleted. The dates are the 1st: the form
+    ''' writes them as MM/dd/yyyy and shows them again as dd/MM/yyyy, which reads back only for a day
+    ''' up to 12. Showing a saved voucher ends in an error box: its lines lack the fields the
+    ''' form's price search reads (ProductStatus ...).
+    ''' </summary>
+    <Test>
+    Public Sub InnerExportIsAddedSavedShownEditedPrintedAndDeleted()
+        Dim first As String = New Date(Date.Today.Year, Date.Today.Month, 1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+        Dim frm As Form = Open(GetType(frmInnerExport2), "0307")
+        Click(frm, "btnAdd")
+        Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, Does.EndWith("0001"))
+        Ctl(Of TextBox)(frm, "txtDat").Text = first
+        Ctl(Of TextBox)(frm, "txtImportDate").Text = first
+        Ctl(Of TextBox)(frm, "txtContent").Text = "T17 inner"
+        AddLine(frm, "dgDetail", {{"ProductID", "T17P"}, {"Description", "T17 product"}, {"UnitID", "T17U"}, {"StoreID", "CH01"},
+                                  {"Quantity", 2}, {"UnitPrice", 6}, {"Amount", 12}})
+        Click(frm, "btnEdit")
+        Dim saved = InnerExports().Single(Function(x) x.Description = "T17 inner")
+        Assert.That(InnerExportDetailBus.ListByInnerExportID(saved.ID).Rows.Count, [Is].EqualTo(1))
+        Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, [Is].EqualTo(saved.Date.ToString("yyMM") & saved.Number))
+
+        Click(frm, "btnEdit")
+        Ctl(Of TextBox)(frm, "txtContent").Text = "T17 inner edited"
+        Click(frm, "btnEdit")
+        Dim edited = InnerExports().Single(Function(x) x.RootID = saved.ID AndAlso x.ID <> saved.ID)
+        Assert.That(edited.Description, [Is].EqualTo("T17 inner edited"))
+
+        Click(frm, "btnPrint")
+        Assert.That(Application.OpenForms.OfType(Of frmPrintGeneral).Count, [Is].EqualTo(1))
+        Application.OpenForms.OfType(Of frmPrintGeneral).First.Close()
+
+        Click(frm, "btnDelete", DialogResult.Yes)
+        Assert.That(InnerExportBus.GetItemByKey(edited.ID).Status, [Is].EqualTo(0))
+        frm.Close()
+    End Sub
+
+    ''' <summary>
+    ''' frmInnerExport opens on the month's list with its two line tables bound. Its order list is
+    ''' bound through hidden member names (StringDecoder.Get), so adding (which clears the order
+    ''' pick), showing a voucher and editing it stop there with an error box.
+    ''' </summary>
+    <Test>
+    Public Sub InnerExportOpensWithItsLineTables()
+        Dim frm As Form = Open(GetType(frmInnerExport), "0306")
+        Assert.That(Ctl(Of DataGridView)(frm, "dgDetail").DataSource, [Is].InstanceOf(Of DataTable))
+        Assert.That(Ctl(Of DataGridView)(frm, "dgImportDetail").DataSource, [Is].InstanceOf(Of DataTable))
+        frm.Close()
+    End Sub
+
+    Private Shared Function InnerExports() As IEnumerable(Of EntityTier.InnerExportEntity)
+        Return InnerExportBus.GetListArr().Cast(Of EntityTier.InnerExportEntity)
+    End Function
+End Class
