@@ -113,8 +113,9 @@ Partial Public Class frmImExportDirect
         txtCustomerID.SetArrSoucre = arr
     End Sub
 
-    ''' <summary>The shortcut menu stays on the form, hidden, so its keys work.</summary>
+    ''' <summary>The form's texts, and the shortcut menu kept on the form, hidden, so its keys work.</summary>
     Private Sub LoadHotKey()
+        mFillTitleControl(Me, mStrLang)
         cMenuShortKey.Visible = False
         Me.ContextMenuStrip = cMenuShortKey
         cMenuShortKey.Opacity = 0
