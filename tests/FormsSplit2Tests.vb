@@ -1,3 +1,4 @@
+Imports EntityTier
 Imports SMmodule.SMmodule
 Imports BussinessTier
 Imports PresentationTier
@@ -13,6 +14,7 @@ Imports PresentationTier
 <TestFixture>
 Public Class FormsSplit2Tests
     Private main As Form
+    Private paper As ConfigEntity
 
     <OneTimeSetUp>
     Public Sub LogIn()
@@ -22,11 +24,15 @@ Public Class FormsSplit2Tests
         Answering(DialogResult.OK, AddressOf Session.LogIn)
         main = New Form With {.IsMdiContainer = True}
         main.Show()
+        ' No printer here: a paper tray setting would make every print ask the printer for it.
+        paper = ConfigBus.GetItemByKey("Paper")
+        If paper IsNot Nothing Then ConfigBus.Delete(paper)
     End Sub
 
     <OneTimeTearDown>
     Public Sub CloseMain()
         main.Close()
+        If paper IsNot Nothing Then ConfigBus.AddNew(paper)
     End Sub
 
     ''' <summary>Opens a voucher form as Command does, for the menu item that starts it.</summary>
@@ -72,6 +78,20 @@ Public Class FormsSplit2Tests
         Return tbl
     End Function
 
+    ''' <summary>The voucher's print on the screen, through its print button and frmPrintGeneral.</summary>
+    Private Shared Function Printed(ByVal frm As Form) As DataTable
+        Click(frm, "btnPrint")
+        Dim print As frmPrintGeneral = Application.OpenForms.OfType(Of frmPrintGeneral).Single()
+        Ctl(Of RadioButton)(print, "radScreen").Checked = True
+        Answering(DialogResult.OK, Sub() Ctl(Of Button)(print, "btnAccept").PerformClick())
+        print.Close()
+        Dim viewer As frmReportViewer = Application.OpenForms.OfType(Of frmReportViewer)().Last()
+        Dim tabs As TabControl = CType(viewer.CrystalReportViewer1.Controls(0), TabControl)
+        Dim table As DataTable = CType(CType(tabs.TabPages(tabs.TabPages.Count - 1).Controls(0), DataGridView).DataSource, DataTable)
+        viewer.Close()
+        Return table
+    End Function
+
     Private Shared Function Find(ByVal tbl As DataTable, ByVal column As String, ByVal value As String) As DataRow
         Return tbl.Rows.Cast(Of DataRow).Single(Function(r) r(column) & String.Empty = value)
     End Function
@@ -96,9 +116,7 @@ Public Class FormsSplit2Tests
         Assert.That(lines.Rows.Count, [Is].EqualTo(1))
         Assert.That(lines.Rows(0)("ImportStore"), [Is].EqualTo("T17S"))
 
-        Click(frm, "btnPrint")
-        Assert.That(Application.OpenForms.OfType(Of frmPrintGeneral).Count, [Is].EqualTo(1))
-        Application.OpenForms.OfType(Of frmPrintGeneral).First.Close()
+        Assert.That(Printed(frm).Rows(0)("Ma_hang"), [Is].EqualTo("T17P"))
 
         Click(frm, "btnDelete", DialogResult.Yes)
         Assert.That(Find(StockTransferBus.GetListTable(), "Description", "T17 transfer")("Status"), [Is].EqualTo(0))
@@ -121,9 +139,7 @@ Public Class FormsSplit2Tests
         Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, [Is].EqualTo("T17/0007"))
         Assert.That(Ctl(Of TextBox)(frm, "txtCustomerName").Text, [Is].EqualTo("T17 customer"))
 
-        Click(frm, "btnPrint")
-        Assert.That(Application.OpenForms.OfType(Of frmPrintGeneral).Count, [Is].EqualTo(1))
-        Application.OpenForms.OfType(Of frmPrintGeneral).First.Close()
+        Assert.That(Printed(frm).Rows(0)("So_chung_tu"), [Is].EqualTo("0007"))
 
         Click(frm, "btnDelete", DialogResult.Yes)
         Assert.That(ImExportDirectBus.GetItemByKey("T17D1").Status, [Is].EqualTo(0))
@@ -156,9 +172,7 @@ Public Class FormsSplit2Tests
         Assert.That(lines.Rows.Count, [Is].EqualTo(1))
         Assert.That(lines.Rows(0)("Amount"), [Is].EqualTo(12))
 
-        Click(frm, "btnPrint")
-        Assert.That(Application.OpenForms.OfType(Of frmPrintGeneral).Count, [Is].EqualTo(1))
-        Application.OpenForms.OfType(Of frmPrintGeneral).First.Close()
+        Assert.That(Printed(frm).Rows(0)("Ma_hang"), [Is].EqualTo("T17P"))
         frm.Close()
     End Sub
 
@@ -191,9 +205,7 @@ Public Class FormsSplit2Tests
         Dim edited = InnerExports().Single(Function(x) x.RootID = saved.ID AndAlso x.ID <> saved.ID)
         Assert.That(edited.Description, [Is].EqualTo("T17 inner edited"))
 
-        Click(frm, "btnPrint")
-        Assert.That(Application.OpenForms.OfType(Of frmPrintGeneral).Count, [Is].EqualTo(1))
-        Application.OpenForms.OfType(Of frmPrintGeneral).First.Close()
+        Assert.That(Printed(frm).Rows(0)("Noi_dung"), [Is].EqualTo("T17 inner edited"))
 
         Click(frm, "btnDelete", DialogResult.Yes)
         Assert.That(InnerExportBus.GetItemByKey(edited.ID).Status, [Is].EqualTo(0))
