@@ -100,10 +100,13 @@ Public Class FormsListsTests
     <TestCase("frmBranchList", "0202")>
     <TestCase("frmCategoriesList", "0205")>
     <TestCase("frmContractorList", "0211")>
+    <TestCase("frmCustomerList", "0210")>
     <TestCase("frmEmployeeList", "0213")>
     <TestCase("frmExpenseList", "0215")>
+    <TestCase("frmProcessingType", "0207")>
     <TestCase("frmStoreList", "0203")>
     <TestCase("frmUnitList", "0204")>
+    <TestCase("frmVendorList", "0212")>
     Public Sub List_AddReopenEditSearchDelete(ByVal formName As String, ByVal menuItem As String)
         mItemID = menuItem
         Dim id As String = "T15" & formName.Substring(3, 4).ToUpper()
@@ -241,5 +244,29 @@ Public Class FormsListsTests
         SelectRow(frm, "T15PICK")
         Click(frm, "btnAccept")
         Assert.AreEqual("T15PICK", type.GetField(result).GetValue(frm))
+    End Sub
+    ''' <summary>frmVendorList's Excel export: the workbook copied from its template holds the vendors, one row each, from row 2.</summary>
+    <Test>
+    Public Sub VendorList_ExportWritesTheListToAWorkbook()
+        mItemID = "0212"
+        BussinessTier.VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = "T15XL", .Name = "Nhà cung cấp Excel", .Tel = "0909"})
+        Dim dir As String = Path.Combine(Path.GetTempPath(), "lists-xl-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(dir)
+        File.WriteAllText(Path.Combine(dir, "Template_Vendor_EN.xls"), "Mã,Tên" & vbLf)
+        Dim folders As String() = {mStrReportFolder, mTempFolder}
+        mStrReportFolder = dir & "/"
+        mTempFolder = dir & "/"
+        Try
+            Dim frm As Form = Open("frmVendorList")
+            Click(frm, "btnExportExcel")
+            frm.Close()
+        Finally
+            mStrReportFolder = folders(0)
+            mTempFolder = folders(1)
+        End Try
+        Dim book As String = Directory.GetFiles(dir, "Template_Vendor_EN_*.xls").Single()
+        Dim lines As String() = File.ReadAllLines(book)
+        Assert.AreEqual("Mã,Tên", lines(0))
+        Assert.IsTrue(lines.Skip(1).Any(Function(l) l.StartsWith("T15XL,Nhà cung cấp Excel,,0909")))
     End Sub
 End Class
