@@ -254,8 +254,8 @@ Public Class FormsListsTests
         Directory.CreateDirectory(dir)
         File.WriteAllText(Path.Combine(dir, "Template_Vendor_EN.xls"), "Mã,Tên" & vbLf)
         Dim folders As String() = {mStrReportFolder, mTempFolder}
-        mStrReportFolder = dir & "/"
-        mTempFolder = dir & "/"
+        mStrReportFolder = dir
+        mTempFolder = dir
         Try
             Dim frm As Form = Open("frmVendorList")
             Click(frm, "btnExportExcel")

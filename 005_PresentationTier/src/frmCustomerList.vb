@@ -770,7 +770,7 @@ Partial Public Class frmCustomerList
             If cboAreaFilter.SelectedIndex = 0 Then areaId = Nothing Else areaId = cboAreaFilter.SelectedValue & String.Empty
             Dim dt As DataTable
             dt = CustomerBus.ListForExportExcel(areaId)
-            Dim cFile As String = mStrReportFolder & "ds-kh.xls"
+            Dim cFile As String = mStrReportFolder & "\ds-kh.xls"
             'Tạo file mới, thay tên bằng ngày hiện tại
             Dim destFile As String = mTempFolder & "\ds-kh" & Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Millisecond.ToString & ".xls"
             ' File.Copy does not overwrite, so a destFile that already exists raises an exception,

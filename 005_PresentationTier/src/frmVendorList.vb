@@ -661,10 +661,10 @@ Public Class frmVendorList
             Application.DoEvents()
             Dim table As DataTable = VendorBus.ListForExportExcel
             ' Kiem tra file da ton tai
-            Dim APTemplateFilePath As String = mStrReportFolder + "Template_Vendor_EN.xls"
+            Dim APTemplateFilePath As String = mStrReportFolder + "\Template_Vendor_EN.xls"
             ' File.Copy below throws if this file already exists, so each export needs a new name.
             ' The name is built from the current time down to milliseconds.
-            Dim strDest As String = mTempFolder + "Template_Vendor_EN_" _
+            Dim strDest As String = mTempFolder + "\Template_Vendor_EN_" _
                                     + Now.Year.ToString + Now.Month.ToString + _
                                     Now.Day.ToString + Now.Hour.ToString + Now.Minute.ToString + Now.Millisecond.ToString + ".xls"
             If System.IO.File.Exists(APTemplateFilePath) = True Then
