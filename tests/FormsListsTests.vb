@@ -14,8 +14,7 @@ Public Class FormsListsTests
     Public Sub LogIn()
         Call New DbSetup().PointAtTestDatabase()
         DataAccessTier.BaseData.con = Nothing
-        ' Without AppConfigs.xml beside the runner the start says so in a message box.
-        Answering(DialogResult.OK, AddressOf Session.LogIn)
+        Session.LogIn()
         main = New Form With {.IsMdiContainer = True}
         main.Show()
     End Sub

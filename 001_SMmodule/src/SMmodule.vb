@@ -186,8 +186,8 @@ Public Module SMmodule
                 Next
             Next
             ' The application culture becomes vi-VN only after every setting has been read.
-            System.Windows.Forms.Application.CurrentCulture = New System.Globalization.CultureInfo("vi-VN")
-            System.Windows.Forms.Application.CurrentCulture.DateTimeFormat.ShortTimePattern = "MM/dd/yyyy"
+            System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("vi-VN")
+            System.Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat.ShortTimePattern = "MM/dd/yyyy"
         Catch ex As Exception
             mShowException(ex)
         End Try
