@@ -126,7 +126,7 @@ Public Class frmApportionCostDetailBook_Product
                 End If
             End If
             rpt.SetDataSource(ds)
-            frm.ReportViewer1.ReportSource = rpt
+            frm.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, report, frm)
         Catch ex As Exception
             mShowException(ex)
@@ -145,15 +145,15 @@ Public Class frmApportionCostDetailBook_Product
     Private Function mGetDetailChoice() As String
         Dim temp As String = String.Empty
         If radScreen.Checked = True Then
-            temp = radScreen.Text
+            temp = "screen"
         ElseIf radPrinter.Checked = True Then
-            temp = radPrinter.Text
+            temp = "printer"
         ElseIf radExcel.Checked = True Then
-            temp = radExcel.Text
+            temp = "excel"
         ElseIf radWord.Checked = True Then
-            temp = radWord.Text
+            temp = "word"
         ElseIf radAcrobat.Checked = True Then
-            temp = radAcrobat.Text
+            temp = "pdf"
         End If
 
         Return temp

@@ -225,8 +225,8 @@ Public Class frmPayableSummaryBook_View
             _rpt.Load(mStrReportFolder & "\" & strTypeExp)
 
             _rpt.SetDataSource(_ds)
-            _frm.CrystalReportViewer_Main.ReportSource = _rpt
-            mShowReportViewer(_rpt, strReportName, _frm)
+            _frm.CrystalReportViewer1.ReportSource = _rpt
+            mShowReportViewer(_rpt, "screen", _frm)
 
         Catch ex As Exception
             mShowException(ex)

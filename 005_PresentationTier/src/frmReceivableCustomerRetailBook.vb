@@ -101,7 +101,7 @@ Public Class frmReceivableCustomerRetailBook
             _report.Load(mStrReportFolder & "\BKCNTK\" & _viewsName)
             _report.SetDataSource(_dsRpt_ReceivableCutomerRetailBook_Detail)
 
-            _views.rpView.ReportSource = _report
+            _views.CrystalReportViewer1.ReportSource = _report
             mShowReportViewer(_report, _outputType, _views)
         Catch ex As Exception
             mShowException(ex)
@@ -116,9 +116,9 @@ Public Class frmReceivableCustomerRetailBook
         Dim _result As String = String.Empty
         ' Returns an empty string if no option is checked. Monitor is checked by default.
         If Me.radScreen.Checked Then
-            _result = "Monitor"
+            _result = "screen"
         ElseIf Me.radPrinter.Checked Then
-            _result = "Print"
+            _result = "printer"
         ElseIf Me.radExcel.Checked Then
             _result = "Excel"
         ElseIf Me.radWord.Checked Then

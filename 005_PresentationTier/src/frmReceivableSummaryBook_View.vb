@@ -217,8 +217,8 @@ Public Class frmReceivableSummaryBook_View
             ' reaches mShowException.
             rpt.Load(mStrReportFolder & "\" & strReportName)
             rpt.SetDataSource(dsData)
-            frmView.crvReportViewer.ReportSource = rpt
-            mShowReportViewer(rpt, strReportMaterial, frmView)
+            frmView.CrystalReportViewer1.ReportSource = rpt
+            mShowReportViewer(rpt, "screen", frmView)
         Catch ex As Exception
             mShowException(ex)
         Finally

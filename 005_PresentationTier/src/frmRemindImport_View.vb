@@ -132,8 +132,8 @@ Public Class frmRemindImport_View
 
             rpt.Load(mStrReportFolder & "\" & sreportPath)
             rpt.SetDataSource(tbReport)
-            frmReport.crvView.ReportSource = rpt
-            mShowReportViewer(rpt, sreportName, frmReport)
+            frmReport.CrystalReportViewer1.ReportSource = rpt
+            mShowReportViewer(rpt, "screen", frmReport)
         Catch ex As Exception
             mShowException(ex)
         Finally
