@@ -22,6 +22,9 @@ Public Class FormsSplit2Tests
         DataAccessTier.BaseData.con = Nothing
         ' Without AppConfigs.xml beside the runner the start says so in a message box.
         Answering(DialogResult.OK, AddressOf Session.LogIn)
+        ' The start sets vi-VN with ShortTimePattern "MM/dd/yyyy" (meant: the short date, as
+        ' mSetSystemInfo_V sets it); the forms write dates as MM/dd/yyyy and read them back.
+        mSetSystemInfo_V()
         main = New Form With {.IsMdiContainer = True}
         main.Show()
         ' No printer here: a paper tray setting would make every print ask the printer for it.
