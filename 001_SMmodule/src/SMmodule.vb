@@ -187,7 +187,7 @@ Public Module SMmodule
             Next
             ' The application culture becomes vi-VN only after every setting has been read.
             System.Threading.Thread.CurrentThread.CurrentCulture = New System.Globalization.CultureInfo("vi-VN")
-            System.Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat.ShortTimePattern = "MM/dd/yyyy"
+            System.Threading.Thread.CurrentThread.CurrentCulture.DateTimeFormat.ShortDatePattern = "MM/dd/yyyy"
         Catch ex As Exception
             mShowException(ex)
         End Try
