@@ -83,6 +83,153 @@ Public Class FormsSmallVouchersTests
         boxes.Dispose()
     End Sub
 
+    ''' <summary>The ID of the voucher in the list's first row (new and edited vouchers go there).</summary>
+    Private Shared Function ListedID(f As Form) As String
+        Return Find(Of ListView)(f, "lsv").Items(0).SubItems(0).Text
+    End Function
+
+    ''' <summary>
+    ''' A list voucher form's jobs: Add gives the month's first number from the database; the
+    ''' filled voucher is saved and read back; the form opened again lists it; Edit saves a new
+    ''' version (the old one kept as status 2); then print (when given), and Delete sets status 0.
+    ''' </summary>
+    Private Sub VoucherJobs(open As Func(Of Form), fill As Action(Of Form), item As Func(Of String, Object),
+                            Optional print As Func(Of Form, String, Form) = Nothing, Optional deletes As Boolean = True)
+        Dim f = open()
+        f.Show()
+        Application.DoEvents()
+        Click(f, "btnAdd")
+        Dim number = Find(Of TextBox)(f, "txtNumber").Text
+        StringAssert.EndsWith("0001", number)
+        fill(f)
+        Find(Of TextBox)(f, "txtAmount").Text = "100"
+        Click(f, "btnEdit")
+        Dim first = ListedID(f)
+        Assert.AreEqual(number, item(first).Number)
+        Assert.AreEqual(100, CDbl(item(first).Amount))
+
+        Dim again = open()
+        again.Show()
+        Application.DoEvents()
+        Assert.IsTrue(Find(Of ListView)(again, "lsv").Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems(1).Text = number))
+        again.Close()
+
+        Click(f, "btnEdit")
+        Find(Of TextBox)(f, "txtAmount").Text = "250"
+        Click(f, "btnEdit")
+        Dim id = ListedID(f)
+        Assert.AreEqual(2, CInt(item(first).Status))
+        Assert.AreEqual(250, CDbl(item(id).Amount))
+        Assert.AreEqual(number, item(id).Number)
+
+        If print IsNot Nothing Then
+            Dim tables = Printed(print(f, id))
+            Assert.AreEqual(2, tables.Count)
+            Assert.AreEqual(number, tables(1).Rows.Cast(Of DataRow).Single()("So_chung_tu"))
+            Assert.AreEqual(250, CDbl(tables(1).Rows(0)("So_tien")))
+        End If
+
+        Assert.IsEmpty(boxes.Texts)
+        If Not deletes Then Return
+        Click(f, "btnDelete")
+        Assert.AreEqual(0, CInt(item(id).Status))
+        Assert.AreEqual(1, boxes.Texts.Count)
+    End Sub
+
+    ''' <summary>The form's own print button, which opens frmPrintGeneral.</summary>
+    Private Shared Function PrintButton(f As Form, id As String) As Form
+        Click(f, "btnPrint")
+        Return Application.OpenForms.OfType(Of frmPrintGeneral).Single()
+    End Function
+
+    ''' <summary>
+    ''' frmPrintGeneral opened with its print type for the voucher, as the forms whose print type is a
+    ''' hidden string would open it.
+    ''' </summary>
+    Private Shared Function PrintAs(type As String) As Func(Of Form, String, Form)
+        Return Function(f, id) New frmPrintGeneral(type, id, type, Now.Date)
+    End Function
+
+    <Test>
+    Public Sub AddCash_Jobs()
+        VoucherJobs(Function() New frmAddCash("0605"), Sub(f) Find(Of TextBox)(f, "txtDescription").Text = "cash added",
+                    Function(id) AddCashBus.GetItemByKey(id))
+    End Sub
+
+    <Test>
+    Public Sub AddCashInBank_Jobs()
+        BankBus.AddNew(New BankEntity With {.ID = "SV-B", .Name = "Bank"})
+        VoucherJobs(Function() New frmAddCashInBank("0606"), Sub(f) Find(Of TextBox)(f, "txtBankID").Text = "SV-B",
+                    Function(id) AddCashInBankBus.GetItemByKey(id))
+    End Sub
+
+    <Test>
+    Public Sub AddDebitCustomer_JobsAndPrint()
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "SV-C1", .Name = "Customer"})
+        VoucherJobs(Function() New frmAddDebitCustomer("0608"), Sub(f) Find(Of TextBox)(f, "txtObjectID").Text = "SV-C1",
+                    Function(id) AddDebitCustomerBus.GetItemByKey(id), AddressOf PrintButton)
+    End Sub
+
+    ''' <summary>
+    ''' A voucher dated on a closed day (CloseDate) is refused by the form before it saves: a
+    ''' message, and no voucher in that month.
+    ''' </summary>
+    <Test>
+    Public Sub AddDebitCustomer_ClosedDayRefused()
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "SV-C4", .Name = "Customer"})
+        Dim f As New frmAddDebitCustomer("0608")
+        f.Show()
+        Application.DoEvents()
+        Find(Of DateTimePicker)(f, "dtpThang").Value = #3/1/2032#
+        Click(f, "btnAdd")
+        CloseDateBus.AddNew(New CloseDateEntity With {.Date = Find(Of DateTimePicker)(f, "dtpDate").Value.Date, .IsClosed = True})
+        Find(Of TextBox)(f, "txtObjectID").Text = "SV-C4"
+        Find(Of TextBox)(f, "txtAmount").Text = "100"
+        Click(f, "btnEdit")
+        Assert.AreEqual(1, boxes.Texts.Count)
+        Assert.IsEmpty(AddDebitCustomerBus.ListByMonthYear(3, 2032, "admin"))
+    End Sub
+
+    <Test>
+    Public Sub AddDebitEmployee_Jobs()
+        VoucherJobs(Function() New frmAddDebitEmployee("0610"), Sub(f) Find(Of TextBox)(f, "txtObjectID").Text = "ADMIN",
+                    Function(id) AddDebitEmployeeBus.GetItemByKey(id))
+    End Sub
+
+    ''' <summary>
+    ''' frmAddDebitVendor and frmPayment read a setting under a hidden name when the session has a
+    ''' store, which stops their Load; they run here for a user without a store. Their delete
+    ''' question has a hidden message type (nothing is asked, nothing deleted), their print type is
+    ''' hidden: the print is checked through frmPrintGeneral's own type for the voucher.
+    ''' </summary>
+    <Test>
+    Public Sub AddDebitVendor_Jobs()
+        VendorBus.AddNew(New VendorEntity With {.ID = "SV-V1", .Name = "Vendor"})
+        mStoreID = String.Empty
+        VoucherJobs(Function() New frmAddDebitVendor("0609"), Sub(f) Find(Of TextBox)(f, "txtObjectID").Text = "SV-V1",
+                    Function(id) AddDebitVendorBus.GetItemByKey(id), PrintAs("AddDebitVendor"), deletes:=False)
+    End Sub
+
+    <Test>
+    Public Sub Payment_Jobs()
+        VendorBus.AddNew(New VendorEntity With {.ID = "SV-V2", .Name = "Vendor"})
+        mStoreID = String.Empty
+        VoucherJobs(Function() New frmPayment("0602"), Sub(f) Find(Of TextBox)(f, "txtObjectID").Text = "SV-V2",
+                    Function(id) PaymentBus.GetItemByKey(id), PrintAs("Payment"), deletes:=False)
+    End Sub
+
+    <Test>
+    Public Sub IncomeVoucher_JobsAndPrint()
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "SV-C2", .Name = "Customer"})
+        IncomeBus.AddNew(New IncomeEntity With {.ID = "SV-I", .Name = "Interest"})
+        VoucherJobs(Function() New frmIncomeVoucher("0607"),
+                    Sub(f)
+                        Find(Of TextBox)(f, "txtObjectID").Text = "SV-C2"
+                        Find(Of TextBox)(f, "txtIncomeID").Text = "SV-I"
+                    End Sub,
+                    Function(id) IncomeVoucherBus.GetItemByKey(id), AddressOf PrintButton)
+    End Sub
+
     ''' <summary>
     ''' An opening-balance form's jobs: Edit opens the listed amounts, Save stores the typed amount
     ''' (the grid, loaded again, shows it); the print lists it; Delete (Yes) removes it. Without
