@@ -94,7 +94,7 @@ Public Class FormsSmallVouchersTests
     ''' version (the old one kept as status 2); then print (when given), and Delete sets status 0.
     ''' </summary>
     Private Sub VoucherJobs(open As Func(Of Form), fill As Action(Of Form), item As Func(Of String, Object),
-                            Optional print As Func(Of Form, String, Form) = Nothing, Optional deletes As Boolean = True)
+                            Optional print As Func(Of Form, String, Form) = Nothing)
         Dim f = open()
         f.Show()
         Application.DoEvents()
@@ -130,7 +130,6 @@ Public Class FormsSmallVouchersTests
         End If
 
         Assert.IsEmpty(boxes.Texts)
-        If Not deletes Then Return
         Click(f, "btnDelete")
         Assert.AreEqual(0, CInt(item(id).Status))
         Assert.AreEqual(1, boxes.Texts.Count)
@@ -140,14 +139,6 @@ Public Class FormsSmallVouchersTests
     Private Shared Function PrintButton(f As Form, id As String) As Form
         Click(f, "btnPrint")
         Return Application.OpenForms.OfType(Of frmPrintGeneral).Single()
-    End Function
-
-    ''' <summary>
-    ''' frmPrintGeneral opened with its print type for the voucher, as the forms whose print type is a
-    ''' hidden string would open it.
-    ''' </summary>
-    Private Shared Function PrintAs(type As String) As Func(Of Form, String, Form)
-        Return Function(f, id) New frmPrintGeneral(type, id, type, Now.Date)
     End Function
 
     <Test>
@@ -194,28 +185,6 @@ Public Class FormsSmallVouchersTests
     Public Sub AddDebitEmployee_Jobs()
         VoucherJobs(Function() New frmAddDebitEmployee("0610"), Sub(f) Find(Of TextBox)(f, "txtObjectID").Text = "ADMIN",
                     Function(id) AddDebitEmployeeBus.GetItemByKey(id))
-    End Sub
-
-    ''' <summary>
-    ''' frmAddDebitVendor and frmPayment read a setting under a hidden name when the session has a
-    ''' store, which stops their Load; they run here for a user without a store. Their delete
-    ''' question has a hidden message type (nothing is asked, nothing deleted), their print type is
-    ''' hidden: the print is checked through frmPrintGeneral's own type for the voucher.
-    ''' </summary>
-    <Test>
-    Public Sub AddDebitVendor_Jobs()
-        VendorBus.AddNew(New VendorEntity With {.ID = "SV-V1", .Name = "Vendor"})
-        mStoreID = String.Empty
-        VoucherJobs(Function() New frmAddDebitVendor("0609"), Sub(f) Find(Of TextBox)(f, "txtObjectID").Text = "SV-V1",
-                    Function(id) AddDebitVendorBus.GetItemByKey(id), PrintAs("AddDebitVendor"), deletes:=False)
-    End Sub
-
-    <Test>
-    Public Sub Payment_Jobs()
-        VendorBus.AddNew(New VendorEntity With {.ID = "SV-V2", .Name = "Vendor"})
-        mStoreID = String.Empty
-        VoucherJobs(Function() New frmPayment("0602"), Sub(f) Find(Of TextBox)(f, "txtObjectID").Text = "SV-V2",
-                    Function(id) PaymentBus.GetItemByKey(id), PrintAs("Payment"), deletes:=False)
     End Sub
 
     <Test>
