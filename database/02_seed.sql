@@ -165,7 +165,6 @@ INSERT INTO `Config` (`Name`, `Value`, `Description`, `Target`, `UserID`, `Updat
   ('So_Tai_Khoan', '', 'Số tài khoản', 'Báo cáo', 'admin', NOW()),
   ('Dau_Cach_Thap_Phan', ',', 'Dấu cách thập phân', 'Số', 'admin', NOW()),
   ('Dau_Cach_Phan_Nghin', '.', 'Dấu cách phần nghìn', 'Số', 'admin', NOW()),
-  ('Paper', 'A4', 'Khay giấy máy in', 'In báo cáo', 'admin', NOW()),
   ('283101', '0', 'Số phiếu xuất có ký hiệu cửa hàng: 38', 'Phiếu xuất', 'admin', NOW()),
   ('Số phiếu thu', '0', 'Số phiếu thu khác có ký hiệu cửa hàng: ID', 'Phiếu thu khác', 'admin', NOW()),
   ('vphm', '0', 'Số phiếu xuất nội bộ có ký hiệu cửa hàng: vphm2', 'Phiếu xuất nội bộ', 'admin', NOW()),
