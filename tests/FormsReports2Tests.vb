@@ -15,7 +15,6 @@ Imports SMmodule.SMmodule
 Public Class FormsReports2Tests
     Const S As String = "R2-S"
     Private main As Form
-    Private paper As ConfigEntity
     Private tempFolder As String
 
     <OneTimeSetUp>
@@ -42,16 +41,12 @@ Public Class FormsReports2Tests
             .Amount = 300, .Date = #3/2/2042#, .Number = "0001", .StoreID = S})
         PaymentBus.AddNew(New PaymentEntity With {.ID = "R2-PY", .RootID = "R2-PY", .Status = 1, .PaymentType = 1, .VendorID = "R2-V",
             .Amount = 120, .Date = #3/15/2042#, .Number = "0001", .StoreID = S})
-        ' No printer here: a paper tray setting would make every output ask the printer for it.
-        paper = ConfigBus.GetItemByKey("Paper")
-        If paper IsNot Nothing Then ConfigBus.Delete(paper)
         tempFolder = mTempFolder
         mTempFolder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "solrifen-r2")).FullName
     End Sub
 
     <OneTimeTearDown>
     Public Sub CloseMain()
-        If paper IsNot Nothing Then ConfigBus.AddNew(paper)
         mTempFolder = tempFolder
         main.Close()
     End Sub
