@@ -7,7 +7,6 @@ Partial Public Class frmExport
 #End Region
 
 
-    Dim InvoiceSign As String
 
 #Region "FormControlEvents"
 #End Region
@@ -18,27 +17,27 @@ Partial Public Class frmExport
     ''' </summary>
     Private Sub frmSM_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mFillTitleControl(Me, mStrLang)
-        ' With no current store, the store box stays unset and InvoiceSign stays Nothing rather
+        ' With no current store, the store box stays unset and mStrSign stays Nothing rather
         ' than empty.
         If mStoreID <> String.Empty Then
-            Me.cboStoreFrom.Text = BussinessTier.StoreBus.GetItemByKey(mStoreID).Name
+            Me.lblStoreName_value.Text = BussinessTier.StoreBus.GetItemByKey(mStoreID).Name
             ' Appending String.Empty makes a Nothing value compare as an empty string. Only when
             ' the setting equals "38" is the store's own sign used.
             If BussinessTier.ConfigBus.GetItemByKey("283101").Value + String.Empty = "38" Then
-                InvoiceSign = BussinessTier.StoreBus.GetItemByKey(mStoreID).Sign + String.Empty
+                mStrSign = BussinessTier.StoreBus.GetItemByKey(mStoreID).Sign + String.Empty
             Else
-                InvoiceSign = String.Empty
+                mStrSign = String.Empty
             End If
         End If
-        fillCombo()
-        fillcboContractCode()
+        GetListOrder()
+        GetListCustomerInMonth()
         myTimer()
         ' The caller must set year (1-9999) and month (1-12) before showing the form. Left at 0,
         ' New Date throws here.
-        Me.dtpVoucherDate.Value = New Date(year, month, 1)
-        Me.cmsForGrd.Visible = False
-        Me.ContextMenuStrip = cmsForGrd
-        cmsForGrd.Opacity = 0
+        Me.dtpMonth.Value = New Date(year, month, 1)
+        Me.cMenuShortKey.Visible = False
+        Me.ContextMenuStrip = cMenuShortKey
+        cMenuShortKey.Opacity = 0
         addItems(DataCollection, DataCollectionByName)
     End Sub
 End Class

@@ -17,7 +17,7 @@ Partial Public Class frmExport
     Private mStrTooltipOrderPicture As String
     Private mStrCaptionOrder As String
     Private mStrTooltipOrder As String
-    Private mIntExportTypeID As Integer
+    Private mIntExportTypeID As Integer = 1
     Private mStrItemSeparator As String
     Private mStrSign As String
     Private mdtDetail As DataTable
@@ -66,16 +66,16 @@ Partial Public Class frmExport
                     cboOrder.SelectedValue = String.Empty
                 End If
 
-                txtDescription.Text = .Description
+                txtContent.Text = .Description
                 txtReceiver.Text = .Receiver
 
-                txtDoccument.Text = .Doccument
-                txtSignAndType.Text = ExportTypeBus.GetItemByKey(mIntExportTypeID).Name & g.ax(736421853) & _
-                    IIf(.Sign & String.Empty = String.Empty, String.Empty, .Sign & g.ax(736421853)) & CDate(txtExportDate.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & .Number
-                txtCustomerCode.Text = .CustomerID
-                txtCustomerName.Text = .CustomerName
-                txtCustomerAddress.Text = .CustomerAddress
-                txtCustomerTaxCode.Text = .CustomerTaxCode
+                txtDocument.Text = .Doccument
+                txtNumber.Text = ExportTypeBus.GetItemByKey(mIntExportTypeID).Name & g.ax(736421853) & _
+                    IIf(.Sign & String.Empty = String.Empty, String.Empty, .Sign & g.ax(736421853)) & CDate(txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & .Number
+                txtObjectID.Text = .CustomerID
+                txtObjectName.Text = .CustomerName
+                txtAddress.Text = .CustomerAddress
+                txtTaxCode.Text = .CustomerTaxCode
 
                 txtExtras.Text = mFormatNumber(.Extras, 0)
                 txtReceivedAmount.Text = mFormatNumber(.ReceivedAmount, 0)
@@ -87,15 +87,15 @@ Partial Public Class frmExport
                 'Tìm xem có User hay không
                 Dim objEmployeeEntity As EmployeeEntity = EmployeeBus.GetItemByKey(.EmployeeID)
                 If objEmployeeEntity IsNot Nothing Then
-                    txtUserName.Text = objEmployeeEntity.Name
+                    txtEmployeeName.Text = objEmployeeEntity.Name
                 Else
-                    txtUserName.Text = String.Empty
+                    txtEmployeeName.Text = String.Empty
                 End If
 
                 If .Debt Then
-                    chkDebt.Checked = True
+                    chkReceipt.Checked = True
                 Else
-                    chkDebt.Checked = False
+                    chkReceipt.Checked = False
                 End If
 
 
@@ -106,17 +106,17 @@ Partial Public Class frmExport
                     txtDueDayQuantity.Text = mFormatNumber(.DueDayQuantity, 0)
                 End If
 
-                txtExportDate.Text = .Date.ToString(g.ax(736422815))
+                txtDat.Text = .Date.ToString(g.ax(736422815))
                 mStrNumber = .Number
 
                 strIDMaster = .ID
                 txtCustomerTel.Text = .customerTel
                 txtDeliveryAddress.Text = .deliveryAddress
 
-                ' With no StoreID, txtStoreName is not touched and keeps whatever it showed
+                ' With no StoreID, lblStoreName_value is not touched and keeps whatever it showed
                 ' before.
                 If .StoreID <> String.Empty Then
-                    txtStoreName.Text = StoreBus.GetItemByKey(.StoreID).Name
+                    lblStoreName_value.Text = StoreBus.GetItemByKey(.StoreID).Name
                 End If
             End With
 
@@ -137,9 +137,9 @@ Partial Public Class frmExport
             If mdtDetail Is Nothing Then Return
             ' This must be set before DataSource, so that only the columns defined on the grid are
             ' shown.
-            dgrDetail.AutoGenerateColumns = False
-            dgrDetail.DataSource = mdtDetail
-            dgrDetail.Refresh()
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = mdtDetail
+            dgDetail.Refresh()
             'Xủ lý xem được đời chỉnh sủa hay chỉ đọc
             SetReadOnlyGrid()
             DisabledOtherDetail()
@@ -161,49 +161,49 @@ Partial Public Class frmExport
     ''' </summary>
     Private Sub SetEnabledForButtonPrev()
         If strHistory <> String.Empty Then
-            btnFirst.Enabled = False
-            btnPrev.Enabled = False
+            btnPre.Enabled = False
+            btnPre.Enabled = False
             Exit Sub
         End If
 
         If arListObject.Count = 0 Then
-            btnFirst.Enabled = False
-            btnPrev.Enabled = False
+            btnPre.Enabled = False
+            btnPre.Enabled = False
             ' With an empty list, OK and Cancel stay usable only while a new slip is being added.
             If mStrStatus = g.ax(736421666) Then
-                mSetCaptionForButton(btnOk, mStrCaptionEdit, mStrTooltipEdit)
-                mSetIconButton(btnOk, 2)
-                btnOk.Enabled = True
-                mSetCaptionForButton(btnCancel, mStrCaptionOrder, mStrTooltipOrder)
-                mSetIconButton(btnCancel, 2)
-                btnCancel.Enabled = True
+                mSetCaptionForButton(btnEdit, mStrCaptionEdit, mStrTooltipEdit)
+                mSetIconButton(btnEdit, 2)
+                btnEdit.Enabled = True
+                mSetCaptionForButton(btnExit, mStrCaptionOrder, mStrTooltipOrder)
+                mSetIconButton(btnExit, 2)
+                btnExit.Enabled = True
             Else
-                btnOk.Enabled = False
-                btnActionDoccument.Enabled = False
+                btnEdit.Enabled = False
+                btnAddDetail1.Enabled = False
             End If
             btnDelete.Enabled = False
-            btnLast.Enabled = False
             btnNext.Enabled = False
-            btnEditRow.Enabled = False
+            btnNext.Enabled = False
+            btnEditCode.Enabled = False
         Else
             If arListObject.Count = 1 Then
-                btnFirst.Enabled = False
-                btnPrev.Enabled = False
-                btnLast.Enabled = False
+                btnPre.Enabled = False
+                btnPre.Enabled = False
+                btnNext.Enabled = False
                 btnNext.Enabled = True
             Else
                 If mIntRowIndex = 0 Then
-                    btnFirst.Enabled = False
-                    btnPrev.Enabled = True
+                    btnPre.Enabled = False
+                    btnPre.Enabled = True
                 ElseIf mIntRowIndex = arListObject.Count - 1 Then
-                    btnFirst.Enabled = True
-                    btnPrev.Enabled = False
-                    btnLast.Enabled = False
+                    btnPre.Enabled = True
+                    btnPre.Enabled = False
+                    btnNext.Enabled = False
                     btnNext.Enabled = True
                 Else
-                    btnFirst.Enabled = True
-                    btnPrev.Enabled = True
-                    btnLast.Enabled = False
+                    btnPre.Enabled = True
+                    btnPre.Enabled = True
+                    btnNext.Enabled = False
                     btnNext.Enabled = True
                 End If
             End If
@@ -216,26 +216,26 @@ Partial Public Class frmExport
     ''' throws.
     ''' </summary>
     Private Sub ClearText()
-        txtCustomerAddress.Text = String.Empty
-        txtDescription.Text = String.Empty
+        txtAddress.Text = String.Empty
+        txtContent.Text = String.Empty
         txtReceiver.Text = String.Empty
-        txtDoccument.Text = String.Empty
-        txtSignAndType.Text = String.Empty
-        txtCustomerName.Text = String.Empty
-        txtCustomerCode.Text = String.Empty
-        txtCustomerTaxCode.Text = String.Empty
+        txtDocument.Text = String.Empty
+        txtNumber.Text = String.Empty
+        txtObjectName.Text = String.Empty
+        txtObjectID.Text = String.Empty
+        txtTaxCode.Text = String.Empty
         txtEmployeeID.Text = String.Empty
-        txtUserName.Text = String.Empty
+        txtEmployeeName.Text = String.Empty
         txtDeliveryAddress.Text = String.Empty
         txtCustomerTel.Text = String.Empty
         ' A new slip starts with Debt checked.
-        chkDebt.Checked = True
+        chkReceipt.Checked = True
         txtVAT.Text = String.Empty
         txtDueDayQuantity.Text = String.Empty
         cboOrder.SelectedIndex = -1
         ' The date becomes text in the current culture and is parsed back later with CDate, so
         ' both steps must use the same culture.
-        txtExportDate.Text = mCurrentDate
+        txtDat.Text = mCurrentDate
         txtLC.Text = g.ax(736420043)
         txtContract.Text = String.Empty
         txtReceivedAmount.Text = String.Empty
@@ -251,14 +251,14 @@ Partial Public Class frmExport
     ''' Starts a new slip: clears the form, picks the store sign, opens the grid for entry and asks
     ''' for the next number.
     ''' </summary>
-    Public Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Try
             mStrStatus = g.ax(736421666)
             ClearText()
-            ' If mStoreID is empty, both txtStoreName and mStrSign keep their previous values.
+            ' If mStoreID is empty, both lblStoreName_value and mStrSign keep their previous values.
             If mStoreID <> String.Empty Then
                 'Load Store
-                txtStoreName.Text = StoreBus.GetItemByKey(mStoreID).Name
+                lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
                 ' The store sign goes into the slip label only when this config value matches.
                 ' Otherwise the sign is empty.
                 If ConfigBus.GetItemByKey(g.ax(736421691)).Value & String.Empty = g.ax(736422086) Then
@@ -271,13 +271,13 @@ Partial Public Class frmExport
             mdtDetail.Rows.Clear()
 
             'Sắp xếp lưới
-            With dgrDetail
+            With dgDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
                 .Columns(colQuantity.Name).ReadOnly = False
-                .Columns(colPrice.Name).ReadOnly = False
+                .Columns(colUnitPrice.Name).ReadOnly = False
                 .Columns(colDiscountPercent.Name).ReadOnly = False
-                .Columns(colIntoMoney.Name).ReadOnly = True
+                .Columns(colAmount.Name).ReadOnly = True
                 .Columns(colTotal.Name).ReadOnly = True
                 dgrColumnVATAmmount.ReadOnly = True
             End With
@@ -286,39 +286,39 @@ Partial Public Class frmExport
             Dim objEmployeeEntity As EmployeeEntity = EmployeeBus.GetItemByKey(mUserID)
             If objEmployeeEntity IsNot Nothing Then
                 txtEmployeeID.Text = objEmployeeEntity.ID
-                txtUserName.Text = objEmployeeEntity.Name
+                txtEmployeeName.Text = objEmployeeEntity.Name
             End If
 
             DisabledAllButton(mStrStatus)
 
-            mSetCaptionForButton(btnOk, mStrCaptionEdit, mStrTooltipEdit)
-            mSetIconButton(btnOk, 2)
-            btnOk.Enabled = True
-            mSetCaptionForButton(btnCancel, mStrCaptionOrder, mStrTooltipOrder)
-            mSetIconButton(btnCancel, 2)
+            mSetCaptionForButton(btnEdit, mStrCaptionEdit, mStrTooltipEdit)
+            mSetIconButton(btnEdit, 2)
+            btnEdit.Enabled = True
+            mSetCaptionForButton(btnExit, mStrCaptionOrder, mStrTooltipOrder)
+            mSetIconButton(btnExit, 2)
 
             Dim objExportTypeEntity As ExportTypeEntity = ExportTypeBus.GetItemByKey(mIntExportTypeID)
-            ' The number comes from the public month and year fields, not from txtExportDate, so
+            ' The number comes from the public month and year fields, not from txtDat, so
             ' those fields must be set before Add is clicked.
             mStrNumber = ExportBus.GetNewNumberExport(mIntExportTypeID, month, year, mStoreID)
-            ' ClearText set txtExportDate to mCurrentDate, so the label shows that date.
-            txtSignAndType.Text = objExportTypeEntity.Name & g.ax(736421853) & IIf(mStrSign = String.Empty, String.Empty, mStrSign & g.ax(736421853)) & CDate(txtExportDate.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mStrNumber
-            dgrDetail.Refresh()
+            ' ClearText set txtDat to mCurrentDate, so the label shows that date.
+            txtNumber.Text = objExportTypeEntity.Name & g.ax(736421853) & IIf(mStrSign = String.Empty, String.Empty, mStrSign & g.ax(736421853)) & CDate(txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mStrNumber
+            dgDetail.Refresh()
             SetEnabledForTextBox()
-            txtExportDate.Focus()
+            txtDat.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
 
     End Sub
 
-    Private Sub mOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
             Select Case mStrStatus.ToUpper
                 Case g.ax(736423642) 'Nhấn vào nút Edit
                     ' -Kiểm tra ngày hợp lệ không
 
-                    Dim objCloseDateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtExportDate.Text))
+                    Dim objCloseDateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
                     If objCloseDateEntity IsNot Nothing Then
                         If objCloseDateEntity.IsClosed Then
                             mShowMessage(String.Empty, String.Empty, g.ax(736421817) & objCloseDateEntity.Date.ToString(g.ax(736422815)) & g.ax(736421813), mStrCaptionMessage)
@@ -339,13 +339,13 @@ Partial Public Class frmExport
                     If ExportBus.GetReceiptID(strIDMaster) <> String.Empty Then
                         mShowMessage(String.Empty, g.ax(736419948), g.ax(736398646), String.Empty)
                     End If
-                    With dgrDetail
+                    With dgDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
                         .Columns(colQuantity.Name).ReadOnly = False
-                        .Columns(colPrice.Name).ReadOnly = False
+                        .Columns(colUnitPrice.Name).ReadOnly = False
                         .Columns(colDiscountPercent.Name).ReadOnly = False
-                        .Columns(colIntoMoney.Name).ReadOnly = True
+                        .Columns(colAmount.Name).ReadOnly = True
                         .Columns(colTotal.Name).ReadOnly = True
                         dgrColumnVATAmmount.ReadOnly = True
                     End With
@@ -358,12 +358,12 @@ Partial Public Class frmExport
                     mStrStatus = g.ax(736421660)
                     DisabledAllButton(mStrStatus)
 
-                    mSetCaptionForButton(btnOk, mStrCaptionEdit, mStrTooltipEdit)
-                    mSetIconButton(btnOk, 2)
-                    mSetCaptionForButton(btnCancel, mStrCaptionOrder, mStrTooltipOrder)
-                    mSetIconButton(btnCancel, 2)
+                    mSetCaptionForButton(btnEdit, mStrCaptionEdit, mStrTooltipEdit)
+                    mSetIconButton(btnEdit, 2)
+                    mSetCaptionForButton(btnExit, mStrCaptionOrder, mStrTooltipOrder)
+                    mSetIconButton(btnExit, 2)
                     DisabledOtherDetail()
-                    dgrDetail.Focus()
+                    dgDetail.Focus()
 
                 ' Saving is reached from any of these three states. ValidateData must pass before
                 ' AddItem writes anything.
@@ -386,10 +386,10 @@ Partial Public Class frmExport
 
                         mStrStatus = g.ax(736423642)
                         DisabledAllButton(mStrStatus)
-                        mSetCaptionForButton(btnOk, mStrCaptionEditPicture, mStrTooltipEditPicture)
-                        mSetIconButton(btnOk, 1)
-                        mSetCaptionForButton(btnCancel, mStrCaptionOrderPicture, mStrTooltipOrderPicture)
-                        mSetIconButton(btnCancel, 1)
+                        mSetCaptionForButton(btnEdit, mStrCaptionEditPicture, mStrTooltipEditPicture)
+                        mSetIconButton(btnEdit, 1)
+                        mSetCaptionForButton(btnExit, mStrCaptionOrderPicture, mStrTooltipOrderPicture)
+                        mSetIconButton(btnExit, 1)
                         SetEnabledForButtonPrev()
                         ' The slip is reloaded by strIDMaster, so the form shows what was stored
                         ' rather than what was typed.
@@ -412,7 +412,7 @@ Partial Public Class frmExport
         End Try
     End Sub
 
-    Private Sub mCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Try
             Select Case mStrStatus.ToUpper
                 ' Cancel acts only in this state. It moves to a status that mOk_Click also treats
@@ -421,24 +421,24 @@ Partial Public Class frmExport
                     mStrStatus = g.ax(736408270)
                     DisabledAllButton(mStrStatus)
 
-                    mSetCaptionForButton(btnOk, mStrCaptionEdit, mStrTooltipEdit)
-                    mSetIconButton(btnOk, 2)
-                    btnOk.Enabled = True
-                    mSetCaptionForButton(btnCancel, mStrCaptionOrder, mStrTooltipOrder)
-                    mSetIconButton(btnCancel, 2)
+                    mSetCaptionForButton(btnEdit, mStrCaptionEdit, mStrTooltipEdit)
+                    mSetIconButton(btnEdit, 2)
+                    btnEdit.Enabled = True
+                    mSetCaptionForButton(btnExit, mStrCaptionOrder, mStrTooltipOrder)
+                    mSetIconButton(btnExit, 2)
 
                     DisabledOtherDetail()
-                    dgrDetail.Focus()
+                    dgDetail.Focus()
             End Select
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
             'Kiểm tra ngày đó chốt hay chưa
-            Dim objCloseDateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtExportDate.Text))
+            Dim objCloseDateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
             If objCloseDateEntity IsNot Nothing Then
                 If objCloseDateEntity.IsClosed Then
                     mShowMessage(String.Empty, String.Empty, g.ax(736421817) & objCloseDateEntity.Date.ToString(g.ax(736422815)) & g.ax(736421813), mStrCaptionMessage)
@@ -462,7 +462,7 @@ Partial Public Class frmExport
                 mShowMessage(String.Empty, g.ax(736425962), g.ax(736398781) & objSaleReturnEntity.Sign & g.ax(736421853) & objSaleReturnEntity.Number & g.ax(736398412), String.Empty)
                 Exit Sub
             End If
-            If mShowMessage(g.ax(736425201), g.ax(736420190), g.ax(736398357) & txtSignAndType.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+            If mShowMessage(g.ax(736425201), g.ax(736420190), g.ax(736398357) & txtNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
                 'Thao tac xoa
                 ExportBus.UpdateStatus(strIDMaster, 0) 'Gắn trạng thái của Phiếu xuất = 0
                 ' mIntRowIndex must point at this slip, as LoadInfo sets it. Otherwise a different

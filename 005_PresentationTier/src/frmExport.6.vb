@@ -9,50 +9,44 @@ Imports SMmodule
 Partial Public Class frmExport
     Inherits System.Windows.Forms.Form
 
-    Private cmt As String
-    Private cmu As String
     ''' <summary>
     ''' Vị trí array list Exporty của master
     ''' </summary>
     ''' <remarks></remarks>
-    Private cmw As Int32
     ''' <summary>
     ''' Xác định kiểu của đối tượng export: DHB, PNK trả tiền ngay, ..
     ''' </summary>
     ''' <remarks></remarks>
-    Private cnf As Int32
-    Private cnj As String
-    Private cnk As DataTable
 
     ''' <summary>
     ''' Saves the voucher in one of two modes. One inserts a new voucher. The other keeps the
     ''' current voucher as history and writes a replacement that shares its RootID. Line items and
     ''' sub-lines are inserted in both modes.
     ''' </summary>
-    Private Sub cnv()
+    Private Sub AddItem()
         Dim strIDVchar As String = String.Empty
         'kiem tra
-        If cmt.ToUpper = g.ax(736421666) Then 'add moi
+        If mStrStatus.ToUpper = g.ax(736421666) Then 'add moi
             'add export
             Dim export As New ExportEntity
             With export
                 .ID = mGetNewID(0)
-                .Date = txtDate.Text
-                .Description = txtDescription.Text
-                .EmployeeID = txtEmployee.Text
+                .Date = txtDat.Text
+                .Description = txtContent.Text
+                .EmployeeID = txtEmployeeID.Text
                 .Receiver = txtReceiver.Text
                 .Doccument = txtDocument.Text
-                .Number = Me.cmu
-                .CustomerID = txtCustomerID.Text
-                .CustomerName = txtCustomerName.Text
-                .CustomerAddress = txtCustomerAddress.Text
-                .CustomerTaxCode = txtMST.Text
+                .Number = Me.mStrNumber
+                .CustomerID = txtObjectID.Text
+                .CustomerName = txtObjectName.Text
+                .CustomerAddress = txtAddress.Text
+                .CustomerTaxCode = txtTaxCode.Text
                 .Extras = mGetNumBerSQL(txtExtras.Text)
                 .Status = 1    'Chưa gửi
-                .ExportTypeID = cnf
+                .ExportTypeID = mIntExportTypeID
                 ' Concatenating with String.Empty turns a missing selection into an empty string,
                 ' so a voucher with no order saves an empty OrderID.
-                .OrderID = cmbOrder.SelectedValue & String.Empty
+                .OrderID = cboOrder.SelectedValue & String.Empty
                 .Debt = False
                 .UserID = mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
@@ -73,23 +67,23 @@ Partial Public Class frmExport
 
                 .ReceivedAmount = mGetNumBerSQL(txtReceivedAmount.Text)
                 .StoreID = mStoreID
-                .Sign = cnj 'mau xuat kho
+                .Sign = mStrSign 'mau xuat kho
                 .customerTel = txtCustomerTel.Text
                 .deliveryAddress = txtDeliveryAddress.Text
                 'ghi nhan giam gia
                 .DiscountAmount = mGetNumBerSQL(txtDiscountAmount.Text)
                 .DiscountRate = mGetNumBerSQL(txtDiscountRate.Text)
-                .isSaleKg = chkSaleKg.Checked
+                .isSaleKg = chkIsSaleKg.Checked
             End With
             ExportBus.AddNew(export)
             Me.strIDMaster = export.ID 'add xong export
             arListObject.Add(export)
             ' Remembers where this voucher sits in arListObject, so a later revision in the same
             ' session can replace it in place.
-            Me.cmw = arListObject.Count - 1
+            Me.mIntRowIndex = arListObject.Count - 1
             'add details
             Dim collect As Int32 = 0
-            For Each dRow As DataRow In cnk.Rows
+            For Each dRow As DataRow In mdtDetail.Rows
                 ' Rows whose product column is null or empty are skipped. collect counts only the
                 ' rows that are kept.
                 If dRow(g.ax(736426046)) & String.Empty = String.Empty Then Continue For
@@ -135,7 +129,7 @@ Partial Public Class frmExport
                 End With
                 ExportDetailBus.AddNew(eDetail)
                 'detail 2
-                Dim detailRow As DataGridViewRow = dgvExportDetail.Rows(collect - 1)
+                Dim detailRow As DataGridViewRow = dgDetail.Rows(collect - 1)
                 If Not detailRow.Tag Is Nothing Then
                     Dim dtDetail2 As DataTable = CType(detailRow.Tag, DataTable)
                     ' Sub-line numbering restarts at 1 for every line item.
@@ -160,12 +154,12 @@ Partial Public Class frmExport
                     Next
                 End If
             Next
-        ElseIf cmt.ToUpper = g.ax(736421660) Or cmt.ToUpper = g.ax(736408270) Then 'edit 2 khi tra tien
+        ElseIf mStrStatus.ToUpper = g.ax(736421660) Or mStrStatus.ToUpper = g.ax(736408270) Then 'edit 2 khi tra tien
             'kiem tra
             ' Apply for DHB : m_iIndex Not found
             ' eg DHB sau nhung chua qua duoc khau export
             ' Bug fixing for case m_index not found
-            If cmw < 0 Then
+            If mIntRowIndex < 0 Then
                 Exit Sub
             End If
             'cap nhat status = 2 (Han che update va xoa)
@@ -177,20 +171,20 @@ Partial Public Class frmExport
             Dim eOld As ExportEntity = ExportBus.GetItemByKey(strIDMaster)
             With export
                 .ID = mGetNewID(0)
-                .Date = txtDate.Text
-                .Description = txtDescription.Text
-                .EmployeeID = txtEmployee.Text
+                .Date = txtDat.Text
+                .Description = txtContent.Text
+                .EmployeeID = txtEmployeeID.Text
                 .Receiver = txtReceiver.Text
                 .Doccument = txtDocument.Text
-                .Number = Me.cmu
-                .CustomerID = txtCustomerID.Text
-                .CustomerName = txtCustomerName.Text
-                .CustomerAddress = txtCustomerAddress.Text
-                .CustomerTaxCode = txtMST.Text
+                .Number = Me.mStrNumber
+                .CustomerID = txtObjectID.Text
+                .CustomerName = txtObjectName.Text
+                .CustomerAddress = txtAddress.Text
+                .CustomerTaxCode = txtTaxCode.Text
                 .Extras = mGetNumBerSQL(txtExtras.Text)
                 .Status = 1    '1=Chưa gửi
-                .ExportTypeID = cnf
-                .OrderID = cmbOrder.SelectedValue & String.Empty
+                .ExportTypeID = mIntExportTypeID
+                .OrderID = cboOrder.SelectedValue & String.Empty
                 .Debt = False
                 .UserID = mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
@@ -214,7 +208,7 @@ Partial Public Class frmExport
                 'ghi nhan thêm chiết khấu
                 .DiscountAmount = mGetNumBerSQL(txtDiscountAmount.Text)
                 .DiscountRate = mGetNumBerSQL(txtDiscountRate.Text)
-                .isSaleKg = chkSaleKg.Checked
+                .isSaleKg = chkIsSaleKg.Checked
             End With
             ExportBus.AddNew(export)
             'sua cac ban ghi sale return--> update export id
@@ -222,12 +216,12 @@ Partial Public Class frmExport
             'sua cac ban ghi receipt -> update export id
             ReceiptBus.UpdateExportID(strIDMaster, export.ID)
             'update last index
-            arListObject(cmw) = export
+            arListObject(mIntRowIndex) = export
             'update id master
             strIDMaster = export.ID
             'add details
             Dim collect As Int32 = 0
-            For Each dRow As DataRow In cnk.Rows
+            For Each dRow As DataRow In mdtDetail.Rows
                 If dRow(g.ax(736426046)) & String.Empty = String.Empty Then Continue For
                 collect += 1
                 Dim eDetail As New ExportDetailEntity
@@ -267,7 +261,7 @@ Partial Public Class frmExport
                 End With
                 ExportDetailBus.AddNew(eDetail)
                 'detail 2
-                Dim detailRow As DataGridViewRow = dgvExportDetail.Rows(collect - 1)
+                Dim detailRow As DataGridViewRow = dgDetail.Rows(collect - 1)
                 If Not detailRow.Tag Is Nothing Then
                     Dim dtDetail2 As DataTable = CType(detailRow.Tag, DataTable)
                     Dim collectDetail2 As Int32 = 1
@@ -294,11 +288,11 @@ Partial Public Class frmExport
         End If
 #Region "Cập nhật đơn hàng tự động khi tạo phiếu xuất kho theo đơn hàng bán"
         ' Cập nhật trạng thái thành đã giao nếu checkbox được tick bởi người dùng
-        If cmbOrder.SelectedValue & String.Empty <> String.Empty Then
+        If cboOrder.SelectedValue & String.Empty <> String.Empty Then
             ' Runs after either mode, and also when neither mode matches. In that case no voucher
             ' is saved.
-            Dim anOrder As OrderEntity = OrderBus.GetItemByKey(cmbOrder.SelectedValue & String.Empty)
-            If chkCreateBill.Checked Then
+            Dim anOrder As OrderEntity = OrderBus.GetItemByKey(cboOrder.SelectedValue & String.Empty)
+            If chkIsDelivery.Checked Then
                 ' Leaving the box unchecked writes 0, which also resets an order that was already
                 ' marked delivered.
                 anOrder.DeliveryStatus = 1
@@ -310,32 +304,32 @@ Partial Public Class frmExport
 #End Region
     End Sub
 
-    Private Sub cno(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles MyBase.Load
+    Private Sub cno(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
         'ChaythisubKhiLoadDuLieulen
-        If cmt = g.ax(736423642) Then Exit Sub
-        ' Calls coa only when the event row is the last row of cnk. Nothing is done in the mode
+        If mStrStatus = g.ax(736423642) Then Exit Sub
+        ' Calls dgvList_New_In only when the event row is the last row of mdtDetail. Nothing is done in the mode
         ' tested above.
-        If e.RowIndex = cnk.Rows.Count - 1 Then
-            coa()
+        If e.RowIndex = mdtDetail.Rows.Count - 1 Then
+            dgvList_New_In()
         End If
     End Sub
 
-    Private Sub cnz(ByVal sender As Object, ByVal e As System.EventArgs)
-        If cmt = g.ax(736423642) Then Exit Sub
-        ' coa runs only while cnk has no rows.
-        If cnk.Rows.Count <> 0 Then
+    Private Sub cnz(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDetail.Enter
+        If mStrStatus = g.ax(736423642) Then Exit Sub
+        ' dgvList_New_In runs only while mdtDetail has no rows.
+        If mdtDetail.Rows.Count <> 0 Then
             Exit Sub
         End If
-        coa()
+        dgvList_New_In()
     End Sub
 
 #Region "validateColumn cua grid view"
     Private Sub cno(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Try
-            ' Errors from the column lookup or from cnq are shown to the user instead of being
+            ' Errors from the column lookup or from dgvList_CellValueChanged_CaculatorTotal are shown to the user instead of being
             ' raised.
-            Dim columnName As String = dgvExportDetail.Columns(e.ColumnIndex).Name
-            cnq(columnName)
+            Dim columnName As String = dgDetail.Columns(e.ColumnIndex).Name
+            dgvList_CellValueChanged_CaculatorTotal(columnName)
         Catch ex As Exception
             mShowException(ex)
         End Try

@@ -12,18 +12,18 @@ Partial Public Class frmExport
     End Sub
     Private Sub dgvList_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
         ' In retail mode, entering the grid runs the menu Add while that item is enabled.
-        If m_strFormType = sType_Retail And tstripMenuItemAdd.Enabled = True Then
-            tstripMenuItemAdd_Click(sender, e)
+        If m_strFormType = sType_Retail And mnuShortKey_Add.Enabled = True Then
+            btnAdd_Click(sender, e)
         End If
     End Sub
     Private Sub txtComment_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_strFormType = sType_Retail And btnSave.Enabled = True Then
-            btnSave_Click(sender, e)
+        If m_strFormType = sType_Retail And btnEdit.Enabled = True Then
+            mOk_Click(sender, e)
         End If
     End Sub
     Private Sub txtPayment_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
         If m_strFormType = sType_Retail And btnEdit.Enabled = True Then
-            btnEdit_Click(sender, e)
+            mOk_Click(sender, e)
         End If
     End Sub
     Private Sub btnAdd_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -37,35 +37,35 @@ Partial Public Class frmExport
         End If
     End Sub
     Private Sub txtNumber_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_strFormType = sType_Retail And btnCancel.Enabled = True Then
-            btnCancel_Click(sender, e)
+        If m_strFormType = sType_Retail And btnExit.Enabled = True Then
+            mCancel_Click(sender, e)
         End If
     End Sub
     Private Sub txtSign_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_strFormType = sType_Retail And btnClose.Enabled = True Then
+        If m_strFormType = sType_Retail And btnExit.Enabled = True Then
         End If
     End Sub
     Private Sub dtpDate_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-        If m_strFormType = sType_Retail And btnFind.Enabled = True Then
-            btnFind_Click(sender, e)
+        If m_strFormType = sType_Retail And btnSearch.Enabled = True Then
+            btnSearchCode_Click(sender, e)
         End If
     End Sub
     Private Sub dgvList_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
         ' This runs only outside retail mode.
-        If Not m_strFormType = sType_Retail And tstripMenuItemAdd.Enabled = True Then
-            tstripMenuItemAdd_Click(sender, e)
+        If Not m_strFormType = sType_Retail And mnuShortKey_Add.Enabled = True Then
+            btnAdd_Click(sender, e)
         End If
     End Sub
     Private Sub cboCustomer_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Refreshes on entering the customer combo, outside retail mode only.
-        If Not m_strFormType = sType_Retail And btnRefresh.Enabled = True Then
-            btnRefresh_Click(sender, e)
+        If Not m_strFormType = sType_Retail And dtpMonth.Enabled = True Then
+            dtpMonthOfDate_ValueChanged(sender, e)
         End If
     End Sub
     Private Sub cboStore_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' Refreshes on entering the store combo, in retail mode only.
-        If m_strFormType = sType_Retail And btnRefresh.Enabled = True Then
-            btnRefresh_Click(sender, e)
+        ' Refreshes on entering the colStoreID combo, in retail mode only.
+        If m_strFormType = sType_Retail And dtpMonth.Enabled = True Then
+            dtpMonthOfDate_ValueChanged(sender, e)
         End If
     End Sub
 
@@ -74,12 +74,10 @@ Partial Public Class frmExport
     ''' Compared with sType_Retail, sType_Transport and sType_NoMat to choose each mode's behaviour.
     ''' </summary>
     Private m_strFormType As String
-    Private ds_Index_RecordList As Integer
     ' Declare a ArrayList to be used as a dataSource to populate Form from a table.
 
     Private IsInit As Boolean
     Private strMoney As String
-    Private dtbObject As DataTable
     Private strAllowed As String
     Private strBLANK_DAY As Date
 
@@ -95,15 +93,15 @@ Partial Public Class frmExport
     Private Sub dgvList_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub dgvList_CellEndEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dgvList_CellEndEdit(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDetail.CellEndEdit
         Try
             Dim strColumnName As String
 
             ' Ending an edit can leave no current cell, so nothing is looked up then.
-            If (dgvList.CurrentCell Is Nothing) Then
+            If (dgDetail.CurrentCell Is Nothing) Then
                 Exit Sub
             End If
-            strColumnName = dgvList.Columns(dgvList.CurrentCell.ColumnIndex).Name
+            strColumnName = dgDetail.Columns(dgDetail.CurrentCell.ColumnIndex).Name
             dgvList_CellValueChanged_CaculatorTotal(strColumnName)
         Catch ex As Exception
             mShowException(ex)
@@ -113,7 +111,7 @@ Partial Public Class frmExport
 #End Region
 
     ''' <summary>
-    ''' Builds the stock text for a product in a store, first in the main unit and then in the
+    ''' Builds the stock text for a product in a colStoreID, first in the main unit and then in the
     ''' second unit. Returns an empty string for an empty product ID or for a form type other than
     ''' retail, transport or no-mat.
     ''' </summary>
@@ -129,7 +127,7 @@ Partial Public Class frmExport
         itemExport = BussinessTier.GlobalBus.getQuantityInventory_2Unit(pintProductID, pintStoreID, StrExportID, DateBeginCloseReceivable, DateEndCloseReceivable)
         Dim dblQuantity_Opening As Double = 0
         Dim dblQuantity_Closing As Double = 0
-        ' A DBNull quantity counts as 0.
+        ' A DBNull colQuantity counts as 0.
         If Not IsDBNull(itemExport.Item("QuantityOpening")) Then
             dblQuantity_Opening = CDbl(itemExport.Item("QuantityOpening"))
         End If
@@ -150,7 +148,7 @@ Partial Public Class frmExport
         Select Case m_strFormType
             ' Retail shows the stored figures as they are, with no grid rows taken off.
             Case sType_Retail
-                ' When both units are the same, only the first figure is shown.
+                ' When both colUnit are the same, only the first figure is shown.
                 If strUnitID <> strUnitID2 Then
                     strRetuns = strTemp & mFormatNumber(dblQuantity_Opening, mIntDigit_Quantity) & _
                             " " & BussinessTier.UnitBus.GetItemByKey(strUnitID).Name & _
@@ -161,25 +159,25 @@ Partial Public Class frmExport
                             " " & BussinessTier.UnitBus.GetItemByKey(strUnitID).Name
                 End If
             Case sType_Transport
-                ' Only rows with the same product and store count. A QUANTITY cell counts when
-                ' UNITS matches the unit, and a QUANTITYMIDDLE cell counts when UNITSMIDDLE
+                ' Only rows with the same product and colStoreID count. A colQuantity cell counts when
+                ' colUnit matches the unit, and a colQuantity2 cell counts when colUnit2
                 ' matches. A row adds to the main total, the second total, or both.
-                For Each row In dgvList.Rows
-                    If row.Cells(CHON.Name).Value & "" = pintProductID And row.Cells(STORE.Name).Value & "" = pintStoreID Then
-                        If strUnitID = row.Cells(UNITS.Name).Value & "" Then
-                            dblQuanity1New += mGetNumberDouble(row.Cells(QUANTITY.Name).Value)
-                        ElseIf strUnitID = row.Cells(UNITSMIDDLE.Name).Value & "" Then
-                            dblQuanity1New += mGetNumberDouble(row.Cells(QUANTITYMIDDLE.Name).Value)
+                For Each row In dgDetail.Rows
+                    If row.Cells(colProductID.Name).Value & "" = pintProductID And row.Cells(colStoreID.Name).Value & "" = pintStoreID Then
+                        If strUnitID = row.Cells(colUnit.Name).Value & "" Then
+                            dblQuanity1New += mGetNumberDouble(row.Cells(colQuantity.Name).Value)
+                        ElseIf strUnitID = row.Cells(colUnit2.Name).Value & "" Then
+                            dblQuanity1New += mGetNumberDouble(row.Cells(colQuantity2.Name).Value)
                         End If
-                        If strUnitID2 = row.Cells(UNITS.Name).Value & "" Then
-                            dblQuanity2New += mGetNumberDouble(row.Cells(QUANTITY.Name).Value)
-                        ElseIf strUnitID2 = row.Cells(UNITSMIDDLE.Name).Value & "" Then
-                            dblQuanity2New += mGetNumberDouble(row.Cells(QUANTITYMIDDLE.Name).Value)
+                        If strUnitID2 = row.Cells(colUnit.Name).Value & "" Then
+                            dblQuanity2New += mGetNumberDouble(row.Cells(colQuantity.Name).Value)
+                        ElseIf strUnitID2 = row.Cells(colUnit2.Name).Value & "" Then
+                            dblQuanity2New += mGetNumberDouble(row.Cells(colQuantity2.Name).Value)
                         End If
                     End If
                 Next
                 ' Stock is shown net of what the grid already takes out. Example: 100 in the main
-                ' unit and grid rows of 30 and 20 for this product and store give 50.
+                ' unit and grid rows of 30 and 20 for this product and colStoreID give 50.
                 dblQuantity_Opening = dblQuantity_Opening - dblQuanity1New
                 dblQuantity_Closing = dblQuantity_Closing - dblQuanity2New
                 If strUnitID <> strUnitID2 Then
@@ -192,17 +190,17 @@ Partial Public Class frmExport
                             " " & BussinessTier.UnitBus.GetItemByKey(strUnitID).Name
                 End If
             Case sType_NoMat
-                For Each row In dgvList.Rows
-                    If row.Cells(CHON.Name).Value & "" = pintProductID And row.Cells(STORE.Name).Value & "" = pintStoreID Then
-                        If strUnitID = row.Cells(UNITS.Name).Value & "" Then
-                            dblQuanity1New += mGetNumberDouble(row.Cells(QUANTITY.Name).Value)
-                        ElseIf strUnitID = row.Cells(UNITSMIDDLE.Name).Value & "" Then
-                            dblQuanity1New += mGetNumberDouble(row.Cells(QUANTITYMIDDLE.Name).Value)
+                For Each row In dgDetail.Rows
+                    If row.Cells(colProductID.Name).Value & "" = pintProductID And row.Cells(colStoreID.Name).Value & "" = pintStoreID Then
+                        If strUnitID = row.Cells(colUnit.Name).Value & "" Then
+                            dblQuanity1New += mGetNumberDouble(row.Cells(colQuantity.Name).Value)
+                        ElseIf strUnitID = row.Cells(colUnit2.Name).Value & "" Then
+                            dblQuanity1New += mGetNumberDouble(row.Cells(colQuantity2.Name).Value)
                         End If
-                        If strUnitID2 = row.Cells(UNITS.Name).Value & "" Then
-                            dblQuanity2New += mGetNumberDouble(row.Cells(QUANTITY.Name).Value)
-                        ElseIf strUnitID2 = row.Cells(UNITSMIDDLE.Name).Value & "" Then
-                            dblQuanity2New += mGetNumberDouble(row.Cells(QUANTITYMIDDLE.Name).Value)
+                        If strUnitID2 = row.Cells(colUnit.Name).Value & "" Then
+                            dblQuanity2New += mGetNumberDouble(row.Cells(colQuantity.Name).Value)
+                        ElseIf strUnitID2 = row.Cells(colUnit2.Name).Value & "" Then
+                            dblQuanity2New += mGetNumberDouble(row.Cells(colQuantity2.Name).Value)
                         End If
                     End If
                 Next
@@ -235,12 +233,12 @@ Partial Public Class frmExport
         ' Appends an empty row to the bound table and refreshes the grid to show it.
         Try
             ' Tạo một dòng mới ở cuối danh sách mà không cần có dữ liệu
-            If (dtbObject.Rows.Count = 0) Then
-                dtbObject.Rows.Add(dtbObject.NewRow)
-                dgvList.Refresh()
+            If (mdtDetail.Rows.Count = 0) Then
+                mdtDetail.Rows.Add(mdtDetail.NewRow)
+                dgDetail.Refresh()
             Else
-                dtbObject.Rows.Add(dtbObject.NewRow)
-                dgvList.Refresh()
+                mdtDetail.Rows.Add(mdtDetail.NewRow)
+                dgDetail.Refresh()
             End If
         Catch ex As Exception
             mShowException(ex)
@@ -267,56 +265,56 @@ Partial Public Class frmExport
             dblSoTien = 0
             dblNumber = 0
             ' A Nothing current row throws here and ends in mShowException.
-            strProID = dgvList.CurrentRow.Cells(CHON.Name).Value & String.Empty
-            strIDStorage = dgvList.CurrentRow.Cells(STORE.Name).Value & String.Empty
-            strResult = dgvList.CurrentCell.Value & String.Empty
-            intIndex = dgvList.CurrentCell.ColumnIndex
+            strProID = dgDetail.CurrentRow.Cells(colProductID.Name).Value & String.Empty
+            strIDStorage = dgDetail.CurrentRow.Cells(colStoreID.Name).Value & String.Empty
+            strResult = dgDetail.CurrentCell.Value & String.Empty
+            intIndex = dgDetail.CurrentCell.ColumnIndex
             ' An empty edited cell resets the info label and skips any lookup.
             If strResult.Trim() = String.Empty Then
-                lblInfo.Text = mStrDefaultInfo
+                lblInformation.Text = mStrDefaultInfo
                 Exit Sub
             End If
             Select Case val.ToLower()
                 '------------------------------------------------------------------
                 ' Là cột mã hàng
-                Case colID.Name.ToLower(), MA_SAN_PHAM.Name.ToLower()
+                Case colID.Name.ToLower(), colProductID.Name.ToLower()
                     Dim dtpDay, dtpDayEnd As Date
 
                     objPro = BussinessTier.ProductBus.GetItemByKey(strProID)
                     If Not objPro Is Nothing Then
                         strProName = CType(objPro, ProductEntity).ID & INVENTORY_NAME_SPLITER & CType(objPro, ProductEntity).Name
                     End If
-                    ' The range runs from day 1 of the month in txtMonthOfDate, in the form-level
-                    ' year, up to the date in txtMonthOfDate. Example: a text date of day 15 gives
+                    ' The range runs from day 1 of the month in txtDat, in the form-level
+                    ' year, up to the date in txtDat. Example: a text date of day 15 gives
                     ' days 1 to 15. Text CDate can't parse throws and is reported by the Catch.
-                    dtpDay = New Date(year, CDate(txtMonthOfDate.Text).Month, 1)
-                    dtpDayEnd = CDate(txtMonthOfDate.Text)
-                    ' Stock is looked up only when both product and store are set. Otherwise the
+                    dtpDay = New Date(year, CDate(txtDat.Text).Month, 1)
+                    dtpDayEnd = CDate(txtDat.Text)
+                    ' Stock is looked up only when both product and colStoreID are set. Otherwise the
                     ' label gets the product text alone.
                     If strProID <> String.Empty And strIDStorage <> String.Empty Then
                         strTempInfo = GetQuantityInventory(strProID, strIDStorage, Nothing, dtpDay, dtpDayEnd)
                     End If
-                    lblInfo.Text = mGetTextForLabelInfo(lblInfo, strProName, strTempInfo)
+                    lblInformation.Text = mGetTextForLabelInfo(lblInformation, strProName, strTempInfo)
                     Exit Sub
-                Case colName.Name.ToLower()
+                Case colProductName.Name.ToLower()
                     Dim strProNameTemp As Object
                     Dim dtpDay, dtpDayEnd As Date
 
                     objPro = BussinessTier.ProductBus.GetItemByKey(strProID)
-                    strProNameTemp = dgvList.CurrentRow.Cells(colName.Name).Value
+                    strProNameTemp = dgDetail.CurrentRow.Cells(colProductName.Name).Value
                     If Not objPro Is Nothing Then
                         strProName = CType(objPro, ProductEntity).ID & INVENTORY_NAME_SPLITER & CType(objPro, ProductEntity).Name & INVENTORY_NAME_SPLITER & strProNameTemp
                     End If
-                    dtpDay = New Date(year, CDate(txtMonthOfDate.Text).Month, 1)
-                    dtpDayEnd = CDate(txtMonthOfDate.Text)
+                    dtpDay = New Date(year, CDate(txtDat.Text).Month, 1)
+                    dtpDayEnd = CDate(txtDat.Text)
                     If strProID <> String.Empty And strIDStorage <> String.Empty And strProNameTemp <> String.Empty Then
                         ' The name cell's value is passed as the third argument.
                         strTempInfo = GetQuantityInventory(strProID, strIDStorage, CStr(strProNameTemp), dtpDay, dtpDayEnd)
                     End If
-                    lblInfo.Text = mGetTextForLabelInfo(lblInfo, strProName, strTempInfo)
+                    lblInformation.Text = mGetTextForLabelInfo(lblInformation, strProName, strTempInfo)
                     Exit Sub
                 Case Else
-                    lblInfo.Text = mStrDefaultInfo
+                    lblInformation.Text = mStrDefaultInfo
             End Select
         Catch ex As Exception
             mShowException(ex)
@@ -334,12 +332,12 @@ Partial Public Class frmExport
 
 #Region "Calculator Excel"
 
-    Private Sub dtpMonthOfDate_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
-        ' This event occur when user changes month in dtpMonthOfDate controler.
+    Private Sub dtpMonthOfDate_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpMonth.ValueChanged
+        ' This event occur when user changes month in dtpMonth controler.
         ' What need to do is load a ArrangeList
 
-        month = dtpMonthOfDate.Value.Month
-        year = dtpMonthOfDate.Value.Year
+        month = dtpMonth.Value.Month
+        year = dtpMonth.Value.Year
 
         ' The blank day must be set from the new month and year before the lists below are loaded.
         strBLANK_DAY = CDate(mStrDefaultDateByMonthYear(month, year))
@@ -349,7 +347,7 @@ Partial Public Class frmExport
             GetListCustomerInMonth()
         End If
         ' -1 means no record is selected until the list is loaded.
-        ds_Index_RecordList = -1
+        mIntRowIndex = -1
 
         'a) Load Master Info
         ' We must load data to datasource (arListObject) before any thing: 
@@ -365,24 +363,24 @@ Partial Public Class frmExport
         If arListObject.Count > 0 Then
             mSetRightForm(Me, strAllowed)
             ' In all other case, we need to load detail Info.
-            ds_Index_RecordList = arListObject.Count - 1
-            LoadInfo(CType(arListObject(ds_Index_RecordList), ExportEntity).ID)
+            mIntRowIndex = arListObject.Count - 1
+            LoadInfo(CType(arListObject(mIntRowIndex), ExportEntity).ID)
         Else
             ' When the month is empty, an empty ID yields a detail table with no rows, so the grid
             ' still has a bound source.
-            dtbObject = BussinessTier.ExportDetailBus.ListByExportID(String.Empty)
+            mdtDetail = BussinessTier.ExportDetailBus.ListByExportID(String.Empty)
 
             ' AutoGenerateColumns is off, so only the designer columns show.
-            dgvList.AutoGenerateColumns = False
-            dgvList.DataSource = dtbObject
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = mdtDetail
         End If
 
         End_New_Record()
         SetReadOnlyRowHasOrderID()
 
         ' Cập nhật số dư kho và công nợ
-        BussinessTier.GlobalBus.UpdateCloseReceivable(dtpMonthOfDate.Value.Month, dtpMonthOfDate.Value.Year)
-        BussinessTier.GlobalBus.UpdateCloseInventories2(dtpMonthOfDate.Value.Month, dtpMonthOfDate.Value.Year)
+        BussinessTier.GlobalBus.UpdateCloseReceivable(dtpMonth.Value.Month, dtpMonth.Value.Year)
+        BussinessTier.GlobalBus.UpdateCloseInventories2(dtpMonth.Value.Month, dtpMonth.Value.Year)
     End Sub
 
 #End Region
@@ -425,10 +423,10 @@ Partial Public Class frmExport
         itemCbo.TextEN = String.Empty
         ' A blank item at index 0 lets the user choose no order.
         arListCbo.Insert(0, itemCbo)
-        mLoadComboBox(cboOrderNumber, arListCbo, ValueMember, TextVN, TextEN)
+        mLoadComboBox(cboOrder, arListCbo, ValueMember, TextVN, TextEN)
 
         ' Nothing starts selected, even with the blank item present.
-        cboOrderNumber.SelectedIndex = -1
+        cboOrder.SelectedIndex = -1
         IsInit = True
     End Sub
 

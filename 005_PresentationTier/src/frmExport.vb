@@ -13,6 +13,7 @@ Partial Public Class frmExport
     Friend WithEvents lblInformation As System.Windows.Forms.Label
     Friend WithEvents btnPrint As System.Windows.Forms.Button
     Friend WithEvents btnApportion As System.Windows.Forms.Button
+    Friend WithEvents btnSearch As System.Windows.Forms.Button
     Friend WithEvents btnExit As System.Windows.Forms.Button
     Friend WithEvents btnEdit As System.Windows.Forms.Button
     Friend WithEvents btnDelete As System.Windows.Forms.Button
@@ -204,7 +205,7 @@ Partial Public Class frmExport
     ''' and the other defaults above.
     ''' </summary>
     Public Sub New()
-        Me.Module_Load()
+        Me.InitializeComponent()
         ' Escape handling is registered after Module_Load, so it applies to the form as
         ' Module_Load leaves it.
         SMmodule.SMmodule.mCloseOnEscape(Me)
@@ -215,7 +216,7 @@ Partial Public Class frmExport
     ''' Nothing.
     ''' </summary>
     Public Sub New(ByVal _itemID As String)
-        Me.Module_Load()
+        Me.InitializeComponent()
         SMmodule.SMmodule.mCloseOnEscape(Me)
         ' Assigned after Module_Load returns, so objectID is still Nothing while Module_Load runs;
         ' any use of the ID has to come later, not from Module_Load itself.

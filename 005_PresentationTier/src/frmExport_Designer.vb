@@ -5,7 +5,7 @@ Partial Public Class frmExport
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle4 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
@@ -16,133 +16,133 @@ Partial Public Class frmExport
         Dim DataGridViewCellStyle16 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle17 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Me.Label4 = New System.Windows.Forms.Label()
-        Me.Label5 = New System.Windows.Forms.Label()
-        Me.Label6 = New System.Windows.Forms.Label()
-        Me.Label7 = New System.Windows.Forms.Label()
-        Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Label3 = New System.Windows.Forms.Label()
-        Me.NumberCol_Quantity4 = New UserCtr.NumBerTextBox()
-        Me.NumberCol_Quantity5 = New UserCtr.NumBerTextBox()
-        Me.Label20 = New System.Windows.Forms.Label()
-        Me.Label19 = New System.Windows.Forms.Label()
-        Me.Label38 = New System.Windows.Forms.Label()
-        Me.Button4 = New System.Windows.Forms.Button()
-        Me.Button8 = New System.Windows.Forms.Button()
-        Me.NumBerTextBox4 = New UserCtr.NumBerTextBox()
-        Me.Label37 = New System.Windows.Forms.Label()
-        Me.Label36 = New System.Windows.Forms.Label()
-        Me.Label16 = New System.Windows.Forms.Label()
-        Me.Label18 = New System.Windows.Forms.Label()
-        Me.Label17 = New System.Windows.Forms.Label()
-        Me.Label12 = New System.Windows.Forms.Label()
-        Me.Label22 = New System.Windows.Forms.Label()
-        Me.Button10 = New System.Windows.Forms.Button()
-        Me.TextBox3 = New System.Windows.Forms.TextBox()
-        Me.Button11 = New System.Windows.Forms.Button()
-        Me.Button12 = New System.Windows.Forms.Button()
-        Me.Button1 = New System.Windows.Forms.Button()
-        Me.Button14 = New System.Windows.Forms.Button()
-        Me.Button7 = New System.Windows.Forms.Button()
-        Me.Button6 = New System.Windows.Forms.Button()
-        Me.Button5 = New System.Windows.Forms.Button()
-        Me.Button3 = New System.Windows.Forms.Button()
-        Me.Button2 = New System.Windows.Forms.Button()
-        Me.TabControl2 = New System.Windows.Forms.TabControl()
-        Me.TabPage1 = New System.Windows.Forms.TabPage()
-        Me.UcGrid1 = New UserCtr.DataGridView()
-        Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column17 = New System.Windows.Forms.DataGridViewButtonColumn()
-        Me.Column9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column28 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.NumberCol_Quantity1 = New UserCtr.NumberCol_Quantity()
-        Me.NumberCol_Price1 = New UserCtr.NumberCol_Price()
-        Me.NumberCol_Amount1 = New UserCtr.NumberCol_Amount()
-        Me.NumberCol_Quantity2 = New UserCtr.NumberCol_Quantity()
-        Me.Column21 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column22 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.NumberCol_Quantity3 = New UserCtr.NumberCol_Quantity()
-        Me.Column10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.NumberCol_Price2 = New UserCtr.NumberCol_Price()
-        Me.NumberCol_Amount2 = New UserCtr.NumberCol_Amount()
-        Me.ContextMenuStrip2 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.InsertService = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem20 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem21 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Label39 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.Panel3 = New System.Windows.Forms.Panel()
-        Me.FromNumberTextBox = New UserCtr.NumBerTextBox()
-        Me.ToNumberTextBox = New UserCtr.NumBerTextBox()
-        Me.Label45 = New System.Windows.Forms.Label()
-        Me.Label14 = New System.Windows.Forms.Label()
-        Me.chkPostedRS = New System.Windows.Forms.CheckBox()
-        Me.cbbCurrency = New System.Windows.Forms.ComboBox()
-        Me.Label29 = New System.Windows.Forms.Label()
-        Me.CheckBox2 = New System.Windows.Forms.CheckBox()
-        Me.TextBox15 = New System.Windows.Forms.TextBox()
-        Me.ComboBox4 = New UserCtr.ListTextBox()
-        Me.Label61 = New System.Windows.Forms.Label()
-        Me.Button25 = New System.Windows.Forms.Button()
-        Me.TextBox12 = New System.Windows.Forms.TextBox()
-        Me.Label8 = New System.Windows.Forms.Label()
-        Me.TextBox9 = New System.Windows.Forms.TextBox()
-        Me.Label30 = New System.Windows.Forms.Label()
-        Me.AccountingObjectTextBox = New System.Windows.Forms.TextBox()
-        Me.DateTextBox1 = New UserCtr.DateTextBox()
-        Me.ComboBox1 = New UserCtr.ListTextBox()
-        Me.TextBox10 = New System.Windows.Forms.TextBox()
-        Me.txtAccounting = New System.Windows.Forms.TextBox()
-        Me.Label65 = New System.Windows.Forms.Label()
-        Me.TextBox13 = New System.Windows.Forms.TextBox()
-        Me.Label31 = New System.Windows.Forms.Label()
-        Me.Label32 = New System.Windows.Forms.Label()
-        Me.TextBox41 = New System.Windows.Forms.TextBox()
-        Me.Label27 = New System.Windows.Forms.Label()
-        Me.Label23 = New System.Windows.Forms.Label()
-        Me.Label24 = New System.Windows.Forms.Label()
-        Me.Panel2 = New System.Windows.Forms.Panel()
-        Me.Label33 = New System.Windows.Forms.Label()
-        Me.TimeDateTimePicker = New System.Windows.Forms.DateTimePicker()
-        Me.Label10 = New System.Windows.Forms.Label()
-        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem17 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem9 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem10 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem11 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem12 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem13 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem14 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem15 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ToolStripMenuItem16 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.Label25 = New System.Windows.Forms.Label()
-        Me.Label26 = New System.Windows.Forms.Label()
-        Me.TextBox17 = New System.Windows.Forms.TextBox()
-        Me.TextBox1 = New System.Windows.Forms.TextBox()
-        Me.Label28 = New System.Windows.Forms.Label()
-        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
-        Me.Panel1.SuspendLayout()
-        Me.TabControl2.SuspendLayout()
-        Me.TabPage1.SuspendLayout()
-        CType(Me.UcGrid1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.ContextMenuStrip2.SuspendLayout()
-        Me.Panel2.SuspendLayout()
+        Me.panDetail = New System.Windows.Forms.Panel()
+        Me.lblDiscountRate = New System.Windows.Forms.Label()
+        Me.txtDiscountRate = New UserCtr.NumBerTextBox()
+        Me.txtDiscountAmount = New UserCtr.NumBerTextBox()
+        Me.lblDiscount = New System.Windows.Forms.Label()
+        Me.lblSumQty2 = New System.Windows.Forms.Label()
+        Me.lblSumQty2_value = New System.Windows.Forms.Label()
+        Me.btnAddDetail1 = New System.Windows.Forms.Button()
+        Me.btnPayAll = New System.Windows.Forms.Button()
+        Me.txtReceivedAmount = New UserCtr.NumBerTextBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.lblRemain_value = New System.Windows.Forms.Label()
+        Me.lblRemain = New System.Windows.Forms.Label()
+        Me.lblSumAmount_value = New System.Windows.Forms.Label()
+        Me.lblSumAmount = New System.Windows.Forms.Label()
+        Me.lblInformation = New System.Windows.Forms.Label()
+        Me.lblDeposit = New System.Windows.Forms.Label()
+        Me.btnPrint = New System.Windows.Forms.Button()
+        Me.txtDeposit = New System.Windows.Forms.TextBox()
+        Me.btnApportion = New System.Windows.Forms.Button()
+        Me.btnSearch = New System.Windows.Forms.Button()
+        Me.btnExit = New System.Windows.Forms.Button()
+        Me.btnEdit = New System.Windows.Forms.Button()
+        Me.btnDelete = New System.Windows.Forms.Button()
+        Me.btnNext = New System.Windows.Forms.Button()
+        Me.btnPre = New System.Windows.Forms.Button()
+        Me.btnCopy = New System.Windows.Forms.Button()
+        Me.btnAdd = New System.Windows.Forms.Button()
+        Me.tabDetail = New System.Windows.Forms.TabControl()
+        Me.tabExportDetail = New System.Windows.Forms.TabPage()
+        Me.dgDetail = New UserCtr.DataGridView()
+        Me.colProductID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colCode = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colProductName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colSpec = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colStoreID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colUnit = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colSpecDetail = New System.Windows.Forms.DataGridViewButtonColumn()
+        Me.colProcessingTypeID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colProcessingRate = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colQuantityForAmount = New UserCtr.NumberCol_Quantity()
+        Me.colUnitPrice = New UserCtr.NumberCol_Price()
+        Me.colAmount = New UserCtr.NumberCol_Amount()
+        Me.colQuantity2 = New UserCtr.NumberCol_Quantity()
+        Me.colUnit2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colNote = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colQuantity = New UserCtr.NumberCol_Quantity()
+        Me.colID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colUnitCostPrice = New UserCtr.NumberCol_Price()
+        Me.colCostAmount = New UserCtr.NumberCol_Amount()
+        Me.cMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuItem_Delete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuItem_CopyRow = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuItem_Formula = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuItem_SplittingCode = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuItem_InsertRow = New System.Windows.Forms.ToolStripMenuItem()
+        Me.lblDebitOld_value = New System.Windows.Forms.Label()
+        Me.lblDebitOld = New System.Windows.Forms.Label()
+        Me.panMaster = New System.Windows.Forms.Panel()
+        Me.txtDueDayQuantity = New UserCtr.NumBerTextBox()
+        Me.txtExtras = New UserCtr.NumBerTextBox()
+        Me.lblDueDayQuantity = New System.Windows.Forms.Label()
+        Me.lblExtras = New System.Windows.Forms.Label()
+        Me.chkIsDelivery = New System.Windows.Forms.CheckBox()
+        Me.cboOrder = New System.Windows.Forms.ComboBox()
+        Me.lblOrder = New System.Windows.Forms.Label()
+        Me.chkReceipt = New System.Windows.Forms.CheckBox()
+        Me.txtEmployeeName = New System.Windows.Forms.TextBox()
+        Me.txtEmployeeID = New UserCtr.ListTextBox()
+        Me.lblEmployee = New System.Windows.Forms.Label()
+        Me.btnEditCode = New System.Windows.Forms.Button()
+        Me.txtContent = New System.Windows.Forms.TextBox()
+        Me.lblContent = New System.Windows.Forms.Label()
+        Me.txtReceiver = New System.Windows.Forms.TextBox()
+        Me.lblTaxCode = New System.Windows.Forms.Label()
+        Me.txtObjectName = New System.Windows.Forms.TextBox()
+        Me.txtDat = New UserCtr.DateTextBox()
+        Me.txtObjectID = New UserCtr.ListTextBox()
+        Me.txtTaxCode = New System.Windows.Forms.TextBox()
+        Me.txtDocument = New System.Windows.Forms.TextBox()
+        Me.lblDocument = New System.Windows.Forms.Label()
+        Me.txtAddress = New System.Windows.Forms.TextBox()
+        Me.lblReceiver = New System.Windows.Forms.Label()
+        Me.lblAddress = New System.Windows.Forms.Label()
+        Me.txtNumber = New System.Windows.Forms.TextBox()
+        Me.lblCustomer = New System.Windows.Forms.Label()
+        Me.lblDate = New System.Windows.Forms.Label()
+        Me.lblNumber = New System.Windows.Forms.Label()
+        Me.panTop = New System.Windows.Forms.Panel()
+        Me.lblStoreName_value = New System.Windows.Forms.Label()
+        Me.dtpMonth = New System.Windows.Forms.DateTimePicker()
+        Me.lblStore = New System.Windows.Forms.Label()
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.lblExport = New System.Windows.Forms.Label()
+        Me.cMenuShortKey = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuShortKey_Add = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Edit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Delete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Copy = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Pre = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Next = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Search = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_App = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Print = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Save = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Cancel = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Exit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_OK = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_AddDetail = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_DeleteDetail = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.lblDeliveryAddress = New System.Windows.Forms.Label()
+        Me.txtDeliveryAddress = New System.Windows.Forms.TextBox()
+        Me.txtCustomerTel = New System.Windows.Forms.TextBox()
+        Me.lblCustomerTel = New System.Windows.Forms.Label()
+        Me.chkIsSaleKg = New System.Windows.Forms.CheckBox()
+        Me.panDetail.SuspendLayout()
+        Me.tabDetail.SuspendLayout()
+        Me.tabExportDetail.SuspendLayout()
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenu.SuspendLayout()
+        Me.panTop.SuspendLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.ContextMenuStrip1.SuspendLayout()
+        Me.cMenuShortKey.SuspendLayout()
         Me.SuspendLayout()
         '
         'Label4
@@ -154,378 +154,378 @@ Partial Public Class frmExport
         Me.Label4.Size = New System.Drawing.Size(6, 513)
         Me.Label4.TabIndex = 15
         '
-        'Label5
-        '
-        Me.Label5.BackColor = System.Drawing.Color.LightBlue
-        Me.Label5.Dock = System.Windows.Forms.DockStyle.Left
-        Me.Label5.Location = New System.Drawing.Point(0, 6)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(6, 513)
-        Me.Label5.TabIndex = 14
-        '
-        'Label6
-        '
-        Me.Label6.BackColor = System.Drawing.Color.LightBlue
-        Me.Label6.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.Label6.Location = New System.Drawing.Point(0, 519)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(1008, 6)
-        Me.Label6.TabIndex = 13
-        '
-        'Label7
-        '
-        Me.Label7.BackColor = System.Drawing.Color.LightBlue
-        Me.Label7.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Label7.Location = New System.Drawing.Point(0, 0)
-        Me.Label7.Name = "Label7"
-        Me.Label7.Size = New System.Drawing.Size(1008, 6)
-        Me.Label7.TabIndex = 12
-        '
-        'Panel1
-        '
-        Me.Panel1.BackColor = System.Drawing.Color.Transparent
-        Me.Panel1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.Panel1.Controls.Add(Me.Label3)
-        Me.Panel1.Controls.Add(Me.NumberCol_Quantity4)
-        Me.Panel1.Controls.Add(Me.NumberCol_Quantity5)
-        Me.Panel1.Controls.Add(Me.Label20)
-        Me.Panel1.Controls.Add(Me.Label19)
-        Me.Panel1.Controls.Add(Me.Label38)
-        Me.Panel1.Controls.Add(Me.Button4)
-        Me.Panel1.Controls.Add(Me.Button8)
-        Me.Panel1.Controls.Add(Me.NumBerTextBox4)
-        Me.Panel1.Controls.Add(Me.Label37)
-        Me.Panel1.Controls.Add(Me.Label36)
-        Me.Panel1.Controls.Add(Me.Label16)
-        Me.Panel1.Controls.Add(Me.Label18)
-        Me.Panel1.Controls.Add(Me.Label17)
-        Me.Panel1.Controls.Add(Me.Label12)
-        Me.Panel1.Controls.Add(Me.Label22)
-        Me.Panel1.Controls.Add(Me.Button10)
-        Me.Panel1.Controls.Add(Me.TextBox3)
-        Me.Panel1.Controls.Add(Me.Button11)
-        Me.Panel1.Controls.Add(Me.Button12)
-        Me.Panel1.Controls.Add(Me.Button1)
-        Me.Panel1.Controls.Add(Me.Button14)
-        Me.Panel1.Controls.Add(Me.Button7)
-        Me.Panel1.Controls.Add(Me.Button6)
-        Me.Panel1.Controls.Add(Me.Button5)
-        Me.Panel1.Controls.Add(Me.Button3)
-        Me.Panel1.Controls.Add(Me.Button2)
-        Me.Panel1.Controls.Add(Me.TabControl2)
-        Me.Panel1.Location = New System.Drawing.Point(6, 184)
-        Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(995, 332)
-        Me.Panel1.TabIndex = 18
-        '
         'Label3
         '
-        Me.Label3.AutoSize = True
-        Me.Label3.BackColor = System.Drawing.Color.Transparent
-        Me.Label3.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label3.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label3.Location = New System.Drawing.Point(882, 223)
+        Me.Label3.BackColor = System.Drawing.Color.LightBlue
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Label3.Location = New System.Drawing.Point(0, 6)
         Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(21, 14)
-        Me.Label3.TabIndex = 70
-        Me.Label3.Text = "4/ "
+        Me.Label3.Size = New System.Drawing.Size(6, 513)
+        Me.Label3.TabIndex = 14
         '
-        'NumberCol_Quantity4
+        'Label2
         '
-        Me.NumberCol_Quantity4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.NumberCol_Quantity4.ForeColor = System.Drawing.Color.RosyBrown
-        Me.NumberCol_Quantity4.Location = New System.Drawing.Point(849, 220)
-        Me.NumberCol_Quantity4.Name = "NumberCol_Quantity4"
-        Me.NumberCol_Quantity4.Size = New System.Drawing.Size(32, 22)
-        Me.NumberCol_Quantity4.TabIndex = 12
-        Me.NumberCol_Quantity4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.Label2.BackColor = System.Drawing.Color.LightBlue
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label2.Location = New System.Drawing.Point(0, 519)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(1008, 6)
+        Me.Label2.TabIndex = 13
         '
-        'NumberCol_Quantity5
+        'Label1
         '
-        Me.NumberCol_Quantity5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.NumberCol_Quantity5.ForeColor = System.Drawing.Color.RosyBrown
-        Me.NumberCol_Quantity5.Location = New System.Drawing.Point(903, 220)
-        Me.NumberCol_Quantity5.Name = "NumberCol_Quantity5"
-        Me.NumberCol_Quantity5.Size = New System.Drawing.Size(89, 22)
-        Me.NumberCol_Quantity5.TabIndex = 13
-        Me.NumberCol_Quantity5.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.Label1.BackColor = System.Drawing.Color.LightBlue
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label1.Location = New System.Drawing.Point(0, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(1008, 6)
+        Me.Label1.TabIndex = 12
         '
-        'Label20
+        'panDetail
         '
-        Me.Label20.AutoSize = True
-        Me.Label20.BackColor = System.Drawing.Color.Transparent
-        Me.Label20.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label20.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label20.Location = New System.Drawing.Point(780, 223)
-        Me.Label20.Name = "Label20"
-        Me.Label20.Size = New System.Drawing.Size(58, 14)
-        Me.Label20.TabIndex = 69
-        Me.Label20.Text = "Thuế nhập "
+        Me.panDetail.BackColor = System.Drawing.Color.Transparent
+        Me.panDetail.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panDetail.Controls.Add(Me.lblDiscountRate)
+        Me.panDetail.Controls.Add(Me.txtDiscountRate)
+        Me.panDetail.Controls.Add(Me.txtDiscountAmount)
+        Me.panDetail.Controls.Add(Me.lblDiscount)
+        Me.panDetail.Controls.Add(Me.lblSumQty2)
+        Me.panDetail.Controls.Add(Me.lblSumQty2_value)
+        Me.panDetail.Controls.Add(Me.btnAddDetail1)
+        Me.panDetail.Controls.Add(Me.btnPayAll)
+        Me.panDetail.Controls.Add(Me.txtReceivedAmount)
+        Me.panDetail.Controls.Add(Me.Label5)
+        Me.panDetail.Controls.Add(Me.lblRemain_value)
+        Me.panDetail.Controls.Add(Me.lblRemain)
+        Me.panDetail.Controls.Add(Me.lblSumAmount_value)
+        Me.panDetail.Controls.Add(Me.lblSumAmount)
+        Me.panDetail.Controls.Add(Me.lblInformation)
+        Me.panDetail.Controls.Add(Me.lblDeposit)
+        Me.panDetail.Controls.Add(Me.btnPrint)
+        Me.panDetail.Controls.Add(Me.txtDeposit)
+        Me.panDetail.Controls.Add(Me.btnApportion)
+        Me.panDetail.Controls.Add(Me.btnSearch)
+        Me.panDetail.Controls.Add(Me.btnExit)
+        Me.panDetail.Controls.Add(Me.btnEdit)
+        Me.panDetail.Controls.Add(Me.btnDelete)
+        Me.panDetail.Controls.Add(Me.btnNext)
+        Me.panDetail.Controls.Add(Me.btnPre)
+        Me.panDetail.Controls.Add(Me.btnCopy)
+        Me.panDetail.Controls.Add(Me.btnAdd)
+        Me.panDetail.Controls.Add(Me.tabDetail)
+        Me.panDetail.Location = New System.Drawing.Point(6, 184)
+        Me.panDetail.Name = "panDetail"
+        Me.panDetail.Size = New System.Drawing.Size(995, 332)
+        Me.panDetail.TabIndex = 18
         '
-        'Label19
+        'lblDiscountRate
         '
-        Me.Label19.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label19.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label19.Location = New System.Drawing.Point(324, 220)
-        Me.Label19.Name = "Label19"
-        Me.Label19.Size = New System.Drawing.Size(91, 18)
-        Me.Label19.TabIndex = 64
-        Me.Label19.Text = "Tổng giá trị nhập"
-        Me.Label19.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblDiscountRate.AutoSize = True
+        Me.lblDiscountRate.BackColor = System.Drawing.Color.Transparent
+        Me.lblDiscountRate.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDiscountRate.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblDiscountRate.Location = New System.Drawing.Point(882, 223)
+        Me.lblDiscountRate.Name = "lblDiscountRate"
+        Me.lblDiscountRate.Size = New System.Drawing.Size(21, 14)
+        Me.lblDiscountRate.TabIndex = 70
+        Me.lblDiscountRate.Text = "4/ "
         '
-        'Label38
+        'txtDiscountRate
         '
-        Me.Label38.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label38.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label38.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label38.Location = New System.Drawing.Point(418, 220)
-        Me.Label38.Name = "Label38"
-        Me.Label38.Size = New System.Drawing.Size(81, 18)
-        Me.Label38.TabIndex = 63
-        Me.Label38.Text = "0"
-        Me.Label38.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.txtDiscountRate.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDiscountRate.ForeColor = System.Drawing.Color.RosyBrown
+        Me.txtDiscountRate.Location = New System.Drawing.Point(849, 220)
+        Me.txtDiscountRate.Name = "txtDiscountRate"
+        Me.txtDiscountRate.Size = New System.Drawing.Size(32, 22)
+        Me.txtDiscountRate.TabIndex = 12
+        Me.txtDiscountRate.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'Button4
+        'txtDiscountAmount
         '
-        Me.Button4.Location = New System.Drawing.Point(6, 220)
-        Me.Button4.Name = "Button4"
-        Me.Button4.Size = New System.Drawing.Size(147, 24)
-        Me.Button4.TabIndex = 60
-        Me.Button4.Text = "Chọn hoá đơn mua"
-        Me.Button4.UseVisualStyleBackColor = True
+        Me.txtDiscountAmount.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDiscountAmount.ForeColor = System.Drawing.Color.RosyBrown
+        Me.txtDiscountAmount.Location = New System.Drawing.Point(903, 220)
+        Me.txtDiscountAmount.Name = "txtDiscountAmount"
+        Me.txtDiscountAmount.Size = New System.Drawing.Size(89, 22)
+        Me.txtDiscountAmount.TabIndex = 13
+        Me.txtDiscountAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'Button8
+        'lblDiscount
         '
-        Me.Button8.Location = New System.Drawing.Point(765, 258)
-        Me.Button8.Name = "Button8"
-        Me.Button8.Size = New System.Drawing.Size(82, 24)
-        Me.Button8.TabIndex = 15
-        Me.Button8.Text = "Phân bổ"
-        Me.Button8.UseVisualStyleBackColor = True
+        Me.lblDiscount.AutoSize = True
+        Me.lblDiscount.BackColor = System.Drawing.Color.Transparent
+        Me.lblDiscount.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDiscount.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblDiscount.Location = New System.Drawing.Point(780, 223)
+        Me.lblDiscount.Name = "lblDiscount"
+        Me.lblDiscount.Size = New System.Drawing.Size(58, 14)
+        Me.lblDiscount.TabIndex = 69
+        Me.lblDiscount.Text = "Thuế nhập "
         '
-        'NumBerTextBox4
+        'lblSumQty2
         '
-        Me.NumBerTextBox4.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.NumBerTextBox4.ForeColor = System.Drawing.Color.IndianRed
-        Me.NumBerTextBox4.Location = New System.Drawing.Point(641, 258)
-        Me.NumBerTextBox4.Name = "NumBerTextBox4"
-        Me.NumBerTextBox4.Size = New System.Drawing.Size(122, 23)
-        Me.NumBerTextBox4.TabIndex = 14
-        Me.NumBerTextBox4.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.lblSumQty2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumQty2.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblSumQty2.Location = New System.Drawing.Point(324, 220)
+        Me.lblSumQty2.Name = "lblSumQty2"
+        Me.lblSumQty2.Size = New System.Drawing.Size(91, 18)
+        Me.lblSumQty2.TabIndex = 64
+        Me.lblSumQty2.Text = "Tổng giá trị nhập"
+        Me.lblSumQty2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
-        'Label37
+        'lblSumQty2_value
         '
-        Me.Label37.AutoSize = True
-        Me.Label37.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label37.ForeColor = System.Drawing.Color.OrangeRed
-        Me.Label37.Location = New System.Drawing.Point(533, 262)
-        Me.Label37.Name = "Label37"
-        Me.Label37.Size = New System.Drawing.Size(78, 14)
-        Me.Label37.TabIndex = 59
-        Me.Label37.Text = "Tổng giá thành"
+        Me.lblSumQty2_value.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblSumQty2_value.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumQty2_value.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblSumQty2_value.Location = New System.Drawing.Point(418, 220)
+        Me.lblSumQty2_value.Name = "lblSumQty2_value"
+        Me.lblSumQty2_value.Size = New System.Drawing.Size(81, 18)
+        Me.lblSumQty2_value.TabIndex = 63
+        Me.lblSumQty2_value.Text = "0"
+        Me.lblSumQty2_value.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Label36
+        'btnAddDetail1
         '
-        Me.Label36.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label36.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label36.ForeColor = System.Drawing.Color.Chocolate
-        Me.Label36.Location = New System.Drawing.Point(641, 280)
-        Me.Label36.Name = "Label36"
-        Me.Label36.Size = New System.Drawing.Size(122, 15)
-        Me.Label36.TabIndex = 23
-        Me.Label36.Text = "0"
-        Me.Label36.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btnAddDetail1.Location = New System.Drawing.Point(6, 220)
+        Me.btnAddDetail1.Name = "btnAddDetail1"
+        Me.btnAddDetail1.Size = New System.Drawing.Size(147, 24)
+        Me.btnAddDetail1.TabIndex = 60
+        Me.btnAddDetail1.Text = "Chọn hoá đơn mua"
+        Me.btnAddDetail1.UseVisualStyleBackColor = True
         '
-        'Label16
+        'btnPayAll
         '
-        Me.Label16.AutoSize = True
-        Me.Label16.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label16.ForeColor = System.Drawing.Color.Brown
-        Me.Label16.Location = New System.Drawing.Point(533, 282)
-        Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(53, 14)
-        Me.Label16.TabIndex = 22
-        Me.Label16.Text = "ĐƠN GIÁ"
+        Me.btnPayAll.Location = New System.Drawing.Point(765, 258)
+        Me.btnPayAll.Name = "btnPayAll"
+        Me.btnPayAll.Size = New System.Drawing.Size(82, 24)
+        Me.btnPayAll.TabIndex = 15
+        Me.btnPayAll.Text = "Phân bổ"
+        Me.btnPayAll.UseVisualStyleBackColor = True
         '
-        'Label18
+        'txtReceivedAmount
         '
-        Me.Label18.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label18.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label18.ForeColor = System.Drawing.Color.PaleVioletRed
-        Me.Label18.Location = New System.Drawing.Point(641, 220)
-        Me.Label18.Name = "Label18"
-        Me.Label18.Size = New System.Drawing.Size(123, 16)
-        Me.Label18.TabIndex = 21
-        Me.Label18.Text = "0"
-        Me.Label18.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.txtReceivedAmount.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtReceivedAmount.ForeColor = System.Drawing.Color.IndianRed
+        Me.txtReceivedAmount.Location = New System.Drawing.Point(641, 258)
+        Me.txtReceivedAmount.Name = "txtReceivedAmount"
+        Me.txtReceivedAmount.Size = New System.Drawing.Size(122, 23)
+        Me.txtReceivedAmount.TabIndex = 14
+        Me.txtReceivedAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'Label17
+        'Label5
         '
-        Me.Label17.AutoSize = True
-        Me.Label17.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label17.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label17.Location = New System.Drawing.Point(533, 222)
-        Me.Label17.Name = "Label17"
-        Me.Label17.Size = New System.Drawing.Size(105, 14)
-        Me.Label17.TabIndex = 20
-        Me.Label17.Text = "Tổng tiền hàng  (P)"
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label5.ForeColor = System.Drawing.Color.OrangeRed
+        Me.Label5.Location = New System.Drawing.Point(533, 262)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(78, 14)
+        Me.Label5.TabIndex = 59
+        Me.Label5.Text = "Tổng giá thành"
         '
-        'Label12
+        'lblRemain_value
         '
-        Me.Label12.BackColor = System.Drawing.Color.Transparent
-        Me.Label12.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label12.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
-        Me.Label12.Location = New System.Drawing.Point(118, 7)
-        Me.Label12.Name = "Label12"
-        Me.Label12.Size = New System.Drawing.Size(498, 13)
-        Me.Label12.TabIndex = 11
-        Me.Label12.Text = "BẢNG PHÂN BỔ CHI PHÍ MUA HÀNG THEO GIÁ TRỊ HÀNG HÓA"
-        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblRemain_value.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblRemain_value.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemain_value.ForeColor = System.Drawing.Color.Chocolate
+        Me.lblRemain_value.Location = New System.Drawing.Point(641, 280)
+        Me.lblRemain_value.Name = "lblRemain_value"
+        Me.lblRemain_value.Size = New System.Drawing.Size(122, 15)
+        Me.lblRemain_value.TabIndex = 23
+        Me.lblRemain_value.Text = "0"
+        Me.lblRemain_value.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'Label22
+        'lblRemain
         '
-        Me.Label22.AutoSize = True
-        Me.Label22.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label22.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label22.Location = New System.Drawing.Point(533, 241)
-        Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(72, 14)
-        Me.Label22.TabIndex = 58
-        Me.Label22.Text = "Tỷ giá XNK"
+        Me.lblRemain.AutoSize = True
+        Me.lblRemain.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblRemain.ForeColor = System.Drawing.Color.Brown
+        Me.lblRemain.Location = New System.Drawing.Point(533, 282)
+        Me.lblRemain.Name = "lblRemain"
+        Me.lblRemain.Size = New System.Drawing.Size(53, 14)
+        Me.lblRemain.TabIndex = 22
+        Me.lblRemain.Text = "ĐƠN GIÁ"
         '
-        'Button10
+        'lblSumAmount_value
         '
-        Me.Button10.Location = New System.Drawing.Point(686, 303)
-        Me.Button10.Name = "Button10"
-        Me.Button10.Size = New System.Drawing.Size(75, 24)
-        Me.Button10.TabIndex = 9
-        Me.Button10.Tag = "C_STOCK_CORSTOCK"
-        Me.Button10.Text = "Sửa"
-        Me.Button10.UseVisualStyleBackColor = True
+        Me.lblSumAmount_value.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblSumAmount_value.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumAmount_value.ForeColor = System.Drawing.Color.PaleVioletRed
+        Me.lblSumAmount_value.Location = New System.Drawing.Point(641, 220)
+        Me.lblSumAmount_value.Name = "lblSumAmount_value"
+        Me.lblSumAmount_value.Size = New System.Drawing.Size(123, 16)
+        Me.lblSumAmount_value.TabIndex = 21
+        Me.lblSumAmount_value.Text = "0"
+        Me.lblSumAmount_value.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'TextBox3
+        'lblSumAmount
         '
-        Me.TextBox3.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TextBox3.Location = New System.Drawing.Point(641, 237)
-        Me.TextBox3.Name = "TextBox3"
-        Me.TextBox3.Size = New System.Drawing.Size(122, 23)
-        Me.TextBox3.TabIndex = 57
-        Me.TextBox3.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.lblSumAmount.AutoSize = True
+        Me.lblSumAmount.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumAmount.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblSumAmount.Location = New System.Drawing.Point(533, 222)
+        Me.lblSumAmount.Name = "lblSumAmount"
+        Me.lblSumAmount.Size = New System.Drawing.Size(105, 14)
+        Me.lblSumAmount.TabIndex = 20
+        Me.lblSumAmount.Text = "Tổng tiền hàng  (P)"
         '
-        'Button11
+        'lblInformation
         '
-        Me.Button11.Location = New System.Drawing.Point(685, 303)
-        Me.Button11.Name = "Button11"
-        Me.Button11.Size = New System.Drawing.Size(75, 24)
-        Me.Button11.TabIndex = 8
-        Me.Button11.Text = "Xóa"
-        Me.Button11.UseVisualStyleBackColor = True
-        Me.Button11.Visible = False
+        Me.lblInformation.BackColor = System.Drawing.Color.Transparent
+        Me.lblInformation.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblInformation.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
+        Me.lblInformation.Location = New System.Drawing.Point(118, 7)
+        Me.lblInformation.Name = "lblInformation"
+        Me.lblInformation.Size = New System.Drawing.Size(498, 13)
+        Me.lblInformation.TabIndex = 11
+        Me.lblInformation.Text = "BẢNG PHÂN BỔ CHI PHÍ MUA HÀNG THEO GIÁ TRỊ HÀNG HÓA"
+        Me.lblInformation.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'Button12
+        'lblDeposit
         '
-        Me.Button12.Location = New System.Drawing.Point(610, 303)
-        Me.Button12.Name = "Button12"
-        Me.Button12.Size = New System.Drawing.Size(75, 24)
-        Me.Button12.TabIndex = 7
-        Me.Button12.Text = "Đóng"
-        Me.Button12.UseVisualStyleBackColor = True
+        Me.lblDeposit.AutoSize = True
+        Me.lblDeposit.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeposit.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDeposit.Location = New System.Drawing.Point(533, 241)
+        Me.lblDeposit.Name = "lblDeposit"
+        Me.lblDeposit.Size = New System.Drawing.Size(72, 14)
+        Me.lblDeposit.TabIndex = 58
+        Me.lblDeposit.Text = "Tỷ giá XNK"
         '
-        'Button1
+        'btnPrint
         '
-        Me.Button1.Location = New System.Drawing.Point(761, 303)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(82, 24)
-        Me.Button1.TabIndex = 10
-        Me.Button1.Text = "Bỏ qua"
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.btnPrint.Location = New System.Drawing.Point(686, 303)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(75, 24)
+        Me.btnPrint.TabIndex = 9
+        Me.btnPrint.Tag = "C_STOCK_CORSTOCK"
+        Me.btnPrint.Text = "Sửa"
+        Me.btnPrint.UseVisualStyleBackColor = True
         '
-        'Button14
+        'txtDeposit
         '
-        Me.Button14.Location = New System.Drawing.Point(385, 303)
-        Me.Button14.Name = "Button14"
-        Me.Button14.Size = New System.Drawing.Size(75, 24)
-        Me.Button14.TabIndex = 4
-        Me.Button14.Tag = "C_AUTO_CAU"
-        Me.Button14.Text = "Cộng 1"
-        Me.Button14.UseVisualStyleBackColor = True
+        Me.txtDeposit.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtDeposit.Location = New System.Drawing.Point(641, 237)
+        Me.txtDeposit.Name = "txtDeposit"
+        Me.txtDeposit.Size = New System.Drawing.Size(122, 23)
+        Me.txtDeposit.TabIndex = 57
+        Me.txtDeposit.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
-        'Button7
+        'btnApportion
         '
-        Me.Button7.Location = New System.Drawing.Point(310, 303)
-        Me.Button7.Name = "Button7"
-        Me.Button7.Size = New System.Drawing.Size(75, 24)
-        Me.Button7.TabIndex = 3
-        Me.Button7.Tag = "C_AUTO_AUTO"
-        Me.Button7.Text = "Tự động"
-        Me.Button7.UseVisualStyleBackColor = True
+        Me.btnApportion.Location = New System.Drawing.Point(685, 303)
+        Me.btnApportion.Name = "btnApportion"
+        Me.btnApportion.Size = New System.Drawing.Size(75, 24)
+        Me.btnApportion.TabIndex = 8
+        Me.btnApportion.Text = "Xóa"
+        Me.btnApportion.UseVisualStyleBackColor = True
+        Me.btnApportion.Visible = False
         '
-        'Button6
+        'btnSearch
         '
-        Me.Button6.Location = New System.Drawing.Point(535, 303)
-        Me.Button6.Name = "Button6"
-        Me.Button6.Size = New System.Drawing.Size(75, 24)
-        Me.Button6.TabIndex = 6
-        Me.Button6.Tag = "C_AUTO_SCANNER"
-        Me.Button6.Text = "Quét mã"
-        Me.Button6.UseVisualStyleBackColor = True
+        Me.btnSearch.Location = New System.Drawing.Point(610, 303)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(75, 24)
+        Me.btnSearch.TabIndex = 7
+        Me.btnSearch.Text = "Đóng"
+        Me.btnSearch.UseVisualStyleBackColor = True
         '
-        'Button5
+        'btnExit
         '
-        Me.Button5.Location = New System.Drawing.Point(460, 303)
-        Me.Button5.Name = "Button5"
-        Me.Button5.Size = New System.Drawing.Size(75, 24)
-        Me.Button5.TabIndex = 5
-        Me.Button5.Tag = "C_AUTO_SCANNER"
-        Me.Button5.Text = "Xóa dòng"
-        Me.Button5.UseVisualStyleBackColor = True
+        Me.btnExit.Location = New System.Drawing.Point(761, 303)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(82, 24)
+        Me.btnExit.TabIndex = 10
+        Me.btnExit.Text = "Bỏ qua"
+        Me.btnExit.UseVisualStyleBackColor = True
         '
-        'Button3
+        'btnEdit
         '
-        Me.Button3.Location = New System.Drawing.Point(214, 303)
-        Me.Button3.Name = "Button3"
-        Me.Button3.Size = New System.Drawing.Size(96, 24)
-        Me.Button3.TabIndex = 2
-        Me.Button3.Tag = "C_AUTO_SCANNER"
-        Me.Button3.Text = "Thêm dòng"
-        Me.Button3.UseVisualStyleBackColor = True
+        Me.btnEdit.Location = New System.Drawing.Point(385, 303)
+        Me.btnEdit.Name = "btnEdit"
+        Me.btnEdit.Size = New System.Drawing.Size(75, 24)
+        Me.btnEdit.TabIndex = 4
+        Me.btnEdit.Tag = "C_AUTO_CAU"
+        Me.btnEdit.Text = "Cộng 1"
+        Me.btnEdit.UseVisualStyleBackColor = True
         '
-        'Button2
+        'btnDelete
         '
-        Me.Button2.Location = New System.Drawing.Point(139, 303)
-        Me.Button2.Name = "Button2"
-        Me.Button2.Size = New System.Drawing.Size(75, 24)
-        Me.Button2.TabIndex = 1
-        Me.Button2.Tag = "C_AUTO_SCANNER"
-        Me.Button2.Text = "Chèn"
-        Me.Button2.UseVisualStyleBackColor = True
+        Me.btnDelete.Location = New System.Drawing.Point(310, 303)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(75, 24)
+        Me.btnDelete.TabIndex = 3
+        Me.btnDelete.Tag = "C_AUTO_AUTO"
+        Me.btnDelete.Text = "Tự động"
+        Me.btnDelete.UseVisualStyleBackColor = True
         '
-        'TabControl2
+        'btnNext
         '
-        Me.TabControl2.Controls.Add(Me.TabPage1)
-        Me.TabControl2.Location = New System.Drawing.Point(6, 3)
-        Me.TabControl2.Name = "TabControl2"
-        Me.TabControl2.SelectedIndex = 0
-        Me.TabControl2.Size = New System.Drawing.Size(988, 215)
-        Me.TabControl2.TabIndex = 0
+        Me.btnNext.Location = New System.Drawing.Point(535, 303)
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Size = New System.Drawing.Size(75, 24)
+        Me.btnNext.TabIndex = 6
+        Me.btnNext.Tag = "C_AUTO_SCANNER"
+        Me.btnNext.Text = "Quét mã"
+        Me.btnNext.UseVisualStyleBackColor = True
         '
-        'TabPage1
+        'btnPre
         '
-        Me.TabPage1.Controls.Add(Me.UcGrid1)
-        Me.TabPage1.Location = New System.Drawing.Point(4, 23)
-        Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
-        Me.TabPage1.Size = New System.Drawing.Size(980, 188)
-        Me.TabPage1.TabIndex = 0
-        Me.TabPage1.Text = "Hàng hóa"
-        Me.TabPage1.UseVisualStyleBackColor = True
+        Me.btnPre.Location = New System.Drawing.Point(460, 303)
+        Me.btnPre.Name = "btnPre"
+        Me.btnPre.Size = New System.Drawing.Size(75, 24)
+        Me.btnPre.TabIndex = 5
+        Me.btnPre.Tag = "C_AUTO_SCANNER"
+        Me.btnPre.Text = "Xóa dòng"
+        Me.btnPre.UseVisualStyleBackColor = True
         '
-        'UcGrid1
+        'btnCopy
+        '
+        Me.btnCopy.Location = New System.Drawing.Point(214, 303)
+        Me.btnCopy.Name = "btnCopy"
+        Me.btnCopy.Size = New System.Drawing.Size(96, 24)
+        Me.btnCopy.TabIndex = 2
+        Me.btnCopy.Tag = "C_AUTO_SCANNER"
+        Me.btnCopy.Text = "Thêm dòng"
+        Me.btnCopy.UseVisualStyleBackColor = True
+        '
+        'btnAdd
+        '
+        Me.btnAdd.Location = New System.Drawing.Point(139, 303)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(75, 24)
+        Me.btnAdd.TabIndex = 1
+        Me.btnAdd.Tag = "C_AUTO_SCANNER"
+        Me.btnAdd.Text = "Chèn"
+        Me.btnAdd.UseVisualStyleBackColor = True
+        '
+        'tabDetail
+        '
+        Me.tabDetail.Controls.Add(Me.tabExportDetail)
+        Me.tabDetail.Location = New System.Drawing.Point(6, 3)
+        Me.tabDetail.Name = "tabDetail"
+        Me.tabDetail.SelectedIndex = 0
+        Me.tabDetail.Size = New System.Drawing.Size(988, 215)
+        Me.tabDetail.TabIndex = 0
+        '
+        'tabExportDetail
+        '
+        Me.tabExportDetail.Controls.Add(Me.dgDetail)
+        Me.tabExportDetail.Location = New System.Drawing.Point(4, 23)
+        Me.tabExportDetail.Name = "tabExportDetail"
+        Me.tabExportDetail.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabExportDetail.Size = New System.Drawing.Size(980, 188)
+        Me.tabExportDetail.TabIndex = 0
+        Me.tabExportDetail.Text = "Hàng hóa"
+        Me.tabExportDetail.UseVisualStyleBackColor = True
+        '
+        'dgDetail
         '
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.AliceBlue
-        Me.UcGrid1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
-        Me.UcGrid1.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.UcGrid1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle4.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(245, Byte), Integer))
         DataGridViewCellStyle4.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -533,604 +533,604 @@ Partial Public Class frmExport
         DataGridViewCellStyle4.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle4.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle4.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.UcGrid1.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle4
-        Me.UcGrid1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.UcGrid1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4, Me.Column5, Me.Column8, Me.Column17, Me.Column9, Me.Column28, Me.NumberCol_Quantity1, Me.NumberCol_Price1, Me.NumberCol_Amount1, Me.NumberCol_Quantity2, Me.Column21, Me.Column22, Me.NumberCol_Quantity3, Me.Column10, Me.NumberCol_Price2, Me.NumberCol_Amount2})
-        Me.UcGrid1.ContextMenuStrip = Me.ContextMenuStrip2
-        Me.UcGrid1.EnableHeadersVisualStyles = False
-        Me.UcGrid1.Location = New System.Drawing.Point(-3, -2)
-        Me.UcGrid1.MergeHeader = True
-        Me.UcGrid1.Name = "UcGrid1"
-        Me.UcGrid1.OrderOfEnterKeys = String.Empty
-        Me.UcGrid1.RowHeadersWidth = 31
-        Me.UcGrid1.Size = New System.Drawing.Size(984, 190)
-        Me.UcGrid1.TabIndex = 0
+        Me.dgDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle4
+        Me.dgDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductID, Me.colCode, Me.colProductName, Me.colSpec, Me.colStoreID, Me.colUnit, Me.colSpecDetail, Me.colProcessingTypeID, Me.colProcessingRate, Me.colQuantityForAmount, Me.colUnitPrice, Me.colAmount, Me.colQuantity2, Me.colUnit2, Me.colNote, Me.colQuantity, Me.colID, Me.colUnitCostPrice, Me.colCostAmount})
+        Me.dgDetail.ContextMenuStrip = Me.cMenu
+        Me.dgDetail.EnableHeadersVisualStyles = False
+        Me.dgDetail.Location = New System.Drawing.Point(-3, -2)
+        Me.dgDetail.MergeHeader = True
+        Me.dgDetail.Name = "dgDetail"
+        Me.dgDetail.OrderOfEnterKeys = String.Empty
+        Me.dgDetail.RowHeadersWidth = 31
+        Me.dgDetail.Size = New System.Drawing.Size(984, 190)
+        Me.dgDetail.TabIndex = 0
         '
-        'Column1
+        'colProductID
         '
-        Me.Column1.DataPropertyName = "Description"
-        Me.Column1.HeaderText = "Diễn giải"
-        Me.Column1.Name = "Column1"
-        Me.Column1.Width = 110
+        Me.colProductID.DataPropertyName = "ProductID"
+        Me.colProductID.HeaderText = "Diễn giải"
+        Me.colProductID.Name = "colProductID"
+        Me.colProductID.Width = 110
         '
-        'Column2
+        'colCode
         '
-        Me.Column2.DataPropertyName = "ConsignCode"
-        Me.Column2.HeaderText = "Mã lô"
-        Me.Column2.Name = "Column2"
-        Me.Column2.Width = 120
+        Me.colCode.DataPropertyName = "Code"
+        Me.colCode.HeaderText = "Mã lô"
+        Me.colCode.Name = "colCode"
+        Me.colCode.Width = 120
         '
-        'Column3
+        'colProductName
         '
-        Me.Column3.DataPropertyName = "AccountingObjectName"
-        Me.Column3.HeaderText = "Nhà cung cấp"
-        Me.Column3.Name = "Column3"
-        Me.Column3.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column3.Width = 200
+        Me.colProductName.DataPropertyName = "Description"
+        Me.colProductName.HeaderText = "Nhà cung cấp"
+        Me.colProductName.Name = "colProductName"
+        Me.colProductName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colProductName.Width = 200
         '
-        'Column4
+        'colSpec
         '
-        Me.Column4.DataPropertyName = "MaterialGoodsCode"
-        Me.Column4.FillWeight = 90.0!
-        Me.Column4.HeaderText = "Vật tư hàng hóa"
-        Me.Column4.Name = "Column4"
-        Me.Column4.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column4.Visible = False
-        Me.Column4.Width = 80
+        Me.colSpec.DataPropertyName = "Spec"
+        Me.colSpec.FillWeight = 90.0!
+        Me.colSpec.HeaderText = "Vật tư hàng hóa"
+        Me.colSpec.Name = "colSpec"
+        Me.colSpec.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colSpec.Visible = False
+        Me.colSpec.Width = 80
         '
-        'Column5
+        'colStoreID
         '
-        Me.Column5.DataPropertyName = "Unit"
-        Me.Column5.HeaderText = "Đvt"
-        Me.Column5.Name = "Column5"
-        Me.Column5.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column5.Width = 60
+        Me.colStoreID.DataPropertyName = "StoreID"
+        Me.colStoreID.HeaderText = "Đvt"
+        Me.colStoreID.Name = "colStoreID"
+        Me.colStoreID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colStoreID.Width = 60
         '
-        'Column8
+        'colUnit
         '
-        Me.Column8.DataPropertyName = "TaxAttribute"
-        Me.Column8.HeaderText = "Loại thuế"
-        Me.Column8.Name = "Column8"
-        Me.Column8.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column8.Width = 50
+        Me.colUnit.DataPropertyName = "UnitID"
+        Me.colUnit.HeaderText = "Loại thuế"
+        Me.colUnit.Name = "colUnit"
+        Me.colUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit.Width = 50
         '
-        'Column17
+        'colSpecDetail
         '
-        Me.Column17.DataPropertyName = "List"
-        Me.Column17.HeaderText = "..."
-        Me.Column17.Name = "Column17"
-        Me.Column17.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column17.Width = 40
+        Me.colSpecDetail.DataPropertyName = "List"
+        Me.colSpecDetail.HeaderText = "..."
+        Me.colSpecDetail.Name = "colSpecDetail"
+        Me.colSpecDetail.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colSpecDetail.Width = 40
         '
-        'Column9
+        'colProcessingTypeID
         '
-        Me.Column9.DataPropertyName = "ExpenseItemCode"
-        Me.Column9.HeaderText = "Chi phí"
-        Me.Column9.Name = "Column9"
-        Me.Column9.Visible = False
-        Me.Column9.Width = 70
+        Me.colProcessingTypeID.DataPropertyName = "ProcessingTypeID"
+        Me.colProcessingTypeID.HeaderText = "Chi phí"
+        Me.colProcessingTypeID.Name = "colProcessingTypeID"
+        Me.colProcessingTypeID.Visible = False
+        Me.colProcessingTypeID.Width = 70
         '
-        'Column28
+        'colProcessingRate
         '
-        Me.Column28.DataPropertyName = "DepartmentCode"
+        Me.colProcessingRate.DataPropertyName = "ProcessingRate"
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Column28.DefaultCellStyle = DataGridViewCellStyle10
-        Me.Column28.HeaderText = "Phòng ban"
-        Me.Column28.Name = "Column28"
-        Me.Column28.Visible = False
-        Me.Column28.Width = 60
+        Me.colProcessingRate.DefaultCellStyle = DataGridViewCellStyle10
+        Me.colProcessingRate.HeaderText = "Phòng ban"
+        Me.colProcessingRate.Name = "colProcessingRate"
+        Me.colProcessingRate.Visible = False
+        Me.colProcessingRate.Width = 60
         '
-        'NumberCol_Quantity1
+        'colQuantityForAmount
         '
-        Me.NumberCol_Quantity1.DataPropertyName = "Quantity"
+        Me.colQuantityForAmount.DataPropertyName = "QuantityForAmount"
         DataGridViewCellStyle13.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.NumberCol_Quantity1.DefaultCellStyle = DataGridViewCellStyle13
-        Me.NumberCol_Quantity1.Digital = 2
-        Me.NumberCol_Quantity1.HeaderText = "Số lượng"
-        Me.NumberCol_Quantity1.Name = "NumberCol_Quantity1"
-        Me.NumberCol_Quantity1.Width = 70
+        Me.colQuantityForAmount.DefaultCellStyle = DataGridViewCellStyle13
+        Me.colQuantityForAmount.Digital = 2
+        Me.colQuantityForAmount.HeaderText = "Số lượng"
+        Me.colQuantityForAmount.Name = "colQuantityForAmount"
+        Me.colQuantityForAmount.Width = 70
         '
-        'NumberCol_Price1
+        'colUnitPrice
         '
-        Me.NumberCol_Price1.DataPropertyName = "UnitPrice"
+        Me.colUnitPrice.DataPropertyName = "UnitPrice"
         DataGridViewCellStyle14.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.NumberCol_Price1.DefaultCellStyle = DataGridViewCellStyle14
-        Me.NumberCol_Price1.Digital = 2
-        Me.NumberCol_Price1.HeaderText = "Đơn giá"
-        Me.NumberCol_Price1.Name = "NumberCol_Price1"
-        Me.NumberCol_Price1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.NumberCol_Price1.Width = 80
+        Me.colUnitPrice.DefaultCellStyle = DataGridViewCellStyle14
+        Me.colUnitPrice.Digital = 2
+        Me.colUnitPrice.HeaderText = "Đơn giá"
+        Me.colUnitPrice.Name = "colUnitPrice"
+        Me.colUnitPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnitPrice.Width = 80
         '
-        'NumberCol_Amount1
+        'colAmount
         '
-        Me.NumberCol_Amount1.DataPropertyName = "Amount"
+        Me.colAmount.DataPropertyName = "Amount"
         DataGridViewCellStyle15.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.NumberCol_Amount1.DefaultCellStyle = DataGridViewCellStyle15
-        Me.NumberCol_Amount1.Digital = 2
-        Me.NumberCol_Amount1.HeaderText = "Thành tiền"
-        Me.NumberCol_Amount1.Name = "NumberCol_Amount1"
-        Me.NumberCol_Amount1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.NumberCol_Amount1.Width = 90
+        Me.colAmount.DefaultCellStyle = DataGridViewCellStyle15
+        Me.colAmount.Digital = 2
+        Me.colAmount.HeaderText = "Thành tiền"
+        Me.colAmount.Name = "colAmount"
+        Me.colAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount.Width = 90
         '
-        'NumberCol_Quantity2
+        'colQuantity2
         '
-        Me.NumberCol_Quantity2.DataPropertyName = "UnitPriceForeignPortion"
+        Me.colQuantity2.DataPropertyName = "Quantity2"
         DataGridViewCellStyle16.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.NumberCol_Quantity2.DefaultCellStyle = DataGridViewCellStyle16
-        Me.NumberCol_Quantity2.Digital = 2
-        Me.NumberCol_Quantity2.HeaderText = "Số lượng"
-        Me.NumberCol_Quantity2.Name = "NumberCol_Quantity2"
-        Me.NumberCol_Quantity2.ReadOnly = True
-        Me.NumberCol_Quantity2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.NumberCol_Quantity2.Width = 70
+        Me.colQuantity2.DefaultCellStyle = DataGridViewCellStyle16
+        Me.colQuantity2.Digital = 2
+        Me.colQuantity2.HeaderText = "Số lượng"
+        Me.colQuantity2.Name = "colQuantity2"
+        Me.colQuantity2.ReadOnly = True
+        Me.colQuantity2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity2.Width = 70
         '
-        'Column21
+        'colUnit2
         '
-        Me.Column21.DataPropertyName = "AmountForeignPortion"
-        Me.Column21.HeaderText = "Loại thuế"
-        Me.Column21.Name = "Column21"
-        Me.Column21.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.Column21.Width = 50
+        Me.colUnit2.DataPropertyName = "UnitID2"
+        Me.colUnit2.HeaderText = "Loại thuế"
+        Me.colUnit2.Name = "colUnit2"
+        Me.colUnit2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit2.Width = 50
         '
-        'Column22
+        'colNote
         '
-        Me.Column22.DataPropertyName = "Rate"
-        Me.Column22.HeaderText = "Tỷ giá"
-        Me.Column22.Name = "Column22"
-        Me.Column22.Width = 80
+        Me.colNote.DataPropertyName = "Note"
+        Me.colNote.HeaderText = "Tỷ giá"
+        Me.colNote.Name = "colNote"
+        Me.colNote.Width = 80
         '
-        'NumberCol_Quantity3
+        'colQuantity
         '
-        Me.NumberCol_Quantity3.DataPropertyName = "UnitPrice"
+        Me.colQuantity.DataPropertyName = "Quantity"
         DataGridViewCellStyle17.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.NumberCol_Quantity3.DefaultCellStyle = DataGridViewCellStyle17
-        Me.NumberCol_Quantity3.Digital = 2
-        Me.NumberCol_Quantity3.HeaderText = "Đơn giá"
-        Me.NumberCol_Quantity3.Name = "NumberCol_Quantity3"
-        Me.NumberCol_Quantity3.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.NumberCol_Quantity3.Width = 70
-        '
-        'Column10
-        '
-        Me.Column10.DataPropertyName = "Thành tiền"
-        Me.Column10.HeaderText = "Thành tiền"
-        Me.Column10.Name = "Column10"
-        Me.Column10.Visible = False
-        '
-        'NumberCol_Price2
-        '
-        Me.NumberCol_Price2.DataPropertyName = ""
-        Me.NumberCol_Price2.Digital = 2
-        Me.NumberCol_Price2.HeaderText = "Đơn giá"
-        Me.NumberCol_Price2.Name = "NumberCol_Price2"
-        Me.NumberCol_Price2.Visible = False
-        '
-        'NumberCol_Amount2
-        '
-        Me.NumberCol_Amount2.DataPropertyName = ""
-        Me.NumberCol_Amount2.Digital = 2
-        Me.NumberCol_Amount2.HeaderText = "Thành tiền"
-        Me.NumberCol_Amount2.Name = "NumberCol_Amount2"
-        Me.NumberCol_Amount2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.NumberCol_Amount2.Visible = False
-        '
-        'ContextMenuStrip2
-        '
-        Me.ContextMenuStrip2.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.InsertService, Me.ToolStripMenuItem20, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem21})
-        Me.ContextMenuStrip2.Name = "ContextMenuStrip2"
-        Me.ContextMenuStrip2.Size = New System.Drawing.Size(181, 114)
-        '
-        'InsertService
-        '
-        Me.InsertService.Name = "InsertService"
-        Me.InsertService.ShortcutKeys = System.Windows.Forms.Keys.F8
-        Me.InsertService.Size = New System.Drawing.Size(180, 22)
-        Me.InsertService.Text = "Thêm chi phí"
-        Me.InsertService.Visible = False
-        '
-        'ToolStripMenuItem20
-        '
-        Me.ToolStripMenuItem20.Name = "ToolStripMenuItem20"
-        Me.ToolStripMenuItem20.ShortcutKeys = System.Windows.Forms.Keys.F3
-        Me.ToolStripMenuItem20.Size = New System.Drawing.Size(180, 22)
-        Me.ToolStripMenuItem20.Text = "Sao chép"
-        '
-        'ToolStripMenuItem2
-        '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.ShortcutKeys = System.Windows.Forms.Keys.F1
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(180, 22)
-        Me.ToolStripMenuItem2.Text = "Tham chiếu"
-        '
-        'ToolStripMenuItem3
-        '
-        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.ShortcutKeys = System.Windows.Forms.Keys.F12
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(180, 22)
-        Me.ToolStripMenuItem3.Text = "Chi tiết vật tư"
-        '
-        'ToolStripMenuItem21
-        '
-        Me.ToolStripMenuItem21.Name = "ToolStripMenuItem21"
-        Me.ToolStripMenuItem21.ShortcutKeys = System.Windows.Forms.Keys.F6
-        Me.ToolStripMenuItem21.Size = New System.Drawing.Size(180, 22)
-        Me.ToolStripMenuItem21.Text = "Sắp xếp dòng"
-        '
-        'Label39
-        '
-        Me.Label39.BackColor = System.Drawing.Color.Transparent
-        Me.Label39.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label39.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label39.ForeColor = System.Drawing.Color.Chocolate
-        Me.Label39.Location = New System.Drawing.Point(861, 156)
-        Me.Label39.Name = "Label39"
-        Me.Label39.Size = New System.Drawing.Size(122, 17)
-        Me.Label39.TabIndex = 25
-        Me.Label39.Text = "0"
-        Me.Label39.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'Label2
-        '
-        Me.Label2.AutoSize = True
-        Me.Label2.BackColor = System.Drawing.Color.Transparent
-        Me.Label2.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label2.Location = New System.Drawing.Point(801, 158)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(43, 16)
-        Me.Label2.TabIndex = 24
-        Me.Label2.Text = "Tổng"
-        '
-        'Panel3
-        '
-        Me.Panel3.BackColor = System.Drawing.Color.Transparent
-        Me.Panel3.Location = New System.Drawing.Point(7, 44)
-        Me.Panel3.Name = "Panel3"
-        Me.Panel3.Size = New System.Drawing.Size(10, 134)
-        Me.Panel3.TabIndex = 17
-        '
-        'FromNumberTextBox
-        '
-        Me.FromNumberTextBox.Location = New System.Drawing.Point(716, 50)
-        Me.FromNumberTextBox.Name = "FromNumberTextBox"
-        Me.FromNumberTextBox.Size = New System.Drawing.Size(68, 22)
-        Me.FromNumberTextBox.TabIndex = 2
-        Me.FromNumberTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        '
-        'ToNumberTextBox
-        '
-        Me.ToNumberTextBox.Location = New System.Drawing.Point(955, 60)
-        Me.ToNumberTextBox.Name = "ToNumberTextBox"
-        Me.ToNumberTextBox.Size = New System.Drawing.Size(35, 22)
-        Me.ToNumberTextBox.TabIndex = 5
-        Me.ToNumberTextBox.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.ToNumberTextBox.Visible = False
-        '
-        'Label45
-        '
-        Me.Label45.AutoSize = True
-        Me.Label45.BackColor = System.Drawing.Color.Transparent
-        Me.Label45.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label45.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label45.Location = New System.Drawing.Point(592, 53)
-        Me.Label45.Name = "Label45"
-        Me.Label45.Size = New System.Drawing.Size(105, 14)
-        Me.Label45.TabIndex = 56
-        Me.Label45.Text = "Nhà cung cấp(*)"
-        '
-        'Label14
-        '
-        Me.Label14.AutoSize = True
-        Me.Label14.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label14.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label14.Location = New System.Drawing.Point(889, 64)
-        Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(57, 14)
-        Me.Label14.TabIndex = 58
-        Me.Label14.Text = "Số CT(*)"
-        Me.Label14.Visible = False
-        '
-        'chkPostedRS
-        '
-        Me.chkPostedRS.AutoSize = True
-        Me.chkPostedRS.BackColor = System.Drawing.Color.Transparent
-        Me.chkPostedRS.Location = New System.Drawing.Point(595, 73)
-        Me.chkPostedRS.Name = "chkPostedRS"
-        Me.chkPostedRS.Size = New System.Drawing.Size(117, 18)
-        Me.chkPostedRS.TabIndex = 19
-        Me.chkPostedRS.Text = "Chi phí đi đường"
-        Me.chkPostedRS.UseVisualStyleBackColor = False
-        '
-        'cbbCurrency
-        '
-        Me.cbbCurrency.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbbCurrency.FormattingEnabled = True
-        Me.cbbCurrency.Location = New System.Drawing.Point(206, 71)
-        Me.cbbCurrency.Name = "cbbCurrency"
-        Me.cbbCurrency.Size = New System.Drawing.Size(373, 22)
-        Me.cbbCurrency.TabIndex = 3
-        '
-        'Label29
-        '
-        Me.Label29.AutoSize = True
-        Me.Label29.BackColor = System.Drawing.Color.Transparent
-        Me.Label29.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label29.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label29.Location = New System.Drawing.Point(114, 76)
-        Me.Label29.Name = "Label29"
-        Me.Label29.Size = New System.Drawing.Size(92, 14)
-        Me.Label29.TabIndex = 55
-        Me.Label29.Text = "Nghiệp vụ(*)"
-        '
-        'CheckBox2
-        '
-        Me.CheckBox2.AutoSize = True
-        Me.CheckBox2.Location = New System.Drawing.Point(679, 94)
-        Me.CheckBox2.Name = "CheckBox2"
-        Me.CheckBox2.Size = New System.Drawing.Size(103, 18)
-        Me.CheckBox2.TabIndex = 15
-        Me.CheckBox2.Text = ""
-        Me.CheckBox2.UseVisualStyleBackColor = True
-        Me.CheckBox2.Visible = False
-        '
-        'TextBox15
-        '
-        Me.TextBox15.Location = New System.Drawing.Point(327, 92)
-        Me.TextBox15.Name = "TextBox15"
-        Me.TextBox15.Size = New System.Drawing.Size(252, 22)
-        Me.TextBox15.TabIndex = 5
-        '
-        'ComboBox4
-        '
-        Me.ComboBox4.DisplayMember = "TypeName"
-        Me.ComboBox4.HeightOfList = 150
-        Me.ComboBox4.Location = New System.Drawing.Point(206, 92)
-        Me.ComboBox4.Name = "ComboBox4"
-        Me.ComboBox4.Size = New System.Drawing.Size(122, 22)
-        Me.ComboBox4.TabIndex = 4
-        Me.ComboBox4.ValueMember = "UncashbookNumber"
-        Me.ComboBox4.WidthOfList = 200
-        '
-        'Label61
-        '
-        Me.Label61.AutoSize = True
-        Me.Label61.BackColor = System.Drawing.Color.Transparent
-        Me.Label61.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label61.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label61.Location = New System.Drawing.Point(115, 96)
-        Me.Label61.Name = "Label61"
-        Me.Label61.Size = New System.Drawing.Size(85, 14)
-        Me.Label61.TabIndex = 54
-        Me.Label61.Text = "Diễn giải(*)"
-        '
-        'Button25
-        '
-        Me.Button25.BackColor = System.Drawing.Color.Transparent
-        Me.Button25.FlatAppearance.BorderSize = 0
-        Me.Button25.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.Button25.Location = New System.Drawing.Point(789, 113)
-        Me.Button25.Name = "Button25"
-        Me.Button25.Size = New System.Drawing.Size(70, 21)
-        Me.Button25.TabIndex = 53
-        Me.Button25.Text = "Chi tiết chi phí"
-        Me.Button25.UseVisualStyleBackColor = False
-        '
-        'TextBox12
-        '
-        Me.TextBox12.Location = New System.Drawing.Point(577, 155)
-        Me.TextBox12.Name = "TextBox12"
-        Me.TextBox12.Size = New System.Drawing.Size(207, 22)
-        Me.TextBox12.TabIndex = 11
-        '
-        'Label8
-        '
-        Me.Label8.AutoSize = True
-        Me.Label8.BackColor = System.Drawing.Color.Transparent
-        Me.Label8.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label8.Location = New System.Drawing.Point(494, 159)
-        Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(82, 14)
-        Me.Label8.TabIndex = 21
-        Me.Label8.Text = "Ý kiến kế toán"
-        '
-        'TextBox9
-        '
-        Me.TextBox9.Location = New System.Drawing.Point(924, 53)
-        Me.TextBox9.Name = "TextBox9"
-        Me.TextBox9.Size = New System.Drawing.Size(40, 22)
-        Me.TextBox9.TabIndex = 9
-        Me.TextBox9.Visible = False
-        '
-        'Label30
-        '
-        Me.Label30.AutoSize = True
-        Me.Label30.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label30.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label30.Location = New System.Drawing.Point(889, 57)
-        Me.Label30.Name = "Label30"
-        Me.Label30.Size = New System.Drawing.Size(33, 14)
-        Me.Label30.TabIndex = 19
-        Me.Label30.Text = ""
-        Me.Label30.Visible = False
-        '
-        'AccountingObjectTextBox
-        '
-        Me.AccountingObjectTextBox.Location = New System.Drawing.Point(327, 113)
-        Me.AccountingObjectTextBox.Name = "AccountingObjectTextBox"
-        Me.AccountingObjectTextBox.Size = New System.Drawing.Size(457, 22)
-        Me.AccountingObjectTextBox.TabIndex = 7
-        '
-        'DateTextBox1
-        '
-        Me.DateTextBox1.Location = New System.Drawing.Point(413, 50)
-        Me.DateTextBox1.Name = "DateTextBox1"
-        Me.DateTextBox1.Size = New System.Drawing.Size(90, 22)
-        Me.DateTextBox1.TabIndex = 1
-        '
-        'ComboBox1
-        '
-        Me.ComboBox1.DisplayMember = "TypeName"
-        Me.ComboBox1.HeightOfList = 150
-        Me.ComboBox1.Location = New System.Drawing.Point(206, 113)
-        Me.ComboBox1.Name = "ComboBox1"
-        Me.ComboBox1.Size = New System.Drawing.Size(122, 22)
-        Me.ComboBox1.TabIndex = 6
-        Me.ComboBox1.ValueMember = "UncashbookNumber"
-        Me.ComboBox1.WidthOfList = 200
-        '
-        'TextBox10
-        '
-        Me.TextBox10.Location = New System.Drawing.Point(924, 81)
-        Me.TextBox10.Name = "TextBox10"
-        Me.TextBox10.Size = New System.Drawing.Size(46, 22)
-        Me.TextBox10.TabIndex = 11
-        Me.TextBox10.Visible = False
-        '
-        'txtAccounting
-        '
-        Me.txtAccounting.Location = New System.Drawing.Point(786, 83)
-        Me.txtAccounting.Name = "txtAccounting"
-        Me.txtAccounting.Size = New System.Drawing.Size(61, 22)
-        Me.txtAccounting.TabIndex = 11
-        Me.txtAccounting.Visible = False
-        '
-        'Label65
-        '
-        Me.Label65.AutoSize = True
-        Me.Label65.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label65.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label65.Location = New System.Drawing.Point(838, 85)
-        Me.Label65.Name = "Label65"
-        Me.Label65.Size = New System.Drawing.Size(66, 14)
-        Me.Label65.TabIndex = 0
-        Me.Label65.Text = "Tài khoản"
-        Me.Label65.Visible = False
-        '
-        'TextBox13
-        '
-        Me.TextBox13.Location = New System.Drawing.Point(206, 134)
-        Me.TextBox13.Name = "TextBox13"
-        Me.TextBox13.Size = New System.Drawing.Size(281, 22)
-        Me.TextBox13.TabIndex = 8
-        '
-        'Label31
-        '
-        Me.Label31.AutoSize = True
-        Me.Label31.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label31.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label31.Location = New System.Drawing.Point(797, 53)
-        Me.Label31.Name = "Label31"
-        Me.Label31.Size = New System.Drawing.Size(62, 14)
-        Me.Label31.TabIndex = 0
-        Me.Label31.Text = ""
-        Me.Label31.Visible = False
-        '
-        'Label32
-        '
-        Me.Label32.AutoSize = True
-        Me.Label32.BackColor = System.Drawing.Color.Transparent
-        Me.Label32.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label32.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label32.Location = New System.Drawing.Point(115, 138)
-        Me.Label32.Name = "Label32"
-        Me.Label32.Size = New System.Drawing.Size(47, 14)
-        Me.Label32.TabIndex = 0
-        Me.Label32.Text = "Địa chỉ"
-        '
-        'TextBox41
-        '
-        Me.TextBox41.Location = New System.Drawing.Point(206, 50)
-        Me.TextBox41.Name = "TextBox41"
-        Me.TextBox41.Size = New System.Drawing.Size(122, 22)
-        Me.TextBox41.TabIndex = 0
-        Me.TextBox41.TabStop = False
-        '
-        'Label27
-        '
-        Me.Label27.AutoSize = True
-        Me.Label27.BackColor = System.Drawing.Color.Transparent
-        Me.Label27.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label27.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label27.Location = New System.Drawing.Point(115, 117)
-        Me.Label27.Name = "Label27"
-        Me.Label27.Size = New System.Drawing.Size(79, 14)
-        Me.Label27.TabIndex = 0
-        Me.Label27.Text = "Nhận từ(*)"
-        '
-        'Label23
-        '
-        Me.Label23.AutoSize = True
-        Me.Label23.BackColor = System.Drawing.Color.Transparent
-        Me.Label23.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label23.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label23.Location = New System.Drawing.Point(368, 54)
-        Me.Label23.Name = "Label23"
-        Me.Label23.Size = New System.Drawing.Size(37, 14)
-        Me.Label23.TabIndex = 0
-        Me.Label23.Text = "Số CT"
-        '
-        'Label24
-        '
-        Me.Label24.AutoSize = True
-        Me.Label24.BackColor = System.Drawing.Color.Transparent
-        Me.Label24.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label24.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label24.Location = New System.Drawing.Point(115, 54)
-        Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(52, 14)
-        Me.Label24.TabIndex = 0
-        Me.Label24.Text = "Chọn(*)"
-        '
-        'Panel2
-        '
-        Me.Panel2.BackColor = System.Drawing.Color.Transparent
-        Me.Panel2.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.Panel2.Controls.Add(Me.Label33)
-        Me.Panel2.Controls.Add(Me.TimeDateTimePicker)
-        Me.Panel2.Controls.Add(Me.Label10)
-        Me.Panel2.Controls.Add(Me.PictureBox1)
-        Me.Panel2.Controls.Add(Me.Label1)
-        Me.Panel2.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Panel2.Location = New System.Drawing.Point(6, 6)
-        Me.Panel2.Name = "Panel2"
-        Me.Panel2.Size = New System.Drawing.Size(996, 40)
-        Me.Panel2.TabIndex = 16
-        '
-        'Label33
-        '
-        Me.Label33.AutoSize = True
-        Me.Label33.BackColor = System.Drawing.Color.Transparent
-        Me.Label33.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label33.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.Label33.Location = New System.Drawing.Point(692, 13)
-        Me.Label33.Name = "Label33"
-        Me.Label33.Size = New System.Drawing.Size(11, 14)
-        Me.Label33.TabIndex = 60
-        Me.Label33.Text = "#"
-        '
-        'TimeDateTimePicker
-        '
-        Me.TimeDateTimePicker.CustomFormat = "HH:mm"
-        Me.TimeDateTimePicker.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TimeDateTimePicker.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.TimeDateTimePicker.Location = New System.Drawing.Point(515, 6)
-        Me.TimeDateTimePicker.Name = "TimeDateTimePicker"
-        Me.TimeDateTimePicker.ShowUpDown = True
-        Me.TimeDateTimePicker.Size = New System.Drawing.Size(92, 26)
-        Me.TimeDateTimePicker.TabIndex = 0
-        '
-        'Label10
-        '
-        Me.Label10.AutoSize = True
-        Me.Label10.BackColor = System.Drawing.Color.Transparent
-        Me.Label10.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label10.Location = New System.Drawing.Point(614, 13)
-        Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(71, 14)
-        Me.Label10.TabIndex = 59
-        Me.Label10.Text = "Ngày chứng từ"
+        Me.colQuantity.DefaultCellStyle = DataGridViewCellStyle17
+        Me.colQuantity.Digital = 2
+        Me.colQuantity.HeaderText = "Đơn giá"
+        Me.colQuantity.Name = "colQuantity"
+        Me.colQuantity.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity.Width = 70
+        '
+        'colID
+        '
+        Me.colID.DataPropertyName = "ID"
+        Me.colID.HeaderText = "Thành tiền"
+        Me.colID.Name = "colID"
+        Me.colID.Visible = False
+        '
+        'colUnitCostPrice
+        '
+        Me.colUnitCostPrice.DataPropertyName = "UnitCostPrice"
+        Me.colUnitCostPrice.Digital = 2
+        Me.colUnitCostPrice.HeaderText = "Đơn giá"
+        Me.colUnitCostPrice.Name = "colUnitCostPrice"
+        Me.colUnitCostPrice.Visible = False
+        '
+        'colCostAmount
+        '
+        Me.colCostAmount.DataPropertyName = "CostAmount"
+        Me.colCostAmount.Digital = 2
+        Me.colCostAmount.HeaderText = "Thành tiền"
+        Me.colCostAmount.Name = "colCostAmount"
+        Me.colCostAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colCostAmount.Visible = False
+        '
+        'cMenu
+        '
+        Me.cMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuItem_Delete, Me.mnuItem_CopyRow, Me.mnuItem_Formula, Me.mnuItem_SplittingCode, Me.mnuItem_InsertRow})
+        Me.cMenu.Name = "cMenu"
+        Me.cMenu.Size = New System.Drawing.Size(181, 114)
+        '
+        'mnuItem_Delete
+        '
+        Me.mnuItem_Delete.Name = "mnuItem_Delete"
+        Me.mnuItem_Delete.ShortcutKeys = System.Windows.Forms.Keys.F8
+        Me.mnuItem_Delete.Size = New System.Drawing.Size(180, 22)
+        Me.mnuItem_Delete.Text = "Thêm chi phí"
+        Me.mnuItem_Delete.Visible = False
+        '
+        'mnuItem_CopyRow
+        '
+        Me.mnuItem_CopyRow.Name = "mnuItem_CopyRow"
+        Me.mnuItem_CopyRow.ShortcutKeys = System.Windows.Forms.Keys.F3
+        Me.mnuItem_CopyRow.Size = New System.Drawing.Size(180, 22)
+        Me.mnuItem_CopyRow.Text = "Sao chép"
+        '
+        'mnuItem_Formula
+        '
+        Me.mnuItem_Formula.Name = "mnuItem_Formula"
+        Me.mnuItem_Formula.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.mnuItem_Formula.Size = New System.Drawing.Size(180, 22)
+        Me.mnuItem_Formula.Text = "Tham chiếu"
+        '
+        'mnuItem_SplittingCode
+        '
+        Me.mnuItem_SplittingCode.Name = "mnuItem_SplittingCode"
+        Me.mnuItem_SplittingCode.ShortcutKeys = System.Windows.Forms.Keys.F12
+        Me.mnuItem_SplittingCode.Size = New System.Drawing.Size(180, 22)
+        Me.mnuItem_SplittingCode.Text = "Chi tiết vật tư"
+        '
+        'mnuItem_InsertRow
+        '
+        Me.mnuItem_InsertRow.Name = "mnuItem_InsertRow"
+        Me.mnuItem_InsertRow.ShortcutKeys = System.Windows.Forms.Keys.F6
+        Me.mnuItem_InsertRow.Size = New System.Drawing.Size(180, 22)
+        Me.mnuItem_InsertRow.Text = "Sắp xếp dòng"
+        '
+        'lblDebitOld_value
+        '
+        Me.lblDebitOld_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblDebitOld_value.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblDebitOld_value.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDebitOld_value.ForeColor = System.Drawing.Color.Chocolate
+        Me.lblDebitOld_value.Location = New System.Drawing.Point(861, 156)
+        Me.lblDebitOld_value.Name = "lblDebitOld_value"
+        Me.lblDebitOld_value.Size = New System.Drawing.Size(122, 17)
+        Me.lblDebitOld_value.TabIndex = 25
+        Me.lblDebitOld_value.Text = "0"
+        Me.lblDebitOld_value.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'lblDebitOld
+        '
+        Me.lblDebitOld.AutoSize = True
+        Me.lblDebitOld.BackColor = System.Drawing.Color.Transparent
+        Me.lblDebitOld.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDebitOld.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblDebitOld.Location = New System.Drawing.Point(801, 158)
+        Me.lblDebitOld.Name = "lblDebitOld"
+        Me.lblDebitOld.Size = New System.Drawing.Size(43, 16)
+        Me.lblDebitOld.TabIndex = 24
+        Me.lblDebitOld.Text = "Tổng"
+        '
+        'panMaster
+        '
+        Me.panMaster.BackColor = System.Drawing.Color.Transparent
+        Me.panMaster.Location = New System.Drawing.Point(7, 44)
+        Me.panMaster.Name = "panMaster"
+        Me.panMaster.Size = New System.Drawing.Size(10, 134)
+        Me.panMaster.TabIndex = 17
+        '
+        'txtDueDayQuantity
+        '
+        Me.txtDueDayQuantity.Location = New System.Drawing.Point(716, 50)
+        Me.txtDueDayQuantity.Name = "txtDueDayQuantity"
+        Me.txtDueDayQuantity.Size = New System.Drawing.Size(68, 22)
+        Me.txtDueDayQuantity.TabIndex = 2
+        Me.txtDueDayQuantity.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        '
+        'txtExtras
+        '
+        Me.txtExtras.Location = New System.Drawing.Point(955, 60)
+        Me.txtExtras.Name = "txtExtras"
+        Me.txtExtras.Size = New System.Drawing.Size(35, 22)
+        Me.txtExtras.TabIndex = 5
+        Me.txtExtras.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtExtras.Visible = False
+        '
+        'lblDueDayQuantity
+        '
+        Me.lblDueDayQuantity.AutoSize = True
+        Me.lblDueDayQuantity.BackColor = System.Drawing.Color.Transparent
+        Me.lblDueDayQuantity.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDueDayQuantity.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDueDayQuantity.Location = New System.Drawing.Point(592, 53)
+        Me.lblDueDayQuantity.Name = "lblDueDayQuantity"
+        Me.lblDueDayQuantity.Size = New System.Drawing.Size(105, 14)
+        Me.lblDueDayQuantity.TabIndex = 56
+        Me.lblDueDayQuantity.Text = "Nhà cung cấp(*)"
+        '
+        'lblExtras
+        '
+        Me.lblExtras.AutoSize = True
+        Me.lblExtras.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblExtras.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblExtras.Location = New System.Drawing.Point(889, 64)
+        Me.lblExtras.Name = "lblExtras"
+        Me.lblExtras.Size = New System.Drawing.Size(57, 14)
+        Me.lblExtras.TabIndex = 58
+        Me.lblExtras.Text = "Số CT(*)"
+        Me.lblExtras.Visible = False
+        '
+        'chkIsDelivery
+        '
+        Me.chkIsDelivery.AutoSize = True
+        Me.chkIsDelivery.BackColor = System.Drawing.Color.Transparent
+        Me.chkIsDelivery.Location = New System.Drawing.Point(595, 73)
+        Me.chkIsDelivery.Name = "chkIsDelivery"
+        Me.chkIsDelivery.Size = New System.Drawing.Size(117, 18)
+        Me.chkIsDelivery.TabIndex = 19
+        Me.chkIsDelivery.Text = "Chi phí đi đường"
+        Me.chkIsDelivery.UseVisualStyleBackColor = False
+        '
+        'cboOrder
+        '
+        Me.cboOrder.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboOrder.FormattingEnabled = True
+        Me.cboOrder.Location = New System.Drawing.Point(206, 71)
+        Me.cboOrder.Name = "cboOrder"
+        Me.cboOrder.Size = New System.Drawing.Size(373, 22)
+        Me.cboOrder.TabIndex = 3
+        '
+        'lblOrder
+        '
+        Me.lblOrder.AutoSize = True
+        Me.lblOrder.BackColor = System.Drawing.Color.Transparent
+        Me.lblOrder.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblOrder.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblOrder.Location = New System.Drawing.Point(114, 76)
+        Me.lblOrder.Name = "lblOrder"
+        Me.lblOrder.Size = New System.Drawing.Size(92, 14)
+        Me.lblOrder.TabIndex = 55
+        Me.lblOrder.Text = "Nghiệp vụ(*)"
+        '
+        'chkReceipt
+        '
+        Me.chkReceipt.AutoSize = True
+        Me.chkReceipt.Location = New System.Drawing.Point(679, 94)
+        Me.chkReceipt.Name = "chkReceipt"
+        Me.chkReceipt.Size = New System.Drawing.Size(103, 18)
+        Me.chkReceipt.TabIndex = 15
+        Me.chkReceipt.Text = ""
+        Me.chkReceipt.UseVisualStyleBackColor = True
+        Me.chkReceipt.Visible = False
+        '
+        'txtEmployeeName
+        '
+        Me.txtEmployeeName.Location = New System.Drawing.Point(327, 92)
+        Me.txtEmployeeName.Name = "txtEmployeeName"
+        Me.txtEmployeeName.Size = New System.Drawing.Size(252, 22)
+        Me.txtEmployeeName.TabIndex = 5
+        '
+        'txtEmployeeID
+        '
+        Me.txtEmployeeID.DisplayMember = "TypeName"
+        Me.txtEmployeeID.HeightOfList = 150
+        Me.txtEmployeeID.Location = New System.Drawing.Point(206, 92)
+        Me.txtEmployeeID.Name = "txtEmployeeID"
+        Me.txtEmployeeID.Size = New System.Drawing.Size(122, 22)
+        Me.txtEmployeeID.TabIndex = 4
+        Me.txtEmployeeID.ValueMember = "UncashbookNumber"
+        Me.txtEmployeeID.WidthOfList = 200
+        '
+        'lblEmployee
+        '
+        Me.lblEmployee.AutoSize = True
+        Me.lblEmployee.BackColor = System.Drawing.Color.Transparent
+        Me.lblEmployee.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblEmployee.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblEmployee.Location = New System.Drawing.Point(115, 96)
+        Me.lblEmployee.Name = "lblEmployee"
+        Me.lblEmployee.Size = New System.Drawing.Size(85, 14)
+        Me.lblEmployee.TabIndex = 54
+        Me.lblEmployee.Text = "Diễn giải(*)"
+        '
+        'btnEditCode
+        '
+        Me.btnEditCode.BackColor = System.Drawing.Color.Transparent
+        Me.btnEditCode.FlatAppearance.BorderSize = 0
+        Me.btnEditCode.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnEditCode.Location = New System.Drawing.Point(789, 113)
+        Me.btnEditCode.Name = "btnEditCode"
+        Me.btnEditCode.Size = New System.Drawing.Size(70, 21)
+        Me.btnEditCode.TabIndex = 53
+        Me.btnEditCode.Text = "Chi tiết chi phí"
+        Me.btnEditCode.UseVisualStyleBackColor = False
+        '
+        'txtContent
+        '
+        Me.txtContent.Location = New System.Drawing.Point(577, 155)
+        Me.txtContent.Name = "txtContent"
+        Me.txtContent.Size = New System.Drawing.Size(207, 22)
+        Me.txtContent.TabIndex = 11
+        '
+        'lblContent
+        '
+        Me.lblContent.AutoSize = True
+        Me.lblContent.BackColor = System.Drawing.Color.Transparent
+        Me.lblContent.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblContent.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblContent.Location = New System.Drawing.Point(494, 159)
+        Me.lblContent.Name = "lblContent"
+        Me.lblContent.Size = New System.Drawing.Size(82, 14)
+        Me.lblContent.TabIndex = 21
+        Me.lblContent.Text = "Ý kiến kế toán"
+        '
+        'txtReceiver
+        '
+        Me.txtReceiver.Location = New System.Drawing.Point(924, 53)
+        Me.txtReceiver.Name = "txtReceiver"
+        Me.txtReceiver.Size = New System.Drawing.Size(40, 22)
+        Me.txtReceiver.TabIndex = 9
+        Me.txtReceiver.Visible = False
+        '
+        'lblTaxCode
+        '
+        Me.lblTaxCode.AutoSize = True
+        Me.lblTaxCode.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblTaxCode.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblTaxCode.Location = New System.Drawing.Point(889, 57)
+        Me.lblTaxCode.Name = "lblTaxCode"
+        Me.lblTaxCode.Size = New System.Drawing.Size(33, 14)
+        Me.lblTaxCode.TabIndex = 19
+        Me.lblTaxCode.Text = ""
+        Me.lblTaxCode.Visible = False
+        '
+        'txtObjectName
+        '
+        Me.txtObjectName.Location = New System.Drawing.Point(327, 113)
+        Me.txtObjectName.Name = "txtObjectName"
+        Me.txtObjectName.Size = New System.Drawing.Size(457, 22)
+        Me.txtObjectName.TabIndex = 7
+        '
+        'txtDat
+        '
+        Me.txtDat.Location = New System.Drawing.Point(413, 50)
+        Me.txtDat.Name = "txtDat"
+        Me.txtDat.Size = New System.Drawing.Size(90, 22)
+        Me.txtDat.TabIndex = 1
+        '
+        'txtObjectID
+        '
+        Me.txtObjectID.DisplayMember = "TypeName"
+        Me.txtObjectID.HeightOfList = 150
+        Me.txtObjectID.Location = New System.Drawing.Point(206, 113)
+        Me.txtObjectID.Name = "txtObjectID"
+        Me.txtObjectID.Size = New System.Drawing.Size(122, 22)
+        Me.txtObjectID.TabIndex = 6
+        Me.txtObjectID.ValueMember = "UncashbookNumber"
+        Me.txtObjectID.WidthOfList = 200
+        '
+        'txtTaxCode
+        '
+        Me.txtTaxCode.Location = New System.Drawing.Point(924, 81)
+        Me.txtTaxCode.Name = "txtTaxCode"
+        Me.txtTaxCode.Size = New System.Drawing.Size(46, 22)
+        Me.txtTaxCode.TabIndex = 11
+        Me.txtTaxCode.Visible = False
+        '
+        'txtDocument
+        '
+        Me.txtDocument.Location = New System.Drawing.Point(786, 83)
+        Me.txtDocument.Name = "txtDocument"
+        Me.txtDocument.Size = New System.Drawing.Size(61, 22)
+        Me.txtDocument.TabIndex = 11
+        Me.txtDocument.Visible = False
+        '
+        'lblDocument
+        '
+        Me.lblDocument.AutoSize = True
+        Me.lblDocument.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDocument.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDocument.Location = New System.Drawing.Point(838, 85)
+        Me.lblDocument.Name = "lblDocument"
+        Me.lblDocument.Size = New System.Drawing.Size(66, 14)
+        Me.lblDocument.TabIndex = 0
+        Me.lblDocument.Text = "Tài khoản"
+        Me.lblDocument.Visible = False
+        '
+        'txtAddress
+        '
+        Me.txtAddress.Location = New System.Drawing.Point(206, 134)
+        Me.txtAddress.Name = "txtAddress"
+        Me.txtAddress.Size = New System.Drawing.Size(281, 22)
+        Me.txtAddress.TabIndex = 8
+        '
+        'lblReceiver
+        '
+        Me.lblReceiver.AutoSize = True
+        Me.lblReceiver.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblReceiver.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblReceiver.Location = New System.Drawing.Point(797, 53)
+        Me.lblReceiver.Name = "lblReceiver"
+        Me.lblReceiver.Size = New System.Drawing.Size(62, 14)
+        Me.lblReceiver.TabIndex = 0
+        Me.lblReceiver.Text = ""
+        Me.lblReceiver.Visible = False
+        '
+        'lblAddress
+        '
+        Me.lblAddress.AutoSize = True
+        Me.lblAddress.BackColor = System.Drawing.Color.Transparent
+        Me.lblAddress.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAddress.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblAddress.Location = New System.Drawing.Point(115, 138)
+        Me.lblAddress.Name = "lblAddress"
+        Me.lblAddress.Size = New System.Drawing.Size(47, 14)
+        Me.lblAddress.TabIndex = 0
+        Me.lblAddress.Text = "Địa chỉ"
+        '
+        'txtNumber
+        '
+        Me.txtNumber.Location = New System.Drawing.Point(206, 50)
+        Me.txtNumber.Name = "txtNumber"
+        Me.txtNumber.Size = New System.Drawing.Size(122, 22)
+        Me.txtNumber.TabIndex = 0
+        Me.txtNumber.TabStop = False
+        '
+        'lblCustomer
+        '
+        Me.lblCustomer.AutoSize = True
+        Me.lblCustomer.BackColor = System.Drawing.Color.Transparent
+        Me.lblCustomer.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCustomer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblCustomer.Location = New System.Drawing.Point(115, 117)
+        Me.lblCustomer.Name = "lblCustomer"
+        Me.lblCustomer.Size = New System.Drawing.Size(79, 14)
+        Me.lblCustomer.TabIndex = 0
+        Me.lblCustomer.Text = "Nhận từ(*)"
+        '
+        'lblDate
+        '
+        Me.lblDate.AutoSize = True
+        Me.lblDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblDate.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDate.Location = New System.Drawing.Point(368, 54)
+        Me.lblDate.Name = "lblDate"
+        Me.lblDate.Size = New System.Drawing.Size(37, 14)
+        Me.lblDate.TabIndex = 0
+        Me.lblDate.Text = "Số CT"
+        '
+        'lblNumber
+        '
+        Me.lblNumber.AutoSize = True
+        Me.lblNumber.BackColor = System.Drawing.Color.Transparent
+        Me.lblNumber.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNumber.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblNumber.Location = New System.Drawing.Point(115, 54)
+        Me.lblNumber.Name = "lblNumber"
+        Me.lblNumber.Size = New System.Drawing.Size(52, 14)
+        Me.lblNumber.TabIndex = 0
+        Me.lblNumber.Text = "Chọn(*)"
+        '
+        'panTop
+        '
+        Me.panTop.BackColor = System.Drawing.Color.Transparent
+        Me.panTop.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panTop.Controls.Add(Me.lblStoreName_value)
+        Me.panTop.Controls.Add(Me.dtpMonth)
+        Me.panTop.Controls.Add(Me.lblStore)
+        Me.panTop.Controls.Add(Me.PictureBox1)
+        Me.panTop.Controls.Add(Me.lblExport)
+        Me.panTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panTop.Location = New System.Drawing.Point(6, 6)
+        Me.panTop.Name = "panTop"
+        Me.panTop.Size = New System.Drawing.Size(996, 40)
+        Me.panTop.TabIndex = 16
+        '
+        'lblStoreName_value
+        '
+        Me.lblStoreName_value.AutoSize = True
+        Me.lblStoreName_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblStoreName_value.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStoreName_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lblStoreName_value.Location = New System.Drawing.Point(692, 13)
+        Me.lblStoreName_value.Name = "lblStoreName_value"
+        Me.lblStoreName_value.Size = New System.Drawing.Size(11, 14)
+        Me.lblStoreName_value.TabIndex = 60
+        Me.lblStoreName_value.Text = "#"
+        '
+        'dtpMonth
+        '
+        Me.dtpMonth.CustomFormat = "HH:mm"
+        Me.dtpMonth.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpMonth.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpMonth.Location = New System.Drawing.Point(515, 6)
+        Me.dtpMonth.Name = "dtpMonth"
+        Me.dtpMonth.ShowUpDown = True
+        Me.dtpMonth.Size = New System.Drawing.Size(92, 26)
+        Me.dtpMonth.TabIndex = 0
+        '
+        'lblStore
+        '
+        Me.lblStore.AutoSize = True
+        Me.lblStore.BackColor = System.Drawing.Color.Transparent
+        Me.lblStore.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStore.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblStore.Location = New System.Drawing.Point(614, 13)
+        Me.lblStore.Name = "lblStore"
+        Me.lblStore.Size = New System.Drawing.Size(71, 14)
+        Me.lblStore.TabIndex = 59
+        Me.lblStore.Text = "Ngày chứng từ"
         '
         'PictureBox1
         '
@@ -1143,192 +1143,192 @@ Partial Public Class frmExport
         Me.PictureBox1.TabIndex = 1
         Me.PictureBox1.TabStop = False
         '
-        'Label1
+        'lblExport
         '
-        Me.Label1.BackColor = System.Drawing.Color.Transparent
-        Me.Label1.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
-        Me.Label1.Location = New System.Drawing.Point(2, 2)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(500, 32)
-        Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Gán chi phí mua hàng vào giá trị vật tư hàng hóa"
-        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblExport.BackColor = System.Drawing.Color.Transparent
+        Me.lblExport.Font = New System.Drawing.Font("Arial", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblExport.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
+        Me.lblExport.Location = New System.Drawing.Point(2, 2)
+        Me.lblExport.Name = "lblExport"
+        Me.lblExport.Size = New System.Drawing.Size(500, 32)
+        Me.lblExport.TabIndex = 0
+        Me.lblExport.Text = "Gán chi phí mua hàng vào giá trị vật tư hàng hóa"
+        Me.lblExport.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'ContextMenuStrip1
+        'cMenuShortKey
         '
-        Me.ContextMenuStrip1.Font = New System.Drawing.Font("Arial", 8.25!)
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem7, Me.ToolStripMenuItem17, Me.ToolStripMenuItem8, Me.ToolStripMenuItem9, Me.ToolStripMenuItem10, Me.ToolStripMenuItem11, Me.ToolStripMenuItem12, Me.ToolStripMenuItem13, Me.ToolStripMenuItem14, Me.ToolStripMenuItem15, Me.ToolStripMenuItem16})
-        Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
-        Me.ContextMenuStrip1.Size = New System.Drawing.Size(175, 334)
+        Me.cMenuShortKey.Font = New System.Drawing.Font("Arial", 8.25!)
+        Me.cMenuShortKey.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShortKey_Add, Me.mnuShortKey_Edit, Me.mnuShortKey_Delete, Me.mnuShortKey_Copy, Me.mnuShortKey_Pre, Me.mnuShortKey_Next, Me.mnuShortKey_Search, Me.mnuShortKey_App, Me.mnuShortKey_Print, Me.mnuShortKey_Save, Me.mnuShortKey_Cancel, Me.mnuShortKey_Exit, Me.mnuShortKey_OK, Me.mnuShortKey_AddDetail, Me.mnuShortKey_DeleteDetail})
+        Me.cMenuShortKey.Name = "cMenuShortKey"
+        Me.cMenuShortKey.Size = New System.Drawing.Size(175, 334)
         '
-        'ToolStripMenuItem1
+        'mnuShortKey_Add
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.ShortcutKeys = System.Windows.Forms.Keys.F4
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem1.Text = "Chèn"
+        Me.mnuShortKey_Add.Name = "mnuShortKey_Add"
+        Me.mnuShortKey_Add.ShortcutKeys = System.Windows.Forms.Keys.F4
+        Me.mnuShortKey_Add.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Add.Text = "Chèn"
         '
-        'ToolStripMenuItem4
+        'mnuShortKey_Edit
         '
-        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        Me.ToolStripMenuItem4.ShortcutKeys = System.Windows.Forms.Keys.F6
-        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem4.Text = "Cộng 1"
+        Me.mnuShortKey_Edit.Name = "mnuShortKey_Edit"
+        Me.mnuShortKey_Edit.ShortcutKeys = System.Windows.Forms.Keys.F6
+        Me.mnuShortKey_Edit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Edit.Text = "Cộng 1"
         '
-        'ToolStripMenuItem5
+        'mnuShortKey_Delete
         '
-        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.ShortcutKeys = System.Windows.Forms.Keys.F7
-        Me.ToolStripMenuItem5.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem5.Text = "Tự động"
+        Me.mnuShortKey_Delete.Name = "mnuShortKey_Delete"
+        Me.mnuShortKey_Delete.ShortcutKeys = System.Windows.Forms.Keys.F7
+        Me.mnuShortKey_Delete.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Delete.Text = "Tự động"
         '
-        'ToolStripMenuItem6
+        'mnuShortKey_Copy
         '
-        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem6.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem6.Text = "Thêm dòng"
+        Me.mnuShortKey_Copy.Name = "mnuShortKey_Copy"
+        Me.mnuShortKey_Copy.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Copy.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Copy.Text = "Thêm dòng"
         '
-        'ToolStripMenuItem7
+        'mnuShortKey_Pre
         '
-        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
-        Me.ToolStripMenuItem7.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem7.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem7.Text = "Chèn dòng"
+        Me.mnuShortKey_Pre.Name = "mnuShortKey_Pre"
+        Me.mnuShortKey_Pre.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Pre.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Pre.Text = "Chèn dòng"
         '
-        'ToolStripMenuItem17
+        'mnuShortKey_Next
         '
-        Me.ToolStripMenuItem17.Name = "ToolStripMenuItem17"
-        Me.ToolStripMenuItem17.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem17.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem17.Text = ""
+        Me.mnuShortKey_Next.Name = "mnuShortKey_Next"
+        Me.mnuShortKey_Next.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Next.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Next.Text = ""
         '
-        'ToolStripMenuItem8
+        'mnuShortKey_Search
         '
-        Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
-        Me.ToolStripMenuItem8.ShortcutKeys = System.Windows.Forms.Keys.F1
-        Me.ToolStripMenuItem8.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem8.Text = "Tham chiếu"
+        Me.mnuShortKey_Search.Name = "mnuShortKey_Search"
+        Me.mnuShortKey_Search.ShortcutKeys = System.Windows.Forms.Keys.F1
+        Me.mnuShortKey_Search.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Search.Text = "Tham chiếu"
         '
-        'ToolStripMenuItem9
+        'mnuShortKey_App
         '
-        Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
-        Me.ToolStripMenuItem9.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem9.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem9.Text = "Chọn tất cả"
+        Me.mnuShortKey_App.Name = "mnuShortKey_App"
+        Me.mnuShortKey_App.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.mnuShortKey_App.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_App.Text = "Chọn tất cả"
         '
-        'ToolStripMenuItem10
+        'mnuShortKey_Print
         '
-        Me.ToolStripMenuItem10.Name = "ToolStripMenuItem10"
-        Me.ToolStripMenuItem10.ShortcutKeys = System.Windows.Forms.Keys.F9
-        Me.ToolStripMenuItem10.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem10.Text = "Sửa"
+        Me.mnuShortKey_Print.Name = "mnuShortKey_Print"
+        Me.mnuShortKey_Print.ShortcutKeys = System.Windows.Forms.Keys.F9
+        Me.mnuShortKey_Print.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Print.Text = "Sửa"
         '
-        'ToolStripMenuItem11
+        'mnuShortKey_Save
         '
-        Me.ToolStripMenuItem11.Name = "ToolStripMenuItem11"
-        Me.ToolStripMenuItem11.ShortcutKeys = System.Windows.Forms.Keys.F5
-        Me.ToolStripMenuItem11.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem11.Text = "Sắp xếp dòng"
+        Me.mnuShortKey_Save.Name = "mnuShortKey_Save"
+        Me.mnuShortKey_Save.ShortcutKeys = System.Windows.Forms.Keys.F5
+        Me.mnuShortKey_Save.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Save.Text = "Sắp xếp dòng"
         '
-        'ToolStripMenuItem12
+        'mnuShortKey_Cancel
         '
-        Me.ToolStripMenuItem12.Name = "ToolStripMenuItem12"
-        Me.ToolStripMenuItem12.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem12.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem12.Text = "Lấy dữ liệu"
+        Me.mnuShortKey_Cancel.Name = "mnuShortKey_Cancel"
+        Me.mnuShortKey_Cancel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Cancel.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Cancel.Text = "Lấy dữ liệu"
         '
-        'ToolStripMenuItem13
+        'mnuShortKey_Exit
         '
-        Me.ToolStripMenuItem13.Name = "ToolStripMenuItem13"
-        Me.ToolStripMenuItem13.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem13.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem13.Text = "Bỏ qua"
+        Me.mnuShortKey_Exit.Name = "mnuShortKey_Exit"
+        Me.mnuShortKey_Exit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Exit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Exit.Text = "Bỏ qua"
         '
-        'ToolStripMenuItem14
+        'mnuShortKey_OK
         '
-        Me.ToolStripMenuItem14.Name = "ToolStripMenuItem14"
-        Me.ToolStripMenuItem14.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem14.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem14.Text = "Số dư"
+        Me.mnuShortKey_OK.Name = "mnuShortKey_OK"
+        Me.mnuShortKey_OK.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.mnuShortKey_OK.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_OK.Text = "Số dư"
         '
-        'ToolStripMenuItem15
+        'mnuShortKey_AddDetail
         '
-        Me.ToolStripMenuItem15.Name = "ToolStripMenuItem15"
-        Me.ToolStripMenuItem15.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem15.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem15.Text = "In ảnh"
+        Me.mnuShortKey_AddDetail.Name = "mnuShortKey_AddDetail"
+        Me.mnuShortKey_AddDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        Me.mnuShortKey_AddDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_AddDetail.Text = "In ảnh"
         '
-        'ToolStripMenuItem16
+        'mnuShortKey_DeleteDetail
         '
-        Me.ToolStripMenuItem16.Name = "ToolStripMenuItem16"
-        Me.ToolStripMenuItem16.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem16.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem16.Text = "Cấu hình (Ctrl+F8)"
+        Me.mnuShortKey_DeleteDetail.Name = "mnuShortKey_DeleteDetail"
+        Me.mnuShortKey_DeleteDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
+        Me.mnuShortKey_DeleteDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_DeleteDetail.Text = "Cấu hình (Ctrl+F8)"
         '
-        'Label25
+        'Label6
         '
-        Me.Label25.AutoSize = True
-        Me.Label25.BackColor = System.Drawing.Color.Transparent
-        Me.Label25.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label25.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label25.Location = New System.Drawing.Point(633, 190)
-        Me.Label25.Name = "Label25"
-        Me.Label25.Size = New System.Drawing.Size(362, 13)
-        Me.Label25.TabIndex = 71
-        Me.Label25.Text = "Cách nhập Chi phí vào phần mềm"
+        Me.Label6.AutoSize = True
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.Font = New System.Drawing.Font("Arial", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Label6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label6.Location = New System.Drawing.Point(633, 190)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(362, 13)
+        Me.Label6.TabIndex = 71
+        Me.Label6.Text = "Cách nhập Chi phí vào phần mềm"
         '
-        'Label26
+        'lblDeliveryAddress
         '
-        Me.Label26.AutoSize = True
-        Me.Label26.BackColor = System.Drawing.Color.Transparent
-        Me.Label26.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label26.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label26.Location = New System.Drawing.Point(116, 159)
-        Me.Label26.Name = "Label26"
-        Me.Label26.Size = New System.Drawing.Size(77, 14)
-        Me.Label26.TabIndex = 72
-        Me.Label26.Text = "Địa chỉ trả"
+        Me.lblDeliveryAddress.AutoSize = True
+        Me.lblDeliveryAddress.BackColor = System.Drawing.Color.Transparent
+        Me.lblDeliveryAddress.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeliveryAddress.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDeliveryAddress.Location = New System.Drawing.Point(116, 159)
+        Me.lblDeliveryAddress.Name = "lblDeliveryAddress"
+        Me.lblDeliveryAddress.Size = New System.Drawing.Size(77, 14)
+        Me.lblDeliveryAddress.TabIndex = 72
+        Me.lblDeliveryAddress.Text = "Địa chỉ trả"
         '
-        'TextBox17
+        'txtDeliveryAddress
         '
-        Me.TextBox17.Location = New System.Drawing.Point(206, 155)
-        Me.TextBox17.Name = "TextBox17"
-        Me.TextBox17.Size = New System.Drawing.Size(281, 22)
-        Me.TextBox17.TabIndex = 10
+        Me.txtDeliveryAddress.Location = New System.Drawing.Point(206, 155)
+        Me.txtDeliveryAddress.Name = "txtDeliveryAddress"
+        Me.txtDeliveryAddress.Size = New System.Drawing.Size(281, 22)
+        Me.txtDeliveryAddress.TabIndex = 10
         '
-        'TextBox1
+        'txtCustomerTel
         '
-        Me.TextBox1.Location = New System.Drawing.Point(577, 134)
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(207, 22)
-        Me.TextBox1.TabIndex = 9
+        Me.txtCustomerTel.Location = New System.Drawing.Point(577, 134)
+        Me.txtCustomerTel.Name = "txtCustomerTel"
+        Me.txtCustomerTel.Size = New System.Drawing.Size(207, 22)
+        Me.txtCustomerTel.TabIndex = 9
         '
-        'Label28
+        'lblCustomerTel
         '
-        Me.Label28.AutoSize = True
-        Me.Label28.BackColor = System.Drawing.Color.Transparent
-        Me.Label28.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label28.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label28.Location = New System.Drawing.Point(495, 138)
-        Me.Label28.Name = "Label28"
-        Me.Label28.Size = New System.Drawing.Size(70, 14)
-        Me.Label28.TabIndex = 75
-        Me.Label28.Text = "Thanh toán"
+        Me.lblCustomerTel.AutoSize = True
+        Me.lblCustomerTel.BackColor = System.Drawing.Color.Transparent
+        Me.lblCustomerTel.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCustomerTel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblCustomerTel.Location = New System.Drawing.Point(495, 138)
+        Me.lblCustomerTel.Name = "lblCustomerTel"
+        Me.lblCustomerTel.Size = New System.Drawing.Size(70, 14)
+        Me.lblCustomerTel.TabIndex = 75
+        Me.lblCustomerTel.Text = "Thanh toán"
         '
-        'CheckBox1
+        'chkIsSaleKg
         '
-        Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.BackColor = System.Drawing.Color.Transparent
-        Me.CheckBox1.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CheckBox1.ForeColor = System.Drawing.Color.Sienna
-        Me.CheckBox1.Location = New System.Drawing.Point(912, 132)
-        Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(71, 20)
-        Me.CheckBox1.TabIndex = 96
-        Me.CheckBox1.Text = "Có hàng"
-        Me.CheckBox1.UseVisualStyleBackColor = False
+        Me.chkIsSaleKg.AutoSize = True
+        Me.chkIsSaleKg.BackColor = System.Drawing.Color.Transparent
+        Me.chkIsSaleKg.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkIsSaleKg.ForeColor = System.Drawing.Color.Sienna
+        Me.chkIsSaleKg.Location = New System.Drawing.Point(912, 132)
+        Me.chkIsSaleKg.Name = "chkIsSaleKg"
+        Me.chkIsSaleKg.Size = New System.Drawing.Size(71, 20)
+        Me.chkIsSaleKg.TabIndex = 96
+        Me.chkIsSaleKg.Text = "Có hàng"
+        Me.chkIsSaleKg.UseVisualStyleBackColor = False
         '
         'frmExport
         '
@@ -1336,69 +1336,70 @@ Partial Public Class frmExport
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(1008, 525)
-        Me.ContextMenuStrip = Me.ContextMenuStrip1
-        Me.Controls.Add(Me.CheckBox1)
-        Me.Controls.Add(Me.TextBox1)
-        Me.Controls.Add(Me.Label28)
-        Me.Controls.Add(Me.Label26)
-        Me.Controls.Add(Me.TextBox17)
-        Me.Controls.Add(Me.Label25)
-        Me.Controls.Add(Me.FromNumberTextBox)
-        Me.Controls.Add(Me.Panel1)
-        Me.Controls.Add(Me.Panel3)
-        Me.Controls.Add(Me.Label39)
-        Me.Controls.Add(Me.ToNumberTextBox)
-        Me.Controls.Add(Me.Panel2)
-        Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.Label4)
-        Me.Controls.Add(Me.Label45)
-        Me.Controls.Add(Me.Label5)
+        Me.ContextMenuStrip = Me.cMenuShortKey
+        Me.Controls.Add(Me.chkIsSaleKg)
+        Me.Controls.Add(Me.txtCustomerTel)
+        Me.Controls.Add(Me.lblCustomerTel)
+        Me.Controls.Add(Me.lblDeliveryAddress)
+        Me.Controls.Add(Me.txtDeliveryAddress)
         Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.chkPostedRS)
-        Me.Controls.Add(Me.Label14)
-        Me.Controls.Add(Me.Label7)
-        Me.Controls.Add(Me.cbbCurrency)
-        Me.Controls.Add(Me.DateTextBox1)
-        Me.Controls.Add(Me.Label29)
-        Me.Controls.Add(Me.Label24)
-        Me.Controls.Add(Me.CheckBox2)
-        Me.Controls.Add(Me.Label23)
-        Me.Controls.Add(Me.TextBox15)
-        Me.Controls.Add(Me.Label27)
-        Me.Controls.Add(Me.ComboBox4)
-        Me.Controls.Add(Me.TextBox41)
-        Me.Controls.Add(Me.Label61)
-        Me.Controls.Add(Me.Label32)
-        Me.Controls.Add(Me.Button25)
-        Me.Controls.Add(Me.Label31)
-        Me.Controls.Add(Me.TextBox12)
-        Me.Controls.Add(Me.TextBox13)
-        Me.Controls.Add(Me.Label8)
-        Me.Controls.Add(Me.Label65)
-        Me.Controls.Add(Me.TextBox9)
-        Me.Controls.Add(Me.txtAccounting)
-        Me.Controls.Add(Me.Label30)
-        Me.Controls.Add(Me.TextBox10)
-        Me.Controls.Add(Me.AccountingObjectTextBox)
-        Me.Controls.Add(Me.ComboBox1)
+        Me.Controls.Add(Me.txtDueDayQuantity)
+        Me.Controls.Add(Me.panDetail)
+        Me.Controls.Add(Me.panMaster)
+        Me.Controls.Add(Me.lblDebitOld_value)
+        Me.Controls.Add(Me.txtExtras)
+        Me.Controls.Add(Me.panTop)
+        Me.Controls.Add(Me.lblDebitOld)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.lblDueDayQuantity)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.chkIsDelivery)
+        Me.Controls.Add(Me.lblExtras)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.cboOrder)
+        Me.Controls.Add(Me.txtDat)
+        Me.Controls.Add(Me.lblOrder)
+        Me.Controls.Add(Me.lblNumber)
+        Me.Controls.Add(Me.chkReceipt)
+        Me.Controls.Add(Me.lblDate)
+        Me.Controls.Add(Me.txtEmployeeName)
+        Me.Controls.Add(Me.lblCustomer)
+        Me.Controls.Add(Me.txtEmployeeID)
+        Me.Controls.Add(Me.txtNumber)
+        Me.Controls.Add(Me.lblEmployee)
+        Me.Controls.Add(Me.lblAddress)
+        Me.Controls.Add(Me.btnEditCode)
+        Me.Controls.Add(Me.lblReceiver)
+        Me.Controls.Add(Me.txtContent)
+        Me.Controls.Add(Me.txtAddress)
+        Me.Controls.Add(Me.lblContent)
+        Me.Controls.Add(Me.lblDocument)
+        Me.Controls.Add(Me.txtReceiver)
+        Me.Controls.Add(Me.txtDocument)
+        Me.Controls.Add(Me.lblTaxCode)
+        Me.Controls.Add(Me.txtTaxCode)
+        Me.Controls.Add(Me.txtObjectName)
+        Me.Controls.Add(Me.txtObjectID)
         Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.Name = "frmExport"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "frmExport"
-        Me.Panel1.ResumeLayout(False)
-        Me.Panel1.PerformLayout()
-        Me.TabControl2.ResumeLayout(False)
-        Me.TabPage1.ResumeLayout(False)
-        CType(Me.UcGrid1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ContextMenuStrip2.ResumeLayout(False)
-        Me.Panel2.ResumeLayout(False)
-        Me.Panel2.PerformLayout()
+        Me.panDetail.ResumeLayout(False)
+        Me.panDetail.PerformLayout()
+        Me.tabDetail.ResumeLayout(False)
+        Me.tabExportDetail.ResumeLayout(False)
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenu.ResumeLayout(False)
+        Me.panTop.ResumeLayout(False)
+        Me.panTop.PerformLayout()
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.ContextMenuStrip1.ResumeLayout(False)
+        Me.cMenuShortKey.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
+        InitializeAddedControls()
 
     End Sub
 End Class

@@ -20,7 +20,7 @@ Partial Public Class frmSearchVoucher
     Private dtbAll As DataTable
 
     ''' <summary>
-    ''' These are the keys compared with the selected value of cboSearchType to pick a search mode.
+    ''' These are the keys compared with the selected value of cboSearch to pick a search mode.
     ''' </summary>
     Private strVoucherNumber As String
     Private strReceiptDate As String
@@ -45,22 +45,22 @@ Partial Public Class frmSearchVoucher
             strVoucherTypeID = String.Empty
             ' The first entry of the voucher type list means all types, so no type filter is
             ' applied.
-            If cboVoucherType.SelectedIndex = 0 Then
+            If cboDeliveryStatus.SelectedIndex = 0 Then
                 strVoucherTypeID = String.Empty
             Else
                 ' Appending String.Empty turns a Nothing SelectedValue into an empty string, so
                 ' the comparisons below work without a null check.
-                strVoucherTypeID = cboVoucherType.SelectedValue & String.Empty
+                strVoucherTypeID = cboDeliveryStatus.SelectedValue & String.Empty
             End If
 
-            strSearchType = cboSearchType.SelectedValue & String.Empty
+            strSearchType = cboSearch.SelectedValue & String.Empty
             ' Whichever criteria box is visible and blank means "no criterion". All vouchers for
             ' the chosen month and year are listed, narrowed only by voucher type.
-            If txtVoucherNumber.Visible = True And txtVoucherNumber.Text.Trim = String.Empty Then
+            If txtSearch.Visible = True And txtSearch.Text.Trim = String.Empty Then
                 If strVoucherTypeID = String.Empty Then
                     dtbVoucher = InnerExportBus.SearchAll(intMonth, intYear, mUserID)
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 Else
                     ' The voucher type filter runs in memory on the full month result, not in the
                     ' query. dtbAll keeps the unfiltered rows.
@@ -73,19 +73,19 @@ Partial Public Class frmSearchVoucher
                     For Each rowData In rowSearch
                         dtbVoucher.ImportRow(rowData)
                     Next
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 End If
                 Exit Sub
             End If
 
             ' This is the same shortcut for the amount box, used by the total and line amount
             ' searches.
-            If txtPaymentVoucherNumber.Visible = True And txtPaymentVoucherNumber.Text.Trim = String.Empty Then
+            If txtSearchAmount.Visible = True And txtSearchAmount.Text.Trim = String.Empty Then
                 If strVoucherTypeID = String.Empty Then
                     dtbVoucher = InnerExportBus.SearchAll(intMonth, intYear, mUserID)
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 Else
                     dtbAll = InnerExportBus.SearchAll(intMonth, intYear, mUserID)
                     rowSearch = dtbAll.Select(StringTable.GetText(736365545) + strVoucherTypeID + StringTable.GetText(736414343))
@@ -93,18 +93,18 @@ Partial Public Class frmSearchVoucher
                     For Each rowData In rowSearch
                         dtbVoucher.ImportRow(rowData)
                     Next
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 End If
                 Exit Sub
             End If
 
             ' This is the same shortcut for the date box, used by the date search.
-            If txtReceiptVoucherNumber.Visible = True And txtReceiptVoucherNumber.Text.Trim = String.Empty Then
+            If txtSearchDate.Visible = True And txtSearchDate.Text.Trim = String.Empty Then
                 If strVoucherTypeID = String.Empty Then
                     dtbVoucher = InnerExportBus.SearchAll(intMonth, intYear, mUserID)
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 Else
                     dtbAll = InnerExportBus.SearchAll(intMonth, intYear, mUserID)
                     rowSearch = dtbAll.Select(StringTable.GetText(736365545) + strVoucherTypeID + StringTable.GetText(736414343))
@@ -112,8 +112,8 @@ Partial Public Class frmSearchVoucher
                     For Each rowData In rowSearch
                         dtbVoucher.ImportRow(rowData)
                     Next
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 End If
                 Exit Sub
             End If
@@ -129,126 +129,126 @@ Partial Public Class frmSearchVoucher
                         dtbVoucher.Clear()
                         ' The typed number goes straight into the DataTable.Select expression, so
                         ' characters that are special in that expression syntax change the filter.
-                        rowSearch = dtbAll.Select(StringTable.GetText(736401281) & txtVoucherNumber.Text.Trim & StringTable.GetText(736425000))
+                        rowSearch = dtbAll.Select(StringTable.GetText(736401281) & txtSearch.Text.Trim & StringTable.GetText(736425000))
                         For Each rowData In rowSearch
                             dtbVoucher.ImportRow(rowData)
                         Next
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
 
                     Else
                         dtbAll = InnerExportBus.SearchAll(intMonth, intYear, mUserID)
                         dtbVoucher.Clear()
                         ' Both the number and the voucher type condition are combined in one
                         ' Select expression.
-                        rowSearch = dtbAll.Select(StringTable.GetText(736401281) & txtVoucherNumber.Text.Trim & StringTable.GetText(736365531) & strVoucherTypeID & StringTable.GetText(736414343))
+                        rowSearch = dtbAll.Select(StringTable.GetText(736401281) & txtSearch.Text.Trim & StringTable.GetText(736365531) & strVoucherTypeID & StringTable.GetText(736414343))
                         For Each rowData In rowSearch
                             dtbVoucher.ImportRow(rowData)
                         Next
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     End If
 
                 Case strReceiptDate
                     ' A date that does not parse skips the search entirely, so the grid keeps
                     ' showing the last result instead of being emptied.
-                    If IsDate(txtReceiptVoucherNumber.Text) Then
+                    If IsDate(txtSearchDate.Text) Then
                         If strVoucherTypeID = String.Empty Then
-                            ' The date search reads txtReceiptVoucherNumber and converts it with
+                            ' The date search reads txtSearchDate and converts it with
                             ' mGetDateSQL. The month and year are still passed with it.
-                            dtbVoucher = InnerExportBus.SearchByDate(intMonth, intYear, mGetDateSQL(txtReceiptVoucherNumber.Text), mUserID)
-                            dgVoucher.AutoGenerateColumns = False
-                            dgVoucher.DataSource = dtbVoucher
+                            dtbVoucher = InnerExportBus.SearchByDate(intMonth, intYear, mGetDateSQL(txtSearchDate.Text), mUserID)
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbVoucher
                         Else
-                            dtbAll = InnerExportBus.SearchByDate(intMonth, intYear, mGetDateSQL(txtReceiptVoucherNumber.Text), mUserID)
+                            dtbAll = InnerExportBus.SearchByDate(intMonth, intYear, mGetDateSQL(txtSearchDate.Text), mUserID)
                             rowSearch = dtbAll.Select(StringTable.GetText(736365545) & strVoucherTypeID & StringTable.GetText(736414343))
                             dtbVoucher.Clear()
                             For Each rowData In rowSearch
                                 dtbVoucher.ImportRow(rowData)
                             Next
-                            dgVoucher.AutoGenerateColumns = False
-                            dgVoucher.DataSource = dtbVoucher
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbVoucher
                         End If
                     End If
                 Case strObjectName
                     If strVoucherTypeID = String.Empty Then
                         ' The name, description and detail description searches all read their
-                        ' text from txtVoucherNumber.
-                        dtbVoucher = InnerExportBus.SearchByObjectName(intMonth, intYear, txtVoucherNumber.Text.Trim, mUserID)
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        ' text from txtSearch.
+                        dtbVoucher = InnerExportBus.SearchByObjectName(intMonth, intYear, txtSearch.Text.Trim, mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     Else
-                        dtbAll = InnerExportBus.SearchByObjectName(intMonth, intYear, txtVoucherNumber.Text.Trim, mUserID)
+                        dtbAll = InnerExportBus.SearchByObjectName(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                         rowSearch = dtbAll.Select(StringTable.GetText(736365545) & strVoucherTypeID & StringTable.GetText(736414343))
                         dtbVoucher.Clear()
                         For Each rowData In rowSearch
                             dtbVoucher.ImportRow(rowData)
                         Next
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     End If
                 Case strTotalAmount
                     If strVoucherTypeID = String.Empty Then
-                        ' Both amount searches read from txtPaymentVoucherNumber and pass the text
+                        ' Both amount searches read from txtSearchAmount and pass the text
                         ' through mGetNumBerSQL before querying.
-                        dtbVoucher = InnerExportBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtPaymentVoucherNumber.Text.Trim), mUserID)
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dtbVoucher = InnerExportBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     Else
-                        dtbAll = InnerExportBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtPaymentVoucherNumber.Text.Trim), mUserID)
+                        dtbAll = InnerExportBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
                         rowSearch = dtbAll.Select(StringTable.GetText(736365545) & strVoucherTypeID & StringTable.GetText(736414343))
                         dtbVoucher.Clear()
                         For Each rowData In rowSearch
                             dtbVoucher.ImportRow(rowData)
                         Next
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     End If
                 Case strDetailAmount
                     If strVoucherTypeID = String.Empty Then
-                        dtbVoucher = InnerExportBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtPaymentVoucherNumber.Text.Trim), mUserID)
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dtbVoucher = InnerExportBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     Else
-                        dtbAll = InnerExportBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtPaymentVoucherNumber.Text.Trim), mUserID)
+                        dtbAll = InnerExportBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
                         rowSearch = dtbAll.Select(StringTable.GetText(736365545) & strVoucherTypeID & StringTable.GetText(736414343))
                         dtbVoucher.Clear()
                         For Each rowData In rowSearch
                             dtbVoucher.ImportRow(rowData)
                         Next
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     End If
                 Case strDescription
                     If strVoucherTypeID = String.Empty Then
-                        dtbVoucher = InnerExportBus.SearchByDescription(intMonth, intYear, txtVoucherNumber.Text.Trim, mUserID)
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dtbVoucher = InnerExportBus.SearchByDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     Else
-                        dtbAll = InnerExportBus.SearchByDescription(intMonth, intYear, txtVoucherNumber.Text.Trim, mUserID)
+                        dtbAll = InnerExportBus.SearchByDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                         rowSearch = dtbAll.Select(StringTable.GetText(736365545) & strVoucherTypeID & StringTable.GetText(736414343))
                         dtbVoucher.Clear()
                         For Each rowData In rowSearch
                             dtbVoucher.ImportRow(rowData)
                         Next
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     End If
 
                 Case strDetailDescription
                     If strVoucherTypeID = String.Empty Then
-                        dtbVoucher = InnerExportBus.SearchByDetailDescription(intMonth, intYear, txtVoucherNumber.Text.Trim, mUserID)
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dtbVoucher = InnerExportBus.SearchByDetailDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     Else
-                        dtbAll = InnerExportBus.SearchByDetailDescription(intMonth, intYear, txtVoucherNumber.Text.Trim, mUserID)
+                        dtbAll = InnerExportBus.SearchByDetailDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                         rowSearch = dtbAll.Select(StringTable.GetText(736365545) & strVoucherTypeID & StringTable.GetText(736414343))
                         dtbVoucher.Clear()
                         For Each rowData In rowSearch
                             dtbVoucher.ImportRow(rowData)
                         Next
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     End If
             End Select
         Catch ex As Exception
@@ -267,26 +267,26 @@ Partial Public Class frmSearchVoucher
         Dim strSearchType As String
         Dim dtbTemp As DataTable
         Try
-            strSearchType = cboSearchType.SelectedValue & String.Empty
+            strSearchType = cboSearch.SelectedValue & String.Empty
             ' A blank visible criteria box lists every adjustment voucher for the month and year.
-            If txtVoucherNumber.Visible = True And txtVoucherNumber.Text.Trim = String.Empty Then
+            If txtSearch.Visible = True And txtSearch.Text.Trim = String.Empty Then
                 dtbVoucher = AdjustInventoryBus.SearchAll(intMonth, intYear, mUserID)
-                dgVoucher.AutoGenerateColumns = False
-                dgVoucher.DataSource = dtbVoucher
+                dgResult.AutoGenerateColumns = False
+                dgResult.DataSource = dtbVoucher
                 Exit Sub
             End If
 
-            If txtPaymentVoucherNumber.Visible = True And txtPaymentVoucherNumber.Text.Trim = String.Empty Then
+            If txtSearchAmount.Visible = True And txtSearchAmount.Text.Trim = String.Empty Then
                 dtbVoucher = AdjustInventoryBus.SearchAll(intMonth, intYear, mUserID)
-                dgVoucher.AutoGenerateColumns = False
-                dgVoucher.DataSource = dtbVoucher
+                dgResult.AutoGenerateColumns = False
+                dgResult.DataSource = dtbVoucher
                 Exit Sub
             End If
 
-            If txtReceiptVoucherNumber.Visible = True And txtReceiptVoucherNumber.Text.Trim = String.Empty Then
+            If txtSearchDate.Visible = True And txtSearchDate.Text.Trim = String.Empty Then
                 dtbVoucher = AdjustInventoryBus.SearchAll(intMonth, intYear, mUserID)
-                dgVoucher.AutoGenerateColumns = False
-                dgVoucher.DataSource = dtbVoucher
+                dgResult.AutoGenerateColumns = False
+                dgResult.DataSource = dtbVoucher
                 Exit Sub
             End If
 
@@ -298,38 +298,38 @@ Partial Public Class frmSearchVoucher
                     ' columns, so ImportRow can take the matched rows. The previous grid table is
                     ' left untouched.
                     dtbVoucher = dtbTemp.Clone
-                    rowSearch = dtbTemp.Select(StringTable.GetText(736401281) & txtVoucherNumber.Text.Trim & StringTable.GetText(736425000))
+                    rowSearch = dtbTemp.Select(StringTable.GetText(736401281) & txtSearch.Text.Trim & StringTable.GetText(736425000))
                     For Each rowData In rowSearch
                         dtbVoucher.ImportRow(rowData)
                     Next
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 Case strReceiptDate
-                    If IsDate(txtReceiptVoucherNumber.Text) Then
-                        dtbVoucher = AdjustInventoryBus.SearchByDate(intMonth, intYear, mGetDateSQL(txtReceiptVoucherNumber.Text), mUserID)
-                        dgVoucher.AutoGenerateColumns = False
-                        dgVoucher.DataSource = dtbVoucher
+                    If IsDate(txtSearchDate.Text) Then
+                        dtbVoucher = AdjustInventoryBus.SearchByDate(intMonth, intYear, mGetDateSQL(txtSearchDate.Text), mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = dtbVoucher
                     End If
                 Case strObjectName
-                    dtbVoucher = AdjustInventoryBus.SearchByObjectName(intMonth, intYear, txtVoucherNumber.Text.Trim, mUserID)
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dtbVoucher = AdjustInventoryBus.SearchByObjectName(intMonth, intYear, txtSearch.Text.Trim, mUserID)
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 Case strTotalAmount
-                    dtbVoucher = AdjustInventoryBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtPaymentVoucherNumber.Text.Trim), mUserID)
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dtbVoucher = AdjustInventoryBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 Case strDetailAmount
-                    dtbVoucher = AdjustInventoryBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtPaymentVoucherNumber.Text.Trim), mUserID)
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dtbVoucher = AdjustInventoryBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 Case strDescription
-                    dtbVoucher = AdjustInventoryBus.SearchByDescription(intMonth, intYear, txtVoucherNumber.Text.Trim, mUserID)
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dtbVoucher = AdjustInventoryBus.SearchByDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
                 Case strDetailDescription
-                    dtbVoucher = AdjustInventoryBus.SearchByDetailDescription(intMonth, intYear, txtVoucherNumber.Text.Trim, mUserID)
-                    dgVoucher.AutoGenerateColumns = False
-                    dgVoucher.DataSource = dtbVoucher
+                    dtbVoucher = AdjustInventoryBus.SearchByDetailDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbVoucher
             End Select
         Catch ex As Exception
             mShowException(ex)
@@ -376,14 +376,14 @@ Partial Public Class frmSearchVoucher
     Private Sub mnuRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         btnSearch_Click(sender, e)
     End Sub
-    Private Sub cboCbbMonthList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboCbbMonthList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboMonth.SelectedIndexChanged
         Try
             ' This is False while mLoadCboMonthList fills the list, so binding the items does not
             ' start a search with a half-built month value.
             If blnLoadMonth = True Then
                 ' SelectedValue is converted implicitly to the month number used by every search
                 ' call.
-                intMonth = cboCbbMonthList.SelectedValue
+                intMonth = cboMonth.SelectedValue
                 btnSearch_Click(sender, e)
             End If
         Catch ex As Exception
@@ -391,12 +391,12 @@ Partial Public Class frmSearchVoucher
         End Try
 
     End Sub
-    Private Sub cboCbbYearList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboCbbYearList_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboYear.SelectedIndexChanged
         Try
             ' This is False while mLoadCboYearList fills the list, so binding the items does not
             ' start a search with a half-built year value.
             If blnLoadYear = True Then
-                intYear = cboCbbYearList.SelectedValue
+                intYear = cboYear.SelectedValue
                 btnSearch_Click(sender, e)
             End If
         Catch ex As Exception
@@ -427,11 +427,11 @@ Partial Public Class frmSearchVoucher
                 objMonth = New ObjectForComboBox(intMonthCounter, strMonth.ToString, strMonth.ToString)
                 arrListMonth.Add(objMonth)
             Next
-            mLoadComboBox(cboCbbMonthList, arrListMonth, StringTable.GetText(736407298), StringTable.GetText(736425232), StringTable.GetText(736425229))
+            mLoadComboBox(cboMonth, arrListMonth, StringTable.GetText(736407298), StringTable.GetText(736425232), StringTable.GetText(736425229))
             ' The flag is raised before the selection is set, so setting it fires the change
             ' handler. That handler stores the month and runs a search with the restored value.
             blnLoadMonth = True
-            cboCbbMonthList.SelectedValue = intMonth.ToString
+            cboMonth.SelectedValue = intMonth.ToString
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -451,11 +451,11 @@ Partial Public Class frmSearchVoucher
                 objYear = New ObjectForComboBox(intYearCounter.ToString, intYearCounter.ToString, intYearCounter.ToString)
                 arrListYear.Add(objYear)
             Next
-            mLoadComboBox(cboCbbYearList, arrListYear, StringTable.GetText(736407298), StringTable.GetText(736425232), StringTable.GetText(736425229))
+            mLoadComboBox(cboYear, arrListYear, StringTable.GetText(736407298), StringTable.GetText(736425232), StringTable.GetText(736425229))
             ' The flag is raised before the selection is set, so the change handler stores the
             ' year and runs a search with the restored value.
             blnLoadYear = True
-            cboCbbYearList.SelectedValue = intYear.ToString
+            cboYear.SelectedValue = intYear.ToString
         Catch ex As Exception
             mShowException(ex)
         End Try

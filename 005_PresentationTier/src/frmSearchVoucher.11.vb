@@ -8,19 +8,17 @@ Partial Public Class frmSearchVoucher
     Inherits Form
 
 #Region "Field"
-    Private _currentVoucher As String
-    Private _typeOfPrint As Integer
     Private _formIsLoaded As Boolean
     Private _beginLoadForm As Boolean
 #End Region
 
 
 #Region "Method"
-    Private Sub ExportOrPrint(ByVal sender As Object, ByVal e As EventArgs)
-        If _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Export_General Then
+    Private Sub ExportOrPrint(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdd.Click
+        If vTableName.ToLower = VoucherTypeEntity.Voucher_Export_General Then
             ' Only print types 1 and 3 open a form; any other value opens none, but the list is
             ' still refreshed below.
-            If _typeOfPrint = 1 Then
+            If vVoucherType = 1 Then
 
                 Dim frm = New frmExport(SMmodule.SMmodule.mItemID)
                 ' Month and year are set before btnAdd_Click so the new voucher starts in the
@@ -30,7 +28,7 @@ Partial Public Class frmSearchVoucher
                 frm.btnAdd_Click(sender, e)
                 mShowFromDialog(frm)
 
-            ElseIf _typeOfPrint = 3 Then
+            ElseIf vVoucherType = 3 Then
 
                 Dim frm = New frmExport2(SMmodule.SMmodule.mItemID)
                 frm.Month = CInt(cboMonth.SelectedValue)
@@ -38,7 +36,7 @@ Partial Public Class frmSearchVoucher
                 frm.btnAdd_Click(sender, e)
                 mShowFromDialog(frm)
             End If
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Import_General Then
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Import_General Then
             Dim frm = New frmImport(SMmodule.SMmodule.mItemID)
             frm.Month = CInt(cboMonth.SelectedValue)
             frm.Year = CInt(cboYear.SelectedValue)
@@ -46,7 +44,7 @@ Partial Public Class frmSearchVoucher
             frm.btnAdd_Click(sender, e)
 
             mShowFromDialog(frm)
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Order Then
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Order Then
             Dim frm As New frmOrder(SMmodule.SMmodule.mItemID)
             frm.Month = CInt(cboMonth.SelectedValue)
             frm.Year = CInt(cboYear.SelectedValue)
@@ -56,32 +54,32 @@ Partial Public Class frmSearchVoucher
             mShowFromDialog(frm)
         End If
         ' Runs after the dialog closes, whichever branch ran, so new vouchers appear in the list.
-        mUpdate_Form(sender, e)
+        btnSearch_Click(sender, e)
     End Sub
 
     Private Sub mPrint()
         Dim _Row As DataGridViewRow
         Dim _code As String
-        _Row = Me.dgvVoucher.CurrentRow
+        _Row = Me.dgResult.CurrentRow
         ' Column 0 holds the voucher code and column 2 its date. Appending String.Empty turns a
         ' null cell into an empty code.
         _code = CStr(_Row.Cells(0).Value & String.Empty)
 
-        If _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Export_General Then
+        If vTableName.ToLower = VoucherTypeEntity.Voucher_Export_General Then
             Dim _storeID, _type As String
             _type = VoucherTypeEntity.Voucher_Export_General
             _storeID = VoucherTypeEntity.Voucher_Export_General
             Dim _frm As New frmPrintGeneral(_storeID, _code, _type, CDate(_Row.Cells(2).Value))
             _frm.MdiParent = Me.ParentForm
             mShowForm(_frm)
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Import_General Then
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Import_General Then
             Dim _storeID, _type As String
             _type = VoucherTypeEntity.Voucher_Import_General
             _storeID = VoucherTypeEntity.Voucher_Import_General
             Dim _frm As New frmPrintGeneral(_storeID, _code, _type, CDate(_Row.Cells(2).Value))
             _frm.MdiParent = Me.ParentForm
             mShowForm(_frm)
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Order Then
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Order Then
 
             Dim _storeID, _type As String
             _type = VoucherTypeEntity.Voucher_Order
@@ -126,41 +124,41 @@ Partial Public Class frmSearchVoucher
 
         ' Only the left side is lowercased, so each constant matches only if it is itself
         ' lowercase. An unknown type loads nothing.
-        If _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Export_General Then
-            mLoadExportGeneral()
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Import_General Then
-            mLoadImportGeneral()
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Change_Out Then
-            mLoadChangeOut()
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Change_In Then
-            mLoadChangeIn()
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Move Then
-            mLoadMove()
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Order Then
-            mLoadOrder()
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Revoke Then
-            mLoadRevoke()
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Bug Then
-            mLoadBug()
-        ElseIf _currentVoucher.ToLower = VoucherTypeEntity.Voucher_Inventory Then
-            mLoadInventory()
+        If vTableName.ToLower = VoucherTypeEntity.Voucher_Export_General Then
+            GetData()
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Import_General Then
+            mFindVoucher()
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Change_Out Then
+            mSearch()
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Change_In Then
+            TabIn()
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Move Then
+            LocalSearching()
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Order Then
+            Filter()
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Revoke Then
+            mFillData()
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Bug Then
+            mSearchVoucher()
+        ElseIf vTableName.ToLower = VoucherTypeEntity.Voucher_Inventory Then
+            mSearchAdjustInventory()
         End If
     End Sub
     Private Sub _currentVoucher_Changed()
         ' The store-import button and the status filter apply only to orders.
-        Select Case _currentVoucher.ToLower
+        Select Case vTableName.ToLower
             Case VoucherTypeEntity.Voucher_Order
-                btnImportStore.Visible = True
-                cboStatus.Visible = True
+                lblDeliveryStatus.Visible = True
+                cboDeliveryStatus.Visible = True
             Case Else
-                btnImportStore.Visible = False
-                cboStatus.Visible = False
+                lblDeliveryStatus.Visible = False
+                cboDeliveryStatus.Visible = False
         End Select
     End Sub
-    Private Sub cboStatus_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cboStatus_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cboDeliveryStatus.SelectedIndexChanged
         ' Ignores changes made while loadStatus is filling the combo.
         If _beginLoadForm Then
-            mUpdate_Form(sender, e)
+            btnSearch_Click(sender, e)
         End If
 
     End Sub
@@ -184,9 +182,9 @@ Partial Public Class frmSearchVoucher
         obj = New ObjectForComboBox(ObjectForComboBox.Status_NO_Export, "Chưa", "Chưa")
         list.Add(obj)
 
-        Dim cbo = cboStatus
+        Dim cbo = cboDeliveryStatus
         mLoadComboBox(cbo, list, ObjectForComboBox.pro_Value, ObjectForComboBox.pro_Text, ObjectForComboBox.pro_Value)
-        cboStatus = cbo
+        cboDeliveryStatus = cbo
 
         _beginLoadForm = True
     End Sub
@@ -198,23 +196,23 @@ Partial Public Class frmSearchVoucher
 
         ' A missing selection or "all" returns the input table itself, not a copy. Clone copies
         ' only the schema, so any other unmatched status value returns an empty table.
-        If CBool(cboStatus.SelectedValue = ObjectForComboBox.ALL Or cboStatus.SelectedIndex < 0) Then
+        If CBool(cboDeliveryStatus.SelectedValue = ObjectForComboBox.ALL Or cboDeliveryStatus.SelectedIndex < 0) Then
             dt1 = dt
-        ElseIf cboStatus.SelectedValue = ObjectForComboBox.ENTER Then
+        ElseIf cboDeliveryStatus.SelectedValue = ObjectForComboBox.ENTER Then
             'filter
             drs = dt.Select(OrderEntity.pro_TypeEnter & " = " & 0 & " and " & OrderEntity.pro_Status & " = " & 0)
             For Each dr In drs
                 dt1.ImportRow(dr)
             Next
 
-        ElseIf cboStatus.SelectedValue = ObjectForComboBox.Export Then
+        ElseIf cboDeliveryStatus.SelectedValue = ObjectForComboBox.Export Then
             'filter
             drs = dt.Select(OrderEntity.pro_TypeEnter & " = " & 1 & " and " & OrderEntity.pro_Status & " = " & 0)
             For Each dr In drs
                 dt1.ImportRow(dr)
             Next
 
-        ElseIf cboStatus.SelectedValue = ObjectForComboBox.Status_NO_Export Then
+        ElseIf cboDeliveryStatus.SelectedValue = ObjectForComboBox.Status_NO_Export Then
             'filter
             drs = dt.Select(OrderEntity.pro_Status & " = " & 1)
             For Each dr In drs

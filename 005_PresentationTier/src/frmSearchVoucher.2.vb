@@ -5,7 +5,6 @@ Partial Public Class frmSearchVoucher
 
     Private mdtbMaster As DataTable
     Private mdtbFilter As DataTable
-    Private mVoucherType As Integer
     Private mColVoucherCode As String
     Private mColDateVoucher As String
     Private mColObjectName As String
@@ -13,8 +12,6 @@ Partial Public Class frmSearchVoucher
     Private mColDetailTotal As String
     Private mColDescription As String
     Private mColDetailDescription As String
-    Private mIDStore As Integer
-    Private mIDComponent As Integer
 
 #Region "FUNCTION   NORMAL"
 
@@ -31,29 +28,29 @@ Partial Public Class frmSearchVoucher
             ' Index 0 of the column list means no extra column was chosen. Concatenating
             ' String.Empty turns a Nothing SelectedValue into "", so the empty checks below also
             ' cover an unbound combo.
-            If cboColumnName.SelectedIndex = 0 Then VBcol_ = String.Empty _
-            Else VBcol_ = cboColumnName.SelectedValue & String.Empty
+            If cboDeliveryStatus.SelectedIndex = 0 Then VBcol_ = String.Empty _
+            Else VBcol_ = cboDeliveryStatus.SelectedValue & String.Empty
             ' Key is the name of the selected search column. The Select Case below compares it to
             ' the configured column names, so a key that matches none of them leaves the grid
             ' unchanged.
-            key = cboColumnValue.SelectedValue & String.Empty
+            key = cboSearch.SelectedValue & String.Empty
             ' Only the first visible input that is left blank is checked, in this order: code/name
             ' text, then amount, then date. A blank input lists every voucher instead of running a
             ' search.
-            If txtObjectId.Visible And txtObjectId.Text.Trim = String.Empty Then
+            If txtSearch.Visible And txtSearch.Text.Trim = String.Empty Then
 
                 If VBcol_ = String.Empty Then
                     ' Assigning a new table replaces the grid's rows outright. The narrowed
                     ' branches instead refill the existing mdtbMaster so the grid keeps the same
                     ' table object.
-                    mdtbMaster = BussinessTier.ImportBus.SearchAll(mVoucherType, mIDStore, mIDComponent, mUserID)
+                    mdtbMaster = BussinessTier.ImportBus.SearchAll(vVoucherType, intMonth, intYear, mUserID)
                     ' AutoGenerateColumns is turned off before binding, so the grid shows only its
                     ' designer columns and not every column the query returns.
-                    dgvVoucherMaster.AutoGenerateColumns = False
-                    dgvVoucherMaster.DataSource = mdtbMaster
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = mdtbMaster
                     Exit Sub
                 Else
-                    mdtbFilter = BussinessTier.ImportBus.SearchAll(mVoucherType, mIDStore, mIDComponent, mUserID)
+                    mdtbFilter = BussinessTier.ImportBus.SearchAll(vVoucherType, intMonth, intYear, mUserID)
                     arrFoud = mdtbFilter.Select("[" + VBcol_ + "] = ")
                     ' Clearing first makes the imported rows replace the previous results rather
                     ' than add to them.
@@ -63,42 +60,42 @@ Partial Public Class frmSearchVoucher
                         ' mdtbFilter's own rows where they are.
                         mdtbMaster.ImportRow(row)
                     Next
-                    dgvVoucherMaster.AutoGenerateColumns = False
-                    dgvVoucherMaster.DataSource = mdtbMaster
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = mdtbMaster
                     Exit Sub
                 End If
-            ElseIf txtTotalAmount.Visible And txtTotalAmount.Text.Trim = String.Empty Then
+            ElseIf txtSearchAmount.Visible And txtSearchAmount.Text.Trim = String.Empty Then
                 If VBcol_ = String.Empty Then
-                    mdtbMaster = BussinessTier.ImportBus.SearchAll(mVoucherType, mIDStore, mIDComponent, mUserID)
-                    dgvVoucherMaster.AutoGenerateColumns = False
-                    dgvVoucherMaster.DataSource = mdtbMaster
+                    mdtbMaster = BussinessTier.ImportBus.SearchAll(vVoucherType, intMonth, intYear, mUserID)
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = mdtbMaster
                     Exit Sub
                 Else
-                    mdtbFilter = BussinessTier.ImportBus.SearchAll(mVoucherType, mIDStore, mIDComponent, mUserID)
+                    mdtbFilter = BussinessTier.ImportBus.SearchAll(vVoucherType, intMonth, intYear, mUserID)
                     arrFoud = mdtbFilter.Select("[" + VBcol_ + "] = ")
                     mdtbMaster.Clear()
                     For Each row In arrFoud
                         mdtbMaster.ImportRow(row)
                     Next
-                    dgvVoucherMaster.AutoGenerateColumns = False
-                    dgvVoucherMaster.DataSource = mdtbMaster
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = mdtbMaster
                     Exit Sub
                 End If
-            ElseIf dtpDateVoucher.Visible And dtpDateVoucher.Text.Trim = String.Empty Then
+            ElseIf txtSearchDate.Visible And txtSearchDate.Text.Trim = String.Empty Then
                 If VBcol_ = String.Empty Then
-                    mdtbMaster = BussinessTier.ImportBus.SearchAll(mVoucherType, mIDStore, mIDComponent, mUserID)
-                    dgvVoucherMaster.AutoGenerateColumns = False
-                    dgvVoucherMaster.DataSource = mdtbMaster
+                    mdtbMaster = BussinessTier.ImportBus.SearchAll(vVoucherType, intMonth, intYear, mUserID)
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = mdtbMaster
                     Exit Sub
                 Else
-                    mdtbFilter = BussinessTier.ImportBus.SearchAll(mVoucherType, mIDStore, mIDComponent, mUserID)
+                    mdtbFilter = BussinessTier.ImportBus.SearchAll(vVoucherType, intMonth, intYear, mUserID)
                     arrFoud = mdtbFilter.Select("[" + VBcol_ + "] = ")
                     mdtbMaster.Clear()
                     For Each row In arrFoud
                         mdtbMaster.ImportRow(row)
                     Next
-                    dgvVoucherMaster.AutoGenerateColumns = False
-                    dgvVoucherMaster.DataSource = mdtbMaster
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = mdtbMaster
                     Exit Sub
                 End If
             End If
@@ -107,7 +104,7 @@ Partial Public Class frmSearchVoucher
             Select Case key
                 Case mColVoucherCode
                     If VBcol_ = String.Empty Then
-                        mdtbFilter = BussinessTier.ImportBus.SearchAll(mVoucherType, mIDStore, mIDComponent, mUserID)
+                        mdtbFilter = BussinessTier.ImportBus.SearchAll(vVoucherType, intMonth, intYear, mUserID)
                         ' mdtbFilter is a separate table here, so clearing mdtbMaster before the
                         ' Select does not affect the rows being searched.
                         mdtbMaster.Clear()
@@ -115,49 +112,49 @@ Partial Public Class frmSearchVoucher
                         ' the filter expression. For example, O'B becomes 'O''B'. With no wildcard
                         ' added, LIKE matches only the whole code.
                         arrFoud = mdtbFilter.Select("[VoucherCodeID] LIKE '" + _
-                                                    txtObjectId.Text.Trim.Replace("'", "''") + "'")
+                                                    txtSearch.Text.Trim.Replace("'", "''") + "'")
                         For Each row In arrFoud
                             mdtbMaster.ImportRow(row)
                         Next
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     Else
-                        mdtbFilter = BussinessTier.ImportBus.SearchAll(mVoucherType, mIDStore, mIDComponent, mUserID)
+                        mdtbFilter = BussinessTier.ImportBus.SearchAll(vVoucherType, intMonth, intYear, mUserID)
                         mdtbMaster.Clear()
                         arrFoud = mdtbFilter.Select("[VoucherCodeID] LIKE '" + _
-                                                    txtObjectId.Text.Trim.Replace("'", "''") + "' AND [" + VBcol_ + "] = ")
+                                                    txtSearch.Text.Trim.Replace("'", "''") + "' AND [" + VBcol_ + "] = ")
                         For Each row In arrFoud
                             mdtbMaster.ImportRow(row)
                         Next
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     End If
 
                 ' This case reads the date picker, while the code, name and description cases read
-                ' txtObjectId.
+                ' txtSearch.
                 Case mColDateVoucher
                     ' Text that is not a date leaves this case without a search, so the grid keeps
                     ' whatever it showed before.
-                    If IsDate(dtpDateVoucher.Text) Then
+                    If IsDate(txtSearchDate.Text) Then
                         If VBcol_ = String.Empty Then
 
-                            mdtbMaster = BussinessTier.ImportBus.SearchByDate(mVoucherType, mIDStore, mIDComponent, _
-                                                                              mGetDateSQL(dtpDateVoucher.Text), mUserID)
-                            dgvVoucherMaster.AutoGenerateColumns = False
-                            dgvVoucherMaster.DataSource = mdtbMaster
+                            mdtbMaster = BussinessTier.ImportBus.SearchByDate(vVoucherType, intMonth, intYear, _
+                                                                              mGetDateSQL(txtSearchDate.Text), mUserID)
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = mdtbMaster
                             Exit Sub
                         Else
-                            mdtbFilter = BussinessTier.ImportBus.SearchByDate(mVoucherType, mIDStore, mIDComponent, _
-                                                                              mGetDateSQL(dtpDateVoucher.Text), mUserID)
+                            mdtbFilter = BussinessTier.ImportBus.SearchByDate(vVoucherType, intMonth, intYear, _
+                                                                              mGetDateSQL(txtSearchDate.Text), mUserID)
                             arrFoud = mdtbFilter.Select("[" + VBcol_ + "] = ")
                             mdtbMaster.Clear()
                             For Each row In arrFoud
                                 mdtbMaster.ImportRow(row)
                             Next
-                            dgvVoucherMaster.AutoGenerateColumns = False
-                            dgvVoucherMaster.DataSource = mdtbMaster
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = mdtbMaster
                             Exit Sub
                         End If
                     End If
@@ -167,105 +164,105 @@ Partial Public Class frmSearchVoucher
                         ' This search and the two description searches pass the trimmed text
                         ' straight to the business tier. Matching is done there, not by a local
                         ' Select.
-                        mdtbMaster = BussinessTier.ImportBus.SearchByObjectName(mVoucherType, mIDStore, mIDComponent, _
-                                                                                txtObjectId.Text.Trim, mUserID)
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        mdtbMaster = BussinessTier.ImportBus.SearchByObjectName(vVoucherType, intMonth, intYear, _
+                                                                                txtSearch.Text.Trim, mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     Else
-                        mdtbFilter = BussinessTier.ImportBus.SearchByObjectName(mVoucherType, mIDStore, mIDComponent, _
-                                                                                txtObjectId.Text.Trim, mUserID)
+                        mdtbFilter = BussinessTier.ImportBus.SearchByObjectName(vVoucherType, intMonth, intYear, _
+                                                                                txtSearch.Text.Trim, mUserID)
                         arrFoud = mdtbFilter.Select("[" + VBcol_ + "] = ")
                         mdtbMaster.Clear()
                         For Each row In arrFoud
                             mdtbMaster.ImportRow(row)
                         Next
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     End If
 
                 Case mColTotalAmount
                     If VBcol_ = String.Empty Then
-                        mdtbMaster = BussinessTier.ImportBus.SearchByTotalAmount(mVoucherType, mIDStore, mIDComponent, _
-                                                                                 mGetNumBerSQL(txtTotalAmount.Text.Trim), mUserID)
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        mdtbMaster = BussinessTier.ImportBus.SearchByTotalAmount(vVoucherType, intMonth, intYear, _
+                                                                                 mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     Else
-                        mdtbFilter = BussinessTier.ImportBus.SearchByTotalAmount(mVoucherType, mIDStore, mIDComponent, _
-                                                                                 mGetNumBerSQL(txtTotalAmount.Text.Trim), mUserID)
+                        mdtbFilter = BussinessTier.ImportBus.SearchByTotalAmount(vVoucherType, intMonth, intYear, _
+                                                                                 mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
                         arrFoud = mdtbFilter.Select("[" + VBcol_ + "] = ")
                         mdtbMaster.Clear()
                         For Each row In arrFoud
                             mdtbMaster.ImportRow(row)
                         Next
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     End If
 
-                ' The line-amount search reuses txtTotalAmount, so both amount cases read the same
+                ' The line-amount search reuses txtSearchAmount, so both amount cases read the same
                 ' input.
                 Case mColDetailTotal
                     If VBcol_ = String.Empty Then
-                        mdtbMaster = BussinessTier.ImportBus.SearchByDetailAmount(mVoucherType, mIDStore, mIDComponent, _
-                                                                                  mGetNumBerSQL(txtTotalAmount.Text.Trim), mUserID)
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        mdtbMaster = BussinessTier.ImportBus.SearchByDetailAmount(vVoucherType, intMonth, intYear, _
+                                                                                  mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     Else
-                        mdtbFilter = BussinessTier.ImportBus.SearchByDetailAmount(mVoucherType, mIDStore, mIDComponent, _
-                                                                                  mGetNumBerSQL(txtTotalAmount.Text.Trim), mUserID)
+                        mdtbFilter = BussinessTier.ImportBus.SearchByDetailAmount(vVoucherType, intMonth, intYear, _
+                                                                                  mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
                         arrFoud = mdtbFilter.Select("[" + VBcol_ + "] = ")
                         mdtbMaster.Clear()
                         For Each row In arrFoud
                             mdtbMaster.ImportRow(row)
                         Next
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     End If
 
                 Case mColDescription
                     If VBcol_ = String.Empty Then
-                        mdtbMaster = BussinessTier.ImportBus.SearchByDescription(mVoucherType, mIDStore, mIDComponent, _
-                                                                                 txtObjectId.Text.Trim, mUserID)
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        mdtbMaster = BussinessTier.ImportBus.SearchByDescription(vVoucherType, intMonth, intYear, _
+                                                                                 txtSearch.Text.Trim, mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     Else
-                        mdtbFilter = BussinessTier.ImportBus.SearchByDescription(mVoucherType, mIDStore, mIDComponent, _
-                                                                                 txtObjectId.Text.Trim, mUserID)
+                        mdtbFilter = BussinessTier.ImportBus.SearchByDescription(vVoucherType, intMonth, intYear, _
+                                                                                 txtSearch.Text.Trim, mUserID)
                         arrFoud = mdtbFilter.Select("[" + VBcol_ + "] = ")
                         mdtbMaster.Clear()
                         For Each row In arrFoud
                             mdtbMaster.ImportRow(row)
                         Next
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     End If
 
-                ' The line-description search reuses txtObjectId, the same input as the header
+                ' The line-description search reuses txtSearch, the same input as the header
                 ' description.
                 Case mColDetailDescription
                     If VBcol_ = String.Empty Then
-                        mdtbMaster = BussinessTier.ImportBus.SearchByDetailDescription(mVoucherType, mIDStore, mIDComponent, _
-                                                                                       txtObjectId.Text.Trim, mUserID)
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        mdtbMaster = BussinessTier.ImportBus.SearchByDetailDescription(vVoucherType, intMonth, intYear, _
+                                                                                       txtSearch.Text.Trim, mUserID)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     Else
-                        mdtbFilter = BussinessTier.ImportBus.SearchByDetailDescription(mVoucherType, mIDStore, mIDComponent, _
-                                                                                       txtObjectId.Text.Trim, mUserID)
+                        mdtbFilter = BussinessTier.ImportBus.SearchByDetailDescription(vVoucherType, intMonth, intYear, _
+                                                                                       txtSearch.Text.Trim, mUserID)
                         arrFoud = mdtbFilter.Select("[" + VBcol_ + "] = ")
                         mdtbMaster.Clear()
                         For Each row In arrFoud
                             mdtbMaster.ImportRow(row)
                         Next
-                        dgvVoucherMaster.AutoGenerateColumns = False
-                        dgvVoucherMaster.DataSource = mdtbMaster
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = mdtbMaster
                         Exit Sub
                     End If
             End Select

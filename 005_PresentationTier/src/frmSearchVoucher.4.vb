@@ -5,14 +5,14 @@ Partial Public Class frmSearchVoucher
     Inherits Form
 
     ''' <summary>
-    ''' dtOrder is the table bound to dgProduct. dtFilter only holds a freshly loaded result before
+    ''' dtOrder is the table bound to dgResult. dtFilter only holds a freshly loaded result before
     ''' its rows are copied across.
     ''' </summary>
     Dim dtOrder As DataTable
     Dim dtFilter As DataTable
 
     ''' <summary>
-    ''' These hold the cboFilter values that pick which search runs in Filter.
+    ''' These hold the cboSearch values that pick which search runs in Filter.
     ''' </summary>
     Private _OrderNumber As String
     Private _OrderDate As String
@@ -25,13 +25,11 @@ Partial Public Class frmSearchVoucher
     ''' <summary>
     ''' Every search is limited to this month and year.
     ''' </summary>
-    Private _monthField As Integer
-    Private _yearField As Integer
 
     ''' <summary>
-    ''' Reloads vouchers for _monthField/_yearField on every call, narrows them to the current user,
-    ''' then optionally to the chosen status, and binds the result to dgProduct. txt1 feeds the text
-    ''' fields, txt2 the amounts and txt3 the date.
+    ''' Reloads vouchers for intMonth/intYear on every call, narrows them to the current user,
+    ''' then optionally to the chosen status, and binds the result to dgResult. txtSearch feeds the text
+    ''' fields, txtSearchAmount the amounts and txtSearchDate the date.
     ''' </summary>
     Private Sub Filter()
         Dim rowData As DataRow
@@ -40,33 +38,33 @@ Partial Public Class frmSearchVoucher
 
 
         ' Index 0 stands for no status, so only a later entry restricts the rows.
-        If cboStatus.SelectedIndex = 0 Then
+        If cboDeliveryStatus.SelectedIndex = 0 Then
             statusID = String.Empty
         Else
             ' Appending String.Empty turns a Nothing SelectedValue into an empty string, which is
             ' then treated as no status.
-            statusID = cboStatus.SelectedValue & String.Empty
+            statusID = cboDeliveryStatus.SelectedValue & String.Empty
         End If
 
         Try
             'filter by column
-            Dim filter As String = cboFilter.SelectedValue & String.Empty
+            Dim filter As String = cboSearch.SelectedValue & String.Empty
 
             ' If the visible input box is blank, every voucher of the month is loaded, whatever
-            ' field is picked. The boxes are tested in the order txt1, txt2, txt3, and the first
+            ' field is picked. The boxes are tested in the order txtSearch, txtSearchAmount, txtSearchDate, and the first
             ' visible blank one decides.
-            If txt1.Visible And txt1.Text.Trim = String.Empty Then
+            If txtSearch.Visible And txtSearch.Text.Trim = String.Empty Then
                 If statusID = String.Empty Then
-                    dtOrder = OrderBus.SearchAll(_monthField, _yearField, mUserID)
+                    dtOrder = OrderBus.SearchAll(intMonth, intYear, mUserID)
                     ' UserFilter runs on every result before any status filter, so the status
                     ' choice only narrows rows the user may already see.
                     dtOrder = UserFilter(dtOrder)
                     ' Columns are defined on the grid itself, so automatic generation stays off
                     ' and extra table columns are not shown.
-                    dgProduct.AutoGenerateColumns = False
-                    dgProduct.DataSource = dtOrder
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtOrder
                 Else
-                    dtFilter = OrderBus.SearchAll(_monthField, _yearField, mUserID)
+                    dtFilter = OrderBus.SearchAll(intMonth, intYear, mUserID)
                     dtFilter = UserFilter(dtFilter)
                     rowFilters = dtFilter.Select("Status='" & statusID & "'")
                     ' dtOrder must already hold a table from an earlier load. It is cleared and
@@ -78,18 +76,18 @@ Partial Public Class frmSearchVoucher
                         dtOrder.ImportRow(rowData)
 
                     Next
-                    dgProduct.AutoGenerateColumns = False
-                    dgProduct.DataSource = dtOrder
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtOrder
                 End If
 
-            ElseIf txt2.Visible And txt2.Text.Trim = String.Empty Then
+            ElseIf txtSearchAmount.Visible And txtSearchAmount.Text.Trim = String.Empty Then
                 If statusID = String.Empty Then
-                    dtOrder = OrderBus.SearchAll(_monthField, _yearField, mUserID)
+                    dtOrder = OrderBus.SearchAll(intMonth, intYear, mUserID)
                     dtOrder = UserFilter(dtOrder)
-                    dgProduct.AutoGenerateColumns = False
-                    dgProduct.DataSource = dtOrder
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtOrder
                 Else
-                    dtFilter = OrderBus.SearchAll(_monthField, _yearField, mUserID)
+                    dtFilter = OrderBus.SearchAll(intMonth, intYear, mUserID)
                     dtFilter = UserFilter(dtFilter)
                     rowFilters = dtFilter.Select("Status='" & statusID & "'")
                     dtOrder.Clear()
@@ -98,18 +96,18 @@ Partial Public Class frmSearchVoucher
                         dtOrder.ImportRow(rowData)
 
                     Next
-                    dgProduct.AutoGenerateColumns = False
-                    dgProduct.DataSource = dtOrder
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtOrder
                 End If
 
-            ElseIf txt3.Visible And txt3.Text.Trim = String.Empty Then
+            ElseIf txtSearchDate.Visible And txtSearchDate.Text.Trim = String.Empty Then
                 If statusID = String.Empty Then
-                    dtOrder = OrderBus.SearchAll(_monthField, _yearField, mUserID)
+                    dtOrder = OrderBus.SearchAll(intMonth, intYear, mUserID)
                     dtOrder = UserFilter(dtOrder)
-                    dgProduct.AutoGenerateColumns = False
-                    dgProduct.DataSource = dtOrder
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtOrder
                 Else
-                    dtFilter = OrderBus.SearchAll(_monthField, _yearField, mUserID)
+                    dtFilter = OrderBus.SearchAll(intMonth, intYear, mUserID)
                     dtFilter = UserFilter(dtFilter)
                     rowFilters = dtFilter.Select("Status='" & statusID & "'")
                     dtOrder.Clear()
@@ -118,8 +116,8 @@ Partial Public Class frmSearchVoucher
                         dtOrder.ImportRow(rowData)
 
                     Next
-                    dgProduct.AutoGenerateColumns = False
-                    dgProduct.DataSource = dtOrder
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtOrder
                 End If
 
             Else
@@ -128,31 +126,31 @@ Partial Public Class frmSearchVoucher
                 Select Case filter
                     Case _OrderNumber
                         If statusID = String.Empty Then
-                            dtFilter = OrderBus.SearchAll(_monthField, _yearField, mUserID)
+                            dtFilter = OrderBus.SearchAll(intMonth, intYear, mUserID)
                             dtFilter = UserFilter(dtFilter)
                             dtOrder.Clear()
                             ' Prefix match on the voucher number. Single quotes are doubled to
                             ' keep the expression valid, so AB'1 becomes 'AB''1%'.
-                            rowFilters = dtFilter.Select("OrderNumber Like '" & txt1.Text.Trim.Replace("'", "''") & "%'")
+                            rowFilters = dtFilter.Select("OrderNumber Like '" & txtSearch.Text.Trim.Replace("'", "''") & "%'")
                             For Each rowData In rowFilters
 
                                 dtOrder.ImportRow(rowData)
 
                             Next
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         Else
-                            dtFilter = OrderBus.SearchAll(_monthField, _yearField, mUserID)
+                            dtFilter = OrderBus.SearchAll(intMonth, intYear, mUserID)
                             dtFilter = UserFilter(dtFilter)
                             dtOrder.Clear()
-                            rowFilters = dtFilter.Select("OrderNumber Like '" & txt1.Text.Trim.Replace("'", "''") & "%'" & "AND Status='" & statusID & "'")
+                            rowFilters = dtFilter.Select("OrderNumber Like '" & txtSearch.Text.Trim.Replace("'", "''") & "%'" & "AND Status='" & statusID & "'")
                             For Each rowData In rowFilters
 
                                 dtOrder.ImportRow(rowData)
 
                             Next
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         End If
 
                         Exit Select
@@ -160,14 +158,14 @@ Partial Public Class frmSearchVoucher
                     Case _OrderDate
                         ' Text that is not a date leaves the grid unchanged. Valid text goes
                         ' through mGetDateSQL before CDate.
-                        If IsDate(txt3.Text) Then
+                        If IsDate(txtSearchDate.Text) Then
                             If statusID = String.Empty Then
-                                dtOrder = OrderBus.SearchByDate(_monthField, _yearField, CDate(mGetDateSQL(txt3.Text)), mUserID)
+                                dtOrder = OrderBus.SearchByDate(intMonth, intYear, CDate(mGetDateSQL(txtSearchDate.Text)), mUserID)
                                 dtOrder = UserFilter(dtOrder)
-                                dgProduct.AutoGenerateColumns = False
-                                dgProduct.DataSource = dtOrder
+                                dgResult.AutoGenerateColumns = False
+                                dgResult.DataSource = dtOrder
                             Else
-                                dtFilter = OrderBus.SearchByDate(_monthField, _yearField, CDate(mGetDateSQL(txt3.Text)), mUserID)
+                                dtFilter = OrderBus.SearchByDate(intMonth, intYear, CDate(mGetDateSQL(txtSearchDate.Text)), mUserID)
                                 dtFilter = UserFilter(dtFilter)
                                 rowFilters = dtFilter.Select("Status='" & statusID & "'")
                                 dtOrder.Clear()
@@ -176,8 +174,8 @@ Partial Public Class frmSearchVoucher
                                     dtOrder.ImportRow(rowData)
 
                                 Next
-                                dgProduct.AutoGenerateColumns = False
-                                dgProduct.DataSource = dtOrder
+                                dgResult.AutoGenerateColumns = False
+                                dgResult.DataSource = dtOrder
                             End If
                         End If
 
@@ -185,12 +183,12 @@ Partial Public Class frmSearchVoucher
 
                     Case _ObjectName
                         If statusID = String.Empty Then
-                            dtOrder = OrderBus.SearchByObjectName(_monthField, _yearField, txt1.Text.Trim, mUserID)
+                            dtOrder = OrderBus.SearchByObjectName(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                             dtOrder = UserFilter(dtOrder)
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         Else
-                            dtFilter = OrderBus.SearchByObjectName(_monthField, _yearField, txt1.Text.Trim, mUserID)
+                            dtFilter = OrderBus.SearchByObjectName(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                             dtFilter = UserFilter(dtFilter)
                             rowFilters = dtFilter.Select("Status='" & statusID & "'")
                             dtOrder.Clear()
@@ -199,21 +197,21 @@ Partial Public Class frmSearchVoucher
                                 dtOrder.ImportRow(rowData)
 
                             Next
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         End If
                         Exit Select
 
                     Case _TotalAmount
                         If statusID = String.Empty Then
                             ' The amount text goes through mGetNumBerSQL before the search, and
-                            ' txt2 is the box used for both amount fields.
-                            dtOrder = OrderBus.SearchByTotalAmount(_monthField, _yearField, mGetNumBerSQL(txt2.Text.Trim), mUserID)
+                            ' txtSearchAmount is the box used for both amount fields.
+                            dtOrder = OrderBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
                             dtOrder = UserFilter(dtOrder)
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         Else
-                            dtFilter = OrderBus.SearchByTotalAmount(_monthField, _yearField, mGetNumBerSQL(txt2.Text.Trim), mUserID)
+                            dtFilter = OrderBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
                             dtFilter = UserFilter(dtFilter)
                             rowFilters = dtFilter.Select("Status='" & statusID & "'")
                             dtOrder.Clear()
@@ -222,19 +220,19 @@ Partial Public Class frmSearchVoucher
                                 dtOrder.ImportRow(rowData)
 
                             Next
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         End If
                         Exit Select
 
                     Case _DetailAmount
                         If statusID = String.Empty Then
-                            dtOrder = OrderBus.SearchByDetailAmount(_monthField, _yearField, mGetNumBerSQL(txt2.Text.Trim), mUserID)
+                            dtOrder = OrderBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
                             dtOrder = UserFilter(dtOrder)
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         Else
-                            dtFilter = OrderBus.SearchByDetailAmount(_monthField, _yearField, mGetNumBerSQL(txt2.Text.Trim), mUserID)
+                            dtFilter = OrderBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
                             dtFilter = UserFilter(dtFilter)
                             rowFilters = dtFilter.Select("Status='" & statusID & "'")
                             dtOrder.Clear()
@@ -243,19 +241,19 @@ Partial Public Class frmSearchVoucher
                                 dtOrder.ImportRow(rowData)
 
                             Next
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         End If
                         Exit Select
 
                     Case _Description
                         If statusID = String.Empty Then
-                            dtOrder = OrderBus.SearchByDescription(_monthField, _yearField, txt1.Text.Trim, mUserID)
+                            dtOrder = OrderBus.SearchByDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                             dtOrder = UserFilter(dtOrder)
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         Else
-                            dtFilter = OrderBus.SearchByDescription(_monthField, _yearField, txt1.Text.Trim, mUserID)
+                            dtFilter = OrderBus.SearchByDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                             dtFilter = UserFilter(dtFilter)
                             rowFilters = dtFilter.Select("Status='" & statusID & "'")
                             dtOrder.Clear()
@@ -264,19 +262,19 @@ Partial Public Class frmSearchVoucher
                                 dtOrder.ImportRow(rowData)
 
                             Next
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         End If
                         Exit Select
 
                     Case _DetailDescription
                         If statusID = String.Empty Then
-                            dtOrder = OrderBus.SearchByDetailDescription(_monthField, _yearField, txt1.Text.Trim, mUserID)
+                            dtOrder = OrderBus.SearchByDetailDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                             dtOrder = UserFilter(dtOrder)
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         Else
-                            dtFilter = OrderBus.SearchByDetailDescription(_monthField, _yearField, txt1.Text.Trim, mUserID)
+                            dtFilter = OrderBus.SearchByDetailDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                             dtFilter = UserFilter(dtFilter)
                             rowFilters = dtFilter.Select("Status='" & statusID & "'")
                             dtOrder.Clear()
@@ -285,8 +283,8 @@ Partial Public Class frmSearchVoucher
                                 dtOrder.ImportRow(rowData)
 
                             Next
-                            dgProduct.AutoGenerateColumns = False
-                            dgProduct.DataSource = dtOrder
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtOrder
                         End If
                         Exit Select
 

@@ -12,8 +12,6 @@ Partial Public Class frmSearchVoucher
     Private constSearchDetailAmount As String
     Private constSearchDescription As String
     Private constSearchDetailDesciption As String
-    Private intOrderbyIndex As Integer
-    Private intOrderbyDESCIndex As Integer
 
     ''' <summary>
     ''' Rebuilds the grid from the search controls. Every query gets the same sort settings and the
@@ -28,25 +26,25 @@ Partial Public Class frmSearchVoucher
             Dim strSearch As String
 
             ' Index 0 of the status list means "any status", so no status filter is applied.
-            If cboStatus.SelectedIndex = 0 Then
+            If cboDeliveryStatus.SelectedIndex = 0 Then
                 strStatus = String.Empty
             Else
                 ' Concatenating with an empty string turns a missing SelectedValue into "" instead
                 ' of Nothing, so the comparisons below never meet a null.
-                strStatus = cboStatus.SelectedValue & String.Empty
+                strStatus = cboDeliveryStatus.SelectedValue & String.Empty
             End If
             strSearch = cboSearch.SelectedValue & String.Empty
 
             ' An empty criterion in whichever input box is visible lists every voucher. The boxes
             ' are checked in this order, and the first one that is visible and empty decides the
             ' result.
-            If Me.cboList.Visible And Me.cboList.Text.Trim = String.Empty Then
+            If Me.txtSearch.Visible And Me.txtSearch.Text.Trim = String.Empty Then
                 If strStatus = String.Empty Then
-                    dt = SaleReturnBus.SearchAll(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mUserID)
-                    Me.DataGridView1.AutoGenerateColumns = False
-                    Me.DataGridView1.DataSource = dt
+                    dt = SaleReturnBus.SearchAll(Me.intMonth, Me.intYear, SMmodule.mUserID)
+                    Me.dgResult.AutoGenerateColumns = False
+                    Me.dgResult.DataSource = dt
                 Else
-                    dtTemp = SaleReturnBus.SearchAll(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mUserID)
+                    dtTemp = SaleReturnBus.SearchAll(Me.intMonth, Me.intYear, SMmodule.mUserID)
                     ' The status filter runs in memory on the full result, not in the query.
                     dataRows = dtTemp.Select("Status='" & strStatus & "'")
                     ' dt may already be the grid's data source, so clearing it empties the grid
@@ -58,38 +56,38 @@ Partial Public Class frmSearchVoucher
                     Next
                     ' Only the columns defined on the grid are shown, whatever extra columns the
                     ' result table carries.
-                    Me.DataGridView1.AutoGenerateColumns = False
-                    Me.DataGridView1.DataSource = dt
+                    Me.dgResult.AutoGenerateColumns = False
+                    Me.dgResult.DataSource = dt
                 End If
-            ElseIf Me.txtSearch.Visible And DirectCast(Me.txtSearch, TextBox).Text.Trim = String.Empty Then
+            ElseIf Me.txtSearchAmount.Visible And DirectCast(Me.txtSearchAmount, TextBox).Text.Trim = String.Empty Then
                 If strStatus = String.Empty Then
-                    dt = SaleReturnBus.SearchAll(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mUserID)
-                    Me.DataGridView1.AutoGenerateColumns = False
-                    Me.DataGridView1.DataSource = dt
+                    dt = SaleReturnBus.SearchAll(Me.intMonth, Me.intYear, SMmodule.mUserID)
+                    Me.dgResult.AutoGenerateColumns = False
+                    Me.dgResult.DataSource = dt
                 Else
-                    dtTemp = SaleReturnBus.SearchAll(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mUserID)
+                    dtTemp = SaleReturnBus.SearchAll(Me.intMonth, Me.intYear, SMmodule.mUserID)
                     dataRows = dtTemp.Select("Status='" & strStatus & "'")
                     dt.Clear()
                     For Each dr In dataRows
                         dt.ImportRow(dr)
                     Next
-                    Me.DataGridView1.AutoGenerateColumns = False
-                    Me.DataGridView1.DataSource = dt
+                    Me.dgResult.AutoGenerateColumns = False
+                    Me.dgResult.DataSource = dt
                 End If
-            ElseIf Me.dtpSearch.Visible And DirectCast(Me.dtpSearch, TextBox).Text.Trim = String.Empty Then
+            ElseIf Me.txtSearchDate.Visible And DirectCast(Me.txtSearchDate, TextBox).Text.Trim = String.Empty Then
                 If strStatus = String.Empty Then
-                    dt = SaleReturnBus.SearchAll(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mUserID)
-                    Me.DataGridView1.AutoGenerateColumns = False
-                    Me.DataGridView1.DataSource = dt
+                    dt = SaleReturnBus.SearchAll(Me.intMonth, Me.intYear, SMmodule.mUserID)
+                    Me.dgResult.AutoGenerateColumns = False
+                    Me.dgResult.DataSource = dt
                 Else
-                    dtTemp = SaleReturnBus.SearchAll(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mUserID)
+                    dtTemp = SaleReturnBus.SearchAll(Me.intMonth, Me.intYear, SMmodule.mUserID)
                     dataRows = dtTemp.Select("Status='" & strStatus & "'")
                     dt.Clear()
                     For Each dr In dataRows
                         dt.ImportRow(dr)
                     Next
-                    Me.DataGridView1.AutoGenerateColumns = False
-                    Me.DataGridView1.DataSource = dt
+                    Me.dgResult.AutoGenerateColumns = False
+                    Me.dgResult.DataSource = dt
                 End If
             Else
                 ' The search type is matched against the configured constant values. If no case
@@ -97,48 +95,48 @@ Partial Public Class frmSearchVoucher
                 Select Case strSearch
                     Case constSearchCode
                         If strStatus = String.Empty Then
-                            dtTemp = SaleReturnBus.SearchAll(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mUserID)
+                            dtTemp = SaleReturnBus.SearchAll(Me.intMonth, Me.intYear, SMmodule.mUserID)
                             dt.Clear()
                             ' Code matching is a substring match done in memory. Single quotes are
                             ' doubled so that typed text such as O'Neil stays inside the quoted
                             ' LIKE pattern.
-                            dataRows = dtTemp.Select("Code like '%" & Me.cboList.Text.Trim.Replace("'", "''") & "%'")
+                            dataRows = dtTemp.Select("Code like '%" & Me.txtSearch.Text.Trim.Replace("'", "''") & "%'")
                             For Each dr In dataRows
                                 dt.ImportRow(dr)
                             Next
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         Else
-                            dtTemp = SaleReturnBus.SearchAll(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mUserID)
+                            dtTemp = SaleReturnBus.SearchAll(Me.intMonth, Me.intYear, SMmodule.mUserID)
                             dt.Clear()
                             ' The code match and the status filter are combined into one Select
                             ' expression instead of being filtered twice.
-                            dataRows = dtTemp.Select("Code like '%" & Me.cboList.Text.Trim.Replace("'", "''") & "%' AND Status='" & strStatus & "'")
+                            dataRows = dtTemp.Select("Code like '%" & Me.txtSearch.Text.Trim.Replace("'", "''") & "%' AND Status='" & strStatus & "'")
                             For Each dr In dataRows
                                 dt.ImportRow(dr)
                             Next
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         End If
                     Case constSearchDate
                         ' Text that is not a date reloads nothing and shows no message, so the
                         ' previous results stay on screen.
-                        If IsDate(DirectCast(Me.dtpSearch, TextBox).Text) Then
+                        If IsDate(DirectCast(Me.txtSearchDate, TextBox).Text) Then
                             If strStatus = String.Empty Then
                                 ' The entered text is converted by mGetDateSQL and then by CDate
                                 ' before it reaches the query.
-                                dt = SaleReturnBus.SearchByDate(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, CDate(SMmodule.mGetDateSQL(DirectCast(Me.dtpSearch, TextBox).Text)), SMmodule.mUserID)
-                                Me.DataGridView1.AutoGenerateColumns = False
-                                Me.DataGridView1.DataSource = dt
+                                dt = SaleReturnBus.SearchByDate(Me.intMonth, Me.intYear, CDate(SMmodule.mGetDateSQL(DirectCast(Me.txtSearchDate, TextBox).Text)), SMmodule.mUserID)
+                                Me.dgResult.AutoGenerateColumns = False
+                                Me.dgResult.DataSource = dt
                             Else
-                                dtTemp = SaleReturnBus.SearchByDate(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, CDate(SMmodule.mGetDateSQL(DirectCast(Me.dtpSearch, TextBox).Text)), SMmodule.mUserID)
+                                dtTemp = SaleReturnBus.SearchByDate(Me.intMonth, Me.intYear, CDate(SMmodule.mGetDateSQL(DirectCast(Me.txtSearchDate, TextBox).Text)), SMmodule.mUserID)
                                 dataRows = dtTemp.Select("Status='" & strStatus & "'")
                                 dt.Clear()
                                 For Each dr In dataRows
                                     dt.ImportRow(dr)
                                 Next
-                                Me.DataGridView1.AutoGenerateColumns = False
-                                Me.DataGridView1.DataSource = dt
+                                Me.dgResult.AutoGenerateColumns = False
+                                Me.dgResult.DataSource = dt
                             End If
                         End If
 
@@ -148,83 +146,83 @@ Partial Public Class frmSearchVoucher
                             ' Customer, description and detail-description searches pass the
                             ' trimmed list text straight to the business tier. Only the code
                             ' search filters on the client.
-                            Me.dt = SaleReturnBus.SearchByObjectName(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, cboList.Text.Trim, SMmodule.mUserID)
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = Me.dt
+                            Me.dt = SaleReturnBus.SearchByObjectName(Me.intMonth, Me.intYear, txtSearch.Text.Trim, SMmodule.mUserID)
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = Me.dt
                         Else
-                            dtTemp = SaleReturnBus.SearchByObjectName(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, cboList.Text.Trim, SMmodule.mUserID)
+                            dtTemp = SaleReturnBus.SearchByObjectName(Me.intMonth, Me.intYear, txtSearch.Text.Trim, SMmodule.mUserID)
                             dataRows = dtTemp.Select("Status='" & strStatus & "'")
                             dt.Clear()
                             For Each dr In dataRows
                                 dt.ImportRow(dr)
                             Next
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         End If
                     Case constSearchTotalAmount
 
                         If strStatus = String.Empty Then
                             ' Amount searches read the text box, not the list, and convert its
                             ' text with mGetNumBerSQL before querying.
-                            dt = SaleReturnBus.SearchByTotalAmount(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mGetNumBerSQL(DirectCast(Me.txtSearch, TextBox).Text.Trim), SMmodule.mUserID)
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            dt = SaleReturnBus.SearchByTotalAmount(Me.intMonth, Me.intYear, SMmodule.mGetNumBerSQL(DirectCast(Me.txtSearchAmount, TextBox).Text.Trim), SMmodule.mUserID)
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         Else
-                            dtTemp = SaleReturnBus.SearchByTotalAmount(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mGetNumBerSQL(DirectCast(Me.txtSearch, TextBox).Text.Trim), SMmodule.mUserID)
+                            dtTemp = SaleReturnBus.SearchByTotalAmount(Me.intMonth, Me.intYear, SMmodule.mGetNumBerSQL(DirectCast(Me.txtSearchAmount, TextBox).Text.Trim), SMmodule.mUserID)
                             dataRows = dtTemp.Select("Status='" & strStatus & "'")
                             dt.Clear()
                             For Each dr In dataRows
                                 dt.ImportRow(dr)
                             Next
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         End If
                     Case constSearchDetailAmount
 
                         If strStatus = String.Empty Then
-                            dt = SaleReturnBus.SearchByDetailAmount(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mGetNumBerSQL(DirectCast(Me.txtSearch, TextBox).Text.Trim), SMmodule.mUserID)
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            dt = SaleReturnBus.SearchByDetailAmount(Me.intMonth, Me.intYear, SMmodule.mGetNumBerSQL(DirectCast(Me.txtSearchAmount, TextBox).Text.Trim), SMmodule.mUserID)
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         Else
-                            dtTemp = SaleReturnBus.SearchByDetailAmount(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, SMmodule.mGetNumBerSQL(DirectCast(Me.txtSearch, TextBox).Text.Trim), SMmodule.mUserID)
+                            dtTemp = SaleReturnBus.SearchByDetailAmount(Me.intMonth, Me.intYear, SMmodule.mGetNumBerSQL(DirectCast(Me.txtSearchAmount, TextBox).Text.Trim), SMmodule.mUserID)
                             dataRows = dtTemp.Select("Status='" & strStatus & "'")
                             dt.Clear()
                             For Each dr In dataRows
                                 dt.ImportRow(dr)
                             Next
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         End If
                     Case constSearchDescription
                         If strStatus = String.Empty Then
-                            dt = SaleReturnBus.SearchByDescription(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, Me.cboList.Text.Trim, SMmodule.mUserID)
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            dt = SaleReturnBus.SearchByDescription(Me.intMonth, Me.intYear, Me.txtSearch.Text.Trim, SMmodule.mUserID)
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         Else
-                            dtTemp = SaleReturnBus.SearchByDescription(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, Me.cboList.Text.Trim, SMmodule.mUserID)
+                            dtTemp = SaleReturnBus.SearchByDescription(Me.intMonth, Me.intYear, Me.txtSearch.Text.Trim, SMmodule.mUserID)
                             dataRows = dtTemp.Select("Status='" & strStatus & "'")
                             dt.Clear()
                             For Each dr In dataRows
                                 dt.ImportRow(dr)
                             Next
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         End If
 
                     Case constSearchDetailDesciption
                         If strStatus = String.Empty Then
-                            dt = SaleReturnBus.SearchByDetailDescription(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, Me.cboList.Text.Trim, SMmodule.mUserID)
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            dt = SaleReturnBus.SearchByDetailDescription(Me.intMonth, Me.intYear, Me.txtSearch.Text.Trim, SMmodule.mUserID)
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         Else
-                            dtTemp = SaleReturnBus.SearchByDetailDescription(Me.intOrderbyIndex, Me.intOrderbyDESCIndex, Me.cboList.Text.Trim, SMmodule.mUserID)
+                            dtTemp = SaleReturnBus.SearchByDetailDescription(Me.intMonth, Me.intYear, Me.txtSearch.Text.Trim, SMmodule.mUserID)
                             dataRows = dtTemp.Select("Status='" & strStatus & "'")
                             dt.Clear()
                             For Each dr In dataRows
                                 dt.ImportRow(dr)
                             Next
-                            Me.DataGridView1.AutoGenerateColumns = False
-                            Me.DataGridView1.DataSource = dt
+                            Me.dgResult.AutoGenerateColumns = False
+                            Me.dgResult.DataSource = dt
                         End If
 
                 End Select

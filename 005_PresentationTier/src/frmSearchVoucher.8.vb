@@ -13,13 +13,13 @@ Partial Public Class frmSearchVoucher
 #Region "Properties"
 
     ''' <summary>
-    ''' vtblResult is the table bound to dgvQuo. vtblResultsOfAll holds the unfiltered query result
+    ''' vtblResult is the table bound to dgResult. vtblResultsOfAll holds the unfiltered query result
     ''' before the category filter copies rows into vtblResult.
     ''' </summary>
     Private vtblResult As DataTable
     Private vtblResultsOfAll As DataTable
     ''' <summary>
-    ''' These hold the field key values compared with ctrlFieldKey.SelectedValue. If two were equal,
+    ''' These hold the field key values compared with cboSearch.SelectedValue. If two were equal,
     ''' only the first matching Case would run. A key matching none of them leaves the grid
     ''' unchanged.
     ''' </summary>
@@ -31,17 +31,15 @@ Partial Public Class frmSearchVoucher
     Private vKeyDespcription As String
     Private vKeyDetailDespcription As String
 
-    Dim intThreadUserID As Integer
-    Dim intThreadCompany As Integer
 
 #End Region
 
 #Region "Routines"
 
     ''' <summary>
-    ''' Runs the search chosen by the field key and binds the result to dgvQuo. A nonzero category
-    ''' key narrows any result further, and every query is scoped to intThreadUserID and
-    ''' intThreadCompany.
+    ''' Runs the search chosen by the field key and binds the result to dgResult. A nonzero category
+    ''' key narrows any result further, and every query is scoped to intMonth and
+    ''' intYear.
     ''' </summary>
     Private Sub Search()
 
@@ -54,27 +52,27 @@ Partial Public Class frmSearchVoucher
         Try
 
             strKeyCom = String.Empty
-            ' Index 0 of ctrlSearchKey means no category filter. Appending String.Empty turns a
+            ' Index 0 of cboDeliveryStatus means no category filter. Appending String.Empty turns a
             ' Nothing SelectedValue into "", which the branches treat as no filter.
-            If ctrlSearchKey.SelectedIndex = 0 Then
+            If cboDeliveryStatus.SelectedIndex = 0 Then
                 strKeyCom = String.Empty
             Else
-                strKeyCom = ctrlSearchKey.SelectedValue & String.Empty
+                strKeyCom = cboDeliveryStatus.SelectedValue & String.Empty
             End If
-            strFieldKey = ctrlFieldKey.SelectedValue & String.Empty
+            strFieldKey = cboSearch.SelectedValue & String.Empty
 
             'If keysearch is empty
-            If ctrlField1.Visible And ctrlField1.Text.Trim = String.Empty Then
+            If txtSearch.Visible And txtSearch.Text.Trim = String.Empty Then
 
                 If strKeyCom = String.Empty Then
-                    vtblResult = QuotationBus.SearchAll(intThreadUserID, intThreadCompany)
+                    vtblResult = QuotationBus.SearchAll(intMonth, intYear)
                     ' With AutoGenerateColumns off, the grid shows only its predefined columns and
                     ' adds none for extra columns in the table. It is set before DataSource in
                     ' every branch.
-                    dgvQuo.AutoGenerateColumns = False
-                    dgvQuo.DataSource = vtblResult
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = vtblResult
                 Else
-                    vtblResultsOfAll = QuotationBus.SearchAll(intThreadUserID, intThreadCompany)
+                    vtblResultsOfAll = QuotationBus.SearchAll(intMonth, intYear)
                     drs = vtblResultsOfAll.Select(g.ax(736365545) & strKeyCom & g.ax(736414343))
                     ' Clear keeps the table's columns, so ImportRow copies each match into the
                     ' layout the grid is already bound to. vtblResult must already hold a table
@@ -83,52 +81,52 @@ Partial Public Class frmSearchVoucher
                     For Each dr In drs
                         vtblResult.ImportRow(dr)
                     Next
-                    dgvQuo.AutoGenerateColumns = False
-                    dgvQuo.DataSource = vtblResult
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = vtblResult
                 End If
                 Return
             End If
 
-            If txtField1.Visible And txtField1.Text.Trim = String.Empty Then
+            If txtSearchAmount.Visible And txtSearchAmount.Text.Trim = String.Empty Then
 
                 If strKeyCom = String.Empty Then
-                    vtblResult = QuotationBus.SearchAll(intThreadUserID, intThreadCompany)
-                    dgvQuo.AutoGenerateColumns = False
-                    dgvQuo.DataSource = vtblResult
+                    vtblResult = QuotationBus.SearchAll(intMonth, intYear)
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = vtblResult
                 Else
-                    vtblResultsOfAll = QuotationBus.SearchAll(intThreadUserID, intThreadCompany)
+                    vtblResultsOfAll = QuotationBus.SearchAll(intMonth, intYear)
                     drs = vtblResultsOfAll.Select(g.ax(736365545) & strKeyCom & g.ax(736414343))
                     vtblResult.Clear()
                     For Each dr In drs
                         vtblResult.ImportRow(dr)
                     Next
-                    dgvQuo.AutoGenerateColumns = False
-                    dgvQuo.DataSource = vtblResult
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = vtblResult
                 End If
                 Return
             End If
 
-            If txtField2.Visible And txtField2.Text.Trim = String.Empty Then
+            If txtSearchDate.Visible And txtSearchDate.Text.Trim = String.Empty Then
 
                 If strKeyCom = String.Empty Then
-                    vtblResult = QuotationBus.SearchAll(intThreadUserID, intThreadCompany)
-                    dgvQuo.AutoGenerateColumns = False
-                    dgvQuo.DataSource = vtblResult
+                    vtblResult = QuotationBus.SearchAll(intMonth, intYear)
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = vtblResult
                 Else
-                    vtblResultsOfAll = QuotationBus.SearchAll(intThreadUserID, intThreadCompany)
+                    vtblResultsOfAll = QuotationBus.SearchAll(intMonth, intYear)
                     drs = vtblResultsOfAll.Select(g.ax(736365545) & strKeyCom & g.ax(736414343))
                     vtblResult.Clear()
                     For Each dr In drs
                         vtblResult.ImportRow(dr)
                     Next
-                    dgvQuo.AutoGenerateColumns = False
-                    dgvQuo.DataSource = vtblResult
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = vtblResult
                 End If
                 Return
 
             End If
 
-            ' Only one of ctrlField1, txtField1 or txtField2 is expected to be visible. If the
+            ' Only one of txtSearch, txtSearchAmount or txtSearchDate is expected to be visible. If the
             ' visible one is blank, the blocks above show every voucher for this user and company
             ' and return, so no case below runs with empty input.
             Select Case strFieldKey
@@ -138,134 +136,134 @@ Partial Public Class frmSearchVoucher
                 ' filter expression, so a row must match both.
                 Case vKeyNumber
                     If strKeyCom = String.Empty Then
-                        vtblResultsOfAll = QuotationBus.SearchAll(intThreadUserID, intThreadCompany)
+                        vtblResultsOfAll = QuotationBus.SearchAll(intMonth, intYear)
                         vtblResult.Clear()
-                        drs = vtblResultsOfAll.Select(g.ax(736401281) & ctrlField1.Text.Trim & g.ax(736425000))
+                        drs = vtblResultsOfAll.Select(g.ax(736401281) & txtSearch.Text.Trim & g.ax(736425000))
                         For Each dr In drs
                             vtblResult.ImportRow(dr)
                         Next
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     Else
-                        vtblResultsOfAll = QuotationBus.SearchAll(intThreadUserID, intThreadCompany)
+                        vtblResultsOfAll = QuotationBus.SearchAll(intMonth, intYear)
                         vtblResult.Clear()
-                        drs = vtblResultsOfAll.Select(g.ax(736401281) & ctrlField1.Text.Trim & g.ax(736365531) & strKeyCom & g.ax(736414343))
+                        drs = vtblResultsOfAll.Select(g.ax(736401281) & txtSearch.Text.Trim & g.ax(736365531) & strKeyCom & g.ax(736414343))
                         For Each dr In drs
                             vtblResult.ImportRow(dr)
                         Next
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     End If
 
 
-                ' If txtField2 is not a date, this case does no search and the grid keeps its
+                ' If txtSearchDate is not a date, this case does no search and the grid keeps its
                 ' previous contents. The text goes through mGetDateSQL before CDate.
                 Case vKeyDate
-                    If IsDate(txtField2.Text) Then
+                    If IsDate(txtSearchDate.Text) Then
                         If strKeyCom = String.Empty Then
-                            vtblResult = QuotationBus.SearchByDate(intThreadUserID, intThreadCompany, CDate(mGetDateSQL(txtField2.Text)))
-                            dgvQuo.AutoGenerateColumns = False
-                            dgvQuo.DataSource = vtblResult
+                            vtblResult = QuotationBus.SearchByDate(intMonth, intYear, CDate(mGetDateSQL(txtSearchDate.Text)))
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = vtblResult
                         Else
-                            vtblResultsOfAll = QuotationBus.SearchByDate(intThreadUserID, intThreadCompany, CDate(mGetDateSQL(txtField2.Text)))
+                            vtblResultsOfAll = QuotationBus.SearchByDate(intMonth, intYear, CDate(mGetDateSQL(txtSearchDate.Text)))
                             drs = vtblResultsOfAll.Select(g.ax(736365545) & strKeyCom & g.ax(736414343))
                             vtblResult.Clear()
                             For Each dr In drs
                                 vtblResult.ImportRow(dr)
                             Next
-                            dgvQuo.AutoGenerateColumns = False
-                            dgvQuo.DataSource = vtblResult
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = vtblResult
                         End If
                         Return
                     End If
 
-                ' Name, description and detail description all read ctrlField1, while total and
-                ' detail amount read txtField1.
+                ' Name, description and detail description all read txtSearch, while total and
+                ' detail amount read txtSearchAmount.
                 Case vKeyObjectName
                     If strKeyCom = String.Empty Then
-                        vtblResult = QuotationBus.SearchByObjectName(intThreadUserID, intThreadCompany, ctrlField1.Text.Trim)
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        vtblResult = QuotationBus.SearchByObjectName(intMonth, intYear, txtSearch.Text.Trim)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     Else
-                        vtblResultsOfAll = QuotationBus.SearchByObjectName(intThreadUserID, intThreadCompany, ctrlField1.Text.Trim)
+                        vtblResultsOfAll = QuotationBus.SearchByObjectName(intMonth, intYear, txtSearch.Text.Trim)
                         drs = vtblResultsOfAll.Select(g.ax(736365545) & strKeyCom & g.ax(736414343))
                         vtblResult.Clear()
                         For Each dr In drs
                             vtblResult.ImportRow(dr)
                         Next
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     End If
                     Return
 
                 Case vKeyTotal
                     If strKeyCom = String.Empty Then
-                        ' Both amount cases read txtField1 and pass it through mGetNumBerSQL
+                        ' Both amount cases read txtSearchAmount and pass it through mGetNumBerSQL
                         ' before the query.
-                        vtblResult = QuotationBus.SearchByTotalAmount(intThreadUserID, intThreadCompany, mGetNumBerSQL(txtField1.Text.Trim))
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        vtblResult = QuotationBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim))
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     Else
-                        vtblResultsOfAll = QuotationBus.SearchByTotalAmount(intThreadUserID, intThreadCompany, mGetNumBerSQL(txtField1.Text.Trim))
+                        vtblResultsOfAll = QuotationBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim))
                         drs = vtblResultsOfAll.Select(g.ax(736365545) & strKeyCom & g.ax(736414343))
                         vtblResult.Clear()
                         For Each dr In drs
                             vtblResult.ImportRow(dr)
                         Next
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     End If
                     Return
 
 
                 Case vKeyDetailAmount
                     If strKeyCom = String.Empty Then
-                        vtblResult = QuotationBus.SearchByDetailAmount(intThreadUserID, intThreadCompany, mGetNumBerSQL(txtField1.Text.Trim))
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        vtblResult = QuotationBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim))
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     Else
-                        vtblResultsOfAll = QuotationBus.SearchByDetailAmount(intThreadUserID, intThreadCompany, mGetNumBerSQL(txtField1.Text.Trim))
+                        vtblResultsOfAll = QuotationBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim))
                         drs = vtblResultsOfAll.Select(g.ax(736365545) & strKeyCom & g.ax(736414343))
                         vtblResult.Clear()
                         For Each dr In drs
                             vtblResult.ImportRow(dr)
                         Next
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     End If
                     Return
 
                 Case vKeyDespcription
                     If strKeyCom = String.Empty Then
-                        vtblResult = QuotationBus.SearchByDescription(intThreadUserID, intThreadCompany, ctrlField1.Text.Trim)
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        vtblResult = QuotationBus.SearchByDescription(intMonth, intYear, txtSearch.Text.Trim)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     Else
-                        vtblResultsOfAll = QuotationBus.SearchByDescription(intThreadUserID, intThreadCompany, ctrlField1.Text.Trim)
+                        vtblResultsOfAll = QuotationBus.SearchByDescription(intMonth, intYear, txtSearch.Text.Trim)
                         drs = vtblResultsOfAll.Select(g.ax(736365545) & strKeyCom & g.ax(736414343))
                         vtblResult.Clear()
                         For Each dr In drs
                             vtblResult.ImportRow(dr)
                         Next
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     End If
                     Return
 
                 Case vKeyDetailDespcription
                     If strKeyCom = String.Empty Then
-                        vtblResult = QuotationBus.SearchByDetailDescription(intThreadUserID, intThreadCompany, ctrlField1.Text.Trim)
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        vtblResult = QuotationBus.SearchByDetailDescription(intMonth, intYear, txtSearch.Text.Trim)
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     Else
-                        vtblResultsOfAll = QuotationBus.SearchByDetailDescription(intThreadUserID, intThreadCompany, ctrlField1.Text.Trim)
+                        vtblResultsOfAll = QuotationBus.SearchByDetailDescription(intMonth, intYear, txtSearch.Text.Trim)
                         drs = vtblResultsOfAll.Select(g.ax(736365545) & strKeyCom & g.ax(736414343))
                         vtblResult.Clear()
                         For Each dr In drs
                             vtblResult.ImportRow(dr)
                         Next
-                        dgvQuo.AutoGenerateColumns = False
-                        dgvQuo.DataSource = vtblResult
+                        dgResult.AutoGenerateColumns = False
+                        dgResult.DataSource = vtblResult
                     End If
                     Return
 

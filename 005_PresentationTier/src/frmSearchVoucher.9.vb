@@ -17,8 +17,6 @@ Partial Public Class frmSearchVoucher
     ''' <summary>
     ''' Passed unchanged as the range bounds to every search call in TabIn.
     ''' </summary>
-    Dim dtmStartDate As Integer
-    Dim dtmEndDate As Integer
 
     'tim kiem theo so chung tu
     Private strVoucherNo As String
@@ -36,8 +34,8 @@ Partial Public Class frmSearchVoucher
     Private strdtldescription As String
 
     ''' <summary>
-    ''' Runs the search chosen in cboSearchType within dtmStartDate and dtmEndDate, optionally
-    ''' narrows it to one voucher type, and binds the result to dgrGetData.
+    ''' Runs the search chosen in cboSearch within intMonth and intYear, optionally
+    ''' narrows it to one voucher type, and binds the result to dgResult.
     ''' </summary>
     Private Sub TabIn()
         Dim dataRowList As DataRow()
@@ -48,31 +46,31 @@ Partial Public Class frmSearchVoucher
             strSearchVoucherTypeID = String.Empty
             ' Index 0 of the type combo means no type filter. Any other index filters on its
             ' SelectedValue.
-            If cboSearchVoucherType.SelectedIndex = 0 Then
+            If cboDeliveryStatus.SelectedIndex = 0 Then
                 strSearchVoucherTypeID = String.Empty
             Else
                 ' Concatenating with String.Empty turns a Nothing SelectedValue into an empty
                 ' string, which then behaves like no type filter.
-                strSearchVoucherTypeID = cboSearchVoucherType.SelectedValue & String.Empty
+                strSearchVoucherTypeID = cboDeliveryStatus.SelectedValue & String.Empty
             End If
 
             ' Same conversion here: a Nothing SelectedValue gives an empty search type.
-            strSearchType = cboSearchType.SelectedValue & String.Empty
+            strSearchType = cboSearch.SelectedValue & String.Empty
 
             ' The three input boxes are checked in this order. The first one that is visible with
             ' blank text lists every voucher in the date range, whatever search type is chosen.
-            If rtxtVoucherNo.Visible And rtxtVoucherNo.Text.Trim = String.Empty Then
+            If txtSearch.Visible And txtSearch.Text.Trim = String.Empty Then
                 If strSearchVoucherTypeID = String.Empty Then
                     'sua chuan SQLINJECTION
 
-                    dtbGetData = BussinessTier.OrderVendorBus.SearchAll(dtmStartDate, dtmEndDate, mUserID)
+                    dtbGetData = BussinessTier.OrderVendorBus.SearchAll(intMonth, intYear, mUserID)
 
                     ' Set before DataSource so the grid does not add a column for every field in
                     ' the table and shows only its designed columns.
-                    dgrGetData.AutoGenerateColumns = False
-                    dgrGetData.DataSource = dtbGetData
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbGetData
                 Else
-                    dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(dtmStartDate, dtmEndDate, mUserID)
+                    dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(intMonth, intYear, mUserID)
                     ' The type filter is applied in memory after fetching every voucher in the
                     ' range, so the server call is the same with or without a type.
                     dataRowList = dtbGetDataUse.Select("VoucherTypeID ='" & strSearchVoucherTypeID & "'")
@@ -86,19 +84,19 @@ Partial Public Class frmSearchVoucher
                         dtbGetData.ImportRow(dr)
                     Next
 
-                    dgrGetData.AutoGenerateColumns = False
-                    dgrGetData.DataSource = dtbGetData
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbGetData
                 End If
-            ElseIf rtxtVoucherNoOrder.Visible And rtxtVoucherNoOrder.Text.Trim = String.Empty Then
+            ElseIf txtSearchAmount.Visible And txtSearchAmount.Text.Trim = String.Empty Then
                 If strSearchVoucherTypeID = String.Empty Then
                     'sua chuan SQLINJECTION
 
-                    dtbGetData = BussinessTier.OrderVendorBus.SearchAll(dtmStartDate, dtmEndDate, mUserID)
+                    dtbGetData = BussinessTier.OrderVendorBus.SearchAll(intMonth, intYear, mUserID)
 
-                    dgrGetData.AutoGenerateColumns = False
-                    dgrGetData.DataSource = dtbGetData
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbGetData
                 Else
-                    dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(dtmStartDate, dtmEndDate, mUserID)
+                    dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(intMonth, intYear, mUserID)
                     dataRowList = dtbGetDataUse.Select("VoucherTypeID ='" & strSearchVoucherTypeID & "'")
                     '1.Clear gia tri cua dtb can su dung
                     dtbGetData.Clear()
@@ -108,19 +106,19 @@ Partial Public Class frmSearchVoucher
                         dtbGetData.ImportRow(dr)
                     Next
 
-                    dgrGetData.AutoGenerateColumns = False
-                    dgrGetData.DataSource = dtbGetData
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbGetData
                 End If
-            ElseIf rtxtVoucherNoOtherVP.Visible And rtxtVoucherNoOtherVP.Text.Trim = String.Empty Then
+            ElseIf txtSearchDate.Visible And txtSearchDate.Text.Trim = String.Empty Then
                 If strSearchVoucherTypeID = String.Empty Then
                     'sua chuan SQLINJECTION
 
-                    dtbGetData = BussinessTier.OrderVendorBus.SearchAll(dtmStartDate, dtmEndDate, mUserID)
+                    dtbGetData = BussinessTier.OrderVendorBus.SearchAll(intMonth, intYear, mUserID)
 
-                    dgrGetData.AutoGenerateColumns = False
-                    dgrGetData.DataSource = dtbGetData
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbGetData
                 Else
-                    dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(dtmStartDate, dtmEndDate, mUserID)
+                    dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(intMonth, intYear, mUserID)
                     dataRowList = dtbGetDataUse.Select("VoucherTypeID ='" & strSearchVoucherTypeID & "'")
                     '1.Clear gia tri cua dtb can su dung
                     dtbGetData.Clear()
@@ -130,8 +128,8 @@ Partial Public Class frmSearchVoucher
                         dtbGetData.ImportRow(dr)
                     Next
 
-                    dgrGetData.AutoGenerateColumns = False
-                    dgrGetData.DataSource = dtbGetData
+                    dgResult.AutoGenerateColumns = False
+                    dgResult.DataSource = dtbGetData
                 End If
             Else
                 ' Each Case compares strSearchType with the current value of a field, not with a
@@ -140,7 +138,7 @@ Partial Public Class frmSearchVoucher
                 Select Case strSearchType
                     Case strVoucherNo
                         If strSearchVoucherTypeID = String.Empty Then
-                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(dtmStartDate, dtmEndDate, mUserID)
+                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(intMonth, intYear, mUserID)
                             '1.Clear gia tri cua dtb can su dung
                             dtbGetData.Clear()
 
@@ -148,46 +146,46 @@ Partial Public Class frmSearchVoucher
                             ' literal, so AB'C becomes 'AB''C'. Without * or % at the start or
                             ' end, LIKE is an exact match here; PN* matches every voucher number
                             ' starting with PN.
-                            dataRowList = dtbGetDataUse.Select("VoucherNo like '" & rtxtVoucherNo.Text.Trim.Replace("'", "''") & "'")
+                            dataRowList = dtbGetDataUse.Select("VoucherNo like '" & txtSearch.Text.Trim.Replace("'", "''") & "'")
 
                             '2. Duyet cac thanh phan tim kiem, dua gia tri kiem tra vao
                             For Each dr In dataRowList
                                 dtbGetData.ImportRow(dr)
                             Next
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         Else
-                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(dtmStartDate, dtmEndDate, mUserID)
+                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchAll(intMonth, intYear, mUserID)
                             '1.Clear gia tri cua dtb can su dung
                             dtbGetData.Clear()
 
-                            dataRowList = dtbGetDataUse.Select("VoucherNo like '" & rtxtVoucherNo.Text.Trim.Replace("'", "''") & "' and VoucherTypeID ='" & strSearchVoucherTypeID & "'")
+                            dataRowList = dtbGetDataUse.Select("VoucherNo like '" & txtSearch.Text.Trim.Replace("'", "''") & "' and VoucherTypeID ='" & strSearchVoucherTypeID & "'")
 
                             '2. Duyet cac thanh phan tim kiem, dua gia tri kiem tra vao
                             For Each dr In dataRowList
                                 dtbGetData.ImportRow(dr)
                             Next
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         End If
                     ' Text that IsDate rejects runs no search, so the grid keeps its previous
                     ' rows.
                     Case strVoucherDate
                         'Them moi neu ngay la dung thi se xu li tim kiem
-                        If IsDate(rtxtVoucherNoOtherVP.Text) Then
+                        If IsDate(txtSearchDate.Text) Then
                             If strSearchVoucherTypeID = String.Empty Then
                                 'sua chuan SQLINJECTION
 
-                                dtbGetData = BussinessTier.OrderVendorBus.SearchByDate(dtmStartDate, dtmEndDate, mGetDateSQL(rtxtVoucherNoOtherVP.Text), mUserID)
+                                dtbGetData = BussinessTier.OrderVendorBus.SearchByDate(intMonth, intYear, mGetDateSQL(txtSearchDate.Text), mUserID)
 
-                                dgrGetData.AutoGenerateColumns = False
-                                dgrGetData.DataSource = dtbGetData
+                                dgResult.AutoGenerateColumns = False
+                                dgResult.DataSource = dtbGetData
                             Else
                                 'su chuan SQLINJECTION
 
-                                dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByDate(dtmStartDate, dtmEndDate, mGetDateSQL(rtxtVoucherNoOtherVP.Text), mUserID)
+                                dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByDate(intMonth, intYear, mGetDateSQL(txtSearchDate.Text), mUserID)
                                 dataRowList = dtbGetDataUse.Select("VoucherTypeID ='" & strSearchVoucherTypeID & "'")
 
                                 '1.Clear gia tri cua dtb can su dung
@@ -198,22 +196,22 @@ Partial Public Class frmSearchVoucher
                                     dtbGetData.ImportRow(dr)
                                 Next
 
-                                dgrGetData.AutoGenerateColumns = False
-                                dgrGetData.DataSource = dtbGetData
+                                dgResult.AutoGenerateColumns = False
+                                dgResult.DataSource = dtbGetData
                             End If
                         End If
                     Case strobjectname
                         If strSearchVoucherTypeID = String.Empty Then
                             'sua chuan SQLINJECTION
 
-                            dtbGetData = BussinessTier.OrderVendorBus.SearchByObjectName(dtmStartDate, dtmEndDate, rtxtVoucherNo.Text.Trim, mUserID)
+                            dtbGetData = BussinessTier.OrderVendorBus.SearchByObjectName(intMonth, intYear, txtSearch.Text.Trim, mUserID)
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         Else
                             'chuan sqlinjection
 
-                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByObjectName(dtmStartDate, dtmEndDate, rtxtVoucherNo.Text.Trim, mUserID)
+                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByObjectName(intMonth, intYear, txtSearch.Text.Trim, mUserID)
 
                             dataRowList = dtbGetDataUse.Select("VoucherTypeID ='" & strSearchVoucherTypeID & "'")
 
@@ -225,22 +223,22 @@ Partial Public Class frmSearchVoucher
                                 dtbGetData.ImportRow(dr)
                             Next
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         End If
-                    ' Amount searches read rtxtVoucherNoOrder, the date search reads
-                    ' rtxtVoucherNoOtherVP, and the text searches read rtxtVoucherNo. Keep these
+                    ' Amount searches read txtSearchAmount, the date search reads
+                    ' txtSearchDate, and the text searches read txtSearch. Keep these
                     ' pairings in step with which box is shown for each search type.
                     Case strtotamt
                         If strSearchVoucherTypeID = String.Empty Then
                             'sua chuan SQLINJECTION
 
-                            dtbGetData = BussinessTier.OrderVendorBus.SearchByTotalAmount(dtmStartDate, dtmEndDate, mGetNumBerSQL(rtxtVoucherNoOrder.Text.Trim), mUserID)
+                            dtbGetData = BussinessTier.OrderVendorBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         Else
-                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByTotalAmount(dtmStartDate, dtmEndDate, mGetNumBerSQL(rtxtVoucherNoOrder.Text.Trim), mUserID)
+                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByTotalAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
 
                             dataRowList = dtbGetDataUse.Select("VoucherTypeID ='" & strSearchVoucherTypeID & "'")
 
@@ -252,19 +250,19 @@ Partial Public Class frmSearchVoucher
                                 dtbGetData.ImportRow(dr)
                             Next
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         End If
                     Case strdtlamt
                         If strSearchVoucherTypeID = String.Empty Then
                             'sua chuan SQLINJECTION
 
-                            dtbGetData = BussinessTier.OrderVendorBus.SearchByDetailAmount(dtmStartDate, dtmEndDate, mGetNumBerSQL(rtxtVoucherNoOrder.Text.Trim), mUserID)
+                            dtbGetData = BussinessTier.OrderVendorBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         Else
-                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByDetailAmount(dtmStartDate, dtmEndDate, mGetNumBerSQL(rtxtVoucherNoOrder.Text.Trim), mUserID)
+                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByDetailAmount(intMonth, intYear, mGetNumBerSQL(txtSearchAmount.Text.Trim), mUserID)
 
                             dataRowList = dtbGetDataUse.Select("VoucherTypeID ='" & strSearchVoucherTypeID & "'")
 
@@ -276,20 +274,20 @@ Partial Public Class frmSearchVoucher
                                 dtbGetData.ImportRow(dr)
                             Next
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         End If
 
                     Case strdescription
                         If strSearchVoucherTypeID = String.Empty Then
                             'sua chuan SQLINJECTION
 
-                            dtbGetData = BussinessTier.OrderVendorBus.SearchByDescription(dtmStartDate, dtmEndDate, rtxtVoucherNo.Text.Trim, mUserID)
+                            dtbGetData = BussinessTier.OrderVendorBus.SearchByDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         Else
-                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByDescription(dtmStartDate, dtmEndDate, rtxtVoucherNo.Text.Trim, mUserID)
+                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                             dataRowList = dtbGetDataUse.Select("VoucherTypeID ='" & strSearchVoucherTypeID & "'")
                             '1.Clear gia tri cua dtb can su dung
                             dtbGetData.Clear()
@@ -299,19 +297,19 @@ Partial Public Class frmSearchVoucher
                                 dtbGetData.ImportRow(dr)
                             Next
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         End If
                     Case strdtldescription
                         If strSearchVoucherTypeID = String.Empty Then
                             'sua chuan SQLINJECTION
 
-                            dtbGetData = BussinessTier.OrderVendorBus.SearchByDetailDescription(dtmStartDate, dtmEndDate, rtxtVoucherNo.Text.Trim, mUserID)
+                            dtbGetData = BussinessTier.OrderVendorBus.SearchByDetailDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         Else
-                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByDetailDescription(dtmStartDate, dtmEndDate, rtxtVoucherNo.Text.Trim, mUserID)
+                            dtbGetDataUse = BussinessTier.OrderVendorBus.SearchByDetailDescription(intMonth, intYear, txtSearch.Text.Trim, mUserID)
                             dataRowList = dtbGetDataUse.Select("VoucherTypeID ='" & strSearchVoucherTypeID & "'")
                             '1.Clear gia tri cua dtb can su dung
                             dtbGetData.Clear()
@@ -321,8 +319,8 @@ Partial Public Class frmSearchVoucher
                                 dtbGetData.ImportRow(dr)
                             Next
 
-                            dgrGetData.AutoGenerateColumns = False
-                            dgrGetData.DataSource = dtbGetData
+                            dgResult.AutoGenerateColumns = False
+                            dgResult.DataSource = dtbGetData
                         End If
                 End Select
             End If

@@ -5,268 +5,268 @@ Partial Class frmSearchVoucher
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
         Dim DataGridViewCellStyle3 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle()
-        Me.lbl1 = New System.Windows.Forms.Label()
-        Me.lbl3 = New System.Windows.Forms.Label()
-        Me.lbl4 = New System.Windows.Forms.Label()
-        Me.lbl2 = New System.Windows.Forms.Label()
-        Me.pnl1 = New System.Windows.Forms.Panel()
-        Me.cbodep = New System.Windows.Forms.ComboBox()
-        Me.btnView = New System.Windows.Forms.Button()
-        Me.cboCurrency = New System.Windows.Forms.ComboBox()
-        Me.cboBillTo = New System.Windows.Forms.ComboBox()
-        Me.cmdBrowse = New System.Windows.Forms.Button()
-        Me.lblBillTo = New System.Windows.Forms.Label()
-        Me.lblCurrency = New System.Windows.Forms.Label()
-        Me.btnClose = New System.Windows.Forms.Button()
-        Me.ckbHardCurrency = New System.Windows.Forms.CheckBox()
-        Me.pnlDaily = New System.Windows.Forms.Panel()
-        Me.lblHardCurrency = New System.Windows.Forms.Label()
-        Me.cboLocation = New System.Windows.Forms.ComboBox()
-        Me.txtAmount = New UserCtr.NumBerTextBox()
-        Me.dtpFillterdate = New UserCtr.DateTextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.panTop = New System.Windows.Forms.Panel()
+        Me.cboDeliveryStatus = New System.Windows.Forms.ComboBox()
+        Me.btnAdd = New System.Windows.Forms.Button()
+        Me.cboYear = New System.Windows.Forms.ComboBox()
+        Me.cboMonth = New System.Windows.Forms.ComboBox()
+        Me.btnPrint = New System.Windows.Forms.Button()
+        Me.lblDeliveryStatus = New System.Windows.Forms.Label()
+        Me.lblSearchVoucher = New System.Windows.Forms.Label()
+        Me.btnExit = New System.Windows.Forms.Button()
+        Me.chkSearchForAddCode = New System.Windows.Forms.CheckBox()
+        Me.panDetail = New System.Windows.Forms.Panel()
+        Me.lblMonth = New System.Windows.Forms.Label()
+        Me.cboStore = New System.Windows.Forms.ComboBox()
+        Me.txtSearchAmount = New UserCtr.NumBerTextBox()
+        Me.txtSearchDate = New UserCtr.DateTextBox()
         Me.btnSearch = New System.Windows.Forms.Button()
         Me.txtSearch = New System.Windows.Forms.TextBox()
-        Me.cboSearchType = New System.Windows.Forms.ComboBox()
-        Me.griddata = New UserCtr.DataGridView()
-        Me.GridCommand = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.mnuNew = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuEdit = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuSave = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuDelete = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuAssignAll = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuUnAssignAll = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuFreeSpace = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuSelectAll = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnufind = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuPrintPreview = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuPrint = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuClearFilter = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuAddColumn = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuFixColumn = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnuPrintReview = New System.Windows.Forms.ToolStripMenuItem()
-        Me.DataGridViewTextBoxColumn1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewLinkColumn2 = New System.Windows.Forms.DataGridViewLinkColumn()
-        Me.DataGridViewTextBoxColumn3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewTextBoxColumn4 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewTextBoxColumn5 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewTextBoxColumn6 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewTextBoxColumn7 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewTextBoxColumn8 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewTextBoxColumn9 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.DataGridViewCheckBoxColumn1 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
-        Me.pnl1.SuspendLayout()
-        Me.pnlDaily.SuspendLayout()
-        CType(Me.griddata, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.GridCommand.SuspendLayout()
+        Me.cboSearch = New System.Windows.Forms.ComboBox()
+        Me.dgResult = New UserCtr.DataGridView()
+        Me.cMenuShortKey = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuShortKey_Add = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Edit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Delete = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Copy = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Pre = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Next = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Search = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_App = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Print = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Save = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Cancel = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_Exit = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_OK = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_AddDetail = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnuShortKey_DeleteDetail = New System.Windows.Forms.ToolStripMenuItem()
+        Me.colOtherTransID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colNumber = New System.Windows.Forms.DataGridViewLinkColumn()
+        Me.colDate2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colObjectName = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colAddress = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colAmount = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colDescription = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colUserID = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colUpdateTime = New System.Windows.Forms.DataGridViewTextBoxColumn()
+        Me.colChoice = New System.Windows.Forms.DataGridViewCheckBoxColumn()
+        Me.panTop.SuspendLayout()
+        Me.panDetail.SuspendLayout()
+        CType(Me.dgResult, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenuShortKey.SuspendLayout()
         Me.SuspendLayout()
         '
-        'lbl1
+        'Label1
         '
-        Me.lbl1.BackColor = System.Drawing.Color.LightBlue
-        Me.lbl1.Dock = System.Windows.Forms.DockStyle.Right
-        Me.lbl1.Location = New System.Drawing.Point(1002, 6)
-        Me.lbl1.Name = "lbl1"
-        Me.lbl1.Size = New System.Drawing.Size(6, 495)
-        Me.lbl1.TabIndex = 15
+        Me.Label1.BackColor = System.Drawing.Color.LightBlue
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label1.Location = New System.Drawing.Point(1002, 6)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(6, 495)
+        Me.Label1.TabIndex = 15
         '
-        'lbl3
+        'Label3
         '
-        Me.lbl3.BackColor = System.Drawing.Color.LightBlue
-        Me.lbl3.Dock = System.Windows.Forms.DockStyle.Left
-        Me.lbl3.Location = New System.Drawing.Point(0, 6)
-        Me.lbl3.Name = "lbl3"
-        Me.lbl3.Size = New System.Drawing.Size(6, 495)
-        Me.lbl3.TabIndex = 14
+        Me.Label3.BackColor = System.Drawing.Color.LightBlue
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Label3.Location = New System.Drawing.Point(0, 6)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(6, 495)
+        Me.Label3.TabIndex = 14
         '
-        'lbl4
+        'Label4
         '
-        Me.lbl4.BackColor = System.Drawing.Color.LightBlue
-        Me.lbl4.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.lbl4.Location = New System.Drawing.Point(0, 501)
-        Me.lbl4.Name = "lbl4"
-        Me.lbl4.Size = New System.Drawing.Size(1008, 6)
-        Me.lbl4.TabIndex = 13
+        Me.Label4.BackColor = System.Drawing.Color.LightBlue
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label4.Location = New System.Drawing.Point(0, 501)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(1008, 6)
+        Me.Label4.TabIndex = 13
         '
-        'lbl2
+        'Label2
         '
-        Me.lbl2.BackColor = System.Drawing.Color.LightBlue
-        Me.lbl2.Dock = System.Windows.Forms.DockStyle.Top
-        Me.lbl2.Location = New System.Drawing.Point(0, 0)
-        Me.lbl2.Name = "lbl2"
-        Me.lbl2.Size = New System.Drawing.Size(1008, 6)
-        Me.lbl2.TabIndex = 12
+        Me.Label2.BackColor = System.Drawing.Color.LightBlue
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label2.Location = New System.Drawing.Point(0, 0)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(1008, 6)
+        Me.Label2.TabIndex = 12
         '
-        'pnl1
+        'panTop
         '
-        Me.pnl1.BackColor = System.Drawing.Color.Transparent
-        Me.pnl1.Controls.Add(Me.cbodep)
-        Me.pnl1.Controls.Add(Me.btnView)
-        Me.pnl1.Controls.Add(Me.cboCurrency)
-        Me.pnl1.Controls.Add(Me.cboBillTo)
-        Me.pnl1.Controls.Add(Me.cmdBrowse)
-        Me.pnl1.Controls.Add(Me.lblBillTo)
-        Me.pnl1.Controls.Add(Me.lblCurrency)
-        Me.pnl1.Controls.Add(Me.btnClose)
-        Me.pnl1.Dock = System.Windows.Forms.DockStyle.Top
-        Me.pnl1.Location = New System.Drawing.Point(6, 6)
-        Me.pnl1.Name = "pnl1"
-        Me.pnl1.Size = New System.Drawing.Size(996, 34)
-        Me.pnl1.TabIndex = 16
+        Me.panTop.BackColor = System.Drawing.Color.Transparent
+        Me.panTop.Controls.Add(Me.cboDeliveryStatus)
+        Me.panTop.Controls.Add(Me.btnAdd)
+        Me.panTop.Controls.Add(Me.cboYear)
+        Me.panTop.Controls.Add(Me.cboMonth)
+        Me.panTop.Controls.Add(Me.btnPrint)
+        Me.panTop.Controls.Add(Me.lblDeliveryStatus)
+        Me.panTop.Controls.Add(Me.lblSearchVoucher)
+        Me.panTop.Controls.Add(Me.btnExit)
+        Me.panTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panTop.Location = New System.Drawing.Point(6, 6)
+        Me.panTop.Name = "panTop"
+        Me.panTop.Size = New System.Drawing.Size(996, 34)
+        Me.panTop.TabIndex = 16
         '
-        'cbodep
+        'cboDeliveryStatus
         '
-        Me.cbodep.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cbodep.FormattingEnabled = True
-        Me.cbodep.Location = New System.Drawing.Point(6, 7)
-        Me.cbodep.Name = "cbodep"
-        Me.cbodep.Size = New System.Drawing.Size(223, 22)
-        Me.cbodep.TabIndex = 42
-        Me.cbodep.Visible = False
+        Me.cboDeliveryStatus.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDeliveryStatus.FormattingEnabled = True
+        Me.cboDeliveryStatus.Location = New System.Drawing.Point(6, 7)
+        Me.cboDeliveryStatus.Name = "cboDeliveryStatus"
+        Me.cboDeliveryStatus.Size = New System.Drawing.Size(223, 22)
+        Me.cboDeliveryStatus.TabIndex = 42
+        Me.cboDeliveryStatus.Visible = False
         '
-        'btnView
+        'btnAdd
         '
-        Me.btnView.Location = New System.Drawing.Point(756, 6)
-        Me.btnView.Name = "btnView"
-        Me.btnView.Size = New System.Drawing.Size(75, 24)
-        Me.btnView.TabIndex = 18
-        Me.btnView.Tag = "Add"
-        Me.btnView.Text = "New"
-        Me.btnView.UseVisualStyleBackColor = True
+        Me.btnAdd.Location = New System.Drawing.Point(756, 6)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(75, 24)
+        Me.btnAdd.TabIndex = 18
+        Me.btnAdd.Tag = "Add"
+        Me.btnAdd.Text = "New"
+        Me.btnAdd.UseVisualStyleBackColor = True
         '
-        'cboCurrency
+        'cboYear
         '
-        Me.cboCurrency.DropDownHeight = 160
-        Me.cboCurrency.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboCurrency.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cboCurrency.FormattingEnabled = True
-        Me.cboCurrency.IntegralHeight = False
-        Me.cboCurrency.Location = New System.Drawing.Point(562, 5)
-        Me.cboCurrency.Name = "cboCurrency"
-        Me.cboCurrency.Size = New System.Drawing.Size(72, 24)
-        Me.cboCurrency.TabIndex = 16
+        Me.cboYear.DropDownHeight = 160
+        Me.cboYear.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboYear.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboYear.FormattingEnabled = True
+        Me.cboYear.IntegralHeight = False
+        Me.cboYear.Location = New System.Drawing.Point(562, 5)
+        Me.cboYear.Name = "cboYear"
+        Me.cboYear.Size = New System.Drawing.Size(72, 24)
+        Me.cboYear.TabIndex = 16
         '
-        'cboBillTo
+        'cboMonth
         '
-        Me.cboBillTo.DropDownHeight = 160
-        Me.cboBillTo.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboBillTo.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.cboBillTo.FormattingEnabled = True
-        Me.cboBillTo.IntegralHeight = False
-        Me.cboBillTo.Location = New System.Drawing.Point(517, 5)
-        Me.cboBillTo.Name = "cboBillTo"
-        Me.cboBillTo.Size = New System.Drawing.Size(44, 24)
-        Me.cboBillTo.TabIndex = 15
+        Me.cboMonth.DropDownHeight = 160
+        Me.cboMonth.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboMonth.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.cboMonth.FormattingEnabled = True
+        Me.cboMonth.IntegralHeight = False
+        Me.cboMonth.Location = New System.Drawing.Point(517, 5)
+        Me.cboMonth.Name = "cboMonth"
+        Me.cboMonth.Size = New System.Drawing.Size(44, 24)
+        Me.cboMonth.TabIndex = 15
         '
-        'cmdBrowse
+        'btnPrint
         '
-        Me.cmdBrowse.Location = New System.Drawing.Point(832, 6)
-        Me.cmdBrowse.Name = "cmdBrowse"
-        Me.cmdBrowse.Size = New System.Drawing.Size(75, 24)
-        Me.cmdBrowse.TabIndex = 5
-        Me.cmdBrowse.Tag = "Assign All"
-        Me.cmdBrowse.Text = "Preview"
-        Me.cmdBrowse.UseVisualStyleBackColor = True
+        Me.btnPrint.Location = New System.Drawing.Point(832, 6)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(75, 24)
+        Me.btnPrint.TabIndex = 5
+        Me.btnPrint.Tag = "Assign All"
+        Me.btnPrint.Text = "Preview"
+        Me.btnPrint.UseVisualStyleBackColor = True
         '
-        'lblBillTo
+        'lblDeliveryStatus
         '
-        Me.lblBillTo.AutoSize = True
-        Me.lblBillTo.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblBillTo.ForeColor = System.Drawing.Color.Brown
-        Me.lblBillTo.Location = New System.Drawing.Point(246, 10)
-        Me.lblBillTo.Name = "lblBillTo"
-        Me.lblBillTo.Size = New System.Drawing.Size(44, 16)
-        Me.lblBillTo.TabIndex = 17
-        Me.lblBillTo.Text = "Bill To"
-        Me.lblBillTo.Visible = False
+        Me.lblDeliveryStatus.AutoSize = True
+        Me.lblDeliveryStatus.Font = New System.Drawing.Font("Arial", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeliveryStatus.ForeColor = System.Drawing.Color.Brown
+        Me.lblDeliveryStatus.Location = New System.Drawing.Point(246, 10)
+        Me.lblDeliveryStatus.Name = "lblDeliveryStatus"
+        Me.lblDeliveryStatus.Size = New System.Drawing.Size(44, 16)
+        Me.lblDeliveryStatus.TabIndex = 17
+        Me.lblDeliveryStatus.Text = "Bill To"
+        Me.lblDeliveryStatus.Visible = False
         '
-        'lblCurrency
+        'lblSearchVoucher
         '
-        Me.lblCurrency.BackColor = System.Drawing.Color.Transparent
-        Me.lblCurrency.Font = New System.Drawing.Font("Arial", 12.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lblCurrency.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
-        Me.lblCurrency.Location = New System.Drawing.Point(0, 4)
-        Me.lblCurrency.Name = "lblCurrency"
-        Me.lblCurrency.Size = New System.Drawing.Size(501, 27)
-        Me.lblCurrency.TabIndex = 0
-        Me.lblCurrency.Text = "Voucher Register (Confirm)"
-        Me.lblCurrency.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblSearchVoucher.BackColor = System.Drawing.Color.Transparent
+        Me.lblSearchVoucher.Font = New System.Drawing.Font("Arial", 12.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSearchVoucher.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
+        Me.lblSearchVoucher.Location = New System.Drawing.Point(0, 4)
+        Me.lblSearchVoucher.Name = "lblSearchVoucher"
+        Me.lblSearchVoucher.Size = New System.Drawing.Size(501, 27)
+        Me.lblSearchVoucher.TabIndex = 0
+        Me.lblSearchVoucher.Text = "Voucher Register (Confirm)"
+        Me.lblSearchVoucher.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'btnClose
+        'btnExit
         '
-        Me.btnClose.Location = New System.Drawing.Point(908, 6)
-        Me.btnClose.Name = "btnClose"
-        Me.btnClose.Size = New System.Drawing.Size(82, 24)
-        Me.btnClose.TabIndex = 6
-        Me.btnClose.Text = "Close"
-        Me.btnClose.UseVisualStyleBackColor = True
+        Me.btnExit.Location = New System.Drawing.Point(908, 6)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(82, 24)
+        Me.btnExit.TabIndex = 6
+        Me.btnExit.Text = "Close"
+        Me.btnExit.UseVisualStyleBackColor = True
         '
-        'ckbHardCurrency
+        'chkSearchForAddCode
         '
-        Me.ckbHardCurrency.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.ckbHardCurrency.ForeColor = System.Drawing.Color.Brown
-        Me.ckbHardCurrency.Location = New System.Drawing.Point(751, 435)
-        Me.ckbHardCurrency.Name = "ckbHardCurrency"
-        Me.ckbHardCurrency.Size = New System.Drawing.Size(238, 23)
-        Me.ckbHardCurrency.TabIndex = 1
-        Me.ckbHardCurrency.Text = "Hard Currency"
-        Me.ckbHardCurrency.UseVisualStyleBackColor = True
+        Me.chkSearchForAddCode.Font = New System.Drawing.Font("Arial", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.chkSearchForAddCode.ForeColor = System.Drawing.Color.Brown
+        Me.chkSearchForAddCode.Location = New System.Drawing.Point(751, 435)
+        Me.chkSearchForAddCode.Name = "chkSearchForAddCode"
+        Me.chkSearchForAddCode.Size = New System.Drawing.Size(238, 23)
+        Me.chkSearchForAddCode.TabIndex = 1
+        Me.chkSearchForAddCode.Text = "Hard Currency"
+        Me.chkSearchForAddCode.UseVisualStyleBackColor = True
         '
-        'pnlDaily
+        'panDetail
         '
-        Me.pnlDaily.Controls.Add(Me.lblHardCurrency)
-        Me.pnlDaily.Controls.Add(Me.cboLocation)
-        Me.pnlDaily.Controls.Add(Me.txtAmount)
-        Me.pnlDaily.Controls.Add(Me.dtpFillterdate)
-        Me.pnlDaily.Controls.Add(Me.ckbHardCurrency)
-        Me.pnlDaily.Controls.Add(Me.btnSearch)
-        Me.pnlDaily.Controls.Add(Me.txtSearch)
-        Me.pnlDaily.Controls.Add(Me.cboSearchType)
-        Me.pnlDaily.Controls.Add(Me.griddata)
-        Me.pnlDaily.Location = New System.Drawing.Point(6, 40)
-        Me.pnlDaily.Name = "pnlDaily"
-        Me.pnlDaily.Size = New System.Drawing.Size(992, 457)
-        Me.pnlDaily.TabIndex = 17
+        Me.panDetail.Controls.Add(Me.lblMonth)
+        Me.panDetail.Controls.Add(Me.cboStore)
+        Me.panDetail.Controls.Add(Me.txtSearchAmount)
+        Me.panDetail.Controls.Add(Me.txtSearchDate)
+        Me.panDetail.Controls.Add(Me.chkSearchForAddCode)
+        Me.panDetail.Controls.Add(Me.btnSearch)
+        Me.panDetail.Controls.Add(Me.txtSearch)
+        Me.panDetail.Controls.Add(Me.cboSearch)
+        Me.panDetail.Controls.Add(Me.dgResult)
+        Me.panDetail.Location = New System.Drawing.Point(6, 40)
+        Me.panDetail.Name = "panDetail"
+        Me.panDetail.Size = New System.Drawing.Size(992, 457)
+        Me.panDetail.TabIndex = 17
         '
-        'lblHardCurrency
+        'lblMonth
         '
-        Me.lblHardCurrency.AutoSize = True
-        Me.lblHardCurrency.ForeColor = System.Drawing.Color.DarkRed
-        Me.lblHardCurrency.Location = New System.Drawing.Point(721, 438)
-        Me.lblHardCurrency.Name = "lblHardCurrency"
-        Me.lblHardCurrency.Size = New System.Drawing.Size(119, 14)
-        Me.lblHardCurrency.TabIndex = 13
-        Me.lblHardCurrency.Text = "Hard CurrencyItem"
+        Me.lblMonth.AutoSize = True
+        Me.lblMonth.ForeColor = System.Drawing.Color.DarkRed
+        Me.lblMonth.Location = New System.Drawing.Point(721, 438)
+        Me.lblMonth.Name = "lblMonth"
+        Me.lblMonth.Size = New System.Drawing.Size(119, 14)
+        Me.lblMonth.TabIndex = 13
+        Me.lblMonth.Text = "Hard CurrencyItem"
         '
-        'cboLocation
+        'cboStore
         '
-        Me.cboLocation.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboLocation.FormattingEnabled = True
-        Me.cboLocation.Location = New System.Drawing.Point(843, 434)
-        Me.cboLocation.Name = "cboLocation"
-        Me.cboLocation.Size = New System.Drawing.Size(146, 22)
-        Me.cboLocation.TabIndex = 12
+        Me.cboStore.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboStore.FormattingEnabled = True
+        Me.cboStore.Location = New System.Drawing.Point(843, 434)
+        Me.cboStore.Name = "cboStore"
+        Me.cboStore.Size = New System.Drawing.Size(146, 22)
+        Me.cboStore.TabIndex = 12
         '
-        'txtAmount
+        'txtSearchAmount
         '
-        Me.txtAmount.Location = New System.Drawing.Point(608, 433)
-        Me.txtAmount.Name = "txtAmount"
-        Me.txtAmount.Size = New System.Drawing.Size(100, 22)
-        Me.txtAmount.TabIndex = 3
-        Me.txtAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
-        Me.txtAmount.Visible = False
+        Me.txtSearchAmount.Location = New System.Drawing.Point(608, 433)
+        Me.txtSearchAmount.Name = "txtSearchAmount"
+        Me.txtSearchAmount.Size = New System.Drawing.Size(100, 22)
+        Me.txtSearchAmount.TabIndex = 3
+        Me.txtSearchAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtSearchAmount.Visible = False
         '
-        'dtpFillterdate
+        'txtSearchDate
         '
-        Me.dtpFillterdate.Location = New System.Drawing.Point(504, 433)
-        Me.dtpFillterdate.Name = "dtpFillterdate"
-        Me.dtpFillterdate.Size = New System.Drawing.Size(100, 22)
-        Me.dtpFillterdate.TabIndex = 2
-        Me.dtpFillterdate.Visible = False
+        Me.txtSearchDate.Location = New System.Drawing.Point(504, 433)
+        Me.txtSearchDate.Name = "txtSearchDate"
+        Me.txtSearchDate.Size = New System.Drawing.Size(100, 22)
+        Me.txtSearchDate.TabIndex = 2
+        Me.txtSearchDate.Visible = False
         '
         'btnSearch
         '
@@ -285,20 +285,20 @@ Partial Class frmSearchVoucher
         Me.txtSearch.Size = New System.Drawing.Size(204, 22)
         Me.txtSearch.TabIndex = 1
         '
-        'cboSearchType
+        'cboSearch
         '
-        Me.cboSearchType.FormattingEnabled = True
-        Me.cboSearchType.Location = New System.Drawing.Point(6, 433)
-        Me.cboSearchType.Name = "cboSearchType"
-        Me.cboSearchType.Size = New System.Drawing.Size(198, 22)
-        Me.cboSearchType.TabIndex = 0
+        Me.cboSearch.FormattingEnabled = True
+        Me.cboSearch.Location = New System.Drawing.Point(6, 433)
+        Me.cboSearch.Name = "cboSearch"
+        Me.cboSearch.Size = New System.Drawing.Size(198, 22)
+        Me.cboSearch.TabIndex = 0
         '
-        'griddata
+        'dgResult
         '
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.AliceBlue
-        Me.griddata.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
-        Me.griddata.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.griddata.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.dgResult.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgResult.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgResult.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(245, Byte), Integer))
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
@@ -306,207 +306,207 @@ Partial Class frmSearchVoucher
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.griddata.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
-        Me.griddata.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.griddata.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn1, Me.DataGridViewLinkColumn2, Me.DataGridViewTextBoxColumn3, Me.DataGridViewTextBoxColumn4, Me.DataGridViewTextBoxColumn5, Me.DataGridViewTextBoxColumn6, Me.DataGridViewTextBoxColumn7, Me.DataGridViewTextBoxColumn8, Me.DataGridViewTextBoxColumn9, Me.DataGridViewCheckBoxColumn1})
-        Me.griddata.EnableHeadersVisualStyles = False
-        Me.griddata.Location = New System.Drawing.Point(6, 2)
-        Me.griddata.MergeHeader = False
-        Me.griddata.Name = "griddata"
-        Me.griddata.OrderOfEnterKeys = ""
-        Me.griddata.RowHeadersWidth = 31
-        Me.griddata.Size = New System.Drawing.Size(984, 428)
-        Me.griddata.TabIndex = 7
+        Me.dgResult.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgResult.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgResult.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colOtherTransID, Me.colNumber, Me.colDate2, Me.colObjectName, Me.colAddress, Me.colAmount, Me.colDescription, Me.colUserID, Me.colUpdateTime, Me.colChoice})
+        Me.dgResult.EnableHeadersVisualStyles = False
+        Me.dgResult.Location = New System.Drawing.Point(6, 2)
+        Me.dgResult.MergeHeader = False
+        Me.dgResult.Name = "dgResult"
+        Me.dgResult.OrderOfEnterKeys = ""
+        Me.dgResult.RowHeadersWidth = 31
+        Me.dgResult.Size = New System.Drawing.Size(984, 428)
+        Me.dgResult.TabIndex = 7
         '
-        'GridCommand
+        'cMenuShortKey
         '
-        Me.GridCommand.Font = New System.Drawing.Font("Segoe UI", 8.25!)
-        Me.GridCommand.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuNew, Me.mnuEdit, Me.mnuSave, Me.mnuDelete, Me.mnuAssignAll, Me.mnuUnAssignAll, Me.mnuFreeSpace, Me.mnuSelectAll, Me.mnufind, Me.mnuPrintPreview, Me.mnuPrint, Me.mnuClearFilter, Me.mnuAddColumn, Me.mnuFixColumn, Me.mnuPrintReview})
-        Me.GridCommand.Name = "GridCommand"
-        Me.GridCommand.Size = New System.Drawing.Size(175, 334)
+        Me.cMenuShortKey.Font = New System.Drawing.Font("Segoe UI", 8.25!)
+        Me.cMenuShortKey.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShortKey_Add, Me.mnuShortKey_Edit, Me.mnuShortKey_Delete, Me.mnuShortKey_Copy, Me.mnuShortKey_Pre, Me.mnuShortKey_Next, Me.mnuShortKey_Search, Me.mnuShortKey_App, Me.mnuShortKey_Print, Me.mnuShortKey_Save, Me.mnuShortKey_Cancel, Me.mnuShortKey_Exit, Me.mnuShortKey_OK, Me.mnuShortKey_AddDetail, Me.mnuShortKey_DeleteDetail})
+        Me.cMenuShortKey.Name = "cMenuShortKey"
+        Me.cMenuShortKey.Size = New System.Drawing.Size(175, 334)
         '
-        'mnuNew
+        'mnuShortKey_Add
         '
-        Me.mnuNew.Name = "mnuNew"
-        Me.mnuNew.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.mnuNew.Size = New System.Drawing.Size(174, 22)
-        Me.mnuNew.Text = "New"
+        Me.mnuShortKey_Add.Name = "mnuShortKey_Add"
+        Me.mnuShortKey_Add.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Add.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Add.Text = "New"
         '
-        'mnuEdit
+        'mnuShortKey_Edit
         '
-        Me.mnuEdit.Name = "mnuEdit"
-        Me.mnuEdit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
-        Me.mnuEdit.Size = New System.Drawing.Size(174, 22)
-        Me.mnuEdit.Text = "Modify"
+        Me.mnuShortKey_Edit.Name = "mnuShortKey_Edit"
+        Me.mnuShortKey_Edit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Edit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Edit.Text = "Modify"
         '
-        'mnuSave
+        'mnuShortKey_Delete
         '
-        Me.mnuSave.Name = "mnuSave"
-        Me.mnuSave.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
-        Me.mnuSave.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSave.Text = "Save"
+        Me.mnuShortKey_Delete.Name = "mnuShortKey_Delete"
+        Me.mnuShortKey_Delete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Delete.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Delete.Text = "Save"
         '
-        'mnuDelete
+        'mnuShortKey_Copy
         '
-        Me.mnuDelete.Name = "mnuDelete"
-        Me.mnuDelete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.mnuDelete.Size = New System.Drawing.Size(174, 22)
-        Me.mnuDelete.Text = "Delete"
+        Me.mnuShortKey_Copy.Name = "mnuShortKey_Copy"
+        Me.mnuShortKey_Copy.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Copy.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Copy.Text = "Delete"
         '
-        'mnuAssignAll
+        'mnuShortKey_Pre
         '
-        Me.mnuAssignAll.Name = "mnuAssignAll"
-        Me.mnuAssignAll.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
-        Me.mnuAssignAll.Size = New System.Drawing.Size(174, 22)
-        Me.mnuAssignAll.Text = "Select All"
+        Me.mnuShortKey_Pre.Name = "mnuShortKey_Pre"
+        Me.mnuShortKey_Pre.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Pre.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Pre.Text = "Select All"
         '
-        'mnuUnAssignAll
+        'mnuShortKey_Next
         '
-        Me.mnuUnAssignAll.Name = "mnuUnAssignAll"
-        Me.mnuUnAssignAll.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
-        Me.mnuUnAssignAll.Size = New System.Drawing.Size(174, 22)
-        Me.mnuUnAssignAll.Text = "UnSelect All"
+        Me.mnuShortKey_Next.Name = "mnuShortKey_Next"
+        Me.mnuShortKey_Next.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Next.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Next.Text = "UnSelect All"
         '
-        'mnuFreeSpace
+        'mnuShortKey_Search
         '
-        Me.mnuFreeSpace.Name = "mnuFreeSpace"
-        Me.mnuFreeSpace.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
-        Me.mnuFreeSpace.Size = New System.Drawing.Size(174, 22)
-        Me.mnuFreeSpace.Text = "View List"
+        Me.mnuShortKey_Search.Name = "mnuShortKey_Search"
+        Me.mnuShortKey_Search.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Search.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Search.Text = "View List"
         '
-        'mnuSelectAll
+        'mnuShortKey_App
         '
-        Me.mnuSelectAll.Name = "mnuSelectAll"
-        Me.mnuSelectAll.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
-        Me.mnuSelectAll.Size = New System.Drawing.Size(174, 22)
-        Me.mnuSelectAll.Text = "Select All"
+        Me.mnuShortKey_App.Name = "mnuShortKey_App"
+        Me.mnuShortKey_App.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.mnuShortKey_App.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_App.Text = "Select All"
         '
-        'mnufind
+        'mnuShortKey_Print
         '
-        Me.mnufind.Name = "mnufind"
-        Me.mnufind.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
-        Me.mnufind.Size = New System.Drawing.Size(174, 22)
-        Me.mnufind.Text = "Preview"
+        Me.mnuShortKey_Print.Name = "mnuShortKey_Print"
+        Me.mnuShortKey_Print.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Print.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Print.Text = "Preview"
         '
-        'mnuPrintPreview
+        'mnuShortKey_Save
         '
-        Me.mnuPrintPreview.Name = "mnuPrintPreview"
-        Me.mnuPrintPreview.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
-        Me.mnuPrintPreview.Size = New System.Drawing.Size(174, 22)
-        Me.mnuPrintPreview.Text = "Print Preview"
+        Me.mnuShortKey_Save.Name = "mnuShortKey_Save"
+        Me.mnuShortKey_Save.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Save.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Save.Text = "Print Preview"
         '
-        'mnuPrint
+        'mnuShortKey_Cancel
         '
-        Me.mnuPrint.Name = "mnuPrint"
-        Me.mnuPrint.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
-        Me.mnuPrint.Size = New System.Drawing.Size(174, 22)
-        Me.mnuPrint.Text = "Print"
+        Me.mnuShortKey_Cancel.Name = "mnuShortKey_Cancel"
+        Me.mnuShortKey_Cancel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Cancel.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Cancel.Text = "Print"
         '
-        'mnuClearFilter
+        'mnuShortKey_Exit
         '
-        Me.mnuClearFilter.Name = "mnuClearFilter"
-        Me.mnuClearFilter.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
-        Me.mnuClearFilter.Size = New System.Drawing.Size(174, 22)
-        Me.mnuClearFilter.Text = "Close"
+        Me.mnuShortKey_Exit.Name = "mnuShortKey_Exit"
+        Me.mnuShortKey_Exit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Exit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Exit.Text = "Close"
         '
-        'mnuAddColumn
+        'mnuShortKey_OK
         '
-        Me.mnuAddColumn.Name = "mnuAddColumn"
-        Me.mnuAddColumn.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
-        Me.mnuAddColumn.Size = New System.Drawing.Size(174, 22)
-        Me.mnuAddColumn.Text = "Add Column"
+        Me.mnuShortKey_OK.Name = "mnuShortKey_OK"
+        Me.mnuShortKey_OK.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.mnuShortKey_OK.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_OK.Text = "Add Column"
         '
-        'mnuFixColumn
+        'mnuShortKey_AddDetail
         '
-        Me.mnuFixColumn.Name = "mnuFixColumn"
-        Me.mnuFixColumn.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
-        Me.mnuFixColumn.Size = New System.Drawing.Size(174, 22)
-        Me.mnuFixColumn.Text = "Fix Columns"
+        Me.mnuShortKey_AddDetail.Name = "mnuShortKey_AddDetail"
+        Me.mnuShortKey_AddDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        Me.mnuShortKey_AddDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_AddDetail.Text = "Fix Columns"
         '
-        'mnuPrintReview
+        'mnuShortKey_DeleteDetail
         '
-        Me.mnuPrintReview.Name = "mnuPrintReview"
-        Me.mnuPrintReview.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
-        Me.mnuPrintReview.Size = New System.Drawing.Size(174, 22)
-        Me.mnuPrintReview.Text = "Print Review"
+        Me.mnuShortKey_DeleteDetail.Name = "mnuShortKey_DeleteDetail"
+        Me.mnuShortKey_DeleteDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
+        Me.mnuShortKey_DeleteDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_DeleteDetail.Text = "Print Review"
         '
-        'DataGridViewTextBoxColumn1
+        'colOtherTransID
         '
-        Me.DataGridViewTextBoxColumn1.DataPropertyName = "TRANS_ID"
-        Me.DataGridViewTextBoxColumn1.HeaderText = "TRANS ID"
-        Me.DataGridViewTextBoxColumn1.Name = "DataGridViewTextBoxColumn1"
-        Me.DataGridViewTextBoxColumn1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridViewTextBoxColumn1.Visible = False
+        Me.colOtherTransID.DataPropertyName = "ID"
+        Me.colOtherTransID.HeaderText = "TRANS ID"
+        Me.colOtherTransID.Name = "colOtherTransID"
+        Me.colOtherTransID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colOtherTransID.Visible = False
         '
-        'DataGridViewLinkColumn2
+        'colNumber
         '
-        Me.DataGridViewLinkColumn2.DataPropertyName = "TRANS_NO"
-        Me.DataGridViewLinkColumn2.HeaderText = "Voucher No"
-        Me.DataGridViewLinkColumn2.LinkColor = System.Drawing.Color.Blue
-        Me.DataGridViewLinkColumn2.Name = "DataGridViewLinkColumn2"
-        Me.DataGridViewLinkColumn2.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridViewLinkColumn2.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
-        Me.DataGridViewLinkColumn2.Width = 115
+        Me.colNumber.DataPropertyName = "Number"
+        Me.colNumber.HeaderText = "Voucher No"
+        Me.colNumber.LinkColor = System.Drawing.Color.Blue
+        Me.colNumber.Name = "colNumber"
+        Me.colNumber.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colNumber.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.colNumber.Width = 115
         '
-        'DataGridViewTextBoxColumn3
+        'colDate2
         '
-        Me.DataGridViewTextBoxColumn3.DataPropertyName = "TRANS_DATE"
-        Me.DataGridViewTextBoxColumn3.HeaderText = "Date"
-        Me.DataGridViewTextBoxColumn3.Name = "DataGridViewTextBoxColumn3"
-        Me.DataGridViewTextBoxColumn3.Width = 75
+        Me.colDate2.DataPropertyName = "Date"
+        Me.colDate2.HeaderText = "Date"
+        Me.colDate2.Name = "colDate2"
+        Me.colDate2.Width = 75
         '
-        'DataGridViewTextBoxColumn4
+        'colObjectName
         '
-        Me.DataGridViewTextBoxColumn4.DataPropertyName = "RECEIVER_NAME"
-        Me.DataGridViewTextBoxColumn4.HeaderText = "Receiver"
-        Me.DataGridViewTextBoxColumn4.Name = "DataGridViewTextBoxColumn4"
-        Me.DataGridViewTextBoxColumn4.Width = 130
+        Me.colObjectName.DataPropertyName = "CustomerName"
+        Me.colObjectName.HeaderText = "Receiver"
+        Me.colObjectName.Name = "colObjectName"
+        Me.colObjectName.Width = 130
         '
-        'DataGridViewTextBoxColumn5
+        'colAddress
         '
-        Me.DataGridViewTextBoxColumn5.DataPropertyName = "BILL_TO"
-        Me.DataGridViewTextBoxColumn5.HeaderText = "Bill To"
-        Me.DataGridViewTextBoxColumn5.Name = "DataGridViewTextBoxColumn5"
-        Me.DataGridViewTextBoxColumn5.Width = 150
+        Me.colAddress.DataPropertyName = "CustomerAddress"
+        Me.colAddress.HeaderText = "Bill To"
+        Me.colAddress.Name = "colAddress"
+        Me.colAddress.Width = 150
         '
-        'DataGridViewTextBoxColumn6
+        'colAmount
         '
-        Me.DataGridViewTextBoxColumn6.DataPropertyName = "AMOUNT"
+        Me.colAmount.DataPropertyName = "TotalAmount"
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.DataGridViewTextBoxColumn6.DefaultCellStyle = DataGridViewCellStyle3
-        Me.DataGridViewTextBoxColumn6.HeaderText = "LC Amount"
-        Me.DataGridViewTextBoxColumn6.Name = "DataGridViewTextBoxColumn6"
-        Me.DataGridViewTextBoxColumn6.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridViewTextBoxColumn6.Width = 110
+        Me.colAmount.DefaultCellStyle = DataGridViewCellStyle3
+        Me.colAmount.HeaderText = "LC Amount"
+        Me.colAmount.Name = "colAmount"
+        Me.colAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount.Width = 110
         '
-        'DataGridViewTextBoxColumn7
+        'colDescription
         '
-        Me.DataGridViewTextBoxColumn7.DataPropertyName = "DESCRIPTION"
-        Me.DataGridViewTextBoxColumn7.HeaderText = "Description"
-        Me.DataGridViewTextBoxColumn7.Name = "DataGridViewTextBoxColumn7"
-        Me.DataGridViewTextBoxColumn7.Width = 170
+        Me.colDescription.DataPropertyName = "Description"
+        Me.colDescription.HeaderText = "Description"
+        Me.colDescription.Name = "colDescription"
+        Me.colDescription.Width = 170
         '
-        'DataGridViewTextBoxColumn8
+        'colUserID
         '
-        Me.DataGridViewTextBoxColumn8.DataPropertyName = "CURRENCY_CODE"
-        Me.DataGridViewTextBoxColumn8.HeaderText = "Currency"
-        Me.DataGridViewTextBoxColumn8.Name = "DataGridViewTextBoxColumn8"
-        Me.DataGridViewTextBoxColumn8.Width = 60
+        Me.colUserID.DataPropertyName = "UserID"
+        Me.colUserID.HeaderText = "Currency"
+        Me.colUserID.Name = "colUserID"
+        Me.colUserID.Width = 60
         '
-        'DataGridViewTextBoxColumn9
+        'colUpdateTime
         '
-        Me.DataGridViewTextBoxColumn9.DataPropertyName = "REC_CREATE_BY"
-        Me.DataGridViewTextBoxColumn9.HeaderText = "Register By"
-        Me.DataGridViewTextBoxColumn9.Name = "DataGridViewTextBoxColumn9"
-        Me.DataGridViewTextBoxColumn9.Width = 75
+        Me.colUpdateTime.DataPropertyName = "UpdateTime"
+        Me.colUpdateTime.HeaderText = "Register By"
+        Me.colUpdateTime.Name = "colUpdateTime"
+        Me.colUpdateTime.Width = 75
         '
-        'DataGridViewCheckBoxColumn1
+        'colChoice
         '
-        Me.DataGridViewCheckBoxColumn1.HeaderText = "Select All"
-        Me.DataGridViewCheckBoxColumn1.Name = "DataGridViewCheckBoxColumn1"
-        Me.DataGridViewCheckBoxColumn1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridViewCheckBoxColumn1.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
-        Me.DataGridViewCheckBoxColumn1.Width = 45
+        Me.colChoice.HeaderText = "Select All"
+        Me.colChoice.Name = "colChoice"
+        Me.colChoice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colChoice.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Automatic
+        Me.colChoice.Width = 45
         '
         'frmSearchVoucher
         '
@@ -514,25 +514,25 @@ Partial Class frmSearchVoucher
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(1008, 507)
-        Me.ContextMenuStrip = Me.GridCommand
-        Me.Controls.Add(Me.pnlDaily)
-        Me.Controls.Add(Me.pnl1)
-        Me.Controls.Add(Me.lbl1)
-        Me.Controls.Add(Me.lbl3)
-        Me.Controls.Add(Me.lbl4)
-        Me.Controls.Add(Me.lbl2)
+        Me.ContextMenuStrip = Me.cMenuShortKey
+        Me.Controls.Add(Me.panDetail)
+        Me.Controls.Add(Me.panTop)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label2)
         Me.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.Name = "frmSearchVoucher"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "frmSearchVoucher"
-        Me.pnl1.ResumeLayout(False)
-        Me.pnl1.PerformLayout()
-        Me.pnlDaily.ResumeLayout(False)
-        Me.pnlDaily.PerformLayout()
-        CType(Me.griddata, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.GridCommand.ResumeLayout(False)
+        Me.panTop.ResumeLayout(False)
+        Me.panTop.PerformLayout()
+        Me.panDetail.ResumeLayout(False)
+        Me.panDetail.PerformLayout()
+        CType(Me.dgResult, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenuShortKey.ResumeLayout(False)
         Me.ResumeLayout(False)
 
     End Sub

@@ -42,6 +42,7 @@ Partial Public Class frmSearchVoucher : Inherits System.Windows.Forms.Form
     Friend WithEvents mnuShortKey_DeleteDetail As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents chkSearchForAddCode As System.Windows.Forms.CheckBox
     Friend WithEvents cboMonth As System.Windows.Forms.ComboBox
+    Friend WithEvents cboYear As System.Windows.Forms.ComboBox
     Friend WithEvents lblMonth As System.Windows.Forms.Label
     Friend WithEvents btnAdd As System.Windows.Forms.Button
     Friend WithEvents cboStore As System.Windows.Forms.ComboBox
