@@ -13,7 +13,6 @@ Partial Public Class frmExport2
     ''' Stays Nothing when no default store is set, because it is only assigned inside the store
     ''' check.
     ''' </summary>
-    Private mSign As String
 
     Private Sub frmExport2_Load(ByVal sender As Object, _
                      ByVal e As System.EventArgs) Handles MyBase.Load
@@ -24,12 +23,12 @@ Partial Public Class frmExport2
 
         'BEGIN REGION FILL STORE DEFAULT*************************************************************************************************
         If mStoreID <> String.Empty Then
-            Me.txtStore.Text = StoreBus.GetItemByKey(mStoreID).Name
+            Me.lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
             ' Appending String.Empty makes the comparison work on a string even when Value is
             ' Nothing.
             If ConfigBus.GetItemByKey(CFGR.AutoSignExportDataEntry).Value & String.Empty = CFVL.CFValueTY Then
-                mSign = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
-            Else : mSign = String.Empty
+                strExportTypeSign = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
+            Else : strExportTypeSign = String.Empty
             End If
         End If
 
@@ -40,10 +39,10 @@ Partial Public Class frmExport2
         AddHandlerGrid()
         ' year and month must be set before the form loads: month 1 to 12, year 1 to 9999, or New
         ' Date throws. Example: year 2024, month 3 gives 1 March 2024.
-        Me.dtpkDateExport.Value = New Date(year, month, 1)
-        Me.mnuDetele.Visible = False
-        Me.ContextMenuStrip = mnuDetele
-        Me.mnuDetele.Opacity = 0
+        Me.dtpMonth.Value = New Date(year, month, 1)
+        Me.cMenuShortKey.Visible = False
+        Me.ContextMenuStrip = cMenuShortKey
+        Me.cMenuShortKey.Opacity = 0
         addItems(DataCollection, DataCollectionByName)
         'END REGION DEFINE MONTH AND YEAR**********************************************************************************************
     End Sub

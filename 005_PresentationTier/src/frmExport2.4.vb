@@ -18,7 +18,7 @@ Partial Public Class frmExport2
     Dim strOldIconForButtonSave As String
     Dim strCaptionForButtonSave As String
     Dim strIconForButtonSave As String
-    Dim intExportTypeID As Integer
+    Dim intExportTypeID As Integer = 3
     Dim strColon As String
     Dim strExportTypeSign As String
     Dim dtbExportDetail As DataTable
@@ -32,7 +32,7 @@ Partial Public Class frmExport2
                 If .OrderID <> String.Empty Then
                     Dim objOrder As OrderEntity = OrderBus.GetItemByKey(.OrderID)
 
-                    Dim arList As ArrayList = CType(cboOrderID.DataSource, ArrayList)
+                    Dim arList As ArrayList = CType(cboOrder.DataSource, ArrayList)
                     Dim obj As New ObjectForComboBox
                     Dim isExist As Boolean = True
                     ' isExist stays True only when the order is not yet in the combo list. In that
@@ -49,26 +49,26 @@ Partial Public Class frmExport2
                         obj.TextVN = objOrder.Sign & Chr(45) & objOrder.Number & strColon & objOrder.Date.ToString(SMmodule.SMmodule.mstrFormatShortDateVN) & strColon & objOrder.CustomerName
                         obj.TextEN = objOrder.Sign & Chr(45) & objOrder.Number & strColon & objOrder.Date.ToString(SMmodule.SMmodule.mstrFormatShortDateVN) & strColon & objOrder.CustomerName
                         arList.Add(obj)
-                        mLoadComboBox(cboOrderID, arList, "Value", "Text", strVniAndUnicode)
+                        mLoadComboBox(cboOrder, arList, "Value", "Text", strVniAndUnicode)
                     End If
                     ' Concatenating with String.Empty turns a Nothing ID into an empty string
                     ' before it is assigned.
-                    cboOrderID.SelectedValue = .OrderID & String.Empty
+                    cboOrder.SelectedValue = .OrderID & String.Empty
                 Else
-                    cboOrderID.SelectedValue = String.Empty
+                    cboOrder.SelectedValue = String.Empty
                 End If
 
-                txtDescription.Text = .Description
+                txtContent.Text = .Description
                 txtReceiver.Text = .Receiver
-                txtDoccument.Text = .Doccument
+                txtDocument.Text = .Doccument
                 ' The number text is built from the type name, a hyphen, the sign and a hyphen
                 ' (both skipped when Sign is empty), the short date with slashes removed, and the
                 ' Number.
                 txtNumber.Text = ExportTypeBus.GetItemByKey(intExportTypeID).Name & Chr(45) & IIf(.Sign & String.Empty = String.Empty, String.Empty, .Sign & Chr(45)) & .Date.ToString(SMmodule.SMmodule.mstrFormatShortDateVN).Replace(Chr(47), String.Empty) & .Number
-                txtCustomerID.Text = .CustomerID
-                txtCustomerName.Text = .CustomerName
-                txtCustomerAddress.Text = .CustomerAddress
-                txtCustomerTaxCode.Text = .CustomerTaxCode
+                txtObjectID.Text = .CustomerID
+                txtObjectName.Text = .CustomerName
+                txtAddress.Text = .CustomerAddress
+                txtTaxCode.Text = .CustomerTaxCode
                 txtExtras.Text = mFormatNumber(.Extras, 0)
                 txtReceivedAmount.Text = mFormatNumber(.ReceivedAmount, 0)
                 txtEmployeeID.Text = .EmployeeID
@@ -79,9 +79,9 @@ Partial Public Class frmExport2
                     txtEmployeeName.Text = String.Empty
                 End If
                 If .Debt = True Then
-                    chkDebt.Checked = True
+                    chkReceipt.Checked = True
                 Else
-                    chkDebt.Checked = False
+                    chkReceipt.Checked = False
                 End If
                 ' A due-day count of 0 is shown as a blank field.
                 If .DueDayQuantity = 0 Then
@@ -90,7 +90,7 @@ Partial Public Class frmExport2
                     txtDueDayQuantity.Text = mFormatNumber(.DueDayQuantity, 0)
                 End If
 
-                txtDate.Text = .Date.ToString(SMmodule.SMmodule.mstrFormatShortDateVN)
+                txtDat.Text = .Date.ToString(SMmodule.SMmodule.mstrFormatShortDateVN)
                 strOldFormNumber = .Number
                 strIDMaster = .ID
                 txtCustomerTel.Text = .customerTel
@@ -98,7 +98,7 @@ Partial Public Class frmExport2
 
                 ' With an empty StoreID, the store name is left as it was.
                 If .StoreID <> String.Empty Then
-                    txtStoreName.Text = StoreBus.GetItemByKey(.StoreID).Name
+                    lblStoreName_value.Text = StoreBus.GetItemByKey(.StoreID).Name
                 End If
 
             End With
@@ -118,9 +118,9 @@ Partial Public Class frmExport2
             ' When no detail table is returned, the grid keeps its old source and currency and
             ' names are not refreshed.
             If dtbExportDetail Is Nothing Then Return
-            dgrExportDetail.AutoGenerateColumns = False
-            dgrExportDetail.DataSource = dtbExportDetail
-            dgrExportDetail.Refresh()
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = dtbExportDetail
+            dgDetail.Refresh()
 
             mSetCurrency()
             mSetName()
@@ -141,83 +141,83 @@ Partial Public Class frmExport2
     Private Sub mSetStatusForButton()
         ' While viewing history, navigation stays off whatever the list holds.
         If strHistory <> String.Empty Then
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             btnNext.Enabled = False
         Else
             ' With no slips, only a new slip can be edited or saved, and copying is disabled.
             If arListObject.Count = 0 Then
-                btnPrevious.Enabled = False
+                btnPre.Enabled = False
                 btnNext.Enabled = False
                 If strFormMode = FormMode.AddNew Then
-                    SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strCaptionForButtonEdit, strIconForButtonEdit)
+                    SMmodule.SMmodule.mSetCaptionForButton(btnExit, strCaptionForButtonEdit, strIconForButtonEdit)
+                    SMmodule.SMmodule.mSetIconButton(btnExit, IconStyle.ListIcon)
+                    btnExit.Enabled = True
+                    SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strCaptionForButtonSave, strIconForButtonSave)
                     SMmodule.SMmodule.mSetIconButton(btnEdit, IconStyle.ListIcon)
                     btnEdit.Enabled = True
-                    SMmodule.SMmodule.mSetCaptionForButton(btnPositive, strCaptionForButtonSave, strIconForButtonSave)
-                    SMmodule.SMmodule.mSetIconButton(btnPositive, IconStyle.ListIcon)
-                    btnPositive.Enabled = True
                 Else
-                    btnEdit.Enabled = False
-                    btnNegative.Enabled = False
+                    btnExit.Enabled = False
+                    btnExit.Enabled = False
                 End If
                 btnCopy.Enabled = False
-                btnCopy1.Enabled = False
-                btnCopy2.Enabled = False
-                btnCopy3.Enabled = False
+                btnCopy.Enabled = False
+                btnCopy.Enabled = False
+                btnCopy.Enabled = False
                 Return
             End If
 
-            ' A single slip cannot be navigated. Only btnCopy2 stays available.
+            ' A single slip cannot be navigated. Only btnCopy stays available.
             If arListObject.Count = 1 Then
-                btnPrevious.Enabled = False
+                btnPre.Enabled = False
                 btnNext.Enabled = False
-                btnCopy1.Enabled = False
-                btnCopy2.Enabled = True
+                btnCopy.Enabled = False
+                btnCopy.Enabled = True
                 Return
             End If
 
             If intIndex = 0 Then
-                btnPrevious.Enabled = False
+                btnPre.Enabled = False
                 btnNext.Enabled = True
             ElseIf intIndex = arListObject.Count - 1 Then
-                btnPrevious.Enabled = True
+                btnPre.Enabled = True
                 btnNext.Enabled = False
-                btnCopy1.Enabled = False
-                btnCopy2.Enabled = True
+                btnCopy.Enabled = False
+                btnCopy.Enabled = True
             Else
-                btnPrevious.Enabled = True
+                btnPre.Enabled = True
                 btnNext.Enabled = True
-                btnCopy1.Enabled = False
-                btnCopy2.Enabled = True
+                btnCopy.Enabled = False
+                btnCopy.Enabled = True
             End If
         End If
     End Sub
 
     Private Sub mClearData()
 
-        txtCustomerAddress.Text = String.Empty
-        txtDescription.Text = String.Empty
+        txtAddress.Text = String.Empty
+        txtContent.Text = String.Empty
         txtReceiver.Text = String.Empty
-        txtDoccument.Text = String.Empty
+        txtDocument.Text = String.Empty
         txtNumber.Text = String.Empty
-        txtCustomerName.Text = String.Empty
-        txtCustomerID.Text = String.Empty
-        txtCustomerTaxCode.Text = String.Empty
+        txtObjectName.Text = String.Empty
+        txtObjectID.Text = String.Empty
+        txtTaxCode.Text = String.Empty
         txtEmployeeID.Text = String.Empty
         txtEmployeeName.Text = String.Empty
         ' Debt defaults to checked for a cleared or new slip.
-        chkDebt.Checked = True
+        chkReceipt.Checked = True
         txtNumberStock.Text = String.Empty
         txtDueDayQuantity.Text = String.Empty
-        cboOrderID.SelectedIndex = -1
+        cboOrder.SelectedIndex = -1
 
         ' CStr uses the current culture. The CDate call when building the number parses the text
         ' back the same way.
-        txtDate.Text = CStr(dtmNow)
-        txtCurrency.Text = LocalCurrency
+        txtDat.Text = CStr(dtmNow)
+        txtCurrency.Text = mStrCurrencyDefault
         txtExchangeRate.Text = String.Empty
         txtReceivedAmount.Text = String.Empty
-        txtNote.Text = String.Empty
-        txtTotalAmount.Text = String.Empty
+        txtContent.Text = String.Empty
+        lblSumAmount_value.Text = String.Empty
 
         ' dtbExportDetail must already be loaded, because it is cleared here and not recreated.
         dtbExportDetail.Rows.Clear()
@@ -225,7 +225,7 @@ Partial Public Class frmExport2
     End Sub
 
     'Add New Data
-    Public Sub btnAdd_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Public Sub btnAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnAdd.Click
         Try
             strFormMode = FormMode.AddNew
 
@@ -234,22 +234,22 @@ Partial Public Class frmExport2
             ' The store name is filled only when the user has a store. Otherwise it keeps the
             ' value it had before.
             If mStoreID <> String.Empty Then
-                txtStoreName.Text = StoreBus.GetItemByKey(mStoreID).Name
+                lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
             End If
 
             dtbExportDetail.Rows.Clear()
 
-            With dgrExportDetail
+            With dgDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
-                .Columns(cocProductCode.Name).ReadOnly = False
-                .Columns(cocProductName.Name).ReadOnly = False
-                .Columns(cocQuantity.Name).ReadOnly = False
+                .Columns(colProductID.Name).ReadOnly = False
+                .Columns(colProductName.Name).ReadOnly = False
+                .Columns(colQuantity.Name).ReadOnly = False
                 ' Product status, serial number and note are locked while lines are entered. Only
                 ' code, name and quantity can be edited.
-                .Columns(cocProductStatusID.Name).ReadOnly = True
-                .Columns(cocSerialNumber.Name).ReadOnly = True
-                cocNote.ReadOnly = True
+                .Columns(colProcessingTypeID.Name).ReadOnly = True
+                .Columns(colCode.Name).ReadOnly = True
+                colNote.ReadOnly = True
             End With
 
             Dim objEmployee As EmployeeEntity = EmployeeBus.GetItemByKey(mUserID)
@@ -260,38 +260,38 @@ Partial Public Class frmExport2
 
             mSetFormMode(strFormMode)
 
-            SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strCaptionForButtonEdit, strIconForButtonEdit)
-            SMmodule.SMmodule.mSetIconButton(btnEdit, IconStyle.ListIcon)
-            btnEdit.Enabled = True
+            SMmodule.SMmodule.mSetCaptionForButton(btnExit, strCaptionForButtonEdit, strIconForButtonEdit)
+            SMmodule.SMmodule.mSetIconButton(btnExit, IconStyle.ListIcon)
+            btnExit.Enabled = True
 
-            SMmodule.SMmodule.mSetCaptionForButton(btnPositive, strCaptionForButtonSave, strIconForButtonSave)
-            SMmodule.SMmodule.mSetIconButton(btnPositive, IconStyle.ListIcon)
+            SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strCaptionForButtonSave, strIconForButtonSave)
+            SMmodule.SMmodule.mSetIconButton(btnEdit, IconStyle.ListIcon)
 
             Dim objExportType As ExportTypeEntity = ExportTypeBus.GetItemByKey(intExportTypeID)
             ' The next number comes from the public month and year fields and the user's store,
-            ' not from the date in txtDate.
+            ' not from the date in txtDat.
             strOldFormNumber = ExportBus.GetNewNumberExport(intExportTypeID, month, year, mStoreID)
 
             ' Built the same way as in LoadInfo, using the type's sign and the date parsed back
-            ' from txtDate.
-            txtNumber.Text = objExportType.Name & Chr(45) & IIf(strExportTypeSign = String.Empty, String.Empty, strExportTypeSign & Chr(45)) & CDate(txtDate.Text).ToString(SMmodule.SMmodule.mstrFormatShortDateVN).Replace(Chr(47), String.Empty) & strOldFormNumber
+            ' from txtDat.
+            txtNumber.Text = objExportType.Name & Chr(45) & IIf(strExportTypeSign = String.Empty, String.Empty, strExportTypeSign & Chr(45)) & CDate(txtDat.Text).ToString(SMmodule.SMmodule.mstrFormatShortDateVN).Replace(Chr(47), String.Empty) & strOldFormNumber
 
-            dgrExportDetail.Refresh()
+            dgDetail.Refresh()
             mSetFormat()
-            txtDate.Focus()
+            txtDat.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
     'Save Data
-    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
             Select Case strFormMode.ToUpper
                 Case FormMode.Normal
                     ' Saving or editing a slip dated in a closed period is refused before any
                     ' change is made.
-                    Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDate.Text))
+                    Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
                     If objCloseDate Is Nothing = False Then
                         If objCloseDate.IsClosed = True Then
                             SMmodule.SMmodule.mShowMessage(String.Empty, String.Empty, strMessageDate & objCloseDate.Date.ToString(SMmodule.SMmodule.mstrFormatShortDateVN) & strMessageClosed, SMmodule.SMmodule.mStrCaptionMessage)
@@ -317,15 +317,15 @@ Partial Public Class frmExport2
                         SMmodule.SMmodule.mShowMessage(String.Empty, "Bỏ qua yêu cầu trả hàng", "Cần bỏ phiếu thu tiền", String.Empty)
                     End If
 
-                    With dgrExportDetail
+                    With dgDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
-                        .Columns(cocProductCode.Name).ReadOnly = False
-                        .Columns(cocProductName.Name).ReadOnly = False
-                        .Columns(cocQuantity.Name).ReadOnly = False
-                        .Columns(cocProductStatusID.Name).ReadOnly = True
-                        .Columns(cocSerialNumber.Name).ReadOnly = True
-                        cocNote.ReadOnly = True
+                        .Columns(colProductID.Name).ReadOnly = False
+                        .Columns(colProductName.Name).ReadOnly = False
+                        .Columns(colQuantity.Name).ReadOnly = False
+                        .Columns(colProcessingTypeID.Name).ReadOnly = True
+                        .Columns(colCode.Name).ReadOnly = True
+                        colNote.ReadOnly = True
                     End With
 
                     ' A blank row is appended for new input only when the slip already has lines.
@@ -337,14 +337,14 @@ Partial Public Class frmExport2
                     strFormMode = FormMode.Editting
                     mSetFormMode(strFormMode)
 
-                    SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strCaptionForButtonEdit, strIconForButtonEdit)
+                    SMmodule.SMmodule.mSetCaptionForButton(btnExit, strCaptionForButtonEdit, strIconForButtonEdit)
+                    SMmodule.SMmodule.mSetIconButton(btnExit, IconStyle.ListIcon)
+                    SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strCaptionForButtonSave, strIconForButtonSave)
                     SMmodule.SMmodule.mSetIconButton(btnEdit, IconStyle.ListIcon)
-                    SMmodule.SMmodule.mSetCaptionForButton(btnPositive, strCaptionForButtonSave, strIconForButtonSave)
-                    SMmodule.SMmodule.mSetIconButton(btnPositive, IconStyle.ListIcon)
 
                     mSetName()
 
-                    dgrExportDetail.Focus()
+                    dgDetail.Focus()
 
                 Case FormMode.Editting, FormMode.AddNew, FormMode.New_Existed
                     Try
@@ -362,15 +362,15 @@ Partial Public Class frmExport2
                         ' still hides the waiting form.
                         If ValidateForm() = False Then Exit Try
 
-                        mSaveDataToBusiness()
+                        mSaveNormal()
 
                         strFormMode = FormMode.Normal
                         mSetFormMode(strFormMode)
 
-                        SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strOldCaptionForButtonEdit, strOldIconForButtonEdit)
+                        SMmodule.SMmodule.mSetCaptionForButton(btnExit, strOldCaptionForButtonEdit, strOldIconForButtonEdit)
+                        SMmodule.SMmodule.mSetIconButton(btnExit, IconStyle.NormalIcon)
+                        SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strOldCaptionForButtonSave, strOldIconForButtonSave)
                         SMmodule.SMmodule.mSetIconButton(btnEdit, IconStyle.NormalIcon)
-                        SMmodule.SMmodule.mSetCaptionForButton(btnPositive, strOldCaptionForButtonSave, strOldIconForButtonSave)
-                        SMmodule.SMmodule.mSetIconButton(btnPositive, IconStyle.NormalIcon)
 
                         mSetStatusForButton()
                         LoadInfo(strIDMaster)
@@ -390,23 +390,23 @@ Partial Public Class frmExport2
         End Try
     End Sub
 
-    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         Try
             Select Case strFormMode.ToUpper
                 Case FormMode.Normal
                     strFormMode = FormMode.New_Existed
                     mSetFormMode(strFormMode)
 
-                    SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strCaptionForButtonEdit, strIconForButtonEdit)
-                    SMmodule.SMmodule.mSetIconButton(btnEdit, IconStyle.ListIcon)
-                    btnEdit.Enabled = True
+                    SMmodule.SMmodule.mSetCaptionForButton(btnExit, strCaptionForButtonEdit, strIconForButtonEdit)
+                    SMmodule.SMmodule.mSetIconButton(btnExit, IconStyle.ListIcon)
+                    btnExit.Enabled = True
 
-                    SMmodule.SMmodule.mSetCaptionForButton(btnPositive, strCaptionForButtonSave, strIconForButtonSave)
-                    SMmodule.SMmodule.mSetIconButton(btnPositive, IconStyle.ListIcon)
+                    SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strCaptionForButtonSave, strIconForButtonSave)
+                    SMmodule.SMmodule.mSetIconButton(btnEdit, IconStyle.ListIcon)
 
                     mSetName()
 
-                    dgrExportDetail.Focus()
+                    dgDetail.Focus()
             End Select
         Catch ex As Exception
             mShowException(ex)
@@ -414,9 +414,9 @@ Partial Public Class frmExport2
     End Sub
 
     'Delete Data
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
-            Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDate.Text))
+            Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
             If objCloseDate IsNot Nothing AndAlso objCloseDate.IsClosed Then
                 SMmodule.SMmodule.mShowMessage(String.Empty, String.Empty, strMessageDate & objCloseDate.Date.ToString(SMmodule.SMmodule.mstrFormatShortDateVN) & strMessageClosed, SMmodule.SMmodule.mStrCaptionMessage)
                 Return
@@ -464,7 +464,7 @@ Partial Public Class frmExport2
 
     End Sub
 
-    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Select Case strFormMode.ToUpper
             Case FormMode.Normal
                 ' In Normal mode this button carries the old caption and acts as close.
@@ -475,11 +475,11 @@ Partial Public Class frmExport2
 
                 mSetFormMode(strFormMode)
 
-                SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strOldCaptionForButtonEdit, strOldIconForButtonEdit)
-                SMmodule.SMmodule.mSetIconButton(btnEdit, IconStyle.NormalIcon)
+                SMmodule.SMmodule.mSetCaptionForButton(btnExit, strOldCaptionForButtonEdit, strOldIconForButtonEdit)
+                SMmodule.SMmodule.mSetIconButton(btnExit, IconStyle.NormalIcon)
 
-                SMmodule.SMmodule.mSetCaptionForButton(btnPositive, strOldCaptionForButtonSave, strOldIconForButtonSave)
-                SMmodule.SMmodule.mSetIconButton(btnPositive, IconStyle.NormalIcon)
+                SMmodule.SMmodule.mSetCaptionForButton(btnEdit, strOldCaptionForButtonSave, strOldIconForButtonSave)
+                SMmodule.SMmodule.mSetIconButton(btnEdit, IconStyle.NormalIcon)
 
                 ' Cancelling discards edits by clearing the form and reloading the current slip
                 ' from the list.
@@ -491,7 +491,7 @@ Partial Public Class frmExport2
         End Select
     End Sub
 
-    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnPrevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPre.Click
         ' The bounds checks keep the index inside the list. The button states are reset either
         ' way.
         If intIndex > 0 Then
@@ -502,7 +502,7 @@ Partial Public Class frmExport2
         mSetStatusForButton()
     End Sub
 
-    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         If intIndex < arListObject.Count - 1 Then
             intIndex += 1
             LoadInfo(CType(arListObject.Item(intIndex), ExportEntity).ID)

@@ -4,12 +4,6 @@ Imports SMmodule
 Partial Public Class frmExport2
   Inherits Form
 
-  Private ctt As String
-  Private ctu As String
-  Private ctw As Integer
-  Private cuf As Integer
-  Private cuj As String
-  Private cuk As DataTable
 
 
   ''' <summary>
@@ -20,26 +14,26 @@ Partial Public Class frmExport2
   Private Sub mSaveNormal()
     'Save Export
     Dim strIdTrackingDeduction As String = String.Empty
-    If ctt.ToUpper = "ADD" Then
+    If strFormMode.ToUpper = "ADD" Then
       Dim ExportEnt As New ExportEntity
       With ExportEnt
         .ID = mGetNewID(0)
-        .Date = CDate(dtpDate.Text)
-        .Description = txtDescription.Text
-        .EmployeeID = txtEmployee.Text
-        .Receiver = txtReceiverName.Text
+        .Date = CDate(txtDat.Text)
+        .Description = txtContent.Text
+        .EmployeeID = txtEmployeeID.Text
+        .Receiver = txtReceiver.Text
         .Doccument = txtDocument.Text
-        .Number = ctu
-        .CustomerID = txtCustomer.Text
-        .CustomerName = txtNameCustomer.Text
-        .CustomerAddress = txtCustomerAddress.Text
-        .CustomerTaxCode = txtCustomerTaxCode.Text
-        .Extras = mGetNumBerSQL(txtExtra.text)
+        .Number = strOldFormNumber
+        .CustomerID = txtObjectID.Text
+        .CustomerName = txtObjectName.Text
+        .CustomerAddress = txtAddress.Text
+        .CustomerTaxCode = txtTaxCode.Text
+        .Extras = mGetNumBerSQL(txtExtras.text)
         .Status = 1
-        .ExportTypeID = cuf
+        .ExportTypeID = intExportTypeID
         ' Appending String.Empty turns a missing selection into an empty string instead of
         ' Nothing.
-        .OrderID = Me.cmbOrder.SelectedValue & String.Empty
+        .OrderID = Me.cboOrder.SelectedValue & String.Empty
         .Debt = False
         .UserID = mUserID
         .UpdateTime = GlobalBus.getServerDatetime()
@@ -55,18 +49,18 @@ Partial Public Class frmExport2
         End If
         .ReceivedAmount = mGetNumBerSQL(Me.txtReceivedAmount.Text)
         .StoreID = mStoreID
-        .Sign = cuj
-        .customerTel = Me.txtCusPhone.Text
+        .Sign = strExportTypeSign
+        .customerTel = Me.txtCustomerTel.Text
         .deliveryAddress = Me.txtDeliveryAddress.Text
       End With
       ExportBus.AddNew(ExportEnt)
       strIDMaster = ExportEnt.ID
       arListObject.Add(ExportEnt)
-      ' ctw indexes the voucher just added, so a later Edit replaces this entry in arListObject.
-      ctw = arListObject.Count - 1
+      ' intIndex indexes the voucher just added, so a later Edit replaces this entry in arListObject.
+      intIndex = arListObject.Count - 1
 
       Dim detailIndex As Integer = 0
-      For Each r As DataRow In cuk.Rows
+      For Each r As DataRow In dtbExportDetail.Rows
         ' Rows without a product are skipped and do not advance detailIndex.
         If (r(ColumnProductID) & String.Empty) = String.Empty Then
           Continue For
@@ -122,7 +116,7 @@ Partial Public Class frmExport2
         ' The sub-measurements come from the grid row at detailIndex - 1, which counts only rows
         ' with a product. They match the right line only while no product-less row comes before a
         ' filled one.
-        drGrid = Me.DataGridView1.Rows(detailIndex - 1)
+        drGrid = Me.dgDetail.Rows(detailIndex - 1)
         If drGrid.Tag IsNot Nothing Then
           Dim dtsAccount As DataTable = CType(drGrid.Tag, DataTable)
 
@@ -153,10 +147,10 @@ Partial Public Class frmExport2
         End If
       Next
 
-    ElseIf ctt.ToUpper = "EDIT" Or ctt.ToUpper = "VIEW" Then
+    ElseIf strFormMode.ToUpper = "EDIT" Or strFormMode.ToUpper = "VIEW" Then
       ' With no voucher selected in arListObject, nothing is saved and the order's delivery status
       ' is left unchanged.
-      If ctw < 0 Then Return
+      If intIndex < 0 Then Return
 
       ' Every earlier revision sharing this root is set to status 2 before the new revision is
       ' added with status 1.
@@ -167,24 +161,24 @@ Partial Public Class frmExport2
       Dim oldExportEnt As ExportEntity = ExportBus.GetItemByKey(strIDMaster)
       With ExportEnt
         .ID = mGetNewID(0)
-        .Date = CDate(dtpDate.Text)
-        .Description = txtDescription.Text
-        .EmployeeID = txtEmployee.Text
-        .Receiver = txtReceiverName.Text
+        .Date = CDate(txtDat.Text)
+        .Description = txtContent.Text
+        .EmployeeID = txtEmployeeID.Text
+        .Receiver = txtReceiver.Text
         .Doccument = txtDocument.Text
-        .Number = ctu
-        .CustomerID = txtCustomer.Text
-        .CustomerName = txtNameCustomer.Text
-        .CustomerAddress = txtCustomerAddress.Text
-        .CustomerTaxCode = txtCustomerTaxCode.Text
-        .Extras = mGetNumBerSQL(txtExtra.text)
+        .Number = strOldFormNumber
+        .CustomerID = txtObjectID.Text
+        .CustomerName = txtObjectName.Text
+        .CustomerAddress = txtAddress.Text
+        .CustomerTaxCode = txtTaxCode.Text
+        .Extras = mGetNumBerSQL(txtExtras.text)
         .Status = 1
-        .ExportTypeID = cuf
-        .OrderID = Me.cmbOrder.SelectedValue & String.Empty
+        .ExportTypeID = intExportTypeID
+        .OrderID = Me.cboOrder.SelectedValue & String.Empty
         .Debt = False
         .UserID = mUserID
         .UpdateTime = GlobalBus.getServerDatetime()
-        ' The root, store and sign come from the old voucher, not from mStoreID and cuj, so the
+        ' The root, store and sign come from the old voucher, not from mStoreID and strExportTypeSign, so the
         ' revision stays in the same chain and store.
         .RootID = oldExportEnt.RootID
         If mGetNumberDouble(Me.txtDueDayQuantity.Text) > 0 Then
@@ -197,7 +191,7 @@ Partial Public Class frmExport2
         .ReceivedAmount = mGetNumBerSQL(Me.txtReceivedAmount.Text)
         .StoreID = oldExportEnt.StoreID & String.Empty
         .Sign = oldExportEnt.Sign & String.Empty
-        .customerTel = Me.txtCusPhone.Text
+        .customerTel = Me.txtCustomerTel.Text
         .deliveryAddress = Me.txtDeliveryAddress.Text
       End With
       ExportBus.AddNew(ExportEnt)
@@ -207,13 +201,13 @@ Partial Public Class frmExport2
       ' This must run before strIDMaster is replaced below, since the old ID is the key being
       ' moved from.
       ReceiptBus.UpdateExportID(strIDMaster, ExportEnt.ID)
-      arListObject(ctw) = ExportEnt
+      arListObject(intIndex) = ExportEnt
 
       ' From here on strIDMaster names the new revision, so the next save chains from it.
       strIDMaster = ExportEnt.ID
 
       Dim detailIndex As Integer = 0
-      For Each r As DataRow In cuk.Rows
+      For Each r As DataRow In dtbExportDetail.Rows
         If (r(ColumnProductID) & String.Empty) = String.Empty Then
           Continue For
         End If
@@ -259,7 +253,7 @@ Partial Public Class frmExport2
 
         'Add data Export Detail 2
         Dim drGrid As System.Windows.Forms.DataGridViewRow
-        drGrid = Me.DataGridView1.Rows(detailIndex - 1)
+        drGrid = Me.dgDetail.Rows(detailIndex - 1)
         If drGrid.Tag IsNot Nothing Then
           Dim dtsAccount As DataTable = CType(drGrid.Tag, DataTable)
 
@@ -291,10 +285,10 @@ Partial Public Class frmExport2
     End If
 
     'Update delivery status
-    If cmbOrder.SelectedValue & String.Empty <> String.Empty Then
-      Dim orderEnti As OrderEntity = OrderBus.GetItemByKey(cmbOrder.SelectedValue & String.Empty)
+    If cboOrder.SelectedValue & String.Empty <> String.Empty Then
+      Dim orderEnti As OrderEntity = OrderBus.GetItemByKey(cboOrder.SelectedValue & String.Empty)
       ' Checked means delivered (1); anything else resets the order to 0, even on edits.
-      If ckDeliveryDone.Checked = True Then
+      If chkIsDelivery.Checked = True Then
         orderEnti.DeliveryStatus = 1
       Else
         orderEnti.DeliveryStatus = 0
@@ -307,24 +301,24 @@ Partial Public Class frmExport2
 
   Private Sub DataGridView1_RowValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
     ' In this mode no blank rows are appended.
-    If ctt = "Import Order From Supplier" Then Return
+    If strFormMode = "Import Order From Supplier" Then Return
     ' Validating the last row appends a blank row, keeping an empty entry row at the bottom.
-    If e.RowIndex = cuk.Rows.Count - 1 Then
+    If e.RowIndex = dtbExportDetail.Rows.Count - 1 Then
       plINSERTProto()
     End If
   End Sub
 
   Private Sub AddFirstRowIfEmpty(ByVal sender As Object, ByVal e As System.EventArgs)
-    If ctt = "Import Order From Supplier" Then Return
+    If strFormMode = "Import Order From Supplier" Then Return
     ' An empty grid gets one blank row so entry can start.
-    If cuk.Rows.Count = 0 Then
+    If dtbExportDetail.Rows.Count = 0 Then
       plINSERTProto()
     End If
   End Sub
 
   Private Sub DataGridViewPR_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
     Try
-      Dim columnNames As String = DataGridView1.Columns(e.ColumnIndex).Name
+      Dim columnNames As String = dgDetail.Columns(e.ColumnIndex).Name
       ProcessPRGrid(columnNames)
     Catch ex As Exception
       ' Errors are shown here rather than thrown out of the grid event.
