@@ -27,7 +27,7 @@ Partial Public Class frmQuotation
         ' With no store selected, the store name is not filled and strStoreSign is left
         ' unassigned.
         If SMmodule.mStoreID <> String.Empty Then
-            Me.txtStoreName.Text = StoreBus.GetItemByKey(SMmodule.mStoreID).Name
+            Me.lblStoreName_value.Text = StoreBus.GetItemByKey(SMmodule.mStoreID).Name
 
             ' Appending String.Empty turns a Nothing value into an empty string, so only a stored
             ' "1" puts the store sign into strStoreSign.
@@ -38,12 +38,12 @@ Partial Public Class frmQuotation
             End If
         End If
         LoadCustomerID()
-        ' dateParameter starts at the first day of the current month. mDisablePanel reads its
+        ' dtpMonth starts at the first day of the current month. mDisablePanel reads its
         ' month and year for the closed-book check.
-        dateParameter.Value = New DateTime(Now.Year, Now.Month, 1)
-        mnuGrid.Visible = False
-        Me.ContextMenuStrip = mnuGrid
-        mnuGrid.Opacity = 0
+        dtpMonth.Value = New DateTime(Now.Year, Now.Month, 1)
+        cMenuShortKey.Visible = False
+        Me.ContextMenuStrip = cMenuShortKey
+        cMenuShortKey.Opacity = 0
     End Sub
 
     Private Sub mDisablePanel(ByVal strStatus As String)
@@ -54,231 +54,231 @@ Partial Public Class frmQuotation
             ' This case is the read-only view state: fields are locked, navigation is enabled and
             ' Save is off.
             Case "DELETE"
-                Me.txtCustomerAddress.ReadOnly = True
-                Me.txtDeliveryTern.ReadOnly = True
-                Me.txtContact.ReadOnly = True
-                Me.txtPaymentTern.ReadOnly = True
+                Me.txtAddress.ReadOnly = True
+                Me.txtDeliveryTerm.ReadOnly = True
+                Me.txtReceiver.ReadOnly = True
+                Me.txtPaymentTerm.ReadOnly = True
                 Me.txtNumber.ReadOnly = True
-                Me.txtCustomerName.ReadOnly = True
-                Me.txtCustomerID.ReadOnly = True
+                Me.txtObjectName.ReadOnly = True
+                Me.txtObjectID.ReadOnly = True
                 Me.txtTel.ReadOnly = True
-                Me.dateDate.ReadOnly = True
-                Me.dateEndDate.ReadOnly = True
+                Me.txtDat.ReadOnly = True
+                Me.txtEndDate.ReadOnly = True
                 Me.txtNote.ReadOnly = True
                 Me.txtFax.ReadOnly = True
                 Me.txtContactMobile.ReadOnly = (True)
-                Me.txtEmail.ReadOnly = (True)
+                Me.txtContactEmail.ReadOnly = (True)
                 Me.txtOffered.ReadOnly = (True)
                 Me.txtOfferedMobile.ReadOnly = (True)
                 Me.txtOfferedEmail.ReadOnly = (True)
 
-                With Me.dataGrid
+                With Me.dgDetail
                     .ReadOnly = True
                     .AllowUserToAddRows = False
                     .AllowUserToDeleteRows = False
                 End With
 
-                dateParameter.Enabled = True
+                dtpMonth.Enabled = True
 
-                Me.txtCustomerAddress.BackColor = SMmodule.mColorDisable
-                Me.txtDeliveryTern.BackColor = SMmodule.mColorDisable
-                Me.txtContact.BackColor = SMmodule.mColorDisable
-                Me.txtPaymentTern.BackColor = SMmodule.mColorDisable
+                Me.txtAddress.BackColor = SMmodule.mColorDisable
+                Me.txtDeliveryTerm.BackColor = SMmodule.mColorDisable
+                Me.txtReceiver.BackColor = SMmodule.mColorDisable
+                Me.txtPaymentTerm.BackColor = SMmodule.mColorDisable
                 Me.txtNumber.BackColor = SMmodule.mColorDisable
-                Me.txtCustomerID.BackColor = SMmodule.mColorDisable
-                Me.txtCustomerName.BackColor = SMmodule.mColorDisable
-                Me.dateDate.BackColor = SMmodule.mColorDisable
+                Me.txtObjectID.BackColor = SMmodule.mColorDisable
+                Me.txtObjectName.BackColor = SMmodule.mColorDisable
+                Me.txtDat.BackColor = SMmodule.mColorDisable
                 Me.txtTel.BackColor = SMmodule.mColorDisable
-                Me.dateEndDate.BackColor = SMmodule.mColorDisable
+                Me.txtEndDate.BackColor = SMmodule.mColorDisable
                 Me.txtNote.BackColor = SMmodule.mColorDisable
                 Me.txtFax.BackColor = SMmodule.mColorDisable
-                Me.txtEmail.ReadOnly = (True)
-                Me.txtEmail.BackColor = SMmodule.mColorDisable
+                Me.txtContactEmail.ReadOnly = (True)
+                Me.txtContactEmail.BackColor = SMmodule.mColorDisable
 
-                Me.txtSkype.ReadOnly = (True)
-                Me.txtSkype.BackColor = SMmodule.mColorDisable
+                Me.txtChat.ReadOnly = (True)
+                Me.txtChat.BackColor = SMmodule.mColorDisable
 
                 Me.txtTolerance.ReadOnly = (True)
                 Me.txtTolerance.BackColor = SMmodule.mColorDisable
 
                 Me.txtContactMobile.BackColor = SMmodule.mColorDisable
-                Me.txtEmail.BackColor = SMmodule.mColorDisable
+                Me.txtContactEmail.BackColor = SMmodule.mColorDisable
                 Me.txtOffered.BackColor = SMmodule.mColorDisable
                 Me.txtOfferedMobile.BackColor = SMmodule.mColorDisable
                 Me.txtOfferedEmail.BackColor = SMmodule.mColorDisable
 
 
-                Me.cmdNew.Enabled = True
-                Me.cmdFirst.Enabled = True
-                Me.cmdCancel.Enabled = True
-                Me.cmdClose.Enabled = True
-                Me.cmdDelete.Enabled = True
-                Me.cmdSearch.Enabled = True
-                Me.cmdPrevious.Enabled = True
-                Me.cmdLast.Enabled = True
-                Me.cmdNext.Enabled = True
-                Me.cmdPrintPreview.Enabled = True
-                Me.cmdSave.Enabled = False
+                Me.btnAdd.Enabled = True
+                Me.btnPre.Enabled = True
+                Me.btnExit.Enabled = True
+                Me.btnExit.Enabled = True
+                Me.btnDelete.Enabled = True
+                Me.btnSearch.Enabled = True
+                Me.btnPre.Enabled = True
+                Me.btnNext.Enabled = True
+                Me.btnNext.Enabled = True
+                Me.btnPrint.Enabled = True
+                Me.btnEdit.Enabled = False
 
                 ' Called after enabling every button so the list position can turn Next, Last,
                 ' Delete and Print back off where needed.
                 Me.mMovingButtonEnableChanged()
 
             Case "INSERT"
-                Me.txtCustomerAddress.ReadOnly = False
-                Me.txtDeliveryTern.ReadOnly = False
-                Me.txtContact.ReadOnly = False
-                Me.txtPaymentTern.ReadOnly = False
+                Me.txtAddress.ReadOnly = False
+                Me.txtDeliveryTerm.ReadOnly = False
+                Me.txtReceiver.ReadOnly = False
+                Me.txtPaymentTerm.ReadOnly = False
                 ' The quotation number stays read-only in insert and edit modes; it is shown as
                 ' sign plus number and not typed in.
                 Me.txtNumber.ReadOnly = True
-                Me.txtCustomerID.ReadOnly = False
-                Me.txtCustomerName.ReadOnly = False
-                Me.dateDate.ReadOnly = False
+                Me.txtObjectID.ReadOnly = False
+                Me.txtObjectName.ReadOnly = False
+                Me.txtDat.ReadOnly = False
                 Me.txtTel.ReadOnly = False
-                Me.dateEndDate.ReadOnly = False
+                Me.txtEndDate.ReadOnly = False
                 Me.txtNote.ReadOnly = False
                 Me.txtFax.ReadOnly = False
                 ' The month picker is locked while a quotation is being inserted or edited, so the
                 ' month cannot change under unsaved data.
-                Me.dateParameter.Enabled = False
+                Me.dtpMonth.Enabled = False
 
                 Me.txtContactMobile.ReadOnly = (False)
-                Me.txtEmail.ReadOnly = (False)
+                Me.txtContactEmail.ReadOnly = (False)
                 Me.txtOffered.ReadOnly = (False)
                 Me.txtOfferedMobile.ReadOnly = (False)
                 Me.txtOfferedEmail.ReadOnly = (False)
 
-                Me.txtCustomerAddress.BackColor = SMmodule.mColorEnable
-                Me.txtDeliveryTern.BackColor = SMmodule.mColorEnable
-                Me.txtContact.BackColor = SMmodule.mColorEnable
-                Me.txtPaymentTern.BackColor = SMmodule.mColorEnable
+                Me.txtAddress.BackColor = SMmodule.mColorEnable
+                Me.txtDeliveryTerm.BackColor = SMmodule.mColorEnable
+                Me.txtReceiver.BackColor = SMmodule.mColorEnable
+                Me.txtPaymentTerm.BackColor = SMmodule.mColorEnable
                 Me.txtNumber.BackColor = SMmodule.mColorDisable
-                Me.txtCustomerID.BackColor = SMmodule.mColorEnable
-                Me.txtCustomerName.BackColor = SMmodule.mColorEnable
-                Me.dateDate.BackColor = SMmodule.mColorEnable
+                Me.txtObjectID.BackColor = SMmodule.mColorEnable
+                Me.txtObjectName.BackColor = SMmodule.mColorEnable
+                Me.txtDat.BackColor = SMmodule.mColorEnable
                 Me.txtTel.BackColor = SMmodule.mColorEnable
-                Me.dateEndDate.BackColor = SMmodule.mColorEnable
+                Me.txtEndDate.BackColor = SMmodule.mColorEnable
                 Me.txtNote.BackColor = SMmodule.mColorEnable
                 Me.txtFax.BackColor = SMmodule.mColorEnable
 
-                Me.txtEmail.ReadOnly = (False)
-                Me.txtEmail.BackColor = SMmodule.mColorEnable
+                Me.txtContactEmail.ReadOnly = (False)
+                Me.txtContactEmail.BackColor = SMmodule.mColorEnable
 
-                Me.txtSkype.ReadOnly = (False)
-                Me.txtSkype.BackColor = SMmodule.mColorEnable
+                Me.txtChat.ReadOnly = (False)
+                Me.txtChat.BackColor = SMmodule.mColorEnable
 
                 Me.txtTolerance.ReadOnly = (False)
                 Me.txtTolerance.BackColor = SMmodule.mColorEnable
 
                 Me.txtContactMobile.BackColor = SMmodule.mColorEnable
-                Me.txtEmail.BackColor = SMmodule.mColorEnable
+                Me.txtContactEmail.BackColor = SMmodule.mColorEnable
                 Me.txtOffered.BackColor = SMmodule.mColorEnable
                 Me.txtOfferedMobile.BackColor = SMmodule.mColorEnable
                 Me.txtOfferedEmail.BackColor = SMmodule.mColorEnable
 
 
-                Me.cmdNew.Enabled = False
-                Me.cmdFirst.Enabled = False
-                Me.cmdCancel.Enabled = True
-                Me.cmdClose.Enabled = True
-                Me.cmdDelete.Enabled = False
-                Me.cmdSearch.Enabled = False
-                Me.cmdPrevious.Enabled = False
-                Me.cmdLast.Enabled = False
-                Me.cmdNext.Enabled = False
-                Me.cmdPrintPreview.Enabled = False
-                Me.cmdSave.Enabled = True
+                Me.btnAdd.Enabled = False
+                Me.btnPre.Enabled = False
+                Me.btnExit.Enabled = True
+                Me.btnExit.Enabled = True
+                Me.btnDelete.Enabled = False
+                Me.btnSearch.Enabled = False
+                Me.btnPre.Enabled = False
+                Me.btnNext.Enabled = False
+                Me.btnNext.Enabled = False
+                Me.btnPrint.Enabled = False
+                Me.btnEdit.Enabled = True
 
             Case "EDIT"
-                Me.txtCustomerAddress.ReadOnly = False
-                Me.txtDeliveryTern.ReadOnly = False
-                Me.txtContact.ReadOnly = False
-                Me.txtPaymentTern.ReadOnly = False
+                Me.txtAddress.ReadOnly = False
+                Me.txtDeliveryTerm.ReadOnly = False
+                Me.txtReceiver.ReadOnly = False
+                Me.txtPaymentTerm.ReadOnly = False
                 Me.txtNumber.ReadOnly = True
-                Me.txtCustomerID.ReadOnly = False
-                Me.txtCustomerName.ReadOnly = False
-                Me.dateDate.ReadOnly = False
-                Me.dateEndDate.ReadOnly = False
+                Me.txtObjectID.ReadOnly = False
+                Me.txtObjectName.ReadOnly = False
+                Me.txtDat.ReadOnly = False
+                Me.txtEndDate.ReadOnly = False
                 Me.txtNote.ReadOnly = False
                 Me.txtFax.ReadOnly = False
-                Me.dateParameter.Enabled = False
+                Me.dtpMonth.Enabled = False
 
                 Me.txtContactMobile.ReadOnly = (False)
-                Me.txtEmail.ReadOnly = (False)
+                Me.txtContactEmail.ReadOnly = (False)
                 Me.txtOffered.ReadOnly = (False)
                 Me.txtOfferedMobile.ReadOnly = (False)
                 Me.txtOfferedEmail.ReadOnly = (False)
 
 
-                Me.txtCustomerAddress.BackColor = SMmodule.mColorEnable
-                Me.txtDeliveryTern.BackColor = SMmodule.mColorEnable
-                Me.txtContact.BackColor = SMmodule.mColorEnable
-                Me.txtPaymentTern.BackColor = SMmodule.mColorEnable
+                Me.txtAddress.BackColor = SMmodule.mColorEnable
+                Me.txtDeliveryTerm.BackColor = SMmodule.mColorEnable
+                Me.txtReceiver.BackColor = SMmodule.mColorEnable
+                Me.txtPaymentTerm.BackColor = SMmodule.mColorEnable
                 Me.txtNumber.BackColor = SMmodule.mColorDisable
-                Me.txtCustomerID.BackColor = SMmodule.mColorEnable
-                Me.txtCustomerName.BackColor = SMmodule.mColorEnable
-                Me.dateDate.BackColor = SMmodule.mColorEnable
+                Me.txtObjectID.BackColor = SMmodule.mColorEnable
+                Me.txtObjectName.BackColor = SMmodule.mColorEnable
+                Me.txtDat.BackColor = SMmodule.mColorEnable
                 Me.txtTel.BackColor = SMmodule.mColorEnable
-                Me.dateEndDate.BackColor = SMmodule.mColorEnable
+                Me.txtEndDate.BackColor = SMmodule.mColorEnable
                 Me.txtNote.BackColor = SMmodule.mColorEnable
                 Me.txtFax.BackColor = SMmodule.mColorEnable
 
-                Me.txtEmail.ReadOnly = (False)
-                Me.txtEmail.BackColor = SMmodule.mColorEnable
+                Me.txtContactEmail.ReadOnly = (False)
+                Me.txtContactEmail.BackColor = SMmodule.mColorEnable
 
-                Me.txtSkype.ReadOnly = (False)
-                Me.txtSkype.BackColor = SMmodule.mColorEnable
+                Me.txtChat.ReadOnly = (False)
+                Me.txtChat.BackColor = SMmodule.mColorEnable
 
                 Me.txtTolerance.ReadOnly = (False)
                 Me.txtTolerance.BackColor = SMmodule.mColorEnable
 
 
                 Me.txtContactMobile.BackColor = SMmodule.mColorEnable
-                Me.txtEmail.BackColor = SMmodule.mColorEnable
+                Me.txtContactEmail.BackColor = SMmodule.mColorEnable
                 Me.txtOffered.BackColor = SMmodule.mColorEnable
                 Me.txtOfferedMobile.BackColor = SMmodule.mColorEnable
                 Me.txtOfferedEmail.BackColor = SMmodule.mColorEnable
 
 
-                Me.cmdNew.Enabled = False
-                Me.cmdFirst.Enabled = False
-                Me.cmdCancel.Enabled = True
-                Me.cmdClose.Enabled = True
-                Me.cmdDelete.Enabled = False
-                Me.cmdSearch.Enabled = False
-                Me.cmdPrevious.Enabled = False
-                Me.cmdLast.Enabled = False
-                Me.cmdNext.Enabled = False
-                Me.cmdPrintPreview.Enabled = False
-                Me.cmdSave.Enabled = True
+                Me.btnAdd.Enabled = False
+                Me.btnPre.Enabled = False
+                Me.btnExit.Enabled = True
+                Me.btnExit.Enabled = True
+                Me.btnDelete.Enabled = False
+                Me.btnSearch.Enabled = False
+                Me.btnPre.Enabled = False
+                Me.btnNext.Enabled = False
+                Me.btnNext.Enabled = False
+                Me.btnPrint.Enabled = False
+                Me.btnEdit.Enabled = True
         End Select
-        SMmodule.mSetButtonContainerEnableChanged(Me.pnButtonContainer, strLastStatus)
+        SMmodule.mSetButtonContainerEnableChanged(Me.panDetail, strLastStatus)
 
         ' A non-empty strHistory locks navigation and editing buttons whatever the mode. It must
         ' stay after the Select so it wins over the mode settings.
         If Me.strHistory <> String.Empty Then
-            Me.cmdNew.Enabled = False
-            Me.cmdFirst.Enabled = False
-            Me.cmdCancel.Enabled = False
-            Me.cmdClose.Enabled = True
-            Me.cmdDelete.Enabled = False
-            Me.cmdSearch.Enabled = False
-            Me.cmdPrevious.Enabled = False
-            Me.cmdLast.Enabled = False
-            Me.cmdNext.Enabled = False
-            Me.cmdPrintPreview.Enabled = False
-            Me.dateParameter.Enabled = False
+            Me.btnAdd.Enabled = False
+            Me.btnPre.Enabled = False
+            Me.btnExit.Enabled = False
+            Me.btnExit.Enabled = True
+            Me.btnDelete.Enabled = False
+            Me.btnSearch.Enabled = False
+            Me.btnPre.Enabled = False
+            Me.btnNext.Enabled = False
+            Me.btnNext.Enabled = False
+            Me.btnPrint.Enabled = False
+            Me.dtpMonth.Enabled = False
         End If
 
         ' This check runs last so a closed month overrides both the mode settings and the history
         ' lock. When no record exists for the selected month, the buttons stay as set above.
-        If BussinessTier.CloseBookBus.GetItemByKey(Me.dateParameter.Value.Month, Me.dateParameter.Value.Year) IsNot Nothing Then
-            If BussinessTier.CloseBookBus.GetItemByKey(Me.dateParameter.Value.Month, Me.dateParameter.Value.Year).Status Then
-                Me.cmdNew.Enabled = False
-                Me.cmdFirst.Enabled = False
-                Me.cmdCancel.Enabled = False
-                Me.cmdPrevious.Enabled = False
+        If BussinessTier.CloseBookBus.GetItemByKey(Me.dtpMonth.Value.Month, Me.dtpMonth.Value.Year) IsNot Nothing Then
+            If BussinessTier.CloseBookBus.GetItemByKey(Me.dtpMonth.Value.Month, Me.dtpMonth.Value.Year).Status Then
+                Me.btnAdd.Enabled = False
+                Me.btnPre.Enabled = False
+                Me.btnExit.Enabled = False
+                Me.btnPre.Enabled = False
             End If
         End If
     End Sub
@@ -314,7 +314,7 @@ Partial Public Class frmQuotation
                 _objCusShow = New UserCtr.ObjectForListBox(cusOjb.ID, cusOjb.ID & strSeparator & cusOjb.Name)
                 arrCustomerIDShow.Add(_objCusShow)
             Next
-            txtCustomerID.SetArrSoucre = arrCustomerIDShow
+            txtObjectID.SetArrSoucre = arrCustomerIDShow
         Catch ex As Exception
             SMmodule.mShowException(ex)
         End Try
@@ -331,23 +331,23 @@ Partial Public Class frmQuotation
             ' showed before.
             If entity Is Nothing Then Exit Sub
             With entity
-                Me.txtDeliveryTern.Text = .DeliveryTerm
-                Me.txtContact.Text = .Contact
-                Me.txtPaymentTern.Text = .paymentTerm
+                Me.txtDeliveryTerm.Text = .DeliveryTerm
+                Me.txtReceiver.Text = .Contact
+                Me.txtPaymentTerm.Text = .paymentTerm
                 ' The shown number joins the quotation's sign and number with TagDash, while
                 ' strQuotNo keeps only the number.
                 Me.txtNumber.Text = .Sign & TagDash & .Number
-                Me.txtCustomerID.Text = .CustomerID
-                Me.txtCustomerName.Text = .CustomerName
-                Me.txtCustomerAddress.Text = .CustomerAddress
+                Me.txtObjectID.Text = .CustomerID
+                Me.txtObjectName.Text = .CustomerName
+                Me.txtAddress.Text = .CustomerAddress
                 Me.txtTel.Text = .Tel
                 Me.txtNote.Text = .Note
                 Me.txtFax.Text = .Fax
-                Me.dateDate.Text = .Date.ToString(SMmodule.mCstrDateFormat)
-                Me.dateEndDate.Text = .EndDate.ToString(SMmodule.mCstrDateFormat)
-                Me.txtEmail.Text = .Email
+                Me.txtDat.Text = .Date.ToString(SMmodule.mCstrDateFormat)
+                Me.txtEndDate.Text = .EndDate.ToString(SMmodule.mCstrDateFormat)
+                Me.txtContactEmail.Text = .Email
                 Me.txtTolerance.Text = .Tolerance
-                Me.txtSkype.Text = .Chat
+                Me.txtChat.Text = .Chat
                 Me.txtContactMobile.Text = .contactMobile
                 Me.txtOffered.Text = .offered
                 Me.txtOfferedEmail.Text = .offeredEmail
@@ -356,7 +356,7 @@ Partial Public Class frmQuotation
                 Me.strQuotNo = .Number
                 Me.strQuotID = .ID
                 If .StoreID <> String.Empty Then
-                    Me.txtStoreName.Text = BussinessTier.StoreBus.GetItemByKey(.StoreID).Name
+                    Me.lblStoreName_value.Text = BussinessTier.StoreBus.GetItemByKey(.StoreID).Name
                 End If
 
             End With
@@ -377,12 +377,12 @@ Partial Public Class frmQuotation
             If tblData Is Nothing Then Exit Sub
             ' Columns are not generated, so only the grid's designed columns show the table's
             ' data.
-            Me.dataGrid.AutoGenerateColumns = False
-            Me.dataGrid.DataSource = tblData
-            Me.dataGrid.Refresh()
+            Me.dgDetail.AutoGenerateColumns = False
+            Me.dgDetail.DataSource = tblData
+            Me.dgDetail.Refresh()
 
-            mSumTotalAmount()
-            mCalculatePercentageMultiNumber()
+            CalculateTotal()
+            mCalculateProfit()
 
         Catch ex As Exception
             SMmodule.mShowException(ex)
@@ -401,41 +401,41 @@ Partial Public Class frmQuotation
         ' In history mode only Next and Last are turned off here. The other buttons are left to
         ' mDisablePanel.
         If Me.strHistory <> String.Empty Then
-            Me.cmdNext.Enabled = False
-            Me.cmdLast.Enabled = False
+            Me.btnNext.Enabled = False
+            Me.btnNext.Enabled = False
         Else
             ' With no quotations for the month, every navigation, delete, print and search button
             ' is turned off.
             If arrQuotation.Count = 0 Then
-                cmdNext.Enabled = False
-                cmdLast.Enabled = False
-                cmdCancel.Enabled = False
-                cmdFirst.Enabled = False
-                cmdPrevious.Enabled = False
-                cmdDelete.Enabled = False
-                cmdPrintPreview.Enabled = False
-                cmdSearch.Enabled = False
+                btnNext.Enabled = False
+                btnNext.Enabled = False
+                btnExit.Enabled = False
+                btnPre.Enabled = False
+                btnPre.Enabled = False
+                btnDelete.Enabled = False
+                btnPrint.Enabled = False
+                btnSearch.Enabled = False
             ElseIf arrQuotation.Count = 1 Then
-                cmdNext.Enabled = False
-                cmdLast.Enabled = False
-                cmdDelete.Enabled = True
-                cmdPrintPreview.Enabled = True
+                btnNext.Enabled = False
+                btnNext.Enabled = False
+                btnDelete.Enabled = True
+                btnPrint.Enabled = True
             ElseIf arrQuotation.Count > 1 Then
                 ' At index 0, Next is turned off and Last on. At the last index it is the reverse,
                 ' so the list order decides which direction these buttons move.
                 If indexItem = 0 Then
-                    cmdNext.Enabled = False
-                    cmdLast.Enabled = True
+                    btnNext.Enabled = False
+                    btnNext.Enabled = True
                 ElseIf indexItem = arrQuotation.Count - 1 Then
-                    cmdNext.Enabled = True
-                    cmdLast.Enabled = False
-                    cmdDelete.Enabled = True
-                    cmdPrintPreview.Enabled = True
+                    btnNext.Enabled = True
+                    btnNext.Enabled = False
+                    btnDelete.Enabled = True
+                    btnPrint.Enabled = True
                 Else
-                    cmdNext.Enabled = True
-                    cmdLast.Enabled = True
-                    cmdDelete.Enabled = True
-                    cmdPrintPreview.Enabled = True
+                    btnNext.Enabled = True
+                    btnNext.Enabled = True
+                    btnDelete.Enabled = True
+                    btnPrint.Enabled = True
                 End If
             End If
         End If
@@ -447,26 +447,26 @@ Partial Public Class frmQuotation
 #Region "Utility Methods"
 
     Private Sub mNewInfo()
-        Me.txtCustomerAddress.Text = String.Empty
-        Me.txtDeliveryTern.Text = String.Empty
-        Me.txtContact.Text = String.Empty
-        Me.txtPaymentTern.Text = String.Empty
+        Me.txtAddress.Text = String.Empty
+        Me.txtDeliveryTerm.Text = String.Empty
+        Me.txtReceiver.Text = String.Empty
+        Me.txtPaymentTerm.Text = String.Empty
         Me.txtNumber.Text = String.Empty
-        Me.txtCustomerName.Text = String.Empty
-        Me.txtCustomerID.Text = String.Empty
+        Me.txtObjectName.Text = String.Empty
+        Me.txtObjectID.Text = String.Empty
         Me.txtTel.Text = String.Empty
         ' The quotation date defaults from the selected month and year, not from today.
-        Me.dateDate.Text = SMmodule.mStrDefaultDateByMonthYear(intMonth, intYear)
+        Me.txtDat.Text = SMmodule.mStrDefaultDateByMonthYear(intMonth, intYear)
         Me.dateCreated.Text = String.Empty
         ' Math.Min keeps today's day inside the selected month, so DateTime never throws. Example:
         ' on the 31st with April selected, the day becomes 30 and the end date is April 30 plus 5
         ' days, May 5. intMonth must be 1 to 12 and intYear a valid year.
         Dim intDay As Integer = Math.Min(Now.Day, DateTime.DaysInMonth(intYear, intMonth))
-        Me.dateEndDate.Text = New DateTime(intYear, intMonth, intDay).AddDays(5).ToString(SMmodule.mCstrDateFormat)
+        Me.txtEndDate.Text = New DateTime(intYear, intMonth, intDay).AddDays(5).ToString(SMmodule.mCstrDateFormat)
         Me.txtNote.Text = String.Empty
         Me.txtFax.Text = String.Empty
-        Me.txtEmail.Text = String.Empty
-        Me.txtSkype.Text = String.Empty
+        Me.txtContactEmail.Text = String.Empty
+        Me.txtChat.Text = String.Empty
         Me.txtTolerance.Text = String.Empty
 
         ' tblData must already hold a table, which only happens after LoadInfo found detail rows.

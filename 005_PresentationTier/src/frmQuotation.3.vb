@@ -8,7 +8,6 @@ Partial Public Class frmQuotation
 #Region " Fields "
     Private mState As String
     Private mStrQuotationNumber As String
-    Private mQuotationID As String
     Private m1stCaptionNew As String
     Private m1stHelpNew As String
     Private m1stCaptionSave As String
@@ -19,8 +18,6 @@ Partial Public Class frmQuotation
     Private m1stHelpDelete As String
     Private mStrSalePoint As String
     Private mStrDepartment As String
-    Private mlstQuotation As System.Collections.ArrayList
-    Private mTbl As System.Data.DataTable
     Private mCheckValidate As Boolean
 #End Region
 #Region "Method"
@@ -33,41 +30,41 @@ Partial Public Class frmQuotation
         Try
             mState = ENUM_STATE.INSERT
             Call SetDisableControl()
-            mTbl.Rows.Clear()
-            With dtgQuotation
+            tblData.Rows.Clear()
+            With dgDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
-                .Columns(colCodeProduct.Name).ReadOnly = False
+                .Columns(colProductID.Name).ReadOnly = False
                 .Columns(colQuantity.Name).ReadOnly = False
                 .Columns(colUnitPrice.Name).ReadOnly = False
 
             End With
-            Call SetState(mState)
+            Call mDisablePanel(mState)
 
 
-            Call mSetCaptionForButton(btnNew, m1stCaptionSave, m1stHelpSave)
-            Call mSetIconButton(btnNew, 2)
-            btnNew.Enabled = True
+            Call mSetCaptionForButton(btnAdd, m1stCaptionSave, m1stHelpSave)
+            Call mSetIconButton(btnAdd, 2)
+            btnAdd.Enabled = True
             Call mSetCaptionForButton(btnEdit, m1stCaptionDelete, m1stHelpDelete)
             Call mSetIconButton(btnEdit, 2)
-            mStrQuotationNumber = BussinessTier.QuotationBus.GetNewNumberQuotation(mMonth, mYear)
+            mStrQuotationNumber = BussinessTier.QuotationBus.GetNewNumberQuotation(intMonth, intYear)
             ' Builds the displayed number from its parts. For example, sale point "HN", department
             ' "SALES" and number "0012" give "HN/SALES/0012". With an empty department the result
             ' is "HN/0012".
-            txtQuotationNumber.Text = mStrSalePoint & "/" & IIf(mStrDepartment = String.Empty, String.Empty, mStrDepartment & "/") & mStrQuotationNumber
-            txtValidity.Text = "Validity"
-            txtDelivery.Text = "Delivery"
-            txtPayment.Text = "Payment"
+            txtNumber.Text = mStrSalePoint & "/" & IIf(mStrDepartment = String.Empty, String.Empty, mStrDepartment & "/") & mStrQuotationNumber
+            txtTolerance.Text = "Validity"
+            txtDeliveryTerm.Text = "Delivery"
+            txtPaymentTerm.Text = "Payment"
 
             ' When no employee matches the user, the issuer fields keep their previous text.
             Dim mEntity = BussinessTier.EmployeeBus.GetItemByKey(mUserID)
             If mEntity IsNot Nothing Then
-                txtIssuer.Text = mEntity.Name
-                txtEmail.Text = mEntity.Email
+                txtOffered.Text = mEntity.Name
+                txtOfferedEmail.Text = mEntity.Email
                 txtTel.Text = mEntity.Tel
             End If
-            dtgQuotation.Refresh()
-            LMquotation_date.Focus()
+            dgDetail.Refresh()
+            txtDat.Focus()
 
 
         Catch ex As Exception
@@ -75,7 +72,7 @@ Partial Public Class frmQuotation
         End Try
 
     End Sub
-    Private Sub bbiDelete_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub bbiDelete_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
 
         ' mState must already be set, because ToUpper on Nothing throws.
         Select Case mState.ToUpper()
@@ -83,113 +80,113 @@ Partial Public Class frmQuotation
                 Me.Close()
             Case ENUM_STATE.EDIT, ENUM_STATE.INSERT
                 mState = ENUM_STATE.VIEW
-                Call SetState(mState)
-                Call mSetCaptionForButton(btnNew, m1stCaptionNew, m1stHelpNew)
-                Call mSetIconButton(btnNew, 1)
+                Call mDisablePanel(mState)
+                Call mSetCaptionForButton(btnAdd, m1stCaptionNew, m1stHelpNew)
+                Call mSetIconButton(btnAdd, 1)
                 Call mSetCaptionForButton(btnEdit, m1stCaptionEdit, m1stHelpEdit)
                 Call mSetIconButton(btnEdit, 1)
                 SetDisableControl()
-                ' mCurrentRow is -1 when the list is empty, so no record is reloaded.
-                If mCurrentRow >= 0 Then
-                    LoadInfo(CType(mlstQuotation.Item(mCurrentRow), QuotationEntity).ID)
+                ' indexItem is -1 when the list is empty, so no record is reloaded.
+                If indexItem >= 0 Then
+                    LoadInfo(CType(arrQuotation.Item(indexItem), QuotationEntity).ID)
                 End If
-                Call LoadToolBar()
+                Call mMovingButtonEnableChanged()
         End Select
     End Sub
-    Private Sub bbiMoveBackward_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If mCurrentRow > 0 Then
-            mCurrentRow = mCurrentRow - 1
-            LoadInfo(CType(mlstQuotation.Item(mCurrentRow), QuotationEntity).ID)
+    Private Sub bbiMoveBackward_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPre.Click
+        If indexItem > 0 Then
+            indexItem = indexItem - 1
+            LoadInfo(CType(arrQuotation.Item(indexItem), QuotationEntity).ID)
         End If
-        Call LoadToolBar()
+        Call mMovingButtonEnableChanged()
     End Sub
-    Private Sub bbiMoveForward_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If mCurrentRow < mlstQuotation.Count - 1 Then
-            mCurrentRow = mCurrentRow + 1
-            LoadInfo(CType(mlstQuotation.Item(mCurrentRow), QuotationEntity).ID)
+    Private Sub bbiMoveForward_ItemClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
+        If indexItem < arrQuotation.Count - 1 Then
+            indexItem = indexItem + 1
+            LoadInfo(CType(arrQuotation.Item(indexItem), QuotationEntity).ID)
         End If
-        Call LoadToolBar()
+        Call mMovingButtonEnableChanged()
     End Sub
-    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         mState = ENUM_STATE.INSERT
-        With dtgQuotation
+        With dgDetail
             .ReadOnly = False
             .AllowUserToAddRows = False
-            .Columns(colCodeProduct.Name).ReadOnly = False
+            .Columns(colProductID.Name).ReadOnly = False
             .Columns(colQuantity.Name).ReadOnly = False
         End With
-        If mTbl.Rows.Count > 0 Then
+        If tblData.Rows.Count > 0 Then
             ' Adds an empty row for new input only when lines already exist. An empty table gets
             ' no extra row.
-            mTbl.Rows.Add(mTbl.NewRow)
+            tblData.Rows.Add(tblData.NewRow)
         End If
-        Call SetState(mState)
-        Call mSetCaptionForButton(btnNew, m1stCaptionSave, m1stHelpSave)
-        Call mSetIconButton(btnNew, 2)
-        btnNew.Enabled = True
+        Call mDisablePanel(mState)
+        Call mSetCaptionForButton(btnAdd, m1stCaptionSave, m1stHelpSave)
+        Call mSetIconButton(btnAdd, 2)
+        btnAdd.Enabled = True
         Call mSetCaptionForButton(btnEdit, m1stCaptionDelete, m1stHelpDelete)
         Call mSetIconButton(btnEdit, 2)
-        mStrQuotationNumber = BussinessTier.QuotationBus.GetNewNumberQuotation(mMonth, mYear)
-        txtQuotationNumber.Text = mStrSalePoint & "/" & IIf(mStrDepartment = String.Empty, String.Empty, mStrDepartment & "/") & mStrQuotationNumber
-        dtgQuotation.Refresh()
-        LMquotation_date.Focus()
+        mStrQuotationNumber = BussinessTier.QuotationBus.GetNewNumberQuotation(intMonth, intYear)
+        txtNumber.Text = mStrSalePoint & "/" & IIf(mStrDepartment = String.Empty, String.Empty, mStrDepartment & "/") & mStrQuotationNumber
+        dgDetail.Refresh()
+        txtDat.Focus()
 
     End Sub
-    Private Sub btnDeleted_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnDeleted_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
-            If mShowMessage("mDeleteRecord", "mCaptionConfirm", "mMessageDeleteRecord" & txtQuotationNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+            If mShowMessage("mDeleteRecord", "mCaptionConfirm", "mMessageDeleteRecord" & txtNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
                 ' Deletion goes through a status update with 0. The entry is then dropped from the
                 ' local list as well.
-                BussinessTier.QuotationBus.UpdateStatus(mQuotationID, 0)
+                BussinessTier.QuotationBus.UpdateStatus(strQuotID, 0)
                 ' The position moves to the previous quotation. At the first entry it stays at 0,
                 ' and with an empty list it becomes -1 and controls are disabled.
-                mlstQuotation.RemoveAt(mCurrentRow)
-                If mlstQuotation.Count > 0 Then
-                    If mCurrentRow > 0 Then
-                        mCurrentRow = mCurrentRow - 1
-                    Else : mCurrentRow = 0
+                arrQuotation.RemoveAt(indexItem)
+                If arrQuotation.Count > 0 Then
+                    If indexItem > 0 Then
+                        indexItem = indexItem - 1
+                    Else : indexItem = 0
                     End If
                 Else
-                    mCurrentRow = -1
+                    indexItem = -1
                     SetDisableControl()
                 End If
                 ' -1 means there is nothing left to load.
-                If mCurrentRow >= 0 Then
-                    LoadInfo(CType(mlstQuotation.Item(mCurrentRow), QuotationEntity).ID)
+                If indexItem >= 0 Then
+                    LoadInfo(CType(arrQuotation.Item(indexItem), QuotationEntity).ID)
 
                 End If
-                Call LoadToolBar()
+                Call mMovingButtonEnableChanged()
             End If
 
         Catch ex As Exception
             Call mShowException(ex)
         End Try
     End Sub
-    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
             Select Case mState.ToUpper()
                 Case ENUM_STATE.VIEW
-                    With dtgQuotation
+                    With dgDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
-                        .Columns(colCodeProduct.Name).ReadOnly = False
+                        .Columns(colProductID.Name).ReadOnly = False
                         .Columns(colQuantity.Name).ReadOnly = False
                         .Columns(colUnit.Name).ReadOnly = True
                         .Columns(colUnitPrice.Name).ReadOnly = False
 
                     End With
 
-                    If mTbl.Rows.Count > 0 Then
-                        mTbl.Rows.Add(mTbl.NewRow)
+                    If tblData.Rows.Count > 0 Then
+                        tblData.Rows.Add(tblData.NewRow)
                     End If
                     mState = ENUM_STATE.EDIT
-                    Call SetState(mState)
-                    Call mSetCaptionForButton(btnNew, m1stCaptionSave, m1stHelpSave)
-                    Call mSetIconButton(btnNew, 2)
+                    Call mDisablePanel(mState)
+                    Call mSetCaptionForButton(btnAdd, m1stCaptionSave, m1stHelpSave)
+                    Call mSetIconButton(btnAdd, 2)
                     Call mSetCaptionForButton(btnEdit, m1stCaptionDelete, m1stHelpDelete)
                     Call mSetIconButton(btnEdit, 2)
                     EnableEditControl()
-                    LMquotation_date.Focus()
+                    txtDat.Focus()
                 Case ENUM_STATE.EDIT, ENUM_STATE.INSERT
                     Try
                         ' One waiting form is reused across saves. It is hidden, not closed, in
@@ -206,14 +203,14 @@ Partial Public Class frmQuotation
                         ' When validation fails, the form stays in edit or insert mode with the
                         ' save and cancel captions.
                         If CheckValidate() Then
-                            SaveQuotation()
+                            mSave()
                             mState = ENUM_STATE.VIEW
-                            Call SetState(mState)
-                            Call mSetCaptionForButton(btnNew, m1stCaptionNew, m1stHelpNew)
-                            Call mSetIconButton(btnNew, 1)
+                            Call mDisablePanel(mState)
+                            Call mSetCaptionForButton(btnAdd, m1stCaptionNew, m1stHelpNew)
+                            Call mSetIconButton(btnAdd, 1)
                             Call mSetCaptionForButton(btnEdit, m1stCaptionEdit, m1stHelpEdit)
                             Call mSetIconButton(btnEdit, 1)
-                            Call LoadToolBar()
+                            Call mMovingButtonEnableChanged()
                             Application.DoEvents()
                         End If
                     Catch ex As Exception
@@ -229,7 +226,7 @@ Partial Public Class frmQuotation
         End Try
 
     End Sub
-    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         PrintQuotation()
     End Sub
     Private Sub PrintQuotation()
@@ -237,9 +234,9 @@ Partial Public Class frmQuotation
         objReportSource = "rptQuotation"
         Dim strOrderBy As String
         strOrderBy = "rptQuotation"
-        ' The report is built for the quotation currently loaded, through mQuotationID, and the
+        ' The report is built for the quotation currently loaded, through strQuotID, and the
         ' date text shown.
-        Dim mRpt As New frmPrintGeneral(objReportSource, mQuotationID, strOrderBy, LMquotation_date.Text)
+        Dim mRpt As New frmPrintGeneral(objReportSource, strQuotID, strOrderBy, txtDat.Text)
         mRpt.MdiParent = Me.ParentForm
         Call mShowForm(mRpt)
     End Sub
@@ -249,9 +246,9 @@ Partial Public Class frmQuotation
             mMenu = BussinessTier.MenuBus.GetItemByCommand("System.MenuCustomer")
             Dim frmCusList As New frmCustomerList(mMenu.itemID)
             mShowFromDialog(frmCusList)
-            SetEnableControl()
+            SetEnableControl(sender, e)
 
-            txtCustomerCode.Focus()
+            txtObjectID.Focus()
         Catch ex As Exception
             Call mShowException(ex)
         End Try
@@ -266,22 +263,22 @@ Partial Public Class frmQuotation
 
         cus = BussinessTier.CustomerBus.GetItemByKey(pCustomerID)
         If cus IsNot Nothing Then
-            txtCuCustomerName.Text = cus.Name
-            txtCuAddress.Text = cus.Address
-            txtCuTel.Text = cus.Tel
-            txtCickIdContactName.Text = cus.Contact
-            txtCuContactEmail.Text = cus.ContactEmail
-            txtContactPhone.Text = cus.ContactPhone
-            txtCuFax.Text = cus.Fax
+            txtObjectName.Text = cus.Name
+            txtAddress.Text = cus.Address
+            txtTel.Text = cus.Tel
+            txtReceiver.Text = cus.Contact
+            txtContactEmail.Text = cus.ContactEmail
+            txtContactMobile.Text = cus.ContactPhone
+            txtFax.Text = cus.Fax
         Else
-            txtCuCustomerName.ReadOnly = False
-            txtCuAddress.ReadOnly = False
-            txtCuTel.ReadOnly = False
-            txtCuFax.ReadOnly = False
-            txtCuCustomerName.BackColor = mColorEnable
-            txtCuAddress.BackColor = mColorEnable
-            txtCuTel.BackColor = mColorEnable
-            txtCuFax.BackColor = mColorEnable
+            txtObjectName.ReadOnly = False
+            txtAddress.ReadOnly = False
+            txtTel.ReadOnly = False
+            txtFax.ReadOnly = False
+            txtObjectName.BackColor = mColorEnable
+            txtAddress.BackColor = mColorEnable
+            txtTel.BackColor = mColorEnable
+            txtFax.BackColor = mColorEnable
         End If
 
     End Sub
@@ -300,7 +297,7 @@ Partial Public Class frmQuotation
         ' In the grid variant, Enter and Down only move focus into the grid, and the key is not
         ' suppressed.
         If e.KeyCode = System.Windows.Forms.Keys.Enter Or e.KeyCode = System.Windows.Forms.Keys.Down Then
-            dtgQuotation.Focus()
+            dgDetail.Focus()
         ElseIf e.KeyCode = System.Windows.Forms.Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
@@ -315,46 +312,46 @@ Partial Public Class frmQuotation
         ' The flag is true only for the duration of this Refresh and is false again for all checks
         ' that follow.
         mCheckValidate = True
-        dtgQuotation.Refresh()
+        dgDetail.Refresh()
         mCheckValidate = False
         ' The date text is converted implicitly. Text that is not a date throws here, and the
         ' caller's handler shows the exception.
-        mdat = LMquotation_date.Text
+        mdat = txtDat.Text
         ' A date outside the system month and year is allowed only when the user confirms.
         ' Answering No keeps the form in its current state.
-        If mdat.Month <> dtpSystemDate.Value.Month Or mdat.Year <> dtpSystemDate.Value.Year Then
+        If mdat.Month <> dtpMonth.Value.Month Or mdat.Year <> dtpMonth.Value.Year Then
             If mShowMessage("mWarning", "mCaptionConfirm", "mMonthDataNotSameMonthOfSystem", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
-                LMquotation_date.Focus()
+                txtDat.Focus()
                 Return False
             End If
         End If
         ' The contact phone is the only customer field required before saving.
-        If txtContactPhone.Text = String.Empty Then
+        If txtContactMobile.Text = String.Empty Then
             mShowMessage("mWarning", "mCaptionMessage", "mMessageCustomer", mStrCaptionMessage)
-            txtContactPhone.Focus()
+            txtContactMobile.Focus()
             Return False
         End If
         If mState = "INSERT" Or mState = "EDIT" Then
 
             ' The loop stops one short of the last row. In insert and edit mode a blank row is
             ' appended to a non-empty table for new input, so that trailing row is never checked.
-            For i = 0 To mTbl.Rows.Count - 2
-                row = mTbl.Rows.Item(i)
+            For i = 0 To tblData.Rows.Count - 2
+                row = tblData.Rows.Item(i)
                 ' Appending an empty string lets a DBNull or Nothing cell compare equal to an
                 ' empty string instead of failing the comparison.
-                If (row.Item("ProductCode") & String.Empty) = String.Empty Then
+                If (row.Item("colProductID") & String.Empty) = String.Empty Then
                     mShowMessage("mMessageBusine", "mCaptionBusine", "mMessageProductCode", mStrCaptionMessage)
                     ' Resets the search field to its first entry before focus moves to the faulty
                     ' cell.
-                    cmbSearchField.SelectedIndex = 0
-                    dtgQuotation.Focus()
-                    dtgQuotation.CurrentCell = dtgQuotation.Rows(i).Cells(ProductCode.Name)
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    dgDetail.CurrentCell = dgDetail.Rows(i).Cells(colProductID.Name)
                     Return False
                 ElseIf (row.Item("Name") & String.Empty) = String.Empty Then
                     mShowMessage("mMessageBusine", "mCaptionBusine", "mMessageQuaName", mStrCaptionMessage)
-                    cmbSearchField.SelectedIndex = 0
-                    dtgQuotation.Focus()
-                    dtgQuotation.CurrentCell = dtgQuotation.Rows(i).Cells(colQuantity.Name)
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    dgDetail.CurrentCell = dgDetail.Rows(i).Cells(colQuantity.Name)
                     Return False
                 End If
             Next
@@ -364,10 +361,10 @@ Partial Public Class frmQuotation
         ' If the number was taken meanwhile, a fresh one is fetched and shown, and validation
         ' still returns True. The replaced number is the one held when saving continues.
         If mState = ENUM_STATE.INSERT Then
-            If BussinessTier.QuotationBus.IsExistNumber(mStrQuotationNumber, mMonth, mYear) Then
-                mShowMessage("mMessageBusine", "mCaptionMessage", "mMessageExistRecord" & txtQuotationNumber.Text & "mMessageSuggestNumber", mStrCaptionMessage)
-                mStrQuotationNumber = BussinessTier.QuotationBus.GetNewNumberQuotation(mMonth, mYear)
-                txtQuotationNumber.Text = mStrSalePoint & "/" & IIf(mStrDepartment = String.Empty, String.Empty, mStrDepartment & "/") & mStrQuotationNumber
+            If BussinessTier.QuotationBus.IsExistNumber(mStrQuotationNumber, intMonth, intYear) Then
+                mShowMessage("mMessageBusine", "mCaptionMessage", "mMessageExistRecord" & txtNumber.Text & "mMessageSuggestNumber", mStrCaptionMessage)
+                mStrQuotationNumber = BussinessTier.QuotationBus.GetNewNumberQuotation(intMonth, intYear)
+                txtNumber.Text = mStrSalePoint & "/" & IIf(mStrDepartment = String.Empty, String.Empty, mStrDepartment & "/") & mStrQuotationNumber
             End If
         End If
         Return True

@@ -7,14 +7,8 @@ Partial Public Class frmQuotation
 
 #Region "Declare"
 
-    Private iFormState As String
-    Private iQuotationNumber As String
-    Private iQuotationID As String
-    Private iQuotationIndex As Integer
     Private iFullName As String
     Private iIDCard As String
-    Private iOrderList As ArrayList
-    Private iDT As DataTable
 
 
 #End Region
@@ -24,32 +18,32 @@ Partial Public Class frmQuotation
         ' Every detail and sub-quantity ID made during this save is appended here, so that each
         ' new ID can be checked against all the earlier ones.
         Dim iDetailID As String = String.Empty
-        If iDT.Rows.Count > 0 Then
+        If tblData.Rows.Count > 0 Then
             ' The grid always keeps one trailing blank row (see grdView_CellLeave), so it is
-            ' dropped here so that it is not saved. It is removed from iDT itself, so it stays
+            ' dropped here so that it is not saved. It is removed from tblData itself, so it stays
             ' removed even if the Edit branch exits early.
-            iDT.Rows.RemoveAt(iDT.Rows.Count - 1)
+            tblData.Rows.RemoveAt(tblData.Rows.Count - 1)
         End If
 
-        If iFormState.ToUpper = "NEW" Then
+        If mState.ToUpper = "INSERT" Then
 
             Dim iEntity As New QuotationEntity
 
             With iEntity
                 .ID = SMmodule.mGetNewID()
-                .Date = txtDate.Text
+                .Date = txtDat.Text
                 .EndDate = txtEndDate.Text
                 .DeliveryTerm = txtDeliveryTerm.Text
-                .Contact = txtContact.Text
+                .Contact = txtReceiver.Text
                 .paymentTerm = txtPaymentTerm.Text ''''Saturday, November 10, 2018 
-                .Number = iQuotationNumber
+                .Number = mStrQuotationNumber
                 ' For example, "Full Name - 123", or just "Full Name" when iIDCard is empty.
                 .Sign = iFullName & IIf(iIDCard = String.Empty, String.Empty, " - " & iIDCard)
-                .CustomerID = txtID.Text
-                .CustomerName = txtName.Text
+                .CustomerID = txtObjectID.Text
+                .CustomerName = txtObjectName.Text
                 .CustomerAddress = txtAddress.Text
                 .Tel = txtTel.Text 'tel
-                .Note = txtdescription.Text
+                .Note = txtNote.Text
                 .Fax = txtFax.Text
                 .Status = 1
                 .UserID = SMmodule.mUserID
@@ -57,24 +51,24 @@ Partial Public Class frmQuotation
                 ' A new quotation is its own root. Later revisions copy this RootID, which ties
                 ' every revision of the quotation together.
                 .RootID = .ID
-                .Email = txtEmail.Text
+                .Email = txtContactEmail.Text
                 .Tolerance = txtTolerance.Text
                 .Chat = txtChat.Text
-                .contactMobile = txtContactPhone.Text
+                .contactMobile = txtContactMobile.Text
                 .offered = txtOffered.Text
                 .offeredEmail = txtOfferedemail.Text
-                .offeredMobile = txtOfferedPhone.Text
+                .offeredMobile = txtOfferedMobile.Text
                 .StoreID = SMmodule.mStoreID
             End With
             QuotationBus.AddNew(iEntity)
-            iQuotationID = iEntity.ID
-            iOrderList.Add(iEntity)
+            strQuotID = iEntity.ID
+            arrQuotation.Add(iEntity)
             ' The index points at the entry just appended, so a later Edit replaces this entry in
             ' place.
-            iQuotationIndex = iOrderList.Count - 1
+            indexItem = arrQuotation.Count - 1
 
             Dim I As Integer = 0
-            For Each r As DataRow In iDT.Rows
+            For Each r As DataRow In tblData.Rows
                 I += 1
                 Dim iDetailEntity As New QuotationDetailEntity
                 With iDetailEntity
@@ -109,9 +103,9 @@ Partial Public Class frmQuotation
                 QuotationDetailBus.AddNew(iDetailEntity)
 
                 'QA2
-                Dim iGridRow As DataGridViewRow = grdView.Rows(I - 1)
+                Dim iGridRow As DataGridViewRow = dgDetail.Rows(I - 1)
                 ' The grid row at the same position as the DataRow is read, which relies on the
-                ' grid order matching the iDT order. Its Tag, when set, holds the table of
+                ' grid order matching the tblData order. Its Tag, when set, holds the table of
                 ' sub-quantities for that line.
                 If iGridRow.Tag Is Nothing = False Then
                     Dim iDT2 As DataTable = iGridRow.Tag
@@ -137,11 +131,11 @@ Partial Public Class frmQuotation
                 'QA2
             Next
 
-        ElseIf iFormState.ToUpper = "EDIT" Then
+        ElseIf mState.ToUpper = "EDIT" Then
             ' No existing entry to revise, so nothing is written.
-            If iQuotationIndex < 0 Then Exit Sub
+            If indexItem < 0 Then Exit Sub
             'Update Old Order
-            QuotationBus.UpdateStatusByRootID(QuotationBus.GetItemByKey(iQuotationID).RootID, 2)
+            QuotationBus.UpdateStatusByRootID(QuotationBus.GetItemByKey(strQuotID).RootID, 2)
 
             ' Every revision sharing the old RootID has already been set to status 2. The revision
             ' built here is added with status 1, so it becomes the only current one.
@@ -149,34 +143,34 @@ Partial Public Class frmQuotation
 
             With iEntity
                 .ID = SMmodule.mGetNewID()
-                .Date = txtDate.Text
+                .Date = txtDat.Text
                 .EndDate = txtEndDate.Text
                 .DeliveryTerm = txtDeliveryTerm.Text
-                .Contact = txtContact.Text
+                .Contact = txtReceiver.Text
                 .paymentTerm = txtPaymentTerm.Text ''''Saturday, November 10, 2018 
-                .Number = iQuotationNumber
+                .Number = mStrQuotationNumber
                 ' The signature is carried over from the previous revision, not taken from the
                 ' current user.
-                .Sign = QuotationBus.GetItemByKey(iQuotationID).Sign
-                .CustomerID = txtID.Text
-                .CustomerName = txtName.Text
+                .Sign = QuotationBus.GetItemByKey(strQuotID).Sign
+                .CustomerID = txtObjectID.Text
+                .CustomerName = txtObjectName.Text
                 .CustomerAddress = txtAddress.Text
                 .Tel = txtTel.Text 'tel
-                .Note = txtdescription.Text
+                .Note = txtNote.Text
                 .Fax = txtFax.Text
                 .Status = 1
                 .UserID = SMmodule.mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
                 ' The new revision keeps the root of the old one, so later edits mark this chain
                 ' as a whole.
-                .RootID = QuotationBus.GetItemByKey(iQuotationID).RootID
-                .Email = txtEmail.Text
+                .RootID = QuotationBus.GetItemByKey(strQuotID).RootID
+                .Email = txtContactEmail.Text
                 .Tolerance = txtTolerance.Text
                 .Chat = txtChat.Text
-                .contactMobile = txtContactPhone.Text
+                .contactMobile = txtContactMobile.Text
                 .offered = txtOffered.Text
                 .offeredEmail = txtOfferedemail.Text
-                .offeredMobile = txtOfferedPhone.Text
+                .offeredMobile = txtOfferedMobile.Text
                 .StoreID = SMmodule.mStoreID
             End With
 
@@ -184,15 +178,15 @@ Partial Public Class frmQuotation
 
             'update order
 
-            OrderBus.UpdateQuationtionID(iQuotationID, iEntity.ID)
+            OrderBus.UpdateQuationtionID(strQuotID, iEntity.ID)
 
-            ' Orders are relinked above while iQuotationID still holds the old ID. It may only be
+            ' Orders are relinked above while strQuotID still holds the old ID. It may only be
             ' replaced after that call.
-            iOrderList(iQuotationIndex) = iEntity
-            iQuotationID = iEntity.ID
+            arrQuotation(indexItem) = iEntity
+            strQuotID = iEntity.ID
 
             Dim I As Integer = 0
-            For Each r As DataRow In iDT.Rows
+            For Each r As DataRow In tblData.Rows
                 I += 1
                 Dim iDetailEntity As New QuotationDetailEntity
                 With iDetailEntity
@@ -222,7 +216,7 @@ Partial Public Class frmQuotation
                 QuotationDetailBus.AddNew(iDetailEntity)
 
                 'QA2
-                Dim iGridRow As DataGridViewRow = grdView.Rows(I - 1)
+                Dim iGridRow As DataGridViewRow = dgDetail.Rows(I - 1)
                 If iGridRow.Tag Is Nothing = False Then
                     Dim iDT2 As DataTable = iGridRow.Tag
                     Dim J As Integer = 1 'Index Row
@@ -251,32 +245,32 @@ Partial Public Class frmQuotation
 
     End Sub
 
-    Private Sub grdView_CellLeave(sender As Object, e As DataGridViewCellCancelEventArgs)
+    Private Sub grdView_CellLeave(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgDetail.CellValidating
 
-        If (iFormState = "VIEW") Then Exit Sub
+        If (mState = "VIEW") Then Exit Sub
 
         ' Leaving any cell on the last row adds a new blank row, so a blank row is always
         ' available to type into.
-        If e.RowIndex = iDT.Rows.Count - 1 Then
+        If e.RowIndex = tblData.Rows.Count - 1 Then
 
             InitNewRow()
         End If
     End Sub
-    Private Sub grdView_RowEnter(sender As Object, e As EventArgs)
-        If (iFormState = "VIEW") Then Exit Sub
+    Private Sub grdView_RowEnter(sender As Object, e As EventArgs) Handles dgDetail.Enter
+        If (mState = "VIEW") Then Exit Sub
 
         ' A non-zero row count converts to True, so a row is added only when the table is empty.
-        If iDT.Rows.Count Then Exit Sub
+        If tblData.Rows.Count Then Exit Sub
 
         Call InitNewRow()
     End Sub
-    Private Sub grdView_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs)
+    Private Sub grdView_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgDetail.CellValueChanged
 
         Try
-            ' The column name tells mProcessData which values to recalculate. Errors are shown to
+            ' The column name tells CalculateDetail which values to recalculate. Errors are shown to
             ' the user rather than raised out of the grid event.
-            Dim iColName As String = grdView.Columns(e.ColumnIndex).Name
-            Call mProcessData(iColName)
+            Dim iColName As String = dgDetail.Columns(e.ColumnIndex).Name
+            Call CalculateDetail(iColName)
         Catch ex As Exception
             SMmodule.mShowException(ex)
         End Try

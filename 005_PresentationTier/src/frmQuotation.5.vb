@@ -13,11 +13,6 @@ Partial Public Class frmQuotation
     ''' <summary>
     ''' Compared against a fixed state to block customer lookups, date checks and processing.
     ''' </summary>
-    Private idp As String       'State Proccess
-    Private idr As String       'ID Current
-    Private iec As Integer
-    Private ied As Integer
-    Private ieg As ArrayList
     Private ieh As Integer
 
 #End Region
@@ -32,12 +27,12 @@ Partial Public Class frmQuotation
         Try
             Dim amount As Double = 0
             Dim priceAfter As Double = 0
-            Dim row As DataGridViewRow = grd.CurrentRow
+            Dim row As DataGridViewRow = dgDetail.CurrentRow
             Dim caption As String
 
             caption = g.ax(736425043)
             Select Case columnName.ToLower
-                Case tdProductID.Name.ToLower
+                Case colProductID.Name.ToLower
                     ' Concatenating with String.Empty turns a Nothing cell into an empty string
                     ' before Trim.
                     Dim productID As String = row.Cells(columnName).Value & String.Empty
@@ -54,33 +49,33 @@ Partial Public Class frmQuotation
                         ' line is cleared.
                         If productID = String.Empty Then
                             row.Cells(columnName).Value = productID
-                            row.Cells(tdProductName.Name).Value = String.Empty
-                            row.Cells(tdUnitID.Name).Value = String.Empty
+                            row.Cells(colProductName.Name).Value = String.Empty
+                            row.Cells(colUnit.Name).Value = String.Empty
                             Exit Sub
                         End If
                     End If
                     Dim product As EntityTier.ProductEntity = BussinessTier.ProductBus.GetItemByKey(productID)
                     row.Cells(columnName).Value = product.ID
-                    row.Cells(tdProductName.Name).Value = product.Name & IIf(product.Spec <> String.Empty, g.ax(736397636) & product.Spec & g.ax(736397629), String.Empty)
-                    row.Cells(tdUnitID.Name).Value = product.UnitOut
-                    row.Cells(tdQuantityRate.Name).Value = SMmodule.SMmodule.mFormatNumber(product.QuantityRate, SM.mIntDigit_Quantity)
+                    row.Cells(colProductName.Name).Value = product.Name & IIf(product.Spec <> String.Empty, g.ax(736397636) & product.Spec & g.ax(736397629), String.Empty)
+                    row.Cells(colUnit.Name).Value = product.UnitOut
+                    row.Cells(colQtyRate.Name).Value = SMmodule.SMmodule.mFormatNumber(product.QuantityRate, SM.mIntDigit_Quantity)
                     Dim category As EntityTier.CategoriesEntity = BussinessTier.CategoriesBus.GetItemByKey(product.CategoryID)
                     ' Categories flagged IsExportBySpec put a fixed marker in the special column.
                     If category.IsExportBySpec = True Then
-                        row.Cells(tdSpecial.Name).Value = g.ax(736424245)
+                        row.Cells(colSpecDetail.Name).Value = g.ax(736424245)
                     Else
-                        row.Cells(tdSpecial.Name).Value = String.Empty
+                        row.Cells(colSpecDetail.Name).Value = String.Empty
                     End If
                     ' Every newly picked product starts with a discount of 10. The price after and
                     ' amounts below use that value.
-                    row.Cells(tdDiscount.Name).Value = 10
-                    row.Cells(tdPrice.Name).Value = SMmodule.SMmodule.mFormatNumber(product.SalePrice, SM.mIntDigit_Price)
+                    row.Cells(colTaxRate.Name).Value = 10
+                    row.Cells(colUnitPriceNoneVAT.Name).Value = SMmodule.SMmodule.mFormatNumber(product.SalePrice, SM.mIntDigit_Price)
                     Dim price As Double = product.SalePrice
-                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(tdQuantity.Name).Value)
+                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(colQuantity.Name).Value)
 
                     amount = price * quantity
 
-                    Dim discount As Double = SM.mGetNumberDouble(row.Cells(tdDiscount.Name).Value)
+                    Dim discount As Double = SM.mGetNumberDouble(row.Cells(colTaxRate.Name).Value)
                     Dim amountAfter As Double
                     If discount = 0 Then
                         priceAfter = price
@@ -92,29 +87,29 @@ Partial Public Class frmQuotation
                         priceAfter = price + Math.Round(price * discount / 100)
                         amountAfter = priceAfter * quantity
                     End If
-                    row.Cells(tdPriceAfter.Name).Value = SM.mFormatNumber(priceAfter, SM.mIntDigit_Price)
-                    row.Cells(tdAmount.Name).Value = SM.mFormatNumber(amount, SM.mIntDigit_Amount)
-                    row.Cells(tdAmountAfter.Name).Value = SM.mFormatNumber(amountAfter, SM.mIntDigit_Amount)
+                    row.Cells(colUnitPrice.Name).Value = SM.mFormatNumber(priceAfter, SM.mIntDigit_Price)
+                    row.Cells(colAmountNoneVAT.Name).Value = SM.mFormatNumber(amount, SM.mIntDigit_Amount)
+                    row.Cells(colAmount.Name).Value = SM.mFormatNumber(amountAfter, SM.mIntDigit_Amount)
                     ' Products with a single unit get no second unit and no converted quantity.
                     If product.UnitID = product.UnitID2 Then
-                        row.Cells(tdUnitID2.Name).Value = String.Empty
+                        row.Cells(colUnit2.Name).Value = String.Empty
                     ElseIf product.UnitID <> product.UnitID2 Then
                         ' The second unit is whichever of the product's two units is not the sales
                         ' unit UnitOut.
-                        row.Cells(tdUnitID2.Name).Value = IIf(product.UnitID = product.UnitOut, product.UnitID2, product.UnitID)
+                        row.Cells(colUnit2.Name).Value = IIf(product.UnitID = product.UnitOut, product.UnitID2, product.UnitID)
                         Dim quantityRate As Double = product.QuantityRate
                         ' CDate throws when the date box is empty or not a date, so the conversion
                         ' needs a filled date. The error lands in the Catch below.
-                        Dim quantity2 As Double = SM.mGetConvertionQuantity(product.ID, String.Empty, SM.mGetNumberDouble(row.Cells(tdQuantity.Name).Value), row.Cells(tdUnitID.Name).Value, row.Cells(tdUnitID2.Name).Value, CDate(txtDate.Text))
-                        row.Cells(tdQuantity2.Name).Value = SM.mFormatNumber(quantity2, SM.mIntDigit_Quantity)
+                        Dim quantity2 As Double = SM.mGetConvertionQuantity(product.ID, String.Empty, SM.mGetNumberDouble(row.Cells(colQuantity.Name).Value), row.Cells(colUnit.Name).Value, row.Cells(colUnit2.Name).Value, CDate(txtDat.Text))
+                        row.Cells(colQuantity2.Name).Value = SM.mFormatNumber(quantity2, SM.mIntDigit_Quantity)
                     End If
-                Case tdUnitID.Name.ToLower
-                    If row.Cells(tdProductID.Name).Value & String.Empty = String.Empty Then
-                        row.Cells(tdUnitID.Name).Value = String.Empty
+                Case colUnit.Name.ToLower
+                    If row.Cells(colProductID.Name).Value & String.Empty = String.Empty Then
+                        row.Cells(colUnit.Name).Value = String.Empty
                         Exit Sub
                     End If
-                    Dim product As EntityTier.ProductEntity = BussinessTier.ProductBus.GetItemByKey(row.Cells(tdProductID.Name).Value & String.Empty)
-                    Dim unitID As String = row.Cells(tdUnitID.Name).Value & String.Empty
+                    Dim product As EntityTier.ProductEntity = BussinessTier.ProductBus.GetItemByKey(row.Cells(colProductID.Name).Value & String.Empty)
+                    Dim unitID As String = row.Cells(colUnit.Name).Value & String.Empty
                     unitID = unitID.ToString.ToUpper
                     ' Only the product's own two units are accepted, compared in upper case. Any
                     ' other entry opens the unit picker.
@@ -122,23 +117,23 @@ Partial Public Class frmQuotation
                         Dim unitChoice As New frmUnitChoice(caption, product.ID)
                         SMmodule.SMmodule.mShowFromDialog(unitChoice)
                         unitID = unitChoice.retUnitID
-                        row.Cells(tdUnitID.Name).Value = unitID
+                        row.Cells(colUnit.Name).Value = unitID
                     Else
-                        row.Cells(tdUnitID.Name).Value = unitID
+                        row.Cells(colUnit.Name).Value = unitID
                     End If
 
                     ' Clearing the unit in the picker leaves the line without a unit.
                     If unitID = String.Empty Then
-                        row.Cells(tdUnitID.Name).Value = String.Empty
+                        row.Cells(colUnit.Name).Value = String.Empty
                         Exit Sub
                     End If
-                Case tdPrice.Name.ToLower
-                    Dim price As Double = SM.mGetNumberDouble(row.Cells(tdPrice.Name).Value)
-                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(tdQuantity.Name).Value)
+                Case colUnitPriceNoneVAT.Name.ToLower
+                    Dim price As Double = SM.mGetNumberDouble(row.Cells(colUnitPriceNoneVAT.Name).Value)
+                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(colQuantity.Name).Value)
                     Dim lineAmount As Double = price * quantity
 
 
-                    Dim discount As Double = SM.mGetNumberDouble(row.Cells(tdDiscount.Name).Value)
+                    Dim discount As Double = SM.mGetNumberDouble(row.Cells(colTaxRate.Name).Value)
                     Dim linePriceAfter As Double, lineAmountAfter As Double
                     If discount = 0 Then
                         linePriceAfter = price
@@ -150,18 +145,18 @@ Partial Public Class frmQuotation
 
                         lineAmountAfter = linePriceAfter * quantity
                     End If
-                    row.Cells(tdPriceAfter.Name).Value = SM.mFormatNumber(linePriceAfter, SM.mIntDigit_Price)
+                    row.Cells(colUnitPrice.Name).Value = SM.mFormatNumber(linePriceAfter, SM.mIntDigit_Price)
 
-                    row.Cells(tdAmount.Name).Value = SM.mFormatNumber(lineAmount, SM.mIntDigit_Amount)
-                    row.Cells(tdAmountAfter.Name).Value = SM.mFormatNumber(lineAmountAfter, SM.mIntDigit_Amount)
+                    row.Cells(colAmountNoneVAT.Name).Value = SM.mFormatNumber(lineAmount, SM.mIntDigit_Amount)
+                    row.Cells(colAmount.Name).Value = SM.mFormatNumber(lineAmountAfter, SM.mIntDigit_Amount)
 
                     CalculateTotal()
-                Case tdDiscount.Name.ToLower
-                    Dim price As Double = SM.mGetNumberDouble(row.Cells(tdPrice.Name).Value)
-                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(tdQuantity.Name).Value)
+                Case colTaxRate.Name.ToLower
+                    Dim price As Double = SM.mGetNumberDouble(row.Cells(colUnitPriceNoneVAT.Name).Value)
+                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(colQuantity.Name).Value)
                     Dim lineAmount As Double = price * quantity
 
-                    Dim discount As Double = SM.mGetNumberDouble(row.Cells(tdDiscount.Name).Value)
+                    Dim discount As Double = SM.mGetNumberDouble(row.Cells(colTaxRate.Name).Value)
                     Dim linePriceAfter As Double, lineAmountAfter As Double
                     If discount = 0 Then
                         linePriceAfter = price
@@ -173,78 +168,78 @@ Partial Public Class frmQuotation
 
                         lineAmountAfter = linePriceAfter * quantity
                     End If
-                    row.Cells(tdPriceAfter.Name).Value = SM.mFormatNumber(linePriceAfter, SM.mIntDigit_Price)
-                    row.Cells(tdAmount.Name).Value = SM.mFormatNumber(lineAmount, SM.mIntDigit_Amount)
-                    row.Cells(tdAmountAfter.Name).Value = SM.mFormatNumber(lineAmountAfter, SM.mIntDigit_Amount)
+                    row.Cells(colUnitPrice.Name).Value = SM.mFormatNumber(linePriceAfter, SM.mIntDigit_Price)
+                    row.Cells(colAmountNoneVAT.Name).Value = SM.mFormatNumber(lineAmount, SM.mIntDigit_Amount)
+                    row.Cells(colAmount.Name).Value = SM.mFormatNumber(lineAmountAfter, SM.mIntDigit_Amount)
 
                     CalculateTotal()
-                Case tdPriceAfter.Name.ToLower
+                Case colUnitPrice.Name.ToLower
                     Dim linePriceAfter As Double = SM.mGetNumberDouble(row.Cells(columnName).Value)
-                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(tdQuantity.Name).Value)
+                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(colQuantity.Name).Value)
                     Dim lineAmountAfter As Double = linePriceAfter * quantity
-                    row.Cells(tdAmountAfter.Name).Value = SM.mFormatNumber(lineAmountAfter, SM.mIntDigit_Amount)
-                    If SM.mGetNumberDouble(row.Cells(tdDiscount.Name).Value) <> 0 Then
-                        Dim discount As Double = SM.mGetNumberDouble(row.Cells(tdDiscount.Name).Value)
+                    row.Cells(colAmount.Name).Value = SM.mFormatNumber(lineAmountAfter, SM.mIntDigit_Amount)
+                    If SM.mGetNumberDouble(row.Cells(colTaxRate.Name).Value) <> 0 Then
+                        Dim discount As Double = SM.mGetNumberDouble(row.Cells(colTaxRate.Name).Value)
                         ' Works back from price after by division with no rounding: 275 with
                         ' discount 10 gives 250. A zero discount leaves price and amount as they
                         ' were.
-                        Dim price As Double = SM.mGetNumberDouble(row.Cells(tdPriceAfter.Name).Value) / (1 + discount / 100)
+                        Dim price As Double = SM.mGetNumberDouble(row.Cells(colUnitPrice.Name).Value) / (1 + discount / 100)
                         Dim lineAmount As Double = price * quantity
-                        row.Cells(tdPrice.Name).Value = SM.mFormatNumber(price, SM.mIntDigit_Price)
-                        row.Cells(tdAmount.Name).Value = SM.mFormatNumber(lineAmount, SM.mIntDigit_Amount)
+                        row.Cells(colUnitPriceNoneVAT.Name).Value = SM.mFormatNumber(price, SM.mIntDigit_Price)
+                        row.Cells(colAmountNoneVAT.Name).Value = SM.mFormatNumber(lineAmount, SM.mIntDigit_Amount)
                     End If
 
                     CalculateTotal()
-                Case tdQuantity.Name.ToLower
+                Case colQuantity.Name.ToLower
                     Dim quantity As Double = SM.mGetNumberDouble(row.Cells(columnName).Value)
-                    Dim price As Double = SM.mGetNumberDouble(row.Cells(tdPrice.Name).Value)
+                    Dim price As Double = SM.mGetNumberDouble(row.Cells(colUnitPriceNoneVAT.Name).Value)
                     Dim lineAmount As Double = price * quantity
 
                     ' A quantity change reuses the stored price after instead of recomputing it
                     ' from the discount.
-                    Dim linePriceAfter As Double = SM.mGetNumberDouble(row.Cells(tdPriceAfter.Name).Value)
+                    Dim linePriceAfter As Double = SM.mGetNumberDouble(row.Cells(colUnitPrice.Name).Value)
                     Dim lineAmountAfter As Double = linePriceAfter * quantity
 
-                    row.Cells(tdAmount.Name).Value = SM.mFormatNumber(lineAmount, SM.mIntDigit_Amount)
+                    row.Cells(colAmountNoneVAT.Name).Value = SM.mFormatNumber(lineAmount, SM.mIntDigit_Amount)
 
-                    row.Cells(tdAmountAfter.Name).Value = SM.mFormatNumber(lineAmountAfter, SM.mIntDigit_Amount)
+                    row.Cells(colAmount.Name).Value = SM.mFormatNumber(lineAmountAfter, SM.mIntDigit_Amount)
 
 
                     CalculateTotal()
 
                     ' The second unit and converted quantity are refreshed from the product on
                     ' every quantity change.
-                    Dim product As EntityTier.ProductEntity = BussinessTier.ProductBus.GetItemByKey(row.Cells(tdProductID.Name).Value & String.Empty)
-                    Dim unitID As String = row.Cells(tdUnitID.Name).Value & String.Empty
+                    Dim product As EntityTier.ProductEntity = BussinessTier.ProductBus.GetItemByKey(row.Cells(colProductID.Name).Value & String.Empty)
+                    Dim unitID As String = row.Cells(colUnit.Name).Value & String.Empty
                     unitID = unitID.ToString.ToUpper
                     If product.UnitID = product.UnitID2 Then
-                        row.Cells(tdUnitID2.Name).Value = String.Empty
+                        row.Cells(colUnit2.Name).Value = String.Empty
                     ElseIf product.UnitID <> product.UnitID2 Then
-                        row.Cells(tdUnitID2.Name).Value = IIf(product.UnitID = product.UnitOut, product.UnitID2, product.UnitID)
-                        Dim quantityRate As Double = SM.mGetNumberDouble(row.Cells(tdQuantityRate.Name).Value)
-                        Dim quantity2 As Double = SM.mGetConvertionQuantity(product.ID, String.Empty, SM.mGetNumberDouble(row.Cells(tdQuantity.Name).Value), row.Cells(tdUnitID.Name).Value, row.Cells(tdUnitID2.Name).Value, CDate(txtDate.Text))
-                        row.Cells(tdQuantity2.Name).Value = SM.mFormatNumber(quantity2, SM.mIntDigit_Quantity)
+                        row.Cells(colUnit2.Name).Value = IIf(product.UnitID = product.UnitOut, product.UnitID2, product.UnitID)
+                        Dim quantityRate As Double = SM.mGetNumberDouble(row.Cells(colQtyRate.Name).Value)
+                        Dim quantity2 As Double = SM.mGetConvertionQuantity(product.ID, String.Empty, SM.mGetNumberDouble(row.Cells(colQuantity.Name).Value), row.Cells(colUnit.Name).Value, row.Cells(colUnit2.Name).Value, CDate(txtDat.Text))
+                        row.Cells(colQuantity2.Name).Value = SM.mFormatNumber(quantity2, SM.mIntDigit_Quantity)
                     End If
                     If product Is Nothing Or unitID = String.Empty Then
                         Exit Sub
                     End If
-                Case tdAmountAfter.Name.ToLower
+                Case colAmount.Name.ToLower
 
-                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(tdQuantity.Name).Value)
-                    Dim linePriceAfter As Double = SM.mGetNumberDouble(row.Cells(tdPriceAfter.Name).Value)
-                    Dim lineAmountAfter As Double = SM.mGetNumberDouble(row.Cells(tdAmountAfter.Name).Value)
+                    Dim quantity As Double = SM.mGetNumberDouble(row.Cells(colQuantity.Name).Value)
+                    Dim linePriceAfter As Double = SM.mGetNumberDouble(row.Cells(colUnitPrice.Name).Value)
+                    Dim lineAmountAfter As Double = SM.mGetNumberDouble(row.Cells(colAmount.Name).Value)
                     ' Price after is filled in only when it is zero and quantity is not zero,
                     ' which also avoids dividing by zero: amount 1000 over quantity 4 gives 250. A
                     ' price after that is already set is kept.
                     If quantity <> 0 And linePriceAfter = 0 Then
                         linePriceAfter = Math.Round(lineAmountAfter / quantity, SM.mIntDigit_Price)
-                        row.Cells(tdPriceAfter.Name).Value = SM.mFormatNumber(linePriceAfter, SM.mIntDigit_Price)
+                        row.Cells(colUnitPrice.Name).Value = SM.mFormatNumber(linePriceAfter, SM.mIntDigit_Price)
                     End If
                     CalculateTotal()
-                Case tdQuantityRate.Name.ToLower
-                    Dim quantityRate As Double = SM.mGetNumberDouble(row.Cells(tdQuantityRate.Name).Value)
-                    Dim quantity2 As Double = SM.mGetConvertionQuantity(row.Cells(tdProductID.Name).Value & String.Empty, String.Empty, SM.mGetNumberDouble(row.Cells(tdQuantity.Name).Value), row.Cells(tdUnitID.Name).Value, row.Cells(tdUnitID2.Name).Value, CDate(txtDate.Text))
-                    row.Cells(tdQuantity2.Name).Value = SM.mFormatNumber(quantity2, SM.mIntDigit_Quantity)
+                Case colQtyRate.Name.ToLower
+                    Dim quantityRate As Double = SM.mGetNumberDouble(row.Cells(colQtyRate.Name).Value)
+                    Dim quantity2 As Double = SM.mGetConvertionQuantity(row.Cells(colProductID.Name).Value & String.Empty, String.Empty, SM.mGetNumberDouble(row.Cells(colQuantity.Name).Value), row.Cells(colUnit.Name).Value, row.Cells(colUnit2.Name).Value, CDate(txtDat.Text))
+                    row.Cells(colQuantity2.Name).Value = SM.mFormatNumber(quantity2, SM.mIntDigit_Quantity)
             End Select
         Catch ex As Exception
             SM.mShowException(ex)
@@ -259,16 +254,16 @@ Partial Public Class frmQuotation
             Dim totalAmountAfter As Double = 0
             Dim totalAmount As Double = 0
             Dim totalQuantity As Double = 0
-            For Each row As DataGridViewRow In grd.Rows
-                totalAmountAfter += SM.mGetNumberDouble(row.Cells(tdAmountAfter.Name).Value)
-                totalAmount += SM.mGetNumberDouble(row.Cells(tdAmount.Name).Value)
+            For Each row As DataGridViewRow In dgDetail.Rows
+                totalAmountAfter += SM.mGetNumberDouble(row.Cells(colAmount.Name).Value)
+                totalAmount += SM.mGetNumberDouble(row.Cells(colAmountNoneVAT.Name).Value)
                 ' The quantity total adds up the converted second-unit column, not the quantity
                 ' typed on each line.
-                totalQuantity += SM.mGetNumberDouble(row.Cells(tdQuantity2.Name).Value)
+                totalQuantity += SM.mGetNumberDouble(row.Cells(colQuantity2.Name).Value)
             Next
-            txtAmountAfter.Text = SM.mFormatNumber(totalAmountAfter, SM.mIntDigit_Amount)
-            txtAmount.Text = SM.mFormatNumber(totalAmount, SM.mIntDigit_Amount)
-            txtQuantity.Text = SM.mFormatNumber(totalQuantity, SM.mIntDigit_Quantity)
+            lblSumAmount_value.Text = SM.mFormatNumber(totalAmountAfter, SM.mIntDigit_Amount)
+            lblSumNoneVAT_value.Text = SM.mFormatNumber(totalAmount, SM.mIntDigit_Amount)
+            lblSumQuantitty2_value.Text = SM.mFormatNumber(totalQuantity, SM.mIntDigit_Quantity)
         Catch ex As Exception
             SM.mShowException(ex)
         End Try
@@ -277,81 +272,81 @@ Partial Public Class frmQuotation
 
 #Region "Subscreen Context Events"
 
-    Private Sub txtCustomerID_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub txtCustomerID_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtObjectID.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Suppressing the key press stops Enter from also reaching the text box after focus
             ' moves on.
             e.SuppressKeyPress = True 'NEED SUPPRESS
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Down And txtCustomerID.blnShowList = False Then
+        ElseIf e.KeyCode = Keys.Down And txtObjectID.blnShowList = False Then
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Up And txtCustomerID.blnShowList = False Then
+        ElseIf e.KeyCode = Keys.Up And txtObjectID.blnShowList = False Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
             ' In this process state the lookup keys do nothing.
-            If idp = g.ax(736423642) Then
+            If mState = g.ax(736423642) Then
                 Exit Sub
             End If
             Dim customerList As frmCustomerList
             Dim menu As EntityTier.MenuEntity = BussinessTier.MenuBus.GetItemByCommand(g.ax(736419993))
             customerList = New frmCustomerList(menu.itemID)
             SM.mShowFromDialog(customerList)
-            iep()
+            LoadCustomer(txtObjectID.Text)
         ElseIf e.KeyCode = Keys.F5 Then
-            If idp = g.ax(736423642) Then
+            If mState = g.ax(736423642) Then
                 Exit Sub
             End If
-            iep()
+            LoadCustomer(txtObjectID.Text)
 
         End If
     End Sub
 
 
-    Private Sub txtCustomerID_Changed(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub txtCustomerID_Changed(ByVal sender As Object, ByVal e As EventArgs) Handles txtObjectID.Leave
         Try
             ' Changes made while the customer list is open are not looked up.
-            If txtCustomerID.blnShowList = True Then Exit Sub
-            If idp = g.ax(736423642) Then
+            If txtObjectID.blnShowList = True Then Exit Sub
+            If mState = g.ax(736423642) Then
                 Exit Sub
             End If
-            Dim customerID As String = txtCustomerID.Text
-            iep(customerID)
+            Dim customerID As String = txtObjectID.Text
+            LoadCustomer(customerID)
         Catch ex As Exception
             SM.mShowException(ex)
         End Try
     End Sub
     Private Sub CheckDate(ByVal sender As Object, ByVal e As EventArgs)
-        If idp = g.ax(736423642) Then
+        If mState = g.ax(736423642) Then
             Exit Sub
         End If
         ' An empty date only warns and returns focus to the box. The event is not cancelled.
-        If txtDate.Text.Trim = String.Empty Then
+        If txtDat.Text.Trim = String.Empty Then
             SM.mShowMessage(g.ax(736397568), g.ax(736419948), g.ax(736397813), SM.mStrCaptionMessage)
-            txtDate.Focus()
+            txtDat.Focus()
             Exit Sub
         End If
     End Sub
-    Private Sub SearchVoucher_Click(ByVal sender As Object, ByVal e As EventArgs)
-        Dim searchVoucher As New frmSearchVoucher(g.ax(736383167), ieh, ied, iec)
+    Private Sub SearchVoucher_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.Click
+        Dim searchVoucher As New frmSearchVoucher(g.ax(736383167), ieh, intMonth, intYear)
         SM.mShowFromDialog(searchVoucher)
         If searchVoucher.retID <> String.Empty Then
-            idr = searchVoucher.retID
-            ' If the chosen ID is not in ieg, idt keeps its previous value.
-            LoadInfo(idr)
+            strQuotID = searchVoucher.retID
+            ' If the chosen ID is not in arrQuotation, indexItem keeps its previous value.
+            LoadInfo(strQuotID)
             '---------------------------------
-            For Each quotation As EntityTier.QuotationEntity In ieg
-                If quotation.ID = idr Then
-                    idt = ieg.IndexOf(quotation)
+            For Each quotation As EntityTier.QuotationEntity In arrQuotation
+                If quotation.ID = strQuotID Then
+                    indexItem = arrQuotation.IndexOf(quotation)
                     Exit For
                 End If
             Next
-            ier()
+            mMovingButtonEnableChanged()
         End If
     End Sub
-    Private Sub Process_Click(ByVal sender As Object, ByVal e As EventArgs)
-        ' This check compares idp in upper case. The other checks against the same state compare
+    Private Sub Process_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuItem_Delete.Click
+        ' This check compares mState in upper case. The other checks against the same state compare
         ' it as stored.
-        If idp.ToUpper = g.ax(736423642) Then
+        If mState.ToUpper = g.ax(736423642) Then
             Exit Sub
         End If
         iew()

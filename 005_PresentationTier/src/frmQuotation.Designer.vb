@@ -5,7 +5,7 @@ Partial Class frmQuotation
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmQuotation))
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
@@ -19,303 +19,303 @@ Partial Class frmQuotation
         Dim DataGridViewCellStyle9 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle10 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle11 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
-        Me.Label8 = New System.Windows.Forms.Label
-        Me.Label5 = New System.Windows.Forms.Label
-        Me.Label17 = New System.Windows.Forms.Label
-        Me.Label11 = New System.Windows.Forms.Label
-        Me.tpnlPricingInfo = New System.Windows.Forms.Panel
-        Me.Label2 = New System.Windows.Forms.Label
-        Me.Label16 = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
-        Me.Label7 = New System.Windows.Forms.Label
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
+        Me.panDetail = New System.Windows.Forms.Panel
+        Me.lblSumAmount = New System.Windows.Forms.Label
+        Me.lblSumAmount_value = New System.Windows.Forms.Label
+        Me.lblSumNoneVAT = New System.Windows.Forms.Label
+        Me.lblSumNoneVAT_value = New System.Windows.Forms.Label
+        Me.lblSumQuantitty2 = New System.Windows.Forms.Label
+        Me.lblSumQuantitty2_value = New System.Windows.Forms.Label
+        Me.lblInformation = New System.Windows.Forms.Label
+        Me.btnPrint = New System.Windows.Forms.Button
+        Me.btnApportion = New System.Windows.Forms.Button
+        Me.btnSearch = New System.Windows.Forms.Button
+        Me.btnExit = New System.Windows.Forms.Button
+        Me.btnEdit = New System.Windows.Forms.Button
+        Me.btnDelete = New System.Windows.Forms.Button
+        Me.btnNext = New System.Windows.Forms.Button
+        Me.btnPre = New System.Windows.Forms.Button
+        Me.btnCopy = New System.Windows.Forms.Button
+        Me.btnAdd = New System.Windows.Forms.Button
+        Me.tabDetail = New System.Windows.Forms.TabControl
+        Me.tabQuotationDetail = New System.Windows.Forms.TabPage
+        Me.dgDetail = New UserCtr.DataGridView
+        Me.colProductID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colProductName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colUnit = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colQuantity = New UserCtr.NumberCol_Quantity
+        Me.colSpecDetail = New System.Windows.Forms.DataGridViewButtonColumn
+        Me.colUnitPriceNoneVAT = New UserCtr.NumberCol_Price
+        Me.colAmountNoneVAT = New UserCtr.NumberCol_Amount
+        Me.colTaxRate = New UserCtr.NumberCol
+        Me.colUnitPrice = New UserCtr.NumberCol_Price
+        Me.colAmount = New UserCtr.NumberCol_Amount
+        Me.colQtyRate = New UserCtr.NumberCol_Quantity
+        Me.colUnit2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colQuantity2 = New UserCtr.NumberCol_Quantity
+        Me.colNote = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.cMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuItem_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_CopyRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.panMaster = New System.Windows.Forms.Panel
+        Me.txtReceiver = New System.Windows.Forms.TextBox
+        Me.lblContacter = New System.Windows.Forms.Label
+        Me.txtTel = New System.Windows.Forms.TextBox
+        Me.lblTel = New System.Windows.Forms.Label
+        Me.txtNote = New System.Windows.Forms.TextBox
+        Me.lblNote = New System.Windows.Forms.Label
+        Me.txtFax = New System.Windows.Forms.TextBox
+        Me.lblFax = New System.Windows.Forms.Label
+        Me.txtTolerance = New System.Windows.Forms.TextBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.txtContactEmail = New System.Windows.Forms.TextBox
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.txtChat = New System.Windows.Forms.TextBox
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.txtContactMobile = New System.Windows.Forms.TextBox
+        Me.lblContactMobile = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.txtOfferedMobile = New System.Windows.Forms.TextBox
+        Me.txtEndDate = New UserCtr.DateTextBox
+        Me.lblEndDate = New System.Windows.Forms.Label
+        Me.btnAddDetail1 = New System.Windows.Forms.Button
+        Me.txtOffered = New System.Windows.Forms.TextBox
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.txtOfferedEmail = New System.Windows.Forms.TextBox
         Me.Label10 = New System.Windows.Forms.Label
-        Me.Label15 = New System.Windows.Forms.Label
-        Me.Label3 = New System.Windows.Forms.Button
-        Me.Label6 = New System.Windows.Forms.Button
-        Me.Label9 = New System.Windows.Forms.Button
-        Me.Label18 = New System.Windows.Forms.Button
-        Me.Label14 = New System.Windows.Forms.Button
-        Me.Label104 = New System.Windows.Forms.Button
-        Me.Label103 = New System.Windows.Forms.Button
-        Me.Label97 = New System.Windows.Forms.Button
-        Me.Label29 = New System.Windows.Forms.Button
-        Me.Label30 = New System.Windows.Forms.Button
-        Me.TabControl1 = New System.Windows.Forms.TabControl
-        Me.TabPage1 = New System.Windows.Forms.TabPage
-        Me.DataGridView1 = New UserCtr.DataGridView
-        Me.OrderID = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ItemID = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.ItemName = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.BegQuan = New UserCtr.NumberCol_Quantity
-        Me.HitAction = New System.Windows.Forms.DataGridViewButtonColumn
-        Me.Price = New UserCtr.NumberCol_Price
-        Me.Amount = New UserCtr.NumberCol_Amount
-        Me.No = New UserCtr.NumberCol
-        Me.UnitCost = New UserCtr.NumberCol_Price
-        Me.Cost = New UserCtr.NumberCol_Amount
-        Me.UsedQTY = New UserCtr.NumberCol_Quantity
-        Me.UnitID = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.Warranty = New UserCtr.NumberCol_Quantity
-        Me.Delivery_Desc = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.cmsAction = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.miDeleteQuoteItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.miDeleteGoods = New System.Windows.Forms.ToolStripMenuItem
-        Me.pnlGeneralInfo = New System.Windows.Forms.Panel
-        Me.tbxReceiveTerm = New System.Windows.Forms.TextBox
-        Me.Label130 = New System.Windows.Forms.Label
-        Me.tbxShipTo = New System.Windows.Forms.TextBox
-        Me.Label109 = New System.Windows.Forms.Label
-        Me.tbxCurrencyName = New System.Windows.Forms.TextBox
-        Me.Label85 = New System.Windows.Forms.Label
-        Me.tbxExchangeRate = New System.Windows.Forms.TextBox
-        Me.Label84 = New System.Windows.Forms.Label
-        Me.tbxState = New System.Windows.Forms.TextBox
-        Me.Label83 = New System.Windows.Forms.Label
-        Me.tbxDistrict = New System.Windows.Forms.TextBox
-        Me.Label82 = New System.Windows.Forms.Label
-        Me.tbxCountry = New System.Windows.Forms.TextBox
-        Me.Label33 = New System.Windows.Forms.Label
-        Me.tbxAreaName = New System.Windows.Forms.TextBox
-        Me.Label54 = New System.Windows.Forms.Label
-        Me.Label31 = New System.Windows.Forms.Label
-        Me.tbxRepresentative = New System.Windows.Forms.TextBox
-        Me.tbxValidDate = New UserCtr.DateTextBox
-        Me.Label50 = New System.Windows.Forms.Label
-        Me.btnViewDetail = New System.Windows.Forms.Button
-        Me.tbxImEx = New System.Windows.Forms.TextBox
-        Me.Label22 = New System.Windows.Forms.Label
-        Me.tbxAddress = New System.Windows.Forms.TextBox
-        Me.Label23 = New System.Windows.Forms.Label
-        Me.tbxTel = New System.Windows.Forms.TextBox
-        Me.DateTextBox1 = New UserCtr.DateTextBox
-        Me.ListTextBox1 = New UserCtr.ListTextBox
-        Me.tbxCustomerDetailID = New System.Windows.Forms.TextBox
-        Me.tbxCustomerID = New System.Windows.Forms.TextBox
-        Me.Label20 = New System.Windows.Forms.Label
-        Me.tbxCustomerName = New System.Windows.Forms.TextBox
-        Me.Label24 = New System.Windows.Forms.Label
-        Me.Label102 = New System.Windows.Forms.Label
-        Me.tbxTypeName = New System.Windows.Forms.TextBox
-        Me.Label61 = New System.Windows.Forms.Label
-        Me.Label13 = New System.Windows.Forms.Label
-        Me.Label146 = New System.Windows.Forms.Label
-        Me.pnlCreditInfo = New System.Windows.Forms.Panel
-        Me.Label120 = New System.Windows.Forms.Label
-        Me.Label109_Copy = New System.Windows.Forms.Label
-        Me.DateTimePicker1 = New System.Windows.Forms.DateTimePicker
-        Me.btnSaveConstraintsOrder = New System.Windows.Forms.PictureBox
-        Me.Label97_Copy = New System.Windows.Forms.Label
-        Me.cmsCommandMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.miDeleteCourseOfPayment = New System.Windows.Forms.ToolStripMenuItem
-        Me.miNewCourseOfPayment = New System.Windows.Forms.ToolStripMenuItem
-        Me.miCourseOfPayment = New System.Windows.Forms.ToolStripMenuItem
-        Me.miCertificateCode = New System.Windows.Forms.ToolStripMenuItem
-        Me.miProductSourceCode = New System.Windows.Forms.ToolStripMenuItem
-        Me.miOrigin = New System.Windows.Forms.ToolStripMenuItem
-        Me.miPaymentDate = New System.Windows.Forms.ToolStripMenuItem
-        Me.miNotes = New System.Windows.Forms.ToolStripMenuItem
-        Me.miPrePrice = New System.Windows.Forms.ToolStripMenuItem
-        Me.miFinalCost = New System.Windows.Forms.ToolStripMenuItem
-        Me.miCost = New System.Windows.Forms.ToolStripMenuItem
-        Me.miBaseUnit = New System.Windows.Forms.ToolStripMenuItem
-        Me.miBaseQty = New System.Windows.Forms.ToolStripMenuItem
-        Me.miSaveToPictureToClipboard = New System.Windows.Forms.ToolStripMenuItem
-        Me.mitmReportSetUp = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.tpnlPricingInfo.SuspendLayout()
-        Me.TabControl1.SuspendLayout()
-        Me.TabPage1.SuspendLayout()
-        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.cmsAction.SuspendLayout()
-        Me.pnlGeneralInfo.SuspendLayout()
-        Me.pnlCreditInfo.SuspendLayout()
-        CType(Me.btnSaveConstraintsOrder, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.cmsCommandMenu.SuspendLayout()
+        Me.txtObjectName = New System.Windows.Forms.TextBox
+        Me.txtDat = New UserCtr.DateTextBox
+        Me.txtObjectID = New UserCtr.ListTextBox
+        Me.txtPaymentTerm = New System.Windows.Forms.TextBox
+        Me.txtDeliveryTerm = New System.Windows.Forms.TextBox
+        Me.lblPaymentTerm = New System.Windows.Forms.Label
+        Me.txtAddress = New System.Windows.Forms.TextBox
+        Me.lblDeliveryTerm = New System.Windows.Forms.Label
+        Me.lblAddress = New System.Windows.Forms.Label
+        Me.txtNumber = New System.Windows.Forms.TextBox
+        Me.lblCustomer = New System.Windows.Forms.Label
+        Me.lblDate = New System.Windows.Forms.Label
+        Me.lblNumber = New System.Windows.Forms.Label
+        Me.panTop = New System.Windows.Forms.Panel
+        Me.lblQuotation = New System.Windows.Forms.Label
+        Me.lblStore = New System.Windows.Forms.Label
+        Me.dtpMonth = New System.Windows.Forms.DateTimePicker
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.lblStoreName_value = New System.Windows.Forms.Label
+        Me.cMenuShortKey = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuShortKey_Add = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Edit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Copy = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Pre = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Next = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Search = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_App = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Print = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Save = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Cancel = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Exit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_OK = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_AddDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_DeleteDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_InsertRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.panDetail.SuspendLayout()
+        Me.tabDetail.SuspendLayout()
+        Me.tabQuotationDetail.SuspendLayout()
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenu.SuspendLayout()
+        Me.panMaster.SuspendLayout()
+        Me.panTop.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenuShortKey.SuspendLayout()
         Me.SuspendLayout()
-        '
-        'Label8
-        '
-        Me.Label8.BackColor = System.Drawing.Color.LightBlue
-        resources.ApplyResources(Me.Label8, "Label8")
-        Me.Label8.Name = "Label8"
-        '
-        'Label5
-        '
-        Me.Label5.BackColor = System.Drawing.Color.LightBlue
-        resources.ApplyResources(Me.Label5, "Label5")
-        Me.Label5.Name = "Label5"
-        '
-        'Label17
-        '
-        Me.Label17.BackColor = System.Drawing.Color.LightBlue
-        resources.ApplyResources(Me.Label17, "Label17")
-        Me.Label17.Name = "Label17"
-        '
-        'Label11
-        '
-        Me.Label11.BackColor = System.Drawing.Color.LightBlue
-        resources.ApplyResources(Me.Label11, "Label11")
-        Me.Label11.Name = "Label11"
-        '
-        'tpnlPricingInfo
-        '
-        Me.tpnlPricingInfo.BackColor = System.Drawing.Color.Transparent
-        resources.ApplyResources(Me.tpnlPricingInfo, "tpnlPricingInfo")
-        Me.tpnlPricingInfo.Controls.Add(Me.Label2)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label16)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label4)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label7)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label1)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label10)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label15)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label3)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label6)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label9)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label18)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label14)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label104)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label103)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label97)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label29)
-        Me.tpnlPricingInfo.Controls.Add(Me.Label30)
-        Me.tpnlPricingInfo.Controls.Add(Me.TabControl1)
-        Me.tpnlPricingInfo.Name = "tpnlPricingInfo"
-        '
-        'Label2
-        '
-        resources.ApplyResources(Me.Label2, "Label2")
-        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.Label2.Name = "Label2"
-        '
-        'Label16
-        '
-        resources.ApplyResources(Me.Label16, "Label16")
-        Me.Label16.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label16.Name = "Label16"
         '
         'Label4
         '
-        resources.ApplyResources(Me.Label4, "Label4")
-        Me.Label4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.Label4.BackColor = System.Drawing.Color.LightBlue
+        resources.ApplyResources(Me.Label4, "Label8")
         Me.Label4.Name = "Label4"
-        '
-        'Label7
-        '
-        resources.ApplyResources(Me.Label7, "Label7")
-        Me.Label7.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label7.Name = "Label7"
-        '
-        'Label1
-        '
-        resources.ApplyResources(Me.Label1, "Label1")
-        Me.Label1.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
-        Me.Label1.Name = "Label1"
-        '
-        'Label10
-        '
-        resources.ApplyResources(Me.Label10, "Label10")
-        Me.Label10.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.Label10.Name = "Label10"
-        '
-        'Label15
-        '
-        Me.Label15.BackColor = System.Drawing.Color.Transparent
-        resources.ApplyResources(Me.Label15, "Label15")
-        Me.Label15.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
-        Me.Label15.Name = "Label15"
         '
         'Label3
         '
-        resources.ApplyResources(Me.Label3, "Label3")
+        Me.Label3.BackColor = System.Drawing.Color.LightBlue
+        resources.ApplyResources(Me.Label3, "Label5")
         Me.Label3.Name = "Label3"
-        Me.Label3.Tag = "Price"
-        Me.Label3.UseVisualStyleBackColor = True
         '
-        'Label6
+        'Label2
         '
-        resources.ApplyResources(Me.Label6, "Label6")
-        Me.Label6.Name = "Label6"
-        Me.Label6.UseVisualStyleBackColor = True
+        Me.Label2.BackColor = System.Drawing.Color.LightBlue
+        resources.ApplyResources(Me.Label2, "Label17")
+        Me.Label2.Name = "Label2"
         '
-        'Label9
+        'Label1
         '
-        resources.ApplyResources(Me.Label9, "Label9")
-        Me.Label9.Name = "Label9"
-        Me.Label9.UseVisualStyleBackColor = True
+        Me.Label1.BackColor = System.Drawing.Color.LightBlue
+        resources.ApplyResources(Me.Label1, "Label11")
+        Me.Label1.Name = "Label1"
         '
-        'Label18
+        'panDetail
         '
-        resources.ApplyResources(Me.Label18, "Label18")
-        Me.Label18.Name = "Label18"
-        Me.Label18.UseVisualStyleBackColor = True
+        Me.panDetail.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.panDetail, "tpnlPricingInfo")
+        Me.panDetail.Controls.Add(Me.lblSumAmount)
+        Me.panDetail.Controls.Add(Me.lblSumAmount_value)
+        Me.panDetail.Controls.Add(Me.lblSumNoneVAT)
+        Me.panDetail.Controls.Add(Me.lblSumNoneVAT_value)
+        Me.panDetail.Controls.Add(Me.lblSumQuantitty2)
+        Me.panDetail.Controls.Add(Me.lblSumQuantitty2_value)
+        Me.panDetail.Controls.Add(Me.lblInformation)
+        Me.panDetail.Controls.Add(Me.btnPrint)
+        Me.panDetail.Controls.Add(Me.btnApportion)
+        Me.panDetail.Controls.Add(Me.btnSearch)
+        Me.panDetail.Controls.Add(Me.btnExit)
+        Me.panDetail.Controls.Add(Me.btnEdit)
+        Me.panDetail.Controls.Add(Me.btnDelete)
+        Me.panDetail.Controls.Add(Me.btnNext)
+        Me.panDetail.Controls.Add(Me.btnPre)
+        Me.panDetail.Controls.Add(Me.btnCopy)
+        Me.panDetail.Controls.Add(Me.btnAdd)
+        Me.panDetail.Controls.Add(Me.tabDetail)
+        Me.panDetail.Name = "panDetail"
         '
-        'Label14
+        'lblSumAmount
         '
-        resources.ApplyResources(Me.Label14, "Label14")
-        Me.Label14.Name = "Label14"
-        Me.Label14.Tag = "Amount"
-        Me.Label14.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.lblSumAmount, "Label2")
+        Me.lblSumAmount.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblSumAmount.Name = "lblSumAmount"
         '
-        'Label104
+        'lblSumAmount_value
         '
-        resources.ApplyResources(Me.Label104, "Label104")
-        Me.Label104.Name = "Label104"
-        Me.Label104.Tag = "Amount"
-        Me.Label104.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.lblSumAmount_value, "Label16")
+        Me.lblSumAmount_value.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblSumAmount_value.Name = "lblSumAmount_value"
         '
-        'Label103
+        'lblSumNoneVAT
         '
-        resources.ApplyResources(Me.Label103, "Label103")
-        Me.Label103.Name = "Label103"
-        Me.Label103.Tag = "Amount"
-        Me.Label103.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.lblSumNoneVAT, "Label4")
+        Me.lblSumNoneVAT.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblSumNoneVAT.Name = "lblSumNoneVAT"
         '
-        'Label97
+        'lblSumNoneVAT_value
         '
-        resources.ApplyResources(Me.Label97, "Label97")
-        Me.Label97.Name = "Label97"
-        Me.Label97.Tag = "Amount"
-        Me.Label97.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.lblSumNoneVAT_value, "Label7")
+        Me.lblSumNoneVAT_value.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblSumNoneVAT_value.Name = "lblSumNoneVAT_value"
         '
-        'Label29
+        'lblSumQuantitty2
         '
-        resources.ApplyResources(Me.Label29, "Label29")
-        Me.Label29.Name = "Label29"
-        Me.Label29.Tag = "Amount"
-        Me.Label29.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.lblSumQuantitty2, "Label1")
+        Me.lblSumQuantitty2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(113, Byte), Integer), CType(CType(248, Byte), Integer))
+        Me.lblSumQuantitty2.Name = "lblSumQuantitty2"
         '
-        'Label30
+        'lblSumQuantitty2_value
         '
-        resources.ApplyResources(Me.Label30, "Label30")
-        Me.Label30.Name = "Label30"
-        Me.Label30.Tag = "Amount"
-        Me.Label30.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.lblSumQuantitty2_value, "Label10")
+        Me.lblSumQuantitty2_value.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblSumQuantitty2_value.Name = "lblSumQuantitty2_value"
         '
-        'TabControl1
+        'lblInformation
         '
-        resources.ApplyResources(Me.TabControl1, "TabControl1")
-        Me.TabControl1.Controls.Add(Me.TabPage1)
-        Me.TabControl1.Name = "TabControl1"
-        Me.TabControl1.SelectedIndex = 0
-        Me.TabControl1.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
+        Me.lblInformation.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.lblInformation, "Label15")
+        Me.lblInformation.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
+        Me.lblInformation.Name = "lblInformation"
         '
-        'TabPage1
+        'btnPrint
         '
-        Me.TabPage1.Controls.Add(Me.DataGridView1)
-        resources.ApplyResources(Me.TabPage1, "TabPage1")
-        Me.TabPage1.Name = "TabPage1"
-        Me.TabPage1.UseVisualStyleBackColor = True
+        resources.ApplyResources(Me.btnPrint, "Label3")
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Tag = "Price"
+        Me.btnPrint.UseVisualStyleBackColor = True
         '
-        'DataGridView1
+        'btnApportion
         '
-        Me.DataGridView1.AllowUserToAddRows = False
-        Me.DataGridView1.AllowUserToDeleteRows = False
+        resources.ApplyResources(Me.btnApportion, "Label6")
+        Me.btnApportion.Name = "btnApportion"
+        Me.btnApportion.UseVisualStyleBackColor = True
+        '
+        'btnSearch
+        '
+        resources.ApplyResources(Me.btnSearch, "Label9")
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.UseVisualStyleBackColor = True
+        '
+        'btnExit
+        '
+        resources.ApplyResources(Me.btnExit, "Label18")
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.UseVisualStyleBackColor = True
+        '
+        'btnEdit
+        '
+        resources.ApplyResources(Me.btnEdit, "Label14")
+        Me.btnEdit.Name = "btnEdit"
+        Me.btnEdit.Tag = "Amount"
+        Me.btnEdit.UseVisualStyleBackColor = True
+        '
+        'btnDelete
+        '
+        resources.ApplyResources(Me.btnDelete, "Label104")
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Tag = "Amount"
+        Me.btnDelete.UseVisualStyleBackColor = True
+        '
+        'btnNext
+        '
+        resources.ApplyResources(Me.btnNext, "Label103")
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Tag = "Amount"
+        Me.btnNext.UseVisualStyleBackColor = True
+        '
+        'btnPre
+        '
+        resources.ApplyResources(Me.btnPre, "Label97")
+        Me.btnPre.Name = "btnPre"
+        Me.btnPre.Tag = "Amount"
+        Me.btnPre.UseVisualStyleBackColor = True
+        '
+        'btnCopy
+        '
+        resources.ApplyResources(Me.btnCopy, "Label29")
+        Me.btnCopy.Name = "btnCopy"
+        Me.btnCopy.Tag = "Amount"
+        Me.btnCopy.UseVisualStyleBackColor = True
+        '
+        'btnAdd
+        '
+        resources.ApplyResources(Me.btnAdd, "Label30")
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Tag = "Amount"
+        Me.btnAdd.UseVisualStyleBackColor = True
+        '
+        'tabDetail
+        '
+        resources.ApplyResources(Me.tabDetail, "TabControl1")
+        Me.tabDetail.Controls.Add(Me.tabQuotationDetail)
+        Me.tabDetail.Name = "tabDetail"
+        Me.tabDetail.SelectedIndex = 0
+        Me.tabDetail.SizeMode = System.Windows.Forms.TabSizeMode.Fixed
+        '
+        'tabQuotationDetail
+        '
+        Me.tabQuotationDetail.Controls.Add(Me.dgDetail)
+        resources.ApplyResources(Me.tabQuotationDetail, "TabPage1")
+        Me.tabQuotationDetail.Name = "tabQuotationDetail"
+        Me.tabQuotationDetail.UseVisualStyleBackColor = True
+        '
+        'dgDetail
+        '
+        Me.dgDetail.AllowUserToAddRows = False
+        Me.dgDetail.AllowUserToDeleteRows = False
         DataGridViewCellStyle1.BackColor = System.Drawing.Color.AliceBlue
-        Me.DataGridView1.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
-        resources.ApplyResources(Me.DataGridView1, "DataGridView1")
-        Me.DataGridView1.BackgroundColor = System.Drawing.Color.WhiteSmoke
-        Me.DataGridView1.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.dgDetail.AlternatingRowsDefaultCellStyle = DataGridViewCellStyle1
+        resources.ApplyResources(Me.dgDetail, "DataGridView1")
+        Me.dgDetail.BackgroundColor = System.Drawing.Color.WhiteSmoke
+        Me.dgDetail.BorderStyle = System.Windows.Forms.BorderStyle.None
         DataGridViewCellStyle2.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle2.BackColor = System.Drawing.Color.FromArgb(CType(CType(220, Byte), Integer), CType(CType(244, Byte), Integer), CType(CType(245, Byte), Integer))
         DataGridViewCellStyle2.Font = New System.Drawing.Font("Tahoma", 9.0!)
@@ -323,587 +323,588 @@ Partial Class frmQuotation
         DataGridViewCellStyle2.SelectionBackColor = System.Drawing.SystemColors.Highlight
         DataGridViewCellStyle2.SelectionForeColor = System.Drawing.SystemColors.HighlightText
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.DataGridView1.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
-        Me.DataGridView1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.DataGridView1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.OrderID, Me.ItemID, Me.ItemName, Me.BegQuan, Me.HitAction, Me.Price, Me.Amount, Me.No, Me.UnitCost, Me.Cost, Me.UsedQTY, Me.UnitID, Me.Warranty, Me.Delivery_Desc})
-        Me.DataGridView1.ContextMenuStrip = Me.cmsAction
-        Me.DataGridView1.EnableHeadersVisualStyles = False
-        Me.DataGridView1.MergeHeader = True
-        Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.OrderOfEnterKeys = ""
+        Me.dgDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
+        Me.dgDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.dgDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductID, Me.colProductName, Me.colUnit, Me.colQuantity, Me.colSpecDetail, Me.colUnitPriceNoneVAT, Me.colAmountNoneVAT, Me.colTaxRate, Me.colUnitPrice, Me.colAmount, Me.colQtyRate, Me.colUnit2, Me.colQuantity2, Me.colNote})
+        Me.dgDetail.ContextMenuStrip = Me.cMenu
+        Me.dgDetail.EnableHeadersVisualStyles = False
+        Me.dgDetail.MergeHeader = True
+        Me.dgDetail.Name = "dgDetail"
+        Me.dgDetail.OrderOfEnterKeys = ""
         '
-        'OrderID
+        'colProductID
         '
-        Me.OrderID.DataPropertyName = "quoteItemID"
-        resources.ApplyResources(Me.OrderID, "OrderID")
-        Me.OrderID.Name = "OrderID"
-        Me.OrderID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colProductID.DataPropertyName = "ProductID"
+        resources.ApplyResources(Me.colProductID, "OrderID")
+        Me.colProductID.Name = "colProductID"
+        Me.colProductID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         '
-        'ItemID
+        'colProductName
         '
-        Me.ItemID.DataPropertyName = "ItemID"
-        resources.ApplyResources(Me.ItemID, "ItemID")
-        Me.ItemID.Name = "ItemID"
-        Me.ItemID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colProductName.DataPropertyName = "Description"
+        resources.ApplyResources(Me.colProductName, "ItemID")
+        Me.colProductName.Name = "colProductName"
+        Me.colProductName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         '
-        'ItemName
+        'colUnit
         '
-        Me.ItemName.DataPropertyName = "ItemName"
+        Me.colUnit.DataPropertyName = "UnitID"
         DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        Me.ItemName.DefaultCellStyle = DataGridViewCellStyle3
-        resources.ApplyResources(Me.ItemName, "ItemName")
-        Me.ItemName.Name = "ItemName"
-        Me.ItemName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit.DefaultCellStyle = DataGridViewCellStyle3
+        resources.ApplyResources(Me.colUnit, "ItemName")
+        Me.colUnit.Name = "colUnit"
+        Me.colUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         '
-        'BegQuan
+        'colQuantity
         '
-        Me.BegQuan.DataPropertyName = "quantity"
+        Me.colQuantity.DataPropertyName = "Quantity"
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.BegQuan.DefaultCellStyle = DataGridViewCellStyle4
-        Me.BegQuan.Digital = 2
-        resources.ApplyResources(Me.BegQuan, "BegQuan")
-        Me.BegQuan.Name = "BegQuan"
-        Me.BegQuan.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
+        Me.colQuantity.DefaultCellStyle = DataGridViewCellStyle4
+        Me.colQuantity.Digital = 2
+        resources.ApplyResources(Me.colQuantity, "BegQuan")
+        Me.colQuantity.Name = "colQuantity"
+        Me.colQuantity.Resizable = System.Windows.Forms.DataGridViewTriState.[False]
         '
-        'HitAction
+        'colSpecDetail
         '
-        Me.HitAction.DataPropertyName = "Item_desc"
-        resources.ApplyResources(Me.HitAction, "HitAction")
-        Me.HitAction.Name = "HitAction"
+        Me.colSpecDetail.DataPropertyName = "Item_desc"
+        resources.ApplyResources(Me.colSpecDetail, "HitAction")
+        Me.colSpecDetail.Name = "colSpecDetail"
         '
-        'Price
+        'colUnitPriceNoneVAT
         '
-        Me.Price.DataPropertyName = "Price"
+        Me.colUnitPriceNoneVAT.DataPropertyName = "UnitPriceNoneVAT"
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Price.DefaultCellStyle = DataGridViewCellStyle5
-        Me.Price.Digital = 2
-        resources.ApplyResources(Me.Price, "Price")
-        Me.Price.Name = "Price"
+        Me.colUnitPriceNoneVAT.DefaultCellStyle = DataGridViewCellStyle5
+        Me.colUnitPriceNoneVAT.Digital = 2
+        resources.ApplyResources(Me.colUnitPriceNoneVAT, "Price")
+        Me.colUnitPriceNoneVAT.Name = "colUnitPriceNoneVAT"
         '
-        'Amount
+        'colAmountNoneVAT
         '
-        Me.Amount.DataPropertyName = "Amount"
+        Me.colAmountNoneVAT.DataPropertyName = "AmountNoneVAT"
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Amount.DefaultCellStyle = DataGridViewCellStyle6
-        Me.Amount.Digital = 2
-        resources.ApplyResources(Me.Amount, "Amount")
-        Me.Amount.Name = "Amount"
+        Me.colAmountNoneVAT.DefaultCellStyle = DataGridViewCellStyle6
+        Me.colAmountNoneVAT.Digital = 2
+        resources.ApplyResources(Me.colAmountNoneVAT, "Amount")
+        Me.colAmountNoneVAT.Name = "colAmountNoneVAT"
         '
-        'No
+        'colTaxRate
         '
-        Me.No.DataPropertyName = "Note"
+        Me.colTaxRate.DataPropertyName = "TaxRate"
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.No.DefaultCellStyle = DataGridViewCellStyle7
-        Me.No.Digital = 0
-        resources.ApplyResources(Me.No, "No")
-        Me.No.Name = "No"
+        Me.colTaxRate.DefaultCellStyle = DataGridViewCellStyle7
+        Me.colTaxRate.Digital = 0
+        resources.ApplyResources(Me.colTaxRate, "No")
+        Me.colTaxRate.Name = "colTaxRate"
         '
-        'UnitCost
+        'colUnitPrice
         '
-        Me.UnitCost.DataPropertyName = "UnitCost"
+        Me.colUnitPrice.DataPropertyName = "UnitPrice"
         DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.UnitCost.DefaultCellStyle = DataGridViewCellStyle8
-        Me.UnitCost.Digital = 2
-        resources.ApplyResources(Me.UnitCost, "UnitCost")
-        Me.UnitCost.Name = "UnitCost"
-        Me.UnitCost.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnitPrice.DefaultCellStyle = DataGridViewCellStyle8
+        Me.colUnitPrice.Digital = 2
+        resources.ApplyResources(Me.colUnitPrice, "UnitCost")
+        Me.colUnitPrice.Name = "colUnitPrice"
+        Me.colUnitPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         '
-        'Cost
+        'colAmount
         '
-        Me.Cost.DataPropertyName = "Cost"
+        Me.colAmount.DataPropertyName = "Amount"
         DataGridViewCellStyle9.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Cost.DefaultCellStyle = DataGridViewCellStyle9
-        Me.Cost.Digital = 2
-        resources.ApplyResources(Me.Cost, "Cost")
-        Me.Cost.Name = "Cost"
-        Me.Cost.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount.DefaultCellStyle = DataGridViewCellStyle9
+        Me.colAmount.Digital = 2
+        resources.ApplyResources(Me.colAmount, "Cost")
+        Me.colAmount.Name = "colAmount"
+        Me.colAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         '
-        'UsedQTY
+        'colQtyRate
         '
-        Me.UsedQTY.DataPropertyName = "UsedQty"
+        Me.colQtyRate.DataPropertyName = "QuantityRate"
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.UsedQTY.DefaultCellStyle = DataGridViewCellStyle10
-        Me.UsedQTY.Digital = 2
-        resources.ApplyResources(Me.UsedQTY, "UsedQTY")
-        Me.UsedQTY.Name = "UsedQTY"
+        Me.colQtyRate.DefaultCellStyle = DataGridViewCellStyle10
+        Me.colQtyRate.Digital = 2
+        resources.ApplyResources(Me.colQtyRate, "UsedQTY")
+        Me.colQtyRate.Name = "colQtyRate"
         '
-        'UnitID
+        'colUnit2
         '
-        Me.UnitID.DataPropertyName = "UnitID"
-        resources.ApplyResources(Me.UnitID, "UnitID")
-        Me.UnitID.Name = "UnitID"
+        Me.colUnit2.DataPropertyName = "UnitID2"
+        resources.ApplyResources(Me.colUnit2, "UnitID")
+        Me.colUnit2.Name = "colUnit2"
         '
-        'Warranty
+        'colQuantity2
         '
-        Me.Warranty.DataPropertyName = "ManWarranty"
+        Me.colQuantity2.DataPropertyName = "Quantity2"
         DataGridViewCellStyle11.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.Warranty.DefaultCellStyle = DataGridViewCellStyle11
-        Me.Warranty.Digital = 2
-        resources.ApplyResources(Me.Warranty, "Warranty")
-        Me.Warranty.Name = "Warranty"
-        '
-        'Delivery_Desc
-        '
-        Me.Delivery_Desc.DataPropertyName = "reason"
-        resources.ApplyResources(Me.Delivery_Desc, "Delivery_Desc")
-        Me.Delivery_Desc.Name = "Delivery_Desc"
-        Me.Delivery_Desc.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        '
-        'cmsAction
-        '
-        Me.cmsAction.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.miDeleteQuoteItem, Me.miDeleteGoods, Me.ToolStripMenuItem1})
-        Me.cmsAction.Name = "cmsAction"
-        resources.ApplyResources(Me.cmsAction, "cmsAction")
-        '
-        'miDeleteQuoteItem
-        '
-        Me.miDeleteQuoteItem.Name = "miDeleteQuoteItem"
-        resources.ApplyResources(Me.miDeleteQuoteItem, "miDeleteQuoteItem")
-        '
-        'miDeleteGoods
-        '
-        Me.miDeleteGoods.Name = "miDeleteGoods"
-        resources.ApplyResources(Me.miDeleteGoods, "miDeleteGoods")
-        '
-        'pnlGeneralInfo
-        '
-        Me.pnlGeneralInfo.BackColor = System.Drawing.Color.Transparent
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxReceiveTerm)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label130)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxShipTo)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label109)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxCurrencyName)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label85)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxExchangeRate)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label84)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxState)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label83)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxDistrict)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label82)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxCountry)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label33)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxAreaName)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label54)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label31)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxRepresentative)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxValidDate)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label50)
-        Me.pnlGeneralInfo.Controls.Add(Me.btnViewDetail)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxImEx)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label22)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxAddress)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label23)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxTel)
-        Me.pnlGeneralInfo.Controls.Add(Me.DateTextBox1)
-        Me.pnlGeneralInfo.Controls.Add(Me.ListTextBox1)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxCustomerDetailID)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxCustomerID)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label20)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxCustomerName)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label24)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label102)
-        Me.pnlGeneralInfo.Controls.Add(Me.tbxTypeName)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label61)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label13)
-        Me.pnlGeneralInfo.Controls.Add(Me.Label146)
-        resources.ApplyResources(Me.pnlGeneralInfo, "pnlGeneralInfo")
-        Me.pnlGeneralInfo.Name = "pnlGeneralInfo"
+        Me.colQuantity2.DefaultCellStyle = DataGridViewCellStyle11
+        Me.colQuantity2.Digital = 2
+        resources.ApplyResources(Me.colQuantity2, "Warranty")
+        Me.colQuantity2.Name = "colQuantity2"
+        '
+        'colNote
+        '
+        Me.colNote.DataPropertyName = "Note"
+        resources.ApplyResources(Me.colNote, "Delivery_Desc")
+        Me.colNote.Name = "colNote"
+        Me.colNote.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        '
+        'cMenu
+        '
+        Me.cMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuItem_Delete, Me.mnuItem_CopyRow, Me.mnuItem_InsertRow})
+        Me.cMenu.Name = "cMenu"
+        resources.ApplyResources(Me.cMenu, "cmsAction")
+        '
+        'mnuItem_Delete
+        '
+        Me.mnuItem_Delete.Name = "mnuItem_Delete"
+        resources.ApplyResources(Me.mnuItem_Delete, "miDeleteQuoteItem")
+        '
+        'mnuItem_CopyRow
+        '
+        Me.mnuItem_CopyRow.Name = "mnuItem_CopyRow"
+        resources.ApplyResources(Me.mnuItem_CopyRow, "miDeleteGoods")
+        '
+        'panMaster
+        '
+        Me.panMaster.BackColor = System.Drawing.Color.Transparent
+        Me.panMaster.Controls.Add(Me.txtReceiver)
+        Me.panMaster.Controls.Add(Me.lblContacter)
+        Me.panMaster.Controls.Add(Me.txtTel)
+        Me.panMaster.Controls.Add(Me.lblTel)
+        Me.panMaster.Controls.Add(Me.txtNote)
+        Me.panMaster.Controls.Add(Me.lblNote)
+        Me.panMaster.Controls.Add(Me.txtFax)
+        Me.panMaster.Controls.Add(Me.lblFax)
+        Me.panMaster.Controls.Add(Me.txtTolerance)
+        Me.panMaster.Controls.Add(Me.Label5)
+        Me.panMaster.Controls.Add(Me.txtContactEmail)
+        Me.panMaster.Controls.Add(Me.Label6)
+        Me.panMaster.Controls.Add(Me.txtChat)
+        Me.panMaster.Controls.Add(Me.Label7)
+        Me.panMaster.Controls.Add(Me.txtContactMobile)
+        Me.panMaster.Controls.Add(Me.lblContactMobile)
+        Me.panMaster.Controls.Add(Me.Label9)
+        Me.panMaster.Controls.Add(Me.txtOfferedMobile)
+        Me.panMaster.Controls.Add(Me.txtEndDate)
+        Me.panMaster.Controls.Add(Me.lblEndDate)
+        Me.panMaster.Controls.Add(Me.btnAddDetail1)
+        Me.panMaster.Controls.Add(Me.txtOffered)
+        Me.panMaster.Controls.Add(Me.Label8)
+        Me.panMaster.Controls.Add(Me.txtOfferedEmail)
+        Me.panMaster.Controls.Add(Me.Label10)
+        Me.panMaster.Controls.Add(Me.txtObjectName)
+        Me.panMaster.Controls.Add(Me.txtDat)
+        Me.panMaster.Controls.Add(Me.txtObjectID)
+        Me.panMaster.Controls.Add(Me.txtPaymentTerm)
+        Me.panMaster.Controls.Add(Me.txtDeliveryTerm)
+        Me.panMaster.Controls.Add(Me.lblPaymentTerm)
+        Me.panMaster.Controls.Add(Me.txtAddress)
+        Me.panMaster.Controls.Add(Me.lblDeliveryTerm)
+        Me.panMaster.Controls.Add(Me.lblAddress)
+        Me.panMaster.Controls.Add(Me.txtNumber)
+        Me.panMaster.Controls.Add(Me.lblCustomer)
+        Me.panMaster.Controls.Add(Me.lblDate)
+        Me.panMaster.Controls.Add(Me.lblNumber)
+        resources.ApplyResources(Me.panMaster, "pnlGeneralInfo")
+        Me.panMaster.Name = "panMaster"
         '
-        'tbxReceiveTerm
+        'txtReceiver
         '
-        resources.ApplyResources(Me.tbxReceiveTerm, "tbxReceiveTerm")
-        Me.tbxReceiveTerm.Name = "tbxReceiveTerm"
+        resources.ApplyResources(Me.txtReceiver, "tbxReceiveTerm")
+        Me.txtReceiver.Name = "txtReceiver"
         '
-        'Label130
+        'lblContacter
         '
-        resources.ApplyResources(Me.Label130, "Label130")
-        Me.Label130.BackColor = System.Drawing.Color.Transparent
-        Me.Label130.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label130.Name = "Label130"
+        resources.ApplyResources(Me.lblContacter, "Label130")
+        Me.lblContacter.BackColor = System.Drawing.Color.Transparent
+        Me.lblContacter.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblContacter.Name = "lblContacter"
         '
-        'tbxShipTo
+        'txtTel
         '
-        resources.ApplyResources(Me.tbxShipTo, "tbxShipTo")
-        Me.tbxShipTo.Name = "tbxShipTo"
+        resources.ApplyResources(Me.txtTel, "tbxShipTo")
+        Me.txtTel.Name = "txtTel"
         '
-        'Label109
+        'lblTel
         '
-        resources.ApplyResources(Me.Label109, "Label109")
-        Me.Label109.BackColor = System.Drawing.Color.Transparent
-        Me.Label109.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label109.Name = "Label109"
+        resources.ApplyResources(Me.lblTel, "Label109")
+        Me.lblTel.BackColor = System.Drawing.Color.Transparent
+        Me.lblTel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblTel.Name = "lblTel"
         '
-        'tbxCurrencyName
+        'txtNote
         '
-        resources.ApplyResources(Me.tbxCurrencyName, "tbxCurrencyName")
-        Me.tbxCurrencyName.Name = "tbxCurrencyName"
+        resources.ApplyResources(Me.txtNote, "tbxCurrencyName")
+        Me.txtNote.Name = "txtNote"
         '
-        'Label85
+        'lblNote
         '
-        resources.ApplyResources(Me.Label85, "Label85")
-        Me.Label85.BackColor = System.Drawing.Color.Transparent
-        Me.Label85.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label85.Name = "Label85"
+        resources.ApplyResources(Me.lblNote, "Label85")
+        Me.lblNote.BackColor = System.Drawing.Color.Transparent
+        Me.lblNote.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblNote.Name = "lblNote"
         '
-        'tbxExchangeRate
+        'txtFax
         '
-        resources.ApplyResources(Me.tbxExchangeRate, "tbxExchangeRate")
-        Me.tbxExchangeRate.Name = "tbxExchangeRate"
+        resources.ApplyResources(Me.txtFax, "tbxExchangeRate")
+        Me.txtFax.Name = "txtFax"
         '
-        'Label84
+        'lblFax
         '
-        resources.ApplyResources(Me.Label84, "Label84")
-        Me.Label84.BackColor = System.Drawing.Color.Transparent
-        Me.Label84.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label84.Name = "Label84"
+        resources.ApplyResources(Me.lblFax, "Label84")
+        Me.lblFax.BackColor = System.Drawing.Color.Transparent
+        Me.lblFax.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblFax.Name = "lblFax"
         '
-        'tbxState
+        'txtTolerance
         '
-        resources.ApplyResources(Me.tbxState, "tbxState")
-        Me.tbxState.Name = "tbxState"
+        resources.ApplyResources(Me.txtTolerance, "tbxState")
+        Me.txtTolerance.Name = "txtTolerance"
         '
-        'Label83
+        'Label5
         '
-        resources.ApplyResources(Me.Label83, "Label83")
-        Me.Label83.BackColor = System.Drawing.Color.Transparent
-        Me.Label83.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label83.Name = "Label83"
+        resources.ApplyResources(Me.Label5, "Label83")
+        Me.Label5.BackColor = System.Drawing.Color.Transparent
+        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label5.Name = "Label5"
         '
-        'tbxDistrict
+        'txtContactEmail
         '
-        resources.ApplyResources(Me.tbxDistrict, "tbxDistrict")
-        Me.tbxDistrict.Name = "tbxDistrict"
+        resources.ApplyResources(Me.txtContactEmail, "tbxDistrict")
+        Me.txtContactEmail.Name = "txtContactEmail"
         '
-        'Label82
+        'Label6
         '
-        resources.ApplyResources(Me.Label82, "Label82")
-        Me.Label82.BackColor = System.Drawing.Color.Transparent
-        Me.Label82.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label82.Name = "Label82"
+        resources.ApplyResources(Me.Label6, "Label82")
+        Me.Label6.BackColor = System.Drawing.Color.Transparent
+        Me.Label6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label6.Name = "Label6"
         '
-        'tbxCountry
+        'txtChat
         '
-        resources.ApplyResources(Me.tbxCountry, "tbxCountry")
-        Me.tbxCountry.Name = "tbxCountry"
+        resources.ApplyResources(Me.txtChat, "tbxCountry")
+        Me.txtChat.Name = "txtChat"
         '
-        'Label33
+        'Label7
         '
-        resources.ApplyResources(Me.Label33, "Label33")
-        Me.Label33.BackColor = System.Drawing.Color.Transparent
-        Me.Label33.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label33.Name = "Label33"
+        resources.ApplyResources(Me.Label7, "Label33")
+        Me.Label7.BackColor = System.Drawing.Color.Transparent
+        Me.Label7.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label7.Name = "Label7"
         '
-        'tbxAreaName
+        'txtContactMobile
         '
-        resources.ApplyResources(Me.tbxAreaName, "tbxAreaName")
-        Me.tbxAreaName.Name = "tbxAreaName"
+        resources.ApplyResources(Me.txtContactMobile, "tbxAreaName")
+        Me.txtContactMobile.Name = "txtContactMobile"
         '
-        'Label54
+        'lblContactMobile
         '
-        resources.ApplyResources(Me.Label54, "Label54")
-        Me.Label54.BackColor = System.Drawing.Color.Transparent
-        Me.Label54.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label54.Name = "Label54"
+        resources.ApplyResources(Me.lblContactMobile, "Label54")
+        Me.lblContactMobile.BackColor = System.Drawing.Color.Transparent
+        Me.lblContactMobile.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblContactMobile.Name = "lblContactMobile"
         '
-        'Label31
+        'Label9
         '
-        resources.ApplyResources(Me.Label31, "Label31")
-        Me.Label31.BackColor = System.Drawing.Color.Transparent
-        Me.Label31.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label31.Name = "Label31"
+        resources.ApplyResources(Me.Label9, "Label31")
+        Me.Label9.BackColor = System.Drawing.Color.Transparent
+        Me.Label9.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label9.Name = "Label9"
         '
-        'tbxRepresentative
+        'txtOfferedMobile
         '
-        resources.ApplyResources(Me.tbxRepresentative, "tbxRepresentative")
-        Me.tbxRepresentative.Name = "tbxRepresentative"
+        resources.ApplyResources(Me.txtOfferedMobile, "tbxRepresentative")
+        Me.txtOfferedMobile.Name = "txtOfferedMobile"
         '
-        'tbxValidDate
+        'txtEndDate
         '
-        resources.ApplyResources(Me.tbxValidDate, "tbxValidDate")
-        Me.tbxValidDate.Name = "tbxValidDate"
+        resources.ApplyResources(Me.txtEndDate, "tbxValidDate")
+        Me.txtEndDate.Name = "txtEndDate"
         '
-        'Label50
+        'lblEndDate
         '
-        resources.ApplyResources(Me.Label50, "Label50")
-        Me.Label50.BackColor = System.Drawing.Color.Transparent
-        Me.Label50.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label50.Name = "Label50"
+        resources.ApplyResources(Me.lblEndDate, "Label50")
+        Me.lblEndDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblEndDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblEndDate.Name = "lblEndDate"
         '
-        'btnViewDetail
+        'btnAddDetail1
         '
-        Me.btnViewDetail.BackColor = System.Drawing.Color.Transparent
-        Me.btnViewDetail.FlatAppearance.BorderSize = 0
-        resources.ApplyResources(Me.btnViewDetail, "btnViewDetail")
-        Me.btnViewDetail.Name = "btnViewDetail"
-        Me.btnViewDetail.UseVisualStyleBackColor = False
+        Me.btnAddDetail1.BackColor = System.Drawing.Color.Transparent
+        Me.btnAddDetail1.FlatAppearance.BorderSize = 0
+        resources.ApplyResources(Me.btnAddDetail1, "btnViewDetail")
+        Me.btnAddDetail1.Name = "btnAddDetail1"
+        Me.btnAddDetail1.UseVisualStyleBackColor = False
         '
-        'tbxImEx
+        'txtOffered
         '
-        resources.ApplyResources(Me.tbxImEx, "tbxImEx")
-        Me.tbxImEx.Name = "tbxImEx"
+        resources.ApplyResources(Me.txtOffered, "tbxImEx")
+        Me.txtOffered.Name = "txtOffered"
         '
-        'Label22
+        'Label8
         '
-        resources.ApplyResources(Me.Label22, "Label22")
-        Me.Label22.BackColor = System.Drawing.Color.Transparent
-        Me.Label22.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label22.Name = "Label22"
+        resources.ApplyResources(Me.Label8, "Label22")
+        Me.Label8.BackColor = System.Drawing.Color.Transparent
+        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label8.Name = "Label8"
         '
-        'tbxAddress
+        'txtOfferedEmail
         '
-        resources.ApplyResources(Me.tbxAddress, "tbxAddress")
-        Me.tbxAddress.Name = "tbxAddress"
+        resources.ApplyResources(Me.txtOfferedEmail, "tbxAddress")
+        Me.txtOfferedEmail.Name = "txtOfferedEmail"
         '
-        'Label23
+        'Label10
         '
-        resources.ApplyResources(Me.Label23, "Label23")
-        Me.Label23.BackColor = System.Drawing.Color.Transparent
-        Me.Label23.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label23.Name = "Label23"
+        resources.ApplyResources(Me.Label10, "Label23")
+        Me.Label10.BackColor = System.Drawing.Color.Transparent
+        Me.Label10.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.Label10.Name = "Label10"
         '
-        'tbxTel
+        'txtObjectName
         '
-        resources.ApplyResources(Me.tbxTel, "tbxTel")
-        Me.tbxTel.Name = "tbxTel"
+        resources.ApplyResources(Me.txtObjectName, "tbxTel")
+        Me.txtObjectName.Name = "txtObjectName"
         '
-        'DateTextBox1
+        'txtDat
         '
-        resources.ApplyResources(Me.DateTextBox1, "DateTextBox1")
-        Me.DateTextBox1.Name = "DateTextBox1"
+        resources.ApplyResources(Me.txtDat, "DateTextBox1")
+        Me.txtDat.Name = "txtDat"
         '
-        'ListTextBox1
+        'txtObjectID
         '
-        Me.ListTextBox1.DisplayMember = "MPLDName"
-        Me.ListTextBox1.HeightOfList = 150
-        resources.ApplyResources(Me.ListTextBox1, "ListTextBox1")
-        Me.ListTextBox1.Name = "ListTextBox1"
-        Me.ListTextBox1.ValueMember = "MPLDID"
-        Me.ListTextBox1.WidthOfList = 200
+        Me.txtObjectID.DisplayMember = "MPLDName"
+        Me.txtObjectID.HeightOfList = 150
+        resources.ApplyResources(Me.txtObjectID, "ListTextBox1")
+        Me.txtObjectID.Name = "txtObjectID"
+        Me.txtObjectID.ValueMember = "MPLDID"
+        Me.txtObjectID.WidthOfList = 200
         '
-        'tbxCustomerDetailID
+        'txtPaymentTerm
         '
-        resources.ApplyResources(Me.tbxCustomerDetailID, "tbxCustomerDetailID")
-        Me.tbxCustomerDetailID.Name = "tbxCustomerDetailID"
+        resources.ApplyResources(Me.txtPaymentTerm, "tbxCustomerDetailID")
+        Me.txtPaymentTerm.Name = "txtPaymentTerm"
         '
-        'tbxCustomerID
+        'txtDeliveryTerm
         '
-        resources.ApplyResources(Me.tbxCustomerID, "tbxCustomerID")
-        Me.tbxCustomerID.Name = "tbxCustomerID"
+        resources.ApplyResources(Me.txtDeliveryTerm, "tbxCustomerID")
+        Me.txtDeliveryTerm.Name = "txtDeliveryTerm"
         '
-        'Label20
+        'lblPaymentTerm
         '
-        resources.ApplyResources(Me.Label20, "Label20")
-        Me.Label20.BackColor = System.Drawing.Color.Transparent
-        Me.Label20.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label20.Name = "Label20"
+        resources.ApplyResources(Me.lblPaymentTerm, "Label20")
+        Me.lblPaymentTerm.BackColor = System.Drawing.Color.Transparent
+        Me.lblPaymentTerm.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblPaymentTerm.Name = "lblPaymentTerm"
         '
-        'tbxCustomerName
+        'txtAddress
         '
-        resources.ApplyResources(Me.tbxCustomerName, "tbxCustomerName")
-        Me.tbxCustomerName.Name = "tbxCustomerName"
+        resources.ApplyResources(Me.txtAddress, "tbxCustomerName")
+        Me.txtAddress.Name = "txtAddress"
         '
-        'Label24
+        'lblDeliveryTerm
         '
-        resources.ApplyResources(Me.Label24, "Label24")
-        Me.Label24.BackColor = System.Drawing.Color.Transparent
-        Me.Label24.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label24.Name = "Label24"
+        resources.ApplyResources(Me.lblDeliveryTerm, "Label24")
+        Me.lblDeliveryTerm.BackColor = System.Drawing.Color.Transparent
+        Me.lblDeliveryTerm.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDeliveryTerm.Name = "lblDeliveryTerm"
         '
-        'Label102
+        'lblAddress
         '
-        resources.ApplyResources(Me.Label102, "Label102")
-        Me.Label102.BackColor = System.Drawing.Color.Transparent
-        Me.Label102.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label102.Name = "Label102"
+        resources.ApplyResources(Me.lblAddress, "Label102")
+        Me.lblAddress.BackColor = System.Drawing.Color.Transparent
+        Me.lblAddress.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblAddress.Name = "lblAddress"
         '
-        'tbxTypeName
+        'txtNumber
         '
-        resources.ApplyResources(Me.tbxTypeName, "tbxTypeName")
-        Me.tbxTypeName.Name = "tbxTypeName"
-        Me.tbxTypeName.TabStop = False
+        resources.ApplyResources(Me.txtNumber, "tbxTypeName")
+        Me.txtNumber.Name = "txtNumber"
+        Me.txtNumber.TabStop = False
         '
-        'Label61
+        'lblCustomer
         '
-        resources.ApplyResources(Me.Label61, "Label61")
-        Me.Label61.BackColor = System.Drawing.Color.Transparent
-        Me.Label61.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label61.Name = "Label61"
+        resources.ApplyResources(Me.lblCustomer, "Label61")
+        Me.lblCustomer.BackColor = System.Drawing.Color.Transparent
+        Me.lblCustomer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblCustomer.Name = "lblCustomer"
         '
-        'Label13
+        'lblDate
         '
-        resources.ApplyResources(Me.Label13, "Label13")
-        Me.Label13.BackColor = System.Drawing.Color.Transparent
-        Me.Label13.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label13.Name = "Label13"
+        resources.ApplyResources(Me.lblDate, "Label13")
+        Me.lblDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDate.Name = "lblDate"
         '
-        'Label146
+        'lblNumber
         '
-        resources.ApplyResources(Me.Label146, "Label146")
-        Me.Label146.BackColor = System.Drawing.Color.Transparent
-        Me.Label146.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label146.Name = "Label146"
+        resources.ApplyResources(Me.lblNumber, "Label146")
+        Me.lblNumber.BackColor = System.Drawing.Color.Transparent
+        Me.lblNumber.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblNumber.Name = "lblNumber"
         '
-        'pnlCreditInfo
+        'panTop
         '
-        Me.pnlCreditInfo.BackColor = System.Drawing.Color.Transparent
-        resources.ApplyResources(Me.pnlCreditInfo, "pnlCreditInfo")
-        Me.pnlCreditInfo.Controls.Add(Me.Label120)
-        Me.pnlCreditInfo.Controls.Add(Me.Label109_Copy)
-        Me.pnlCreditInfo.Controls.Add(Me.DateTimePicker1)
-        Me.pnlCreditInfo.Controls.Add(Me.btnSaveConstraintsOrder)
-        Me.pnlCreditInfo.Controls.Add(Me.Label97_Copy)
-        Me.pnlCreditInfo.Name = "pnlCreditInfo"
+        Me.panTop.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.panTop, "pnlCreditInfo")
+        Me.panTop.Controls.Add(Me.lblQuotation)
+        Me.panTop.Controls.Add(Me.lblStore)
+        Me.panTop.Controls.Add(Me.dtpMonth)
+        Me.panTop.Controls.Add(Me.PictureBox1)
+        Me.panTop.Controls.Add(Me.lblStoreName_value)
+        Me.panTop.Name = "panTop"
         '
-        'Label120
+        'lblQuotation
         '
-        resources.ApplyResources(Me.Label120, "Label120")
-        Me.Label120.BackColor = System.Drawing.Color.Transparent
-        Me.Label120.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.Label120.Name = "Label120"
+        resources.ApplyResources(Me.lblQuotation, "Label120")
+        Me.lblQuotation.BackColor = System.Drawing.Color.Transparent
+        Me.lblQuotation.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lblQuotation.Name = "lblQuotation"
         '
-        'Label109_Copy
+        'lblStore
         '
-        resources.ApplyResources(Me.Label109_Copy, "Label109_Copy")
-        Me.Label109_Copy.BackColor = System.Drawing.Color.Transparent
-        Me.Label109_Copy.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label109_Copy.Name = "Label109_Copy"
+        resources.ApplyResources(Me.lblStore, "Label109_Copy")
+        Me.lblStore.BackColor = System.Drawing.Color.Transparent
+        Me.lblStore.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblStore.Name = "lblStore"
         '
-        'DateTimePicker1
+        'dtpMonth
         '
-        resources.ApplyResources(Me.DateTimePicker1, "DateTimePicker1")
-        Me.DateTimePicker1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DateTimePicker1.Name = "DateTimePicker1"
-        Me.DateTimePicker1.ShowUpDown = True
+        resources.ApplyResources(Me.dtpMonth, "DateTimePicker1")
+        Me.dtpMonth.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpMonth.Name = "dtpMonth"
+        Me.dtpMonth.ShowUpDown = True
         '
-        'btnSaveConstraintsOrder
+        'PictureBox1
         '
-        Me.btnSaveConstraintsOrder.BackColor = System.Drawing.Color.Gainsboro
-        resources.ApplyResources(Me.btnSaveConstraintsOrder, "btnSaveConstraintsOrder")
-        Me.btnSaveConstraintsOrder.Name = "btnSaveConstraintsOrder"
-        Me.btnSaveConstraintsOrder.TabStop = False
+        Me.PictureBox1.BackColor = System.Drawing.Color.Gainsboro
+        resources.ApplyResources(Me.PictureBox1, "btnSaveConstraintsOrder")
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.TabStop = False
         '
-        'Label97_Copy
+        'lblStoreName_value
         '
-        Me.Label97_Copy.BackColor = System.Drawing.Color.Transparent
-        resources.ApplyResources(Me.Label97_Copy, "Label97_Copy")
-        Me.Label97_Copy.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
-        Me.Label97_Copy.Name = "Label97_Copy"
+        Me.lblStoreName_value.BackColor = System.Drawing.Color.Transparent
+        resources.ApplyResources(Me.lblStoreName_value, "Label97_Copy")
+        Me.lblStoreName_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
+        Me.lblStoreName_value.Name = "lblStoreName_value"
         '
-        'cmsCommandMenu
+        'cMenuShortKey
         '
-        resources.ApplyResources(Me.cmsCommandMenu, "cmsCommandMenu")
-        Me.cmsCommandMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.miDeleteCourseOfPayment, Me.miNewCourseOfPayment, Me.miCourseOfPayment, Me.miCertificateCode, Me.miProductSourceCode, Me.miOrigin, Me.miPaymentDate, Me.miNotes, Me.miPrePrice, Me.miFinalCost, Me.miCost, Me.miBaseUnit, Me.miBaseQty, Me.miSaveToPictureToClipboard, Me.mitmReportSetUp})
-        Me.cmsCommandMenu.Name = "cmsCommandMenu"
+        resources.ApplyResources(Me.cMenuShortKey, "cmsCommandMenu")
+        Me.cMenuShortKey.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShortKey_Add, Me.mnuShortKey_Edit, Me.mnuShortKey_Delete, Me.mnuShortKey_Copy, Me.mnuShortKey_Pre, Me.mnuShortKey_Next, Me.mnuShortKey_Search, Me.mnuShortKey_App, Me.mnuShortKey_Print, Me.mnuShortKey_Save, Me.mnuShortKey_Cancel, Me.mnuShortKey_Exit, Me.mnuShortKey_OK, Me.mnuShortKey_AddDetail, Me.mnuShortKey_DeleteDetail})
+        Me.cMenuShortKey.Name = "cMenuShortKey"
         '
-        'miDeleteCourseOfPayment
+        'mnuShortKey_Add
         '
-        Me.miDeleteCourseOfPayment.Name = "miDeleteCourseOfPayment"
-        resources.ApplyResources(Me.miDeleteCourseOfPayment, "miDeleteCourseOfPayment")
+        Me.mnuShortKey_Add.Name = "mnuShortKey_Add"
+        resources.ApplyResources(Me.mnuShortKey_Add, "miDeleteCourseOfPayment")
         '
-        'miNewCourseOfPayment
+        'mnuShortKey_Edit
         '
-        Me.miNewCourseOfPayment.Name = "miNewCourseOfPayment"
-        resources.ApplyResources(Me.miNewCourseOfPayment, "miNewCourseOfPayment")
+        Me.mnuShortKey_Edit.Name = "mnuShortKey_Edit"
+        resources.ApplyResources(Me.mnuShortKey_Edit, "miNewCourseOfPayment")
         '
-        'miCourseOfPayment
+        'mnuShortKey_Delete
         '
-        Me.miCourseOfPayment.Name = "miCourseOfPayment"
-        resources.ApplyResources(Me.miCourseOfPayment, "miCourseOfPayment")
+        Me.mnuShortKey_Delete.Name = "mnuShortKey_Delete"
+        resources.ApplyResources(Me.mnuShortKey_Delete, "miCourseOfPayment")
         '
-        'miCertificateCode
+        'mnuShortKey_Copy
         '
-        Me.miCertificateCode.Name = "miCertificateCode"
-        resources.ApplyResources(Me.miCertificateCode, "miCertificateCode")
+        Me.mnuShortKey_Copy.Name = "mnuShortKey_Copy"
+        resources.ApplyResources(Me.mnuShortKey_Copy, "miCertificateCode")
         '
-        'miProductSourceCode
+        'mnuShortKey_Pre
         '
-        Me.miProductSourceCode.Name = "miProductSourceCode"
-        resources.ApplyResources(Me.miProductSourceCode, "miProductSourceCode")
+        Me.mnuShortKey_Pre.Name = "mnuShortKey_Pre"
+        resources.ApplyResources(Me.mnuShortKey_Pre, "miProductSourceCode")
         '
-        'miOrigin
+        'mnuShortKey_Next
         '
-        Me.miOrigin.Name = "miOrigin"
-        resources.ApplyResources(Me.miOrigin, "miOrigin")
+        Me.mnuShortKey_Next.Name = "mnuShortKey_Next"
+        resources.ApplyResources(Me.mnuShortKey_Next, "miOrigin")
         '
-        'miPaymentDate
+        'mnuShortKey_Search
         '
-        Me.miPaymentDate.Name = "miPaymentDate"
-        resources.ApplyResources(Me.miPaymentDate, "miPaymentDate")
+        Me.mnuShortKey_Search.Name = "mnuShortKey_Search"
+        resources.ApplyResources(Me.mnuShortKey_Search, "miPaymentDate")
         '
-        'miNotes
+        'mnuShortKey_App
         '
-        Me.miNotes.Name = "miNotes"
-        resources.ApplyResources(Me.miNotes, "miNotes")
+        Me.mnuShortKey_App.Name = "mnuShortKey_App"
+        resources.ApplyResources(Me.mnuShortKey_App, "miNotes")
         '
-        'miPrePrice
+        'mnuShortKey_Print
         '
-        Me.miPrePrice.Name = "miPrePrice"
-        resources.ApplyResources(Me.miPrePrice, "miPrePrice")
+        Me.mnuShortKey_Print.Name = "mnuShortKey_Print"
+        resources.ApplyResources(Me.mnuShortKey_Print, "miPrePrice")
         '
-        'miFinalCost
+        'mnuShortKey_Save
         '
-        Me.miFinalCost.Name = "miFinalCost"
-        resources.ApplyResources(Me.miFinalCost, "miFinalCost")
+        Me.mnuShortKey_Save.Name = "mnuShortKey_Save"
+        resources.ApplyResources(Me.mnuShortKey_Save, "miFinalCost")
         '
-        'miCost
+        'mnuShortKey_Cancel
         '
-        Me.miCost.Name = "miCost"
-        resources.ApplyResources(Me.miCost, "miCost")
+        Me.mnuShortKey_Cancel.Name = "mnuShortKey_Cancel"
+        resources.ApplyResources(Me.mnuShortKey_Cancel, "miCost")
         '
-        'miBaseUnit
+        'mnuShortKey_Exit
         '
-        Me.miBaseUnit.Name = "miBaseUnit"
-        resources.ApplyResources(Me.miBaseUnit, "miBaseUnit")
+        Me.mnuShortKey_Exit.Name = "mnuShortKey_Exit"
+        resources.ApplyResources(Me.mnuShortKey_Exit, "miBaseUnit")
         '
-        'miBaseQty
+        'mnuShortKey_OK
         '
-        Me.miBaseQty.Name = "miBaseQty"
-        resources.ApplyResources(Me.miBaseQty, "miBaseQty")
+        Me.mnuShortKey_OK.Name = "mnuShortKey_OK"
+        resources.ApplyResources(Me.mnuShortKey_OK, "miBaseQty")
         '
-        'miSaveToPictureToClipboard
+        'mnuShortKey_AddDetail
         '
-        Me.miSaveToPictureToClipboard.Name = "miSaveToPictureToClipboard"
-        resources.ApplyResources(Me.miSaveToPictureToClipboard, "miSaveToPictureToClipboard")
+        Me.mnuShortKey_AddDetail.Name = "mnuShortKey_AddDetail"
+        resources.ApplyResources(Me.mnuShortKey_AddDetail, "miSaveToPictureToClipboard")
         '
-        'mitmReportSetUp
+        'mnuShortKey_DeleteDetail
         '
-        Me.mitmReportSetUp.Name = "mitmReportSetUp"
-        resources.ApplyResources(Me.mitmReportSetUp, "mitmReportSetUp")
+        Me.mnuShortKey_DeleteDetail.Name = "mnuShortKey_DeleteDetail"
+        resources.ApplyResources(Me.mnuShortKey_DeleteDetail, "mitmReportSetUp")
         '
-        'ToolStripMenuItem1
+        'mnuItem_InsertRow
         '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        resources.ApplyResources(Me.ToolStripMenuItem1, "ToolStripMenuItem1")
+        Me.mnuItem_InsertRow.Name = "mnuItem_InsertRow"
+        resources.ApplyResources(Me.mnuItem_InsertRow, "ToolStripMenuItem1")
         '
         'frmQuotation
         '
         resources.ApplyResources(Me, "$this")
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.AliceBlue
-        Me.ContextMenuStrip = Me.cmsCommandMenu
-        Me.Controls.Add(Me.tpnlPricingInfo)
-        Me.Controls.Add(Me.pnlGeneralInfo)
-        Me.Controls.Add(Me.pnlCreditInfo)
-        Me.Controls.Add(Me.Label8)
-        Me.Controls.Add(Me.Label5)
-        Me.Controls.Add(Me.Label17)
-        Me.Controls.Add(Me.Label11)
+        Me.ContextMenuStrip = Me.cMenuShortKey
+        Me.Controls.Add(Me.panDetail)
+        Me.Controls.Add(Me.panMaster)
+        Me.Controls.Add(Me.panTop)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Name = "frmQuotation"
-        Me.tpnlPricingInfo.ResumeLayout(False)
-        Me.tpnlPricingInfo.PerformLayout()
-        Me.TabControl1.ResumeLayout(False)
-        Me.TabPage1.ResumeLayout(False)
-        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.cmsAction.ResumeLayout(False)
-        Me.pnlGeneralInfo.ResumeLayout(False)
-        Me.pnlGeneralInfo.PerformLayout()
-        Me.pnlCreditInfo.ResumeLayout(False)
-        Me.pnlCreditInfo.PerformLayout()
-        CType(Me.btnSaveConstraintsOrder, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.cmsCommandMenu.ResumeLayout(False)
+        Me.panDetail.ResumeLayout(False)
+        Me.panDetail.PerformLayout()
+        Me.tabDetail.ResumeLayout(False)
+        Me.tabQuotationDetail.ResumeLayout(False)
+        CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenu.ResumeLayout(False)
+        Me.panMaster.ResumeLayout(False)
+        Me.panMaster.PerformLayout()
+        Me.panTop.ResumeLayout(False)
+        Me.panTop.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenuShortKey.ResumeLayout(False)
         Me.ResumeLayout(False)
 
+        InitializeAddedControls()
     End Sub
 
 End Class

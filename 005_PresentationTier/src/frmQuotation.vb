@@ -92,6 +92,8 @@ Partial Public Class frmQuotation
     Friend WithEvents lblSumQuantitty2_value As System.Windows.Forms.Label
     Friend WithEvents lblStoreName_value As System.Windows.Forms.Label
     Friend WithEvents lblStore As System.Windows.Forms.Label
+    Friend WithEvents lblAddress As System.Windows.Forms.Label
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
     Friend WithEvents colProductID As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents colProductName As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents colUnit As System.Windows.Forms.DataGridViewTextBoxColumn
