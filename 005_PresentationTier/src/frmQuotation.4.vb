@@ -245,7 +245,7 @@ Partial Public Class frmQuotation
 
     End Sub
 
-    Private Sub grdView_CellLeave(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgDetail.CellValidating
+    Private Sub grdView_CellLeave(sender As Object, e As DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
 
         If (mState = "VIEW") Then Exit Sub
 

@@ -50,7 +50,7 @@ Partial Public Class frmSaleReturn
                 uEntity = New UserCtr.ObjectForListBox(objEntity.ID, objEntity.ID & mSymbolsCombobox & objEntity.Name)
                 objListSourceStore.Add(uEntity)
             Next
-            Me.CustomerIDTextbox.SetArrSoucre = objListSourceStore
+            Me.txtObjectID.SetArrSoucre = objListSourceStore
         Catch ex As Exception
             SMmodule.mShowException(ex)
         End Try
@@ -94,8 +94,8 @@ Partial Public Class frmSaleReturn
                 tblSource.Rows.Add(objRow)
             Next
 
-            Call SMmodule.mLoadComboBox(Me.ExportNumberCombobox, tblSource, g.ax(736422635), g.ax(736425283), g.ax(736425283))
-            Me.ExportNumberCombobox.SelectedIndex = -1
+            Call SMmodule.mLoadComboBox(Me.cboExport, tblSource, g.ax(736422635), g.ax(736425283), g.ax(736425283))
+            Me.cboExport.SelectedIndex = -1
             mflgloaded = True
         Catch ex As Exception
             SMmodule.mShowException(ex)
@@ -109,41 +109,41 @@ Partial Public Class frmSaleReturn
 
             If objEntity IsNot Nothing Then
                 With objEntity
-                    Me.RemarkTextbox.Text = .Description
-                    Me.CodeBillLabel.Text = .Doccument
+                    Me.txtContent.Text = .Description
+                    Me.lblNumber.Text = .Doccument
                     ' The bill code is the sign, a separator, the date with one character stripped
                     ' from its formatted form, then the number.
-                    Me.ExportBillCodeTextbox.Text = .Sign & g.ax(736421853) &
+                    Me.txtNumber.Text = .Sign & g.ax(736421853) &
                         .Date.ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) &
                         .Number
-                    Me.CustomerAddressTextbox.Text = .ObjectAddress
-                    Me.CustomerIDTextbox.Text = .ObjectID
-                    Me.CustomerNameTextbox.Text = .ObjectName
-                    Me.ExportBillDateTextbox.Text = .Date.ToString(g.ax(736422815))
-                    Me.isDeliveredTextbox.Text = .Deliverer
+                    Me.txtAddress.Text = .ObjectAddress
+                    Me.txtObjectID.Text = .ObjectID
+                    Me.txtObjectName.Text = .ObjectName
+                    Me.txtDat.Text = .Date.ToString(g.ax(736422815))
+                    Me.txtDeliverer.Text = .Deliverer
                     ' Debit and credit are kept mutually exclusive: exactly one box is checked.
                     If .isDebit = True Then
-                        Me.DebitCheckbox.Checked = True
-                        Me.CreditCheckbox.Checked = False
+                        Me.radDebit.Checked = True
+                        Me.radCash.Checked = False
                     Else
-                        Me.DebitCheckbox.Checked = False
-                        Me.CreditCheckbox.Checked = True
+                        Me.radDebit.Checked = False
+                        Me.radCash.Checked = True
                     End If
                     ' The invoice list is rebuilt for this date and customer before the export ID
                     ' is selected. SelectedValue can only pick a value present in the combo's
                     ' source.
                     mLoadInvoice(.Date, .ObjectID)
                     If .ExportID Is Nothing Then
-                        Me.ExportNumberCombobox.SelectedIndex = -1
+                        Me.cboExport.SelectedIndex = -1
                     Else
-                        Me.ExportNumberCombobox.SelectedValue = .ExportID
+                        Me.cboExport.SelectedValue = .ExportID
                     End If
 
                     mSignNumber = .Number
                     strIDMaster = .ID
 
                     If .StoreID <> String.Empty Then
-                        Me.StoreIDTextbox.Text = StoreBus.GetItemByKey(.StoreID).Name
+                        Me.lblStoreName_value.Text = StoreBus.GetItemByKey(.StoreID).Name
                     End If
                 End With
 
@@ -164,8 +164,8 @@ Partial Public Class frmSaleReturn
                 ' screen.
                 If mTableDataGridView Is Nothing Then Exit Sub
 
-                Me.DetailDatagridview.AutoGenerateColumns = False
-                Me.DetailDatagridview.DataSource = mTableDataGridView
+                Me.dgDetail.AutoGenerateColumns = False
+                Me.dgDetail.DataSource = mTableDataGridView
                 mShowTotal()
             End If
 
@@ -181,93 +181,93 @@ Partial Public Class frmSaleReturn
     ''' </summary>
     Private Sub mSetStateButtonMaster()
         If strHistory <> String.Empty Then
-            Me.PreviousMasterButton.Enabled = False
-            Me.NextMasterButton.Enabled = False
+            Me.btnPre.Enabled = False
+            Me.btnNext.Enabled = False
             Exit Sub
         End If
 
         If mListMasterEntity.Count = 0 Then
-            Me.PreviousMasterButton.Enabled = False
-            Me.NextMasterButton.Enabled = False
+            Me.btnPre.Enabled = False
+            Me.btnNext.Enabled = False
 
-            Me.SaveMasterButton.Enabled = False
-            Me.NextPageButton.Enabled = False
+            Me.btnEdit.Enabled = False
+            Me.btnCopy.Enabled = False
 
-            Me.AddNewDetailButton.Enabled = False
-            Me.DeleteDetailButton.Enabled = False
-            Me.DeleteMasterButton.Enabled = False
+            Me.btnAdd.Enabled = False
+            Me.btnSearch.Enabled = False
+            Me.btnDelete.Enabled = False
             Exit Sub
         End If
 
         If mListMasterEntity.Count = 1 Then
-            Me.PreviousMasterButton.Enabled = False
-            Me.NextMasterButton.Enabled = False
+            Me.btnPre.Enabled = False
+            Me.btnNext.Enabled = False
             Exit Sub
         End If
 
         If mPosition = 0 Then
-            Me.PreviousMasterButton.Enabled = False
-            Me.NextMasterButton.Enabled = True
+            Me.btnPre.Enabled = False
+            Me.btnNext.Enabled = True
         Else
             If mPosition = mListMasterEntity.Count - 1 Then
-                Me.PreviousMasterButton.Enabled = True
-                Me.NextMasterButton.Enabled = False
+                Me.btnPre.Enabled = True
+                Me.btnNext.Enabled = False
             Else
-                Me.PreviousMasterButton.Enabled = True
-                Me.NextMasterButton.Enabled = True
+                Me.btnPre.Enabled = True
+                Me.btnNext.Enabled = True
             End If
         End If
     End Sub
 
     Private Sub mClearInfo()
-        Me.CustomerAddressTextbox.Text = String.Empty
-        Me.RemarkTextbox.Text = String.Empty
-        Me.CodeBillLabel.Text = String.Empty
-        Me.ExportBillCodeTextbox.Text = String.Empty
-        Me.CustomerNameTextbox.Text = String.Empty
-        Me.CustomerIDTextbox.Text = String.Empty
-        Me.isDeliveredTextbox.Text = String.Empty
-        Me.ExportBillDateTextbox.Text = SMmodule.mStrDefaultDate()
-        Me.ExportNumberCombobox.SelectedValue = -1
-        Me.TotalTextbox.Text = g.ax(736420043)
+        Me.txtAddress.Text = String.Empty
+        Me.txtContent.Text = String.Empty
+        Me.lblNumber.Text = String.Empty
+        Me.txtNumber.Text = String.Empty
+        Me.txtObjectName.Text = String.Empty
+        Me.txtObjectID.Text = String.Empty
+        Me.txtDeliverer.Text = String.Empty
+        Me.txtDat.Text = SMmodule.mStrDefaultDate()
+        Me.cboExport.SelectedValue = -1
+        Me.lblProAmount_value.Text = g.ax(736420043)
         ' mTableDataGridView must already exist; Load calls this before anything else touches the
         ' table.
         mTableDataGridView.Rows.Clear()
-        Me.DebitCheckbox.Checked = True
-        Me.CreditCheckbox.Checked = False
+        Me.radDebit.Checked = True
+        Me.radCash.Checked = False
     End Sub
 
     Private Sub SaleReturnBill_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             mModeForm = g.ax(736421666)
             mClearInfo()
-            If SMmodule.mStoreID <> String.Empty Then Me.StoreIDTextbox.Text = StoreBus.GetItemByKey(SMmodule.mStoreID).Name
+            If SMmodule.mStoreID <> String.Empty Then Me.lblStoreName_value.Text = StoreBus.GetItemByKey(SMmodule.mStoreID).Name
 
             mTableDataGridView.Rows.Clear()
-            With Me.DetailDatagridview
+            With Me.dgDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
-                .Columns.Item(Me.CodeDataGridViewTextBoxColumn.Name).ReadOnly = False
-                .Columns.Item(Me.QuantityDataGridViewTextBoxColumn.Name).ReadOnly = False
-                .Columns.Item(Me.PriceBeforTaxDataGridViewTextBoxColumn.Name).ReadOnly = True
+                .Columns.Item(Me.colCode.Name).ReadOnly = False
+                .Columns.Item(Me.colQuantity.Name).ReadOnly = False
+                .Columns.Item(Me.colUnitPrice.Name).ReadOnly = True
             End With
             Call mSetStateButton(mModeForm)
 
-            SMmodule.mSetCaptionForButton(Me.SaveMasterButton, mFormCaptionSaveButton, mFormToolTipSaveButton)
-            SMmodule.mSetIconButton(Me.SaveMasterButton, 2)
-            Me.SaveMasterButton.Enabled = True
-            SMmodule.mSetCaptionForButton(Me.CancelMasterButton, mFormCaptionCancelButton, mFormToolTipCancelButton)
-            SMmodule.mSetIconButton(Me.CancelMasterButton, 2)
+            SMmodule.mSetCaptionForButton(Me.btnEdit, mFormCaptionSaveButton, mFormToolTipSaveButton)
+            SMmodule.mSetIconButton(Me.btnEdit, 2)
+            Me.btnEdit.Enabled = True
+            SMmodule.mSetCaptionForButton(Me.btnExit, mFormCaptionCancelButton, mFormToolTipCancelButton)
+            SMmodule.mSetIconButton(Me.btnExit, 2)
 
             ' The number is fetched when the new bill starts, not at save. The sign ID segment and
             ' its separator are left out when mSignID is empty. IIf evaluates both arms, which is
             ' harmless here because both are plain concatenations.
             mSignNumber = SaleReturnBus.GetNewNumberSaleReturn(mSignBill, mObjectSignBill, SMmodule.mStoreID)
-            Me.ExportBillCodeTextbox.Text = mSignCode & g.ax(736421853) &
+            Me.txtNumber.Text = mSignCode & g.ax(736421853) &
                                             IIf(mSignID = String.Empty, String.Empty, mSignID & g.ax(736421853)) &
-                                            CDate(Me.ExportBillDateTextbox.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mSignNumber
-            Me.DetailDatagridview.Refresh()
-            Me.ExportBillDateTextbox.Focus()
+                                            CDate(Me.txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mSignNumber
+            Me.dgDetail.Refresh()
+            Me.txtDat.Focus()
         Catch ex As Exception
             SMmodule.mShowException(ex)
         End Try
@@ -283,7 +283,7 @@ Partial Public Class frmSaleReturn
                     Dim objEntity As CloseDateEntity
                     ' A closed date record for the bill's date blocks the change. No record for
                     ' that date counts as open.
-                    objEntity = CloseDateBus.GetItemByKey(CDate(Me.ExportBillDateTextbox.Text))
+                    objEntity = CloseDateBus.GetItemByKey(CDate(Me.txtDat.Text))
                     If objEntity IsNot Nothing Then
                         If objEntity.IsClosed Then
                             SMmodule.mShowMessage(String.Empty, String.Empty, g.ax(736421817) & objEntity.Date.ToString(g.ax(736422815)) & g.ax(736421813), SMmodule.mStrCaptionMessage)
@@ -300,12 +300,12 @@ Partial Public Class frmSaleReturn
                         SMmodule.mShowMessage(String.Empty, String.Empty, g.ax(736421458), SMmodule.mStrCaptionMessage)
                         Exit Sub
                     End If
-                    With Me.DetailDatagridview
+                    With Me.dgDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
-                        .Columns.Item(Me.CodeDataGridViewTextBoxColumn.Name).ReadOnly = False
-                        .Columns.Item(Me.QuantityDataGridViewTextBoxColumn.Name).ReadOnly = False
-                        .Columns.Item(Me.PriceBeforTaxDataGridViewTextBoxColumn.Name).ReadOnly = True
+                        .Columns.Item(Me.colCode.Name).ReadOnly = False
+                        .Columns.Item(Me.colQuantity.Name).ReadOnly = False
+                        .Columns.Item(Me.colUnitPrice.Name).ReadOnly = True
                     End With
                     ' The grid has AllowUserToAddRows off, so an empty row is appended for a new
                     ' line. This only happens when the table already has rows.
@@ -315,13 +315,13 @@ Partial Public Class frmSaleReturn
 
                     Call mSetStateButton(mModeForm)
 
-                    SMmodule.mSetCaptionForButton(Me.SaveMasterButton, mFormCaptionSaveButton, mFormToolTipSaveButton)
-                    SMmodule.mSetIconButton(Me.SaveMasterButton, 2)
+                    SMmodule.mSetCaptionForButton(Me.btnEdit, mFormCaptionSaveButton, mFormToolTipSaveButton)
+                    SMmodule.mSetIconButton(Me.btnEdit, 2)
 
-                    SMmodule.mSetCaptionForButton(Me.CancelMasterButton, mFormCaptionCancelButton, mFormToolTipCancelButton)
-                    SMmodule.mSetIconButton(Me.CancelMasterButton, 2)
+                    SMmodule.mSetCaptionForButton(Me.btnExit, mFormCaptionCancelButton, mFormToolTipCancelButton)
+                    SMmodule.mSetIconButton(Me.btnExit, 2)
 
-                    Me.ExportBillDateTextbox.Focus()
+                    Me.txtDat.Focus()
 
                 Case g.ax(736421660), g.ax(736421666)
                     Try
@@ -339,16 +339,16 @@ Partial Public Class frmSaleReturn
 
                         ' The details are saved only after the master save succeeds. On failure
                         ' the mode and buttons stay as they were so the user can retry.
-                        If mSaveMasterEntity() = False Then Exit Sub
-                        mSaveDetailEntity()
+                        If CheckKey() = False Then Exit Sub
+                        InsertUpdateData()
                         mModeForm = g.ax(736423642)
                         Call mSetStateButton(mModeForm)
 
-                        SMmodule.mSetCaptionForButton(Me.SaveMasterButton, mFormCaptionEditButton, mFormToolTipEditButton)
-                        SMmodule.mSetIconButton(Me.SaveMasterButton, 1)
+                        SMmodule.mSetCaptionForButton(Me.btnEdit, mFormCaptionEditButton, mFormToolTipEditButton)
+                        SMmodule.mSetIconButton(Me.btnEdit, 1)
 
-                        SMmodule.mSetCaptionForButton(Me.CancelMasterButton, mFormCaptionCloseButton, mFormToolTipCloseButton)
-                        SMmodule.mSetIconButton(Me.CancelMasterButton, 1)
+                        SMmodule.mSetCaptionForButton(Me.btnExit, mFormCaptionCloseButton, mFormToolTipCloseButton)
+                        SMmodule.mSetIconButton(Me.btnExit, 1)
                         mSetStateButtonMaster()
                         Application.DoEvents()
                     Catch ex As Exception
@@ -367,7 +367,7 @@ Partial Public Class frmSaleReturn
     Private Sub mCallStateButtonDelete()
         Dim objEntity As CloseDateEntity
         Try
-            objEntity = CloseDateBus.GetItemByKey(CDate(Me.ExportBillDateTextbox.Text))
+            objEntity = CloseDateBus.GetItemByKey(CDate(Me.txtDat.Text))
             If objEntity IsNot Nothing Then
                 If objEntity.IsClosed Then
                     SMmodule.mShowMessage(String.Empty, String.Empty, g.ax(736421817) & objEntity.Date.ToString(g.ax(736422815)) & g.ax(736421813), SMmodule.mStrCaptionMessage)
@@ -424,8 +424,8 @@ Partial Public Class frmSaleReturn
                 mModeForm = g.ax(736423642)
                 Call mSetStateButton(mModeForm)
 
-                SMmodule.mSetCaptionForButton(Me.SaveMasterButton, mFormCaptionEditButton, mFormToolTipEditButton)
-                SMmodule.mSetCaptionForButton(Me.CancelMasterButton, mFormCaptionCloseButton, mFormToolTipCloseButton)
+                SMmodule.mSetCaptionForButton(Me.btnEdit, mFormCaptionEditButton, mFormToolTipEditButton)
+                SMmodule.mSetCaptionForButton(Me.btnExit, mFormCaptionCloseButton, mFormToolTipCloseButton)
 
                 mClearInfo()
                 ' After the list has been emptied mPosition is -1, so nothing is reloaded and the
@@ -437,7 +437,7 @@ Partial Public Class frmSaleReturn
         End Select
     End Sub
 
-    Private Sub PreviousMasterButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PreviousMasterButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPre.Click
         ' Both arrow handlers check bounds, so a stale enabled button can't index outside the
         ' list.
         If mPosition > 0 Then
@@ -447,7 +447,7 @@ Partial Public Class frmSaleReturn
         mSetStateButtonMaster()
     End Sub
 
-    Private Sub NextMasterButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub NextMasterButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNext.Click
         If mPosition < mListMasterEntity.Count - 1 Then
             mPosition += 1
             LoadInfo(CType(mListMasterEntity.Item(mPosition), SaleReturnEntity).ID)
@@ -455,11 +455,11 @@ Partial Public Class frmSaleReturn
         mSetStateButtonMaster()
     End Sub
 
-    Private Sub AddNewMasterButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub AddNewMasterButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim objEntity As CloseDateEntity
         ' The closed-period check uses the date currently shown, not a date chosen for the new
         ' bill.
-        objEntity = CloseDateBus.GetItemByKey(CDate(Me.ExportBillDateTextbox.Text))
+        objEntity = CloseDateBus.GetItemByKey(CDate(Me.txtDat.Text))
 
 
         If objEntity IsNot Nothing Then
@@ -471,31 +471,31 @@ Partial Public Class frmSaleReturn
 
         mModeForm = g.ax(736421666)
         Call mSetStateButton(mModeForm)
-        With Me.DetailDatagridview
+        With Me.dgDetail
             .ReadOnly = False
             .AllowUserToAddRows = False
-            .Columns.Item(Me.CodeDataGridViewTextBoxColumn.Name).ReadOnly = False
+            .Columns.Item(Me.colCode.Name).ReadOnly = False
             ' In add mode the quantity column starts read-only, while edit mode leaves it
             ' editable.
-            .Columns.Item(Me.QuantityDataGridViewTextBoxColumn.Name).ReadOnly = True
+            .Columns.Item(Me.colQuantity.Name).ReadOnly = True
         End With
 
         If mTableDataGridView.Rows.Count > 0 Then mTableDataGridView.Rows.Add(mTableDataGridView.NewRow)
-        SMmodule.mSetCaptionForButton(Me.SaveMasterButton, mFormCaptionSaveButton, mFormToolTipSaveButton)
-        SMmodule.mSetIconButton(Me.SaveMasterButton, 2)
-        Me.SaveMasterButton.Enabled = True
-        SMmodule.mSetCaptionForButton(Me.CancelMasterButton, mFormCaptionCancelButton, mFormToolTipCancelButton)
-        SMmodule.mSetIconButton(Me.CancelMasterButton, 2)
+        SMmodule.mSetCaptionForButton(Me.btnEdit, mFormCaptionSaveButton, mFormToolTipSaveButton)
+        SMmodule.mSetIconButton(Me.btnEdit, 2)
+        Me.btnEdit.Enabled = True
+        SMmodule.mSetCaptionForButton(Me.btnExit, mFormCaptionCancelButton, mFormToolTipCancelButton)
+        SMmodule.mSetIconButton(Me.btnExit, 2)
 
         ' The number is fetched when the new bill starts, with the same code layout as on load.
         mSignNumber = SaleReturnBus.GetNewNumberSaleReturn(mSignBill, mObjectSignBill, SMmodule.mStoreID)
-        Me.ExportBillCodeTextbox.Text = mSignCode & g.ax(736421853) &
+        Me.txtNumber.Text = mSignCode & g.ax(736421853) &
                                         IIf(mSignID = String.Empty, String.Empty, mSignID & g.ax(736421853)) &
-                                        CDate(Me.ExportBillDateTextbox.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mSignNumber
-        Me.ExportBillDateTextbox.Focus()
+                                        CDate(Me.txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mSignNumber
+        Me.txtDat.Focus()
     End Sub
 
-    Private Sub cmdPrint_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cmdPrint_Click(ByVal Sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         Call mPrint()
     End Sub
 
@@ -507,7 +507,7 @@ Partial Public Class frmSaleReturn
         strFilter = g.ax(736403028)
         ' The report and the filter use the same key. The report is driven by the current bill's
         ' ID and shown date.
-        Dim frm As New frmPrintGeneral(strFilter, strIDMaster, ReportName, CDate(Me.ExportBillDateTextbox.Text))
+        Dim frm As New frmPrintGeneral(strFilter, strIDMaster, ReportName, CDate(Me.txtDat.Text))
         frm.MdiParent = Me.ParentForm
         SMmodule.mShowForm(frm)
     End Sub
@@ -517,21 +517,21 @@ Partial Public Class frmSaleReturn
         ' fields are unlocked for manual entry.
         Dim objEntity As CustomerEntity = CustomerBus.GetItemByKey(strCusID)
         If objEntity IsNot Nothing Then
-            Me.CustomerNameTextbox.Text = objEntity.Name
-            Me.CustomerAddressTextbox.Text = objEntity.Address
+            Me.txtObjectName.Text = objEntity.Name
+            Me.txtAddress.Text = objEntity.Address
 
-            Me.CustomerNameTextbox.ReadOnly = True
-            Me.CustomerAddressTextbox.ReadOnly = True
+            Me.txtObjectName.ReadOnly = True
+            Me.txtAddress.ReadOnly = True
 
-            Me.CustomerNameTextbox.BackColor = SMmodule.mColorDisable
-            Me.CustomerAddressTextbox.BackColor = SMmodule.mColorDisable
+            Me.txtObjectName.BackColor = SMmodule.mColorDisable
+            Me.txtAddress.BackColor = SMmodule.mColorDisable
         Else
-            Me.CustomerIDTextbox.Text = String.Empty
-            Me.CustomerNameTextbox.ReadOnly = False
-            Me.CustomerAddressTextbox.ReadOnly = False
+            Me.txtObjectID.Text = String.Empty
+            Me.txtObjectName.ReadOnly = False
+            Me.txtAddress.ReadOnly = False
 
-            Me.CustomerNameTextbox.BackColor = SMmodule.mColorEnable
-            Me.CustomerAddressTextbox.BackColor = SMmodule.mColorEnable
+            Me.txtObjectName.BackColor = SMmodule.mColorEnable
+            Me.txtAddress.BackColor = SMmodule.mColorEnable
         End If
     End Sub
 
@@ -552,7 +552,7 @@ Partial Public Class frmSaleReturn
         ' tab order.
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down) Then
             e.SuppressKeyPress = True
-            Me.DetailDatagridview.Focus()
+            Me.dgDetail.Focus()
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)

@@ -10,26 +10,21 @@ Partial Public Class frmSaleReturn
     '============================================================================================================================================================
     '== Biến chung lưu trạng thái 
     '== Các biến chung dung cho master
-    Dim strCurrentVoucherTypeID As String
     Dim strNoline As String
     Dim strSignID As String
     '== Các biến chung dung cho Detail
-    Dim msCurrenRowIndex As Integer
     '== Các biến chung dung cho tìm kiếm và phân trang
     Dim mCurrentYear As Integer
     Dim mCurrentMonth As Integer
 
-    Dim mlstSaleReturnID As ArrayList
-    Dim mNumberSaleReturn As String
 
     'Data table used for store general data detal
-    Dim mDataSaleReturnDetil As DataTable
 
     '============================================================================================================================================================
     '== Functions
     '============================================================================================================================================================
     Private Function CheckKey() As Boolean
-        Dim CloseDateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(dtpDate.Text)
+        Dim CloseDateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(txtDat.Text)
         Dim i As Integer
         Dim myDataRow As DataRow
         ' A closed period blocks every mode, including DEL, before any other check runs.
@@ -39,33 +34,33 @@ Partial Public Class frmSaleReturn
             Return False
         End If
 
-        If strCurrentVoucherTypeID = "ADD" Or strCurrentVoucherTypeID = "EDIT" Then
+        If mModeForm = "ADD" Or mModeForm = "EDIT" Then
             ' The loop stops one row short, so the last row of the table is never checked.
             ' InsertUpdateData drops that same last row before saving.
-            For i = 0 To mDataSaleReturnDetil.Rows.Count - 2
-                myDataRow = mDataSaleReturnDetil.Rows(i)
+            For i = 0 To mTableDataGridView.Rows.Count - 2
+                myDataRow = mTableDataGridView.Rows(i)
                 ' Appending String.Empty turns DBNull into "", so a null cell and a blank cell
                 ' both count as empty. Rows with no product are ignored, even without a warehouse.
                 If myDataRow("ProductID") & String.Empty <> String.Empty AndAlso myDataRow("StoreID") & String.Empty _
                         = String.Empty Then
                     mShowMessage("Bạn phải nhập thông tin kho hàng.", "Thông báo", "Nhập thông tin hàng trả lại", SMmodule.SMmodule.mStrCaptionMessage)
-                    dgrdSaleReturnDetail.Focus()
+                    dgDetail.Focus()
                     ' The row's index in the table is used as the grid row index, so grid rows
                     ' must stay in the same order as the table rows.
-                    dgrdSaleReturnDetail.CurrentCell = dgrdSaleReturnDetail.Rows(mDataSaleReturnDetil.Rows.IndexOf(myDataRow)).Cells(0)
+                    dgDetail.CurrentCell = dgDetail.Rows(mTableDataGridView.Rows.IndexOf(myDataRow)).Cells(0)
                     Return False
                 End If
             Next
         End If
-        If strCurrentVoucherTypeID = "ADD" Then
+        If mModeForm = "ADD" Then
             ' If the number is already taken, a fresh number replaces it and the check still
             ' returns True. The save then goes ahead under the new number.
-            If SaleReturnBus.IsExistNumber(mNumberSaleReturn, mCurrentYear, mCurrentMonth, SMmodule.SMmodule.mStoreID) Then
-                mShowMessage("Thông tin", "Thông báo", "Số " & lblNumberReturn.Text & " đã tồn tại! Đề nghị đổi lại số và ghi lại chứng từ xuất!", SMmodule.SMmodule.mStrCaptionMessage)
-                mNumberSaleReturn = SaleReturnBus.GetNewNumberSaleReturn(mCurrentYear, mCurrentMonth, SMmodule.SMmodule.mStoreID)
+            If SaleReturnBus.IsExistNumber(mSignNumber, mCurrentYear, mCurrentMonth, SMmodule.SMmodule.mStoreID) Then
+                mShowMessage("Thông tin", "Thông báo", "Số " & txtNumber.Text & " đã tồn tại! Đề nghị đổi lại số và ghi lại chứng từ xuất!", SMmodule.SMmodule.mStrCaptionMessage)
+                mSignNumber = SaleReturnBus.GetNewNumberSaleReturn(mCurrentYear, mCurrentMonth, SMmodule.SMmodule.mStoreID)
                 ' For example, sign "PT", noline "01" and number "0005" give "PT-01-0005". With an
                 ' empty noline the result is "PT-0005".
-                lblNumberReturn.Text = strSignID & "-" & IIf(strNoline = String.Empty, "", strNoline & "-") & mNumberSaleReturn
+                txtNumber.Text = strSignID & "-" & IIf(strNoline = String.Empty, "", strNoline & "-") & mSignNumber
             End If
         End If
         Return True
@@ -73,49 +68,49 @@ Partial Public Class frmSaleReturn
 
     Private Sub InsertUpdateData()
         Dim lSeriSQL As String = String.Empty
-        If mDataSaleReturnDetil.Rows.Count > 0 Then
+        If mTableDataGridView.Rows.Count > 0 Then
             ' This removes the trailing row that CheckKey skipped. AcceptChanges then commits the
             ' table so its rows are no longer marked as changed. An empty table is left as it is.
-            mDataSaleReturnDetil.Rows.RemoveAt(mDataSaleReturnDetil.Rows.Count - 1)
-            mDataSaleReturnDetil.AcceptChanges()
+            mTableDataGridView.Rows.RemoveAt(mTableDataGridView.Rows.Count - 1)
+            mTableDataGridView.AcceptChanges()
         End If
 
         Dim myDataRow As DataRow
         Dim myEntity As SaleReturnEntity
 
-        If strCurrentVoucherTypeID.ToUpper() = "ADD" Then
+        If mModeForm.ToUpper() = "ADD" Then
             myEntity = New SaleReturnEntity
             With myEntity
                 .ID = mGetNewID(0)
-                .Date = dtpDate.Text
-                .Description = txtComment.Text
-                .Doccument = txtDoccument.Text
-                .Number = mNumberSaleReturn
+                .Date = txtDat.Text
+                .Description = txtContent.Text
+                .Doccument = txtDocument.Text
+                .Number = mSignNumber
                 .ObjectAddress = txtAddress.Text
-                .ObjectID = txtCustomerCode.Text
-                .ObjectName = txtCustomerName.Text
+                .ObjectID = txtObjectID.Text
+                .ObjectName = txtObjectName.Text
                 .Status = 1
                 ' This is the same prefix as the label without the number, for example "PT-01" or
                 ' just "PT".
                 .Sign = strSignID & IIf(strNoline = String.Empty, String.Empty, "-" & strNoline)
                 .Deliverer = txtDeliverer.Text
-                .ExportID = cboExportCode.SelectedValue & String.Empty
+                .ExportID = cboExport.SelectedValue & String.Empty
                 .UserID = SMmodule.SMmodule.mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
                 ' A new record is its own root, and later edits copy this RootID forward.
                 .RootID = .ID
                 .StoreID = SMmodule.SMmodule.mStoreID
-                .isDebit = chkIsDebit.Checked
+                .isDebit = radDebit.Checked
             End With
             SaleReturnBus.AddNew(myEntity)
             strIDMaster = myEntity.ID
-            mlstSaleReturnID.Add(myEntity)
+            mListMasterEntity.Add(myEntity)
             ' This points the current index at the record just added, which is now the last item
             ' in the list.
-            msCurrenRowIndex = mlstSaleReturnID.Count - 1
+            mPosition = mListMasterEntity.Count - 1
 
             Dim nOrderNumber As Integer = 0
-            For Each myDataRow In mDataSaleReturnDetil.Rows
+            For Each myDataRow In mTableDataGridView.Rows
                 ' Rows without a product are skipped, so nOrderNumber counts only the lines that
                 ' are saved: 1, 2, 3 and so on.
                 If myDataRow("ProductID") & String.Empty = String.Empty Then
@@ -155,8 +150,8 @@ Partial Public Class frmSaleReturn
                 End With
                 SaleReturnDetailBus.AddNew(myEntityDetail)
             Next
-        ElseIf strCurrentVoucherTypeID.ToUpper() = "EDIT" Then
-            If msCurrenRowIndex < 0 Then
+        ElseIf mModeForm.ToUpper() = "EDIT" Then
+            If mPosition < 0 Then
                 Exit Sub
             End If
             ' An edit never overwrites the record. The old version is set to status 2, and a new
@@ -165,35 +160,35 @@ Partial Public Class frmSaleReturn
             myEntity = New SaleReturnEntity
             With myEntity
                 .ID = mGetNewID(0)
-                .Date = dtpDate.Text
-                .Description = txtComment.Text
-                .Doccument = txtDoccument.Text
-                .Number = mNumberSaleReturn
+                .Date = txtDat.Text
+                .Description = txtContent.Text
+                .Doccument = txtDocument.Text
+                .Number = mSignNumber
                 .ObjectAddress = txtAddress.Text
-                .ObjectID = txtCustomerCode.Text
-                .ObjectName = txtCustomerName.Text
+                .ObjectID = txtObjectID.Text
+                .ObjectName = txtObjectName.Text
                 .Status = 1
                 ' These three reads use the old strIDMaster, so they must run before strIDMaster
                 ' is reassigned below.
                 .Sign = SaleReturnBus.GetItemByKey(strIDMaster).Sign
-                .ExportID = cboExportCode.SelectedValue & String.Empty
+                .ExportID = cboExport.SelectedValue & String.Empty
                 .UserID = SMmodule.SMmodule.mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
                 ' RootID is copied from the old version, so every version points back to the first
                 ' record.
                 .RootID = SaleReturnBus.GetItemByKey(strIDMaster).RootID
                 .StoreID = SaleReturnBus.GetItemByKey(strIDMaster).StoreID
-                .isDebit = chkIsDebit.Checked
+                .isDebit = radDebit.Checked
             End With
             SaleReturnBus.AddNew(myEntity)
             ' The list entry is replaced so that navigation shows the new version in place of the
             ' old one.
-            mlstSaleReturnID(msCurrenRowIndex) = myEntity
+            mListMasterEntity(mPosition) = myEntity
             ' The detail lines below are written against the new record's ID, and the old lines
             ' stay with the old version.
             strIDMaster = myEntity.ID
             Dim nOrderNumber As Integer = 0
-            For Each myDataRow In mDataSaleReturnDetil.Rows
+            For Each myDataRow In mTableDataGridView.Rows
                 If myDataRow("ProductID") & String.Empty = String.Empty Then
                     Continue For
                 End If
@@ -234,32 +229,32 @@ Partial Public Class frmSaleReturn
 
     End Sub
 
-    Private Sub dgrdSaleReturnDetail_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgrdSaleReturnDetail_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDetail.CellValueChanged
         Try
-            Dim strColumName As String = dgrdSaleReturnDetail.Columns(e.ColumnIndex).Name
+            Dim strColumName As String = dgDetail.Columns(e.ColumnIndex).Name
             UpdateAfterChangeValue(strColumName)
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub dgrdSaleReturnDetail_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+    Private Sub dgrdSaleReturnDetail_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
         ' In DEL mode the grid is not edited, so nothing is checked here.
-        If strCurrentVoucherTypeID = "DEL" Then
+        If mModeForm = "DEL" Then
             Exit Sub
         End If
         ' This runs only when editing starts on the last row of the table.
-        If e.RowIndex = mDataSaleReturnDetil.Rows.Count - 1 Then
+        If e.RowIndex = mTableDataGridView.Rows.Count - 1 Then
             AddErrorForDataGridView()
         End If
     End Sub
 
-    Private Sub dgrdSaleReturnDetail_RowValidated(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strCurrentVoucherTypeID = "DEL" Then
+    Private Sub dgrdSaleReturnDetail_RowValidated(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDetail.Enter
+        If mModeForm = "DEL" Then
             Exit Sub
         End If
         ' This runs only when the table has no rows left.
-        If mDataSaleReturnDetil.Rows.Count = 0 Then
+        If mTableDataGridView.Rows.Count = 0 Then
             AddErrorForDataGridView()
         End If
     End Sub

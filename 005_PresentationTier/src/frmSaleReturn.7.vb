@@ -50,7 +50,7 @@ Partial Public Class frmSaleReturn
         End Try
     End Function
 
-    Private Sub txtInvoiceNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboExport_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboExport.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' Suppressing the key keeps Enter or Down from reaching the combo box, so focus moves
             ' on without the selection changing.
@@ -59,7 +59,7 @@ Partial Public Class frmSaleReturn
         End If
     End Sub
 
-    Private Sub frmSaleReturn_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSaleReturn_LoadList(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         strIDMaster = String.Empty
         mCheckExistNote()
         ' Month and year come from the system clock when the form loads.

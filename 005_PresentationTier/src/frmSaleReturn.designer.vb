@@ -6,7 +6,7 @@ Partial Class frmSaleReturn
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
-    Private Sub InitializeComponent() Handles MyBase.Load
+    Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle2 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
@@ -16,298 +16,298 @@ Partial Class frmSaleReturn
         Dim DataGridViewCellStyle6 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle7 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
         Dim DataGridViewCellStyle8 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
-        Me.lbAll = New System.Windows.Forms.Label
-        Me.lbLeft = New System.Windows.Forms.Label
-        Me.lbBot = New System.Windows.Forms.Label
-        Me.lbTop = New System.Windows.Forms.Label
-        Me.pnDescription = New System.Windows.Forms.Panel
-        Me.lbStatusCaption = New System.Windows.Forms.Label
-        Me.lbStatus = New System.Windows.Forms.Label
-        Me.lbMessage = New System.Windows.Forms.Label
-        Me.btDelete = New System.Windows.Forms.Button
-        Me.btAdd = New System.Windows.Forms.Button
-        Me.btExit = New System.Windows.Forms.Button
-        Me.btCancel = New System.Windows.Forms.Button
-        Me.btAddThenSave = New System.Windows.Forms.Button
-        Me.btPreview = New System.Windows.Forms.Button
-        Me.btSearch = New System.Windows.Forms.Button
-        Me.btNext = New System.Windows.Forms.Button
-        Me.btBack = New System.Windows.Forms.Button
-        Me.tcTop = New System.Windows.Forms.TabControl
-        Me.tpSumary = New System.Windows.Forms.TabPage
-        Me.dgDetail = New UserCtr.DataGridView
-        Me.colID = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colProductID = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colProductName = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colOrderRef = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colCurency = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colSalesPrice = New UserCtr.NumberCol_Quantity
-        Me.NumberCol_Price1 = New UserCtr.NumberCol_Price
-        Me.NumberCol_Amount1 = New UserCtr.NumberCol_Amount
-        Me.colLastReturnDate = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colQty = New UserCtr.NumberCol_Quantity
-        Me.colQtyBackLast = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colReason = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.colStatus = New System.Windows.Forms.DataGridViewTextBoxColumn
-        Me.NumberCol_Price = New UserCtr.NumberCol_Price
-        Me.NumberCol_Amount = New UserCtr.NumberCol_Amount
-        Me.cmForm = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.mnSearchCustomer = New System.Windows.Forms.ToolStripMenuItem
-        Me.ShowFormSOInputToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
-        Me.pnInvoiceCode = New System.Windows.Forms.Panel
-        Me.mtbInvoiceCode = New System.Windows.Forms.TextBox
-        Me.Label22 = New System.Windows.Forms.Label
-        Me.Label24 = New System.Windows.Forms.Label
-        Me.txtCurrentFilter1 = New System.Windows.Forms.TextBox
-        Me.txtReference = New UserCtr.DateTextBox
-        Me.txtCustomerID = New UserCtr.ListTextBox
-        Me.txtWorkFlow = New System.Windows.Forms.ComboBox
-        Me.txtInvoiceNote = New System.Windows.Forms.TextBox
-        Me.txtReason = New System.Windows.Forms.TextBox
-        Me.Label2 = New System.Windows.Forms.Label
-        Me.Label5 = New System.Windows.Forms.Label
-        Me.txtDeliverTo = New System.Windows.Forms.TextBox
-        Me.txtPostalCode = New System.Windows.Forms.TextBox
-        Me.Label8 = New System.Windows.Forms.Label
-        Me.Label14 = New System.Windows.Forms.Label
-        Me.Label6 = New System.Windows.Forms.Label
         Me.Label4 = New System.Windows.Forms.Label
-        Me.pnDeliveryCost = New System.Windows.Forms.Panel
-        Me.Label16 = New System.Windows.Forms.Label
-        Me.Label9 = New System.Windows.Forms.Label
-        Me.DateBack = New System.Windows.Forms.DateTimePicker
-        Me.UcDateTextBox1 = New System.Windows.Forms.PictureBox
-        Me.Label22a = New System.Windows.Forms.Label
-        Me.cmInvoiceCodeCmBr = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem3 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem4 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem5 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem7 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem9 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem10 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem11 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem12 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem13 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem14 = New System.Windows.Forms.ToolStripMenuItem
-        Me.ToolStripMenuItem15 = New System.Windows.Forms.ToolStripMenuItem
-        Me.optIsExportPriceKey = New System.Windows.Forms.RadioButton
-        Me.optIsExportPriceIn = New System.Windows.Forms.RadioButton
-        Me.ShowFormSOInputToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem
-        Me.pnDescription.SuspendLayout()
-        Me.tcTop.SuspendLayout()
-        Me.tpSumary.SuspendLayout()
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.panDetail = New System.Windows.Forms.Panel
+        Me.lblSumAmount = New System.Windows.Forms.Label
+        Me.lblProAmount_value = New System.Windows.Forms.Label
+        Me.lblInformation = New System.Windows.Forms.Label
+        Me.btnPrint = New System.Windows.Forms.Button
+        Me.btnSearch = New System.Windows.Forms.Button
+        Me.btnExit = New System.Windows.Forms.Button
+        Me.btnEdit = New System.Windows.Forms.Button
+        Me.btnDelete = New System.Windows.Forms.Button
+        Me.btnNext = New System.Windows.Forms.Button
+        Me.btnPre = New System.Windows.Forms.Button
+        Me.btnCopy = New System.Windows.Forms.Button
+        Me.btnAdd = New System.Windows.Forms.Button
+        Me.tabDetail = New System.Windows.Forms.TabControl
+        Me.tabImportDetail = New System.Windows.Forms.TabPage
+        Me.dgDetail = New UserCtr.DataGridView
+        Me.colProductID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colCode = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colProductName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colUnit = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colStoreID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colQuantity = New UserCtr.NumberCol_Quantity
+        Me.colUnitPrice = New UserCtr.NumberCol_Price
+        Me.colAmount = New UserCtr.NumberCol_Amount
+        Me.colQtyInven = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colQuantity2 = New UserCtr.NumberCol_Quantity
+        Me.colUnit2 = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colNote = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colID = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.colUnitCostPrice = New UserCtr.NumberCol_Price
+        Me.colCostAmount = New UserCtr.NumberCol_Amount
+        Me.cMenu = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuItem_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuItem_CopyRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.panMaster = New System.Windows.Forms.Panel
+        Me.txtDocument = New System.Windows.Forms.TextBox
+        Me.lblDocument = New System.Windows.Forms.Label
+        Me.lblByExport = New System.Windows.Forms.Label
+        Me.txtObjectName = New System.Windows.Forms.TextBox
+        Me.txtDat = New UserCtr.DateTextBox
+        Me.txtObjectID = New UserCtr.ListTextBox
+        Me.cboExport = New System.Windows.Forms.ComboBox
+        Me.txtContent = New System.Windows.Forms.TextBox
+        Me.txtAddress = New System.Windows.Forms.TextBox
+        Me.lblContent = New System.Windows.Forms.Label
+        Me.lblAddress = New System.Windows.Forms.Label
+        Me.txtDeliverer = New System.Windows.Forms.TextBox
+        Me.txtNumber = New System.Windows.Forms.TextBox
+        Me.lblCustomer = New System.Windows.Forms.Label
+        Me.lblDate = New System.Windows.Forms.Label
+        Me.lblDeliverer = New System.Windows.Forms.Label
+        Me.lblNumber = New System.Windows.Forms.Label
+        Me.panTop = New System.Windows.Forms.Panel
+        Me.lblStoreName_value = New System.Windows.Forms.Label
+        Me.lblStore = New System.Windows.Forms.Label
+        Me.dtpMonth = New System.Windows.Forms.DateTimePicker
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.lblSaleReturn = New System.Windows.Forms.Label
+        Me.cMenuShortKey = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.mnuShortKey_Add = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Edit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Delete = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Copy = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Pre = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Next = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Search = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_App = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Print = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Save = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Cancel = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_Exit = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_OK = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_AddDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.mnuShortKey_DeleteDetail = New System.Windows.Forms.ToolStripMenuItem
+        Me.radCash = New System.Windows.Forms.RadioButton
+        Me.radDebit = New System.Windows.Forms.RadioButton
+        Me.mnuItem_InsertRow = New System.Windows.Forms.ToolStripMenuItem
+        Me.panDetail.SuspendLayout()
+        Me.tabDetail.SuspendLayout()
+        Me.tabImportDetail.SuspendLayout()
         CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.cmForm.SuspendLayout()
-        Me.pnDeliveryCost.SuspendLayout()
-        CType(Me.UcDateTextBox1, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.cmInvoiceCodeCmBr.SuspendLayout()
+        Me.cMenu.SuspendLayout()
+        Me.panTop.SuspendLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.cMenuShortKey.SuspendLayout()
         Me.SuspendLayout()
         '
-        'lbAll
+        'Label4
         '
-        Me.lbAll.BackColor = System.Drawing.Color.LightBlue
-        Me.lbAll.Dock = System.Windows.Forms.DockStyle.Right
-        Me.lbAll.Location = New System.Drawing.Point(1002, 6)
-        Me.lbAll.Name = "lbAll"
-        Me.lbAll.Size = New System.Drawing.Size(6, 507)
-        Me.lbAll.TabIndex = 15
+        Me.Label4.BackColor = System.Drawing.Color.LightBlue
+        Me.Label4.Dock = System.Windows.Forms.DockStyle.Right
+        Me.Label4.Location = New System.Drawing.Point(1002, 6)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(6, 507)
+        Me.Label4.TabIndex = 15
         '
-        'lbLeft
+        'Label3
         '
-        Me.lbLeft.BackColor = System.Drawing.Color.LightBlue
-        Me.lbLeft.Dock = System.Windows.Forms.DockStyle.Left
-        Me.lbLeft.Location = New System.Drawing.Point(0, 6)
-        Me.lbLeft.Name = "lbLeft"
-        Me.lbLeft.Size = New System.Drawing.Size(6, 507)
-        Me.lbLeft.TabIndex = 14
+        Me.Label3.BackColor = System.Drawing.Color.LightBlue
+        Me.Label3.Dock = System.Windows.Forms.DockStyle.Left
+        Me.Label3.Location = New System.Drawing.Point(0, 6)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(6, 507)
+        Me.Label3.TabIndex = 14
         '
-        'lbBot
+        'Label2
         '
-        Me.lbBot.BackColor = System.Drawing.Color.LightBlue
-        Me.lbBot.Dock = System.Windows.Forms.DockStyle.Bottom
-        Me.lbBot.Location = New System.Drawing.Point(0, 513)
-        Me.lbBot.Name = "lbBot"
-        Me.lbBot.Size = New System.Drawing.Size(1008, 6)
-        Me.lbBot.TabIndex = 13
+        Me.Label2.BackColor = System.Drawing.Color.LightBlue
+        Me.Label2.Dock = System.Windows.Forms.DockStyle.Bottom
+        Me.Label2.Location = New System.Drawing.Point(0, 513)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(1008, 6)
+        Me.Label2.TabIndex = 13
         '
-        'lbTop
+        'Label1
         '
-        Me.lbTop.BackColor = System.Drawing.Color.LightBlue
-        Me.lbTop.Dock = System.Windows.Forms.DockStyle.Top
-        Me.lbTop.Location = New System.Drawing.Point(0, 0)
-        Me.lbTop.Name = "lbTop"
-        Me.lbTop.Size = New System.Drawing.Size(1008, 6)
-        Me.lbTop.TabIndex = 12
+        Me.Label1.BackColor = System.Drawing.Color.LightBlue
+        Me.Label1.Dock = System.Windows.Forms.DockStyle.Top
+        Me.Label1.Location = New System.Drawing.Point(0, 0)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(1008, 6)
+        Me.Label1.TabIndex = 12
         '
-        'pnDescription
+        'panDetail
         '
-        Me.pnDescription.BackColor = System.Drawing.Color.Transparent
-        Me.pnDescription.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.pnDescription.Controls.Add(Me.lbStatusCaption)
-        Me.pnDescription.Controls.Add(Me.lbStatus)
-        Me.pnDescription.Controls.Add(Me.lbMessage)
-        Me.pnDescription.Controls.Add(Me.btDelete)
-        Me.pnDescription.Controls.Add(Me.btAdd)
-        Me.pnDescription.Controls.Add(Me.btExit)
-        Me.pnDescription.Controls.Add(Me.btCancel)
-        Me.pnDescription.Controls.Add(Me.btAddThenSave)
-        Me.pnDescription.Controls.Add(Me.btPreview)
-        Me.pnDescription.Controls.Add(Me.btSearch)
-        Me.pnDescription.Controls.Add(Me.btNext)
-        Me.pnDescription.Controls.Add(Me.btBack)
-        Me.pnDescription.Controls.Add(Me.tcTop)
-        Me.pnDescription.Location = New System.Drawing.Point(7, 191)
-        Me.pnDescription.Name = "pnDescription"
-        Me.pnDescription.Size = New System.Drawing.Size(994, 322)
-        Me.pnDescription.TabIndex = 18
+        Me.panDetail.BackColor = System.Drawing.Color.Transparent
+        Me.panDetail.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panDetail.Controls.Add(Me.lblSumAmount)
+        Me.panDetail.Controls.Add(Me.lblProAmount_value)
+        Me.panDetail.Controls.Add(Me.lblInformation)
+        Me.panDetail.Controls.Add(Me.btnPrint)
+        Me.panDetail.Controls.Add(Me.btnSearch)
+        Me.panDetail.Controls.Add(Me.btnExit)
+        Me.panDetail.Controls.Add(Me.btnEdit)
+        Me.panDetail.Controls.Add(Me.btnDelete)
+        Me.panDetail.Controls.Add(Me.btnNext)
+        Me.panDetail.Controls.Add(Me.btnPre)
+        Me.panDetail.Controls.Add(Me.btnCopy)
+        Me.panDetail.Controls.Add(Me.btnAdd)
+        Me.panDetail.Controls.Add(Me.tabDetail)
+        Me.panDetail.Location = New System.Drawing.Point(7, 191)
+        Me.panDetail.Name = "panDetail"
+        Me.panDetail.Size = New System.Drawing.Size(994, 322)
+        Me.panDetail.TabIndex = 18
         '
-        'lbStatusCaption
+        'lblSumAmount
         '
-        Me.lbStatusCaption.AutoSize = True
-        Me.lbStatusCaption.BackColor = System.Drawing.Color.Transparent
-        Me.lbStatusCaption.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbStatusCaption.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lbStatusCaption.Location = New System.Drawing.Point(786, 9)
-        Me.lbStatusCaption.Name = "lbStatusCaption"
-        Me.lbStatusCaption.Size = New System.Drawing.Size(74, 14)
-        Me.lbStatusCaption.TabIndex = 92
-        Me.lbStatusCaption.Text = "lbStatusCaption"
+        Me.lblSumAmount.AutoSize = True
+        Me.lblSumAmount.BackColor = System.Drawing.Color.Transparent
+        Me.lblSumAmount.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSumAmount.ForeColor = System.Drawing.Color.DarkSlateGray
+        Me.lblSumAmount.Location = New System.Drawing.Point(786, 9)
+        Me.lblSumAmount.Name = "lblSumAmount"
+        Me.lblSumAmount.Size = New System.Drawing.Size(74, 14)
+        Me.lblSumAmount.TabIndex = 92
+        Me.lblSumAmount.Text = "lbStatusCaption"
         '
-        'lbStatus
+        'lblProAmount_value
         '
-        Me.lbStatus.BackColor = System.Drawing.Color.Transparent
-        Me.lbStatus.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbStatus.ForeColor = System.Drawing.Color.PaleVioletRed
-        Me.lbStatus.Location = New System.Drawing.Point(846, 8)
-        Me.lbStatus.Name = "lbStatus"
-        Me.lbStatus.Size = New System.Drawing.Size(145, 15)
-        Me.lbStatus.TabIndex = 91
-        Me.lbStatus.Text = "lbStatus"
-        Me.lbStatus.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblProAmount_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblProAmount_value.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblProAmount_value.ForeColor = System.Drawing.Color.PaleVioletRed
+        Me.lblProAmount_value.Location = New System.Drawing.Point(846, 8)
+        Me.lblProAmount_value.Name = "lblProAmount_value"
+        Me.lblProAmount_value.Size = New System.Drawing.Size(145, 15)
+        Me.lblProAmount_value.TabIndex = 91
+        Me.lblProAmount_value.Text = "lbStatus"
+        Me.lblProAmount_value.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'lbMessage
+        'lblInformation
         '
-        Me.lbMessage.BackColor = System.Drawing.Color.Transparent
-        Me.lbMessage.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.lbMessage.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
-        Me.lbMessage.Location = New System.Drawing.Point(143, 10)
-        Me.lbMessage.Name = "lbMessage"
-        Me.lbMessage.Size = New System.Drawing.Size(588, 13)
-        Me.lbMessage.TabIndex = 11
-        Me.lbMessage.Text = "lbMessage"
-        Me.lbMessage.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.lblInformation.BackColor = System.Drawing.Color.Transparent
+        Me.lblInformation.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblInformation.ForeColor = System.Drawing.Color.FromArgb(CType(CType(13, Byte), Integer), CType(CType(133, Byte), Integer), CType(CType(172, Byte), Integer))
+        Me.lblInformation.Location = New System.Drawing.Point(143, 10)
+        Me.lblInformation.Name = "lblInformation"
+        Me.lblInformation.Size = New System.Drawing.Size(588, 13)
+        Me.lblInformation.TabIndex = 11
+        Me.lblInformation.Text = "lbMessage"
+        Me.lblInformation.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
-        'btDelete
+        'btnPrint
         '
-        Me.btDelete.Location = New System.Drawing.Point(679, 291)
-        Me.btDelete.Name = "btDelete"
-        Me.btDelete.Size = New System.Drawing.Size(75, 24)
-        Me.btDelete.TabIndex = 9
-        Me.btDelete.Tag = "24"
-        Me.btDelete.Text = "&Delete"
-        Me.btDelete.UseVisualStyleBackColor = True
+        Me.btnPrint.Location = New System.Drawing.Point(679, 291)
+        Me.btnPrint.Name = "btnPrint"
+        Me.btnPrint.Size = New System.Drawing.Size(75, 24)
+        Me.btnPrint.TabIndex = 9
+        Me.btnPrint.Tag = "24"
+        Me.btnPrint.Text = "&Delete"
+        Me.btnPrint.UseVisualStyleBackColor = True
         '
-        'btAdd
+        'btnSearch
         '
-        Me.btAdd.Location = New System.Drawing.Point(604, 291)
-        Me.btAdd.Name = "btAdd"
-        Me.btAdd.Size = New System.Drawing.Size(75, 24)
-        Me.btAdd.TabIndex = 7
-        Me.btAdd.Text = "Add"
-        Me.btAdd.UseVisualStyleBackColor = True
+        Me.btnSearch.Location = New System.Drawing.Point(604, 291)
+        Me.btnSearch.Name = "btnSearch"
+        Me.btnSearch.Size = New System.Drawing.Size(75, 24)
+        Me.btnSearch.TabIndex = 7
+        Me.btnSearch.Text = "Add"
+        Me.btnSearch.UseVisualStyleBackColor = True
         '
-        'btExit
+        'btnExit
         '
-        Me.btExit.Location = New System.Drawing.Point(754, 291)
-        Me.btExit.Name = "btExit"
-        Me.btExit.Size = New System.Drawing.Size(82, 24)
-        Me.btExit.TabIndex = 10
-        Me.btExit.Text = "&Exit"
-        Me.btExit.UseVisualStyleBackColor = True
+        Me.btnExit.Location = New System.Drawing.Point(754, 291)
+        Me.btnExit.Name = "btnExit"
+        Me.btnExit.Size = New System.Drawing.Size(82, 24)
+        Me.btnExit.TabIndex = 10
+        Me.btnExit.Text = "&Exit"
+        Me.btnExit.UseVisualStyleBackColor = True
         '
-        'btCancel
+        'btnEdit
         '
-        Me.btCancel.Location = New System.Drawing.Point(379, 291)
-        Me.btCancel.Name = "btCancel"
-        Me.btCancel.Size = New System.Drawing.Size(75, 24)
-        Me.btCancel.TabIndex = 4
-        Me.btCancel.Tag = "17"
-        Me.btCancel.Text = "Cancel"
-        Me.btCancel.UseVisualStyleBackColor = True
+        Me.btnEdit.Location = New System.Drawing.Point(379, 291)
+        Me.btnEdit.Name = "btnEdit"
+        Me.btnEdit.Size = New System.Drawing.Size(75, 24)
+        Me.btnEdit.TabIndex = 4
+        Me.btnEdit.Tag = "17"
+        Me.btnEdit.Text = "Cancel"
+        Me.btnEdit.UseVisualStyleBackColor = True
         '
-        'btAddThenSave
+        'btnDelete
         '
-        Me.btAddThenSave.Location = New System.Drawing.Point(304, 291)
-        Me.btAddThenSave.Name = "btAddThenSave"
-        Me.btAddThenSave.Size = New System.Drawing.Size(75, 24)
-        Me.btAddThenSave.TabIndex = 3
-        Me.btAddThenSave.Tag = "15"
-        Me.btAddThenSave.Text = "&Save"
-        Me.btAddThenSave.UseVisualStyleBackColor = True
+        Me.btnDelete.Location = New System.Drawing.Point(304, 291)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(75, 24)
+        Me.btnDelete.TabIndex = 3
+        Me.btnDelete.Tag = "15"
+        Me.btnDelete.Text = "&Save"
+        Me.btnDelete.UseVisualStyleBackColor = True
         '
-        'btPreview
+        'btnNext
         '
-        Me.btPreview.Location = New System.Drawing.Point(529, 291)
-        Me.btPreview.Name = "btPreview"
-        Me.btPreview.Size = New System.Drawing.Size(75, 24)
-        Me.btPreview.TabIndex = 6
-        Me.btPreview.Tag = "11"
-        Me.btPreview.Text = "&Preview"
-        Me.btPreview.UseVisualStyleBackColor = True
+        Me.btnNext.Location = New System.Drawing.Point(529, 291)
+        Me.btnNext.Name = "btnNext"
+        Me.btnNext.Size = New System.Drawing.Size(75, 24)
+        Me.btnNext.TabIndex = 6
+        Me.btnNext.Tag = "11"
+        Me.btnNext.Text = "&Preview"
+        Me.btnNext.UseVisualStyleBackColor = True
         '
-        'btSearch
+        'btnPre
         '
-        Me.btSearch.Location = New System.Drawing.Point(454, 291)
-        Me.btSearch.Name = "btSearch"
-        Me.btSearch.Size = New System.Drawing.Size(75, 24)
-        Me.btSearch.TabIndex = 5
-        Me.btSearch.Tag = "11"
-        Me.btSearch.Text = "&Search"
-        Me.btSearch.UseVisualStyleBackColor = True
+        Me.btnPre.Location = New System.Drawing.Point(454, 291)
+        Me.btnPre.Name = "btnPre"
+        Me.btnPre.Size = New System.Drawing.Size(75, 24)
+        Me.btnPre.TabIndex = 5
+        Me.btnPre.Tag = "11"
+        Me.btnPre.Text = "&Search"
+        Me.btnPre.UseVisualStyleBackColor = True
         '
-        'btNext
+        'btnCopy
         '
-        Me.btNext.Location = New System.Drawing.Point(208, 291)
-        Me.btNext.Name = "btNext"
-        Me.btNext.Size = New System.Drawing.Size(96, 24)
-        Me.btNext.TabIndex = 2
-        Me.btNext.Tag = "11"
-        Me.btNext.Text = "Next &Function"
-        Me.btNext.UseVisualStyleBackColor = True
+        Me.btnCopy.Location = New System.Drawing.Point(208, 291)
+        Me.btnCopy.Name = "btnCopy"
+        Me.btnCopy.Size = New System.Drawing.Size(96, 24)
+        Me.btnCopy.TabIndex = 2
+        Me.btnCopy.Tag = "11"
+        Me.btnCopy.Text = "Next &Function"
+        Me.btnCopy.UseVisualStyleBackColor = True
         '
-        'btBack
+        'btnAdd
         '
-        Me.btBack.Location = New System.Drawing.Point(133, 291)
-        Me.btBack.Name = "btBack"
-        Me.btBack.Size = New System.Drawing.Size(75, 24)
-        Me.btBack.TabIndex = 1
-        Me.btBack.Tag = "11"
-        Me.btBack.Text = "&Back"
-        Me.btBack.UseVisualStyleBackColor = True
+        Me.btnAdd.Location = New System.Drawing.Point(133, 291)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(75, 24)
+        Me.btnAdd.TabIndex = 1
+        Me.btnAdd.Tag = "11"
+        Me.btnAdd.Text = "&Back"
+        Me.btnAdd.UseVisualStyleBackColor = True
         '
-        'tcTop
+        'tabDetail
         '
-        Me.tcTop.Controls.Add(Me.tpSumary)
-        Me.tcTop.Location = New System.Drawing.Point(7, 6)
-        Me.tcTop.Name = "tcTop"
-        Me.tcTop.SelectedIndex = 0
-        Me.tcTop.Size = New System.Drawing.Size(989, 272)
-        Me.tcTop.TabIndex = 0
+        Me.tabDetail.Controls.Add(Me.tabImportDetail)
+        Me.tabDetail.Location = New System.Drawing.Point(7, 6)
+        Me.tabDetail.Name = "tabDetail"
+        Me.tabDetail.SelectedIndex = 0
+        Me.tabDetail.Size = New System.Drawing.Size(989, 272)
+        Me.tabDetail.TabIndex = 0
         '
-        'tpSumary
+        'tabImportDetail
         '
-        Me.tpSumary.Controls.Add(Me.dgDetail)
-        Me.tpSumary.Location = New System.Drawing.Point(4, 23)
-        Me.tpSumary.Name = "tpSumary"
-        Me.tpSumary.Padding = New System.Windows.Forms.Padding(3)
-        Me.tpSumary.Size = New System.Drawing.Size(981, 245)
-        Me.tpSumary.TabIndex = 0
-        Me.tpSumary.Text = " Summary "
-        Me.tpSumary.UseVisualStyleBackColor = True
+        Me.tabImportDetail.Controls.Add(Me.dgDetail)
+        Me.tabImportDetail.Location = New System.Drawing.Point(4, 23)
+        Me.tabImportDetail.Name = "tabImportDetail"
+        Me.tabImportDetail.Padding = New System.Windows.Forms.Padding(3)
+        Me.tabImportDetail.Size = New System.Drawing.Size(981, 245)
+        Me.tabImportDetail.TabIndex = 0
+        Me.tabImportDetail.Text = " Summary "
+        Me.tabImportDetail.UseVisualStyleBackColor = True
         '
         'dgDetail
         '
@@ -324,8 +324,8 @@ Partial Class frmSaleReturn
         DataGridViewCellStyle2.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.dgDetail.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle2
         Me.dgDetail.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
-        Me.dgDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colID, Me.colProductID, Me.colProductName, Me.colOrderRef, Me.colCurency, Me.colSalesPrice, Me.NumberCol_Price1, Me.NumberCol_Amount1, Me.colLastReturnDate, Me.colQty, Me.colQtyBackLast, Me.colReason, Me.colStatus, Me.NumberCol_Price, Me.NumberCol_Amount})
-        Me.dgDetail.ContextMenuStrip = Me.cmForm
+        Me.dgDetail.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.colProductID, Me.colCode, Me.colProductName, Me.colUnit, Me.colStoreID, Me.colQuantity, Me.colUnitPrice, Me.colAmount, Me.colQtyInven, Me.colQuantity2, Me.colUnit2, Me.colNote, Me.colID, Me.colUnitCostPrice, Me.colCostAmount})
+        Me.dgDetail.ContextMenuStrip = Me.cMenu
         Me.dgDetail.EnableHeadersVisualStyles = False
         Me.dgDetail.Location = New System.Drawing.Point(0, 0)
         Me.dgDetail.MergeHeader = True
@@ -335,545 +335,545 @@ Partial Class frmSaleReturn
         Me.dgDetail.Size = New System.Drawing.Size(980, 245)
         Me.dgDetail.TabIndex = 9
         '
-        'colID
-        '
-        Me.colID.DataPropertyName = "sodefault"
-        Me.colID.HeaderText = "No"
-        Me.colID.Name = "colID"
-        '
         'colProductID
         '
         Me.colProductID.DataPropertyName = "ProductID"
-        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        Me.colProductID.DefaultCellStyle = DataGridViewCellStyle3
-        Me.colProductID.HeaderText = "Code"
+        Me.colProductID.HeaderText = "No"
         Me.colProductID.Name = "colProductID"
-        Me.colProductID.Width = 90
+        '
+        'colCode
+        '
+        Me.colCode.DataPropertyName = "Code"
+        DataGridViewCellStyle3.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
+        Me.colCode.DefaultCellStyle = DataGridViewCellStyle3
+        Me.colCode.HeaderText = "Code"
+        Me.colCode.Name = "colCode"
+        Me.colCode.Width = 90
         '
         'colProductName
         '
-        Me.colProductName.DataPropertyName = "ProductName"
+        Me.colProductName.DataPropertyName = "Description"
         Me.colProductName.HeaderText = "Description"
         Me.colProductName.Name = "colProductName"
         Me.colProductName.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
         Me.colProductName.Width = 200
         '
-        'colOrderRef
+        'colUnit
         '
-        Me.colOrderRef.DataPropertyName = "SOOrderRef"
-        Me.colOrderRef.HeaderText = "SO"
-        Me.colOrderRef.Name = "colOrderRef"
-        Me.colOrderRef.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.colOrderRef.Width = 60
+        Me.colUnit.DataPropertyName = "UnitID"
+        Me.colUnit.HeaderText = "SO"
+        Me.colUnit.Name = "colUnit"
+        Me.colUnit.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnit.Width = 60
         '
-        'colCurency
+        'colStoreID
         '
-        Me.colCurency.DataPropertyName = "SOCurrency"
-        Me.colCurency.HeaderText = "Currency"
-        Me.colCurency.Name = "colCurency"
-        Me.colCurency.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.colCurency.Width = 70
+        Me.colStoreID.DataPropertyName = "StoreID"
+        Me.colStoreID.HeaderText = "Currency"
+        Me.colStoreID.Name = "colStoreID"
+        Me.colStoreID.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colStoreID.Width = 70
         '
-        'colSalesPrice
+        'colQuantity
         '
-        Me.colSalesPrice.DataPropertyName = "SOPrice"
+        Me.colQuantity.DataPropertyName = "Quantity"
         DataGridViewCellStyle4.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colSalesPrice.DefaultCellStyle = DataGridViewCellStyle4
-        Me.colSalesPrice.Digital = 2
-        Me.colSalesPrice.HeaderText = "SO Price"
-        Me.colSalesPrice.Name = "colSalesPrice"
-        Me.colSalesPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.colSalesPrice.Width = 80
+        Me.colQuantity.DefaultCellStyle = DataGridViewCellStyle4
+        Me.colQuantity.Digital = 2
+        Me.colQuantity.HeaderText = "SO Price"
+        Me.colQuantity.Name = "colQuantity"
+        Me.colQuantity.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colQuantity.Width = 80
         '
-        'NumberCol_Price1
+        'colUnitPrice
         '
-        Me.NumberCol_Price1.DataPropertyName = "BackPrice"
+        Me.colUnitPrice.DataPropertyName = "UnitPrice"
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.NumberCol_Price1.DefaultCellStyle = DataGridViewCellStyle5
-        Me.NumberCol_Price1.Digital = 2
-        Me.NumberCol_Price1.HeaderText = "Sls Ret Price"
-        Me.NumberCol_Price1.Name = "NumberCol_Price1"
-        Me.NumberCol_Price1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.NumberCol_Price1.Width = 90
+        Me.colUnitPrice.DefaultCellStyle = DataGridViewCellStyle5
+        Me.colUnitPrice.Digital = 2
+        Me.colUnitPrice.HeaderText = "Sls Ret Price"
+        Me.colUnitPrice.Name = "colUnitPrice"
+        Me.colUnitPrice.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colUnitPrice.Width = 90
         '
-        'NumberCol_Amount1
+        'colAmount
         '
-        Me.NumberCol_Amount1.DataPropertyName = "qlyToBack"
+        Me.colAmount.DataPropertyName = "Amount"
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.NumberCol_Amount1.DefaultCellStyle = DataGridViewCellStyle6
-        Me.NumberCol_Amount1.Digital = 2
-        Me.NumberCol_Amount1.HeaderText = "Sls Ret Quantity"
-        Me.NumberCol_Amount1.Name = "NumberCol_Amount1"
-        Me.NumberCol_Amount1.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
-        Me.NumberCol_Amount1.Width = 90
+        Me.colAmount.DefaultCellStyle = DataGridViewCellStyle6
+        Me.colAmount.Digital = 2
+        Me.colAmount.HeaderText = "Sls Ret Quantity"
+        Me.colAmount.Name = "colAmount"
+        Me.colAmount.Resizable = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.colAmount.Width = 90
         '
-        'colLastReturnDate
+        'colQtyInven
         '
-        Me.colLastReturnDate.DataPropertyName = "dtLastBackDate"
+        Me.colQtyInven.DataPropertyName = "QtyInven"
         DataGridViewCellStyle7.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colLastReturnDate.DefaultCellStyle = DataGridViewCellStyle7
-        Me.colLastReturnDate.HeaderText = "LastReturnDate"
-        Me.colLastReturnDate.Name = "colLastReturnDate"
-        Me.colLastReturnDate.Visible = False
+        Me.colQtyInven.DefaultCellStyle = DataGridViewCellStyle7
+        Me.colQtyInven.HeaderText = "LastReturnDate"
+        Me.colQtyInven.Name = "colQtyInven"
+        Me.colQtyInven.Visible = False
         '
-        'colQty
+        'colQuantity2
         '
-        Me.colQty.DataPropertyName = "qty"
+        Me.colQuantity2.DataPropertyName = "Quantity2"
         DataGridViewCellStyle8.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
-        Me.colQty.DefaultCellStyle = DataGridViewCellStyle8
-        Me.colQty.Digital = 2
-        Me.colQty.HeaderText = "SO Price"
-        Me.colQty.Name = "colQty"
-        Me.colQty.Width = 80
-        '
-        'colQtyBackLast
-        '
-        Me.colQtyBackLast.DataPropertyName = "HistoriQlyBack"
-        Me.colQtyBackLast.HeaderText = "SO"
-        Me.colQtyBackLast.Name = "colQtyBackLast"
-        Me.colQtyBackLast.Width = 60
-        '
-        'colReason
-        '
-        Me.colReason.DataPropertyName = "Note"
-        Me.colReason.HeaderText = "Reason"
-        Me.colReason.Name = "colReason"
-        '
-        'colStatus
+        Me.colQuantity2.DefaultCellStyle = DataGridViewCellStyle8
+        Me.colQuantity2.Digital = 2
+        Me.colQuantity2.HeaderText = "SO Price"
+        Me.colQuantity2.Name = "colQuantity2"
+        Me.colQuantity2.Width = 80
+        '
+        'colUnit2
+        '
+        Me.colUnit2.DataPropertyName = "UnitID2"
+        Me.colUnit2.HeaderText = "SO"
+        Me.colUnit2.Name = "colUnit2"
+        Me.colUnit2.Width = 60
+        '
+        'colNote
+        '
+        Me.colNote.DataPropertyName = "Note"
+        Me.colNote.HeaderText = "Reason"
+        Me.colNote.Name = "colNote"
+        '
+        'colID
         '
-        Me.colStatus.DataPropertyName = "StatusName"
-        Me.colStatus.HeaderText = "StatusName"
-        Me.colStatus.Name = "colStatus"
-        Me.colStatus.Visible = False
-        '
-        'NumberCol_Price
-        '
-        Me.NumberCol_Price.DataPropertyName = "SortCharfer"
-        Me.NumberCol_Price.Digital = 2
-        Me.NumberCol_Price.HeaderText = "SortCharfer"
-        Me.NumberCol_Price.Name = "NumberCol_Price"
-        Me.NumberCol_Price.Visible = False
-        '
-        'NumberCol_Amount
-        '
-        Me.NumberCol_Amount.DataPropertyName = "MainUnitID"
-        Me.NumberCol_Amount.Digital = 2
-        Me.NumberCol_Amount.HeaderText = "Main UnitID"
-        Me.NumberCol_Amount.Name = "NumberCol_Amount"
-        Me.NumberCol_Amount.Visible = False
-        '
-        'cmForm
-        '
-        Me.cmForm.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnSearchCustomer, Me.ShowFormSOInputToolStripMenuItem, Me.ShowFormSOInputToolStripMenuItem1})
-        Me.cmForm.Name = "cmForm"
-        Me.cmForm.Size = New System.Drawing.Size(157, 92)
-        '
-        'mnSearchCustomer
-        '
-        Me.mnSearchCustomer.Name = "mnSearchCustomer"
-        Me.mnSearchCustomer.ShortcutKeys = System.Windows.Forms.Keys.F8
-        Me.mnSearchCustomer.Size = New System.Drawing.Size(156, 22)
-        Me.mnSearchCustomer.Text = "Update Field"
-        Me.mnSearchCustomer.Visible = False
-        '
-        'ShowFormSOInputToolStripMenuItem
-        '
-        Me.ShowFormSOInputToolStripMenuItem.Name = "ShowFormSOInputToolStripMenuItem"
-        Me.ShowFormSOInputToolStripMenuItem.ShortcutKeys = System.Windows.Forms.Keys.F3
-        Me.ShowFormSOInputToolStripMenuItem.Size = New System.Drawing.Size(156, 22)
-        Me.ShowFormSOInputToolStripMenuItem.Text = "Show Form SO"
-        '
-        'pnInvoiceCode
-        '
-        Me.pnInvoiceCode.BackColor = System.Drawing.Color.Transparent
-        Me.pnInvoiceCode.Location = New System.Drawing.Point(7, 44)
-        Me.pnInvoiceCode.Name = "pnInvoiceCode"
-        Me.pnInvoiceCode.Size = New System.Drawing.Size(10, 150)
-        Me.pnInvoiceCode.TabIndex = 17
-        '
-        'mtbInvoiceCode
-        '
-        Me.mtbInvoiceCode.Location = New System.Drawing.Point(239, 157)
-        Me.mtbInvoiceCode.Name = "mtbInvoiceCode"
-        Me.mtbInvoiceCode.Size = New System.Drawing.Size(578, 22)
-        Me.mtbInvoiceCode.TabIndex = 8
-        Me.mtbInvoiceCode.Visible = False
-        '
-        'Label22
-        '
-        Me.Label22.AutoSize = True
-        Me.Label22.BackColor = System.Drawing.Color.Transparent
-        Me.Label22.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label22.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label22.Location = New System.Drawing.Point(160, 162)
-        Me.Label22.Name = "Label22"
-        Me.Label22.Size = New System.Drawing.Size(66, 14)
-        Me.Label22.TabIndex = 20
-        Me.Label22.Text = "Z-Invoice No"
-        Me.Label22.Visible = False
-        '
-        'Label24
-        '
-        Me.Label24.AutoSize = True
-        Me.Label24.BackColor = System.Drawing.Color.Transparent
-        Me.Label24.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label24.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label24.Location = New System.Drawing.Point(160, 118)
-        Me.Label24.Name = "Label24"
-        Me.Label24.Size = New System.Drawing.Size(57, 14)
-        Me.Label24.TabIndex = 19
-        Me.Label24.Text = "Work flow"
-        '
-        'txtCurrentFilter1
-        '
-        Me.txtCurrentFilter1.Location = New System.Drawing.Point(360, 73)
-        Me.txtCurrentFilter1.Name = "txtCurrentFilter1"
-        Me.txtCurrentFilter1.Size = New System.Drawing.Size(457, 22)
-        Me.txtCurrentFilter1.TabIndex = 3
-        '
-        'txtReference
-        '
-        Me.txtReference.Location = New System.Drawing.Point(467, 52)
-        Me.txtReference.Name = "txtReference"
-        Me.txtReference.Size = New System.Drawing.Size(90, 22)
-        Me.txtReference.TabIndex = 1
-        '
-        'txtCustomerID
-        '
-        Me.txtCustomerID.DisplayMember = "Value"
-        Me.txtCustomerID.HeightOfList = 150
-        Me.txtCustomerID.Location = New System.Drawing.Point(239, 73)
-        Me.txtCustomerID.Name = "txtCustomerID"
-        Me.txtCustomerID.Size = New System.Drawing.Size(122, 22)
-        Me.txtCustomerID.TabIndex = 2
-        Me.txtCustomerID.ValueMember = "Key"
-        Me.txtCustomerID.WidthOfList = 200
-        '
-        'txtWorkFlow
-        '
-        Me.txtWorkFlow.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.txtWorkFlow.DropDownWidth = 580
-        Me.txtWorkFlow.FormattingEnabled = True
-        Me.txtWorkFlow.Location = New System.Drawing.Point(239, 115)
-        Me.txtWorkFlow.Name = "txtWorkFlow"
-        Me.txtWorkFlow.Size = New System.Drawing.Size(578, 22)
-        Me.txtWorkFlow.TabIndex = 6
-        '
-        'txtInvoiceNote
-        '
-        Me.txtInvoiceNote.Location = New System.Drawing.Point(239, 136)
-        Me.txtInvoiceNote.Name = "txtInvoiceNote"
-        Me.txtInvoiceNote.Size = New System.Drawing.Size(578, 22)
-        Me.txtInvoiceNote.TabIndex = 7
-        '
-        'txtReason
-        '
-        Me.txtReason.Location = New System.Drawing.Point(239, 94)
-        Me.txtReason.Name = "txtReason"
-        Me.txtReason.Size = New System.Drawing.Size(319, 22)
-        Me.txtReason.TabIndex = 4
-        '
-        'Label2
-        '
-        Me.Label2.AutoSize = True
-        Me.Label2.BackColor = System.Drawing.Color.Transparent
-        Me.Label2.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label2.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label2.Location = New System.Drawing.Point(160, 140)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(62, 14)
-        Me.Label2.TabIndex = 0
-        Me.Label2.Text = "Description"
-        '
-        'Label5
-        '
-        Me.Label5.AutoSize = True
-        Me.Label5.BackColor = System.Drawing.Color.Transparent
-        Me.Label5.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label5.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label5.Location = New System.Drawing.Point(160, 98)
-        Me.Label5.Name = "Label5"
-        Me.Label5.Size = New System.Drawing.Size(47, 14)
-        Me.Label5.TabIndex = 0
-        Me.Label5.Text = "Reason"
-        '
-        'txtDeliverTo
-        '
-        Me.txtDeliverTo.Location = New System.Drawing.Point(644, 94)
-        Me.txtDeliverTo.Name = "txtDeliverTo"
-        Me.txtDeliverTo.Size = New System.Drawing.Size(173, 22)
-        Me.txtDeliverTo.TabIndex = 5
-        '
-        'txtPostalCode
-        '
-        Me.txtPostalCode.Location = New System.Drawing.Point(239, 52)
-        Me.txtPostalCode.Name = "txtPostalCode"
-        Me.txtPostalCode.Size = New System.Drawing.Size(122, 22)
-        Me.txtPostalCode.TabIndex = 0
-        '
-        'Label8
-        '
-        Me.Label8.AutoSize = True
-        Me.Label8.BackColor = System.Drawing.Color.Transparent
-        Me.Label8.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label8.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label8.Location = New System.Drawing.Point(160, 77)
-        Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(46, 14)
-        Me.Label8.TabIndex = 0
-        Me.Label8.Text = "Cus No."
-        '
-        'Label14
-        '
-        Me.Label14.AutoSize = True
-        Me.Label14.BackColor = System.Drawing.Color.Transparent
-        Me.Label14.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label14.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label14.Location = New System.Drawing.Point(420, 55)
-        Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(37, 14)
-        Me.Label14.TabIndex = 0
-        Me.Label14.Text = "FS No"
-        '
-        'Label6
-        '
-        Me.Label6.AutoSize = True
-        Me.Label6.BackColor = System.Drawing.Color.Transparent
-        Me.Label6.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label6.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label6.Location = New System.Drawing.Point(567, 99)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(73, 14)
-        Me.Label6.TabIndex = 0
-        Me.Label6.Text = "Deliver Date"
-        '
-        'Label4
-        '
-        Me.Label4.AutoSize = True
-        Me.Label4.BackColor = System.Drawing.Color.Transparent
-        Me.Label4.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label4.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label4.Location = New System.Drawing.Point(160, 56)
-        Me.Label4.Name = "Label4"
-        Me.Label4.Size = New System.Drawing.Size(52, 14)
-        Me.Label4.TabIndex = 0
-        Me.Label4.Text = "Invoice No"
-        '
-        'pnDeliveryCost
-        '
-        Me.pnDeliveryCost.BackColor = System.Drawing.Color.Transparent
-        Me.pnDeliveryCost.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.pnDeliveryCost.Controls.Add(Me.Label16)
-        Me.pnDeliveryCost.Controls.Add(Me.Label9)
-        Me.pnDeliveryCost.Controls.Add(Me.DateBack)
-        Me.pnDeliveryCost.Controls.Add(Me.UcDateTextBox1)
-        Me.pnDeliveryCost.Controls.Add(Me.Label22a)
-        Me.pnDeliveryCost.Dock = System.Windows.Forms.DockStyle.Top
-        Me.pnDeliveryCost.Location = New System.Drawing.Point(6, 6)
-        Me.pnDeliveryCost.Name = "pnDeliveryCost"
-        Me.pnDeliveryCost.Size = New System.Drawing.Size(996, 40)
-        Me.pnDeliveryCost.TabIndex = 16
-        '
-        'Label16
-        '
-        Me.Label16.AutoSize = True
-        Me.Label16.BackColor = System.Drawing.Color.Transparent
-        Me.Label16.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label16.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.Label16.Location = New System.Drawing.Point(643, 12)
-        Me.Label16.Name = "Label16"
-        Me.Label16.Size = New System.Drawing.Size(12, 16)
-        Me.Label16.TabIndex = 64
-        Me.Label16.Text = "/"
-        '
-        'Label9
-        '
-        Me.Label9.AutoSize = True
-        Me.Label9.BackColor = System.Drawing.Color.Transparent
-        Me.Label9.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label9.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
-        Me.Label9.Location = New System.Drawing.Point(565, 14)
-        Me.Label9.Name = "Label9"
-        Me.Label9.Size = New System.Drawing.Size(71, 14)
-        Me.Label9.TabIndex = 63
-        Me.Label9.Text = "Invoice Date"
-        '
-        'DateBack
-        '
-        Me.DateBack.CustomFormat = "yyyy"
-        Me.DateBack.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DateBack.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DateBack.Location = New System.Drawing.Point(460, 6)
-        Me.DateBack.Name = "DateBack"
-        Me.DateBack.ShowUpDown = True
-        Me.DateBack.Size = New System.Drawing.Size(92, 26)
-        Me.DateBack.TabIndex = 2
-        '
-        'UcDateTextBox1
-        '
-        Me.UcDateTextBox1.BackColor = System.Drawing.Color.Gainsboro
-        Me.UcDateTextBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.UcDateTextBox1.Location = New System.Drawing.Point(1, 34)
-        Me.UcDateTextBox1.Name = "UcDateTextBox1"
-        Me.UcDateTextBox1.Size = New System.Drawing.Size(995, 1)
-        Me.UcDateTextBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
-        Me.UcDateTextBox1.TabIndex = 1
-        Me.UcDateTextBox1.TabStop = False
-        '
-        'Label22a
-        '
-        Me.Label22a.BackColor = System.Drawing.Color.Transparent
-        Me.Label22a.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label22a.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
-        Me.Label22a.Location = New System.Drawing.Point(2, 7)
-        Me.Label22a.Name = "Label22a"
-        Me.Label22a.Size = New System.Drawing.Size(449, 25)
-        Me.Label22a.TabIndex = 0
-        Me.Label22a.Text = "SALES RETURN"
-        Me.Label22a.TextAlign = System.Drawing.ContentAlignment.MiddleRight
-        '
-        'cmInvoiceCodeCmBr
-        '
-        Me.cmInvoiceCodeCmBr.Font = New System.Drawing.Font("Tahoma", 8.25!)
-        Me.cmInvoiceCodeCmBr.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem7, Me.ToolStripMenuItem8, Me.ToolStripMenuItem9, Me.ToolStripMenuItem10, Me.ToolStripMenuItem11, Me.ToolStripMenuItem12, Me.ToolStripMenuItem13, Me.ToolStripMenuItem14, Me.ToolStripMenuItem15})
-        Me.cmInvoiceCodeCmBr.Name = "cmInvoiceCodeCmBr"
-        Me.cmInvoiceCodeCmBr.Size = New System.Drawing.Size(175, 334)
-        '
-        'ToolStripMenuItem1
-        '
-        Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem1.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem1.Text = "Create new quotation"
-        '
-        'ToolStripMenuItem2
-        '
-        Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem2.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem2.Text = "Create new sales order"
-        '
-        'ToolStripMenuItem3
-        '
-        Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem3.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem3.Text = "Create new delivery"
-        '
-        'ToolStripMenuItem4
-        '
-        Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        Me.ToolStripMenuItem4.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem4.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem4.Text = "Create new invoice"
-        '
-        'ToolStripMenuItem5
-        '
-        Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem5.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem5.Text = "Create another looks the same"
-        '
-        'ToolStripMenuItem6
-        '
-        Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem6.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem6.Text = "Create a revision"
-        '
-        'ToolStripMenuItem7
-        '
-        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
-        Me.ToolStripMenuItem7.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem7.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem7.Text = "Put on hold"
-        '
-        'ToolStripMenuItem8
-        '
-        Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
-        Me.ToolStripMenuItem8.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem8.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem8.Text = "Approve quotation"
-        '
-        'ToolStripMenuItem9
-        '
-        Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
-        Me.ToolStripMenuItem9.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem9.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem9.Text = "&Delete"
-        '
-        'ToolStripMenuItem10
-        '
-        Me.ToolStripMenuItem10.Name = "ToolStripMenuItem10"
-        Me.ToolStripMenuItem10.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem10.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem10.Text = "Save Only"
-        '
-        'ToolStripMenuItem11
-        '
-        Me.ToolStripMenuItem11.Name = "ToolStripMenuItem11"
-        Me.ToolStripMenuItem11.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem11.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem11.Text = "Restore and start Add mode"
-        '
-        'ToolStripMenuItem12
-        '
-        Me.ToolStripMenuItem12.Name = "ToolStripMenuItem12"
-        Me.ToolStripMenuItem12.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem12.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem12.Text = "&Exit"
-        '
-        'ToolStripMenuItem13
-        '
-        Me.ToolStripMenuItem13.Name = "ToolStripMenuItem13"
-        Me.ToolStripMenuItem13.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem13.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem13.Text = "Canel"
-        '
-        'ToolStripMenuItem14
-        '
-        Me.ToolStripMenuItem14.Name = "ToolStripMenuItem14"
-        Me.ToolStripMenuItem14.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem14.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem14.Text = "Close"
-        '
-        'ToolStripMenuItem15
-        '
-        Me.ToolStripMenuItem15.Name = "ToolStripMenuItem15"
-        Me.ToolStripMenuItem15.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
-        Me.ToolStripMenuItem15.Size = New System.Drawing.Size(174, 22)
-        Me.ToolStripMenuItem15.Text = "Create New record"
-        '
-        'optIsExportPriceKey
-        '
-        Me.optIsExportPriceKey.AutoSize = True
-        Me.optIsExportPriceKey.BackColor = System.Drawing.Color.Transparent
-        Me.optIsExportPriceKey.Location = New System.Drawing.Point(724, 50)
-        Me.optIsExportPriceKey.Name = "optIsExportPriceKey"
-        Me.optIsExportPriceKey.Size = New System.Drawing.Size(82, 18)
-        Me.optIsExportPriceKey.TabIndex = 22
-        Me.optIsExportPriceKey.Text = "Keep price"
-        Me.optIsExportPriceKey.UseVisualStyleBackColor = False
-        '
-        'optIsExportPriceIn
-        '
-        Me.optIsExportPriceIn.AutoSize = True
-        Me.optIsExportPriceIn.BackColor = System.Drawing.Color.Transparent
-        Me.optIsExportPriceIn.Checked = True
-        Me.optIsExportPriceIn.Location = New System.Drawing.Point(607, 52)
-        Me.optIsExportPriceIn.Name = "optIsExportPriceIn"
-        Me.optIsExportPriceIn.Size = New System.Drawing.Size(84, 18)
-        Me.optIsExportPriceIn.TabIndex = 21
-        Me.optIsExportPriceIn.TabStop = True
-        Me.optIsExportPriceIn.Text = "Export price"
-        Me.optIsExportPriceIn.UseVisualStyleBackColor = False
-        '
-        'ShowFormSOInputToolStripMenuItem1
-        '
-        Me.ShowFormSOInputToolStripMenuItem1.Name = "ShowFormSOInputToolStripMenuItem1"
-        Me.ShowFormSOInputToolStripMenuItem1.ShortcutKeys = System.Windows.Forms.Keys.F6
-        Me.ShowFormSOInputToolStripMenuItem1.Size = New System.Drawing.Size(156, 22)
-        Me.ShowFormSOInputToolStripMenuItem1.Text = "Show Form SO input"
+        Me.colID.DataPropertyName = "ID"
+        Me.colID.HeaderText = "StatusName"
+        Me.colID.Name = "colID"
+        Me.colID.Visible = False
+        '
+        'colUnitCostPrice
+        '
+        Me.colUnitCostPrice.DataPropertyName = "UnitCostPrice"
+        Me.colUnitCostPrice.Digital = 2
+        Me.colUnitCostPrice.HeaderText = "SortCharfer"
+        Me.colUnitCostPrice.Name = "colUnitCostPrice"
+        Me.colUnitCostPrice.Visible = False
+        '
+        'colCostAmount
+        '
+        Me.colCostAmount.DataPropertyName = "CostAmount"
+        Me.colCostAmount.Digital = 2
+        Me.colCostAmount.HeaderText = "Main UnitID"
+        Me.colCostAmount.Name = "colCostAmount"
+        Me.colCostAmount.Visible = False
+        '
+        'cMenu
+        '
+        Me.cMenu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuItem_Delete, Me.mnuItem_CopyRow, Me.mnuItem_InsertRow})
+        Me.cMenu.Name = "cMenu"
+        Me.cMenu.Size = New System.Drawing.Size(157, 92)
+        '
+        'mnuItem_Delete
+        '
+        Me.mnuItem_Delete.Name = "mnuItem_Delete"
+        Me.mnuItem_Delete.ShortcutKeys = System.Windows.Forms.Keys.F8
+        Me.mnuItem_Delete.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_Delete.Text = "Update Field"
+        Me.mnuItem_Delete.Visible = False
+        '
+        'mnuItem_CopyRow
+        '
+        Me.mnuItem_CopyRow.Name = "mnuItem_CopyRow"
+        Me.mnuItem_CopyRow.ShortcutKeys = System.Windows.Forms.Keys.F3
+        Me.mnuItem_CopyRow.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_CopyRow.Text = "Show Form SO"
+        '
+        'panMaster
+        '
+        Me.panMaster.BackColor = System.Drawing.Color.Transparent
+        Me.panMaster.Location = New System.Drawing.Point(7, 44)
+        Me.panMaster.Name = "panMaster"
+        Me.panMaster.Size = New System.Drawing.Size(10, 150)
+        Me.panMaster.TabIndex = 17
+        '
+        'txtDocument
+        '
+        Me.txtDocument.Location = New System.Drawing.Point(239, 157)
+        Me.txtDocument.Name = "txtDocument"
+        Me.txtDocument.Size = New System.Drawing.Size(578, 22)
+        Me.txtDocument.TabIndex = 8
+        Me.txtDocument.Visible = False
+        '
+        'lblDocument
+        '
+        Me.lblDocument.AutoSize = True
+        Me.lblDocument.BackColor = System.Drawing.Color.Transparent
+        Me.lblDocument.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDocument.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDocument.Location = New System.Drawing.Point(160, 162)
+        Me.lblDocument.Name = "lblDocument"
+        Me.lblDocument.Size = New System.Drawing.Size(66, 14)
+        Me.lblDocument.TabIndex = 20
+        Me.lblDocument.Text = "Z-Invoice No"
+        Me.lblDocument.Visible = False
+        '
+        'lblByExport
+        '
+        Me.lblByExport.AutoSize = True
+        Me.lblByExport.BackColor = System.Drawing.Color.Transparent
+        Me.lblByExport.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblByExport.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblByExport.Location = New System.Drawing.Point(160, 118)
+        Me.lblByExport.Name = "lblByExport"
+        Me.lblByExport.Size = New System.Drawing.Size(57, 14)
+        Me.lblByExport.TabIndex = 19
+        Me.lblByExport.Text = "Work flow"
+        '
+        'txtObjectName
+        '
+        Me.txtObjectName.Location = New System.Drawing.Point(360, 73)
+        Me.txtObjectName.Name = "txtObjectName"
+        Me.txtObjectName.Size = New System.Drawing.Size(457, 22)
+        Me.txtObjectName.TabIndex = 3
+        '
+        'txtDat
+        '
+        Me.txtDat.Location = New System.Drawing.Point(467, 52)
+        Me.txtDat.Name = "txtDat"
+        Me.txtDat.Size = New System.Drawing.Size(90, 22)
+        Me.txtDat.TabIndex = 1
+        '
+        'txtObjectID
+        '
+        Me.txtObjectID.DisplayMember = "Value"
+        Me.txtObjectID.HeightOfList = 150
+        Me.txtObjectID.Location = New System.Drawing.Point(239, 73)
+        Me.txtObjectID.Name = "txtObjectID"
+        Me.txtObjectID.Size = New System.Drawing.Size(122, 22)
+        Me.txtObjectID.TabIndex = 2
+        Me.txtObjectID.ValueMember = "Key"
+        Me.txtObjectID.WidthOfList = 200
+        '
+        'cboExport
+        '
+        Me.cboExport.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboExport.DropDownWidth = 580
+        Me.cboExport.FormattingEnabled = True
+        Me.cboExport.Location = New System.Drawing.Point(239, 115)
+        Me.cboExport.Name = "cboExport"
+        Me.cboExport.Size = New System.Drawing.Size(578, 22)
+        Me.cboExport.TabIndex = 6
+        '
+        'txtContent
+        '
+        Me.txtContent.Location = New System.Drawing.Point(239, 136)
+        Me.txtContent.Name = "txtContent"
+        Me.txtContent.Size = New System.Drawing.Size(578, 22)
+        Me.txtContent.TabIndex = 7
+        '
+        'txtAddress
+        '
+        Me.txtAddress.Location = New System.Drawing.Point(239, 94)
+        Me.txtAddress.Name = "txtAddress"
+        Me.txtAddress.Size = New System.Drawing.Size(319, 22)
+        Me.txtAddress.TabIndex = 4
+        '
+        'lblContent
+        '
+        Me.lblContent.AutoSize = True
+        Me.lblContent.BackColor = System.Drawing.Color.Transparent
+        Me.lblContent.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblContent.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblContent.Location = New System.Drawing.Point(160, 140)
+        Me.lblContent.Name = "lblContent"
+        Me.lblContent.Size = New System.Drawing.Size(62, 14)
+        Me.lblContent.TabIndex = 0
+        Me.lblContent.Text = "Description"
+        '
+        'lblAddress
+        '
+        Me.lblAddress.AutoSize = True
+        Me.lblAddress.BackColor = System.Drawing.Color.Transparent
+        Me.lblAddress.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblAddress.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblAddress.Location = New System.Drawing.Point(160, 98)
+        Me.lblAddress.Name = "lblAddress"
+        Me.lblAddress.Size = New System.Drawing.Size(47, 14)
+        Me.lblAddress.TabIndex = 0
+        Me.lblAddress.Text = "Reason"
+        '
+        'txtDeliverer
+        '
+        Me.txtDeliverer.Location = New System.Drawing.Point(644, 94)
+        Me.txtDeliverer.Name = "txtDeliverer"
+        Me.txtDeliverer.Size = New System.Drawing.Size(173, 22)
+        Me.txtDeliverer.TabIndex = 5
+        '
+        'txtNumber
+        '
+        Me.txtNumber.Location = New System.Drawing.Point(239, 52)
+        Me.txtNumber.Name = "txtNumber"
+        Me.txtNumber.Size = New System.Drawing.Size(122, 22)
+        Me.txtNumber.TabIndex = 0
+        '
+        'lblCustomer
+        '
+        Me.lblCustomer.AutoSize = True
+        Me.lblCustomer.BackColor = System.Drawing.Color.Transparent
+        Me.lblCustomer.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCustomer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblCustomer.Location = New System.Drawing.Point(160, 77)
+        Me.lblCustomer.Name = "lblCustomer"
+        Me.lblCustomer.Size = New System.Drawing.Size(46, 14)
+        Me.lblCustomer.TabIndex = 0
+        Me.lblCustomer.Text = "Cus No."
+        '
+        'lblDate
+        '
+        Me.lblDate.AutoSize = True
+        Me.lblDate.BackColor = System.Drawing.Color.Transparent
+        Me.lblDate.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDate.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDate.Location = New System.Drawing.Point(420, 55)
+        Me.lblDate.Name = "lblDate"
+        Me.lblDate.Size = New System.Drawing.Size(37, 14)
+        Me.lblDate.TabIndex = 0
+        Me.lblDate.Text = "FS No"
+        '
+        'lblDeliverer
+        '
+        Me.lblDeliverer.AutoSize = True
+        Me.lblDeliverer.BackColor = System.Drawing.Color.Transparent
+        Me.lblDeliverer.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblDeliverer.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblDeliverer.Location = New System.Drawing.Point(567, 99)
+        Me.lblDeliverer.Name = "lblDeliverer"
+        Me.lblDeliverer.Size = New System.Drawing.Size(73, 14)
+        Me.lblDeliverer.TabIndex = 0
+        Me.lblDeliverer.Text = "Deliver Date"
+        '
+        'lblNumber
+        '
+        Me.lblNumber.AutoSize = True
+        Me.lblNumber.BackColor = System.Drawing.Color.Transparent
+        Me.lblNumber.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblNumber.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblNumber.Location = New System.Drawing.Point(160, 56)
+        Me.lblNumber.Name = "lblNumber"
+        Me.lblNumber.Size = New System.Drawing.Size(52, 14)
+        Me.lblNumber.TabIndex = 0
+        Me.lblNumber.Text = "Invoice No"
+        '
+        'panTop
+        '
+        Me.panTop.BackColor = System.Drawing.Color.Transparent
+        Me.panTop.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.panTop.Controls.Add(Me.lblStoreName_value)
+        Me.panTop.Controls.Add(Me.lblStore)
+        Me.panTop.Controls.Add(Me.dtpMonth)
+        Me.panTop.Controls.Add(Me.PictureBox1)
+        Me.panTop.Controls.Add(Me.lblSaleReturn)
+        Me.panTop.Dock = System.Windows.Forms.DockStyle.Top
+        Me.panTop.Location = New System.Drawing.Point(6, 6)
+        Me.panTop.Name = "panTop"
+        Me.panTop.Size = New System.Drawing.Size(996, 40)
+        Me.panTop.TabIndex = 16
+        '
+        'lblStoreName_value
+        '
+        Me.lblStoreName_value.AutoSize = True
+        Me.lblStoreName_value.BackColor = System.Drawing.Color.Transparent
+        Me.lblStoreName_value.Font = New System.Drawing.Font("Tahoma", 9.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStoreName_value.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lblStoreName_value.Location = New System.Drawing.Point(643, 12)
+        Me.lblStoreName_value.Name = "lblStoreName_value"
+        Me.lblStoreName_value.Size = New System.Drawing.Size(12, 16)
+        Me.lblStoreName_value.TabIndex = 64
+        Me.lblStoreName_value.Text = "/"
+        '
+        'lblStore
+        '
+        Me.lblStore.AutoSize = True
+        Me.lblStore.BackColor = System.Drawing.Color.Transparent
+        Me.lblStore.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStore.ForeColor = System.Drawing.Color.FromArgb(CType(CType(16, Byte), Integer), CType(CType(154, Byte), Integer), CType(CType(181, Byte), Integer))
+        Me.lblStore.Location = New System.Drawing.Point(565, 14)
+        Me.lblStore.Name = "lblStore"
+        Me.lblStore.Size = New System.Drawing.Size(71, 14)
+        Me.lblStore.TabIndex = 63
+        Me.lblStore.Text = "Invoice Date"
+        '
+        'dtpMonth
+        '
+        Me.dtpMonth.CustomFormat = "yyyy"
+        Me.dtpMonth.Font = New System.Drawing.Font("Tahoma", 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpMonth.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpMonth.Location = New System.Drawing.Point(460, 6)
+        Me.dtpMonth.Name = "dtpMonth"
+        Me.dtpMonth.ShowUpDown = True
+        Me.dtpMonth.Size = New System.Drawing.Size(92, 26)
+        Me.dtpMonth.TabIndex = 2
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.BackColor = System.Drawing.Color.Gainsboro
+        Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.PictureBox1.Location = New System.Drawing.Point(1, 34)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(995, 1)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.PictureBox1.TabIndex = 1
+        Me.PictureBox1.TabStop = False
+        '
+        'lblSaleReturn
+        '
+        Me.lblSaleReturn.BackColor = System.Drawing.Color.Transparent
+        Me.lblSaleReturn.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblSaleReturn.ForeColor = System.Drawing.Color.FromArgb(CType(CType(0, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(140, Byte), Integer))
+        Me.lblSaleReturn.Location = New System.Drawing.Point(2, 7)
+        Me.lblSaleReturn.Name = "lblSaleReturn"
+        Me.lblSaleReturn.Size = New System.Drawing.Size(449, 25)
+        Me.lblSaleReturn.TabIndex = 0
+        Me.lblSaleReturn.Text = "SALES RETURN"
+        Me.lblSaleReturn.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        '
+        'cMenuShortKey
+        '
+        Me.cMenuShortKey.Font = New System.Drawing.Font("Tahoma", 8.25!)
+        Me.cMenuShortKey.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShortKey_Add, Me.mnuShortKey_Edit, Me.mnuShortKey_Delete, Me.mnuShortKey_Copy, Me.mnuShortKey_Pre, Me.mnuShortKey_Next, Me.mnuShortKey_Search, Me.mnuShortKey_App, Me.mnuShortKey_Print, Me.mnuShortKey_Save, Me.mnuShortKey_Cancel, Me.mnuShortKey_Exit, Me.mnuShortKey_OK, Me.mnuShortKey_AddDetail, Me.mnuShortKey_DeleteDetail})
+        Me.cMenuShortKey.Name = "cMenuShortKey"
+        Me.cMenuShortKey.Size = New System.Drawing.Size(175, 334)
+        '
+        'mnuShortKey_Add
+        '
+        Me.mnuShortKey_Add.Name = "mnuShortKey_Add"
+        Me.mnuShortKey_Add.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.N), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Add.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Add.Text = "Create new quotation"
+        '
+        'mnuShortKey_Edit
+        '
+        Me.mnuShortKey_Edit.Name = "mnuShortKey_Edit"
+        Me.mnuShortKey_Edit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.M), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Edit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Edit.Text = "Create new sales order"
+        '
+        'mnuShortKey_Delete
+        '
+        Me.mnuShortKey_Delete.Name = "mnuShortKey_Delete"
+        Me.mnuShortKey_Delete.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.D), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Delete.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Delete.Text = "Create new delivery"
+        '
+        'mnuShortKey_Copy
+        '
+        Me.mnuShortKey_Copy.Name = "mnuShortKey_Copy"
+        Me.mnuShortKey_Copy.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Y), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Copy.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Copy.Text = "Create new invoice"
+        '
+        'mnuShortKey_Pre
+        '
+        Me.mnuShortKey_Pre.Name = "mnuShortKey_Pre"
+        Me.mnuShortKey_Pre.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Left), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Pre.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Pre.Text = "Create another looks the same"
+        '
+        'mnuShortKey_Next
+        '
+        Me.mnuShortKey_Next.Name = "mnuShortKey_Next"
+        Me.mnuShortKey_Next.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Right), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Next.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Next.Text = "Create a revision"
+        '
+        'mnuShortKey_Search
+        '
+        Me.mnuShortKey_Search.Name = "mnuShortKey_Search"
+        Me.mnuShortKey_Search.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Search.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Search.Text = "Put on hold"
+        '
+        'mnuShortKey_App
+        '
+        Me.mnuShortKey_App.Name = "mnuShortKey_App"
+        Me.mnuShortKey_App.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.A), System.Windows.Forms.Keys)
+        Me.mnuShortKey_App.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_App.Text = "Approve quotation"
+        '
+        'mnuShortKey_Print
+        '
+        Me.mnuShortKey_Print.Name = "mnuShortKey_Print"
+        Me.mnuShortKey_Print.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.P), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Print.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Print.Text = "&Delete"
+        '
+        'mnuShortKey_Save
+        '
+        Me.mnuShortKey_Save.Name = "mnuShortKey_Save"
+        Me.mnuShortKey_Save.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.S), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Save.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Save.Text = "Save Only"
+        '
+        'mnuShortKey_Cancel
+        '
+        Me.mnuShortKey_Cancel.Name = "mnuShortKey_Cancel"
+        Me.mnuShortKey_Cancel.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Z), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Cancel.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Cancel.Text = "Restore and start Add mode"
+        '
+        'mnuShortKey_Exit
+        '
+        Me.mnuShortKey_Exit.Name = "mnuShortKey_Exit"
+        Me.mnuShortKey_Exit.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.Q), System.Windows.Forms.Keys)
+        Me.mnuShortKey_Exit.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_Exit.Text = "&Exit"
+        '
+        'mnuShortKey_OK
+        '
+        Me.mnuShortKey_OK.Name = "mnuShortKey_OK"
+        Me.mnuShortKey_OK.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.K), System.Windows.Forms.Keys)
+        Me.mnuShortKey_OK.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_OK.Text = "Canel"
+        '
+        'mnuShortKey_AddDetail
+        '
+        Me.mnuShortKey_AddDetail.Name = "mnuShortKey_AddDetail"
+        Me.mnuShortKey_AddDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F4), System.Windows.Forms.Keys)
+        Me.mnuShortKey_AddDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_AddDetail.Text = "Close"
+        '
+        'mnuShortKey_DeleteDetail
+        '
+        Me.mnuShortKey_DeleteDetail.Name = "mnuShortKey_DeleteDetail"
+        Me.mnuShortKey_DeleteDetail.ShortcutKeys = CType((System.Windows.Forms.Keys.Control Or System.Windows.Forms.Keys.F8), System.Windows.Forms.Keys)
+        Me.mnuShortKey_DeleteDetail.Size = New System.Drawing.Size(174, 22)
+        Me.mnuShortKey_DeleteDetail.Text = "Create New record"
+        '
+        'radCash
+        '
+        Me.radCash.AutoSize = True
+        Me.radCash.BackColor = System.Drawing.Color.Transparent
+        Me.radCash.Location = New System.Drawing.Point(724, 50)
+        Me.radCash.Name = "radCash"
+        Me.radCash.Size = New System.Drawing.Size(82, 18)
+        Me.radCash.TabIndex = 22
+        Me.radCash.Text = "Keep price"
+        Me.radCash.UseVisualStyleBackColor = False
+        '
+        'radDebit
+        '
+        Me.radDebit.AutoSize = True
+        Me.radDebit.BackColor = System.Drawing.Color.Transparent
+        Me.radDebit.Checked = True
+        Me.radDebit.Location = New System.Drawing.Point(607, 52)
+        Me.radDebit.Name = "radDebit"
+        Me.radDebit.Size = New System.Drawing.Size(84, 18)
+        Me.radDebit.TabIndex = 21
+        Me.radDebit.TabStop = True
+        Me.radDebit.Text = "Export price"
+        Me.radDebit.UseVisualStyleBackColor = False
+        '
+        'mnuItem_InsertRow
+        '
+        Me.mnuItem_InsertRow.Name = "mnuItem_InsertRow"
+        Me.mnuItem_InsertRow.ShortcutKeys = System.Windows.Forms.Keys.F6
+        Me.mnuItem_InsertRow.Size = New System.Drawing.Size(156, 22)
+        Me.mnuItem_InsertRow.Text = "Show Form SO input"
         '
         'frmSaleReturn
         '
@@ -881,49 +881,49 @@ Partial Class frmSaleReturn
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(1008, 519)
-        Me.ContextMenuStrip = Me.cmInvoiceCodeCmBr
-        Me.Controls.Add(Me.optIsExportPriceKey)
-        Me.Controls.Add(Me.optIsExportPriceIn)
-        Me.Controls.Add(Me.mtbInvoiceCode)
-        Me.Controls.Add(Me.pnInvoiceCode)
-        Me.Controls.Add(Me.Label22)
-        Me.Controls.Add(Me.pnDeliveryCost)
-        Me.Controls.Add(Me.Label24)
-        Me.Controls.Add(Me.pnDescription)
-        Me.Controls.Add(Me.txtCurrentFilter1)
-        Me.Controls.Add(Me.lbAll)
-        Me.Controls.Add(Me.txtReference)
-        Me.Controls.Add(Me.txtCustomerID)
-        Me.Controls.Add(Me.lbLeft)
-        Me.Controls.Add(Me.txtWorkFlow)
-        Me.Controls.Add(Me.lbBot)
-        Me.Controls.Add(Me.txtInvoiceNote)
-        Me.Controls.Add(Me.lbTop)
-        Me.Controls.Add(Me.txtReason)
+        Me.ContextMenuStrip = Me.cMenuShortKey
+        Me.Controls.Add(Me.radCash)
+        Me.Controls.Add(Me.radDebit)
+        Me.Controls.Add(Me.txtDocument)
+        Me.Controls.Add(Me.panMaster)
+        Me.Controls.Add(Me.lblDocument)
+        Me.Controls.Add(Me.panTop)
+        Me.Controls.Add(Me.lblByExport)
+        Me.Controls.Add(Me.panDetail)
+        Me.Controls.Add(Me.txtObjectName)
         Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.txtDat)
+        Me.Controls.Add(Me.txtObjectID)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.cboExport)
         Me.Controls.Add(Me.Label2)
-        Me.Controls.Add(Me.Label6)
-        Me.Controls.Add(Me.Label5)
-        Me.Controls.Add(Me.Label14)
-        Me.Controls.Add(Me.txtDeliverTo)
-        Me.Controls.Add(Me.Label8)
-        Me.Controls.Add(Me.txtPostalCode)
+        Me.Controls.Add(Me.txtContent)
+        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.txtAddress)
+        Me.Controls.Add(Me.lblNumber)
+        Me.Controls.Add(Me.lblContent)
+        Me.Controls.Add(Me.lblDeliverer)
+        Me.Controls.Add(Me.lblAddress)
+        Me.Controls.Add(Me.lblDate)
+        Me.Controls.Add(Me.txtDeliverer)
+        Me.Controls.Add(Me.lblCustomer)
+        Me.Controls.Add(Me.txtNumber)
         Me.Font = New System.Drawing.Font("Tahoma", 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False
         Me.Name = "frmSaleReturn"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Sales Return"
-        Me.pnDescription.ResumeLayout(False)
-        Me.pnDescription.PerformLayout()
-        Me.tcTop.ResumeLayout(False)
-        Me.tpSumary.ResumeLayout(False)
+        Me.panDetail.ResumeLayout(False)
+        Me.panDetail.PerformLayout()
+        Me.tabDetail.ResumeLayout(False)
+        Me.tabImportDetail.ResumeLayout(False)
         CType(Me.dgDetail, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.cmForm.ResumeLayout(False)
-        Me.pnDeliveryCost.ResumeLayout(False)
-        Me.pnDeliveryCost.PerformLayout()
-        CType(Me.UcDateTextBox1, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.cmInvoiceCodeCmBr.ResumeLayout(False)
+        Me.cMenu.ResumeLayout(False)
+        Me.panTop.ResumeLayout(False)
+        Me.panTop.PerformLayout()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.cMenuShortKey.ResumeLayout(False)
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

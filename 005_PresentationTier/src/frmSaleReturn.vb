@@ -23,11 +23,15 @@ Partial Public Class frmSaleReturn
     Private components As System.ComponentModel.IContainer
 
     Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents panDetail As System.Windows.Forms.Panel
     Friend WithEvents lblInformation As System.Windows.Forms.Label
     Friend WithEvents btnSearch As System.Windows.Forms.Button
+    Friend WithEvents btnPrint As System.Windows.Forms.Button
+    Friend WithEvents btnExit As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
     Friend WithEvents btnEdit As System.Windows.Forms.Button
     Friend WithEvents btnNext As System.Windows.Forms.Button
     Friend WithEvents btnPre As System.Windows.Forms.Button
@@ -143,7 +147,7 @@ Partial Public Class frmSaleReturn
         MyBase.New()
 
         ' This call is required by the Windows Form Designer.
-        mInit()
+        InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
         mCloseOnEscape(Me)
@@ -157,7 +161,7 @@ Partial Public Class frmSaleReturn
         MyBase.New()
 
         ' This call is required by the Windows Form Designer.
-        mInit()
+        InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
         mCloseOnEscape(Me)
