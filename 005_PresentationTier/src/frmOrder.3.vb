@@ -25,7 +25,7 @@ Partial Public Class frmOrder
     Private Sub frmOrder_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mFillTitleControl(Me, SMmodule.mStrLang)
         If mStoreID <> String.Empty Then
-            Me.txtStoreName.Text = StoreBus.GetItemByKey(mStoreID).Name
+            Me.lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
             ' Appending String.Empty turns a Nothing value into "" before the comparison. The
             ' store sign is kept only when this setting is "1". If mStoreID is empty, mStrSign is
             ' not assigned here.
@@ -40,10 +40,10 @@ Partial Public Class frmOrder
         mLoadComboQuotationNumber()
         ' The period starts at the first day of the current month. ChangeAction checks this month
         ' and year against closed accounting periods.
-        Me.dtpDate.Value = New Date(Now.Year, Now.Month, 1)
-        Me.mnuSuaSoHoacDoiSo.Visible = False
-        Me.ContextMenuStrip = Me.mnuSuaSoHoacDoiSo
-        Me.mnuSuaSoHoacDoiSo.Opacity = 0
+        Me.dtpMonth.Value = New Date(Now.Year, Now.Month, 1)
+        Me.cMenuShortKey.Visible = False
+        Me.ContextMenuStrip = Me.cMenuShortKey
+        Me.cMenuShortKey.Opacity = 0
         addItems(DataCollection, DataCollectionByName)
     End Sub
 
@@ -55,188 +55,188 @@ Partial Public Class frmOrder
         ' match. Any other value changes no fields but still gets the rules below.
         Select Case strValue.ToUpper
             Case gc_ACTION_RETRIEVE
-                Me.txtCustomerAdd.ReadOnly = True
-                Me.txtNote.ReadOnly = True
-                Me.txtReceiver.ReadOnly = True
-                Me.txtPhoneNumber.ReadOnly = True
-                Me.txtOrderNumber.ReadOnly = True
-                Me.txtCustomerName.ReadOnly = True
-                Me.txtBillTo.ReadOnly = True
                 Me.txtAddress.ReadOnly = True
-                Me.dtpOrderDate.ReadOnly = True
+                Me.txtContent.ReadOnly = True
+                Me.txtReceiver.ReadOnly = True
+                Me.txtTaxCode.ReadOnly = True
+                Me.txtNumber.ReadOnly = True
+                Me.txtObjectName.ReadOnly = True
+                Me.txtObjectID.ReadOnly = True
+                Me.txtAddress.ReadOnly = True
+                Me.txtDat.ReadOnly = True
                 Me.txtDeposit.ReadOnly = True
-                Me.txtExtra.ReadOnly = True
-                Me.tbtDeliveryDate.ReadOnly = True
+                Me.txtExtras.ReadOnly = True
+                Me.txtDeliveryDate.ReadOnly = True
 
-                With Me.ctlTM
+                With Me.dgDetail
                     .ReadOnly = True
                     .AllowUserToAddRows = False
                     .AllowUserToDeleteRows = False
                 End With
 
-                Me.dtpDate.Enabled = True
-                Me.ChkGiao.Enabled = False
+                Me.dtpMonth.Enabled = True
+                Me.chkIsDelivery.Enabled = False
 
-                Me.txtCustomerAdd.BackColor = mColorDisable
-                Me.txtNote.BackColor = mColorDisable
+                Me.txtAddress.BackColor = mColorDisable
+                Me.txtContent.BackColor = mColorDisable
                 Me.txtReceiver.BackColor = mColorDisable
-                Me.txtPhoneNumber.BackColor = mColorDisable
-                Me.txtOrderNumber.BackColor = mColorDisable
-                Me.txtBillTo.BackColor = mColorDisable
-                Me.txtCustomerName.BackColor = mColorDisable
-                Me.dtpOrderDate.BackColor = mColorDisable
+                Me.txtTaxCode.BackColor = mColorDisable
+                Me.txtNumber.BackColor = mColorDisable
+                Me.txtObjectID.BackColor = mColorDisable
+                Me.txtObjectName.BackColor = mColorDisable
+                Me.txtDat.BackColor = mColorDisable
                 Me.txtAddress.BackColor = mColorDisable
                 Me.txtDeposit.BackColor = mColorDisable
-                Me.txtExtra.BackColor = mColorDisable
-                Me.tbtDeliveryDate.BackColor = mColorDisable
+                Me.txtExtras.BackColor = mColorDisable
+                Me.txtDeliveryDate.BackColor = mColorDisable
 
                 Me.txtEmployeeID.ReadOnly = True
                 Me.txtEmployeeID.BackColor = mColorDisable
                 Me.txtEmployeeName.ReadOnly = True
                 Me.txtEmployeeName.BackColor = mColorDisable
-                Me.cbxQuotationNumber.Enabled = False
+                Me.cboQuotation.Enabled = False
                 Me.btnSearch.Enabled = False
-                Me.btnNew.Enabled = True
+                Me.btnAdd.Enabled = True
                 Me.btnEdit.Enabled = True
-                Me.btnCreate.Enabled = True
-                Me.btnUpdate.Enabled = True
-                Me.btnChoose.Enabled = True
+                Me.btnEdit.Enabled = True
+                Me.btnExit.Enabled = True
+                Me.btnSearch.Enabled = True
                 Me.btnPrint.Enabled = True
                 Me.btnDelete.Enabled = True
                 Me.btnNext.Enabled = True
-                Me.btnPrevious.Enabled = True
+                Me.btnPre.Enabled = True
                 Me.btnCopy.Enabled = True
-                Me.btnAddRow.Enabled = False
-                Me.ChkDaXuat.Enabled = False
+                Me.btnAddDetail1.Enabled = False
+                Me.chkIsCancel.Enabled = False
 
                 ' This runs after every button is enabled, so the navigation and record buttons
                 ' end up matching the list count and the current position.
                 mcheckButtonInport()
             Case gc_ACTION_ADD
-                Me.txtCustomerAdd.ReadOnly = False
-                Me.txtNote.ReadOnly = False
+                Me.txtAddress.ReadOnly = False
+                Me.txtContent.ReadOnly = False
                 Me.txtReceiver.ReadOnly = False
-                Me.txtPhoneNumber.ReadOnly = False
-                Me.txtOrderNumber.ReadOnly = False
-                Me.txtBillTo.ReadOnly = False
-                Me.txtCustomerName.ReadOnly = False
-                Me.dtpOrderDate.ReadOnly = False
+                Me.txtTaxCode.ReadOnly = False
+                Me.txtNumber.ReadOnly = False
+                Me.txtObjectID.ReadOnly = False
+                Me.txtObjectName.ReadOnly = False
+                Me.txtDat.ReadOnly = False
                 Me.txtAddress.ReadOnly = False
 
                 ' The period date is locked while adding, so the closed-period check below keeps
                 ' the month it started with.
-                Me.dtpDate.Enabled = False
-                Me.ChkGiao.Enabled = True
+                Me.dtpMonth.Enabled = False
+                Me.chkIsDelivery.Enabled = True
 
                 Me.txtDeposit.ReadOnly = False
-                Me.txtExtra.ReadOnly = False
-                Me.tbtDeliveryDate.ReadOnly = False
+                Me.txtExtras.ReadOnly = False
+                Me.txtDeliveryDate.ReadOnly = False
 
-                Me.txtCustomerAdd.BackColor = mColorEnable
-                Me.txtNote.BackColor = mColorEnable
+                Me.txtAddress.BackColor = mColorEnable
+                Me.txtContent.BackColor = mColorEnable
                 Me.txtReceiver.BackColor = mColorEnable
-                Me.txtPhoneNumber.BackColor = mColorEnable
-                Me.txtOrderNumber.BackColor = mColorEnable
-                Me.txtBillTo.BackColor = mColorEnable
-                Me.txtCustomerName.BackColor = mColorEnable
-                Me.dtpOrderDate.BackColor = mColorEnable
+                Me.txtTaxCode.BackColor = mColorEnable
+                Me.txtNumber.BackColor = mColorEnable
+                Me.txtObjectID.BackColor = mColorEnable
+                Me.txtObjectName.BackColor = mColorEnable
+                Me.txtDat.BackColor = mColorEnable
                 Me.txtAddress.BackColor = mColorEnable
                 Me.txtDeposit.BackColor = mColorEnable
-                Me.txtExtra.BackColor = mColorEnable
-                Me.tbtDeliveryDate.BackColor = mColorEnable
+                Me.txtExtras.BackColor = mColorEnable
+                Me.txtDeliveryDate.BackColor = mColorEnable
 
                 Me.txtEmployeeID.ReadOnly = False
                 Me.txtEmployeeID.BackColor = mColorEnable
                 Me.txtEmployeeName.ReadOnly = False
                 Me.txtEmployeeName.BackColor = mColorEnable
-                Me.cbxQuotationNumber.Enabled = True
+                Me.cboQuotation.Enabled = True
                 Me.btnSearch.Enabled = True
-                Me.btnNew.Enabled = False
+                Me.btnAdd.Enabled = False
                 Me.btnEdit.Enabled = False
-                Me.btnCreate.Enabled = True
-                Me.btnUpdate.Enabled = True
-                Me.btnChoose.Enabled = False
+                Me.btnEdit.Enabled = True
+                Me.btnExit.Enabled = True
+                Me.btnSearch.Enabled = False
                 Me.btnPrint.Enabled = False
                 Me.btnDelete.Enabled = False
                 Me.btnNext.Enabled = False
-                Me.btnPrevious.Enabled = False
+                Me.btnPre.Enabled = False
                 Me.btnCopy.Enabled = False
-                Me.btnAddRow.Enabled = True
-                Me.ChkDaXuat.Enabled = True
+                Me.btnAddDetail1.Enabled = True
+                Me.chkIsCancel.Enabled = True
             Case gc_ACTION_EDIT
-                Me.txtCustomerAdd.ReadOnly = False
-                Me.txtNote.ReadOnly = False
+                Me.txtAddress.ReadOnly = False
+                Me.txtContent.ReadOnly = False
                 Me.txtReceiver.ReadOnly = False
-                Me.txtPhoneNumber.ReadOnly = False
-                Me.txtOrderNumber.ReadOnly = False
-                Me.txtBillTo.ReadOnly = False
-                Me.txtCustomerName.ReadOnly = False
-                Me.dtpOrderDate.ReadOnly = False
+                Me.txtTaxCode.ReadOnly = False
+                Me.txtNumber.ReadOnly = False
+                Me.txtObjectID.ReadOnly = False
+                Me.txtObjectName.ReadOnly = False
+                Me.txtDat.ReadOnly = False
 
-                Me.dtpDate.Enabled = False
-                Me.ChkGiao.Enabled = True
+                Me.dtpMonth.Enabled = False
+                Me.chkIsDelivery.Enabled = True
 
                 Me.txtDeposit.ReadOnly = False
-                Me.txtExtra.ReadOnly = False
-                Me.tbtDeliveryDate.ReadOnly = False
+                Me.txtExtras.ReadOnly = False
+                Me.txtDeliveryDate.ReadOnly = False
                 Me.txtEmployeeID.ReadOnly = False
                 Me.txtEmployeeID.BackColor = mColorEnable
                 Me.txtEmployeeName.ReadOnly = False
                 Me.txtEmployeeName.BackColor = mColorEnable
                 Me.btnSearch.Enabled = True
 
-                Me.txtCustomerAdd.BackColor = mColorEnable
-                Me.txtNote.BackColor = mColorEnable
+                Me.txtAddress.BackColor = mColorEnable
+                Me.txtContent.BackColor = mColorEnable
                 Me.txtReceiver.BackColor = mColorEnable
-                Me.txtPhoneNumber.BackColor = mColorEnable
-                Me.txtOrderNumber.BackColor = mColorEnable
-                Me.txtBillTo.BackColor = mColorEnable
-                Me.txtCustomerName.BackColor = mColorEnable
-                Me.dtpOrderDate.BackColor = mColorEnable
+                Me.txtTaxCode.BackColor = mColorEnable
+                Me.txtNumber.BackColor = mColorEnable
+                Me.txtObjectID.BackColor = mColorEnable
+                Me.txtObjectName.BackColor = mColorEnable
+                Me.txtDat.BackColor = mColorEnable
                 Me.txtAddress.BackColor = mColorEnable
                 Me.txtDeposit.BackColor = mColorEnable
-                Me.txtExtra.BackColor = mColorEnable
-                Me.tbtDeliveryDate.BackColor = mColorEnable
+                Me.txtExtras.BackColor = mColorEnable
+                Me.txtDeliveryDate.BackColor = mColorEnable
 
-                Me.cbxQuotationNumber.Enabled = True
-                Me.btnNew.Enabled = False
+                Me.cboQuotation.Enabled = True
+                Me.btnAdd.Enabled = False
                 Me.btnEdit.Enabled = False
-                Me.btnCreate.Enabled = True
-                Me.btnUpdate.Enabled = True
-                Me.btnChoose.Enabled = False
+                Me.btnEdit.Enabled = True
+                Me.btnExit.Enabled = True
+                Me.btnSearch.Enabled = False
                 Me.btnPrint.Enabled = False
                 Me.btnDelete.Enabled = False
                 Me.btnNext.Enabled = False
-                Me.btnPrevious.Enabled = False
+                Me.btnPre.Enabled = False
                 Me.btnCopy.Enabled = False
-                Me.btnAddRow.Enabled = True
-                Me.ChkDaXuat.Enabled = True
+                Me.btnAddDetail1.Enabled = True
+                Me.chkIsCancel.Enabled = True
         End Select
         ' This runs after the per-mode settings and before the history and closed-period checks,
         ' so those two checks override whatever it enables.
-        mSetButtonContainerEnableChanged(Me.pContainer, mStrButtonAction)
-        ' History mode leaves only Update enabled, whatever the action, and it also locks dtpDate.
+        mSetButtonContainerEnableChanged(Me.panDetail, mStrButtonAction)
+        ' History mode leaves only Update enabled, whatever the action, and it also locks dtpMonth.
         If strHistory <> String.Empty Then
-            Me.btnNew.Enabled = False
+            Me.btnAdd.Enabled = False
             Me.btnEdit.Enabled = False
-            Me.btnCreate.Enabled = False
-            Me.btnUpdate.Enabled = True
-            Me.btnChoose.Enabled = False
+            Me.btnEdit.Enabled = False
+            Me.btnExit.Enabled = True
+            Me.btnSearch.Enabled = False
             Me.btnPrint.Enabled = False
             Me.btnDelete.Enabled = False
             Me.btnNext.Enabled = False
-            Me.btnPrevious.Enabled = False
+            Me.btnPre.Enabled = False
             Me.btnCopy.Enabled = False
-            Me.dtpDate.Enabled = False
+            Me.dtpMonth.Enabled = False
         End If
-        ' The closed-period check uses the month and year of dtpDate, not the order date. It comes
+        ' The closed-period check uses the month and year of dtpMonth, not the order date. It comes
         ' last among the button rules, so a closed period disables New, Edit, Create and Delete
         ' even in history mode.
-        If Not CloseBookBus.GetItemByKey(dtpDate.Value.Month, dtpDate.Value.Year) Is Nothing Then
-            If CloseBookBus.GetItemByKey(dtpDate.Value.Month, dtpDate.Value.Year).Status = True Then
-                Me.btnNew.Enabled = False
+        If Not CloseBookBus.GetItemByKey(dtpMonth.Value.Month, dtpMonth.Value.Year) Is Nothing Then
+            If CloseBookBus.GetItemByKey(dtpMonth.Value.Month, dtpMonth.Value.Year).Status = True Then
+                Me.btnAdd.Enabled = False
                 Me.btnEdit.Enabled = False
-                Me.btnCreate.Enabled = False
+                Me.btnEdit.Enabled = False
                 Me.btnDelete.Enabled = False
             End If
         End If
@@ -245,8 +245,8 @@ Partial Public Class frmOrder
         ' Price columns are only hidden here. This method never makes them visible again.
         If Not objUser Is Nothing Then
             If objUser.isHidePrice Then
-                ctlTM.Columns(Common.gc_ORDER_DETAIL_COLUMN_PRICE).Visible = False
-                ctlTM.Columns(Common.gc_RPT_COLUMN_PRICE_GA).Visible = False
+                dgDetail.Columns(Common.gc_ORDER_DETAIL_COLUMN_PRICE).Visible = False
+                dgDetail.Columns(Common.gc_RPT_COLUMN_PRICE_GA).Visible = False
             End If
         End If
     End Sub
@@ -283,7 +283,7 @@ Partial Public Class frmOrder
                 Dim _objResultNew As New ObjectForListBox(item.ID, item.ID & mStrTypeWork & item.Name)
                 _arrObjectForCombo.Add(_objResultNew)
             Next
-            Me.txtBillTo.SetArrSoucre = _arrObjectForCombo
+            Me.txtObjectID.SetArrSoucre = _arrObjectForCombo
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -314,7 +314,7 @@ Partial Public Class frmOrder
             With itemChoosen
                 If .QuotationID <> String.Empty Then
                     Dim objQuotation As QuotationEntity = QuotationBus.GetItemByKey(.QuotationID)
-                    Dim arrObj As ArrayList = Me.cbxQuotationNumber.DataSource
+                    Dim arrObj As ArrayList = Me.cboQuotation.DataSource
                     Dim _objResult As New ObjectForComboBox
                     Dim _boolAddObject As Boolean = True
                     ' The order's quotation may be missing from the combo list. In that case it is
@@ -333,20 +333,20 @@ Partial Public Class frmOrder
                         _objResult.TextVN = objQuotation.Sign & Common.gc_Number_Sign & objQuotation.Number & mStrTypeWork & objQuotation.Date.ToString(DateFormat.SHORT) & mStrTypeWork & objQuotation.CustomerName
                         _objResult.TextEN = objQuotation.Sign & Common.gc_Number_Sign & objQuotation.Number & mStrTypeWork & objQuotation.Date.ToString(DateFormat.SHORT) & mStrTypeWork & objQuotation.CustomerName
                         arrObj.Add(_objResult)
-                        mLoadComboBox(Me.cbxQuotationNumber, arrObj, "Value", "Text", "Display")
+                        mLoadComboBox(Me.cboQuotation, arrObj, "Value", "Text", "Display")
                     End If
-                    Me.cbxQuotationNumber.SelectedValue = .QuotationID & String.Empty
+                    Me.cboQuotation.SelectedValue = .QuotationID & String.Empty
                 Else
-                    Me.cbxQuotationNumber.SelectedValue = String.Empty
+                    Me.cboQuotation.SelectedValue = String.Empty
                 End If
 
-                Me.txtNote.Text = .Note
+                Me.txtContent.Text = .Note
 
                 Me.txtReceiver.Text = .Receiver
 
                 ' Dashes are stripped from the date so its digits run straight into the sequence
                 ' number.
-                Me.txtOrderNumber.Text = .Sign & Common.gc_Number_Sign & .Date.ToString(DateFormat.NUMBER).Replace("-", String.Empty) & .Number
+                Me.txtNumber.Text = .Sign & Common.gc_Number_Sign & .Date.ToString(DateFormat.NUMBER).Replace("-", String.Empty) & .Number
                 Me.txtEmployeeID.Text = .EmployeeID
                 Dim objEmp As EmployeeEntity = EmployeeBus.GetItemByKey(.EmployeeID)
                 If Not objEmp Is Nothing Then
@@ -354,32 +354,32 @@ Partial Public Class frmOrder
                 Else
                     Me.txtEmployeeName.Text = String.Empty
                 End If
-                Me.txtBillTo.Text = .CustomerID
-                Me.txtCustomerName.Text = .CustomerName
+                Me.txtObjectID.Text = .CustomerID
+                Me.txtObjectName.Text = .CustomerName
 
-                Me.txtCustomerAdd.Text = .CustomerAddress
+                Me.txtAddress.Text = .CustomerAddress
                 Me.txtDeposit.Text = mFormatNumber(.Deposit, 0)
-                Me.txtExtra.Text = mFormatNumber(.Extras, 0)
+                Me.txtExtras.Text = mFormatNumber(.Extras, 0)
                 ' Only a DeliveryStatus of 1 counts as delivered; every other value leaves the box
                 ' unchecked.
-                Me.ChkGiao.Checked = IIf(.DeliveryStatus = 1, True, False)
+                Me.chkIsDelivery.Checked = IIf(.DeliveryStatus = 1, True, False)
 
-                Me.dtpOrderDate.Text = .Date.ToString(DateFormat.SHORT)
+                Me.txtDat.Text = .Date.ToString(DateFormat.SHORT)
                 mStrOldNumber = .Number
                 strIDMaster = .ID
                 ' A delivery year of 1900 or earlier means no delivery date, so the field is shown
                 ' empty.
                 If .DeliveryDate.Year <= 1900 Then
-                    Me.tbtDeliveryDate.Text = String.Empty
+                    Me.txtDeliveryDate.Text = String.Empty
                 Else
-                    Me.tbtDeliveryDate.Text = .DeliveryDate.ToString(DateFormat.SHORT)
+                    Me.txtDeliveryDate.Text = .DeliveryDate.ToString(DateFormat.SHORT)
                 End If
 
                 If .StoreID <> String.Empty Then
-                    Me.txtStoreName.Text = StoreBus.GetItemByKey(.StoreID).Name
+                    Me.lblStoreName_value.Text = StoreBus.GetItemByKey(.StoreID).Name
                 End If
                 ' Any non-zero OrderStatus checks the box.
-                Me.ChkDaXuat.Checked = .OrderStatus <> 0
+                Me.chkIsCancel.Checked = .OrderStatus <> 0
 
             End With
 
@@ -404,9 +404,9 @@ Partial Public Class frmOrder
             End If
             ' Columns are not generated from the table, so the grid shows only its designed
             ' columns.
-            Me.ctlTM.AutoGenerateColumns = False
-            Me.ctlTM.DataSource = mDtbData
-            Me.ctlTM.Refresh()
+            Me.dgDetail.AutoGenerateColumns = False
+            Me.dgDetail.DataSource = mDtbData
+            Me.dgDetail.Refresh()
             mLoadTotal()
             mLoadStatus()
 
@@ -430,60 +430,60 @@ Partial Public Class frmOrder
         ' History mode turns off navigation and returns before any count or position rule can
         ' enable it again.
         If strHistory <> String.Empty Then
-            Me.btnPrevious.Enabled = False
+            Me.btnPre.Enabled = False
             Me.btnNext.Enabled = False
             Return
         End If
         ' With no orders, the Create and Update captions and icons are reset only in add mode. In
         ' any other mode, Create and Edit are disabled.
         If mArrList.Count = 0 Then
-            Me.btnPrevious.Enabled = False
+            Me.btnPre.Enabled = False
             Me.btnNext.Enabled = False
             If mStrAction = gc_ACTION_ADD Then
-                mSetCaptionForButton(Me.btnCreate, mStrCaptionCreate, mStrTooltipCreate)
-                mSetIconButton(Me.btnCreate, 2)
-                Me.btnCreate.Enabled = True
+                mSetCaptionForButton(Me.btnEdit, mStrCaptionCreate, mStrTooltipCreate)
+                mSetIconButton(Me.btnEdit, 2)
+                Me.btnEdit.Enabled = True
 
-                mSetCaptionForButton(Me.btnUpdate, mStrCaptionUpdate, mStrTooltipUpdate)
-                mSetIconButton(Me.btnUpdate, 2)
-                Me.btnUpdate.Enabled = True
+                mSetCaptionForButton(Me.btnExit, mStrCaptionUpdate, mStrTooltipUpdate)
+                mSetIconButton(Me.btnExit, 2)
+                Me.btnExit.Enabled = True
             Else
-                Me.btnCreate.Enabled = False
+                Me.btnEdit.Enabled = False
                 Me.btnEdit.Enabled = False
             End If
             Me.btnDelete.Enabled = False
-            Me.btnChoose.Enabled = False
+            Me.btnSearch.Enabled = False
             Me.btnCopy.Enabled = False
             Me.btnPrint.Enabled = False
             Return
         End If
         If mArrList.Count = 1 Then
-            Me.btnPrevious.Enabled = False
+            Me.btnPre.Enabled = False
             Me.btnNext.Enabled = False
-            Me.btnChoose.Enabled = False
+            Me.btnSearch.Enabled = False
             Me.btnCopy.Enabled = True
             Return
         End If
         ' At the first of several orders, only Previous and Next change; Choose and Copy keep
         ' their earlier state.
         If mIntPosition = 0 Then
-            Me.btnPrevious.Enabled = False
+            Me.btnPre.Enabled = False
             Me.btnNext.Enabled = True
             Return
         Else
             ' At the last order, Next is off and Copy stays on. Orders between the first and the
             ' last fall through to enable both directions.
             If mIntPosition = mArrList.Count - 1 Then
-                Me.btnPrevious.Enabled = True
+                Me.btnPre.Enabled = True
                 Me.btnNext.Enabled = False
-                Me.btnChoose.Enabled = False
+                Me.btnSearch.Enabled = False
                 Me.btnCopy.Enabled = True
                 Return
             End If
         End If
-        Me.btnPrevious.Enabled = True
+        Me.btnPre.Enabled = True
         Me.btnNext.Enabled = True
-        Me.btnChoose.Enabled = False
+        Me.btnSearch.Enabled = False
         Me.btnCopy.Enabled = True
     End Sub
 End Class

@@ -8,10 +8,6 @@ Imports DataAccessTier
 Partial Public Class frmOrder
     Inherits System.Windows.Forms.Form
 
-    Dim gfg As String
-    Dim gfh As String
-    Dim gfj As Integer
-    Dim gfk As String
     Dim gfl As String
     Dim gfm As String
     Dim gfn As String
@@ -21,41 +17,39 @@ Partial Public Class frmOrder
     Dim gfr As String
     Dim gfs As String
     Dim gft As String    '-Used for add new invoice
-    Dim gfu As ArrayList
-    Dim gga As DataTable
     Dim ggd As Date
     Private Sub ggj()
-        txtCustomerAddress.Text = String.Empty
-        txtInvoiceRefer.Text = String.Empty
-        txtOpposite.Text = String.Empty
+        txtAddress.Text = String.Empty
+        txtDocument.Text = String.Empty
+        txtReceiver.Text = String.Empty
         txtNumberInvoice.Text = String.Empty
-        txtNumberOrder.Text = String.Empty
-        txtCustomerName.Text = String.Empty
-        txtCustomerID.Text = String.Empty
+        txtNumber.Text = String.Empty
+        txtObjectName.Text = String.Empty
+        txtObjectID.Text = String.Empty
         txtTaxCode.Text = String.Empty
         txtDueTo.Text = String.Empty
         txtDateDueTo.Text = String.Empty
-        chkExchange.Checked = False
+        chkIsDelivery.Checked = False
         ' Resets the invoice date to ggd, and the exchange date follows it.
-        txtInvoiceDate.Text = ggd
-        txtExchangeDate.Text = txtInvoiceDate.Text
+        txtDat.Text = ggd
+        txtDeliveryDate.Text = txtDat.Text
 
-        txtTotalMoney.Text = g.ax(736420043)
-        txtDescription.Text = String.Empty
+        lblSumAmount_value.Text = g.ax(736420043)
+        txtContent.Text = String.Empty
 
-        ' Clearing gga empties the grid bound to it.
-        gga.Rows.Clear()
-        chkCloseInvoice.Checked = False
+        ' Clearing mDtbData empties the grid bound to it.
+        mDtbData.Rows.Clear()
+        chkIsCancel.Checked = False
     End Sub
-    Public Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Try
             'Define pre status
-            gfg = g.ax(736421666)
+            mStrAction = g.ax(736421666)
             'Set invoice default
             ggj()
-            ' When mStoreID is empty, txtStore and gft keep their earlier values.
+            ' When mStoreID is empty, lblStoreName_value and gft keep their earlier values.
             If mStoreID <> String.Empty Then
-                txtStore.Text = StoreBus.GetItemByKey(mStoreID).Name
+                lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
                 ' Appending String.Empty makes a Nothing config value compare as an empty string.
                 If ConfigBus.GetItemByKey(g.ax(736421691)).Value & String.Empty = g.ax(736422086) Then
                     gft = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty  '-Used for add new invoice
@@ -63,51 +57,51 @@ Partial Public Class frmOrder
                     gft = String.Empty  '-Used for add new invoice
                 End If
             End If
-            gga.Rows.Clear()
+            mDtbData.Rows.Clear()
             '------------------------------------
-            Dim grid As UserCtr.DataGridView = Me.grdDatagrid
+            Dim grid As UserCtr.DataGridView = Me.dgDetail
             grid.ReadOnly = False
             grid.AllowUserToAddRows = False
             grid.Columns(colProductID.Name).ReadOnly = False
-            grid.Columns(colQty.Name).ReadOnly = False
-            grid.Columns(ColDescription.Name).ReadOnly = True
+            grid.Columns(colQuantity.Name).ReadOnly = False
+            grid.Columns(colProductName.Name).ReadOnly = True
             grid.Columns(colNote.Name).ReadOnly = True
             grid = Nothing
 
             Dim employee As EmployeeEntity = EmployeeBus.GetItemByKey(mUserID)
             If (employee IsNot Nothing) Then
-                txtCreatorID.Text = employee.ID
-                txtCreator.Text = employee.Name
+                txtEmployeeID.Text = employee.ID
+                txtEmployeeName.Text = employee.Name
             End If
             'Defind status for input control...
-            gge(gfg)
+            ChangeAction(mStrAction)
 
             mSetCaptionForButton(Me.btnAdd, gfm, gfn)
             mSetIconButton(Me.btnAdd, 2)
             Me.btnAdd.Enabled = True
             '----------------------------			
-            mSetCaptionForButton(Me.btnDuplicate, gfq, gfr)
-            mSetIconButton(Me.btnDuplicate, 2)
+            mSetCaptionForButton(Me.btnCopy, gfq, gfr)
+            mSetIconButton(Me.btnCopy, 2)
             '----------------------------------------------------
-            gfh = OrderBus.GetNewNumberOrder(month, year, mStoreID)
+            mStrOldNumber = OrderBus.GetNewNumberOrder(month, year, mStoreID)
             ' The store-sign segment and its separator are added only when gft is non-empty. The
-            ' date part comes from txtInvoiceDate, but the counter gfh is requested for the form's
+            ' date part comes from txtDat, but the counter mStrOldNumber is requested for the form's
             ' month and year fields.
-            txtNumberOrder.Text = gfs & g.ax(736421853) & IIf(gft = String.Empty, String.Empty, gft & g.ax(736421853)) & CDate(txtInvoiceDate.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & gfh
-            grdDatagrid.Refresh()
-            txtInvoiceDate.Focus()
+            txtNumber.Text = gfs & g.ax(736421853) & IIf(gft = String.Empty, String.Empty, gft & g.ax(736421853)) & CDate(txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mStrOldNumber
+            dgDetail.Refresh()
+            txtDat.Focus()
             '----------------------------------------------------------------------------------------
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub ggf(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ggf(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
 
 
-            Select Case gfg.ToUpper
+            Select Case mStrAction.ToUpper
                 Case g.ax(736423642)
-                    Dim closeDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtInvoiceDate.Text, Date))
+                    Dim closeDate As CloseDateEntity = CloseDateBus.GetItemByKey(CType(txtDat.Text, Date))
                     If closeDate IsNot Nothing Then
                         If closeDate.IsClosed = True Then
                             mShowMessage(String.Empty, String.Empty, g.ax(736421817) & closeDate.Date.ToString(g.ax(736422815)) & g.ax(736421813), mStrCaptionMessage)
@@ -129,31 +123,31 @@ Partial Public Class frmOrder
                     If OrderBus.IsInExport(strIDMaster) = True Then
                         mShowMessage(String.Empty, String.Empty, g.ax(736380188), mStrCaptionMessage)
                     End If
-                    Dim grid As UserCtr.DataGridView = Me.grdDatagrid
+                    Dim grid As UserCtr.DataGridView = Me.dgDetail
                     grid.ReadOnly = False
                     grid.AllowUserToAddRows = False
                     grid.Columns(colProductID.Name).ReadOnly = False
-                    grid.Columns(colQty.Name).ReadOnly = False
-                    grid.Columns(ColDescription.Name).ReadOnly = True
+                    grid.Columns(colQuantity.Name).ReadOnly = False
+                    grid.Columns(colProductName.Name).ReadOnly = True
                     grid.Columns(colNote.Name).ReadOnly = True
                     grid = Nothing
 
                     ' A blank entry row is appended only when rows already exist, because
                     ' AllowUserToAddRows is off.
-                    If gga.Rows.Count > 0 Then gga.Rows.Add(gga.NewRow)
+                    If mDtbData.Rows.Count > 0 Then mDtbData.Rows.Add(mDtbData.NewRow)
                     'Gan trang thai form khai bao..
 
-                    gfg = g.ax(736421660)
-                    gge(gfg)
+                    mStrAction = g.ax(736421660)
+                    ChangeAction(mStrAction)
                     '-gan lai trang thai cho cac button
                     mSetCaptionForButton(Me.btnAdd, gfm, gfn)
                     mSetIconButton(Me.btnAdd, 2)
-                    mSetCaptionForButton(Me.btnDuplicate, gfq, gfr)
-                    mSetIconButton(Me.btnDuplicate, 2)
+                    mSetCaptionForButton(Me.btnCopy, gfq, gfr)
+                    mSetIconButton(Me.btnCopy, 2)
                     '------------------------------------------------------
                     ggr()
                     '----------------------------------------------------
-                    txtInvoiceRefer.Focus()
+                    txtDocument.Focus()
 
                 Case g.ax(736421660), g.ax(736421666)
 
@@ -168,18 +162,18 @@ Partial Public Class frmOrder
                         Application.DoEvents()
                         ' If kwz returns False, nothing is saved and the form stays in its add or
                         ' edit state. The Finally block still hides the waiting form.
-                        If kwz() = False Then Exit Sub
-                        ggl()
+                        If mCheckInput() = False Then Exit Sub
+                        mInsertDetail()
                         '-Gan lai trang thai cua form
-                        gfg = g.ax(736423642)
-                        gge(gfg)
+                        mStrAction = g.ax(736423642)
+                        ChangeAction(mStrAction)
                         '--Set enabled and text to button..
-                        mSetCaptionForButton(Me.btnAdd, gfk, gfl)
+                        mSetCaptionForButton(Me.btnAdd, mStrSign, gfl)
                         mSetIconButton(Me.btnAdd, 1)
-                        mSetCaptionForButton(Me.btnDuplicate, gfo, gfp)
-                        mSetIconButton(Me.btnDuplicate, 1)
+                        mSetCaptionForButton(Me.btnCopy, gfo, gfp)
+                        mSetIconButton(Me.btnCopy, 1)
                         '------------------------------------
-                        ggi()
+                        mcheckButtonInport()
                         Application.DoEvents()
                     Catch ex As Exception
                         mShowException(ex)
@@ -193,12 +187,12 @@ Partial Public Class frmOrder
         Catch ex As Exception : mShowException(ex)
         End Try
     End Sub
-    Private Sub ggg(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ggg(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
 
 
         Try
             Dim closeDate As CloseDateEntity
-            closeDate = CloseDateBus.GetItemByKey(CType(txtInvoiceDate.Text, Date))
+            closeDate = CloseDateBus.GetItemByKey(CType(txtDat.Text, Date))
             If closeDate IsNot Nothing Then
                 If closeDate.IsClosed = True Then
                     mShowMessage(String.Empty, String.Empty, g.ax(736421817) & closeDate.Date.ToString(g.ax(736422815)) & g.ax(736421813), mStrCaptionMessage)
@@ -216,77 +210,77 @@ Partial Public Class frmOrder
                 mShowMessage(String.Empty, String.Empty, g.ax(736380365), mStrCaptionMessage)
                 Exit Sub
             End If
-            If mShowMessage(g.ax(736425201), g.ax(736420190), g.ax(736379956) & txtNumberOrder.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+            If mShowMessage(g.ax(736425201), g.ax(736420190), g.ax(736379956) & txtNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
                 ' Cancelling sets the order's status to 0, and the order is then removed from the
-                ' browse list gfu.
+                ' browse list mArrList.
                 OrderBus.UpdateStatus(strIDMaster, 0)
-                gfu.RemoveAt(gfj)
+                mArrList.RemoveAt(mIntPosition)
                 '---Set con tro hien tai.!
-                If gfu.Count > 0 Then
-                    If gfj > 0 Then
-                        gfj = gfj - 1
+                If mArrList.Count > 0 Then
+                    If mIntPosition > 0 Then
+                        mIntPosition = mIntPosition - 1
                     Else
-                        gfj = 0
+                        mIntPosition = 0
                     End If
                 Else
-                    ' An empty list is marked by gfj = -1 and cleared fields, and no order is
+                    ' An empty list is marked by mIntPosition = -1 and cleared fields, and no order is
                     ' loaded.
-                    gfj = -1
+                    mIntPosition = -1
                     ggj()
 
                 End If
-                If gfj >= 0 Then
-                    LoadInfo(CType(gfu(gfj), OrderEntity).ID)
+                If mIntPosition >= 0 Then
+                    LoadInfo(CType(mArrList(mIntPosition), OrderEntity).ID)
                 End If
                 '------------------------------------------
-                ggi()
+                mcheckButtonInport()
             End If
 
         Catch ex As Exception : mShowException(ex)
         End Try
     End Sub
-    Private Sub ggh(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ggh(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' In view state this closes the form. In add or edit it drops the changes and reloads the
         ' current order.
-        Select Case gfg.ToUpper
+        Select Case mStrAction.ToUpper
             Case g.ax(736423642)
                 Me.Close()
             Case g.ax(736421660), g.ax(736421666)
-                gfg = g.ax(736423642)
-                gge(gfg)
-                mSetCaptionForButton(Me.btnAdd, gfk, gfl)
+                mStrAction = g.ax(736423642)
+                ChangeAction(mStrAction)
+                mSetCaptionForButton(Me.btnAdd, mStrSign, gfl)
                 mSetIconButton(Me.btnAdd, 1)
-                mSetCaptionForButton(Me.btnDuplicate, gfo, gfp)
-                mSetIconButton(Me.btnDuplicate, 1)
+                mSetCaptionForButton(Me.btnCopy, gfo, gfp)
+                mSetIconButton(Me.btnCopy, 1)
                 ggj()
-                If gfj >= 0 Then
-                    LoadInfo(CType(gfu(gfj), OrderEntity).ID)
+                If mIntPosition >= 0 Then
+                    LoadInfo(CType(mArrList(mIntPosition), OrderEntity).ID)
                 End If
-                ggi()
+                mcheckButtonInport()
         End Select
     End Sub
-    Private Sub ggi(ByVal sender As Object, ByVal e As System.EventArgs) ' Back
+    Private Sub ggi(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPre.Click ' Back
 
         ' Back never moves below index 0.
-        If gfj > 0 Then
-            gfj = gfj - 1
-            LoadInfo(CType(gfu(gfj), OrderEntity).ID)
+        If mIntPosition > 0 Then
+            mIntPosition = mIntPosition - 1
+            LoadInfo(CType(mArrList(mIntPosition), OrderEntity).ID)
         End If
-        ggi()
+        mcheckButtonInport()
     End Sub
-    Private Sub ggj(ByVal sender As Object, ByVal e As System.EventArgs) ' Next
-        ' With an empty list, gfj = -1 and Count - 1 = -1, so Next does nothing.
-        If gfj < gfu.Count - 1 Then
-            gfj = gfj + 1
-            LoadInfo(CType(gfu(gfj), OrderEntity).ID)
+    Private Sub ggj(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click ' Next
+        ' With an empty list, mIntPosition = -1 and Count - 1 = -1, so Next does nothing.
+        If mIntPosition < mArrList.Count - 1 Then
+            mIntPosition = mIntPosition + 1
+            LoadInfo(CType(mArrList(mIntPosition), OrderEntity).ID)
         End If
-        ggi()
+        mcheckButtonInport()
     End Sub
-    Private Sub ggk(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ggk(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopy.Click
 
 
         Dim closeDate As CloseDateEntity
-        closeDate = CloseDateBus.GetItemByKey(CType(txtInvoiceDate.Text, Date))
+        closeDate = CloseDateBus.GetItemByKey(CType(txtDat.Text, Date))
         If closeDate IsNot Nothing Then
             If closeDate.IsClosed = True Then
                 mShowMessage(String.Empty, String.Empty, g.ax(736421817) & closeDate.Date.ToString(g.ax(736422815)) & g.ax(736420335), mStrCaptionMessage)
@@ -294,31 +288,31 @@ Partial Public Class frmOrder
             End If
         End If
         ' Duplicate works in the add state, so saving it creates a new order with a fresh number.
-        gfg = g.ax(736421666)
-        Dim grid As UserCtr.DataGridView = Me.grdDatagrid
+        mStrAction = g.ax(736421666)
+        Dim grid As UserCtr.DataGridView = Me.dgDetail
         grid.ReadOnly = False
         grid.AllowUserToAddRows = False
         grid.Columns(colProductID.Name).ReadOnly = False
-        grid.Columns(colQty.Name).ReadOnly = False
+        grid.Columns(colQuantity.Name).ReadOnly = False
         ' Here the description column becomes editable, while add and edit lock it. colNote keeps
         ' whatever state it had before.
-        grid.Columns(ColDescription.Name).ReadOnly = False
+        grid.Columns(colProductName.Name).ReadOnly = False
         grid = Nothing
-        If gga.Rows.Count > 0 Then gga.Rows.Add(gga.NewRow)
+        If mDtbData.Rows.Count > 0 Then mDtbData.Rows.Add(mDtbData.NewRow)
         'Gan lai trang thai cua form
-        gge(gfg)
+        ChangeAction(mStrAction)
         '-gan lai trang thai cho cac button
         mSetCaptionForButton(Me.btnAdd, gfm, gfn)
         mSetIconButton(Me.btnAdd, 2)
         Me.btnAdd.Enabled = True
-        mSetCaptionForButton(Me.btnDuplicate, gfq, gfr)
-        mSetIconButton(Me.btnDuplicate, 2)
-        gfh = OrderBus.GetNewNumberOrder(month, year, mStoreID)
+        mSetCaptionForButton(Me.btnCopy, gfq, gfr)
+        mSetIconButton(Me.btnCopy, 2)
+        mStrOldNumber = OrderBus.GetNewNumberOrder(month, year, mStoreID)
         ' Same number layout as in Add, but gft keeps whatever value the last Add set.
-        txtNumberOrder.Text = gfs & g.ax(736421853) & IIf(gft = String.Empty, String.Empty, gft & g.ax(736421853)) & CDate(txtInvoiceDate.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & gfh
-        txtInvoiceDate.Focus()
+        txtNumber.Text = gfs & g.ax(736421853) & IIf(gft = String.Empty, String.Empty, gft & g.ax(736421853)) & CDate(txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mStrOldNumber
+        txtDat.Focus()
     End Sub
-    Private Sub ggl(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ggl(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         ggk()
     End Sub
     Private Sub ggk()
@@ -327,7 +321,7 @@ Partial Public Class frmOrder
         Dim reportTitle As String = g.ax(736400809)
         reportName = g.ax(736400809)
         ' Prints the order held in strIDMaster. The report name and title use the same value.
-        printForm = New frmPrintGeneral(reportName, Me.strIDMaster, reportTitle, CType(txtInvoiceDate.Text, Date))
+        printForm = New frmPrintGeneral(reportName, Me.strIDMaster, reportTitle, CType(txtDat.Text, Date))
         printForm.MdiParent = Me.ParentForm
         mShowForm(printForm)
     End Sub
@@ -336,8 +330,8 @@ Partial Public Class frmOrder
             Dim menu As MenuEntity = MenuBus.GetItemByCommand(g.ax(736419993))
             Dim customerList As New frmCustomerList(menu.itemID)
             mShowFromDialog(customerList)
-            ggf()
-            txtCustomerID.Focus()
+            ggf(txtObjectID.Text)
+            txtObjectID.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -345,34 +339,34 @@ Partial Public Class frmOrder
     Private Sub ggf(ByVal strID As String)
         Dim customer As CustomerEntity = CustomerBus.GetItemByKey(strID)
         If customer IsNot Nothing Then
-            txtCustomerName.Text = customer.Name
-            txtCustomerAddress.Text = customer.Address
+            txtObjectName.Text = customer.Name
+            txtAddress.Text = customer.Address
             txtTaxCode.Text = customer.TaxCode
             ' The opposite-party name is filled only when empty, so a typed value is kept.
-            If txtOpposite.Text = String.Empty Then
-                txtOpposite.Text = customer.Name
+            If txtReceiver.Text = String.Empty Then
+                txtReceiver.Text = customer.Name
             End If
         Else
             ' When the customer is not found, the customer fields are unlocked for manual entry.
-            txtCustomerName.ReadOnly = False
-            txtCustomerAddress.ReadOnly = False
+            txtObjectName.ReadOnly = False
+            txtAddress.ReadOnly = False
             txtTaxCode.ReadOnly = False
-            txtCustomerName.BackColor = mColorEnable
-            txtCustomerAddress.BackColor = mColorEnable
+            txtObjectName.BackColor = mColorEnable
+            txtAddress.BackColor = mColorEnable
             txtTaxCode.BackColor = mColorEnable
         End If
     End Sub
-    Private Sub ggn(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ggn(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIsDelivery.CheckedChanged
         ' Checking exchange clears close-invoice. Checking close-invoice does not clear exchange.
-        If chkExchange.Checked = True Then
-            chkCloseInvoice.Checked = False
+        If chkIsDelivery.Checked = True Then
+            chkIsCancel.Checked = False
         End If
     End Sub
     Private Sub ggo(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Selects the first two characters of the date text so they can be overtyped.
-        txtInvoiceDate.Select(0, 2)
+        txtDat.Select(0, 2)
     End Sub
-    Private Sub gge(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+    Private Sub gge(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDat.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -389,49 +383,49 @@ Partial Public Class frmOrder
     Private Sub ggg(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
-            grdDatagrid.Focus()
+            dgDetail.Focus()
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         End If
 
     End Sub
-    Private Sub ggh(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub ggh(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEmployeeID.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Down And txtCreatorID.blnShowList = False Then
+        ElseIf e.KeyCode = Keys.Down And txtEmployeeID.blnShowList = False Then
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Up And txtCreatorID.blnShowList = False Then
+        ElseIf e.KeyCode = Keys.Up And txtEmployeeID.blnShowList = False Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
             ' Employee lookup is disabled in view state.
-            If gfg = g.ax(736423642) Then Exit Sub
+            If mStrAction = g.ax(736423642) Then Exit Sub
             Dim menu As MenuEntity = MenuBus.GetItemByCommand(g.ax(736427120))
             Dim employeeList As New frmEmployeeList(menu.itemID)
             mShowFromDialog(employeeList)
-            ggg()
+            ggp(sender, e)
         ElseIf e.KeyCode = Keys.F5 Then
-            If gfg = g.ax(736423642) Then Exit Sub
-            ggg()
+            If mStrAction = g.ax(736423642) Then Exit Sub
+            ggp(sender, e)
         End If
     End Sub
-    Private Sub ggp(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ggp(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEmployeeID.Leave
         Try
             ' No lookup while the list is open or the form is in view state. Clearing the ID
             ' clears the name.
-            If txtCreatorID.blnShowList = True Then Exit Sub 'Kiem tra form hien thi co mo khong...
-            If gfg = g.ax(736423642) Then Exit Sub
-            If txtCreatorID.Text.Trim = String.Empty Then
-                If gfg <> g.ax(736423642) Then
-                    txtCreator.Text = String.Empty
+            If txtEmployeeID.blnShowList = True Then Exit Sub 'Kiem tra form hien thi co mo khong...
+            If mStrAction = g.ax(736423642) Then Exit Sub
+            If txtEmployeeID.Text.Trim = String.Empty Then
+                If mStrAction <> g.ax(736423642) Then
+                    txtEmployeeName.Text = String.Empty
                 End If
                 Exit Sub
             End If
-            Dim creatorID As String = txtCreatorID.Text
+            Dim creatorID As String = txtEmployeeID.Text
             ' If no employee matches, the cast yields Nothing, and reading Name throws into the
             ' Catch below.
-            txtCreator.Text = CType(EmployeeBus.GetItemByKey(creatorID), BaseEntity).Name
+            txtEmployeeName.Text = CType(EmployeeBus.GetItemByKey(creatorID), BaseEntity).Name
         Catch ex As Exception : mShowException(ex)
         End Try
     End Sub

@@ -19,6 +19,9 @@ Partial Public Class frmOrder
     ''' these fields moves its handlers to the new control.
     ''' </summary>
     Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents panDetail As System.Windows.Forms.Panel
     Friend WithEvents lblInformation As System.Windows.Forms.Label
     Friend WithEvents btnPrint As System.Windows.Forms.Button
@@ -160,7 +163,7 @@ Partial Public Class frmOrder
     ''' </summary>
     Public Sub New()
         mDate = mStrDefaultDateByMonthYear(month, year)
-        frmOrder_Load()
+        InitializeComponent()
         mCloseOnEscape(Me)
     End Sub
     ''' <summary>
@@ -173,7 +176,7 @@ Partial Public Class frmOrder
         ' initialise the form the same way.
         MyBase.New()
         mDate = mStrDefaultDateByMonthYear(month, year)
-        frmOrder_Load()
+        InitializeComponent()
         mCloseOnEscape(Me)
         ID = _itemID
     End Sub
