@@ -20,7 +20,7 @@ Partial Public Class frmOrder
     Private Const gc_ACTION_EDIT As String = "EDIT"
     ''' <summary>Date formats of the order's date boxes and of its number.</summary>
     Private Class DateFormat
-        Public Const [SHORT] As String = "dd/MM/yyyy"
+        Public Const [SHORT] As String = "MM/dd/yyyy"
         Public Const NUMBER As String = "yyyy-MM-dd"
     End Class
 
@@ -101,7 +101,7 @@ Partial Public Class frmOrder
     ''' <summary>The product list for a line's product column; the product picked goes into the line.</summary>
     Private Sub ProcessOpenChildForm(ByVal columnName As String)
         If columnName <> colProductID.Name OrElse dgDetail.CurrentRow Is Nothing Then Exit Sub
-        Dim frm As New frmProductChoice(Me.Name, dgDetail.CurrentRow.Cells(colProductID.Name).Value & String.Empty)
+        Dim frm As New frmProductChoice(Me.Name, CStr(dgDetail.CurrentRow.Cells(colProductID.Name).Value & String.Empty))
         mShowFromDialog(frm)
         If frm.retProductID <> String.Empty Then dgDetail.CurrentRow.Cells(colProductID.Name).Value = frm.retProductID
     End Sub

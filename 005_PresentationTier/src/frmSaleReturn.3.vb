@@ -193,8 +193,8 @@ Partial Public Class frmSaleReturn
             Me.btnEdit.Enabled = False
             Me.btnCopy.Enabled = False
 
-            Me.btnAdd.Enabled = False
-            Me.btnSearch.Enabled = False
+            Me.mnuShortKey_AddDetail.Enabled = False
+            Me.mnuShortKey_DeleteDetail.Enabled = False
             Me.btnDelete.Enabled = False
             Exit Sub
         End If
@@ -535,7 +535,7 @@ Partial Public Class frmSaleReturn
         End If
     End Sub
 
-    Private Sub mResearchCasePress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+    Private Sub mResearchCasePress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Enter and Down move to the next control, Up to the previous. SuppressKeyPress keeps the
         ' key from also reaching the focused control.
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down) Then

@@ -14,8 +14,6 @@ Partial Public Class frmSaleReturn
     Dim strSignID As String
     '== Các biến chung dung cho Detail
     '== Các biến chung dung cho tìm kiếm và phân trang
-    Dim mCurrentYear As Integer
-    Dim mCurrentMonth As Integer
 
 
     'Data table used for store general data detal
@@ -55,9 +53,9 @@ Partial Public Class frmSaleReturn
         If mModeForm = "ADD" Then
             ' If the number is already taken, a fresh number replaces it and the check still
             ' returns True. The save then goes ahead under the new number.
-            If SaleReturnBus.IsExistNumber(mSignNumber, mCurrentYear, mCurrentMonth, SMmodule.SMmodule.mStoreID) Then
+            If SaleReturnBus.IsExistNumber(mSignNumber, mSignBill, mObjectSignBill, SMmodule.SMmodule.mStoreID) Then
                 mShowMessage("Thông tin", "Thông báo", "Số " & txtNumber.Text & " đã tồn tại! Đề nghị đổi lại số và ghi lại chứng từ xuất!", SMmodule.SMmodule.mStrCaptionMessage)
-                mSignNumber = SaleReturnBus.GetNewNumberSaleReturn(mCurrentYear, mCurrentMonth, SMmodule.SMmodule.mStoreID)
+                mSignNumber = SaleReturnBus.GetNewNumberSaleReturn(mSignBill, mObjectSignBill, SMmodule.SMmodule.mStoreID)
                 ' For example, sign "PT", noline "01" and number "0005" give "PT-01-0005". With an
                 ' empty noline the result is "PT-0005".
                 txtNumber.Text = strSignID & "-" & IIf(strNoline = String.Empty, "", strNoline & "-") & mSignNumber

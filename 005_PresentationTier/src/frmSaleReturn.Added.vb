@@ -7,13 +7,24 @@ Imports SMmodule.SMmodule
 ''' that held some of it under other names stay out of the build (see the README).
 ''' </summary>
 Partial Public Class frmSaleReturn
+    ''' <summary>Opens on the working month's list (the pieces' Load belonged to other forms).</summary>
+    Private Sub frmSaleReturn_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
+        mFillTitleControl(Me, mStrLang)
+        If mStoreID <> String.Empty Then lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
+        dtpMonth.Value = New Date(mDateWorking.Year, mDateWorking.Month, 1)
+        If mListMasterEntity Is Nothing Then dtpMonth_ValueChanged(dtpMonth, EventArgs.Empty)
+    End Sub
+
     ''' <summary>The sale returns of the month picked (dtpMonth); the last one is shown.</summary>
     Private Sub dtpMonth_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpMonth.ValueChanged
+        mSignBill = dtpMonth.Value.Month
+        mObjectSignBill = dtpMonth.Value.Year
         mListMasterEntity = SaleReturnBus.ListBy_Month_Year(dtpMonth.Value.Month, dtpMonth.Value.Year, mUserID)
         mPosition = mListMasterEntity.Count - 1
         If mPosition >= 0 Then
             LoadInfo(CType(mListMasterEntity(mPosition), SaleReturnEntity).ID)
         Else
+            txtDat.Text = mStrDefaultDateByMonthYear(mSignBill, mObjectSignBill)
             mTableDataGridView = SaleReturnDetailBus.ListBySaleReturnID(String.Empty)
             dgDetail.AutoGenerateColumns = False
             dgDetail.DataSource = mTableDataGridView
