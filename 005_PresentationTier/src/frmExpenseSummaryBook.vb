@@ -101,10 +101,10 @@ Public Class frmExpenseSummaryBook
             End If
             ds.Tables.Add(TableRpt_ExpenseSummaryBook(datFromDate.Value.Date, datToDate.Value, Me.mcurExpenseID, listStr).Copy)
             rptName = "ExpenseSummaryBook.rpt"
-            rpt.Load(mStrReportFolder & "/" & rptName)
+            rpt.Load(mStrReportFolder & "\" & rptName)
             rpt.SetDataSource(ds)
 
-            frmView.ReportViewerTP1.ReportSource = rpt
+            frmView.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, commandStr, frmView)
         Catch ex As Exception
             mShowException(ex)

@@ -71,7 +71,7 @@ Public Class frmOldDebt_Vendor
             ' mStrReportFolder or mStrLang.
             ReportDocument.Load(mStrReportFolder & mStrLang & NameReport)
             ReportDocument.SetDataSource(ds)
-            frmViewReportTmp.Viewer.ReportSource = ReportDocument
+            frmViewReportTmp.CrystalReportViewer1.ReportSource = ReportDocument
 
 
             mShowReportViewer(ReportDocument, TitleRpt, frmViewReportTmp)
@@ -90,15 +90,15 @@ Public Class frmOldDebt_Vendor
     Private Function GetReportTitlePrintChoice() As String
         Dim TitleRpt As String = String.Empty
         If radScreen.Checked = True Then
-            TitleRpt = " trên màn hình "
+            TitleRpt = "screen"
         ElseIf radPrinter.Checked = True Then
-            TitleRpt = " trên máy in "
+            TitleRpt = "printer"
         ElseIf radExcel.Checked = True Then
-            TitleRpt = " trên Excel "
+            TitleRpt = "excel"
         ElseIf radWord.Checked = True Then
-            TitleRpt = " trên Word "
+            TitleRpt = "word"
         ElseIf radAcrobat.Checked = True Then
-            TitleRpt = " trên Acrobat "
+            TitleRpt = "pdf"
         End If
         Return TitleRpt
     End Function

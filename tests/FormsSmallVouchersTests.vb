@@ -1,0 +1,141 @@
+Imports BussinessTier
+Imports EntityTier
+Imports PresentationTier
+Imports SMmodule.SMmodule
+
+''' <summary>
+''' The small voucher forms of PresentationTier, opened behind the licence check as Command opens
+''' them and driven through their own buttons and fields: a new voucher gets its number from the
+''' database, is saved, shown again, edited, deleted, and printed through frmPrintGeneral into
+''' frmReportViewer.
+''' </summary>
+<TestFixture>
+Public Class FormsSmallVouchersTests
+    ''' <summary>
+    ''' Answers the message boxes a job shows (Yes to its question) and keeps their texts, so that a
+    ''' box left open does not hold the test.
+    ''' </summary>
+    Private Class MessageBoxes
+        Implements IDisposable
+        Public ReadOnly Texts As New List(Of String)
+        Private WithEvents timer As New Timer With {.Interval = 50}
+
+        Public Sub New()
+            timer.Start()
+        End Sub
+
+        Private Sub Answer(sender As Object, e As EventArgs) Handles timer.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
+                    Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Texts.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                    f.DialogResult = DialogResult.Yes
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            timer.Dispose()
+        End Sub
+    End Class
+
+    Private Shared Function Find(Of T As Control)(f As Control, name As String) As T
+        Return DirectCast(f.Controls.Find(name, True)(0), T)
+    End Function
+
+    Private Shared Sub Click(f As Form, button As String)
+        Find(Of Button)(f, button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' The tables frmReportViewer shows, after the print form's Accept. The paper setting goes first:
+    ''' with it mShowReportViewer looks up the printer's paper sources, and this machine has no printer.
+    ''' </summary>
+    Private Function Printed(print As Form) As List(Of DataTable)
+        ConfigBus.Delete(New ConfigEntity With {.Name = "Paper"})
+        print.Show()
+        Dim before = Application.OpenForms.OfType(Of frmReportViewer).ToList()
+        Click(print, "btnAccept")
+        Dim viewer = Application.OpenForms.OfType(Of frmReportViewer).Except(before).SingleOrDefault()
+        Assert.IsNotNull(viewer, String.Join(" | ", boxes.Texts))
+        Dim result = DirectCast(viewer.CrystalReportViewer1.Controls(0), TabControl).TabPages.Cast(Of TabPage) _
+            .Select(Function(p) DirectCast(DirectCast(p.Controls(0), DataGridView).DataSource, DataTable)).ToList()
+        viewer.Close()
+        print.Close()
+        Return result
+    End Function
+
+    Private boxes As MessageBoxes
+
+    <SetUp>
+    Public Sub LogIn()
+        boxes = New MessageBoxes
+        Session.LogIn()
+        boxes.Texts.Clear()
+    End Sub
+
+    <TearDown>
+    Public Sub CloseForms()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f IsNot mFrmWaiting Then f.Close()
+        Next
+        boxes.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' An opening-balance form's jobs: Edit opens the listed amounts, Save stores the typed amount
+    ''' (the grid, loaded again, shows it); the print lists it; Delete (Yes) removes it. Without
+    ''' stored (the payable balance entity reads its row under hidden column names) the saved row is
+    ''' read through the grid and print only, and not deleted.
+    ''' </summary>
+    Private Sub BalanceJobs(f As Form, id As String, amountColumn As String, stored As Func(Of Object))
+        f.Show()
+        Application.DoEvents()
+        Dim dg = Find(Of DataGridView)(f, "dg")
+        Dim row = Function() dg.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = id)
+        Click(f, "btnEdit")
+        row().Cells(amountColumn).Value = 500
+        Click(f, "btnEdit")
+        Assert.AreEqual(500, CDbl(row().Cells(amountColumn).Value))
+
+        Click(f, "btnPrint")
+        Dim listed = Printed(Application.OpenForms.OfType(Of frmPrintGeneral).Single())(1).Rows.Cast(Of DataRow)
+        Assert.AreEqual(500, CDbl(listed.Single(Function(r) CStr(r("Ma_doi_tuong")) = id)("No_dau_ky")))
+        If stored Is Nothing Then Return
+
+        Assert.AreEqual(500, CDbl(stored().OpenDebit))
+        dg.CurrentCell = row().Cells(0)
+        Click(f, "btnDelete")
+        Assert.IsNull(stored())
+        Assert.AreEqual(1, boxes.Texts.Count)
+    End Sub
+
+    <Test>
+    Public Sub ReceivableBalance_Jobs()
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "SV-C3", .Name = "Customer"})
+        BalanceJobs(New frmReceivableBalance("0611"), "SV-C3", "colReceivableBalance",
+                    Function() ReceivableBalanceBus.GetItemByKey("SV-C3", Now.Year, "CH01"))
+    End Sub
+
+    <Test>
+    Public Sub PayableBalance_Jobs()
+        VendorBus.AddNew(New VendorEntity With {.ID = "SV-V3", .Name = "Vendor"})
+        BalanceJobs(New frmPayableBalance("0612"), "SV-V3", "colPayableBalance", Nothing)
+    End Sub
+
+    ''' <summary>
+    ''' The cost apportion opens from a payment (menu item of frmPayment) as frmPayment's Apportion
+    ''' button opens it, with the payment's amount to spread.
+    ''' </summary>
+    <Test>
+    Public Sub ApportionFromPayment_OpensWithTheAmount()
+        mItemID = "0602"
+        Dim f As New frmApportionFromPayment(1500, "SV-P1", 1, String.Empty)
+        f.Show()
+        Application.DoEvents()
+        Assert.AreEqual(mFormatNumber(1500, mIntDigit_Amount), Find(Of Label)(f, "lblAmount_Value").Text)
+        Assert.AreEqual(0, Find(Of DataGridView)(f, "dgDetail").Rows.Count)
+        Assert.IsEmpty(boxes.Texts)
+    End Sub
+End Class
