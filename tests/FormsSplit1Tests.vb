@@ -22,6 +22,15 @@ Public Class FormsSplit1Tests
         Answering(AddressOf Session.LogIn)
     End Sub
 
+    ''' <summary>
+    ''' The culture the forms' dates need: they read back with CDate the dates they write as
+    ''' MM/dd/yyyy (mStrDefaultDate*), the short date pattern mSetSystemInfo_V keeps.
+    ''' </summary>
+    <SetUp>
+    Public Sub ProgramCulture()
+        mSetSystemInfo_V()
+    End Sub
+
     ''' <summary>Runs act, answering each message box it shows with OK.</summary>
     Private Shared Sub Answering(act As Action)
         Using t As New Timer With {.Interval = 100}
