@@ -102,7 +102,7 @@ Public Class frmCashInBank
             strReportFile = "CashInBank.rpt"
             rpt.Load(mStrReportFolder & "\" & strReportFile)
             rpt.SetDataSource(ds)
-            frm.crv1.ReportSource = rpt
+            frm.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, _strFormulaGrouping, frm)
         Catch ex As Exception
             mShowException(ex)
@@ -139,7 +139,7 @@ Public Class frmCashInBank
 
         cboStore.DataSource = _listPro
         cboStore.DisplayMember = "Id"
-        cboStore.ValueMember = "Code"
+        cboStore.ValueMember = "ID"
         ' Reset while the flag is False so no refill runs. Setting index 0 after the flag is set
         ' triggers exactly one refill.
         cboStore.SelectedIndex = -1
