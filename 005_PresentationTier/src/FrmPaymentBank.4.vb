@@ -1,4 +1,4 @@
-Imports DataAccessTier
+﻿Imports DataAccessTier
 Imports BussinessTier
 Imports EntityTier
 Imports SMmodule.SMmodule
@@ -7,72 +7,58 @@ Partial Public Class frmPaymentBank
 
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents LabelDetailDeptName As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents ComboBoxExpenseList As System.Windows.Forms.ComboBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents RadioButtonReceipt As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButtonRegister As System.Windows.Forms.RadioButton
-    Friend WithEvents LabelDetailRowTotalAmount As System.Windows.Forms.Label
     Friend WithEvents Label3 As System.Windows.Forms.Label
-    Friend WithEvents RadioButtonTransfer As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButtonContractWithdraw As System.Windows.Forms.RadioButton
-    Friend WithEvents RadioButtonDisburement As System.Windows.Forms.RadioButton
-    Friend WithEvents ListTextBoxBankID As UserCtr.ListTextBox
-    Friend WithEvents TextBoxBankName As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
-    Friend WithEvents RadioButtonWarranty As System.Windows.Forms.RadioButton
-    Friend WithEvents ButtonPrint As System.Windows.Forms.Button
-    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents RadioButtonExchangeCurrency As System.Windows.Forms.RadioButton
 
 #Region "Function"
     Private Sub frmPaymentBank_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mFillTitleControl(Me, mStrLang)
         If mStoreID <> String.Empty Then
-            LabelDetailDeptName.Text = StoreBus.GetItemByKey(mStoreID).Name
+            lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
             ' Appending String.Empty lets a Nothing config value compare as an empty string.
             ' strPrefix is only assigned when mStoreID is set.
             If ConfigBus.GetItemByKey(mStoreName).Value & String.Empty = mConfPrefixNumberDP Then
-                strPrefix = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
+                strStoreCode = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
             Else
-                strPrefix = String.Empty
+                strStoreCode = String.Empty
             End If
         End If
 
         'Load Bank combobox
-        LoadComboBox()
+        hik()
 
         'Load cause plus, minus combobox
-        LoadCausePlusOrMinusCombobox()
+        LoadExpenses()
 
         'Load Currency combobox
-        LoadCurrencyCombobox()
+        LoadStores()
 
         'Default date = day1/month/year
-        LinkLabelSearchDate.Value = New DateTime(year, month, 1)
+        dtpThang.Value = New DateTime(year, month, 1)
 
         ' The handler runs while IsInitialized is False, and the flag is only set True afterwards.
         ' Any code that checks the flag treats this first call as part of form setup.
-        IsInitialized = False
-        radioBankOrCashType_CheckedChanged()
-        IsInitialized = True
+        blnLoaded = False
+        rdb_Click(Nothing, Nothing)
+        blnLoaded = True
     End Sub
 
     Private Sub mResetInfo()
-        TextboxDetailNumber.Text = String.Empty
-        TextboxDetailPerson.Text = String.Empty
-        TextboxDetailAddress.Text = String.Empty
-        TextboxDetailDescription.Text = String.Empty
-        TextboxDetailDoccument.Text = String.Empty
-        TextBoxObjectID.Text = String.Empty
-        TextBoxAmount.Text = String.Empty
-        ListTextBoxBankID.Text = String.Empty
-        TextBoxBankName.Text = String.Empty
+        txtNumber.Text = String.Empty
+        txtObjectName.Text = String.Empty
+        txtObjectAddress.Text = String.Empty
+        txtDescription.Text = String.Empty
+        txtDoccument.Text = String.Empty
+        txtObjectID.Text = String.Empty
+        txtAmount.Text = String.Empty
+        txtBankID.Text = String.Empty
+        txtBankName.Text = String.Empty
         ' The date resets to the default for the form's month and year, not to today.
-        DatePickerDetailDate.Value = CDate(mStrDefaultDateByMonthYear(month, year))
-        ComboBoxExpenseList.SelectedValue = String.Empty
+        dtpDate.Value = CDate(mStrDefaultDateByMonthYear(month, year))
+        cboExpense.SelectedValue = String.Empty
     End Sub
 
     ''' <summary>
@@ -82,131 +68,131 @@ Partial Public Class frmPaymentBank
     ''' </summary>
     Private Sub mSetAccessRight(ByVal type As String)
         If type.ToUpper = "DETAIL" Then
-            TextboxDetailNumber.ReadOnly = True
-            TextBoxAmount.ReadOnly = True
-            TextboxDetailPerson.ReadOnly = True
-            TextboxDetailAddress.ReadOnly = True
-            TextboxDetailDescription.ReadOnly = True
-            TextboxDetailDoccument.ReadOnly = True
-            TextBoxObjectID.ReadOnly = True
-            DatePickerDetailDate.Enabled = False
-            LinkLabelSearchDate.Enabled = True
-            RadioButtonRegister.Enabled = False
-            RadioButtonReceipt.Enabled = False
-            RadioButtonContractWithdraw.Enabled = False
-            RadioButtonDisburement.Enabled = False
-            RadioButtonTransfer.Enabled = False
-            RadioButtonWarranty.Enabled = False
-            RadioButtonExchangeCurrency.Enabled = False
-            ComboBoxExpenseList.Enabled = False
-            ButtonReset.Enabled = True
-            ButtonUpdate.Enabled = True
-            ButtonDelete.Enabled = True
-            ButtonCopy.Enabled = True
-            ButtonPrint.Enabled = True
-            TextboxDetailNumber.BackColor = mBackColorLock
-            TextboxDetailPerson.BackColor = mBackColorLock
-            TextboxDetailDescription.BackColor = mBackColorLock
-            TextboxDetailDoccument.BackColor = mBackColorLock
-            TextboxDetailAddress.BackColor = mBackColorLock
-            TextBoxObjectID.BackColor = mBackColorLock
-            TextBoxAmount.BackColor = mBackColorLock
-            ListTextBoxBankID.ReadOnly = True
-            ListTextBoxBankID.BackColor = mBackColorLock
-            TextBoxBankName.ReadOnly = True
-            TextBoxBankName.BackColor = mBackColorLock
+            txtNumber.ReadOnly = True
+            txtAmount.ReadOnly = True
+            txtObjectName.ReadOnly = True
+            txtObjectAddress.ReadOnly = True
+            txtDescription.ReadOnly = True
+            txtDoccument.ReadOnly = True
+            txtObjectID.ReadOnly = True
+            dtpDate.Enabled = False
+            dtpThang.Enabled = True
+            radVendor.Enabled = False
+            radExpense.Enabled = False
+            radEmployee.Enabled = False
+            radCustomer.Enabled = False
+            radOther.Enabled = False
+            radBankToCash.Enabled = False
+            radContractor.Enabled = False
+            cboExpense.Enabled = False
+            btnAdd.Enabled = True
+            btnEdit.Enabled = True
+            btnDelete.Enabled = True
+            btnApportion.Enabled = True
+            btnPrint.Enabled = True
+            txtNumber.BackColor = mColorDisable
+            txtObjectName.BackColor = mColorDisable
+            txtDescription.BackColor = mColorDisable
+            txtDoccument.BackColor = mColorDisable
+            txtObjectAddress.BackColor = mColorDisable
+            txtObjectID.BackColor = mColorDisable
+            txtAmount.BackColor = mColorDisable
+            txtBankID.ReadOnly = True
+            txtBankID.BackColor = mColorDisable
+            txtBankName.ReadOnly = True
+            txtBankName.BackColor = mColorDisable
         ElseIf type.ToUpper = "INFO" Then
 
-            TextboxDetailNumber.ReadOnly = False
-            TextboxDetailPerson.ReadOnly = False
-            TextboxDetailAddress.ReadOnly = False
-            TextboxDetailDescription.ReadOnly = False
-            TextboxDetailDoccument.ReadOnly = False
-            TextBoxObjectID.ReadOnly = False
-            TextBoxAmount.ReadOnly = False
-            DatePickerDetailDate.Enabled = True
-            LinkLabelSearchDate.Enabled = False
-            RadioButtonRegister.Enabled = True
-            RadioButtonReceipt.Enabled = True
-            RadioButtonContractWithdraw.Enabled = True
-            RadioButtonDisburement.Enabled = True
-            RadioButtonTransfer.Enabled = True
-            RadioButtonWarranty.Enabled = True
-            RadioButtonExchangeCurrency.Enabled = True
-            ComboBoxExpenseList.Enabled = True
-            ButtonReset.Enabled = False
-            ButtonUpdate.Enabled = False
-            ButtonDelete.Enabled = False
-            ButtonPrint.Enabled = False
-            TextboxDetailPerson.BackColor = mBackColorNoLock
-            TextboxDetailDescription.BackColor = mBackColorNoLock
-            TextboxDetailDoccument.BackColor = mBackColorNoLock
-            TextboxDetailAddress.BackColor = mBackColorNoLock
-            TextBoxAmount.BackColor = mBackColorNoLock
-            TextBoxObjectID.BackColor = mBackColorNoLock
-            ListTextBoxBankID.ReadOnly = False
-            ListTextBoxBankID.BackColor = mBackColorNoLock
-            TextBoxBankName.ReadOnly = False
-            TextBoxBankName.BackColor = mBackColorNoLock
+            txtNumber.ReadOnly = False
+            txtObjectName.ReadOnly = False
+            txtObjectAddress.ReadOnly = False
+            txtDescription.ReadOnly = False
+            txtDoccument.ReadOnly = False
+            txtObjectID.ReadOnly = False
+            txtAmount.ReadOnly = False
+            dtpDate.Enabled = True
+            dtpThang.Enabled = False
+            radVendor.Enabled = True
+            radExpense.Enabled = True
+            radEmployee.Enabled = True
+            radCustomer.Enabled = True
+            radOther.Enabled = True
+            radBankToCash.Enabled = True
+            radContractor.Enabled = True
+            cboExpense.Enabled = True
+            btnAdd.Enabled = False
+            btnEdit.Enabled = False
+            btnDelete.Enabled = False
+            btnPrint.Enabled = False
+            txtObjectName.BackColor = mColorEnable
+            txtDescription.BackColor = mColorEnable
+            txtDoccument.BackColor = mColorEnable
+            txtObjectAddress.BackColor = mColorEnable
+            txtAmount.BackColor = mColorEnable
+            txtObjectID.BackColor = mColorEnable
+            txtBankID.ReadOnly = False
+            txtBankID.BackColor = mColorEnable
+            txtBankName.ReadOnly = False
+            txtBankName.BackColor = mColorEnable
 
         ElseIf type.ToUpper = "ADD" Then
 
-            TextboxDetailNumber.ReadOnly = False
-            TextBoxAmount.ReadOnly = False
-            TextboxDetailPerson.ReadOnly = False
-            TextboxDetailAddress.ReadOnly = False
-            TextboxDetailDescription.ReadOnly = False
-            TextboxDetailDoccument.ReadOnly = False
-            TextBoxObjectID.ReadOnly = False
-            DatePickerDetailDate.Enabled = True
-            LinkLabelSearchDate.Enabled = False
-            RadioButtonRegister.Enabled = True
-            RadioButtonReceipt.Enabled = True
-            RadioButtonContractWithdraw.Enabled = True
-            RadioButtonDisburement.Enabled = True
-            RadioButtonTransfer.Enabled = True
-            RadioButtonWarranty.Enabled = True
-            RadioButtonExchangeCurrency.Enabled = True
-            ComboBoxExpenseList.Enabled = True
-            ButtonReset.Enabled = False
-            ButtonUpdate.Enabled = False
-            ButtonDelete.Enabled = False
-            ButtonPrint.Enabled = False
-            TextboxDetailPerson.BackColor = mBackColorNoLock
-            TextboxDetailDescription.BackColor = mBackColorNoLock
-            TextboxDetailDoccument.BackColor = mBackColorNoLock
-            TextboxDetailAddress.BackColor = mBackColorNoLock
-            TextBoxAmount.BackColor = mBackColorNoLock
-            TextBoxObjectID.BackColor = mBackColorNoLock
-            ListTextBoxBankID.ReadOnly = False
-            ListTextBoxBankID.BackColor = mBackColorNoLock
-            TextBoxBankName.ReadOnly = False
-            TextBoxBankName.BackColor = mBackColorNoLock
+            txtNumber.ReadOnly = False
+            txtAmount.ReadOnly = False
+            txtObjectName.ReadOnly = False
+            txtObjectAddress.ReadOnly = False
+            txtDescription.ReadOnly = False
+            txtDoccument.ReadOnly = False
+            txtObjectID.ReadOnly = False
+            dtpDate.Enabled = True
+            dtpThang.Enabled = False
+            radVendor.Enabled = True
+            radExpense.Enabled = True
+            radEmployee.Enabled = True
+            radCustomer.Enabled = True
+            radOther.Enabled = True
+            radBankToCash.Enabled = True
+            radContractor.Enabled = True
+            cboExpense.Enabled = True
+            btnAdd.Enabled = False
+            btnEdit.Enabled = False
+            btnDelete.Enabled = False
+            btnPrint.Enabled = False
+            txtObjectName.BackColor = mColorEnable
+            txtDescription.BackColor = mColorEnable
+            txtDoccument.BackColor = mColorEnable
+            txtObjectAddress.BackColor = mColorEnable
+            txtAmount.BackColor = mColorEnable
+            txtObjectID.BackColor = mColorEnable
+            txtBankID.ReadOnly = False
+            txtBankID.BackColor = mColorEnable
+            txtBankName.ReadOnly = False
+            txtBankName.BackColor = mColorEnable
 
         End If
-        mSetButtonContainerEnableChanged(PanelButtonContainer, BoolMode)
+        mSetButtonContainerEnableChanged(GroupBox1, _ItemType)
         ' History mode and the closed-period check run after the mode branch and the container
         ' call. That way they decide the final button state whatever the mode set.
         If strHistory <> String.Empty Then
-            ButtonUpdate.Enabled = False
-            ButtonDelete.Enabled = False
-            ButtonCopy.Enabled = False
-            ButtonSearch.Enabled = True
-            ButtonReset.Enabled = False
-            LinkLabelSearchDate.Enabled = False
-            ListViewDetail.Items.Clear()
+            btnEdit.Enabled = False
+            btnDelete.Enabled = False
+            btnApportion.Enabled = False
+            btnExit.Enabled = True
+            btnAdd.Enabled = False
+            dtpThang.Enabled = False
+            lsv.Items.Clear()
         End If
 
         Dim tmpCloseBook As EntityTier.CloseBookEntity
         ' The period comes from the search month in LinkLabelSearchDate, not from the date of the
         ' loaded entry. A Status of True blocks Update, Delete and Copy, but Print stays as the
         ' mode set it.
-        tmpCloseBook = CloseBookBus.GetItemByKey(Me.LinkLabelSearchDate.Value.Month, Me.LinkLabelSearchDate.Value.Year)
+        tmpCloseBook = CloseBookBus.GetItemByKey(Me.dtpThang.Value.Month, Me.dtpThang.Value.Year)
         If tmpCloseBook IsNot Nothing Then
-            If CloseBookBus.GetItemByKey(Me.LinkLabelSearchDate.Value.Month, Me.LinkLabelSearchDate.Value.Year).Status = True Then
-                ButtonUpdate.Enabled = False
-                ButtonDelete.Enabled = False
-                ButtonCopy.Enabled = False
+            If CloseBookBus.GetItemByKey(Me.dtpThang.Value.Month, Me.dtpThang.Value.Year).Status = True Then
+                btnEdit.Enabled = False
+                btnDelete.Enabled = False
+                btnApportion.Enabled = False
             End If
         End If
 
@@ -220,7 +206,7 @@ Partial Public Class frmPaymentBank
     ''' Enter and Down move focus forward, and Up moves it back, wrapping at the ends.
     ''' SuppressKeyPress keeps the key from also reaching the focused control.
     ''' </summary>
-    Private Sub Control_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles RadioButtonReceipt.KeyDown, RadioButtonRegister.KeyDown, TextBoxBankName.KeyDown
+    Private Sub Control_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles radExpense.KeyDown, radVendor.KeyDown, txtBankName.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -232,7 +218,7 @@ Partial Public Class frmPaymentBank
 
     Private Sub DisplayList(ByVal monthValue As Integer, ByVal yearValue As Integer, ByVal objID As String)
         Try
-            ListViewDetail.Items.Clear()
+            lsv.Items.Clear()
             ' In history mode the list stays empty, and the exit comes before the count and total
             ' labels are written.
             If strHistory <> String.Empty Then Exit Sub
@@ -261,7 +247,7 @@ Partial Public Class frmPaymentBank
                     rowName(5) = mFormatNumber(CDbl(tmp.Amount), 0)
                     rowName(6) = tmp.addCol
                     l = New ListViewItem(rowName)
-                    ListViewDetail.Items.Add(l)
+                    lsv.Items.Add(l)
                     ' item counts only the rows kept, so the second, fourth and later
                     ' even-numbered rows shown get the AliceBlue stripe.
                     If item Mod 2 <> 0 Then l.BackColor = Color.AliceBlue
@@ -274,12 +260,12 @@ Partial Public Class frmPaymentBank
 
             Next
             ' With no matching rows, nothing is focused or selected.
-            If ListViewDetail.Items.Count > 0 Then
-                ListViewDetail.Focus()
-                ListViewDetail.Items.Item(0).Selected = True
+            If lsv.Items.Count > 0 Then
+                lsv.Focus()
+                lsv.Items.Item(0).Selected = True
             End If
-            LabelNumberRowTotal.Text = ListViewDetail.Items.Count
-            LabelDetailRowTotalAmount.Text = mFormatNumber(Amount, 0)
+            lblCount.Text = lsv.Items.Count
+            lblSum_value.Text = mFormatNumber(Amount, 0)
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -297,42 +283,42 @@ Partial Public Class frmPaymentBank
             ' ComboBoxExpenseList.SelectedValue is set below, so the value is matched against the
             ' list for this type.
             If tmp.PaymentBankType = 1 Then
-                RadioButtonRegister.Checked = True
-                LoadComboBox()
+                radVendor.Checked = True
+                hik()
             ElseIf tmp.PaymentBankType = 2 Then
-                RadioButtonReceipt.Checked = True
-                LoadCausePlusOrMinusCombobox()
+                radExpense.Checked = True
+                LoadExpenses()
             ElseIf tmp.PaymentBankType = 3 Then
-                RadioButtonDisburement.Checked = True
-                RadioButton1_CheckedChanged()
+                radCustomer.Checked = True
+                hij()
             ElseIf tmp.PaymentBankType = 4 Then
-                RadioButtonContractWithdraw.Checked = True
-                radioBillLadingFour_CheckChanged()
+                radEmployee.Checked = True
+                hii()
             ElseIf tmp.PaymentBankType = 5 Then
-                RadioButtonTransfer.Checked = True
+                radOther.Checked = True
             ElseIf tmp.PaymentBankType = 6 Then
-                RadioButtonWarranty.Checked = True
+                radBankToCash.Checked = True
             ElseIf tmp.PaymentBankType = 7 Then
-                RadioButtonExchangeCurrency.Checked = True
-                radioBillLadingThree_CheckChanged()
-                ComboBoxExpenseList.SelectedValue = tmp.ExpenseID
+                radContractor.Checked = True
+                LoadContractors()
+                cboExpense.SelectedValue = tmp.ExpenseID
             End If
-            TextboxDetailNumber.Text = tmp.Number
-            DatePickerDetailDate.Value = tmp.Date
-            TextboxDetailPerson.Text = tmp.ObjectName
-            TextboxDetailAddress.Text = tmp.ObjectAddress
-            TextboxDetailDescription.Text = tmp.Description
-            TextboxDetailDoccument.Text = tmp.Doccument
-            TextBoxAmount.Text = tmp.Amount
-            TextBoxObjectID.Text = tmp.ObjectID
-            ListTextBoxBankID.Text = tmp.BankID
-            TextBoxBankName.Text = tmp.BankName
+            txtNumber.Text = tmp.Number
+            dtpDate.Value = tmp.Date
+            txtObjectName.Text = tmp.ObjectName
+            txtObjectAddress.Text = tmp.ObjectAddress
+            txtDescription.Text = tmp.Description
+            txtDoccument.Text = tmp.Doccument
+            txtAmount.Text = tmp.Amount
+            txtObjectID.Text = tmp.ObjectID
+            txtBankID.Text = tmp.BankID
+            txtBankName.Text = tmp.BankName
             ' Appending String.Empty turns a Nothing ExpenseID into an empty string before it is
             ' assigned.
-            ComboBoxExpenseList.SelectedValue = tmp.ExpenseID & String.Empty
+            cboExpense.SelectedValue = tmp.ExpenseID & String.Empty
             ' An entry with no StoreID keeps the department name already on the label.
             If tmp.StoreID <> String.Empty Then
-                LabelDetailDeptName.Text = StoreBus.GetItemByKey(tmp.StoreID).Name
+                lblStoreName_value.Text = StoreBus.GetItemByKey(tmp.StoreID).Name
             End If
 
         Catch ex As Exception

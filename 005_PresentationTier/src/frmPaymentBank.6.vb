@@ -1,4 +1,4 @@
-Imports BussinessTier
+﻿Imports BussinessTier
 Imports EntityTier
 Imports SMmodule
 Imports UserCtr
@@ -6,7 +6,7 @@ Imports UserCtr
 Partial Public Class frmPaymentBank
     Inherits Form
 
-    Dim strStatus As String
+    Dim strStatus As String = gc_StatusView
     Dim intSelectedIndex As Integer
     Dim strNumberPrefix As String
     Dim strStoreCode As String
@@ -21,39 +21,39 @@ Partial Public Class frmPaymentBank
             ' SuppressKeyPress stops Enter from also reaching the control after focus moves.
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Down And txtCustomerID.blnShowList = False Then
+        ElseIf e.KeyCode = Keys.Down And txtObjectID.blnShowList = False Then
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Up And txtCustomerID.blnShowList = False Then
+        ElseIf e.KeyCode = Keys.Up And txtObjectID.blnShowList = False Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
             ' View mode opens no list form and reloads nothing.
             If Me.strStatus = gc_StatusView Then Exit Sub
-            If rdbCustomer.Checked Then
+            If radCustomer.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand(gc_CommandCustomerList)
                 Dim frm As New frmCustomerList(item.itemID)
                 mShowFromDialog(frm)
                 ' Reloading after the dialog closes picks up entries added or changed there.
-                Me.LoadCustomers()
-            ElseIf rdbEmployee.Checked Then
+                Me.hij()
+            ElseIf radEmployee.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand(gc_CommandEmployeeList)
                 Dim frm As New frmEmployeeList(item.itemID)
                 mShowFromDialog(frm)
-                Me.LoadEmployees()
-            ElseIf rdbVendor.Checked Then
+                Me.hii()
+            ElseIf radVendor.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand(gc_CommandVendorList)
                 Dim frm As New frmVendorList(item.itemID)
                 mShowFromDialog(frm)
-                Me.LoadVendors()
+                Me.hih()
             End If
         ElseIf e.KeyCode = Keys.F5 Then
             If Me.strStatus = gc_StatusView Then Exit Sub
-            If rdbCustomer.Checked Then
-                Me.LoadCustomers()
-            ElseIf rdbEmployee.Checked Then
-                Me.LoadEmployees()
-            ElseIf rdbVendor.Checked Then
-                Me.LoadVendors()
-            ElseIf rdbOtherOrganization.Checked Then
+            If radCustomer.Checked Then
+                Me.hij()
+            ElseIf radEmployee.Checked Then
+                Me.hii()
+            ElseIf radVendor.Checked Then
+                Me.hih()
+            ElseIf radOther.Checked Then
 
             End If
         End If
@@ -62,55 +62,55 @@ Partial Public Class frmPaymentBank
         Try
             ' No lookup runs while blnShowList is set. rdb_Click sets it for the
             ' other-organization type.
-            If txtCustomerID.blnShowList Then
+            If txtObjectID.blnShowList Then
                 Exit Sub
             End If
             If Me.strStatus = gc_StatusView Then Exit Sub
-            Dim key As String = txtCustomerID.Text
+            Dim key As String = txtObjectID.Text
             Me.LoadObjectInfo(key)
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
     Private Sub LoadObjectInfo(ByVal key As String)
-        If rdbCustomer.Checked Then
+        If radCustomer.Checked Then
             Dim item As CustomerEntity = CustomerBus.GetItemByKey(key)
             If Not item Is Nothing Then
-                txtName.Text = item.Name
-                txtAddress.Text = item.Address
+                txtObjectName.Text = item.Name
+                txtObjectAddress.Text = item.Address
             Else
                 ' An unknown key clears only the ID; txtName and txtAddress keep what they held.
                 ' The bank lookup, by contrast, clears both fields.
-                txtCustomerID.Text = String.Empty
+                txtObjectID.Text = String.Empty
             End If
-        ElseIf rdbEmployee.Checked Then
+        ElseIf radEmployee.Checked Then
             Dim item As EmployeeEntity = EmployeeBus.GetItemByKey(key)
             If Not item Is Nothing Then
-                txtName.Text = item.Name
-                txtAddress.Text = item.Address
+                txtObjectName.Text = item.Name
+                txtObjectAddress.Text = item.Address
             Else
-                txtCustomerID.Text = String.Empty
+                txtObjectID.Text = String.Empty
             End If
-        ElseIf rdbVendor.Checked Then
+        ElseIf radVendor.Checked Then
             Dim item As VendorEntity = VendorBus.GetItemByKey(key)
             If Not item Is Nothing Then
-                txtName.Text = item.Name
-                txtAddress.Text = item.Address
+                txtObjectName.Text = item.Name
+                txtObjectAddress.Text = item.Address
             Else
-                txtCustomerID.Text = String.Empty
+                txtObjectID.Text = String.Empty
             End If
-        ElseIf rdbAdministrator.Checked Then
+        ElseIf radExpense.Checked Then
             ' Administrators are looked up in the employee table, the same as employees.
             Dim item As EmployeeEntity = EmployeeBus.GetItemByKey(key)
             If Not item Is Nothing Then
-                txtName.Text = item.Name
-                txtAddress.Text = item.Address
+                txtObjectName.Text = item.Name
+                txtObjectAddress.Text = item.Address
             Else
-                txtCustomerID.Text = String.Empty
+                txtObjectID.Text = String.Empty
             End If
-        ElseIf rdbContractor.Checked Then
+        ElseIf radContractor.Checked Then
             Me.LoadContractorInfo(key)
-        ElseIf rdbOtherOrganization.Checked Then
+        ElseIf radOther.Checked Then
 
         End If
     End Sub
@@ -129,10 +129,10 @@ Partial Public Class frmPaymentBank
             Dim item As MenuEntity = MenuBus.GetItemByCommand(gc_CommandBankList)
             Dim frm As New frmBankList(item.itemID)
             mShowFromDialog(frm)
-            Me.LoadBanks()
+            Me.hik()
         ElseIf e.KeyCode = Keys.F5 Then
             If Me.strStatus = gc_StatusView Then Exit Sub
-            Me.LoadBanks()
+            Me.hik()
         End If
     End Sub
     Private Sub txtBankID_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -160,91 +160,91 @@ Partial Public Class frmPaymentBank
         ' An empty expense list leaves the combo's previous source in place. SelectedIndex -1
         ' makes the combo start with nothing chosen.
         If arr.Count > 0 Then
-            cboExpenseID.DataSource = arr
-            cboExpenseID.DisplayMember = gc_FieldName
-            cboExpenseID.ValueMember = gc_FieldID
-            cboExpenseID.SelectedIndex = -1
+            cboExpense.DataSource = arr
+            cboExpense.DisplayMember = gc_FieldName
+            cboExpense.ValueMember = gc_FieldID
+            cboExpense.SelectedIndex = -1
         End If
     End Sub
 #End Region
     Private Sub rdb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Changing payee type in view mode leaves the shown record untouched.
         If Me.strStatus = gc_StatusView Then Exit Sub
-        If rdbCustomer.Checked Then
-            Me.LoadCustomers()
-            txtCustomerID.blnShowList = False
-            txtCustomerID.ReadOnly = False
-            txtCustomerID.BackColor = Me.backColorEdit
-            txtCustomerID.Text = String.Empty
-            txtName.Text = String.Empty
-            txtAddress.Text = String.Empty
-            cboExpenseID.SelectedIndex = -1
+        If radCustomer.Checked Then
+            Me.hij()
+            txtObjectID.blnShowList = False
+            txtObjectID.ReadOnly = False
+            txtObjectID.BackColor = Me.backColorEdit
+            txtObjectID.Text = String.Empty
+            txtObjectName.Text = String.Empty
+            txtObjectAddress.Text = String.Empty
+            cboExpense.SelectedIndex = -1
             ' The expense combo is enabled only for the administrator and contractor types; the
             ' other types clear and disable it.
-            cboExpenseID.Enabled = False
-        ElseIf rdbVendor.Checked Then
-            Me.LoadVendors()
-            txtCustomerID.blnShowList = False
-            txtCustomerID.ReadOnly = False
-            txtCustomerID.BackColor = Me.backColorEdit
-            txtCustomerID.Text = String.Empty
-            txtName.Text = String.Empty
-            txtAddress.Text = String.Empty
-            cboExpenseID.SelectedIndex = -1
-            cboExpenseID.Enabled = False
-        ElseIf rdbOtherOrganization.Checked Then
+            cboExpense.Enabled = False
+        ElseIf radVendor.Checked Then
+            Me.hih()
+            txtObjectID.blnShowList = False
+            txtObjectID.ReadOnly = False
+            txtObjectID.BackColor = Me.backColorEdit
+            txtObjectID.Text = String.Empty
+            txtObjectName.Text = String.Empty
+            txtObjectAddress.Text = String.Empty
+            cboExpense.SelectedIndex = -1
+            cboExpense.Enabled = False
+        ElseIf radOther.Checked Then
             ' For other organizations the ID box is read-only and blnShowList is set, so its Leave
             ' handler does no lookup.
-            txtCustomerID.blnShowList = True
-            txtCustomerID.ReadOnly = True
-            txtCustomerID.BackColor = Me.backColorEdit
-            txtCustomerID.Text = String.Empty
-            txtName.Text = String.Empty
-            txtAddress.Text = String.Empty
-            cboExpenseID.SelectedIndex = -1
-            cboExpenseID.Enabled = False
-        ElseIf rdbEmployee.Checked Then
-            Me.LoadEmployees()
-            txtCustomerID.blnShowList = False
-            txtCustomerID.ReadOnly = False
-            txtCustomerID.BackColor = Me.backColorEdit
-            txtCustomerID.Text = String.Empty
-            txtName.Text = String.Empty
-            txtAddress.Text = String.Empty
-            cboExpenseID.SelectedIndex = -1
-            cboExpenseID.Enabled = False
-        ElseIf rdbOtherExpense.Checked Then
+            txtObjectID.blnShowList = True
+            txtObjectID.ReadOnly = True
+            txtObjectID.BackColor = Me.backColorEdit
+            txtObjectID.Text = String.Empty
+            txtObjectName.Text = String.Empty
+            txtObjectAddress.Text = String.Empty
+            cboExpense.SelectedIndex = -1
+            cboExpense.Enabled = False
+        ElseIf radEmployee.Checked Then
+            Me.hii()
+            txtObjectID.blnShowList = False
+            txtObjectID.ReadOnly = False
+            txtObjectID.BackColor = Me.backColorEdit
+            txtObjectID.Text = String.Empty
+            txtObjectName.Text = String.Empty
+            txtObjectAddress.Text = String.Empty
+            cboExpense.SelectedIndex = -1
+            cboExpense.Enabled = False
+        ElseIf radBankToCash.Checked Then
             ' This branch leaves blnShowList as the previous type set it.
-            txtCustomerID.ReadOnly = True
-            txtCustomerID.BackColor = Me.backColorEdit
-            txtCustomerID.Text = String.Empty
-            txtName.Text = String.Empty
-            txtAddress.Text = String.Empty
-            cboExpenseID.SelectedIndex = -1
-            cboExpenseID.Enabled = False
-        ElseIf rdbAdministrator.Checked Then
-            Me.LoadEmployees()
-            txtCustomerID.blnShowList = False
-            txtCustomerID.ReadOnly = False
-            txtCustomerID.BackColor = Me.backColorEdit
-            txtCustomerID.Text = String.Empty
-            txtName.Text = String.Empty
-            txtAddress.Text = String.Empty
-            cboExpenseID.Enabled = True
-        ElseIf rdbContractor.Checked Then
+            txtObjectID.ReadOnly = True
+            txtObjectID.BackColor = Me.backColorEdit
+            txtObjectID.Text = String.Empty
+            txtObjectName.Text = String.Empty
+            txtObjectAddress.Text = String.Empty
+            cboExpense.SelectedIndex = -1
+            cboExpense.Enabled = False
+        ElseIf radExpense.Checked Then
+            Me.hii()
+            txtObjectID.blnShowList = False
+            txtObjectID.ReadOnly = False
+            txtObjectID.BackColor = Me.backColorEdit
+            txtObjectID.Text = String.Empty
+            txtObjectName.Text = String.Empty
+            txtObjectAddress.Text = String.Empty
+            cboExpense.Enabled = True
+        ElseIf radContractor.Checked Then
             Me.LoadContractors()
-            txtCustomerID.blnShowList = False
-            txtCustomerID.ReadOnly = False
+            txtObjectID.blnShowList = False
+            txtObjectID.ReadOnly = False
             ' For contractors the name and address boxes become editable along with the ID.
-            txtName.ReadOnly = False
-            txtAddress.ReadOnly = False
-            txtCustomerID.BackColor = Me.backColorEdit
-            txtName.BackColor = Me.backColorEdit
-            txtAddress.BackColor = Me.backColorEdit
-            txtCustomerID.Text = String.Empty
-            txtName.Text = String.Empty
-            txtAddress.Text = String.Empty
-            cboExpenseID.Enabled = True
+            txtObjectName.ReadOnly = False
+            txtObjectAddress.ReadOnly = False
+            txtObjectID.BackColor = Me.backColorEdit
+            txtObjectName.BackColor = Me.backColorEdit
+            txtObjectAddress.BackColor = Me.backColorEdit
+            txtObjectID.Text = String.Empty
+            txtObjectName.Text = String.Empty
+            txtObjectAddress.Text = String.Empty
+            cboExpense.Enabled = True
         End If
     End Sub
 #Region "Vendor"
@@ -261,70 +261,70 @@ Partial Public Class frmPaymentBank
     ''' </summary>
     Private Sub CalculateTotal()
         Dim total As Double = 0
-        For Each item As ListViewItem In lvDATA.Items
+        For Each item As ListViewItem In lsv.Items
             ' Column 5 is the amount column. Every row counts, including ones not visible or not
             ' selected.
             total = total + mGetNumberDouble(item.SubItems(5).Text)
         Next
-        txtTOTAL.Text = mFormatNumber(total, 0)
+        lblSum_value.Text = mFormatNumber(total, 0)
     End Sub
 #End Region
 #Region "GotFocus"
     Private Sub cboCustomerID_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' In view mode, focusing an enabled combo runs its Leave handler directly.
-        If Me.strStatus = gc_StatusView And cboCustomerID.Enabled Then
-            Me.cboCustomerID_Leave(sender, e)
+        If Me.strStatus = gc_StatusView And txtObjectID.Enabled Then
+            Me.txtCustomerID_Leave(sender, e)
         End If
     End Sub
     Private Sub cboContractorID_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Me.strStatus = gc_StatusView And cboContractorID.Enabled Then
-            Me.cboContractorID_Leave(sender, e)
+        If Me.strStatus = gc_StatusView And txtObjectID.Enabled Then
+            Me.txtCustomerID_Leave(sender, e)
         End If
     End Sub
     Private Sub cboAdministratorID_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Me.strStatus = gc_StatusView And cboAdministratorID.Enabled Then
-            Me.cboAdministratorID_Leave(sender, e)
+        If Me.strStatus = gc_StatusView And txtObjectID.Enabled Then
+            Me.txtCustomerID_Leave(sender, e)
         End If
     End Sub
     Private Sub cboEmployeeID_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Me.strStatus = gc_StatusView And cboEmployeeID.Enabled Then
-            Me.cboEmployeeID_Leave(sender, e)
+        If Me.strStatus = gc_StatusView And txtObjectID.Enabled Then
+            Me.txtCustomerID_Leave(sender, e)
         End If
     End Sub
     Private Sub cboContractorID_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Outside view mode the Leave handler runs on Enter instead of GotFocus.
-        If Not Me.strStatus = gc_StatusView And cboContractorID.Enabled Then
-            Me.cboContractorID_Leave(sender, e)
+        If Not Me.strStatus = gc_StatusView And txtObjectID.Enabled Then
+            Me.txtCustomerID_Leave(sender, e)
         End If
     End Sub
     Private Sub cboVendorID_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Not Me.strStatus = gc_StatusView And cboVendorID.Enabled Then
-            Me.cboVendorID_Leave(sender, e)
+        If Not Me.strStatus = gc_StatusView And txtObjectID.Enabled Then
+            Me.txtCustomerID_Leave(sender, e)
         End If
     End Sub
     Private Sub cboVendorID_GotFocus(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If Me.strStatus = gc_StatusView And cboVendorID.Enabled Then
-            Me.cboVendorID_Leave(sender, e)
+        If Me.strStatus = gc_StatusView And txtObjectID.Enabled Then
+            Me.txtCustomerID_Leave(sender, e)
         End If
     End Sub
 #End Region
     Private Sub lvDATA_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' The apportionment dialog takes the amount from txtDebt. The row is refreshed after it
         ' closes because the dialog may change the payment's addCol.
-        Dim frm As New frmApportionFromPayment(mGetNumberDouble(txtDebt.Text), strID, 2, String.Empty)
+        Dim frm As New frmApportionFromPayment(mGetNumberDouble(txtAmount.Text), strID, 2, String.Empty)
         mShowFromDialog(frm)
         Dim item As PaymentBankEntity = PaymentBankBus.GetItemByKey(strID)
         ' A stale index past the end of the list is skipped rather than raising an error.
-        If Me.intSelectedIndex < lvDATA.Items.Count Then
-            With lvDATA.Items(Me.intSelectedIndex)
+        If Me.intSelectedIndex < lsv.Items.Count Then
+            With lsv.Items(Me.intSelectedIndex)
                 .SubItems(0).Text = item.ID
-                .SubItems(1).Text = txtNo.Text
+                .SubItems(1).Text = txtNumber.Text
                 .SubItems(2).Text = dtpDate.Text
-                .SubItems(3).Text = txtName.Text
+                .SubItems(3).Text = txtObjectName.Text
                 .SubItems(4).Text = txtDescription.Text
                 ' Column 5 holds the amount and is the column CalculateTotal sums, so both places
                 ' must use the same index.
-                .SubItems(5).Text = txtDebt.Text
+                .SubItems(5).Text = txtAmount.Text
                 .SubItems(6).Text = item.addCol
             End With
         End If
@@ -350,7 +350,7 @@ Partial Public Class frmPaymentBank
             ' strStoreCode is empty), then the picked date in gc_FormatMonth with its separators
             ' removed, then the next sequence number. The sequence comes from the form's month and
             ' year and mStoreID, not from dtpDate.
-            txtNo.Text = Me.strNumberPrefix & IIf(Me.strStoreCode = String.Empty, String.Empty, Me.strStoreCode + gc_Separate) & dtpDate.Value.ToString(gc_FormatMonth).Replace(gc_Separate, String.Empty) & PaymentBankBus.GetNewNumberPaymentBank(Me.month, Me.year, mStoreID)
+            txtNumber.Text = Me.strNumberPrefix & IIf(Me.strStoreCode = String.Empty, String.Empty, Me.strStoreCode + gc_Separate) & dtpDate.Value.ToString(gc_FormatMonth).Replace(gc_Separate, String.Empty) & PaymentBankBus.GetNewNumberPaymentBank(Me.month, Me.year, mStoreID)
         End If
     End Sub
     Private Sub LoadStores()
@@ -362,39 +362,39 @@ Partial Public Class frmPaymentBank
         ' Index 0 is the "All" entry with an empty ID. The handler maps it to an empty key, which
         ' lists every store.
         arr.Insert(0, store)
-        mLoadComboBox(cboStoreID, arr, gc_FieldID, gc_FieldName, gc_SeparateBetween)
+        mLoadComboBox(cboStore, arr, gc_FieldID, gc_FieldName, gc_SeparateBetween)
         ' Resetting to -1 first makes the switch to 0 a real change, so SelectedIndexChanged fires
         ' even if 0 was already selected. The handler does nothing until blnLoaded is set.
-        Me.cboStoreID.SelectedIndex = -1
-        Me.cboStoreID.SelectedIndex = 0
-        If Me.cboStoreID.Items.Count > 0 Then
+        Me.cboStore.SelectedIndex = -1
+        Me.cboStore.SelectedIndex = 0
+        If Me.cboStore.Items.Count > 0 Then
             ' A current store in mStoreID replaces the "All" default.
-            If mStoreID <> String.Empty Then Me.cboStoreID.SelectedValue = mStoreID
+            If mStoreID <> String.Empty Then Me.cboStore.SelectedValue = mStoreID
         End If
     End Sub
     Private Sub cboStoreID_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         If Not Me.blnLoaded Then Exit Sub
         Dim key As String
-        If Me.cboStoreID.SelectedIndex = 0 Then
+        If Me.cboStore.SelectedIndex = 0 Then
             key = String.Empty
         Else
             ' Concatenating String.Empty turns a Nothing SelectedValue into an empty string.
-            key = Me.cboStoreID.SelectedValue & String.Empty
+            key = Me.cboStore.SelectedValue & String.Empty
         End If
-        Me.LoadList(Me.month, Me.year, key)
+        Me.DisplayList(Me.month, Me.year, key)
     End Sub
     '---------------------------------SelectListViewItem------------------------
     Public Sub SelectListViewItem(ByVal ID As String)
-        Dim entity As PaymentEntity = PaymentBus.GetItemByKey(ID)
+        Dim entity As PaymentBankEntity = PaymentBankBus.GetItemByKey(ID)
         ' The month picker moves to the payment's date first, so the list can show the month that
         ' holds it.
-        If Not entity Is Nothing Then dtpMonth.Value = entity.Date
+        If Not entity Is Nothing Then dtpThang.Value = entity.Date
         Me.strID = ID
         ' Every row whose column 0 equals the ID gets selected; the loop does not stop at the
         ' first match.
-        For Each item As ListViewItem In lvDATA.Items
+        For Each item As ListViewItem In lsv.Items
             If item.SubItems(0).Text = ID Then
-                lvDATA.Focus()
+                lsv.Focus()
                 item.Selected = True
             End If
         Next
@@ -403,10 +403,10 @@ Partial Public Class frmPaymentBank
     Private Sub LoadContractorInfo(ByVal key As String)
         Dim item As ContractorEntity = ContractorBus.GetItemByKey(key)
         If Not item Is Nothing Then
-            Me.txtName.Text = item.Name
-            Me.txtAddress.Text = item.Address
+            Me.txtObjectName.Text = item.Name
+            Me.txtObjectAddress.Text = item.Address
         Else
-            Me.txtCustomerID.Text = String.Empty
+            Me.txtObjectID.Text = String.Empty
         End If
     End Sub
     Private Sub LoadContractors()
@@ -422,9 +422,9 @@ Partial Public Class frmPaymentBank
             Next
             ' ValueMember and DisplayMember are set before the source is assigned, so the list
             ' binds with the right fields.
-            Me.txtCustomerID.ValueMember = gc_FieldID
-            Me.txtCustomerID.DisplayMember = gc_FieldName
-            Me.txtCustomerID.SetArrSoucre = arrNew
+            Me.txtObjectID.ValueMember = gc_FieldID
+            Me.txtObjectID.DisplayMember = gc_FieldName
+            Me.txtObjectID.SetArrSoucre = arrNew
         Catch ex As Exception
             mShowException(ex)
         End Try

@@ -1,4 +1,4 @@
-Imports BussinessTier
+﻿Imports BussinessTier
 Imports EntityTier
 Imports UserCtr
 Imports SMmodule
@@ -19,13 +19,13 @@ Partial Public Class frmReceipt
 #End Region
 
 #Region "Form Event"
-    Private Sub lvwReceipt_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvwReceipt_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstInformation.SelectedIndexChanged
         ' Selection refreshes the details only while browsing, so typed input is not replaced
         ' during create or edit.
         If mState <> g.ax(736423642) Then Exit Sub
         Dim strID As String
         Dim itm As ListViewItem
-        Dim lstSelected As ListView.SelectedListViewItemCollection = lvwReceipt.SelectedItems
+        Dim lstSelected As ListView.SelectedListViewItemCollection = lstInformation.SelectedItems
         strID = String.Empty
         For Each itm In lstSelected
             ' Appending an empty string turns a missing value into "". Only the first selected row
@@ -39,12 +39,12 @@ Partial Public Class frmReceipt
             loadInfo(strID)
         End If
     End Sub
-    Private Sub frmReceipt_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub frmReceipt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         ' The form opens in the create state.
         mState = g.ax(736421666)
-        mEnable(mState)
-        LoadData()
-        If mStoreID <> String.Empty Then txtStore.Text = CType(StoreBus.GetItemByKey(mStoreID), StoreEntity).Name
+        ValueOfUpdateMode(mState)
+        ClearWhenLoadForm()
+        If mStoreID <> String.Empty Then lblStoreName.Text = CType(StoreBus.GetItemByKey(mStoreID), StoreEntity).Name
         dtpDate.Focus()
 
         mSetCaptionForButton(btnSave, mCaptionSave, mKeySave)
@@ -59,11 +59,11 @@ Partial Public Class frmReceipt
         txtNumber.Text = mNumberPrefix & IIf(mNumberGroup = String.Empty, String.Empty, mNumberGroup & " %") & _
             dtpDate.Value.ToString("yy").Replace("20", String.Empty) & ReceiptBus.GetNewNumberReceipt(month, year, mStoreID)
     End Sub
-    Private Sub btnAddNew_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnAddNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' This button is Edit while browsing and Save while creating or editing; failed validation
         ' keeps the form in its current state so input is not lost.
         If mState = g.ax(736423642) Then
-            If lvwReceipt.Items.Count = 0 Then Exit Sub
+            If lstInformation.Items.Count = 0 Then Exit Sub
             ' Editing is blocked on a closed date, and for a receipt of another store; a receipt
             ' with no store may be edited from any store.
             Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(dtpDate.Value.Date)
@@ -77,7 +77,7 @@ Partial Public Class frmReceipt
             End If
 
             mState = g.ax(736421660)
-            mEnable(mState)
+            ValueOfUpdateMode(mState)
             mSetCaptionForButton(btnSave, mCaptionSave, mKeySave)
             mSetIconButton(btnSave, 2)
             mSetCaptionForButton(btnCancel, mCaptionCancel, mKeyCancel)
@@ -86,22 +86,22 @@ Partial Public Class frmReceipt
         ElseIf (mState = g.ax(736421666) Or mState = g.ax(736421660)) AndAlso ValidateData() Then
             UpdateData()
             mState = g.ax(736423642)
-            mEnable(mState)
+            ValueOfUpdateMode(mState)
             mSetCaptionForButton(btnSave, mCaptionEdit, mKeyEdit)
             mSetIconButton(btnSave, 1)
             mSetCaptionForButton(btnCancel, mCaptionExit, mKeyExit)
             mSetIconButton(btnCancel, 1)
         End If
     End Sub
-    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' While browsing, this button closes the form; otherwise it cancels and reloads the last
         ' selected receipt.
         If mState.ToUpper = g.ax(736423642) Then
             Me.Close()
         Else
             mState = g.ax(736423642)
-            LoadData()
-            mEnable(mState)
+            ClearWhenLoadForm()
+            ValueOfUpdateMode(mState)
             loadInfo(mEntityID)
             mSetCaptionForButton(btnSave, mCaptionEdit, mKeyEdit)
             mSetIconButton(btnSave, 1)
@@ -109,8 +109,8 @@ Partial Public Class frmReceipt
             mSetIconButton(btnCancel, 1)
         End If
     End Sub
-    Private Sub btnDeleted_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If lvwReceipt.Items.Count = 0 Then Exit Sub
+    Private Sub btnDeleted_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        If lstInformation.Items.Count = 0 Then Exit Sub
         Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(dtpDate.Value.Date)
         If Not objCloseDate Is Nothing AndAlso objCloseDate.IsClosed Then
             mShowMessage(String.Empty, String.Empty, "Ngay " & objCloseDate.Date.ToString("dd") & g.ax(736421813), mStrCaptionMessage)
@@ -123,18 +123,18 @@ Partial Public Class frmReceipt
         ' Deletion only sets the status to 0; the row stays in storage.
         If mShowMessage(g.ax(736420196), g.ax(736420190), g.ax(736378837) & txtNumber.Text & g.ax(736420345), mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
 
-            LoadData()
+            ClearWhenLoadForm()
             ReceiptBus.UpdateStatus(mEntityID, 0)
 
             ' The index may point past the list after it changes, so it is checked before removal.
-            If mIndexListBox < lvwReceipt.Items.Count Then
-                lvwReceipt.Items.RemoveAt(mIndexListBox)
+            If mIndexListBox < lstInformation.Items.Count Then
+                lstInformation.Items.RemoveAt(mIndexListBox)
             End If
-            If lvwReceipt.Items.Count > 0 Then
-                lvwReceipt.Focus()
-                lvwReceipt.Items(0).Selected = True
+            If lstInformation.Items.Count > 0 Then
+                lstInformation.Focus()
+                lstInformation.Items(0).Selected = True
             End If
-            txtCount.Text = lvwReceipt.Items.Count & g.ax(736421655)
+            lblHistoryAmount.Text = lstInformation.Items.Count & g.ax(736421655)
 
             ' Reloads the details for the row now selected; the handler does nothing outside the
             ' browsing state.
@@ -142,7 +142,7 @@ Partial Public Class frmReceipt
 
         End If
     End Sub
-    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         If Not mEntityID = String.Empty Then mPrintReceipt()
     End Sub
 #End Region
@@ -161,14 +161,14 @@ Partial Public Class frmReceipt
         If Not objCloseDate Is Nothing AndAlso objCloseDate.IsClosed Then
             mShowMessage(String.Empty, String.Empty, "Ngay " & objCloseDate.Date.ToString("dd") & g.ax(736420335), mStrCaptionMessage)
             Return False
-        ElseIf dtpDate.Value.Month <> dtpMonth.Value.Month Or dtpDate.Value.Year <> dtpMonth.Value.Year Then
+        ElseIf dtpDate.Value.Month <> dtpMonthYear.Value.Month Or dtpDate.Value.Year <> dtpMonthYear.Value.Year Then
             mShowMessage(g.ax(736420196), g.ax(736420445), g.ax(736427363), mStrCaptionMessage)
             dtpDate.Focus()
             Return False
-        ElseIf chkIncome.Checked And cmbIncome.SelectedValue & String.Empty = String.Empty Then
+        ElseIf rdInputType4.Checked And cbxObjectName.SelectedValue & String.Empty = String.Empty Then
             mShowMessage(g.ax(736420196), g.ax(736419948), g.ax(736378756), mStrCaptionMessage)
-            cmbIncome.Focus()
-            cmbIncome.DroppedDown = True
+            cbxObjectName.Focus()
+            cbxObjectName.DroppedDown = True
             Return False
         ElseIf mState = g.ax(736421666) AndAlso ReceiptBus.IsExistNumber(txtNumber.Text, month, year, mStoreID) Then
             mShowMessage(g.ax(736419960), g.ax(736419948), g.ax(736419943) & txtNumber.Text & g.ax(736419910), mStrCaptionMessage)
@@ -176,8 +176,8 @@ Partial Public Class frmReceipt
                 dtpDate.Value.ToString("yy").Replace("20", String.Empty) & ReceiptBus.GetNewNumberReceipt(month, year, mStoreID)
         End If
         ' An empty amount is given a default before it is parsed.
-        If txtCreditAmount.Text = String.Empty Then
-            txtCreditAmount.Text = g.ax(736420043)
+        If txtAmount.Text = String.Empty Then
+            txtAmount.Text = g.ax(736420043)
         End If
         Return True
     End Function
@@ -187,7 +187,7 @@ Partial Public Class frmReceipt
                 Dim obj As New ReceiptEntity
                 With obj
                     .ID = mGetNewID(0)
-                    .Amount = mGetNumBerSQL(txtCreditAmount.Text)
+                    .Amount = mGetNumBerSQL(txtAmount.Text)
                     .Date = dtpDate.Value.Date
                     .Description = txtDescription.Text
                     .Doccument = txtDoccument.Text
@@ -197,23 +197,23 @@ Partial Public Class frmReceipt
                     .Status = 1
                     .UpdateTime = GlobalBus.getServerDatetime
                     .UserID = mUserID
-                    .CustomerID = txtCustomer.Text
+                    .CustomerID = txtCustomerID.Text
                     .ObjectName = txtObjectName.Text
                     .ObjectAddress = txtObjectAddress.Text
                     .StoreID = mStoreID
-                    .ExportID = cmbEmployee.SelectedValue & String.Empty
+                    .ExportID = cbxExport.SelectedValue & String.Empty
                     ' The first checked option decides the type, so the option buttons win over
                     ' the income box; IncomeID is set only for type 4.
-                    If optCustomer.Checked Then
+                    If rdInputType1.Checked Then
                         .ReceiptType = 1
-                    ElseIf optEmployee.Checked Then
+                    ElseIf rdInputType2.Checked Then
                         .ReceiptType = 2
-                    ElseIf optVendor.Checked Then
+                    ElseIf rdInputType3.Checked Then
                         .ReceiptType = 3
-                    ElseIf chkIncome.Checked Then
+                    ElseIf rdInputType4.Checked Then
                         .ReceiptType = 4
-                        .IncomeID = cmbIncome.SelectedValue & String.Empty
-                    ElseIf optCapital.Checked Then
+                        .IncomeID = cbxObjectName.SelectedValue & String.Empty
+                    ElseIf rdInputType5.Checked Then
                         .ReceiptType = 5
                     End If
                 End With
@@ -229,14 +229,14 @@ Partial Public Class frmReceipt
                 arr(2) = dtpDate.Text
                 arr(3) = txtObjectName.Text
                 arr(4) = txtDescription.Text
-                arr(5) = txtCreditAmount.Text
+                arr(5) = txtAmount.Text
                 Dim lstItem As New ListViewItem(arr)
                 ' The new row goes on top and becomes the current index so a following edit
                 ' updates it.
-                lvwReceipt.Items.Insert(0, lstItem)
+                lstInformation.Items.Insert(0, lstItem)
                 mIndexListBox = 0
 
-                txtCount.Text = lvwReceipt.Items.Count & g.ax(736421655)
+                lblHistoryAmount.Text = lstInformation.Items.Count & g.ax(736421655)
             ElseIf (mState.ToUpper = g.ax(736421660)) Then ' Update a record
                 Dim obj As ReceiptEntity = ReceiptBus.GetItemByKey(mEntityID)
                 ' Every version sharing this RootID is set to status 2 before the new row is
@@ -248,7 +248,7 @@ Partial Public Class frmReceipt
                     ' An edit never overwrites a row: it gets a fresh ID but keeps the RootID, and
                     ' fields not assigned below carry over from the previous version.
                     .ID = mGetNewID(0)
-                    .Amount = mGetNumBerSQL(txtCreditAmount.Text)
+                    .Amount = mGetNumBerSQL(txtAmount.Text)
                     .Date = dtpDate.Value.Date
                     .Description = txtDescription.Text
                     .Doccument = txtDoccument.Text
@@ -256,23 +256,23 @@ Partial Public Class frmReceipt
                     .Status = 1
                     .UpdateTime = GlobalBus.getServerDatetime
                     .UserID = mUserID
-                    .CustomerID = txtCustomer.Text
+                    .CustomerID = txtCustomerID.Text
                     .ObjectName = txtObjectName.Text
                     .ObjectAddress = txtObjectAddress.Text
                     ' The store stays the one the receipt was first saved under, not the store of
                     ' the current user.
                     .StoreID = obj.StoreID & String.Empty
-                    .ExportID = cmbEmployee.SelectedValue & String.Empty
-                    If optCustomer.Checked Then
+                    .ExportID = cbxExport.SelectedValue & String.Empty
+                    If rdInputType1.Checked Then
                         .ReceiptType = 1
-                    ElseIf optEmployee.Checked Then
+                    ElseIf rdInputType2.Checked Then
                         .ReceiptType = 2
-                    ElseIf optVendor.Checked Then
+                    ElseIf rdInputType3.Checked Then
                         .ReceiptType = 3
-                    ElseIf chkIncome.Checked Then
+                    ElseIf rdInputType4.Checked Then
                         .ReceiptType = 4
-                        .IncomeID = cmbIncome.SelectedValue & String.Empty
-                    ElseIf optCapital.Checked Then
+                        .IncomeID = cbxObjectName.SelectedValue & String.Empty
+                    ElseIf rdInputType5.Checked Then
                         .ReceiptType = 5
                     End If
                 End With
@@ -281,14 +281,14 @@ Partial Public Class frmReceipt
                 ' Later edits, deletes and prints must target the newest version, so the selected
                 ' ID and the list row move to the new ID.
                 mEntityID = obj.ID
-                If mIndexListBox < lvwReceipt.Items.Count Then
-                    Dim itm As ListViewItem = lvwReceipt.Items(mIndexListBox)
+                If mIndexListBox < lstInformation.Items.Count Then
+                    Dim itm As ListViewItem = lstInformation.Items(mIndexListBox)
                     itm.SubItems(0).Text = obj.ID
                     itm.SubItems(1).Text = txtNumber.Text
                     itm.SubItems(2).Text = dtpDate.Text
                     itm.SubItems(3).Text = txtObjectName.Text
                     itm.SubItems(4).Text = txtDescription.Text
-                    itm.SubItems(5).Text = txtCreditAmount.Text
+                    itm.SubItems(5).Text = txtAmount.Text
                 End If
 
             End If
@@ -303,24 +303,24 @@ Partial Public Class frmReceipt
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
         End If
     End Sub
-    Private Sub cmbStatus_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmbStatus_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged
         Dim strType As String
         ' Index 0 lists every status by passing an empty type.
-        If cmbStatus.SelectedIndex = 0 Then
+        If cboStore.SelectedIndex = 0 Then
             strType = String.Empty
         Else
-            strType = cmbStatus.SelectedValue & String.Empty
+            strType = cboStore.SelectedValue & String.Empty
         End If
-        mEnable(mState)
+        ValueOfUpdateMode(mState)
         ' The selection is cleared because the list is rebuilt and the old receipt may not be in
         ' it.
         mEntityID = String.Empty
-        LoadData()
+        ClearWhenLoadForm()
         ' These fields drive number generation and the duplicate check, so they follow the list's
         ' month, not the receipt date.
-        month = dtpMonth.Value.Month
-        year = dtpMonth.Value.Year
-        loadInfoListview(dtpMonth.Value.Month, dtpMonth.Value.Year, strType)
+        month = dtpMonthYear.Value.Month
+        year = dtpMonthYear.Value.Year
+        LoadDataToList(dtpMonthYear.Value.Month, dtpMonthYear.Value.Year, strType)
     End Sub
     Private Sub LoadCustomer()
         Try
@@ -333,9 +333,9 @@ Partial Public Class frmReceipt
                 arrListbox.Add(objlst)
             Next
             ' The same box serves customers, vendors and employees; each load replaces its source.
-            txtCustomer.ValueMember = g.ax(736420035)
-            txtCustomer.DisplayMember = g.ax(736420021)
-            txtCustomer.SetArrSoucre = arrListbox
+            txtCustomerID.ValueMember = g.ax(736420035)
+            txtCustomerID.DisplayMember = g.ax(736420021)
+            txtCustomerID.SetArrSoucre = arrListbox
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -349,9 +349,9 @@ Partial Public Class frmReceipt
                 Dim objlst As New ObjectForListBox(obj.ID, obj.ID & strSearch & obj.Name)
                 arrListbox.Add(objlst)
             Next
-            txtCustomer.ValueMember = g.ax(736420035)
-            txtCustomer.DisplayMember = g.ax(736420021)
-            txtCustomer.SetArrSoucre = arrListbox
+            txtCustomerID.ValueMember = g.ax(736420035)
+            txtCustomerID.DisplayMember = g.ax(736420021)
+            txtCustomerID.SetArrSoucre = arrListbox
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -365,9 +365,9 @@ Partial Public Class frmReceipt
                 Dim objlst As New ObjectForListBox(obj.ID, obj.ID & strSearch & obj.Name)
                 arrListbox.Add(objlst)
             Next
-            txtCustomer.ValueMember = g.ax(736420035)
-            txtCustomer.DisplayMember = g.ax(736420021)
-            txtCustomer.SetArrSoucre = arrListbox
+            txtCustomerID.ValueMember = g.ax(736420035)
+            txtCustomerID.DisplayMember = g.ax(736420021)
+            txtCustomerID.SetArrSoucre = arrListbox
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -376,24 +376,24 @@ Partial Public Class frmReceipt
         Try
             Dim dtSource As ArrayList = IncomeBus.GetListArr
             If dtSource.Count > 0 Then
-                cmbIncome.DataSource = dtSource
-                cmbIncome.DisplayMember = g.ax(736427615)
-                cmbIncome.ValueMember = g.ax(736422635)
+                cbxObjectName.DataSource = dtSource
+                cbxObjectName.DisplayMember = g.ax(736427615)
+                cbxObjectName.ValueMember = g.ax(736422635)
                 ' Starts with no income chosen so validation forces a pick. An empty list leaves
                 ' the previous source in place.
-                cmbIncome.SelectedIndex = -1
+                cbxObjectName.SelectedIndex = -1
             End If
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub txtCustomer_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtCustomer_KeyUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCustomerID.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Down And Not txtCustomer.blnShowList Then
+        ElseIf e.KeyCode = Keys.Down And Not txtCustomerID.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Up And Not txtCustomer.blnShowList Then
+        ElseIf e.KeyCode = Keys.Up And Not txtCustomerID.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
             ' The payer dialog and reload are refused while browsing.
@@ -407,14 +407,14 @@ Partial Public Class frmReceipt
             LoadCustomer()
         End If
     End Sub
-    Private Sub txtCustomer_TextChangedEx(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCustomer_TextChangedEx(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtCustomerID.Validated
         Try
             ' Lookups run only while creating or editing and not while the drop-down is open.
-            If txtCustomer.blnShowList Then Exit Sub
+            If txtCustomerID.blnShowList Then Exit Sub
             If mState = g.ax(736423642) Then Exit Sub
-            Dim code As String = txtCustomer.Text
+            Dim code As String = txtCustomerID.Text
             LoadCustomerInfo(code)
-            LoadBank()
+            CalculateCloseAmount()
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -424,31 +424,31 @@ Partial Public Class frmReceipt
     ''' get no lookup.
     ''' </summary>
     Private Sub LoadCustomerInfo(ByVal code As String)
-        If optCustomer.Checked Then
+        If rdInputType1.Checked Then
             Dim obj As CustomerEntity = CustomerBus.GetItemByKey(code)
             If Not obj Is Nothing Then
                 txtObjectName.Text = obj.Name
                 txtObjectAddress.Text = obj.Address
             Else
-                txtCustomer.Text = String.Empty
+                txtCustomerID.Text = String.Empty
             End If
-        ElseIf optEmployee.Checked Then
+        ElseIf rdInputType2.Checked Then
             Dim obj As EmployeeEntity = EmployeeBus.GetItemByKey(code)
             If Not obj Is Nothing Then
                 txtObjectName.Text = obj.Name
                 txtObjectAddress.Text = obj.Address
             Else
-                txtCustomer.Text = String.Empty
+                txtCustomerID.Text = String.Empty
             End If
-        ElseIf optVendor.Checked Then
+        ElseIf rdInputType3.Checked Then
             Dim obj As VendorEntity = VendorBus.GetItemByKey(code)
             If Not obj Is Nothing Then
                 txtObjectName.Text = obj.Name
                 txtObjectAddress.Text = obj.Address
             Else
-                txtCustomer.Text = String.Empty
+                txtCustomerID.Text = String.Empty
             End If
-        ElseIf chkIncome.Checked Then
+        ElseIf rdInputType4.Checked Then
         End If
     End Sub
 #End Region

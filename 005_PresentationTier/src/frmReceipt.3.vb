@@ -1,4 +1,4 @@
-Imports EntityTier
+﻿Imports EntityTier
 Imports DataAccessTier
 Imports BussinessTier
 Imports SMmodule.SMmodule
@@ -7,11 +7,6 @@ Partial Public Class frmReceipt
     Inherits System.Windows.Forms.Form
 
 #Region "Local"
-    Dim iip As String
-    Dim iiq As String
-    Dim iis As String
-    Dim iit As String
-    Dim ijc As String
     Dim ijd As System.Drawing.Color
     Dim ije As System.Drawing.Color
     Dim ijg As Boolean
@@ -29,8 +24,8 @@ Partial Public Class frmReceipt
                 Dim key As String = row(g.ax(736422635)) & String.Empty
                 Dim display As String = row(g.ax(736378423)) & g.ax(736421853) & _
                     row(g.ax(736413020)) & _
-                        ijc & CType(row(g.ax(736395424)), Date).ToString(g.ax(736422815)) & _
-                        ijc & mFormatNumber(row(g.ax(736378402)), mIntDigit_Amount) & ijc & _
+                        strSearch & CType(row(g.ax(736395424)), Date).ToString(g.ax(736422815)) & _
+                        strSearch & mFormatNumber(row(g.ax(736378402)), mIntDigit_Amount) & strSearch & _
                         row(g.ax(736378386))
                 Dim item As New ObjectForComboBox(key, display, key)
                 items.Add(item)
@@ -40,8 +35,8 @@ Partial Public Class frmReceipt
             ' The blank first item lets the selection be cleared, and an empty value unlocks
             ' txtNumber and txtName below.
             items.Insert(0, emptyItem)
-            With cboExport
-                mLoadComboBox(cboExport, items, g.ax(736407298), g.ax(736425232), g.ax(736425229))
+            With cbxExport
+                mLoadComboBox(cbxExport, items, g.ax(736407298), g.ax(736425232), g.ax(736425229))
                 .SelectedIndex = -1
                 ijg = True
             End With
@@ -57,26 +52,26 @@ Partial Public Class frmReceipt
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
         End If
     End Sub
-    Private Sub cboExport_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub cboExport_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbxExport.SelectedIndexChanged
         ' ijg is False while LoadExportCombo refills the list, so selections raised by the reload
         ' do not load invoice details.
-        If Not ijg Or iip = g.ax(736423642) Then Exit Sub
-        Dim exportID As String = cboExport.SelectedValue & String.Empty
+        If Not ijg Or mState = g.ax(736423642) Then Exit Sub
+        Dim exportID As String = cbxExport.SelectedValue & String.Empty
         If exportID <> String.Empty Then
-            txtNumber.ReadOnly = True
-            txtNumber.BackColor = ijd
-            txtName.ReadOnly = True
-            txtName.BackColor = ijd
+            txtCustomerID.ReadOnly = True
+            txtCustomerID.BackColor = ijd
+            txtObjectName.ReadOnly = True
+            txtObjectName.BackColor = ijd
             ShowExportInfo(exportID)
-            txtNumber.Focus()
-            txtReference.Focus()
+            txtCustomerID.Focus()
+            txtDoccument.Focus()
         Else
             ' With rbExport checked, clearing the invoice keeps number and name read-only.
-            If rbExport.Checked Then Exit Sub
-            txtNumber.ReadOnly = False
-            txtNumber.BackColor = ije
-            txtName.ReadOnly = False
-            txtName.BackColor = ije
+            If rdInputType4.Checked Then Exit Sub
+            txtCustomerID.ReadOnly = False
+            txtCustomerID.BackColor = ije
+            txtObjectName.ReadOnly = False
+            txtObjectName.BackColor = ije
         End If
     End Sub
     Private Sub ShowExportInfo(ByVal e As String)
@@ -84,7 +79,7 @@ Partial Public Class frmReceipt
             Dim export As ExportEntity = BussinessTier.ExportBus.GetItemByKey(e)
             Dim totalAmount As Double = BussinessTier.ExportBus.GetAmountByKey(e)
             Dim returnAmount As Double = BussinessTier.ExportBus.GetSaleReturnAmount(e)
-            txtName.Text = export.CustomerName
+            txtObjectName.Text = export.CustomerName
             ' Outstanding balance is invoice total minus received amount, sale returns and order
             ' deposit. For example, 1,000 - 300 - 100 - 200 = 400, shown with no decimals.
             Dim balance As Double = totalAmount - export.ReceivedAmount - returnAmount
@@ -94,15 +89,15 @@ Partial Public Class frmReceipt
             balance = balance - deposit
             txtAmount.Text = SMmodule.SMmodule.mFormatNumber(balance, 0)
             Dim reference As String = BussinessTier.ExportTypeBus.GetItemByKey(1).Name _
-                    & g.ax(736421853) & export.Sign & g.ax(736421853) & export.Number & ijc & export.Date.ToString(g.ax(736422815))
-            txtReference.Text = reference
+                    & g.ax(736421853) & export.Sign & g.ax(736421853) & export.Number & strSearch & export.Date.ToString(g.ax(736422815))
+            txtDoccument.Text = reference
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub dtpDate_ValueChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If iip = g.ax(736421666) Then LoadExportCombo(dtpDate.Value.Date)
-        If iip = g.ax(736421666) Then
+    Private Sub dtpDate_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpDate.ValueChanged
+        If mState = g.ax(736421666) Then LoadExportCombo(dtpDate.Value.Date)
+        If mState = g.ax(736421666) Then
             Dim closeDate As CloseDateEntity = BussinessTier.CloseDateBus.GetItemByKey(dtpDate.Value.Date)
             If Not closeDate Is Nothing AndAlso closeDate.IsClosed Then
                 mShowMessage(String.Empty, String.Empty, g.ax(736421817) _
@@ -117,7 +112,7 @@ Partial Public Class frmReceipt
             ' The slip number is iis, then iit and a separator when iit is set, then the formatted
             ' date with every occurrence of one string removed. It ends with the next number for
             ' the month and year fields and the user's store.
-            txtSlipNo.Text = iis & IIf(iit = String.Empty, String.Empty, iit _
+            txtNumber.Text = mNumberPrefix & IIf(mNumberGroup = String.Empty, String.Empty, mNumberGroup _
                     & g.ax(736421853)) & dtpDate.Value.ToString(g.ax(736421845)).Replace(g.ax(736421825), _
                     String.Empty) & BussinessTier.ReceiptBus.GetNewNumberReceipt(month, year, SMmodule.SMmodule.mStoreID)
 
@@ -129,89 +124,89 @@ Partial Public Class frmReceipt
     ''' outside it. A disabled combo never triggers a reload.
     ''' </summary>
     Private Sub OnInvoiceChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        If iip = g.ax(736423642) And cboInvoice.Enabled Then _
-            ijk(sender, e)
+        If mState = g.ax(736423642) And txtCustomerID.Enabled Then _
+            txtCustomer_TextChangedEx(sender, e)
     End Sub
     Private Sub OnEmployeeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        If iip = g.ax(736423642) And cboEmployee.Enabled Then _
-            ijl(sender, e)
+        If mState = g.ax(736423642) And txtCustomerID.Enabled Then _
+            txtCustomer_TextChangedEx(sender, e)
     End Sub
     Private Sub OnCustomerChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        If iip = g.ax(736423642) And cboCustomer.Enabled Then _
-            ijn(sender, e)
+        If mState = g.ax(736423642) And txtCustomerID.Enabled Then _
+            txtCustomer_TextChangedEx(sender, e)
     End Sub
     Private Sub OnSupplierChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        If iip = g.ax(736423642) And cboSupplier.Enabled Then _
-            ijo(sender, e)
+        If mState = g.ax(736423642) And txtCustomerID.Enabled Then _
+            txtCustomer_TextChangedEx(sender, e)
     End Sub
     Private Sub OnEmployeeEdited(ByVal sender As Object, ByVal e As EventArgs)
-        If iip <> g.ax(736423642) And cboEmployee.Enabled Then _
-            ijl(sender, e)
+        If mState <> g.ax(736423642) And txtCustomerID.Enabled Then _
+            txtCustomer_TextChangedEx(sender, e)
     End Sub
     Private Sub OnContactEdited(ByVal sender As Object, ByVal e As EventArgs)
-        If iip <> g.ax(736423642) And cboContact.Enabled Then _
-            ijm(sender, e)
+        If mState <> g.ax(736423642) And txtCustomerID.Enabled Then _
+            txtCustomer_TextChangedEx(sender, e)
     End Sub
     Private Sub OnContactChanged(ByVal sender As Object, ByVal e As EventArgs)
-        If iip = g.ax(736423642) And cboContact.Enabled Then _
-            ijm(sender, e)
+        If mState = g.ax(736423642) And txtCustomerID.Enabled Then _
+            txtCustomer_TextChangedEx(sender, e)
     End Sub
-    Private Sub ObjectType_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ObjectType_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles rdInputType1.CheckedChanged, rdInputType2.CheckedChanged, rdInputType3.CheckedChanged, rdInputType4.CheckedChanged, rdInputType5.CheckedChanged
         ' Changing the object type does nothing in this mode.
-        If iip = g.ax(736423642) Then Exit Sub
+        If mState = g.ax(736423642) Then Exit Sub
         ' Each branch clears number, name, description and amount. Only Pay enables cboExport, and
         ' only Export enables cboObject, keeping its selection.
-        If rbPay.Checked Then
-            ijm()
-            txtNumber.ReadOnly = False
-            txtNumber.Text = String.Empty
-            txtName.Text = String.Empty
+        If rdInputType1.Checked Then
+            LoadCustomer()
+            txtCustomerID.ReadOnly = False
+            txtCustomerID.Text = String.Empty
+            txtObjectName.Text = String.Empty
             txtDescription.Text = String.Empty
-            cboExport.Enabled = True
+            cbxExport.Enabled = True
             txtAmount.Text = String.Empty
-            cboObject.Enabled = False
-            cboObject.SelectedIndex = -1
-        ElseIf rbReceive.Checked Then
-            ijn()
-            txtNumber.ReadOnly = False
-            txtNumber.Text = String.Empty
-            txtName.Text = String.Empty
+            cbxObjectName.Enabled = False
+            cbxObjectName.SelectedIndex = -1
+        ElseIf rdInputType3.Checked Then
+            LoadVendor()
+            txtCustomerID.ReadOnly = False
+            txtCustomerID.Text = String.Empty
+            txtObjectName.Text = String.Empty
             txtDescription.Text = String.Empty
-            cboExport.Enabled = False
-            cboExport.SelectedIndex = -1
+            cbxExport.Enabled = False
+            cbxExport.SelectedIndex = -1
             txtAmount.Text = String.Empty
-            cboObject.Enabled = False
-            cboObject.SelectedIndex = -1
-        ElseIf rbExport.Checked Then
-            txtNumber.ReadOnly = True
-            txtNumber.Text = String.Empty
-            txtName.Text = String.Empty
+            cbxObjectName.Enabled = False
+            cbxObjectName.SelectedIndex = -1
+        ElseIf rdInputType4.Checked Then
+            txtCustomerID.ReadOnly = True
+            txtCustomerID.Text = String.Empty
+            txtObjectName.Text = String.Empty
             txtDescription.Text = String.Empty
-            cboExport.Enabled = False
-            cboExport.SelectedIndex = -1
-            cboObject.Enabled = True
+            cbxExport.Enabled = False
+            cbxExport.SelectedIndex = -1
+            cbxObjectName.Enabled = True
             txtAmount.Text = String.Empty
-        ElseIf rbImport.Checked Then
-            txtNumber.ReadOnly = True
-            txtNumber.Text = String.Empty
-            txtName.Text = String.Empty
+        ElseIf rdInputType5.Checked Then
+            txtCustomerID.ReadOnly = True
+            txtCustomerID.Text = String.Empty
+            txtObjectName.Text = String.Empty
             txtDescription.Text = String.Empty
-            cboExport.Enabled = False
-            cboExport.SelectedIndex = -1
+            cbxExport.Enabled = False
+            cbxExport.SelectedIndex = -1
             txtAmount.Text = String.Empty
-            cboObject.Enabled = False
-            cboObject.SelectedIndex = -1
-        ElseIf rbEmployee.Checked Then
-            ijo()
-            txtNumber.ReadOnly = False
-            txtNumber.Text = String.Empty
-            txtName.Text = String.Empty
+            cbxObjectName.Enabled = False
+            cbxObjectName.SelectedIndex = -1
+        ElseIf rdInputType2.Checked Then
+            LoadEmployee()
+            txtCustomerID.ReadOnly = False
+            txtCustomerID.Text = String.Empty
+            txtObjectName.Text = String.Empty
             txtDescription.Text = String.Empty
-            cboExport.Enabled = False
-            cboExport.SelectedIndex = -1
+            cbxExport.Enabled = False
+            cbxExport.SelectedIndex = -1
             txtAmount.Text = String.Empty
-            cboObject.Enabled = False
-            cboObject.SelectedIndex = -1
+            cbxObjectName.Enabled = False
+            cbxObjectName.SelectedIndex = -1
         End If
     End Sub
     Private Sub LoadStoreCombo()
@@ -246,7 +241,7 @@ Partial Public Class frmReceipt
             storeID = cboStore.SelectedValue & String.Empty
         End If
 
-        iji(month, year, storeID)
+        LoadDataToList(month, year, storeID)
     End Sub
     Private Sub CalculateCloseAmount()
         Try
@@ -256,29 +251,29 @@ Partial Public Class frmReceipt
             Dim amount As Double = 0
             amount = mGetNumberDouble(txtAmount.Text)
             ' With no object number the label keeps its previous text.
-            If txtNumber.Text <> String.Empty Then
+            If txtCustomerID.Text <> String.Empty Then
                 ' Receive reads the payable balance and Pay the receivable one. With none of the
                 ' three checked, balance stays 0.
-                If rbReceive.Checked Then
-                    balance = GlobalBus.GetClosePayableObject(txtNumber.Text, dtpDate.Value)
-                ElseIf rbPay.Checked Then
-                    balance = GlobalBus.GetCloseReceivableObject(txtNumber.Text, dtpDate.Value)
-                ElseIf rbEmployee.Checked Then
-                    balance = GlobalBus.GetCloseEmpolyee(txtNumber.Text, dtpDate.Value)
+                If rdInputType3.Checked Then
+                    balance = GlobalBus.GetClosePayableObject(txtCustomerID.Text, dtpDate.Value)
+                ElseIf rdInputType1.Checked Then
+                    balance = GlobalBus.GetCloseReceivableObject(txtCustomerID.Text, dtpDate.Value)
+                ElseIf rdInputType2.Checked Then
+                    balance = GlobalBus.GetCloseEmpolyee(txtCustomerID.Text, dtpDate.Value)
                 End If
-                If iip = g.ax(736421660) Then
-                    If rbReceive.Checked Then
-                        amountAfter = BussinessTier.GlobalBus.GetSumAmountPaymentAfter(iiq)
-                    ElseIf rbPay.Checked Then
-                        amountAfter = BussinessTier.GlobalBus.GetSumAmountReceiptAfter(iiq)
-                    ElseIf rbEmployee.Checked Then
+                If mState = g.ax(736421660) Then
+                    If rdInputType3.Checked Then
+                        amountAfter = BussinessTier.GlobalBus.GetSumAmountPaymentAfter(mEntityID)
+                    ElseIf rdInputType1.Checked Then
+                        amountAfter = BussinessTier.GlobalBus.GetSumAmountReceiptAfter(mEntityID)
+                    ElseIf rdInputType2.Checked Then
                         amountAfter = 0
                     End If
                     ' Payments or receipts after voucher iiq are taken off, then the amount is
                     ' added at 275. For example, balance 1,000, later 300 and amount 200 give 900.
                     balance = balance - amountAfter
-                ElseIf iip = g.ax(736421666) Then
-                    If rbPay.Checked Or rbEmployee.Checked Then
+                ElseIf mState = g.ax(736421666) Then
+                    If rdInputType1.Checked Or rdInputType2.Checked Then
                         ' In this mode Pay and Employee prefill the amount with the whole balance,
                         ' as an unformatted number.
                         txtAmount.Text = CStr(balance)
@@ -290,12 +285,12 @@ Partial Public Class frmReceipt
                     ' 300, then 300 + 200 = 500.
                     balance = balance - amountAfter - amount
                 Else
-                    If iiq <> String.Empty Then
-                        If rbReceive.Checked Then
-                            amountAfter = BussinessTier.GlobalBus.GetSumAmountPaymentAfter(iiq)
-                        ElseIf rbPay.Checked Then
-                            amountAfter = BussinessTier.GlobalBus.GetSumAmountReceiptAfter(iiq)
-                        ElseIf rbEmployee.Checked Then
+                    If mEntityID <> String.Empty Then
+                        If rdInputType3.Checked Then
+                            amountAfter = BussinessTier.GlobalBus.GetSumAmountPaymentAfter(mEntityID)
+                        ElseIf rdInputType1.Checked Then
+                            amountAfter = BussinessTier.GlobalBus.GetSumAmountReceiptAfter(mEntityID)
+                        ElseIf rdInputType2.Checked Then
                             amountAfter = 0
                         End If
                     End If
@@ -306,7 +301,7 @@ Partial Public Class frmReceipt
                 closeAmount = balance + amount
                 lblCloseAmount.Text = SMmodule.SMmodule.mFormatNumber(closeAmount, 0)
             End If
-            If iip.ToUpper = g.ax(736423642) Or iip.ToUpper = g.ax(736397586) Then Exit Sub
+            If mState.ToUpper = g.ax(736423642) Or mState.ToUpper = g.ax(736397586) Then Exit Sub
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -321,13 +316,13 @@ Partial Public Class frmReceipt
         ' The listing date follows the voucher only when it exists. iiq is set either way, and
         ' every row whose first column matches is selected.
         If Not receipt Is Nothing Then
-            dtpListingDate.Value = receipt.Date
+            dtpMonthYear.Value = receipt.Date
         End If
 
-        iiq = ID
-        For Each item As ListViewItem In lsvListing.Items
+        mEntityID = ID
+        For Each item As ListViewItem In lstInformation.Items
             If item.SubItems(0).Text = ID Then
-                lsvListing.Focus()
+                lstInformation.Focus()
                 item.Selected = True
             End If
         Next

@@ -1,4 +1,4 @@
-Partial Class frmReceipt
+﻿Partial Class frmReceipt
     Inherits System.Windows.Forms.Form
 
     ' NOTE: The following procedure is required by the Windows Form Designer
@@ -8,51 +8,51 @@ Partial Class frmReceipt
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
         Me.Panel1 = New System.Windows.Forms.Panel
-        Me.Label12 = New System.Windows.Forms.Label
+        Me.lblStoreName = New System.Windows.Forms.Label
         Me.Label8 = New System.Windows.Forms.Label
         Me.GroupBox1 = New System.Windows.Forms.GroupBox
-        Me.DateTimePicker2 = New System.Windows.Forms.DateTimePicker
+        Me.dtpMonthYear = New System.Windows.Forms.DateTimePicker
         Me.Label5 = New System.Windows.Forms.Label
         Me.Panel2 = New System.Windows.Forms.Panel
-        Me.Label3 = New System.Windows.Forms.Label
+        Me.lblCloseAmount = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
-        Me.radCardR = New System.Windows.Forms.RadioButton
-        Me.radCashR = New System.Windows.Forms.RadioButton
-        Me.radTransferR = New System.Windows.Forms.RadioButton
-        Me.radLimitR = New System.Windows.Forms.RadioButton
-        Me.radNormalR = New System.Windows.Forms.RadioButton
+        Me.rdInputType5 = New System.Windows.Forms.RadioButton
+        Me.rdInputType4 = New System.Windows.Forms.RadioButton
+        Me.rdInputType3 = New System.Windows.Forms.RadioButton
+        Me.rdInputType2 = New System.Windows.Forms.RadioButton
+        Me.rdInputType1 = New System.Windows.Forms.RadioButton
         Me.Label4 = New System.Windows.Forms.Label
-        Me.cboCus = New System.Windows.Forms.ComboBox
-        Me.txtCus = New UserCtr.ListTextBox
+        Me.cbxExport = New System.Windows.Forms.ComboBox
+        Me.txtCustomerID = New SMControl.MaskTextBox
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.btnDefault = New System.Windows.Forms.Button
+        Me.btnCancel = New System.Windows.Forms.Button
         Me.btnSave = New System.Windows.Forms.Button
         Me.btnPrint = New System.Windows.Forms.Button
         Me.btnDelete = New System.Windows.Forms.Button
-        Me.btnCreate = New System.Windows.Forms.Button
-        Me.txtRemained = New UserCtr.NumBerTextBox
+        Me.btnAdd = New System.Windows.Forms.Button
+        Me.txtAmount = New SMControl.NumberTextBox
         Me.Label7 = New System.Windows.Forms.Label
-        Me.txtCardNoR = New System.Windows.Forms.TextBox
+        Me.txtDoccument = New System.Windows.Forms.TextBox
         Me.Label14 = New System.Windows.Forms.Label
-        Me.txtContent = New System.Windows.Forms.TextBox
+        Me.txtDescription = New System.Windows.Forms.TextBox
         Me.Label13 = New System.Windows.Forms.Label
-        Me.txtAddress = New System.Windows.Forms.TextBox
+        Me.txtObjectAddress = New System.Windows.Forms.TextBox
         Me.Label6 = New System.Windows.Forms.Label
-        Me.txtReceiptNO = New System.Windows.Forms.TextBox
+        Me.txtObjectName = New System.Windows.Forms.TextBox
         Me.Label2 = New System.Windows.Forms.Label
-        Me.cmbEnterU = New System.Windows.Forms.DateTimePicker
+        Me.dtpDate = New System.Windows.Forms.DateTimePicker
         Me.Label15 = New System.Windows.Forms.Label
-        Me.txt_code = New System.Windows.Forms.TextBox
+        Me.txtNumber = New System.Windows.Forms.TextBox
         Me.Label11 = New System.Windows.Forms.Label
         Me.Label9 = New System.Windows.Forms.Label
-        Me.ListView1 = New System.Windows.Forms.ListView
+        Me.lstInformation = New System.Windows.Forms.ListView
         Me.ColumnHeader8 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader7 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader4 = New System.Windows.Forms.ColumnHeader
-        Me.Label10 = New System.Windows.Forms.Label
+        Me.lblHistoryAmount = New System.Windows.Forms.Label
         Me.Panel3 = New System.Windows.Forms.Label
         Me.Panel4 = New System.Windows.Forms.Label
         Me.Panel5 = New System.Windows.Forms.Label
@@ -74,8 +74,9 @@ Partial Class frmReceipt
         Me.F4ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.F8ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem
         Me.txtProject = New System.Windows.Forms.Label
-        Me.cboPJ = New System.Windows.Forms.ComboBox
-        Me.cboCusC = New System.Windows.Forms.ComboBox
+        Me.cboStore = New System.Windows.Forms.ComboBox
+        Me.cbxObjectName = New System.Windows.Forms.ComboBox
+        Me.lblObjectName2 = New System.Windows.Forms.Label
         Me.Panel1.SuspendLayout()
         Me.Panel2.SuspendLayout()
         Me.GroupBox2.SuspendLayout()
@@ -85,10 +86,10 @@ Partial Class frmReceipt
         'Panel1
         '
         Me.Panel1.BackColor = System.Drawing.Color.Transparent
-        Me.Panel1.Controls.Add(Me.Label12)
+        Me.Panel1.Controls.Add(Me.lblStoreName)
         Me.Panel1.Controls.Add(Me.Label8)
         Me.Panel1.Controls.Add(Me.GroupBox1)
-        Me.Panel1.Controls.Add(Me.DateTimePicker2)
+        Me.Panel1.Controls.Add(Me.dtpMonthYear)
         Me.Panel1.Controls.Add(Me.Label5)
         Me.Panel1.Location = New System.Drawing.Point(0, 6)
         Me.Panel1.Name = StringTable.Lookup(736422223)
@@ -97,15 +98,15 @@ Partial Class frmReceipt
         '
         'Label12
         '
-        Me.Label12.AutoSize = True
-        Me.Label12.BackColor = System.Drawing.Color.Transparent
-        Me.Label12.Font = New System.Drawing.Font(StringTable.Lookup(736423232), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label12.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
-        Me.Label12.Location = New System.Drawing.Point(546, 17)
-        Me.Label12.Name = StringTable.Lookup(736422206)
-        Me.Label12.Size = New System.Drawing.Size(11, 14)
-        Me.Label12.TabIndex = 66
-        Me.Label12.Text = StringTable.Lookup(736422183)
+        Me.lblStoreName.AutoSize = True
+        Me.lblStoreName.BackColor = System.Drawing.Color.Transparent
+        Me.lblStoreName.Font = New System.Drawing.Font(StringTable.Lookup(736423232), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblStoreName.ForeColor = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.lblStoreName.Location = New System.Drawing.Point(546, 17)
+        Me.lblStoreName.Name = StringTable.Lookup(736422206)
+        Me.lblStoreName.Size = New System.Drawing.Size(11, 14)
+        Me.lblStoreName.TabIndex = 66
+        Me.lblStoreName.Text = StringTable.Lookup(736422183)
         '
         'Label8
         '
@@ -129,14 +130,14 @@ Partial Class frmReceipt
         '
         'DateTimePicker2
         '
-        Me.DateTimePicker2.CustomFormat = StringTable.Lookup(736422373)
-        Me.DateTimePicker2.Font = New System.Drawing.Font(StringTable.Lookup(736422355), 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DateTimePicker2.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DateTimePicker2.Location = New System.Drawing.Point(358, 10)
-        Me.DateTimePicker2.Name = StringTable.Lookup(736422337)
-        Me.DateTimePicker2.ShowUpDown = True
-        Me.DateTimePicker2.Size = New System.Drawing.Size(93, 26)
-        Me.DateTimePicker2.TabIndex = 0
+        Me.dtpMonthYear.CustomFormat = StringTable.Lookup(736422373)
+        Me.dtpMonthYear.Font = New System.Drawing.Font(StringTable.Lookup(736422355), 11.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.dtpMonthYear.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpMonthYear.Location = New System.Drawing.Point(358, 10)
+        Me.dtpMonthYear.Name = StringTable.Lookup(736422337)
+        Me.dtpMonthYear.ShowUpDown = True
+        Me.dtpMonthYear.Size = New System.Drawing.Size(93, 26)
+        Me.dtpMonthYear.TabIndex = 0
         '
         'Label5
         '
@@ -153,32 +154,34 @@ Partial Class frmReceipt
         'Panel2
         '
         Me.Panel2.BackColor = System.Drawing.Color.Transparent
-        Me.Panel2.Controls.Add(Me.cboCusC)
-        Me.Panel2.Controls.Add(Me.Label3)
+        Me.Panel2.Controls.Add(Me.cbxObjectName)
+        Me.Panel2.Controls.Add(Me.lblCloseAmount)
         Me.Panel2.Controls.Add(Me.Label1)
-        Me.Panel2.Controls.Add(Me.radCardR)
-        Me.Panel2.Controls.Add(Me.radCashR)
-        Me.Panel2.Controls.Add(Me.radTransferR)
-        Me.Panel2.Controls.Add(Me.radLimitR)
-        Me.Panel2.Controls.Add(Me.radNormalR)
+        Me.Panel2.Controls.Add(Me.rdInputType5)
+        Me.Panel2.Controls.Add(Me.rdInputType4)
+        Me.Panel2.Controls.Add(Me.rdInputType3)
+        Me.Panel2.Controls.Add(Me.rdInputType2)
+        Me.Panel2.Controls.Add(Me.rdInputType1)
         Me.Panel2.Controls.Add(Me.Label4)
-        Me.Panel2.Controls.Add(Me.cboCus)
-        Me.Panel2.Controls.Add(Me.txtCus)
+        Me.Panel2.Controls.Add(Me.cbxExport)
+        Me.Panel2.Controls.Add(Me.txtCustomerID)
         Me.Panel2.Controls.Add(Me.GroupBox2)
-        Me.Panel2.Controls.Add(Me.txtRemained)
+        Me.Panel2.Controls.Add(Me.txtAmount)
         Me.Panel2.Controls.Add(Me.Label7)
-        Me.Panel2.Controls.Add(Me.txtCardNoR)
+        Me.Panel2.Controls.Add(Me.txtDoccument)
         Me.Panel2.Controls.Add(Me.Label14)
-        Me.Panel2.Controls.Add(Me.txtContent)
+        Me.Panel2.Controls.Add(Me.txtDescription)
         Me.Panel2.Controls.Add(Me.Label13)
-        Me.Panel2.Controls.Add(Me.txtAddress)
+        Me.Panel2.Controls.Add(Me.txtObjectAddress)
         Me.Panel2.Controls.Add(Me.Label6)
-        Me.Panel2.Controls.Add(Me.txtReceiptNO)
+        Me.Panel2.Controls.Add(Me.txtObjectName)
         Me.Panel2.Controls.Add(Me.Label2)
-        Me.Panel2.Controls.Add(Me.cmbEnterU)
+        Me.Panel2.Controls.Add(Me.dtpDate)
         Me.Panel2.Controls.Add(Me.Label15)
-        Me.Panel2.Controls.Add(Me.txt_code)
+        Me.Panel2.Controls.Add(Me.txtNumber)
         Me.Panel2.Controls.Add(Me.Label11)
+        Me.Panel2.Controls.Add(Me.lblObjectName2)
+        Me.lblObjectName2.Location = New System.Drawing.Point(97, 141) : Me.lblObjectName2.Size = New System.Drawing.Size(110, 14) : Me.lblObjectName2.Name = "lblObjectName2"
         Me.Panel2.Location = New System.Drawing.Point(3, 48)
         Me.Panel2.Name = StringTable.Lookup(736422006)
         Me.Panel2.Size = New System.Drawing.Size(779, 182)
@@ -186,16 +189,16 @@ Partial Class frmReceipt
         '
         'Label3
         '
-        Me.Label3.BackColor = System.Drawing.Color.Transparent
-        Me.Label3.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
-        Me.Label3.Font = New System.Drawing.Font(StringTable.Lookup(736422355), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label3.ForeColor = System.Drawing.Color.Chocolate
-        Me.Label3.Location = New System.Drawing.Point(312, 116)
-        Me.Label3.Name = StringTable.Lookup(736409298)
-        Me.Label3.Size = New System.Drawing.Size(135, 22)
-        Me.Label3.TabIndex = 35
-        Me.Label3.Text = StringTable.Lookup(736420043)
-        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.lblCloseAmount.BackColor = System.Drawing.Color.Transparent
+        Me.lblCloseAmount.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.lblCloseAmount.Font = New System.Drawing.Font(StringTable.Lookup(736422355), 9.75!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblCloseAmount.ForeColor = System.Drawing.Color.Chocolate
+        Me.lblCloseAmount.Location = New System.Drawing.Point(312, 116)
+        Me.lblCloseAmount.Name = StringTable.Lookup(736409298)
+        Me.lblCloseAmount.Size = New System.Drawing.Size(135, 22)
+        Me.lblCloseAmount.TabIndex = 35
+        Me.lblCloseAmount.Text = StringTable.Lookup(736420043)
+        Me.lblCloseAmount.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
         'Label1
         '
@@ -209,61 +212,61 @@ Partial Class frmReceipt
         '
         'radCardR
         '
-        Me.radCardR.AutoSize = True
-        Me.radCardR.BackColor = System.Drawing.Color.Transparent
-        Me.radCardR.Location = New System.Drawing.Point(557, 127)
-        Me.radCardR.Name = StringTable.Lookup(736384405)
-        Me.radCardR.Size = New System.Drawing.Size(210, 18)
-        Me.radCardR.TabIndex = 33
-        Me.radCardR.Text = StringTable.Lookup(736378080)
-        Me.radCardR.UseVisualStyleBackColor = False
-        Me.radCardR.Visible = False
+        Me.rdInputType5.AutoSize = True
+        Me.rdInputType5.BackColor = System.Drawing.Color.Transparent
+        Me.rdInputType5.Location = New System.Drawing.Point(557, 127)
+        Me.rdInputType5.Name = StringTable.Lookup(736384405)
+        Me.rdInputType5.Size = New System.Drawing.Size(210, 18)
+        Me.rdInputType5.TabIndex = 33
+        Me.rdInputType5.Text = StringTable.Lookup(736378080)
+        Me.rdInputType5.UseVisualStyleBackColor = False
+        Me.rdInputType5.Visible = False
         '
         'radCashR
         '
-        Me.radCashR.AutoSize = True
-        Me.radCashR.BackColor = System.Drawing.Color.Transparent
-        Me.radCashR.Location = New System.Drawing.Point(640, 26)
-        Me.radCashR.Name = StringTable.Lookup(736378054)
-        Me.radCashR.Size = New System.Drawing.Size(126, 18)
-        Me.radCashR.TabIndex = 32
-        Me.radCashR.Text = StringTable.Lookup(736378038)
-        Me.radCashR.UseVisualStyleBackColor = False
+        Me.rdInputType4.AutoSize = True
+        Me.rdInputType4.BackColor = System.Drawing.Color.Transparent
+        Me.rdInputType4.Location = New System.Drawing.Point(640, 26)
+        Me.rdInputType4.Name = StringTable.Lookup(736378054)
+        Me.rdInputType4.Size = New System.Drawing.Size(126, 18)
+        Me.rdInputType4.TabIndex = 32
+        Me.rdInputType4.Text = StringTable.Lookup(736378038)
+        Me.rdInputType4.UseVisualStyleBackColor = False
         '
         'radTransferR
         '
-        Me.radTransferR.AutoSize = True
-        Me.radTransferR.BackColor = System.Drawing.Color.Transparent
-        Me.radTransferR.Location = New System.Drawing.Point(476, 26)
-        Me.radTransferR.Name = StringTable.Lookup(736385597)
-        Me.radTransferR.Size = New System.Drawing.Size(125, 18)
-        Me.radTransferR.TabIndex = 31
-        Me.radTransferR.Text = StringTable.Lookup(736377999)
-        Me.radTransferR.UseVisualStyleBackColor = False
+        Me.rdInputType3.AutoSize = True
+        Me.rdInputType3.BackColor = System.Drawing.Color.Transparent
+        Me.rdInputType3.Location = New System.Drawing.Point(476, 26)
+        Me.rdInputType3.Name = StringTable.Lookup(736385597)
+        Me.rdInputType3.Size = New System.Drawing.Size(125, 18)
+        Me.rdInputType3.TabIndex = 31
+        Me.rdInputType3.Text = StringTable.Lookup(736377999)
+        Me.rdInputType3.UseVisualStyleBackColor = False
         '
         'radLimitR
         '
-        Me.radLimitR.AutoSize = True
-        Me.radLimitR.BackColor = System.Drawing.Color.Transparent
-        Me.radLimitR.Location = New System.Drawing.Point(640, 3)
-        Me.radLimitR.Name = StringTable.Lookup(736394548)
-        Me.radLimitR.Size = New System.Drawing.Size(104, 18)
-        Me.radLimitR.TabIndex = 30
-        Me.radLimitR.Text = StringTable.Lookup(736378726)
-        Me.radLimitR.UseVisualStyleBackColor = False
+        Me.rdInputType2.AutoSize = True
+        Me.rdInputType2.BackColor = System.Drawing.Color.Transparent
+        Me.rdInputType2.Location = New System.Drawing.Point(640, 3)
+        Me.rdInputType2.Name = StringTable.Lookup(736394548)
+        Me.rdInputType2.Size = New System.Drawing.Size(104, 18)
+        Me.rdInputType2.TabIndex = 30
+        Me.rdInputType2.Text = StringTable.Lookup(736378726)
+        Me.rdInputType2.UseVisualStyleBackColor = False
         '
         'radNormalR
         '
-        Me.radNormalR.AutoSize = True
-        Me.radNormalR.BackColor = System.Drawing.Color.Transparent
-        Me.radNormalR.Checked = True
-        Me.radNormalR.Location = New System.Drawing.Point(476, 3)
-        Me.radNormalR.Name = StringTable.Lookup(736394562)
-        Me.radNormalR.Size = New System.Drawing.Size(114, 18)
-        Me.radNormalR.TabIndex = 29
-        Me.radNormalR.TabStop = True
-        Me.radNormalR.Text = StringTable.Lookup(736378698)
-        Me.radNormalR.UseVisualStyleBackColor = False
+        Me.rdInputType1.AutoSize = True
+        Me.rdInputType1.BackColor = System.Drawing.Color.Transparent
+        Me.rdInputType1.Checked = True
+        Me.rdInputType1.Location = New System.Drawing.Point(476, 3)
+        Me.rdInputType1.Name = StringTable.Lookup(736394562)
+        Me.rdInputType1.Size = New System.Drawing.Size(114, 18)
+        Me.rdInputType1.TabIndex = 29
+        Me.rdInputType1.TabStop = True
+        Me.rdInputType1.Text = StringTable.Lookup(736378698)
+        Me.rdInputType1.UseVisualStyleBackColor = False
         '
         'Label4
         '
@@ -277,33 +280,33 @@ Partial Class frmReceipt
         '
         'cboCus
         '
-        Me.cboCus.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboCus.DropDownWidth = 580
-        Me.cboCus.FormattingEnabled = True
-        Me.cboCus.Location = New System.Drawing.Point(97, 31)
-        Me.cboCus.Name = StringTable.Lookup(736378687)
-        Me.cboCus.Size = New System.Drawing.Size(350, 22)
-        Me.cboCus.TabIndex = 3
+        Me.cbxExport.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbxExport.DropDownWidth = 580
+        Me.cbxExport.FormattingEnabled = True
+        Me.cbxExport.Location = New System.Drawing.Point(97, 31)
+        Me.cbxExport.Name = StringTable.Lookup(736378687)
+        Me.cbxExport.Size = New System.Drawing.Size(350, 22)
+        Me.cbxExport.TabIndex = 3
         '
         'txtCus
         '
-        Me.txtCus.DisplayMember = Nothing
-        Me.txtCus.HeightOfList = 100
-        Me.txtCus.Location = New System.Drawing.Point(97, 53)
-        Me.txtCus.MaxLength = 20
-        Me.txtCus.Name = StringTable.Lookup(736421990)
-        Me.txtCus.Size = New System.Drawing.Size(113, 22)
-        Me.txtCus.TabIndex = 4
-        Me.txtCus.ValueMember = String.Empty
-        Me.txtCus.WidthOfList = 0
+        Me.txtCustomerID.DisplayMember = Nothing
+        Me.txtCustomerID.HeightOfList = 100
+        Me.txtCustomerID.Location = New System.Drawing.Point(97, 53)
+        Me.txtCustomerID.MaxLength = 20
+        Me.txtCustomerID.Name = StringTable.Lookup(736421990)
+        Me.txtCustomerID.Size = New System.Drawing.Size(113, 22)
+        Me.txtCustomerID.TabIndex = 4
+        Me.txtCustomerID.ValueMember = String.Empty
+        Me.txtCustomerID.WidthOfList = 0
         '
         'GroupBox2
         '
-        Me.GroupBox2.Controls.Add(Me.btnDefault)
+        Me.GroupBox2.Controls.Add(Me.btnCancel)
         Me.GroupBox2.Controls.Add(Me.btnSave)
         Me.GroupBox2.Controls.Add(Me.btnPrint)
         Me.GroupBox2.Controls.Add(Me.btnDelete)
-        Me.GroupBox2.Controls.Add(Me.btnCreate)
+        Me.GroupBox2.Controls.Add(Me.btnAdd)
         Me.GroupBox2.Location = New System.Drawing.Point(213, 141)
         Me.GroupBox2.Name = StringTable.Lookup(736421960)
         Me.GroupBox2.Size = New System.Drawing.Size(382, 38)
@@ -312,12 +315,12 @@ Partial Class frmReceipt
         '
         'btnDefault
         '
-        Me.btnDefault.Location = New System.Drawing.Point(303, 10)
-        Me.btnDefault.Name = StringTable.Lookup(736423908)
-        Me.btnDefault.Size = New System.Drawing.Size(75, 24)
-        Me.btnDefault.TabIndex = 4
-        Me.btnDefault.Text = StringTable.Lookup(736421944)
-        Me.btnDefault.UseVisualStyleBackColor = True
+        Me.btnCancel.Location = New System.Drawing.Point(303, 10)
+        Me.btnCancel.Name = StringTable.Lookup(736423908)
+        Me.btnCancel.Size = New System.Drawing.Size(75, 24)
+        Me.btnCancel.TabIndex = 4
+        Me.btnCancel.Text = StringTable.Lookup(736421944)
+        Me.btnCancel.UseVisualStyleBackColor = True
         '
         'btnSave
         '
@@ -351,21 +354,21 @@ Partial Class frmReceipt
         '
         'btnCreate
         '
-        Me.btnCreate.Location = New System.Drawing.Point(3, 10)
-        Me.btnCreate.Name = StringTable.Lookup(736422089)
-        Me.btnCreate.Size = New System.Drawing.Size(75, 24)
-        Me.btnCreate.TabIndex = 0
-        Me.btnCreate.Tag = StringTable.Lookup(736422086)
-        Me.btnCreate.Text = StringTable.Lookup(736422078)
-        Me.btnCreate.UseVisualStyleBackColor = True
+        Me.btnAdd.Location = New System.Drawing.Point(3, 10)
+        Me.btnAdd.Name = StringTable.Lookup(736422089)
+        Me.btnAdd.Size = New System.Drawing.Size(75, 24)
+        Me.btnAdd.TabIndex = 0
+        Me.btnAdd.Tag = StringTable.Lookup(736422086)
+        Me.btnAdd.Text = StringTable.Lookup(736422078)
+        Me.btnAdd.UseVisualStyleBackColor = True
         '
         'txtRemained
         '
-        Me.txtRemained.Location = New System.Drawing.Point(97, 116)
-        Me.txtRemained.Name = StringTable.Lookup(736422057)
-        Me.txtRemained.Size = New System.Drawing.Size(113, 22)
-        Me.txtRemained.TabIndex = 9
-        Me.txtRemained.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
+        Me.txtAmount.Location = New System.Drawing.Point(97, 116)
+        Me.txtAmount.Name = StringTable.Lookup(736422057)
+        Me.txtAmount.Size = New System.Drawing.Size(113, 22)
+        Me.txtAmount.TabIndex = 9
+        Me.txtAmount.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label7
         '
@@ -379,11 +382,11 @@ Partial Class frmReceipt
         '
         'txtCardNoR
         '
-        Me.txtCardNoR.Location = New System.Drawing.Point(533, 96)
-        Me.txtCardNoR.Name = StringTable.Lookup(736422782)
-        Me.txtCardNoR.Size = New System.Drawing.Size(234, 22)
-        Me.txtCardNoR.TabIndex = 8
-        Me.txtCardNoR.Visible = False
+        Me.txtDoccument.Location = New System.Drawing.Point(533, 96)
+        Me.txtDoccument.Name = StringTable.Lookup(736422782)
+        Me.txtDoccument.Size = New System.Drawing.Size(234, 22)
+        Me.txtDoccument.TabIndex = 8
+        Me.txtDoccument.Visible = False
         '
         'Label14
         '
@@ -398,10 +401,10 @@ Partial Class frmReceipt
         '
         'txtContent
         '
-        Me.txtContent.Location = New System.Drawing.Point(97, 95)
-        Me.txtContent.Name = StringTable.Lookup(736422723)
-        Me.txtContent.Size = New System.Drawing.Size(350, 22)
-        Me.txtContent.TabIndex = 7
+        Me.txtDescription.Location = New System.Drawing.Point(97, 95)
+        Me.txtDescription.Name = StringTable.Lookup(736422723)
+        Me.txtDescription.Size = New System.Drawing.Size(350, 22)
+        Me.txtDescription.TabIndex = 7
         '
         'Label13
         '
@@ -415,10 +418,10 @@ Partial Class frmReceipt
         '
         'txtAddress
         '
-        Me.txtAddress.Location = New System.Drawing.Point(97, 74)
-        Me.txtAddress.Name = StringTable.Lookup(736422665)
-        Me.txtAddress.Size = New System.Drawing.Size(350, 22)
-        Me.txtAddress.TabIndex = 6
+        Me.txtObjectAddress.Location = New System.Drawing.Point(97, 74)
+        Me.txtObjectAddress.Name = StringTable.Lookup(736422665)
+        Me.txtObjectAddress.Size = New System.Drawing.Size(350, 22)
+        Me.txtObjectAddress.TabIndex = 6
         '
         'Label6
         '
@@ -432,10 +435,10 @@ Partial Class frmReceipt
         '
         'txtReceiptNO
         '
-        Me.txtReceiptNO.Location = New System.Drawing.Point(209, 53)
-        Me.txtReceiptNO.Name = StringTable.Lookup(736422870)
-        Me.txtReceiptNO.Size = New System.Drawing.Size(238, 22)
-        Me.txtReceiptNO.TabIndex = 5
+        Me.txtObjectName.Location = New System.Drawing.Point(209, 53)
+        Me.txtObjectName.Name = StringTable.Lookup(736422870)
+        Me.txtObjectName.Size = New System.Drawing.Size(238, 22)
+        Me.txtObjectName.TabIndex = 5
         '
         'Label2
         '
@@ -449,12 +452,12 @@ Partial Class frmReceipt
         '
         'cmbEnterU
         '
-        Me.cmbEnterU.CustomFormat = StringTable.Lookup(736422815)
-        Me.cmbEnterU.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.cmbEnterU.Location = New System.Drawing.Point(346, 9)
-        Me.cmbEnterU.Name = StringTable.Lookup(736422784)
-        Me.cmbEnterU.Size = New System.Drawing.Size(101, 22)
-        Me.cmbEnterU.TabIndex = 2
+        Me.dtpDate.CustomFormat = StringTable.Lookup(736422815)
+        Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.dtpDate.Location = New System.Drawing.Point(346, 9)
+        Me.dtpDate.Name = StringTable.Lookup(736422784)
+        Me.dtpDate.Size = New System.Drawing.Size(101, 22)
+        Me.dtpDate.TabIndex = 2
         '
         'Label15
         '
@@ -468,10 +471,10 @@ Partial Class frmReceipt
         '
         'txt_code
         '
-        Me.txt_code.Location = New System.Drawing.Point(97, 9)
-        Me.txt_code.Name = StringTable.Lookup(736422503)
-        Me.txt_code.Size = New System.Drawing.Size(113, 22)
-        Me.txt_code.TabIndex = 1
+        Me.txtNumber.Location = New System.Drawing.Point(97, 9)
+        Me.txtNumber.Name = StringTable.Lookup(736422503)
+        Me.txtNumber.Size = New System.Drawing.Size(113, 22)
+        Me.txtNumber.TabIndex = 1
         '
         'Label11
         '
@@ -497,16 +500,16 @@ Partial Class frmReceipt
         '
         'ListView1
         '
-        Me.ListView1.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader8, Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader7, Me.ColumnHeader4})
-        Me.ListView1.FullRowSelect = True
-        Me.ListView1.GridLines = True
-        Me.ListView1.Location = New System.Drawing.Point(12, 258)
-        Me.ListView1.MultiSelect = False
-        Me.ListView1.Name = StringTable.Lookup(736422641)
-        Me.ListView1.Size = New System.Drawing.Size(758, 304)
-        Me.ListView1.TabIndex = 0
-        Me.ListView1.UseCompatibleStateImageBehavior = False
-        Me.ListView1.View = System.Windows.Forms.View.Details
+        Me.lstInformation.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.ColumnHeader8, Me.ColumnHeader1, Me.ColumnHeader2, Me.ColumnHeader3, Me.ColumnHeader7, Me.ColumnHeader4})
+        Me.lstInformation.FullRowSelect = True
+        Me.lstInformation.GridLines = True
+        Me.lstInformation.Location = New System.Drawing.Point(12, 258)
+        Me.lstInformation.MultiSelect = False
+        Me.lstInformation.Name = StringTable.Lookup(736422641)
+        Me.lstInformation.Size = New System.Drawing.Size(758, 304)
+        Me.lstInformation.TabIndex = 0
+        Me.lstInformation.UseCompatibleStateImageBehavior = False
+        Me.lstInformation.View = System.Windows.Forms.View.Details
         '
         'ColumnHeader8
         '
@@ -541,15 +544,15 @@ Partial Class frmReceipt
         '
         'Label10
         '
-        Me.Label10.AutoSize = True
-        Me.Label10.BackColor = System.Drawing.Color.Transparent
-        Me.Label10.Font = New System.Drawing.Font(StringTable.Lookup(736423232), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Label10.ForeColor = System.Drawing.SystemColors.Desktop
-        Me.Label10.Location = New System.Drawing.Point(151, 241)
-        Me.Label10.Name = StringTable.Lookup(736422628)
-        Me.Label10.Size = New System.Drawing.Size(11, 14)
-        Me.Label10.TabIndex = 16
-        Me.Label10.Text = StringTable.Lookup(736422183)
+        Me.lblHistoryAmount.AutoSize = True
+        Me.lblHistoryAmount.BackColor = System.Drawing.Color.Transparent
+        Me.lblHistoryAmount.Font = New System.Drawing.Font(StringTable.Lookup(736423232), 9.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.lblHistoryAmount.ForeColor = System.Drawing.SystemColors.Desktop
+        Me.lblHistoryAmount.Location = New System.Drawing.Point(151, 241)
+        Me.lblHistoryAmount.Name = StringTable.Lookup(736422628)
+        Me.lblHistoryAmount.Size = New System.Drawing.Size(11, 14)
+        Me.lblHistoryAmount.TabIndex = 16
+        Me.lblHistoryAmount.Text = StringTable.Lookup(736422183)
         '
         'Panel3
         '
@@ -714,24 +717,24 @@ Partial Class frmReceipt
         '
         'cboPJ
         '
-        Me.cboPJ.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboPJ.FormattingEnabled = True
-        Me.cboPJ.Location = New System.Drawing.Point(611, 236)
-        Me.cboPJ.Name = StringTable.Lookup(736426667)
-        Me.cboPJ.Size = New System.Drawing.Size(159, 22)
-        Me.cboPJ.TabIndex = 44
+        Me.cboStore.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboStore.FormattingEnabled = True
+        Me.cboStore.Location = New System.Drawing.Point(611, 236)
+        Me.cboStore.Name = StringTable.Lookup(736426667)
+        Me.cboStore.Size = New System.Drawing.Size(159, 22)
+        Me.cboStore.TabIndex = 44
         '
         'cboCusC
         '
-        Me.cboCusC.DropDownHeight = 150
-        Me.cboCusC.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.cboCusC.DropDownWidth = 145
-        Me.cboCusC.FormattingEnabled = True
-        Me.cboCusC.IntegralHeight = False
-        Me.cboCusC.Location = New System.Drawing.Point(476, 53)
-        Me.cboCusC.Name = StringTable.Lookup(736378853)
-        Me.cboCusC.Size = New System.Drawing.Size(291, 22)
-        Me.cboCusC.TabIndex = 41
+        Me.cbxObjectName.DropDownHeight = 150
+        Me.cbxObjectName.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cbxObjectName.DropDownWidth = 145
+        Me.cbxObjectName.FormattingEnabled = True
+        Me.cbxObjectName.IntegralHeight = False
+        Me.cbxObjectName.Location = New System.Drawing.Point(476, 53)
+        Me.cbxObjectName.Name = StringTable.Lookup(736378853)
+        Me.cbxObjectName.Size = New System.Drawing.Size(291, 22)
+        Me.cbxObjectName.TabIndex = 41
         '
         'frmReceipt
         '
@@ -740,13 +743,13 @@ Partial Class frmReceipt
         Me.BackColor = System.Drawing.Color.AliceBlue
         Me.ClientSize = New System.Drawing.Size(782, 574)
         Me.Controls.Add(Me.txtProject)
-        Me.Controls.Add(Me.cboPJ)
+        Me.Controls.Add(Me.cboStore)
         Me.Controls.Add(Me.Panel6)
         Me.Controls.Add(Me.Panel5)
         Me.Controls.Add(Me.Panel4)
         Me.Controls.Add(Me.Panel3)
-        Me.Controls.Add(Me.Label10)
-        Me.Controls.Add(Me.ListView1)
+        Me.Controls.Add(Me.lblHistoryAmount)
+        Me.Controls.Add(Me.lstInformation)
         Me.Controls.Add(Me.Label9)
         Me.Controls.Add(Me.Panel2)
         Me.Controls.Add(Me.Panel1)

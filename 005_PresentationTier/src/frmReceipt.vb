@@ -1,4 +1,4 @@
-Imports EntityTier
+﻿Imports EntityTier
 Imports BussinessTier
 Imports SMmodule
 Partial Public Class frmReceipt
@@ -19,7 +19,7 @@ Partial Public Class frmReceipt
 
 #Region "Event form"
 
-    Private Sub frmInput_Load(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub frmInput_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         SMmodule.mFillTitleControl(Me, mStrLang)
         ' With no store selected, the store label and mstrCode are left as they are.
         If Not mStoreID = String.Empty Then
@@ -28,13 +28,13 @@ Partial Public Class frmReceipt
             ' not fail on Nothing. The store's Sign becomes the code prefix only when the setting
             ' is SelectStore.
             If CType(ConfigBus.GetItemByKey(SystemConfig.TextBeforeCode), ConfigEntity).Value & String.Empty = TextBeforeCode.SelectStore.ToString Then
-                mstrCode = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
+                mNumberGroup = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
             Else
-                mstrCode = String.Empty
+                mNumberGroup = String.Empty
             End If
         End If
-        LoadComboBox()
-        LoadReceiptType(Me.dtpMonthYear.Value.Date)
+        LoadIncome()
+        LoadExportCombo(Me.dtpMonthYear.Value.Date)
         mLoadMonthYear()
         ' The day is fixed at 1, so the picker holds a month rather than a specific date.
         Me.dtpMonthYear.Value = New DateTime(year, month, 1)
@@ -42,9 +42,9 @@ Partial Public Class frmReceipt
         mFirstLoad = False
         LoadInfoToControl()
         mFirstLoad = True
-        pnlContainer.Visible = False
-        Me.ContextMenuStrip = pnlContainer
-        pnlContainer.Opacity = 0
+        ContextMenuStrip1.Visible = False
+        Me.ContextMenuStrip = ContextMenuStrip1
+        ContextMenuStrip1.Opacity = 0
     End Sub
     Private Sub ClearWhenLoadForm()
         txtObjectAddress.Text = String.Empty
@@ -80,17 +80,17 @@ Partial Public Class frmReceipt
             Me.dtpMonthYear.Enabled = True
             Me.cbxObjectName.Enabled = False
             Me.cbxExport.Enabled = False
-            ToolStripButtonChoose.Enabled = True
-            ToolStripButtonRemove.Enabled = True
-            ToolStripButtonCopyStores.Enabled = True
-            ToolStripButtonClearAll.Enabled = True
-            txtObjectAddress.BackColor = back
-            txtObjectName.BackColor = back
-            txtDoccument.BackColor = back
-            txtDescription.BackColor = back
-            txtNumber.BackColor = back
-            CType(txtAmount, SMControl.NumberTextBox).BackColor = back
-            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = back
+            btnAdd.Enabled = True
+            btnDelete.Enabled = True
+            btnPrint.Enabled = True
+            btnSave.Enabled = True
+            txtObjectAddress.BackColor = ijd
+            txtObjectName.BackColor = ijd
+            txtDoccument.BackColor = ijd
+            txtDescription.BackColor = ijd
+            txtNumber.BackColor = ijd
+            CType(txtAmount, SMControl.NumberTextBox).BackColor = ijd
+            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = ijd
             rdInputType1.Enabled = False
             rdInputType2.Enabled = False
             rdInputType3.Enabled = False
@@ -125,16 +125,16 @@ Partial Public Class frmReceipt
                 Me.cbxObjectName.Enabled = False
             End If
             ' ClearAll is not touched in Update or Insert, so it keeps its Browse state.
-            ToolStripButtonChoose.Enabled = False
-            ToolStripButtonRemove.Enabled = False
-            ToolStripButtonCopyStores.Enabled = False
-            txtObjectAddress.BackColor = front
+            btnAdd.Enabled = False
+            btnDelete.Enabled = False
+            btnPrint.Enabled = False
+            txtObjectAddress.BackColor = ije
 
-            txtObjectName.BackColor = front
-            txtDoccument.BackColor = front
-            txtDescription.BackColor = front
-            CType(txtAmount, SMControl.NumberTextBox).BackColor = front
-            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = front
+            txtObjectName.BackColor = ije
+            txtDoccument.BackColor = ije
+            txtDescription.BackColor = ije
+            CType(txtAmount, SMControl.NumberTextBox).BackColor = ije
+            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = ije
             ' rdInputType5 is never enabled or disabled by this method. It keeps whatever state it
             ' already had.
             rdInputType1.Enabled = True
@@ -174,15 +174,15 @@ Partial Public Class frmReceipt
                 Me.cbxExport.Enabled = False
                 Me.cbxObjectName.Enabled = False
             End If
-            ToolStripButtonChoose.Enabled = False
-            ToolStripButtonRemove.Enabled = False
-            ToolStripButtonCopyStores.Enabled = False
-            txtObjectAddress.BackColor = front
-            txtObjectName.BackColor = front
-            txtDoccument.BackColor = front
-            txtDescription.BackColor = front
-            CType(txtAmount, SMControl.NumberTextBox).BackColor = front
-            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = front
+            btnAdd.Enabled = False
+            btnDelete.Enabled = False
+            btnPrint.Enabled = False
+            txtObjectAddress.BackColor = ije
+            txtObjectName.BackColor = ije
+            txtDoccument.BackColor = ije
+            txtDescription.BackColor = ije
+            CType(txtAmount, SMControl.NumberTextBox).BackColor = ije
+            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = ije
 
             rdInputType1.Enabled = True
             rdInputType2.Enabled = True
@@ -191,16 +191,16 @@ Partial Public Class frmReceipt
         End If
 
 
-        SMmodule.mSetButtonContainerEnableChanged(pnlToolBar, mblnEnable)
+        SMmodule.mSetButtonContainerEnableChanged(GroupBox2, mblnEnable)
 
         ' This runs after the toolbar container is enabled, so a history view keeps the list empty
         ' and the month fixed in every mode.
         If Not strHistory = String.Empty Then
-            ToolStripButtonRemove.Enabled = False
-            ToolStripButtonCopyStores.Enabled = False
-            ToolStripButtonClearAll.Enabled = False
-            ToolStripButtonClose.Enabled = True
-            ToolStripButtonChoose.Enabled = False
+            btnDelete.Enabled = False
+            btnPrint.Enabled = False
+            btnSave.Enabled = False
+            btnCancel.Enabled = True
+            btnAdd.Enabled = False
             dtpMonthYear.Enabled = False
             lstInformation.Items.Clear()
         End If
@@ -210,9 +210,9 @@ Partial Public Class frmReceipt
         ' history block above. Remove, CopyStores and ClearAll stay disabled whatever the mode.
         If Not CloseBookBus.GetItemByKey(dtpMonthYear.Value.Month, dtpMonthYear.Value.Year) Is Nothing Then
             If CloseBookBus.GetItemByKey(dtpMonthYear.Value.Month, dtpMonthYear.Value.Year).Status = True Then
-                ToolStripButtonRemove.Enabled = False
-                ToolStripButtonCopyStores.Enabled = False
-                ToolStripButtonClearAll.Enabled = False
+                btnDelete.Enabled = False
+                btnPrint.Enabled = False
+                btnSave.Enabled = False
             End If
 
         End If
@@ -265,7 +265,7 @@ Partial Public Class frmReceipt
                 Me.lstInformation.Focus()
                 Me.lstInformation.Items.Item(0).Selected = True
             End If
-            Me.lblHistoryAmount.Text = Me.lstInformation.Items.Count & mStrLang(2101)
+            Me.lblHistoryAmount.Text = Me.lstInformation.Items.Count & strLang(2101)
         Catch ex As System.Exception
             mShowException(ex)
         End Try
@@ -311,7 +311,7 @@ Partial Public Class frmReceipt
             txtDoccument.Text = obj.Doccument
             txtAmount.Text = obj.Amount
             CType(txtCustomerID, SMControl.MaskTextBox).Text = obj.CustomerID
-            cbxObjectName_SelectedIndexChanged()
+            CalculateCloseAmount()
             If Not obj.StoreID = String.Empty Then
                 lblStoreName.Text = CType(StoreBus.GetItemByKey(obj.StoreID), StoreEntity).Name
             End If

@@ -1,4 +1,4 @@
-Imports BussinessTier
+﻿Imports BussinessTier
 Imports EntityTier
 Imports SMmodule
 
@@ -11,7 +11,6 @@ Partial Public Class frmReceiptBank
     Dim strHistoryStoreSign As String
     Dim CTRLNOTYETCOLOR As Color
     Dim CTRLNEEDINPUTCOLOR As Color
-    Dim _originName As String
 
     Private isLoading As Boolean
     Private Sub frmReceiptBank_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -27,35 +26,35 @@ Partial Public Class frmReceiptBank
                 strHistoryStoreSign = String.Empty
             End If
         End If
-        SetComboBank()
+        inz()
 
-        Call SetupResourcesToComboBox()
-        Me.CustomToday(Me.dtpDate.Value.Date)
+        Call iny()
+        Me.inq(Me.dtpThang.Value.Date)
         Call GetMaterialMaxNumber()
         ' Month and year must be set before the form loads; a month outside 1 to 12 or an invalid
         ' year makes this Date constructor throw.
-        Me.dtpDate.Value = New Date(Me.year, Me.month, 1)
+        Me.dtpThang.Value = New Date(Me.year, Me.month, 1)
         Call FillListView(Me.month, Me.year)
 
         ' isLoading is False only while this one handler runs; once loading ends it stays True.
         Me.isLoading = False
-        Me.radIncome_CheckedChanged()
+        Me.iob(Nothing, Nothing)
         Me.isLoading = True
 
     End Sub
 
     Private Sub ClearDetail()
-        Me.txtAccountNoID.Text = String.Empty
-        Me.txtAccountNoName.Text = String.Empty
-        Me.txtCurrencyID.Text = String.Empty
-        Me.txtCurrencyName.Text = String.Empty
-        Me.txtExRate.Text = String.Empty
-        CType(Me.txtRefNo, TextBox).Text = String.Empty
+        Me.txtObjectID.Text = String.Empty
+        Me.txtObjectName.Text = String.Empty
+        Me.txtNumber.Text = String.Empty
+        Me.txtObjectAddress.Text = String.Empty
+        Me.txtAmount.Text = String.Empty
+        CType(Me.txtDoccument, TextBox).Text = String.Empty
         CType(Me.txtDescription, TextBox).Text = String.Empty
         CType(Me.txtBankID, TextBox).Text = String.Empty
         Me.txtBankName.Text = String.Empty
         ' Resets to the default date for the form's month and year, not to today.
-        Me.dtpDetailDate.Value = CType(mStrDefaultDateByMonthYear(Me.month, Me.year), Date)
+        Me.dtpDate.Value = CType(mStrDefaultDateByMonthYear(Me.month, Me.year), Date)
         Me.cboExport.SelectedIndex = -1
         Me.cboIncome.SelectedIndex = -1
     End Sub
@@ -66,27 +65,27 @@ Partial Public Class frmReceiptBank
     ''' </summary>
     Private Sub SetDisplayButtons(ByVal enable As String)
         If enable.ToUpper = g.ax(736423642) Then
-            Me.txtAccountNoID.ReadOnly = True
-            CType(Me.txtRefNo, TextBox).ReadOnly = True
-            Me.txtAccountNoName.ReadOnly = True
-            Me.txtCurrencyID.ReadOnly = True
-            Me.txtCurrencyName.ReadOnly = True
-            Me.txtExRate.ReadOnly = True
+            Me.txtObjectID.ReadOnly = True
+            CType(Me.txtDoccument, TextBox).ReadOnly = True
+            Me.txtObjectName.ReadOnly = True
+            Me.txtNumber.ReadOnly = True
+            Me.txtObjectAddress.ReadOnly = True
+            Me.txtAmount.ReadOnly = True
             CType(Me.txtDescription, TextBox).ReadOnly = True
-            Me.dtpDetailDate.Enabled = False
-            Me.dtpDate.Enabled = True
-            Me.dtpFromDate.Enabled = True
+            Me.dtpDate.Enabled = False
+            Me.dtpThang.Enabled = True
+            Me.cboStore.Enabled = True
             Me.btnAdd.Enabled = True
             Me.btnDelete.Enabled = True
-            Me.btnSave.Enabled = True
+            Me.btnEdit.Enabled = True
 
-            Me.txtAccountNoID.BackColor = Me.CTRLNOTYETCOLOR
-            Me.txtAccountNoName.BackColor = Me.CTRLNOTYETCOLOR
-            Me.txtCurrencyID.BackColor = Me.CTRLNOTYETCOLOR
-            Me.txtCurrencyName.BackColor = Me.CTRLNOTYETCOLOR
-            Me.txtExRate.BackColor = Me.CTRLNOTYETCOLOR
+            Me.txtObjectID.BackColor = Me.CTRLNOTYETCOLOR
+            Me.txtObjectName.BackColor = Me.CTRLNOTYETCOLOR
+            Me.txtNumber.BackColor = Me.CTRLNOTYETCOLOR
+            Me.txtObjectAddress.BackColor = Me.CTRLNOTYETCOLOR
+            Me.txtAmount.BackColor = Me.CTRLNOTYETCOLOR
             CType(Me.txtDescription, TextBox).BackColor = Me.CTRLNOTYETCOLOR
-            CType(Me.txtRefNo, TextBox).BackColor = Me.CTRLNOTYETCOLOR
+            CType(Me.txtDoccument, TextBox).BackColor = Me.CTRLNOTYETCOLOR
 
             CType(Me.txtBankID, TextBox).ReadOnly = True
             CType(Me.txtBankID, TextBox).BackColor = Me.CTRLNOTYETCOLOR
@@ -104,25 +103,25 @@ Partial Public Class frmReceiptBank
             Me.cboIncome.Enabled = False
 
         ElseIf enable.ToUpper = g.ax(736421666) Then
-            Me.txtAccountNoID.ReadOnly = False
-            CType(Me.txtRefNo, TextBox).ReadOnly = False
-            Me.txtAccountNoName.ReadOnly = False
-            Me.txtCurrencyID.ReadOnly = False
-            Me.txtCurrencyName.ReadOnly = False
-            Me.txtExRate.ReadOnly = False
+            Me.txtObjectID.ReadOnly = False
+            CType(Me.txtDoccument, TextBox).ReadOnly = False
+            Me.txtObjectName.ReadOnly = False
+            Me.txtNumber.ReadOnly = False
+            Me.txtObjectAddress.ReadOnly = False
+            Me.txtAmount.ReadOnly = False
             CType(Me.txtDescription, TextBox).ReadOnly = False
-            Me.dtpDetailDate.Enabled = True
-            Me.dtpDate.Enabled = False
-            Me.dtpFromDate.Enabled = False
+            Me.dtpDate.Enabled = True
+            Me.dtpThang.Enabled = False
+            Me.cboStore.Enabled = False
             Me.btnAdd.Enabled = False
             Me.btnDelete.Enabled = False
 
-            Me.txtAccountNoID.BackColor = Me.CTRLNEEDINPUTCOLOR
-            Me.txtAccountNoName.BackColor = Me.CTRLNEEDINPUTCOLOR
-            Me.txtCurrencyID.BackColor = Me.CTRLNEEDINPUTCOLOR
-            Me.txtCurrencyName.BackColor = Me.CTRLNEEDINPUTCOLOR
+            Me.txtObjectID.BackColor = Me.CTRLNEEDINPUTCOLOR
+            Me.txtObjectName.BackColor = Me.CTRLNEEDINPUTCOLOR
+            Me.txtNumber.BackColor = Me.CTRLNEEDINPUTCOLOR
+            Me.txtObjectAddress.BackColor = Me.CTRLNEEDINPUTCOLOR
             CType(Me.txtDescription, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
-            CType(Me.txtRefNo, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
+            CType(Me.txtDoccument, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
 
             CType(Me.txtBankID, TextBox).ReadOnly = False
             CType(Me.txtBankID, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
@@ -150,7 +149,7 @@ Partial Public Class frmReceiptBank
                 Me.cboIncome.Enabled = True
                 Me.cboExport.Enabled = False
                 ' Income overrides the unlock above: RefNo stays read-only in this mode.
-                CType(Me.txtRefNo, TextBox).ReadOnly = True
+                CType(Me.txtDoccument, TextBox).ReadOnly = True
 
             ElseIf Me.radOther.Checked = True Then
                 Me.cboIncome.Enabled = False
@@ -171,35 +170,35 @@ Partial Public Class frmReceiptBank
             ' Appending String.Empty turns a Nothing SelectedValue into "", so no selection counts
             ' as empty and leaves the account and ref fields editable.
             If Me.cboExport.SelectedValue & String.Empty <> String.Empty Then
-                Me.txtAccountNoID.ReadOnly = True
-                Me.txtAccountNoName.ReadOnly = True
-                CType(Me.txtRefNo, TextBox).ReadOnly = True
+                Me.txtObjectID.ReadOnly = True
+                Me.txtObjectName.ReadOnly = True
+                CType(Me.txtDoccument, TextBox).ReadOnly = True
 
-                Me.txtAccountNoID.BackColor = Me.CTRLNOTYETCOLOR
-                Me.txtAccountNoName.BackColor = Me.CTRLNOTYETCOLOR
-                CType(Me.txtRefNo, TextBox).BackColor = Me.CTRLNOTYETCOLOR
+                Me.txtObjectID.BackColor = Me.CTRLNOTYETCOLOR
+                Me.txtObjectName.BackColor = Me.CTRLNOTYETCOLOR
+                CType(Me.txtDoccument, TextBox).BackColor = Me.CTRLNOTYETCOLOR
             Else
-                Me.txtAccountNoID.ReadOnly = False
-                Me.txtAccountNoName.ReadOnly = False
-                CType(Me.txtRefNo, TextBox).ReadOnly = False
+                Me.txtObjectID.ReadOnly = False
+                Me.txtObjectName.ReadOnly = False
+                CType(Me.txtDoccument, TextBox).ReadOnly = False
 
-                Me.txtAccountNoID.BackColor = Me.CTRLNEEDINPUTCOLOR
-                Me.txtAccountNoName.BackColor = Me.CTRLNEEDINPUTCOLOR
-                CType(Me.txtRefNo, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
+                Me.txtObjectID.BackColor = Me.CTRLNEEDINPUTCOLOR
+                Me.txtObjectName.BackColor = Me.CTRLNEEDINPUTCOLOR
+                CType(Me.txtDoccument, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
             End If
 
-            Me.txtCurrencyID.ReadOnly = False
-            Me.txtCurrencyName.ReadOnly = False
-            Me.txtExRate.ReadOnly = False
+            Me.txtNumber.ReadOnly = False
+            Me.txtObjectAddress.ReadOnly = False
+            Me.txtAmount.ReadOnly = False
             CType(Me.txtDescription, TextBox).ReadOnly = False
-            Me.dtpDetailDate.Enabled = True
-            Me.dtpDate.Enabled = False
-            Me.dtpFromDate.Enabled = False
+            Me.dtpDate.Enabled = True
+            Me.dtpThang.Enabled = False
+            Me.cboStore.Enabled = False
             Me.btnAdd.Enabled = False
             Me.btnDelete.Enabled = False
 
-            Me.txtCurrencyID.BackColor = Me.CTRLNEEDINPUTCOLOR
-            Me.txtCurrencyName.BackColor = Me.CTRLNEEDINPUTCOLOR
+            Me.txtNumber.BackColor = Me.CTRLNEEDINPUTCOLOR
+            Me.txtObjectAddress.BackColor = Me.CTRLNEEDINPUTCOLOR
             CType(Me.txtDescription, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
 
             CType(Me.txtBankID, TextBox).ReadOnly = False
@@ -229,7 +228,7 @@ Partial Public Class frmReceiptBank
 
                 ' This must come after the export branch above: an income receipt always gets a
                 ' read-only RefNo, even when no export is selected.
-                CType(Me.txtRefNo, TextBox).ReadOnly = True
+                CType(Me.txtDoccument, TextBox).ReadOnly = True
 
             ElseIf Me.radOther.Checked = True Then
                 Me.cboIncome.Enabled = False
@@ -246,30 +245,30 @@ Partial Public Class frmReceiptBank
             End If
 
         End If
-        Call mSetButtonContainerEnableChanged(Me.txtReceiptNoValidated, Me._originName)
+        Call mSetButtonContainerEnableChanged(Me.GroupBox1, Me.vReceiptID)
         ' History mode runs after the mode branches, so it overrides their button states and
         ' empties the list.
         If strHistory <> String.Empty Then
 
             Me.btnAdd.Enabled = False
             Me.btnDelete.Enabled = False
-            Me.btnSave.Enabled = False
-            Me.btnCancel.Enabled = True
-            Me.dtpFromDate.Enabled = False
-            Me.dtpDate.Enabled = False
+            Me.btnEdit.Enabled = False
+            Me.btnExit.Enabled = True
+            Me.cboStore.Enabled = False
+            Me.dtpThang.Enabled = False
 
-            Me.lvwReceiptBank.Items.Clear()
+            Me.lsv.Items.Clear()
         End If
 
         ' This closed-book check runs last, so a closed month disables Add, Delete and Save
         ' whatever mode or history state set above. It is keyed on the list date, not the detail
         ' date. A missing close-book record leaves the buttons as they are.
-        If DirectCast(CloseBookBus.GetItemByKey(Me.dtpDate.Value.Month, Me.dtpDate.Value.Year), CloseBookEntity) Is Nothing = False Then
+        If DirectCast(CloseBookBus.GetItemByKey(Me.dtpThang.Value.Month, Me.dtpThang.Value.Year), CloseBookEntity) Is Nothing = False Then
 
-            If DirectCast(CloseBookBus.GetItemByKey(Me.dtpDate.Value.Month, Me.dtpDate.Value.Year), CloseBookEntity).Status = True Then
+            If DirectCast(CloseBookBus.GetItemByKey(Me.dtpThang.Value.Month, Me.dtpThang.Value.Year), CloseBookEntity).Status = True Then
                 Me.btnAdd.Enabled = False
                 Me.btnDelete.Enabled = False
-                Me.btnSave.Enabled = False
+                Me.btnEdit.Enabled = False
             End If
 
         End If
@@ -292,7 +291,7 @@ Partial Public Class frmReceiptBank
     ''' </summary>
     Private Sub FillListView(ByVal month As Integer, ByVal year As Integer, Optional ByVal strStoreCode As String = "")
         Try
-            Me.lvwReceiptBank.Items.Clear()
+            Me.lsv.Items.Clear()
             ' In history mode the list is left cleared and the totals labels are not rewritten.
             If strHistory <> String.Empty Then
                 Exit Sub
@@ -315,7 +314,7 @@ Partial Public Class frmReceiptBank
                     arr(4) = entity.Description
                     arr(5) = mFormatNumber(CDbl(entity.Amount), 0)
                     item = New ListViewItem(arr)
-                    Me.lvwReceiptBank.Items.Add(item)
+                    Me.lsv.Items.Add(item)
                     ' intindex counts only rows actually added, so striping stays alternate when
                     ' the store filter skips receipts: the 2nd, 4th and later even rows are
                     ' shaded.
@@ -331,13 +330,13 @@ Partial Public Class frmReceiptBank
                 End If
 
             Next
-            If Me.lvwReceiptBank.Items.Count > 0 Then
-                Me.lvwReceiptBank.Focus()
-                Me.lvwReceiptBank.Items(0).Selected = True
+            If Me.lsv.Items.Count > 0 Then
+                Me.lsv.Focus()
+                Me.lsv.Items(0).Selected = True
             End If
 
             ' The item count is converted to text implicitly.
-            Me.lblRecordQty_value.Text = Me.lvwReceiptBank.Items.Count
+            Me.lblCount.Text = Me.lsv.Items.Count
             Me.lblSum_value.Text = mFormatNumber(SumAmount, 0)
         Catch ex As Exception
             ' On an error the list may be left partly filled, with the totals not updated.

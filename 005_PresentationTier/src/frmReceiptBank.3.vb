@@ -1,4 +1,4 @@
-Imports System.Windows.Forms.ListView
+﻿Imports System.Windows.Forms.ListView
 Imports BussinessTier
 Imports EntityTier
 Imports SMmodule.SMmodule
@@ -6,11 +6,10 @@ Imports UserCtr
 Partial Public Class frmReceiptBank
     Inherits System.Windows.Forms.Form
 
-    Private imx As String
+    Private imx As String = mXEM
     Private imy As String
     Private imz As Integer
     Private ina As String
-    Private inb As String
     Private inc As String
     Private ind As String
     Private ine As String
@@ -35,29 +34,29 @@ Partial Public Class frmReceiptBank
             ' must stay in step. Only type 4 keeps cboIncome enabled and restores IncomeID. Types
             ' 1 to 3 also reload their own lookup source.
             If k.ReceiptBankType = 1 Then
-                rdoCash.Checked = True
+                radCustomer.Checked = True
                 cboIncome.Enabled = False
                 cboIncome.SelectedIndex = -1
                 Call loadExportInfo()
             ElseIf k.ReceiptBankType = 2 Then
-                rdoTransfer.Checked = True
+                radEmployee.Checked = True
                 cboIncome.Enabled = False
                 cboIncome.SelectedIndex = -1
-                Call loadReceiptInfo()
+                Call inx()
             ElseIf k.ReceiptBankType = 3 Then
-                rdoCheck.Checked = True
+                radVendor.Checked = True
                 cboIncome.Enabled = False
                 cboIncome.SelectedIndex = -1
-                Call loadPayrollInfo()
+                Call inw()
             ElseIf k.ReceiptBankType = 4 Then
-                rdoIncome.Checked = True
+                radIncome.Checked = True
                 cboIncome.SelectedValue = k.IncomeID
             ElseIf k.ReceiptBankType = 5 Then
-                rdoLend.Checked = True
+                radCashToBank.Checked = True
                 cboIncome.Enabled = False
                 cboIncome.SelectedIndex = -1
             ElseIf k.ReceiptBankType = 6 Then
-                rdoOther.Checked = True
+                radOther.Checked = True
                 cboIncome.Enabled = False
                 cboIncome.SelectedIndex = -1
             End If
@@ -97,7 +96,7 @@ Partial Public Class frmReceiptBank
                     mitem.TextVN = "Số phiếu xuất kho: " & sentry.Sign & ink & sentry.Number & ink & "Ngày " & CStr(sentry.Date.ToString("dd/MM/yyyy")) & ink & sentry.CustomerName
                     mitem.TextEN = "Số phiếu xuất kho: " & sentry.Sign & ink & sentry.Number & ink & "Ngày " & CStr(sentry.Date.ToString("dd/MM/yyyy")) & ink & sentry.CustomerName
                     mlist.Add(mitem)
-                    mLoadComboBox(cboExport, mlist, "ID", "TextVN", "TextEN")
+                    mLoadComboBox(cboExport, mlist, "ValueMember", "TextVN", "TextEN")
                 End If
                 cboExport.SelectedValue = k.ExportID & String.Empty
             End If
@@ -106,13 +105,13 @@ Partial Public Class frmReceiptBank
             If k.StoreID = String.Empty Then
                 Exit Sub
             Else
-                txtStoreName.Text = StoreBus.GetItemByKey(k.StoreID).Name
+                lblStoreName_value.Text = StoreBus.GetItemByKey(k.StoreID).Name
             End If
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub lvwReceiptBank_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lvwReceiptBank_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv.SelectedIndexChanged
         ' Selection changes load a record only when imx equals mXEM, so clicking the list during
         ' add or edit does not overwrite what is being typed.
         If imx <> mXEM Then
@@ -123,7 +122,7 @@ Partial Public Class frmReceiptBank
         id = String.Empty
         ' Only the first selected row is used. imz remembers its position so Save and delete can
         ' update or remove that row.
-        For Each k In lvwReceiptBank.SelectedItems
+        For Each k In lsv.SelectedItems
             id = k.SubItems(0).Text & String.Empty
             imz = k.Index
             Exit For
@@ -134,26 +133,26 @@ Partial Public Class frmReceiptBank
         imy = id
         loadInfo(id)
     End Sub
-    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         imx = mSINH
-        setButtonEdit(imx)
-        clearInfo()
+        SetDisplayButtons(imx)
+        ClearDetail()
 
         dtpDate.Focus()
-        mSetCaptionForButton(btnSave, ine, inf)
-        mSetIconButton(btnSave, 2)
-        btnSave.Enabled = True
-        mSetCaptionForButton(btnPrint, ini, inj)
-        mSetIconButton(btnPrint, 2)
+        mSetCaptionForButton(btnEdit, ine, inf)
+        mSetIconButton(btnEdit, 2)
+        btnEdit.Enabled = True
+        mSetCaptionForButton(btnExit, ini, inj)
+        mSetIconButton(btnExit, 2)
         ' The number is ina, then inb and ink when inb is not empty, then the date as yyMM, then
         ' the next sequence. For example, ina "PT" with an empty inb gives "PT" + "2403" +
         ' sequence. The sequence is counted from the month and year fields, not from dtpDate.
-        txtNumber.Text = CStr(ina & IIf(inb = String.Empty, String.Empty, inb & ink) & dtpDate.Value.ToString("yyMM").Replace("/", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID))
+        txtNumber.Text = CStr(ina & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ink) & dtpDate.Value.ToString("yyMM").Replace("/", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID))
     End Sub
 
-    Private Sub offSelectEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub offSelectEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         If imx = mXEM Then
-            If lvwReceiptBank.Items.Count = 0 Then
+            If lsv.Items.Count = 0 Then
                 Exit Sub
             End If
             Dim closeDateEntity As CloseDateEntity
@@ -175,14 +174,14 @@ Partial Public Class frmReceiptBank
                 End If
             End If
             imx = mSUA
-            setButtonEdit(imx)
-            mSetCaptionForButton(btnSave, ine, inf)
-            mSetIconButton(btnSave, 2)
-            mSetCaptionForButton(btnPrint, ini, inj)
-            mSetIconButton(btnPrint, 2)
+            SetDisplayButtons(imx)
+            mSetCaptionForButton(btnEdit, ine, inf)
+            mSetIconButton(btnEdit, 2)
+            mSetCaptionForButton(btnExit, ini, inj)
+            mSetIconButton(btnExit, 2)
             txtDescription.Focus()
             ' Lend and income vouchers keep the object ID read-only while editing.
-            If rdoLend.Checked Or rdoIncome.Checked Then
+            If radCashToBank.Checked Or radIncome.Checked Then
                 txtObjectID.ReadOnly = True
             End If
         ElseIf imx = mSINH Or imx = mSUA Then
@@ -193,36 +192,36 @@ Partial Public Class frmReceiptBank
             ' mXEM and refreshes.
             Save()
             imx = mXEM
-            setButtonEdit(imx)
-            mSetCaptionForButton(btnSave, inc, ind)
-            mSetIconButton(btnSave, 1)
-            mSetCaptionForButton(btnPrint, ing, inh)
-            mSetIconButton(btnPrint, 1)
-            refreshAfterSave()
+            SetDisplayButtons(imx)
+            mSetCaptionForButton(btnEdit, inc, ind)
+            mSetIconButton(btnEdit, 1)
+            mSetCaptionForButton(btnExit, ing, inh)
+            mSetIconButton(btnExit, 1)
+            ioa()
         End If
     End Sub
 
-    Private Sub closDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub closDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' imx is compared in upper case here and in Save.
         If imx.ToUpper = mXEM Then
             Me.Close()
         Else
             imx = mXEM
-            clearInfo()
-            setButtonEdit(imx)
+            ClearDetail()
+            SetDisplayButtons(imx)
 
             ' Cancelling reloads imy to restore the values the edit replaced.
             loadInfo(imy)
-            mSetCaptionForButton(btnSave, inc, ind)
-            mSetIconButton(btnSave, 1)
-            mSetCaptionForButton(btnPrint, ing, inh)
-            mSetIconButton(btnPrint, 1)
+            mSetCaptionForButton(btnEdit, inc, ind)
+            mSetIconButton(btnEdit, 1)
+            mSetCaptionForButton(btnExit, ing, inh)
+            mSetIconButton(btnExit, 1)
 
         End If
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If lvwReceiptBank.Items.Count = 0 Then
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        If lsv.Items.Count = 0 Then
             Exit Sub
         End If
         Dim closeDateEntity As CloseDateEntity
@@ -240,26 +239,26 @@ Partial Public Class frmReceiptBank
             End If
         End If
         If mShowMessage(mTitleDelete, mDescriptionDelete, "Bạn có chắc muốn xoá phiếu " & txtNumber.Text & " này không?", mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
-            clearInfo()
+            ClearDetail()
             ' The record is kept and its status set to 0 instead of being removed. The form is
             ' cleared first, so nothing of the deleted voucher stays on screen.
             ReceiptBankBus.UpdateStatus(imy, 0)
             ' imz can point past the end if the list has been reloaded since it was set, so the
             ' row is removed only while the index is still in range.
-            If imz < lvwReceiptBank.Items.Count Then
-                lvwReceiptBank.Items.RemoveAt(imz)
+            If imz < lsv.Items.Count Then
+                lsv.Items.RemoveAt(imz)
             End If
-            If lvwReceiptBank.Items.Count > 0 Then
-                lvwReceiptBank.Focus()
-                lvwReceiptBank.Items(0).Selected = True
+            If lsv.Items.Count > 0 Then
+                lsv.Focus()
+                lsv.Items(0).Selected = True
             End If
-            lblTotal.Text = lvwReceiptBank.Items.Count & " phiếu"
+            lblCount.Text = lsv.Items.Count & " phiếu"
         Else
             Exit Sub
         End If
     End Sub
 
-    Private Sub btnReload_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnReload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         If imy <> String.Empty Then
             Call printReceiptBank()
         End If
@@ -291,7 +290,7 @@ Partial Public Class frmReceiptBank
 
         ' The voucher date must fall in the same month and year as dtpDateReport, which is the
         ' working period.
-        If dtpDate.Value.Month <> dtpDateReport.Value.Month Or dtpDate.Value.Year <> dtpDateReport.Value.Year Then
+        If dtpDate.Value.Month <> dtpThang.Value.Month Or dtpDate.Value.Year <> dtpThang.Value.Year Then
             mShowMessage(mTitleMessageWarning, String.Empty, "Ngày không thuộc kỳ làm viêc.", mStrCaptionMessage)
             dtpDate.Focus()
             Return False
@@ -304,13 +303,13 @@ Partial Public Class frmReceiptBank
         End If
 
         'Nếu là phiếu chi hoặc thu
-        If ((rdoCash.Checked Or rdoCheck.Checked Or rdoTransfer.Checked) And txtObjectName.Text = String.Empty) And _
+        If ((radCustomer.Checked Or radVendor.Checked Or radEmployee.Checked) And txtObjectName.Text = String.Empty) And _
                 (cboExport.SelectedValue & String.Empty = String.Empty) Then
             mShowMessage(mTitleMessageWarning, mTitleMessageWarning, "Bạn phải chọn đối tượng là một khách hàng, một nhà cung cấp hoặc số phiếu xuất kho.", mStrCaptionMessage)
             txtObjectID.Focus()
             Return False
         End If
-        If rdoIncome.Checked And cboIncome.SelectedValue & String.Empty = String.Empty Then
+        If radIncome.Checked And cboIncome.SelectedValue & String.Empty = String.Empty Then
             mShowMessage(mTitleMessageWarning, mTitleMessageWarning, "Bạn phải chọn một mục thu.", mStrCaptionMessage)
             cboIncome.Focus()
             cboIncome.DroppedDown = True
@@ -321,7 +320,7 @@ Partial Public Class frmReceiptBank
             ' so the save goes ahead under the replacement number.
             If ReceiptBankBus.IsExistNumber(txtNumber.Text, month, year, mStoreID) Then
                 mShowMessage(mTitleMessageError, mTitleMessageWarning, "Đã tồn tại số  " & txtNumber.Text & " trong cơ sở dữ liệu.", mStrCaptionMessage)
-                txtNumber.Text = ina & IIf(inb = String.Empty, String.Empty, inb & ink) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
+                txtNumber.Text = ina & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ink) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
             End If
         End If
         ' An empty amount is stored as "0" so mGetNumBerSQL and the list column get a number.
@@ -359,18 +358,18 @@ Partial Public Class frmReceiptBank
                     .BankID = txtBankID.Text
                     .BankName = txtBankName.Text
                     .ExportID = cboExport.SelectedValue & String.Empty
-                    If rdoCash.Checked Then
+                    If radCustomer.Checked Then
                         .ReceiptBankType = 1
-                    ElseIf rdoTransfer.Checked Then
+                    ElseIf radEmployee.Checked Then
                         .ReceiptBankType = 2
-                    ElseIf rdoCheck.Checked Then
+                    ElseIf radVendor.Checked Then
                         .ReceiptBankType = 3
-                    ElseIf rdoIncome.Checked Then
+                    ElseIf radIncome.Checked Then
                         .ReceiptBankType = 4
                         .IncomeID = cboIncome.SelectedValue & String.Empty
-                    ElseIf rdoLend.Checked Then
+                    ElseIf radCashToBank.Checked Then
                         .ReceiptBankType = 5
-                    ElseIf rdoOther.Checked Then
+                    ElseIf radOther.Checked Then
                         .ReceiptBankType = 6
                     End If
                 End With
@@ -390,9 +389,9 @@ Partial Public Class frmReceiptBank
                 escreationdate = New ListViewItem(eadded)
                 ' The new row goes to the top and imz is set to 0, so an edit straight after this
                 ' save updates this row.
-                lvwReceiptBank.Items.Insert(0, escreationdate)
+                lsv.Items.Insert(0, escreationdate)
                 imz = 0
-                lblTotal.Text = lvwReceiptBank.Items.Count & " phiếu"
+                lblCount.Text = lsv.Items.Count & " phiếu"
             ElseIf imx.ToUpper = mSUA Then
                 Dim r As ReceiptBankEntity
                 r = ReceiptBankBus.GetItemByKey(imy)
@@ -417,18 +416,18 @@ Partial Public Class frmReceiptBank
                     .BankID = txtBankID.Text
                     .BankName = txtBankName.Text
                     .ExportID = cboExport.SelectedValue & String.Empty
-                    If rdoCash.Checked Then
+                    If radCustomer.Checked Then
                         .ReceiptBankType = 1
-                    ElseIf rdoTransfer.Checked Then
+                    ElseIf radEmployee.Checked Then
                         .ReceiptBankType = 2
-                    ElseIf rdoCheck.Checked Then
+                    ElseIf radVendor.Checked Then
                         .ReceiptBankType = 3
-                    ElseIf rdoIncome.Checked Then
+                    ElseIf radIncome.Checked Then
                         .ReceiptBankType = 4
                         .IncomeID = cboIncome.SelectedValue & String.Empty
-                    ElseIf rdoLend.Checked Then
+                    ElseIf radCashToBank.Checked Then
                         .ReceiptBankType = 5
-                    ElseIf rdoOther.Checked Then
+                    ElseIf radOther.Checked Then
                         .ReceiptBankType = 6
                     End If
                 End With
@@ -438,9 +437,9 @@ Partial Public Class frmReceiptBank
                 ReceiptBankBus.UpdateStatusByRootID(r.RootID, 2)
                 ReceiptBankBus.AddNew(r)
                 imy = r.ID
-                If imz < lvwReceiptBank.Items.Count Then
+                If imz < lsv.Items.Count Then
                     Dim item As ListViewItem
-                    item = lvwReceiptBank.Items(imz)
+                    item = lsv.Items(imz)
                     ' Column 0 holds the ID that the selection handler loads. Moving it to the new
                     ' version's ID means the next click loads the latest version, not the one
                     ' marked with status 2.
@@ -465,7 +464,7 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub onChangeStore(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub onChangeStore(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged, dtpThang.ValueChanged
         Dim storeID As String
         ' Index 0 is passed as an empty store ID filter.
         If cboStore.SelectedIndex = 0 Then
@@ -473,13 +472,13 @@ Partial Public Class frmReceiptBank
         Else
             storeID = cboStore.SelectedValue & String.Empty
         End If
-        Call setButtonEdit(imx)
+        Call SetDisplayButtons(imx)
         imy = String.Empty
-        Call clearInfo()
+        Call ClearDetail()
         ' The month and year fields set here drive number generation and the duplicate check.
-        month = Me.dtpDateReport.Value.Month
-        year = Me.dtpDateReport.Value.Year
-        loadReceiptBankIntoListview(dtpDateReport.Value.Month, dtpDateReport.Value.Year, storeID)
+        month = Me.dtpThang.Value.Month
+        year = Me.dtpThang.Value.Year
+        FillListView(dtpThang.Value.Month, dtpThang.Value.Year, storeID)
     End Sub
     Private Sub loadExportInfo()
         Try

@@ -1,4 +1,4 @@
-Imports BussinessTier
+﻿Imports BussinessTier
 Imports SMModule
 Imports EntityTier
 Imports DataAccessTier
@@ -25,9 +25,9 @@ Partial Public Class frmReceiptBank
                 Dim o As New ObjectForListBox(V.ID, V.ID & ink & V.Name)
                 arrsearch.Add(o)
             Next
-            cboCustomerCode.ValueMember = "ID"
-            cboCustomerCode.DisplayMember = "FullName"
-            cboCustomerCode.SetArrSoucre = arrsearch
+            txtObjectID.ValueMember = "ID"
+            txtObjectID.DisplayMember = "FullName"
+            txtObjectID.SetArrSoucre = arrsearch
 
         Catch ex As Exception
             SMModule.mShowException(ex)
@@ -46,9 +46,9 @@ Partial Public Class frmReceiptBank
                 Dim o As New ObjectForListBox(E.ID, E.ID & ink & E.Name)
                 arrsearch.Add(o)
             Next
-            cboCustomerCode.ValueMember = "ID"
-            cboCustomerCode.DisplayMember = "FullName"
-            cboCustomerCode.SetArrSoucre = arrsearch
+            txtObjectID.ValueMember = "ID"
+            txtObjectID.DisplayMember = "FullName"
+            txtObjectID.SetArrSoucre = arrsearch
 
         Catch ex As Exception
             SMModule.mShowException(ex)
@@ -60,10 +60,10 @@ Partial Public Class frmReceiptBank
             Dim arrIncome As ArrayList = IncomeBus.GetListArr
             ' An empty income list leaves the department combo bound to whatever it held before.
             If arrIncome.Count > 0 Then
-                cboDepartment.DataSource = arrIncome
-                cboDepartment.DisplayMember = "KeyFullName"
-                cboDepartment.ValueMember = "ID"
-                cboDepartment.SelectedIndex = -1
+                cboIncome.DataSource = arrIncome
+                cboIncome.DisplayMember = "KeyFullName"
+                cboIncome.ValueMember = "ID"
+                cboIncome.SelectedIndex = -1
             End If
 
         Catch ex As Exception
@@ -82,9 +82,9 @@ Partial Public Class frmReceiptBank
                 Dim o As New ObjectForListBox(V.ID, V.ID & ink & V.Name)
                 arrsearch.Add(o)
             Next
-            cboBankCode.ValueMember = "ID"
-            cboBankCode.DisplayMember = "FullName"
-            cboBankCode.SetArrSoucre = arrsearch
+            txtBankID.ValueMember = "ID"
+            txtBankID.DisplayMember = "FullName"
+            txtBankID.SetArrSoucre = arrsearch
 
         Catch ex As Exception
             SMModule.mShowException(ex)
@@ -97,44 +97,44 @@ Partial Public Class frmReceiptBank
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Down And Not Me.cboCustomerCode.blnShowList Then
+        ElseIf e.KeyCode = Keys.Down And Not Me.txtObjectID.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Up And Not Me.cboCustomerCode.blnShowList Then
+        ElseIf e.KeyCode = Keys.Up And Not Me.txtObjectID.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
             ' F4 opens the master list for the chosen payer type, then reloads the combo so
             ' entries added there can be picked. F5 only reloads. Neither works in VIEW mode.
             If imx = "VIEW" Then Exit Sub
-            If rdbCustomer.Checked Then
+            If radCustomer.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand("Customer")
                 Dim frm As New frmCustomerList(item.itemID)
                 mShowFromDialog(frm)
-                inv()
-            ElseIf rdbEmployee.Checked Then
+                loadExportInfo()
+            ElseIf radEmployee.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand("Employee")
                 Dim frm As New frmEmployeeList(item.itemID)
                 mShowFromDialog(frm)
                 inx()
-            ElseIf rdbVendor.Checked Then
+            ElseIf radVendor.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand("Vendor")
                 Dim frm As New frmVendorList(item.itemID)
                 mShowFromDialog(frm)
                 inw()
-            ElseIf rdbMisc.Checked Then
+            ElseIf radIncome.Checked Then
                 iny()
             End If
 
         ElseIf e.KeyCode = Keys.F5 Then
             If imx = "VIEW" Then Exit Sub
-            If rdbCustomer.Checked Then
-                inv()
-            ElseIf rdbEmployee.Checked Then
+            If radCustomer.Checked Then
+                loadExportInfo()
+            ElseIf radEmployee.Checked Then
                 inx()
-            ElseIf rdbVendor.Checked Then
+            ElseIf radVendor.Checked Then
                 inw()
-            ElseIf rdbMisc.Checked Then
+            ElseIf radIncome.Checked Then
                 iny()
-            ElseIf rdbOther.Checked Then
+            ElseIf radOther.Checked Then
             End If
         End If
     End Sub
@@ -143,67 +143,67 @@ Partial Public Class frmReceiptBank
         Try
             ' No lookup runs while the drop-down list is open, so the name is filled only after a
             ' code is chosen.
-            If cboCustomerCode.blnShowList Then Exit Sub
+            If txtObjectID.blnShowList Then Exit Sub
             If imx = "VIEW" Then Exit Sub
-            inr(cboCustomerCode.Text)
+            inr(txtObjectID.Text)
         Catch ex As Exception
             SMModule.mShowException(ex)
         End Try
     End Sub
 
     Private Sub inr(ByVal CustomerID As String)
-        If rdbCustomer.Checked Then
+        If radCustomer.Checked Then
             Dim Customer As CustomerEntity
             Customer = CustomerBus.GetItemByKey(CustomerID)
             If Customer IsNot Nothing Then
-                txtCustomerName.Text = Customer.Name
+                txtObjectName.Text = Customer.Name
 
-                txtCustomerAddress.Text = Customer.Address
+                txtObjectAddress.Text = Customer.Address
 
             Else
                 ' A code that is not found is cleared; the name and address fields are left as
                 ' they were.
-                cboCustomerCode.Text = [String].Empty
+                txtObjectID.Text = [String].Empty
 
             End If
-        ElseIf rdbEmployee.Checked Then
+        ElseIf radEmployee.Checked Then
             Dim E As EmployeeEntity
             E = EmployeeBus.GetItemByKey(CustomerID)
 
             If E IsNot Nothing Then
-                txtCustomerName.Text = E.Name
+                txtObjectName.Text = E.Name
 
-                txtCustomerAddress.Text = E.Address
+                txtObjectAddress.Text = E.Address
 
             Else
 
-                cboCustomerCode.Text = [String].Empty
+                txtObjectID.Text = [String].Empty
 
             End If
-        ElseIf rdbVendor.Checked Then
+        ElseIf radVendor.Checked Then
             Dim V As VendorEntity
             V = VendorBus.GetItemByKey(CustomerID)
             If V IsNot Nothing Then
-                txtCustomerName.Text = V.Name
+                txtObjectName.Text = V.Name
 
-                txtCustomerAddress.Text = V.Address
+                txtObjectAddress.Text = V.Address
             Else
 
-                cboCustomerCode.Text = [String].Empty
+                txtObjectID.Text = [String].Empty
 
             End If
-        ElseIf rdbOtherEmployee.Checked Then
+        ElseIf radCashToBank.Checked Then
             Dim E As EmployeeEntity
             E = EmployeeBus.GetItemByKey(CustomerID)
             If E IsNot Nothing Then
-                txtCustomerName.Text = E.Name
+                txtObjectName.Text = E.Name
 
-                txtCustomerAddress.Text = E.Address
+                txtObjectAddress.Text = E.Address
             Else
-                cboCustomerCode.Text = [String].Empty
+                txtObjectID.Text = [String].Empty
 
             End If
-        ElseIf rdbMisc.Checked Then
+        ElseIf radIncome.Checked Then
 
         End If
     End Sub
@@ -212,9 +212,9 @@ Partial Public Class frmReceiptBank
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Down And Not Me.cboBankCode.blnShowList Then
+        ElseIf e.KeyCode = Keys.Down And Not Me.txtBankID.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Up And Not Me.cboBankCode.blnShowList Then
+        ElseIf e.KeyCode = Keys.Up And Not Me.txtBankID.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
             If imx = "VIEW" Then Exit Sub
@@ -233,15 +233,15 @@ Partial Public Class frmReceiptBank
     Private Sub ioa(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
 
-            If cboBankCode.blnShowList Then Exit Sub
+            If txtBankID.blnShowList Then Exit Sub
             If imx = "VIEW" Then Exit Sub
             Dim bank As BankEntity
-            bank = BankBus.GetItemByKey(cboBankCode.Text)
+            bank = BankBus.GetItemByKey(txtBankID.Text)
             If bank IsNot Nothing Then
                 txtBankName.Text = bank.Name
             Else
                 ' An unknown bank code clears both the code and the bank name.
-                cboBankCode.Text = [String].Empty
+                txtBankID.Text = [String].Empty
                 txtBankName.Text = [String].Empty
             End If
         Catch ex As Exception
@@ -257,111 +257,111 @@ Partial Public Class frmReceiptBank
         ' Each payer type clears the payer fields and the serial. The receivable account combo is
         ' enabled only for customers, the department combo only for miscellaneous income.
         ' Miscellaneous and other make the code read-only.
-        If rdbCustomer.Checked Then
-            inv()
+        If radCustomer.Checked Then
+            loadExportInfo()
 
-            cboCustomerCode.ReadOnly = False
-            cboCustomerCode.Text = [String].Empty
-            txtCustomerName.Text = [String].Empty
-            txtCustomerAddress.Text = [String].Empty
-            cboArccount.Enabled = True
-            txtSerial.Text = [String].Empty
-            cboDepartment.Enabled = False
-            cboDepartment.SelectedIndex = -1
-        ElseIf rdbVendor.Checked Then
+            txtObjectID.ReadOnly = False
+            txtObjectID.Text = [String].Empty
+            txtObjectName.Text = [String].Empty
+            txtObjectAddress.Text = [String].Empty
+            cboExport.Enabled = True
+            txtDoccument.Text = [String].Empty
+            cboIncome.Enabled = False
+            cboIncome.SelectedIndex = -1
+        ElseIf radVendor.Checked Then
             inw()
-            cboCustomerCode.ReadOnly = False
-            cboCustomerCode.Text = [String].Empty
-            txtCustomerName.Text = [String].Empty
-            txtCustomerAddress.Text = [String].Empty
-            cboArccount.Enabled = False
-            cboArccount.SelectedIndex = -1
-            txtSerial.Text = [String].Empty
-            cboDepartment.Enabled = False
-            cboDepartment.SelectedIndex = -1
-        ElseIf rdbMisc.Checked Then
-            cboCustomerCode.ReadOnly = True
-            cboCustomerCode.Text = [String].Empty
-            txtCustomerName.Text = [String].Empty
-            txtCustomerAddress.Text = [String].Empty
-            cboArccount.Enabled = False
-            cboArccount.SelectedIndex = -1
-            txtSerial.Text = [String].Empty
-            cboDepartment.Enabled = True
+            txtObjectID.ReadOnly = False
+            txtObjectID.Text = [String].Empty
+            txtObjectName.Text = [String].Empty
+            txtObjectAddress.Text = [String].Empty
+            cboExport.Enabled = False
+            cboExport.SelectedIndex = -1
+            txtDoccument.Text = [String].Empty
+            cboIncome.Enabled = False
+            cboIncome.SelectedIndex = -1
+        ElseIf radIncome.Checked Then
+            txtObjectID.ReadOnly = True
+            txtObjectID.Text = [String].Empty
+            txtObjectName.Text = [String].Empty
+            txtObjectAddress.Text = [String].Empty
+            cboExport.Enabled = False
+            cboExport.SelectedIndex = -1
+            txtDoccument.Text = [String].Empty
+            cboIncome.Enabled = True
 
-        ElseIf rdbOther.Checked Then
-            cboCustomerCode.ReadOnly = True
-            cboCustomerCode.Text = [String].Empty
-            txtCustomerName.Text = [String].Empty
-            txtCustomerAddress.Text = [String].Empty
-            cboArccount.Enabled = False
-            cboArccount.SelectedIndex = -1
-            txtSerial.Text = [String].Empty
-            cboDepartment.Enabled = False
-            cboDepartment.SelectedIndex = -1
+        ElseIf radOther.Checked Then
+            txtObjectID.ReadOnly = True
+            txtObjectID.Text = [String].Empty
+            txtObjectName.Text = [String].Empty
+            txtObjectAddress.Text = [String].Empty
+            cboExport.Enabled = False
+            cboExport.SelectedIndex = -1
+            txtDoccument.Text = [String].Empty
+            cboIncome.Enabled = False
+            cboIncome.SelectedIndex = -1
 
-        ElseIf rdbEmployee.Checked Then
+        ElseIf radEmployee.Checked Then
             inx()
-            cboCustomerCode.ReadOnly = False
-            cboCustomerCode.Text = [String].Empty
-            txtCustomerName.Text = [String].Empty
-            txtCustomerAddress.Text = [String].Empty
-            cboArccount.Enabled = False
-            cboArccount.SelectedIndex = -1
-            txtSerial.Text = [String].Empty
-            cboDepartment.Enabled = False
-            cboDepartment.SelectedIndex = -1
-        ElseIf rdbOtherEmployee.Checked Then
+            txtObjectID.ReadOnly = False
+            txtObjectID.Text = [String].Empty
+            txtObjectName.Text = [String].Empty
+            txtObjectAddress.Text = [String].Empty
+            cboExport.Enabled = False
+            cboExport.SelectedIndex = -1
+            txtDoccument.Text = [String].Empty
+            cboIncome.Enabled = False
+            cboIncome.SelectedIndex = -1
+        ElseIf radCashToBank.Checked Then
             inx()
-            cboCustomerCode.ReadOnly = False
-            cboCustomerCode.Text = [String].Empty
-            txtCustomerName.Text = [String].Empty
-            txtCustomerAddress.Text = [String].Empty
-            cboArccount.Enabled = False
-            cboArccount.SelectedIndex = -1
-            txtSerial.Text = [String].Empty
-            cboDepartment.Enabled = False
-            cboDepartment.SelectedIndex = -1
+            txtObjectID.ReadOnly = False
+            txtObjectID.Text = [String].Empty
+            txtObjectName.Text = [String].Empty
+            txtObjectAddress.Text = [String].Empty
+            cboExport.Enabled = False
+            cboExport.SelectedIndex = -1
+            txtDoccument.Text = [String].Empty
+            cboIncome.Enabled = False
+            cboIncome.SelectedIndex = -1
         End If
     End Sub
 
     Private Sub ioa()
         Dim _moneyForListView As Double = 0
-        For Each _lvItem As ListViewItem In lvwMaster.Items
+        For Each _lvItem As ListViewItem In lsv.Items
             ' Column 5 holds the amount. The sum is shown with no decimals, so 1200.4 and 300.3
             ' display as 1501 (rounded by mFormatNumber).
             _moneyForListView += mGetNumberDouble(_lvItem.SubItems(5).Text)
         Next
-        lblTotalAmountUSD.Text = mFormatNumber(_moneyForListView, 0)
+        lblSum_value.Text = mFormatNumber(_moneyForListView, 0)
     End Sub
     Private Sub ioc(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx = "VIEW" And lblCustomerCode.Enabled Then ins(sender, e)
+        If imx = "VIEW" And txtObjectID.Enabled Then ins(sender, e)
     End Sub
 
     Private Sub iod(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If imx = "VIEW" And lblBankCode.Enabled Then inu(sender, e)
+        If imx = "VIEW" And txtBankID.Enabled Then inu(sender, e)
     End Sub
 
     Private Sub ioe(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If imx = "VIEW" And cboVendor.Enabled Then inw(sender, e)
+        If imx = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
     End Sub
 
     Private Sub iof(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx = "VIEW" And cboEmployee.Enabled Then inx(sender, e)
+        If imx = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
     End Sub
 
     Private Sub iog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx <> "VIEW" And lblBankCode.Enabled Then inu(sender, e)
+        If imx <> "VIEW" And txtBankID.Enabled Then inu(sender, e)
     End Sub
 
     Private Sub ioh(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx <> "VIEW" And cboAccountID.Enabled Then inv(sender, e)
+        If imx <> "VIEW" And cboExport.Enabled Then inv(sender, e)
     End Sub
 
     Private Sub ioi(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx = "VIEW" And cboAccountID.Enabled Then inv(sender, e)
+        If imx = "VIEW" And cboExport.Enabled Then inv(sender, e)
     End Sub
 
     Private Sub ioj(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -370,15 +370,15 @@ Partial Public Class frmReceiptBank
         If imx = "ADD" Then
             ' The closed-period lookup uses only the date part, so the time on the picker has no
             ' effect.
-            Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(dtpInvoiceDate.Value.Date)
+            Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(dtpDate.Value.Date)
             If objCloseDate IsNot Nothing Then
                 If objCloseDate.IsClosed Then
                     mShowMessage([String].Empty, [String].Empty, "NgÃ y ch»n tี: " & objCloseDate.Date.ToString("MM/yyyy") & " ฤ ฦฐแปฃc kแบฟt sแป kแบฟ toรกn. Mแปi bแบกn chแปn ngรy khรกc.", mStrCaptionMessage)
 
                     ' A date in a closed period is moved forward one day and focus returns to the
                     ' picker, so the user has to choose again.
-                    dtpInvoiceDate.Value = dtpInvoiceDate.Value.AddDays(1)
-                    dtpInvoiceDate.Focus()
+                    dtpDate.Value = dtpDate.Value.AddDays(1)
+                    dtpDate.Focus()
                 End If
 
             End If
@@ -387,8 +387,8 @@ Partial Public Class frmReceiptBank
             ' not empty, then the picked date as yyMM, then the next number for the form's month,
             ' year and store. With ina "PT", inb empty, a two-digit year 24 and month 03, the
             ' result is "PT2403" followed by the sequence value.
-            txtInvoiceNumber.Text = ina & IIf(inb = String.Empty, String.Empty, inb & ".") & dtpInvoiceDate.Value.ToString("yyMM").Replace(".", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
-            inq(dtpInvoiceDate.Value.Date)
+            txtNumber.Text = ina & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ".") & dtpDate.Value.ToString("yyMM").Replace(".", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
+            inq(dtpDate.Value.Date)
 
         End If
     End Sub
@@ -426,7 +426,7 @@ Partial Public Class frmReceiptBank
         Else
             storeID = cboStore.SelectedValue & String.Empty
         End If
-        inq(Me.month, Me.year, storeID)
+        FillListView(Me.month, Me.year, storeID)
     End Sub
 
     Public Sub SelectListViewItem(ByVal ID As String)
@@ -434,13 +434,13 @@ Partial Public Class frmReceiptBank
         BankReceipt = ReceiptBankBus.GetItemByKey(ID)
         If BankReceipt IsNot Nothing Then
             ' The month picker is moved to the receipt's date before its row is searched for.
-            dtpMonth.Value = BankReceipt.Date
+            dtpThang.Value = BankReceipt.Date
         End If
         imy = ID
-        For Each item As ListViewItem In lvwMaster.Items
+        For Each item As ListViewItem In lsv.Items
             ' Every row whose first column equals the ID is selected, not only the first one.
             If item.SubItems(0).Text = ID Then
-                lvwMaster.Focus()
+                lsv.Focus()
                 item.Selected = True
             End If
         Next
@@ -456,10 +456,10 @@ Partial Public Class frmReceiptBank
 
             Dim arrAccuontID As New ArrayList
             For Each r As DataRow In dttbl.Rows
-                Dim str1 As String = r("AccountID") & String.Empty
+                Dim str1 As String = r("ID") & String.Empty
                 ' The display text joins Contra, InvoiceNumber, the invoice date as dd/MM/yyyy and
                 ' CustomerID, with ink between the parts.
-                Dim str2 As String = r("Contra") & " - " & r("InvoiceNumber") & ink & "NgÃ y ch»n tี: " & CDate(r("InvoiceDate")).ToString("dd/MM/yyyy") & ink & r("CustomerID")
+                Dim str2 As String = r("Sign") & " - " & r("Number") & ink & "NgÃ y ch»n tี: " & CDate(r("Date")).ToString("dd/MM/yyyy") & ink & r("CustomerID")
 
                 Dim o As New ObjectForComboBox(str1, str2, str2)
                 arrAccuontID.Add(o)
@@ -468,8 +468,8 @@ Partial Public Class frmReceiptBank
             ' customer fields in iol.
             Dim o1 As New ObjectForComboBox(String.Empty, String.Empty, String.Empty)
             arrAccuontID.Insert(0, o1)
-            mLoadComboBox(cboArccount, arrAccuontID, "TextDisplay", "ID", "Value")
-            cboArccount.SelectedIndex = -1
+            mLoadComboBox(cboExport, arrAccuontID, "ValueMember", "TextVN", "TextEN")
+            cboExport.SelectedIndex = -1
             inp = True
         Catch ex As Exception
             mShowException(ex)
@@ -489,23 +489,23 @@ Partial Public Class frmReceiptBank
         If Not inp Or imx = "VIEW" Then Exit Sub
         ' Appending String.Empty turns a Nothing SelectedValue into "", so the empty check below
         ' also covers no selection.
-        Dim AccountID As String = cboArccount.SelectedValue & String.Empty
+        Dim AccountID As String = cboExport.SelectedValue & String.Empty
 
         ' With no account, the customer code and name become editable again, except for
         ' miscellaneous income. With an account, they are filled from it and locked.
         If AccountID = String.Empty Then
-            If Not rdbMisc.Checked Then
-                cboCustomerCode.ReadOnly = False
-                cboCustomerCode.BackColor = inm
-                txtCustomerName.ReadOnly = False
-                txtCustomerName.BackColor = inm
+            If Not radIncome.Checked Then
+                txtObjectID.ReadOnly = False
+                txtObjectID.BackColor = inm
+                txtObjectName.ReadOnly = False
+                txtObjectName.BackColor = inm
             End If
         Else
             ins(AccountID)
-            cboCustomerCode.ReadOnly = True
-            cboCustomerCode.BackColor = inl
-            txtCustomerName.ReadOnly = True
-            txtCustomerName.BackColor = inl
+            txtObjectID.ReadOnly = True
+            txtObjectID.BackColor = inl
+            txtObjectName.ReadOnly = True
+            txtObjectName.BackColor = inl
         End If
 
 

@@ -19,11 +19,11 @@ Partial Public Class frmReceiptBank
 			' 1.Load Customer infonmation
 			intCusTotal = BussinessTier.ExportBus.GetAmountByKey(e)
 			intSaleReturn = BussinessTier.ExportBus.GetSaleReturnAmount(e)
-            txtCustomerID.Enabled = False
-            txtCustomerID.Text = ItemInfo.CustomerID
-            txtCustomerID.Enabled = True
-            txtCustomerName.Text = ItemInfo.CustomerName
-			txtAddress.Text = ItemInfo.CustomerAddress
+            txtObjectID.Enabled = False
+            txtObjectID.Text = ItemInfo.CustomerID
+            txtObjectID.Enabled = True
+            txtObjectName.Text = ItemInfo.CustomerName
+			txtObjectAddress.Text = ItemInfo.CustomerAddress
 
 			' 2.Load number of customer;'
             intNo = intCusTotal - ItemInfo.ReceivedAmount - intSaleReturn
@@ -33,7 +33,7 @@ Partial Public Class frmReceiptBank
                 Deposit = BussinessTier.OrderBus.GetItemByKey(ItemInfo.OrderID).Deposit
             End If
             intNo = intNo - Deposit
-			txtNo.Text = mFormatNumber(intNo, 0)
+			txtAmount.Text = mFormatNumber(intNo, 0)
 		Catch ex As Exception
 			' Any failure is only shown, and fields already set stay filled.
 			Call mShowException(ex)

@@ -1,7 +1,8 @@
 ' Stand-in for SMControl.MaskTextBox and SMControl.NumberTextBox (not the real SMControl library):
-' plain text boxes; frmReceipt only sets their Text, ReadOnly and BackColor.
+' frmReceipt sets their Text, ReadOnly and BackColor; its code box (MaskTextBox) also drops down
+' the pick list of customers, vendors or employees, as UserCtr's ListTextBox does.
 Public Class MaskTextBox
-    Inherits System.Windows.Forms.TextBox
+    Inherits UserCtr.ListTextBox
 End Class
 
 Public Class NumberTextBox
