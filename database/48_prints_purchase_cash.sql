@@ -8,4 +8,5 @@ SET NAMES utf8mb4;
 
 INSERT IGNORE INTO `Config` (`Name`, `Value`, `Description`, `Target`, `UserID`, `UpdateTime`) VALUES
   ('PaymentBankSign', '0', 'Số phiếu chi ngân hàng có ký hiệu cửa hàng: 1', 'Phiếu chi ngân hàng', 'admin', NOW()),
+  ('OrderVendorSign', '0', 'Số đơn đặt hàng nhà cung cấp có ký hiệu cửa hàng: OrderVendorSign', 'Đơn đặt hàng nhà cung cấp', 'admin', NOW()),
   ('ReceiptSign', '0', 'Số phiếu thu có ký hiệu cửa hàng: SelectStore', 'Phiếu thu', 'admin', NOW());

@@ -1,4 +1,4 @@
-﻿Imports DataAccessTier
+Imports DataAccessTier
 Imports BussinessTier
 Imports EntityTier
 Imports SMmodule.SMmodule

@@ -10,9 +10,9 @@ Imports SMmodule
 Partial Public Class frmImport
     Inherits System.Windows.Forms.Form
 
-    Dim storeAbb As String
+    Dim currentImportPrefix As String
 
-    Private Sub frmImport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load, txtDeliverer.KeyDown, txtDueDayQuantity.KeyDown
+    Private Sub frmImport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call SMmodule.mFillTitleControl(Me, SMmodule.mStrLang)
 
         ' With no current store ID, the store name label and storeAbb are left as they were.
@@ -23,20 +23,20 @@ Partial Public Class frmImport
             If (ConfigBus.GetItemByKey("IsSignStore").Value + String.Empty = "1") Then
                 ' Appending String.Empty gives an empty string, not Nothing, when the store has no
                 ' sign.
-                storeAbb = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
+                currentImportPrefix = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
             Else
-                storeAbb = String.Empty
+                currentImportPrefix = String.Empty
             End If
         End If
 
-        LoadOrderList()
-        LoadVendorToCombo()
+        LoadInvoiceNumber()
+        LoadComboBoxInput()
 
         'Initialize dtpMonth value 
         dtpMonth.Value = New Date(year, month, 1)
-        Me.contextMenuStripToPrintToExcel.Visible = False
-        Me.ContextMenuStrip = Me.contextMenuStripToPrintToExcel
-        contextMenuStripToPrintToExcel.Opacity = 0 ' an chuot ben phai
+        Me.cMenuShortKey.Visible = False
+        Me.ContextMenuStrip = Me.cMenuShortKey
+        cMenuShortKey.Opacity = 0 ' an chuot ben phai
         'Load grid by datacollection
         addItems(DataCollection, DataCollectionByName)
     End Sub

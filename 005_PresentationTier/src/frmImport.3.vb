@@ -12,49 +12,47 @@ Partial Public Class frmImport
 
 
     'Biến kiểm tra đơn vị hay tiền tệ chính, để cập nhật ngày trong frmMasterInput
-    Private strFormMode As String
+    Private action As String = ACTION_VIEW
     ''' <summary>
     ''' Sequence part of the receipt number, without its prefix.
     ''' </summary>
-    Private numberOrder As String
+    Private importNumber As String
     ''' <summary>
     ''' Position of the shown receipt in artlist.
     ''' </summary>
-    Private intIndex As Integer
+    Private recordIndex As Integer
     Private strTextAdd1 As String
     Private strTextAdd2 As String
     Private strTextEdit1 As String
     Private strTextEdit2 As String
     'Nam tai chinh thang tai chinh duoc chon
     'Mảng artlist hiển thị đơn hàng
-    Private artlist As ArrayList
+    Private lst As ArrayList
     'Biến hiển thị loại đơn hàng
-    Private intTypeID As Integer
-    Private strStoreSign As String
+    Private currentImportID As Integer = 1
     Private strPattern As String
     'DataTables
-    Private tblInputDetail As DataTable
-    Private strMode As String
+    Private dtb As DataTable = New DataTable
     'Lịch sử hay là kho
     'Ngày mặc định
-    Private dtmDefaultDate As DateTime
+    Private dtmDefault As DateTime
 
     'xử lý mặc định khi add mới , edit , save , cancel
     Private Sub SetStatusButton(ByVal e As String)
         Dim objUser2 As UserEntity
         Select Case e.ToUpper
             Case CommonConstants.DDLBTNMODE_CANCEL
-                cbbAddress.ReadOnly = True
-                cbbDescription.ReadOnly = True
-                txtDeliver1.ReadOnly = True
-                txtDoccument.ReadOnly = True
-                txtNumberImport.ReadOnly = True
-                cbbVendorName.ReadOnly = True
-                txtVendorID.ReadOnly = True
-                txtTax.ReadOnly = True
-                txtAddressImport.ReadOnly = True
-                txtVat.ReadOnly = True
-                With grvInputDetail
+                txtAddress.ReadOnly = True
+                txtContent.ReadOnly = True
+                txtDeliverer.ReadOnly = True
+                txtDocument.ReadOnly = True
+                txtNumber.ReadOnly = True
+                txtObjectName.ReadOnly = True
+                txtObjectID.ReadOnly = True
+                txtTaxCode.ReadOnly = True
+                txtDat.ReadOnly = True
+                txtDueDayQuantity.ReadOnly = True
+                With dgDetail
                     .ReadOnly = True
                     .AllowUserToAddRows = False
                     .AllowUserToDeleteRows = False
@@ -62,136 +60,136 @@ Partial Public Class frmImport
 
                 ' The date is only editable outside add and edit mode. It also feeds the
                 ' closed-period check below.
-                dtpDateImport.Enabled = True
-                cbbOrderVendor.Enabled = False
-                cbbAddress.BackColor = mColorDisable
-                cbbDescription.BackColor = mColorDisable
-                txtDeliver1.BackColor = mColorDisable
-                txtDoccument.BackColor = mColorDisable
-                txtNumberImport.BackColor = mColorDisable
-                txtVendorID.BackColor = mColorDisable
-                cbbVendorName.BackColor = mColorDisable
-                txtAddressImport.BackColor = mColorDisable
-                txtTax.BackColor = mColorDisable
-                txtVat.BackColor = mColorDisable
-                btnInsertProduct.Enabled = True
-                btnDeleteProduct.Enabled = True
-                btnNew.Enabled = True
-                btnSave.Enabled = True
+                dtpMonth.Enabled = True
+                cboOrderVendor.Enabled = False
+                txtAddress.BackColor = mColorDisable
+                txtContent.BackColor = mColorDisable
+                txtDeliverer.BackColor = mColorDisable
+                txtDocument.BackColor = mColorDisable
+                txtNumber.BackColor = mColorDisable
+                txtObjectID.BackColor = mColorDisable
+                txtObjectName.BackColor = mColorDisable
+                txtDat.BackColor = mColorDisable
+                txtTaxCode.BackColor = mColorDisable
+                txtDueDayQuantity.BackColor = mColorDisable
+                btnAddDetail1.Enabled = True
+                btnApportion.Enabled = True
                 btnEdit.Enabled = True
-                btnEditMaster.Enabled = True
-                btnSaveProduct.Enabled = True
-                btnPrevious.Enabled = True
+                btnExit.Enabled = True
+                btnCopy.Enabled = True
+                btnSearch.Enabled = True
+                btnPrint.Enabled = True
+                btnPre.Enabled = True
                 btnNext.Enabled = True
                 btnDelete.Enabled = True
-                btnCancelProduct.Enabled = False
+                btnApportion.Enabled = False
 
                 ' Next, Previous, Edit and Delete were just enabled above. This re-applies the
                 ' rules that depend on the position in artlist.
                 Call SetButtonStatus()
 
             Case CommonConstants.DDLBTNMODE_ADD
-                cbbAddress.ReadOnly = False
-                cbbDescription.ReadOnly = False
-                txtDeliver1.ReadOnly = False
-                txtDoccument.ReadOnly = False
-                txtNumberImport.ReadOnly = False
-                txtVendorID.ReadOnly = False
-                cbbVendorName.ReadOnly = False
-                txtAddressImport.ReadOnly = False
-                txtVat.ReadOnly = False
-                txtTax.ReadOnly = False
-                dtpDateImport.Enabled = False
-                cbbOrderVendor.Enabled = True
+                txtAddress.ReadOnly = False
+                txtContent.ReadOnly = False
+                txtDeliverer.ReadOnly = False
+                txtDocument.ReadOnly = False
+                txtNumber.ReadOnly = False
+                txtObjectID.ReadOnly = False
+                txtObjectName.ReadOnly = False
+                txtDat.ReadOnly = False
+                txtDueDayQuantity.ReadOnly = False
+                txtTaxCode.ReadOnly = False
+                dtpMonth.Enabled = False
+                cboOrderVendor.Enabled = True
 
-                cbbAddress.BackColor = mColorEnable
-                cbbDescription.BackColor = mColorEnable
-                txtDeliver1.BackColor = mColorEnable
-                txtDoccument.BackColor = mColorEnable
-                txtVendorID.BackColor = mColorEnable
-                cbbVendorName.BackColor = mColorEnable
-                txtAddressImport.BackColor = mColorEnable
-                txtVat.BackColor = mColorEnable
-                txtTax.BackColor = mColorEnable
-                btnInsertProduct.Enabled = False
-                btnDeleteProduct.Enabled = False
-                btnNew.Enabled = True
-                btnSave.Enabled = True
-                btnEdit.Enabled = False
-                btnEditMaster.Enabled = False
-                btnSaveProduct.Enabled = False
-                btnPrevious.Enabled = False
+                txtAddress.BackColor = mColorEnable
+                txtContent.BackColor = mColorEnable
+                txtDeliverer.BackColor = mColorEnable
+                txtDocument.BackColor = mColorEnable
+                txtObjectID.BackColor = mColorEnable
+                txtObjectName.BackColor = mColorEnable
+                txtDat.BackColor = mColorEnable
+                txtDueDayQuantity.BackColor = mColorEnable
+                txtTaxCode.BackColor = mColorEnable
+                btnAddDetail1.Enabled = False
+                btnApportion.Enabled = False
+                btnEdit.Enabled = True
+                btnExit.Enabled = True
+                btnCopy.Enabled = False
+                btnSearch.Enabled = False
+                btnPrint.Enabled = False
+                btnPre.Enabled = False
                 btnNext.Enabled = False
                 btnDelete.Enabled = False
-                btnCancelProduct.Enabled = True
+                btnApportion.Enabled = True
             Case CommonConstants.DDLBTNMODE_EDIT
-                cbbAddress.ReadOnly = False
-                cbbDescription.ReadOnly = False
-                txtDeliver1.ReadOnly = False
-                txtDoccument.ReadOnly = False
-                txtNumberImport.ReadOnly = False
-                txtVendorID.ReadOnly = False
-                cbbVendorName.ReadOnly = False
-                txtAddressImport.ReadOnly = False
-                txtVat.ReadOnly = False
-                dtpDateImport.Enabled = False
-                cbbOrderVendor.Enabled = True
+                txtAddress.ReadOnly = False
+                txtContent.ReadOnly = False
+                txtDeliverer.ReadOnly = False
+                txtDocument.ReadOnly = False
+                txtNumber.ReadOnly = False
+                txtObjectID.ReadOnly = False
+                txtObjectName.ReadOnly = False
+                txtDat.ReadOnly = False
+                txtDueDayQuantity.ReadOnly = False
+                dtpMonth.Enabled = False
+                cboOrderVendor.Enabled = True
 
-                cbbAddress.BackColor = mColorEnable
-                cbbDescription.BackColor = mColorEnable
-                txtDeliver1.BackColor = mColorEnable
-                txtDoccument.BackColor = mColorEnable
-                txtVendorID.BackColor = mColorEnable
-                cbbVendorName.BackColor = mColorEnable
-                txtAddressImport.BackColor = mColorEnable
-                txtVat.BackColor = mColorEnable
-                txtTax.BackColor = mColorEnable
+                txtAddress.BackColor = mColorEnable
+                txtContent.BackColor = mColorEnable
+                txtDeliverer.BackColor = mColorEnable
+                txtDocument.BackColor = mColorEnable
+                txtObjectID.BackColor = mColorEnable
+                txtObjectName.BackColor = mColorEnable
+                txtDat.BackColor = mColorEnable
+                txtDueDayQuantity.BackColor = mColorEnable
+                txtTaxCode.BackColor = mColorEnable
 
-                btnInsertProduct.Enabled = False
-                btnDeleteProduct.Enabled = False
-                btnNew.Enabled = True
-                btnSave.Enabled = True
-                btnEdit.Enabled = False
-                btnEditMaster.Enabled = False
-                btnSaveProduct.Enabled = False
-                btnPrevious.Enabled = False
+                btnAddDetail1.Enabled = False
+                btnApportion.Enabled = False
+                btnEdit.Enabled = True
+                btnExit.Enabled = True
+                btnCopy.Enabled = False
+                btnSearch.Enabled = False
+                btnPrint.Enabled = False
+                btnPre.Enabled = False
                 btnNext.Enabled = False
                 btnDelete.Enabled = False
-                btnCancelProduct.Enabled = True
+                btnApportion.Enabled = True
 
         End Select
 
         ' This is called before the history and closed-period checks, so those checks have the
         ' last word on the buttons they set.
-        Call mSetButtonContainerEnableChanged(mnuMainImport, strMode)
+        Call mSetButtonContainerEnableChanged(panDetail, strItemID)
 
         'Khi sửa chỉ cho phép sửa số phiếu
         If strHistory <> String.Empty Then
             ' This runs after the mode switch, so history mode always overrides it. Only Save
             ' stays enabled, and the date cannot change.
-            btnInsertProduct.Enabled = False
-            btnDeleteProduct.Enabled = False
-            btnNew.Enabled = False
-            btnSave.Enabled = True
+            btnAddDetail1.Enabled = False
+            btnApportion.Enabled = False
             btnEdit.Enabled = False
-            btnEditMaster.Enabled = False
-            btnSaveProduct.Enabled = False
-            btnPrevious.Enabled = False
+            btnExit.Enabled = True
+            btnCopy.Enabled = False
+            btnSearch.Enabled = False
+            btnPrint.Enabled = False
+            btnPre.Enabled = False
             btnNext.Enabled = False
             btnDelete.Enabled = False
-            dtpDateImport.Enabled = False
+            dtpMonth.Enabled = False
         End If
 
         'kiểm tra khóa ngày hoặc khóa sổ
-        If CloseBookBus.GetItemByKey(dtpDateImport.Value.Month, dtpDateImport.Value.Year) IsNot Nothing Then
+        If CloseBookBus.GetItemByKey(dtpMonth.Value.Month, dtpMonth.Value.Year) IsNot Nothing Then
             ' A closed period is looked up by the month and year of the date picker. When its
             ' Status is True, adding or removing product lines and starting a new receipt are
             ' blocked. Save, Edit and navigation keep whatever state the earlier steps gave them.
-            If CloseBookBus.GetItemByKey(dtpDateImport.Value.Month, dtpDateImport.Value.Year).Status = True Then
-                btnInsertProduct.Enabled = False
-                btnDeleteProduct.Enabled = False
-                btnNew.Enabled = False
-                btnSaveProduct.Enabled = False
+            If CloseBookBus.GetItemByKey(dtpMonth.Value.Month, dtpMonth.Value.Year).Status = True Then
+                btnAddDetail1.Enabled = False
+                btnApportion.Enabled = False
+                btnEdit.Enabled = False
+                btnPrint.Enabled = False
             End If
         End If
 
@@ -201,8 +199,8 @@ Partial Public Class frmImport
         ' isHidePrice flag only ever hides them.
         If objUser2 IsNot Nothing Then
             If CBool(objUser2.isHidePrice) Then
-                grvInputDetail.Columns("clnImportUnitPrice").Visible = False
-                grvInputDetail.Columns("clnImportMoney").Visible = False
+                dgDetail.Columns("colUnitPrice").Visible = False
+                dgDetail.Columns("colAmount").Visible = False
             End If
         End If
 
@@ -257,7 +255,7 @@ Partial Public Class frmImport
             Next
 
             'Load combobox 
-            txtVendorID.SetArrSoucre = tmp
+            txtObjectID.SetArrSoucre = tmp
         Catch ex As Exception
             Call mShowException(ex)
         End Try
@@ -282,32 +280,32 @@ Partial Public Class frmImport
 
             'Hiển thị lên giao diện
             With objImport
-                cbbDescription.Text = .Description
-                txtDeliver1.Text = .Deliverer
-                txtDoccument.Text = .Doccument
+                txtContent.Text = .Description
+                txtDeliverer.Text = .Deliverer
+                txtDocument.Text = .Doccument
                 ' The number is the type name, then strSink, then the sign and strSink only when
                 ' the sign is non-empty, then the date as eight digits (ddMMyyyy), then the
                 ' sequence. Appending String.Empty makes a Nothing sign count as empty. Example:
                 ' sign empty, date day 5 month 3, sequence 0001 gives type name & strSink & "0503"
                 ' & four-digit year & "0001".
-                txtNumberImport.Text = ImportTypeBus.GetItemByKey(intTypeID).Name + strSink & IIf(.Sign & String.Empty = String.Empty, String.Empty, .Sign & strSink) & CDate(.Date).ToString("ddMMyyyy").Replace("-", String.Empty) & .Number
-                txtVendorID.Text = .VendorID
-                cbbAddress.Text = .objectAddress
-                cbbVendorName.Text = .objectName
-                txtTax.Text = .objectTaxCode
+                txtNumber.Text = ImportTypeBus.GetItemByKey(currentImportID).Name + strSink & IIf(.Sign & String.Empty = String.Empty, String.Empty, .Sign & strSink) & CDate(.Date).ToString("ddMMyyyy").Replace("-", String.Empty) & .Number
+                txtObjectID.Text = .VendorID
+                txtAddress.Text = .objectAddress
+                txtObjectName.Text = .objectName
+                txtTaxCode.Text = .objectTaxCode
                 ' A zero DueDayQuantity is shown as a blank box, not as 0.
                 If .DueDayQuantity = 0 Then
-                    txtVat.Text = String.Empty
+                    txtDueDayQuantity.Text = String.Empty
                 Else
-                    txtVat.Text = mFormatNumber(.DueDayQuantity)
+                    txtDueDayQuantity.Text = mFormatNumber(.DueDayQuantity)
                 End If
-                txtAddressImport.Text = CDate(.Date).ToString("dd-MM-yyyy")
-                numberOrder = .Number
+                txtDat.Text = CDate(.Date).ToString("dd-MM-yyyy")
+                importNumber = .Number
                 strIDMaster = .ID
                 ' In VB, a Nothing StoreID compares equal to String.Empty, so it also skips the
                 ' store lookup.
                 If .StoreID <> String.Empty Then
-                    txtStore.Text = StoreBus.GetItemByKey(.StoreID).Name
+                    lblStoreName_value.Text = StoreBus.GetItemByKey(.StoreID).Name
                 End If
                 If .OrderVendorID <> String.Empty Then
                     'Load dữ liệu vào combobox
@@ -319,7 +317,7 @@ Partial Public Class frmImport
                     ' can find it. DataSource must be an ArrayList of ObjectForComboBox. If it is
                     ' Nothing, For Each throws, the Catch handles it, and the detail lines are not
                     ' loaded.
-                    tmp = CType(cbbOrderVendor.DataSource, ArrayList)
+                    tmp = CType(cboOrderVendor.DataSource, ArrayList)
                     Dim com As ObjectForComboBox
                     com = New ObjectForComboBox
                     Dim bolResult As Boolean = True
@@ -335,41 +333,41 @@ Partial Public Class frmImport
                         com.TextVN = objOrderVendor.Sign + strSink + objOrderVendor.Number + strPattern + CDate(objOrderVendor.Date).ToString("dd-MM-yyyy") + strPattern + objOrderVendor.VendorName
                         com.TextEN = objOrderVendor.Sign + strSink + objOrderVendor.Number + strPattern + CDate(objOrderVendor.Date).ToString("dd-MM-yyyy") + strPattern + objOrderVendor.VendorName
                         tmp.Add(com)
-                        mLoadComboBox(cbbOrderVendor, tmp)
+                        mLoadComboBox(cboOrderVendor, tmp, "ValueMember", "TextVN", "TextEN")
                     End If
                     ' Appending String.Empty turns a Nothing ID into an empty string before it is
                     ' assigned.
-                    cbbOrderVendor.SelectedValue = .OrderVendorID + String.Empty
+                    cboOrderVendor.SelectedValue = .OrderVendorID + String.Empty
                 Else
-                    cbbOrderVendor.SelectedValue = String.Empty
+                    cboOrderVendor.SelectedValue = String.Empty
                 End If
             End With
 
             Dim item As EntityTier.ImportEntity
             ' The position of the loaded receipt in artlist drives Next and Previous. If the ID is
             ' not in the list, intIndex keeps its old value and neither button routine runs.
-            For Each item In artlist
+            For Each item In lst
                 If item.ID = ID Then 'Đây là đơn nhập cần show
-                    intIndex = artlist.IndexOf(item) 'Lấy cái index của đơn đang được bấm
+                    recordIndex = lst.IndexOf(item) 'Lấy cái index của đơn đang được bấm
                     'Xử lý sự kiện khi load thông tin phiếu nhập kho lên thì 'lý thuyết' index phải là cuối cùng của artlist
                     SetButtonStatus()
                     ' This runs after SetButtonStatus, so the mode rules win in add and edit. In
                     ' cancel mode it calls SetButtonStatus again.
-                    SetStatusButton(strFormMode)
+                    SetStatusButton(action)
                     Exit For
                 End If
             Next
 
             'Load ctiết
-            tblInputDetail = ImportDetailBus.ListByImportID(ID)
+            dtb = ImportDetailBus.ListByImportID(ID)
             ' When no detail table comes back, the grid keeps the rows it showed before.
-            If tblInputDetail Is Nothing Then
+            If dtb Is Nothing Then
                 Exit Sub
             End If
-            grvInputDetail.AutoGenerateColumns = False
-            grvInputDetail.DataSource = tblInputDetail
-            grvInputDetail.Refresh()
-            Call mSetStyleGridInput()
+            dgDetail.AutoGenerateColumns = False
+            dgDetail.DataSource = dtb
+            dgDetail.Refresh()
+            Call SumFooter()
             Call ShowMinusLine()
 
         Catch ex As Exception
@@ -388,52 +386,52 @@ Partial Public Class frmImport
         ' A receipt opened from history has no list to walk.
         If strHistory <> String.Empty Then
             btnNext.Enabled = False
-            btnPrevious.Enabled = False
+            btnPre.Enabled = False
             Exit Sub
         End If
 
         'Xử lý khi gặp 1 đơn hàng duy nhất, ẩn trước đã
-        If artlist.Count = 0 Then
+        If lst.Count = 0 Then
             btnNext.Enabled = False
-            btnPrevious.Enabled = False
-            If strFormMode = CommonConstants.DDLBTNMODE_ADD Then
-                Call mSetCaptionForButton(btnNew, strTextAdd1, strTextAdd2)
-                Call mSetIconButton(btnNew, 2)
-                btnNew.Enabled = True
-                Call mSetCaptionForButton(btnSave, strTextEdit1, strTextEdit2)
-                Call mSetIconButton(btnSave, 2)
-                btnSave.Enabled = True
+            btnPre.Enabled = False
+            If action = CommonConstants.DDLBTNMODE_ADD Then
+                Call mSetCaptionForButton(btnEdit, strTextAdd1, strTextAdd2)
+                Call mSetIconButton(btnEdit, 2)
+                btnEdit.Enabled = True
+                Call mSetCaptionForButton(btnExit, strTextEdit1, strTextEdit2)
+                Call mSetIconButton(btnExit, 2)
+                btnExit.Enabled = True
             Else
-                btnNew.Enabled = False
-                btnDeleteProduct.Enabled = False
-            End If
-            btnSaveProduct.Enabled = False
-            btnEdit.Enabled = False
-            btnDelete.Enabled = False
-            btnEditMaster.Enabled = False
-        Else
-            If artlist.Count = 1 Then 'chỉ có 1 đơn hàng
-                btnNext.Enabled = False
-                btnPrevious.Enabled = False
                 btnEdit.Enabled = False
+                btnApportion.Enabled = False
+            End If
+            btnPrint.Enabled = False
+            btnCopy.Enabled = False
+            btnDelete.Enabled = False
+            btnSearch.Enabled = False
+        Else
+            If lst.Count = 1 Then 'chỉ có 1 đơn hàng
+                btnNext.Enabled = False
+                btnPre.Enabled = False
+                btnCopy.Enabled = False
                 btnDelete.Enabled = True
 
             Else 'có nhiều hơn 1 đơn hàng
                 ' Index 0 is the end where only Previous is offered. The last index is the end
                 ' where only Next is offered.
-                If intIndex = 0 Then
+                If recordIndex = 0 Then
                     btnNext.Enabled = False
-                    btnPrevious.Enabled = True
+                    btnPre.Enabled = True
                 Else
-                    If intIndex = artlist.Count - 1 Then
+                    If recordIndex = lst.Count - 1 Then
                         btnNext.Enabled = True
-                        btnPrevious.Enabled = False
-                        btnEdit.Enabled = False
+                        btnPre.Enabled = False
+                        btnCopy.Enabled = False
                         btnDelete.Enabled = True
                     Else
                         btnNext.Enabled = True
-                        btnPrevious.Enabled = True
-                        btnEdit.Enabled = False
+                        btnPre.Enabled = True
+                        btnCopy.Enabled = False
                         btnDelete.Enabled = True
                     End If
                 End If
@@ -443,82 +441,82 @@ Partial Public Class frmImport
     End Sub
 
     Private Sub ClearDataMasterInput()
-        cbbAddress.Text = String.Empty
-        cbbDescription.Text = String.Empty
-        txtDeliver1.Text = String.Empty
-        txtDoccument.Text = String.Empty
-        txtNumberImport.Text = String.Empty
-        cbbVendorName.Text = String.Empty
-        txtVendorID.Text = String.Empty
-        txtTax.Text = String.Empty
-        txtVat.Text = String.Empty
+        txtAddress.Text = String.Empty
+        txtContent.Text = String.Empty
+        txtDeliverer.Text = String.Empty
+        txtDocument.Text = String.Empty
+        txtNumber.Text = String.Empty
+        txtObjectName.Text = String.Empty
+        txtObjectID.Text = String.Empty
+        txtTaxCode.Text = String.Empty
+        txtDueDayQuantity.Text = String.Empty
         ' This text is read back by CDate when the new receipt number is built.
-        txtAddressImport.Text = CStr(dtmDefaultDate)
-        txtImportNote.Text = strNull
-        txtNote.Text = String.Empty
-        cbbOrderVendor.SelectedIndex = -1
+        txtDat.Text = CStr(dtmDefault)
+        lblInformation.Text = strNull
+        lblInformation.Text = String.Empty
+        cboOrderVendor.SelectedIndex = -1
         ' tblInputDetail must already exist. If no receipt has been loaded, or ListByImportID
         ' returned Nothing, this throws.
-        tblInputDetail.Rows.Clear()
+        dtb.Rows.Clear()
 
     End Sub
 
-    Public Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         Dim iType As ImportTypeEntity
         Try
-            strFormMode = CommonConstants.DDLBTNMODE_ADD
+            action = CommonConstants.DDLBTNMODE_ADD
             ClearDataMasterInput()
             'Load địa chỉ của kho
             If mStoreID <> String.Empty Then
-                txtStore.Text = StoreBus.GetItemByKey(mStoreID).Name
+                lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
                 ' The store sign is used in receipt numbers only when the config value matches
                 ' VALUE_IMA. Appending String.Empty makes a Nothing value count as empty. When
                 ' mStoreID is empty, strStoreSign keeps its earlier value.
                 If ConfigBus.GetItemByKey(KEY_IMA).Value & String.Empty = VALUE_IMA Then
-                    strStoreSign = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
+                    currentImportPrefix = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
                 Else
-                    strStoreSign = String.Empty
+                    currentImportPrefix = String.Empty
                 End If
             End If
 
-            tblInputDetail.Rows.Clear()
-            With grvInputDetail
+            dtb.Rows.Clear()
+            With dgDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
-                .Columns(clnInputProductNote.Name).ReadOnly = False
-                .Columns(clnImportImportQty.Name).ReadOnly = False
+                .Columns(colNote.Name).ReadOnly = False
+                .Columns(colQuantity.Name).ReadOnly = False
                 ' In a new receipt only note, quantity, VAT and discount are editable. Unit price
                 ' and money stay read-only.
-                .Columns(clnImportUnitPrice.Name).ReadOnly = True
-                .Columns(clnImportMoney.Name).ReadOnly = True
-                .Columns(clnImportVat.Name).ReadOnly = False
-                .Columns(clnImportDiscount.Name).ReadOnly = False
+                .Columns(colUnitPrice.Name).ReadOnly = True
+                .Columns(colAmount.Name).ReadOnly = True
+                .Columns(colCode.Name).ReadOnly = False
+                .Columns(colSpec.Name).ReadOnly = False
             End With
 
-            SetStatusButton(strFormMode)
+            SetStatusButton(action)
 
             ' Captions and icons are set after SetStatusButton so that they replace what it leaves
             ' on New and Save.
-            Call mSetCaptionForButton(btnNew, strTextAdd1, strTextAdd2)
-            Call mSetIconButton(btnNew, 2)
-            btnNew.Enabled = True
+            Call mSetCaptionForButton(btnEdit, strTextAdd1, strTextAdd2)
+            Call mSetIconButton(btnEdit, 2)
+            btnEdit.Enabled = True
 
-            Call mSetCaptionForButton(btnSave, strTextEdit1, strTextEdit2)
-            Call mSetIconButton(btnSave, 2)
+            Call mSetCaptionForButton(btnExit, strTextEdit1, strTextEdit2)
+            Call mSetIconButton(btnExit, 2)
 
-            iType = ImportTypeBus.GetItemByKey(intTypeID)
+            iType = ImportTypeBus.GetItemByKey(currentImportID)
 
             ' The sequence comes from the chosen financial month and year, not from the date in
             ' txtAddressImport. The two can differ.
-            numberOrder = ImportBus.GetNewNumberImport(intTypeID, month, year, mStoreID)
+            importNumber = ImportBus.GetNewNumberImport(currentImportID, month, year, mStoreID)
             ' CDate parses the text that ClearDataMasterInput wrote with CStr, so both sides
             ' depend on the same current culture. If the type is not found, iType is Nothing and
             ' the exception goes to the Catch.
-            txtNumberImport.Text = iType.Name + strSink & IIf(strStoreSign = String.Empty, String.Empty, strStoreSign + strSink) & CDate(txtAddressImport.Text).ToString("ddMMyyyy").Replace("-", String.Empty) & numberOrder
+            txtNumber.Text = iType.Name + strSink & IIf(currentImportPrefix = String.Empty, String.Empty, currentImportPrefix + strSink) & CDate(txtDat.Text).ToString("ddMMyyyy").Replace("-", String.Empty) & importNumber
 
-            Call grvInputDetail.Refresh()
+            Call dgDetail.Refresh()
 
-            txtAddressImport.Focus()
+            txtDat.Focus()
 
         Catch ex As Exception
             Call mShowException(ex)

@@ -6,9 +6,6 @@ Partial Public Class frmImport
     Inherits System.Windows.Forms.Form
 
 #Region "variables"
-    Private action As String
-    Private importNumber As String
-    Private recordIndex As Int32
 
     Private editCaption As String
     Private editLabel As String
@@ -18,10 +15,6 @@ Partial Public Class frmImport
     Private addLabel As String
     Private deleteCaption As String
     Private deleteLabel As String
-    Private lst As ArrayList
-    Private currentImportID As Int32
-    Private currentImportPrefix As String
-    Private dtb As DataTable
     Private isDtBinding As Boolean
 
 #End Region
@@ -32,18 +25,18 @@ Partial Public Class frmImport
     ''' In view mode this button switches the form into edit mode. In add or edit mode it validates
     ''' and saves.
     ''' </summary>
-    Private Sub cmdSave_Click(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub cmdSave_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles btnEdit.Click
         Try
             Select Case action.ToUpper
                 Case ACTION_VIEW
-                    Dim dateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(txtBookDate.Text)
+                    Dim dateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(txtDat.Text)
                     If Not (dateEntity Is Nothing) AndAlso dateEntity.IsClosed Then
                         mShowMessage(String.Empty, String.Empty, MSG_DATE_IS_CLOSED & dateEntity.Date.ToString(FORMAT_MMYYYY) & ".", mStrCaptionMessage)
                         Exit Sub
                     End If
                     ' Users whose ID starts with "admin" (any case) skip the store check here. The
                     ' delete handler has no such bypass.
-                    If strIDMaster <> String.Empty And Left(mUserID.ToLower, 5) <> "admin" Then
+                    If strIDMaster <> String.Empty And Strings.Left(mUserID.ToLower, 5) <> "admin" Then
                         ' Appending String.Empty turns a missing StoreID into "", so slips with no
                         ' store pass. The non-short-circuit And evaluates GetItemByKey on both
                         ' sides.
@@ -58,30 +51,30 @@ Partial Public Class frmImport
                         mShowMessage(String.Empty, "Bạn vào phiếu xuất chuyển kho để chỉnh sửa thông tin", "Không thể chỉnh sửa !", String.Empty)
                         Exit Sub
                     End If
-                    With dgvData
+                    With dgDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
-                        .Columns(colProduct.Name).ReadOnly = False
+                        .Columns(colProductID.Name).ReadOnly = False
                         .Columns(colQuantity.Name).ReadOnly = False
-                        .Columns(colProductNameVN.Name).ReadOnly = True
+                        .Columns(colProductName.Name).ReadOnly = True
                         ' Cost price stays locked when editing but is editable when adding.
-                        .Columns(colCostPrice.Name).ReadOnly = True
+                        .Columns(colUnitPrice.Name).ReadOnly = True
                         .Columns(colNote.Name).ReadOnly = False
-                        .Columns(colUnitName.Name).ReadOnly = False
+                        .Columns(colUnit.Name).ReadOnly = False
                     End With
                     ' Adds the trailing blank row that DataProvider skips by looping only to Count
                     ' - 2. With 3 product rows plus this row, Count is 4 and rows 0 to 2 are
                     ' checked.
                     If dtb.Rows.Count > 0 Then dtb.Rows.Add(dtb.NewRow)
                     action = ACTION_EDIT
-                    EnableButton(action)
+                    SetStatusButton(action)
                     ' While editing, cmdPrint and cmdCancel carry the add and delete captions and
                     ' icon 2. Leaving edit mode sets them back to the edit and cancel captions and
                     ' icon 1.
-                    mSetCaptionForButton(cmdPrint, addCaption, addLabel)
-                    mSetIconButton(cmdPrint, 2)
-                    mSetCaptionForButton(cmdCancel, deleteCaption, deleteLabel)
-                    mSetIconButton(cmdCancel, 2)
+                    mSetCaptionForButton(btnEdit, addCaption, addLabel)
+                    mSetIconButton(btnEdit, 2)
+                    mSetCaptionForButton(btnExit, deleteCaption, deleteLabel)
+                    mSetIconButton(btnExit, 2)
                     txtAddress.Focus()
                 Case ACTION_EDIT, ACTION_ADD
                     Try
@@ -96,14 +89,14 @@ Partial Public Class frmImport
                         ' Exit Sub inside Try still runs the Finally block, so the waiting form is
                         ' hidden on a failed check too.
                         If DataProvider() = False Then Exit Sub
-                        hdnSave()
+                        mAddNew()
                         action = ACTION_VIEW
-                        EnableButton(action)
-                        mSetCaptionForButton(cmdPrint, editCaption, editLabel)
-                        mSetIconButton(cmdPrint, 1)
-                        mSetCaptionForButton(cmdCancel, cancelCaption, cancelLabel)
-                        mSetIconButton(cmdCancel, 1)
-                        EnableNavigateButton()
+                        SetStatusButton(action)
+                        mSetCaptionForButton(btnEdit, editCaption, editLabel)
+                        mSetIconButton(btnEdit, 1)
+                        mSetCaptionForButton(btnExit, cancelCaption, cancelLabel)
+                        mSetIconButton(btnExit, 1)
+                        SetButtonStatus()
                         Application.DoEvents()
                     Catch ex As Exception
                         mShowException(ex)
@@ -118,10 +111,10 @@ Partial Public Class frmImport
         End Try
     End Sub
 
-    Private Sub cmdDelete_Click(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub cmdDelete_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles btnDelete.Click
 
         Try
-            Dim dateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(txtBookDate.Text)
+            Dim dateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(txtDat.Text)
             If Not (dateEntity Is Nothing) AndAlso dateEntity.IsClosed Then
                 mShowMessage(String.Empty, String.Empty, MSG_DATE_IS_CLOSED & dateEntity.Date.ToString(FORMAT_MMYYYY) & ".", mStrCaptionMessage)
                 Exit Sub
@@ -141,7 +134,7 @@ Partial Public Class frmImport
                 mShowMessage(String.Empty, "Nhà cung cấp là kho chi nhánh. ", "Không thể xóa phiếu nhập này. Bạn hãy xóa phiếu xuất " & objVender.Sign & "-" & objVender.Number & " của chi nhánh ", String.Empty)
                 Exit Sub
             End If
-            If mShowMessage("Bạn có muốn xóa phiếu nhập kho này ?", "Xóa phiếu nhập kho", "Phiếu xuất nhập kho số: " & txtNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+            If mShowMessage("Bạn có muốn xóa phiếu nhập kho này ?", mCONST_YESNO, "Phiếu xuất nhập kho số: " & txtNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
                 ' Sets the slip's status to 0 instead of removing the record, then drops it from
                 ' the local list.
                 ImportBus.UpdateStatus(strIDMaster, 0)
@@ -158,19 +151,19 @@ Partial Public Class frmImport
                     ' -1 marks an empty list, so the navigation and reload code below skip
                     ' LoadInfo.
                     recordIndex = -1
-                    Clear()
+                    ClearDataMasterInput()
                 End If
                 If recordIndex >= 0 Then
                     LoadInfo((CType(lst(recordIndex), ImportEntity)).ID)
                 End If
-                EnableNavigateButton()
+                SetButtonStatus()
             End If
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub cmdClose_Click(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub cmdClose_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles btnExit.Click
         Select Case action.ToUpper
             Case ACTION_VIEW
                 Me.Close()
@@ -178,79 +171,79 @@ Partial Public Class frmImport
             ' the form and reloading the current record from the list.
             Case ACTION_EDIT, ACTION_ADD
                 action = ACTION_VIEW
-                EnableButton(action)
-                mSetCaptionForButton(cmdPrint, editCaption, editLabel)
-                mSetIconButton(cmdPrint, 1)
-                mSetCaptionForButton(cmdCancel, cancelCaption, cancelLabel)
-                mSetIconButton(cmdCancel, 1)
-                Clear()
+                SetStatusButton(action)
+                mSetCaptionForButton(btnEdit, editCaption, editLabel)
+                mSetIconButton(btnEdit, 1)
+                mSetCaptionForButton(btnExit, cancelCaption, cancelLabel)
+                mSetIconButton(btnExit, 1)
+                ClearDataMasterInput()
                 If recordIndex >= 0 Then
                     LoadInfo((CType(lst(recordIndex), ImportEntity)).ID)
                 End If
-                EnableNavigateButton()
+                SetButtonStatus()
         End Select
     End Sub
 
-    Private Sub cmdPrev_Click(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub cmdPrev_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles btnPre.Click
         If recordIndex > 0 Then
             recordIndex -= 1
             LoadInfo((CType(lst(recordIndex), ImportEntity)).ID)
         End If
-        EnableNavigateButton()
+        SetButtonStatus()
     End Sub
 
-    Private Sub cmdNext_Click(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub cmdNext_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles btnNext.Click
         If recordIndex < lst.Count - 1 Then
             recordIndex += 1
             LoadInfo((CType(lst(recordIndex), ImportEntity)).ID)
         End If
-        EnableNavigateButton()
+        SetButtonStatus()
     End Sub
 
-    Private Sub cmdNew_Click(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub cmdNew_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles btnCopy.Click
 
-        Dim dateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(txtBookDate.text)
+        Dim dateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(txtDat.text)
         If Not (dateEntity Is Nothing) AndAlso dateEntity.IsClosed Then
             mShowMessage(String.Empty, String.Empty, MSG_DATE_IS_CLOSED & dateEntity.Date.ToString(FORMAT_MMYYYY) & ".", mStrCaptionMessage)
             Exit Sub
         End If
         action = ACTION_ADD
-        With dgvData
+        With dgDetail
             .ReadOnly = False
             .AllowUserToAddRows = False
-            .Columns(colProduct.Name).ReadOnly = False
+            .Columns(colProductID.Name).ReadOnly = False
             .Columns(colQuantity.Name).ReadOnly = False
             ' Cost price is editable only for new slips.
-            .Columns(colCostPrice.Name).ReadOnly = False
+            .Columns(colUnitPrice.Name).ReadOnly = False
             .Columns(colNote.Name).ReadOnly = False
-            .Columns(colProductNameVN.Name).ReadOnly = True
-            .Columns(colUnitName.Name).ReadOnly = False
+            .Columns(colProductName.Name).ReadOnly = True
+            .Columns(colUnit.Name).ReadOnly = False
 
         End With
         If dtb.Rows.Count > 0 Then dtb.Rows.Add(dtb.NewRow)
-        EnableButton(action)
-        mSetCaptionForButton(cmdPrint, addCaption, addLabel)
-        mSetIconButton(cmdPrint, 2)
-        cmdPrint.Enabled = True
-        mSetCaptionForButton(cmdCancel, deleteCaption, deleteLabel)
-        mSetIconButton(cmdCancel, 2)
+        SetStatusButton(action)
+        mSetCaptionForButton(btnEdit, addCaption, addLabel)
+        mSetIconButton(btnEdit, 2)
+        btnEdit.Enabled = True
+        mSetCaptionForButton(btnExit, deleteCaption, deleteLabel)
+        mSetIconButton(btnExit, 2)
         Dim importType As ImportTypeEntity = ImportTypeBus.GetItemByKey(currentImportID)
         ' Numbers come per import type, month, year and store, so the same sequence value can
         ' repeat across stores or months.
         importNumber = ImportBus.GetNewNumberImport(currentImportID, month, year, mStoreID)
         ' The number is the type name, the separator, the optional prefix with its separator, then
         ' the day-month of the book date with separators removed, then the sequence number.
-        txtNumber.Text = importType.Name & VARIOUS_SYMBOLS & IIf(currentImportPrefix = String.Empty, String.Empty, currentImportPrefix & VARIOUS_SYMBOLS) & CDate(txtBookDate.Text).ToString(FORMAT_DDMM).Replace(VARIOUS_SYMBOLS, String.Empty) & importNumber
-        txtBookDate.Focus()
+        txtNumber.Text = importType.Name & VARIOUS_SYMBOLS & IIf(currentImportPrefix = String.Empty, String.Empty, currentImportPrefix & VARIOUS_SYMBOLS) & CDate(txtDat.Text).ToString(FORMAT_DDMM).Replace(VARIOUS_SYMBOLS, String.Empty) & importNumber
+        txtDat.Focus()
 
     End Sub
 
-    Private Sub cmdPrintDocument_Click(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub cmdPrintDocument_Click(ByVal e As Object, ByVal s As System.EventArgs) Handles btnPrint.Click
         hdnPrint()
     End Sub
 
     Private Sub hdnPrint()
-        Dim frm As New frmPrintGeneral(RPT_IMPORT_DETAIL, strIDMaster, DialogAction.PrintDocument, CDate(txtBookDate.Text))
+        Dim frm As New frmPrintGeneral(RPT_IMPORT_DETAIL, strIDMaster, DialogAction.PrintDocument, CDate(txtDat.Text))
         frm.MdiParent = Me.ParentForm
         mShowForm(frm)
     End Sub
@@ -260,8 +253,8 @@ Partial Public Class frmImport
             Dim menuItem As MenuEntity = MenuBus.GetItemByCommand(COMMAND_VENDOR_CONFIG)
             Dim vendor As New frmVendorList(menuItem.itemID)
             mShowFromDialog(vendor)
-            LoadVendor()
-            cmdVendor.Focus()
+            LoadComboBoxInput()
+            txtObjectID.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -271,18 +264,18 @@ Partial Public Class frmImport
     Private Sub ShowVendorInfo(ByVal vendorID As String)
         Dim objVendor As VendorEntity = VendorBus.GetItemByKey(vendorID)
         If Not objVendor Is Nothing Then
-            txtVendor.Text = objVendor.Name
+            txtObjectName.Text = objVendor.Name
             txtAddress.Text = objVendor.Address
             txtTaxCode.Text = objVendor.TaxCode
-            If txtVendorFullName.Text = String.Empty Then
-                txtVendorFullName.Text = objVendor.Name
+            If txtObjectName.Text = String.Empty Then
+                txtObjectName.Text = objVendor.Name
             End If
         End If
     End Sub
 
-    Private Sub txtBookDate_GotFocus(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub txtBookDate_GotFocus(ByVal e As Object, ByVal s As System.EventArgs) Handles txtDat.GotFocus
         ' Selects the first two characters of the date so typing replaces them directly.
-        txtBookDate.Select(0, 2)
+        txtDat.Select(0, 2)
     End Sub
 #End Region
 
@@ -301,7 +294,7 @@ Partial Public Class frmImport
     End Sub
     Private Sub ControlToGrid_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down) Then
-            dgvData.Focus()
+            dgDetail.Focus()
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
@@ -309,7 +302,7 @@ Partial Public Class frmImport
     End Sub
     Private Sub LastControl_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
         If (e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down) Then
-            dgvData.Focus()
+            dgDetail.Focus()
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
@@ -321,34 +314,34 @@ Partial Public Class frmImport
     Private Function DataProvider() As Boolean
         ' isDtBinding is true only for the duration of this refresh.
         isDtBinding = True
-        dgvData.Refresh()
+        dgDetail.Refresh()
         isDtBinding = False
         Dim row As DataRow
         Dim i As Int32
         'Check close date
-        Dim dateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(txtBookDate.Text)
+        Dim dateEntity As CloseDateEntity = CloseDateBus.GetItemByKey(txtDat.Text)
         If Not (dateEntity Is Nothing) AndAlso dateEntity.IsClosed Then
             mShowMessage(String.Empty, String.Empty, MSG_DATE_IS_CLOSED & dateEntity.Date.ToString(FORMAT_MMYYYY) & ".", mStrCaptionMessage)
             Return False
         End If
         ' A book date outside the selected import month needs confirmation. Answering No cancels
         ' the save.
-        If CDate(txtBookDate.Text).Month <> cboImportMonth.Value.Month Or Not CDate(txtBookDate.Text).Year = cboImportMonth.Value.Year Then
+        If CDate(txtDat.Text).Month <> dtpMonth.Value.Month Or Not CDate(txtDat.Text).Year = dtpMonth.Value.Year Then
             If mShowMessage(MSG_ASK_DATE_DIFFER_SELECTED_MONTH, MSG_CAPTION_ASK, "Bạn có muốn tiếp tục ?", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
-                txtBookDate.Focus()
+                txtDat.Focus()
                 Return False
             End If
 
         End If
-        If cboVendor.SelectedValue & String.Empty <> String.Empty Then
+        If cboOrderVendor.SelectedValue & String.Empty <> String.Empty Then
             ' A purchase order that cannot be found passes. One found with Status other than 1 is
             ' unapproved, so it is cleared from the combo and the save stops.
-            Dim objVendor As OrderVendorEntity = OrderVendorBus.GetItemByKey(CStr(cboVendor.SelectedValue & String.Empty))
+            Dim objVendor As OrderVendorEntity = OrderVendorBus.GetItemByKey(CStr(cboOrderVendor.SelectedValue & String.Empty))
             If Not objVendor Is Nothing Then
                 If objVendor.Status <> 1 Then
-                    cboVendor.SelectedValue = String.Empty
+                    cboOrderVendor.SelectedValue = String.Empty
                     mShowMessage(String.Empty, "Đơn hàng mua chưa duyệt.", OBJECT_NOT_ACTIVED, mStrCaptionMessage)
-                    cboVendor.Focus()
+                    cboOrderVendor.Focus()
                     Return False
                 End If
             End If
@@ -364,18 +357,18 @@ Partial Public Class frmImport
                 End If
                 If row(COLUMN_QUANTITY_GRID) & String.Empty = String.Empty Then
                     mShowMessage(OBJECT_NOT_NULL & "Số lượng phiếu nhập", TAB_IMPORT_PRODUCT, "Bạn cần nhập số lượng phiếu nhập", mStrCaptionMessage)
-                    tabData.SelectedIndex = 0
-                    dgvData.Focus()
-                    Dim cl As DataGridViewCell = dgvData.Rows.Item(i).Cells(colShortName.Name)
-                    dgvData.CurrentCell = cl
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    Dim cl As DataGridViewCell = dgDetail.Rows.Item(i).Cells(colCode.Name)
+                    dgDetail.CurrentCell = cl
                     Return False
                 End If
                 If row(COLUMN_COMPLETED_GRID) & String.Empty = String.Empty Then
                     mShowMessage(OBJECT_NOT_NULL & "Số lượng thực tế", TAB_IMPORT_PRODUCT, "Bạn cần nhập số lượng thực tế", mStrCaptionMessage)
-                    tabData.SelectedIndex = 0
-                    dgvData.Focus()
-                    Dim cl As DataGridViewCell = dgvData.Rows.Item(i).Cells(colQuantity.Name)
-                    dgvData.CurrentCell = cl
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    Dim cl As DataGridViewCell = dgDetail.Rows.Item(i).Cells(colQuantity.Name)
+                    dgDetail.CurrentCell = cl
                     Return False
                 End If
             Next

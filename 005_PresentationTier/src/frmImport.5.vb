@@ -10,13 +10,6 @@ Partial Public Class frmImport
 
 #Region "    Define"
 
-    Private mstrCommand As String
-    Private mdtTo As String
-    Private mintRowIDMaster As Integer
-    Private mArrIDMaster As ArrayList
-    Private mImportTypeID As Integer
-    Private mstrSign As String
-    Private mtblDetail As DataTable 'Dùng TableAdapter để đổ chi tiết vào, gán tham chiếu bảng chi tiết vào đây
 
 #End Region
 
@@ -27,28 +20,28 @@ Partial Public Class frmImport
 
         ' The last row of the detail table is dropped and committed before anything is saved, so
         ' whatever it holds is never written.
-        If mtblDetail.Rows.Count > 0 Then
-            mtblDetail.Rows.RemoveAt((mtblDetail.Rows.Count - 1))
-            mtblDetail.AcceptChanges()
+        If dtb.Rows.Count > 0 Then
+            dtb.Rows.RemoveAt((dtb.Rows.Count - 1))
+            dtb.AcceptChanges()
         End If
 
-        If mstrCommand.ToUpper = gS_Command_AddNew Then
+        If action.ToUpper = gS_Command_AddNew Then
             Dim objIM As New ImportEntity
 
             With objIM
                 .ID = mGetNewID(0)
 
-                .Date = txtDate.Text
-                .Description = txtDescription.Text
+                .Date = txtDat.Text
+                .Description = txtContent.Text
                 .Deliverer = txtDeliverer.Text
-                .Doccument = txtDoccument.Text
-                .Number = mdtTo
-                .VendorID = txtVendorID.Text
-                .objectName = txtobjectName.Text
-                .objectAddress = txtobjectAddress.Text
-                .objectTaxCode = txtobjectTaxCode.Text
+                .Doccument = txtDocument.Text
+                .Number = importNumber
+                .VendorID = txtObjectID.Text
+                .objectName = txtObjectName.Text
+                .objectAddress = txtAddress.Text
+                .objectTaxCode = txtTaxCode.Text
                 .Status = 1
-                .ImportTypeID = mImportTypeID
+                .ImportTypeID = currentImportID
                 .UserID = mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
                 ' A new voucher is its own root. Edits carry this RootID forward, so every version
@@ -65,18 +58,18 @@ Partial Public Class frmImport
                 End If
 
                 .StoreID = mStoreID
-                .Sign = mstrSign
+                .Sign = currentImportPrefix
                 ' & String.Empty turns a missing selection into an empty string, which means no
                 ' linked order.
-                .OrderVendorID = cbOrder.SelectedValue & String.Empty
+                .OrderVendorID = cboOrderVendor.SelectedValue & String.Empty
             End With
 
             Call ImportBus.AddNew(objIM)
             strIDMaster = objIM.ID
-            mArrIDMaster.Add(objIM)
-            mintRowIDMaster = mArrIDMaster.Count - 1
+            lst.Add(objIM)
+            recordIndex = lst.Count - 1
             Dim i As Integer = 0
-            For Each objrow As DataRow In mtblDetail.Rows
+            For Each objrow As DataRow In dtb.Rows
                 ' Rows with no ProductID are skipped here, and i counts only the saved rows.
                 If (objrow.Item("ProductID") & String.Empty) = String.Empty Then
                 Else
@@ -121,9 +114,9 @@ Partial Public Class frmImport
                 End If
             Next
 
-        ElseIf mstrCommand.ToUpper = gS_Command_Edit Then
+        ElseIf action.ToUpper = gS_Command_Edit Then
             ' A negative index means no voucher is selected, and nothing is saved.
-            If mintRowIDMaster < 0 Then
+            If recordIndex < 0 Then
                 Exit Sub
             End If
 
@@ -134,17 +127,17 @@ Partial Public Class frmImport
             Dim objOrderMoString As ImportEntity = ImportBus.GetItemByKey(strIDMaster)
             With objIM
                 .ID = mGetNewID(0)
-                .Date = txtDate.Text
-                .Description = txtDescription.Text
+                .Date = txtDat.Text
+                .Description = txtContent.Text
                 .Deliverer = txtDeliverer.Text
-                .Doccument = txtDoccument.Text
-                .Number = mdtTo
-                .VendorID = txtVendorID.Text
-                .objectName = txtobjectName.Text
-                .objectAddress = txtobjectAddress.Text
-                .objectTaxCode = txtobjectTaxCode.Text
+                .Doccument = txtDocument.Text
+                .Number = importNumber
+                .VendorID = txtObjectID.Text
+                .objectName = txtObjectName.Text
+                .objectAddress = txtAddress.Text
+                .objectTaxCode = txtTaxCode.Text
                 .Status = 1
-                .ImportTypeID = mImportTypeID
+                .ImportTypeID = currentImportID
                 .UserID = mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
                 .RootID = objOrderMoString.RootID
@@ -161,7 +154,7 @@ Partial Public Class frmImport
                 ' in AddNew, so an edit never changes them.
                 .StoreID = objOrderMoString.StoreID & String.Empty
                 .Sign = objOrderMoString.Sign & String.Empty
-                .OrderVendorID = cbOrder.SelectedValue & String.Empty
+                .OrderVendorID = cboOrderVendor.SelectedValue & String.Empty
 
             End With
 
@@ -173,11 +166,11 @@ Partial Public Class frmImport
 
             ' The new version replaces the old one at the same index, so the position in
             ' mArrIDMaster stays valid.
-            mArrIDMaster(mintRowIDMaster) = objIM
+            lst(recordIndex) = objIM
             strIDMaster = objIM.ID
 
             Dim j As Integer = 0
-            For Each objrow As DataRow In mtblDetail.Rows
+            For Each objrow As DataRow In dtb.Rows
                 j = j + 1
 
                 Dim objID As New ImportDetailEntity
@@ -217,10 +210,10 @@ Partial Public Class frmImport
         End If
         ' This runs after both branches, but not after the early exit above. Each save overwrites
         ' the order's DeliveryStatus: 1 when the box is ticked, 0 otherwise.
-        If cbOrder.SelectedValue & String.Empty <> String.Empty Then
+        If cboOrderVendor.SelectedValue & String.Empty <> String.Empty Then
             Dim objEntity As OrderVendorEntity
 
-            objEntity = OrderVendorBus.GetItemByKey(cbOrder.SelectedValue & String.Empty)
+            objEntity = OrderVendorBus.GetItemByKey(cboOrderVendor.SelectedValue & String.Empty)
             If chkIsDelivery.Checked Then '-mua đủ
                 objEntity.DeliveryStatus = 1
             Else '-mua thiếu
@@ -238,12 +231,12 @@ Partial Public Class frmImport
     ''' <summary>
     ''' Despite its name, this handles CellValidating. In view mode nothing happens.
     ''' </summary>
-    Private Sub dgdDetail_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgdDetail.CellValidating
-        If mstrCommand = gS_Command_View Then Exit Sub
+    Private Sub dgdDetail_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.RowValidating
+        If action = gS_Command_View Then Exit Sub
         ' The detail grid is reloaded only when the cell being validated is in the last row of the
         ' table.
-        If e.RowIndex = mtblDetail.Rows.Count - 1 Then
-            Call mDisplayImportDetail()
+        If e.RowIndex = dtb.Rows.Count - 1 Then
+            Call mAddNewRowDatagridView()
         End If
     End Sub
 
@@ -251,19 +244,19 @@ Partial Public Class frmImport
 
 #Region "    Nạp lưới chi tiết mới"
 
-    Private Sub mHandleDatagridDetailNewEdit_NewRow(sender As Object, e As System.EventArgs) Handles dgdDetail.CurrentCellChanged
-        If mstrCommand = gS_Command_View Then Exit Sub
+    Private Sub mHandleDatagridDetailNewEdit_NewRow(sender As Object, e As System.EventArgs) Handles dgDetail.CurrentCellChanged
+        If action = gS_Command_View Then Exit Sub
         ' An empty detail table is refilled when the current cell changes, so the grid always has
         ' a row to type into.
-        If mtblDetail.Rows.Count = 0 Then
-            Call mDisplayImportDetail()
+        If dtb.Rows.Count = 0 Then
+            Call mAddNewRowDatagridView()
         End If
     End Sub
 
-    Private Sub mHandleDataGirdView(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgdDetail.CellMouseClick
+    Private Sub mHandleDataGirdView(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDetail.CellClick
         Try
-            Dim strColumnName As String = dgdDetail.Columns(e.ColumnIndex).Name
-            mCheckColumnAdd(strColumnName)
+            Dim strColumnName As String = dgDetail.Columns(e.ColumnIndex).Name
+            CellEndEdit(strColumnName)
         Catch ex As Exception
             mShowException(ex)
         End Try

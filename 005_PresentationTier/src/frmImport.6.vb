@@ -9,12 +9,9 @@ Partial Public Class frmImport
     Inherits System.Windows.Forms.Form
 
 #Region "Declares"
-    Private strFormcode As String
     ''' <summary>
     ''' Position of the shown receipt in lstData, used for navigation.
     ''' </summary>
-    Private indexData As Integer
-    Private lstData As ArrayList
     ''' <summary>
     ''' Last entry date accepted when leaving the date field.
     ''' </summary>
@@ -33,12 +30,12 @@ Partial Public Class frmImport
             Dim decNewPrice As Double = 0
             Dim decNewQuantity As Double = 0
 
-            Dim curRow As DataGridViewRow = dgrData.CurrentRow
+            Dim curRow As DataGridViewRow = dgDetail.CurrentRow
 
             Dim strCustomerID As String = gc(736425043)
 
             Select Case colName.ToLower
-                Case clnPRODUCT.Name.ToLower
+                Case colProductID.Name.ToLower
                     Dim productID As String = CType(curRow.Cells(colName).Value & String.Empty, String)
                     ' An empty product leaves the row untouched.
                     If productID.Trim = String.Empty Then Exit Sub
@@ -51,45 +48,45 @@ Partial Public Class frmImport
                         If productID = String.Empty Then
 
                             curRow.Cells(colName).Value = productID
-                            curRow.Cells(clnPRODUCTNAME.Name).Value = String.Empty
-                            curRow.Cells(clnUNITIN.Name).Value = String.Empty
-                            curRow.Cells(clnUNIT.Name).Value = String.Empty
-                            curRow.Cells(clnSPEC.Name).Value = String.Empty
-                            curRow.Cells(clnSTORE.Name).Value = String.Empty
+                            curRow.Cells(colProductName.Name).Value = String.Empty
+                            curRow.Cells(colUnit.Name).Value = String.Empty
+                            curRow.Cells(colUnit2.Name).Value = String.Empty
+                            curRow.Cells(colSpec.Name).Value = String.Empty
+                            curRow.Cells(colStoreID.Name).Value = String.Empty
                             Exit Sub
                         End If
                     End If
                     Dim objProduct As ProductEntity = ProductBus.GetItemByKey(productID)
 
                     curRow.Cells(colName).Value = objProduct.ID
-                    curRow.Cells(clnPRODUCTNAME.Name).Value = objProduct.Name & IIf(objProduct.Spec <> String.Empty, gc(736397636) & objProduct.Spec & gc(736397629), String.Empty)
-                    curRow.Cells(clnUNITIN.Name).Value = objProduct.UnitIn
-                    curRow.Cells(clnSPEC.Name).Value = objProduct.Spec
+                    curRow.Cells(colProductName.Name).Value = objProduct.Name & IIf(objProduct.Spec <> String.Empty, gc(736397636) & objProduct.Spec & gc(736397629), String.Empty)
+                    curRow.Cells(colUnit.Name).Value = objProduct.UnitIn
+                    curRow.Cells(colSpec.Name).Value = objProduct.Spec
 
-                    curRow.Cells(clnPRICE.Name).Value = mFormatNumber(objProduct.BuyPrice, mIntDigit_Price)
-                    curRow.Cells(clnSTORE.Name).Value = mStoreID & String.Empty
+                    curRow.Cells(colUnitPrice.Name).Value = mFormatNumber(objProduct.BuyPrice, mIntDigit_Price)
+                    curRow.Cells(colStoreID.Name).Value = mStoreID & String.Empty
 
                     ' When both product units are equal, no conversion applies and the second unit
                     ' stays blank.
                     If objProduct.UnitID = objProduct.UnitID2 Then
-                        curRow.Cells(clnUNIT.Name).Value = String.Empty
+                        curRow.Cells(colUnit2.Name).Value = String.Empty
                     ElseIf objProduct.UnitID <> objProduct.UnitID2 Then
                         ' The second unit is whichever of UnitID and UnitID2 differs from the
                         ' input unit. Conversion uses the entry date text.
-                        curRow.Cells(clnUNIT.Name).Value = IIf(objProduct.UnitID = objProduct.UnitIn, objProduct.UnitID2, objProduct.UnitID)
-                        decNewQuantity = mGetConvertionQuantity(objProduct.ID, String.Empty, mGetNumberDouble(curRow.Cells(clnQUANTITY.Name).Value), curRow.Cells(clnUNITIN.Name).Value, curRow.Cells(clnUNIT.Name).Value, dtmTchungtu1.Text)
-                        curRow.Cells(clnUNITQUANTITY.Name).Value = mFormatNumber(decNewQuantity, mIntDigit_Quantity)
+                        curRow.Cells(colUnit2.Name).Value = IIf(objProduct.UnitID = objProduct.UnitIn, objProduct.UnitID2, objProduct.UnitID)
+                        decNewQuantity = mGetConvertionQuantity(objProduct.ID, String.Empty, mGetNumberDouble(curRow.Cells(colQuantity.Name).Value), curRow.Cells(colUnit.Name).Value, curRow.Cells(colUnit2.Name).Value, txtDat.Text)
+                        curRow.Cells(colQuantity2.Name).Value = mFormatNumber(decNewQuantity, mIntDigit_Quantity)
 
                     End If
 
-                    Dim decQuantityIn As Double = mGetNumberDouble(curRow.Cells(clnQUANTITY.Name).Value)
-                    Dim decPrice As Double = mGetNumberDouble(curRow.Cells(clnPRICE.Name).Value)
+                    Dim decQuantityIn As Double = mGetNumberDouble(curRow.Cells(colQuantity.Name).Value)
+                    Dim decPrice As Double = mGetNumberDouble(curRow.Cells(colUnitPrice.Name).Value)
                     ' The line amount is price times quantity in the input unit, not the converted
                     ' quantity. For example, a price of 12.5 and a quantity of 4 give 50,
                     ' formatted to mIntDigit_Amount digits.
                     Dim decAmount As Double = decPrice * decQuantityIn
 
-                    curRow.Cells(clnAMOUNT.Name).Value = mFormatNumber(decAmount, mIntDigit_Amount)
+                    curRow.Cells(colAmount.Name).Value = mFormatNumber(decAmount, mIntDigit_Amount)
 
                     ' SumFooter re-reads every row, so it must run after this row's amount is
                     ' written.
@@ -98,17 +95,17 @@ Partial Public Class frmImport
                     Dim intDebound As Integer = 0
                     Dim intDebitIndex As Integer = 0
                     Dim strQuantity As String = CType(decQuantityIn, Integer).ToString
-                    Dim strCode As String = curRow.Cells(clnCODE.Name).Value & String.Empty
+                    Dim strCode As String = curRow.Cells(colCode.Name).Value & String.Empty
                     ' Right keeps the last two characters of each part. The prefix is built from
                     ' the year, month and day of mDateWorking, not from the entry date.
                     Dim strPre As String = Microsoft.VisualBasic.Right(mDateWorking.Year.ToString, 2) & Microsoft.VisualBasic.Right(gc(736391079) & mDateWorking.Month.ToString, 2) & Microsoft.VisualBasic.Right(gc(736391079) & mDateWorking.Day.ToString, 2)
                     ' Codes are handled only for these two form codes. An existing code is kept,
                     ' and a product whose category is not coded has its code cleared.
-                    If strFormcode = gc(736421666) Or strFormcode = gc(736421660) Then
+                    If action = gc(736421666) Or action = gc(736421660) Then
                         If CategoriesBus.GetItemByKey(ProductBus.GetItemByKey(productID).CategoryID).IsCode Then
                             If strCode = String.Empty Then
                                 Dim strFromID As String
-                                If strFormcode = gc(736421666) Then
+                                If action = gc(736421666) Then
                                     strFromID = String.Empty
                                 Else
                                     strFromID = strIDMaster
@@ -116,15 +113,15 @@ Partial Public Class frmImport
                                 ' A new code is the date prefix alone, so lines coded on the same
                                 ' working date share the same value.
                                 Dim strCodeNew As String = strPre & String.Empty
-                                curRow.Cells(clnCODE.Name).Value = strCodeNew.ToUpper
+                                curRow.Cells(colCode.Name).Value = strCodeNew.ToUpper
                             End If
                         Else
-                            curRow.Cells(clnCODE.Name).Value = String.Empty
+                            curRow.Cells(colCode.Name).Value = String.Empty
                         End If
                         Exit Sub
                     End If
 
-                Case clnSTORE.Name.ToLower
+                Case colStoreID.Name.ToLower
                     Dim storeID As String = CType(curRow.Cells(colName).Value & String.Empty, String)
                     If storeID.Trim = String.Empty Then Exit Sub
                     ' Whatever the chooser returns is written as is, including empty. The Exit
@@ -138,96 +135,96 @@ Partial Public Class frmImport
                     End If
                     curRow.Cells(colName).Value = storeID.ToUpper
 
-                Case clnPRODUCTNAME.Name.ToLower
+                Case colProductName.Name.ToLower
                     If curRow.Cells(colName).Value & String.Empty = String.Empty Then Exit Sub
                     Dim lstProduct As New ArrayList
                     lstProduct = ProductBus.SearchByName(curRow.Cells(colName).Value)
                     ' When several products match, the last match's ID wins. With no match, the
                     ' product cell keeps its value.
                     For Each objProduct As ProductEntity In lstProduct
-                        curRow.Cells(clnPRODUCT.Name).Value = objProduct.ID
+                        curRow.Cells(colProductID.Name).Value = objProduct.ID
                     Next
 
-                Case clnUNITIN.Name.ToLower
-                    If curRow.Cells(clnPRODUCT.Name).Value & String.Empty = String.Empty Then
-                        curRow.Cells(clnUNITIN.Name).Value = String.Empty
-                        curRow.Cells(clnUNIT.Name).Value = String.Empty
+                Case colUnit.Name.ToLower
+                    If curRow.Cells(colProductID.Name).Value & String.Empty = String.Empty Then
+                        curRow.Cells(colUnit.Name).Value = String.Empty
+                        curRow.Cells(colUnit2.Name).Value = String.Empty
                         Exit Sub
                     End If
 
-                    Dim objProduct As ProductEntity = ProductBus.GetItemByKey(CType(curRow.Cells(clnPRODUCT.Name).Value & String.Empty, String))
-                    Dim strUnit As String = (curRow.Cells(clnUNITIN.Name).Value & String.Empty).ToString.ToUpper
+                    Dim objProduct As ProductEntity = ProductBus.GetItemByKey(CType(curRow.Cells(colProductID.Name).Value & String.Empty, String))
+                    Dim strUnit As String = (curRow.Cells(colUnit.Name).Value & String.Empty).ToString.ToUpper
                     ' The input unit must be one of the product's two units. Otherwise the unit
                     ' chooser decides, and an empty choice clears both unit cells.
                     If objProduct.UnitID <> strUnit And objProduct.UnitID2 <> strUnit Then
                         Dim frmUnitChoices As New frmUnitChoice(strCustomerID, objProduct.ID)
                         mShowFromDialog(frmUnitChoices)
                         strUnit = frmUnitChoices.retUnitID
-                        curRow.Cells(clnUNITIN.Name).Value = strUnit
+                        curRow.Cells(colUnit.Name).Value = strUnit
                     Else
-                        curRow.Cells(clnUNITIN.Name).Value = strUnit
+                        curRow.Cells(colUnit.Name).Value = strUnit
 
                     End If
                     If strUnit = String.Empty Then
-                        curRow.Cells(clnUNITIN.Name).Value = String.Empty
-                        curRow.Cells(clnUNIT.Name).Value = String.Empty
+                        curRow.Cells(colUnit.Name).Value = String.Empty
+                        curRow.Cells(colUnit2.Name).Value = String.Empty
                         Exit Sub
                     End If
 
                     ' Products with a single unit keep their current second unit and unit
                     ' quantity.
                     If objProduct.UnitID <> objProduct.UnitID2 Then
-                        curRow.Cells(clnUNIT.Name).Value = IIf(objProduct.UnitID = strUnit, objProduct.UnitID2, objProduct.UnitID)
-                        Dim decUnitQuantity As Double = mGetConvertionQuantity(objProduct.ID, String.Empty, mGetNumberDouble(curRow.Cells(clnQUANTITY.Name).Value), curRow.Cells(clnUNITIN.Name).Value, curRow.Cells(clnUNIT.Name).Value, dtmTchungtu1.Text)
-                        curRow.Cells(clnUNITQUANTITY.Name).Value = mFormatNumber(decUnitQuantity, mIntDigit_Quantity)
+                        curRow.Cells(colUnit2.Name).Value = IIf(objProduct.UnitID = strUnit, objProduct.UnitID2, objProduct.UnitID)
+                        Dim decUnitQuantity As Double = mGetConvertionQuantity(objProduct.ID, String.Empty, mGetNumberDouble(curRow.Cells(colQuantity.Name).Value), curRow.Cells(colUnit.Name).Value, curRow.Cells(colUnit2.Name).Value, txtDat.Text)
+                        curRow.Cells(colQuantity2.Name).Value = mFormatNumber(decUnitQuantity, mIntDigit_Quantity)
                         Exit Sub
                     End If
 
-                Case clnPRICE.Name.ToLower
+                Case colUnitPrice.Name.ToLower
                     Dim decPrice As Double = mGetNumberDouble(curRow.Cells(colName).Value)
-                    Dim decQuantity As Double = mGetNumberDouble(curRow.Cells(clnQUANTITY.Name).Value)
+                    Dim decQuantity As Double = mGetNumberDouble(curRow.Cells(colQuantity.Name).Value)
                     Dim decAmount As Double = decPrice * decQuantity
-                    curRow.Cells(clnAMOUNT.Name).Value = mFormatNumber(decAmount, mIntDigit_Amount)
+                    curRow.Cells(colAmount.Name).Value = mFormatNumber(decAmount, mIntDigit_Amount)
                     SumFooter()
 
-                Case clnQUANTITY.Name.ToLower
-                    Dim productID As String = CType(curRow.Cells(clnPRODUCT.Name).Value & String.Empty, String)
+                Case colQuantity.Name.ToLower
+                    Dim productID As String = CType(curRow.Cells(colProductID.Name).Value & String.Empty, String)
                     If productID = String.Empty Then Exit Sub
 
 
                     ' The amount is recalculated before the product and unit checks, so it updates
                     ' even when the row has no input unit yet.
                     Dim decQuantityIn As Double = mGetNumberDouble(curRow.Cells(colName).Value)
-                    Dim decPrice As Double = mGetNumberDouble(curRow.Cells(clnPRICE.Name).Value)
+                    Dim decPrice As Double = mGetNumberDouble(curRow.Cells(colUnitPrice.Name).Value)
                     Dim decAmount As Double = decPrice * decQuantityIn
-                    curRow.Cells(clnAMOUNT.Name).Value = mFormatNumber(decAmount, mIntDigit_Amount)
+                    curRow.Cells(colAmount.Name).Value = mFormatNumber(decAmount, mIntDigit_Amount)
 
-                    Dim objProduct As ProductEntity = ProductBus.GetItemByKey(CType(curRow.Cells(clnPRODUCT.Name).Value & String.Empty, String))
-                    Dim strUnitIn As String = (curRow.Cells(clnUNITIN.Name).Value & String.Empty).ToString.ToUpper
-                    Dim strUnit As String = CType(curRow.Cells(clnUNIT.Name).Value & String.Empty, String)
+                    Dim objProduct As ProductEntity = ProductBus.GetItemByKey(CType(curRow.Cells(colProductID.Name).Value & String.Empty, String))
+                    Dim strUnitIn As String = (curRow.Cells(colUnit.Name).Value & String.Empty).ToString.ToUpper
+                    Dim strUnit As String = CType(curRow.Cells(colUnit2.Name).Value & String.Empty, String)
 
                     If objProduct Is Nothing Or strUnitIn = String.Empty Then Exit Sub
 
                     If objProduct.UnitID <> objProduct.UnitID2 Then
-                        curRow.Cells(clnUNIT.Name).Value = IIf(objProduct.UnitID = strUnitIn, objProduct.UnitID2, objProduct.UnitID)
-                        Dim decUnitQuantity As Double = mGetConvertionQuantity(objProduct.ID, String.Empty, decQuantityIn, strUnitIn, strUnit, dtmTchungtu1.Text)
-                        curRow.Cells(clnUNITQUANTITY.Name).Value = mFormatNumber(decUnitQuantity, mIntDigit_Quantity)
+                        curRow.Cells(colUnit2.Name).Value = IIf(objProduct.UnitID = strUnitIn, objProduct.UnitID2, objProduct.UnitID)
+                        Dim decUnitQuantity As Double = mGetConvertionQuantity(objProduct.ID, String.Empty, decQuantityIn, strUnitIn, strUnit, txtDat.Text)
+                        curRow.Cells(colQuantity2.Name).Value = mFormatNumber(decUnitQuantity, mIntDigit_Quantity)
                     End If
                     SumFooter()
 
-                Case clnCODE.Name.ToLower
-                    If strFormcode = gc(736421666) Or strFormcode = gc(736421660) Then
-                        If Not CategoriesBus.GetItemByKey(ProductBus.GetItemByKey(CStr(curRow.Cells(clnPRODUCT.Name).Value)).CategoryID).IsCode Then
-                            curRow.Cells(clnCODE.Name).Value = String.Empty
+                Case colCode.Name.ToLower
+                    If action = gc(736421666) Or action = gc(736421660) Then
+                        If Not CategoriesBus.GetItemByKey(ProductBus.GetItemByKey(CStr(curRow.Cells(colProductID.Name).Value)).CategoryID).IsCode Then
+                            curRow.Cells(colCode.Name).Value = String.Empty
                         End If
                     End If
                     ' The code is always stored in upper case, after any clearing above.
-                    curRow.Cells(clnCODE.Name).Value = (curRow.Cells(clnCODE.Name).Value & String.Empty).ToString.ToUpper
+                    curRow.Cells(colCode.Name).Value = (curRow.Cells(colCode.Name).Value & String.Empty).ToString.ToUpper
 
-                Case clnAMOUNT.Name.ToLower
+                Case colAmount.Name.ToLower
 
-                    Dim decQuantity1 As Double = mGetNumberDouble(curRow.Cells(clnQUANTITY.Name).Value)
-                    Dim decAmount1 As Double = mGetNumberDouble(curRow.Cells(clnAMOUNT.Name).Value)
+                    Dim decQuantity1 As Double = mGetNumberDouble(curRow.Cells(colQuantity.Name).Value)
+                    Dim decAmount1 As Double = mGetNumberDouble(curRow.Cells(colAmount.Name).Value)
                     Dim decPrice1 As Double = 0
                     If decQuantity1 <> 0 Then
                         ' Works the price back from the amount. For example, an amount of 50 over
@@ -235,7 +232,7 @@ Partial Public Class frmImport
                         ' digits. A zero quantity leaves the price at 0 instead of dividing.
                         decPrice1 = Math.Round(decAmount1 / decQuantity1, mIntDigit_Price, MidpointRounding.AwayFromZero)
                     End If
-                    curRow.Cells(clnPRICE.Name).Value = mFormatNumber(decPrice1, mIntDigit_Price)
+                    curRow.Cells(colUnitPrice.Name).Value = mFormatNumber(decPrice1, mIntDigit_Price)
                     SumFooter()
 
             End Select
@@ -249,11 +246,11 @@ Partial Public Class frmImport
     ''' <summary>
     ''' Attached to Load, so the merge of header columns 9 and 10 runs once when the form opens.
     ''' </summary>
-    Private Sub Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Load
+    Private Sub Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dgDetail.Paint
         Try
             'MergeHeader
-            With dgrData
-                mMergeHeader(dgrData, sender, e, 9, 10, mGetStringByLang(gc(736425096), gc(736425853)), mBackColorString, mColorString, True)
+            With dgDetail
+                mMergeHeader(dgDetail, sender, e, 9, 10, mGetStringByLang(gc(736425096), gc(736425853)), mBackColorString, mColorString, True)
             End With
         Catch ex As Exception
             mShowException(ex)
@@ -271,22 +268,22 @@ Partial Public Class frmImport
             ' The amount total covers every row. Quantity is counted only for rows whose input
             ' unit or second unit is one of the two listed units. The input unit is checked first,
             ' so a row is never counted twice, and other rows add nothing.
-            For Each curRow As DataGridViewRow In dgrData.Rows
-                decAmountTotal += mGetNumberDouble(curRow.Cells(clnAMOUNT.Name).Value)
+            For Each curRow As DataGridViewRow In dgDetail.Rows
+                decAmountTotal += mGetNumberDouble(curRow.Cells(colAmount.Name).Value)
 
                 'xu ly truong hop so luong quy doi neu don vi tinh trong danh muc hang lon hon don vi tinh trong phieu nhap
-                If (curRow.Cells(clnUNITIN.Name).Value & String.Empty).ToString.ToUpper = gc(736397621) Or (curRow.Cells(clnUNITIN.Name).Value & String.Empty).ToString.ToUpper = gc(736397594) Then
+                If (curRow.Cells(colUnit.Name).Value & String.Empty).ToString.ToUpper = gc(736397621) Or (curRow.Cells(colUnit.Name).Value & String.Empty).ToString.ToUpper = gc(736397594) Then
                     'sum
-                    decQuantityTotal += mGetNumberDouble(curRow.Cells(clnQUANTITY.Name).Value)
+                    decQuantityTotal += mGetNumberDouble(curRow.Cells(colQuantity.Name).Value)
 
-                ElseIf (curRow.Cells(clnUNIT.Name).Value & String.Empty).ToString.ToUpper = gc(736397621) Or (curRow.Cells(clnUNIT.Name).Value & String.Empty).ToString.ToUpper = gc(736397594) Then
+                ElseIf (curRow.Cells(colUnit2.Name).Value & String.Empty).ToString.ToUpper = gc(736397621) Or (curRow.Cells(colUnit2.Name).Value & String.Empty).ToString.ToUpper = gc(736397594) Then
                     'sum
-                    decQuantityTotal += mGetNumberDouble(curRow.Cells(clnUNITQUANTITY.Name).Value)
+                    decQuantityTotal += mGetNumberDouble(curRow.Cells(colQuantity2.Name).Value)
 
                 End If
             Next
-            lblBUY.Text = mFormatNumber(decAmountTotal, mIntDigit_Amount)
-            lblSELL.Text = mFormatNumber(decQuantityTotal, mIntDigit_Quantity)
+            lblSumAmount_value.Text = mFormatNumber(decAmountTotal, mIntDigit_Amount)
+            lblSumQty2_value.Text = mFormatNumber(decQuantityTotal, mIntDigit_Quantity)
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -305,91 +302,91 @@ Partial Public Class frmImport
 
 
 
-        ElseIf e.KeyCode = Keys.Down And dmdotenproduct.blnShowList = False Then
+        ElseIf e.KeyCode = Keys.Down And txtObjectID.blnShowList = False Then
             SelectNextControl(ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Up And dmdotenproduct.blnShowList = False Then
+        ElseIf e.KeyCode = Keys.Up And txtObjectID.blnShowList = False Then
             SelectNextControl(ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
             ' F4 and F5 do nothing for this form code. F4 shows the vendor list before the product
             ' choice, and F5 goes straight to the product choice.
-            If strFormcode = gc(736423642) Then Exit Sub
+            If action = gc(736423642) Then Exit Sub
             Dim objMenu As MenuEntity = MenuBus.GetItemByCommand(gc(736427627))
             Dim frmList As New frmVendorList(objMenu.itemID)
             mShowFromDialog(frmList)
-            CallProductChoice()
+            LoadComboBoxInput()
         ElseIf e.KeyCode = Keys.F5 Then
-            If strFormcode = gc(736423642) Then Exit Sub
-            CallProductChoice()
+            If action = gc(736423642) Then Exit Sub
+            LoadComboBoxInput()
         End If
     End Sub
-    Private Sub dmdotenproduct_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub dmdotenproduct_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtObjectID.TextChanged
         Try
             ' Skipped while the list is open, so picking from the list does not start another
             ' search.
-            If dmdotenproduct.blnShowList Then Exit Sub
-            If strFormcode = gc(736423642) Then Exit Sub
-            Dim vendorNameFind As String = dmdotenproduct.Text
-            CallProductChoice(vendorNameFind)
+            If txtObjectID.blnShowList Then Exit Sub
+            If action = gc(736423642) Then Exit Sub
+            Dim vendorNameFind As String = txtObjectID.Text
+            ShowVendorInfo(vendorNameFind)
         Catch ex As Exception
             mShowException(ex)
         End Try
 
     End Sub
 
-    Private Sub dtmTchungtu1_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strFormcode = gc(736423642) Then Exit Sub
+    Private Sub dtmTchungtu1_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDat.Leave
+        If action = gc(736423642) Then Exit Sub
         ' An empty date is refused and focus is held on the field.
-        If dtmTchungtu1.Text.Trim = String.Empty Then
+        If txtDat.Text.Trim = String.Empty Then
             mShowMessage(gc(736397568), gc(736419948), gc(736397813), mStrCaptionMessage)
-            dtmTchungtu1.Focus()
+            txtDat.Focus()
             Exit Sub
         End If
         Dim key As New Protect.KeyNew
-        key.testOK(dtmTchungtu1.Text)
+        key.testOK(txtDat.Text)
         'kiem tra ngay hop le cho viec khoa so hay khong do
-        If strFormcode = gc(736421666) Then
+        If action = gc(736421666) Then
             'hoa don da khoa, tra ve date cuoi roi thong bao nguoi dung thay doi date cua phieu xuat
-            Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(dtmTchungtu1.Text))
+            Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
             ' Only one form code is checked against closed periods. When the entered date falls in
             ' a closed period, it is replaced with the day after that period's date and focus
             ' returns so the user can review it.
             If Not objCloseDate Is Nothing Then
                 If objCloseDate.IsClosed Then
                     mShowMessage(String.Empty, String.Empty, gc(736421817) & objCloseDate.Date.ToString(gc(736422815)) & gc(736419983), mStrCaptionMessage)
-                    dtmTchungtu1.Text = objCloseDate.Date.AddDays(1).ToString(gc(736422815))
-                    dtmTchungtu1.Focus()
+                    txtDat.Text = objCloseDate.Date.AddDays(1).ToString(gc(736422815))
+                    txtDat.Focus()
                 End If
             End If
 
         End If
         ' Set after any closed-period replacement above, so it holds the date finally accepted.
         ' CDate raises on unparseable text, and this handler has no Try.
-        dateEndDay = CDate(dtmTchungtu1.Text)
+        dateEndDay = CDate(txtDat.Text)
 
     End Sub
 
-    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim frmSearch As New frmSearchVoucher(gc(736400857), intIndex, month, year)
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
+        Dim frmSearch As New frmSearchVoucher(gc(736400857), recordIndex, month, year)
         mShowFromDialog(frmSearch)
         ' An empty ID means the search was closed without a choice.
         If frmSearch.retID <> String.Empty Then
             strIDMaster = frmSearch.retID
             LoadInfo(strIDMaster)
             ' When the loaded ID is not in lstData, indexData keeps its previous position.
-            For Each objImport As ImportEntity In lstData
+            For Each objImport As ImportEntity In lst
                 If objImport.ID = strIDMaster Then
-                    indexData = lstData.IndexOf(objImport)
+                    recordIndex = lst.IndexOf(objImport)
                     Exit For
                 End If
             Next
             ' Runs after indexData is updated so the navigation buttons match the loaded receipt.
-            SetNavigateButtons()
+            SetButtonStatus()
         End If
     End Sub
 
     Private Sub dtpDateEntry_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strFormcode.ToUpper = gc(736423642) Then Exit Sub
-        CallUnitChoiceOnLeave()
+        If action.ToUpper = gc(736423642) Then Exit Sub
+        SumFooter()
     End Sub
 
 #End Region

@@ -9,32 +9,26 @@ Partial Public Class frmImport
     ''' This holds a StateEnum name in upper case. All state checks compare against upper-cased
     ''' names.
     ''' </summary>
-    Private strState As String
     ''' <summary>
     ''' index current
     ''' </summary>
     ''' <remarks></remarks>
-    Private intIndexCurrent As Integer
     ''' <summary>
     ''' list Master
     ''' </summary>
     ''' <remarks></remarks>
-    Private arrListMaster As ArrayList
     ''' <summary>
     ''' data Table Detail
     ''' </summary>
     ''' <remarks></remarks>
-    Private dtbDetail As DataTable
     ''' <summary>
     ''' tên bảng chính
     ''' </summary>
     ''' <remarks></remarks>
-    Private strNameTableMaster As String
     ''' <summary>
     ''' ngày mặc định theo month - year
     ''' </summary>
     ''' <remarks></remarks>
-    Private dtmDefault As Date
 #End Region
 #Region "FormImport"
 
@@ -45,35 +39,35 @@ Partial Public Class frmImport
     Private Sub mDelImportDetail()
         Try
             Dim str As String = String.Empty
-            str = Me.SmTabInfo.SelectedTab.Name.ToLower()
+            str = Me.tabDetail.SelectedTab.Name.ToLower()
             Select Case str.ToLower()
-                Case tpgList.Name.ToLower()
-                    If Me.dtgDetailList.CurrentCell IsNot Nothing Then
+                Case tabImportDetail.Name.ToLower()
+                    If Me.dgDetail.CurrentCell IsNot Nothing Then
                         ' The last grid row is never deleted.
-                        If Me.dtgDetailList.CurrentCell.RowIndex <> Me.dtgDetailList.RowCount - 1 Then
+                        If Me.dgDetail.CurrentCell.RowIndex <> Me.dgDetail.RowCount - 1 Then
                             If mShowMessage(SysMessage.Delete_Confirm, SysMessageLabel.Immediately_Info, SysMessage.Question_Delete, mStrCaptionMessage) = DialogResult.Yes Then
-                                If Me.dtgDetailList.CurrentCell.RowIndex < Me.dtbDetail.Rows.Count Then
+                                If Me.dgDetail.CurrentCell.RowIndex < Me.dtb.Rows.Count Then
                                     ' The grid row index is used directly as the DataTable row
                                     ' index, so this relies on grid rows and table rows staying in
                                     ' the same order. The count check stops a removal past the end
                                     ' of the table.
-                                    Me.dtbDetail.Rows.RemoveAt(Me.dtgDetailList.CurrentCell.RowIndex)
+                                    Me.dtb.Rows.RemoveAt(Me.dgDetail.CurrentCell.RowIndex)
                                 End If
                             End If
                         End If
                     End If
             End Select
             ' The sum label is recalculated even when no row was removed.
-            Call mChangeLabelSumImportDetail()
+            Call SumFooter()
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub cmdAddImportDetail_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdAddImportDetail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAddDetail1.Click
         ' Upper-casing both sides makes this check ignore case. No detail line can be added while
         ' viewing.
-        If strState.ToUpper = StateEnum.CheckView.ToString.ToUpper Then
+        If action.ToUpper = StateEnum.CheckView.ToString.ToUpper Then
             Exit Sub
         End If
         Call mAddImportDetail()
@@ -84,21 +78,21 @@ Partial Public Class frmImport
     ''' <remarks>Tạo mới (06/08/2010)</remarks>
     Private Sub mAddImportDetail()
         Try
-            Dim str As String = Me.SmTabInfo.SelectedTab.Name
+            Dim str As String = Me.tabDetail.SelectedTab.Name
             Select Case str.ToLower()
-                Case tpgList.Name.ToLower()
-                    If Me.dtgDetailList.CurrentCell IsNot Nothing Then
+                Case tabImportDetail.Name.ToLower()
+                    If Me.dgDetail.CurrentCell IsNot Nothing Then
                         ' The first row has no row above it to copy from.
-                        If Me.dtgDetailList.CurrentCell.RowIndex = 0 Then
+                        If Me.dgDetail.CurrentCell.RowIndex = 0 Then
                             Exit Sub
                         End If
                         ' On the last grid row, a table row is added first so that there is a row
                         ' to receive the copied values.
-                        If Me.dtgDetailList.CurrentCell.RowIndex = Me.dtgDetailList.RowCount - 1 Then
+                        If Me.dgDetail.CurrentCell.RowIndex = Me.dgDetail.RowCount - 1 Then
                             Call Me.mAddNewRowDatagridView()
                         End If
-                        Dim dtgRowFirst As DataGridViewRow = Me.dtgDetailList.CurrentRow
-                        Dim dtgRowSecond As DataGridViewRow = Me.dtgDetailList.Rows(Me.dtgDetailList.CurrentCell.RowIndex - 1)
+                        Dim dtgRowFirst As DataGridViewRow = Me.dgDetail.CurrentRow
+                        Dim dtgRowSecond As DataGridViewRow = Me.dgDetail.Rows(Me.dgDetail.CurrentCell.RowIndex - 1)
                         Dim I As Integer = 0
                         ' Cells are copied by index, which relies on both rows sharing the same
                         ' column layout.
@@ -107,13 +101,13 @@ Partial Public Class frmImport
                         Next
                     End If
             End Select
-            Call mChangeLabelSumImportDetail()
+            Call SumFooter()
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub cmdUseFormula_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strState.ToUpper = StateEnum.CheckView.ToString.ToUpper Then
+    Private Sub cmdUseFormula_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuItem_Formula.Click
+        If action.ToUpper = StateEnum.CheckView.ToString.ToUpper Then
             Exit Sub
         End If
         Call mUseFormula()
@@ -123,12 +117,12 @@ Partial Public Class frmImport
     ''' </summary>
     ''' <remarks>Tạo mới (26/08/2010)</remarks>
     Private Sub mUseFormula()
-        If Me.dtgDetailList.CurrentCell Is Nothing Then
+        If Me.dgDetail.CurrentCell Is Nothing Then
             Exit Sub
         End If
-        Dim dtgCurrentRow As DataGridViewRow = Me.dtgDetailList.CurrentRow
+        Dim dtgCurrentRow As DataGridViewRow = Me.dgDetail.CurrentRow
         ' The formula can be applied only to the quantity column.
-        If Not Me.dtgDetailList.Columns(Me.dtgDetailList.CurrentCell.ColumnIndex).Name = Me.colImportQuantity.Name Then
+        If Not Me.dgDetail.Columns(Me.dgDetail.CurrentCell.ColumnIndex).Name = Me.colQuantity.Name Then
             Exit Sub
         End If
         Dim dblResult As Double = 0
@@ -137,85 +131,85 @@ Partial Public Class frmImport
         dblResult = frm.dblResult
         ' The result is written already formatted to the quantity precision. The dependent columns
         ' are then recalculated from it.
-        dtgCurrentRow.Cells(Me.colImportQuantity.Name).Value = mFormatNumber(dblResult, mIntDigit_Quantity)
-        Call Me.mCalculateColumn(colImportQuantity.Name)
+        dtgCurrentRow.Cells(Me.colQuantity.Name).Value = mFormatNumber(dblResult, mIntDigit_Quantity)
+        Call Me.CellEndEdit(colQuantity.Name)
     End Sub
 
-    Private Sub mnuAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Add.Click
         ' The comparison upper-cases only the right side, so it matches only when strState is
         ' stored in upper case. Shortcuts fire only in view mode and only while the matching
         ' button is enabled.
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnAdd.Enabled Then
+        If action = StateEnum.CheckView.ToString.ToUpper And btnAdd.Enabled Then
             Call btnAdd_Click(sender, e)
         End If
     End Sub
 
-    Private Sub mnuEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnEdit.Enabled Then
-            Call btnEdit_Click(sender, e)
+    Private Sub mnuEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Edit.Click
+        If action = StateEnum.CheckView.ToString.ToUpper And btnEdit.Enabled Then
+            Call cmdSave_Click(sender, e)
         End If
     End Sub
 
-    Private Sub mnuDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnDelete.Enabled Then
-            Call btnDelete_Click(sender, e)
+    Private Sub mnuDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Delete.Click
+        If action = StateEnum.CheckView.ToString.ToUpper And btnDelete.Enabled Then
+            Call cmdDelete_Click(sender, e)
         End If
     End Sub
 
-    Private Sub mnuCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnCopy.Enabled Then
-            Call btnCopy_Click(sender, e)
+    Private Sub mnuCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Copy.Click
+        If action = StateEnum.CheckView.ToString.ToUpper And btnCopy.Enabled Then
+            Call btnAdd_Click(sender, e)
         End If
     End Sub
 
-    Private Sub mnuSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnSearch.Enabled Then
+    Private Sub mnuSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Search.Click
+        If action = StateEnum.CheckView.ToString.ToUpper And btnSearch.Enabled Then
             Call btnSearch_Click(sender, e)
         End If
     End Sub
 
     Private Sub mnuRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnRefresh.Enabled Then
-            Call btnRefresh_Click(sender, e)
+        If action = StateEnum.CheckView.ToString.ToUpper And btnSearch.Enabled Then
+            Call dtpMonth_ValueChanged(sender, e)
         End If
     End Sub
 
-    Private Sub mnuPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnPrint.Enabled Then
-            Call btnPrint_Click(sender, e)
+    Private Sub mnuPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Print.Click
+        If action = StateEnum.CheckView.ToString.ToUpper And btnPrint.Enabled Then
+            Call cmdPrintDocument_Click(sender, e)
         End If
     End Sub
 
     Private Sub mnuPreview_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnPreview.Enabled Then
+        If action = StateEnum.CheckView.ToString.ToUpper And btnPrint.Enabled Then
         End If
     End Sub
 
     Private Sub mnuExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnExcel.Enabled Then
-            Call btnExcel_Click(sender, e)
+        If action = StateEnum.CheckView.ToString.ToUpper And btnPrint.Enabled Then
+            Call cmdPrintDocument_Click(sender, e)
         End If
     End Sub
 
-    Private Sub mnuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Save.Click
         ' Save and Cancel act only outside view mode, which is the reverse of the other shortcuts.
         ' Save fires the edit button's handler.
-        If Not strState = StateEnum.CheckView.ToString.ToUpper And btnEdit.Enabled Then
-            Call btnEdit_Click(sender, e)
+        If Not action = StateEnum.CheckView.ToString.ToUpper And btnEdit.Enabled Then
+            Call cmdSave_Click(sender, e)
         End If
     End Sub
 
-    Private Sub mnuCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not strState = StateEnum.CheckView.ToString.ToUpper And btnClose.Enabled Then
-            Call btnClose_Click(sender, e)
+    Private Sub mnuCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Cancel.Click
+        If Not action = StateEnum.CheckView.ToString.ToUpper And btnExit.Enabled Then
+            Call cmdClose_Click(sender, e)
         End If
     End Sub
 
-    Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuShortKey_Exit.Click
         ' Close and Cancel both fire btnClose_Click. They differ only in the mode each one
         ' accepts.
-        If strState = StateEnum.CheckView.ToString.ToUpper And btnClose.Enabled Then
-            Call btnClose_Click(sender, e)
+        If action = StateEnum.CheckView.ToString.ToUpper And btnExit.Enabled Then
+            Call cmdClose_Click(sender, e)
         End If
     End Sub
 
@@ -231,10 +225,10 @@ Partial Public Class frmImport
     Private Sub dtgDetailList_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             ' The current cell can be Nothing, for example while the grid is being rebound.
-            If Me.dtgDetailList.CurrentCell Is Nothing Then
+            If Me.dgDetail.CurrentCell Is Nothing Then
                 Exit Sub
             End If
-            Dim strColumnName As String = Me.dtgDetailList.Columns(Me.dtgDetailList.CurrentCell.ColumnIndex).Name
+            Dim strColumnName As String = Me.dgDetail.Columns(Me.dgDetail.CurrentCell.ColumnIndex).Name
             Call Me.mChangeLabelInformation(strColumnName)
         Catch ex As Exception
             mShowException(ex)
@@ -255,20 +249,20 @@ Partial Public Class frmImport
             Dim dblCurrentSum As Double = 0
             Dim dblCurrentSumProduct As Double = 0
 
-            strProductID = Me.dtgDetailList.CurrentRow.Cells(Me.colProductID.Name).Value & String.Empty
-            strFromStoreID = Me.dtgDetailList.CurrentRow.Cells(Me.colFromStoreID.Name).Value & String.Empty
+            strProductID = Me.dgDetail.CurrentRow.Cells(Me.colProductID.Name).Value & String.Empty
+            strFromStoreID = Me.dgDetail.CurrentRow.Cells(Me.colStoreID.Name).Value & String.Empty
             ' This holds the current cell's value, whatever column it is in. An empty cell resets
             ' the label to the default text.
-            strUnitID = Me.dtgDetailList.CurrentCell.Value & String.Empty
-            Dim intColumnCurrent As Integer = Me.dtgDetailList.CurrentCell.ColumnIndex
+            strUnitID = Me.dgDetail.CurrentCell.Value & String.Empty
+            Dim intColumnCurrent As Integer = Me.dgDetail.CurrentCell.ColumnIndex
             If strUnitID.Trim = String.Empty Then
-                Me.lblInfomation.Text = mStrDefaultInfo
+                Me.lblInformation.Text = mStrDefaultInfo
 
                 Exit Try
             End If
             Select Case strColumnChange.ToLower()
                 ' Stock information is shown only for the product, to-store and quantity columns.
-                Case Me.colProductID.Name.ToLower(), Me.colToStoreID.Name.ToLower(), Me.colImportQuantity.Name.ToLower()
+                Case Me.colProductID.Name.ToLower(), Me.colStoreID.Name.ToLower(), Me.colQuantity.Name.ToLower()
                     Dim objProduct As ProductEntity
                     objProduct = ProductBus.GetItemByKey(strProductID)
                     If Not objProduct Is Nothing Then
@@ -278,8 +272,8 @@ Partial Public Class frmImport
                     ' in txtMonth itself, so the text must parse as a date. The year comes from
                     ' the year field and not from txtMonth. For example, a date on the 15th gives
                     ' the 1st to the 15th.
-                    Dim dtmBeginDate As New Date(year, CDate(txtMonth.Text).Month, 1)
-                    Dim dtmEndDate As Date = CDate(txtMonth.Text)
+                    Dim dtmBeginDate As New Date(year, CDate(txtDat.Text).Month, 1)
+                    Dim dtmEndDate As Date = CDate(txtDat.Text)
                     If Not strProductID = String.Empty And Not strFromStoreID = String.Empty Then
                         ' Stock is looked up for the from-store only, and the to-store argument is
                         ' passed as Nothing.
@@ -287,9 +281,9 @@ Partial Public Class frmImport
                     End If
 
 
-                    Me.lblInfomation.Text = mGetTextForLabelInfo(Me.lblInfomation, strProductName, strInfo)
+                    Me.lblInformation.Text = mGetTextForLabelInfo(Me.lblInformation, strProductName, strInfo)
                 Case Else
-                    Me.lblInfomation.Text = mStrDefaultInfo
+                    Me.lblInformation.Text = mStrDefaultInfo
             End Select
 
 
@@ -303,12 +297,12 @@ Partial Public Class frmImport
     ''' <remarks>Tạo mới (26/08/2010)</remarks>
     Private Sub mAddNewRowDatagridView()
         Try
-            If Me.dtbDetail.Rows.Count = 0 Then
-                Me.dtbDetail.Rows.Add(Me.dtbDetail.NewRow)
-                Me.dtgDetailList.Refresh()
+            If Me.dtb.Rows.Count = 0 Then
+                Me.dtb.Rows.Add(Me.dtb.NewRow)
+                Me.dgDetail.Refresh()
             Else
-                Me.dtbDetail.Rows.Add(Me.dtbDetail.NewRow)
-                Me.dtgDetailList.Refresh()
+                Me.dtb.Rows.Add(Me.dtb.NewRow)
+                Me.dgDetail.Refresh()
             End If
         Catch ex As Exception
             mShowException(ex)
@@ -344,7 +338,7 @@ Partial Public Class frmImport
 
         ' The case values are upper-cased names, so strState must be held in upper case. Any state
         ' not listed here returns an empty string.
-        Select Case strState
+        Select Case action
             Case StateEnum.CheckView.ToString.ToUpper
                 If strCurrentUnitID <> strExchangeUnitID Then
                     strReturn = strFirstInfo & mFormatNumber(dblQuantityInventoryFirst, mIntDigit_Quantity) & " " & UnitBus.GetItemByKey(strCurrentUnitID).Name & " - " & _
@@ -356,21 +350,21 @@ Partial Public Class frmImport
                 ' In copy mode none of the grid lines are saved yet, so every line with the same
                 ' product and from-store is added on top of the stored stock. For example, stock
                 ' 10 with grid lines of 3 and 2 in the first unit shows 15.
-                For Each objDGVRow As DataGridViewRow In Me.dtgDetailList.Rows
-                    If objDGVRow.Cells(Me.colProductID.Name).Value & String.Empty = strProductID And objDGVRow.Cells(Me.colFromStoreID.Name).Value & String.Empty = strFromStoreID Then
+                For Each objDGVRow As DataGridViewRow In Me.dgDetail.Rows
+                    If objDGVRow.Cells(Me.colProductID.Name).Value & String.Empty = strProductID And objDGVRow.Cells(Me.colStoreID.Name).Value & String.Empty = strFromStoreID Then
                         ' A line counts toward a unit either through its own unit, using the
                         ' import quantity, or through its exchange unit, using the first exchange
                         ' quantity. When the product's two units are equal, one line can add to
                         ' both totals.
-                        If strCurrentUnitID = objDGVRow.Cells(Me.colUnitID.Name).Value & String.Empty Then
-                            dblSumInFirst += mGetNumberDouble(objDGVRow.Cells(Me.colImportQuantity.Name).Value)
-                        ElseIf strCurrentUnitID = objDGVRow.Cells(Me.colExchangeUnitID.Name).Value & String.Empty Then
-                            dblSumInFirst += mGetNumberDouble(objDGVRow.Cells(Me.colExchangeQuantityFirst.Name).Value)
+                        If strCurrentUnitID = objDGVRow.Cells(Me.colUnit.Name).Value & String.Empty Then
+                            dblSumInFirst += mGetNumberDouble(objDGVRow.Cells(Me.colQuantity.Name).Value)
+                        ElseIf strCurrentUnitID = objDGVRow.Cells(Me.colUnit2.Name).Value & String.Empty Then
+                            dblSumInFirst += mGetNumberDouble(objDGVRow.Cells(Me.colQuantity2.Name).Value)
                         End If
-                        If strExchangeUnitID = objDGVRow.Cells(Me.colUnitID.Name).Value & String.Empty Then
-                            dblSumInSECOND += mGetNumberDouble(objDGVRow.Cells(Me.colImportQuantity.Name).Value)
-                        ElseIf strExchangeUnitID = objDGVRow.Cells(Me.colExchangeUnitID.Name).Value & String.Empty Then
-                            dblSumInSECOND += mGetNumberDouble(objDGVRow.Cells(Me.colExchangeQuantityFirst.Name).Value)
+                        If strExchangeUnitID = objDGVRow.Cells(Me.colUnit.Name).Value & String.Empty Then
+                            dblSumInSECOND += mGetNumberDouble(objDGVRow.Cells(Me.colQuantity.Name).Value)
+                        ElseIf strExchangeUnitID = objDGVRow.Cells(Me.colUnit2.Name).Value & String.Empty Then
+                            dblSumInSECOND += mGetNumberDouble(objDGVRow.Cells(Me.colQuantity2.Name).Value)
                         End If
                     End If
                 Next
@@ -383,17 +377,17 @@ Partial Public Class frmImport
                     strReturn = strFirstInfo & mFormatNumber(dblQuantityInventoryFirst, mIntDigit_Quantity) & " " & UnitBus.GetItemByKey(strCurrentUnitID).Name
                 End If
             Case StateEnum.CheckEdit.ToString.ToUpper
-                For Each objDGVRow As DataGridViewRow In Me.dtgDetailList.Rows
-                    If objDGVRow.Cells(Me.colProductID.Name).Value & String.Empty = strProductID And objDGVRow.Cells(Me.colFromStoreID.Name).Value & String.Empty = strFromStoreID Then
-                        If strCurrentUnitID = objDGVRow.Cells(Me.colUnitID.Name).Value & String.Empty Then
-                            dblSumInFirst += mGetNumberDouble(objDGVRow.Cells(Me.colImportQuantity.Name).Value)
-                        ElseIf strCurrentUnitID = objDGVRow.Cells(Me.colExchangeUnitID.Name).Value & String.Empty Then
-                            dblSumInFirst += mGetNumberDouble(objDGVRow.Cells(Me.colExchangeQuantityFirst.Name).Value)
+                For Each objDGVRow As DataGridViewRow In Me.dgDetail.Rows
+                    If objDGVRow.Cells(Me.colProductID.Name).Value & String.Empty = strProductID And objDGVRow.Cells(Me.colStoreID.Name).Value & String.Empty = strFromStoreID Then
+                        If strCurrentUnitID = objDGVRow.Cells(Me.colUnit.Name).Value & String.Empty Then
+                            dblSumInFirst += mGetNumberDouble(objDGVRow.Cells(Me.colQuantity.Name).Value)
+                        ElseIf strCurrentUnitID = objDGVRow.Cells(Me.colUnit2.Name).Value & String.Empty Then
+                            dblSumInFirst += mGetNumberDouble(objDGVRow.Cells(Me.colQuantity2.Name).Value)
                         End If
-                        If strExchangeUnitID = objDGVRow.Cells(Me.colUnitID.Name).Value & String.Empty Then
-                            dblSumInSECOND += mGetNumberDouble(objDGVRow.Cells(Me.colImportQuantity.Name).Value)
-                        ElseIf strExchangeUnitID = objDGVRow.Cells(Me.colExchangeUnitID.Name).Value & String.Empty Then
-                            dblSumInSECOND += mGetNumberDouble(objDGVRow.Cells(Me.colExchangeQuantityFirst.Name).Value)
+                        If strExchangeUnitID = objDGVRow.Cells(Me.colUnit.Name).Value & String.Empty Then
+                            dblSumInSECOND += mGetNumberDouble(objDGVRow.Cells(Me.colQuantity.Name).Value)
+                        ElseIf strExchangeUnitID = objDGVRow.Cells(Me.colUnit2.Name).Value & String.Empty Then
+                            dblSumInSECOND += mGetNumberDouble(objDGVRow.Cells(Me.colQuantity2.Name).Value)
                         End If
                     End If
                 Next
@@ -432,27 +426,27 @@ Partial Public Class frmImport
 
         dtmDefault = mStrDefaultDateByMonthYear(Me.month, Me.year)
         ' In copy mode the controls keep their values so the copied data is not wiped.
-        If Not strState = StateEnum.CheckCopy.ToString.ToUpper Then
-            Call Me.mClearControlImport()
+        If Not action = StateEnum.CheckCopy.ToString.ToUpper Then
+            Call Me.ClearDataMasterInput()
         End If
         ' The index stays at -1 until the month's list has loaded.
-        Me.intIndexCurrent = -1
-        Me.arrListMaster = ImportBus.ListByMonthYear(Me.month, Me.year)
-        Me.mShowData(strState)
-        If Me.arrListMaster.Count > 0 Then
-            Call mSetRightForm(Me, Me.strNameTableMaster)
+        Me.recordIndex = -1
+        Me.lst = ImportBus.ListByMonthYear(Me.month, Me.year)
+        Me.SetStatusButton(action)
+        If Me.lst.Count > 0 Then
+            Call mSetRightForm(Me, Me.strItemID)
             ' The last receipt in the month's list is the one loaded. Form rights are applied only
             ' when the month has receipts.
-            Me.intIndexCurrent = Me.arrListMaster.Count - 1
-            Call LoadInfo(CType(arrListMaster(intIndexCurrent), ImportEntity).ID)
+            Me.recordIndex = Me.lst.Count - 1
+            Call LoadInfo(CType(lst(recordIndex), ImportEntity).ID)
         Else
-            Me.dtbDetail = ImportDetailBus.ListByImportID(String.Empty)
-            Me.dtgDetailList.AutoGenerateColumns = False
-            Me.dtgDetailList.DataSource = Me.dtbDetail
+            Me.dtb = ImportDetailBus.ListByImportID(String.Empty)
+            Me.dgDetail.AutoGenerateColumns = False
+            Me.dgDetail.DataSource = Me.dtb
         End If
 
-        Call mChangeLabelSumImportDetail()
-        Call Me.mChangeLabelInformation()
+        Call SumFooter()
+        Call dtgDetailList_CurrentCellChanged(Nothing, Nothing)
 
     End Sub
     ''' <summary>

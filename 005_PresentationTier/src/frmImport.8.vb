@@ -8,10 +8,8 @@ Partial Public Class frmImport
     Inherits System.Windows.Forms.Form
 
 #Region "Var"
-    Dim mCommandType As String
     Dim mImport_numberCurrent As String
     Dim mVendorIDCurrent As String
-    Dim mAcceptance As DataTable
     Dim mShowEvent As Boolean
 #End Region
 
@@ -21,8 +19,8 @@ Partial Public Class frmImport
 
 #Region "Process data combobox VendorID"
 
-    Private Sub dgrImport_EditingControlShowing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles MyBase.Load
-        Dim mColumnName As String = dgrImport.Columns(dgrImport.CurrentCell.ColumnIndex).Name
+    Private Sub dgrImport_EditingControlShowing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgDetail.EditingControlShowing
+        Dim mColumnName As String = dgDetail.Columns(dgDetail.CurrentCell.ColumnIndex).Name
         If mColumnName.Equals(g.ax(736426012)) Then
 
             Dim objTextBox As TextBox = TryCast(e.Control, TextBox)
@@ -75,57 +73,49 @@ Partial Public Class frmImport
         ' vendor fields.
         mCollection.Insert(0, mObject)
 
-        mLoadComboBox(cboInvoiceNumber, mCollection, g.ax(736420035), g.ax(736424710), g.ax(736424947))
-        cboInvoiceNumber.SelectedIndex = -1
+        mLoadComboBox(cboOrderVendor, mCollection, g.ax(736420035), g.ax(736424710), g.ax(736424947))
+        cboOrderVendor.SelectedIndex = -1
         mShowEvent = True
 
     End Sub
 #End Region
 
 
-    Private Sub Control_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
-        If e.KeyCode = Keys.Enter Then
-            ' Suppressing the key stops Enter from reaching the control; focus then moves
-            ' forward in tab order and wraps after the last control.
-            e.SuppressKeyPress = True
-            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        End If
-    End Sub
 
-    Private Sub cboInvoiceNumber_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboInvoiceNumber_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboOrderVendor.SelectedIndexChanged
         ' LoadInvoiceNumber clears mShowEvent while it refills the list, so rebinding and the
         ' reset to -1 do not load an order or clear the vendor fields.
         If Not mShowEvent Then Exit Sub
         ' Appending String.Empty turns a Nothing SelectedValue into an empty string, so no
         ' selection and the blank first entry both take the clearing branch.
-        Dim mOrderVendorID As String = cboInvoiceNumber.SelectedValue & String.Empty
+        Dim mOrderVendorID As String = cboOrderVendor.SelectedValue & String.Empty
         If mOrderVendorID = String.Empty Then
             ' Only these two command types clear the fields; in other modes the previous
             ' vendor stays.
-            If mCommandType = g.ax(736421666) Or mCommandType = g.ax(736421660) Then
-                ckbPXK.Checked = False
-                txtVendorAddress.Text = String.Empty
-                txtVendorID.Text = String.Empty
-                txtVendorName.Text = String.Empty
+            If action = g.ax(736421666) Or action = g.ax(736421660) Then
+                chkIsDelivery.Checked = False
+                txtAddress.Text = String.Empty
+                txtObjectID.Text = String.Empty
+                txtObjectName.Text = String.Empty
             End If
         Else
 
             Dim mObject As OrderVendorEntity = OrderVendorBus.GetItemByKey(mOrderVendorID)
             ' Any non-zero delivery status checks the box.
             If mObject.DeliveryStatus = 0 Then
-                ckbPXK.Checked = False
+                chkIsDelivery.Checked = False
             Else
-                ckbPXK.Checked = True
+                chkIsDelivery.Checked = True
             End If
 
-            If Not mCommandType = g.ax(736423642) Then
+            If Not action = g.ax(736423642) Then
 
-                txtVendorID.ReadOnly = True
-                txtVendorID.Text = mObject.VendorID
-                txtVendorID.ReadOnly = False
-                txtVendorAddress.Text = mObject.VendorAddress
-                txtVendorName.Text = mObject.VendorName
-                txtReceiver.Text = mObject.Receiver
+                txtObjectID.ReadOnly = True
+                txtObjectID.Text = mObject.VendorID
+                txtObjectID.ReadOnly = False
+                txtAddress.Text = mObject.VendorAddress
+                txtObjectName.Text = mObject.VendorName
+                txtDeliverer.Text = mObject.Receiver
 
                 LoadOrderVendorDetail(mOrderVendorID)
 
@@ -135,7 +125,7 @@ Partial Public Class frmImport
     Private Sub LoadOrderVendorDetail(ByVal mOrderVendorID As String)
         ' Lines from a previously chosen order are dropped before the new order's lines are
         ' copied in.
-        mAcceptance.Rows.Clear()
+        dtb.Rows.Clear()
         Dim mTable As DataTable = OrderVendorDetailBus.ListByOrderVendorID(mOrderVendorID)
         Dim mStoreID As String = String.Empty
 
@@ -148,7 +138,7 @@ Partial Public Class frmImport
         End If
 
         For Each mrow As DataRow In mTable.Rows
-            Dim row As DataRow = mAcceptance.NewRow
+            Dim row As DataRow = dtb.NewRow
             row(g.ax(736422635)) = mrow(g.ax(736422635))
             row(g.ax(736426046)) = mrow(g.ax(736426046))
             row(g.ax(736413783)) = mrow(g.ax(736413783))
@@ -163,24 +153,24 @@ Partial Public Class frmImport
             row(g.ax(736399001)) = mrow(g.ax(736399001))
             row(g.ax(736409507)) = mrow(g.ax(736390762))
             row(g.ax(736398892)) = mrow(g.ax(736398892))
-            mAcceptance.Rows.Add(row)
+            dtb.Rows.Add(row)
         Next mrow
 
         ' A blank row always follows the order lines, even when the order has none.
-        Dim mInsertRow As DataRow = mAcceptance.NewRow
-        mAcceptance.Rows.Add(mInsertRow)
-        mValiDropData()
+        Dim mInsertRow As DataRow = dtb.NewRow
+        dtb.Rows.Add(mInsertRow)
+        SumFooter()
     End Sub
 
 #Region " Check focus to change Exchange rate"
 
-    Private Sub txtVendorID_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtVendorID_Enter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtObjectID.Enter
         ' Only the last four characters are kept, or the whole text if it is shorter.
-        mVendorIDCurrent = Strings.Right(txtVendorID.Text, 4)
+        mVendorIDCurrent = Strings.Right(txtObjectID.Text, 4)
     End Sub
 
-    Private Sub InsertRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        If mCommandType.ToUpper = g.ax(736423642) Then Exit Sub
+    Private Sub InsertRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuItem_InsertRow.Click
+        If action.ToUpper = g.ax(736423642) Then Exit Sub
 
         InsertRow()
 
@@ -188,29 +178,29 @@ Partial Public Class frmImport
 
     Private Sub InsertRow()
         Try
-            Dim mTabName As String = tcImport.SelectedTab.Name
+            Dim mTabName As String = tabDetail.SelectedTab.Name
             ' Only the grid's tab inserts rows; other tabs still run mValiDropData.
             Select Case mTabName.ToLower
-                Case mUserControl_1.Name.ToLower
-                    If dgrImport.CurrentCell IsNot Nothing Then
+                Case tabImportDetail.Name.ToLower
+                    If dgDetail.CurrentCell IsNot Nothing Then
 
                         ' No row is inserted above the first row.
-                        If dgrImport.CurrentCell.RowIndex = 0 Then
+                        If dgDetail.CurrentCell.RowIndex = 0 Then
                             Exit Sub
                         End If
 
-                        Dim mIndex = dgrImport.CurrentCell.RowIndex
+                        Dim mIndex = dgDetail.CurrentCell.RowIndex
                         ' InsertAt puts the blank row at the current index, so the current row
                         ' moves down one and the blank row becomes current.
-                        mAcceptance.Rows.InsertAt(mAcceptance.NewRow, mIndex)
-                        dgrImport.Rows(mIndex).Cells(0).Selected = True
-                        dgrImport.CurrentCell = dgrImport.Rows(mIndex).Cells(0)
-                        dgrImport.Refresh()
+                        dtb.Rows.InsertAt(dtb.NewRow, mIndex)
+                        dgDetail.Rows(mIndex).Cells(0).Selected = True
+                        dgDetail.CurrentCell = dgDetail.Rows(mIndex).Cells(0)
+                        dgDetail.Refresh()
                     End If
 
             End Select
 
-            mValiDropData()
+            SumFooter()
 
         Catch ex As Exception
             mShowException(ex)

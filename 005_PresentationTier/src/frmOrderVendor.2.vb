@@ -12,18 +12,15 @@ Partial Public Class frmOrderVendor
     ''' <summary>
     ''' The current mode; SetStateBox is called with it after an order loads.
     ''' </summary>
-    Dim strState As String
-    Dim strOrderVendorNumber As String
+    Dim mTypeNumber As String = "VIEW"
+    Dim mNumber As String
     ''' <summary>
     ''' Zero-based index of the shown order in mcolForListOrderVendor.
     ''' </summary>
-    Dim mIntCurrOrderVendor As Integer
-    Dim intYear As Integer
-    Dim intMonth As Integer
-    Dim strSign As String
-    Dim mcolForListOrderVendor As ArrayList
+    Dim mPosition As Integer
+    Dim mTypeNumber2 As String
+    Dim _mListOrderVendor As ArrayList
     Dim mstrFindListSeparator As String
-    Dim dsDetail As DataTable
     Dim mstrResourceGroupFUNX004 As String
 
     Private Sub frmOrderVendor_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -31,7 +28,7 @@ Partial Public Class frmOrderVendor
         ' With no current store, the store name is not filled and strSign stays Nothing.
         If mStoreID <> String.Empty Then
             Dim objEnStore As StoreEntity = StoreBus.GetItemByKey(mStoreID)
-            txtStoreName.Text = objEnStore.Name
+            lblStoreName_value.Text = objEnStore.Name
 
             Dim objEnConfig As ConfigEntity = ConfigBus.GetItemByKey(SMmodule.mPrefixSign)
             ' The store's sign is used as the prefix only when the config value equals the
@@ -39,19 +36,19 @@ Partial Public Class frmOrderVendor
             ' comparing.
             If objEnConfig.Value & String.Empty = SMmodule.mPrefixSign Then
                 ' Appending String.Empty turns a Nothing sign into "".
-                strSign = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
+                mTypeNumber2 = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
             Else
-                strSign = String.Empty
+                mTypeNumber2 = String.Empty
             End If
         End If
         Call mLoadVendorToListbox()
         Call LoadEmployeeToListbox()
         ' The search date starts at the first day of the current month. For example, any day in a
         ' month gives day 1 of that month.
-        dtpSearch.Value = New Date(Now.Year, Now.Month, 1)
-        ctrlDS.Visible = False
-        Me.ContextMenuStrip = ctrlDS
-        ctrlDS.Opacity = 0
+        dtpMonth.Value = New Date(Now.Year, Now.Month, 1)
+        cMenuShortKey.Visible = False
+        Me.ContextMenuStrip = cMenuShortKey
+        cMenuShortKey.Opacity = 0
 
         Call addItems(DataCollection, DataCollectionByName)
     End Sub
@@ -61,72 +58,72 @@ Partial Public Class frmOrderVendor
     ''' price rule below still run.
     ''' </summary>
     Private Sub SetStateBox(ByVal intStateStore As String)
-        Dim strState As String = intStateStore.ToUpper
-        Select Case strState
+        Dim mTypeNumber As String = intStateStore.ToUpper
+        Select Case mTypeNumber
             Case SMmodule.mstrOrderVendorStateViewOnly
                 txtAddress.ReadOnly = True
-                txtNote.ReadOnly = True
+                txtContent.ReadOnly = True
                 txtReceiver.ReadOnly = True
-                txtOrderVendorSign.ReadOnly = True
-                txtOrderVendorNumber.ReadOnly = True
-                txtVendorName.ReadOnly = True
-                cbxVendorID.ReadOnly = True
-                txtVendorAddress.ReadOnly = True
-                txtVendorNoteTotalMoney.ReadOnly = True
+                txtDocument.ReadOnly = True
+                txtNumber.ReadOnly = True
+                txtObjectName.ReadOnly = True
+                txtObjectID.ReadOnly = True
+                txtAddress.ReadOnly = True
+                txtDat.ReadOnly = True
                 txtDeposit.ReadOnly = True
                 txtExtras.ReadOnly = True
-                dtpDeliveryDate.ReadOnly = True
-                With dtgDetailOrderVendor
+                txtDeliveryDate.ReadOnly = True
+                With dgDetail
                     .ReadOnly = True
                     .AllowUserToAddRows = False
                     .AllowUserToDeleteRows = False
                 End With
-                dtpSearch.Enabled = True
-                chkDeliveryStatus.Enabled = False
+                dtpMonth.Enabled = True
+                chkIsDelivery.Enabled = False
 
                 '---BLINK CONTROL---
                 txtAddress.BackColor = mColorDisable
-                txtNote.BackColor = mColorDisable
+                txtContent.BackColor = mColorDisable
                 txtReceiver.BackColor = mColorDisable
-                txtOrderVendorSign.BackColor = mColorDisable
-                txtOrderVendorNumber.BackColor = mColorDisable
-                cbxVendorID.BackColor = mColorDisable
-                txtVendorName.BackColor = mColorDisable
-                txtVendorNoteTotalMoney.BackColor = mColorDisable
-                txtVendorAddress.BackColor = mColorDisable
+                txtDocument.BackColor = mColorDisable
+                txtNumber.BackColor = mColorDisable
+                txtObjectID.BackColor = mColorDisable
+                txtObjectName.BackColor = mColorDisable
+                txtDat.BackColor = mColorDisable
+                txtAddress.BackColor = mColorDisable
                 txtDeposit.BackColor = mColorDisable
                 txtExtras.BackColor = mColorDisable
-                dtpDeliveryDate.BackColor = mColorDisable
+                txtDeliveryDate.BackColor = mColorDisable
 
                 txtDeliveryAddress.ReadOnly = True
                 txtDeliveryAddress.BackColor = mColorDisable
                 txtDeliveryTime.ReadOnly = True
                 txtDeliveryTime.BackColor = mColorDisable
 
-                txtReceiverAddress.ReadOnly = True
-                txtReceiverAddress.BackColor = mColorDisable
+                txtReceiverIDAddress.ReadOnly = True
+                txtReceiverIDAddress.BackColor = mColorDisable
 
                 txtReceiverIDDate.ReadOnly = True
                 txtReceiverIDDate.BackColor = mColorDisable
                 txtReceiverIDNumber.ReadOnly = True
                 txtReceiverIDNumber.BackColor = mColorDisable
-                txtReceiverTel.ReadOnly = True
-                txtReceiverTel.BackColor = mColorDisable
+                txtReceverTel.ReadOnly = True
+                txtReceverTel.BackColor = mColorDisable
 
                 txtNoteOther.ReadOnly = True
                 txtNoteOther.BackColor = mColorDisable
 
-                btnTaskPane.Enabled = True
-                cmdSave.Enabled = True
-                cmdNew.Enabled = True
+                btnSearch.Enabled = True
+                btnCopy.Enabled = True
+                btnEdit.Enabled = True
                 btnPrint.Enabled = True
-                cmdDelete.Enabled = True
-                mnuChangeState.Enabled = True
-                mnuAddNew.Enabled = True
-                cmdNext.Enabled = True
-                cmdPrior.Enabled = True
-                mnuPrice.Enabled = True
-                btnOpenDS.Enabled = False
+                btnDelete.Enabled = True
+                mnuShortKey_Edit.Enabled = True
+                mnuShortKey_Add.Enabled = True
+                btnNext.Enabled = True
+                btnPre.Enabled = True
+                mnuItem_formula.Enabled = True
+                btnAddDetail1.Enabled = False
 
                 ' Only view mode resets Prior and Next by list position, overriding the True
                 ' values set just above.
@@ -134,155 +131,155 @@ Partial Public Class frmOrderVendor
 
             Case SMmodule.mstrOrderVendorStateEdit
                 txtAddress.ReadOnly = False
-                txtNote.ReadOnly = False
+                txtContent.ReadOnly = False
                 txtReceiver.ReadOnly = False
-                txtOrderVendorSign.ReadOnly = False
+                txtDocument.ReadOnly = False
                 ' The order number stays read-only in edit and new mode as well.
-                txtOrderVendorNumber.ReadOnly = True
-                cbxVendorID.ReadOnly = False
-                txtVendorName.ReadOnly = False
-                txtVendorNoteTotalMoney.ReadOnly = False
-                txtVendorAddress.ReadOnly = False
+                txtNumber.ReadOnly = True
+                txtObjectID.ReadOnly = False
+                txtObjectName.ReadOnly = False
+                txtDat.ReadOnly = False
+                txtAddress.ReadOnly = False
 
-                dtpSearch.Enabled = False
-                chkDeliveryStatus.Enabled = True
+                dtpMonth.Enabled = False
+                chkIsDelivery.Enabled = True
 
                 txtDeposit.ReadOnly = False
                 txtExtras.ReadOnly = False
-                dtpDeliveryDate.ReadOnly = False
+                txtDeliveryDate.ReadOnly = False
 
                 txtAddress.BackColor = mColorEnable
-                txtNote.BackColor = mColorEnable
+                txtContent.BackColor = mColorEnable
                 txtReceiver.BackColor = mColorEnable
-                txtOrderVendorSign.BackColor = mColorEnable
-                txtOrderVendorNumber.BackColor = mColorDisable
-                cbxVendorID.BackColor = mColorEnable
-                txtVendorName.BackColor = mColorEnable
-                txtVendorNoteTotalMoney.BackColor = mColorEnable
-                txtVendorAddress.BackColor = mColorEnable
+                txtDocument.BackColor = mColorEnable
+                txtNumber.BackColor = mColorDisable
+                txtObjectID.BackColor = mColorEnable
+                txtObjectName.BackColor = mColorEnable
+                txtDat.BackColor = mColorEnable
+                txtAddress.BackColor = mColorEnable
                 txtDeposit.BackColor = mColorEnable
                 txtExtras.BackColor = mColorEnable
-                dtpDeliveryDate.BackColor = mColorEnable
+                txtDeliveryDate.BackColor = mColorEnable
 
                 txtDeliveryAddress.ReadOnly = False
                 txtDeliveryAddress.BackColor = mColorEnable
                 txtDeliveryTime.ReadOnly = False
                 txtDeliveryTime.BackColor = mColorEnable
 
-                txtReceiverAddress.ReadOnly = False
-                txtReceiverAddress.BackColor = mColorEnable
+                txtReceiverIDAddress.ReadOnly = False
+                txtReceiverIDAddress.BackColor = mColorEnable
 
                 txtReceiverIDDate.ReadOnly = False
                 txtReceiverIDDate.BackColor = mColorEnable
                 txtReceiverIDNumber.ReadOnly = False
                 txtReceiverIDNumber.BackColor = mColorEnable
-                txtReceiverTel.ReadOnly = False
-                txtReceiverTel.BackColor = mColorEnable
+                txtReceverTel.ReadOnly = False
+                txtReceverTel.BackColor = mColorEnable
 
                 txtNoteOther.ReadOnly = False
                 txtNoteOther.BackColor = mColorEnable
 
-                btnTaskPane.Enabled = False
-                cmdSave.Enabled = False
-                cmdNew.Enabled = True
+                btnSearch.Enabled = False
+                btnCopy.Enabled = False
+                btnEdit.Enabled = True
                 btnPrint.Enabled = True
-                cmdDelete.Enabled = False
-                mnuChangeState.Enabled = False
-                mnuAddNew.Enabled = False
-                cmdNext.Enabled = False
-                cmdPrior.Enabled = False
-                mnuPrice.Enabled = False
+                btnDelete.Enabled = False
+                mnuShortKey_Edit.Enabled = False
+                mnuShortKey_Add.Enabled = False
+                btnNext.Enabled = False
+                btnPre.Enabled = False
+                mnuItem_formula.Enabled = False
 
-                btnOpenDS.Enabled = True
+                btnAddDetail1.Enabled = True
 
             Case SMmodule.mstrOrderVendorStateAddNew
                 txtAddress.ReadOnly = False
-                txtNote.ReadOnly = False
+                txtContent.ReadOnly = False
                 txtReceiver.ReadOnly = False
-                txtOrderVendorSign.ReadOnly = False
-                txtOrderVendorNumber.ReadOnly = True
-                cbxVendorID.ReadOnly = False
-                txtVendorName.ReadOnly = False
-                txtVendorNoteTotalMoney.ReadOnly = False
-                txtVendorAddress.ReadOnly = False
+                txtDocument.ReadOnly = False
+                txtNumber.ReadOnly = True
+                txtObjectID.ReadOnly = False
+                txtObjectName.ReadOnly = False
+                txtDat.ReadOnly = False
+                txtAddress.ReadOnly = False
 
-                dtpSearch.Enabled = False
-                chkDeliveryStatus.Enabled = True
+                dtpMonth.Enabled = False
+                chkIsDelivery.Enabled = True
 
                 txtDeposit.ReadOnly = False
                 txtExtras.ReadOnly = False
-                dtpDeliveryDate.ReadOnly = False
+                txtDeliveryDate.ReadOnly = False
 
                 txtAddress.BackColor = mColorEnable
-                txtNote.BackColor = mColorEnable
+                txtContent.BackColor = mColorEnable
                 txtReceiver.BackColor = mColorEnable
-                txtOrderVendorSign.BackColor = mColorEnable
-                txtOrderVendorNumber.BackColor = mColorDisable
-                cbxVendorID.BackColor = mColorEnable
-                txtVendorName.BackColor = mColorEnable
-                txtVendorNoteTotalMoney.BackColor = mColorEnable
-                txtVendorAddress.BackColor = mColorEnable
+                txtDocument.BackColor = mColorEnable
+                txtNumber.BackColor = mColorDisable
+                txtObjectID.BackColor = mColorEnable
+                txtObjectName.BackColor = mColorEnable
+                txtDat.BackColor = mColorEnable
+                txtAddress.BackColor = mColorEnable
                 txtDeposit.BackColor = mColorEnable
                 txtExtras.BackColor = mColorEnable
-                dtpDeliveryDate.BackColor = mColorEnable
+                txtDeliveryDate.BackColor = mColorEnable
 
                 txtDeliveryAddress.ReadOnly = False
                 txtDeliveryAddress.BackColor = mColorEnable
                 txtDeliveryTime.ReadOnly = False
                 txtDeliveryTime.BackColor = mColorEnable
 
-                txtReceiverAddress.ReadOnly = False
-                txtReceiverAddress.BackColor = mColorEnable
+                txtReceiverIDAddress.ReadOnly = False
+                txtReceiverIDAddress.BackColor = mColorEnable
 
                 txtReceiverIDDate.ReadOnly = False
                 txtReceiverIDDate.BackColor = mColorEnable
                 txtReceiverIDNumber.ReadOnly = False
                 txtReceiverIDNumber.BackColor = mColorEnable
-                txtReceiverTel.ReadOnly = False
-                txtReceiverTel.BackColor = mColorEnable
+                txtReceverTel.ReadOnly = False
+                txtReceverTel.BackColor = mColorEnable
 
                 txtNoteOther.ReadOnly = False
                 txtNoteOther.BackColor = mColorEnable
 
-                btnTaskPane.Enabled = False
-                cmdSave.Enabled = False
-                cmdNew.Enabled = True
+                btnSearch.Enabled = False
+                btnCopy.Enabled = False
+                btnEdit.Enabled = True
                 btnPrint.Enabled = True
-                cmdDelete.Enabled = False
-                mnuChangeState.Enabled = False
-                mnuAddNew.Enabled = False
-                cmdNext.Enabled = False
-                cmdPrior.Enabled = False
-                mnuPrice.Enabled = False
+                btnDelete.Enabled = False
+                mnuShortKey_Edit.Enabled = False
+                mnuShortKey_Add.Enabled = False
+                btnNext.Enabled = False
+                btnPre.Enabled = False
+                mnuItem_formula.Enabled = False
 
-                btnOpenDS.Enabled = True
+                btnAddDetail1.Enabled = True
         End Select
         ' The history lock comes after this call, so in history mode it decides the final button
         ' state.
-        Call SMmodule.mSetButtonContainerEnableChanged(ctrlButtonContainer, mstrResourceGroupFUNX004)
+        Call SMmodule.mSetButtonContainerEnableChanged(panDetail, mstrResourceGroupFUNX004)
         ' In history mode every action except Print is off, whatever the mode. Fields and grid
         ' keep the read-only state the mode gave them.
         If strHistory <> String.Empty Then
-            btnTaskPane.Enabled = False
-            cmdSave.Enabled = False
-            cmdNew.Enabled = False
+            btnSearch.Enabled = False
+            btnCopy.Enabled = False
+            btnEdit.Enabled = False
             btnPrint.Enabled = True
-            cmdDelete.Enabled = False
-            mnuChangeState.Enabled = False
-            mnuAddNew.Enabled = False
-            cmdNext.Enabled = False
-            cmdPrior.Enabled = False
-            mnuPrice.Enabled = False
+            btnDelete.Enabled = False
+            mnuShortKey_Edit.Enabled = False
+            mnuShortKey_Add.Enabled = False
+            btnNext.Enabled = False
+            btnPre.Enabled = False
+            mnuItem_formula.Enabled = False
 
-            dtpSearch.Enabled = False
+            dtpMonth.Enabled = False
         End If
         ' This only ever hides the two price columns for a user with isHidePrice. It never makes
         ' them visible again.
         Dim objEnUser As UserEntity = UserBus.GetItemByKey(mUserID)
         If Not objEnUser Is Nothing Then
             If objEnUser.isHidePrice Then
-                dtgDetailOrderVendor.Columns(SMmodule.mintKeyColumnMoney).Visible = False
-                dtgDetailOrderVendor.Columns(SMmodule.mintKeyColumnIntoMoney).Visible = False
+                dgDetail.Columns(SMmodule.mintKeyColumnMoney).Visible = False
+                dgDetail.Columns(SMmodule.mintKeyColumnIntoMoney).Visible = False
             End If
         End If
     End Sub
@@ -292,7 +289,7 @@ Partial Public Class frmOrderVendor
     ''' </summary>
     Private Function LoadListOrderVendor() As ArrayList
         Try
-            Dim arr As ArrayList = OrderVendorBus.ListByMonth_Year(intMonth, intYear, mUserID)
+            Dim arr As ArrayList = OrderVendorBus.ListByMonth_Year(mCurrentMonth, mCurrentYear, mUserID)
             Return arr
         Catch ex As Exception
             Call SMmodule.mShowException(ex)
@@ -317,7 +314,7 @@ Partial Public Class frmOrderVendor
             Next
             ' The list is assigned only after the loop finishes, so an error partway through
             ' leaves the previous list.
-            cbxVendorID.SetArrSoucre = tmpArrTmp
+            txtObjectID.SetArrSoucre = tmpArrTmp
         Catch ex As Exception
             Call SMmodule.mShowException(ex)
             Exit Sub
@@ -353,76 +350,76 @@ Partial Public Class frmOrderVendor
             If objOrderVendorEntity Is Nothing Then
             Else
                 With objOrderVendorEntity
-                    txtNote.Text = .Note
+                    txtContent.Text = .Note
                     txtReceiver.Text = .Receiver
                     ' The order number is Sign, then mPrefixNumber, then the order date with every
                     ' split character removed, then Number. The date part is only digits, so the
                     ' pieces join with no separator.
-                    txtOrderVendorNumber.Text = .Sign & SMmodule.mPrefixNumber & .Date.ToString(SMmodule.mstrShortDateTemp).Replace(SMmodule.mstrSplitCharDay, String.Empty) & .Number
+                    txtNumber.Text = .Sign & SMmodule.mPrefixNumber & .Date.ToString(SMmodule.mstrShortDateTemp).Replace(SMmodule.mstrSplitCharDay, String.Empty) & .Number
 
-                    cbxVendorID.Text = .VendorID
-                    txtVendorName.Text = .VendorName
+                    txtObjectID.Text = .VendorID
+                    txtObjectName.Text = .VendorName
 
                     txtAddress.Text = .VendorAddress
                     txtDeposit.Text = SMmodule.mFormatNumber(.Deposit, 0)
                     txtExtras.Text = SMmodule.mFormatNumber(.Extras, 0)
                     ' Only a DeliveryStatus of exactly 1 checks the box; any other value leaves it
                     ' unchecked.
-                    chkDeliveryStatus.Checked = IIf(.DeliveryStatus = 1, True, False)
+                    chkIsDelivery.Checked = IIf(.DeliveryStatus = 1, True, False)
                     ' This box receives the order date in long format.
-                    txtVendorNoteTotalMoney.Text = .Date.ToString(SMmodule.mLongDateFormat)
+                    txtDat.Text = .Date.ToString(SMmodule.mLongDateFormat)
 
-                    strOrderVendorNumber = .Number
-                    strOrderVendorID = .ID
+                    mNumber = .Number
+                    mCurrentID = .ID
 
                     ' Any year up to 1900 counts as "no delivery date" and blanks the picker,
                     ' including an unset DateTime (year 1).
                     If .DeliveryDate.Year <= 1900 Then
-                        dtpDeliveryDate.Text = String.Empty
+                        txtDeliveryDate.Text = String.Empty
                     Else
-                        dtpDeliveryDate.Text = .DeliveryDate.ToString(SMmodule.mLongDateFormat)
+                        txtDeliveryDate.Text = .DeliveryDate.ToString(SMmodule.mLongDateFormat)
                     End If
 
                     ' Without a store on the order, the store name set on load stays.
                     If .StoreID <> String.Empty Then
-                        txtStoreName.Text = StoreBus.GetItemByKey(.StoreID).Name
+                        lblStoreName_value.Text = StoreBus.GetItemByKey(.StoreID).Name
                     End If
                     txtDeliveryTime.Text = .DeliveryTime
                     txtDeliveryAddress.Text = .DeliveryAddress
-                    txtReceiverAddress.Text = .ReceiverIDAddress
+                    txtReceiverIDAddress.Text = .ReceiverIDAddress
                     txtReceiverIDDate.Text = .ReceiverIDDate
                     txtReceiverIDNumber.Text = .ReceiverIDNumber
-                    txtReceiverTel.Text = .ReceiverTel
+                    txtReceverTel.Text = .ReceiverTel
 
                     txtNoteOther.Text = .NoteOther
                 End With
                 ' This loop reuses the entity variable; the order's fields have already been
                 ' copied to the controls. If the ID is not in the list, mIntCurrOrderVendor keeps
                 ' its old value, and neither the buttons nor the boxes are reset.
-                For Each objOrderVendorEntity In mcolForListOrderVendor
+                For Each objOrderVendorEntity In _mListOrderVendor
                     If objOrderVendorEntity.ID = ID Then
-                        mIntCurrOrderVendor = mcolForListOrderVendor.IndexOf(objOrderVendorEntity)
+                        mPosition = _mListOrderVendor.IndexOf(objOrderVendorEntity)
                         Call SetStateButton()
-                        Call SetStateBox(strState)
+                        Call SetStateBox(mTypeNumber)
                         Exit For
                     End If
                 Next
 
                 ' When no detail table comes back, the grid keeps its previous rows and
                 ' UpdateDeliveryState is not called.
-                dsDetail = OrderVendorDetailBus.ListByOrderVendorID(ID)
-                If dsDetail Is Nothing Then
+                mTable = OrderVendorDetailBus.ListByOrderVendorID(ID)
+                If mTable Is Nothing Then
                     Exit Sub
                 Else
-                    With dtgDetailOrderVendor
+                    With dgDetail
                         ' With generated columns off, only the designer's columns show. Their data
                         ' property names must match the detail table's column names.
                         .AutoGenerateColumns = False
-                        .DataSource = dsDetail
+                        .DataSource = mTable
                         .Refresh()
                     End With
                 End If
-                Call UpdateDeliveryState()
+                Call DeliveryChangeEnableDS()
             End If
 
         Catch ex As Exception
@@ -444,44 +441,44 @@ Partial Public Class frmOrderVendor
     ''' </summary>
     Private Sub SetStateButton()
         If strHistory <> String.Empty Then
-            cmdPrior.Enabled = False
-            cmdNext.Enabled = False
+            btnPre.Enabled = False
+            btnNext.Enabled = False
             Exit Sub
         End If
         ' An empty list turns off every action that needs a current order. The list must not be
         ' Nothing here.
-        If mcolForListOrderVendor.Count = 0 Then
-            cmdPrior.Enabled = False
-            cmdNext.Enabled = False
-            cmdNew.Enabled = False
-            cmdSave.Enabled = False
-            mnuAddNew.Enabled = False
-            cmdDelete.Enabled = False
-            mnuPrice.Enabled = False
-            mnuChangeState.Enabled = False
-        ElseIf mcolForListOrderVendor.Count = 1 Then
-            cmdPrior.Enabled = False
-            cmdNext.Enabled = False
+        If _mListOrderVendor.Count = 0 Then
+            btnPre.Enabled = False
+            btnNext.Enabled = False
+            btnEdit.Enabled = False
+            btnCopy.Enabled = False
+            mnuShortKey_Add.Enabled = False
+            btnDelete.Enabled = False
+            mnuItem_formula.Enabled = False
+            mnuShortKey_Edit.Enabled = False
+        ElseIf _mListOrderVendor.Count = 1 Then
+            btnPre.Enabled = False
+            btnNext.Enabled = False
 
-            cmdDelete.Enabled = True
-            mnuPrice.Enabled = True
+            btnDelete.Enabled = True
+            mnuItem_formula.Enabled = True
         Else
             ' On the first of several orders, only Prior and Next change; Delete and Price keep
             ' their current state.
-            If mIntCurrOrderVendor = 0 Then
-                cmdPrior.Enabled = False
-                cmdNext.Enabled = True
+            If mPosition = 0 Then
+                btnPre.Enabled = False
+                btnNext.Enabled = True
             Else
-                If mIntCurrOrderVendor = mcolForListOrderVendor.Count - 1 Then
-                    cmdPrior.Enabled = True
-                    cmdNext.Enabled = False
-                    cmdDelete.Enabled = True
-                    mnuPrice.Enabled = True
+                If mPosition = _mListOrderVendor.Count - 1 Then
+                    btnPre.Enabled = True
+                    btnNext.Enabled = False
+                    btnDelete.Enabled = True
+                    mnuItem_formula.Enabled = True
                 Else
-                    cmdPrior.Enabled = True
-                    cmdNext.Enabled = True
-                    cmdDelete.Enabled = True
-                    mnuPrice.Enabled = True
+                    btnPre.Enabled = True
+                    btnNext.Enabled = True
+                    btnDelete.Enabled = True
+                    mnuItem_formula.Enabled = True
                 End If
             End If
         End If

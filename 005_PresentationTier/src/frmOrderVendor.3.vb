@@ -8,13 +8,10 @@ Partial Public Class frmOrderVendor
     ''' <summary>
     ''' Form mode, one of "VIEW", "ADD" or "EDIT". It drives which controls and buttons are enabled.
     ''' </summary>
-    Private mTypeNumber As String
-    Private mNumber As String
     Private mCurrentID As String
     ''' <summary>
     ''' Index of the shown order in _mListOrderVendor. It is -1 when the list is empty.
     ''' </summary>
-    Private mPosition As Integer
     Private mTextEdit As String
     Private mToolTipTextEdit As String
     Private mTextSave As String
@@ -23,11 +20,6 @@ Partial Public Class frmOrderVendor
     Private mToolTipTextDelete As String
     Private mTextCancel As String
     Private mToolTipTextCancel As String
-    Private mCurrentYear As Integer
-    Private mCurrentMonth As Integer
-    Private mTypeNumber2 As String
-    Private _mListOrderVendor As ArrayList
-    Private mTable As DataTable
     Private mEdited As Boolean
 
 #Region "Customize Procedure"
@@ -36,37 +28,37 @@ Partial Public Class frmOrderVendor
     ''' </summary>
     Private Sub mClearInfo()
         txtAddress.Text = String.Empty
-        txtDeliveryLocation.Text = String.Empty
-        cboCity.Text = String.Empty
-        cboCountry.Text = String.Empty
+        txtReceiver.Text = String.Empty
+        txtReceiverIDAddress.Text = String.Empty
+        txtReceiverIDNumber.Text = String.Empty
         txtNumber.Text = String.Empty
-        txtCustomerName.Text = String.Empty
-        txtCustomerCode.Text = String.Empty
+        txtObjectName.Text = String.Empty
+        txtObjectID.Text = String.Empty
         txtTaxCode.Text = String.Empty
         txtDeliveryAddress.Text = String.Empty
-        txtDescription.Text = String.Empty
-        chkIsActived.Checked = False
-        txtDateOrder.Text = mStrDefaultDateByMonthYear(mCurrentMonth, mCurrentYear)
-        txtDeliveryDate.Text = txtDateOrder.Text
-        txtTotalAmount.Text = "0"
-        txtVATAmount.Text = "0"
-        txtTotalPayment.Text = "0"
-        cboCustomer.Text = String.Empty
-        cboPaymentMode.Text = String.Empty
-        txtCreatedBy.Text = String.Empty
-        txtLastModifiedBy.Text = String.Empty
-        txtCreatedDate.Text = String.Empty
-        txtLastModifiedDate.Text = String.Empty
-        txtNote.Text = String.Empty
+        txtContent.Text = String.Empty
+        chkIsDelivery.Checked = False
+        txtDat.Text = mStrDefaultDateByMonthYear(mCurrentMonth, mCurrentYear)
+        txtDeliveryDate.Text = txtDat.Text
+        lblSumAmount_value.Text = "0"
+        lblSumQty_value.Text = "0"
+        lblRemain_value.Text = "0"
+        txtReceverTel.Text = String.Empty
+        txtReceiverIDDate.Text = String.Empty
+        lblInformation.Text = String.Empty
+        lblInformation.Text = String.Empty
+        lblInformation.Text = String.Empty
+        lblInformation.Text = String.Empty
+        txtNoteOther.Text = String.Empty
         mTable.Rows.Clear()
     End Sub
-    Private Sub mAdd_ButtonImage(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mAdd_ButtonImage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
 
         Try
             Dim mCloseDate As EntityTier.CloseDateEntity
             ' Checks the closing date for the date shown when the button is pressed, before the
             ' form is cleared.
-            mCloseDate = BussinessTier.CloseDateBus.GetItemByKey(txtDateOrder.Text)
+            mCloseDate = BussinessTier.CloseDateBus.GetItemByKey(txtDat.Text)
             If Not mCloseDate Is Nothing Then
                 If mCloseDate.IsClosed = True Then
                     mShowMessage(String.Empty, String.Empty, "Dữ liệu bị trùng với ngày chốt số liệu : " + mCloseDate.Date.ToString("dd/MM/yyyy") + ".", mStrCaptionMessage)
@@ -78,32 +70,32 @@ Partial Public Class frmOrderVendor
             mClearInfo()
             mTable.Rows.Clear()
             ' Only product code and unit cost are typed. Name and amount stay read-only.
-            With grdOrderVendor
+            With dgDetail
                 .ReadOnly = False
                 .AllowUserToAddRows = False
-                .Columns(mCol_ProductID.Name).ReadOnly = False
-                .Columns(mCol_UnitCost.Name).ReadOnly = False
-                .Columns(mCol_ProductName.Name).ReadOnly = True
-                .Columns(mCol_Amount.Name).ReadOnly = True
+                .Columns(colProductID.Name).ReadOnly = False
+                .Columns(colUnitPrice.Name).ReadOnly = False
+                .Columns(colProductName.Name).ReadOnly = True
+                .Columns(colAmount.Name).ReadOnly = True
             End With
 
-            mEnabledControls(mTypeNumber)
+            SetStateBox(mTypeNumber)
 
-            mSetCaptionForButton(btnImportFile, mTextSave, mToolTipTextSave)
-            mSetIconButton(btnImportFile, 2)
-            btnImportFile.Enabled = True
-            mSetCaptionForButton(btnImportFile2, mTextCancel, mToolTipTextCancel)
-            mSetIconButton(btnImportFile2, 2)
+            mSetCaptionForButton(btnEdit, mTextSave, mToolTipTextSave)
+            mSetIconButton(btnEdit, 2)
+            btnEdit.Enabled = True
+            mSetCaptionForButton(btnExit, mTextCancel, mToolTipTextCancel)
+            mSetIconButton(btnExit, 2)
 
 
             'Lấy số mới cho số đơn đặt hàng
             mNumber = BussinessTier.OrderVendorBus.GetNewNumberOrderVendor(mCurrentMonth, mCurrentYear, mStoreID)
             ' Number is prefix, "/", two-digit year and month of the order date, then the sequence
             ' number. For example, prefix PO, sequence 12, month 7 of year '25 gives PO/250712.
-            txtNumber.Text = mTypeNumber2 + "/" + CDate(txtDateOrder.Text).ToString("yyMM").Replace("/", String.Empty) + mNumber
+            txtNumber.Text = mTypeNumber2 + "/" + CDate(txtDat.Text).ToString("yyMM").Replace("/", String.Empty) + mNumber
 
-            grdOrderVendor.Refresh()
-            txtDateOrder.Focus()
+            dgDetail.Refresh()
+            txtDat.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -112,7 +104,7 @@ Partial Public Class frmOrderVendor
     ''' Handles the first button, which is Edit in VIEW mode and Save in ADD or EDIT mode. Its
     ''' caption and icon are switched so they always match mTypeNumber.
     ''' </summary>
-    Private Sub mEditOrDelete_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mEditOrDelete_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Dim mDateLock As Date
 
         Try
@@ -122,7 +114,7 @@ Partial Public Class frmOrderVendor
 
                     ' The text box is converted to a date for the comparison. An order dated on
                     ' the lock date itself is locked too.
-                    If mDateLock >= txtDateOrder.Text Then
+                    If mDateLock >= txtDat.Text Then
                         mShowMessage(String.Empty, String.Empty, "Dữ liệu đã chốt sổ!!!", mStrCaptionMessage)
                         Exit Sub
                     End If
@@ -133,13 +125,13 @@ Partial Public Class frmOrderVendor
                         Return
                     End If
 
-                    With grdOrderVendor
+                    With dgDetail
                         .ReadOnly = False
                         .AllowUserToAddRows = False
-                        .Columns(mCol_ProductID.Name).ReadOnly = False
-                        .Columns(mCol_UnitCost.Name).ReadOnly = False
-                        .Columns(mCol_ProductName.Name).ReadOnly = True
-                        .Columns(mCol_Amount.Name).ReadOnly = True
+                        .Columns(colProductID.Name).ReadOnly = False
+                        .Columns(colUnitPrice.Name).ReadOnly = False
+                        .Columns(colProductName.Name).ReadOnly = True
+                        .Columns(colAmount.Name).ReadOnly = True
                     End With
 
                     'nếu dữ liệu chưa có dòng trống thì thêm vào
@@ -150,16 +142,16 @@ Partial Public Class frmOrderVendor
                     End If
 
                     mTypeNumber = "EDIT"
-                    mEnabledControls(mTypeNumber)
+                    SetStateBox(mTypeNumber)
 
 
-                    mSetCaptionForButton(btnImportFile, mTextSave, mToolTipTextSave)
-                    mSetIconButton(btnImportFile, 2)
+                    mSetCaptionForButton(btnEdit, mTextSave, mToolTipTextSave)
+                    mSetIconButton(btnEdit, 2)
 
-                    mSetCaptionForButton(btnImportFile2, mTextCancel, mToolTipTextCancel)
-                    mSetIconButton(btnImportFile2, 2)
+                    mSetCaptionForButton(btnExit, mTextCancel, mToolTipTextCancel)
+                    mSetIconButton(btnExit, 2)
 
-                    txtDeliveryLocation.Focus()
+                    txtReceiver.Focus()
 
                 Case "EDIT", "ADD"
                     Try
@@ -177,17 +169,17 @@ Partial Public Class frmOrderVendor
                             Exit Sub
                         End If
 
-                        SaveInfo()
+                        SaveDetailTable()
                         mTypeNumber = "VIEW"
-                        mEnabledControls(mTypeNumber)
+                        SetStateBox(mTypeNumber)
 
-                        mSetCaptionForButton(btnImportFile, mTextEdit, mToolTipTextEdit)
-                        mSetIconButton(btnImportFile, 1)
+                        mSetCaptionForButton(btnEdit, mTextEdit, mToolTipTextEdit)
+                        mSetIconButton(btnEdit, 1)
 
-                        mSetCaptionForButton(btnImportFile2, mTextDelete, mToolTipTextDelete)
-                        mSetIconButton(btnImportFile2, 1)
+                        mSetCaptionForButton(btnExit, mTextDelete, mToolTipTextDelete)
+                        mSetIconButton(btnExit, 1)
 
-                        mEnabledNavigationButtons()
+                        SetStateButton()
 
                         Application.DoEvents()
 
@@ -203,12 +195,12 @@ Partial Public Class frmOrderVendor
             mShowException(ex)
         End Try
     End Sub
-    Private Sub mDelete_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mDelete_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim mDateLock As Date
         Try
             mDateLock = BussinessTier.GlobalBus.GetCloseBookByDate
 
-            If mDateLock >= txtDateOrder.Text Then
+            If mDateLock >= txtDat.Text Then
                 mShowMessage(String.Empty, String.Empty, "Dữ liệu đã chốt sổ!!!", mStrCaptionMessage)
                 Exit Sub
             End If
@@ -218,7 +210,7 @@ Partial Public Class frmOrderVendor
                 Exit Sub
             End If
 
-            If mShowMessage("Bạn hãy chọn nút Yes/No!", "Xác nhận !", "Bạn có chắc muốn XÓA đơn đặt hàng : " & txtNumber.Text, mStrCaptionMessage) = DialogResult.Yes Then
+            If mShowMessage("Bạn hãy chọn nút Yes/No!", mCONST_YESNO, "Bạn có chắc muốn XÓA đơn đặt hàng : " & txtNumber.Text, mStrCaptionMessage) = DialogResult.Yes Then
                 ' Deletion sets the order's status to 0. Only the local list entry is removed, so
                 ' paging skips it.
                 BussinessTier.OrderVendorBus.UpdateStatus(mCurrentID, 0)
@@ -241,7 +233,7 @@ Partial Public Class frmOrderVendor
                     LoadInfo(CType(_mListOrderVendor(mPosition), OrderVendorEntity).ID)
                 End If
 
-                mEnabledNavigationButtons()
+                SetStateButton()
             End If
         Catch ex As Exception
             mShowException(ex)
@@ -251,19 +243,19 @@ Partial Public Class frmOrderVendor
     ''' In VIEW this button closes the form. In ADD or EDIT it cancels, discarding changes by
     ''' reloading the current order.
     ''' </summary>
-    Private Sub mDefault_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mDefault_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
 
         Select Case mTypeNumber.ToUpper
             Case "VIEW"
                 Me.Close()
             Case "EDIT", "ADD"
                 mTypeNumber = "VIEW"
-                mEnabledControls(mTypeNumber)
+                SetStateBox(mTypeNumber)
 
-                mSetCaptionForButton(btnImportFile, mTextEdit, mToolTipTextEdit)
-                mSetIconButton(btnImportFile, 1)
-                mSetCaptionForButton(btnImportFile2, mTextDelete, mToolTipTextDelete)
-                mSetIconButton(btnImportFile2, 1)
+                mSetCaptionForButton(btnEdit, mTextEdit, mToolTipTextEdit)
+                mSetIconButton(btnEdit, 1)
+                mSetCaptionForButton(btnExit, mTextDelete, mToolTipTextDelete)
+                mSetIconButton(btnExit, 1)
 
                 mClearInfo()
                 ' A position of -1 means there is no order to show, so the form stays cleared.
@@ -271,26 +263,26 @@ Partial Public Class frmOrderVendor
                     LoadInfo(CType(_mListOrderVendor.Item(mPosition), OrderVendorEntity).ID)
                 End If
 
-                mEnabledNavigationButtons()
+                SetStateButton()
         End Select
     End Sub
-    Private Sub mPrevious_Image(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mPrevious_Image(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPre.Click
         If mPosition > 0 Then
             mPosition = mPosition - 1
             LoadInfo(CType(_mListOrderVendor(mPosition), OrderVendorEntity).ID)
         End If
-        mEnabledNavigationButtons()
+        SetStateButton()
     End Sub
-    Private Sub mLast_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mLast_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click
         If mPosition < _mListOrderVendor.Count - 1 Then
             mPosition = mPosition + 1
             LoadInfo(CType(_mListOrderVendor.Item(mPosition), OrderVendorEntity).ID)
         End If
-        mEnabledNavigationButtons()
+        SetStateButton()
     End Sub
-    Private Sub mAddVendor_ButtonImage(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mAddVendor_ButtonImage(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopy.Click
         Dim mCloseDate As EntityTier.CloseDateEntity
-        mCloseDate = BussinessTier.CloseDateBus.GetItemByKey(txtDateOrder.Text)
+        mCloseDate = BussinessTier.CloseDateBus.GetItemByKey(txtDat.Text)
         If Not mCloseDate Is Nothing Then
             If mCloseDate.IsClosed = True Then
                 mShowMessage(String.Empty, String.Empty, "Dữ liệu bị trùng với ngày chốt số liệu : " + mCloseDate.Date.ToString("dd/MM/yyyy") + ".", mStrCaptionMessage)
@@ -300,44 +292,44 @@ Partial Public Class frmOrderVendor
 
         mTypeNumber = "ADD"
 
-        With grdOrderVendor
+        With dgDetail
             .ReadOnly = False
             .AllowUserToAddRows = False
-            .Columns(mCol_ProductID.Name).ReadOnly = False
-            .Columns(mCol_UnitCost.Name).ReadOnly = False
+            .Columns(colProductID.Name).ReadOnly = False
+            .Columns(colUnitPrice.Name).ReadOnly = False
             ' Unlike a plain Add, existing lines are kept here and the product name column is
             ' editable.
-            .Columns(mCol_ProductName.Name).ReadOnly = False
+            .Columns(colProductName.Name).ReadOnly = False
         End With
 
         If mTable.Rows.Count > 0 Then
             mTable.Rows.Add(mTable.NewRow)
         End If
 
-        mEnabledControls(mTypeNumber)
+        SetStateBox(mTypeNumber)
 
-        mSetCaptionForButton(btnImportFile, mTextSave, mToolTipTextSave)
-        mSetIconButton(btnImportFile, 2)
-        btnImportFile.Enabled = True
-        mSetCaptionForButton(btnImportFile2, mTextCancel, mToolTipTextCancel)
-        mSetIconButton(btnImportFile2, 2)
+        mSetCaptionForButton(btnEdit, mTextSave, mToolTipTextSave)
+        mSetIconButton(btnEdit, 2)
+        btnEdit.Enabled = True
+        mSetCaptionForButton(btnExit, mTextCancel, mToolTipTextCancel)
+        mSetIconButton(btnExit, 2)
 
         'Lấy số mới cho số đơn đặt hàng
         mNumber = BussinessTier.OrderVendorBus.GetNewNumberOrderVendor(mCurrentMonth, mCurrentYear, mStoreID)
-        txtNumber.Text = mTypeNumber2 + "/" + CDate(txtDateOrder.Text).ToString("yyMM").Replace("/", String.Empty) + mNumber
+        txtNumber.Text = mTypeNumber2 + "/" + CDate(txtDat.Text).ToString("yyMM").Replace("/", String.Empty) + mNumber
 
-        txtDateOrder.Focus()
+        txtDat.Focus()
     End Sub
-    Private Sub mReport_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mReport_ButtonImage(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         mPrint()
     End Sub
     Private Sub mPrint()
         Dim mReportName As String
         Dim frm As frmPrintGeneral
-        Dim mReportTitle As String = "rptOrderVendor"
+        Dim mReportTitle As String = "OrderVendor"
         mReportName = "rptOrderVendor"
         ' The report is printed for the current order ID and its order date.
-        frm = New frmPrintGeneral(mReportName, mCurrentID, mReportTitle, CDate(txtDateOrder.Text))
+        frm = New frmPrintGeneral(mReportName, mCurrentID, mReportTitle, CDate(txtDat.Text))
         frm.MdiParent = Me.ParentForm
         mShowForm(frm)
     End Sub
@@ -347,8 +339,8 @@ Partial Public Class frmOrderVendor
             Dim frm As New frmVendorList(md.itemID)
             ' The vendor list is opened as a dialog, so FindCity runs only after it closes.
             mShowFromDialog(frm)
-            FindCity()
-            txtCustomerCode.Focus()
+            mLoadVendorToListbox()
+            txtObjectID.Focus()
 
         Catch ex As Exception
             mShowException(ex)
@@ -358,17 +350,17 @@ Partial Public Class frmOrderVendor
         Dim obj As EntityTier.VendorEntity
         obj = BussinessTier.VendorBus.GetItemByKey(mCustomerCode)
         If Not obj Is Nothing Then
-            txtCustomerName.Text = obj.Name
+            txtObjectName.Text = obj.Name
             txtAddress.Text = obj.Address
             txtTaxCode.Text = obj.TaxCode
         Else
             ' When the vendor code is unknown, name, address and tax code are opened for manual
             ' entry.
-            txtCustomerName.ReadOnly = False
+            txtObjectName.ReadOnly = False
             txtAddress.ReadOnly = False
             txtTaxCode.ReadOnly = False
 
-            txtCustomerName.BackColor = mColorEnable
+            txtObjectName.BackColor = mColorEnable
             txtAddress.BackColor = mColorEnable
             txtTaxCode.BackColor = mColorEnable
         End If
@@ -394,7 +386,7 @@ Partial Public Class frmOrderVendor
 
         ' From this field, Enter and Down jump straight to the order lines grid.
         If (e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Down) Then
-            grdOrderVendor.Focus()
+            dgDetail.Focus()
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
@@ -408,14 +400,14 @@ Partial Public Class frmOrderVendor
 
         ' The grid is refreshed while mEdited is True, and mEdited is reset before any check runs.
         mEdited = True
-        grdOrderVendor.Refresh()
+        dgDetail.Refresh()
         mEdited = False
-        mDate = txtDateOrder.Text
+        mDate = txtDat.Text
         ' The order number is drawn for the working month, so an order dated in another month gets
         ' a number from the wrong month. Only an answer of No stops the save.
-        If mDate.Month <> dtpWorkingMonth.Value.Month Or CDate(txtDateOrder.Text).Year <> dtpWorkingMonth.Value.Year Then
+        If mDate.Month <> dtpMonth.Value.Month Or CDate(txtDat.Text).Year <> dtpMonth.Value.Year Then
             If mShowMessage("Bạn có muốn tiếp tục không ?", "Xác nhận !", "Số đơn đặt hàng chưa đúng tháng làm việc!", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
-                txtDateOrder.Focus()
+                txtDat.Focus()
                 Return False
             End If
         End If
@@ -427,17 +419,17 @@ Partial Public Class frmOrderVendor
                 mrow = mTable.Rows(Against)
                 ' Appending String.Empty turns DBNull into an empty string, so both null and blank
                 ' cells are caught.
-                If mrow("ApAmount") & String.Empty = String.Empty Then
+                If mrow("Quantity") & String.Empty = String.Empty Then
                     mShowMessage("Dữ liệu không được để trống !", "Xảy ra lỗi dữ liệu đầu vào !", "Bạn không được để trống số lượng đặt hàng !", mStrCaptionMessage)
-                    cboCommand.SelectedIndex = 0
-                    grdOrderVendor.Focus()
-                    grdOrderVendor.CurrentCell = grdOrderVendor.Rows(Against).Cells(mCol_APAmount.Name)
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    dgDetail.CurrentCell = dgDetail.Rows(Against).Cells(colQuantity.Name)
                     Return False
-                ElseIf mrow("UnitCost") & String.Empty = String.Empty Then
+                ElseIf mrow("UnitPrice") & String.Empty = String.Empty Then
                     mShowMessage("Dữ liệu không được để trống !", "Xảy ra lỗi dữ liệu đầu vào !", "Bạn không được để trống giá chưa thuế !", mStrCaptionMessage)
-                    cboCommand.SelectedIndex = 0
-                    grdOrderVendor.Focus()
-                    grdOrderVendor.CurrentCell = grdOrderVendor.Rows(Against).Cells(mCol_UnitCost.Name)
+                    tabDetail.SelectedIndex = 0
+                    dgDetail.Focus()
+                    dgDetail.CurrentCell = dgDetail.Rows(Against).Cells(colUnitPrice.Name)
                     Return False
                 End If
 
@@ -450,7 +442,7 @@ Partial Public Class frmOrderVendor
             If BussinessTier.OrderVendorBus.IsExistNumber(mNumber, mCurrentMonth, mCurrentYear) Then
                 mShowMessage("Đã tồn tại dữ liệu này trong hệ thống, tự lấy số mới tương ngày !", "Vấn đề thông báo !", "Số đơn đặt hàng :" + txtNumber.Text + " !", mStrCaptionMessage)
                 mNumber = BussinessTier.OrderVendorBus.GetNewNumberOrderVendor(mCurrentMonth, mCurrentYear, mStoreID)
-                txtNumber.Text = mTypeNumber2 + "/" + CDate(txtDateOrder.Text).ToString("yyMM").Replace("/", String.Empty) + mNumber
+                txtNumber.Text = mTypeNumber2 + "/" + CDate(txtDat.Text).ToString("yyMM").Replace("/", String.Empty) + mNumber
             End If
         End If
         Return True

@@ -5,16 +5,9 @@ Imports PresentationTier.clsReportController
 Partial Public Class frmOrderVendor
     Inherits System.Windows.Forms.Form
 
-    Dim mFunction As String
 
     '============Grid===============
-    Dim mOrderVendorMaster As String
-    Dim mOrderVendorNumber As String
 
-    Dim mCurrentRow As Integer
-    Dim mSign As String
-    Dim mListMasterVendor As ArrayList
-    Dim mTableVendorDetail As DataTable
     ''' <summary>
     ''' Writes the form to storage. In one mode it adds a new order. In the other it saves an edit
     ''' as a new revision with its own ID and detail rows. Nothing is written in any other mode.
@@ -24,26 +17,26 @@ Partial Public Class frmOrderVendor
 
         ' The grid keeps one trailing row for new entry, added by the edit handlers below. That
         ' last row is removed from the table before the rows are read.
-        If mTableVendorDetail.Rows.Count > 0 Then mTableVendorDetail.Rows.RemoveAt(mTableVendorDetail.Rows.Count - 1)
-        If mFunction.ToUpper = s156 Then
+        If mTable.Rows.Count > 0 Then mTable.Rows.RemoveAt(mTable.Rows.Count - 1)
+        If mTypeNumber.ToUpper = s156 Then
             'Master
             Dim mItem As New OrderVendorEntity
             With mItem
-                If radTrue.Checked = True Then
+                If chkIsDelivery.Checked = True Then
                     .DeliveryStatus = 1
                 Else
                     .DeliveryStatus = 0
                 End If
 
                 .ID = mGetNewID(0)
-                .Date = dtpDate.Text
-                .Note = txtNoteMaster.Text
-                .Receiver = txtNameReceived.Text
-                .Sign = mSign
-                .Number = mOrderVendorNumber
-                .VendorID = txtVendorCode.Text
-                .VendorName = txtVendorName.Text
-                .VendorAddress = txtVendorAddress.Text
+                .Date = txtDat.Text
+                .Note = txtContent.Text
+                .Receiver = txtReceiver.Text
+                .Sign = mTypeNumber2
+                .Number = mNumber
+                .VendorID = txtObjectID.Text
+                .VendorName = txtObjectName.Text
+                .VendorAddress = txtAddress.Text
 
                 .Deposit = mGetNumBerSQL(txtDeposit.Text)
                 .Extras = mGetNumBerSQL(txtExtras.Text)
@@ -64,28 +57,28 @@ Partial Public Class frmOrderVendor
                 End If
 
                 .StoreID = mStoreID
-                .DeliveryTime = txtTimeDelivery.Text
+                .DeliveryTime = txtDeliveryTime.Text
                 .DeliveryAddress = txtDeliveryAddress.Text
-                .ReceiverTel = txtReceiverTel.Text
+                .ReceiverTel = txtReceverTel.Text
                 .ReceiverIDNumber = txtReceiverIDNumber.Text
                 .ReceiverIDDate = txtReceiverIDDate.Text
                 .ReceiverIDAddress = txtReceiverIDAddress.Text
-                .NoteOther = txtInformation.Text
+                .NoteOther = txtNoteOther.Text
 
             End With
 
             OrderVendorBus.AddNew(mItem)
-            mOrderVendorMaster = mItem.ID
-            mListMasterVendor.Add(mItem)
+            mCurrentID = mItem.ID
+            _mListOrderVendor.Add(mItem)
             ' Points mCurrentRow at the order just added, so a following edit replaces this list
             ' entry.
-            mCurrentRow = mListMasterVendor.Count - 1
+            mPosition = _mListOrderVendor.Count - 1
             'Master detail
 
 
             'Grid
             Dim mNumberRow As Integer = 0
-            For Each mRow As DataRow In mTableVendorDetail.Rows
+            For Each mRow As DataRow In mTable.Rows
                 ' Rows without a product ID are skipped, and they do not advance the row number
                 ' passed to mGetNewID.
                 If mRow(cProductID) & String.Empty = String.Empty Then
@@ -125,29 +118,29 @@ Partial Public Class frmOrderVendor
 
             Next
 
-        ElseIf mFunction.ToUpper = s155 Then
+        ElseIf mTypeNumber.ToUpper = s155 Then
             'Grid
-            If mCurrentRow < 0 Then Exit Sub
+            If mPosition < 0 Then Exit Sub
             ' Marks the current revision as edited before the new one is added. The edit needs a
             ' selected row in mListMasterVendor.
-            OrderVendorBus.UpdateStatus(mOrderVendorMaster, OrderStatus.VoucherEdit)
+            OrderVendorBus.UpdateStatus(mCurrentID, OrderStatus.VoucherEdit)
             'Master 
             Dim mItemNew As New OrderVendorEntity
             With mItemNew
-                If radTrue.Checked = True Then
+                If chkIsDelivery.Checked = True Then
                     .DeliveryStatus = 1
                 Else
                     .DeliveryStatus = 0
                 End If
                 .ID = mGetNewID(0)
-                .Date = dtpDate.Text
-                .Note = txtNoteMaster.Text
-                .Receiver = txtNameReceived.Text
-                .Sign = mSign
-                .Number = mOrderVendorNumber
-                .VendorID = txtVendorCode.Text
-                .VendorName = txtVendorName.Text
-                .VendorAddress = txtVendorAddress.Text
+                .Date = txtDat.Text
+                .Note = txtContent.Text
+                .Receiver = txtReceiver.Text
+                .Sign = mTypeNumber2
+                .Number = mNumber
+                .VendorID = txtObjectID.Text
+                .VendorName = txtObjectName.Text
+                .VendorAddress = txtAddress.Text
 
                 .Deposit = mGetNumBerSQL(txtDeposit.Text)
                 .Extras = mGetNumBerSQL(txtExtras.Text)
@@ -157,21 +150,21 @@ Partial Public Class frmOrderVendor
                 .UpdateTime = GlobalBus.getServerDatetime
                 ' mOrderVendorMaster must still hold the previous revision's ID here and at the
                 ' StoreID and receipt updates below. It is switched to the new ID only afterwards.
-                .RootID = OrderVendorBus.GetItemByKey(mOrderVendorMaster).RootID
+                .RootID = OrderVendorBus.GetItemByKey(mCurrentID).RootID
 
                 If txtDeliveryDate.Text <> String.Empty Then
                     .DeliveryDate = txtDeliveryDate.Text
                 Else
                     .DeliveryDate = DateTime.MinValue
                 End If
-                .StoreID = OrderVendorBus.GetItemByKey(mOrderVendorMaster).StoreID
-                .DeliveryTime = txtTimeDelivery.Text
+                .StoreID = OrderVendorBus.GetItemByKey(mCurrentID).StoreID
+                .DeliveryTime = txtDeliveryTime.Text
                 .DeliveryAddress = txtDeliveryAddress.Text
-                .ReceiverTel = txtReceiverTel.Text
+                .ReceiverTel = txtReceverTel.Text
                 .ReceiverIDNumber = txtReceiverIDNumber.Text
                 .ReceiverIDDate = txtReceiverIDDate.Text
                 .ReceiverIDAddress = txtReceiverIDAddress.Text
-                .NoteOther = txtInformation.Text
+                .NoteOther = txtNoteOther.Text
 
             End With
 
@@ -179,14 +172,14 @@ Partial Public Class frmOrderVendor
             ' revision has been added.
             OrderVendorBus.AddNew(mItemNew)
             ' Change OrderVendorID in ImportTable
-            ImportBus.UpdateOrderVendorID(mOrderVendorMaster, mItemNew.ID)
+            ImportBus.UpdateOrderVendorID(mCurrentID, mItemNew.ID)
 
             ' The list keeps only the latest revision at mCurrentRow.
-            mListMasterVendor.Item(mCurrentRow) = mItemNew
-            mOrderVendorMaster = mItemNew.ID
+            _mListOrderVendor.Item(mPosition) = mItemNew
+            mCurrentID = mItemNew.ID
             'Grid
             Dim nNumberRow As Integer = 0
-            For Each xRow As DataRow In mTableVendorDetail.Rows
+            For Each xRow As DataRow In mTable.Rows
                 If xRow(cProductID) & String.Empty = String.Empty Then
                     'Do nothing
                 Else
@@ -221,27 +214,27 @@ Partial Public Class frmOrderVendor
 
     End Sub
 
-    Private Sub grdVendorDetail_CellBeginEdit(ByVal e As Object, ByVal E1 As System.Windows.Forms.DataGridViewCellCancelEventArgs)
+    Private Sub grdVendorDetail_CellBeginEdit(ByVal e As Object, ByVal E1 As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
         ' In mode s13 no blank row is added.
-        If mFunction = s13 Then Exit Sub
+        If mTypeNumber = s13 Then Exit Sub
         ' Starting an edit on the last row appends another row, so a spare row always stays at the
         ' bottom.
-        If E1.RowIndex = mTableVendorDetail.Rows.Count - 1 Then
-            AddNewRowGridDetail()
+        If E1.RowIndex = mTable.Rows.Count - 1 Then
+            AddDetailRow()
         End If
     End Sub
 
-    Private Sub grdVendorDetail_Enter(ByVal e As Object, ByVal E1 As System.EventArgs)
-        If mFunction = s13 Then Exit Sub
+    Private Sub grdVendorDetail_Enter(ByVal e As Object, ByVal E1 As System.EventArgs) Handles dgDetail.Enter
+        If mTypeNumber = s13 Then Exit Sub
         ' On entering the grid, a first row is added only when the table is empty.
-        If mTableVendorDetail.Rows.Count <> 0 Then Exit Sub
-        AddNewRowGridDetail()
+        If mTable.Rows.Count <> 0 Then Exit Sub
+        AddDetailRow()
     End Sub
 
-    Private Sub grdVendorDetail_CellEndEdit(ByVal e As Object, ByVal E1 As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub grdVendorDetail_CellEndEdit(ByVal e As Object, ByVal E1 As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDetail.CellEndEdit
         Try
-            Dim mColumnName As String = grdVendorDetail.Columns(E1.ColumnIndex).Name
-            GridDetailCellEndEdit(mColumnName)
+            Dim mColumnName As String = dgDetail.Columns(E1.ColumnIndex).Name
+            ValidateGridCell(mColumnName)
         Catch ex As Exception
             ' Errors from the column handler are shown to the user and not rethrown.
             mShowException(ex)

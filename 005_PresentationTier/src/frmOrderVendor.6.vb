@@ -7,31 +7,24 @@ Imports SMmodule.SMmodule
 Partial Public Class frmOrderVendor
     Inherits Form
 
-    Private glw As String
-    Private gly As String
-    Private gma As Integer
-    Private gmj As Integer
-    Private gmk As Integer
-    Private gmn As ArrayList
-    Private gms As DataTable
     Private gmu As String
 
     Private Sub CopyPreviousRow()
         Try
 
 
-            Dim strTabName As String = Me.tabOrder.SelectedTab.Name
+            Dim strTabName As String = Me.tabDetail.SelectedTab.Name
 
             Select Case strTabName.ToLower
 
 
-                Case Me.tabDetail.Name.ToLower
-                    If Not dgvData.CurrentCell Is Nothing Then
+                Case Me.tabOrderDetail.Name.ToLower
+                    If Not dgDetail.CurrentCell Is Nothing Then
                         ' Row 0 has no row above it to copy from.
-                        If dgvData.CurrentCell.RowIndex = 0 Then Exit Sub
+                        If dgDetail.CurrentCell.RowIndex = 0 Then Exit Sub
                         ' On the last grid row a detail row is appended first. The copy still goes
                         ' into the current row, not into the appended one.
-                        If dgvData.CurrentCell.RowIndex = dgvData.RowCount - 1 Then
+                        If dgDetail.CurrentCell.RowIndex = dgDetail.RowCount - 1 Then
 
 
                             Me.AddDetailRow()
@@ -41,8 +34,8 @@ Partial Public Class frmOrderVendor
                         Dim currentRow As DataGridViewRow
                         Dim checkRow As DataGridViewRow
 
-                        currentRow = dgvData.CurrentRow
-                        checkRow = dgvData.Rows(dgvData.CurrentCell.RowIndex - 1)
+                        currentRow = dgDetail.CurrentRow
+                        checkRow = dgDetail.Rows(dgDetail.CurrentCell.RowIndex - 1)
                         Dim idx As Integer = 0
 
                         ' Copies every cell by index, including the detail ID column, so the two
@@ -55,15 +48,15 @@ Partial Public Class frmOrderVendor
 
             End Select
             ' gnd runs after the Select, even when another tab is selected.
-            Me.gnd()
+            Me.SetSumColumn()
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
 
-    Private Sub cellEditingOutSide(ByVal e As Object, ByVal v As EventArgs)
-        If Not Me.glw.ToUpper = STATE_ADDNEW Then
+    Private Sub cellEditingOutSide(ByVal e As Object, ByVal v As EventArgs) Handles mnuItem_formula.Click
+        If Not Me.mTypeNumber.ToUpper = STATE_ADDNEW Then
 
             Me.ShowPriceFormula()
         End If
@@ -72,14 +65,14 @@ Partial Public Class frmOrderVendor
     Private Sub ShowPriceFormula()
 
 
-        If Not dgvData.CurrentCell Is Nothing Then
+        If Not dgDetail.CurrentCell Is Nothing Then
 
 
             Dim currentRow As DataGridViewRow
-            currentRow = dgvData.CurrentRow
+            currentRow = dgDetail.CurrentRow
 
             ' Only the price column opens the formula dialog.
-            If dgvData.Columns(dgvData.CurrentCell.ColumnIndex).Name <> Me.mdgvColPrice.Name Then
+            If dgDetail.Columns(dgDetail.CurrentCell.ColumnIndex).Name <> Me.colUnitPrice.Name Then
                 Exit Sub
             Else
                 Dim doub As Double = 0.0
@@ -88,8 +81,8 @@ Partial Public Class frmOrderVendor
                 doub = frm.dblResult
                 ' The dialog result is written with mIntDigit_Quantity digits. gmx then gets the
                 ' price column name.
-                currentRow.Cells(mdgvColPrice.Name).Value = mFormatNumber(doub, mIntDigit_Quantity)
-                Me.gmx(Me.mdgvColPrice.Name)
+                currentRow.Cells(colUnitPrice.Name).Value = mFormatNumber(doub, mIntDigit_Quantity)
+                Me.ValidateGridCell(Me.colUnitPrice.Name)
             End If
         End If
 
@@ -98,76 +91,76 @@ Partial Public Class frmOrderVendor
     Private Sub cboMonthYear_TextChanged(ByVal e As Object, ByVal v As EventArgs)
         ' The TextChanged and ValueChanged handlers recalculate only in STATE_ADDNEW and only
         ' while the control is enabled.
-        If Me.glw = STATE_ADDNEW And Me.cboMonthYear.Enabled Then
-            Me.gmw(e, v)
+        If Me.mTypeNumber = STATE_ADDNEW And Me.dtpMonth.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
     Private Sub numDay_ValueChanged(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw = STATE_ADDNEW And Me.numDay.Enabled Then
-            Me.gmx(e, v)
+        If Me.mTypeNumber = STATE_ADDNEW And Me.txtDeliveryTime.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
     Private Sub txtDiscount_TextChanged(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw = STATE_ADDNEW And Me.txtDiscount.Enabled Then
-            Me.gmy(e, v)
+        If Me.mTypeNumber = STATE_ADDNEW And Me.txtExtras.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
     Private Sub cmbOtherCostPercent_TextChanged(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw = STATE_ADDNEW And Me.cmbOtherCostPercent.Enabled Then
-            Me.gnc(e, v)
+        If Me.mTypeNumber = STATE_ADDNEW And Me.txtExtras.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
 
     End Sub
 
     Private Sub cmbOtherCostMoney_TextChanged(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw = STATE_ADDNEW And Me.cmbOtherCostMoney.Enabled Then
-            Me.gna(e, v)
+        If Me.mTypeNumber = STATE_ADDNEW And Me.txtExtras.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
     Private Sub txtTax_TextChanged(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw = STATE_ADDNEW And Me.txtTax.Enabled Then
-            Me.gnb(e, v)
+        If Me.mTypeNumber = STATE_ADDNEW And Me.txtExtras.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
     Private Sub txtDeposit_TextChanged(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw = STATE_ADDNEW And Me.txtDeposit.Enabled Then
-            Me.gni(e, v)
+        If Me.mTypeNumber = STATE_ADDNEW And Me.txtDeposit.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
     Private Sub dtpStartDate_ValueChanged(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw = STATE_ADDNEW And Me.dtpStartDate.Enabled Then
+        If Me.mTypeNumber = STATE_ADDNEW And Me.txtDeliveryDate.Enabled Then
         End If
     End Sub
 
     Private Sub txtPayment_TextChanged(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw = STATE_ADDNEW And Me.txtPayment.Enabled Then
-            Me.gnd(e, v)
+        If Me.mTypeNumber = STATE_ADDNEW And Me.txtDeposit.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
     Private Sub numDay_Leave(ByVal e As Object, ByVal v As EventArgs)
         ' Here Not binds before And, so this runs when the state is not STATE_ADDNEW and the
         ' control is enabled. That is the opposite of the TextChanged handlers.
-        If Not Me.glw = STATE_ADDNEW And Me.numDay.Enabled Then
-            Me.gmx(e, v)
+        If Not Me.mTypeNumber = STATE_ADDNEW And Me.txtDeliveryTime.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
     Private Sub txtOtherInfo_Leave(ByVal e As Object, ByVal v As EventArgs)
-        If Not Me.glw = STATE_ADDNEW And Me.txtOtherInfo.Enabled Then
-            Me.gmz(e, v)
+        If Not Me.mTypeNumber = STATE_ADDNEW And Me.txtNoteOther.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
     Private Sub txtOtherInfo_TextChanged(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw = STATE_ADDNEW And Me.txtOtherInfo.Enabled Then
-            Me.gmz(e, v)
+        If Me.mTypeNumber = STATE_ADDNEW And Me.txtNoteOther.Enabled Then
+            Me.RefreshSumOnChange(e, v)
         End If
     End Sub
 
@@ -187,8 +180,8 @@ Partial Public Class frmOrderVendor
 
     Private Sub ShowCellInfo(ByVal e As Object, ByVal v As EventArgs)
         Try
-            If Me.dgvData.CurrentCell Is Nothing Then Exit Sub
-            Dim cName As String = Me.dgvData.Columns(Me.dgvData.CurrentCell.ColumnIndex).Name
+            If Me.dgDetail.CurrentCell Is Nothing Then Exit Sub
+            Dim cName As String = Me.dgDetail.Columns(Me.dgDetail.CurrentCell.ColumnIndex).Name
 
             Me.ShowInfoForColumn(cName)
 
@@ -212,15 +205,15 @@ Partial Public Class frmOrderVendor
             Dim colName As String
             ' Concatenating with String.Empty turns a Nothing cell value into "" so the
             ' comparisons below do not fail.
-            currentContent = dgvData.CurrentRow.Cells(Me.mdgvColOrderVendorDetailID.Name).Value & String.Empty
+            currentContent = dgDetail.CurrentRow.Cells(Me.colProductID.Name).Value & String.Empty
             colName = String.Empty
 
-            tempStr = dgvData.CurrentCell.Value & String.Empty
-            colIndex = dgvData.CurrentCell.ColumnIndex
+            tempStr = dgDetail.CurrentCell.Value & String.Empty
+            colIndex = dgDetail.CurrentCell.ColumnIndex
 
 
             If tempStr.Trim = String.Empty Then
-                Me.lblInfo.Text = mStrDefaultInfo
+                Me.lblInformation.Text = mStrDefaultInfo
 
                 Exit Sub
             End If
@@ -229,31 +222,31 @@ Partial Public Class frmOrderVendor
 
 
 
-                Case Me.mdgvColOrderVendorDetailID.Name.ToLower, Me.mdgvColName.Name.ToLower, Me.mdgvColPrice.Name.ToLower
+                Case Me.colProductID.Name.ToLower, Me.colProductName.Name.ToLower, Me.colUnitPrice.Name.ToLower
                     ' The product lookup always uses the detail ID column's value, whichever of
                     ' the three columns is selected.
                     Dim ansObj As Object = ProductBus.GetItemByKey(currentContent)
                     If Not ansObj Is Nothing Then
                         FieldValue = CType(ansObj, ProductEntity).ID & InformationString.mStrDefaultSplit & CType(ansObj, ProductEntity).Name
                     End If
-                    dteTemp = New Date(Me.gmj, CDate(Me.txtMonthYear.Text).Month, 1)
+                    dteTemp = New Date(Me.mCurrentYear, CDate(Me.txtDat.Text).Month, 1)
 
                     ' CDate throws when the text is not a date. The Catch below reports it through
                     ' mShowException.
-                    dteTemp = CDate(Me.txtMonthYear.Text)
+                    dteTemp = CDate(Me.txtDat.Text)
 
                     If currentContent <> String.Empty And colName <> String.Empty Then
                         OtherValue = String.Empty
                     End If
 
                 Case Else
-                    Me.lblInfo.Text = mStrDefaultInfo
+                    Me.lblInformation.Text = mStrDefaultInfo
                     Exit Sub
 
             End Select
 
 
-            Me.lblInfo.Text = mGetTextForLabelInfo(Me.lblInfo, FieldValue, OtherValue)
+            Me.lblInformation.Text = mGetTextForLabelInfo(Me.lblInformation, FieldValue, OtherValue)
 
         Catch ex As Exception
             mShowException(ex)
@@ -263,19 +256,19 @@ Partial Public Class frmOrderVendor
 
     Private Sub AddDetailRow()
         Try
-            If Me.gms.Rows.Count = 0 Then
+            If Me.mTable.Rows.Count = 0 Then
 
-                Me.gms.Rows.Add(Me.gms.NewRow)
-                Me.dgvData.Refresh()
+                Me.mTable.Rows.Add(Me.mTable.NewRow)
+                Me.dgDetail.Refresh()
 
 
             Else
 
 
-                Me.gms.Rows.Add(Me.gms.NewRow)
+                Me.mTable.Rows.Add(Me.mTable.NewRow)
 
 
-                Me.dgvData.Refresh()
+                Me.dgDetail.Refresh()
 
             End If
         Catch ex As Exception
@@ -291,43 +284,43 @@ Partial Public Class frmOrderVendor
         End If
     End Sub
 
-    Private Sub LoadOrderVendor(ByVal e As Object, ByVal v As EventArgs)
-        Me.gly = String.Empty
-        Me.gna()
-        Me.gmk = Me.dtpOrderDate.Value.Month
-        Me.gmj = Me.dtpOrderDate.Value.Year
+    Private Sub LoadOrderVendor(ByVal e As Object, ByVal v As EventArgs) Handles dtpMonth.ValueChanged
+        Me.mCurrentID = String.Empty
+        Me.mClearInfo()
+        Me.mCurrentMonth = Me.dtpMonth.Value.Month
+        Me.mCurrentYear = Me.dtpMonth.Value.Year
         ' gma stays -1 when gmn is empty.
-        Me.gma = -1
-        Me.gmn = Me.kxa()
-        Me.gmv(Me.glw)
-        If Me.gmn.Count > 0 Then
+        Me.mPosition = -1
+        Me._mListOrderVendor = Me.LoadListOrderVendor()
+        Me.SetStateBox(Me.mTypeNumber)
+        If Me._mListOrderVendor.Count > 0 Then
             mSetRightForm(Me, Me.gmu)
             ' Loads the last entry of gmn. For 5 entries gma becomes 4.
-            Me.gma = Me.gmn.Count - 1
-            Me.LoadInfo(CType(Me.gmn(Me.gma), OrderVendorEntity).ID)
+            Me.mPosition = Me._mListOrderVendor.Count - 1
+            Me.LoadInfo(CType(Me._mListOrderVendor(Me.mPosition), OrderVendorEntity).ID)
         Else
             ' With no entries, a detail list for an empty key is still bound, so the grid has a
             ' DataSource.
-            Me.gms = OrderVendorDetailBus.ListByOrderVendorID(String.Empty)
+            Me.mTable = OrderVendorDetailBus.ListByOrderVendorID(String.Empty)
             ' Turning off AutoGenerateColumns keeps the grid to its designer columns.
-            Me.dgvData.AutoGenerateColumns = False
-            Me.dgvData.DataSource = Me.gms
+            Me.dgDetail.AutoGenerateColumns = False
+            Me.dgDetail.DataSource = Me.mTable
         End If
-        Me.gmz()
-        Me.gnd()
+        Me.SetStateButton()
+        Me.SetSumColumn()
     End Sub
 
     Private Sub RefreshSumOnChange(ByVal e As Object, ByVal v As EventArgs)
         ' Recalculates only outside STATE_ADDNEW, which is the reverse of the TextChanged handlers
         ' above.
-        If Me.glw <> STATE_ADDNEW Then
-            Me.gnd()
+        If Me.mTypeNumber <> STATE_ADDNEW Then
+            Me.SetSumColumn()
         End If
     End Sub
 
     Private Sub RefreshSumOnLeave(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw <> STATE_ADDNEW Then
-            Me.gnd()
+        If Me.mTypeNumber <> STATE_ADDNEW Then
+            Me.SetSumColumn()
         End If
     End Sub
 
@@ -343,8 +336,8 @@ Partial Public Class frmOrderVendor
         Next
     End Sub
 
-    Private Sub SetEditingAutoComplete(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles MyBase.Load
-        Dim colName As String = Me.dgvData.Columns(Me.dgvData.CurrentCell.ColumnIndex).Name
+    Private Sub SetEditingAutoComplete(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles dgDetail.EditingControlShowing
+        Dim colName As String = Me.dgDetail.Columns(Me.dgDetail.CurrentCell.ColumnIndex).Name
         If colName.Equals("") Then
             Dim txtID As TextBox = TryCast(e.Control, TextBox)
             If txtID IsNot Nothing Then
@@ -369,36 +362,36 @@ Partial Public Class frmOrderVendor
         End If
     End Sub
 
-    Private Sub insertRowOutSide(ByVal e As Object, ByVal v As EventArgs)
-        If Me.glw.ToUpper = STATE_ADDNEW Then Exit Sub
+    Private Sub insertRowOutSide(ByVal e As Object, ByVal v As EventArgs) Handles mnuItem_InsertRow.Click
+        If Me.mTypeNumber.ToUpper = STATE_ADDNEW Then Exit Sub
         Me.InsertDetailRow()
     End Sub
 
     Private Sub InsertDetailRow()
         Try
-            Dim strTabName As String = Me.tabOrder.SelectedTab.Name
+            Dim strTabName As String = Me.tabDetail.SelectedTab.Name
             Dim rowIndex As Object
 
             Select Case strTabName.ToLower
 
-                Case Me.tabDetail.Name.ToLower
-                    If Not dgvData.CurrentCell Is Nothing Then
+                Case Me.tabOrderDetail.Name.ToLower
+                    If Not dgDetail.CurrentCell Is Nothing Then
                         ' Nothing is inserted above the first row.
-                        If dgvData.CurrentCell.RowIndex = 0 Then Exit Sub
+                        If dgDetail.CurrentCell.RowIndex = 0 Then Exit Sub
 
-                        rowIndex = dgvData.CurrentCell.RowIndex
+                        rowIndex = dgDetail.CurrentCell.RowIndex
                         ' The blank DataTable row goes in at the current index and pushes the
                         ' current row down. Rows 0 and up must be bound to gms for the index to
                         ' match.
-                        Me.gms.Rows.InsertAt(Me.gms.NewRow, CInt(rowIndex))
-                        dgvData.Rows(CInt(rowIndex)).Cells(0).Selected = True
+                        Me.mTable.Rows.InsertAt(Me.mTable.NewRow, CInt(rowIndex))
+                        dgDetail.Rows(CInt(rowIndex)).Cells(0).Selected = True
                         ' Moves the current cell to the new row, so the next keystrokes fill it.
-                        dgvData.CurrentCell = dgvData.Rows(CInt(rowIndex)).Cells(0)
-                        dgvData.Refresh()
+                        dgDetail.CurrentCell = dgDetail.Rows(CInt(rowIndex)).Cells(0)
+                        dgDetail.Refresh()
                     End If
 
             End Select
-            Me.gnd()
+            Me.SetSumColumn()
         Catch ex As Exception
             mShowException(ex)
         End Try

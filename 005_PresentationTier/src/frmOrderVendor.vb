@@ -156,8 +156,8 @@ Partial Public Class frmOrderVendor
     ''' Year and month are copied once when the form is built. A later change to
     ''' SMmodule.mDateWorking does not reach a form that is already open.
     ''' </summary>
-    Private intPreYear As Integer = SMmodule.mDateWorking.Year
-    Private intPreMonth As Integer = SMmodule.mDateWorking.Month
+    Private mCurrentYear As Integer = SMmodule.mDateWorking.Year
+    Private mCurrentMonth As Integer = SMmodule.mDateWorking.Month
     Private strObjectID As String = cResourceManager.GetString("SMc_IV_ObjectID") 'general
     Private strObjectName As String = String.Empty
     Private arrCurrencyID As ArrayList
@@ -170,7 +170,7 @@ Partial Public Class frmOrderVendor
     ''' Created empty rather than left as Nothing, so it can be read before any department rows are
     ''' loaded.
     ''' </summary>
-    Private dtbDepartment As DataTable = New DataTable
+    Private mTable As DataTable = New DataTable
     Private blnCheckLoad As Boolean = False
     ''' <summary>
     ''' Public so the caller that opens the form can set it after construction. It starts empty

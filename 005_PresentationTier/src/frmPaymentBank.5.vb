@@ -1,4 +1,4 @@
-﻿Imports SMmodule.SMmodule
+Imports SMmodule.SMmodule
 Imports UserCtr
 Partial Public Class frmPaymentBank
     Inherits System.Windows.Forms.Form

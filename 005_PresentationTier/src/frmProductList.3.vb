@@ -11,12 +11,11 @@ Partial Public Class frmProductList
     ''' <summary>
     ''' MenuID picks which rights mSetRightForm applies to this form on load.
     ''' </summary>
-    Private MenuID As String
 
 #Region "Event of Form"
 
     Private Sub frmProductList_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Call mSetRightForm(Me, MenuID)
+        Call mSetRightForm(Me, itemID)
         Call mFillTitleControl(Me, mStrLang)
         Call mThietLapKhoaBaoMat()
         Call mFillData(SessionID)
@@ -26,12 +25,12 @@ Partial Public Class frmProductList
         Call InitEventDGrid()
         ' Items(0) would throw on an empty list, so the first row is selected only when mFillData
         ' loaded at least one product.
-        If lstProduct.Items.Count > 0 Then
+        If lsvProductList.Items.Count > 0 Then
             ' Focus goes to the list first so the selected row shows as active and arrow keys
             ' start from it.
-            lstProduct.Focus()
-            lstProduct.Items(0).Focused = True
-            lstProduct.Items(0).Selected = True
+            lsvProductList.Focus()
+            lsvProductList.Items(0).Focused = True
+            lsvProductList.Items(0).Selected = True
         End If
         ' The menu is not meant to be seen; assigning it to the form keeps its items' shortcut
         ' keys working, because a control's ContextMenuStrip takes part in command-key processing.

@@ -20,130 +20,129 @@ Partial Public Class frmProductList
     Private mListEntity As ArrayList
     Private mIsCheckLostFocusForCategories As Boolean
     Private mIsLoadCboCategories As Boolean
-    Private mAlertIsEnabledChanged As String
 
     Private Sub ModeHasChanged(ByVal pMode As String)
         ' The mode is upper-cased before matching, so the gcMode constants must be upper case. An
         ' unknown mode changes no control, but the button containers below are still updated.
         Select Case pMode.ToUpper
             Case gcModeNothing
-                txtIDP.ReadOnly = True
+                txtID.ReadOnly = True
                 txtName.ReadOnly = True
-                txtName2.ReadOnly = True
-                txtVat.ReadOnly = True
+                txtOtherName.ReadOnly = True
+                txtTaxRate.ReadOnly = True
                 txtSpec.ReadOnly = True
                 txtBuyPrice.ReadOnly = True
                 txtMaxQuantity.ReadOnly = True
                 txtMinQuantity.ReadOnly = True
                 txtNote.ReadOnly = True
                 txtSalePrice.ReadOnly = True
-                txtUnitID.ReadOnly = True
+                txtUnit.ReadOnly = True
                 txtQuantityRate.ReadOnly = True
                 txtProfitRate.ReadOnly = True
-                txtFind.ReadOnly = False
+                txtSearch.ReadOnly = False
 
-                txtIDP.BackColor = mEnabledColor
+                txtID.BackColor = mEnabledColor
                 txtName.BackColor = mEnabledColor
-                txtName2.BackColor = mEnabledColor
-                txtVat.BackColor = mEnabledColor
+                txtOtherName.BackColor = mEnabledColor
+                txtTaxRate.BackColor = mEnabledColor
                 txtSpec.BackColor = mEnabledColor
                 txtBuyPrice.BackColor = mEnabledColor
                 txtMaxQuantity.BackColor = mEnabledColor
                 txtMinQuantity.BackColor = mEnabledColor
                 txtNote.BackColor = mEnabledColor
                 txtSalePrice.BackColor = mEnabledColor
-                txtUnitID.BackColor = mEnabledColor
+                txtUnit.BackColor = mEnabledColor
                 txtQuantityRate.BackColor = mEnabledColor
                 txtProfitRate.BackColor = mEnabledColor
-                txtFind.BackColor = mDisabledColor
+                txtSearch.BackColor = mDisabledColor
 
                 txtSalePrice2.ReadOnly = True
                 txtSalePrice2.BackColor = mEnabledColor
 
-                cboFilterByCategories.Enabled = True
-                cboFilterByCategories.BackColor = mDisabledColor
+                cboCategoriesFilter.Enabled = True
+                cboCategoriesFilter.BackColor = mDisabledColor
 
-                cboCategoryID.Enabled = False
-                cboCategoryID.BackColor = mEnabledColor
+                cboCategories.Enabled = False
+                cboCategories.BackColor = mEnabledColor
 
-                cboNoUsed.Enabled = True
-                cboNoUsed.BackColor = mDisabledColor
+                cboSearch.Enabled = True
+                cboSearch.BackColor = mDisabledColor
 
-                chkCategory.Enabled = False
+                chk.Enabled = False
 
-                cmdNew.Enabled = True
-                cmdDel.Enabled = True
-                cmdEdit.Enabled = True
-                cmdExit.Enabled = True
-                cmdSave.Enabled = True
-                cmdPrint.Enabled = True
-                cmdDeptReport.Enabled = True
-                cmdListProductInStock.Enabled = True
+                btnAdd.Enabled = True
+                btnDelete.Enabled = True
+                btnEdit.Enabled = True
+                btnExit.Enabled = True
+                btnExportExcel.Enabled = True
+                btnPrint.Enabled = True
+                btnImportExcel.Enabled = True
+                btnSearch.Enabled = True
 
             Case gcModeNew
-                txtIDP.ReadOnly = False
+                txtID.ReadOnly = False
                 txtName.ReadOnly = False
-                txtName2.ReadOnly = False
-                txtVat.ReadOnly = False
+                txtOtherName.ReadOnly = False
+                txtTaxRate.ReadOnly = False
                 txtSpec.ReadOnly = False
                 txtBuyPrice.ReadOnly = False
                 txtMaxQuantity.ReadOnly = False
                 txtMinQuantity.ReadOnly = False
                 txtNote.ReadOnly = False
                 txtSalePrice.ReadOnly = False
-                txtUnitID.ReadOnly = False
+                txtUnit.ReadOnly = False
                 txtQuantityRate.ReadOnly = False
                 txtProfitRate.ReadOnly = False
-                txtFind.ReadOnly = True
+                txtSearch.ReadOnly = True
 
-                txtIDP.BackColor = mDisabledColor
+                txtID.BackColor = mDisabledColor
                 txtName.BackColor = mDisabledColor
-                txtName2.BackColor = mDisabledColor
-                txtVat.BackColor = mDisabledColor
+                txtOtherName.BackColor = mDisabledColor
+                txtTaxRate.BackColor = mDisabledColor
                 txtSpec.BackColor = mDisabledColor
                 txtBuyPrice.BackColor = mDisabledColor
                 txtMaxQuantity.BackColor = mDisabledColor
                 txtMinQuantity.BackColor = mDisabledColor
                 txtNote.BackColor = mDisabledColor
                 txtSalePrice.BackColor = mDisabledColor
-                txtUnitID.BackColor = mDisabledColor
+                txtUnit.BackColor = mDisabledColor
                 txtQuantityRate.BackColor = mDisabledColor
                 txtProfitRate.BackColor = mDisabledColor
-                txtFind.BackColor = mEnabledColor
+                txtSearch.BackColor = mEnabledColor
 
                 txtSalePrice2.ReadOnly = False
                 txtSalePrice2.BackColor = mDisabledColor
 
-                chkCategory.Enabled = False
+                chk.Enabled = False
 
-                cboFilterByCategories.Enabled = False
-                cboFilterByCategories.BackColor = mEnabledColor
+                cboCategoriesFilter.Enabled = False
+                cboCategoriesFilter.BackColor = mEnabledColor
 
-                cboCategoryID.Enabled = True
-                cboCategoryID.BackColor = mDisabledColor
+                cboCategories.Enabled = True
+                cboCategories.BackColor = mDisabledColor
 
-                cboNoUsed.Enabled = False
-                cboNoUsed.BackColor = mEnabledColor
+                cboSearch.Enabled = False
+                cboSearch.BackColor = mEnabledColor
 
                 'Phím chức năng và Menu
-                cmdNew.Enabled = False
-                cmdDel.Enabled = False
+                btnAdd.Enabled = False
+                btnDelete.Enabled = False
                 ' cmdEdit stays enabled because in new and edit mode it saves, and cmdExit
                 ' cancels. The other commands stay off until the record is saved or dropped.
-                cmdEdit.Enabled = True
-                cmdExit.Enabled = True
-                cmdSave.Enabled = False
-                cmdPrint.Enabled = False
-                cmdDeptReport.Enabled = False
-                cmdListProductInStock.Enabled = False
+                btnEdit.Enabled = True
+                btnExit.Enabled = True
+                btnExportExcel.Enabled = False
+                btnPrint.Enabled = False
+                btnImportExcel.Enabled = False
+                btnSearch.Enabled = False
 
 
             Case gcModeEdit
                 ' The key cannot be changed while editing; only new mode lets txtIDP be typed in.
-                txtIDP.ReadOnly = True
+                txtID.ReadOnly = True
                 txtName.ReadOnly = False
-                txtName2.ReadOnly = False
-                txtVat.ReadOnly = False
+                txtOtherName.ReadOnly = False
+                txtTaxRate.ReadOnly = False
                 txtSpec.ReadOnly = False
                 txtBuyPrice.ReadOnly = False
                 txtMaxQuantity.ReadOnly = False
@@ -152,13 +151,13 @@ Partial Public Class frmProductList
                 txtSalePrice.ReadOnly = False
                 txtQuantityRate.ReadOnly = False
                 txtProfitRate.ReadOnly = False
-                txtUnitID.ReadOnly = False
-                txtFind.ReadOnly = True
+                txtUnit.ReadOnly = False
+                txtSearch.ReadOnly = True
 
-                txtIDP.BackColor = mEnabledColor
+                txtID.BackColor = mEnabledColor
                 txtName.BackColor = mDisabledColor
-                txtName2.BackColor = mDisabledColor
-                txtVat.BackColor = mDisabledColor
+                txtOtherName.BackColor = mDisabledColor
+                txtTaxRate.BackColor = mDisabledColor
                 txtSpec.BackColor = mDisabledColor
                 txtBuyPrice.BackColor = mDisabledColor
                 txtMaxQuantity.BackColor = mDisabledColor
@@ -167,44 +166,44 @@ Partial Public Class frmProductList
                 txtSalePrice.BackColor = mDisabledColor
                 txtQuantityRate.BackColor = mDisabledColor
                 txtProfitRate.BackColor = mDisabledColor
-                txtUnitID.BackColor = mDisabledColor
-                txtFind.BackColor = mEnabledColor
+                txtUnit.BackColor = mDisabledColor
+                txtSearch.BackColor = mEnabledColor
 
                 txtSalePrice2.ReadOnly = False
                 txtSalePrice2.BackColor = mDisabledColor
 
                 ' The category checkbox is usable only in edit mode.
-                chkCategory.Enabled = True
+                chk.Enabled = True
 
-                cboFilterByCategories.Enabled = False
-                cboFilterByCategories.BackColor = mEnabledColor
+                cboCategoriesFilter.Enabled = False
+                cboCategoriesFilter.BackColor = mEnabledColor
 
-                cboCategoryID.Enabled = True
-                cboCategoryID.BackColor = mDisabledColor
+                cboCategories.Enabled = True
+                cboCategories.BackColor = mDisabledColor
 
-                cboNoUsed.Enabled = False
-                cboNoUsed.BackColor = mEnabledColor
+                cboSearch.Enabled = False
+                cboSearch.BackColor = mEnabledColor
 
                 'Phím chức năng và Menu
-                cmdNew.Enabled = False
-                cmdDel.Enabled = False
-                cmdEdit.Enabled = True
-                cmdExit.Enabled = True
-                cmdSave.Enabled = False
-                cmdPrint.Enabled = False
-                cmdDeptReport.Enabled = False
-                cmdListProductInStock.Enabled = False
+                btnAdd.Enabled = False
+                btnDelete.Enabled = False
+                btnEdit.Enabled = True
+                btnExit.Enabled = True
+                btnExportExcel.Enabled = False
+                btnPrint.Enabled = False
+                btnImportExcel.Enabled = False
+                btnSearch.Enabled = False
 
         End Select
 
-        mSetButtonContainerEnableChanged(pnlButtonContainer1, mAlertIsEnabledChanged)
-        mSetButtonContainerEnableChanged(pnlButtonContainer2, mAlertIsEnabledChanged)
+        mSetButtonContainerEnableChanged(panLeft, itemID)
+        mSetButtonContainerEnableChanged(panRight, itemID)
 
     End Sub
     Private Sub DoListData()
         ' Unlike the filtered lists, this fills the list view without clearing the fields or
         ' selecting a row.
-        Me.lvProductList.Items.Clear()
+        Me.lsvProductList.Items.Clear()
 
         Dim items() As String
         Dim n As Integer
@@ -222,7 +221,7 @@ Partial Public Class frmProductList
             items(6) = mFormatNumber(aEntity.SalePrice2, 0)
 
             aItem = New ListViewItem(items)
-            Me.lvProductList.Items.Add(aItem)
+            Me.lsvProductList.Items.Add(aItem)
 
             ' n counts the rows added, so even rows are white and odd rows AliceBlue.
             If n Mod 2 = 0 Then
@@ -241,7 +240,7 @@ Partial Public Class frmProductList
         ' record stays on screen.
         ClearData()
 
-        Me.lvProductList.Items.Clear()
+        Me.lsvProductList.Items.Clear()
 
         Dim items() As String
         Dim n As Integer
@@ -258,7 +257,7 @@ Partial Public Class frmProductList
             items(6) = mFormatNumber(aEntity.SalePrice2, 0)
 
             aItem = New ListViewItem(items)
-            Me.lvProductList.Items.Add(aItem)
+            Me.lsvProductList.Items.Add(aItem)
 
             If n Mod 2 = 0 Then
                 aItem.BackColor = Color.White
@@ -270,11 +269,11 @@ Partial Public Class frmProductList
             n = n + 1
         Next
 
-        Me.lvProductList.Focus()
+        Me.lsvProductList.Focus()
         ' The first row is focused and selected only when the list has rows.
-        If Me.lvProductList.Items.Count > 0 Then
-            Me.lvProductList.Items(0).Focused = True
-            Me.lvProductList.Items(0).Selected = True
+        If Me.lsvProductList.Items.Count > 0 Then
+            Me.lsvProductList.Items(0).Focused = True
+            Me.lsvProductList.Items(0).Selected = True
         Else
             ClearData()
         End If
@@ -283,7 +282,7 @@ Partial Public Class frmProductList
     Private Sub DoListDataByArr(ByVal pArr As ArrayList)
         ClearData()
 
-        Me.lvProductList.Items.Clear()
+        Me.lsvProductList.Items.Clear()
 
         ' A Nothing list leaves the list view and the fields empty.
         If pArr Is Nothing Then Exit Sub
@@ -303,7 +302,7 @@ Partial Public Class frmProductList
             items(6) = mFormatNumber(aEntity.SalePrice2, 0)
 
             aItem = New ListViewItem(items)
-            Me.lvProductList.Items.Add(aItem)
+            Me.lsvProductList.Items.Add(aItem)
 
             If n Mod 2 = 0 Then
                 aItem.BackColor = Color.White
@@ -314,10 +313,10 @@ Partial Public Class frmProductList
             n = n + 1
         Next
 
-        If Me.lvProductList.Items.Count > 0 Then
-            Me.lvProductList.Focus()
-            Me.lvProductList.Items(0).Focused = True
-            Me.lvProductList.Items(0).Selected = True
+        If Me.lsvProductList.Items.Count > 0 Then
+            Me.lsvProductList.Focus()
+            Me.lsvProductList.Items(0).Focused = True
+            Me.lsvProductList.Items(0).Selected = True
 
         Else
             ClearData()
@@ -335,19 +334,19 @@ Partial Public Class frmProductList
         ' Held False only while cboNoUsed is filled, and left True afterwards whatever it was
         ' before.
         Me.mIsCheckLostFocusForCategories = False
-        mLoadComboBox(Me.cboNoUsed, aArrayList, gconIDCol, gconName2Col, gconIDCol)
+        mLoadComboBox(Me.cboSearch, aArrayList, gconIDCol, gconName2Col, gconIDCol)
         Me.mIsCheckLostFocusForCategories = True
     End Sub
 
     Private Sub DoListCategoryID()
         Dim aArr As ArrayList = BussinessTier.CategoriesBus.GetListArr
         If aArr.Count > 0 Then
-            Me.cboCategoryID.DataSource = aArr
-            Me.cboCategoryID.DisplayMember = gconNameCol
-            Me.cboCategoryID.ValueMember = gconIDCol
+            Me.cboCategories.DataSource = aArr
+            Me.cboCategories.DisplayMember = gconNameCol
+            Me.cboCategories.ValueMember = gconIDCol
             ' Binding a DataSource selects its first item, so the selection is cleared afterwards.
             ' An empty category list leaves the combo as it was.
-            Me.cboCategoryID.SelectedIndex = -1
+            Me.cboCategories.SelectedIndex = -1
         End If
 
     End Sub
@@ -363,23 +362,23 @@ Partial Public Class frmProductList
         ' The entry keyed gcIDTatCa goes first so that index 0, chosen below, selects it by
         ' default.
         aArr.Insert(0, aNewCategories)
-        Dim cbo As ComboBox = Me.cboFilterByCategories
+        Dim cbo As ComboBox = Me.cboCategoriesFilter
         mLoadComboBox(cbo, aArr, gconIDCol, gconNameCol, gconName2Col)
-        Me.cboFilterByCategories = cbo
-        Me.cboFilterByCategories.SelectedIndex = -1
+        Me.cboCategoriesFilter = cbo
+        Me.cboCategoriesFilter.SelectedIndex = -1
         mIsLoadCboCategories = True
         ' The box is reset to -1 before being set to 0, so the move to the first entry is always a
         ' change and raises SelectedIndexChanged even if index 0 was already selected. The flag is
         ' raised between the two steps, so on the first call a handler sees it False for the reset
         ' and True for the move.
-        Me.cboFilterByCategories.SelectedIndex = 0
+        Me.cboCategoriesFilter.SelectedIndex = 0
     End Sub
     'Xoa tất cả dữ liệu trên giao diện
     Private Sub ClearData()
-        Me.txtIDP.Text = String.Empty
+        Me.txtID.Text = String.Empty
         Me.txtName.Text = String.Empty
-        Me.txtName2.Text = String.Empty
-        Me.txtVat.Text = String.Empty
+        Me.txtOtherName.Text = String.Empty
+        Me.txtTaxRate.Text = String.Empty
         Me.txtProfitRate.Text = String.Empty
         Me.txtSpec.Text = String.Empty
         Me.txtBuyPrice.Text = String.Empty
@@ -387,69 +386,69 @@ Partial Public Class frmProductList
         Me.txtMinQuantity.Text = String.Empty
         Me.txtNote.Text = String.Empty
         Me.txtSalePrice.Text = String.Empty
-        Me.txtUnitID.Text = String.Empty
+        Me.txtUnit.Text = String.Empty
         Me.txtQuantityRate.Text = String.Empty
-        Me.txtProductID.Text = String.Empty
-        Me.txtCheckExists.Text = String.Empty
+        Me.txtID.Text = String.Empty
+        Me.lblUnit1.Text = String.Empty
 
-        Me.chkCategory.Checked = False
-        Me.lblUnitID.Text = String.Empty
-        Me.lblUnitID2.Text = String.Empty
+        Me.chk.Checked = False
+        Me.lblUnit1_value.Text = String.Empty
+        Me.lblUnit2_value.Text = String.Empty
         Me.txtSalePrice2.Text = String.Empty
-        Me.cboCategoryID.SelectedIndex = -1
+        Me.cboCategories.SelectedIndex = -1
     End Sub
 
-    Private Sub cmdNew_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         mMode = gcModeNew
         ModeHasChanged(mMode)
         ' cmdEdit and cmdExit take the caption pairs (mOldName2, mOldNote) and (mOldUnitID2,
         ' mOldBuyPrice) with icon 2 in new and edit mode. Browse mode restores (mOldID, mOldName)
         ' and (mOldSpec, mOldUnitID) with icon 1, and every switch must keep these pairs.
-        mSetCaptionForButton(cmdEdit, mOldName2, mOldNote)
-        mSetIconButton(cmdEdit, 2)
-        cmdEdit.Enabled = True
-        mSetCaptionForButton(cmdExit, mOldUnitID2, mOldBuyPrice)
-        mSetIconButton(cmdExit, 2)
+        mSetCaptionForButton(btnEdit, mOldName2, mOldNote)
+        mSetIconButton(btnEdit, 2)
+        btnEdit.Enabled = True
+        mSetCaptionForButton(btnExit, mOldUnitID2, mOldBuyPrice)
+        mSetIconButton(btnExit, 2)
         ' Fields are cleared after the mode switch so new mode starts from an empty record.
         ClearData()
-        txtIDP.Focus()
+        txtID.Focus()
     End Sub
 
-    Private Sub cmdEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
             ' mMode must be set before the first click, as ToUpper fails on Nothing.
             Select Case mMode.ToUpper
                 Case gcModeNothing
                     ' Edit mode needs a loaded product; without a key the click does nothing.
-                    If txtIDP.Text.Trim = String.Empty Then Exit Sub
+                    If txtID.Text.Trim = String.Empty Then Exit Sub
                     mMode = gcModeEdit
                     ModeHasChanged(mMode)
-                    mSetCaptionForButton(cmdEdit, mOldName2, mOldNote)
-                    mSetIconButton(cmdEdit, 2)
-                    mSetCaptionForButton(cmdExit, mOldUnitID2, mOldBuyPrice)
-                    mSetIconButton(cmdExit, 2)
+                    mSetCaptionForButton(btnEdit, mOldName2, mOldNote)
+                    mSetIconButton(btnEdit, 2)
+                    mSetCaptionForButton(btnExit, mOldUnitID2, mOldBuyPrice)
+                    mSetIconButton(btnExit, 2)
                     txtName.Focus()
 
                 Case gcModeEdit, gcModeNew
                     ' Invalid input keeps the form in its current mode so the user can correct it.
                     ' If SaveData or ReloadList throws, the mode is not reset and the form stays
                     ' in edit or new mode.
-                    If Not IsValidData() Then Exit Sub
-                    SaveData()
-                    ReloadList(sender, e)
+                    If Not CheckValidate() Then Exit Sub
+                    SaveNew()
+                    cboCategory_SelectedIndexChanged(sender, e)
                     mMode = gcModeNothing
                     ModeHasChanged(mMode)
-                    mSetCaptionForButton(cmdEdit, mOldID, mOldName)
-                    mSetIconButton(cmdEdit, 1)
-                    mSetCaptionForButton(cmdExit, mOldSpec, mOldUnitID)
-                    mSetIconButton(cmdExit, 1)
+                    mSetCaptionForButton(btnEdit, mOldID, mOldName)
+                    mSetIconButton(btnEdit, 1)
+                    mSetCaptionForButton(btnExit, mOldSpec, mOldUnitID)
+                    mSetIconButton(btnExit, 1)
             End Select
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         Select Case mMode.ToUpper
             Case gcModeNothing
                 Close()
@@ -457,19 +456,19 @@ Partial Public Class frmProductList
             Case gcModeEdit, gcModeNew
                 mMode = gcModeNothing
                 ModeHasChanged(mMode)
-                mSetCaptionForButton(cmdEdit, mOldID, mOldName)
-                mSetCaptionForButton(cmdExit, mOldSpec, mOldUnitID)
-                mSetIconButton(cmdEdit, 1)
-                mSetIconButton(cmdExit, 1)
+                mSetCaptionForButton(btnEdit, mOldID, mOldName)
+                mSetCaptionForButton(btnExit, mOldSpec, mOldUnitID)
+                mSetIconButton(btnEdit, 1)
+                mSetIconButton(btnExit, 1)
                 ClearData()
                 ' Cancelling throws away the typed values and reloads the product keyed by
                 ' mLastMode from the store.
                 ShowData(mLastMode)
-                If Me.lvProductList.Items.Count > 0 Then
-                    Me.lvProductList.Focus()
+                If Me.lsvProductList.Items.Count > 0 Then
+                    Me.lsvProductList.Focus()
                     ' mLine must be a valid row index here; only an empty list is guarded.
-                    Me.lvProductList.Items(mLine).Focused = True
-                    Me.lvProductList.Items(mLine).Selected = True
+                    Me.lsvProductList.Items(mLine).Focused = True
+                    Me.lsvProductList.Items(mLine).Selected = True
                 End If
         End Select
     End Sub
@@ -480,7 +479,7 @@ Partial Public Class frmProductList
             If pID = String.Empty Then Exit Sub
 
             Dim aEntity As ProductEntity = ProductBus.GetItemByKey(pID)
-            txtIDP.Text = aEntity.ID
+            txtID.Text = aEntity.ID
             ' Prices use mIntDigit_Price decimals and quantities mIntDigit_Quantity, while the
             ' list columns show prices with 0 decimals.
             txtBuyPrice.Text = mFormatNumber(aEntity.BuyPrice, mIntDigit_Price)
@@ -489,30 +488,30 @@ Partial Public Class frmProductList
             txtName.Text = aEntity.Name
             txtNote.Text = aEntity.Note
             txtSpec.Text = aEntity.Spec
-            txtName2.Text = aEntity.Name2
+            txtOtherName.Text = aEntity.Name2
             txtSalePrice.Text = mFormatNumber(aEntity.SalePrice, mIntDigit_Price)
             txtSalePrice2.Text = mFormatNumber(aEntity.SalePrice2, mIntDigit_Price)
             txtProfitRate.Text = mFormatNumber(aEntity.ProfitRate, 0)
             ' Concatenating with an empty string turns a Nothing value into "" instead of failing.
-            txtVat.Text = aEntity.TaxRate & String.Empty
-            txtUnitID.Text = aEntity.UnitID
+            txtTaxRate.Text = aEntity.TaxRate & String.Empty
+            txtUnit.Text = aEntity.UnitID
             ' A rate of 0 shows as blank; any other rate shows 4 decimals. IIf evaluates both
             ' branches, so mFormatNumber runs even for 0.
             txtQuantityRate.Text = IIf(aEntity.QuantityRate = 0, String.Empty, mFormatNumber(aEntity.QuantityRate, 4))
-            lblUnitID.Text = "" & aEntity.UnitID
-            lblUnitID2.Text = "" & aEntity.UnitID2
+            lblUnit1_value.Text = "" & aEntity.UnitID
+            lblUnit2_value.Text = "" & aEntity.UnitID2
 
             ' An empty or Nothing category clears the selection instead of setting SelectedValue.
             If aEntity.CategoryID & String.Empty <> String.Empty Then
-                cboCategoryID.SelectedValue = aEntity.CategoryID
+                cboCategories.SelectedValue = aEntity.CategoryID
             Else
-                cboCategoryID.SelectedIndex = -1
+                cboCategories.SelectedIndex = -1
             End If
 
             ' The checkbox is reset before ShowCategory so that it starts unchecked for every
             ' product shown.
-            chkCategory.Checked = False
-            ShowCategory(aEntity.CategoryID)
+            chk.Checked = False
+            CategoryShow(aEntity.CategoryID)
         Catch ex As Exception
             mShowException(ex)
         End Try

@@ -7,13 +7,7 @@ Imports SMmodule.SMmodule
 Partial Public Class frmProductList
     Inherits System.Windows.Forms.Form
 
-    Private mKindOfForm As String
-    Private mID As String
-    Private mIndex As Integer
     Private mStrSeparate As String
-    Private mColorReadOnly As Color
-    Private mColorUnReadOnly As Color
-    Private blnLoad As Boolean
 
     ''' <summary>
     ''' Checks fields in order (code, duplicate code, category, name, unit). It stops at the first
@@ -21,26 +15,26 @@ Partial Public Class frmProductList
     ''' </summary>
     Private Function CheckValidate() As Boolean
         ' Code and duplicate checks apply only when adding, because the code is fixed on edit.
-        If mKindOfForm = KIND_OF_FORM_ADD_NEW Then
+        If mMode = KIND_OF_FORM_ADD_NEW Then
             'Code
-            If txtCode.Text.Trim = String.Empty Then
+            If txtID.Text.Trim = String.Empty Then
                 mShowMessage(CHUA_NHAP_DU_LIEU, MSG_INFORMATION, "", "")
-                txtCode.Focus()
+                txtID.Focus()
                 Return False
             End If
             'Id
-            If ProductBus.isExist(txtCode.Text.Trim) = True Then
+            If ProductBus.isExist(txtID.Text.Trim) = True Then
                 mShowMessage(MA_SAN_PHAM_BI_TRUNG, MSG_INFORMATION, "", "")
-                txtCode.Focus()
+                txtID.Focus()
                 Return False
             End If
-        ElseIf mKindOfForm = KIND_OF_FORM_EDIT Then
+        ElseIf mMode = KIND_OF_FORM_EDIT Then
             'ID
         End If
         'CategoryID
-        If cboObject.SelectedIndex = -1 Then
+        If cboCategories.SelectedIndex = -1 Then
             mShowMessage(CHUA_CHON_DU_LIEU, MSG_INFORMATION, "", "")
-            cboObject.Focus()
+            cboCategories.Focus()
             Return False
         End If
         If txtName.Text.Trim = String.Empty Then
@@ -49,15 +43,15 @@ Partial Public Class frmProductList
             Return False
         End If
         'validate when by bao bi
-        Dim strCategoryID As String = cboObject.SelectedValue & String.Empty
+        Dim strCategoryID As String = cboCategories.SelectedValue & String.Empty
         Dim objCategories As CategoriesEntity
         objCategories = CategoriesBus.GetItemByKey(strCategoryID)
         If objCategories Is Nothing = False Then
             ' A unit is required only for ProductIsByBaoBi categories. An unknown category skips
             ' this check.
-            If objCategories.Number = ProductIsByBaoBi And uct.Text.Trim = String.Empty Then
+            If objCategories.Number = ProductIsByBaoBi And txtUnit.Text.Trim = String.Empty Then
                 mShowMessage(CHUA_NHAP_DU_LIEU, MSG_INFORMATION, "", "")
-                uct.Focus()
+                txtUnit.Focus()
                 Return False
             End If
         End If
@@ -65,18 +59,18 @@ Partial Public Class frmProductList
     End Function
 
     Private Sub SaveNew()
-        If mKindOfForm.ToUpper = KIND_OF_FORM_ADD_NEW Then
+        If mMode.ToUpper = KIND_OF_FORM_ADD_NEW Then
             Dim obj As New ProductEntity
             With obj
-                .ID = txtCode.Text
+                .ID = txtID.Text
                 .BuyPrice = mGetNumBerSQL(txtBuyPrice.Text)
                 .SalePrice = mGetNumBerSQL(txtSalePrice.Text)
                 .SalePrice2 = mGetNumBerSQL(txtSalePrice2.Text)
-                .CategoryID = cboObject.SelectedValue
+                .CategoryID = cboCategories.SelectedValue
                 .MaxQuantity = mGetNumBerSQL(txtMaxQuantity.Text)
                 .MinQuantity = mGetNumBerSQL(txtMinQuantity.Text)
                 .Name = txtName.Text
-                .Name2 = txtName2.Text
+                .Name2 = txtOtherName.Text
                 .Note = txtNote.Text
                 .Spec = txtSpec.Text
                 ' IIf evaluates both arguments, so mGetNumBerSQL also runs on an empty box. An
@@ -85,16 +79,16 @@ Partial Public Class frmProductList
                 .ProfitRate = mGetNumBerSQL(txtProfitRate.Text)
 
                 Dim objCategories As CategoriesEntity
-                objCategories = CategoriesBus.GetItemByKey(cboObject.SelectedValue & String.Empty)
+                objCategories = CategoriesBus.GetItemByKey(cboCategories.SelectedValue & String.Empty)
                 ' Only ProductIsByBaoBi and ProductIsHangTon categories fill the unit fields. Any
                 ' other Number leaves all four unset.
                 If objCategories.Number = ProductIsByBaoBi Then
                     ' A ProductIsByBaoBi product uses the single unit from uct for all four unit
                     ' fields.
-                    .UnitID = uct.Text
-                    .UnitID2 = uct.Text
-                    .UnitIn = uct.Text
-                    .UnitOut = uct.Text
+                    .UnitID = txtUnit.Text
+                    .UnitID2 = txtUnit.Text
+                    .UnitIn = txtUnit.Text
+                    .UnitOut = txtUnit.Text
                 ElseIf objCategories.Number = ProductIsHangTon Then
                     ' A ProductIsHangTon product copies its units from the category, not from the
                     ' form.
@@ -122,35 +116,35 @@ Partial Public Class frmProductList
             obj1(0) = obj.ID
             obj1(1) = obj.Name
             Dim itm As New ListViewItem(obj1)
-            lstList.Items.Add(itm)
-            lstList.Focus()
+            lsvProductList.Items.Add(itm)
+            lsvProductList.Focus()
             ' The new row is appended, so Count - 1 selects it.
-            lstList.Items(lstList.Items.Count - 1).Focused = True
-            lstList.Items(lstList.Items.Count - 1).Selected = True
-        ElseIf mKindOfForm.ToUpper = KIND_OF_FORM_EDIT Then
+            lsvProductList.Items(lsvProductList.Items.Count - 1).Focused = True
+            lsvProductList.Items(lsvProductList.Items.Count - 1).Selected = True
+        ElseIf mMode.ToUpper = KIND_OF_FORM_EDIT Then
             Dim obj As New ProductEntity
             With obj
-                .ID = txtCode.Text
+                .ID = txtID.Text
                 .BuyPrice = mGetNumBerSQL(txtBuyPrice.Text)
                 .SalePrice = mGetNumBerSQL(txtSalePrice.Text)
                 .SalePrice2 = mGetNumBerSQL(txtSalePrice2.Text)
-                .CategoryID = cboObject.SelectedValue
+                .CategoryID = cboCategories.SelectedValue
                 .MaxQuantity = mGetNumBerSQL(txtMaxQuantity.Text)
                 .MinQuantity = mGetNumBerSQL(txtMinQuantity.Text)
                 .Name = txtName.Text
-                .Name2 = txtName2.Text
+                .Name2 = txtOtherName.Text
                 .Note = txtNote.Text
                 .Spec = txtSpec.Text
                 .TaxRate = IIf(txtTaxRate.Text = String.Empty, Nothing, mGetNumBerSQL(txtTaxRate.Text))
                 .ProfitRate = mGetNumBerSQL(txtProfitRate.Text)
 
                 Dim objCategories As CategoriesEntity
-                objCategories = CategoriesBus.GetItemByKey(cboObject.SelectedValue & String.Empty)
+                objCategories = CategoriesBus.GetItemByKey(cboCategories.SelectedValue & String.Empty)
                 If objCategories.Number = ProductIsByBaoBi Then
-                    .UnitID = uct.Text
-                    .UnitID2 = uct.Text
-                    .UnitIn = uct.Text
-                    .UnitOut = uct.Text
+                    .UnitID = txtUnit.Text
+                    .UnitID2 = txtUnit.Text
+                    .UnitIn = txtUnit.Text
+                    .UnitOut = txtUnit.Text
                 ElseIf objCategories.Number = ProductIsHangTon Then
                     .UnitID = objCategories.UnitID
                     .UnitID2 = objCategories.UnitID2
@@ -168,42 +162,42 @@ Partial Public Class frmProductList
                 .UpdateTime = Now.Date
             End With
             ProductBus.Update(obj)
-            If chkUpdatePriceByCategory.Checked = True Then
+            If chk.Checked = True Then
                 ' Runs after this product's own update and applies the entered buy and sale prices
                 ' to the whole category. It parses them with mGetNumberDouble, not mGetNumBerSQL.
                 ProductBus.UpdatePriceByCategoryID(mGetNumberDouble(txtBuyPrice.Text), mGetNumberDouble(txtSalePrice.Text), obj.CategoryID)
             End If
             Dim itm As ListViewItem
             ' Relies on mIndex from the last double-click still pointing at the edited row.
-            itm = lstList.Items.Item(mIndex)
+            itm = lsvProductList.Items.Item(mLine)
             ' Only the name column is refreshed, because the code cannot change while editing.
             itm.SubItems(1).Text = txtName.Text
         End If
     End Sub
 
-    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         If txtSearch.Text.Trim = String.Empty Then
-            ListShow()
-            If lstList.Items.Count > 0 Then
-                lstList.Focus()
-                lstList.Items(0).Focused = True
-                lstList.Items(0).Selected = True
+            DoListData()
+            If lsvProductList.Items.Count > 0 Then
+                lsvProductList.Focus()
+                lsvProductList.Items(0).Focused = True
+                lsvProductList.Items(0).Selected = True
             End If
         Else
             Dim lst As ArrayList
             ' ToString throws if no search option is selected.
-            Dim strSearchBy As String = cboSearchBy.SelectedValue.ToString.ToUpper
-            If strSearchBy = "" Then
+            Dim strSearchBy As String = cboSearch.SelectedValue.ToString.ToUpper
+            If strSearchBy = gconIDCol Then
                 lst = ProductBus.SearchByID(txtSearch.Text)
-                FillList(lst)
-            ElseIf strSearchBy = "" Then
+                DoListDataByArr(lst)
+            ElseIf strSearchBy = gconAgencyCol Then
                 lst = ProductBus.SearchByName(txtSearch.Text)
-                FillList(lst)
+                DoListDataByArr(lst)
             End If
-            If lstList.Items.Count > 0 Then
-                lstList.Focus()
-                lstList.Items(0).Focused = True
-                lstList.Items(0).Selected = True
+            If lsvProductList.Items.Count > 0 Then
+                lsvProductList.Focus()
+                lsvProductList.Items(0).Focused = True
+                lsvProductList.Items(0).Selected = True
             End If
         End If
     End Sub
@@ -220,7 +214,7 @@ Partial Public Class frmProductList
         End If
     End Sub
 
-    Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
         If e.KeyCode = Keys.Enter Then
             btnSearch_Click(sender, e)
         ElseIf e.KeyCode = Keys.Up Then
@@ -230,15 +224,15 @@ Partial Public Class frmProductList
     End Sub
 
     Private Sub cboObject_Lost(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mKindOfForm = KIND_OF_FORM_VIEW Then
+        If mMode = KIND_OF_FORM_VIEW Then
             Exit Sub
-        ElseIf mKindOfForm = KIND_OF_FORM_ADD_NEW Or mKindOfForm = KIND_OF_FORM_EDIT Then
+        ElseIf mMode = KIND_OF_FORM_ADD_NEW Or mMode = KIND_OF_FORM_EDIT Then
             ' Reloading the category list drops the selection, so the id is kept first and put
             ' back afterwards. An empty id leaves nothing selected.
-            Dim id As String = cboObject.SelectedValue & String.Empty
-            CategoryListShow()
+            Dim id As String = cboCategories.SelectedValue & String.Empty
+            DoListCategoryID()
             If id <> String.Empty Then
-                cboObject.SelectedValue = id
+                cboCategories.SelectedValue = id
             End If
         End If
     End Sub
@@ -254,21 +248,21 @@ Partial Public Class frmProductList
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Down And Not uct.blnShowList Then
+        ElseIf e.KeyCode = Keys.Down And Not txtUnit.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
-        ElseIf e.KeyCode = Keys.Up And Not uct.blnShowList Then
+        ElseIf e.KeyCode = Keys.Up And Not txtUnit.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
             ' F4 opens unit maintenance and then reloads the units so new ones can be picked. F5
             ' only reloads. Both are ignored in view mode.
-            If mKindOfForm = KIND_OF_FORM_VIEW Then Exit Sub
+            If mMode = KIND_OF_FORM_VIEW Then Exit Sub
             Dim frm As frmUnitList
             Dim objMenu As MenuEntity = MenuBus.GetItemByCommand("")
             frm = New frmUnitList(objMenu.itemID)
             mShowFromDialog(frm)
             UnitListShow()
         ElseIf e.KeyCode = Keys.F5 Then
-            If mKindOfForm = KIND_OF_FORM_VIEW Then Exit Sub
+            If mMode = KIND_OF_FORM_VIEW Then Exit Sub
             UnitListShow()
         End If
     End Sub
@@ -280,24 +274,24 @@ Partial Public Class frmProductList
         End If
     End Sub
 
-    Private Sub txtCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtCode_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtID.TextChanged
         ' VB parses this as (Text = Text.ToUpper) = False, so it is true only while the code has
         ' lowercase letters, e.g. "ab1" becomes "AB1". Assigning Text raises this event again, but
         ' the second pass finds it upper case and stops. The caret is moved back to the end after
         ' the assignment.
-        If txtCode.Text = txtCode.Text.ToUpper = False Then
-            txtCode.Text = txtCode.Text.ToUpper
-            txtCode.Select(txtCode.Text.Length, 0)
+        If txtID.Text = txtID.Text.ToUpper = False Then
+            txtID.Text = txtID.Text.ToUpper
+            txtID.Select(txtID.Text.Length, 0)
         End If
     End Sub
 
     Private Sub txtCode_Lost(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mKindOfForm.ToUpper = KIND_OF_FORM_ADD_NEW Then
+        If mMode.ToUpper = KIND_OF_FORM_ADD_NEW Then
             ' Same duplicate test as CheckValidate, but here it only warns and refocuses. Saving
             ' is blocked only by CheckValidate.
-            If ProductBus.isExist(txtCode.Text.Trim) = True Then
+            If ProductBus.isExist(txtID.Text.Trim) = True Then
                 mShowMessage(MA_SAN_PHAM_BI_TRUNG, MSG_INFORMATION, "", "")
-                txtCode.Focus()
+                txtID.Focus()
             End If
         End If
     End Sub
@@ -309,37 +303,37 @@ Partial Public Class frmProductList
         End If
     End Sub
 
-    Private Sub lstList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub lstList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsvProductList.DoubleClick
         ' Outside view mode a double-click does nothing, so an add or edit in progress is not
         ' replaced.
-        If mKindOfForm <> KIND_OF_FORM_VIEW Then Return
+        If mMode <> KIND_OF_FORM_VIEW Then Return
         Dim strID As String = String.Empty
         Dim itm As ListViewItem
-        For Each itm In lstList.SelectedItems
+        For Each itm In lsvProductList.SelectedItems
             strID = itm.SubItems(0).Text
             ' Only the first selected row is used. mIndex is what the later edit and delete act
             ' on.
-            mIndex = itm.Index
+            mLine = itm.Index
             Exit For
         Next
         If strID <> String.Empty Then
-            mID = strID
-            ViewItem(strID)
+            mLastMode = strID
+            ShowData(strID)
         End If
     End Sub
 
-    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mShowMessage("", "", "", mStrCaptionMessage) = System.Windows.Forms.DialogResult.Yes Then
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        If mShowMessage("", mCONST_YESNO, "", mStrCaptionMessage) = System.Windows.Forms.DialogResult.Yes Then
             Dim obj As New ProductEntity
-            obj.ID = txtCode.Text
+            obj.ID = txtID.Text
             ProductBus.Delete(obj)
             ' Removes the row at mIndex, assuming it is still the row whose code is in txtCode.
-            lstList.Items.RemoveAt(mIndex)
-            ResetControl()
-            If lstList.Items.Count > 0 Then
-                lstList.Focus()
-                lstList.Items(0).Focused = True
-                lstList.Items(0).Selected = True
+            lsvProductList.Items.RemoveAt(mLine)
+            ClearData()
+            If lsvProductList.Items.Count > 0 Then
+                lsvProductList.Focus()
+                lsvProductList.Items(0).Focused = True
+                lsvProductList.Items(0).Selected = True
             End If
         End If
     End Sub
@@ -350,8 +344,8 @@ Partial Public Class frmProductList
         End If
     End Sub
 
-    Private Sub txtProfitRate_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mKindOfForm = KIND_OF_FORM_VIEW Then Exit Sub
+    Private Sub txtProfitRate_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtProfitRate.LostFocus
+        If mMode = KIND_OF_FORM_VIEW Then Exit Sub
         ' A non-zero profit rate and a non-zero sale price are not kept together. Leaving the
         ' profit rate clears the sale price.
         If mGetNumberDouble(txtProfitRate.Text) <> 0 And mGetNumberDouble(txtSalePrice.Text) <> 0 Then
@@ -362,20 +356,20 @@ Partial Public Class frmProductList
     Private Sub cboObject_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
     End Sub
 
-    Private Sub cboCategory_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        If blnLoad Then
+    Private Sub cboCategory_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCategoriesFilter.SelectedIndexChanged
+        If mIsLoadCboCategories Then
             ' Index 0 lists without a category filter. Reloading happens only once blnLoad is
             ' True, but focus and selection always run.
-            If cboCategory.SelectedIndex = 0 Then
-                ListShow()
-            ElseIf cboCategory.SelectedIndex > 0 Then
-                ListShow(cboCategory.SelectedValue.ToString)
+            If cboCategoriesFilter.SelectedIndex = 0 Then
+                DoListData()
+            ElseIf cboCategoriesFilter.SelectedIndex > 0 Then
+                DoListDataByCategoryID(cboCategoriesFilter.SelectedValue.ToString)
             End If
         End If
-        lstList.Focus()
-        If lstList.Items.Count > 0 Then
-            lstList.Items(0).Focused = True
-            lstList.Items(0).Selected = True
+        lsvProductList.Focus()
+        If lsvProductList.Items.Count > 0 Then
+            lsvProductList.Items(0).Focused = True
+            lsvProductList.Items(0).Selected = True
         End If
     End Sub
 
@@ -393,34 +387,34 @@ Partial Public Class frmProductList
                 lstSore.Add(unit)
             Next
             'Design
-            uct.ValueMember = "ObjId"
-            uct.DisplayMember = "ObjName"
-            uct.SetArrSoucre = lstSore
+            txtUnit.ValueMember = "ObjId"
+            txtUnit.DisplayMember = "ObjName"
+            txtUnit.SetArrSoucre = lstSore
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub cboObject_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mKindOfForm = KIND_OF_FORM_VIEW Then Exit Sub
-        Dim strCategoryID As String = cboObject.SelectedValue & String.Empty
+    Private Sub cboObject_SelectionChangeCommitted(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboCategories.SelectionChangeCommitted
+        If mMode = KIND_OF_FORM_VIEW Then Exit Sub
+        Dim strCategoryID As String = cboCategories.SelectedValue & String.Empty
         CategoryShow(strCategoryID)
         Dim obj As CategoriesEntity
         obj = CategoriesBus.GetItemByKey(strCategoryID)
         If obj Is Nothing = False Then
-            txtUnitID.Text = obj.UnitID
-            txtUnitID2.Text = obj.UnitID2
+            lblUnit1_value.Text = obj.UnitID
+            lblUnit2_value.Text = obj.UnitID2
 
             ' A category that has a unit locks uct to it. One without a unit clears and unlocks
             ' uct. Other category kinds leave uct untouched.
             If obj.Number = ProductIsByBaoBi And obj.UnitID <> String.Empty Then
-                uct.ReadOnly = True
-                uct.BackColor = mColorReadOnly
-                uct.Text = obj.UnitID
+                txtUnit.ReadOnly = True
+                txtUnit.BackColor = mEnabledColor
+                txtUnit.Text = obj.UnitID
             ElseIf obj.Number = ProductIsByBaoBi And obj.UnitID = String.Empty Then
-                uct.Text = String.Empty
-                uct.ReadOnly = False
-                uct.BackColor = mColorUnReadOnly
+                txtUnit.Text = String.Empty
+                txtUnit.ReadOnly = False
+                txtUnit.BackColor = mDisabledColor
             End If
         End If
     End Sub
@@ -432,33 +426,33 @@ Partial Public Class frmProductList
         ' Shows the unit controls for the category kind. txtBaoBi shows UnitID and txtNumExchange
         ' shows UnitID2.
         If obj.Number = ProductIsByBaoBi Then
-            lblBaoBi.Visible = False
-            txtBaoBi.Visible = False
-            lblNumExchange.Visible = False
-            txtNumExchange.Visible = False
-            lblHangTon.Visible = False
+            lbl1.Visible = False
+            lblUnit1.Visible = False
+            lblEquals.Visible = False
+            lblUnit2.Visible = False
+            lblRate.Visible = False
             txtQuantityRate.Visible = False
             lblUnit.Visible = True
-            uct.Visible = True
-            txtUnitID.Visible = False
-            txtUnitID2.Visible = False
+            txtUnit.Visible = True
+            lblUnit1_value.Visible = False
+            lblUnit2_value.Visible = False
         ElseIf obj.Number = ProductIsHangTon Then
-            lblBaoBi.Visible = True
-            txtBaoBi.Visible = True
-            lblNumExchange.Visible = True
-            txtNumExchange.Visible = True
-            lblHangTon.Visible = True
+            lbl1.Visible = True
+            lblUnit1.Visible = True
+            lblEquals.Visible = True
+            lblUnit2.Visible = True
+            lblRate.Visible = True
             txtQuantityRate.Visible = True
             lblUnit.Visible = False
-            uct.Visible = False
-            txtBaoBi.Text = obj.UnitID
-            txtNumExchange.Text = obj.UnitID2
-            txtUnitID.Visible = True
-            txtUnitID2.Visible = True
+            txtUnit.Visible = False
+            lblUnit1.Text = obj.UnitID
+            lblUnit2.Text = obj.UnitID2
+            lblUnit1_value.Visible = True
+            lblUnit2_value.Visible = True
         End If
     End Sub
 
-    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         PrintList()
     End Sub
 
@@ -474,50 +468,50 @@ Partial Public Class frmProductList
 
     Private Sub mnuAddNew_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Menu items act only when the matching button is enabled and the mode fits.
-        If mKindOfForm = KIND_OF_FORM_VIEW And btnAddNew.Enabled Then
-            btnAddNew_Click(sender, e)
+        If mMode = KIND_OF_FORM_VIEW And btnAdd.Enabled Then
+            cmdNew_Click(sender, e)
         End If
     End Sub
 
     Private Sub mnuUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mKindOfForm = KIND_OF_FORM_VIEW And btnUpdate.Enabled Then
-            btnUpdate_Click(sender, e)
+        If mMode = KIND_OF_FORM_VIEW And btnEdit.Enabled Then
+            cmdEdit_Click(sender, e)
         End If
     End Sub
 
     Private Sub mnuDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mKindOfForm = KIND_OF_FORM_VIEW And btnDelete.Enabled Then
+        If mMode = KIND_OF_FORM_VIEW And btnDelete.Enabled Then
             btnDelete_Click(sender, e)
         End If
     End Sub
 
     Private Sub mnuPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mKindOfForm = KIND_OF_FORM_VIEW And btnPrint.Enabled Then
+        If mMode = KIND_OF_FORM_VIEW And btnPrint.Enabled Then
             btnPrint_Click(sender, e)
         End If
     End Sub
 
     Private Sub mnuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         ' btnUpdate also serves as save outside view mode.
-        If mKindOfForm <> KIND_OF_FORM_VIEW And btnUpdate.Enabled Then
-            btnUpdate_Click(sender, e)
+        If mMode <> KIND_OF_FORM_VIEW And btnEdit.Enabled Then
+            cmdEdit_Click(sender, e)
         End If
     End Sub
 
     Private Sub mnuCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mKindOfForm <> KIND_OF_FORM_VIEW And btnClose.Enabled Then
-            btnClose_Click(sender, e)
+        If mMode <> KIND_OF_FORM_VIEW And btnExit.Enabled Then
+            cmdExit_Click(sender, e)
         End If
     End Sub
 
     Private Sub mnuClose_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mKindOfForm = KIND_OF_FORM_VIEW And btnClose.Enabled Then
-            btnClose_Click(sender, e)
+        If mMode = KIND_OF_FORM_VIEW And btnExit.Enabled Then
+            cmdExit_Click(sender, e)
         End If
     End Sub
 
-    Private Sub mnuExport_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        ExportList()
+    Private Sub mnuExport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExportExcel.Click
+        ExportProductsToExcel()
     End Sub
 
 End Class

@@ -26,11 +26,11 @@ Partial Public Class frmProductList
             System.Windows.Forms.Application.DoEvents()
             Dim subGroupItemID As String
             ' Index 0 means no group filter, so Nothing is passed.
-            If cboMainGroup.SelectedIndex = 0 Then
+            If cboCategoriesFilter.SelectedIndex = 0 Then
                 subGroupItemID = Nothing
             Else
                 ' Appending String.Empty turns a Nothing selection into an empty string.
-                subGroupItemID = cboMainGroup.SelectedValue & String.Empty
+                subGroupItemID = cboCategoriesFilter.SelectedValue & String.Empty
             End If
             Dim dtProducts As DataTable = ProductBus.ListForExportExcel(subGroupItemID)
             Dim fileExcel As String = mStrReportFolder & "Export\Products.xls"
@@ -78,8 +78,8 @@ Partial Public Class frmProductList
             mReleaseComObject(oWb)
             excelApp.Quit()
             mReleaseComObject(excelApp)
-            GC.WaitForPendingFinalizers()
-            GC.Collect()
+            System.GC.WaitForPendingFinalizers()
+            System.GC.Collect()
             System.Windows.Forms.Application.DoEvents()
             System.Diagnostics.Process.Start(strFileExcel)
             mSetSystemInfo_V()
@@ -93,9 +93,9 @@ Partial Public Class frmProductList
         End Try
     End Sub
 #Region "Tu dong doc va copy file import */"
-    Private Sub toolBarTskMnuItmImportSPD_Click(ByVal e As Object, ByVal e1 As System.EventArgs)
+    Private Sub toolBarTskMnuItmImportSPD_Click(ByVal e As Object, ByVal e1 As System.EventArgs) Handles btnImportExcel.Click
         ImportExcelSpecial()
-        toolBarTskMnuItmImportSP_Click(e, e1)
+        cboCategory_SelectedIndexChanged(e, e1)
     End Sub
     Private Sub ImportExcelSpecial()
         Try
@@ -192,22 +192,22 @@ Partial Public Class frmProductList
     Private Sub txtQuantity1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' When hsi holds this value, the handler does nothing.
         If hsi = "DontChangeText" Then Exit Sub
-        If mGetNumberDouble(txtStock2.Text) <> 0 And mGetNumberDouble(txtQuantity1.Text) <> 0 Then
-            txtStock2.Text = String.Empty
+        If mGetNumberDouble(txtSalePrice2.Text) <> 0 And mGetNumberDouble(txtQuantityRate.Text) <> 0 Then
+            txtSalePrice2.Text = String.Empty
         End If
-        Dim pProduct As ProductEntity = ProductBus.GetItemByKey(cboItemID2.Text)
+        Dim pProduct As ProductEntity = ProductBus.GetItemByKey(txtID.Text)
         Dim pConvert As Double = 0
         If pProduct IsNot Nothing Then
-            pConvert = mGetConvertionQuantity(cboItemID2.Text, Nothing, 1, pProduct.UnitID, pProduct.UnitID2, Now.Date.ToString("dd/MM/yyyy"))
+            pConvert = mGetConvertionQuantity(txtID.Text, Nothing, 1, pProduct.UnitID, pProduct.UnitID2, Now.Date.ToString("dd/MM/yyyy"))
         End If
         ' If no stored conversion is found, the factor typed on screen is used instead.
         If pConvert = 0 Then
-            pConvert = mGetNumberDouble(txtConvertion2.Text)
+            pConvert = mGetNumberDouble(txtProfitRate.Text)
         End If
         If pConvert = 0 Then Exit Sub
         ' For example, a quantity of 5 with a factor of 12 gives a stock of 60.
-        Dim _value As Double = mGetNumberDouble(txtQuantity1.Text) * pConvert
-        txtStock1.Text = mFormatNumber(_value, mIntDigit_Price)
+        Dim _value As Double = mGetNumberDouble(txtQuantityRate.Text) * pConvert
+        txtSalePrice.Text = mFormatNumber(_value, mIntDigit_Price)
 
     End Sub
 

@@ -1,4 +1,4 @@
-﻿Imports EntityTier
+Imports EntityTier
 Imports DataAccessTier
 Imports BussinessTier
 Imports SMmodule.SMmodule

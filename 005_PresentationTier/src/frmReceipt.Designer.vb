@@ -1,4 +1,4 @@
-﻿Partial Class frmReceipt
+Partial Class frmReceipt
     Inherits System.Windows.Forms.Form
 
     ' NOTE: The following procedure is required by the Windows Form Designer

@@ -1,4 +1,4 @@
-﻿Imports EntityTier
+Imports EntityTier
 Imports BussinessTier
 Imports SMmodule
 Partial Public Class frmReceipt

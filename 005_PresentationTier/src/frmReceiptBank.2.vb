@@ -1,4 +1,4 @@
-﻿Imports BussinessTier
+Imports BussinessTier
 Imports EntityTier
 Imports SMmodule
 

@@ -1,4 +1,4 @@
-﻿Imports System.Windows.Forms.ListView
+Imports System.Windows.Forms.ListView
 Imports BussinessTier
 Imports EntityTier
 Imports SMmodule.SMmodule

@@ -1,4 +1,4 @@
-﻿Imports BussinessTier
+Imports BussinessTier
 Imports SMModule
 Imports EntityTier
 Imports DataAccessTier

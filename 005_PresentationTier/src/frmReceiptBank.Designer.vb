@@ -1,4 +1,4 @@
-﻿Partial Class frmReceiptBank
+Partial Class frmReceiptBank
     Inherits System.Windows.Forms.Form
 
 #Region "Windows Form Designer generated code"
