@@ -334,7 +334,7 @@ Partial Public Class frmProductList
         ' Held False only while cboNoUsed is filled, and left True afterwards whatever it was
         ' before.
         Me.mIsCheckLostFocusForCategories = False
-        mLoadComboBox(Me.cboSearch, aArrayList, gconIDCol, gconName2Col, gconIDCol)
+        mLoadComboBox(Me.cboSearch, aArrayList, "ValueMember", "TextVN", "TextEN")
         Me.mIsCheckLostFocusForCategories = True
     End Sub
 

@@ -1,0 +1,307 @@
+Imports BussinessTier
+Imports EntityTier
+Imports PresentationTier
+Imports SMmodule.SMmodule
+
+''' <summary>
+''' The split forms of part 3, opened behind the licence check as Command (or the search list) opens
+''' them and driven through their own buttons and fields: the bank receipt, bank payment, cash
+''' receipt, purchase order and goods receipt vouchers, and the product list. What rests on hidden
+''' strings is left out (see each form's test).
+''' </summary>
+<TestFixture>
+Public Class FormsSplit3Tests
+    ''' <summary>Answers the message boxes a job shows (Yes) and keeps their texts.</summary>
+    Private Class MessageBoxes
+        Implements IDisposable
+        Public ReadOnly Texts As New List(Of String)
+        Private WithEvents timer As New Timer With {.Interval = 50}
+
+        Public Sub New()
+            timer.Start()
+        End Sub
+
+        Private Sub Answer(sender As Object, e As EventArgs) Handles timer.Tick
+            For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
+                    Dim text = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    Texts.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                    f.DialogResult = DialogResult.Yes
+                End If
+            Next
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            timer.Dispose()
+        End Sub
+    End Class
+
+    Private boxes As MessageBoxes
+
+    ''' <summary>A control by its field (frmReceipt's controls are named by hidden strings).</summary>
+    Private Shared Function Ctl(Of T)(f As Form, name As String) As T
+        Return CType(f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), T)
+    End Function
+
+    Private Shared Sub Click(f As Form, button As String)
+        Ctl(Of Button)(f, button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Shown(Of T As Form)(f As T) As T
+        f.Show()
+        Application.DoEvents()
+        Return f
+    End Function
+
+    Private Shared Sub Fill(f As Form, ParamArray fieldsAndTexts() As String)
+        For i As Integer = 0 To fieldsAndTexts.Length - 1 Step 2
+            Ctl(Of TextBox)(f, fieldsAndTexts(i)).Text = fieldsAndTexts(i + 1)
+        Next
+    End Sub
+
+    Private Shared Sub SelectFirst(f As Form, list As String)
+        Ctl(Of ListView)(f, list).Items(0).Selected = True
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' The form's print button, then Accept of frmPrintGeneral ("screen"): the voucher table that
+    ''' frmReportViewer shows. The paper setting goes first (with it the viewer asks the printer).
+    ''' </summary>
+    Private Function Printed(f As Form) As DataTable
+        ConfigBus.Delete(New ConfigEntity With {.Name = "Paper"})
+        Click(f, "btnPrint")
+        Click(Application.OpenForms.OfType(Of frmPrintGeneral).Single(), "btnAccept")
+        Dim viewer = Application.OpenForms.OfType(Of frmReportViewer).SingleOrDefault()
+        Assert.IsNotNull(viewer, String.Join(" | ", boxes.Texts))
+        Dim pages = DirectCast(viewer.CrystalReportViewer1.Controls(0), TabControl).TabPages
+        Return DirectCast(DirectCast(pages(1).Controls(0), DataGridView).DataSource, DataTable)
+    End Function
+
+    <SetUp>
+    Public Sub LogIn()
+        boxes = New MessageBoxes
+        Session.LogIn()
+        boxes.Texts.Clear()
+    End Sub
+
+    <TearDown>
+    Public Sub CloseForms()
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If f IsNot mFrmWaiting Then f.Dispose()
+        Next
+        boxes.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' A bank receipt gets the month's next number, is saved through the form and printed. Reading it back
+    ''' as ReceiptBankEntity (list, show, edit, delete) rests on its hidden column names, so it is
+    ''' read from the table; the user has no store, as the load reads a hidden setting for a store.
+    ''' </summary>
+    <Test>
+    Public Sub ReceiptBank_AddedSavedAndPrinted()
+        mStoreID = String.Empty
+        Dim f = Shown(New frmReceiptBank("0603"))
+        Click(f, "btnAdd")
+        Dim number = Ctl(Of TextBox)(f, "txtNumber").Text
+        StringAssert.EndsWith(ReceiptBankBus.GetNewNumberReceiptBank(mDateWorking.Month, mDateWorking.Year, mStoreID), number)
+        Fill(f, "txtBankID", "S3-B1", "txtObjectName", "S3 customer", "txtAmount", "1500")
+        Click(f, "btnEdit")
+        Dim rows = ReceiptBankBus.GetListTable().Select("Number = '" & number & "' AND Status = 1")
+        Assert.AreEqual({1500.0, 1.0}, {CDbl(rows.Single()("Amount")), CDbl(rows.Single()("ReceiptBankType"))})
+        Assert.AreEqual(1, Ctl(Of ListView)(f, "lsv").Items.Count)
+        Dim print = Printed(f).Rows(0)
+        Assert.AreEqual({number, "1500.00"}, {CStr(print("So_chung_tu")), CDec(print("So_tien")).ToString("0.00")})
+    End Sub
+
+    Private Shared Function SavedPaymentBank(vendorID As String) As frmPaymentBank
+        Dim f = Shown(New frmPaymentBank("0604"))
+        Click(f, "btnAdd")
+        Fill(f, "txtBankID", "S3-B1", "txtObjectID", vendorID, "txtObjectName", "S3 vendor", "txtAmount", "2500")
+        Click(f, "btnEdit")
+        Return f
+    End Function
+
+    Private Shared Function CurrentPaymentBank(vendorID As String) As PaymentBankEntity
+        Return PaymentBankBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year, mUserID).Cast(Of PaymentBankEntity).Single(Function(p) p.ObjectID = vendorID)
+    End Function
+
+    ''' <summary>A bank payment is added and saved with the month's next number (type 1, a vendor).</summary>
+    <Test>
+    Public Sub PaymentBank_AddedAndSaved()
+        Dim f = SavedPaymentBank("S3-V1")
+        Dim saved = CurrentPaymentBank("S3-V1")
+        Assert.AreEqual({"1", Ctl(Of TextBox)(f, "txtNumber").Text}, {CStr(saved.PaymentBankType), saved.Number})
+        Assert.AreEqual(2500, CDbl(saved.Amount))
+    End Sub
+
+    ''' <summary>
+    ''' The saved payment is shown again from the list and edited: the edit is a new version and the
+    ''' old one keeps status 2. (Deleting asks with a hidden kind of box and printing uses a hidden
+    ''' print name.)
+    ''' </summary>
+    <Test>
+    Public Sub PaymentBank_ShownAgainAndEdited()
+        Dim f = SavedPaymentBank("S3-V2")
+        Dim oldID = CurrentPaymentBank("S3-V2").ID
+        Fill(f, "txtObjectName", String.Empty)
+        SelectFirst(f, "lsv")
+        Assert.AreEqual("S3 vendor", Ctl(Of TextBox)(f, "txtObjectName").Text)
+        Click(f, "btnEdit")
+        Fill(f, "txtAmount", "2700")
+        Click(f, "btnEdit")
+        Assert.AreEqual(2700, CDbl(CurrentPaymentBank("S3-V2").Amount))
+        Assert.AreEqual(2, CInt(PaymentBankBus.GetItemByKey(oldID).Status))
+    End Sub
+
+    ''' <summary>
+    ''' The cash receipt opens ready for a new receipt with the month's next number and lists the
+    ''' month's receipts; a listed receipt is shown again. Saving stops at the income list, which
+    ''' the form binds through hidden member names (the load needs at least one income).
+    ''' </summary>
+    <Test>
+    Public Sub Receipt_NewNumberListedAndShownAgain()
+        IncomeBus.AddNew(New IncomeEntity With {.ID = "S3-I1", .Name = "S3 income"})
+        ReceiptBus.AddNew(New ReceiptEntity With {.ID = "S3-R1", .RootID = "S3-R1", .Number = "S3R0001", .Date = mDateWorking, .Status = 1,
+            .CustomerID = "S3-C1", .ObjectName = "S3 customer", .Amount = 1200, .StoreID = mStoreID, .ReceiptType = "1", .UserID = mUserID})
+        Dim number = ReceiptBus.GetNewNumberReceipt(mDateWorking.Month, mDateWorking.Year, mStoreID)
+        Dim f = Shown(New frmReceipt("0601"))
+        StringAssert.EndsWith(number, Ctl(Of TextBox)(f, "txtNumber").Text)
+        Dim listed = Ctl(Of ListView)(f, "lstInformation").Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "S3-R1")
+        Click(f, "btnCancel")
+        listed.Selected = False
+        listed.Selected = True
+        Application.DoEvents()
+        Assert.AreEqual({"S3 customer", "S3-C1"}, {Ctl(Of TextBox)(f, "txtObjectName").Text, Ctl(Of TextBox)(f, "txtCustomerID").Text})
+    End Sub
+
+    ''' <summary>An order of the month shown (its list is the month's), added through the form.</summary>
+    Private Shared Function SavedOrderVendor(vendorID As String, month As Date) As frmOrderVendor
+        ProductBus.Save(New ProductEntity With {.ID = "S3-P1", .Name = "S3 product", .UnitID = "KG", .UnitID2 = "KG", .UnitIn = "KG", .UnitOut = "KG"})
+        Dim f = Shown(New frmOrderVendor("0401"))
+        Ctl(Of DateTimePicker)(f, "dtpMonth").Value = month
+        Click(f, "btnAdd")
+        Fill(f, "txtObjectID", vendorID, "txtObjectName", "S3 vendor")
+        Dim lines = CType(Ctl(Of DataGridView)(f, "dgDetail").DataSource, DataTable)
+        Dim line = lines.NewRow()
+        line("ProductID") = "S3-P1" : line("Quantity") = 3 : line("UnitPrice") = 100 : line("Amount") = 300
+        lines.Rows.Add(line) : lines.Rows.Add(lines.NewRow())
+        Click(f, "btnEdit")
+        Return f
+    End Function
+
+    Private Shared Function CurrentOrders(vendorID As String, month As Date) As List(Of OrderVendorEntity)
+        Return OrderVendorBus.ListByMonth_Year(month.Month, month.Year, mUserID).Cast(Of OrderVendorEntity).Where(Function(o) o.VendorID = vendorID).ToList()
+    End Function
+
+    ''' <summary>
+    ''' A purchase order is added and saved with its line (the trailing blank line is dropped), and
+    ''' printed with it.
+    ''' </summary>
+    <Test>
+    Public Sub OrderVendor_AddedSavedAndPrinted()
+        Dim f = SavedOrderVendor("S3-V1", Now.Date)
+        Dim saved = CurrentOrders("S3-V1", Now.Date).Single()
+        Dim lines = OrderVendorDetailBus.ListByOrderVendorID(saved.ID)
+        Assert.AreEqual({"S3-P1", "300.00"}, {CStr(lines.Rows.Cast(Of DataRow).Single()("ProductID")), CDec(lines.Rows(0)("Amount")).ToString("0.00")})
+        Dim print = Printed(f).Rows.Cast(Of DataRow).Single()
+        Assert.AreEqual({"S3-P1", "300.00"}, {CStr(print("Ma_hang")), CDec(print("Thanh_tien")).ToString("0.00")})
+    End Sub
+
+    ''' <summary>
+    ''' The month's last order is shown when the month is picked (a month after the periods other
+    ''' tests close, as an edit is refused up to the last closed day); an edit saves a new version
+    ''' with the lines and the old one keeps status 2; a delete sets the order's status 0. (The edit also
+    ''' moves the order's imports through ImportBus, whose action is a hidden string: a box says so.)
+    ''' </summary>
+    <Test>
+    Public Sub OrderVendor_ShownAgainEditedDeleted()
+        Dim month = #1/1/2039#
+        SavedOrderVendor("S3-V2", month).Dispose()
+        Dim oldID = CurrentOrders("S3-V2", month).Single().ID
+        Dim f = Shown(New frmOrderVendor("0401"))
+        Ctl(Of DateTimePicker)(f, "dtpMonth").Value = month
+        Assert.AreEqual("S3 vendor", Ctl(Of TextBox)(f, "txtObjectName").Text)
+        Click(f, "btnEdit")
+        Fill(f, "txtObjectName", "S3 vendor 2")
+        Click(f, "btnEdit")
+        Dim edited = CurrentOrders("S3-V2", month).Single()
+        Assert.AreEqual({"S3 vendor 2", "1"}, {edited.VendorName, CStr(OrderVendorDetailBus.ListByOrderVendorID(edited.ID).Rows.Count)})
+        Assert.AreEqual(2, CInt(OrderVendorBus.GetItemByKey(oldID).Status))
+        Click(f, "btnDelete")
+        Assert.IsEmpty(CurrentOrders("S3-V2", month))
+    End Sub
+
+    ''' <summary>
+    ''' The goods receipt opens as the search list opens it and lists the month's imports (the one
+    ''' ImportBus action that is not a hidden string); Add starts a purchase whose number begins
+    ''' with the import type's name. Saving, showing, deleting and printing go through ImportBus's
+    ''' hidden actions.
+    ''' </summary>
+    <Test>
+    Public Sub Import_OpensAndStartsAPurchase()
+        Dim f = Shown(New frmImport("0402"))
+        Click(f, "btnAdd")
+        StringAssert.StartsWith(ImportTypeBus.GetItemByKey(1).Name & "/", Ctl(Of TextBox)(f, "txtNumber").Text)
+        Assert.IsFalse(Ctl(Of Button)(f, "btnDelete").Enabled)
+    End Sub
+
+    Private Shared Function ProductList(productID As String) As frmProductList
+        CategoriesBus.Save(New CategoriesEntity With {.ID = "S3-CAT", .Name = "S3 category", .Number = "BALO", .UnitID = "KG", .UnitID2 = "KG", .UnitIn = "KG", .UnitOut = "KG"})
+        ProductBus.AddNew(New ProductEntity With {.ID = productID, .Name = "S3 first", .CategoryID = "S3-CAT", .UnitID = "KG", .UnitID2 = "KG"})
+        Return Shown(New frmProductList("0206"))
+    End Function
+
+    Private Shared Function Listed(f As Form) As String()
+        Return Ctl(Of ListView)(f, "lsvProductList").Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+    End Function
+
+    ''' <summary>The products are listed; one is added through the form and saved with its category's units.</summary>
+    <Test>
+    Public Sub ProductList_ListedAndAdded()
+        Dim f = ProductList("S3-PL1")
+        CollectionAssert.Contains(Listed(f), "S3-PL1")
+        Click(f, "btnAdd")
+        Fill(f, "txtID", "S3-PL2", "txtName", "S3 second")
+        Ctl(Of ComboBox)(f, "cboCategories").SelectedValue = "S3-CAT"
+        Click(f, "btnEdit")
+        Assert.AreEqual({"S3 second", "KG"}, {ProductBus.GetItemByKey("S3-PL2").Name, ProductBus.GetItemByKey("S3-PL2").UnitID})
+        CollectionAssert.Contains(Listed(f), "S3-PL2")
+    End Sub
+
+    ''' <summary>A listed product is shown, edited and deleted, and the list is searched by code.</summary>
+    <Test>
+    Public Sub ProductList_EditedSearchedDeleted()
+        Dim f = ProductList("S3-PE1")
+        Fill(f, "txtSearch", "S3-PE")
+        Click(f, "btnSearch")
+        Assert.AreEqual({"S3-PE1"}, Listed(f))
+        Dim list = Ctl(Of ListView)(f, "lsvProductList")
+        list.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+        Assert.AreEqual("S3 first", Ctl(Of TextBox)(f, "txtName").Text)
+        Click(f, "btnEdit")
+        Fill(f, "txtName", "S3 renamed")
+        Click(f, "btnEdit")
+        Assert.AreEqual("S3 renamed", ProductBus.GetItemByKey("S3-PE1").Name)
+        Click(f, "btnDelete")
+        Assert.IsNull(ProductBus.GetItemByKey("S3-PE1"))
+    End Sub
+
+    ''' <summary>The products are exported into a copy of the Excel template, written by Excel (here as CSV).</summary>
+    <Test>
+    Public Sub ProductList_ExportedToExcel()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "s3export" & Now.Ticks) & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(folder & "Export")
+        IO.File.WriteAllText(folder & "Export" & IO.Path.DirectorySeparatorChar & "Products.xls", String.Empty)
+        mStrReportFolder = folder : mTempFolder = folder
+        ' A user's culture is writable (mSetSystemInfo_E changes its formats while Excel writes).
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Dim f = ProductList("S3-PX1")
+        Click(f, "btnExportExcel")
+        Threading.Thread.CurrentThread.CurrentCulture = culture
+        Dim written = IO.Directory.GetFiles(folder, "Products*.xls").Single()
+        StringAssert.Contains("S3-PX1", IO.File.ReadAllText(written))
+    End Sub
+End Class
