@@ -244,7 +244,7 @@ Partial Public Class frmImport
 
 #Region "Paint"
     ''' <summary>
-    ''' Attached to Load, so the merge of header columns 9 and 10 runs once when the form opens.
+    ''' Merges the headers of grid columns 9 and 10 each time the grid paints.
     ''' </summary>
     Private Sub Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dgDetail.Paint
         Try

@@ -207,7 +207,7 @@ Partial Public Class frmOrderVendor
     End Sub
 
     ''' <summary>
-    ''' Runs on form Load and merges the headers of grid columns 9 and 10 under one "Search"
+    ''' Runs when the grid paints and merges the headers of grid columns 9 and 10 under one "Search"
     ''' caption.
     ''' </summary>
     Private Sub PictureBox3_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dgDetail.Paint

@@ -6,8 +6,7 @@ Partial Class frmPaymentBank
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        ' This runs from the form's Load event and creates every control the form shows. Any
-        ' change to a position, size or tab order below takes effect on the next load only.
+        ' The constructors call this; it creates every control the form shows.
         Me.components = New System.ComponentModel.Container
         Me.panTitle = New System.Windows.Forms.Panel
         Me.lblStoreName_value = New System.Windows.Forms.Label

@@ -6,8 +6,7 @@ Partial Class frmProductList
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        ' Builds the whole screen when the form's Load event fires, so the controls below exist
-        ' only from Load on; code that reads these fields earlier sees whatever they held before.
+        ' Builds the whole screen when the constructors call it.
         ' DebuggerStepThrough makes Step Into pass over this method. The hpc container has to
         ' exist before CMProductList, which is constructed with it further down.
         Me.components = New System.ComponentModel.Container
