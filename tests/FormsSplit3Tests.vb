@@ -112,7 +112,8 @@ Public Class FormsSplit3Tests
         Assert.AreEqual({1500.0, 1.0}, {CDbl(rows.Single()("Amount")), CDbl(rows.Single()("ReceiptBankType"))})
         Assert.AreEqual(1, Ctl(Of ListView)(f, "lsv").Items.Count)
         Dim print = Printed(f).Rows(0)
-        Assert.AreEqual({number, "1500.00"}, {CStr(print("So_chung_tu")), CDec(print("So_tien")).ToString("0.00")})
+        Assert.AreEqual(number, print("So_chung_tu"))
+        Assert.AreEqual(1500, CDbl(print("So_tien")))
     End Sub
 
     Private Shared Function SavedPaymentBank(vendorID As String) As frmPaymentBank
@@ -204,9 +205,10 @@ Public Class FormsSplit3Tests
         Dim f = SavedOrderVendor("S3-V1", Now.Date)
         Dim saved = CurrentOrders("S3-V1", Now.Date).Single()
         Dim lines = OrderVendorDetailBus.ListByOrderVendorID(saved.ID)
-        Assert.AreEqual({"S3-P1", "300.00"}, {CStr(lines.Rows.Cast(Of DataRow).Single()("ProductID")), CDec(lines.Rows(0)("Amount")).ToString("0.00")})
+        Assert.AreEqual("S3-P1", lines.Rows.Cast(Of DataRow).Single()("ProductID"))
+        Assert.AreEqual(300, CDbl(lines.Rows(0)("Amount")))
         Dim print = Printed(f).Rows.Cast(Of DataRow).Single()
-        Assert.AreEqual({"S3-P1", "300.00"}, {CStr(print("Ma_hang")), CDec(print("Thanh_tien")).ToString("0.00")})
+        Assert.AreEqual({"S3-P1", "300"}, {CStr(print("Ma_hang")), CDbl(print("Thanh_tien")).ToString()})
     End Sub
 
     ''' <summary>
