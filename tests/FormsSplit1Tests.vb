@@ -31,12 +31,12 @@ Public Class FormsSplit1Tests
         mSetSystemInfo_V()
     End Sub
 
-    ''' <summary>Runs act, answering each message box it shows with OK.</summary>
-    Private Shared Sub Answering(act As Action)
+    ''' <summary>Runs act, answering each message box it shows with answer.</summary>
+    Private Shared Sub Answering(act As Action, Optional answer As DialogResult = DialogResult.OK)
         Using t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
                                    For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray()
-                                       f.DialogResult = DialogResult.OK
+                                       f.DialogResult = answer
                                    Next
                                End Sub
             t.Start()
@@ -60,8 +60,8 @@ Public Class FormsSplit1Tests
         Return Ctl(Of Control)(frm, name)
     End Function
 
-    Private Shared Sub Click(frm As Form, name As String)
-        Answering(AddressOf Ctl(Of Button)(frm, name).PerformClick)
+    Private Shared Sub Click(frm As Form, name As String, Optional answer As DialogResult = DialogResult.OK)
+        Answering(AddressOf Ctl(Of Button)(frm, name).PerformClick, answer)
     End Sub
 
     ''' <summary>Runs the button's Click handlers although the button is disabled.</summary>
@@ -172,7 +172,7 @@ Public Class FormsSplit1Tests
     End Sub
 
     <Test>
-    Public Sub Quotation_NewQuotation_IsNumbered_Saved_AndEdited()
+    Public Sub Quotation_NewQuotation_IsNumbered_Saved_Edited_AndDeleted()
         Using frm = Opened(New frmQuotation(FromMenu("frmQuotation")))
             Click(frm, "btnAdd")
             StringAssert.EndsWith(QuotationBus.GetNewNumberQuotation(mDateWorking.Month, mDateWorking.Year), Box(frm, "txtNumber").Text)
@@ -187,6 +187,8 @@ Public Class FormsSplit1Tests
             Click(frm, "btnEdit")
             Dim month = QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity)
             Assert.AreEqual({"S1 customer 4b"}, month.Where(Function(q) q.CustomerName.StartsWith("S1 customer 4")).Select(Function(q) q.CustomerName).ToArray())
+            Click(frm, "btnDelete", DialogResult.Yes)
+            Assert.IsFalse(QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity).Any(Function(q) q.CustomerName.StartsWith("S1 customer 4")))
         End Using
     End Sub
 

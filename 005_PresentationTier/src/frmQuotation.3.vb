@@ -134,7 +134,7 @@ Partial Public Class frmQuotation
     End Sub
     Private Sub btnDeleted_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
-            If mShowMessage("mDeleteRecord", "mCaptionConfirm", "mMessageDeleteRecord" & txtNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+            If mShowMessage("mDeleteRecord", mCONST_YESNO, "mMessageDeleteRecord" & txtNumber.Text, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
                 ' Deletion goes through a status update with 0. The entry is then dropped from the
                 ' local list as well.
                 BussinessTier.QuotationBus.UpdateStatus(strQuotID, 0)
