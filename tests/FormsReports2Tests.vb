@@ -8,7 +8,7 @@ Imports SMmodule.SMmodule
 ''' Session.LogIn, over a fixed set of vouchers of March 2042 in store R2-S saved through the Bus
 ''' classes: opening stock 10 (value 100) of R2-P, 4 added (40) on the 8th, sold 3 (at 30, cost 30,
 ''' 20 paid at once) on the 5th and 2 (cost 20) on the 20th to R2-C, who owed 500 at the opening
-''' and paid 100 on the 10th; vendor R2-V owed 300 on the 2nd, paid 120 on the 15th.  Each form's
+''' and paid 100 on the 10th, and ordered for the 25th; vendor R2-V owed 300 on the 2nd, paid 120 on the 15th.  Each form's
 ''' "screen" shows the rows database/41_reports.sql computes in frmReportViewer.
 ''' </summary>
 <TestFixture>
@@ -39,6 +39,8 @@ Public Class FormsReports2Tests
             .Amount = 100, .Date = #3/10/2042#, .Number = "0001", .StoreID = S})
         AddDebitVendorBus.AddNew(New AddDebitVendorEntity With {.ID = "R2-DV", .RootID = "R2-DV", .Status = 1, .VendorID = "R2-V",
             .Amount = 300, .Date = #3/2/2042#, .Number = "0001", .StoreID = S})
+        OrderBus.AddNew(New OrderEntity With {.ID = "R2-O", .RootID = "R2-O", .Status = 1, .Number = "0001", .Date = #3/1/2042#,
+            .CustomerID = "R2-C", .CustomerName = "R2 customer", .DeliveryDate = #3/25/2042#, .StoreID = S})
         PaymentBus.AddNew(New PaymentEntity With {.ID = "R2-PY", .RootID = "R2-PY", .Status = 1, .PaymentType = 1, .VendorID = "R2-V",
             .Amount = 120, .Date = #3/15/2042#, .Number = "0001", .StoreID = S})
         tempFolder = mTempFolder
@@ -118,22 +120,27 @@ Public Class FormsReports2Tests
         Return columns.Select(Function(c) CDec(row(c))).ToArray()
     End Function
 
-    ''' <summary>Closing = opening + in - out, by store; under the minimum, 20 - 9 to buy.</summary>
+    ''' <summary>Closing = opening + in - out, by store; the movements by product; under the minimum, 20 - 9 to buy.</summary>
     <Test>
     Public Sub Inventory_ClosesOnOpeningPlusInLessOut()
         Dim row As DataRow = Report("frmInventorySummary").Select("ma_kho = 'R2-S' AND ma_hang = 'R2-P'")(0)
         Assert.AreEqual({10D, 4D, 5D, 9D}, Values(row, "so_luong_ton_dau", "so_luong_nhap", "so_luong_xuat", "so_luong_ton_cuoi"))
         Assert.AreEqual({100D, 40D, 50D, 90D}, Values(row, "so_tien_ton_dau", "so_tien_nhap", "so_tien_xuat", "so_tien_ton_cuoi"))
 
+        Dim lines As DataRow() = Report("frmInventoryDetail").Select("ma_hang = 'R2-P'", "ngay_chung_tu")
+        Assert.AreEqual({"R2-E1", "0001", "R2-E2"}, lines.Select(Function(r) r("so_chung_tu").ToString()).ToArray())
+        Assert.AreEqual({3D, 0D, 2D}, lines.Select(Function(r) CDec(r("so_luong_xuat"))).ToArray())
+
         Dim remind As DataRow = Report("frmRemindImport").Select("ProductID = 'R2-P'")(0)
         Assert.AreEqual({9D, 11D}, Values(remind, "CloseQty", "ImportQty"))
     End Sub
 
-    ''' <summary>Revenue 150, cost 50; the look-up's grid; what is left to pay on each sale.</summary>
+    ''' <summary>Revenue 150, cost 50; what is left to pay on each sale; the look-up's grid; the order to deliver.</summary>
     <Test>
     Public Sub Sales_TotalsByProductAndCustomer()
         Dim row As DataRow = Report("frmSaleSummaryBook").Select("ma_hang = 'R2-P'")(0)
         Assert.AreEqual({5D, 150D, 50D, 100D}, Values(row, "so_luong", "doanh_thu", "tien_von", "chenh_lech"))
+        Assert.AreEqual(2, Report("frmSaleDetailBook").Select("ma_khach_hang = 'R2-C'").Length)
 
         Dim remain As DataRow() = Report("frmReceivableCustomerRetailBook", AddressOf RemainInStore).Select("ma_khach_hang = 'R2-C'", "so_chung_tu")
         Assert.AreEqual({70D, 60D}, remain.Select(Function(r) CDec(r("con_lai"))).ToArray())
@@ -146,6 +153,14 @@ Public Class FormsReports2Tests
         Dim found As DataRow = CType(Ctl(Of DataGridView)(lookup, "dgResult").DataSource, DataTable).Select("ID = 'R2-C'")(0)
         lookup.Close()
         Assert.AreEqual({150D, 50D, 100D}, Values(found, "Amount", "CostAmount", "PriceDiff"))
+
+        Dim delivery As New frmRemindDelivery(CInt(MenuBus.GetItemByCommand("frmRemindDelivery").itemID))
+        delivery.Show()
+        Ctl(Of DateTimePicker)(delivery, "dtpFromDate").Value = #3/1/2042#
+        Ctl(Of DateTimePicker)(delivery, "dtpToDate").Value = #3/31/2042#
+        Ctl(Of Button)(delivery, "btnExcute").PerformClick()
+        Assert.AreEqual(1, CType(Ctl(Of DataGridView)(delivery, "dgResult").DataSource, DataTable).Select("ID = 'R2-O'").Length)
+        delivery.Close()
     End Sub
 
     ''' <summary>The customer owes 500 + 150 - (20 + 100) = 530; the store's vouchers by day.</summary>

@@ -200,7 +200,7 @@ Partial Public Class frmRemindDelivery
             ' shown.
             Dim orderForm As New frmOrder(itemMenu.itemID & String.Empty)
             mShowMDI(orderForm, ParentForm)
-            orderForm.dtpUpdateTime.Value = dateUpdateTime
+            orderForm.dtpMonth.Value = dateUpdateTime
             orderForm.LoadInfo(retID)
         End If
     End Sub
