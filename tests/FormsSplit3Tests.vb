@@ -82,6 +82,8 @@ Public Class FormsSplit3Tests
     <SetUp>
     Public Sub LogIn()
         boxes = New MessageBoxes
+        ' The waiting form the program keeps; another fixture may have closed it.
+        If mFrmWaiting IsNot Nothing AndAlso mFrmWaiting.IsDisposed Then mFrmWaiting = Nothing
         Session.LogIn()
         boxes.Texts.Clear()
     End Sub
