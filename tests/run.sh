@@ -8,4 +8,4 @@ bash setup.sh
 bash stubs/SqlServer/start.sh
 export MONO_IOMAP=all
 xvfb-run -a mono ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe \
-  tests/bin/Debug/SOLRIFEN.Tests.dll --noresult --workers=1 --timeout=300000 "$@"
+  tests/bin/Debug/SOLRIFEN.Tests.dll --noresult --inprocess --workers=1 --timeout=300000 "$@"
