@@ -163,9 +163,28 @@ Public Class FormsReports2Tests
         delivery.Close()
     End Sub
 
-    ''' <summary>The customer owes 500 + 150 - (20 + 100) = 530; the store's vouchers by day.</summary>
+    ''' <summary>
+    ''' Customer: 500 + 150 - (20 + 100) = 530 owed; vendor: 300 - 120 = 180 owed to him; their
+    ''' books in the forms' own views; the old debt; the store's vouchers by day.
+    ''' </summary>
     <Test>
-    Public Sub OldDebtAndJournal()
+    Public Sub Debts_CloseOnOpeningPlusDebitLessCredit()
+        Dim customer As DataRow = Report("frmReceivableSummaryBook").Select("ma_doi_tuong = 'R2-C'")(0)
+        Assert.AreEqual({500D, 150D, 120D, 530D}, Values(customer, "no_dau_ky", "no_phat_sinh", "co_phat_sinh", "no_cuoi_ky"))
+        Dim vendor As DataRow = Report("frmPayableSummaryBook").Select("VendorID = 'R2-V'")(0)
+        Assert.AreEqual({0D, 120D, 300D, 180D}, Values(vendor, "OpenCredit", "Debit", "Credit", "CloseCredit"))
+
+        Print("frmReceivableDetailBook", Sub(f) Ctl(Of ComboBox)(f, "cboObject").SelectedValue = "R2-C", "radForm")
+        Dim receivable As Form = main.MdiChildren.OfType(Of frmReceivableDetailBook_View)().Single()
+        Assert.AreEqual({"500", "150", "120", "530"}, {"lblOpenDebit_value", "lblArisingDebit_value", "lblArisingCredit_value", "lblCloseDebit_value"}.Select(Function(n) Ctl(Of Label)(receivable, n).Text).ToArray())
+        Assert.AreEqual(4, CType(Ctl(Of DataGridView)(receivable, "dgResult").DataSource, DataTable).Rows.Count)
+        receivable.Close()
+        Print("frmPayableDetailBook", Nothing, "radForm")
+        Dim payable As Form = main.MdiChildren.OfType(Of frmPayableDetailBook_View)().Single()
+        Ctl(Of ComboBox)(payable, "cboObject").SelectedValue = "R2-V"
+        Assert.AreEqual({"120", "300", "180"}, {"lblArisingDebit_value", "lblArisingCredit_value", "lblRemain_value"}.Select(Function(n) Ctl(Of Label)(payable, n).Text).ToArray())
+        payable.Close()
+
         Assert.AreEqual(530D, CDec(Report("frmOldDebt_Customer").Select("ma_doi_tuong = 'R2-C'")(0)("so_tien_no")))
         Dim journal As DataTable = Report("frmJournalBook", Sub(f) Ctl(Of ComboBox)(f, "cboStore").SelectedValue = S)
         Assert.AreEqual({"Export", "Receipt", "Payment", "Export"},
