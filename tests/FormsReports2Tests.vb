@@ -174,8 +174,9 @@ Public Class FormsReports2Tests
         Dim vendor As DataRow = Report("frmPayableSummaryBook").Select("VendorID = 'R2-V'")(0)
         Assert.AreEqual({0D, 120D, 300D, 180D}, Values(vendor, "OpenCredit", "Debit", "Credit", "CloseCredit"))
 
-        Print("frmReceivableDetailBook", Sub(f) Ctl(Of ComboBox)(f, "cboObject").SelectedValue = "R2-C", "radForm")
+        Print("frmReceivableDetailBook", Nothing, "radForm")
         Dim receivable As Form = main.MdiChildren.OfType(Of frmReceivableDetailBook_View)().Single()
+        Ctl(Of ComboBox)(receivable, "cboObject").SelectedValue = "R2-C"
         Assert.AreEqual({"500", "150", "120", "530"}, {"lblOpenDebit_value", "lblArisingDebit_value", "lblArisingCredit_value", "lblCloseDebit_value"}.Select(Function(n) Ctl(Of Label)(receivable, n).Text).ToArray())
         Assert.AreEqual(4, CType(Ctl(Of DataGridView)(receivable, "dgResult").DataSource, DataTable).Rows.Count)
         receivable.Close()
