@@ -168,19 +168,24 @@ Public Class FormsReports1Tests
         Assert.AreEqual({100D, 100D}, {CDec(day.Rows(7)("amount")), CDec(day.Rows(7)("accumulate"))})
     End Sub
 
-    ''' <summary>Employee: 200 advanced in January, 100 more and 50 returned in February.</summary>
+    ''' <summary>Employee: 200 advanced in January, 100 more and 50 returned in February; sales to a contractor's customer.</summary>
     <Test>
-    Public Sub Advances_SummaryAndDetail()
+    Public Sub AdvancesAndContractorSales()
         Dim advance As DataRow = Report("frmAdvanceSummaryBook", #2/1/2041#, #2/28/2041#).Select("ma_nhan_vien = 'R1-E'")(0)
         Assert.AreEqual({200D, 100D, 50D, 250D}, {CDec(advance("du_dau_ky")), CDec(advance("tam_ung")), CDec(advance("hoan_ung")), CDec(advance("du_cuoi_ky"))})
         Dim detail As DataRow() = Report("frmAdvanceDetailBook", #2/1/2041#, #2/28/2041#).Select("ma_nhan_vien = 'R1-E'")
         Assert.AreEqual({300D, 250D}, detail.Select(Function(r) CDec(r("du_cuoi_ky"))).ToArray())
+
+        Dim sales As DataTable = Report("frmContractorSaleSummaryBook", #2/1/2041#, #2/28/2041#)
+        Assert.AreEqual(320D, CDec(sales.Select("ma_dai_ly = 'R1-K' AND ma_khach_hang = 'R1-C'")(0)("doanh_thu")))
     End Sub
 
     <Test>
     Public Sub ExpensesOtherIncomeAndInternalSales()
         Assert.AreEqual(40D, Report("frmExpenseDetail", #2/1/2041#, #2/28/2041#).Select("ma_kho = 'R1-S'").Sum(Function(r) CDec(r("so_tien"))))
+        Assert.AreEqual(40D, CDec(Report("frmExpenseSummaryBook", #2/1/2041#, #2/28/2041#).Select("ma_kho = 'R1-S'")(0)("so_tien")))
         Assert.AreEqual(60D, CDec(Report("frmIncomeVoucherSummary", #2/1/2041#, #2/28/2041#).Select("ma_doanh_thu = 'R1-IN'")(0)("so_tien")))
+        Assert.AreEqual(60D, CDec(Report("frmIncomeVoucherDetail", #2/1/2041#, #2/28/2041#).Select("nhom = 'R1-C'")(0)("so_tien")))
         Dim inner As DataRow = Report("frmInnerSaleSummaryBook", #2/1/2041#, #2/28/2041#).Select("nhom = 'R1-P'")(0)
         Assert.AreEqual({180D, 100D, 80D}, {CDec(inner("doanh_thu")), CDec(inner("tien_von")), CDec(inner("chenh_lech"))})
     End Sub
