@@ -14,7 +14,6 @@ Public Class FormsReports1Tests
     Const S As String = "R1-S"
     Private main As Form
     Private messages As List(Of String)
-    Private paper As ConfigEntity
     Private tempFolder As String
 
     <OneTimeSetUp>
@@ -60,16 +59,12 @@ Public Class FormsReports1Tests
         IncomeVoucherBus.AddNew(New IncomeVoucherEntity With {.ID = "R1-IV", .RootID = "R1-IV", .Status = 1, .Date = #2/8/2041#, .ObjectID = "R1-C", .IncomeID = "R1-IN", .Amount = 60, .StoreID = S})
         InnerExportBus.AddNew(New InnerExportEntity With {.ID = "R1-IE", .RootID = "R1-IE", .Status = 1, .Date = #2/15/2041#, .CustomerID = "R1-C", .EmployeeID = "R1-E", .StoreID = S})
         InnerExportDetailBus.AddNew(New InnerExportDetailEntity With {.ID = "R1-IED", .InnerExportID = "R1-IE", .StoreID = S, .ProductID = "R1-P", .Code = "", .Quantity = 2, .UnitPrice = 90, .Amount = 180, .CostAmount = 100})
-        ' No printer here: a paper tray setting would make every output ask the printer for it.
-        paper = ConfigBus.GetItemByKey("Paper")
-        If paper IsNot Nothing Then ConfigBus.Delete(paper)
         tempFolder = mTempFolder
         mTempFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "solrifen-r1")).FullName
     End Sub
 
     <OneTimeTearDown>
     Public Sub CloseMain()
-        If paper IsNot Nothing Then ConfigBus.AddNew(paper)
         mTempFolder = tempFolder
         main.Close()
     End Sub
@@ -180,6 +175,21 @@ Public Class FormsReports1Tests
         Assert.AreEqual(320D, CDec(sales.Select("ma_dai_ly = 'R1-K' AND ma_khach_hang = 'R1-C'")(0)("doanh_thu")))
     End Sub
 
+    ''' <summary>Bought 10 at 50 with tax 50; the expense of 40 apportioned to that line.</summary>
+    <Test>
+    Public Sub PurchasesAndApportionedCosts()
+        Dim byVendor As DataTable = Report("frmImportSummaryBook", #2/1/2041#, #2/28/2041#, Sub(f) Ctl(Of RadioButton)(f, "radByVendor").Checked = True)
+        Dim row As DataRow = byVendor.Select("nhom = 'R1-V'")(0)
+        Assert.AreEqual({10D, 500D, 550D}, {CDec(row("so_luong")), CDec(row("thanh_tien")), CDec(row("tong_cong"))})
+        Assert.AreEqual(550D, CDec(Report("frmImportDetailBook", #2/1/2041#, #2/28/2041#).Select("ImportID = 'R1-I'")(0)("tong_cong")))
+
+        Dim cost As DataRow = Report("frmApportionCostSummaryBook", #2/1/2041#, #2/28/2041#).Select("ma_hang = 'R1-P'")(0)
+        Assert.AreEqual({40D, 540D, 54D}, {CDec(cost("chi_phi_phan_bo")), CDec(cost("tong_cong")), CDec(cost("don_gia_von"))})
+        For Each detail In {"frmApportionCostDetailBook", "frmApportionCostDetailBook_Product"}
+            Assert.AreEqual(40D, CDec(Report(detail, #2/1/2041#, #2/28/2041#).Select("PaymentID = 'R1-PC4'")(0)("chi_phi_phan_bo")), detail)
+        Next
+    End Sub
+
     <Test>
     Public Sub ExpensesOtherIncomeAndInternalSales()
         Assert.AreEqual(40D, Report("frmExpenseDetail", #2/1/2041#, #2/28/2041#).Select("ma_kho = 'R1-S'").Sum(Function(r) CDec(r("so_tien"))))
@@ -188,6 +198,7 @@ Public Class FormsReports1Tests
         Assert.AreEqual(60D, CDec(Report("frmIncomeVoucherDetail", #2/1/2041#, #2/28/2041#).Select("nhom = 'R1-C'")(0)("so_tien")))
         Dim inner As DataRow = Report("frmInnerSaleSummaryBook", #2/1/2041#, #2/28/2041#).Select("nhom = 'R1-P'")(0)
         Assert.AreEqual({180D, 100D, 80D}, {CDec(inner("doanh_thu")), CDec(inner("tien_von")), CDec(inner("chenh_lech"))})
+        Assert.AreEqual(180D, CDec(Report("frmInnerSaleDetailBook", #2/1/2041#, #2/28/2041#).Select("InnerExportID = 'R1-IE'")(0)("doanh_thu")))
     End Sub
 
     ''' <summary>
