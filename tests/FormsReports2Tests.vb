@@ -8,22 +8,20 @@ Imports SMmodule.SMmodule
 ''' Session.LogIn, over a fixed set of vouchers of March 2042 in store R2-S saved through the Bus
 ''' classes: opening stock 10 (value 100) of R2-P, 4 added (40) on the 8th, sold 3 (at 30, cost 30,
 ''' 20 paid at once) on the 5th and 2 (cost 20) on the 20th to R2-C, who owed 500 at the opening
-''' and paid 100 on the 10th; vendor R2-V owed 300 on the 2nd, paid 120 on the 15th.  Each form's
+''' and paid 100 on the 10th, and ordered for the 25th; vendor R2-V owed 300 on the 2nd, paid 120 on the 15th.  Each form's
 ''' "screen" shows the rows database/41_reports.sql computes in frmReportViewer.
 ''' </summary>
 <TestFixture>
 Public Class FormsReports2Tests
     Const S As String = "R2-S"
     Private main As Form
-    Private paper As ConfigEntity
     Private tempFolder As String
 
     <OneTimeSetUp>
     Public Sub Vouchers()
         Call New DbSetup().PointAtTestDatabase()
         DataAccessTier.BaseData.con = Nothing
-        ' The start's AppConfigs.xml is not beside the test runner: mInitConfig says so in a message box.
-        Answering(AddressOf Session.LogIn)
+        Session.LogIn()
         main = New Form With {.IsMdiContainer = True}
         main.Show()
         StoreBus.AddNew(New StoreEntity With {.ID = S, .Name = "R2"})
@@ -41,18 +39,16 @@ Public Class FormsReports2Tests
             .Amount = 100, .Date = #3/10/2042#, .Number = "0001", .StoreID = S})
         AddDebitVendorBus.AddNew(New AddDebitVendorEntity With {.ID = "R2-DV", .RootID = "R2-DV", .Status = 1, .VendorID = "R2-V",
             .Amount = 300, .Date = #3/2/2042#, .Number = "0001", .StoreID = S})
+        OrderBus.AddNew(New OrderEntity With {.ID = "R2-O", .RootID = "R2-O", .Status = 1, .Number = "0001", .Date = #3/1/2042#,
+            .CustomerID = "R2-C", .CustomerName = "R2 customer", .DeliveryDate = #3/25/2042#, .StoreID = S})
         PaymentBus.AddNew(New PaymentEntity With {.ID = "R2-PY", .RootID = "R2-PY", .Status = 1, .PaymentType = 1, .VendorID = "R2-V",
             .Amount = 120, .Date = #3/15/2042#, .Number = "0001", .StoreID = S})
-        ' No printer here: a paper tray setting would make every output ask the printer for it.
-        paper = ConfigBus.GetItemByKey("Paper")
-        If paper IsNot Nothing Then ConfigBus.Delete(paper)
         tempFolder = mTempFolder
         mTempFolder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "solrifen-r2")).FullName
     End Sub
 
     <OneTimeTearDown>
     Public Sub CloseMain()
-        If paper IsNot Nothing Then ConfigBus.AddNew(paper)
         mTempFolder = tempFolder
         main.Close()
     End Sub
@@ -124,18 +120,27 @@ Public Class FormsReports2Tests
         Return columns.Select(Function(c) CDec(row(c))).ToArray()
     End Function
 
-    ''' <summary>The stock at the end of March, 10 + 4 - 5 = 9, is under the minimum 20: 11 to buy.</summary>
+    ''' <summary>Closing = opening + in - out, by store; the movements by product; under the minimum, 20 - 9 to buy.</summary>
     <Test>
-    Public Sub RemindImport_ListsWhatIsUnderItsMinimum()
+    Public Sub Inventory_ClosesOnOpeningPlusInLessOut()
+        Dim row As DataRow = Report("frmInventorySummary").Select("ma_kho = 'R2-S' AND ma_hang = 'R2-P'")(0)
+        Assert.AreEqual({10D, 4D, 5D, 9D}, Values(row, "so_luong_ton_dau", "so_luong_nhap", "so_luong_xuat", "so_luong_ton_cuoi"))
+        Assert.AreEqual({100D, 40D, 50D, 90D}, Values(row, "so_tien_ton_dau", "so_tien_nhap", "so_tien_xuat", "so_tien_ton_cuoi"))
+
+        Dim lines As DataRow() = Report("frmInventoryDetail").Select("ma_hang = 'R2-P'", "ngay_chung_tu")
+        Assert.AreEqual({"R2-E1", "0001", "R2-E2"}, lines.Select(Function(r) r("so_chung_tu").ToString()).ToArray())
+        Assert.AreEqual({3D, 0D, 2D}, lines.Select(Function(r) CDec(r("so_luong_xuat"))).ToArray())
+
         Dim remind As DataRow = Report("frmRemindImport").Select("ProductID = 'R2-P'")(0)
         Assert.AreEqual({9D, 11D}, Values(remind, "CloseQty", "ImportQty"))
     End Sub
 
-    ''' <summary>Revenue 150, cost 50; the look-up's grid; what is left to pay on each sale.</summary>
+    ''' <summary>Revenue 150, cost 50; what is left to pay on each sale; the look-up's grid; the order to deliver.</summary>
     <Test>
     Public Sub Sales_TotalsByProductAndCustomer()
         Dim row As DataRow = Report("frmSaleSummaryBook").Select("ma_hang = 'R2-P'")(0)
         Assert.AreEqual({5D, 150D, 50D, 100D}, Values(row, "so_luong", "doanh_thu", "tien_von", "chenh_lech"))
+        Assert.AreEqual(2, Report("frmSaleDetailBook").Select("ma_khach_hang = 'R2-C'").Length)
 
         Dim remain As DataRow() = Report("frmReceivableCustomerRetailBook", AddressOf RemainInStore).Select("ma_khach_hang = 'R2-C'", "so_chung_tu")
         Assert.AreEqual({70D, 60D}, remain.Select(Function(r) CDec(r("con_lai"))).ToArray())
@@ -148,11 +153,38 @@ Public Class FormsReports2Tests
         Dim found As DataRow = CType(Ctl(Of DataGridView)(lookup, "dgResult").DataSource, DataTable).Select("ID = 'R2-C'")(0)
         lookup.Close()
         Assert.AreEqual({150D, 50D, 100D}, Values(found, "Amount", "CostAmount", "PriceDiff"))
+
+        Dim delivery As New frmRemindDelivery(CInt(MenuBus.GetItemByCommand("frmRemindDelivery").itemID))
+        delivery.Show()
+        Ctl(Of DateTimePicker)(delivery, "dtpFromDate").Value = #3/1/2042#
+        Ctl(Of DateTimePicker)(delivery, "dtpToDate").Value = #3/31/2042#
+        Ctl(Of Button)(delivery, "btnExcute").PerformClick()
+        Assert.AreEqual(1, CType(Ctl(Of DataGridView)(delivery, "dgResult").DataSource, DataTable).Select("ID = 'R2-O'").Length)
+        delivery.Close()
     End Sub
 
-    ''' <summary>The customer owes 500 + 150 - (20 + 100) = 530; the store's vouchers by day.</summary>
+    ''' <summary>
+    ''' Customer: 500 + 150 - (20 + 100) = 530 owed; vendor: 300 - 120 = 180 owed to him; their
+    ''' books in the forms' own views; the old debt; the store's vouchers by day.
+    ''' </summary>
     <Test>
-    Public Sub OldDebtAndJournal()
+    Public Sub Debts_CloseOnOpeningPlusDebitLessCredit()
+        Dim customer As DataRow = Report("frmReceivableSummaryBook").Select("ma_doi_tuong = 'R2-C'")(0)
+        Assert.AreEqual({500D, 150D, 120D, 530D}, Values(customer, "no_dau_ky", "no_phat_sinh", "co_phat_sinh", "no_cuoi_ky"))
+        Dim vendor As DataRow = Report("frmPayableSummaryBook").Select("VendorID = 'R2-V'")(0)
+        Assert.AreEqual({0D, 120D, 300D, 180D}, Values(vendor, "OpenCredit", "Debit", "Credit", "CloseCredit"))
+
+        Print("frmReceivableDetailBook", Sub(f) Ctl(Of ComboBox)(f, "cboObject").SelectedValue = "R2-C", "radForm")
+        Dim receivable As Form = main.MdiChildren.OfType(Of frmReceivableDetailBook_View)().Single()
+        Assert.AreEqual({"500", "150", "120", "530"}, {"lblOpenDebit_value", "lblArisingDebit_value", "lblArisingCredit_value", "lblCloseDebit_value"}.Select(Function(n) Ctl(Of Label)(receivable, n).Text).ToArray())
+        Assert.AreEqual(4, CType(Ctl(Of DataGridView)(receivable, "dgResult").DataSource, DataTable).Rows.Count)
+        receivable.Close()
+        Print("frmPayableDetailBook", Nothing, "radForm")
+        Dim payable As Form = main.MdiChildren.OfType(Of frmPayableDetailBook_View)().Single()
+        Ctl(Of ComboBox)(payable, "cboObject").SelectedValue = "R2-V"
+        Assert.AreEqual({"120", "300", "180"}, {"lblArisingDebit_value", "lblArisingCredit_value", "lblRemain_value"}.Select(Function(n) Ctl(Of Label)(payable, n).Text).ToArray())
+        payable.Close()
+
         Assert.AreEqual(530D, CDec(Report("frmOldDebt_Customer").Select("ma_doi_tuong = 'R2-C'")(0)("so_tien_no")))
         Dim journal As DataTable = Report("frmJournalBook", Sub(f) Ctl(Of ComboBox)(f, "cboStore").SelectedValue = S)
         Assert.AreEqual({"Export", "Receipt", "Payment", "Export"},
