@@ -196,10 +196,10 @@ BEGIN
 END$$
 
 -- What was paid to contractors (@St_NVBH, all when empty; cash payments of type 5), in the
--- columns of frmPayableSummaryBook_View (VendorID = the contractor): paid before the period
--- (OpenDebit), in it (Debit) and up to its end (CloseDebit); the credit columns stay 0.  The
--- detail has one row per payment of the period (CloseDebit: up to and with that payment), the
--- summary one row per contractor.
+-- columns of frmPayableSummaryBook_View (VendorID, VendorName and Name = the contractor), which
+-- both forms show: paid before the period (OpenDebit), in it (Debit) and up to its end
+-- (CloseDebit); the credit columns stay 0.  The detail has one row per payment of the period
+-- (CloseDebit: up to and with that payment), the summary one row per contractor.
 CREATE OR REPLACE PROCEDURE `sp_rpt_ContractorPaid`(p_Summary TINYINT, p_From_Date DATETIME, p_To_Date DATETIME,
   p_St_NVBH TEXT)
 BEGIN
@@ -208,13 +208,15 @@ BEGIN
   WHERE m.`ObjectType` = 'K' AND fn_rpt_InList(p_St_NVBH, m.`ObjectID`) AND m.`Date` < DATE(p_To_Date) + INTERVAL 1 DAY;
   IF p_Summary THEN
     SELECT a.`ObjectID` AS `ID`, a.`ObjectID` AS `VendorID`, IFNULL(k.`Name`, MAX(a.`ObjectName`)) AS `VendorName`,
+           IFNULL(k.`Name`, MAX(a.`ObjectName`)) AS `Name`,
            SUM(IF(a.`Before`, a.`AmountOut`, 0)) AS `OpenDebit`, 0 AS `OpenCredit`,
            SUM(IF(a.`Before`, 0, a.`AmountOut`)) AS `Debit`, 0 AS `Credit`, SUM(a.`AmountOut`) AS `CloseDebit`, 0 AS `CloseCredit`
     FROM `tmp_rpt_Paid` a LEFT JOIN `Contractor` k ON k.`ID` = a.`ObjectID`
     GROUP BY a.`ObjectID`, k.`Name` ORDER BY a.`ObjectID`;
   ELSE
     SELECT a.`VoucherID` AS `ID`, a.`Number` AS `so_chung_tu`, a.`Date` AS `ngay_chung_tu`, a.`Description` AS `noi_dung`,
-           a.`ObjectID` AS `VendorID`, IFNULL(k.`Name`, a.`ObjectName`) AS `VendorName`, IFNULL(o.`paid`, 0) AS `OpenDebit`,
+           a.`ObjectID` AS `VendorID`, IFNULL(k.`Name`, a.`ObjectName`) AS `VendorName`, IFNULL(k.`Name`, a.`ObjectName`) AS `Name`,
+           IFNULL(o.`paid`, 0) AS `OpenDebit`,
            0 AS `OpenCredit`, a.`AmountOut` AS `Debit`, 0 AS `Credit`,
            IFNULL(o.`paid`, 0) + SUM(a.`AmountOut`) OVER (PARTITION BY a.`ObjectID` ORDER BY a.`Date`, a.`Number`, a.`VoucherID`)
              AS `CloseDebit`, 0 AS `CloseCredit`

@@ -163,7 +163,7 @@ Public Class FormsReports1Tests
         Assert.AreEqual({100D, 100D}, {CDec(day.Rows(7)("amount")), CDec(day.Rows(7)("accumulate"))})
     End Sub
 
-    ''' <summary>Employee: 200 advanced in January, 100 more and 50 returned in February; sales to a contractor's customer.</summary>
+    ''' <summary>Employee: 200 advanced in January, 100 more and 50 returned in February; a contractor: his customer's sales, 70 paid to him.</summary>
     <Test>
     Public Sub AdvancesAndContractorSales()
         Dim advance As DataRow = Report("frmAdvanceSummaryBook", #2/1/2041#, #2/28/2041#).Select("ma_nhan_vien = 'R1-E'")(0)
@@ -173,6 +173,15 @@ Public Class FormsReports1Tests
 
         Dim sales As DataTable = Report("frmContractorSaleSummaryBook", #2/1/2041#, #2/28/2041#)
         Assert.AreEqual(320D, CDec(sales.Select("ma_dai_ly = 'R1-K' AND ma_khach_hang = 'R1-C'")(0)("doanh_thu")))
+        Dim paid As DataRow = Report("frmContractorPaidSummaryBook", #2/1/2041#, #2/28/2041#).Select("VendorID = 'R1-K'")(0)
+        Assert.AreEqual({0D, 70D, 70D}, {CDec(paid("OpenDebit")), CDec(paid("Debit")), CDec(paid("CloseDebit"))})
+        ' The detail book's "form" shows the payments in the payable book's view.
+        Report("frmContractorPaidDetailBook", #2/1/2041#, #2/28/2041#, output:="radForm")
+        Assert.IsEmpty(messages)
+        Dim view As Form = Application.OpenForms.OfType(Of frmPayableSummaryBook_View)().Last()
+        Dim shown As DataTable = CType(Ctl(Of DataGridView)(view, "dgResult").DataSource, DataTable)
+        view.Close()
+        Assert.AreEqual(70D, CDec(shown.Select("ID = 'R1-PC3'")(0)("Debit")))
     End Sub
 
     ''' <summary>Bought 10 at 50 with tax 50; the expense of 40 apportioned to that line.</summary>
