@@ -49,11 +49,9 @@ Public Class FormsSmallVouchersTests
     End Sub
 
     ''' <summary>
-    ''' The tables frmReportViewer shows, after the print form's Accept. The paper setting goes first:
-    ''' with it mShowReportViewer looks up the printer's paper sources, and this machine has no printer.
+    ''' The tables frmReportViewer shows, after the print form's Accept.
     ''' </summary>
     Private Function Printed(print As Form) As List(Of DataTable)
-        ConfigBus.Delete(New ConfigEntity With {.Name = "Paper"})
         print.Show()
         Dim before = Application.OpenForms.OfType(Of frmReportViewer).ToList()
         Click(print, "btnAccept")

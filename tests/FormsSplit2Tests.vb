@@ -14,7 +14,6 @@ Imports PresentationTier
 <TestFixture>
 Public Class FormsSplit2Tests
     Private main As Form
-    Private paper As ConfigEntity
 
     <OneTimeSetUp>
     Public Sub LogIn()
@@ -22,20 +21,15 @@ Public Class FormsSplit2Tests
         DataAccessTier.BaseData.con = Nothing
         ' Without AppConfigs.xml beside the runner the start says so in a message box.
         Answering(DialogResult.OK, AddressOf Session.LogIn)
-        ' The start sets vi-VN with ShortTimePattern "MM/dd/yyyy" (meant: the short date, as
-        ' mSetSystemInfo_V sets it); the forms write dates as MM/dd/yyyy and read them back.
+        ' The forms write dates in the short date pattern mSetSystemInfo_V sets and read them back.
         mSetSystemInfo_V()
         main = New Form With {.IsMdiContainer = True}
         main.Show()
-        ' No printer here: a paper tray setting would make every print ask the printer for it.
-        paper = ConfigBus.GetItemByKey("Paper")
-        If paper IsNot Nothing Then ConfigBus.Delete(paper)
     End Sub
 
     <OneTimeTearDown>
     Public Sub CloseMain()
         main.Close()
-        If paper IsNot Nothing Then ConfigBus.AddNew(paper)
     End Sub
 
     ''' <summary>Opens a voucher form as Command does, for the menu item that starts it.</summary>

@@ -67,10 +67,9 @@ Public Class FormsSplit3Tests
 
     ''' <summary>
     ''' The form's print button, then Accept of frmPrintGeneral ("screen"): the voucher table that
-    ''' frmReportViewer shows. The paper setting goes first (with it the viewer asks the printer).
+    ''' frmReportViewer shows.
     ''' </summary>
     Private Function Printed(f As Form) As DataTable
-        ConfigBus.Delete(New ConfigEntity With {.Name = "Paper"})
         Click(f, "btnPrint")
         Click(Application.OpenForms.OfType(Of frmPrintGeneral).Single(), "btnAccept")
         Dim viewer = Application.OpenForms.OfType(Of frmReportViewer).SingleOrDefault()
