@@ -22,7 +22,7 @@ Public Class MainWindowTests
 
     ''' <summary>
     ''' Runs act; answers No to each message box and to each other dialog, except frmMain, which
-    ''' inMain gets (later, from the message loop) and must close.
+    ''' inMain gets (later, from the message loop) and must end.
     ''' </summary>
     Private Shared Sub LoggingIn(act As Action, Optional inMain As Action(Of Form) = Nothing)
         seen.Clear()
