@@ -15,13 +15,13 @@ Partial Public Class FormsAdminTests
         AddReceipt("T9H1b", #7/3/2019#, "PT190001", rootID:="T9H1")
         FromMenu("frmHistoryVoucher")
         Dim frm = Opened(New frmHistoryVoucher(mItemID))
-        C(Of ComboBox)(frm, "cboMonth").SelectedValue = "7"
-        C(Of ComboBox)(frm, "cboYear").SelectedValue = "2019"
-        Dim master = C(Of DataGridView)(frm, "dgMaster")
+        Member(Of ComboBox)(frm, "cboMonth").SelectedValue = "7"
+        Member(Of ComboBox)(frm, "cboYear").SelectedValue = "2019"
+        Dim master = Member(Of DataGridView)(frm, "dgMaster")
         Assert.AreEqual({"T9H1"}, master.Rows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView)("ID")).ToArray())
         master.CurrentCell = master.Rows(0).Cells(1)
-        Assert.AreEqual(2, C(Of DataGridView)(frm, "dgDetail").Rows.Count)
-        C(Of TextBox)(frm, "txtSearch").Text = "PT18"
+        Assert.AreEqual(2, Member(Of DataGridView)(frm, "dgDetail").Rows.Count)
+        Member(Of TextBox)(frm, "txtSearch").Text = "PT18"
         Click(frm, "btnSearch")
         Assert.AreEqual(0, master.Rows.Count)
         frm.Close()

@@ -49,14 +49,8 @@ Public Class FormsAdminTests
         End Using
     End Sub
 
-    ''' <summary>A control or component of a form by its designer name.</summary>
-    Private Shared Function C(Of T)(frm As Form, name As String) As T
-        Dim p = frm.GetType().GetProperty(name, Flags)
-        Return CType(If(p IsNot Nothing, p.GetValue(frm), frm.GetType().GetField(name, Flags).GetValue(frm)), T)
-    End Function
-
     Private Shared Sub Click(frm As Form, button As String)
-        C(Of Button)(frm, button).PerformClick()
+        Member(Of Button)(frm, button).PerformClick()
     End Sub
 
     ''' <summary>What a click on the menu item of this Command method leaves in mItemID (the item's ID).</summary>
@@ -83,10 +77,10 @@ Public Class FormsAdminTests
         UserBus.AddNew(New UserEntity With {.userID = "T9U1", .userName = "User 1", .passWord = "x"})
         FromMenu("managerUser")
         Dim frm = Opened(New frmManagerUser())
-        Answering(Sub() C(Of ListView)(frm, "lsv").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "T9U1").Selected = True)
+        Answering(Sub() Member(Of ListView)(frm, "lsv").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "T9U1").Selected = True)
         Click(frm, "btnSetPass")
-        C(Of TextBox)(frm, "txtPass").Text = "pw1"
-        C(Of TextBox)(frm, "txtComfirm").Text = "pw1"
+        Member(Of TextBox)(frm, "txtPass").Text = "pw1"
+        Member(Of TextBox)(frm, "txtComfirm").Text = "pw1"
         Click(frm, "btnSave")
         frm.Close()
         Assert.AreNotEqual(0, CheckUser("T9U1", "pw1"))
@@ -103,23 +97,23 @@ Public Class FormsAdminTests
         mUserID = "T9U3" : mPass = "old"
         Try
             Dim frm = Opened(New frmChangePassWord())
-            C(Of TextBox)(frm, "txtOldPass").Text = "bad"
-            C(Of TextBox)(frm, "txtNewPass").Text = "new"
-            C(Of TextBox)(frm, "txtComfirm").Text = "new"
+            Member(Of TextBox)(frm, "txtOldPass").Text = "bad"
+            Member(Of TextBox)(frm, "txtNewPass").Text = "new"
+            Member(Of TextBox)(frm, "txtComfirm").Text = "new"
             Click(frm, "btnAccept")
             Assert.AreNotEqual(0, CheckUser("T9U3", "old"))
-            C(Of TextBox)(frm, "txtOldPass").Text = "old"
+            Member(Of TextBox)(frm, "txtOldPass").Text = "old"
             Click(frm, "btnAccept")
             Assert.AreEqual({True, False}, {CheckUser("T9U3", "new") <> 0, CheckUser("T9U3", "old") <> 0})
 
             mUserID = "admin"
             FromMenu("frmReLogin")
             Dim relog = Opened(New frmReLogin())
-            C(Of TextBox)(relog, "txtUser").Text = "T9U3"
-            C(Of TextBox)(relog, "txtPass").Text = "old"
+            Member(Of TextBox)(relog, "txtUser").Text = "T9U3"
+            Member(Of TextBox)(relog, "txtPass").Text = "old"
             Answering(Sub() Click(relog, "btnLogin"))
             Assert.IsFalse(relog.isOK)
-            C(Of TextBox)(relog, "txtPass").Text = "new"
+            Member(Of TextBox)(relog, "txtPass").Text = "new"
             Click(relog, "btnLogin")
             Assert.AreEqual({"True", "T9U3", "new"}, {relog.isOK.ToString(), mUserID, mPass})
         Finally
@@ -131,12 +125,12 @@ Public Class FormsAdminTests
     <Test>
     Public Sub ManagerMenu_InsertsAChildItem()
         Dim frm = Opened(New frmManagerMenu())
-        Dim trv = C(Of TreeView)(frm, "trv")
+        Dim trv = Member(Of TreeView)(frm, "trv")
         Dim parent = trv.Nodes(0).Nodes(0)
         Answering(Sub() trv.SelectedNode = parent)
-        C(Of ToolStripMenuItem)(frm, "InsertNewToolStripMenuItem").PerformClick()
-        C(Of TextBox)(frm, "txtPrompt").Text = "T9 item"
-        C(Of TextBox)(frm, "txtCommand").Text = "T9command"
+        Member(Of ToolStripMenuItem)(frm, "InsertNewToolStripMenuItem").PerformClick()
+        Member(Of TextBox)(frm, "txtPrompt").Text = "T9 item"
+        Member(Of TextBox)(frm, "txtCommand").Text = "T9command"
         Answering(Sub() Click(frm, "btnSave"))
         frm.Close()
         Dim item = MenuBus.GetItemByCommand("T9command")
@@ -150,7 +144,7 @@ Public Class FormsAdminTests
     Public Sub ManagerUserRight_SavesTickedItems()
         UserBus.AddNew(New UserEntity With {.userID = "T9U4", .userName = "User 4", .passWord = "x"})
         Dim frm = Opened(New frmManagerUserRight("T9U4"))
-        Dim node = C(Of TreeView)(frm, "trv").Nodes(0)
+        Dim node = Member(Of TreeView)(frm, "trv").Nodes(0)
         node.Checked = True
         Answering(Sub() Click(frm, "btnSave"))
         frm.Close()
@@ -170,11 +164,11 @@ Public Class FormsAdminTests
         Assert.IsNotNull(about.BackgroundImage)
         about.Close()
         Dim waiting = Opened(New frmWaiting())
-        Assert.IsNotNull(C(Of PictureBox)(waiting, "PictureBox1").Image)
+        Assert.IsNotNull(Member(Of PictureBox)(waiting, "PictureBox1").Image)
         waiting.Close()
         mServer = "T9server" : mDatabase = "T9db"
         Dim info = Opened(New frmConnectionInfo())
-        Assert.AreEqual({"T9server", "T9db", "admin"}, {"lblServer", "lblDatabase", "lblUser"}.Select(Function(n) C(Of Control)(info, n).Text).ToArray())
+        Assert.AreEqual({"T9server", "T9db", "admin"}, {"lblServer", "lblDatabase", "lblUser"}.Select(Function(n) Member(Of Control)(info, n).Text).ToArray())
         info.Close()
         Dim register = Opened(New frmRegisterSoftWare())
         Assert.AreEqual({"frmRegister2"}, seen)
@@ -193,14 +187,14 @@ Public Class FormsAdminTests
                 .CustomerID = "T9C1", .Amount = d.Item2, .Date = d.Item1, .StoreID = "CH01"})
         Next
         Dim month = Opened(New frmBalanceToNextMonth())
-        C(Of DateTimePicker)(month, "fromMonth").Value = #10/1/2032#
-        C(Of DateTimePicker)(month, "toMonth").Value = #11/1/2032#
+        Member(Of DateTimePicker)(month, "fromMonth").Value = #10/1/2032#
+        Member(Of DateTimePicker)(month, "toMonth").Value = #11/1/2032#
         Answering(Sub() Click(month, "btnAccept"))
         Dim balance = ReceivableBalanceBus.GetItemByKey("T9C1", 2032, "CH01")
         Assert.AreEqual({500.0, 300.0}, {CDbl(balance.Debit10), CDbl(balance.Debit11)})
 
         Dim year = Opened(New frmBalanceToNextYear())
-        C(Of DateTimePicker)(year, "dtpYear").Value = #1/1/2032#
+        Member(Of DateTimePicker)(year, "dtpYear").Value = #1/1/2032#
         Answering(Sub() Click(year, "btnAccept"))
         Assert.AreEqual(1800, CDbl(ReceivableBalanceBus.GetItemByKey("T9C1", 2033, "CH01").OpenDebit))
     End Sub
@@ -213,9 +207,9 @@ Public Class FormsAdminTests
     Public Sub CloseBook_ClosesAndOpensTickedMonths()
         FromMenu("frmCloseBook")
         Dim frm = Opened(New frmCloseBook(mItemID))
-        Answering(Sub() C(Of ComboBox)(frm, "cboYear").SelectedValue = "2019")
-        Dim grid = C(Of DataGridView)(frm, "dgDetail")
-        Dim tickJune = Sub() grid.Rows(5).Cells(C(Of DataGridViewColumn)(frm, "colSelect").Index).Value = True
+        Answering(Sub() Member(Of ComboBox)(frm, "cboYear").SelectedValue = "2019")
+        Dim grid = Member(Of DataGridView)(frm, "dgDetail")
+        Dim tickJune = Sub() grid.Rows(5).Cells(Member(Of DataGridViewColumn)(frm, "colSelect").Index).Value = True
         Assert.AreEqual(12, grid.Rows.Count)
         tickJune()
         Answering(Sub() Click(frm, "btnCloseBook"))
@@ -224,7 +218,7 @@ Public Class FormsAdminTests
         mDateWorking = #6/15/2019#
         Dim month = Opened(New frmBalanceToNextMonth())
         mDateWorking = working
-        Assert.IsFalse(C(Of Button)(month, "btnAccept").Enabled)
+        Assert.IsFalse(Member(Of Button)(month, "btnAccept").Enabled)
         month.Close()
 
         tickJune()
@@ -245,9 +239,9 @@ Public Class FormsAdminTests
         AddReceipt("T9R2", #9/1/2019#, "PT190003")
         FromMenu("frmSortVoucherNumber")
         Dim frm = Opened(New frmSortVoucherNumber(mItemID))
-        C(Of ComboBox)(frm, "cboMonth").SelectedValue = "9"
-        C(Of ComboBox)(frm, "cboYear").SelectedValue = "2019"
-        C(Of DataGridView)(frm, "dgDetail").Rows(0).Cells(C(Of DataGridViewColumn)(frm, "colSelect").Index).Value = True
+        Member(Of ComboBox)(frm, "cboMonth").SelectedValue = "9"
+        Member(Of ComboBox)(frm, "cboYear").SelectedValue = "2019"
+        Member(Of DataGridView)(frm, "dgDetail").Rows(0).Cells(Member(Of DataGridViewColumn)(frm, "colSelect").Index).Value = True
         Answering(Sub() Click(frm, "btnAccept"))
         frm.Close()
         Assert.AreEqual({"PT190002", "PT190001"}, {ReceiptBus.GetItemByKey("T9R1").Number, ReceiptBus.GetItemByKey("T9R2").Number})
@@ -270,12 +264,12 @@ Public Class FormsAdminTests
         AddReceipt("T9R5", #3/5/2033#)
         AddReceipt("T9R6", #4/5/2033#)
         Dim frm = Opened(New frmDeleteData())
-        C(Of RadioButton)(frm, "radByTime").Checked = True
-        C(Of DateTimePicker)(frm, "datFromDate").Value = #3/1/2033#
-        C(Of DateTimePicker)(frm, "datToDate").Value = #3/31/2033#
+        Member(Of RadioButton)(frm, "radByTime").Checked = True
+        Member(Of DateTimePicker)(frm, "datFromDate").Value = #3/1/2033#
+        Member(Of DateTimePicker)(frm, "datToDate").Value = #3/31/2033#
         Answering(Sub() Click(frm, "btnAccept"), DialogResult.Yes,
                   Sub(confirm)
-                      C(Of TextBox)(confirm, "txtPass").Text = mPass
+                      Member(Of TextBox)(confirm, "txtPass").Text = mPass
                       Click(confirm, "btnAccept")
                   End Sub)
         frm.Close()
@@ -291,11 +285,11 @@ Public Class FormsAdminTests
     Public Sub DeleteAllData_OnlyWithTheUsersPassword()
         AddReceipt("T9R7", #5/5/2033#)
         Dim frm = Opened(New frmDeleteAllData())
-        C(Of TextBox)(frm, "txtPass").Text = "wrong"
+        Member(Of TextBox)(frm, "txtPass").Text = "wrong"
         Answering(Sub() Click(frm, "btnAccept"))
         Assert.AreEqual({"Mật khẩu không đúng/Password is invalid"}, seen)
         Assert.IsNotNull(ReceiptBus.GetItemByKey("T9R7"))
-        C(Of TextBox)(frm, "txtPass").Text = mPass
+        Member(Of TextBox)(frm, "txtPass").Text = mPass
         Answering(Sub() Click(frm, "btnAccept"))
         Assert.IsNull(ReceiptBus.GetItemByKey("T9R7"))
     End Sub
@@ -310,8 +304,8 @@ Public Class FormsAdminTests
             .Code = "", .Quantity = 2, .Amount = 40})
         FromMenu("frmUpdateAvgPrice")
         Dim frm = Opened(New frmUpdateAvgPrice(mItemID))
-        C(Of DateTimePicker)(frm, "datFromDate").Value = #2/1/2032#
-        C(Of DateTimePicker)(frm, "datToDate").Value = #2/29/2032#
+        Member(Of DateTimePicker)(frm, "datFromDate").Value = #2/1/2032#
+        Member(Of DateTimePicker)(frm, "datToDate").Value = #2/29/2032#
         Answering(Sub() Click(frm, "btnAccept"))
         Dim line = ExportDetailBus.ListByExportID("T9E1").Rows(0)
         Assert.AreEqual({7.0, 14.0}, {CDbl(line("UnitCostPrice")), CDbl(line("CostAmount"))})
@@ -328,16 +322,16 @@ Public Class FormsAdminTests
         If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
         IO.Directory.CreateDirectory(IO.Path.Combine(folder, "back"))
         Dim toFile = Opened(New frmFromDataToFile())
-        C(Of FolderBrowserDialog)(toFile, "folderBrowser").SelectedPath = folder
+        Member(Of FolderBrowserDialog)(toFile, "folderBrowser").SelectedPath = folder
         Answering(Sub() Click(toFile, "btnSaveFolder"))
-        C(Of RadioButton)(toFile, "radAll").Checked = True
+        Member(Of RadioButton)(toFile, "radAll").Checked = True
         Answering(Sub() Click(toFile, "btnAccept"))
         toFile.Close()
 
         IO.File.Copy(IO.Path.Combine(folder, "Table_ConfigTable.xml"), IO.Path.Combine(folder, "back", "Table_ConfigTable.xml"))
         ConfigBus.Save(New ConfigEntity("T9KEY", "v2", "T9", "admin", Now))
         Dim fromFile = Opened(New frmFromFileToData())
-        C(Of FolderBrowserDialog)(fromFile, "folderBrowser").SelectedPath = IO.Path.Combine(folder, "back")
+        Member(Of FolderBrowserDialog)(fromFile, "folderBrowser").SelectedPath = IO.Path.Combine(folder, "back")
         Answering(Sub() Click(fromFile, "btnFolderData"))
         Answering(Sub() Click(fromFile, "btnAccept"))
         fromFile.Close()

@@ -33,10 +33,6 @@ Public Class FormsListsTests
         Return frm
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>
     ''' As a mouse click: the button takes the focus (the box left is validated), then clicks; the
     ''' messages it shows are answered Yes. Gives their texts.

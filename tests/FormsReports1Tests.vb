@@ -97,10 +97,6 @@ Public Class FormsReports1Tests
         Return texts
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(frm As Control, name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>
     ''' Opens the form as the menu does (Command, with the menu item of the form's command), sets the period, lets choose set its other boxes, checks the
     ''' output option and clicks Print; gives the report table of the frmReportViewer shown.

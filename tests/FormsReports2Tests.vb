@@ -74,10 +74,6 @@ Public Class FormsReports2Tests
         End Using
     End Sub
 
-    Private Shared Function Ctl(Of T As Control)(frm As Control, name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
     ''' <summary>The report table of the frmReportViewer that the last print showed (closed after).</summary>
     Private Shared Function Shown() As DataTable
         Dim viewer As frmReportViewer = Application.OpenForms.OfType(Of frmReportViewer)().Last()

@@ -39,12 +39,8 @@ Public Class FormsSmallVouchersTests
         End Sub
     End Class
 
-    Private Shared Function Find(Of T As Control)(f As Control, name As String) As T
-        Return DirectCast(f.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Shared Sub Click(f As Form, button As String)
-        Find(Of Button)(f, button).PerformClick()
+        Ctl(Of Button)(f, button).PerformClick()
         Application.DoEvents()
     End Sub
 
@@ -83,7 +79,7 @@ Public Class FormsSmallVouchersTests
 
     ''' <summary>The ID of the voucher in the list's first row (new and edited vouchers go there).</summary>
     Private Shared Function ListedID(f As Form) As String
-        Return Find(Of ListView)(f, "lsv").Items(0).SubItems(0).Text
+        Return Ctl(Of ListView)(f, "lsv").Items(0).SubItems(0).Text
     End Function
 
     ''' <summary>
@@ -97,10 +93,10 @@ Public Class FormsSmallVouchersTests
         f.Show()
         Application.DoEvents()
         Click(f, "btnAdd")
-        Dim number = Find(Of TextBox)(f, "txtNumber").Text
+        Dim number = Ctl(Of TextBox)(f, "txtNumber").Text
         StringAssert.EndsWith("0001", number)
         fill(f)
-        Find(Of TextBox)(f, "txtAmount").Text = "100"
+        Ctl(Of TextBox)(f, "txtAmount").Text = "100"
         Click(f, "btnEdit")
         Dim first = ListedID(f)
         Assert.AreEqual(number, item(first).Number)
@@ -109,11 +105,11 @@ Public Class FormsSmallVouchersTests
         Dim again = open()
         again.Show()
         Application.DoEvents()
-        Assert.IsTrue(Find(Of ListView)(again, "lsv").Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems(1).Text = number))
+        Assert.IsTrue(Ctl(Of ListView)(again, "lsv").Items.Cast(Of ListViewItem).Any(Function(i) i.SubItems(1).Text = number))
         again.Close()
 
         Click(f, "btnEdit")
-        Find(Of TextBox)(f, "txtAmount").Text = "250"
+        Ctl(Of TextBox)(f, "txtAmount").Text = "250"
         Click(f, "btnEdit")
         Dim id = ListedID(f)
         Assert.AreEqual(2, CInt(item(first).Status))
@@ -141,21 +137,21 @@ Public Class FormsSmallVouchersTests
 
     <Test>
     Public Sub AddCash_Jobs()
-        VoucherJobs(Function() New frmAddCash("0605"), Sub(f) Find(Of TextBox)(f, "txtDescription").Text = "cash added",
+        VoucherJobs(Function() New frmAddCash("0605"), Sub(f) Ctl(Of TextBox)(f, "txtDescription").Text = "cash added",
                     Function(id) AddCashBus.GetItemByKey(id))
     End Sub
 
     <Test>
     Public Sub AddCashInBank_Jobs()
         BankBus.AddNew(New BankEntity With {.ID = "SV-B", .Name = "Bank"})
-        VoucherJobs(Function() New frmAddCashInBank("0606"), Sub(f) Find(Of TextBox)(f, "txtBankID").Text = "SV-B",
+        VoucherJobs(Function() New frmAddCashInBank("0606"), Sub(f) Ctl(Of TextBox)(f, "txtBankID").Text = "SV-B",
                     Function(id) AddCashInBankBus.GetItemByKey(id))
     End Sub
 
     <Test>
     Public Sub AddDebitCustomer_JobsAndPrint()
         CustomerBus.AddNew(New CustomerEntity With {.ID = "SV-C1", .Name = "Customer"})
-        VoucherJobs(Function() New frmAddDebitCustomer("0608"), Sub(f) Find(Of TextBox)(f, "txtObjectID").Text = "SV-C1",
+        VoucherJobs(Function() New frmAddDebitCustomer("0608"), Sub(f) Ctl(Of TextBox)(f, "txtObjectID").Text = "SV-C1",
                     Function(id) AddDebitCustomerBus.GetItemByKey(id), AddressOf PrintButton)
     End Sub
 
@@ -169,11 +165,11 @@ Public Class FormsSmallVouchersTests
         Dim f As New frmAddDebitCustomer("0608")
         f.Show()
         Application.DoEvents()
-        Find(Of DateTimePicker)(f, "dtpThang").Value = #3/1/2032#
+        Ctl(Of DateTimePicker)(f, "dtpThang").Value = #3/1/2032#
         Click(f, "btnAdd")
-        CloseDateBus.AddNew(New CloseDateEntity With {.Date = Find(Of DateTimePicker)(f, "dtpDate").Value.Date, .IsClosed = True})
-        Find(Of TextBox)(f, "txtObjectID").Text = "SV-C4"
-        Find(Of TextBox)(f, "txtAmount").Text = "100"
+        CloseDateBus.AddNew(New CloseDateEntity With {.Date = Ctl(Of DateTimePicker)(f, "dtpDate").Value.Date, .IsClosed = True})
+        Ctl(Of TextBox)(f, "txtObjectID").Text = "SV-C4"
+        Ctl(Of TextBox)(f, "txtAmount").Text = "100"
         Click(f, "btnEdit")
         Assert.AreEqual(1, boxes.Texts.Count)
         Assert.IsEmpty(AddDebitCustomerBus.ListByMonthYear(3, 2032, "admin"))
@@ -181,7 +177,7 @@ Public Class FormsSmallVouchersTests
 
     <Test>
     Public Sub AddDebitEmployee_Jobs()
-        VoucherJobs(Function() New frmAddDebitEmployee("0610"), Sub(f) Find(Of TextBox)(f, "txtObjectID").Text = "ADMIN",
+        VoucherJobs(Function() New frmAddDebitEmployee("0610"), Sub(f) Ctl(Of TextBox)(f, "txtObjectID").Text = "ADMIN",
                     Function(id) AddDebitEmployeeBus.GetItemByKey(id))
     End Sub
 
@@ -191,8 +187,8 @@ Public Class FormsSmallVouchersTests
         IncomeBus.AddNew(New IncomeEntity With {.ID = "SV-I", .Name = "Interest"})
         VoucherJobs(Function() New frmIncomeVoucher("0607"),
                     Sub(f)
-                        Find(Of TextBox)(f, "txtObjectID").Text = "SV-C2"
-                        Find(Of TextBox)(f, "txtIncomeID").Text = "SV-I"
+                        Ctl(Of TextBox)(f, "txtObjectID").Text = "SV-C2"
+                        Ctl(Of TextBox)(f, "txtIncomeID").Text = "SV-I"
                     End Sub,
                     Function(id) IncomeVoucherBus.GetItemByKey(id), AddressOf PrintButton)
     End Sub
@@ -206,7 +202,7 @@ Public Class FormsSmallVouchersTests
     Private Sub BalanceJobs(f As Form, id As String, amountColumn As String, stored As Func(Of Object))
         f.Show()
         Application.DoEvents()
-        Dim dg = Find(Of DataGridView)(f, "dg")
+        Dim dg = Ctl(Of DataGridView)(f, "dg")
         Dim row = Function() dg.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = id)
         Click(f, "btnEdit")
         row().Cells(amountColumn).Value = 500
@@ -248,8 +244,8 @@ Public Class FormsSmallVouchersTests
         Dim f As New frmApportionFromPayment(1500, "SV-P1", 1, String.Empty)
         f.Show()
         Application.DoEvents()
-        Assert.AreEqual(mFormatNumber(1500, mIntDigit_Amount), Find(Of Label)(f, "lblAmount_Value").Text)
-        Assert.AreEqual(0, Find(Of DataGridView)(f, "dgDetail").Rows.Count)
+        Assert.AreEqual(mFormatNumber(1500, mIntDigit_Amount), Ctl(Of Label)(f, "lblAmount_Value").Text)
+        Assert.AreEqual(0, Ctl(Of DataGridView)(f, "dgDetail").Rows.Count)
         Assert.IsEmpty(boxes.Texts)
     End Sub
 End Class

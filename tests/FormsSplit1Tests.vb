@@ -50,23 +50,17 @@ Public Class FormsSplit1Tests
         Return frm
     End Function
 
-    ''' <summary>A control of the form by its designer name.</summary>
-    Private Shared Function Ctl(Of T)(frm As Form, name As String) As T
-        Dim p = frm.GetType().GetProperty(name, Flags)
-        Return CType(If(p IsNot Nothing, p.GetValue(frm), frm.GetType().GetField(name, Flags).GetValue(frm)), T)
-    End Function
-
     Private Shared Function Box(frm As Form, name As String) As Control
-        Return Ctl(Of Control)(frm, name)
+        Return Member(Of Control)(frm, name)
     End Function
 
     Private Shared Sub Click(frm As Form, name As String, Optional answer As DialogResult = DialogResult.OK)
-        Answering(AddressOf Ctl(Of Button)(frm, name).PerformClick, answer)
+        Answering(AddressOf Member(Of Button)(frm, name).PerformClick, answer)
     End Sub
 
     ''' <summary>Runs the button's Click handlers although the button is disabled.</summary>
     Private Shared Sub RaiseClick(frm As Form, name As String)
-        Answering(Sub() GetType(Button).GetMethod("OnClick", Flags).Invoke(Ctl(Of Button)(frm, name), {EventArgs.Empty}))
+        Answering(Sub() GetType(Button).GetMethod("OnClick", Flags).Invoke(Member(Of Button)(frm, name), {EventArgs.Empty}))
     End Sub
 
     ''' <summary>What a click on the menu item of this Command method leaves in mItemID, which the form is opened with.</summary>
@@ -104,7 +98,7 @@ Public Class FormsSplit1Tests
             .CustomerName = "S1 customer", .Status = 1, .RootID = "S1-E0", .StoreID = mStoreID, .UserID = mUserID, .UpdateTime = Now})
         FromMenu("frmExport")
         Using frm = Opened(New frmSearchVoucher(CommandStrings_Export, 1, mDateWorking.Month, mDateWorking.Year))
-            Dim grid = Ctl(Of DataGridView)(frm, "dgResult")
+            Dim grid = Member(Of DataGridView)(frm, "dgResult")
             Dim row = grid.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells(0).Value) = "S1-E0")
             Assert.AreEqual("9990", row.Cells(1).Value)
             grid.CurrentCell = row.Cells(1)
@@ -141,7 +135,7 @@ Public Class FormsSplit1Tests
             Dim number = Box(frm, "txtNumber").Text
             Box(frm, "txtDat").Text = FirstDay
             Box(frm, "txtObjectName").Text = "S1 customer 2"
-            Dim lines = CType(Ctl(Of DataGridView)(frm, "dgDetail").DataSource, DataTable)
+            Dim lines = CType(Member(Of DataGridView)(frm, "dgDetail").DataSource, DataTable)
             Dim line = lines.NewRow
             line("ProductID") = "S1-P2" : line("Quantity") = 3 : line("UnitPrice") = 5 : line("Amount") = 15
             lines.Rows.Add(line)

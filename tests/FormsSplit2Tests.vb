@@ -41,10 +41,6 @@ Public Class FormsSplit2Tests
         Return frm
     End Function
 
-    Private Shared Function Ctl(Of T As Control)(ByVal frm As Form, ByVal name As String) As T
-        Return CType(frm.Controls.Find(name, True)(0), T)
-    End Function
-
     Private Shared Sub Click(ByVal frm As Form, ByVal name As String, Optional ByVal answer As DialogResult = DialogResult.OK)
         Answering(answer, Sub() Ctl(Of Button)(frm, name).PerformClick())
     End Sub

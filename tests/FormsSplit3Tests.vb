@@ -38,13 +38,8 @@ Public Class FormsSplit3Tests
 
     Private boxes As MessageBoxes
 
-    ''' <summary>A control by its field (frmReceipt's controls are named by hidden strings).</summary>
-    Private Shared Function Ctl(Of T)(f As Form, name As String) As T
-        Return CType(f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), T)
-    End Function
-
     Private Shared Sub Click(f As Form, button As String)
-        Ctl(Of Button)(f, button).PerformClick()
+        Member(Of Button)(f, button).PerformClick()
         Application.DoEvents()
     End Sub
 
@@ -56,12 +51,12 @@ Public Class FormsSplit3Tests
 
     Private Shared Sub Fill(f As Form, ParamArray fieldsAndTexts() As String)
         For i As Integer = 0 To fieldsAndTexts.Length - 1 Step 2
-            Ctl(Of TextBox)(f, fieldsAndTexts(i)).Text = fieldsAndTexts(i + 1)
+            Member(Of TextBox)(f, fieldsAndTexts(i)).Text = fieldsAndTexts(i + 1)
         Next
     End Sub
 
     Private Shared Sub SelectFirst(f As Form, list As String)
-        Ctl(Of ListView)(f, list).Items(0).Selected = True
+        Member(Of ListView)(f, list).Items(0).Selected = True
         Application.DoEvents()
     End Sub
 
@@ -105,13 +100,13 @@ Public Class FormsSplit3Tests
         mStoreID = String.Empty
         Dim f = Shown(New frmReceiptBank("0603"))
         Click(f, "btnAdd")
-        Dim number = Ctl(Of TextBox)(f, "txtNumber").Text
+        Dim number = Member(Of TextBox)(f, "txtNumber").Text
         StringAssert.EndsWith(ReceiptBankBus.GetNewNumberReceiptBank(mDateWorking.Month, mDateWorking.Year, mStoreID), number)
         Fill(f, "txtBankID", "S3-B1", "txtObjectName", "S3 customer", "txtAmount", "1500")
         Click(f, "btnEdit")
         Dim rows = ReceiptBankBus.GetListTable().Select("Number = '" & number & "' AND Status = 1")
         Assert.AreEqual({1500.0, 1.0}, {CDbl(rows.Single()("Amount")), CDbl(rows.Single()("ReceiptBankType"))})
-        Assert.AreEqual(1, Ctl(Of ListView)(f, "lsv").Items.Count)
+        Assert.AreEqual(1, Member(Of ListView)(f, "lsv").Items.Count)
         Dim print = Printed(f).Rows(0)
         Assert.AreEqual(number, print("So_chung_tu"))
         Assert.AreEqual(1500, CDbl(print("So_tien")))
@@ -134,7 +129,7 @@ Public Class FormsSplit3Tests
     Public Sub PaymentBank_AddedAndSaved()
         Dim f = SavedPaymentBank("S3-V1")
         Dim saved = CurrentPaymentBank("S3-V1")
-        Assert.AreEqual({"1", Ctl(Of TextBox)(f, "txtNumber").Text}, {CStr(saved.PaymentBankType), saved.Number})
+        Assert.AreEqual({"1", Member(Of TextBox)(f, "txtNumber").Text}, {CStr(saved.PaymentBankType), saved.Number})
         Assert.AreEqual(2500, CDbl(saved.Amount))
     End Sub
 
@@ -149,7 +144,7 @@ Public Class FormsSplit3Tests
         Dim oldID = CurrentPaymentBank("S3-V2").ID
         Fill(f, "txtObjectName", String.Empty)
         SelectFirst(f, "lsv")
-        Assert.AreEqual("S3 vendor", Ctl(Of TextBox)(f, "txtObjectName").Text)
+        Assert.AreEqual("S3 vendor", Member(Of TextBox)(f, "txtObjectName").Text)
         Click(f, "btnEdit")
         Fill(f, "txtAmount", "2700")
         Click(f, "btnEdit")
@@ -169,23 +164,23 @@ Public Class FormsSplit3Tests
             .CustomerID = "S3-C1", .ObjectName = "S3 customer", .Amount = 1200, .StoreID = mStoreID, .ReceiptType = "1", .UserID = mUserID})
         Dim number = ReceiptBus.GetNewNumberReceipt(mDateWorking.Month, mDateWorking.Year, mStoreID)
         Dim f = Shown(New frmReceipt("0601"))
-        StringAssert.EndsWith(number, Ctl(Of TextBox)(f, "txtNumber").Text)
-        Dim listed = Ctl(Of ListView)(f, "lstInformation").Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "S3-R1")
+        StringAssert.EndsWith(number, Member(Of TextBox)(f, "txtNumber").Text)
+        Dim listed = Member(Of ListView)(f, "lstInformation").Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "S3-R1")
         Click(f, "btnCancel")
         listed.Selected = False
         listed.Selected = True
         Application.DoEvents()
-        Assert.AreEqual({"S3 customer", "S3-C1"}, {Ctl(Of TextBox)(f, "txtObjectName").Text, Ctl(Of TextBox)(f, "txtCustomerID").Text})
+        Assert.AreEqual({"S3 customer", "S3-C1"}, {Member(Of TextBox)(f, "txtObjectName").Text, Member(Of TextBox)(f, "txtCustomerID").Text})
     End Sub
 
     ''' <summary>An order of the month shown (its list is the month's), added through the form.</summary>
     Private Shared Function SavedOrderVendor(vendorID As String, month As Date) As frmOrderVendor
         ProductBus.Save(New ProductEntity With {.ID = "S3-P1", .Name = "S3 product", .UnitID = "KG", .UnitID2 = "KG", .UnitIn = "KG", .UnitOut = "KG"})
         Dim f = Shown(New frmOrderVendor("0401"))
-        Ctl(Of DateTimePicker)(f, "dtpMonth").Value = month
+        Member(Of DateTimePicker)(f, "dtpMonth").Value = month
         Click(f, "btnAdd")
         Fill(f, "txtObjectID", vendorID, "txtObjectName", "S3 vendor")
-        Dim lines = CType(Ctl(Of DataGridView)(f, "dgDetail").DataSource, DataTable)
+        Dim lines = CType(Member(Of DataGridView)(f, "dgDetail").DataSource, DataTable)
         Dim line = lines.NewRow()
         line("ProductID") = "S3-P1" : line("Quantity") = 3 : line("UnitPrice") = 100 : line("Amount") = 300
         lines.Rows.Add(line) : lines.Rows.Add(lines.NewRow())
@@ -224,8 +219,8 @@ Public Class FormsSplit3Tests
         SavedOrderVendor("S3-V2", month).Dispose()
         Dim oldID = CurrentOrders("S3-V2", month).Single().ID
         Dim f = Shown(New frmOrderVendor("0401"))
-        Ctl(Of DateTimePicker)(f, "dtpMonth").Value = month
-        Assert.AreEqual("S3 vendor", Ctl(Of TextBox)(f, "txtObjectName").Text)
+        Member(Of DateTimePicker)(f, "dtpMonth").Value = month
+        Assert.AreEqual("S3 vendor", Member(Of TextBox)(f, "txtObjectName").Text)
         Click(f, "btnEdit")
         Fill(f, "txtObjectName", "S3 vendor 2")
         Click(f, "btnEdit")
@@ -246,8 +241,8 @@ Public Class FormsSplit3Tests
     Public Sub Import_OpensAndStartsAPurchase()
         Dim f = Shown(New frmImport("0402"))
         Click(f, "btnAdd")
-        StringAssert.StartsWith(ImportTypeBus.GetItemByKey(1).Name & "/", Ctl(Of TextBox)(f, "txtNumber").Text)
-        Assert.IsFalse(Ctl(Of Button)(f, "btnDelete").Enabled)
+        StringAssert.StartsWith(ImportTypeBus.GetItemByKey(1).Name & "/", Member(Of TextBox)(f, "txtNumber").Text)
+        Assert.IsFalse(Member(Of Button)(f, "btnDelete").Enabled)
     End Sub
 
     Private Shared Function ProductList(productID As String) As frmProductList
@@ -257,7 +252,7 @@ Public Class FormsSplit3Tests
     End Function
 
     Private Shared Function Listed(f As Form) As String()
-        Return Ctl(Of ListView)(f, "lsvProductList").Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+        Return Member(Of ListView)(f, "lsvProductList").Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
     End Function
 
     ''' <summary>The products are listed; one is added through the form and saved with its category's units.</summary>
@@ -267,7 +262,7 @@ Public Class FormsSplit3Tests
         CollectionAssert.Contains(Listed(f), "S3-PL1")
         Click(f, "btnAdd")
         Fill(f, "txtID", "S3-PL2", "txtName", "S3 second")
-        Ctl(Of ComboBox)(f, "cboCategories").SelectedValue = "S3-CAT"
+        Member(Of ComboBox)(f, "cboCategories").SelectedValue = "S3-CAT"
         Click(f, "btnEdit")
         Assert.AreEqual({"S3 second", "KG"}, {ProductBus.GetItemByKey("S3-PL2").Name, ProductBus.GetItemByKey("S3-PL2").UnitID})
         CollectionAssert.Contains(Listed(f), "S3-PL2")
@@ -280,9 +275,9 @@ Public Class FormsSplit3Tests
         Fill(f, "txtSearch", "S3-PE")
         Click(f, "btnSearch")
         Assert.AreEqual({"S3-PE1"}, Listed(f))
-        Dim list = Ctl(Of ListView)(f, "lsvProductList")
+        Dim list = Member(Of ListView)(f, "lsvProductList")
         list.GetType().GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
-        Assert.AreEqual("S3 first", Ctl(Of TextBox)(f, "txtName").Text)
+        Assert.AreEqual("S3 first", Member(Of TextBox)(f, "txtName").Text)
         Click(f, "btnEdit")
         Fill(f, "txtName", "S3 renamed")
         Click(f, "btnEdit")

@@ -33,7 +33,7 @@ Public Class MainWindowTests
                     For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal AndAlso Not done.Contains(x)).ToArray()
                         If TypeOf f Is SOLRIFEN.frmMain Then
                             ' Once its Load has run: the menu built, the waiting form gone.
-                            If C(Of MenuStrip)(f, "MenuStrip").Items.Count = 0 OrElse mFrmWaiting IsNot Nothing Then Continue For
+                            If Member(Of MenuStrip)(f, "MenuStrip").Items.Count = 0 OrElse mFrmWaiting IsNot Nothing Then Continue For
                             f.BeginInvoke(inMain, f)
                         Else
                             Dim text = f.GetType().GetField("msgbox_text", Flags)
@@ -48,19 +48,14 @@ Public Class MainWindowTests
         End Using
     End Sub
 
-    Private Shared Function C(Of T)(frm As Object, name As String) As T
-        Dim p = frm.GetType().GetProperty(name, Flags)
-        Return CType(If(p IsNot Nothing, p.GetValue(frm), frm.GetType().GetField(name, Flags).GetValue(frm)), T)
-    End Function
-
     ''' <summary>frmLogin's OK with this user and password.</summary>
     Private Shared Sub LogIn(user As String, pass As String, Optional inMain As Action(Of Form) = Nothing)
         ' frmLogin ends the program when the licence library is not beside it; here the program is the runner.
         Dim protect = Application.StartupPath & "\VELRIVIA.Protect.DLL"
         If Not IO.File.Exists(protect) Then IO.File.Copy(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "VELRIVIA.Protect.dll"), protect)
         Dim login As New SOLRIFEN.frmLogin
-        C(Of TextBox)(login, "txtUser").Text = user
-        C(Of TextBox)(login, "txtPass").Text = pass
+        Member(Of TextBox)(login, "txtUser").Text = user
+        Member(Of TextBox)(login, "txtPass").Text = pass
         LoggingIn(Sub() login.GetType().GetMethod("btnOk_Click", Flags).Invoke(login, {login, EventArgs.Empty}), inMain)
         login.Dispose()
     End Sub
@@ -91,9 +86,9 @@ Public Class MainWindowTests
         AddHandler Application.ThreadException, unhandled
         LogIn("admin", "admin",
               Sub(main)
-                  Dim menu = C(Of MenuStrip)(main, "MenuStrip")
-                  company = C(Of ToolStripItem)(main, "stalblCompanyInfo").Text
-                  tools = C(Of ToolStrip)(main, "tbr").Items.OfType(Of ToolStripButton).Count
+                  Dim menu = Member(Of MenuStrip)(main, "MenuStrip")
+                  company = Member(Of ToolStripItem)(main, "stalblCompanyInfo").Text
+                  tools = Member(Of ToolStrip)(main, "tbr").Items.OfType(Of ToolStripButton).Count
                   commands = Items(menu.Items).Select(Function(i) CStr(i.Tag)).Where(Function(c) c <> "").ToList()
                   For Each name In commands.Where(Function(c) c <> "Quit")
                       CloseChildren(main)

@@ -21,4 +21,16 @@ Public Module Session
         mPass = "admin"
         mStoreID = BussinessTier.User_StoreBus.GetItemByUser_Primary(mUserID, True).StoreID & ""
     End Sub
+
+    ''' <summary>A control of the form (or of a control within it) by its name.</summary>
+    Public Function Ctl(Of T As Control)(frm As Control, name As String) As T
+        Return CType(frm.Controls.Find(name, True)(0), T)
+    End Function
+
+    ''' <summary>A control or component of a form by its designer member (property or field).</summary>
+    Public Function Member(Of T)(frm As Object, name As String) As T
+        Const flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim p = frm.GetType().GetProperty(name, flags)
+        Return CType(If(p IsNot Nothing, p.GetValue(frm), frm.GetType().GetField(name, flags).GetValue(frm)), T)
+    End Function
 End Module
