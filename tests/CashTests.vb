@@ -122,4 +122,15 @@ Public Class CashTests
         Assert.AreEqual("0004", ReceiptBus.GetNewNumberReceipt(8, 2030, Store))
     End Sub
 
+    <Test>
+    Public Sub NewNumbers_KeepFourDigits_ThirdOfAMonthIs0003()
+        For day = 1 To 2
+            AddCashBus.AddNew(New AddCashEntity With {.ID = "CASH-AC" & day, .RootID = "CASH-AC" & day, .Status = 1, .Amount = 1,
+                .Date = New Date(2030, 9, day), .Number = "NT3009" & AddCashBus.GetNewNumberAddCash(9, 2030, Store), .StoreID = Store})
+        Next
+        Assert.AreEqual("NT30090002", AddCashBus.GetItemByKey("CASH-AC2").Number)
+        Assert.AreEqual("0003", AddCashBus.GetNewNumberAddCash(9, 2030, Store))
+        Assert.AreEqual("0001", OrderVendorBus.GetNewNumberOrderVendor(9, 2030, Store))
+    End Sub
+
 End Class

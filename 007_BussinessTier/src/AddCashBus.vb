@@ -214,7 +214,7 @@ Public Class AddCashBus
                 NewNumber = Right(NewNumber, 4)
                 ' CInt throws when those four characters are not digits, and the Catch turns that
                 ' into an empty result. A value ending in 1234 gives 1235.
-                NewNumber = "" & CType(CInt(NewNumber) + 1, String)
+                NewNumber = "000" & CType(CInt(NewNumber) + 1, String)
                 NewNumber = Right(NewNumber, 4)
                 NewNumber = NewNumber
                 Return NewNumber

@@ -211,7 +211,7 @@ Public Class AddCashInBankBus
                 NewNumber = Right(NewNumber, 4)
                 ' Non-digit characters make CInt throw, which ends in the Catch. A value ending in
                 ' 0999 becomes 999, plus 1, giving 1000.
-                NewNumber = "" & CType(CInt(NewNumber) + 1, String)
+                NewNumber = "000" & CType(CInt(NewNumber) + 1, String)
                 NewNumber = Right(NewNumber, 4)
                 NewNumber = NewNumber
                 Return NewNumber

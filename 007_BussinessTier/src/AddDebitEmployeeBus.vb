@@ -239,9 +239,9 @@ Public Class AddDebitEmployeeBus
                     ' Only the last 4 characters act as the counter. For example, NPP0042 gives
                     ' 0042.
                     value = Strings.Right(value, 4)
-                    ' The sum is not zero-padded, so 0042 becomes "43". CInt throws into the Catch
+                    ' The sum is zero-padded, so 0042 becomes "0043". CInt throws into the Catch
                     ' when those 4 characters are not numeric.
-                    value = "" & (CInt(value) + 1)
+                    value = "000" & (CInt(value) + 1)
                     ' Keeps at most 4 characters, so 9999 + 1 = 10000 becomes "0000".
                     value = Strings.Right(value, 4)
                     strNumber = value

@@ -270,13 +270,13 @@ Public Class ExportBus
             End If
 
             ' Only the last four characters are incremented. "EX0012" gives 12 + 1 = 13, returned
-            ' as "13". "9999" gives 10000, which Right trims to "0000". A last number shorter than
+            ' as "0013". "9999" gives 10000, which Right trims to "0000". A last number shorter than
             ' four characters, or no row at all, gives "0001".
             If _lastID.Length >= 4 Then
                 Dim a As String = String.Empty
 
                 a = Right(_lastID, 4)
-                a = "" & (CInt(a) + 1)
+                a = "000" & (CInt(a) + 1)
                 a = Right(a, 4)
 
                 result = a

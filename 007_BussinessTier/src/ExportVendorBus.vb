@@ -250,7 +250,7 @@ Public Class ExportVendorBus
                     strNumber = strNumber.Substring(0, 4)
                     ' CInt throws when the first four characters are not a number. The handler
                     ' below turns that into an empty string.
-                    strNumber = "0" & CStr(CInt(strNumber) + 1)
+                    strNumber = "000" & CStr(CInt(strNumber) + 1)
                     ' Keeps the last four characters, which drops the fifth digit once the count
                     ' passes 9999.
                     strNumber = Right(strNumber, 4)

@@ -175,11 +175,11 @@ Public Class IncomeVoucherBus
             End If
 
             ' This takes the last four characters, adds 1 and keeps the last four again. For
-            ' example, "00123" becomes "0123", then 124, then "124", which is not padded back to
-            ' four digits. "9999" becomes 10000, then "0000".
+            ' example, "00123" becomes "0123", then 124, then "000124" and "0124". "9999" becomes
+            ' 10000, then "0000".
             If number9.Length >= 4 Then
                 number9 = Right(number9, 4)
-                number9 = "" & (CInt(number9) + 1)
+                number9 = "000" & (CInt(number9) + 1)
                 number9 = Right(number9, 4)
                 numberFinal = number9
                 Return numberFinal

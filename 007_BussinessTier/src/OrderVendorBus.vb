@@ -292,8 +292,8 @@ Public Class OrderVendorBus
 
     ''' <summary>
     ''' Proposes the next order number for a store in a given month and year, based on the value the
-    ''' procedure returns. Returns "" when there is no DataSet, no row, or a value shorter than four
-    ''' characters.
+    ''' procedure returns. Returns "" when there is no DataSet, and "0001" for no row or a value shorter than
+    ''' four characters.
     ''' </summary>
     Public Shared Function GetNewNumberOrderVendor(ByVal month As Integer, ByVal year As Integer, ByVal storeID As String) As String
         Try
@@ -312,16 +312,16 @@ Public Class OrderVendorBus
             End If
             ' Only the last four characters count as the sequence, so any longer prefix is
             ' dropped. Example: "0041" gives 41 + 1 = 42, then "0042". "0123" gives 124, then
-            ' "00124", then "0124".
+            ' "000124", then "0124".
             If (_num.Length >= 4) Then
                 _num = Right(_num, 4)
-                ' & binds looser than +, so the increment runs before the "00" pad is added.
-                _num = "00" & CInt(_num) + 1
+                ' & binds looser than +, so the increment runs before the "000" pad is added.
+                _num = "000" & CInt(_num) + 1
                 _num = Right(_num, 4)
                 number = _num
                 Return number
             Else
-                Return ""
+                Return "0001"
             End If
         Catch ex As Exception
             MsgBox(ex.ToString())

@@ -310,13 +310,13 @@ Public Class PaymentBankBus
                 _str = ds.Tables(0).Rows(0).Item(0).ToString
             End If
             ' Any maximum shorter than seven characters is treated like no rows at all and gives
-            ' PBA0001. Example: PBA0012 keeps 0012, adds one to get 13, pads it to 0013 and trims
+            ' PBA0001. Example: PBA0012 keeps 0012, adds one to get 13, pads it to 00013 and trims
             ' it to four digits.
             If _str.Length >= 7 Then
                 _str = Microsoft.VisualBasic.Right(_str, 4)
                 ' CInt throws if the last four characters are not digits, and control moves to the
-                ' Catch. At 9999 the sum 10000 becomes 0010000 and trims to 0000.
-                _str = "00" & CStr(CInt(_str) + 1)
+                ' Catch. At 9999 the sum 10000 becomes 00010000 and trims to 0000.
+                _str = "000" & CStr(CInt(_str) + 1)
                 _str = Microsoft.VisualBasic.Right(_str, 4)
                 number = _str
                 Return number

@@ -293,8 +293,8 @@ Public Class PaymentBus
             If _str.Length >= 4 Then
                 _str = Microsoft.VisualBasic.Right(_str, 4)
                 ' CInt throws on non-digit characters, which ends in the Catch. At 9999 the result
-                ' 0010000 trims to 0000.
-                _str = "00" & CStr(CInt(_str) + 1)
+                ' 00010000 trims to 0000.
+                _str = "000" & CStr(CInt(_str) + 1)
                 _str = Microsoft.VisualBasic.Right(_str, 4)
                 number = _str
                 Return number

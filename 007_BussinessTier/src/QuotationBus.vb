@@ -266,7 +266,7 @@ Public Class QuotationBus
             ' characters are not numeric, CInt throws and the Catch returns an empty string.
             If strCode.Length >= 4 Then
                 strCode = Right(strCode, 4)
-                strCode = "00" + CStr(CInt(strCode) + 1)
+                strCode = "000" + CStr(CInt(strCode) + 1)
                 strCode = Right(strCode, 4)
                 strNumber = strCode
                 Return strNumber
