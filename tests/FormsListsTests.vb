@@ -240,28 +240,39 @@ Public Class FormsListsTests
         Click(frm, "btnAccept")
         Assert.AreEqual("T15PICK", type.GetField(result).GetValue(frm))
     End Sub
-    ''' <summary>frmVendorList's Excel export: the workbook copied from its template holds the vendors, one row each, from row 2.</summary>
+    ''' <summary>
+    ''' The customer and vendor lists' Excel exports: each copies its template, shipped in Reports beside
+    ''' the program, into Temp and writes the list there below the template's header row.
+    ''' </summary>
     <Test>
-    Public Sub VendorList_ExportWritesTheListToAWorkbook()
-        mItemID = "0212"
+    Public Sub CustomerAndVendorLists_ExportIntoWorkbooksInTemp()
+        BussinessTier.CustomerBus.AddNew(New EntityTier.CustomerEntity With {.ID = "T15XLC", .Name = "Khách hàng Excel", .Tel = "0808"})
         BussinessTier.VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = "T15XL", .Name = "Nhà cung cấp Excel", .Tel = "0909"})
-        Dim dir As String = Path.Combine(Path.GetTempPath(), "lists-xl-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(dir)
-        File.WriteAllText(Path.Combine(dir, "Template_Vendor_EN.xls"), "Mã,Tên" & vbLf)
+        ' The program's folder is the runner's here; the build puts SOLRIFEN.exe, Reports and Temp beside the tests.
+        Dim dir As String = TestContext.CurrentContext.TestDirectory
+        Dim before As String() = Directory.GetFiles(Path.Combine(dir, "Temp"))
         Dim folders As String() = {mStrReportFolder, mTempFolder}
-        mStrReportFolder = dir
-        mTempFolder = dir
+        mStrReportFolder = dir & "\Reports"
+        mTempFolder = dir & "\Temp"
         Try
-            Dim frm As Form = Open("frmVendorList")
+            mItemID = "0210"
+            Dim frm As Form = Open("frmCustomerList")
+            Click(frm, "btnExportExcel")
+            frm.Close()
+            mItemID = "0212"
+            frm = Open("frmVendorList")
             Click(frm, "btnExportExcel")
             frm.Close()
         Finally
             mStrReportFolder = folders(0)
             mTempFolder = folders(1)
         End Try
-        Dim book As String = Directory.GetFiles(dir, "Template_Vendor_EN_*.xls").Single()
-        Dim lines As String() = File.ReadAllLines(book)
-        Assert.AreEqual("Mã,Tên", lines(0))
-        Assert.IsTrue(lines.Skip(1).Any(Function(l) l.StartsWith("T15XL,Nhà cung cấp Excel,,0909")))
+        Dim written As String() = Directory.GetFiles(Path.Combine(dir, "Temp")).Except(before).ToArray()
+        Dim customers As String() = File.ReadAllLines(written.Single(Function(f) Path.GetFileName(f).StartsWith("ds-kh")))
+        StringAssert.StartsWith("ID,Name,Address,Tel", customers(0))
+        Assert.IsTrue(customers.Skip(1).Any(Function(l) l.StartsWith("T15XLC,Khách hàng Excel,,0808")))
+        Dim vendors As String() = File.ReadAllLines(written.Single(Function(f) Path.GetFileName(f).StartsWith("Template_Vendor_EN_")))
+        StringAssert.StartsWith("ID,Name,Address,Tel", vendors(0))
+        Assert.IsTrue(vendors.Skip(1).Any(Function(l) l.StartsWith("T15XL,Nhà cung cấp Excel,,0909")))
     End Sub
 End Class

@@ -60,7 +60,7 @@ Public Class FormsReports1Tests
         InnerExportBus.AddNew(New InnerExportEntity With {.ID = "R1-IE", .RootID = "R1-IE", .Status = 1, .Date = #2/15/2041#, .CustomerID = "R1-C", .EmployeeID = "R1-E", .StoreID = S})
         InnerExportDetailBus.AddNew(New InnerExportDetailEntity With {.ID = "R1-IED", .InnerExportID = "R1-IE", .StoreID = S, .ProductID = "R1-P", .Code = "", .Quantity = 2, .UnitPrice = 90, .Amount = 180, .CostAmount = 100})
         tempFolder = mTempFolder
-        mTempFolder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "solrifen-r1")).FullName
+        mTempFolder = Path.Combine(TestContext.CurrentContext.TestDirectory, "Temp")
     End Sub
 
     <OneTimeTearDown>

@@ -44,7 +44,7 @@ Public Class FormsReports2Tests
         PaymentBus.AddNew(New PaymentEntity With {.ID = "R2-PY", .RootID = "R2-PY", .Status = 1, .PaymentType = 1, .VendorID = "R2-V",
             .Amount = 120, .Date = #3/15/2042#, .Number = "0001", .StoreID = S})
         tempFolder = mTempFolder
-        mTempFolder = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "solrifen-r2")).FullName
+        mTempFolder = IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "Temp")
     End Sub
 
     <OneTimeTearDown>
