@@ -372,7 +372,7 @@ Public Module SMmodule
     ''' -----------------------------------------------------------------------------
     Public Function mShowMessage(ByVal messageID As String, Optional ByVal mCONST_TYPE As String = "", Optional ByVal text As String = "", Optional ByVal caption As String = "") As DialogResult
         ' mCONST_TYPE picks the buttons and the icon, and an empty type shows OK with the
-        ' information icon. A value not listed shows nothing and returns DialogResult.None.
+        ' information icon. A value not listed (such as a title text) shows the default's box.
         Select Case mCONST_TYPE
             Case String.Empty ' Default
                 Return MessageBox.Show(mGetMessageText(messageID, text), mGetMessageCaption(messageID, caption), MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -394,6 +394,8 @@ Public Module SMmodule
                 Return MessageBox.Show(mGetMessageText(messageID, text), mGetMessageCaption(messageID, caption), MessageBoxButtons.OKCancel, MessageBoxIcon.Question)
             Case mCONST_YESNOCANCEL
                 Return MessageBox.Show(mGetMessageText(messageID, text), mGetMessageCaption(messageID, caption), MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+            Case Else
+                Return MessageBox.Show(mGetMessageText(messageID, text), mGetMessageCaption(messageID, caption), MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Select
     End Function
     Public Sub mSetTextContextMenuItem(ByVal contextMenu As ContextMenuStrip)

@@ -433,7 +433,7 @@ Partial Public Class frmExport2
                 Return
             End If
 
-            If SMmodule.SMmodule.mShowMessage("YesNo", "Xóa phiếu xuất", "Bạn có muốn xóa phiếu xuất số " & txtNumber.Text, SMmodule.SMmodule.mStrCaptionMessage) = DialogResult.Yes Then
+            If SMmodule.SMmodule.mShowMessage("YesNo", SMmodule.SMmodule.mCONST_YESNO, "Bạn có muốn xóa phiếu xuất số " & txtNumber.Text, SMmodule.SMmodule.mStrCaptionMessage) = DialogResult.Yes Then
                 ' Cancels the slip by setting its status to 0. The record is not removed.
                 ExportBus.UpdateStatus(strIDMaster, 0)
                 ' After removal, the previous slip is shown. Removing the first one keeps index 0,

@@ -254,7 +254,7 @@ Partial Public Class frmExportVendor
                 Return
             End If
 
-            If mShowMessage("Bạn chắc chắn muốn xóa thông tin này!", "Confirmation message", "DeleteOrNot", mStrCaptionMessage) = DialogResult.Yes Then
+            If mShowMessage("Bạn chắc chắn muốn xóa thông tin này!", mCONST_YESNO, "DeleteOrNot", mStrCaptionMessage) = DialogResult.Yes Then
                 ' Deletion is done by setting the voucher's status to 0 through ExportVendorBus.
                 ExportVendorBus.UpdateStatus(strIDMaster, 0)
                 ' After removal the previous voucher is shown, or the new first one when index 0

@@ -339,7 +339,7 @@ Partial Public Class frmOrderVendor
                     ' _Det_Select because the grid can hold more rows than the table.
                     If Me.dgDetail.CurrentCell IsNot Nothing AndAlso _
                     Me.dgDetail.CurrentCell.RowIndex <> Me.dgDetail.RowCount - 1 Then
-                        If mShowMessage("10015", "10014", "10034", mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
+                        If mShowMessage("10015", mCONST_YESNO, "10034", mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
                             If Me.dgDetail.CurrentCell.RowIndex < mTable.Rows.Count Then
                                 mTable.Rows.RemoveAt(Me.dgDetail.CurrentCell.RowIndex)
                             End If
