@@ -81,14 +81,14 @@ Public Class FormsAdminTests
         Click(frm, "btnSetPass")
         Member(Of TextBox)(frm, "txtPass").Text = "pw1"
         Member(Of TextBox)(frm, "txtComfirm").Text = "pw1"
-        Click(frm, "btnSave")
+        Answering(Sub() Click(frm, "btnSave"))
         frm.Close()
         Assert.AreNotEqual(0, CheckUser("T9U1", "pw1"))
     End Sub
 
     ''' <summary>
-    ''' frmChangePassWord refuses a wrong old password and stores the new one (with mKey); frmReLogin
-    ''' then logs the user in with the new password only.
+    ''' frmChangePassWord refuses a wrong old password, saying so, and stores the new one (with mKey);
+    ''' frmReLogin then logs the user in with the new password only.
     ''' </summary>
     <Test>
     Public Sub ChangePassWord_ThenReLogin()
@@ -100,10 +100,11 @@ Public Class FormsAdminTests
             Member(Of TextBox)(frm, "txtOldPass").Text = "bad"
             Member(Of TextBox)(frm, "txtNewPass").Text = "new"
             Member(Of TextBox)(frm, "txtComfirm").Text = "new"
-            Click(frm, "btnAccept")
+            Answering(Sub() Click(frm, "btnAccept"))
+            Assert.AreEqual({"WR_2016"}, seen)
             Assert.AreNotEqual(0, CheckUser("T9U3", "old"))
             Member(Of TextBox)(frm, "txtOldPass").Text = "old"
-            Click(frm, "btnAccept")
+            Answering(Sub() Click(frm, "btnAccept"))
             Assert.AreEqual({True, False}, {CheckUser("T9U3", "new") <> 0, CheckUser("T9U3", "old") <> 0})
 
             mUserID = "admin"
