@@ -383,17 +383,17 @@ Partial Public Class frmInnerExport2
         End If
     End Sub
 
-    Private Sub dgrProduct_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
+    Private Sub dgrProduct_RowValidating(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit, dgImportDetail.CellBeginEdit
         If mAction = Consts.VIEW_INNER_EXPORT_ENG Then Return
-        If e.RowIndex <> mDtbInnerExportImportDetail.Rows.Count - 1 Then Return
-        addImportDetailRow()
+        If e.RowIndex <> sender.DataSource.Rows.Count - 1 Then Return
+        addDetailRow(sender)
     End Sub
 
-    Private Sub dgrImport_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgImportDetail.Enter
+    Private Sub dgrImport_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgImportDetail.Enter, dgDetail.Enter
         If mAction = Consts.VIEW_INNER_EXPORT_ENG Then Return
-        ' Adds a first row only when the import grid is empty, and not in view mode.
-        If mDtbInnerExportImportDetail.Rows.Count <> 0 Then Return
-        addImportDetailRow()
+        ' Adds a first row only when the grid is empty, and not in view mode.
+        If sender.DataSource.Rows.Count <> 0 Then Return
+        addDetailRow(sender)
     End Sub
 
     Private Sub dgrImport_CellValueChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgImportDetail.CellValueChanged

@@ -59,10 +59,10 @@ Partial Public Class frmInnerExport2
 
     Private Const gc_AddNew As String = gConstAction.Add
     Private Const gc_Modify As String = gConstAction.Edit
-    Private Const gc_ShortDateFormatString As String = "dd/MM/yyyy"
+    Private Const gc_ShortDateFormatString As String = "MM/dd/yyyy"
     Private Const gc_ShortDateFormat As String = "yyMM"
-    Private Const ConstDateFormat As String = "dd/MM/yyyy"
-    Private Const strDateNumber As String = "dd/MM/yyyy"
+    Private Const ConstDateFormat As String = "MM/dd/yyyy"
+    Private Const strDateNumber As String = "MM/dd/yyyy"
     Private Const strDateYMD As String = "yyMM"
     Private Const strSlash As String = "/"
     Private Const strSpace As String = " "
@@ -172,8 +172,9 @@ Partial Public Class frmInnerExport2
         lblSumAmount_value.Text = mFormatNumber(dblAmount, mIntDigit_Amount)
     End Sub
 
-    Private Sub addImportDetailRow()
-        mDtbInnerExportImportDetail.Rows.Add(mDtbInnerExportImportDetail.NewRow)
+    ''' <summary>A blank line at the end of a grid's table, to type into.</summary>
+    Private Sub addDetailRow(ByVal grid As DataGridView)
+        CType(grid.DataSource, DataTable).Rows.Add(CType(grid.DataSource, DataTable).NewRow)
     End Sub
 
     ''' <summary>Quantity times price gives the amount of a product line.</summary>
