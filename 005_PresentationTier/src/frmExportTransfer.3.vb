@@ -553,7 +553,7 @@ Partial Public Class frmExportTransfer
             mShowException(ex)
         End Try
     End Sub
-    Private Sub DataGridView1_RowEnter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgDetail.RowEnter
+    Private Sub DataGridView1_RowEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dgDetail.RowEnter, dgDetail.Enter
         ' In view mode no rows are added. An empty table gets a first row so that lines can be
         ' typed in.
         If mFormState = g.mcnView Then Exit Sub
