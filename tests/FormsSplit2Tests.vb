@@ -71,6 +71,21 @@ Public Class FormsSplit2Tests
         Return tbl
     End Function
 
+    ''' <summary>
+    ''' Types a line into a grid's row as a user does: the grid takes the focus, then each cell is
+    ''' edited in turn (the form gives the grid its rows).
+    ''' </summary>
+    Private Shared Sub TypeLine(ByVal frm As Form, ByVal grid As String, ByVal row As Integer, ByVal values As Object(,))
+        Dim dg As DataGridView = Ctl(Of DataGridView)(frm, grid)
+        dg.Focus()
+        For i As Integer = 0 To values.GetLength(0) - 1
+            dg.CurrentCell = dg.Rows(row).Cells(CStr(values(i, 0)))
+            dg.BeginEdit(False)
+            dg.EditingControl.Text = CStr(values(i, 1))
+            dg.EndEdit()
+        Next
+    End Sub
+
     ''' <summary>The voucher's print on the screen, through its print button and frmPrintGeneral.</summary>
     Private Shared Function Printed(ByVal frm As Form) As DataTable
         Click(frm, "btnPrint")
@@ -90,7 +105,8 @@ Public Class FormsSplit2Tests
     End Function
 
     ''' <summary>
-    ''' A transfer: new number, a line from one store to another, saved; its lines are read back.
+    ''' A transfer: new number, two lines typed from one store to another (the grid gives itself its
+    ''' rows), saved; its lines are read back.
     ''' Printing opens the transfer's print; deleting marks it deleted. The transfer header is read
     ''' through StockTransferEntity, whose columns are hidden strings: showing it again fails (an
     ''' error box) and the list of the month stays empty.
@@ -101,12 +117,13 @@ Public Class FormsSplit2Tests
         Click(frm, "btnAdd")
         Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, Does.EndWith("0001"))
         Ctl(Of TextBox)(frm, "txtContent").Text = "T17 transfer"
-        AddLine(frm, "dgDetail", {{"ProductID", "T17P"}, {"ExportStore", "CH01"}, {"ImportStore", "T17S"},
-                                  {"Quantity", 2}, {"UnitPrice", 5}, {"Amount", 10}})
+        TypeLine(frm, "dgDetail", 0, {{"colProductID", "T17P"}, {"colFromStore", "CH01"}, {"colToStore", "T17S"},
+                                      {"colQuantity", 2}, {"colPrice", 5}, {"colAmount", 10}})
+        TypeLine(frm, "dgDetail", 1, {{"colProductID", "T17Q"}, {"colFromStore", "CH01"}, {"colToStore", "T17S"}, {"colQuantity", 1}})
         Click(frm, "btnEdit")
         Dim head As DataRow = Find(StockTransferBus.GetListTable(), "Description", "T17 transfer")
         Dim lines As DataTable = StockTransferDetailBus.ListByStockTransferID(head("ID").ToString())
-        Assert.That(lines.Rows.Count, [Is].EqualTo(1))
+        Assert.That(lines.Rows.Cast(Of DataRow).Select(Function(r) r("ProductID")), [Is].EqualTo({"T17P", "T17Q"}))
         Assert.That(lines.Rows(0)("ImportStore"), [Is].EqualTo("T17S"))
 
         Assert.That(Printed(frm).Rows(0)("Ma_hang"), [Is].EqualTo("T17P"))
@@ -170,33 +187,40 @@ Public Class FormsSplit2Tests
     End Sub
 
     ''' <summary>
-    ''' An inner export through frmInnerExport2: new number, a line, saved and read back, shown again,
-    ''' edited (a new version of the same root), printed and deleted. The dates are the 1st: the form
-    ''' writes them as MM/dd/yyyy and shows them again as dd/MM/yyyy, which reads back only for a day
-    ''' up to 12. Showing a saved voucher ends in an error box: its lines lack the fields the
-    ''' form's price search reads (ProductStatus ...).
+    ''' An inner export through frmInnerExport2 on the 15th: new number, two lines typed on each tab
+    ''' (each grid gives itself its rows; a product's amount is worked out), saved and read back,
+    ''' shown again (the date as the program writes and reads it, MM/dd/yyyy), edited (a new version
+    ''' of the same root), printed and deleted. Showing a saved voucher ends in an error box: its
+    ''' lines lack the fields the form's price search reads (ProductStatus ...).
     ''' </summary>
     <Test>
     Public Sub InnerExportIsAddedSavedShownEditedPrintedAndDeleted()
-        Dim first As String = New Date(Date.Today.Year, Date.Today.Month, 1).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
+        Dim day15 As String = New Date(Date.Today.Year, Date.Today.Month, 15).ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture)
         Dim frm As Form = Open(GetType(frmInnerExport2), "0307")
         Click(frm, "btnAdd")
         Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, Does.EndWith("0001"))
-        Ctl(Of TextBox)(frm, "txtDat").Text = first
-        Ctl(Of TextBox)(frm, "txtImportDate").Text = first
+        Ctl(Of TextBox)(frm, "txtDat").Text = day15
+        Ctl(Of TextBox)(frm, "txtImportDate").Text = day15
         Ctl(Of TextBox)(frm, "txtContent").Text = "T17 inner"
-        AddLine(frm, "dgDetail", {{"ProductID", "T17P"}, {"Description", "T17 product"}, {"UnitID", "T17U"}, {"StoreID", "CH01"},
-                                  {"Quantity", 2}, {"UnitPrice", 6}, {"Amount", 12}})
+        TypeLine(frm, "dgDetail", 0, {{"colProductID", "T17P"}, {"colProductName", "T17 product"}, {"colStoreID", "CH01"},
+                                      {"colQuantity", 2}, {"colUnitPrice", 6}})
+        TypeLine(frm, "dgDetail", 1, {{"colProductID", "T17Q"}, {"colStoreID", "CH01"}, {"colQuantity", 1}})
+        Ctl(Of TabControl)(frm, "tabDetail").SelectedIndex = 1
+        TypeLine(frm, "dgImportDetail", 0, {{"colProductID_", "T17M"}, {"colQuantity_", 4}, {"colUnitPrice_", 2}})
+        TypeLine(frm, "dgImportDetail", 1, {{"colProductID_", "T17N"}, {"colQuantity_", 1}, {"colUnitPrice_", 7}})
         Click(frm, "btnEdit")
         Dim saved = InnerExports().Single(Function(x) x.Description = "T17 inner")
-        Assert.That(InnerExportDetailBus.ListByInnerExportID(saved.ID).Rows.Count, [Is].EqualTo(1))
+        Assert.That(InnerExportDetailBus.ListByInnerExportID(saved.ID).Rows.Cast(Of DataRow).Select(Function(r) r("ProductID")), [Is].EqualTo({"T17P", "T17Q"}))
+        Assert.That(InnerExportImportDetailBus.ListByInnerExportID(saved.ID).Rows.Cast(Of DataRow).Select(Function(r) r("Amount")), [Is].EqualTo({8, 7}))
         Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, [Is].EqualTo(saved.Date.ToString("yyMM") & saved.Number))
+        Assert.That(Ctl(Of TextBox)(frm, "txtDat").Text, [Is].EqualTo(day15))
 
         Click(frm, "btnEdit")
         Ctl(Of TextBox)(frm, "txtContent").Text = "T17 inner edited"
         Click(frm, "btnEdit")
         Dim edited = InnerExports().Single(Function(x) x.RootID = saved.ID AndAlso x.ID <> saved.ID)
         Assert.That(edited.Description, [Is].EqualTo("T17 inner edited"))
+        Assert.That(InnerExportImportDetailBus.ListByInnerExportID(edited.ID).Rows.Count, [Is].EqualTo(2))
 
         Assert.That(Printed(frm).Rows(0)("Noi_dung"), [Is].EqualTo("T17 inner edited"))
 
