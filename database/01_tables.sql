@@ -713,6 +713,11 @@ CREATE TABLE `InnerExportDetail` (
   `FinishedProductID` VARCHAR(100),
   `FinishedProductName` VARCHAR(255),
   `QtyFinishedProduct` DECIMAL(18,4),
+  -- How the line's product came (M bought, D made) and what it cost, read by frmInnerExport2's show.
+  `ProductStatus` VARCHAR(10),
+  `ImportStatus` VARCHAR(10),
+  `TotalQuantity` DECIMAL(18,4),
+  `PriceBuy` DECIMAL(18,2),
   PRIMARY KEY (`ID`),
   KEY (`InnerExportID`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
