@@ -55,6 +55,26 @@ Public Class FormsSplit3Tests
         Next
     End Sub
 
+    ''' <summary>Codes typed into boxes, each left for the next control as Tab leaves it (its Leave looks the code up).</summary>
+    Private Shared Sub Typed(f As Form, ParamArray fieldsAndTexts() As String)
+        For i As Integer = 0 To fieldsAndTexts.Length - 1 Step 2
+            Dim box = Member(Of TextBox)(f, fieldsAndTexts(i))
+            box.Focus()
+            box.Text = fieldsAndTexts(i + 1)
+            f.SelectNextControl(box, True, True, True, True)
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>The bank, customer and vendors whose codes the bank vouchers type.</summary>
+    Private Shared Sub BankMasters()
+        BankBus.Save(New BankEntity With {.ID = "S3-B1", .Name = "S3 bank"})
+        CustomerBus.Save(New CustomerEntity With {.ID = "S3-C2", .Name = "S3 customer", .Address = "S3 street"})
+        For Each id In {"S3-V1", "S3-V2"}
+            VendorBus.Save(New VendorEntity With {.ID = id, .Name = "S3 vendor"})
+        Next
+    End Sub
+
     Private Shared Sub SelectFirst(f As Form, list As String)
         Member(Of ListView)(f, list).Items(0).Selected = True
         Application.DoEvents()
@@ -91,21 +111,25 @@ Public Class FormsSplit3Tests
     End Sub
 
     ''' <summary>
-    ''' A bank receipt gets the month's next number, is saved through the form and printed. Reading it back
-    ''' as ReceiptBankEntity (list, show, edit, delete) rests on its hidden column names, so it is
-    ''' read from the table; the user has no store, as the load reads a hidden setting for a store.
+    ''' A bank receipt gets the month's next number and the bank's and customer's names from the codes
+    ''' typed, is saved through the form and printed. Reading it back as ReceiptBankEntity (list, show,
+    ''' edit, delete) rests on its hidden column names, so it is read from the table; the user has no
+    ''' store, as the load reads a hidden setting for a store.
     ''' </summary>
     <Test>
     Public Sub ReceiptBank_AddedSavedAndPrinted()
         mStoreID = String.Empty
+        BankMasters()
         Dim f = Shown(New frmReceiptBank("0603"))
         Click(f, "btnAdd")
         Dim number = Member(Of TextBox)(f, "txtNumber").Text
         StringAssert.EndsWith(ReceiptBankBus.GetNewNumberReceiptBank(mDateWorking.Month, mDateWorking.Year, mStoreID), number)
-        Fill(f, "txtBankID", "S3-B1", "txtObjectName", "S3 customer", "txtAmount", "1500")
+        Typed(f, "txtBankID", "S3-B1", "txtObjectID", "S3-C2")
+        Fill(f, "txtAmount", "1500")
         Click(f, "btnEdit")
         Dim rows = ReceiptBankBus.GetListTable().Select("Number = '" & number & "' AND Status = 1")
         Assert.AreEqual({1500.0, 1.0}, {CDbl(rows.Single()("Amount")), CDbl(rows.Single()("ReceiptBankType"))})
+        Assert.AreEqual({"S3 bank", "S3 customer", "S3 street"}, {rows.Single()("BankName"), rows.Single()("ObjectName"), rows.Single()("ObjectAddress")})
         Assert.AreEqual(1, Member(Of ListView)(f, "lsv").Items.Count)
         Dim print = Printed(f).Rows(0)
         Assert.AreEqual(number, print("So_chung_tu"))
@@ -113,9 +137,11 @@ Public Class FormsSplit3Tests
     End Sub
 
     Private Shared Function SavedPaymentBank(vendorID As String) As frmPaymentBank
+        BankMasters()
         Dim f = Shown(New frmPaymentBank("0604"))
         Click(f, "btnAdd")
-        Fill(f, "txtBankID", "S3-B1", "txtObjectID", vendorID, "txtObjectName", "S3 vendor", "txtAmount", "2500")
+        Typed(f, "txtBankID", "S3-B1", "txtObjectID", vendorID)
+        Fill(f, "txtAmount", "2500")
         Click(f, "btnEdit")
         Return f
     End Function
@@ -124,13 +150,17 @@ Public Class FormsSplit3Tests
         Return PaymentBankBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year, mUserID).Cast(Of PaymentBankEntity).Single(Function(p) p.ObjectID = vendorID)
     End Function
 
-    ''' <summary>A bank payment is added and saved with the month's next number (type 1, a vendor).</summary>
+    ''' <summary>
+    ''' A bank payment is added and saved with the month's next number (type 1, a vendor) and the bank's and
+    ''' vendor's names filled from the codes typed.
+    ''' </summary>
     <Test>
     Public Sub PaymentBank_AddedAndSaved()
         Dim f = SavedPaymentBank("S3-V1")
         Dim saved = CurrentPaymentBank("S3-V1")
         Assert.AreEqual({"1", Member(Of TextBox)(f, "txtNumber").Text}, {CStr(saved.PaymentBankType), saved.Number})
         Assert.AreEqual(2500, CDbl(saved.Amount))
+        Assert.AreEqual({"S3 bank", "S3 vendor"}, {saved.BankName, saved.ObjectName})
     End Sub
 
     ''' <summary>

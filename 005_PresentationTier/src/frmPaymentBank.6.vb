@@ -58,7 +58,7 @@ Partial Public Class frmPaymentBank
             End If
         End If
     End Sub
-    Private Sub txtCustomerID_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtCustomerID_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtObjectID.Leave
         Try
             ' No lookup runs while blnShowList is set. rdb_Click sets it for the
             ' other-organization type.
@@ -135,7 +135,7 @@ Partial Public Class frmPaymentBank
             Me.hik()
         End If
     End Sub
-    Private Sub txtBankID_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub txtBankID_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBankID.Leave
         Try
             If txtBankID.blnShowList Then
                 Exit Sub
@@ -167,7 +167,7 @@ Partial Public Class frmPaymentBank
         End If
     End Sub
 #End Region
-    Private Sub rdb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub rdb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radCustomer.Click, radVendor.Click, radOther.Click, radEmployee.Click, radBankToCash.Click, radExpense.Click, radContractor.Click
         ' Changing payee type in view mode leaves the shown record untouched.
         If Me.strStatus = gc_StatusView Then Exit Sub
         If radCustomer.Checked Then

@@ -139,7 +139,7 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub inz(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub inz(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtObjectID.Leave
         Try
             ' No lookup runs while the drop-down list is open, so the name is filled only after a
             ' code is chosen.
@@ -230,7 +230,7 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub ioa(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ioa(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBankID.Leave
         Try
 
             If txtBankID.blnShowList Then Exit Sub
@@ -252,7 +252,7 @@ Partial Public Class frmReceiptBank
 
 
 
-    Private Sub iob(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub iob(ByVal sender As Object, ByVal e As System.EventArgs) Handles radCustomer.CheckedChanged, radEmployee.CheckedChanged, radVendor.CheckedChanged, radIncome.CheckedChanged, radOther.CheckedChanged, radCashToBank.CheckedChanged
         If imx = "VIEW" Then Exit Sub
         ' Each payer type clears the payer fields and the serial. The receivable account combo is
         ' enabled only for customers, the department combo only for miscellaneous income.
@@ -364,7 +364,7 @@ Partial Public Class frmReceiptBank
         If imx = "VIEW" And cboExport.Enabled Then inv(sender, e)
     End Sub
 
-    Private Sub ioj(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ioj(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.LostFocus
         ' The number and the account list are rebuilt only while adding; in other modes a date
         ' change keeps the existing number.
         If imx = "ADD" Then
