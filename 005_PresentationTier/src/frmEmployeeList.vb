@@ -365,7 +365,7 @@ Public Class frmEmployeeList
     ''' </summary>
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
 
-        Dim DialogResult As DialogResult = mShowMessage(msgDialogWarningDelete, "", ImageQuestion, mStrCaptionMessage)
+        Dim DialogResult As DialogResult = mShowMessage(msgDialogWarningDelete, mCONST_YESNO, ImageQuestion, mStrCaptionMessage)
         If DialogResult = Windows.Forms.DialogResult.Yes Then
             Dim employee As New EmployeeEntity
             employee.ID = txtID.Text

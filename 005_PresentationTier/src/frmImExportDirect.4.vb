@@ -38,7 +38,7 @@ Partial Public Class frmImExportDirect
         ' prompts. Or evaluates both sides, so CDate runs twice.
         If CDate(txtDat.Text).Month <> dtpMonth.Value.Month Or CDate(txtDat.Text).Year <> dtpMonth.Value.Year Then
             ' Only an explicit No stops the save. Any other answer keeps the chosen date.
-            If mShowMessage("Bạn có chắc chắn tháng, năm của chứng từ và tháng năm chứng từ gốc khác nhau", "Câu hỏi", "Bạn có chắc chắn ngày chọn là đúng", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
+            If mShowMessage("Bạn có chắc chắn tháng, năm của chứng từ và tháng năm chứng từ gốc khác nhau", mCONST_YESNO, "Bạn có chắc chắn ngày chọn là đúng", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
                 txtDat.Focus()
                 Return False
             End If

@@ -45,7 +45,7 @@ Partial Public Class frmInnerExport
     Private Const mstrSpace As String = " "
     Private Const mstrAskDelete As String = "DELETE"
     Private Const mstrMessageDeleteData As String = mCONST_YESNO
-    Private Const mstrCaptiontest As String = "DATE"
+    Private Const mstrCaptiontest As String = mCONST_YESNO
     Private Const mMsg00001 As String = mCONST_WARN
     Private Const mMsg00003 As String = "NUMBER_USED"
     Private Const mMsg00006 As String = "OTHER_MONTH"

@@ -406,7 +406,7 @@ Partial Public Class frmOrderVendor
         ' The order number is drawn for the working month, so an order dated in another month gets
         ' a number from the wrong month. Only an answer of No stops the save.
         If mDate.Month <> dtpMonth.Value.Month Or CDate(txtDat.Text).Year <> dtpMonth.Value.Year Then
-            If mShowMessage("Bạn có muốn tiếp tục không ?", "Xác nhận !", "Số đơn đặt hàng chưa đúng tháng làm việc!", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
+            If mShowMessage("Bạn có muốn tiếp tục không ?", mCONST_YESNO, "Số đơn đặt hàng chưa đúng tháng làm việc!", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
                 txtDat.Focus()
                 Return False
             End If
