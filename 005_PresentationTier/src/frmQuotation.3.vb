@@ -233,7 +233,7 @@ Partial Public Class frmQuotation
         Dim objReportSource As String
         objReportSource = "rptQuotation"
         Dim strOrderBy As String
-        strOrderBy = "rptQuotation"
+        strOrderBy = "quotation"
         ' The report is built for the quotation currently loaded, through strQuotID, and the
         ' date text shown.
         Dim mRpt As New frmPrintGeneral(objReportSource, strQuotID, strOrderBy, txtDat.Text)
@@ -339,7 +339,7 @@ Partial Public Class frmQuotation
                 row = tblData.Rows.Item(i)
                 ' Appending an empty string lets a DBNull or Nothing cell compare equal to an
                 ' empty string instead of failing the comparison.
-                If (row.Item("colProductID") & String.Empty) = String.Empty Then
+                If (row.Item("ProductID") & String.Empty) = String.Empty Then
                     mShowMessage("mMessageBusine", "mCaptionBusine", "mMessageProductCode", mStrCaptionMessage)
                     ' Resets the search field to its first entry before focus moves to the faulty
                     ' cell.
@@ -347,7 +347,7 @@ Partial Public Class frmQuotation
                     dgDetail.Focus()
                     dgDetail.CurrentCell = dgDetail.Rows(i).Cells(colProductID.Name)
                     Return False
-                ElseIf (row.Item("Name") & String.Empty) = String.Empty Then
+                ElseIf (row.Item("Description") & String.Empty) = String.Empty Then
                     mShowMessage("mMessageBusine", "mCaptionBusine", "mMessageQuaName", mStrCaptionMessage)
                     tabDetail.SelectedIndex = 0
                     dgDetail.Focus()

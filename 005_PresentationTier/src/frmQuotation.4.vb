@@ -264,7 +264,7 @@ Partial Public Class frmQuotation
 
         Call InitNewRow()
     End Sub
-    Private Sub grdView_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgDetail.CellValueChanged
+    Private Sub grdView_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles dgDetail.CellEndEdit
 
         Try
             ' The column name tells CalculateDetail which values to recalculate. Errors are shown to
