@@ -212,7 +212,7 @@ Partial Public Class frmExport2
 
         ' CStr uses the current culture. The CDate call when building the number parses the text
         ' back the same way.
-        txtDat.Text = CStr(dtmNow)
+        txtDat.Text = CStr(mDefaultDate)
         txtCurrency.Text = mStrCurrencyDefault
         txtExchangeRate.Text = String.Empty
         txtReceivedAmount.Text = String.Empty

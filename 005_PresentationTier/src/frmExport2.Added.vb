@@ -121,13 +121,27 @@ Partial Public Class frmExport2
     Private Sub dtpMonth_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles dtpMonth.ValueChanged
         month = dtpMonth.Value.Month
         year = dtpMonth.Value.Year
-        arListObject = ExportBus.ListByExportTypeID_Month_Year(intExportTypeID, month, year, mUserID)
+        arListObject = ListAllObject()
         intIndex = arListObject.Count - 1
         strFormMode = FormMode.Normal
         If intIndex >= 0 Then LoadInfo(CType(arListObject(intIndex), ExportEntity).ID) Else SetupGrid()
         mSetFormMode(strFormMode)
         mSetStatusForButton()
     End Sub
+
+    ''' <summary>
+    ''' The vouchers of the month (frmExport2.9 reads them so); when they cannot be read (ExportEntity
+    ''' reads its columns by hidden names), the error is shown and the list is empty, as for a month
+    ''' without vouchers, so that new ones can still be added to it.
+    ''' </summary>
+    Private Function ListAllObject() As ArrayList
+        Try
+            Return ExportBus.ListByExportTypeID_Month_Year(intExportTypeID, month, year, mUserID)
+        Catch ex As Exception
+            mShowException(ex)
+            Return New ArrayList
+        End Try
+    End Function
 
     ''' <summary>
     ''' Lines and fields can be typed in only while a voucher is added or edited; the buttons that
