@@ -20,6 +20,9 @@ Public Class FormsSplit1Tests
         Call New DbSetup().PointAtTestDatabase()
         DataAccessTier.BaseData.con = Nothing
         Answering(AddressOf Session.LogIn)
+        CategoriesBus.AddNew(New CategoriesEntity With {.ID = "S1-G", .Name = "S1 group", .UnitID = "KG"})
+        ProductBus.AddNew(New ProductEntity With {.ID = "S1-P1", .Name = "S1 product 1", .UnitID = "KG", .UnitID2 = "KG", .UnitOut = "KG", .CategoryID = "S1-G", .SalePrice = 100})
+        ProductBus.AddNew(New ProductEntity With {.ID = "S1-P2", .Name = "S1 product 2", .UnitID = "KG", .UnitID2 = "KG", .UnitOut = "KG", .CategoryID = "S1-G", .SalePrice = 250})
     End Sub
 
     ''' <summary>
@@ -62,6 +65,35 @@ Public Class FormsSplit1Tests
     Private Shared Sub RaiseClick(frm As Form, name As String)
         Answering(Sub() GetType(Button).GetMethod("OnClick", Flags).Invoke(Member(Of Button)(frm, name), {EventArgs.Empty}))
     End Sub
+
+    ''' <summary>Types text into a line's cell as a user does: into the cell's editor, then the edit is ended.</summary>
+    Private Shared Sub Type(grid As DataGridView, row As Integer, column As String, text As String)
+        Answering(Sub()
+                      grid.CurrentCell = grid.Rows(row).Cells(column)
+                      grid.BeginEdit(False)
+                      grid.EditingControl.Text = text
+                      grid.EndEdit()
+                  End Sub)
+    End Sub
+
+    ''' <summary>Raises the grid's event as the grid does (OnEnter: the grid gets the focus; OnRowValidating: the row is left).</summary>
+    Private Shared Sub Raise(grid As DataGridView, onEvent As String, e As EventArgs)
+        GetType(DataGridView).GetMethod(onEvent, Flags).Invoke(grid, {e})
+    End Sub
+
+    ''' <summary>The tables the report viewer shows for the form's print (btnPrint, then frmPrintGeneral's Accept on the screen).</summary>
+    Private Shared Function Printed(frm As Form) As List(Of DataTable)
+        Click(frm, "btnPrint")
+        Dim print = Application.OpenForms.OfType(Of frmPrintGeneral).Single
+        Member(Of RadioButton)(print, "radScreen").Checked = True
+        Click(print, "btnAccept")
+        print.Close()
+        Dim viewer = Application.OpenForms.OfType(Of frmReportViewer).Single
+        Dim tables = CType(viewer.CrystalReportViewer1.Controls(0), TabControl).TabPages.Cast(Of TabPage) _
+            .Select(Function(p) CType(CType(p.Controls(0), DataGridView).DataSource, DataTable)).ToList()
+        viewer.Close()
+        Return tables
+    End Function
 
     ''' <summary>What a click on the menu item of this Command method leaves in mItemID, which the form is opened with.</summary>
     Private Shared Function FromMenu(command As String) As String
@@ -128,25 +160,32 @@ Public Class FormsSplit1Tests
                      End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Two sales by weight in a month, each typed with two lines: the second is saved with its lines
+    ''' although the month's list cannot be read back (ExportEntity's hidden column names). The grid
+    ''' adds the first line as it gets the focus and the next as a line is left (RowValidating,
+    ''' which Mono's grid never raises, so it is raised here as .NET's grid does).
+    ''' </summary>
     <Test>
-    Public Sub Export2_NewInvoiceWithALine_IsSavedWithTheLine()
-        Using frm = Opened(New frmExport2(FromMenu("frmExport2")))
-            Click(frm, "btnAdd")
-            Dim number = Box(frm, "txtNumber").Text
-            Box(frm, "txtDat").Text = FirstDay
-            Box(frm, "txtObjectName").Text = "S1 customer 2"
-            Dim lines = CType(Member(Of DataGridView)(frm, "dgDetail").DataSource, DataTable)
-            Dim line = lines.NewRow
-            line("ProductID") = "S1-P2" : line("Quantity") = 3 : line("UnitPrice") = 5 : line("Amount") = 15
-            lines.Rows.Add(line)
-            Click(frm, "btnEdit")
-            Dim saved = Exports(3).Select("CustomerName = 'S1 customer 2'")
+    Public Sub Export2_ASecondSaleOfTheMonth_IsSavedWithItsTwoLines()
+        For Each customer In {"S1 customer 2", "S1 customer 2b"}
+            Using frm = Opened(New frmExport2(FromMenu("frmExport2")))
+                Click(frm, "btnAdd")
+                Assert.AreEqual(CDate(mStrDefaultDateByMonthYear(mDateWorking.Month, mDateWorking.Year)), CDate(Box(frm, "txtDat").Text))
+                Box(frm, "txtObjectName").Text = customer
+                Dim grid = Member(Of DataGridView)(frm, "dgDetail")
+                Raise(grid, "OnEnter", EventArgs.Empty)
+                Type(grid, 0, "colProductID", "S1-P1") : Type(grid, 0, "colQuantity", "3") : Type(grid, 0, "colUnitPrice", "5")
+                Raise(grid, "OnRowValidating", New DataGridViewCellCancelEventArgs(0, 0))
+                Type(grid, 1, "colProductID", "S1-P2") : Type(grid, 1, "colQuantity", "2") : Type(grid, 1, "colUnitPrice", "7")
+                Click(frm, "btnEdit")
+            End Using
+            Dim saved = Exports(3).Select("CustomerName = '" & customer & "'")
             Assert.AreEqual(1, saved.Length)
-            Dim savedLines = ExportDetailBus.ListByExportID(CStr(saved(0)("ID")))
-            Assert.AreEqual(1, savedLines.Rows.Count)
-            Assert.AreEqual("S1-P2", savedLines.Rows(0)("ProductID"))
-            Assert.AreEqual(15, CDbl(savedLines.Rows(0)("Amount")))
-        End Using
+            Dim savedLines = ExportDetailBus.ListByExportID(CStr(saved(0)("ID"))).Select("", "ProductID")
+            Assert.AreEqual({"S1-P1", "S1-P2"}, savedLines.Select(Function(r) r("ProductID")).ToArray())
+            Assert.AreEqual({15, 14}, savedLines.Select(Function(r) CDbl(r("Amount"))).ToArray())
+        Next
     End Sub
 
     <Test>
@@ -165,8 +204,20 @@ Public Class FormsSplit1Tests
                      End Sub)
     End Sub
 
+    ''' <summary>The lines of the month's current quotation of the customer: product, quantity, amount.</summary>
+    Private Shared Function QuotationLines(customer As String) As String()
+        Dim quotation = QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity).Single(Function(q) q.CustomerName = customer)
+        Return QuotationDetailBus.ListByQuotationID(quotation.ID).Select("", "ProductID") _
+            .Select(Function(r) String.Format("{0} {1:0.##} {2:0.##}", r("ProductID"), r("Quantity"), r("Amount"))).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' A quotation typed with two lines (a code fills the product, its price and the price with the
+    ''' 10 % rate; a quantity the amounts), saved, shown again in a new window, printed, edited (a
+    ''' quantity) and deleted.
+    ''' </summary>
     <Test>
-    Public Sub Quotation_NewQuotation_IsNumbered_Saved_Edited_AndDeleted()
+    Public Sub Quotation_NewQuotationWithTwoLines_IsSaved_ShownAgain_Printed_Edited_AndDeleted()
         Using frm = Opened(New frmQuotation(FromMenu("frmQuotation")))
             Click(frm, "btnAdd")
             StringAssert.EndsWith(QuotationBus.GetNewNumberQuotation(mDateWorking.Month, mDateWorking.Year), Box(frm, "txtNumber").Text)
@@ -174,13 +225,26 @@ Public Class FormsSplit1Tests
             Box(frm, "txtObjectName").Text = "S1 customer 4"
             Box(frm, "txtContactMobile").Text = "0900"
             Box(frm, "txtEndDate").Text = FirstDay
+            Dim grid = Member(Of DataGridView)(frm, "dgDetail")
+            Raise(grid, "OnEnter", EventArgs.Empty)
+            Type(grid, 0, "colProductID", "S1-P1") : Type(grid, 0, "colQuantity", "2")
+            Type(grid, 1, "colProductID", "S1-P2") : Type(grid, 1, "colQuantity", "3")
             Click(frm, "btnEdit")
-            Assert.IsTrue(QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity).Any(Function(q) q.CustomerName = "S1 customer 4"))
+            Assert.AreEqual({"S1-P1 2 220", "S1-P2 3 825"}, QuotationLines("S1 customer 4"))
+            Using again = Opened(New frmQuotation(FromMenu("frmQuotation")))
+                Dim shown = Member(Of DataGridView)(again, "dgDetail").Rows.Cast(Of DataGridViewRow)
+                Assert.AreEqual({"S1-P1", "S1-P2"}, shown.Select(Function(r) r.Cells("colProductID").Value).ToArray())
+                Assert.AreEqual("S1 customer 4", Box(again, "txtObjectName").Text)
+            End Using
+            Dim print = Printed(frm).Last.Rows.Cast(Of DataRow)
+            Assert.AreEqual({"S1-P1", "S1-P2"}, print.Select(Function(r) r("Ma_hang")).ToArray())
             Click(frm, "btnEdit")
             Box(frm, "txtObjectName").Text = "S1 customer 4b"
+            Type(grid, 1, "colQuantity", "4")
             Click(frm, "btnEdit")
             Dim month = QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity)
             Assert.AreEqual({"S1 customer 4b"}, month.Where(Function(q) q.CustomerName.StartsWith("S1 customer 4")).Select(Function(q) q.CustomerName).ToArray())
+            Assert.AreEqual({"S1-P1 2 220", "S1-P2 4 1100"}, QuotationLines("S1 customer 4b"))
             Click(frm, "btnDelete", DialogResult.Yes)
             Assert.IsFalse(QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity).Any(Function(q) q.CustomerName.StartsWith("S1 customer 4")))
         End Using
