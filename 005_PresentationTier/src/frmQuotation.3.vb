@@ -320,7 +320,7 @@ Partial Public Class frmQuotation
         ' A date outside the system month and year is allowed only when the user confirms.
         ' Answering No keeps the form in its current state.
         If mdat.Month <> dtpMonth.Value.Month Or mdat.Year <> dtpMonth.Value.Year Then
-            If mShowMessage("mWarning", "mCaptionConfirm", "mMonthDataNotSameMonthOfSystem", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
+            If mShowMessage("mWarning", mCONST_YESNO, "mMonthDataNotSameMonthOfSystem", mStrCaptionMessage) = Windows.Forms.DialogResult.No Then
                 txtDat.Focus()
                 Return False
             End If
