@@ -55,9 +55,9 @@ Public Class frmConfig
                 Case BtnState._Edit
                     Me.menustate = BtnState._EditGet
                     SetControls(menustate)
-                    mSetCaptionForButton(btnEdit, mbtnCancelText, mbtnCanceltool_tiptext)
+                    mSetCaptionForButton(btnEdit, mbtnSaveText, mbtnSavetool_tiptext)
                     mSetIconButton(btnEdit, 2)
-                    mSetCaptionForButton(btnExit, mbtnSaveText, mbtnSavetool_tiptext)
+                    mSetCaptionForButton(btnExit, mbtnCancelText, mbtnCanceltool_tiptext)
                     mSetIconButton(btnExit, 2) 'icon save
                 Case BtnState._EditGet, BtnState._Refresh
                     ' Saving comes first, so a failed save skips the state reset and success
