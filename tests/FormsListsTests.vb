@@ -151,26 +151,32 @@ Public Class FormsListsTests
         Assert.IsNull(BussinessTier.IncomeBus.GetItemByKey("T15INCO"))
     End Sub
 
-    ''' <summary>frmCloseDateList: a closing date added, listed when the form opens again, its "closed" changed, deleted.</summary>
+    ''' <summary>
+    ''' frmCloseDateList: a closing date added, listed (dd/MM/yyyy) when the form opens again; the row
+    ''' selected loads its date, so its "closed" changed and its deletion hit that row, not its neighbour.
+    ''' </summary>
     <Test>
     Public Sub CloseDateList_AddReopenEditDelete()
         mItemID = "0217"
+        BussinessTier.CloseDateBus.AddNew(New EntityTier.CloseDateEntity With {.Date = New Date(2031, 11, 30), .IsClosed = True})
         Dim frm As Form = Open("frmCloseDateList")
         Click(frm, "btnAdd")
-        Ctl(Of DateTimePicker)(frm, "dtpDate").Value = New Date(2031, 5, 5)
+        Ctl(Of DateTimePicker)(frm, "dtpDate").Value = New Date(2031, 12, 31)
         Ctl(Of CheckBox)(frm, "chkIsClosed").Checked = True
         CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
         frm.Close()
         frm = Open("frmCloseDateList")
-        CollectionAssert.Contains(Rows(frm), "05/05/2031|Có")
-        SelectRow(frm, "05/05/2031")
+        CollectionAssert.Contains(Rows(frm), "31/12/2031|Có")
+        SelectRow(frm, "31/12/2031")
+        Assert.AreEqual(New Date(2031, 12, 31), Ctl(Of DateTimePicker)(frm, "dtpDate").Value.Date)
         Click(frm, "btnEdit")
         Ctl(Of CheckBox)(frm, "chkIsClosed").Checked = False
         Click(frm, "btnEdit")
-        Assert.IsFalse(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 5, 5)).IsClosed)
+        Assert.IsFalse(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 12, 31)).IsClosed)
         Assert.AreEqual(1, Click(frm, "btnDelete").Count)
         frm.Close()
-        Assert.IsNull(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 5, 5)))
+        Assert.IsNull(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 12, 31)))
+        Assert.IsTrue(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 11, 30)).IsClosed)
     End Sub
 
     ''' <summary>frmLogo: a picture saved in edit mode is shown when the form opens again.</summary>

@@ -338,7 +338,7 @@ Public Class frmCloseDateList
         Dim objSelect As ListView.SelectedListViewItemCollection = lsvList.SelectedItems
         ' MultiSelect is off, so at most one item is read.
         For Each aSelectItem In objSelect
-            key = aSelectItem.SubItems(0).Text
+            key = Date.ParseExact(aSelectItem.SubItems(0).Text, "dd/MM/yyyy", Nothing).ToShortDateString()
             indexSelected = aSelectItem.Index
             Exit For
         Next
