@@ -92,7 +92,7 @@ Public Class frmBankList
         item = New ObjectForComboBox(Language.mStrValue_FAX, Language.mStrTextString_FAX, Language.mStrTextTooltip_FAX)
         ARcboSearch.Add(item)
         FlagSearchInSideButton = False
-        mLoadComboBox(Me.cboSearch, ARcboSearch, Language.mStrValueDefault, Language.mStrTextString_MaNganHang & "|B" & Language.mStrTextString_MaNganHang, Language.mStrTextcboTooltip_MaNganHang)
+        mLoadComboBox(Me.cboSearch, ARcboSearch, Language.mStrValueDefault, "TextVN", "TextEN")
         FlagSearchInSideButton = True
     End Sub
 #End Region

@@ -91,7 +91,7 @@ Public Class frmEmployeeList
         __objForCbo = New ObjectForComboBox("TaxCode", "Số CMND", "")
         _arrColumn.Add(__objForCbo)
         _isInit = False
-        mLoadComboBox(cboSearch, _arrColumn, "ValueMember", "NameShow", "DisplayMember")
+        mLoadComboBox(cboSearch, _arrColumn, "ValueMember", "TextVN", "TextEN")
         _isInit = True
     End Sub
 
