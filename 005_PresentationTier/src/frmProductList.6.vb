@@ -33,10 +33,10 @@ Partial Public Class frmProductList
                 subGroupItemID = cboCategoriesFilter.SelectedValue & String.Empty
             End If
             Dim dtProducts As DataTable = ProductBus.ListForExportExcel(subGroupItemID)
-            Dim fileExcel As String = mStrReportFolder & "Export\Products.xls"
+            Dim fileExcel As String = mStrReportFolder & "\Export\Products.xls"
             ' The time-stamped name gives each export its own file, and the template is never
             ' written to.
-            Dim strFileExcel As String = mTempFolder & "Products" & Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Millisecond.ToString & ".xls"
+            Dim strFileExcel As String = mTempFolder & "\Products" & Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Millisecond.ToString & ".xls"
             If File.Exists(fileExcel) Then
                 ' File.Copy throws if the target already exists.
                 File.Copy(fileExcel, strFileExcel)

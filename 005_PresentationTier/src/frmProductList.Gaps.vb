@@ -19,7 +19,7 @@ Partial Public Class frmProductList
     Private Const gconIDCol As String = "ID"
     Private Const gconNameCol As String = "Name"
     Private Const gconName2Col As String = "Name2"
-    Private Const gconAgencyCol As String = "Name"
+    Private Const gconAgencyCol As String = "NAME"
     ' A category of one unit ("THUNG") takes the product's own unit; one of two units ("BALO") its units.
     Private Const ProductIsByBaoBi As String = "THUNG"
     Private Const ProductIsHangTon As String = "BALO"
