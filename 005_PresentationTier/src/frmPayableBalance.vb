@@ -386,11 +386,11 @@ Public Class frmPayableBalance
             Case Me.colPayableBalance.Name.ToLower
                 ' A row keeps either an opening debt or a prepaid amount: a nonzero debt clears
                 ' the prepaid cell, and the next case does the reverse.
-                If mGetNumberDouble(dr.Cells(_ColName).Value) <> 0 Then dr.Cells(Me.colPaidInAdvance.Name).Value = String.Empty
+                If mGetNumberDouble(dr.Cells(_ColName).Value) <> 0 Then dr.Cells(Me.colPaidInAdvance.Name).Value = DBNull.Value
                 GetSum_AmountGrid()
 
             Case Me.colPaidInAdvance.Name.ToLower
-                If mGetNumberDouble(dr.Cells(_ColName).Value) <> 0 Then dr.Cells(Me.colPayableBalance.Name).Value = String.Empty
+                If mGetNumberDouble(dr.Cells(_ColName).Value) <> 0 Then dr.Cells(Me.colPayableBalance.Name).Value = DBNull.Value
                 GetSum_AmountGrid()
 
         End Select

@@ -335,12 +335,12 @@ Public Class frmReceivableBalance
                 ' blanks the other column. For example, typing 500 as receivable on a row showing
                 ' 200 in advance clears the 200, and the totals are recomputed.
                 If SMmodule.mGetNumberDouble(drgv.Cells(_cName).Value) <> 0 Then
-                    drgv.Cells(colReceivedInAdvance.Name).Value = String.Empty
+                    drgv.Cells(colReceivedInAdvance.Name).Value = DBNull.Value
                 End If
                 Call SumColNumber()
             Case colReceivedInAdvance.Name.ToLower
                 If SMmodule.mGetNumberDouble(drgv.Cells(_cName).Value) <> 0 Then
-                    drgv.Cells(colReceivableBalance.Name).Value = String.Empty
+                    drgv.Cells(colReceivableBalance.Name).Value = DBNull.Value
                 End If
                 Call SumColNumber()
         End Select
