@@ -413,9 +413,21 @@ CREATE OR REPLACE PROCEDURE `appOrder`(
   p_DeliveryDate DATETIME, p_EmployeeID VARCHAR(255), p_StoreID VARCHAR(255), p_FromDate DATETIME,
   p_ToDate DATETIME, p_Month INT, p_Year INT, p_StrSearch VARCHAR(255), p_NewQuotationID VARCHAR(255))
 BEGIN
-  IF p_Action IN ('SelectAll', 'SelectAllActive', 'GetItemByKey', 'ListInTimePeriod', 'ListByMonth_Year',
+  IF p_Action = 'ListByDeliveryDate' THEN
+    -- frmRemindDelivery's grid binds these names; frmLookupSale reads ID and Amount.
+    SELECT o.*, o.`ID` AS `OtherTransID`, o.`Number` AS `OderNumber`, o.`Note` AS `Description`,
+      IFNULL(t.`TotalAmount`, 0) AS `Amount`, o.`CustomerName` AS `ObjectName`, o.`CustomerAddress` AS `Address`,
+      a.`Name` AS `AreaName`, o.`CustomerID` AS `ObjectID`
+    FROM `Orders` o
+    LEFT JOIN (SELECT `OrderID`, SUM(IFNULL(`Amount`, 0) + IFNULL(`TaxAmount`, 0)) AS `TotalAmount`
+               FROM `OrderDetail` GROUP BY `OrderID`) t ON t.`OrderID` = o.`ID`
+    LEFT JOIN `Customer` c ON c.`ID` = o.`CustomerID`
+    LEFT JOIN `Area` a ON a.`ID` = c.`AreaID`
+    WHERE IFNULL(o.`Status`, 1) = 1 AND fn_InPeriod(o.`DeliveryDate`, p_FromDate, p_ToDate)
+    ORDER BY o.`Date`, o.`Number`;
+  ELSEIF p_Action IN ('SelectAll', 'SelectAllActive', 'GetItemByKey', 'ListInTimePeriod', 'ListByMonth_Year',
                   'ListByDeliveryStatus', 'ListByDeliveryStatus_UserID', 'ListInExport', 'ListNotInExport',
-                  'ListByDeliveryDate', 'SearchAll', 'SearchByDate', 'SearchByObjectName', 'SearchByTotalAmount',
+                  'SearchAll', 'SearchByDate', 'SearchByObjectName', 'SearchByTotalAmount',
                   'SearchByDetailAmount', 'SearchByDescription', 'SearchByDetailDescription') THEN
     SELECT o.*, IFNULL(t.`TotalAmount`, 0) AS `TotalAmount`
     FROM `Orders` o
@@ -427,7 +439,6 @@ BEGIN
       WHEN p_Action = 'ListInTimePeriod' THEN fn_InPeriod(o.`Date`, p_FromDate, p_ToDate)
       WHEN IFNULL(o.`Status`, 1) <> 1 THEN 0
       WHEN p_Action = 'SelectAllActive' THEN 1
-      WHEN p_Action = 'ListByDeliveryDate' THEN fn_InPeriod(o.`DeliveryDate`, p_FromDate, p_ToDate)
       WHEN p_Action IN ('ListInExport', 'ListNotInExport') THEN (p_Action = 'ListInExport') =
         (EXISTS (SELECT 1 FROM `Export` e WHERE e.`OrderID` = o.`ID` AND IFNULL(e.`Status`, 1) = 1)
          OR EXISTS (SELECT 1 FROM `InnerExport` e WHERE e.`iOrderID` = o.`ID` AND IFNULL(e.`iStatus`, 1) = 1))

@@ -26,7 +26,8 @@ Public Class FormsReports2Tests
         main.Show()
         StoreBus.AddNew(New StoreEntity With {.ID = S, .Name = "R2"})
         User_StoreBus.AddNew(New User_StoreEntity With {.UserID = mUserID, .StoreID = S, .IsPrimary = False})
-        CustomerBus.AddNew(New CustomerEntity With {.ID = "R2-C", .Name = "R2 customer"})
+        AreaBus.AddNew(New AreaEntity With {.ID = "R2-K", .Name = "R2 area"})
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "R2-C", .Name = "R2 customer", .AreaID = "R2-K"})
         VendorBus.AddNew(New VendorEntity With {.ID = "R2-V", .Name = "R2 vendor"})
         ProductBus.AddNew(New ProductEntity With {.ID = "R2-P", .Name = "R2 product", .UnitID = "KG", .MinQuantity = 20})
         InventoriesBus.AddNew(New InventoriesEntity With {.StoreID = S, .ProductID = "R2-P", .Year = 2042, .Code = "", .OpenQty = 10, .OpenAmt = 100})
@@ -40,7 +41,7 @@ Public Class FormsReports2Tests
         AddDebitVendorBus.AddNew(New AddDebitVendorEntity With {.ID = "R2-DV", .RootID = "R2-DV", .Status = 1, .VendorID = "R2-V",
             .Amount = 300, .Date = #3/2/2042#, .Number = "0001", .StoreID = S})
         OrderBus.AddNew(New OrderEntity With {.ID = "R2-O", .RootID = "R2-O", .Status = 1, .Number = "0001", .Date = #3/1/2042#,
-            .CustomerID = "R2-C", .CustomerName = "R2 customer", .DeliveryDate = #3/25/2042#, .StoreID = S})
+            .CustomerID = "R2-C", .CustomerName = "R2 customer", .CustomerAddress = "R2 street", .Note = "R2 note", .DeliveryDate = #3/25/2042#, .StoreID = S})
         PaymentBus.AddNew(New PaymentEntity With {.ID = "R2-PY", .RootID = "R2-PY", .Status = 1, .PaymentType = 1, .VendorID = "R2-V",
             .Amount = 120, .Date = #3/15/2042#, .Number = "0001", .StoreID = S})
         tempFolder = mTempFolder
@@ -155,7 +156,9 @@ Public Class FormsReports2Tests
         Ctl(Of DateTimePicker)(delivery, "dtpFromDate").Value = #3/1/2042#
         Ctl(Of DateTimePicker)(delivery, "dtpToDate").Value = #3/31/2042#
         Ctl(Of Button)(delivery, "btnExcute").PerformClick()
-        Assert.AreEqual(1, CType(Ctl(Of DataGridView)(delivery, "dgResult").DataSource, DataTable).Select("ID = 'R2-O'").Length)
+        Dim order As DataGridViewRow = Ctl(Of DataGridView)(delivery, "dgResult").Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("colOtherTransID").Value) = "R2-O")
+        Assert.AreEqual({"0001", "R2 note", "R2 customer", "R2 street", "R2 area"},
+                        {"colOderNumber", "colDescription", "colObjectName", "colAddress", "colAreaName"}.Select(Function(c) CStr(order.Cells(c).Value)).ToArray())
         delivery.Close()
     End Sub
 
