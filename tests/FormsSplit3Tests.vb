@@ -316,20 +316,24 @@ Public Class FormsSplit3Tests
         Assert.IsNull(ProductBus.GetItemByKey("S3-PE1"))
     End Sub
 
-    ''' <summary>The products are exported into a copy of the Excel template, written by Excel (here as CSV).</summary>
+    ''' <summary>The products are exported into Temp, in a copy of the template shipped in Reports\Export, written by Excel (here as CSV).</summary>
     <Test>
     Public Sub ProductList_ExportedToExcel()
-        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "s3export" & Now.Ticks) & IO.Path.DirectorySeparatorChar
-        IO.Directory.CreateDirectory(folder & "Export")
-        IO.File.WriteAllText(folder & "Export" & IO.Path.DirectorySeparatorChar & "Products.xls", String.Empty)
-        mStrReportFolder = folder : mTempFolder = folder
+        ' The program's folder is the runner's here; the build puts Reports and Temp beside the tests.
+        Dim dir = TestContext.CurrentContext.TestDirectory
+        Dim before = IO.Directory.GetFiles(IO.Path.Combine(dir, "Temp"))
+        Dim folders = {mStrReportFolder, mTempFolder}
+        mStrReportFolder = dir & "\Reports" : mTempFolder = dir & "\Temp"
         ' A user's culture is writable (mSetSystemInfo_E changes its formats while Excel writes).
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
-        Dim f = ProductList("S3-PX1")
-        Click(f, "btnExportExcel")
-        Threading.Thread.CurrentThread.CurrentCulture = culture
-        Dim written = IO.Directory.GetFiles(folder, "Products*.xls").Single()
+        Try
+            Click(ProductList("S3-PX1"), "btnExportExcel")
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+            mStrReportFolder = folders(0) : mTempFolder = folders(1)
+        End Try
+        Dim written = IO.Directory.GetFiles(IO.Path.Combine(dir, "Temp"), "Products*.xls").Except(before).Single()
         StringAssert.Contains("S3-PX1", IO.File.ReadAllText(written))
     End Sub
 End Class
