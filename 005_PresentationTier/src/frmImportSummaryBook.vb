@@ -107,7 +107,7 @@ Public Class frmImportSummaryBook
                     dstData.Tables.Add(ReportBus.TableRpt_ImportSummaryBook_Product(Me.datFromDate.Value, Me.datToDate.Value, String.Empty, strStoreID).Copy)
                     strReportName = "rptImport_Summary_Book_Product.rpt"
                 Else
-                    dstData.Tables.Add(ReportBus.TableRpt_ImportDetailBook_Product(Me.datFromDate.Value, Me.datToDate.Value, strProductID, strStoreID).Copy)
+                    dstData.Tables.Add(ReportBus.TableRpt_ImportSummaryBook_Product(Me.datFromDate.Value, Me.datToDate.Value, strProductID, strStoreID).Copy)
                     strReportName = "rptImport_Summary_Book_Product.rpt"
                 End If
 
