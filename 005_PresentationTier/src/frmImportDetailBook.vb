@@ -177,7 +177,7 @@ Public Class frmImportDetailBook
             mShowFromDialog(frmV)
             mVendorID = frmV.retVendorID
         ElseIf radProduct.Checked = True Then
-            Dim frmP As New frmProductChoice("txtChoiceMode")
+            Dim frmP As New frmProductChoice("")
             mShowFromDialog(frmP)
             mProductID = frmP.retProductID
         ElseIf radStore.Checked = True Then
@@ -185,7 +185,7 @@ Public Class frmImportDetailBook
             mShowFromDialog(frmSt)
             mStoreID = frmSt.retStoreID
         ElseIf radCategory.Checked = True Then
-            Dim frmCs As New frmCategoriesChoice("txtChoiceMode")
+            Dim frmCs As New frmCategoriesChoice("")
             mShowFromDialog(frmCs)
             mCategoriesID = frmCs.retCategoriesID
         End If

@@ -153,7 +153,7 @@ Public Class frmInnerSaleDetailBook
         Dim frmE As frmEmployeeChoice
         If radCustomer_product.Checked Then
             ' Only the date parts of the pickers go to this chooser.
-            frm = New frmCustomer_ProductChoice("chinhma", datFromDate.Value.Date, datToDate.Value.Date)
+            frm = New frmCustomer_ProductChoice("", datFromDate.Value.Date, datToDate.Value.Date)
             mShowFromDialog(frm)
             _retCustomerID = frm.retCustomerID
             _retProductID = frm.retProductID
@@ -162,7 +162,7 @@ Public Class frmInnerSaleDetailBook
             mShowFromDialog(frmC)
             _retCustomerID = frmC.retCustomerID
         ElseIf radProduct.Checked Then
-            frmP = New frmProductChoice("chinhma")
+            frmP = New frmProductChoice("")
             mShowFromDialog(frmP)
             _retProductID = frmP.retProductID
         ElseIf radEmployee.Checked Then

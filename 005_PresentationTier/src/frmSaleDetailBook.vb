@@ -243,7 +243,7 @@ Public Class frmSaleDetailBook
     Private Sub radSome_Click(sender As Object, e As EventArgs) Handles radSome.Click
         If radCustomer_product.Checked Then
             Dim frmChoice As frmCustomer_ProductChoice = _
-                New frmCustomer_ProductChoice("msg_Choice", Me.datFromDate.Value.Date, Me.datToDate.Value.Date)
+                New frmCustomer_ProductChoice("", Me.datFromDate.Value.Date, Me.datToDate.Value.Date)
             SMmodule.mShowFromDialog(frmChoice)
             mCustomerID = frmChoice.retCustomerID
             mProductID = frmChoice.retProductID
@@ -254,7 +254,7 @@ Public Class frmSaleDetailBook
             mCustomerID = frmChoice.retCustomerID
         ElseIf radAll_.Checked Then
             Dim frmChoice As frmProductChoice = _
-                New frmProductChoice("msg_Choice")
+                New frmProductChoice("")
             SMmodule.mShowFromDialog(frmChoice)
             mProductID = frmChoice.retProductID
         ElseIf radEmployee.Checked Then
@@ -269,7 +269,7 @@ Public Class frmSaleDetailBook
             mStoreID = frmChoice.retStoreID
         ElseIf radProduct.Checked Then
             Dim frmChoice As frmProductChoice = _
-                New frmProductChoice("msg_Choice")
+                New frmProductChoice("")
             SMmodule.mShowFromDialog(frmChoice)
             mProductID = frmChoice.retProductID
         End If
