@@ -36,6 +36,10 @@ Public Class frmOldDebt_Customer
         mstrCustomerID = lFrm.retCustomerID
     End Sub
 
+    Private Sub radAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radAll.CheckedChanged
+        If radAll.Checked Then mstrCustomerID = Nothing
+    End Sub
+
 #Region "Function"
     
     'the Report OldDebt

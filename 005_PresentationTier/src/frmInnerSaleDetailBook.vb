@@ -143,7 +143,7 @@ Public Class frmInnerSaleDetailBook
 #Region "Private void radAll_CheckedChanged"
     ''' <summary>
     ''' Runs on every click of radSome, even when it is already checked. The IDs picked are kept in
-    ''' the fields and sent with each later print until the same kind is picked again; radByAll has
+    ''' the fields and sent with each later print until All is ticked or the same kind is picked again; radByAll has
     ''' no chooser.
     ''' </summary>
     Private Sub radAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radSome.Click
@@ -170,6 +170,10 @@ Public Class frmInnerSaleDetailBook
             mShowFromDialog(frmE)
             _retEmployeeID = frmE.retEmployeeID
         End If
+    End Sub
+
+    Private Sub radAll_Checked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radAll.CheckedChanged
+        If radAll.Checked Then _retCustomerID = String.Empty : _retEmployeeID = String.Empty : _retProductID = String.Empty
     End Sub
 #End Region
 

@@ -113,4 +113,8 @@ Public Class frmOldDebt_Vendor
         mVendorID = frmChoice.retVendorID
     End Sub
 
+    Private Sub radAll_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radAll.CheckedChanged
+        If radAll.Checked Then mVendorID = Nothing
+    End Sub
+
 End Class
