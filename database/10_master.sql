@@ -210,7 +210,7 @@ BEGIN
 END$$
 
 -- CustomerBus (@ActionMode = SqlMapping.X = "X").  CUSTOMER_GET_BY_STOREID / _BY_USERID: the
--- customers of a store / of the user's stores (Customer_Store, User_Store); CUSTOMER_LIST: the
+-- customers of the stores ("A,B") / of the user's stores (Customer_Store, User_Store); CUSTOMER_LIST: the
 -- customers (of @AreaID when given) for the Excel export, first columns in CustomerTemp's order;
 -- CUSTOMER_TEMP_TO_CUSTOMER lists the sheet's IDs that exist already, then adds the others.
 -- Deleting a customer deletes its store rows; one that has sales is refused.
@@ -239,7 +239,7 @@ BEGIN
            c.`DebtLimit`, c.`NoPrintDebt`, c.`Contact`, c.`ContactPhone`, c.`ContactEmail`, c.`ContractorID`
     FROM `Customer` c
     WHERE EXISTS(SELECT 1 FROM `Customer_Store` cs WHERE cs.`CustomerID` = c.`ID`
-                 AND (cs.`StoreID` = p_StoreID
+                 AND (FIND_IN_SET(cs.`StoreID`, p_StoreID)
                       OR (p_ActionMode = 'CUSTOMER_GET_BY_USERID'
                           AND cs.`StoreID` IN (SELECT `StoreID` FROM `User_Store` WHERE `UserID` = p_UserID))))
     ORDER BY c.`ID`;

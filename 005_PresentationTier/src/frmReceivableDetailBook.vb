@@ -212,7 +212,7 @@ Public Class frmReceivableDetailBook
         ' load id cua store nguoi dung duoc phep xem vao strStoreID
         If Me.cboStore.SelectedValue & String.Empty = String.Empty Then
             For Each objStoreEntity As StoreEntity In BussinessTier.StoreBus.ListByUserID(mUserID)
-                strStoreID = strStoreID & objStoreEntity.ID & ", "
+                strStoreID = strStoreID & objStoreEntity.ID & ","
             Next
 
             If strStoreID.Length > 1 Then strStoreID = strStoreID.Substring(0, strStoreID.Length - 1)
