@@ -124,7 +124,7 @@ Public Class frmAdvanceSummaryBook
         If vArrList.Count = 0 Then Exit Sub
         cboStore.DataSource = vArrList
         cboStore.DisplayMember = "TextVN"
-        cboStore.ValueMember = "ValueMember"
+        cboStore.ValueMember = "ID"
         ' Setting the index to -1 and then 0 with the flag turned on makes sure
         ' SelectedIndexChanged fires, which reloads the employee list for the first store.
         cboStore.SelectedIndex = -1
@@ -158,7 +158,7 @@ Public Class frmAdvanceSummaryBook
         ' The blank first entry has an empty value, so choosing it sets mEmployee to an empty
         ' string.
         arrTemp.Insert(0, objTemp)
-        mLoadComboBox(cboObject, arrTemp, "Text", "ValueMember", "VN")
+        mLoadComboBox(cboObject, arrTemp, "ValueMember", "TextVN", "TextEN")
         cboObject.SelectedIndex = -1
         mEnableEmployee = True
     End Sub
