@@ -198,8 +198,10 @@ END$$
 -- What was paid to contractors (@St_NVBH, all when empty; cash payments of type 5), in the
 -- columns of frmPayableSummaryBook_View (VendorID, VendorName and Name = the contractor), which
 -- both forms show: paid before the period (OpenDebit), in it (Debit) and up to its end
--- (CloseDebit); the credit columns stay 0.  The detail has one row per payment of the period
--- (CloseDebit: up to and with that payment), the summary one row per contractor.
+-- (CloseDebit); the credit columns stay 0.  The detail has, as the other detail books, a heading
+-- row per contractor (IsHistory 0: his OpenDebit and CloseDebit) and a row per payment of the
+-- period (IsHistory 1: Debit; Remain: paid up to and with it), so that the sums of the columns,
+-- which frmPayableSummaryBook_View shows, come right; the summary one row per contractor.
 CREATE OR REPLACE PROCEDURE `sp_rpt_ContractorPaid`(p_Summary TINYINT, p_From_Date DATETIME, p_To_Date DATETIME,
   p_St_NVBH TEXT)
 BEGIN
@@ -214,16 +216,21 @@ BEGIN
     FROM `tmp_rpt_Paid` a LEFT JOIN `Contractor` k ON k.`ID` = a.`ObjectID`
     GROUP BY a.`ObjectID`, k.`Name` ORDER BY a.`ObjectID`;
   ELSE
-    SELECT a.`VoucherID` AS `ID`, a.`Number` AS `so_chung_tu`, a.`Date` AS `ngay_chung_tu`, a.`Description` AS `noi_dung`,
-           a.`ObjectID` AS `VendorID`, IFNULL(k.`Name`, a.`ObjectName`) AS `VendorName`, IFNULL(k.`Name`, a.`ObjectName`) AS `Name`,
-           IFNULL(o.`paid`, 0) AS `OpenDebit`,
-           0 AS `OpenCredit`, a.`AmountOut` AS `Debit`, 0 AS `Credit`,
-           IFNULL(o.`paid`, 0) + SUM(a.`AmountOut`) OVER (PARTITION BY a.`ObjectID` ORDER BY a.`Date`, a.`Number`, a.`VoucherID`)
-             AS `CloseDebit`, 0 AS `CloseCredit`
+    SELECT NULL AS `ID`, a.`ObjectID` AS `so_chung_tu`, DATE(p_From_Date) AS `ngay_chung_tu`, NULL AS `noi_dung`,
+           a.`ObjectID` AS `VendorID`, IFNULL(k.`Name`, MAX(a.`ObjectName`)) AS `VendorName`, IFNULL(k.`Name`, MAX(a.`ObjectName`)) AS `Name`,
+           SUM(IF(a.`Before`, a.`AmountOut`, 0)) AS `OpenDebit`, 0 AS `OpenCredit`, 0 AS `Debit`, 0 AS `Credit`,
+           SUM(a.`AmountOut`) AS `CloseDebit`, 0 AS `CloseCredit`, SUM(IF(a.`Before`, a.`AmountOut`, 0)) AS `Remain`, 0 AS `IsHistory`
+    FROM `tmp_rpt_Paid` a LEFT JOIN `Contractor` k ON k.`ID` = a.`ObjectID`
+    GROUP BY a.`ObjectID`, k.`Name`
+    UNION ALL
+    SELECT a.`VoucherID`, a.`Number`, a.`Date`, a.`Description`,
+           a.`ObjectID`, IFNULL(k.`Name`, a.`ObjectName`), IFNULL(k.`Name`, a.`ObjectName`),
+           0, 0, a.`AmountOut`, 0,
+           0, 0, IFNULL(o.`paid`, 0) + SUM(a.`AmountOut`) OVER (PARTITION BY a.`ObjectID` ORDER BY a.`Date`, a.`Number`, a.`VoucherID`), 1
     FROM `tmp_rpt_Paid` a LEFT JOIN `Contractor` k ON k.`ID` = a.`ObjectID`
       LEFT JOIN (SELECT `ObjectID`, SUM(`AmountOut`) AS `paid` FROM `tmp_rpt_Paid` WHERE `Before` = 1 GROUP BY `ObjectID`) o
         ON o.`ObjectID` = a.`ObjectID`
-    WHERE a.`Before` = 0 ORDER BY a.`ObjectID`, a.`Date`, a.`Number`, a.`VoucherID`;
+    WHERE a.`Before` = 0 ORDER BY `VendorID`, `IsHistory`, `ngay_chung_tu`, `so_chung_tu`, `ID`;
   END IF;
   DROP TEMPORARY TABLE `tmp_rpt_Paid`;
 END$$
