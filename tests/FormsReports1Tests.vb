@@ -69,9 +69,9 @@ Public Class FormsReports1Tests
         main.Close()
     End Sub
 
-    Private Shared Sub Pay(id As String, type As Integer, objectID As String, amount As Double, day As Date)
+    Private Shared Sub Pay(id As String, type As Integer, objectID As String, amount As Double, day As Date, Optional store As String = S)
         PaymentBus.AddNew(New PaymentEntity With {.ID = id, .RootID = id, .Status = 1, .PaymentType = type, .VendorID = objectID,
-            .ExpenseID = If(type = 3, "R1-EX", ""), .Amount = amount, .Date = day, .Number = id, .StoreID = S})
+            .ExpenseID = If(type = 3, "R1-EX", ""), .Amount = amount, .Date = day, .Number = id, .StoreID = store})
     End Sub
 
     Private Shared Sub Receive(id As String, type As String, objectID As String, amount As Double, day As Date)
@@ -95,6 +95,24 @@ Public Class FormsReports1Tests
             action()
         End Using
         Return texts
+    End Function
+
+    ''' <summary>Runs act, ticking the row id in the list of the chooser it opens and accepting; gives whether the chooser listed it.</summary>
+    Private Shared Function Choosing(act As Action, list As String, id As String) As Boolean
+        Dim listed As Boolean
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   Dim chooser As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal)
+                                   If chooser Is Nothing Then Return
+                                   For Each row As ListViewItem In Ctl(Of ListView)(chooser, list).Items
+                                       If row.Text = id Then row.Checked = True : listed = True
+                                   Next
+                                   Ctl(Of Button)(chooser, "btnAccept").PerformClick()
+                               End Sub
+            t.Start()
+            act()
+        End Using
+        Return listed
     End Function
 
     ''' <summary>
@@ -162,7 +180,7 @@ Public Class FormsReports1Tests
     ''' <summary>Employee: 200 advanced in January, 100 more and 50 returned in February; a contractor: his customer's sales, 70 paid to him.</summary>
     <Test>
     Public Sub AdvancesAndContractorSales()
-        Dim advance As DataRow = Report("frmAdvanceSummaryBook", #2/1/2041#, #2/28/2041#).Select("ma_nhan_vien = 'R1-E'")(0)
+        Dim advance As DataRow = Report("frmAdvanceSummaryBook", #2/1/2041#, #2/28/2041#, Sub(f) Ctl(Of ComboBox)(f, "cboObject").SelectedValue = "R1-E").Select("ma_nhan_vien = 'R1-E'")(0)
         Assert.AreEqual({200D, 100D, 50D, 250D}, {CDec(advance("du_dau_ky")), CDec(advance("tam_ung")), CDec(advance("hoan_ung")), CDec(advance("du_cuoi_ky"))})
         Dim detail As DataRow() = Report("frmAdvanceDetailBook", #2/1/2041#, #2/28/2041#).Select("ma_nhan_vien = 'R1-E'")
         Assert.AreEqual({300D, 250D}, detail.Select(Function(r) CDec(r("du_cuoi_ky"))).ToArray())
@@ -180,6 +198,22 @@ Public Class FormsReports1Tests
         Assert.AreEqual(70D, CDec(shown.Select("ID = 'R1-PC3'")(0)("Debit")))
     End Sub
 
+    ''' <summary>Contractor R1-K2 paid 100 in January and 400 twice in February (from another store): the view sums them once each.</summary>
+    <Test>
+    Public Sub ContractorPaidDetail_ViewSumsOpeningPaidClosing()
+        ContractorBus.AddNew(New ContractorEntity With {.ID = "R1-K2", .Name = "R1 contractor 2"})
+        Pay("R1-KP0", 5, "R1-K2", 100, #1/10/2041#, "R1-S2")
+        Pay("R1-KP1", 5, "R1-K2", 400, #2/5/2041#, "R1-S2")
+        Pay("R1-KP2", 5, "R1-K2", 400, #2/15/2041#, "R1-S2")
+        Report("frmContractorPaidDetailBook", #2/1/2041#, #2/28/2041#, output:="radForm")
+        Dim view As Form = Application.OpenForms.OfType(Of frmPayableSummaryBook_View)().Last()
+        Ctl(Of Control)(view, "txtObjectName").Text = "R1 contractor 2"
+        Ctl(Of Button)(view, "btnSearch").PerformClick()
+        Dim sums As String() = {"lblOpenDebit_value", "lblArisingDebit_value", "lblCloseDebit_value"}.Select(Function(n) Ctl(Of Label)(view, n).Text).ToArray()
+        view.Close()
+        Assert.AreEqual({"100", "800", "900"}, sums)
+    End Sub
+
     ''' <summary>Bought 10 at 50 with tax 50; the expense of 40 apportioned to that line.</summary>
     <Test>
     Public Sub PurchasesAndApportionedCosts()
@@ -193,6 +227,22 @@ Public Class FormsReports1Tests
         For Each detail In {"frmApportionCostDetailBook", "frmApportionCostDetailBook_Product"}
             Assert.AreEqual(40D, CDec(Report(detail, #2/1/2041#, #2/28/2041#).Select("PaymentID = 'R1-PC4'")(0)("chi_phi_phan_bo")), detail)
         Next
+    End Sub
+
+    ''' <summary>By product with R1-P ticked in the chooser: the summary's row (no purchase lines), the detail's line.</summary>
+    <Test>
+    Public Sub Purchases_ByProductPicked()
+        Dim listed As Boolean
+        Dim pick As Action(Of Form) = Sub(f)
+                                          Ctl(Of RadioButton)(f, "radProduct").Checked = True
+                                          listed = Choosing(Sub() Ctl(Of RadioButton)(f, "radSome").PerformClick(), "lsvProduct", "R1-P")
+                                      End Sub
+        Dim summary As DataTable = Report("frmImportSummaryBook", #2/1/2041#, #2/28/2041#, pick)
+        Assert.IsFalse(summary.Columns.Contains("DetailID"))
+        Assert.AreEqual({10D, 550D}, {CDec(summary.Rows(0)("so_luong")), CDec(summary.Rows(0)("tong_cong"))})
+        Dim detail As DataTable = Report("frmImportDetailBook", #2/1/2041#, #2/28/2041#, pick)
+        Assert.IsTrue(listed, "frmImportDetailBook's chooser lists R1-P")
+        Assert.AreEqual({"R1-ID"}, detail.Rows.Cast(Of DataRow).Select(Function(r) r("DetailID").ToString()).ToArray())
     End Sub
 
     <Test>
