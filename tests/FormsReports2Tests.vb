@@ -27,6 +27,7 @@ Public Class FormsReports2Tests
         StoreBus.AddNew(New StoreEntity With {.ID = S, .Name = "R2"})
         User_StoreBus.AddNew(New User_StoreEntity With {.UserID = mUserID, .StoreID = S, .IsPrimary = False})
         CustomerBus.AddNew(New CustomerEntity With {.ID = "R2-C", .Name = "R2 customer"})
+        Customer_StoreBus.AddNew(New Customer_StoreEntity("R2-C", S))
         VendorBus.AddNew(New VendorEntity With {.ID = "R2-V", .Name = "R2 vendor"})
         ProductBus.AddNew(New ProductEntity With {.ID = "R2-P", .Name = "R2 product", .UnitID = "KG", .MinQuantity = 20})
         InventoriesBus.AddNew(New InventoriesEntity With {.StoreID = S, .ProductID = "R2-P", .Year = 2042, .Code = "", .OpenQty = 10, .OpenAmt = 100})
@@ -186,6 +187,16 @@ Public Class FormsReports2Tests
         Dim journal As DataTable = Report("frmJournalBook", Sub(f) Ctl(Of ComboBox)(f, "cboStore").SelectedValue = S)
         Assert.AreEqual({"Export", "Receipt", "Payment", "Export"},
                         journal.Select("loai_chung_tu IN ('Export', 'Receipt', 'Payment')", "ngay_chung_tu").Select(Function(r) r("loai_chung_tu").ToString()).ToArray())
+    End Sub
+
+    ''' <summary>With all stores (the blank one) the receivable book lists the customers of the user's stores.</summary>
+    <Test>
+    Public Sub ReceivableBook_ListsTheCustomersOfAllStores()
+        Dim frm As New frmReceivableDetailBook(MenuBus.GetItemByCommand("frmReceivableDetailBook").itemID) With {.MdiParent = main}
+        frm.Show()
+        Dim customers As String() = Ctl(Of ComboBox)(frm, "cboObject").Items.Cast(Of ObjectForComboBox)().Select(Function(o) o.ValueMember).ToArray()
+        frm.Close()
+        CollectionAssert.Contains(customers, "R2-C")
     End Sub
 
     ''' <summary>The sale as frmPrintGeneral prints it: its line, total, paid and the debt before.</summary>
