@@ -143,7 +143,7 @@ Public Class frmInnerSaleDetailBook
 #Region "Private void radAll_CheckedChanged"
     ''' <summary>
     ''' Runs on every click of radSome, even when it is already checked. The IDs picked are kept in
-    ''' the fields and sent with each later print until the same kind is picked again; radByAll has
+    ''' the fields and sent with each later print until All is ticked or the same kind is picked again; radByAll has
     ''' no chooser.
     ''' </summary>
     Private Sub radAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radSome.Click
@@ -153,7 +153,7 @@ Public Class frmInnerSaleDetailBook
         Dim frmE As frmEmployeeChoice
         If radCustomer_product.Checked Then
             ' Only the date parts of the pickers go to this chooser.
-            frm = New frmCustomer_ProductChoice("chinhma", datFromDate.Value.Date, datToDate.Value.Date)
+            frm = New frmCustomer_ProductChoice("", datFromDate.Value.Date, datToDate.Value.Date)
             mShowFromDialog(frm)
             _retCustomerID = frm.retCustomerID
             _retProductID = frm.retProductID
@@ -162,7 +162,7 @@ Public Class frmInnerSaleDetailBook
             mShowFromDialog(frmC)
             _retCustomerID = frmC.retCustomerID
         ElseIf radProduct.Checked Then
-            frmP = New frmProductChoice("chinhma")
+            frmP = New frmProductChoice("")
             mShowFromDialog(frmP)
             _retProductID = frmP.retProductID
         ElseIf radEmployee.Checked Then
@@ -170,6 +170,10 @@ Public Class frmInnerSaleDetailBook
             mShowFromDialog(frmE)
             _retEmployeeID = frmE.retEmployeeID
         End If
+    End Sub
+
+    Private Sub radAll_Checked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles radAll.CheckedChanged
+        If radAll.Checked Then _retCustomerID = String.Empty : _retEmployeeID = String.Empty : _retProductID = String.Empty
     End Sub
 #End Region
 
