@@ -161,11 +161,11 @@ Public Class frmApportionCostSummaryBook
             mShowFromDialog(frm)
             mstrStoreChoice = frm.retStoreID
         ElseIf radCategory.Checked = True Then
-            Dim frm As New frmCategoriesChoice("STORE CHOICE")
+            Dim frm As New frmCategoriesChoice("")
             mShowFromDialog(frm)
             mstrCateChoice = frm.retCategoriesID
         ElseIf radProduct.Checked = True Then
-            Dim frm As New frmProductChoice("STORE CHOICE")
+            Dim frm As New frmProductChoice("")
             mShowFromDialog(frm)
             mstrProductChoice = frm.retProductID
         End If
