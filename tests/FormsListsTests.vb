@@ -254,26 +254,16 @@ Public Class FormsListsTests
     Public Sub CustomerAndVendorLists_ExportIntoWorkbooksInTemp()
         BussinessTier.CustomerBus.AddNew(New EntityTier.CustomerEntity With {.ID = "T15XLC", .Name = "Khách hàng Excel", .Tel = "0808"})
         BussinessTier.VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = "T15XL", .Name = "Nhà cung cấp Excel", .Tel = "0909"})
-        ' The program's folder is the runner's here; the build puts SOLRIFEN.exe, Reports and Temp beside the tests.
-        Dim dir As String = TestContext.CurrentContext.TestDirectory
-        Dim before As String() = Directory.GetFiles(Path.Combine(dir, "Temp"))
-        Dim folders As String() = {mStrReportFolder, mTempFolder}
-        mStrReportFolder = dir & "\Reports"
-        mTempFolder = dir & "\Temp"
-        Try
-            mItemID = "0210"
-            Dim frm As Form = Open("frmCustomerList")
-            Click(frm, "btnExportExcel")
-            frm.Close()
-            mItemID = "0212"
-            frm = Open("frmVendorList")
-            Click(frm, "btnExportExcel")
-            frm.Close()
-        Finally
-            mStrReportFolder = folders(0)
-            mTempFolder = folders(1)
-        End Try
-        Dim written As String() = Directory.GetFiles(Path.Combine(dir, "Temp")).Except(before).ToArray()
+        Dim written As String() = WrittenIntoTemp(Sub()
+                                                      mItemID = "0210"
+                                                      Dim frm As Form = Open("frmCustomerList")
+                                                      Click(frm, "btnExportExcel")
+                                                      frm.Close()
+                                                      mItemID = "0212"
+                                                      frm = Open("frmVendorList")
+                                                      Click(frm, "btnExportExcel")
+                                                      frm.Close()
+                                                  End Sub)
         Dim customers As String() = File.ReadAllLines(written.Single(Function(f) Path.GetFileName(f).StartsWith("ds-kh")))
         StringAssert.StartsWith("ID,Name,Address,Tel", customers(0))
         Assert.IsTrue(customers.Skip(1).Any(Function(l) l.StartsWith("T15XLC,Khách hàng Excel,,0808")))

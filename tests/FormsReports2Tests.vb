@@ -63,19 +63,6 @@ Public Class FormsReports2Tests
             .Quantity = qty, .UnitPrice = 30, .Amount = qty * 30, .CostAmount = qty * 10})
     End Sub
 
-    ''' <summary>Runs act, answering OK to the message boxes it shows.</summary>
-    Private Shared Sub Answering(act As Action)
-        Using t As New Timer With {.Interval = 200}
-            AddHandler t.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If box.GetType().Name = "MessageBoxForm" Then box.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            act()
-        End Using
-    End Sub
-
     ''' <summary>The report table of the frmReportViewer that the last print showed (closed after).</summary>
     Private Shared Function Shown() As DataTable
         Dim viewer As frmReportViewer = Application.OpenForms.OfType(Of frmReportViewer)().Last()
@@ -223,7 +210,7 @@ Public Class FormsReports2Tests
     Public Sub Excel_WritesTheReportFile()
         Dim file As String = mTempFolder & "\SaleSummaryBook_Product.xls"
         If IO.File.Exists(file) Then IO.File.Delete(file)
-        Answering(Sub() Print("frmSaleSummaryBook", Nothing, "radExcel"))
+        Answering(DialogResult.OK, Sub() Print("frmSaleSummaryBook", Nothing, "radExcel"))
         StringAssert.Contains("R2 product", IO.File.ReadAllText(file))
     End Sub
 End Class

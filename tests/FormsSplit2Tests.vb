@@ -45,20 +45,6 @@ Public Class FormsSplit2Tests
         Answering(answer, Sub() Ctl(Of Button)(frm, name).PerformClick())
     End Sub
 
-    ''' <summary>Runs action, answering every message box it shows with answer.</summary>
-    Private Shared Sub Answering(ByVal answer As DialogResult, ByVal action As Action)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                       If box.GetType().Name = "MessageBoxForm" Then box.DialogResult = answer
-                                   Next
-                               End Sub
-            t.Start()
-            action()
-            Application.DoEvents()
-        End Using
-    End Sub
-
     ''' <summary>The detail table bound to a grid, with one line and the blank entry row after it.</summary>
     Private Shared Function AddLine(ByVal frm As Form, ByVal grid As String, ByVal values As Object(,)) As DataTable
         Dim tbl As DataTable = CType(Ctl(Of DataGridView)(frm, grid).DataSource, DataTable)

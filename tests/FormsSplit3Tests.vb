@@ -319,21 +319,15 @@ Public Class FormsSplit3Tests
     ''' <summary>The products are exported into Temp, in a copy of the template shipped in Reports\Export, written by Excel (here as CSV).</summary>
     <Test>
     Public Sub ProductList_ExportedToExcel()
-        ' The program's folder is the runner's here; the build puts Reports and Temp beside the tests.
-        Dim dir = TestContext.CurrentContext.TestDirectory
-        Dim before = IO.Directory.GetFiles(IO.Path.Combine(dir, "Temp"))
-        Dim folders = {mStrReportFolder, mTempFolder}
-        mStrReportFolder = dir & "\Reports" : mTempFolder = dir & "\Temp"
         ' A user's culture is writable (mSetSystemInfo_E changes its formats while Excel writes).
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Dim written As String()
         Try
-            Click(ProductList("S3-PX1"), "btnExportExcel")
+            written = WrittenIntoTemp(Sub() Click(ProductList("S3-PX1"), "btnExportExcel"))
         Finally
             Threading.Thread.CurrentThread.CurrentCulture = culture
-            mStrReportFolder = folders(0) : mTempFolder = folders(1)
         End Try
-        Dim written = IO.Directory.GetFiles(IO.Path.Combine(dir, "Temp"), "Products*.xls").Except(before).Single()
-        StringAssert.Contains("S3-PX1", IO.File.ReadAllText(written))
+        StringAssert.Contains("S3-PX1", IO.File.ReadAllText(written.Single(Function(f) IO.Path.GetFileName(f).StartsWith("Products"))))
     End Sub
 End Class

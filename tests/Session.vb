@@ -33,4 +33,35 @@ Public Module Session
         Dim p = frm.GetType().GetProperty(name, flags)
         Return CType(If(p IsNot Nothing, p.GetValue(frm), frm.GetType().GetField(name, flags).GetValue(frm)), T)
     End Function
+
+    ''' <summary>Runs action, answering every message box it shows with answer.</summary>
+    Public Sub Answering(ByVal answer As DialogResult, ByVal action As Action)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each box As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                       If box.GetType().Name = "MessageBoxForm" Then box.DialogResult = answer
+                                   Next
+                               End Sub
+            t.Start()
+            action()
+            Application.DoEvents()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Runs an export with the program's Reports and Temp folders where the build puts them beside the
+    ''' tests (the program's folder is the runner's here); gives the files it wrote into Temp.
+    ''' </summary>
+    Public Function WrittenIntoTemp(ByVal export As Action) As String()
+        Dim dir = TestContext.CurrentContext.TestDirectory
+        Dim before = IO.Directory.GetFiles(IO.Path.Combine(dir, "Temp"))
+        Dim folders = {mStrReportFolder, mTempFolder}
+        mStrReportFolder = dir & "\Reports" : mTempFolder = dir & "\Temp"
+        Try
+            export()
+        Finally
+            mStrReportFolder = folders(0) : mTempFolder = folders(1)
+        End Try
+        Return IO.Directory.GetFiles(IO.Path.Combine(dir, "Temp")).Except(before).ToArray()
+    End Function
 End Module
