@@ -134,6 +134,26 @@ Public Class FormsListsTests
         Assert.IsFalse(Rows(frm).Any(Function(r) r.StartsWith(id & "|")))
         frm.Close()
     End Sub
+
+    ''' <summary>frmVendorList: a vendor saved with two of three stores ticked is linked to those two.</summary>
+    <Test>
+    Public Sub VendorList_LinksTheVendorToTheStoresTicked()
+        For Each store As String In {"T15S1", "T15S2"}
+            BussinessTier.StoreBus.AddNew(New EntityTier.StoreEntity With {.ID = store, .Name = "Kho " & store, .Sign = store})
+        Next
+        mItemID = "0212"
+        Dim frm As Form = Open("frmVendorList")
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtID").Text = "T15VS"
+        Ctl(Of TextBox)(frm, "txtName").Text = "Nhà cung cấp hai kho"
+        Dim stores As DataGridViewRow() = Ctl(Of DataGridView)(frm, "dgStore").Rows.Cast(Of DataGridViewRow).ToArray()
+        stores.Single(Function(r) CStr(r.Cells("colStoreID").Value) = "T15S1").Cells("colSelect").Value = False
+        Dim ticked As String() = stores.Select(Function(r) CStr(r.Cells("colStoreID").Value)).Where(Function(s) s <> "T15S1").ToArray()
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        frm.Close()
+        CollectionAssert.AreEquivalent(ticked, BussinessTier.Vendor_StoreBus.ListByVendorID("T15VS").Cast(Of EntityTier.Vendor_StoreEntity).Select(Function(s) s.StoreID))
+    End Sub
+
     ''' <summary>frmIncomeList: its modes rest on hidden strings, so a row added through IncomeBus is listed, searched and deleted.</summary>
     <Test>
     Public Sub IncomeList_ListsSearchesDeletes()

@@ -231,7 +231,10 @@ Public Class FormsSmallVouchersTests
     <Test>
     Public Sub PayableBalance_Jobs()
         VendorBus.AddNew(New VendorEntity With {.ID = "SV-V3", .Name = "Vendor"})
-        BalanceJobs(New frmPayableBalance("0612"), "SV-V3", "colPayableBalance", Nothing)
+        Dim f As New frmPayableBalance("0612")
+        BalanceJobs(f, "SV-V3", "colPayableBalance", Nothing)
+        Dim search = Ctl(Of ComboBox)(f, "cboSearch")
+        Assert.AreEqual({"Mã KH", "Tên KH"}, search.Items.Cast(Of Object).Select(Function(i) search.GetItemText(i)).ToArray())
     End Sub
 
     ''' <summary>

@@ -164,7 +164,8 @@ Public Class FormsSplit1Tests
     ''' Two sales by weight in a month, each typed with two lines: the second is saved with its lines
     ''' although the month's list cannot be read back (ExportEntity's hidden column names). The grid
     ''' adds the first line as it gets the focus and the next as a line is left (RowValidating,
-    ''' which Mono's grid never raises, so it is raised here as .NET's grid does).
+    ''' which Mono's grid never raises, so it is raised here as .NET's grid does); a product code
+    ''' fills its line's sale price.
     ''' </summary>
     <Test>
     Public Sub Export2_ASecondSaleOfTheMonth_IsSavedWithItsTwoLines()
@@ -177,14 +178,14 @@ Public Class FormsSplit1Tests
                 Raise(grid, "OnEnter", EventArgs.Empty)
                 Type(grid, 0, "colProductID", "S1-P1") : Type(grid, 0, "colQuantity", "3") : Type(grid, 0, "colUnitPrice", "5")
                 Raise(grid, "OnRowValidating", New DataGridViewCellCancelEventArgs(0, 0))
-                Type(grid, 1, "colProductID", "S1-P2") : Type(grid, 1, "colQuantity", "2") : Type(grid, 1, "colUnitPrice", "7")
+                Type(grid, 1, "colProductID", "S1-P2") : Type(grid, 1, "colQuantity", "2")
                 Click(frm, "btnEdit")
             End Using
             Dim saved = Exports(3).Select("CustomerName = '" & customer & "'")
             Assert.AreEqual(1, saved.Length)
             Dim savedLines = ExportDetailBus.ListByExportID(CStr(saved(0)("ID"))).Select("", "ProductID")
             Assert.AreEqual({"S1-P1", "S1-P2"}, savedLines.Select(Function(r) r("ProductID")).ToArray())
-            Assert.AreEqual({15, 14}, savedLines.Select(Function(r) CDbl(r("Amount"))).ToArray())
+            Assert.AreEqual({15, 500}, savedLines.Select(Function(r) CDbl(r("Amount"))).ToArray())
         Next
     End Sub
 
@@ -213,14 +214,16 @@ Public Class FormsSplit1Tests
 
     ''' <summary>
     ''' A quotation typed with two lines (a code fills the product, its price and the price with the
-    ''' 10 % rate; a quantity the amounts), saved, shown again in a new window, printed, edited (a
-    ''' quantity) and deleted.
+    ''' 10 % rate; a quantity the amounts), saved, printed, shown again in a new window, edited there
+    ''' (a quantity; the new version keeps the number); in a third window Add after the shown one
+    ''' starts empty, with its dates, and the grid gives it its first line; cancelled, it is deleted.
     ''' </summary>
     <Test>
-    Public Sub Quotation_NewQuotationWithTwoLines_IsSaved_ShownAgain_Printed_Edited_AndDeleted()
+    Public Sub Quotation_NewQuotationWithTwoLines_IsSaved_Printed_ShownAgain_Edited_AndDeleted()
+        Dim number = QuotationBus.GetNewNumberQuotation(mDateWorking.Month, mDateWorking.Year)
         Using frm = Opened(New frmQuotation(FromMenu("frmQuotation")))
             Click(frm, "btnAdd")
-            StringAssert.EndsWith(QuotationBus.GetNewNumberQuotation(mDateWorking.Month, mDateWorking.Year), Box(frm, "txtNumber").Text)
+            StringAssert.EndsWith(number, Box(frm, "txtNumber").Text)
             Box(frm, "txtDat").Text = FirstDay
             Box(frm, "txtObjectName").Text = "S1 customer 4"
             Box(frm, "txtContactMobile").Text = "0900"
@@ -231,21 +234,31 @@ Public Class FormsSplit1Tests
             Type(grid, 1, "colProductID", "S1-P2") : Type(grid, 1, "colQuantity", "3")
             Click(frm, "btnEdit")
             Assert.AreEqual({"S1-P1 2 220", "S1-P2 3 825"}, QuotationLines("S1 customer 4"))
-            Using again = Opened(New frmQuotation(FromMenu("frmQuotation")))
-                Dim shown = Member(Of DataGridView)(again, "dgDetail").Rows.Cast(Of DataGridViewRow)
-                Assert.AreEqual({"S1-P1", "S1-P2"}, shown.Select(Function(r) r.Cells("colProductID").Value).ToArray())
-                Assert.AreEqual("S1 customer 4", Box(again, "txtObjectName").Text)
-            End Using
             Dim print = Printed(frm).Last.Rows.Cast(Of DataRow)
             Assert.AreEqual({"S1-P1", "S1-P2"}, print.Select(Function(r) r("Ma_hang")).ToArray())
-            Click(frm, "btnEdit")
-            Box(frm, "txtObjectName").Text = "S1 customer 4b"
+        End Using
+        Using again = Opened(New frmQuotation(FromMenu("frmQuotation")))
+            Dim grid = Member(Of DataGridView)(again, "dgDetail")
+            Assert.AreEqual({"S1-P1", "S1-P2"}, grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("colProductID").Value).ToArray())
+            Assert.AreEqual("S1 customer 4", Box(again, "txtObjectName").Text)
+            Assert.AreEqual({False, False}, {Box(again, "btnPre").Enabled, Box(again, "btnNext").Enabled}, "the month's only quotation is its first and its last")
+            Click(again, "btnEdit")
+            Box(again, "txtObjectName").Text = "S1 customer 4b"
             Type(grid, 1, "colQuantity", "4")
-            Click(frm, "btnEdit")
+            Click(again, "btnEdit")
             Dim month = QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity)
-            Assert.AreEqual({"S1 customer 4b"}, month.Where(Function(q) q.CustomerName.StartsWith("S1 customer 4")).Select(Function(q) q.CustomerName).ToArray())
+            Assert.AreEqual({"S1 customer 4b " & number}, month.Where(Function(q) q.CustomerName.StartsWith("S1 customer 4")).Select(Function(q) q.CustomerName & " " & q.Number).ToArray())
             Assert.AreEqual({"S1-P1 2 220", "S1-P2 4 1100"}, QuotationLines("S1 customer 4b"))
-            Click(frm, "btnDelete", DialogResult.Yes)
+        End Using
+        Using third = Opened(New frmQuotation(FromMenu("frmQuotation")))
+            Click(third, "btnAdd")
+            Assert.AreEqual({"", mStrDefaultDateByMonthYear(mDateWorking.Month, mDateWorking.Year)}, {Box(third, "txtObjectName").Text, Box(third, "txtDat").Text})
+            Assert.IsTrue(IsDate(Box(third, "txtEndDate").Text))
+            Dim grid = Member(Of DataGridView)(third, "dgDetail")
+            Raise(grid, "OnEnter", EventArgs.Empty)
+            Assert.AreEqual(1, grid.Rows.Count)
+            Click(third, "btnExit")
+            Click(third, "btnDelete", DialogResult.Yes)
             Assert.IsFalse(QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity).Any(Function(q) q.CustomerName.StartsWith("S1 customer 4")))
         End Using
     End Sub

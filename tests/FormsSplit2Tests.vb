@@ -45,18 +45,6 @@ Public Class FormsSplit2Tests
         Answering(answer, Sub() Ctl(Of Button)(frm, name).PerformClick())
     End Sub
 
-    ''' <summary>The detail table bound to a grid, with one line and the blank entry row after it.</summary>
-    Private Shared Function AddLine(ByVal frm As Form, ByVal grid As String, ByVal values As Object(,)) As DataTable
-        Dim tbl As DataTable = CType(Ctl(Of DataGridView)(frm, grid).DataSource, DataTable)
-        Dim row As DataRow = tbl.NewRow()
-        For i As Integer = 0 To values.GetLength(0) - 1
-            row(CStr(values(i, 0))) = values(i, 1)
-        Next
-        tbl.Rows.Add(row)
-        tbl.Rows.Add(tbl.NewRow())
-        Return tbl
-    End Function
-
     ''' <summary>
     ''' Types a line into a grid's row as a user does: the grid takes the focus, then each cell is
     ''' edited in turn (the form gives the grid its rows).
@@ -144,8 +132,9 @@ Public Class FormsSplit2Tests
 
     ''' <summary>
     ''' A return to a vendor, from one of his direct purchases: new number, the vendor's purchases
-    ''' offered, a line, saved and read back, printed. Showing it again, editing and deleting read
-    ''' ExportVendorEntity, whose columns are hidden strings.
+    ''' offered, two lines typed after Add (it gives the grid its first row), saved and read back,
+    ''' printed. Showing it again, editing and deleting read ExportVendorEntity, whose columns are
+    ''' hidden strings.
     ''' </summary>
     <Test>
     Public Sub VendorReturnIsAddedSavedAndPrinted()
@@ -160,13 +149,13 @@ Public Class FormsSplit2Tests
         Assert.That(Ctl(Of TextBox)(frm, "txtObjectName").Text, [Is].EqualTo("T17 vendor"))
         Assert.That(Ctl(Of ComboBox)(frm, "cboImport").SelectedValue, [Is].EqualTo("T17D2"))
         Ctl(Of TextBox)(frm, "txtContent").Text = "T17 return"
-        AddLine(frm, "dgDetail", {{"ProductID", "T17P"}, {"Description", "T17 product"}, {"Quantity", 3}, {"UnitPrice", 4}, {"Amount", 12}})
+        TypeLine(frm, "dgDetail", 0, {{"colProductID", "T17P"}, {"colProductName", "T17 product"}, {"colQuantity", 3}, {"colUnitPrice", 4}})
+        TypeLine(frm, "dgDetail", 1, {{"colProductID", "T17Q"}, {"colQuantity", 1}, {"colUnitPrice", 5}})
         Click(frm, "btnEdit")
         Dim head As DataRow = Find(ExportVendorBus.GetListTable(), "Description", "T17 return")
         Assert.That(head("ImportID"), [Is].EqualTo("T17D2"))
         Dim lines As DataTable = ExportVendorDetailBus.ListByExportVendorID(head("ID").ToString())
-        Assert.That(lines.Rows.Count, [Is].EqualTo(1))
-        Assert.That(lines.Rows(0)("Amount"), [Is].EqualTo(12))
+        Assert.That(lines.Select("", "ProductID").Select(Function(r) r("Amount")), [Is].EqualTo({12, 5}))
 
         Assert.That(Printed(frm).Rows(0)("Ma_hang"), [Is].EqualTo("T17P"))
         frm.Close()
@@ -176,8 +165,7 @@ Public Class FormsSplit2Tests
     ''' An inner export through frmInnerExport2 on the 15th: new number, two lines typed on each tab
     ''' (each grid gives itself its rows; a product's amount is worked out), saved and read back,
     ''' shown again (the date as the program writes and reads it, MM/dd/yyyy), edited (a new version
-    ''' of the same root), printed and deleted. Showing a saved voucher ends in an error box: its
-    ''' lines lack the fields the form's price search reads (ProductStatus ...).
+    ''' of the same root; both keep the sign shown), printed and deleted.
     ''' </summary>
     <Test>
     Public Sub InnerExportIsAddedSavedShownEditedPrintedAndDeleted()
@@ -206,6 +194,7 @@ Public Class FormsSplit2Tests
         Click(frm, "btnEdit")
         Dim edited = InnerExports().Single(Function(x) x.RootID = saved.ID AndAlso x.ID <> saved.ID)
         Assert.That(edited.Description, [Is].EqualTo("T17 inner edited"))
+        Assert.That({saved.Sign, edited.Sign}, [Is].All.EndsWith("-XTN/"))
         Assert.That(InnerExportImportDetailBus.ListByInnerExportID(edited.ID).Rows.Count, [Is].EqualTo(2))
 
         Assert.That(Printed(frm).Rows(0)("Noi_dung"), [Is].EqualTo("T17 inner edited"))

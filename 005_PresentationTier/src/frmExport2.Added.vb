@@ -185,12 +185,22 @@ Partial Public Class frmExport2
         dtbExportDetail.Rows.Add(dtbExportDetail.NewRow)
     End Sub
 
-    ''' <summary>A line's amount follows its quantity and unit price.</summary>
+    ''' <summary>
+    ''' A product code fills its line's name, unit and sale price (as frmQuotation's lines); a
+    ''' line's amount follows its quantity and unit price.
+    ''' </summary>
     Private Sub ProcessPRGrid(ByVal columnName As String)
-        If columnName <> colQuantity.Name And columnName <> colUnitPrice.Name Then Exit Sub
         Dim row As DataGridViewRow = dgDetail.CurrentRow
         If row Is Nothing Then Exit Sub
-        row.Cells(colAmount.Name).Value = mGetNumberDouble(row.Cells(colQuantity.Name).Value) * mGetNumberDouble(row.Cells(colUnitPrice.Name).Value)
+        If columnName = colProductID.Name Then
+            Dim product As ProductEntity = ProductBus.GetItemByKey(row.Cells(colProductID.Name).Value & String.Empty)
+            If product Is Nothing Then Exit Sub
+            row.Cells(colProductName.Name).Value = product.Name
+            row.Cells(colUnit.Name).Value = product.UnitOut
+            row.Cells(colUnitPrice.Name).Value = product.SalePrice
+        ElseIf columnName = colQuantity.Name Or columnName = colUnitPrice.Name Then
+            row.Cells(colAmount.Name).Value = mGetNumberDouble(row.Cells(colQuantity.Name).Value) * mGetNumberDouble(row.Cells(colUnitPrice.Name).Value)
+        End If
     End Sub
 
     ''' <summary>Prints the shown voucher as a sales invoice (frmPrintGeneral, "export").</summary>

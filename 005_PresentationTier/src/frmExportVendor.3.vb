@@ -132,6 +132,7 @@ Partial Public Class frmExportVendor
                 lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
             End If
             tbl.Rows.Clear()
+            NewRow()
             With dgDetail
                 .ReadOnly = False
                 ' The spent column stays read-only in every editable mode, while the name column

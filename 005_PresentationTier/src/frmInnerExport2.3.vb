@@ -355,6 +355,7 @@ Partial Public Class frmInnerExport2
                 Me.txtReceiver.Text = .Receiver
                 Me.txtDocument.Text = .Doccument
                 Me.txtSign.Text = .Sign & strSpace
+                mSign = .Sign
                 ' The shown voucher number is the date text, with every strSlash removed, followed
                 ' by the number.
                 Me.txtNumber.Text = .Date.ToString(strDateYMD).Replace(strSlash, String.Empty) & .Number

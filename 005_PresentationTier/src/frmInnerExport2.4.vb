@@ -155,6 +155,7 @@ Partial Public Class frmInnerExport2
             'Lấy số phiếu
             mNumber = InnerExportBus.GetNewNumberInnerExport(mMonth, mYear, CStr(mBandID))
             txtSign.Text = strCompanyCode + "-XTN" + "/"
+            mSign = txtSign.Text
             ' The voucher number is the voucher date formatted with gc_ShortDateFormat, with every
             ' "/" removed, followed by the sequence from GetNewNumberInnerExport. An unparseable
             ' date text makes CType throw, and the Catch below shows the error.
@@ -397,6 +398,7 @@ Partial Public Class frmInnerExport2
         'Lấy số phiếu
         mNumber = InnerExportBus.GetNewNumberInnerExport(mMonth, mYear, CStr(mBandID))
         txtSign.Text = strCompanyCode + "-XTN" + "/"
+        mSign = txtSign.Text
         ' Here the tables and header fields are not cleared first. The shown voucher's values stay
         ' in place as the starting point for the new one.
         txtNumber.Text = CType(txtDat.Text, Date).ToString(gc_ShortDateFormat).Replace("/", "") + mNumber

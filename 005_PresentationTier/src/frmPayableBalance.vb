@@ -157,7 +157,7 @@ Public Class frmPayableBalance
         lstObjPaymentSource.Add(obj)
 
         blnLoaded_Combo = False
-        SMmodule.mLoadComboBox(Me.cboSearch, lstObjPaymentSource, "Lọc theo", "ID", "Name")
+        SMmodule.mLoadComboBox(Me.cboSearch, lstObjPaymentSource, "ValueMember", "TextVN", "TextEN")
         blnLoaded_Combo = True
 
     End Sub

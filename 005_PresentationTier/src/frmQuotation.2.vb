@@ -335,7 +335,7 @@ Partial Public Class frmQuotation
                 Me.txtReceiver.Text = .Contact
                 Me.txtPaymentTerm.Text = .paymentTerm
                 ' The shown number joins the quotation's sign and number with TagDash, while
-                ' strQuotNo keeps only the number.
+                ' mStrQuotationNumber keeps only the number.
                 Me.txtNumber.Text = .Sign & TagDash & .Number
                 Me.txtObjectID.Text = .CustomerID
                 Me.txtObjectName.Text = .CustomerName
@@ -353,7 +353,7 @@ Partial Public Class frmQuotation
                 Me.txtOfferedEmail.Text = .offeredEmail
                 Me.txtOfferedMobile.Text = .offeredMobile
 
-                Me.strQuotNo = .Number
+                Me.mStrQuotationNumber = .Number
                 Me.strQuotID = .ID
                 If .StoreID <> String.Empty Then
                     Me.lblStoreName_value.Text = BussinessTier.StoreBus.GetItemByKey(.StoreID).Name
@@ -398,10 +398,10 @@ Partial Public Class frmQuotation
         End Try
     End Sub
     Private Sub mMovingButtonEnableChanged()
-        ' In history mode only Next and Last are turned off here. The other buttons are left to
+        ' In history mode only Previous and Next are turned off here. The other buttons are left to
         ' mDisablePanel.
         If Me.strHistory <> String.Empty Then
-            Me.btnNext.Enabled = False
+            Me.btnPre.Enabled = False
             Me.btnNext.Enabled = False
         Else
             ' With no quotations for the month, every navigation, delete, print and search button
@@ -416,23 +416,23 @@ Partial Public Class frmQuotation
                 btnPrint.Enabled = False
                 btnSearch.Enabled = False
             ElseIf arrQuotation.Count = 1 Then
-                btnNext.Enabled = False
+                btnPre.Enabled = False
                 btnNext.Enabled = False
                 btnDelete.Enabled = True
                 btnPrint.Enabled = True
             ElseIf arrQuotation.Count > 1 Then
-                ' At index 0, Next is turned off and Last on. At the last index it is the reverse,
+                ' At index 0, Previous is turned off and Next on. At the last index it is the reverse,
                 ' so the list order decides which direction these buttons move.
                 If indexItem = 0 Then
-                    btnNext.Enabled = False
+                    btnPre.Enabled = False
                     btnNext.Enabled = True
                 ElseIf indexItem = arrQuotation.Count - 1 Then
-                    btnNext.Enabled = True
+                    btnPre.Enabled = True
                     btnNext.Enabled = False
                     btnDelete.Enabled = True
                     btnPrint.Enabled = True
                 Else
-                    btnNext.Enabled = True
+                    btnPre.Enabled = True
                     btnNext.Enabled = True
                     btnDelete.Enabled = True
                     btnPrint.Enabled = True

@@ -109,6 +109,7 @@ Partial Public Class frmQuotation
     End Sub
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         mState = ENUM_STATE.INSERT
+        Call mNewInfo()
         With dgDetail
             .ReadOnly = False
             .AllowUserToAddRows = False

@@ -316,7 +316,7 @@ Partial Class frmVendorList
         '
         'colStoreID
         '
-        Me.colStoreID.DataPropertyName = "DMMABPBYT"
+        Me.colStoreID.DataPropertyName = "ID"
         Me.colStoreID.HeaderText = "No."
         Me.colStoreID.Name = "colStoreID"
         Me.colStoreID.ReadOnly = True
@@ -326,7 +326,7 @@ Partial Class frmVendorList
         '
         'colBranchName
         '
-        Me.colBranchName.DataPropertyName = "DMBUPL"
+        Me.colBranchName.DataPropertyName = "Name"
         Me.colBranchName.HeaderText = "Cơ sở kinh doanh"
         Me.colBranchName.Name = "colBranchName"
         Me.colBranchName.ReadOnly = True
