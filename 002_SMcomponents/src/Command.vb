@@ -173,8 +173,8 @@ Public Class Command
     End Sub
     ''' <summary>
     ''' Import, Export, Export2 and Order all build frmSearchVoucher and differ only in the first
-    ''' two arguments. Because fShowForm matches on Name, an open search window of one kind can be
-    ''' activated in place of a new one of another kind.
+    ''' two arguments. Because fShowForm matches on Name, each kind other than Import is given its
+    ''' own Name so that one kind is not activated in place of another.
     ''' </summary>
     Public Sub frmImport()
         ' The search is limited to the month and year of mDateWorking at the time of the call.
@@ -183,10 +183,12 @@ Public Class Command
     End Sub
     Public Sub frmExport()
         Dim frm As New frmSearchVoucher(CommandStrings.Export, 1, mDateWorking.Month, mDateWorking.Year)
+        frm.Name = frm.Name & "_Export"
         fShowForm(frm)
     End Sub
     Public Sub frmExport2()
         Dim frm As New frmSearchVoucher(CommandStrings.Export, 3, mDateWorking.Month, mDateWorking.Year)
+        frm.Name = frm.Name & "_Export2"
         fShowForm(frm)
     End Sub
     Public Sub frmExportTransfer()
@@ -215,6 +217,7 @@ Public Class Command
     End Sub
     Public Sub frmOrder()
         Dim frm As New frmSearchVoucher(C93, 0, mDateWorking.Month, mDateWorking.Year)
+        frm.Name = frm.Name & "_Order"
         fShowForm(frm)
     End Sub
     Public Sub frmQuotation()
@@ -323,6 +326,7 @@ Public Class Command
                 oToolBar.LoadToolStripItem(objToolStrip, mUserID, cLang)
             End If
         End If
+        frm.Dispose()
     End Sub
     Public Sub frmAreaList()
         Dim frm As New frmAreaList(mItemID)
