@@ -195,6 +195,7 @@ Public Module DynamicMenu
             Dim dta As New SqlClient.SqlDataAdapter(oCmmd)
             Dim ds As New DataSet
             dta.Fill(ds)
+            oCmmd.Connection.Dispose()
             menuItems = ds.Tables(0)
         End Sub
 
