@@ -51,7 +51,9 @@ Public Class ToolBar
             .Connection.Open()
         End With
 
-        Dim sdrReader As SqlDataReader = objCmmd.ExecuteReader
+        Dim sdrReader As SqlDataReader = Nothing
+        Try
+        sdrReader = objCmmd.ExecuteReader
         Do While sdrReader.Read
             Dim tsbtnButton As New ToolStripButton
             ' The Image column holds a file name in the Images folder beside the executable. If
@@ -76,8 +78,10 @@ Public Class ToolBar
             ts.Items.Add("-")
             ts.Items.Add(CType(tsbtnButton, ToolStripItem))
         Loop
-        sdrReader.Close()
+        Finally
+        If sdrReader IsNot Nothing Then sdrReader.Close()
         objCmmd.Connection.Close()
+        End Try
     End Sub
 
     Private Sub subButtonClick(ByVal sender As Object, ByVal e As EventArgs)
