@@ -64,12 +64,12 @@ Public Class frmFlash
                             End
                         End Try
                         ' The service is started only from Stopped or StopPending. WaitForStatus
-                        ' has no timeout and blocks until the service is Running.
+                        ' waits a bounded time for the service to be Running and throws otherwise.
                         If svc.Status.Equals(ServiceProcess.ServiceControllerStatus.Stopped) Or
                             svc.Status.Equals(ServiceProcess.ServiceControllerStatus.StopPending) Then
                             Try
                                 svc.Start()
-                                svc.WaitForStatus(ServiceProcess.ServiceControllerStatus.Running)
+                                svc.WaitForStatus(ServiceProcess.ServiceControllerStatus.Running, TimeSpan.FromSeconds(30))
                             Catch ex As Exception
                                 MsgBox("Lỗi khởi động dịch vụ SQL SERVER: " & ex.Message)
                                 End
@@ -93,6 +93,7 @@ Public Class frmFlash
                         Dim newinfo As New frmInfo
                         newinfo.ShowDialog()
                         newinfo.Close()
+                        newinfo.Dispose()
                     Catch ex As Exception
                         SMmodule.SMmodule.mShowException(ex)
                     End Try
