@@ -55,12 +55,13 @@ Public Class BaseData
             If System.IO.File.Exists(filePath) Then
                 Try
                     Dim ut As New Utility()
-                    Dim sr As System.IO.StreamReader = System.IO.File.OpenText(filePath)
+                    Using sr As System.IO.StreamReader = System.IO.File.OpenText(filePath)
                     strServer = ut.DecryptMD5(sr.ReadLine, passstr)
                     strDatabase = ut.DecryptMD5(sr.ReadLine, passstr)
                     strUserID = ut.DecryptMD5(sr.ReadLine, passstr)
                     strPassword = ut.DecryptMD5(sr.ReadLine, passstr)
                     sr.Close()
+                    End Using
 
                     ' For example, server S, database D, user U and password P give
                     ' "server=S;database=D;uid=U;pwd=P".
