@@ -46,8 +46,8 @@ Public Class MenuDataAccess
         sql.Parameters.AddWithValue("@oldOrder", oldOrder)
         sql.Parameters.AddWithValue("@newOrder", newOrder)
 
-        ' obj is read here without a Nothing check, so passing Nothing throws
-        ' NullReferenceException even though the parameter is Optional.
+        ' obj is Optional; its fields are sent only when it is given.
+        If Not obj Is Nothing Then
         With obj
             sql.Parameters.AddWithValue("@itemID", .itemID)
             sql.Parameters.AddWithValue("@parentID", .parentID)
@@ -60,6 +60,7 @@ Public Class MenuDataAccess
             sql.Parameters.AddWithValue("@orderDisplay", .orderDisplay)
             sql.Parameters.AddWithValue("@actionValue", .actionValue)
         End With
+        End If
 
         Dim adapter As New SqlClient.SqlDataAdapter(sql)
         Dim ds As New DataSet
