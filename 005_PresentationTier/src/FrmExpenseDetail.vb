@@ -96,6 +96,8 @@ Public Class frmExpenseDetail
             frm.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, type, frm)
         Catch ex As Exception
+            rpt.Close()
+            rpt.Dispose()
             mShowException(ex)
             Exit Sub
         Finally
