@@ -430,7 +430,7 @@ Public Class frmAddCash
             ' saving goes ahead with the regenerated number without asking the user again.
             If AddCashBus.IsExistNumber(Me.txtNumber.Text, intM, intY, mStoreID) Then
                 mShowMessage("Warning", "Error of saving", "Invoice number " + Me.txtNumber.Text + " was existed. Please enter a difference number", mStrCaptionMessage)
-                Me.txtNumber.Text = strNumber & IIf(strSign = String.Empty, String.Empty, strSign & "-") & AddCashBus.GetNewNumberAddCash(intM, intY, mStoreID)
+                Me.txtNumber.Text = strNumber & IIf(strSign = String.Empty, String.Empty, strSign & "-") & Me.dtpDate.Value.ToString(LCommand.fomatMonthYear).Replace(LCommand.formatMonth, String.Empty) & AddCashBus.GetNewNumberAddCash(intM, intY, mStoreID)
             End If
         End If
         ' An empty amount is saved as zero.
@@ -529,9 +529,9 @@ Public Class frmAddCash
         ' Clearing the current ID stops print, edit and delete from acting on an entry from the
         ' previously shown month.
         lagItem = String.Empty
-        ClearInfo()
         intM = Me.dtpThang.Value.Month
         intY = Me.dtpThang.Value.Year
+        ClearInfo()
         LoadListByMonthYear(dtpThang.Value.Month, dtpThang.Value.Year)
     End Sub
 
