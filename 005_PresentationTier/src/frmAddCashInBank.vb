@@ -413,7 +413,7 @@ Public Class frmAddCashInBank
         If strType = ResString.LoadTheAdd Then
             If AddCashInBankBus.IsExistNumber(txtNumber.Text, _month, _year, mStoreID) Then
                 mShowMessage(ResString.LoadMessageWarning, ResString.LoadCaptionWarning, ResString.LoadExistNumber1 & txtNumber.Text & ResString.LoadExistNumber2, SMmodule.mStrCaptionMessage)
-                txtNumber.Text = strYearMonth & IIf(_strStoreSigned = String.Empty, String.Empty, _strStoreSigned & ResString.LoadSignSeparate) & AddCashInBankBus.GetNewNumberAddCashInBank(_month, _year, mStoreID)
+                txtNumber.Text = strYearMonth & IIf(_strStoreSigned = String.Empty, String.Empty, _strStoreSigned & ResString.LoadSignSeparate) & dtpDate.Value.ToString(ResString.LoadDateTimeFormatForCode).Replace(ResString.FormatColon, String.Empty) & AddCashInBankBus.GetNewNumberAddCashInBank(_month, _year, mStoreID)
             End If
         End If
 
