@@ -31,6 +31,7 @@ Public Class frmAddDebitCustomer
     Public month As Integer = mDateWorking.Month
     Private mstrNewLineString As String = " - "
     Private _CustumerID As String
+    Private blnSaveFailed As Boolean
     Public Sub New()
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
@@ -326,6 +327,7 @@ Public Class frmAddDebitCustomer
             dtpDate.Focus()
         ElseIf (strTabChange = "ADD" Or strTabChange = "EDIT") AndAlso validDetail() Then
             UpdateDebitCustomer()
+            If blnSaveFailed Then Exit Sub
             strTabChange = "VIEW"
             SetEnableChange(strTabChange)
             mSetCaptionForButton(btnEdit, strEdit, strEditEn)
@@ -372,6 +374,7 @@ Public Class frmAddDebitCustomer
             ' Status 0 marks the voucher deleted. The grid row is then removed by index without
             ' reloading the month.
             AddDebitCustomerBus.UpdateStatus(strCurrentID, 0)
+            strCurrentID = String.Empty
             ' intRowIndex can point past the end of the list, so the removal is guarded.
             If intRowIndex < lsv.Items.Count Then
                 lsv.Items.RemoveAt(intRowIndex)
@@ -451,6 +454,7 @@ Public Class frmAddDebitCustomer
 #End Region
 #Region "Update DebitCustomer"
     Private Sub UpdateDebitCustomer()
+        blnSaveFailed = False
         Try
             If strTabChange.ToUpper = "ADD" Then
                 Dim objEntity As New AddDebitCustomerEntity
@@ -531,6 +535,7 @@ Public Class frmAddDebitCustomer
 
             End If
         Catch ex As Exception
+            blnSaveFailed = True
             mShowException(ex)
         End Try
     End Sub
