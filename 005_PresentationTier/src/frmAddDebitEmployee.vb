@@ -6,6 +6,7 @@ Public Class frmAddDebitEmployee
     Private _action As String = SMmodule.SMmodule.mCommandView
     Private _itemIDSelected As String = String.Empty
     Private _number As Integer
+    Private _saveOk As Boolean
 
     Private _strNumberPrefix As String = "PCL_"
     Private _prefix As String = String.Empty
@@ -407,6 +408,7 @@ Public Class frmAddDebitEmployee
 
                 'save
                 Call Me.save()
+                If Not Me._saveOk Then Exit Sub
 
                 Me._action = SMmodule.SMmodule.mCommandView
                 Me.loadForm(Me._action)
@@ -457,6 +459,9 @@ Public Class frmAddDebitEmployee
                 ' Selecting row 0 raises SelectedIndexChanged, which moves _itemIDSelected and the
                 ' detail fields to that row.
                 lsv.Items(0).Selected = True
+            Else
+                Me._itemIDSelected = String.Empty
+                Call Me.loadDetaiInfoForm()
             End If
 
 
@@ -508,9 +513,9 @@ Public Class frmAddDebitEmployee
         ' from the previous month.
         Me._itemIDSelected = String.Empty
 
-        loadDetaiInfoForm()
         Me._month = dtpThang.Value.Month
         Me._year = dtpThang.Value.Year
+        loadDetaiInfoForm()
 
         loadAddDebitEmployeeList(dtpThang.Value.Month, dtpThang.Value.Year)
     End Sub
@@ -687,6 +692,7 @@ Public Class frmAddDebitEmployee
         Dim addDebitEmployeeOld As AddDebitEmployeeEntity
         Dim itemLvOld As ListViewItem
 
+        Me._saveOk = True
         Try
 
             If Me._action.ToUpper = SMmodule.SMmodule.mCommandAdd Then
@@ -775,6 +781,7 @@ Public Class frmAddDebitEmployee
             End If
 
         Catch ex As Exception
+            Me._saveOk = False
             SMmodule.SMmodule.mShowException(ex)
         End Try
 
