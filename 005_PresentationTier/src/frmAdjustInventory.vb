@@ -636,7 +636,7 @@ Public Class frmAdjustInventory
 
                     crentrow.Cells(Me.colAmount.Name).Value = mFormatNumber(dAmount, mIntDigit_Amount)
                 Else
-                    crentrow.Cells.Item(Me.colPrice.Name).Value = ax(736420043)
+                    crentrow.Cells.Item(Me.colAmount.Name).Value = ax(736420043)
                 End If
                 pd = ProductBus.GetItemByKey(crentrow.Cells(Me.colProductID.Name).Value & String.Empty)
                 strUnit = (crentrow.Cells(Me.colUnit.Name).Value & String.Empty).ToString.ToUpper
@@ -669,7 +669,7 @@ Public Class frmAdjustInventory
                 ' reset instead.
                 If dQuantity <> 0 Then
                     dAmount = dPrice * dQuantity
-                    crentrow.Cells(Me.colAmount.Name).Value = mFormatNumber(dAmount, mIntDigit_Price)
+                    crentrow.Cells(Me.colAmount.Name).Value = mFormatNumber(dAmount, mIntDigit_Amount)
                 Else
                     crentrow.Cells.Item(Me.colAmount.Name).Value = ax(736420043)
                 End If
@@ -857,7 +857,17 @@ Public Class frmAdjustInventory
             ' Deleting only sets status 0 on the voucher in strID. The row stays in the database
             ' and is dropped from the month list in memory.
             AdjustInventoryBus.UpdateStatus(strID, 0)
-            arlAdjustInventory_month_year.RemoveAt(intSubScript)
+            Dim intFound As Integer = -1
+            For i As Integer = 0 To arlAdjustInventory_month_year.Count - 1
+                If DirectCast(arlAdjustInventory_month_year(i), AdjustInventoryEntity).ID = strID Then
+                    intFound = i
+                    Exit For
+                End If
+            Next
+            If intFound >= 0 Then
+                intSubScript = intFound
+                arlAdjustInventory_month_year.RemoveAt(intSubScript)
+            End If
             If arlAdjustInventory_month_year.Count > 0 Then
                 ' After removal the previous voucher is shown. For example, deleting index 3 of 5
                 ' shows index 2, and deleting index 0 shows the new index 0. An empty list leaves
@@ -1016,7 +1026,7 @@ Public Class frmAdjustInventory
             End If
 
             'Check AdjustInventory bien nay co chua==> neu chua co them 
-            Dim AdjustInventory As AdjustInventoryEntity = AdjustInventoryBus.GetItemByMonth_Year_StoreID(dtpYear.Value.Month, dtpYear.Value.Year, strStoreID)
+            Dim AdjustInventory As AdjustInventoryEntity = AdjustInventoryBus.GetItemByMonth_Year_StoreID(dtpYear.Value.Month, dtpYear.Value.Year, cboStore.SelectedValue & String.Empty)
             ' Creates the month's header when the store has none, dated the last day of the month.
             If AdjustInventory Is Nothing Then
                 AdjustInventory = New AdjustInventoryEntity
