@@ -134,8 +134,9 @@ Public Class frmAdvanceDetailBook
         Dim ojcbo As ComboBox = cboObject
         SMmodule.mLoadComboBox(ojcbo, alResult, VALUE_MEMBER, MEMO_TEXT, CTLTEXT)
         cboObject = ojcbo
-        ' The flag is still False here, so clearing the selection leaves setobject as it was.
+        ' The flag is still False here, so setobject is cleared explicitly to match the empty selection.
         cboObject.SelectedIndex = -1
+        setobject = String.Empty
 
         mIsEmployeeLoad = True
     End Sub
