@@ -57,6 +57,7 @@ Public Class frmAdvanceSummaryBook
 
     End Sub
     Private Sub mPrintReport()
+        Dim crpt As ReportDocument = Nothing
         Try
 
             If mFrmWaiting Is Nothing Then
@@ -69,7 +70,7 @@ Public Class frmAdvanceSummaryBook
             ' blocks the thread.
             Application.DoEvents()
 
-            Dim crpt As New ReportDocument
+            crpt = New ReportDocument
             Dim frmReportViewer As New frmReportViewer
             Dim DS As New DataSet
             Dim vStr As String = String.Empty
@@ -88,6 +89,10 @@ Public Class frmAdvanceSummaryBook
             mShowReportViewer(crpt, vReportName, frmReportViewer)
 
         Catch ex As Exception
+            If Not crpt Is Nothing Then
+                crpt.Close()
+                crpt.Dispose()
+            End If
             Call mShowException(ex)
             Exit Sub
         Finally
@@ -182,6 +187,7 @@ Public Class frmAdvanceSummaryBook
     Private Sub cboStore_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged
         If mEnableStore Then
             Call mFillEmployee()
+            mEmployee = String.Empty
         End If
     End Sub
 
