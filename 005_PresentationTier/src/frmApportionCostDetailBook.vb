@@ -11,6 +11,7 @@ Public Class frmApportionCostDetailBook
 
     Private mstrTitleID As String
     Private mrptApportionCostDetailBook As ReportDocument = New ReportDocument
+    Private mLoadThread As Thread
 
     Public Sub New()
         MyBase.New()
@@ -33,6 +34,7 @@ Public Class frmApportionCostDetailBook
             ' since Load copies them back.
             mFromDateReport = datFromDate.Value
             mToDateReport = datToDate.Value
+            If mLoadThread IsNot Nothing Then mLoadThread.Join()
             mrptApportionCostDetailBook.Close()
             mrptApportionCostDetailBook.Dispose()
         Catch ex As Exception
@@ -49,6 +51,7 @@ Public Class frmApportionCostDetailBook
             ' finishes; PrintReport uses the same ReportDocument.
             myThread = New Thread(AddressOf LoadReport)
             myThread.Start()
+            mLoadThread = myThread
         Catch ex As Exception
         End Try
         datFromDate.Value = mFromDateReport
@@ -95,8 +98,8 @@ Public Class frmApportionCostDetailBook
                 toYear = datToDate.Value.Year
 
                 'Update Average Price By Month
-                For i = fromMonth To toMonth
-                    BussinessTier.GlobalBus.UpdateAvgPriceByMonth(i, toYear)
+                For i = 0 To (toYear - datFromDate.Value.Year) * 12 + toMonth - fromMonth
+                    BussinessTier.GlobalBus.UpdateAvgPriceByMonth(datFromDate.Value.AddMonths(i).Month, datFromDate.Value.AddMonths(i).Year)
                 Next
 
                 strFor = GetChoicePrint()
@@ -116,6 +119,7 @@ Public Class frmApportionCostDetailBook
                     strStoreID = String.Empty
                     ds.Tables.Add(ReportBus.TableRpt_ApportionCostDetailBook(datFromDate.Value, datToDate.Value, strProductID).Copy)
                 End If
+                If mLoadThread IsNot Nothing Then mLoadThread.Join()
                 mrptApportionCostDetailBook.SetDataSource(ds)
 
                 'Show Report
