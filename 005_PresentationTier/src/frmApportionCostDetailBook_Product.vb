@@ -15,6 +15,7 @@ Public Class frmApportionCostDetailBook_Product
     Private mProductID As String = String.Empty
     Private _menuItemID As String
     Dim rpt As New ReportDocument
+    Private mLoadThread As Thread
 #End Region
 
 #Region "New + Close"
@@ -51,8 +52,8 @@ Public Class frmApportionCostDetailBook_Product
         Try
             ' Loads the report file on a background thread so the dialog opens without waiting for
             ' it.
-            Dim t As New Thread(AddressOf mLoadReportFile)
-            t.Start()
+            mLoadThread = New Thread(AddressOf mLoadReportFile)
+            mLoadThread.Start()
         Catch ex As Exception
 
         End Try
@@ -61,7 +62,11 @@ Public Class frmApportionCostDetailBook_Product
     End Sub
 
     Private Sub mLoadReportFile()
-        rpt.Load(mStrReportFolder & "\rptApportionCostDetailBook_Product.rpt")
+        Try
+            rpt.Load(mStrReportFolder & "\rptApportionCostDetailBook_Product.rpt")
+        Catch ex As Exception
+
+        End Try
     End Sub
 
 #End Region
@@ -93,14 +98,13 @@ Public Class frmApportionCostDetailBook_Product
             ' Lets the waiting form paint before the monthly price updates block the UI thread.
             Application.DoEvents()
             'Update avg price by month
-            Dim curFromMonth As Integer = datFromDate.Value.Month
-            Dim curToMonth As Integer = datToDate.Value.Month
-            Dim curYear As Integer = datToDate.Value.Year
-            ' Months come from both pickers but the year only from the To date, e.g. 03/2023 to
-            ' 05/2024 refreshes months 3, 4 and 5 of 2024.
-            For i As Integer = curFromMonth To curToMonth
-                GlobalBus.UpdateAvgPriceByMonth(i, curYear)
-            Next
+            Dim curFromMonth As New Date(datFromDate.Value.Year, datFromDate.Value.Month, 1)
+            Dim curToMonth As New Date(datToDate.Value.Year, datToDate.Value.Month, 1)
+            ' Every month from the From date to the To date is refreshed with its own year.
+            Do While curFromMonth <= curToMonth
+                GlobalBus.UpdateAvgPriceByMonth(curFromMonth.Month, curFromMonth.Year)
+                curFromMonth = curFromMonth.AddMonths(1)
+            Loop
             Dim report As String = mGetDetailChoice()
             Dim frm As New frmReportViewer
             Dim ds As New DataSet
@@ -124,6 +128,9 @@ Public Class frmApportionCostDetailBook_Product
                     End If
                     ds.Tables.Add(ReportBus.TableRpt_ApportionCostDetailBook_Product(datFromDate.Value, datToDate.Value, mStoreID, mProductID).Copy)
                 End If
+            End If
+            If mLoadThread IsNot Nothing Then
+                mLoadThread.Join()
             End If
             rpt.SetDataSource(ds)
             frm.CrystalReportViewer1.ReportSource = rpt
