@@ -13,6 +13,8 @@ Public Class frmApportionCostSummaryBook
 
     Dim mstrMenuItemID As String
     Private myRpt As New ReportDocument
+    Private mLoadThread As Thread
+    Private mLoadError As Exception
 
     Public Sub New()
         InitializeComponent()
@@ -52,6 +54,7 @@ Public Class frmApportionCostSummaryBook
             ' The .rpt file loads on a separate thread so the form can open without waiting for
             ' it.
             newThread = New System.Threading.Thread(AddressOf LoadMyReport)
+            mLoadThread = newThread
             newThread.Start()
         Catch ex As Exception
 
@@ -62,7 +65,11 @@ Public Class frmApportionCostSummaryBook
     End Sub
 
     Private Sub LoadMyReport()
-        myRpt.Load(mStrReportFolder & "\rptApportionCostSummaryBook.rpt")
+        Try
+            myRpt.Load(mStrReportFolder & "\rptApportionCostSummaryBook.rpt")
+        Catch ex As Exception
+            mLoadError = ex
+        End Try
     End Sub
 #End Region
 
@@ -100,13 +107,16 @@ Public Class frmApportionCostSummaryBook
             Application.DoEvents()
             mFromMonth = datFromDate.Value.Month
             mToMonth = datToDate.Value.Month
-            ' Only the To date's year is used. For 15/03 to 20/05, months 3, 4 and 5 of the To
-            ' year are recalculated, inclusive.
+            ' Every month from the From date to the To date is recalculated, inclusive, each with
+            ' its own year.
             mYear = datToDate.Value.Year
-            For i = mFromMonth To mToMonth
+            Dim dMonth As Date = New Date(datFromDate.Value.Year, mFromMonth, 1)
+            Dim dLast As Date = New Date(mYear, mToMonth, 1)
+            Do While dMonth <= dLast
                 ' Averages are recalculated before the report tables are fetched below.
-                GlobalBus.UpdateAvgPriceByMonth(i, mYear)
-            Next
+                GlobalBus.UpdateAvgPriceByMonth(dMonth.Month, dMonth.Year)
+                dMonth = dMonth.AddMonths(1)
+            Loop
             'Print report Apportion Cost Summary Book
             strDetailReport = mGetDetailReport()
             myReportViewer = New frmReportViewer
@@ -120,6 +130,8 @@ Public Class frmApportionCostSummaryBook
                                                                        datToDate.Value).Copy)
             End If
 
+            If mLoadThread IsNot Nothing Then mLoadThread.Join()
+            If mLoadError IsNot Nothing Then Throw mLoadError
             myRpt.SetDataSource(myDataSet)
             myReportViewer.CrystalReportViewer1.ReportSource = myRpt
             mShowReportViewer(myRpt, strDetailReport, myReportViewer)
