@@ -361,7 +361,7 @@ Partial Class frmApportionFromPayment
         '
         'colUnitPrice
         '
-        Me.colUnitPrice.DataPropertyName = "Amount"
+        Me.colUnitPrice.DataPropertyName = "UnitPrice"
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.colUnitPrice.DefaultCellStyle = DataGridViewCellStyle5
         Me.colUnitPrice.HeaderText = "Đơn giá"
@@ -370,7 +370,7 @@ Partial Class frmApportionFromPayment
         '
         'colAmount
         '
-        Me.colAmount.DataPropertyName = "UnitPrice"
+        Me.colAmount.DataPropertyName = "Amount"
         DataGridViewCellStyle6.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleRight
         Me.colAmount.DefaultCellStyle = DataGridViewCellStyle6
         Me.colAmount.HeaderText = "Thành tiền"
