@@ -172,7 +172,7 @@ Public Class frmApportionFromPayment
         Try
             For Each ID As String In ListID
                 'Check was added to table
-                If apportionTable.Select("Code='" & ID & "'").Length = 0 Then
+                If apportionTable.Select("ID='" & ID & "'").Length = 0 Then
                     item = ImportBus.GetItemByKey(ID)
                     If item IsNot Nothing Then
                         drNew = apportionTable.NewRow
@@ -199,7 +199,7 @@ Public Class frmApportionFromPayment
                             ' Lines added here start with no share and with Progress set to the
                             ' amount already apportioned to that line.
                             DetailRow(ConstColumnApportionType) = "0"
-                            DetailRow("Progress") = mFormatNumber(Payment_impdtBus.GetProgressiveAmountByImportDetailID(dr("ID") & String.Empty), 0)
+                            DetailRow("Progress") = mFormatNumber(Payment_impdtBus.GetProgressiveAmountByImportDetailID(dr("ID") & String.Empty), mIntDigit_Amount)
                             apportionTable1.Rows.Add(DetailRow)
                         Next
 
