@@ -27,6 +27,7 @@ Public Class frmAreaList
     Private DeleteHint As String = "Xóa khu vực"
     Private CancelCaption As String = "B.Qua"
     Private CancelHint As String = "Bỏ qua"
+    Private ExitCaption As String = String.Empty
 
     Private ReadOnlyBackColor As Color = Color.WhiteSmoke
     Private EditableBackColor As Color = Color.White
@@ -60,6 +61,7 @@ Public Class frmAreaList
                                     Handles Me.Load
         mSetRightForm(Me, strItemID)
         mFillTitleControl(Me, mStrLang)
+        ExitCaption = btnExit.Text
         ' Sets LIST state before the list is filled, so selecting the first row below loads its
         ' details through lsvList_SelectedIndexChanged.
         Init(strTag)
@@ -276,10 +278,10 @@ Public Class frmAreaList
                 strTag = "LIST"
                 Init(strTag)
 
-                mSetCaptionForButton(btnEdit, AddCaption, AddHint)
+                mSetCaptionForButton(btnEdit, EditCaption, EditHint)
                 mSetIconButton(btnEdit, 1)
 
-                mSetCaptionForButton(btnExit, DeleteCaption, DeleteHint)
+                mSetCaptionForButton(btnExit, ExitCaption, ExitCaption)
                 mSetIconButton(btnExit, 1)
 
         End Select
@@ -297,8 +299,8 @@ Public Class frmAreaList
                 ' ignores the other modes.
                 strTag = "LIST"
                 Init(strTag)
-                mSetCaptionForButton(btnEdit, AddCaption, AddHint)
-                mSetCaptionForButton(btnExit, DeleteCaption, DeleteHint)
+                mSetCaptionForButton(btnEdit, EditCaption, EditHint)
+                mSetCaptionForButton(btnExit, ExitCaption, ExitCaption)
                 mSetIconButton(btnEdit, 1)
                 mSetIconButton(btnExit, 1)
                 InitDetailBlank()
@@ -378,6 +380,8 @@ Public Class frmAreaList
             ' The new area was appended, so the last row is the one just added.
             lsvList.Items(lsvList.Items.Count - 1).Focused = True
             lsvList.Items(lsvList.Items.Count - 1).Selected = True
+            rowIndex = lsvList.Items.Count - 1
+            isFillData = entity.ID
         ElseIf strTag.ToUpper() = "EDIT" Then
             Dim entity As EntityTier.AreaEntity = New EntityTier.AreaEntity
             With entity
@@ -397,10 +401,9 @@ Public Class frmAreaList
 #Region "--Searching--"
     Private Sub btnSearch_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles btnSearch.Click
-        ' Empty search text reloads every area. Unlike Init(arrRs), this neither selects a row nor
-        ' blanks the details.
+        ' Empty search text reloads every area and, like a search, selects the first row.
         If txtSearch.Text.Trim() = String.Empty Then
-            Init()
+            Init(BussinessTier.AreaBus.GetListArr())
             Exit Sub
         End If
 
@@ -494,6 +497,9 @@ Public Class frmAreaList
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles btnDelete.Click
+        If txtID.Text.Trim() = String.Empty OrElse lsvList.Items.Count = 0 Then
+            Exit Sub
+        End If
         If mShowMessage("Bạn có muốn xóa khu vực này không?", MessageTitle.Order, "Hỏi xóa", mStrCaptionMessage) _
             <> Windows.Forms.DialogResult.Yes Then
             Exit Sub
