@@ -31,13 +31,13 @@ Public Class frmBalanceToNextMonth
             System.Windows.Forms.Application.DoEvents()
             orgMonth = fromMonth.Value.Month
             orgYear = fromMonth.Value.Year
-            Dim _fromM As Integer = fromMonth.Value.Month
-            Dim _toM As Integer = toMonth.Value.Month
+            Dim _fromM As Integer = fromMonth.Value.Year * 12 + fromMonth.Value.Month - 1
+            Dim _toM As Integer = toMonth.Value.Year * 12 + toMonth.Value.Month - 1
             Dim _toY As Integer = toMonth.Value.Year
-            ' Only the month parts set the range, and every month is sent with toMonth's year. If
+            ' The range runs month by month from fromMonth to toMonth, each sent with its own year. If
             ' the from month is later than the to month, nothing runs.
             For i As Integer = _fromM To _toM
-                GlobalBus.UpdateBalanceToNextMonth(i, _toY)
+                GlobalBus.UpdateBalanceToNextMonth(i Mod 12 + 1, i \ 12)
             Next
             Me.Close()
             Application.DoEvents()
