@@ -529,6 +529,7 @@ Public Class frmBankList
             Me.lsvList.Items.Item(Me.lsvList.Items.Count - 1).Focused = True
             Me.lsvList.Items.Item(Me.lsvList.Items.Count - 1).Selected = True
             index = Me.lsvList.Items.Count - 1
+            statusDetail = item.ID
 
 
         ElseIf Me.status.ToUpper() = Language.mStrBtnEditNoLang Then
@@ -619,6 +620,7 @@ Public Class frmBankList
 
 #Region "Delete Bank"
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        If Me.txtID.Text.Trim() = String.Empty Then Exit Sub
         If SMmodule.mShowMessage(Language.mStrMessageChacChanXoaNganHang, Language.mStrTextNote, Language.mStrFocusTextCaption_Delete_NganHang, SMmodule.mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
             '----------------------------------------Checking Delete-------------------------------------------------------
             If BankBus.IsExistData(txtID.Text) = True Then
