@@ -283,7 +283,7 @@ Public Class frmBranchList
                 ClearDetailInfo()
 
                 ' A cancel restores the row that was showing before Add or Edit, from m_key and
-                ' m_indexSelected, which only change in browse mode.
+                ' m_indexSelected, which change only in browse mode or on a save.
                 SetDetailInfo(m_key)
 
                 If Me.lsvBranchList.Items.Count > 0 Then
@@ -344,6 +344,8 @@ Public Class frmBranchList
             ' The new row is appended at the end rather than reloaded, so it keeps this position
             ' until the list is rebuilt.
             Me.lsvBranchList.Items.Add(lsvItem)
+            m_key = branch.ID
+            m_indexSelected = lsvItem.Index
 
             'Focus
             Me.lsvBranchList.Focus()
