@@ -67,7 +67,7 @@ Public Class frmCashBook
             System.Windows.Forms.Application.DoEvents()
 
             ' Update close balance -> Kiểm tra dữ liệu <đóng tồn> trước báo cáo
-            GlobalBus.UpdateCloseBalance(Me.datFromDate.Value.Month, Me.datToDate.Value.Year)
+            GlobalBus.UpdateCloseBalance(Me.datFromDate.Value.Month, Me.datFromDate.Value.Year)
 
             Dim strFilePath As String
             strFilePath = PrintoutOK()
