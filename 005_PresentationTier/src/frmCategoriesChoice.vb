@@ -26,7 +26,7 @@ Public Class frmCategoriesChoice
 
     Private Sub frmCategoriesChoice_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         mFillTitleControl(Me, mStrLang)
-        If flag = String.Empty Then
+        If flag = String.Empty OrElse flag.ToLower = "1" Then
             RegisEvent()
         ElseIf flag.ToLower = "2" Then
             'edit
