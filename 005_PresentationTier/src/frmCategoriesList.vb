@@ -272,6 +272,7 @@ Public Class frmCategoriesList
         txtUnitIDSpec.Text = String.Empty
         chkService.Checked = False
         chkIsMaterial.Checked = False
+        chkIsCode.Checked = False
         txtUnitIDlength.Text = String.Empty
         txtUnitIDwidth.Text = String.Empty
     End Sub
@@ -534,6 +535,7 @@ Public Class frmCategoriesList
             ' Set here because the selection handler ignores this selection while strAction is
             ' still "ADD". Cancel, edit and delete use nIndex to find the row.
             nIndex = lsvCategoriesList.Items.Count - 1
+            strCategoryIDOld = objCategories.ID
 
         End If
 
@@ -601,7 +603,7 @@ Public Class frmCategoriesList
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         If txtSearch.Text.Trim = String.Empty Then
-            LoadListCategories()
+            LoadListCategories(CategoriesBus.GetListArr())
             Exit Sub
         End If
         Dim arrCatagoriesEntityList As ArrayList
@@ -691,6 +693,7 @@ Public Class frmCategoriesList
     End Sub
 
     Private Sub btnDel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnDelete.Click
+        If txtID.Text.Trim = String.Empty Then Exit Sub
         If mShowMessage(WARNING_CAPTION, CONFIRMYESNO, QUESTION_DELETE_CATEGORIES, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
             Dim objCategories As New CategoriesEntity()
             objCategories.ID = txtID.Text
