@@ -75,7 +75,10 @@ Public Class frmCloseBook
             If Not bolCbo Then
                 Exit Sub
             End If
-            ' CInt throws when no year is selected, and mShowException shows that error.
+            ' With no year selected there is nothing to list, so the grid is left as it is.
+            If Me.cboYear.SelectedValue Is Nothing Then
+                Exit Sub
+            End If
             _item = CInt(Me.cboYear.SelectedValue)
 
             dtb = CloseBookBus.ListByYear(_item)
