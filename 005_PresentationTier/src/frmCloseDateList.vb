@@ -265,7 +265,9 @@ Public Class frmCloseDateList
                 Me.lsvList.Items.Add(item)
                 lsvList.Focus()
                 ' The mode is still Add here, so this selection does not run ShowDetailInfo.
-                ' indexSelected keeps its previous value.
+                ' indexSelected and valueKey (kept as ShowDetailInfo keeps it) are set to the new row here.
+                indexSelected = lsvList.Items.Count - 1
+                valueKey = dt.Date.ToShortDateString()
                 lsvList.Items(lsvList.Items.Count - 1).Focused = True
                 lsvList.Items(lsvList.Items.Count - 1).Selected = True
 
@@ -354,6 +356,7 @@ Public Class frmCloseDateList
 #Region "User selected to delete a row item in table"
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Dim deleteORY As DialogResult
+        If indexSelected >= lsvList.Items.Count Then Exit Sub
         deleteORY = mShowMessage(MessageCode.ConfirmData, mMessageToShow.tbrMess_0005, "Bạn có muốn xóa ngày chốt sổ này không?", mStrCaptionMessage)
         If deleteORY = DialogResult.Yes Then
             Dim dt As New CloseDateEntity
