@@ -187,11 +187,11 @@ Public Class frmCodeChoice
         ' If the chosen value matches neither resource string, nothing is searched.
         strType = CType(cboSearch.SelectedValue, String).ToUpper
         If strType = mResourcesManager.GetString("vendorid") Then
-            arrVendor = VendorBus.SearchByID(txtSearch.Text)
-            mFillVendor(arrVendor)
+            Me.strCode = txtSearch.Text
+            mLoad()
         ElseIf strType = mResourcesManager.GetString("vendorname") Then
-            arrVendor = VendorBus.SearchByName(txtSearch.Text)
-            mFillVendor(arrVendor)
+            Me.strCode = txtSearch.Text
+            mLoad()
         End If
     End Sub
 
