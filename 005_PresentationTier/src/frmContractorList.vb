@@ -349,6 +349,10 @@ Public Class frmContractorList
 
     'Purpose : delete a Contractor
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        ' Delete needs a displayed contractor. With a blank ID box nothing happens.
+        If txtID.Text.Trim() = String.Empty Then
+            Exit Sub
+        End If
         ' Nothing is deleted unless the user answers Yes.
         If mShowMessage(Languages.GetME0015_Caption(), Languages.GetKO0008_Caption(), DIALOG_YES_NO, mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
             Dim emp As New ContractorEntity
@@ -518,6 +522,7 @@ Public Class frmContractorList
             lsvList.Items(lsvList.Items.Count - 1).Focused = True
             lsvList.Items(lsvList.Items.Count - 1).Selected = True
             indexSelected = lsvList.Items.Count - 1
+            strSelectedItemID = employee.ID
         ElseIf strStatus.ToUpper = KeywordControl.strSTR_EDIT Then
             'update contractor entity
             Dim employee As New ContractorEntity()
