@@ -525,6 +525,7 @@ Partial Public Class frmCustomerList
             lsvCustomerList.Items(lsvCustomerList.Items.Count - 1).Focused = True
             lsvCustomerList.Items(lsvCustomerList.Items.Count - 1).Selected = True
             mRow = lsvCustomerList.Items.Count - 1
+            mIDSelect = mEntity.ID
             For Each dr As DataGridViewRow In dgStore.Rows
                 Dim mList As New Customer_StoreEntity
                 mList.CustomerID = txtID.Text
@@ -577,6 +578,10 @@ Partial Public Class frmCustomerList
 
     End Sub
     Private Sub btnDelete_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnDelete.Click
+        ' Nothing to delete until a customer is loaded.
+        If txtID.Text.Trim = String.Empty Then
+            Exit Sub
+        End If
         If mShowMessage(mConConfirmDeleteID, mStrQuestion, "Bạn có chắc chắn muốn xóa khách hàng này?", mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
             Dim mObjectForDelete As New CustomerEntity
             mObjectForDelete.ID = txtID.Text
@@ -612,7 +617,7 @@ Partial Public Class frmCustomerList
         End If
     End Sub
     Private Sub txtSearch_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If eventArgs.KeyCode = Keys.Enter Then
+        If eventArgs.KeyCode = Keys.Enter AndAlso mActiveFunction = FUNC_FILL_CUSTOMER_BROWSE Then
             Call btnSearch_Click(eventSender, eventArgs)
             If lsvCustomerList.Items.Count > 0 Then
                 Me.lsvCustomerList.Focus()
@@ -754,6 +759,7 @@ Partial Public Class frmCustomerList
     Private Sub txtExportExcel()
         Dim wb As Excel.Workbook
         Dim mExcel As New Excel.ApplicationClass
+        Dim bSysInfoSet As Boolean = False
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -778,6 +784,7 @@ Partial Public Class frmCustomerList
             If System.IO.File.Exists(cFile) Then System.IO.File.Copy(cFile, destFile) Else Call mShowMessage(String.Empty, String.Empty, "File thiết lập báo cáo mẫu chưa được tải về " & vbNewLine & "Liên hệ với công ty phần để tải về", mStrCaptionMessage) : Exit Sub
             'Khai báo mở bảng tình và sheet
             Call mSetSystemInfo_E()
+            bSysInfoSet = True
             wb = mExcel.Workbooks.Open(destFile)
             ws = wb.ActiveSheet
             Dim StrBlank As String = String.Empty
@@ -825,6 +832,7 @@ Partial Public Class frmCustomerList
             ' mExcel is created before the Try, so it exists here even when the failure came
             ' before the workbook was opened.
             mExcel.Quit()
+            If bSysInfoSet Then Call mSetSystemInfo_V()
             mShowException(ex)
         Finally
             If mFrmWaiting IsNot Nothing Then
