@@ -157,19 +157,20 @@ Public Class frmCustomer_ProductChoice
                 retProductID = retProductID & productID & "','"
             End If
         Next
-        If retCustomerID.Length > 1 Then
-            retCustomerID = retCustomerID.Substring(0, retCustomerID.Length - 1)
+        If retCustomerID.Length > 2 Then
+            retCustomerID = retCustomerID.Substring(0, retCustomerID.Length - 3)
         End If
-        If retProductID.Length > 1 Then
-            retProductID = retProductID.Substring(0, retProductID.Length - 1)
+        If retProductID.Length > 2 Then
+            retProductID = retProductID.Substring(0, retProductID.Length - 3)
         End If
     End Sub
     Private Sub lsv_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lsv.MouseDoubleClick
         Try
             Dim lsvItem As ListViewItem = lsv.GetItemAt(e.X, e.Y)
             If Not lsvItem Is Nothing Then     'If user double click on listview item
-                ' Only the customer code is set here; retProductID keeps whatever value it had.
+                ' Both the customer code and the product code are set here, as Accept does.
                 retCustomerID = lsvItem.SubItems(0).Text
+                retProductID = lsvItem.SubItems(2).Text
                 Me.Close()
             End If
         Catch ex As System.Exception
