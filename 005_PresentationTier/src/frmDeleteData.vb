@@ -108,6 +108,7 @@ Public Class frmDeleteData
                 Me.datToDate.Text + ". Bạn có chắc chắn không ? ", _
                 mStrCaptionMessage) = _
                 Windows.Forms.DialogResult.Yes) Then
+                If Me.xmlStr <> String.Empty Then _mCopyData(Me.xmlStr)
                 '-- Confirm Delete Data
                 objConfirmDeleteData = New frmConfirmDeleteData( _
                     CDate(Me.datFromDate.Value.Date), _
@@ -337,13 +338,15 @@ Public Class frmDeleteData
         If tbl Is Nothing Then Exit Sub
         ' FileMode.Create replaces any file already at strPath, so a second export to the same
         ' folder overwrites the earlier files without asking.
-        Dim fStream As New FileStream(strPath, FileMode.Create)
-        Dim xWriter As New XmlTextWriter(fStream, Encoding.Unicode)
-        ' WriteSchema puts the table schema into the file, so the column types can be restored
-        ' when the file is read back.
-        tbl.WriteXml(xWriter, XmlWriteMode.WriteSchema)
-        ' Closing the writer also closes fStream, which leaves the file free for the next export.
-        xWriter.Close()
+        Using fStream As New FileStream(strPath, FileMode.Create)
+            Using xWriter As New XmlTextWriter(fStream, Encoding.Unicode)
+                ' WriteSchema puts the table schema into the file, so the column types can be restored
+                ' when the file is read back.
+                tbl.WriteXml(xWriter, XmlWriteMode.WriteSchema)
+                ' Closing the writer also closes fStream, which leaves the file free for the next export.
+                xWriter.Close()
+            End Using
+        End Using
     End Sub
 #End Region
 End Class
