@@ -289,7 +289,7 @@ Partial Class frmEmployeeList
         Me.btnDelete.Size = New System.Drawing.Size(75, 24)
         Me.btnDelete.TabIndex = 9
         Me.btnDelete.Tag = "FALSE"
-        Me.btnDelete.Text = "Sửa"
+        Me.btnDelete.Text = "Xoá"
         Me.btnDelete.UseVisualStyleBackColor = True
         '
         'txtAddress
