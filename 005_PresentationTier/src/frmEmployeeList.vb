@@ -533,6 +533,7 @@ Public Class frmEmployeeList
                 lsvEmployeeList.Items(lsvEmployeeList.Items.Count - 1).Selected = True
                 ' Add index for lsvEmployeeListView : use for delete
                 _iIndexListViewTmp = lsvEmployeeList.Items.Count - 1
+                _strIDTmp = mEmployee.ID
                 '
             Case UnLockFormEdit
                 Dim employee As New EmployeeEntity
