@@ -94,10 +94,10 @@ Public Class frmExpenseSummaryBook
             For Each _entity As StoreEntity In ListByUserID(mUserID)
                 listStr += _entity.ID & "','"
             Next
-            ' IDs are joined as A','B',' and cutting one character gives A','B'. With no stores,
+            ' IDs are joined as A','B',' and cutting the last three characters gives A','B. With no stores,
             ' the list stays empty.
             If listStr.Length > 1 Then
-                listStr = listStr.Substring(0, listStr.Length - 1)
+                listStr = listStr.Substring(0, listStr.Length - 3)
             End If
             ds.Tables.Add(TableRpt_ExpenseSummaryBook(datFromDate.Value.Date, datToDate.Value, Me.mcurExpenseID, listStr).Copy)
             rptName = "ExpenseSummaryBook.rpt"
