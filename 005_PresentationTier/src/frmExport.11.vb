@@ -12,7 +12,7 @@ Partial Public Class frmExport
 #Region "Grid event "
 
 
-    Private Sub GridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles MyBase.Load
+    Private Sub GridView_EditingControlShowing(ByVal sender As Object, ByVal e As DataGridViewEditingControlShowingEventArgs) Handles GridView.EditingControlShowing
         Dim mcol As String = GridView.Columns(GridView.CurrentCell.ColumnIndex).Name
         If mcol.Equals(colProductID.Name) Then
             Dim tb As TextBox = TryCast(e.Control, TextBox)
