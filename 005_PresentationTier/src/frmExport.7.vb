@@ -282,7 +282,7 @@ Partial Public Class frmExport
                     ' With an empty unit, only the stock figure is refreshed; conversion and
                     ' UpdateDataGridSP are skipped.
                     If obj Is Nothing Or tmpRUnitID = String.Empty Then
-                        UpdateInventoryProductBy((obj.ID), (current.Cells(colStoreID.Name).Value & String.Empty), (current.Cells(colLorCode.Name).Value & String.Empty), CDate(ctlDate_od_Edit.Text), CDate(ctlDate_od_Edit.Text))
+                        UpdateInventoryProductBy(If(obj Is Nothing, current.Cells(colProductID.Name).Value & String.Empty, obj.ID), (current.Cells(colStoreID.Name).Value & String.Empty), (current.Cells(colLorCode.Name).Value & String.Empty), CDate(ctlDate_od_Edit.Text), CDate(ctlDate_od_Edit.Text))
                         Exit Sub
 
                     ElseIf obj.UnitID <> obj.UnitID2 Then
@@ -352,7 +352,7 @@ Partial Public Class frmExport
 
                     Dim tmpRUnitID2 As String = current.Cells(colUnit2.Name).Value & String.Empty
                     If obj Is Nothing Or rUnitID = String.Empty Then
-                        UpdateInventoryProductBy((obj.ID), (current.Cells(colStoreID.Name).Value & String.Empty), (current.Cells(colLorCode.Name).Value & String.Empty), CDate(ctlDate_od_Edit.Text), CDate(ctlDate_od_Edit.Text))
+                        UpdateInventoryProductBy(If(obj Is Nothing, current.Cells(colProductID.Name).Value & String.Empty, obj.ID), (current.Cells(colStoreID.Name).Value & String.Empty), (current.Cells(colLorCode.Name).Value & String.Empty), CDate(ctlDate_od_Edit.Text), CDate(ctlDate_od_Edit.Text))
                         Exit Sub
 
                     ElseIf obj.UnitID <> obj.UnitID2 And tmpRUnitID2 <> String.Empty Then
