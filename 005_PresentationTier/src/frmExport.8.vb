@@ -66,10 +66,10 @@ Partial Public Class frmExport
 
                 Qty += mGetNumberDouble(Row.Cells(colQuantity.Name).Value)
 
-                If (Row.Cells(colUnit.Name).Value & String.Empty).ToString.ToUpper = "BONUS" Or (Row.Cells(colUnit.Name).Value & String.Empty).ToString.ToUpper = "Khuyến mại" Then
+                If (Row.Cells(colUnit.Name).Value & String.Empty).ToString.ToUpper = "BONUS" Or (Row.Cells(colUnit.Name).Value & String.Empty).ToString.ToUpper = "Khuyến mại".ToUpper Then
 
                     BonusQuantity += mGetNumberDouble(Row.Cells(colQuantity.Name).Value)
-                ElseIf (Row.Cells(colUnit2.Name).Value & String.Empty).ToString.ToUpper = "BONUS" Or (Row.Cells(colUnit2.Name).Value & String.Empty).ToString.ToUpper = "Khuyến mại" Then
+                ElseIf (Row.Cells(colUnit2.Name).Value & String.Empty).ToString.ToUpper = "BONUS" Or (Row.Cells(colUnit2.Name).Value & String.Empty).ToString.ToUpper = "Khuyến mại".ToUpper Then
                     BonusQuantity += mGetNumberDouble(Row.Cells(colQuantityUnit2.Name).Value)
 
                 End If
@@ -453,6 +453,7 @@ Partial Public Class frmExport
 
         If dgvExport.CurrentCell Is Nothing Then Exit Sub
         Dim Row As DataGridViewRow = dgvExport.CurrentRow
+        If Row.IsNewRow Then Exit Sub
         ListCodeRow = mytblDetail.Rows(Row.Index)
         strCode = Row.Cells(colCode.Name).Value & String.Empty
         If strCode = String.Empty Then
