@@ -228,7 +228,7 @@ Partial Public Class frmExport2
             ' stored gives rate 1.5 and quantity 15. A denominator of 0 or less leaves both cells
             ' unchanged.
             If frm.sProcessingRate.Contains("/") Then
-                Dim strRate1 As Integer = frm.sProcessingRate.Substring(0, frm.sProcessingRate.LastIndexOf("/"))
+                Dim strRate1 As Double = frm.sProcessingRate.Substring(0, frm.sProcessingRate.LastIndexOf("/"))
                 Dim strRate2 As Double = frm.sProcessingRate.Substring(frm.sProcessingRate.LastIndexOf("/") + 1, frm.sProcessingRate.Length - (frm.sProcessingRate.LastIndexOf("/") + 1))
                 If strRate2 > 0 Then
                     row.Cells(columnProcessRate.Name).Value = mFormatNumber(strRate1 / strRate2, 4)
@@ -308,7 +308,7 @@ Partial Public Class frmExport2
             row = tbDetail.Rows(a)
             ' Rows without an order detail link keep no spec lines.
             If row(columnOrderDetailID.Name) & String.Empty = String.Empty Then Continue For
-            tbOrderDetail2 = OrderDetail2Bus.ListByOrderDetailID(row(columnDetailID.Name) & String.Empty)
+            tbOrderDetail2 = OrderDetail2Bus.ListByOrderDetailID(row(columnOrderDetailID.Name) & String.Empty)
             If tbOrderDetail2.Rows.Count > 0 Then
                 ' This table is filled below with the order's spec lines and attached to the grid
                 ' row.
