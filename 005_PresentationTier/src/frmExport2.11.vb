@@ -131,7 +131,7 @@ Partial Public Class frmExport2
     End Sub
 
     Private Sub frmExport2_MyKeyDown(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mStrExportType.ToUpper = ExportType.Borrow.ToString Then Exit Sub
+        If mStrExportType.ToUpper = ExportType.Borrow.ToString.ToUpper Then Exit Sub
         Addrow()
     End Sub
     Private Sub Addrow()
