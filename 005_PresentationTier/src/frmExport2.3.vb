@@ -98,6 +98,10 @@ Partial Public Class frmExport2
                 ' The place field stays read-only even when a voucher is new or being edited, so
                 ' it is never typed in directly here.
                 txtPlace.ReadOnly = True
+                With dtgData
+                    .ReadOnly = False
+                    .AllowUserToAddRows = True
+                End With
                 txtUnitm.ReadOnly = False
                 txtNote.ReadOnly = False
 
@@ -142,6 +146,10 @@ Partial Public Class frmExport2
                 Button1.Enabled = False
 
             Case STATE_EDIT.ToUpper
+                With dtgData
+                    .ReadOnly = False
+                    .AllowUserToAddRows = True
+                End With
                 dtpDate.ReadOnly = False
                 txtID.ReadOnly = False
                 txtExplain.ReadOnly = False
