@@ -36,14 +36,14 @@ Partial Public Class frmExport2
                     Dim obj As New ObjectForComboBox
                     Dim isExist As Boolean = True
                     ' isExist stays True only when the order is not yet in the combo list. In that
-                    ' case the order is added so that SelectedValue can find it.
+                    ' case the order, when it can be found, is added so that SelectedValue can find it.
                     For Each obj In arList
                         If obj.ValueMember = .OrderID Then
                             isExist = False
                             Exit For
                         End If
                     Next
-                    If isExist = True Then
+                    If isExist = True AndAlso objOrder IsNot Nothing Then
                         obj = New ObjectForComboBox
                         obj.ValueMember = objOrder.ID
                         obj.TextVN = objOrder.Sign & Chr(45) & objOrder.Number & strColon & objOrder.Date.ToString(SMmodule.SMmodule.mstrFormatShortDateVN) & strColon & objOrder.CustomerName
