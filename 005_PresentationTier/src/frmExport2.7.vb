@@ -269,7 +269,7 @@ Partial Public Class frmExport2
                     If prod Is Nothing Or unitID = String.Empty Then
                         'update gia
                         'cap nhat gia ban
-                        UpdatePriceFromProduct(prod.ID, row.Cells(colStoreID.Name).Value & String.Empty, _
+                        UpdatePriceFromProduct(prodID, row.Cells(colStoreID.Name).Value & String.Empty, _
                                                row.Cells(colCode.Name).Value & String.Empty, _
                                                CDate(txtFromDate.Text), CDate(txtFromDate.Text))
                         Exit Sub
@@ -470,7 +470,7 @@ Partial Public Class frmExport2
                     Dim newUnitID2 As String = row.Cells(colUnit2.Name).Value & String.Empty
 
                     If (newProduct Is Nothing Or newUnitID = String.Empty) Then
-                        UpdatePriceFromProduct(newProduct.ID, row.Cells(colStoreID.Name).Value & String.Empty, _
+                        UpdatePriceFromProduct(newID, row.Cells(colStoreID.Name).Value & String.Empty, _
                                                row.Cells(colCode.Name).Value & String.Empty, _
                                                CDate(txtFromDate.Text), CDate(txtFromDate.Text))
                         Exit Sub
