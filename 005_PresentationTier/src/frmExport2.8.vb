@@ -13,11 +13,11 @@ Partial Public Class frmExport2
     Private dtbList As DataTable
     Dim datDate As Date
     ''' <summary>
-    ''' Runs once when the form loads (Handles MyBase.Load), not on every paint. It merges the
+    ''' Runs on every paint of the grid (Handles dvgList.Paint). It merges the
     ''' headers of columns 12 and 13 under one "Product" caption.
     ''' </summary>
     Private Sub dvgList_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) _
-        Handles MyBase.Load
+        Handles dvgList.Paint
         Try
             mMergeHeader(dvgList, sender, e, 12, 13, mGetStringByLang("Sản phẩm", "Product"), _
                 mBackColorString, mColorString)
@@ -180,6 +180,11 @@ Partial Public Class frmExport2
         End If
         Dim entKey As New Protect.KeyNew
         entKey.testOK(txtDate.Text)
+        If Not IsDate(txtDate.Text) Then
+            mShowMessage(CStr(17000), CStr(21014))
+            txtDate.Focus()
+            Exit Sub
+        End If
         ' Only new vouchers get a number. Editing an existing voucher keeps its number.
         If strState = "New" Then
             'Load lai so phieu
@@ -285,8 +290,11 @@ Partial Public Class frmExport2
                         dvr = dvgList.Rows(dvgList.CurrentCell.RowIndex - 1)
                         Dim intColumnIndex As Integer = 0
                         Dim intColumnCount As Integer = dvr.Cells.Count - 1
+                        Dim objValue As Object
                         For intColumnIndex = 0 To intColumnCount
+                            objValue = dvrSelect.Cells(intColumnIndex).Value
                             dvrSelect.Cells(intColumnIndex).Value = dvr.Cells(intColumnIndex).Value
+                            dvr.Cells(intColumnIndex).Value = objValue
                         Next
                     End If
             End Select
@@ -319,6 +327,7 @@ Partial Public Class frmExport2
         Dim dvrTemp As DataRow
         If dvgList.CurrentCell Is Nothing Then Return
         Dim dgv As DataGridViewRow = dvgList.CurrentRow
+        If dgv.Index >= dtbList.Rows.Count Then Return
         Dim dvrEdit As DataRow = dtbList.Rows(dgv.Index)
         Dim strProductID As String = dgv.Cells(colProductID.Name).Value & String.Empty
         If strProductID = String.Empty Then Exit Sub
@@ -374,7 +383,8 @@ Partial Public Class frmExport2
             ' A second-unit quantity is computed only for products with two different units.
             ' Otherwise QuantityV stays empty.
             If entProduct.UnitID <> entProduct.UnitID2 Then
-                dgv.Cells(colImportType2.Name).Value = IIf(entProduct.UnitID = strFromUnit, entProduct.UnitID2, entProduct.UnitID)
+                strToUnit = IIf(entProduct.UnitID = strFromUnit, entProduct.UnitID2, entProduct.UnitID)
+                dvrTemp(colImportType2.Name) = strToUnit
                 dblAmount = mGetConvertionQuantity(entProduct.ID, dgv.Cells(colLocationID2.Name).Value & String.Empty, (dblOriginalPrice), strFromUnit, strToUnit, CDate(Me.txtDate.Text))
                 dvrTemp(colQuantityV.Name) = mFormatNumber(dblAmount, mIntDigit_Quantity)
             End If
