@@ -263,6 +263,7 @@ Partial Public Class frmExport2
         Dim Unit_ID2 As String = String.Empty
         Dim item As ProductEntity
         item = ProductBus.GetItemByKey(strProductID)
+        If item Is Nothing Then Return valueReturn
         unitID1 = item.UnitID
         Unit_ID2 = item.UnitID2
         Select Case _mode
