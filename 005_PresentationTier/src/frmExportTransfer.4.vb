@@ -165,8 +165,8 @@ Partial Public Class frmExportTransfer
 
                     ' Auto show store
                     If (Not StoreBus.GetItemDefault Is Nothing) Then
-                        objRow.Cells(g.ax(736396671)).Value = CType(StoreBus.GetListArr(0), StoreEntity).ID
-                        objRow.Cells(g.ax(736396601)).Value = CType(StoreBus.GetListArr(0), StoreEntity).ID
+                        objRow.Cells(g.ax(736396671)).Value = CType(StoreBus.GetItemDefault, StoreEntity).ID
+                        objRow.Cells(g.ax(736396601)).Value = CType(StoreBus.GetItemDefault, StoreEntity).ID
                     Else
                         If StoreBus.GetListArr.Count = 1 Then
                             objRow.Cells(g.ax(736396671)).Value = CType(StoreBus.GetListArr(0), StoreEntity).ID
@@ -349,7 +349,7 @@ Partial Public Class frmExportTransfer
             mShowException(ex)
         End Try
     End Sub
-    Private Sub PaintMergeHeader(ByVal e As Object, ByVal s As PaintEventArgs) Handles MyBase.Load
+    Private Sub PaintMergeHeader(ByVal e As Object, ByVal s As PaintEventArgs) Handles dgvInventory.Paint
         Dim objView As UserCtr.DataGridView
         Try
             objView = dgvInventory
