@@ -30,9 +30,9 @@ Partial Public Class frmExportTransfer
             mShowMessage(String.Empty, "Chỉ cho phép nhiều đơn vị tính khi số lượng là 0", "Only allow duplicate unit quantity is zero", mStrCaptionMessage)
         End If
 
-        ' When the stock row is in the product's unit, Quantity2 and Quantity1 are read into the
+        ' When the stock row is not in the product's unit, Quantity2 and Quantity1 are read into the
         ' slots swapped; blank values count as 0.
-        If dtbInfo(mClnUnitID) & String.Empty = objProduct.UnitID Then
+        If dtbInfo(mClnUnitID) & String.Empty <> objProduct.UnitID Then
             dcmDestinationQuantity1 = IIf(dtbInfo(mClnQuantity2) & String.Empty = String.Empty, 0, dtbInfo(mClnQuantity2))
             dcmDestinationQuantity2 = IIf(dtbInfo(mClnQuantity1) & String.Empty = String.Empty, 0, dtbInfo(mClnQuantity1))
         Else
