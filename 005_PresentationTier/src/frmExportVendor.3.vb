@@ -459,7 +459,7 @@ Partial Public Class frmExportVendor
             strNumber = ExportVendorBus.GetNewNumberExportVendor(intMonth, intYear, mStoreID)
             txtNumber.Text = strBusinessType & "/" & _
                              IIf(strSign = String.Empty, "", (strSign & "/")) & _
-                             strNumber
+                             CType(txtDat.Text, Date).ToString("ddMMyy").Replace("/", String.Empty) & strNumber
         End If
 
 
