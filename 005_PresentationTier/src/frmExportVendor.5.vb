@@ -275,10 +275,10 @@ Partial Public Class frmExportVendor
                     Else
                         If objProduct.UnitID <> objProduct.UnitID2 Then
                             ' The second unit is whichever of the product's two units is not the
-                            ' inbound unit. For example, with UnitID "BOX", UnitID2 "PCS" and
-                            ' UnitIn "BOX", Unit2 becomes "PCS". If UnitIn were "PCS", it would
+                            ' outbound unit. For example, with UnitID "BOX", UnitID2 "PCS" and
+                            ' UnitOut "BOX", Unit2 becomes "PCS". If UnitOut were "PCS", it would
                             ' become "BOX".
-                            DtrTmp.Cells(colUnit2.name).Value = IIf(objProduct.UnitID = objProduct.UnitIn, objProduct.UnitID2, objProduct.UnitID)
+                            DtrTmp.Cells(colUnit2.name).Value = IIf(objProduct.UnitID = objProduct.UnitOut, objProduct.UnitID2, objProduct.UnitID)
                             Cur_WarehouseQuantity = mGetConvertionQuantity(objProduct.ID, DtrTmp.Cells(colProductCode.name).Value & String.Empty, mGetNumberDouble(DtrTmp.Cells(colQuantityOut.name).Value), DtrTmp.Cells(colUnit.name).Value, DtrTmp.Cells(colUnit2.name).Value, CDate(txtDeliveryDate.Text))
                             DtrTmp.Cells(colQuantityOut2.name).Value = mFormatNumber(Cur_WarehouseQuantity, mIntDigit_Quantity)
                         End If
@@ -368,6 +368,7 @@ Partial Public Class frmExportVendor
                     End If
                     If objProduct.UnitID <> objProduct.UnitID2 Then
                         DtrTmp.Cells(colUnit2.name).Value = IIf(objProduct.UnitID = strUnitID, objProduct.UnitID2, objProduct.UnitID)
+                        strUnitID2 = DtrTmp.Cells(colUnit2.name).Value & String.Empty
                         Cur_WarehouseQuantity = mGetConvertionQuantity(objProduct.ID, DtrTmp.Cells(colProductCode.name).Value & String.Empty, CurQty, strUnitID, strUnitID2, CDate(txtDeliveryDate.Text))
                         DtrTmp.Cells(colQuantityOut2.name).Value = mFormatNumber(Cur_WarehouseQuantity, mIntDigit_Quantity)
                     End If
@@ -396,6 +397,7 @@ Partial Public Class frmExportVendor
                         Cur_Quantity = mGetNumberDouble(DtrTmp.Cells(colQuantityOut.name).Value)
                         If objProduct.UnitID <> objProduct.UnitID2 Then
                             DtrTmp.Cells(colUnit2.name).Value = IIf(objProduct.UnitID = strUnitID, objProduct.UnitID2, objProduct.UnitID)
+                            strUnitID2 = DtrTmp.Cells(colUnit2.name).Value & String.Empty
                             Cur_WarehouseQuantity = mGetConvertionQuantity(objProduct.ID, DtrTmp.Cells(colProductCode.name).Value & String.Empty, Cur_Quantity, strUnitID, strUnitID2, CDate(txtDeliveryDate.Text))
                             DtrTmp.Cells(colQuantityOut2.name).Value = mFormatNumber(Cur_WarehouseQuantity, mIntDigit_Quantity)
                         End If
