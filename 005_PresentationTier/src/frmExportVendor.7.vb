@@ -21,7 +21,7 @@ Partial Public Class frmExportVendor
     ''' Type: Void
     ''' </summary>
     ''' <remarks></remarks>
-    Private Sub dtgAccount_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Load
+    Private Sub dtgAccount_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dtgAccount.Paint
         Try
             'Merge header of dataGridView
             mMergeHeader(dtgAccount, sender, e, 9, 10, mGetStringByLang("ReceiptDetail", "Detail"), mBackColorString, mColorString, True)
