@@ -109,6 +109,7 @@ Public Class frmFormula
             ' Two operator keys in a row replace the pending operator without calculating.
             If mNumberPressed = True Then
                 mOperator = key
+                lblFormula.Text = lblFormula.Text.Substring(0, lblFormula.Text.Length - 1) & key
             Else
 
 
@@ -170,7 +171,13 @@ Public Class frmFormula
                 Exit Sub
             End If
 
-            Call mCalculateFinish(txtFormula.Text)
+            If Not mNumberPressed Then
+                Call mCalculateFinish(txtFormula.Text)
+                If mOperator <> String.Empty Then
+                    txtFormula.Focus()
+                    Exit Sub
+                End If
+            End If
             ' The text is converted to Double implicitly; text that is not a number throws, and
             ' mShowException handles it.
             dblResult = txtFormula.Text
