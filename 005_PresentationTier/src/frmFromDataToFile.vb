@@ -8,6 +8,7 @@ Imports SMmodule
 ''' </summary>
 Public Class frmFromDataToFile
     Private mLinkFolder As String = String.Empty
+    Private mExportFailed As Boolean = False
     Public Sub New()
         InitializeComponent()
         Call mCloseOnEscape(Me)
@@ -42,6 +43,7 @@ Public Class frmFromDataToFile
         End If
 
         Call mFromDataToFile(mLinkFolder)
+        If mExportFailed Then Return
         Call mShowMessage("Export data successful", , "MsgExportDataSuccessful", )
     End Sub
 
@@ -66,6 +68,7 @@ Public Class frmFromDataToFile
     ''' unless All is selected.
     ''' </summary>
     Private Sub mFromDataToFile(ByVal linkFolder As String)
+        mExportFailed = False
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting()
@@ -237,6 +240,7 @@ Public Class frmFromDataToFile
 
             Application.DoEvents()
         Catch ex As Exception
+            mExportFailed = True
             Call mShowException(ex)
         Finally
             ' The waiting form is hidden, not disposed, so the check at the top reuses it on the
@@ -258,9 +262,12 @@ Public Class frmFromDataToFile
         Dim writer As New System.Xml.XmlTextWriter(fs, System.Text.Encoding.Unicode)
         ' WriteSchema puts the table schema in the file along with the rows, so the file can be
         ' read back with its column types.
-        dt.WriteXml(writer, System.Data.XmlWriteMode.WriteSchema)
-        ' Closing the XmlTextWriter also closes the FileStream beneath it, so this one call
-        ' releases the file.
-        writer.Close()
+        Try
+            dt.WriteXml(writer, System.Data.XmlWriteMode.WriteSchema)
+        Finally
+            ' Closing the XmlTextWriter also closes the FileStream beneath it, so this one call
+            ' releases the file.
+            writer.Close()
+        End Try
     End Sub
 End Class
