@@ -9,6 +9,7 @@ Imports SMmodule
 Public Class frmFromFileToData
 
     Private mFolder As String = String.Empty
+    Private mRestoreFailed As Boolean = False
 
 #Region " Contructor & Destructor"
     Public Sub New()
@@ -38,9 +39,11 @@ Public Class frmFromFileToData
         End If
 
         mFromFileToData(mFolder)
-        ' This runs whether or not mFromFileToData stopped on an exception, because that method
-        ' catches and reports its own errors.
-        mShowMessage(EnumResMessage.CHUYENDULIEUTUFILETHANHCONG, String.Empty, EnumTitleMessageBox.INFORMATION, String.Empty)
+        ' mFromFileToData catches and reports its own errors, so success is only shown when it
+        ' did not stop on an exception.
+        If Not mRestoreFailed Then
+            mShowMessage(EnumResMessage.CHUYENDULIEUTUFILETHANHCONG, String.Empty, EnumTitleMessageBox.INFORMATION, String.Empty)
+        End If
     End Sub
 
 
@@ -62,6 +65,7 @@ Public Class frmFromFileToData
     ''' here undoes rows that were already saved.
     ''' </summary>
     Private Sub mFromFileToData(ByVal folderName As String)
+        mRestoreFailed = False
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -101,6 +105,8 @@ Public Class frmFromFileToData
                     ' are ignored.
                     If ds.Tables.Count > 0 Then
                         dDataTable = ds.Tables(0)
+                    Else
+                        dDataTable = New DataTable
                     End If
 
                     ' Files are handled in the order GetFiles returns them, which the framework
@@ -315,6 +321,7 @@ Public Class frmFromFileToData
             Application.DoEvents()
 
         Catch ex As Exception
+            mRestoreFailed = True
             mShowException(ex)
         Finally
             ' The form is hidden rather than closed, so the check above can show the same instance
