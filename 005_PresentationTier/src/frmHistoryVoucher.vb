@@ -25,9 +25,9 @@ Public Class frmHistoryVoucher
     ''' below share that value. In a Select Case, the first Case whose value matches is the one that
     ''' runs.
     ''' </summary>
-    Dim listDateForSearching As String = strTransType
-    Dim listCustomerForSearching As String = strTransType
-    Dim listMoneyForSearching As String = strTransType
+    Dim listDateForSearching As String = "Date2_details"
+    Dim listCustomerForSearching As String = "ObjectName"
+    Dim listMoneyForSearching As String = "Amount"
     Dim listMoneyEnForSearching As String = strTransType
     Dim listUserForSearching As String = "Voucher_Desc_1"
     Dim listUserEnForSearching As String = strTransType
@@ -39,10 +39,10 @@ Public Class frmHistoryVoucher
     Dim listImportString As String = conTableNameImport
     Dim listExportString As String = conTableNameExport
     Dim listOrderString As String = conTableNameOrder
-    Dim listAddDebitVendorString As String = strTransType
-    Dim listAddDebitCustomerString As String = strTransType
-    Dim listSaleReturnString As String = strTransType
-    Dim listExportVendorString As String = strTransType
+    Dim listAddDebitVendorString As String = conTableNameAddDebitVendor
+    Dim listAddDebitCustomerString As String = conTableNameAddDebitCustomer
+    Dim listSaleReturnString As String = conTableNameSaleReturn
+    Dim listExportVendorString As String = conTableNameExportVendor
     Dim listInventoryVoucherString As String = strTransType
     Dim listInventoryPriceString As String = strTransType
     Dim listTransferInventoryVoucherString As String = strTransType
