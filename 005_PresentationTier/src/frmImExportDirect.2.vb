@@ -216,6 +216,7 @@ Partial Public Class frmImExportDirect
                 txtAddress.ReadOnly = False
                 numExchangeRate.ReadOnly = False
                 numVatRate.ReadOnly = False
+                txtTaxCode.ReadOnly = False
                 dtpDate.Enabled = False
                 txtVoucherNo.BackColor = mColorEnable
                 txtInvoiceNo.BackColor = mColorEnable
