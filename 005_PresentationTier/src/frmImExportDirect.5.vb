@@ -154,7 +154,7 @@ Partial Public Class frmImExportDirect
                     End If
 
                     If obj.UnitID = dr.Cells(colUnit.Name).Value & String.Empty Then
-                        dr.Cells(colSumImport.Name).Value = mFormatNumber(CDbl(obj.BuyPrice), mIntDigit_Price)
+                        dr.Cells(colSumOrder.Name).Value = mFormatNumber(CDbl(obj.BuyPrice), mIntDigit_Price)
                     ElseIf obj.UnitID2 = dr.Cells(colUnit.Name).Value & String.Empty Then
                     End If
 
@@ -179,7 +179,7 @@ Partial Public Class frmImExportDirect
 
                 Case colSumImport.Name.ToLower
                     Dim dblOrderPrice As Double = mGetNumberDouble(dr.Cells(fieldName).Value)
-                    Dim dblSumQtyOrder As Double = mGetNumberDouble(dr.Cells(colOldStock.Name).Value)
+                    Dim dblSumQtyOrder As Double = mGetNumberDouble(dr.Cells(colNewStock.Name).Value)
                     Dim dblAMT As Double = dblOrderPrice * dblSumQtyOrder
                     dr.Cells(colSumAmount.Name).Value = mFormatNumber(dblAMT, mIntDigit_Amount)
                     CalcTotalAmount()
@@ -236,7 +236,7 @@ Partial Public Class frmImExportDirect
             mShowException(ex)
         End Try
     End Sub
-    Private Sub dtgInput_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Load
+    Private Sub dtgInput_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dtgInput.Paint
         Try
             ' Column ranges 5–8, 9–11 and 12–13 get merged headers, so they must match the grid's
             ' column order.
