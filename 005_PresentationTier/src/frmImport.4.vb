@@ -381,8 +381,8 @@ Partial Public Class frmImport
                 mShowMessage(MSG_EXIST_INFO, MSG_CAPTION_ERROR, "Số phiếu nhập " & txtNumber.Text & " đã tồn tại", mStrCaptionMessage)
                 Dim importType As ImportTypeEntity = ImportTypeBus.GetItemByKey(currentImportID)
                 importNumber = ImportBus.GetNewNumberImport(currentImportID, month, year, mStoreID)
-                ' This rebuilt number has no day-month part, unlike the one built in cmdNew_Click.
-                txtNumber.Text = importType.Name & VARIOUS_SYMBOLS & IIf(currentImportPrefix = String.Empty, String.Empty, currentImportPrefix & VARIOUS_SYMBOLS) & importNumber
+                ' This rebuilt number follows the same format as the one built in cmdNew_Click.
+                txtNumber.Text = importType.Name & VARIOUS_SYMBOLS & IIf(currentImportPrefix = String.Empty, String.Empty, currentImportPrefix & VARIOUS_SYMBOLS) & CDate(txtDat.Text).ToString(FORMAT_DDMM).Replace(VARIOUS_SYMBOLS, String.Empty) & importNumber
             End If
         End If
 
