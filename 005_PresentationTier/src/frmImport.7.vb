@@ -333,6 +333,9 @@ Partial Public Class frmImport
         Dim strCurrentUnitID As String = String.Empty
         Dim strExchangeUnitID As String = String.Empty
         Dim objProduct As ProductEntity = ProductBus.GetItemByKey(strProductID)
+        If objProduct Is Nothing Then
+            Return strReturn
+        End If
         strCurrentUnitID = objProduct.UnitID
         strExchangeUnitID = objProduct.UnitID2
 
