@@ -362,16 +362,16 @@ Public Class frmIncomeList
     ' Save data:
     Private Sub _SaveData()
 
-        ' The new row is appended at the end and selected. That selection does not update _ID or
-        ' _Index, because SelectedIndexChanged only acts in the browse status, and the status is
-        ' switched back only after _SaveData returns.
+        ' The new row is appended at the end and selected. SelectedIndexChanged does not update _ID
+        ' or _Index for that selection, because it only acts in the browse status, and the status is
+        ' switched back only after _SaveData returns. So they are set here.
         If _iStatus.ToUpper = G.Decrypt("3Z.41‐-1””<78ü¨ÁÊÌÎËÌÁÈÄÁØØ") Then
             Dim itmX As ListViewItem
             Dim SubItems() As String
             Dim _result As New IncomeEntity()
             'New update:
             With _result
-                .ID = Me.txtID.Text
+                .ID = Me.txtID.Text.Trim
                 .Name = Me.txtName.Text
                 .Note = Me.txtNote.Text
             End With
@@ -388,6 +388,8 @@ Public Class frmIncomeList
             lsvList.Focus()
             lsvList.Items(lsvList.Items.Count - 1).Focused = True
             lsvList.Items(lsvList.Items.Count - 1).Selected = True
+            _ID = _result.ID
+            _Index = lsvList.Items.Count - 1
 
         ElseIf _iStatus.ToUpper = G.Decrypt("3Z.41‐-1””<78ü¨ÁÊÌÎËÌÁÈÄÓ×Ò") Then
             Dim _result As New IncomeEntity()
@@ -506,6 +508,9 @@ Public Class frmIncomeList
 
         ' The record is deleted by the code shown in txtID, and the row at _Index is removed. Row
         ' 0 is then selected.
+        If lsvList.Items.Count = 0 Then
+            Return
+        End If
         If mShowMessage(mStrMessageDelete, mStrTitleMessage, _
                         g.Decrypt("3Z.41‐ü¼ÈëÈÌÊëìáÐÖÐÝ"), mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
             Dim _result As New IncomeEntity()
