@@ -45,6 +45,7 @@ Public Class frmIncomeVoucher
 #End Region
 
     Private mstrTitleID As String
+    Private blnSaveFailed As Boolean
 
 
     Public Sub New()
@@ -413,6 +414,9 @@ Public Class frmIncomeVoucher
             ' This runs only when CheckInput passes. Otherwise the form stays in add or edit mode
             ' with the entered values kept.
             Me.AddEdit()
+            If Me.blnSaveFailed Then
+                Exit Sub
+            End If
             Me.strFormMode = g_BROWSE
             Me.SetEnableText(Me.strFormMode)
             mSetCaptionForButton(btnEdit, strCapEdit, strCapEdit2)
@@ -531,10 +535,12 @@ Public Class frmIncomeVoucher
                 mShowMessage(g_TITLE_ERR_NOT_FIX, g_HEADER_MSG_ERR_NOT_FIX, _
                              "Trùng số phiếu " & Me.txtNumber.Text & "." & Chr(13) & " Hệ thống tự sinh số mới.", _
                              mStrCaptionMessage)
-                ' On a duplicate, the number is rebuilt from the prefix, the separator and the
-                ' next number only, without the ddMM part. The save then goes on without asking
+                ' On a duplicate, the number is rebuilt from the prefix, the separator, ddMM of the
+                ' voucher date and the next number. The save then goes on without asking
                 ' again.
-                Me.txtNumber.Text = Me.strPrefixNumber & IIf(Me.strSeparatorNumber = String.Empty, String.Empty, Me.strSeparatorNumber & "-") & IncomeVoucherBus.GetNewNumberIncomeVoucher(Me.intMonthPiking, Me.intYearPiking, mStoreID)
+                Me.txtNumber.Text = Me.strPrefixNumber & IIf(Me.strSeparatorNumber = String.Empty, String.Empty, Me.strSeparatorNumber & "-") _
+                                    & Me.dtpDate.Value.ToString("ddMM").Replace("/", String.Empty) _
+                                    & IncomeVoucherBus.GetNewNumberIncomeVoucher(Me.intMonthPiking, Me.intYearPiking, mStoreID)
             End If
 
         End If
@@ -553,6 +559,7 @@ Public Class frmIncomeVoucher
         Dim objD As IncomeVoucherEntity
         Dim objInfo As IncomeVoucherEntity
         Dim lvid As ListViewItem
+        Me.blnSaveFailed = False
         Try
 
 
@@ -627,7 +634,12 @@ Public Class frmIncomeVoucher
                 ' copy with a new ID and the same RootID is inserted, so each voucher's history
                 ' stays as a chain of rows sharing one RootID.
                 IncomeVoucherBus.UpdateStatus(Me.strCustomerID, 2)
-                IncomeVoucherBus.AddNew(objInfo)
+                Try
+                    IncomeVoucherBus.AddNew(objInfo)
+                Catch
+                    IncomeVoucherBus.UpdateStatus(Me.strCustomerID, 1)
+                    Throw
+                End Try
 
                 ' From here on the form and the list point at the new row's ID. The old ID now
                 ' names a status-2 row.
@@ -648,6 +660,7 @@ Public Class frmIncomeVoucher
             End If
 
         Catch ex As Exception
+            Me.blnSaveFailed = True
             mShowException(ex)
         End Try
 
