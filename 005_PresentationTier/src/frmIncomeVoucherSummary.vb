@@ -68,6 +68,8 @@ Public Class frmIncomeVoucherSummary
 
 #Region "btnPrint_Click"
     Private Sub btnPrint_Click()
+        Dim mReportDocument As ReportDocument = Nothing
+        Dim mFrmReportViewer As frmReportViewer = Nothing
         Try
             ' show waiting form
             If mFrmWaiting Is Nothing Then
@@ -87,8 +89,8 @@ Public Class frmIncomeVoucherSummary
             Dim mStrReportName As String = GetReportName()
 
 
-            Dim mReportDocument As New ReportDocument
-            Dim mFrmReportViewer As New frmReportViewer
+            mReportDocument = New ReportDocument
+            mFrmReportViewer = New frmReportViewer
             Dim mDataSet As DataSet
             Dim mReportFileName As String = String.Empty
 
@@ -119,6 +121,13 @@ Public Class frmIncomeVoucherSummary
             ' set some paper options
             mShowReportViewer(mReportDocument, mStrReportName, mFrmReportViewer)
         Catch ex As Exception
+            If mFrmReportViewer IsNot Nothing Then
+                mFrmReportViewer.Dispose()
+            End If
+            If mReportDocument IsNot Nothing Then
+                mReportDocument.Close()
+                mReportDocument.Dispose()
+            End If
             mShowException(ex)
         Finally
             ' Hidden rather than disposed, so the next print reuses the same waiting form instead
