@@ -271,7 +271,7 @@ Partial Public Class frmInnerExport
 
                     ' mUnit2 was read before the next line rewrites colUnitID2, so the conversion
                     ' uses the cell's previous unit 2.
-                    If pro.UnitID <> pro.UnitID2 Then
+                    If pro IsNot Nothing AndAlso pro.UnitID <> pro.UnitID2 Then
                         'WORLD 2.5.2 Cập nhật lại số lượng chuyển đổi
                         mcurrRow.Cells(colUnitID2.Name).Value = IIf(pro.UnitID = mUnitID, pro.UnitID2, pro.UnitID)
                         Dim intNumber As Double = mGetConvertionQuantity(pro.ID, _
@@ -325,7 +325,8 @@ Partial Public Class frmInnerExport
                     If mIn_OutType = g.ax(736421666) Or mIn_OutType = g.ax(736421660) Then
                         ' Products whose category lacks IsCode lose the barcode for the two in/out
                         ' types. Other types keep whatever was typed.
-                        If Not CategoriesBus.GetItemByKey(ProductBus.GetItemByKey(CStr(mcurrRow.Cells(colProduct.Name).Value)).CategoryID).IsCode Then
+                        Dim barPro As ProductEntity = ProductBus.GetItemByKey(CStr(mcurrRow.Cells(colProduct.Name).Value & String.Empty))
+                        If barPro Is Nothing OrElse Not CategoriesBus.GetItemByKey(barPro.CategoryID).IsCode Then
                             mcurrRow.Cells(colBarcode.Name).Value = String.Empty
                         End If
                     End If
