@@ -198,6 +198,7 @@ Partial Public Class frmInnerExport
                 txtRefNo.ReadOnly = False
                 dtpRefDate.ReadOnly = False
                 txtRemark.ReadOnly = False
+                txtCustomer.ReadOnly = False
                 txtCargoPrice.ReadOnly = False
                 txtCargoPriceVND.ReadOnly = True
                 txtAccount.ReadOnly = False
