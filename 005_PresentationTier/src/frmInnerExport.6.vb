@@ -22,7 +22,7 @@ Partial Public Class frmInnerExport
 #End Region
 
 #Region "Usercontrol Event"
-    Private Sub dgrDetails_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles MyBase.Load
+    Private Sub dgrDetails_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgrDetails.CellValueChanged
         Try
             Dim ColumnName = dgrDetails.Columns(e.ColumnIndex).Name
             ProcessGridDetail(ColumnName)
@@ -204,7 +204,7 @@ Partial Public Class frmInnerExport
                     Dim UnitID2 As String = drwSelected.Cells(colUnitID2.Name).Value & String.Empty
                     If objProductEntity Is Nothing Or strUnitID = String.Empty Then
                         ' Update Grid Footer
-                        UpdateGridFooter(objProductEntity.ID, drwSelected.Cells(colStoreID.Name).Value & String.Empty, dtpFromDate.Text, dtpFromDate.Text)
+                        UpdateGridFooter(drwSelected.Cells(colProductID.Name).Value & String.Empty, drwSelected.Cells(colStoreID.Name).Value & String.Empty, dtpFromDate.Text, dtpFromDate.Text)
                         ProcessGridFooter()
                         Exit Select
                     End If
