@@ -14,7 +14,7 @@ Partial Public Class frmInnerExport
 
     ' Ham nay dung de dang ky cac su kien edit auto complate
     ' **********************************************************************
-    Private Sub dtgCombine_EditingControlShowing(ByVal e As System.Object, ByVal [as] As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles MyBase.Load
+    Private Sub dtgCombine_EditingControlShowing(ByVal e As System.Object, ByVal [as] As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dtgCombine.EditingControlShowing
         Dim str As String = CType(Me.dtgCombine, DataGridView).Columns(CType(Me.dtgCombine, DataGridView).CurrentCell.ColumnIndex).Name
         If str.Equals(CommonConstants.ARTICLE_NUMBER) Then
 
