@@ -124,13 +124,13 @@ Partial Public Class frmInnerExport2
                     Dim TotalPrice As Double = 0
                     ' When the issue unit equals one of the two g.ax codes, the price comes from
                     ' mDefaultPrice instead of BuyPrice.
-                    If row.Cells(dgcUnit.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or row.Cells(dgcUnit.Name).Value & String.Empty.ToUpper = g.ax(736397594) Then
+                    If (row.Cells(dgcUnit.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (row.Cells(dgcUnit.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594) Then
                         row.Cells(dgcUnitPrice.Name).Value = mFormatNumber(mDefaultPrice, mIntDigit_Price)
                         ' Here UnitPrice holds the line total. Rounding is away from zero, so 2.5
                         ' × 3 = 7.5 becomes 8 when mIntDigit_Amount is 0.
                         UnitPrice = Math.Round(mDefaultPrice * AmountOutput, mIntDigit_Amount, MidpointRounding.AwayFromZero)
                         row.Cells(dgcTotal.Name).Value = mFormatNumber(UnitPrice, mIntDigit_Amount)
-                    ElseIf (row.Cells(dgcUnitID.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or row.Cells(dgcUnitID.Name).Value & String.Empty.ToUpper = g.ax(736397594)) And AmountOutput <> 0 Then
+                    ElseIf ((row.Cells(dgcUnitID.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (row.Cells(dgcUnitID.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594)) And AmountOutput <> 0 Then
                         Dim AmountOutput2 As Double = mGetNumberDouble(row.Cells(dgcAmount2.Name).Value)
                         ' The total is priced in the second unit, then a per-issue-unit price is
                         ' derived from it. With 10 issue units equal to 25 second units and a
@@ -271,8 +271,9 @@ Partial Public Class frmInnerExport2
 
                     ' dgcAmount2 is recomputed on every quantity edit so the converted quantity
                     ' follows the issue quantity.
-                    If product.UnitID <> product.UnitID2 Then
+                    If product IsNot Nothing AndAlso product.UnitID <> product.UnitID2 Then
                         row.Cells(dgcUnitID.Name).Value = IIf(product.UnitID = ID, product.UnitID2, product.UnitID)
+                        UnitName2 = row.Cells(dgcUnitID.Name).Value & String.Empty
                         Dim Exchange As Double = mGetConvertionQuantity(product.ID, String.Empty, documentQuantity1, ID, UnitName2, CType(Me.txtDate.Text, Date))
                         row.Cells(dgcAmount2.Name).Value = mFormatNumber(Exchange, mIntDigit_Quantity)
                     End If
