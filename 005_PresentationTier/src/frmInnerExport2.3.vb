@@ -315,7 +315,7 @@ Partial Public Class frmInnerExport2
                 If .OrderID <> String.Empty Then
                     mOrder = OrderBus.GetItemByKey(.OrderID)
 
-                    If mOrder.DeliveryStatus = DeliveryStatusTypeEnum.InnerExportTypeOK Then
+                    If Not mOrder Is Nothing AndAlso mOrder.DeliveryStatus = DeliveryStatusTypeEnum.InnerExportTypeOK Then
                         Dim lstObCbo As ArrayList
                         ' This is the combo's own bound list, so adding to it changes the list in
                         ' place. Reloading the combo afterwards makes the new item visible.
@@ -439,10 +439,10 @@ Partial Public Class frmInnerExport2
                     ' loop stops at that row whatever branch it takes. Rows with a zero import
                     ' price are skipped. When the payment type matches strM or strD, the stored
                     ' import price is used as it is.
-                    If mDataRowDetail(strPaymentType) & String.Empty.ToUpper = strM Or mDataRowDetail(strPaymentType) & String.Empty.ToUpper = strD Then
+                    If (mDataRowDetail(strPaymentType) & String.Empty).ToUpper = strM Or (mDataRowDetail(strPaymentType) & String.Empty).ToUpper = strD Then
                         mImportPrice = mGetNumberDouble(mDataRowDetail(strImportPrice))
                         Exit For
-                    ElseIf mDataRowDetail(strImportType) & String.Empty.ToUpper = strM Or mDataRowDetail(strImportType) & String.Empty.ToUpper = strD Then
+                    ElseIf (mDataRowDetail(strImportType) & String.Empty).ToUpper = strM Or (mDataRowDetail(strImportType) & String.Empty).ToUpper = strD Then
                         Dim mAmount As Double
                         Dim mQuantity As Double
                         mQuantity = mGetNumberDouble(mDataRowDetail(strPaymentQuantity))
