@@ -196,7 +196,7 @@ Partial Public Class frmInnerExport2
                     Dim strUnitID As String = (dr.Cells(UnitID.Name).Value & String.Empty).ToString().ToUpper()
                     Dim strUnitID2 As String = dr.Cells(UnitID2.Name).Value & String.Empty
                     If objProductEntity Is Nothing Or strUnitID = String.Empty Then
-                        Call mGetStockQuantity(objProductEntity.ID, dr.Cells(ColumnStoreID.Name).Value & String.Empty, CDate(txtDate.Text), CDate(txtDate.Text))
+                        Call mGetStockQuantity(If(objProductEntity Is Nothing, dr.Cells(ProductID.Name).Value & String.Empty, objProductEntity.ID), dr.Cells(ColumnStoreID.Name).Value & String.Empty, CDate(txtDate.Text), CDate(txtDate.Text))
                         Call mDisplayTotal()
                         Exit Sub
                     End If
@@ -254,7 +254,7 @@ Partial Public Class frmInnerExport2
                         Dim strUnitID2 As String = dr.Cells(UnitID2.Name).Value & String.Empty
                         Dim dblQuantity2 As Double
                         dblQuantity2 = SMmodule.mGetNumberDouble(dr.Cells(ColumnQuantity.Name).Value)
-                        If objProdcut.UnitID <> objProdcut.UnitID2 Then
+                        If objProdcut IsNot Nothing AndAlso objProdcut.UnitID <> objProdcut.UnitID2 Then
                             dr.Cells(UnitID2.Name).Value = IIf(objProdcut.UnitID = strUnitID, objProdcut.UnitID2, objProdcut.UnitID)
                             Dim dblQuantityNew As Double
                             ' Only this branch passes the row's code to the conversion. The others
@@ -262,7 +262,7 @@ Partial Public Class frmInnerExport2
                             dblQuantityNew = SMmodule.mGetConvertionQuantity(objProdcut.ID, dr.Cells(ColumnPostID.Name).Value & String.Empty, dblQuantity2, strUnitID, strUnitID2, CDate(txtDate.Text))
                             dr.Cells(ColumnQuantity2.Name).Value = mFormatNumber(dblQuantityNew, mIntDigit_Quantity)
                         End If
-                        Call mEditedCell(dr.Cells(ColumnStoreID.Name).Value & String.Empty, objProdcut.ID, dr)
+                        Call mEditedCell(dr.Cells(ColumnStoreID.Name).Value & String.Empty, If(objProdcut Is Nothing, strProductID, objProdcut.ID), dr)
                         Call mDisplayTotal()
                     End If
             End Select
