@@ -198,7 +198,11 @@ Partial Public Class frmInnerExport2
 
             Dim strEmployeeCode As String = txtEmployeeCode2.Text
             Dim employee As BaseEntity = EmployeeBus.GetItemByKey(strEmployeeCode)
-            lblEmployeeName2.Text = employee.Name
+            If employee Is Nothing Then
+                lblEmployeeName2.Text = String.Empty
+            Else
+                lblEmployeeName2.Text = employee.Name
+            End If
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -489,9 +493,9 @@ Partial Public Class frmInnerExport2
                     If objProduct IsNot Nothing Then
                         strProductInfo = CType(objProduct, ProductEntity).ID & "" & CType(objProduct, ProductEntity).Name
                     End If
-                    ' The range starts on day 1 of the voucher's month but in intMaxYear, not the
-                    ' voucher's year, and ends on the voucher date.
-                    dteFromDate = New DateTime(intMaxYear, CDate(txtVoucherDate.Text).Month, 1)
+                    ' The range starts on day 1 of the voucher's month in the voucher's year, and
+                    ' ends on the voucher date.
+                    dteFromDate = New DateTime(CDate(txtVoucherDate.Text).Year, CDate(txtVoucherDate.Text).Month, 1)
                     dteToDate = CDate(txtVoucherDate.Text)
                     ' Stock info is looked up only when both the product code and the stock code
                     ' are filled.
