@@ -164,6 +164,7 @@ Partial Public Class frmInnerExport2
         Dim strUnitID1 As String = String.Empty
         Dim strUnitID2 As String = String.Empty
         objProduct = ProductBus.GetItemByKey(iStrProductID)
+        If objProduct Is Nothing Then Return strInfo
         strUnitID1 = objProduct.UnitID
         strUnitID2 = objProduct.UnitID2
 
