@@ -135,11 +135,13 @@ Public Class frmInventorySummary
                     mReportHeader = "Rpt_Inventory_Summary_Cate"
                 ElseIf radProduct.Checked Then
                     ' Print by product
-                    mStoreID = String.Empty
-                    For Each mStore As StoreEntity In StoreBus.ListByUserID(SMmodule.mUserID)
-                        mStoreID &= mStore.ID & Comma
-                    Next
-                    If mStoreID.Length > 1 Then mStoreID = mStoreID.Substring(0, mStoreID.Length - 1)
+                    If Not radSome.Checked Then
+                        mStoreID = String.Empty
+                        For Each mStore As StoreEntity In StoreBus.ListByUserID(SMmodule.mUserID)
+                            mStoreID &= mStore.ID & Comma
+                        Next
+                        If mStoreID.Length > 1 Then mStoreID = mStoreID.Substring(0, mStoreID.Length - 1)
+                    End If
                     If radAll.Checked Then
                         myDataSet.Tables.Add(ReportBus.TableRpt_InventorySummary_Product_All(datFromDate.Value, datToDate.Value, mStoreID).Copy)
                     ElseIf radSome.Checked Then
