@@ -49,6 +49,8 @@ Public Class frmJournalBook2
     End Sub
 
     Private Sub btnPrint_Click()
+        Dim mrptSoNhatKy As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim mfrmReportViewer As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting()
@@ -63,8 +65,8 @@ Public Class frmJournalBook2
             BussinessTier.GlobalBus.UpdateCloseBalance(datToDate.Value.Month, datToDate.Value.Year)
 
             Dim _reportType As String = CreateReportType()
-            Dim mrptSoNhatKy As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim mfrmReportViewer As New frmReportViewer
+            mrptSoNhatKy = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            mfrmReportViewer = New frmReportViewer
             Dim mDatSet As DataSet = New DataSet
             Dim mReportName As String = String.Empty
 
@@ -81,6 +83,13 @@ Public Class frmJournalBook2
 
             mShowReportViewer(mrptSoNhatKy, _reportType, mfrmReportViewer)
         Catch ex As Exception
+            If mfrmReportViewer IsNot Nothing Then
+                mfrmReportViewer.Dispose()
+            End If
+            If mrptSoNhatKy IsNot Nothing Then
+                mrptSoNhatKy.Close()
+                mrptSoNhatKy.Dispose()
+            End If
             mShowException(ex)
         Finally
             ' Hidden rather than disposed, so the shared waiting form is reused on the next print.
