@@ -157,7 +157,9 @@ Public Class frmLogo
 
             mSetCaptionForButton(btnExit, m_strCaptionForIchiran, mAddNewForKobetsu)
             FillEmptyControls()
-            EditItem(mRecAfterAdded)
+            If LogoBus.GetItemByKey(VisualbasicMenu) Is Nothing = False Then
+                EditItem(VisualbasicMenu)
+            End If
         End If
 
     End Sub
@@ -243,8 +245,8 @@ Public Class frmLogo
         End If
 
         txtTopLogo.Text = fname
-        ' Image.FromFile keeps the file open while the image is alive.
-        picTopLogo.Image = Image.FromFile(fname)
+        ' The bytes are read into memory, so the file is not kept open while the image is alive.
+        picTopLogo.Image = ByteArrayToImage(IO.File.ReadAllBytes(fname))
         picTopLogo.SizeMode = PictureBoxSizeMode.StretchImage
 
     End Sub
