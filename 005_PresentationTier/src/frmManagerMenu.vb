@@ -138,6 +138,14 @@ Public Class frmManagerMenu
             ro.Cells(0).Value = 0
         Next
     End Sub
+
+    ' The root node has no Tag; its children carry an empty parent ID.
+    Private Function ChildParentID(ByVal node As TreeNode) As String
+        If node.Tag Is Nothing Then
+            Return String.Empty
+        End If
+        Return CType(node.Tag, EntityTier.MenuEntity).itemID.ToString()
+    End Function
     ''' <summary>
     ''' View mode. Item ID, parent ID and action value are read-only in both modes; the action value
     ''' changes only through the rights grid.
@@ -264,6 +272,7 @@ Public Class frmManagerMenu
                 End If
                 BussinessTier.MenuBus.Update(objEntMenu)
                 tn.Tag = objEntMenu
+                tn.Text = objEntMenu.prompt
 
                 'tuyet doi lam giong TREEVIEW
                 '=====================================================================
@@ -274,7 +283,7 @@ Public Class frmManagerMenu
                     Dim objEntMenuP As New EntityTier.MenuEntity()
                     Dim lstDataRowOrderDisplay As New ArrayList()
 
-                    objEntMenuP.parentID = CType(parent.Tag, EntityTier.MenuEntity).itemID
+                    objEntMenuP.parentID = ChildParentID(parent)
                     Dim dsMenu As DataSet = BussinessTier.MenuBus.ListByIDParent(objEntMenuP.parentID)
                     parent.Nodes.Clear()
 
@@ -289,6 +298,7 @@ Public Class frmManagerMenu
                         parent.Nodes.Add(newNode)
                         Me.listItem(newNode)
                     Next
+                    AffectID = String.Empty
                     trv.SelectedNode = parent
                     Exit Sub
                 End If
@@ -313,8 +323,9 @@ Public Class frmManagerMenu
                     .Limit = False
                 End With
 
-                ' The child is added without shifting any siblings, using the order number
-                ' GetNewOrderDisplayByParentID gave it.
+                ' The child is added after the siblings are shifted, using the order number
+                ' in the form.
+                BussinessTier.MenuBus.UpdateOrderDisplayForInsert(objEntMenu)
                 BussinessTier.MenuBus.AddNew(objEntMenu)
 
                 'Update
@@ -359,7 +370,7 @@ Public Class frmManagerMenu
 
                 Dim objEntMenuP As New EntityTier.MenuEntity()
                 Dim lstDataRowOrderDisplay As New ArrayList()
-                objEntMenuP.parentID = CType(parent.Tag, EntityTier.MenuEntity).itemID
+                objEntMenuP.parentID = ChildParentID(parent)
                 Dim dsMenu As DataSet = BussinessTier.MenuBus.ListByIDParent(objEntMenuP.parentID)
 
                 parent.Nodes.Clear()
@@ -380,6 +391,7 @@ Public Class frmManagerMenu
                         TreeNodeOBJ = newNode
                     End If
                 Next
+                AffectID = String.Empty
                 trv.SelectedNode = TreeNodeOBJ
                 '-------------------------------
             End If
@@ -774,7 +786,7 @@ Public Class frmManagerMenu
 
             Dim lstDataRowOrderDisplay_P As New ArrayList()
 
-            objEntMenu_P.parentID = CType(TreeNodeOBJ.Tag, EntityTier.MenuEntity).itemID
+            objEntMenu_P.parentID = ChildParentID(TreeNodeOBJ)
             Dim dsMenu_P As DataSet = BussinessTier.MenuBus.ListByIDParent(objEntMenu_P.parentID)
             TreeNodeOBJ.Nodes.Clear()
 
@@ -815,7 +827,7 @@ Public Class frmManagerMenu
         With objEntMenu
             ' The new child's ID and order number come from the business tier for the selected
             ' item's ID. All of it waits in objEntMenu until Save.
-            .parentID = objEntTree.itemID
+            .parentID = ChildParentID(trv.SelectedNode)
             .itemID = BussinessTier.MenuBus.GetNewItemIDByParentID(.parentID)
             .actionValue = 0
             .type = 0
@@ -833,7 +845,7 @@ Public Class frmManagerMenu
     End Sub
 
     Private Sub InsertSiblingNodeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertSiblingNodeToolStripMenuItem.Click
-        If (trv.SelectedNode Is Nothing) Then
+        If (trv.SelectedNode Is Nothing) OrElse (trv.SelectedNode.Parent Is Nothing) Then
             Exit Sub
         End If
 
@@ -903,11 +915,12 @@ Public Class frmManagerMenu
             Dim lstDataRowOrderDisplay_P As New ArrayList()
 
 
-            objEntMenu_P.parentID = CType(parent.Tag, EntityTier.MenuEntity).itemID
+            objEntMenu_P.parentID = ChildParentID(parent)
             Dim dsMenu_P As DataSet = BussinessTier.MenuBus.ListByIDParent(objEntMenu_P.parentID)
             parent.Nodes.Clear()
 
             Dim ColorNode As Color = targetNode.BackColor
+            targetNode = parent
 
             For Each dr As DataRow In dsMenu_P.Tables(0).Rows()
                 Dim ent As New EntityTier.MenuEntity(dr)
@@ -962,7 +975,11 @@ Public Class frmManagerMenu
     ''' Clearing AffectID last releases the selection lock and re-enables drag and drop.
     ''' </summary>
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        Dim orderMissing As Boolean = (txtOrderDisplay.Text = String.Empty) Or (txtOrderDisplay.Text.Trim = "0")
         Me.Save()
+        If orderMissing Then
+            Exit Sub
+        End If
         Me.ToDefault()
 
         AffectID = String.Empty
