@@ -249,7 +249,7 @@ Public Class frmManagerUser
                 txtPass.Focus()
                 Exit Sub
             End If
-            usrEnt.userID = txtUserID.Text
+            usrEnt = UserBus.GetItemByKey(txtUserID.Text)
             usrEnt.userName = txtFullName.Text
             usrEnt.passWord = utl.EncryptMD5(txtPass.Text, mPassDefault)
             UserBus.Update(usrEnt)
@@ -269,6 +269,8 @@ Public Class frmManagerUser
             Dim itmL As ListViewItem = lsv.Items(idxLsv)
             itmL.SubItems(1).Text = txtFullName.Text
 
+            ' With no store chosen the user's stores are left as they are.
+            If (cboStore.SelectedValue & String.Empty = String.Empty) Then Exit Sub
 
             User_StoreBus.DeleteByUserID(txtUserID.Text)
 
@@ -325,6 +327,7 @@ Public Class frmManagerUser
             lsv.Focus()
             lsv.Items(lsv.Items.Count - 1).Selected = True
             lsv.Items(lsv.Items.Count - 1).Focused = True
+            idxLsv = lsv.Items.Count - 1
 
             mFlag = String.Empty
             SetViewMode()
@@ -342,7 +345,9 @@ Public Class frmManagerUser
 
 
             '' remove in ListView 
-            lsv.Items.RemoveAt(lsv.SelectedItems(0).Index)
+            If lsv.SelectedItems.Count > 0 Then
+                lsv.Items.RemoveAt(lsv.SelectedItems(0).Index)
+            End If
             lsv.Update()
             lsv.Focus()
             If lsv.Items.Count > 0 Then
@@ -359,7 +364,7 @@ Public Class frmManagerUser
     End Sub
 
     Private Sub frmManagerUser_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
-        If txtUserID.Text <> String.Empty Then
+        If txtUserID.Text <> String.Empty AndAlso mFlag = String.Empty Then
             LoadData2txt(txtUserID.Text)
         End If
     End Sub
