@@ -110,7 +110,7 @@ Public Class frmManagerUserRight
 
             ' neu menu co check 
             If myHasCheckAuthority.ContainsKey(itemList.itemID) Then
-                If itemList.prompt = "." Then
+                If itemList.prompt.Trim() = "." Then
                     'needn't show it in the tree
                     tParentNode.Nodes.Add(newNode)
 
@@ -329,8 +329,6 @@ Public Class frmManagerUserRight
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         SaveAuthorities()
-        ' Any later check change enables Save again.
-        btnSave.Enabled = False
 
     End Sub
 
@@ -360,6 +358,8 @@ Public Class frmManagerUserRight
                 End If
             Next
             MsgBox("Lưu thành công")
+            ' Any later check change enables Save again.
+            btnSave.Enabled = False
 
         Catch ex As Exception
             mShowException(ex)
