@@ -171,7 +171,7 @@ Partial Public Class frmOrder
     ''' Column indexes 8–9 and 6–7 are fixed, so reordering grid columns puts these merged captions
     ''' over the wrong columns.
     ''' </summary>
-    Private Sub dtgvDetail_CellPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Load
+    Private Sub dtgvDetail_CellPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dtgvDetail.Paint
         Try
 
             Call mMergeHeader(dtgvDetail, sender, e, 8, 9, _
@@ -262,9 +262,6 @@ Partial Public Class frmOrder
         End Try
     End Sub
     Private Sub txtDate_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strAct = SMcommon.SMcommon.mActionAdd Then
-            Exit Sub
-        End If
         If txtDate.Text.Trim = String.Empty Then
             mShowMessage(String.Empty, mStrCaptionInfo, mStrRequireChoose & " " & mStrDate, mStrCaptionMessage)
             txtDate.Focus()
