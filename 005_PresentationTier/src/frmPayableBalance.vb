@@ -111,6 +111,7 @@ Public Class frmPayableBalance
             With Me.dg
                 .ReadOnly = False
                 .AllowUserToAddRows = True
+                .Columns(Me.colVendorID.Name).ReadOnly = False
                 .Columns(Me.colVendorName.Name).ReadOnly = True
             End With
 
@@ -285,6 +286,8 @@ Public Class frmPayableBalance
                 SMmodule.mSetIconButton(btnExit, 2)
             Case strMode_Search, strMode_Edit
                 ' Saves first, then reloads the grid from storage, so it shows what was stored.
+                Me.dg.EndEdit()
+                Me.BindingContext(tblBalance).EndCurrentEdit()
                 SavePayableBalance()
                 strMode = strMode_Add
                 SetButtonMode(strMode)
@@ -492,6 +495,7 @@ Public Class frmPayableBalance
                 ' the first store.
                 If .Items.Count > 0 AndAlso mStoreID <> String.Empty Then
                     .SelectedValue = mStoreID
+                    If .SelectedIndex = -1 Then .SelectedIndex = 0
                 End If
             End With
         End If
