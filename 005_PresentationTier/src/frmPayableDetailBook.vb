@@ -94,9 +94,11 @@ Public Class frmPayableDetailBook
             ' Finally still hides the waiting form.
             If pOutput.ToLower = "form" Then
                 Dim dt As New DataTable
-                dt = ReportBus.TableRpt_PayableDetailBook_Some(datFromDate.Value.Date, datToDate.Value.Date, mVendorID, mUserID, rSelectionParam)
+                dt = ds.Tables(1)
                 Dim frm As New frmPayableDetailBook_View(dt, datFromDate.Value.Date, datToDate.Value.Date, String.Empty, String.Empty, mVendorID, rSelectionParam)
                 mShowMDI(frm, Me.ParentForm)
+                cRpt.Dispose()
+                oFrm.Dispose()
                 Return
             End If
             cRpt.Load(mStrReportFolder & "\" & sSubReportPath)
