@@ -295,7 +295,7 @@ Partial Class frmPayableDetailBook_View
         Me.lblArisingCredit_value.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblArisingCredit_value.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblArisingCredit_value.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblArisingCredit_value.Location = New System.Drawing.Point(606, 389)
+        Me.lblArisingCredit_value.Location = New System.Drawing.Point(725, 389)
         Me.lblArisingCredit_value.Name = "lblArisingCredit_value"
         Me.lblArisingCredit_value.Size = New System.Drawing.Size(120, 20)
         Me.lblArisingCredit_value.TabIndex = 26
@@ -307,7 +307,7 @@ Partial Class frmPayableDetailBook_View
         Me.lblArisingDebit_value.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.lblArisingDebit_value.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.lblArisingDebit_value.ForeColor = System.Drawing.Color.DarkSlateGray
-        Me.lblArisingDebit_value.Location = New System.Drawing.Point(725, 389)
+        Me.lblArisingDebit_value.Location = New System.Drawing.Point(606, 389)
         Me.lblArisingDebit_value.Name = "lblArisingDebit_value"
         Me.lblArisingDebit_value.Size = New System.Drawing.Size(119, 20)
         Me.lblArisingDebit_value.TabIndex = 27
