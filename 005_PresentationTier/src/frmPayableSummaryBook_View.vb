@@ -164,11 +164,11 @@ Public Class frmPayableSummaryBook_View
     Private Sub dgResult_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles dgResult.Paint
         Try
             'Header
-            mMergeHeader(dgResult, sender, e, 3, 4, CStr(mGetStringByLang(gc_HeaderText_OtherTransactions)), _
+            mMergeHeader(dgResult, sender, e, 3, 4, CStr(mGetStringByLang(gc_HeaderText_OpeningBalance)), _
                          Color.FromArgb(236, 231, 191), _
                          Color.FromArgb(13, 133, 172), _
                          True)
-            mMergeHeader(dgResult, sender, e, 5, 6, CStr(mGetStringByLang(gc_HeaderText_PayableVendorAccounts)), _
+            mMergeHeader(dgResult, sender, e, 5, 6, CStr(mGetStringByLang(gc_HeaderText_ArisingDuringPeriod)), _
                          Color.FromArgb(236, 231, 191), _
                          Color.FromArgb(13, 133, 172), _
                          True)
@@ -273,6 +273,9 @@ Public Class frmPayableSummaryBook_View
     '--Search and locate
     Private Sub DataShow_Bind()
         Dim strObjectVendor_ID As String = String.Empty 'Luu gia tri hien tai cua NPP tranh viec lap lai du lieu
+        If cboStore.SelectedValue IsNot Nothing AndAlso Convert.ToString(cboStore.SelectedValue) <> "0" Then
+            strObjectVendor_ID = Convert.ToString(cboStore.SelectedValue)
+        End If
 
         If txtObjectName.Text <> String.Empty Then
             ' Clear keeps the schema and the grid binding, so ImportRow can refill the same table
@@ -290,7 +293,7 @@ Public Class frmPayableSummaryBook_View
                 If strObjectVendor_ID = String.Empty Then
                     mDTShow.ImportRow(dr)
                 Else
-                    Dim drPrintCol() As DataRow = mDTVendor_Store.Select("ObjectID = '" + dr("VendorID") + "' AND StoreID = '" + strObjectVendor_ID + "'")
+                    Dim drPrintCol() As DataRow = mDTVendor_Store.Select("VendorID = '" + dr("VendorID") + "' AND StoreID = '" + strObjectVendor_ID + "'")
                     If drPrintCol.Length > 0 Then
                         'Luu gia tri hien tai cua NPP trong vong for
                         mDTShow.ImportRow(dr)
@@ -311,7 +314,7 @@ Public Class frmPayableSummaryBook_View
                 If strObjectVendor_ID = String.Empty Then
                     mDTShow.ImportRow(dr)
                 Else
-                    Dim drPrintCol() As DataRow = mDTVendor_Store.Select("ObjectID = '" + dr("VendorID") + "' AND StoreID = '" + strObjectVendor_ID + "'")
+                    Dim drPrintCol() As DataRow = mDTVendor_Store.Select("VendorID = '" + dr("VendorID") + "' AND StoreID = '" + strObjectVendor_ID + "'")
                     If drPrintCol.Length > 0 Then
                         'Luu gia tri hien tai cua NPP trong vong for
                         mDTShow.ImportRow(dr)
