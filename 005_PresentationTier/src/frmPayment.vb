@@ -144,7 +144,7 @@ Public Class frmPayment
             btnPrint.Enabled = False
             btnAdd.Enabled = False
             btnDelete.Enabled = False
-            btnApportion.Enabled = True
+            btnApportion.Enabled = False
             txtObjectAddress.BackColor = colorDisable
             txtObjectName.BackColor = colorDisable
             txtDoccument.BackColor = colorDisable
@@ -276,6 +276,7 @@ Public Class frmPayment
                 ' radExpense and radEmployee share a group, so the last one checked wins. Type 4
                 ' ends on radEmployee.
                 radEmployee.Checked = True
+                cboExpense.SelectedValue = objEnt.ExpenseID
             ElseIf objEnt.PaymentType = 5 Then
                 radContractor.Checked = True
                 LoadContractorList()
