@@ -471,7 +471,7 @@ Public Class frmProcessingType
 
 #Region "Export/Import - Excel"
     Private Sub ExportExcel()
-        Dim xlWorkBook As Excel.Workbook
+        Dim xlWorkBook As Excel.Workbook = Nothing
         Dim xlApp As New Excel.ApplicationClass
         Try
             If mFrmWaiting Is Nothing Then
@@ -497,6 +497,8 @@ Public Class frmProcessingType
                 System.IO.File.Copy(strOriginalFilePath, strFilePath)
             Else
                 mShowMessage(String.Empty, String.Empty, RM_NO_REPORT_FILE, mStrCaptionMessage)
+                xlApp.Quit()
+                mReleaseComObject(xlApp)
                 ' Exit Sub inside Try still runs Finally, so the waiting form is hidden.
                 Exit Sub
             End If
@@ -535,10 +537,12 @@ Public Class frmProcessingType
             xlWorkBook.Close(False)
             'Release Com
             mReleaseComObject(xlWorkBook)
+            xlWorkBook = Nothing
             'Quit Excel
             xlApp.Quit()
             'Release Com
             mReleaseComObject(xlApp)
+            xlApp = Nothing
             ' Finalizers are awaited and a collection is run after the COM references are
             ' released, so Excel can exit before the file is opened.
             System.GC.WaitForPendingFinalizers()
@@ -550,7 +554,14 @@ Public Class frmProcessingType
             mSetSystemInfo_V()
 
         Catch ex As Exception
-            xlApp.Quit()
+            If xlWorkBook IsNot Nothing Then
+                xlWorkBook.Close(False)
+                mReleaseComObject(xlWorkBook)
+            End If
+            If xlApp IsNot Nothing Then
+                xlApp.Quit()
+                mReleaseComObject(xlApp)
+            End If
             mShowException(ex)
         Finally
             If mFrmWaiting IsNot Nothing Then mFrmWaiting.Hide()
