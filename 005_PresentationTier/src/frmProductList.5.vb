@@ -219,7 +219,7 @@ Partial Public Class frmProductList
             btnSearch_Click(sender, e)
         ElseIf e.KeyCode = Keys.Up Then
             e.SuppressKeyPress = True
-            Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
+            Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         End If
     End Sub
 
