@@ -42,6 +42,8 @@ Partial Public Class frmProductList
                 File.Copy(fileExcel, strFileExcel)
             Else
                 mShowMessage(String.Empty, String.Empty, "Không tìm thấy file : ", mStrCaptionMessage)
+                excelApp.Quit()
+                mReleaseComObject(excelApp)
                 Exit Sub
             End If
 
@@ -84,7 +86,15 @@ Partial Public Class frmProductList
             System.Diagnostics.Process.Start(strFileExcel)
             mSetSystemInfo_V()
         Catch ex As Exception
-            excelApp.Quit()
+            Try
+                If oWb IsNot Nothing Then
+                    oWb.Close(False)
+                    mReleaseComObject(oWb)
+                End If
+                excelApp.Quit()
+                mReleaseComObject(excelApp)
+            Catch
+            End Try
             mShowException(ex)
         Finally
             If mFrmWaiting IsNot Nothing Then
