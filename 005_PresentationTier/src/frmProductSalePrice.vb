@@ -219,6 +219,7 @@ Public Class frmProductSalePrice
         Call SetIO(c_strIO)
         ' Clears the bound table in place; products added with btnAddProduct2 go into this same
         ' table.
+        If dg.DataSource Is Nothing Then Call LoadDataGridView("", Now.Date())
         DirectCast(dg.DataSource, DataTable).Clear()
         Call mSetCaptionForButton(btnEdit, c_strCancel, c_strDel)
         Call mSetIconButton(btnEdit, 2)
@@ -263,6 +264,7 @@ Public Class frmProductSalePrice
         Dim _strCaption As String = c_strIO.ToUpper()
         Select Case _strCaption
             Case g.ax(736423642)
+                If Me.cboDate.SelectedIndex < 0 Then Exit Sub
                 c_strIO = g.ax(736421660)
                 Call SetIO(c_strIO)
                 dg.Focus()
@@ -334,6 +336,8 @@ Public Class frmProductSalePrice
                 System.IO.File.Copy(SourceName, FullFileName)
             Else
                 mShowMessage(String.Empty, String.Empty, g.ax(736403976), mStrCaptionMessage)
+                excelApp.Quit()
+                mReleaseComObject(excelApp)
                 Exit Sub
             End If
             Call mSetSystemInfo_E()
@@ -362,6 +366,7 @@ Public Class frmProductSalePrice
             ' The workbook and application are released and finalizers run before the file is
             ' opened below.
             mReleaseComObject(excelWorkbook)
+            excelWorkbook = Nothing
 
             excelApp.Quit()
             mReleaseComObject(excelApp)
@@ -373,7 +378,12 @@ Public Class frmProductSalePrice
             System.Diagnostics.Process.Start(FullFileName)
             Call mSetSystemInfo_V()
         Catch ex As Exception
+            If excelWorkbook IsNot Nothing Then
+                excelWorkbook.Close(False)
+                mReleaseComObject(excelWorkbook)
+            End If
             excelApp.Quit()
+            mReleaseComObject(excelApp)
             mShowException(ex)
         Finally
             If Not mFrmWaiting Is Nothing Then mFrmWaiting.Hide()
@@ -524,6 +534,7 @@ Public Class frmProductSalePrice
     End Sub
 
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+        If Me.cboDate.SelectedIndex < 0 Then Exit Sub
         If (mShowMessage(g.ax(736425201), g.ax(736420190), g.ax(736372665), mStrCaptionMessage)) = Windows.Forms.DialogResult.Yes Then
             ProductSalePriceBus.DeleteByCustomerID_Date(cboCustomer.SelectedValue & String.Empty, cboDate.Text)
             DirectCast(dg.DataSource, DataTable).Clear()
