@@ -335,8 +335,10 @@ Partial Public Class frmQuotation
         ' rows are in the same order.
         If r.Tag IsNot Nothing Then
             tb = DirectCast(r.Tag, DataTable)
-        Else
+        ElseIf r.Index < CType(gridQuotationDetail.DataSource, DataTable).Rows.Count Then
             tb = QuotationDetail2Bus.ListByQuotationDetailID(CType(gridQuotationDetail.DataSource, DataTable).Rows(r.Index)("ID") & String.Empty)
+        Else
+            tb = QuotationDetail2Bus.ListByQuotationDetailID(String.Empty)
         End If
         Dim prd As ProductEntity = ProductBus.GetItemByKey(r.Cells(btnProductID.Name).Value & String.Empty)
         ' No window opens for an unknown product, a category not exported by spec, or an empty
