@@ -84,6 +84,7 @@ Public Class frmReceivableBalance
                 With dg
                     .ReadOnly = False
                     .AllowUserToAddRows = True
+                    .Columns(colCustomerID.Name).ReadOnly = False
                     .Columns(colCustomerName.Name).ReadOnly = True
                 End With
                 dtpYear.Enabled = False
