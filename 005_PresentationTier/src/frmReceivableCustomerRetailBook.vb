@@ -76,11 +76,11 @@ Public Class frmReceivableCustomerRetailBook
                 Dim _listStore As ArrayList = StoreBus.ListByUserID(mUserID)
                 For Each _objStore As EntityTier.StoreEntity In _listStore
                     ' Joins IDs with "','". For stores A and B the loop gives A','B',' and the
-                    ' trim below drops only the last character.
+                    ' trim below drops the trailing separator.
                     _storeIDList = _storeIDList & _objStore.ID & "','"
                 Next
-                If _storeIDList.Length > 1 Then
-                    _storeIDList = _storeIDList.Substring(0, _storeIDList.Length - 1)
+                If _storeIDList.Length >= 3 Then
+                    _storeIDList = _storeIDList.Substring(0, _storeIDList.Length - 3)
                 End If
             Else
                 _storeIDList = Me.cboStore.SelectedValue & String.Empty
