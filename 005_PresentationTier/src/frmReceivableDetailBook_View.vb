@@ -100,9 +100,8 @@ Public Class frmReceivableDetailBook_View
         If sColName.ToLower = colNumber.Name.ToLower Then
             tb = dgResult.DataSource
 
-            ' The grid row index is used directly as an index into the bound table. This holds
-            ' only while the grid shows rows in table order.
-            Dim r As DataRow = tb.Rows(e.RowIndex)
+            ' The clicked grid row's bound data row is used, so this holds in any sort order.
+            Dim r As DataRow = CType(dgResult.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
             ' Appending String.Empty turns a DBNull ID into an empty string instead of throwing.
             strID = r.Item(ReportBus.colRpt_ReceivableDetailBook_ID) & String.Empty
             ' The shared working date is set to the voucher's date before its form opens.
