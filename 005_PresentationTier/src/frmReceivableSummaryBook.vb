@@ -99,7 +99,7 @@ Public Class frmReceivableSummaryBook
                     strStoreIDList = strStoreIDList & objStore.ID & "','"
                 Next
                 If strStoreIDList.Length > 1 Then
-                    strStoreIDList = strStoreIDList.Substring(0, strStoreIDList.Length - 1)
+                    strStoreIDList = strStoreIDList.Substring(0, strStoreIDList.Length - 3)
                 End If
             Else
                 strStoreIDList = cboStore.SelectedValue & String.Empty
