@@ -101,10 +101,10 @@ Public Class frmReceivableSummaryBook_View
             Dim strCol As String = dgResult.Columns(e.ColumnIndex).Name
             Dim strReportType As String = String.Empty
 
-            If strCol.ToLower = colObject.Name.ToLower Then
+            If strCol.ToLower = colObject.Name.ToLower AndAlso e.RowIndex >= 0 Then
                 'Show History
                 Dim tb As DataTable = dgResult.DataSource
-                Dim dr As DataRow = tb.Rows(e.RowIndex)
+                Dim dr As DataRow = CType(dgResult.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
 
                 ' Concatenating String.Empty turns a null Object value into an empty string
                 ' instead of failing.
@@ -286,9 +286,10 @@ Public Class frmReceivableSummaryBook_View
             ' Clearing before import keeps tbGrid's columns, so the grid bindings and getTotal's
             ' column names stay valid.
             tbGrid.Clear()
-            ' Single quotes are doubled for the DataTable.Select expression. The % on both sides
+            ' Single quotes are doubled and LIKE wildcard characters are bracketed for the
+            ' DataTable.Select expression. The % on both sides
             ' makes this a substring match on the customer name.
-            Dim tbRowPresent() As DataRow = tbSource.Select("Object LIKE '%" & txtObjectName.Text.Replace("'", "''") & "%'")
+            Dim tbRowPresent() As DataRow = tbSource.Select("Object LIKE '%" & mEscapeLikeText(txtObjectName.Text.Replace("'", "''")) & "%'")
             Dim tbRow As DataRow
             For Each tbRow In tbRowPresent
                 If strName = String.Empty Then
@@ -327,6 +328,18 @@ Public Class frmReceivableSummaryBook_View
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         btnSearch_Click()
     End Sub
+
+    Private Function mEscapeLikeText(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 
     Private Sub txtObjectName_SelectedValueChanged()
     End Sub
