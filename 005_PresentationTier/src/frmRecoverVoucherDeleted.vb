@@ -345,13 +345,16 @@ Public Class frmRecoverVoucherDeleted
                     Me.dgMaster.DataSource = saveTable
                     Exit Sub
                 Case SelectExportVoucher
-                    dropTemp = mTable.Select(ResourcesVN.GetObject439223669 & txtSearchAmount.Text & ResourcesVN.GetObject439237049)
-                    For Each row In dropTemp
-                        saveTable.ImportRow(row)
-                    Next
-                    Me.dgMaster.AutoGenerateColumns = False
-                    Me.dgMaster.DataSource = saveTable
-                    Exit Sub
+                    ' A non-numeric amount skips the filter, leaving the reloaded table bound.
+                    If IsNumeric(txtSearchAmount.Text) Then
+                        dropTemp = mTable.Select(ResourcesVN.GetObject439223669 & CDec(txtSearchAmount.Text).ToString(System.Globalization.CultureInfo.InvariantCulture) & ResourcesVN.GetObject439237049)
+                        For Each row In dropTemp
+                            saveTable.ImportRow(row)
+                        Next
+                        Me.dgMaster.AutoGenerateColumns = False
+                        Me.dgMaster.DataSource = saveTable
+                        Exit Sub
+                    End If
                 Case SelectOrderVoucher
                     Exit Sub
                 Case SalesInvoice
@@ -385,10 +388,9 @@ Public Class frmRecoverVoucherDeleted
             Dim row As Integer
             row = dgMaster.CurrentCell.RowIndex
 
-            ' Indexing the bound table by the grid's row index assumes the grid shows rows in
-            ' table order. If the grid is sorted or bound to a sorted view, this would pick a
-            ' different voucher than the one selected.
-            Dim mRow As DataRow = mTable.Rows(row)
+            ' The data row is taken from the grid row's bound item, so sorting the grid does not
+            ' change which voucher is picked.
+            Dim mRow As DataRow = CType(dgMaster.Rows(row).DataBoundItem, DataRowView).Row
 
             ' Assigning a column value straight to String throws on DBNull, so a row missing
             ' either value stops here, before the prompt.
@@ -401,10 +403,10 @@ Public Class frmRecoverVoucherDeleted
                 ' The id and the table-name value read above go to the restore call together.
                 RecoverVoucherDeletedBus.RecoverVoucherByID_tableName(mGuideId, mTableName)
                 ' Runs only after the restore call returns. If that call throws, the row stays
-                ' listed and the error goes to mShowException. RemoveAt drops the row outright
+                ' listed and the error goes to mShowException. Remove drops the row outright
                 ' rather than marking it Deleted, and AcceptChanges then commits any other pending
                 ' edits in the table.
-                mTable.Rows.RemoveAt(row)
+                mTable.Rows.Remove(mRow)
                 mTable.AcceptChanges()
                 dgMaster.Refresh()
             End If
@@ -566,8 +568,8 @@ Public Class frmRecoverVoucherDeleted
             Dim mVoucherID As String
             Dim _mTableName As String
             Dim mTable As DataTable = dgMaster.DataSource
-            ' Uses the same mapping from grid row index to table row as the recover handler; it
-            ' holds only while the grid keeps table order.
+            ' Maps the grid row index straight to a table row; this holds only while the grid
+            ' keeps table order.
             mRow = mTable.Rows(dgMaster.CurrentCell.RowIndex)
 
             ' bypass error occur when execution deleted row
@@ -591,7 +593,7 @@ Public Class frmRecoverVoucherDeleted
             _mGuideCode = String.Empty
 
             If brandName.ToLower = ResourcesVN.GetObject439223619 Then
-                mRow = CType(dgMaster.DataSource, DataTable).Rows(dgMaster.CurrentCell.RowIndex)
+                mRow = CType(dgMaster.Rows(dgMaster.CurrentCell.RowIndex).DataBoundItem, DataRowView).Row
                 ' Concatenating with String.Empty turns DBNull into an empty string, so a missing
                 ' value falls through every case and opens nothing.
                 mBrand = mRow(ResourcesVN.GetObject439235761) & String.Empty
