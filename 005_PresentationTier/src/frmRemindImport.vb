@@ -98,7 +98,7 @@ Public Class frmRemindImport
             ds.Tables.Add(mInitTable_CompanyInfo(datFromDate.Value, datToDate.Value).Copy)
 
             ' Get data source to dataset
-            ds.Tables.Add(ReportBus.TableRpt_RemindImport(datToDate.Value.Date, datToDate.Value.Date).Copy)
+            ds.Tables.Add(ReportBus.TableRpt_RemindImport(datFromDate.Value.Date, datToDate.Value.Date).Copy)
 
             ' Get report template
             strReportName = "RemindImport.rpt"
