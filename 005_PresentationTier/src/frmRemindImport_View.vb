@@ -148,6 +148,7 @@ Public Class frmRemindImport_View
     Private Sub reloadData()
         ' Replaces the table rather than refilling it, so the grid is rebound to the new instance.
         tbR = TableRpt_RemindImport_View(dateto, dateto)
+        dgResult.AutoGenerateColumns = False
         dgResult.DataSource = tbR
         dgResult.Refresh()
     End Sub
