@@ -10,6 +10,7 @@ Public Class frmSaleDetailBook
     Private mProductID As String = String.Empty
     Private mStoreID As String = String.Empty
     Private mSupplierID As String = String.Empty
+    Private mSomeStoreID As String = String.Empty
     Private mMenuItemID As String
 
     Public sub New()
@@ -55,6 +56,8 @@ Public Class frmSaleDetailBook
 
     Private Sub _mPrint()
         Dim _reportID As String
+        Dim _myReport As ReportDocument = Nothing
+        Dim _myFrm As frmReportViewer = Nothing
 
         Try
             ' A single waiting form is kept in SMmodule and reused across reports. It is created
@@ -73,8 +76,7 @@ Public Class frmSaleDetailBook
 
             _reportID = String.Empty
             Dim _exportFileName As String = _mShowSetting()
-            Dim _myReport As New ReportDocument
-            Dim _myFrm As frmReportViewer
+            _myReport = New ReportDocument
             _myFrm = New frmReportViewer
 
             'Create a dataset object and add DataTable to it.
@@ -155,9 +157,8 @@ Public Class frmSaleDetailBook
                     _reportID = "rpt_SaleDetailBook_Store.rpt"
                 Else
                     ' Unlike the other breakdowns, this branch does not rebuild the store list. It
-                    ' passes whatever mStoreID holds: the stores picked in radSome_Click, or the
-                    ' comma list left by an earlier print.
-                    _myDS.Tables.Add(BussinessTier.ReportBus.TableRpt_SaleDetailBook_Store(datFromDate.Value, datToDate.Value, mStoreID).Copy)
+                    ' passes the stores picked in radSome_Click.
+                    _myDS.Tables.Add(BussinessTier.ReportBus.TableRpt_SaleDetailBook_Store(datFromDate.Value, datToDate.Value, mSomeStoreID).Copy)
                     _reportID = "rpt_SaleDetailBook_Store.rpt"
                 End If
 
@@ -207,6 +208,13 @@ Public Class frmSaleDetailBook
             ' The waiting form is hidden here so it does not stay on screen after a failure.
             If Not (SMmodule.mFrmWaiting Is Nothing) Then
                 SMmodule.mFrmWaiting.Hide()
+            End If
+            If _myReport IsNot Nothing Then
+                _myReport.Close()
+                _myReport.Dispose()
+            End If
+            If _myFrm IsNot Nothing Then
+                _myFrm.Dispose()
             End If
             SMmodule.mShowException(ex)
             Exit Sub
@@ -266,7 +274,7 @@ Public Class frmSaleDetailBook
             Dim frmChoice As frmStoreChoice = _
                 New frmStoreChoice("msg_Choice")
             SMmodule.mShowFromDialog(frmChoice)
-            mStoreID = frmChoice.retStoreID
+            mSomeStoreID = frmChoice.retStoreID
         ElseIf radProduct.Checked Then
             Dim frmChoice As frmProductChoice = _
                 New frmProductChoice("")
