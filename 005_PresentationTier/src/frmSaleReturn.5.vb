@@ -59,8 +59,8 @@ Partial Public Class frmSaleReturn
                     rowCurrent.Cells(colUnitReturnID.Name).Value = String.Empty
                 ElseIf product.UnitID <> product.UnitID2 Then
                     ' The return unit is whichever of UnitID and UnitID2 is not the product's
-                    ' UnitIn, which can differ from the UnitOut just put in the unit cell.
-                    rowCurrent.Cells(colUnitReturnID.Name).Value = IIf(product.UnitID = product.UnitIn, product.UnitID2, product.UnitID)
+                    ' UnitOut, the unit just put in the unit cell.
+                    rowCurrent.Cells(colUnitReturnID.Name).Value = IIf(product.UnitID = product.UnitOut, product.UnitID2, product.UnitID)
                     Dim convertQuantity As Double = mGetConvertionQuantity(product.ID, rowCurrent.Cells(colBatch.Name).Value & String.Empty, mGetNumberDouble(rowCurrent.Cells(colPrice.Name).Value), CStr(rowCurrent.Cells(colUnitID.Name).Value), CStr(rowCurrent.Cells(colUnitReturnID.Name).Value), CDate(txtDate.Text))
                     rowCurrent.Cells(colPriceUnitOther.Name).Value = mFormatNumber(convertQuantity, mIntDigit_Quantity)
                 End If
@@ -172,7 +172,7 @@ Partial Public Class frmSaleReturn
                 If en Is Nothing Or unitInput = String.Empty Then Exit Sub
                 If en.UnitID <> en.UnitID2 Then
                     rowCurrent.Cells(colUnitReturnID.Name).Value = IIf(en.UnitID = unitInput, en.UnitID2, en.UnitID)
-                    Dim convertQuantity As Double = mGetConvertionQuantity(en.ID, rowCurrent.Cells(colBatch.Name).Value & String.Empty, price, unitInput, unitReturnID, CDate(txtDate.Text))
+                    Dim convertQuantity As Double = mGetConvertionQuantity(en.ID, rowCurrent.Cells(colBatch.Name).Value & String.Empty, price, unitInput, CStr(rowCurrent.Cells(colUnitReturnID.Name).Value), CDate(txtDate.Text))
                     rowCurrent.Cells(colPriceUnitOther.Name).Value = mFormatNumber(convertQuantity, mIntDigit_Quantity)
                 End If
                 FillBatchCode(en.ID, rowCurrent)
