@@ -35,6 +35,7 @@ Partial Public Class frmSaleReturn
                 If CDate(dtpCreateDate.Text).Month <> intCurrentMonth_MainForm Or CDate(dtpCreateDate.Text).Year <> intCurrentYear_MainForm Then
                     If mShowMessage(cstrConfirmDateOtherMonth, True, cstrConfirmCaption, mStrCaptionMessage) = System.Windows.Forms.DialogResult.No Then
                         dtpCreateDate.Focus()
+                        Exit Sub
                     End If
                 End If
             Else
@@ -164,7 +165,7 @@ Partial Public Class frmSaleReturn
     End Sub
 
     Private Sub mnuCopyDetail_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strFormMode = SystemConstants.cstrViewMode And cmdCopyDetail.Enabled Then cmdCopyDetail_Click(sender, e)
+        If Not strFormMode = SystemConstants.cstrViewMode And cmdCopyDetail.Enabled Then cmdCopyDetail_Click(sender, e)
     End Sub
 
     Private Sub mnuSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -172,7 +173,7 @@ Partial Public Class frmSaleReturn
     End Sub
 
     Private Sub mnuDeleteDetail_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strFormMode = SystemConstants.cstrViewMode And cmdDeleteDetail.Enabled Then cmdDeleteDetail_Click(sender, e)
+        If Not strFormMode = SystemConstants.cstrViewMode And cmdDeleteDetail.Enabled Then cmdDeleteDetail_Click(sender, e)
     End Sub
 
     Private Sub mnuSave_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -186,7 +187,7 @@ Partial Public Class frmSaleReturn
     End Sub
 
     Private Sub mnuAddDetail_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        If strFormMode = SystemConstants.cstrViewMode And cmdAddDetail.Enabled Then cmdAddDetail_Click(sender, e)
+        If Not strFormMode = SystemConstants.cstrViewMode And cmdAddDetail.Enabled Then cmdAddDetail_Click(sender, e)
     End Sub
 
     Private Sub mnuPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs)
