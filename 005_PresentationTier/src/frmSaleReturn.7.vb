@@ -110,6 +110,7 @@ Partial Public Class frmSaleReturn
                         dblQtyInGrid += mGetNumberDouble(dgvRow.Cells(colQty.Name).Value)
                     End If
                 Next
+                dblQuantity -= dblQtyInGrid
         End Select
         Return dblQuantity
     End Function
