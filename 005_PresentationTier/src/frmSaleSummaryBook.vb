@@ -52,6 +52,8 @@ Public Class frmSaleSummaryBook
         btnPrint_Click()
     End Sub
     Private Sub btnPrint_Click()
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frm As frmReportViewer = Nothing
         Try
             ' One shared waiting form is created once and reused on later prints.
             If SMmodule.mFrmWaiting Is Nothing Then
@@ -68,8 +70,8 @@ Public Class frmSaleSummaryBook
             Dim strReportName As String = String.Empty
 
             Dim strReportTitle As String = mGetReportTitleForm()
-            Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim frm As New frmReportViewer
+            rpt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            frm = New frmReportViewer
 
             Dim dsData As New DataSet
             ' Copy is needed because a DataTable can belong to only one DataSet, and adding a
@@ -121,6 +123,13 @@ Public Class frmSaleSummaryBook
             ' On failure the waiting form is hidden here, since the viewer is never shown.
             If mFrmWaiting IsNot Nothing Then
                 mFrmWaiting.Hide()
+            End If
+            If rpt IsNot Nothing Then
+                rpt.Close()
+                rpt.Dispose()
+            End If
+            If frm IsNot Nothing Then
+                frm.Dispose()
             End If
             mShowException(ex)
         End Try
