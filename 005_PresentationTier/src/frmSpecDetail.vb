@@ -96,13 +96,13 @@ Public Class frmSpecDetail
         'Load processing type
         txtProcessingType.ReadOnly = True
         txtProcessingType.Text = sProcessingID
-        ' This leaves the processing box editable whatever status cmdButtonInf set above.
-        txtProcessingType.ReadOnly = False
+        ' This leaves the processing box read-only in view status and editable otherwise.
+        txtProcessingType.ReadOnly = (strStatus.ToUpper = STATUS_VIEW)
         Dim cls_ProcessingType As ProcessingTypeEntity = ProcessingTypeBus.GetItemByKey(txtProcessingType.Text)
         If Not (cls_ProcessingType Is Nothing) Then
-            ' IndexOf <= 0 covers a formula without Amount and one that starts with it. Both show
+            ' IndexOf < 0 covers a formula without Amount. That shows
             ' the rate passed in by the caller, with 4 decimals.
-            If (cls_ProcessingType.Formula & String.Empty).IndexOf(Amount) <= 0 Then
+            If (cls_ProcessingType.Formula & String.Empty).IndexOf(Amount) < 0 Then
                 txtRate.Text = mFormatNumber(sProcessingRate, 4)
             Else
                 txtRate.Text = cls_ProcessingType.Formula
@@ -231,12 +231,14 @@ Public Class frmSpecDetail
             End If
             Dim cls_item As ProductEntity = ProductBus.GetItemByKey(strProductID)
             Dim strTemplate As String = String.Empty
+            If Not (cls_item Is Nothing) Then
             strTemplate = row.Cells(colQty1.Name).Value & MULTIPLY & UnitBus.GetItemByKey(CategoriesBus.GetItemByKey(cls_item.CategoryID).UnitIDSpec).Name
             strTemplate = strTemplate & OPEN_NONE & row.Cells(colQty2.Name).Value & MULTIPLY & UnitBus.GetItemByKey(CategoriesBus.GetItemByKey(cls_item.CategoryID).UnitIDlength).Name
             If colQty3.Visible And (row.Cells(colQty3.Name).Value & String.Empty) <> String.Empty And ((row.Cells(colQty3.Name).Value & String.Empty) <> STR00 And (row.Cells(colQty3.Name).Value & String.Empty) <> String.Empty And (row.Cells(colQty3.Name).Value & String.Empty) <> String.Empty) Then
                 strTemplate = strTemplate & OPEN_NONE & row.Cells(colQty3.Name).Value
             End If
             row.Cells(colNote.Name).Value = strTemplate
+            End If
         Next
         txtQuantity.Text = mFormatNumber(dbl, mIntDigit_Quantity)
     End Sub
@@ -248,7 +250,7 @@ Public Class frmSpecDetail
     End Sub
 
     Private Sub mnuShortKey_Delete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuShortKey_Delete.Click
-        If (strStatus = STATUS_VIEW And btnDelete.Enabled = True) Then
+        If (Not (strStatus = STATUS_VIEW) And btnDelete.Enabled = True) Then
             btnDelete_Click(sender, e)
         End If
     End Sub
