@@ -111,9 +111,10 @@ Public Class frmSpecDetail2
         '
         ' Load the processing type
         '------------------------------------
+        Dim blnReadOnly As Boolean = txtProcessingType.ReadOnly
         txtProcessingType.ReadOnly = True
         txtProcessingType.Text = sProcessingID
-        txtProcessingType.ReadOnly = False
+        txtProcessingType.ReadOnly = blnReadOnly
         Dim objProcessingTypeEntity As ProcessingTypeEntity = ProcessingTypeBus.GetItemByKey(txtProcessingType.Text)
         If Not objProcessingTypeEntity Is Nothing Then
             ' When the formula does not contain mcstStringWidth after its first character, the
@@ -331,7 +332,7 @@ Public Class frmSpecDetail2
     Private Sub UserControl11_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtProcessingType.Validated
         Dim objProcessingTypeEntity As ProcessingTypeEntity = ProcessingTypeBus.GetItemByKey(txtProcessingType.Text)
         If Not objProcessingTypeEntity Is Nothing Then
-            If CType(objProcessingTypeEntity.Formula & String.Empty, Object).IndexOf(mcstStringWidth) Then
+            If CType(objProcessingTypeEntity.Formula & String.Empty, Object).IndexOf(mcstStringWidth) > 0 Then
                 txtRate.Text = CType(objProcessingTypeEntity.Formula, Object)
             Else
                 txtRate.Text = mFormatNumber(objProcessingTypeEntity.Rate, 4)
