@@ -391,6 +391,8 @@ Public Class frmStoreList
             Dim itemAdd As New ListViewItem(arrItem)
             ' The new row is appended at the end without the alternating back color.
             lsvStoreList.Items.Add(itemAdd)
+            mIndex = itemAdd.Index
+            mItemID = entAdd.ID
             'goto entAdd item added
             lsvStoreList.Focus()
             lsvStoreList.Items.Item(lsvStoreList.Items.Count - 1).Focused = True
@@ -419,6 +421,12 @@ Public Class frmStoreList
         ' selects a row nor clears the fields.
         If txtSearch.Text.Trim = String.Empty Then
             mFillToList()
+            For Each itemFound As ListViewItem In lsvStoreList.Items
+                If itemFound.SubItems(0).Text = mItemID Then
+                    mIndex = itemFound.Index
+                    Exit For
+                End If
+            Next
             Exit Sub
         End If
         Dim arrList As ArrayList
@@ -445,7 +453,7 @@ Public Class frmStoreList
     End Sub
 
     Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And mStrConst_Display = "DISPLAY" Then
             ' Runs the search, then puts focus on the first match so the list can be browsed from
             ' the keyboard.
             btnSearch_Click(sender, e)
