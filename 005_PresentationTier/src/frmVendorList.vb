@@ -311,6 +311,7 @@ Public Class frmVendorList
     End Sub
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         btnDelete.Click
+        If Me.txtID.Text.Trim = String.Empty Then Return
         If mShowMessage(Gl.cDeleteQuestion, Gl.cDeleteTitle, mstrCommonMessage, mStrCaptionMessage) = DialogResult.Yes Then
             Dim obj As New VendorEntity
             obj.ID = Me.txtID.Text
@@ -450,6 +451,7 @@ Public Class frmVendorList
         Me.txtEmail.Text = item.Email
         Me.txtFax.Text = item.Fax
         Me.txtName.Text = item.Name
+        Me.txtNote.Text = item.Note
         Me.txtTaxCode.Text = item.TaxCode
         Me.txtTel.Text = item.Tel
         Dim row As DataGridViewRow
@@ -541,6 +543,7 @@ Public Class frmVendorList
             Me.lsvVendorList.Items(Me.lsvVendorList.Items.Count - 1).Focused = True
             Me.lsvVendorList.Items(Me.lsvVendorList.Items.Count - 1).Selected = True
             posSelected = Me.lsvVendorList.Items.Count - 1
+            preItemID = obj.ID
             Dim row As DataGridViewRow
             For Each row In dgStore.Rows
                 Dim obs As Vendor_StoreEntity
@@ -650,6 +653,7 @@ Public Class frmVendorList
     Private Sub ExportTableToExcel()
         ' Excel is started before the Try so that the Catch block can quit it.
         Dim xlApp As New Excel.ApplicationClass
+        Dim blnSystemInfoE As Boolean = False
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -673,6 +677,8 @@ Public Class frmVendorList
                 System.IO.File.Copy(APTemplateFilePath, strDest)
             Else
                 mShowMessage("", "", "Template_Vendor_EN.xls không tồn tại.", mStrCaptionMessage)
+                xlApp.Quit()
+                mReleaseComObject(xlApp)
                 ' Exit Sub inside the Try still runs the Finally block, so the waiting form is
                 ' hidden.
                 Exit Sub
@@ -684,6 +690,7 @@ Public Class frmVendorList
             Dim iCol As Integer
             Dim strID As String = String.Empty
             mSetSystemInfo_E()
+            blnSystemInfoE = True
             workBook = xlApp.Workbooks.Open(strDest)
             workSheet = workBook.ActiveSheet
 
@@ -729,7 +736,9 @@ Public Class frmVendorList
             mSetSystemInfo_V()
         Catch ex As Exception
             ' Quits Excel so a failed export does not leave an Excel instance running.
+            If blnSystemInfoE Then mSetSystemInfo_V()
             xlApp.Quit()
+            mReleaseComObject(xlApp)
             mShowException(ex)
         Finally
             If Not mFrmWaiting Is Nothing Then mFrmWaiting.Hide()
