@@ -27,8 +27,8 @@ Public Class Utility
         key = EncryptMD5(key, String.Empty)
         Try
             For i = 1 To st.Length
-                result += Chr(Asc(Mid(st, i, 1)) +
-                              Asc(Mid(key, i, 1)))
+                result += Chr((Asc(Mid(st, i, 1)) +
+                              Asc(Mid(key, ((i - 1) Mod key.Length) + 1, 1))) Mod 256)
             Next
             Return result
         Catch ex As Exception
@@ -52,8 +52,8 @@ Public Class Utility
         Dim i As Integer
         Try
             For i = 1 To st.Length
-                result += Chr(Math.Max(Asc(Mid(st, i, 1)) -
-                                       Asc(Mid(key, i, 1)), 0))
+                result += Chr((Asc(Mid(st, i, 1)) -
+                                       Asc(Mid(key, ((i - 1) Mod key.Length) + 1, 1)) + 256) Mod 256)
             Next
             Return result
         Catch ex As Exception
