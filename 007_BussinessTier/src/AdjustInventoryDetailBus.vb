@@ -62,9 +62,8 @@ Public Class AdjustInventoryDetailBus
             For Each dr In ds.Tables(0).Rows
                 adjustInventoryDetailEntity = New AdjustInventoryDetailEntity(dr)
                 ' The key is the two IDs joined with no separator: "AI01" and "P05" give
-                ' "AI01P05". Hashtable.Add throws on a key already present, so a repeated key
-                ' stops the load.
-                hashlist.Add(adjustInventoryDetailEntity.AdjustInventoryID & adjustInventoryDetailEntity.ProductID, adjustInventoryDetailEntity)
+                ' "AI01P05". A repeated key keeps only the last row read for it.
+                hashlist(adjustInventoryDetailEntity.AdjustInventoryID & adjustInventoryDetailEntity.ProductID) = adjustInventoryDetailEntity
             Next
         End If
         Return hashlist
