@@ -5,7 +5,7 @@ Imports EntityTier
 ''' <summary>
 ''' Shared-only wrapper over stored procedures. Each method sets the procedure name, wraps its
 ''' arguments as SqlParamValueEntity items in an ArrayList, and reads the first cell, row or table
-''' of the reply. Errors are rethrown to the caller, except in getServerDatetime.
+''' of the reply. Errors are rethrown to the caller; getServerDatetime also shows them first.
 ''' </summary>
 Public Class GlobalBus
 
@@ -36,10 +36,10 @@ Public Class GlobalBus
                 Return now1
             End If
         Catch ex As Exception
-            ' The exception is shown and not rethrown, so the function ends without a Return and
-            ' yields Date.MinValue instead of a server time. Callers can tell this from a real
-            ' reading only by that value.
+            ' The exception is shown and then rethrown, so callers never receive a date that
+            ' was not read from the server.
             MsgBox(ex.ToString)
+            Throw
         End Try
     End Function
 
