@@ -183,7 +183,7 @@ Public Class MenuBus
             Dim i As Integer = 0
             ds = DataAccessTier.MenuDataAccess.GetAction(ex, ey)
             ' An empty first result set yields parentID & "01".
-            If (ds.Tables.Count = 0 Or ds.Tables(0).Rows.Count = 0) Then
+            If (ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0) Then
                 Return parentID & "01"
             End If
 
@@ -223,7 +223,7 @@ Public Class MenuBus
             Dim rtn As Integer = 1
             ds = DataAccessTier.MenuDataAccess.GetAction(ex, ey)
 
-            If ds.Tables.Count = 0 Or ds.Tables(0).Rows.Count = 0 Then
+            If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
                 Return 1
             End If
             ' A DBNull in the first cell makes CInt throw, and the exception is rethrown.
