@@ -289,9 +289,9 @@ Public Class PaymentBankBus
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function GetNewNumberPaymentBank(ByVal month As Integer, ByVal year As Integer, ByVal storeID As String) As String
-        ' An existing maximum yields only the four-digit running part, while an empty month yields
-        ' the full code PBA0001. String.Empty means the call returned Nothing or an error was
-        ' caught, so callers must check for it.
+        ' Returns only the four-digit running part (0001 for an empty month); the callers put the
+        ' prefix, store and month before it. String.Empty means the call returned Nothing or an
+        ' error was caught, so callers must check for it.
         Try
             Dim number As String = String.Empty
             _spName = "PaymentBank_getMaxnumber"
@@ -310,7 +310,7 @@ Public Class PaymentBankBus
                 _str = ds.Tables(0).Rows(0).Item(0).ToString
             End If
             ' Any maximum shorter than seven characters is treated like no rows at all and gives
-            ' PBA0001. Example: PBA0012 keeps 0012, adds one to get 13, pads it to 00013 and trims
+            ' 0001. Example: PBA0012 keeps 0012, adds one to get 13, pads it to 00013 and trims
             ' it to four digits.
             If _str.Length >= 7 Then
                 _str = Microsoft.VisualBasic.Right(_str, 4)
@@ -321,7 +321,7 @@ Public Class PaymentBankBus
                 number = _str
                 Return number
             End If
-            Return "PBA0001"
+            Return "0001"
         Catch ex As Exception
             ' MsgBox blocks until the user closes it, and the caller then gets String.Empty.
             MsgBox(ex.ToString)
