@@ -76,11 +76,11 @@ Public Class Payment_impdtBus
         If Not ds Is Nothing Then
             For Each row As DataRow In ds.Tables(0).Rows
                 Dim objItem As New Payment_impdtEntity(row)
-                ' The key is ImportDetailID followed by PaymentID, both upper-cased. For
-                ' example, "d1" and "p7" give "D1P7". isExist builds its key the same way, so
-                ' the two must change together. A duplicate pair makes Hashtable.Add throw
-                ' ArgumentException.
-                result.Add(objItem.ImportDetailID.ToUpper & objItem.PaymentID.ToUpper, objItem)
+                ' The key is the length of ImportDetailID, a colon, then ImportDetailID followed
+                ' by PaymentID, both upper-cased. For example, "d1" and "p7" give "2:D1P7".
+                ' isExist builds its key the same way through LinkKey. A duplicate pair makes
+                ' Hashtable.Add throw ArgumentException.
+                result.Add(LinkKey(objItem.ImportDetailID, objItem.PaymentID), objItem)
             Next
         End If
 
@@ -138,10 +138,15 @@ Public Class Payment_impdtBus
     ''' link list is loaded on each call, and a Nothing argument makes ToUpper throw.
     ''' </summary>
     Public Shared Function isExist(ByVal importDetailID As String, ByVal PaymentID As String) As Boolean
-        If (Not GetListHash().ContainsKey(importDetailID.ToUpper & PaymentID.ToUpper)) Then
+        If (Not GetListHash().ContainsKey(LinkKey(importDetailID, PaymentID))) Then
             Return False
         End If
         Return True
+    End Function
+
+    Private Shared Function LinkKey(ByVal importDetailID As String, ByVal paymentID As String) As String
+        Dim importPart As String = importDetailID.ToUpper
+        Return importPart.Length.ToString() & ":" & importPart & paymentID.ToUpper
     End Function
 
     Public Shared Function ListImportByPaymentID(ByVal PaymentID As String) As DataTable
