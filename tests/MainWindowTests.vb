@@ -135,6 +135,27 @@ Public Class MainWindowTests
     End Sub
 
     ''' <summary>
+    ''' The goods receipts' search list open, the sales' search list asked for from the menu: both
+    ''' are frmSearchVoucher, and the second must open beside the first, not give way to it.
+    ''' </summary>
+    <Test>
+    Public Sub MainWindow_OpensTheSalesSearchListBesideTheReceiptsOne()
+        Dim lists As New List(Of String)
+        LogIn("admin", "admin",
+              Sub(main)
+                  Dim menu = Member(Of MenuStrip)(main, "MenuStrip")
+                  For Each name In {"frmImport", "frmExport"}
+                      Items(menu.Items).First(Function(i) CStr(i.Tag) = name).PerformClick()
+                      Application.DoEvents()
+                  Next
+                  lists = main.MdiChildren.OfType(Of PresentationTier.frmSearchVoucher)().Select(Function(f) f.Name).ToList()
+                  CloseChildren(main)
+                  main.Dispose()
+              End Sub)
+        Assert.AreEqual(2, lists.Count)
+    End Sub
+
+    ''' <summary>
     ''' Closes frmMain's windows; one whose date box checks the licence when it loses the focus
     ''' (frmOrderVendor) is refused its close on this unregistered copy and is disposed.
     ''' </summary>
