@@ -234,7 +234,7 @@ Public Class AddDebitEmployeeBus
                     value = ds.Tables(0).Rows(0).Item(0).ToString
                 End If
                 ' Values shorter than 7 characters, including the no-row case, fall back to
-                ' NPP0001.
+                ' 0001.
                 If (value.Length >= 7) Then
                     ' Only the last 4 characters act as the counter. For example, NPP0042 gives
                     ' 0042.
@@ -247,7 +247,7 @@ Public Class AddDebitEmployeeBus
                     strNumber = value
                     Return strNumber
                 Else
-                    Return "NPP0001"
+                    Return "0001"
                 End If
             End If
         Catch ex As Exception

@@ -269,8 +269,8 @@ Public Class PaymentBus
     ''' <returns></returns>
     ''' <remarks></remarks>
     Public Shared Function GetNewNumberPayment(ByVal month As Integer, ByVal year As Integer, ByVal storeID As String) As String
-        ' Existing numbers yield only the four-digit suffix, and an empty month yields the full
-        ' PA0001. String.Empty signals a Nothing result or a caught error.
+        ' Returns only the four-digit suffix (0001 for an empty month); the callers put the prefix,
+        ' store and month before it. String.Empty signals a Nothing result or a caught error.
         Try
             Dim number As String = String.Empty
             _spName = "Payment_getMaxnumber"
@@ -289,7 +289,7 @@ Public Class PaymentBus
                 _str = ds.Tables(0).Rows(0).Item(0).ToString
             End If
             ' A maximum of four or more characters is incremented, and anything shorter falls back
-            ' to PA0001. Example: PA0012 keeps 0012, becomes 13, then pads and trims to 0013.
+            ' to 0001. Example: PA0012 keeps 0012, becomes 13, then pads and trims to 0013.
             If _str.Length >= 4 Then
                 _str = Microsoft.VisualBasic.Right(_str, 4)
                 ' CInt throws on non-digit characters, which ends in the Catch. At 9999 the result
@@ -299,7 +299,7 @@ Public Class PaymentBus
                 number = _str
                 Return number
             End If
-            Return "PA0001"
+            Return "0001"
         Catch ex As Exception
             ' MsgBox blocks until the user closes it, and the caller then gets String.Empty.
             MsgBox(ex.ToString)
