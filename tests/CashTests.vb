@@ -133,4 +133,18 @@ Public Class CashTests
         Assert.AreEqual("0001", OrderVendorBus.GetNewNumberOrderVendor(9, 2030, Store))
     End Sub
 
+    ''' <summary>
+    ''' The bank and cash payment forms and the customer and employee debt forms put their prefix,
+    ''' store and month before the number these give, so the first of a month is 0001 as the next is 0002.
+    ''' </summary>
+    <Test>
+    Public Sub NewNumbers_FirstOfAMonthIs0001_NextIs0002()
+        Assert.AreEqual("0001", PaymentBankBus.GetNewNumberPaymentBank(10, 2030, Store))
+        PaymentBankBus.AddNew(New PaymentBankEntity With {.ID = "CASH-PB10", .RootID = "CASH-PB10", .Status = 1, .PaymentBankType = "1",
+            .Amount = 1, .Date = #10/1/2030#, .Number = "BN3010" & PaymentBankBus.GetNewNumberPaymentBank(10, 2030, Store), .StoreID = Store})
+        Assert.AreEqual("0002", PaymentBankBus.GetNewNumberPaymentBank(10, 2030, Store))
+        Assert.AreEqual({"0001", "0001", "0001"}, {PaymentBus.GetNewNumberPayment(10, 2030, Store),
+            AddDebitCustomerBus.GetNewNumberAddDebitCustomer(10, 2030, Store), AddDebitEmployeeBus.GetNewNumberAddDebitEmployee(10, 2030, Store)})
+    End Sub
+
 End Class
