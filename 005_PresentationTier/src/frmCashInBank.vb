@@ -196,6 +196,7 @@ Public Class frmCashInBank
     Private Sub cboStore_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged
         If mblnStores = True Then
             FillDataIntoObjectCombo()
+            mRetbankid = String.Empty
         End If
     End Sub
 #End Region

@@ -196,6 +196,7 @@ Public Class frmReceivableDetailBook
     Private Sub cboStore_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged
         If Me.allowStoreIndexChanged Then
             Call btnSome_Click()
+            Me.retCustomerID = String.Empty
         End If
     End Sub
 
