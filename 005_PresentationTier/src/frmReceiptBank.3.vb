@@ -320,7 +320,7 @@ Partial Public Class frmReceiptBank
             ' so the save goes ahead under the replacement number.
             If ReceiptBankBus.IsExistNumber(txtNumber.Text, month, year, mStoreID) Then
                 mShowMessage(mTitleMessageError, mTitleMessageWarning, "Đã tồn tại số  " & txtNumber.Text & " trong cơ sở dữ liệu.", mStrCaptionMessage)
-                txtNumber.Text = ina & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ink) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
+                txtNumber.Text = ina & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ink) & dtpDate.Value.ToString("yyMM").Replace("/", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
             End If
         End If
         ' An empty amount is stored as "0" so mGetNumBerSQL and the list column get a number.
