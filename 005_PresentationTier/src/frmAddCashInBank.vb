@@ -590,9 +590,9 @@ Public Class frmAddCashInBank
         ' are applied again for the new month's closing state.
         mSaveRecord(strType)
         _cashinbankID = String.Empty
-        ResetControl()
         _month = dtpThang.Value.Month
         _year = dtpThang.Value.Year
+        ResetControl()
         Call LoadListNhapKho(dtpThang.Value.Month, dtpThang.Value.Year)
     End Sub
 

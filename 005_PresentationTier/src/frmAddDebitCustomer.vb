@@ -569,11 +569,11 @@ Public Class frmAddDebitCustomer
     Private Sub dtpThang_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpThang.ValueChanged
         SetEnableChange(strTabChange)
         strCurrentID = String.Empty
-        initControl()
         ' month and year drive the default date, numbering and duplicate check, so they must
         ' follow the month picker.
         month = dtpThang.Value.Month
         year = dtpThang.Value.Year
+        initControl()
         loadDebtCustomer(dtpThang.Value.Month, dtpThang.Value.Year)
 
     End Sub

@@ -511,9 +511,9 @@ Public Class frmAddDebitVendor
     Private Sub dtpThang_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles dtpThang.ValueChanged
         SetEnableControls(strTask)
         strItemID = String.Empty
-        btnCancel_Click()
         month = dtpThang.Value.Month
         year = dtpThang.Value.Year
+        btnCancel_Click()
         FormValidate(dtpThang.Value.Month, dtpThang.Value.Year)
     End Sub
     Private Sub loaddatatoCbo()
