@@ -383,6 +383,7 @@ Public Class frmAddCash
             ' Deleting only sets the status to DA_XOA. The row is removed from the list by its
             ' remembered index.
             AddCashBus.UpdateStatus(lagItem, LEntityStatus.DA_XOA)
+            lagItem = String.Empty
             If intRowEdit < Me.lsv.Items.Count Then
                 Me.lsv.Items.RemoveAt(intRowEdit)
             End If

@@ -367,6 +367,7 @@ Public Class frmAddCashInBank
             ' Delete is a status change to 0. The row is kept in storage and only removed from the
             ' list.
             AddCashInBankBus.UpdateStatus(_cashinbankID, 0)
+            _cashinbankID = String.Empty
             If _rowNo < lsv.Items.Count Then
                 lsv.Items.RemoveAt(_rowNo)
             End If

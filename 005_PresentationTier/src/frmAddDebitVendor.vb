@@ -355,6 +355,7 @@ Public Class frmAddDebitVendor
             btnCancel_Click()
             ' The record is not removed. Its status is set to 0, and only the list row is dropped.
             AddDebitVendorBus.UpdateStatus(strItemID, 0)
+            strItemID = String.Empty
 
             ' Guards against a selectedPos that no longer fits the list.
             If selectedPos < lsv.Items.Count Then
