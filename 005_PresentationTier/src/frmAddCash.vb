@@ -30,6 +30,7 @@ Public Class frmAddCash
     ''' </summary>
     Dim intM As Int32
     Dim intY As Int32
+    Dim blnSaveFailed As Boolean
     Dim strTimKiem As String = LCommand.timKiem
     Dim clsReadonlyBackcolor As Color = Color.WhiteSmoke
     Dim clsNormalBackcolor As Color = Color.White
@@ -331,6 +332,7 @@ Public Class frmAddCash
         ElseIf (strMode = LCommandMode.add) Or (strMode = LCommandMode.edit) Then
             If beforUpdateInfo() Then
                 updateInfo()
+                If blnSaveFailed Then Exit Sub
                 strMode = LCommandMode.see
                 SetStatus(strMode)
                 mSetCaptionForButton(Me.btnEdit, strTitleEdit, strMouseTipEdit)
@@ -442,6 +444,7 @@ Public Class frmAddCash
     End Function
 
     Private Sub updateInfo()
+        blnSaveFailed = False
         Try
 
             If strMode.ToUpper = LCommandMode.add Then
@@ -511,6 +514,7 @@ Public Class frmAddCash
                 End If
             End If
         Catch ex As Exception
+            blnSaveFailed = True
             mShowException(ex)
         End Try
     End Sub

@@ -11,6 +11,7 @@ Public Class frmAddCashInBank
     Private _strStoreSigned As String = String.Empty
     Private _strDeleteCaption As String = ResString.LoadDeleteCaptionKey
     Private _strDeleteDescription As String = ResString.LoadDeleteDescription
+    Private _saveFailed As Boolean
     Private _strEditCaption As String = ResString.LoadEditCaptionKey
     Private _strEditDescription As String = ResString.LoadEditDescription
     Private _strCancelCaption As String = ResString.LoadNoKey
@@ -313,6 +314,7 @@ Public Class frmAddCashInBank
             End If
 
             mAddNewUpdate()
+            If _saveFailed Then Exit Sub
 
             strType = (ResString.LoadTheShow)
             mSaveRecord(strType)
@@ -426,6 +428,7 @@ Public Class frmAddCashInBank
         Return True
     End Function
     Private Sub mAddNewUpdate()
+        _saveFailed = False
         Try
 
             If strType.ToUpper = ResString.LoadTheAdd Then    'Kiem tra Add New or Update
@@ -503,6 +506,7 @@ Public Class frmAddCashInBank
                 End If
             End If
         Catch ex As Exception
+            _saveFailed = True
             SMmodule.mShowException(ex)
         End Try
     End Sub

@@ -10,6 +10,7 @@ Public Class frmAddDebitVendor
     ''' </summary>
     Private strTask As String = g.ax(736423642)
     Private strItemID As String = String.Empty
+    Private blnSaveFailed As Boolean
     Private strNewHeader As String = g.ax(736427110)
     Private strNewNumber As String = String.Empty
     Private strNewDesc As String = g.ax(736423617)
@@ -310,6 +311,7 @@ Public Class frmAddDebitVendor
             dtpDate.Focus()
         ElseIf (strTask = g.ax(736421666) Or strTask = g.ax(736421660)) AndAlso FormValidation() Then
             SaveDeptInfo()
+            If blnSaveFailed Then Exit Sub
             strTask = g.ax(736423642)
             SetEnableControls(Me.strTask)
             SMmodule.mSetCaptionForButton(btnEdit, strNewDesc, strEditHeader)
@@ -413,6 +415,7 @@ Public Class frmAddDebitVendor
         Return True
     End Function
     Private Sub SaveDeptInfo()
+        blnSaveFailed = False
         Try
             If strTask.ToUpper = g.ax(736421666) Then
                 Dim newDebtCredit As New AddDebitVendorEntity
@@ -495,6 +498,7 @@ Public Class frmAddDebitVendor
                 End If
             End If
         Catch ex As Exception
+            blnSaveFailed = True
             mShowException(ex)
         End Try
     End Sub
