@@ -7,7 +7,7 @@ Imports SMmodule.SMmodule
 ''' <summary>
 ''' The admin tools through their forms, behind the licence check (Session.LogIn), opened as
 ''' Command opens them and driven through their controls. Each test uses keys of its own (T9...,
-''' the years 2019 (in the forms' year lists), 2032 and 2033).
+''' the years 2019 (in the forms' year lists), 2032 to 2035).
 ''' </summary>
 <TestFixture>
 Public Class FormsAdminTests
@@ -198,6 +198,24 @@ Public Class FormsAdminTests
         Member(Of DateTimePicker)(year, "dtpYear").Value = #1/1/2032#
         Answering(Sub() Click(year, "btnAccept"))
         Assert.AreEqual(1800, CDbl(ReceivableBalanceBus.GetItemByKey("T9C1", 2033, "CH01").OpenDebit))
+    End Sub
+
+    ''' <summary>frmBalanceToNextMonth from December to January carries both months, each under its own year.</summary>
+    <Test>
+    Public Sub Balances_ToNextMonthAcrossTheYearEnd()
+        For Each d In {(#12/10/2034#, 500), (#1/10/2035#, 300)}
+            AddDebitCustomerBus.AddNew(New AddDebitCustomerEntity With {.ID = "T9DY" & d.Item2, .RootID = "T9DY" & d.Item2, .Status = 1,
+                .CustomerID = "T9C3", .Amount = d.Item2, .Date = d.Item1, .StoreID = "CH01"})
+        Next
+        Dim month = Opened(New frmBalanceToNextMonth())
+        Member(Of DateTimePicker)(month, "fromMonth").Value = #12/1/2034#
+        Member(Of DateTimePicker)(month, "toMonth").Value = #1/1/2035#
+        Answering(Sub() Click(month, "btnAccept"))
+        Dim december = ReceivableBalanceBus.GetItemByKey("T9C3", 2034, "CH01")
+        Dim january = ReceivableBalanceBus.GetItemByKey("T9C3", 2035, "CH01")
+        Assert.IsNotNull(december)
+        Assert.IsNotNull(january)
+        Assert.AreEqual({500.0, 300.0}, {CDbl(december.Debit12), CDbl(january.Debit01)})
     End Sub
 
     ''' <summary>
