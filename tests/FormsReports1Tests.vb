@@ -198,6 +198,18 @@ Public Class FormsReports1Tests
         Assert.AreEqual(70D, CDec(shown.Select("ID = 'R1-PC3'")(0)("Debit")))
     End Sub
 
+    ''' <summary>An employee picked, then another store: the employee combo is blanked, and the advance books list every employee again.</summary>
+    <Test>
+    Public Sub Advances_StoreChangeDropsTheEmployeePicked()
+        Dim pickThenStore As Action(Of Form) = Sub(f)
+                                                   Ctl(Of ComboBox)(f, "cboObject").SelectedValue = "ADMIN"
+                                                   InStore(f)
+                                                   Assert.AreEqual(-1, Ctl(Of ComboBox)(f, "cboObject").SelectedIndex)
+                                               End Sub
+        Assert.AreEqual(1, Report("frmAdvanceSummaryBook", #2/1/2041#, #2/28/2041#, pickThenStore).Select("ma_nhan_vien = 'R1-E'").Length)
+        Assert.AreEqual(2, Report("frmAdvanceDetailBook", #2/1/2041#, #2/28/2041#, pickThenStore).Select("ma_nhan_vien = 'R1-E'").Length)
+    End Sub
+
     ''' <summary>Contractor R1-K2 paid 100 in January and 400 twice in February (from another store): the view sums them once each.</summary>
     <Test>
     Public Sub ContractorPaidDetail_ViewSumsOpeningPaidClosing()
