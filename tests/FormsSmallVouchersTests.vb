@@ -141,6 +141,27 @@ Public Class FormsSmallVouchersTests
                     Function(id) AddCashBus.GetItemByKey(id))
     End Sub
 
+    ''' <summary>
+    ''' A new entry whose number was taken meanwhile is saved under a fresh number built as Add
+    ''' builds it (prefix and date part, then the next number).
+    ''' </summary>
+    <Test>
+    Public Sub AddCash_TakenNumberRenewedWithItsDatePart()
+        Dim f As New frmAddCash("0605")
+        f.Show()
+        Application.DoEvents()
+        Ctl(Of DateTimePicker)(f, "dtpThang").Value = #5/1/2032#
+        Click(f, "btnAdd")
+        Dim number = Ctl(Of TextBox)(f, "txtNumber").Text
+        AddCashBus.AddNew(New AddCashEntity With {.ID = "SV-AC1", .RootID = "SV-AC1", .Status = 1, .Number = number,
+                          .Date = Ctl(Of DateTimePicker)(f, "dtpDate").Value.Date, .Amount = 1, .StoreID = mStoreID})
+        Ctl(Of TextBox)(f, "txtAmount").Text = "100"
+        Click(f, "btnEdit")
+        Dim saved As String = AddCashBus.GetItemByKey(ListedID(f)).Number
+        Assert.AreNotEqual(number, saved)
+        Assert.AreEqual(number.Substring(0, number.Length - 4), saved.Substring(0, saved.Length - 4))
+    End Sub
+
     <Test>
     Public Sub AddCashInBank_Jobs()
         BankBus.AddNew(New BankEntity With {.ID = "SV-B", .Name = "Bank"})
@@ -153,6 +174,25 @@ Public Class FormsSmallVouchersTests
         CustomerBus.AddNew(New CustomerEntity With {.ID = "SV-C1", .Name = "Customer"})
         VoucherJobs(Function() New frmAddDebitCustomer("0608"), Sub(f) Ctl(Of TextBox)(f, "txtObjectID").Text = "SV-C1",
                     Function(id) AddDebitCustomerBus.GetItemByKey(id), AddressOf PrintButton)
+    End Sub
+
+    ''' <summary>Once the month's only voucher is deleted, Print has nothing to print.</summary>
+    <Test>
+    Public Sub AddDebitCustomer_DeletedVoucherNotPrinted()
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "SV-C5", .Name = "Customer"})
+        Dim f As New frmAddDebitCustomer("0608")
+        f.Show()
+        Application.DoEvents()
+        Ctl(Of DateTimePicker)(f, "dtpThang").Value = #4/1/2032#
+        Click(f, "btnAdd")
+        Ctl(Of TextBox)(f, "txtObjectID").Text = "SV-C5"
+        Ctl(Of TextBox)(f, "txtAmount").Text = "100"
+        Click(f, "btnEdit")
+        Assert.AreEqual(1, Ctl(Of ListView)(f, "lsv").Items.Count)
+        Click(f, "btnDelete")
+        Assert.AreEqual(0, Ctl(Of ListView)(f, "lsv").Items.Count)
+        Click(f, "btnPrint")
+        Assert.IsEmpty(Application.OpenForms.OfType(Of frmPrintGeneral)())
     End Sub
 
     ''' <summary>
