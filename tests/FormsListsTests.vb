@@ -135,6 +135,37 @@ Public Class FormsListsTests
         frm.Close()
     End Sub
 
+    ''' <summary>
+    ''' A row just added (with another row listed before it) is the row that Edit, then Delete,
+    ''' act on in the list.
+    ''' </summary>
+    <TestCase("frmAreaList", "0201")>
+    <TestCase("frmBranchList", "0202")>
+    Public Sub List_AddedRowIsTheOneEditedAndDeleted(ByVal formName As String, ByVal menuItem As String)
+        mItemID = menuItem
+        Dim id As String = "T16" & formName.Substring(3, 4).ToUpper()
+        Dim frm As Form = Open(formName)
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtID").Text = id & "A"
+        Ctl(Of TextBox)(frm, "txtName").Text = "Tên một"
+        Click(frm, "btnEdit")
+        frm.Close()
+
+        frm = Open(formName)
+        Dim before As List(Of String) = Rows(frm)
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtID").Text = id
+        Ctl(Of TextBox)(frm, "txtName").Text = "Tên một"
+        Click(frm, "btnEdit")
+        Click(frm, "btnEdit")
+        Ctl(Of TextBox)(frm, "txtName").Text = "Tên hai"
+        Click(frm, "btnEdit")
+        CollectionAssert.AreEqual(before.Concat({id & "|Tên hai"}), Rows(frm))
+        Assert.AreEqual(1, Click(frm, "btnDelete").Count)
+        CollectionAssert.AreEqual(before, Rows(frm))
+        frm.Close()
+    End Sub
+
     ''' <summary>frmVendorList: a vendor saved with two of three stores ticked is linked to those two.</summary>
     <Test>
     Public Sub VendorList_LinksTheVendorToTheStoresTicked()
