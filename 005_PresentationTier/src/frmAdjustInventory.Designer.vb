@@ -380,7 +380,7 @@ Partial Class frmAdjustInventory
         Me.btnDelete.Size = New System.Drawing.Size(65, 24)
         Me.btnDelete.TabIndex = 5
         Me.btnDelete.Tag = "Arial"
-        Me.btnDelete.Text = "Sửa"
+        Me.btnDelete.Text = "Xoá"
         Me.btnDelete.UseVisualStyleBackColor = True
         '
         'btnAdd
