@@ -804,6 +804,7 @@ Public Class frmInventories
         Dim index1 As Integer
         Dim strDataDir As String
         Dim strTempFile As String
+        Dim bSysInfoSet As Boolean = False
 
         Try
             Dim stor As String = cboStore.SelectedValue & String.Empty
@@ -820,6 +821,7 @@ Public Class frmInventories
             If System.IO.File.Exists(strDataDir) Then System.IO.File.Copy(strDataDir, strTempFile) Else mShowMessage(String.Empty, String.Empty, mG.ax(736403976), mStrCaptionMessage) : Exit Sub
 
             mSetSystemInfo_E()
+            bSysInfoSet = True
             xlBook = xlApp.Workbooks.Open(strTempFile)
             xlSheet = xlBook.ActiveSheet
             Dim str As String = String.Empty
@@ -857,10 +859,11 @@ Public Class frmInventories
             System.Diagnostics.Process.Start(strTempFile)
 
 
-            ' This call runs only when the export succeeds; the error path does not reach it.
+            ' On success the formats are put back here; the error path puts them back in the Catch.
             mSetSystemInfo_V()
         Catch ex As Exception
             xlApp.Quit()
+            If bSysInfoSet Then mSetSystemInfo_V()
             mShowException(ex)
         End Try
 
