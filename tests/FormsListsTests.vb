@@ -166,6 +166,42 @@ Public Class FormsListsTests
         frm.Close()
     End Sub
 
+    ''' <summary>
+    ''' A row added while another was shown, then its Edit cancelled: the form shows the new row
+    ''' again, and Delete deletes it, not the row shown before the Add.
+    ''' </summary>
+    <TestCase("frmCategoriesList", "0205")>
+    <TestCase("frmContractorList", "0211")>
+    <TestCase("frmCustomerList", "0210")>
+    <TestCase("frmEmployeeList", "0213")>
+    Public Sub List_AddedRowCancelledThenDeleted(ByVal formName As String, ByVal menuItem As String)
+        mItemID = menuItem
+        Dim shown As String = "T16" & formName.Substring(3, 4).ToUpper() & "A"
+        Dim added As String = "T16" & formName.Substring(3, 4).ToUpper() & "B"
+        Dim frm As Form = Open(formName)
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtID").Text = shown
+        Ctl(Of TextBox)(frm, "txtName").Text = "Trước"
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        frm.Close()
+
+        frm = Open(formName)
+        SelectRow(frm, shown)
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtID").Text = added
+        Ctl(Of TextBox)(frm, "txtName").Text = "Mới"
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        Click(frm, "btnEdit")
+        Click(frm, "btnExit")
+        Assert.AreEqual(added, Ctl(Of TextBox)(frm, "txtID").Text)
+        Assert.AreEqual(1, Click(frm, "btnDelete").Count)
+        frm.Close()
+        frm = Open(formName)
+        CollectionAssert.Contains(Rows(frm), shown & "|Trước")
+        Assert.IsFalse(Rows(frm).Any(Function(r) r.StartsWith(added & "|")))
+        frm.Close()
+    End Sub
+
     ''' <summary>frmVendorList: a vendor saved with two of three stores ticked is linked to those two.</summary>
     <Test>
     Public Sub VendorList_LinksTheVendorToTheStoresTicked()
@@ -228,6 +264,35 @@ Public Class FormsListsTests
         frm.Close()
         Assert.IsNull(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 12, 31)))
         Assert.IsTrue(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 11, 30)).IsClosed)
+    End Sub
+
+    ''' <summary>
+    ''' frmCloseDateList: a date added while another row was selected is the row its Edit refreshes,
+    ''' its cancelled Edit shows again and Delete removes; the row selected before stays.
+    ''' </summary>
+    <Test>
+    Public Sub CloseDateList_AddedDateEditedAndDeleted()
+        mItemID = "0217"
+        BussinessTier.CloseDateBus.AddNew(New EntityTier.CloseDateEntity With {.Date = New Date(2031, 10, 31), .IsClosed = True})
+        Dim frm As Form = Open("frmCloseDateList")
+        SelectRow(frm, "31/10/2031")
+        Click(frm, "btnAdd")
+        Ctl(Of DateTimePicker)(frm, "dtpDate").Value = New Date(2032, 1, 31)
+        Ctl(Of CheckBox)(frm, "chkIsClosed").Checked = True
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        Click(frm, "btnEdit")
+        Ctl(Of CheckBox)(frm, "chkIsClosed").Checked = False
+        Click(frm, "btnEdit")
+        CollectionAssert.IsSupersetOf(Rows(frm), {"31/10/2031|Có", "31/01/2032|Không"})
+        Click(frm, "btnEdit")
+        Click(frm, "btnExit")
+        Assert.AreEqual(New Date(2032, 1, 31), Ctl(Of DateTimePicker)(frm, "dtpDate").Value.Date)
+        Assert.AreEqual(1, Click(frm, "btnDelete").Count)
+        CollectionAssert.Contains(Rows(frm), "31/10/2031|Có")
+        Assert.IsFalse(Rows(frm).Any(Function(r) r.StartsWith("31/01/2032|")))
+        frm.Close()
+        Assert.IsNull(BussinessTier.CloseDateBus.GetItemByKey(New Date(2032, 1, 31)))
+        Assert.IsTrue(BussinessTier.CloseDateBus.GetItemByKey(New Date(2031, 10, 31)).IsClosed)
     End Sub
 
     ''' <summary>frmLogo: a picture saved in edit mode is shown when the form opens again.</summary>
