@@ -246,6 +246,18 @@ Public Class FormsAdminTests
         Assert.IsFalse(CloseBookBus.GetItemByKey(6, 2019).Status)
     End Sub
 
+    ''' <summary>frmCloseBook opened in a working year its year list lacks lists no year and saves no months (none of year 0).</summary>
+    <Test>
+    Public Sub CloseBook_WorkingYearOutsideTheList_SavesNoMonths()
+        FromMenu("frmCloseBook")
+        Dim working = mDateWorking
+        mDateWorking = New Date(mIntEndYearReport + 1, 1, 15)
+        Dim frm = Opened(New frmCloseBook(mItemID))
+        mDateWorking = working
+        frm.Close()
+        Assert.AreEqual(0, CloseBookBus.ListByYear(0).Rows.Count)
+    End Sub
+
     Private Shared Sub AddReceipt(id As String, day As Date, Optional number As String = "PT320001", Optional status As Integer = 1, Optional rootID As String = Nothing)
         ReceiptBus.AddNew(New ReceiptEntity With {.ID = id, .RootID = If(rootID, id), .Status = status, .ReceiptType = "1", .CustomerID = "T9C2",
             .Amount = 1, .Date = day, .Number = number, .StoreID = "CH01", .UpdateTime = Now, .UserID = "admin"})

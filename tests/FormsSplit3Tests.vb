@@ -275,6 +275,35 @@ Public Class FormsSplit3Tests
         Assert.IsFalse(Member(Of Button)(f, "btnDelete").Enabled)
     End Sub
 
+    ''' <summary>
+    ''' A new purchase line's quantity from the formula box (its menu on the quantity cell): 5 typed,
+    ''' then + and Accept, gives 5, the number typed, not 5 + 5.
+    ''' </summary>
+    <Test>
+    Public Sub Import_FormulaGivesTheQuantity()
+        Dim f = Shown(New frmImport("0402"))
+        Click(f, "btnAdd")
+        Dim grid = Member(Of DataGridView)(f, "dgDetail")
+        Dim quantity = Member(Of DataGridViewColumn)(f, "colQuantity")
+        Dim lines = CType(grid.DataSource, DataTable)
+        lines.Rows.Add(lines.NewRow())
+        grid.CurrentCell = grid.Rows(0).Cells(quantity.Index)
+        Using t As New Timer With {.Interval = 50}
+            AddHandler t.Tick, Sub()
+                                   Dim formula = Application.OpenForms.OfType(Of frmFormula).FirstOrDefault()
+                                   If formula Is Nothing Then Return
+                                   t.Stop()
+                                   Dim box = Member(Of TextBox)(formula, "txtFormula")
+                                   box.Text = "5"
+                                   GetType(Control).GetMethod("OnKeyPress", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(box, {New KeyPressEventArgs("+"c)})
+                                   Member(Of Button)(formula, "btnAccept").PerformClick()
+                               End Sub
+            t.Start()
+            Member(Of ToolStripMenuItem)(f, "mnuItem_Formula").PerformClick()
+        End Using
+        Assert.AreEqual(mFormatNumber(5, mIntDigit_Quantity), grid.Rows(0).Cells(quantity.Index).FormattedValue)
+    End Sub
+
     Private Shared Function ProductList(productID As String) As frmProductList
         CategoriesBus.Save(New CategoriesEntity With {.ID = "S3-CAT", .Name = "S3 category", .Number = "BALO", .UnitID = "KG", .UnitID2 = "KG", .UnitIn = "KG", .UnitOut = "KG"})
         ProductBus.AddNew(New ProductEntity With {.ID = productID, .Name = "S3 first", .CategoryID = "S3-CAT", .UnitID = "KG", .UnitID2 = "KG"})
