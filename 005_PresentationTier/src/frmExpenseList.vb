@@ -363,7 +363,7 @@ Public Class frmExpenseList
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         ' A blank search text reloads the full list instead of searching.
         If txtSearch.Text.Trim = String.Empty Then
-            mDisplayList()
+            mDisplayList(ExpenseBus.GetListArr)
             Exit Sub
         End If
         ' Only "ID" and "NAME" are handled; any other value leaves the list unchanged.
