@@ -632,7 +632,7 @@ Public Class frmCategoriesList
         End If
     End Sub
     Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso strAction = "VIEW" Then
             btnSearch_Click(sender, e)
             If lsvCategoriesList.Items.Count > 0 Then
                 lsvCategoriesList.Focus()

@@ -428,7 +428,7 @@ Public Class frmContractorList
 
     'Purpose : When enter value in field then Enter button
     Private Sub txtSearch_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso strStatus = KeywordControl.strSTR_DISPLAY Then
             btnSearch_Click(sender, e)
             If lsvList.Items.Count > 0 Then
                 lsvList.Focus()

@@ -410,7 +410,7 @@ Public Class frmEmployeeList
     ''' Enter in the search box runs the search with the selected column.
     ''' </summary>
     Private Sub ConventTen(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso _strStateOfForm = LockForm Then
             SearchByText(sender, e)
             If Me.lsvEmployeeList.Items.Count > 0 Then
                 Me.lsvEmployeeList.Focus()

@@ -393,7 +393,7 @@ Public Class frmExpenseList
     End Sub
 
     Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If (e.KeyCode = Keys.Enter) Then
+        If (e.KeyCode = Keys.Enter) AndAlso mstrShortKey = cstrMdBrowse Then
             btnSearch_Click(sender, e)
             ' Focus is set here because the full-list reload for a blank search does not select a
             ' row itself.
