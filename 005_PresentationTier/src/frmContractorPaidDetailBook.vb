@@ -85,6 +85,8 @@ Public Class frmContractorPaidDetailBook
             If PrintChoice.ToLower = "screen" Then
                 Dim frm As New frmPayableSummaryBook_View(ds.Tables(1), datFromDate.Value.Date, datToDate.Value, String.Empty, String.Empty, retContractorID, strRpt)
                 mShowMDI(frm, Me.ParentForm)
+                crp.Dispose()
+                viewer.Dispose()
                 ' Finally still runs on this exit and hides the waiting form.
                 Exit Sub
             Else

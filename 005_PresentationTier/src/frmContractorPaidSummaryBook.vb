@@ -105,6 +105,8 @@ Public Class frmContractorPaidSummaryBook
             If _StrOption.ToLower = mRCheckForm Then
                 Dim _frm As New frmPayableSummaryBook_View(_Dset.Tables(1), datFromDate.Value.Date, datToDate.Value, String.Empty, String.Empty, mContractorID_Sel, _TypeReport)
                 mShowMDI(_frm, Me.ParentForm)
+                _Report.Dispose()
+                _FrmReportViewer.Dispose()
             Else
                 _FileReport = "rptContractorPaidSummaryBook.rpt"
                 _Report.Load(mStrReportFolder & "\" & _FileReport)

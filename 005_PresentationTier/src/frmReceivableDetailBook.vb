@@ -110,6 +110,8 @@ Public Class frmReceivableDetailBook
 
                 Dim frm99 As New frmReceivableDetailBook_View(tblReceivable, Me.datFromDate.Value.Date, Me.datToDate.Value.Date, String.Empty, String.Empty, retCustomerID, strStoreID)
                 mShowMDI(frm99, Me.ParentForm)
+                objReceiveableDetailBook.Dispose()
+                frm.Dispose()
                 Return
             End If
 
