@@ -249,6 +249,8 @@ Public Class frmReceivableBalance
                 SMmodule.mSetCaptionForButton(btnExit, strCaptionCancel, strDescriptionCancel)
                 SMmodule.mSetIconButton(btnExit, 2)
             Case ModActionForm.mc_DELETE, ModActionForm.mc_EDIT
+                dg.EndEdit()
+                Me.BindingContext(tblData).EndCurrentEdit()
                 Call saveItem()
                 Me.strStatus = ModActionForm.mc_ADD
                 Call loadStatus(strStatus)
@@ -407,6 +409,7 @@ Public Class frmReceivableBalance
             If cboStore.Items.Count > 0 Then
                 If SMmodule.mStoreID <> String.Empty Then
                     cboStore.SelectedValue = SMmodule.mStoreID
+                    If cboStore.SelectedIndex = -1 Then cboStore.SelectedIndex = 0
                 End If
             End If
         End If
