@@ -86,6 +86,23 @@ Public Class FormsAdminTests
         Assert.AreNotEqual(0, CheckUser("T9U1", "pw1"))
     End Sub
 
+    ''' <summary>Setting a user's password through frmManagerUser keeps his edit-code and hide-price flags.</summary>
+    <Test>
+    Public Sub ManagerUser_SetPassword_KeepsTheUsersFlags()
+        UserBus.AddNew(New UserEntity With {.userID = "T9U5", .userName = "User 5", .passWord = "x", .IsEditCode = True, .isHidePrice = "True"})
+        FromMenu("managerUser")
+        Dim frm = Opened(New frmManagerUser())
+        Answering(Sub() Member(Of ListView)(frm, "lsv").Items.Cast(Of ListViewItem).First(Function(i) i.Text = "T9U5").Selected = True)
+        Click(frm, "btnSetPass")
+        Member(Of TextBox)(frm, "txtPass").Text = "pw5"
+        Member(Of TextBox)(frm, "txtComfirm").Text = "pw5"
+        Answering(Sub() Click(frm, "btnSave"))
+        frm.Close()
+        Dim user = UserBus.GetItemByKey("T9U5")
+        Assert.AreEqual({True, True}, {user.IsEditCode, CBool(user.isHidePrice)})
+        Assert.AreNotEqual(0, CheckUser("T9U5", "pw5"))
+    End Sub
+
     ''' <summary>
     ''' frmChangePassWord refuses a wrong old password, saying so, and stores the new one (with mKey);
     ''' frmReLogin then logs the user in with the new password only.
@@ -138,6 +155,32 @@ Public Class FormsAdminTests
         Assert.AreEqual("T9 item", item.prompt)
         Assert.AreEqual(CType(parent.Tag, MenuEntity).itemID, item.parentID)
         Assert.AreEqual(1, parent.Nodes.Cast(Of TreeNode).Count(Function(n) n.Text = "T9 item"))
+    End Sub
+
+    ''' <summary>
+    ''' A child inserted with the order number of an existing child takes that place; the existing
+    ''' children move down one place, so no two children share an order number.
+    ''' </summary>
+    <Test>
+    Public Sub ManagerMenu_InsertsAChildAtAnUsedOrder_ShiftsTheOthers()
+        Dim top = New MenuEntity(MenuBus.ListByIDParent(String.Empty).Tables(0).Rows(0)).itemID
+        Dim parentID = MenuBus.GetNewItemIDByParentID(top)
+        MenuBus.AddNew(New MenuEntity With {.itemID = parentID, .parentID = top, .prompt = "T9 parent", .orderDisplay = 99, .type = 0, .actionValue = 0, .formID = ""})
+        For i = 1 To 2
+            MenuBus.AddNew(New MenuEntity With {.itemID = MenuBus.GetNewItemIDByParentID(parentID), .parentID = parentID, .prompt = "T9 child " & i, .orderDisplay = i, .type = 0, .actionValue = 0, .formID = ""})
+        Next
+        Dim frm = Opened(New frmManagerMenu())
+        Dim trv = Member(Of TreeView)(frm, "trv")
+        Dim parent = trv.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) CType(n.Tag, MenuEntity).itemID = top) _
+            .Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "T9 parent")
+        Answering(Sub() trv.SelectedNode = parent)
+        Member(Of ToolStripMenuItem)(frm, "InsertNewToolStripMenuItem").PerformClick()
+        Member(Of TextBox)(frm, "txtPrompt").Text = "T9 first"
+        Member(Of TextBox)(frm, "txtOrderDisplay").Text = "1"
+        Answering(Sub() Click(frm, "btnSave"))
+        frm.Close()
+        Dim children = MenuBus.ListByIDParent(parentID).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) New MenuEntity(r)).OrderBy(Function(m) m.orderDisplay)
+        Assert.AreEqual({"T9 first:1", "T9 child 1:2", "T9 child 2:3"}, children.Select(Function(m) m.prompt & ":" & m.orderDisplay).ToArray())
     End Sub
 
     ''' <summary>frmManagerUserRight stores the ticked menu items (a ticked item ticks its sub-items) for the user.</summary>

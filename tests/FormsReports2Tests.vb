@@ -179,6 +179,27 @@ Public Class FormsReports2Tests
                         journal.Select("loai_chung_tu IN ('Export', 'Receipt', 'Payment')", "ngay_chung_tu").Select(Function(r) r("loai_chung_tu").ToString()).ToArray())
     End Sub
 
+    ''' <summary>
+    ''' The payable summary's own view: a store picked shows only the vendors of that store
+    ''' (Vendor_Store); all stores show every vendor.
+    ''' </summary>
+    <Test>
+    Public Sub PayableSummaryView_StorePicked_ShowsItsVendors()
+        Vendor_StoreBus.Save(New Vendor_StoreEntity("R2-V", S))
+        VendorBus.AddNew(New VendorEntity With {.ID = "R2-W", .Name = "R2 vendor 2"})
+        PayableBalanceBus.AddNew(New PayableBalanceEntity With {.VendorID = "R2-W", .Year = 2042, .StoreID = S, .OpenCredit = 50})
+        Print("frmPayableSummaryBook", Nothing, "radForm")
+        Dim view As Form = main.MdiChildren.OfType(Of frmPayableSummaryBook_View)().Single()
+        Dim listed = Function() CType(Ctl(Of DataGridView)(view, "dgResult").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("VendorID"))).ToArray()
+        Dim all = listed()
+        Ctl(Of ComboBox)(view, "cboStore").SelectedValue = S
+        Dim inStore = listed()
+        view.Close()
+        CollectionAssert.IsSubsetOf({"R2-V", "R2-W"}, all)
+        CollectionAssert.Contains(inStore, "R2-V")
+        CollectionAssert.DoesNotContain(inStore, "R2-W")
+    End Sub
+
     ''' <summary>With all stores (the blank one) the receivable book lists the customers of the user's stores.</summary>
     <Test>
     Public Sub ReceivableBook_ListsTheCustomersOfAllStores()

@@ -277,6 +277,22 @@ Public Class FormsSmallVouchersTests
         Assert.AreEqual({"Mã KH", "Tên KH"}, search.Items.Cast(Of Object).Select(Function(i) search.GetItemText(i)).ToArray())
     End Sub
 
+    ''' <summary>After an edit cancelled, Add lets a vendor be typed into the grid's new row.</summary>
+    <Test>
+    Public Sub PayableBalance_AddAfterAnEdit_TakesAVendor()
+        Dim f As New frmPayableBalance("0612")
+        f.Show()
+        Application.DoEvents()
+        Dim dg = Ctl(Of DataGridView)(f, "dg")
+        Click(f, "btnEdit")
+        Click(f, "btnExit")
+        Click(f, "btnAdd")
+        dg.CurrentCell = dg.Rows(dg.NewRowIndex).Cells("colVendorID")
+        Assert.IsTrue(dg.BeginEdit(False))
+        dg.CancelEdit()
+        Click(f, "btnExit")
+    End Sub
+
     ''' <summary>
     ''' The cost apportion opens from a payment (menu item of frmPayment) as frmPayment's Apportion
     ''' button opens it, with the payment's amount to spread.
