@@ -795,7 +795,7 @@ Public Class frmInventories
     End Sub
     Private Sub ExportInvent()
         Dim xlApp As New Excel.ApplicationClass
-        Dim xlBook As Excel.Workbook
+        Dim xlBook As Excel.Workbook = Nothing
         Dim xlSheet As Excel.Worksheet
         Dim colNum As Integer
         Dim strcolName As String
@@ -818,6 +818,7 @@ Public Class frmInventories
 
             ' The template is copied to a time-stamped file in the temp folder, so the workbook
             ' being filled is never the template itself.
+            If Not System.IO.File.Exists(strDataDir) Then xlApp.Quit() : mReleaseComObject(xlApp)
             If System.IO.File.Exists(strDataDir) Then System.IO.File.Copy(strDataDir, strTempFile) Else mShowMessage(String.Empty, String.Empty, mG.ax(736403976), mStrCaptionMessage) : Exit Sub
 
             mSetSystemInfo_E()
@@ -851,6 +852,7 @@ Public Class frmInventories
             xlBook.Save()
             xlBook.Close(False)
             mReleaseComObject(xlBook)
+            xlBook = Nothing
             xlApp.Quit()
             mReleaseComObject(xlApp)
             System.GC.WaitForPendingFinalizers()
@@ -862,8 +864,10 @@ Public Class frmInventories
             ' On success the formats are put back here; the error path puts them back in the Catch.
             mSetSystemInfo_V()
         Catch ex As Exception
+            If xlBook IsNot Nothing Then xlBook.Close(False) : mReleaseComObject(xlBook)
             xlApp.Quit()
             If bSysInfoSet Then mSetSystemInfo_V()
+            mReleaseComObject(xlApp)
             mShowException(ex)
         End Try
 
