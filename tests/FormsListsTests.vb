@@ -202,6 +202,24 @@ Public Class FormsListsTests
         frm.Close()
     End Sub
 
+    ''' <summary>frmStoreList: a store added and saved, then deleted, leaves the list without it and with the store shown before.</summary>
+    <Test>
+    Public Sub StoreList_DeleteAfterAddRemovesTheAddedRow()
+        BussinessTier.StoreBus.AddNew(New EntityTier.StoreEntity With {.ID = "T15SA", .Name = "Kho A", .Sign = "T15SA"})
+        mItemID = "0203"
+        Dim frm As Form = Open("frmStoreList")
+        SelectRow(frm, "T15SA")
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtID").Text = "T15SB"
+        Ctl(Of TextBox)(frm, "txtName").Text = "Kho B"
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        Assert.AreEqual(1, Click(frm, "btnDelete").Count)
+        Dim listed As List(Of String) = Rows(frm)
+        frm.Close()
+        CollectionAssert.Contains(listed, "T15SA|Kho A")
+        Assert.IsFalse(listed.Any(Function(r) r.StartsWith("T15SB|")))
+    End Sub
+
     ''' <summary>frmVendorList: a vendor saved with two of three stores ticked is linked to those two.</summary>
     <Test>
     Public Sub VendorList_LinksTheVendorToTheStoresTicked()
@@ -219,6 +237,39 @@ Public Class FormsListsTests
         CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
         frm.Close()
         CollectionAssert.AreEquivalent(ticked, BussinessTier.Vendor_StoreBus.ListByVendorID("T15VS").Cast(Of EntityTier.Vendor_StoreEntity).Select(Function(s) s.StoreID))
+    End Sub
+
+    ''' <summary>frmVendorList: a vendor shown, edited and saved keeps its note.</summary>
+    <Test>
+    Public Sub VendorList_EditKeepsTheNote()
+        BussinessTier.VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = "T15VN", .Name = "Nhà cung cấp", .Note = "Giao buổi sáng"})
+        mItemID = "0212"
+        Dim frm As Form = Open("frmVendorList")
+        SelectRow(frm, "T15VN")
+        Click(frm, "btnEdit")
+        Ctl(Of TextBox)(frm, "txtName").Text = "Nhà cung cấp mới"
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        frm.Close()
+        Assert.AreEqual("Giao buổi sáng", BussinessTier.VendorBus.GetItemByKey("T15VN").Note)
+    End Sub
+
+    ''' <summary>frmVendorList: after a vendor is added, Edit then Cancel shows it again, so Delete deletes it, not the vendor shown before.</summary>
+    <Test>
+    Public Sub VendorList_DeleteAfterAddEditCancelDeletesTheAddedVendor()
+        BussinessTier.VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = "T15VA", .Name = "Nhà cung cấp A"})
+        mItemID = "0212"
+        Dim frm As Form = Open("frmVendorList")
+        SelectRow(frm, "T15VA")
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtID").Text = "T15VB"
+        Ctl(Of TextBox)(frm, "txtName").Text = "Nhà cung cấp B"
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        Click(frm, "btnEdit")
+        Click(frm, "btnExit")
+        Assert.AreEqual(1, Click(frm, "btnDelete").Count)
+        frm.Close()
+        Assert.IsNotNull(BussinessTier.VendorBus.GetItemByKey("T15VA"))
+        Assert.IsNull(BussinessTier.VendorBus.GetItemByKey("T15VB"))
     End Sub
 
     ''' <summary>frmIncomeList: its modes rest on hidden strings, so a row added through IncomeBus is listed, searched and deleted.</summary>
