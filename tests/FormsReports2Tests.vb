@@ -151,6 +151,43 @@ Public Class FormsReports2Tests
     End Sub
 
     ''' <summary>
+    ''' The sale detail book by store with the user's first store picked (not R2-S) lists no sale of R2-S,
+    ''' also when printed again after a print by customer.
+    ''' </summary>
+    <Test>
+    Public Sub SaleDetailBook_StoresPickedStayAfterAnotherBreakdown()
+        Dim frm As New frmSaleDetailBook(MenuBus.GetItemByCommand("frmSaleDetailBook").itemID) With {.MdiParent = main}
+        frm.Show()
+        Application.DoEvents()
+        Ctl(Of DateTimePicker)(frm, "datFromDate").Value = #3/1/2042#
+        Ctl(Of DateTimePicker)(frm, "datToDate").Value = #3/31/2042#
+        Ctl(Of RadioButton)(frm, "radStore").Checked = True
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   Dim chooser As Form = Application.OpenForms.OfType(Of frmStoreChoice)().FirstOrDefault()
+                                   If chooser Is Nothing Then Return
+                                   For Each row As ListViewItem In chooser.Controls.OfType(Of ListView)().Single().Items
+                                       row.Checked = (row.Text = mStoreID)
+                                   Next
+                                   chooser.AcceptButton.PerformClick()
+                               End Sub
+            t.Start()
+            Ctl(Of RadioButton)(frm, "radSome").PerformClick()
+        End Using
+        Dim printed As New List(Of DataTable)
+        For Each breakdown As String In {"radStore", "radCustomer", "radStore"}
+            Ctl(Of RadioButton)(frm, breakdown).Checked = True
+            Ctl(Of Button)(frm, "btnPrint").PerformClick()
+            Application.DoEvents()
+            printed.Add(Shown())
+        Next
+        frm.Close()
+        Assert.AreNotEqual(S, mStoreID)
+        Assert.AreEqual(0, printed(0).Select("ma_kho = 'R2-S'").Length)
+        Assert.AreEqual(0, printed(2).Select("ma_kho = 'R2-S'").Length)
+    End Sub
+
+    ''' <summary>
     ''' Customer: 500 + 150 - (20 + 100) = 530 owed; vendor: 300 - 120 = 180 owed to him; their
     ''' books in the forms' own views; the old debt; the store's vouchers by day.
     ''' </summary>
