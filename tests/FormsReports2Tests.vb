@@ -237,6 +237,29 @@ Public Class FormsReports2Tests
         CollectionAssert.DoesNotContain(inStore, "R2-W")
     End Sub
 
+    ''' <summary>The receivable summary in its view, sorted by closing debt: the customer link clicked opens that customer's book.</summary>
+    <Test>
+    Public Sub ReceivableSummaryView_SortedGridOpensTheCustomerClicked()
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "R2-D", .Name = "R2 debtor", .AreaID = "R2-K"})
+        Customer_StoreBus.AddNew(New Customer_StoreEntity("R2-D", S))
+        ReceivableBalanceBus.AddNew(New ReceivableBalanceEntity With {.CustomerID = "R2-D", .Year = 2042, .StoreID = S, .OpenDebit = 900000})
+        Print("frmReceivableSummaryBook", Nothing, "radForm")
+        Dim summary As Form = main.MdiChildren.OfType(Of frmReceivableSummaryBook_View)().Single()
+        Dim grid As DataGridView = Ctl(Of DataGridView)(summary, "dgResult")
+        grid.Sort(grid.Columns("colCloseDebit"), ComponentModel.ListSortDirection.Descending)
+        Dim clicked As String = CStr(grid.Rows(0).Cells("colObject").Value)
+        Dim first As String = CStr(CType(grid.DataSource, DataTable).Rows(0)("Object"))
+        summary.GetType().GetMethod("dgResult_CellContentClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).
+            Invoke(summary, {grid, New DataGridViewCellEventArgs(grid.Columns("colObject").Index, 0)})
+        Dim detail As frmReceivableDetailBook_View = main.MdiChildren.OfType(Of frmReceivableDetailBook_View)().Single()
+        Dim opened As String = detail.strObject
+        detail.Close()
+        summary.Close()
+        Assert.AreEqual("R2-D", clicked)
+        Assert.AreNotEqual(clicked, first, "the sort moved the row")
+        Assert.AreEqual(clicked, opened)
+    End Sub
+
     ''' <summary>With all stores (the blank one) the receivable book lists the customers of the user's stores.</summary>
     <Test>
     Public Sub ReceivableBook_ListsTheCustomersOfAllStores()
