@@ -112,8 +112,8 @@ Public Class frmPayableDetailBook_View
         Dim colName As String = dgResult.Columns(e.ColumnIndex).Name
         Dim strTypeID As String = String.Empty
 
-        If colName.ToLower = colNumber.Name.ToLower Then
-            Dim drrResult As DataRow = CType(dgResult.DataSource, DataTable).Rows(e.RowIndex)
+        If colName.ToLower = colNumber.Name.ToLower AndAlso e.RowIndex >= 0 Then
+            Dim drrResult As DataRow = CType(dgResult.Rows(e.RowIndex).DataBoundItem, DataRowView).Row
             Dim strID As String = CStr(drrResult(gc_FieldID) & String.Empty)
             ' This moves the shared working date to the voucher's sign date. FormClosing resets it
             ' to the server time.
