@@ -365,7 +365,7 @@ Public Class frmVendorList
     End Sub
     Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
        Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And Me.mStrCurrenMode = Gl.ItemID(Gl.DefaultKey) Then
             LoadData(sender, e)
             If Me.lsvVendorList.Items.Count > 0 Then
                 Me.lsvVendorList.Focus()
