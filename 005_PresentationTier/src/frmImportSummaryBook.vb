@@ -56,8 +56,8 @@ Public Class frmImportSummaryBook
     Private Sub Print()
         Dim strDateTime As String
         Dim strReportName As String = String.Empty
-        Dim crpDoc As CrystalDecisions.CrystalReports.Engine.ReportDocument
-        Dim frmView As frmReportViewer
+        Dim crpDoc As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frmView As frmReportViewer = Nothing
         Dim dstData As DataSet
         Try
             ' The waiting form is shared and reused across prints. It is created only the first
@@ -140,6 +140,13 @@ Public Class frmImportSummaryBook
             ' On error the waiting form is hidden here, or it would stay on screen.
             If Not (mFrmWaiting Is Nothing) Then
                 mFrmWaiting.Hide()
+            End If
+            If crpDoc IsNot Nothing Then
+                crpDoc.Close()
+                crpDoc.Dispose()
+            End If
+            If frmView IsNot Nothing Then
+                frmView.Dispose()
             End If
             mShowException(ex)
         End Try

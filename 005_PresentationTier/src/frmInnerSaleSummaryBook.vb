@@ -33,6 +33,8 @@ Public Class frmInnerSaleSummaryBook
         print()
     End Sub
     Private Sub print()
+        Dim repDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim repViewer As frmReportViewer = Nothing
         Try
 
             ' The waiting form is shared and reused, and DoEvents lets it paint before the long
@@ -52,8 +54,8 @@ Public Class frmInnerSaleSummaryBook
             Dim _nameRpt As String = String.Empty
             Dim printType As String = rptGetPrintType()
 
-            Dim repDocument As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim repViewer As New frmReportViewer
+            repDocument = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            repViewer = New frmReportViewer
             Dim theDataSet As New DataSet
             ' A copy is added because a DataTable that already belongs to another DataSet cannot
             ' be added to this one.
@@ -84,6 +86,13 @@ Public Class frmInnerSaleSummaryBook
             ' The waiting form is hidden here only when building or showing the report fails.
             If SMmodule.mFrmWaiting IsNot Nothing Then
                 SMmodule.mFrmWaiting.Hide()
+            End If
+            If repDocument IsNot Nothing Then
+                repDocument.Close()
+                repDocument.Dispose()
+            End If
+            If repViewer IsNot Nothing Then
+                repViewer.Dispose()
             End If
             SMmodule.mShowException(ex)
         End Try
