@@ -278,6 +278,19 @@ Partial Public Class frmRemindDelivery
 
     End Sub
 
+    ' Brackets LIKE's wildcard characters so the typed text matches as it is.
+    Private Function mEscapeLikeText(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
+
     Private Sub SearchImport()
         Dim dr As DataRow
         Dim arrRows() As DataRow
@@ -318,7 +331,7 @@ Partial Public Class frmRemindDelivery
                     ' doubled so the text stays inside the filter's string literal, e.g. O'Neil
                     ' becomes 'O''Neil'. Clone copies only the schema; ImportRow then copies each
                     ' matching row with its values.
-                    arrRows = dtAll.Select("OderNumber LIKE '%" & txtSearch.Text.Trim.Replace("'", "''") & "%'")
+                    arrRows = dtAll.Select("OderNumber LIKE '%" & mEscapeLikeText(txtSearch.Text.Trim.Replace("'", "''")) & "%'")
                     For Each dr In arrRows
                         dtResult.ImportRow(dr)
                     Next
@@ -388,7 +401,7 @@ Partial Public Class frmRemindDelivery
                 Case SearchODN
                     dtAll = ExportBus.SearchAll(VoucherTypeID, month, year, mUserID)
                     dtResult = dtAll.Clone()
-                    arrRows = dtAll.Select("OderNumber LIKE '%" & txtSearch.Text.Trim.Replace("'", "''") & "%'")
+                    arrRows = dtAll.Select("OderNumber LIKE '%" & mEscapeLikeText(txtSearch.Text.Trim.Replace("'", "''")) & "%'")
                     For Each dr In arrRows
                         dtResult.ImportRow(dr)
                     Next
@@ -471,7 +484,7 @@ Partial Public Class frmRemindDelivery
                 Case SearchODN
                     dtAll = SaleReturnBus.SearchAll(month, year, mUserID)
                     dtResult = dtAll.Clone()
-                    arrRows = dtAll.Select("OderNumber LIKE '%" & txtSearch.Text.Trim.Replace("'", "''") & "%'")
+                    arrRows = dtAll.Select("OderNumber LIKE '%" & mEscapeLikeText(txtSearch.Text.Trim.Replace("'", "''")) & "%'")
                     For Each dr In arrRows
                         dtResult.ImportRow(dr)
                     Next
@@ -542,7 +555,7 @@ Partial Public Class frmRemindDelivery
                 Case SearchODN
                     dtAll = ExportVendorBus.SearchAll(month, year, mUserID)
                     dtResult = dtAll.Clone()
-                    arrRows = dtAll.Select("OderNumber LIKE '%" & txtSearch.Text.Trim.Replace("'", "''") & "%'")
+                    arrRows = dtAll.Select("OderNumber LIKE '%" & mEscapeLikeText(txtSearch.Text.Trim.Replace("'", "''")) & "%'")
                     For Each dr In arrRows
                         dtResult.ImportRow(dr)
                     Next
