@@ -423,9 +423,9 @@ Partial Public Class frmOrder
                 Exit Sub
             End If
             Dim creatorID As String = txtEmployeeID.Text
-            ' If no employee matches, the cast yields Nothing, and reading Name throws into the
-            ' Catch below.
-            txtEmployeeName.Text = CType(EmployeeBus.GetItemByKey(creatorID), BaseEntity).Name
+            ' If no employee matches, the name is cleared.
+            Dim creator As BaseEntity = EmployeeBus.GetItemByKey(creatorID)
+            txtEmployeeName.Text = If(creator Is Nothing, String.Empty, creator.Name)
         Catch ex As Exception : mShowException(ex)
         End Try
     End Sub
