@@ -212,6 +212,7 @@ Partial Public Class frmQuotation
                     Dim product As EntityTier.ProductEntity = BussinessTier.ProductBus.GetItemByKey(row.Cells(colProductID.Name).Value & String.Empty)
                     Dim unitID As String = row.Cells(colUnit.Name).Value & String.Empty
                     unitID = unitID.ToString.ToUpper
+                    If product Is Nothing Then Exit Sub
                     If product.UnitID = product.UnitID2 Then
                         row.Cells(colUnit2.Name).Value = String.Empty
                     ElseIf product.UnitID <> product.UnitID2 Then
