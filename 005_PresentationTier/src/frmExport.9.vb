@@ -143,6 +143,7 @@ Partial Public Class frmExport
         Dim strUnitID As String = String.Empty
         Dim strUnitID2 As String = String.Empty
         objProduct = BussinessTier.ProductBus.GetItemByKey(pintProductID)
+        If objProduct Is Nothing Then Return strRetuns
         strUnitID = objProduct.UnitID
         strUnitID2 = objProduct.UnitID2
         Select Case m_strFormType
