@@ -205,6 +205,21 @@ Public Class FormsSplit1Tests
                      End Sub)
     End Sub
 
+    ''' <summary>An employee code that names no employee clears the name beside it as the code box is left.</summary>
+    <Test>
+    Public Sub Order_AnUnknownEmployeeCode_ClearsTheEmployeeName()
+        WithoutStore(Sub()
+                         Using frm = Opened(New frmOrder(FromMenu("frmOrder")))
+                             Click(frm, "btnAdd")
+                             Box(frm, "txtEmployeeName").Text = "S1 someone"
+                             Dim code = Box(frm, "txtEmployeeID")
+                             code.Text = "S1-NO-EMPLOYEE"
+                             Answering(Sub() GetType(Control).GetMethod("OnLeave", Flags).Invoke(code, {EventArgs.Empty}))
+                             Assert.AreEqual(String.Empty, Box(frm, "txtEmployeeName").Text)
+                         End Using
+                     End Sub)
+    End Sub
+
     ''' <summary>The lines of the month's current quotation of the customer: product, quantity, amount.</summary>
     Private Shared Function QuotationLines(customer As String) As String()
         Dim quotation = QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity).Single(Function(q) q.CustomerName = customer)
@@ -260,6 +275,39 @@ Public Class FormsSplit1Tests
             Click(third, "btnExit")
             Click(third, "btnDelete", DialogResult.Yes)
             Assert.IsFalse(QuotationBus.ListByMonthYear(mDateWorking.Month, mDateWorking.Year).Cast(Of QuotationEntity).Any(Function(q) q.CustomerName.StartsWith("S1 customer 4")))
+        End Using
+    End Sub
+
+    ''' <summary>The message boxes act shows (each answered OK), counted.</summary>
+    Private Shared Function BoxesShownBy(act As Action) As Integer
+        Dim shown As New HashSet(Of Form)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray()
+                                       shown.Add(f)
+                                       f.DialogResult = DialogResult.OK
+                                   Next
+                               End Sub
+            t.Start()
+            act()
+            Application.DoEvents()
+        End Using
+        Return shown.Count
+    End Function
+
+    ''' <summary>A quantity typed on a new quotation's line before its product shows no error.</summary>
+    <Test>
+    Public Sub Quotation_AQuantityTypedBeforeTheProduct_ShowsNoError()
+        Using frm = Opened(New frmQuotation(FromMenu("frmQuotation")))
+            Click(frm, "btnAdd")
+            Dim grid = Member(Of DataGridView)(frm, "dgDetail")
+            Raise(grid, "OnEnter", EventArgs.Empty)
+            Assert.AreEqual(0, BoxesShownBy(Sub()
+                                                grid.CurrentCell = grid.Rows(0).Cells("colQuantity")
+                                                grid.BeginEdit(False)
+                                                grid.EditingControl.Text = "2"
+                                                grid.EndEdit()
+                                            End Sub))
         End Using
     End Sub
 
