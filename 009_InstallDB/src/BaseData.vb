@@ -45,12 +45,13 @@ Public Class BaseData
         If Not File.Exists(conFileName) Then Return ""
         Try
             Dim u As New Utility
-            Dim reader As StreamReader = File.OpenText(conFileName)
+            Using reader As StreamReader = File.OpenText(conFileName)
             strServer = u.DecryptMD5(reader.ReadLine, cKey)
             strDatabase = u.DecryptMD5(reader.ReadLine, cKey)
             strUserID = u.DecryptMD5(reader.ReadLine, cKey)
             strPassword = u.DecryptMD5(reader.ReadLine, cKey)
             reader.Close()
+            End Using
             ' For example, the values S, D, U and P give "data source=S;initial catalog=D;user
             ' id=U;Password=P".
             strConnect = "data source=" & strServer & ";initial catalog=" & strDatabase & ";user id=" & strUserID & ";Password=" & strPassword

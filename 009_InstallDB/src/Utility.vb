@@ -50,7 +50,7 @@ Public Class Utility
         Dim tEncrypt As String = ""
         Try
             For iPointSt = 1 To st.Length
-                tEncrypt = tEncrypt & Chr(Asc(Mid(st, iPointSt, 1)) + Asc(Mid(key, iPointSt, 1)))
+                tEncrypt = tEncrypt & Chr((Asc(Mid(st, iPointSt, 1)) + Asc(Mid(key, ((iPointSt - 1) Mod key.Length) + 1, 1))) Mod 256)
             Next
         Catch ex As Exception
             Return "1"
@@ -68,7 +68,7 @@ Public Class Utility
         Dim tDecrypt As String = ""
         Try
             For iPointSt = 1 To st.Length
-                tDecrypt = tDecrypt & Chr(Math.Max(Asc(Mid(st, iPointSt, 1)) - Asc(Mid(key, iPointSt, 1)), 0))
+                tDecrypt = tDecrypt & Chr((Asc(Mid(st, iPointSt, 1)) - Asc(Mid(key, ((iPointSt - 1) Mod key.Length) + 1, 1)) + 256) Mod 256)
             Next
         Catch ex As Exception
             Return "1"
