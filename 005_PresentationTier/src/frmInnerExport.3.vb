@@ -132,7 +132,7 @@ Partial Public Class frmInnerExport
                 Dim objOrder As OrderEntity
                 If .OrderID <> String.Empty Then
                     objOrder = OrderBus.GetItemByKey(.OrderID)
-                    If objOrder.DeliveryStatus = EnumOrderDeliveryStatus.Delivery Then
+                    If Not objOrder Is Nothing AndAlso objOrder.DeliveryStatus = EnumOrderDeliveryStatus.Delivery Then
                         ' A delivered order can be missing from the combo's list. It is added here
                         ' so that setting SelectedValue below can find it.
                         Dim arrDataSource As ArrayList = DirectCast(cboOrder.DataSource, ArrayList)
@@ -271,13 +271,13 @@ Partial Public Class frmInnerExport
                     ' The first detail row with a nonzero unit price decides mdbPrice, and every
                     ' branch below leaves the loop on that row. Rows with a zero price are
                     ' skipped. Any other status stops the search without setting a price.
-                    If objRow(mColInnerExportDetailProductStatus) & String.Empty.ToUpper = EnumProductStatus.PurchaseStatus Or _
-                                                           objRow(mColInnerExportDetailProductStatus) & String.Empty.ToUpper = EnumProductStatus.StorePurchaseStatus Then
+                    If (objRow(mColInnerExportDetailProductStatus) & String.Empty).ToUpper = EnumProductStatus.PurchaseStatus Or _
+                                                           (objRow(mColInnerExportDetailProductStatus) & String.Empty).ToUpper = EnumProductStatus.StorePurchaseStatus Then
 
                         mdbPrice = mGetNumberDouble(objRow(mColInnerExportDetailUnitPrice))
                         Exit For
-                    ElseIf objRow(mColInnerExportDetailImportStatus) & String.Empty.ToUpper = EnumProductStatus.PurchaseStatus Or _
-                                                           objRow(mColInnerExportDetailImportStatus) & String.Empty.ToUpper = EnumProductStatus.StorePurchaseStatus Then
+                    ElseIf (objRow(mColInnerExportDetailImportStatus) & String.Empty).ToUpper = EnumProductStatus.PurchaseStatus Or _
+                                                           (objRow(mColInnerExportDetailImportStatus) & String.Empty).ToUpper = EnumProductStatus.StorePurchaseStatus Then
                         dbTotalTon = mGetNumberDouble(objRow(mColInnerExportDetaiTotalTotQuantity))
                         dbTotalPrice = mGetNumberDouble(objRow(mColInnerExportDetaiPriceBuy))
                         ' With a zero quantity, mdbPrice keeps its old value, but the loop still
