@@ -59,6 +59,8 @@ Public Class frmIncomeVoucherDetail
     End Sub
 
     Private Sub prvPreview()
+        Dim _rptViewer As frmReportViewer = Nothing
+        Dim _mrpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -70,11 +72,10 @@ Public Class frmIncomeVoucherDetail
             Application.DoEvents()
 
             Dim _ds As DataSet
-            Dim _rptViewer As frmReportViewer
             Dim _pathFile As String
             _pathFile = getPath()
             Dim _fileName As String
-            Dim _mrpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            _mrpt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
             _rptViewer = New frmReportViewer
             _ds = New DataSet
             _fileName = String.Empty
@@ -106,6 +107,13 @@ Public Class frmIncomeVoucherDetail
             mShowReportViewer(_mrpt, _pathFile, _rptViewer)
 
         Catch ex As Exception
+            If _rptViewer IsNot Nothing Then
+                _rptViewer.Dispose()
+            End If
+            If _mrpt IsNot Nothing Then
+                _mrpt.Close()
+                _mrpt.Dispose()
+            End If
             mShowException(ex)
         Finally
             ' Hidden rather than closed, so the same waiting form instance is shown again on the
