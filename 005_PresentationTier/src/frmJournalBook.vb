@@ -35,8 +35,8 @@ Public Class frmJournalBook
     Private Sub PrintOut()
         Dim myData As DataSet
         Dim myTitle As String, myReport As String
-        Dim myRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument
-        Dim myfrm As frmReportViewer
+        Dim myRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim myfrm As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing = True Then
                 mFrmWaiting = New frmWaiting : mFrmWaiting.Show()
@@ -66,6 +66,13 @@ Public Class frmJournalBook
             myfrm.CrystalReportViewer1.ReportSource = myRpt
             mShowReportViewer(myRpt, myTitle, myfrm)
         Catch ex As Exception
+            If myfrm IsNot Nothing Then
+                myfrm.Dispose()
+            End If
+            If myRpt IsNot Nothing Then
+                myRpt.Close()
+                myRpt.Dispose()
+            End If
             mShowException(ex)
         Finally
             ' Runs on failure too, so the waiting form never stays visible.
