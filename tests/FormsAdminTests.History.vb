@@ -26,4 +26,23 @@ Partial Public Class FormsAdminTests
         Assert.AreEqual(0, master.Rows.Count)
         frm.Close()
     End Sub
+
+    ''' <summary>
+    ''' frmHistoryVoucher: a voucher kind picked (the customer debts, the 8th of the list) lists
+    ''' that kind's edited vouchers only, not the receipt.
+    ''' </summary>
+    <Test>
+    Public Sub HistoryVoucher_ListsOnlyTheKindPicked()
+        AddReceipt("T9H2", #8/3/2019#, "PT190002", status:=2)
+        AddReceipt("T9H2b", #8/3/2019#, "PT190002", rootID:="T9H2")
+        FromMenu("frmHistoryVoucher")
+        Dim frm = Opened(New frmHistoryVoucher(mItemID))
+        Member(Of ComboBox)(frm, "cboMonth").SelectedValue = "8"
+        Member(Of ComboBox)(frm, "cboYear").SelectedValue = "2019"
+        Dim master = Member(Of DataGridView)(frm, "dgMaster")
+        Assert.AreEqual(1, master.Rows.Count)
+        Member(Of ComboBox)(frm, "cboVoucherType").SelectedIndex = 7
+        Assert.AreEqual(0, master.Rows.Count)
+        frm.Close()
+    End Sub
 End Class
