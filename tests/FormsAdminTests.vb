@@ -411,4 +411,22 @@ Public Class FormsAdminTests
         fromFile.Close()
         Assert.AreEqual("v1", ConfigBus.GetItemByKey("T9KEY").Value)
     End Sub
+
+    ''' <summary>
+    ''' frmFromDataToFile: an export that stops on a table (the purchases, whose actions are hidden
+    ''' strings) shows its error and no "successful" after it.
+    ''' </summary>
+    <Test>
+    Public Sub DataToFile_StoppedExportIsNotReportedSuccessful()
+        Dim folder = IO.Path.Combine(IO.Path.GetTempPath(), "T9data2")
+        If IO.Directory.Exists(folder) Then IO.Directory.Delete(folder, True)
+        IO.Directory.CreateDirectory(folder)
+        Dim toFile = Opened(New frmFromDataToFile())
+        Member(Of FolderBrowserDialog)(toFile, "folderBrowser").SelectedPath = folder
+        Answering(Sub() Click(toFile, "btnSaveFolder"))
+        Answering(Sub() Click(toFile, "btnAccept"))
+        toFile.Close()
+        CollectionAssert.IsNotEmpty(seen)
+        CollectionAssert.DoesNotContain(seen, mGetMessageText("Export data successful", "MsgExportDataSuccessful"))
+    End Sub
 End Class
