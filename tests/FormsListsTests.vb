@@ -289,6 +289,21 @@ Public Class FormsListsTests
         Assert.IsNull(BussinessTier.IncomeBus.GetItemByKey("T15INCO"))
     End Sub
 
+    ''' <summary>frmIncomeList: Delete after a search that found nothing does nothing (no row to remove).</summary>
+    <Test>
+    Public Sub IncomeList_DeleteOnAnEmptySearchDoesNothing()
+        mItemID = "0216"
+        BussinessTier.IncomeBus.AddNew(New EntityTier.IncomeEntity With {.ID = "T15INC2", .Name = "Thu hai"})
+        Dim frm As Form = Open("frmIncomeList")
+        Ctl(Of ComboBox)(frm, "cboSearch").SelectedIndex = 1
+        Ctl(Of TextBox)(frm, "txtSearch").Text = "không có"
+        Click(frm, "btnSearch")
+        CollectionAssert.IsEmpty(Rows(frm))
+        Assert.DoesNotThrow(Sub() Click(frm, "btnDelete"))
+        frm.Close()
+        Assert.IsNotNull(BussinessTier.IncomeBus.GetItemByKey("T15INC2"))
+    End Sub
+
     ''' <summary>
     ''' frmCloseDateList: a closing date added, listed (dd/MM/yyyy) when the form opens again; the row
     ''' selected loads its date, so its "closed" changed and its deletion hit that row, not its neighbour.
@@ -358,6 +373,22 @@ Public Class FormsListsTests
         frm = Open("frmLogo")
         Assert.AreEqual(4, Ctl(Of PictureBox)(frm, "picTopLogo").Image.Width)
         frm.Close()
+    End Sub
+
+    ''' <summary>frmLogo: Edit then Cancel (the exit button) shows the saved picture again.</summary>
+    <Test>
+    Public Sub Logo_CancelShowsTheSavedPictureAgain()
+        mItemID = "0108"
+        Dim frm As Form = Open("frmLogo")
+        Click(frm, "btnEdit")
+        Ctl(Of PictureBox)(frm, "picTopLogo").Image = New Bitmap(5, 3)
+        Click(frm, "btnEdit")
+        Click(frm, "btnEdit")
+        Click(frm, "btnExit")
+        Dim shown As Image = Ctl(Of PictureBox)(frm, "picTopLogo").Image
+        frm.Close()
+        Assert.IsNotNull(shown)
+        Assert.AreEqual(5, shown.Width)
     End Sub
 
     ''' <summary>frmConfig: a value edited in the grid and saved is there when the form opens again.</summary>
