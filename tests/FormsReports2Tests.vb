@@ -120,6 +120,35 @@ Public Class FormsReports2Tests
         Assert.AreEqual({9D, 11D}, Values(remind, "CloseQty", "ImportQty"))
     End Sub
 
+    ''' <summary>
+    ''' frmInventorySummary by product, R2-S picked under Some: the stock of the picked store only,
+    ''' not of CH01 (the user's other store, which holds R2-P2).
+    ''' </summary>
+    <Test>
+    Public Sub Inventory_ByProductOfTheStoresPicked()
+        ProductBus.AddNew(New ProductEntity With {.ID = "R2-P2", .Name = "R2 product 2", .UnitID = "KG"})
+        InventoriesBus.AddNew(New InventoriesEntity With {.StoreID = "CH01", .ProductID = "R2-P2", .Year = 2042, .Code = "", .OpenQty = 1, .OpenAmt = 10})
+        Dim byProduct As DataTable = Report("frmInventorySummary", Sub(f)
+                                                                       Ctl(Of RadioButton)(f, "radProduct").Checked = True
+                                                                       PickStore(f)
+                                                                   End Sub)
+        Assert.AreEqual({"R2-P"}, byProduct.Rows.Cast(Of DataRow).Select(Function(r) r("ma_hang").ToString()).ToArray())
+    End Sub
+
+    ''' <summary>Clicks Some and ticks store S in the store chooser it opens.</summary>
+    Private Shared Sub PickStore(frm As Form)
+        Using t As New Timer With {.Interval = 200}
+            AddHandler t.Tick, Sub()
+                                   Dim chooser As frmStoreChoice = Application.OpenForms.OfType(Of frmStoreChoice)().FirstOrDefault(Function(f) f.Visible)
+                                   If chooser Is Nothing Then Return
+                                   chooser.Controls.OfType(Of ListView)().Single().Items.Cast(Of ListViewItem).Single(Function(i) i.Text = S).Checked = True
+                                   CType(chooser.AcceptButton, Button).PerformClick()
+                               End Sub
+            t.Start()
+            Ctl(Of RadioButton)(frm, "radSome").PerformClick()
+        End Using
+    End Sub
+
     ''' <summary>Revenue 150, cost 50; what is left to pay on each sale; the look-up's grid; the order to deliver.</summary>
     <Test>
     Public Sub Sales_TotalsByProductAndCustomer()
