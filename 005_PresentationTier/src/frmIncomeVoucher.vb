@@ -682,10 +682,10 @@ Public Class frmIncomeVoucher
         SetEnableText(Me.strFormMode)
         Me.strCustomerID = String.Empty
 
-        Me.cleanText()
-
         Me.intMonthPiking = dtpThang.Value.Month
         Me.intYearPiking = dtpThang.Value.Year
+
+        Me.cleanText()
 
 
         loadGridByMonthYear(dtpThang.Value.Month, dtpThang.Value.Year)
