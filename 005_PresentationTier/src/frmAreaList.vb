@@ -432,7 +432,7 @@ Public Class frmAreaList
     End Sub
     '13/12/2008 Dùng search khi nhấn enter ở cái textbox search
     Private Sub txtSearch_KeyDown_Enter(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And strTag = "LIST" Then
             ' After a search from the keyboard, focus moves to the first result.
             btnSearch_Click(sender, e)
             If lsvList.Items.Count > 0 Then

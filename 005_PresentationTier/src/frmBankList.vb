@@ -364,7 +364,7 @@ Public Class frmBankList
     End Sub
 
     Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If (e.KeyCode = Keys.Enter) Then
+        If (e.KeyCode = Keys.Enter) And status = Language.mStrBtnSearchNoLang Then
             btnSearch_Click(sender, e)
             If Me.lsvList.Items.Count > 0 Then
                 Me.lsvList.Focus()

@@ -403,7 +403,7 @@ Public Class frmBranchList
     End Sub
 
     Private Sub txtSearch_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And m_mode = g.NEW_ITEM Then
             Me.btnSearch_Click(sender, e)
             ' Selecting the first row here covers the full-list reload, which leaves nothing
             ' selected.

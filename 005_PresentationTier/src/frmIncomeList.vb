@@ -452,7 +452,7 @@ Public Class frmIncomeList
 
     'Search:
     Private Sub txtSearch_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtSearch.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter And btnSearch.Enabled = True Then
 
             cmdSearch_Click(sender, e)
 
