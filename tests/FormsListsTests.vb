@@ -253,6 +253,34 @@ Public Class FormsListsTests
         Assert.AreEqual("Giao buổi sáng", BussinessTier.VendorBus.GetItemByKey("T15VN").Note)
     End Sub
 
+    ''' <summary>frmCustomerList: a customer shown, edited and saved keeps its note.</summary>
+    <Test>
+    Public Sub CustomerList_EditKeepsTheNote()
+        BussinessTier.CustomerBus.AddNew(New EntityTier.CustomerEntity With {.ID = "T15CN", .Name = "Khách hàng", .Note = "Giao buổi sáng"})
+        mItemID = "0210"
+        Dim frm As Form = Open("frmCustomerList")
+        SelectRow(frm, "T15CN")
+        Click(frm, "btnEdit")
+        Ctl(Of TextBox)(frm, "txtName").Text = "Khách hàng mới"
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        frm.Close()
+        Assert.AreEqual("Giao buổi sáng", BussinessTier.CustomerBus.GetItemByKey("T15CN").Note)
+    End Sub
+
+    ''' <summary>frmEmployeeList: an employee shown, edited and saved keeps its note.</summary>
+    <Test>
+    Public Sub EmployeeList_EditKeepsTheNote()
+        BussinessTier.EmployeeBus.AddNew(New EntityTier.EmployeeEntity With {.ID = "T15EN", .Name = "Nhân viên", .Note = "Giao buổi sáng"})
+        mItemID = "0213"
+        Dim frm As Form = Open("frmEmployeeList")
+        SelectRow(frm, "T15EN")
+        Click(frm, "btnEdit")
+        Ctl(Of TextBox)(frm, "txtName").Text = "Nhân viên mới"
+        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        frm.Close()
+        Assert.AreEqual("Giao buổi sáng", BussinessTier.EmployeeBus.GetItemByKey("T15EN").Note)
+    End Sub
+
     ''' <summary>frmVendorList: after a vendor is added, Edit then Cancel shows it again, so Delete deletes it, not the vendor shown before.</summary>
     <Test>
     Public Sub VendorList_DeleteAfterAddEditCancelDeletesTheAddedVendor()

@@ -409,6 +409,7 @@ Partial Public Class frmCustomerList
         txtEmail.Text = mObjectList.Email
         txtFax.Text = mObjectList.Fax
         txtName.Text = mObjectList.Name
+        txtNote.Text = mObjectList.Note
         txtTaxCode.Text = mObjectList.TaxCode
         txtTel.Text = mObjectList.Tel
         chkNoPrintDebt.Checked = mObjectList.NoPrintDebt

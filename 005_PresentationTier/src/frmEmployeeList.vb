@@ -345,8 +345,8 @@ Public Class frmEmployeeList
             mSetIconButton(btnEdit, 1)
             mSetIconButton(btnExit, 1)
 
-            ' Clearing first matters because selectItemOfListView never sets txtNote. Without it,
-            ' the note typed during the edit would stay on screen.
+            ' Clearing first drops what was typed during the edit; selectItemOfListView then shows
+            ' the stored values, the note among them.
             clearDetailInfo()
             selectItemOfListView(_strIDTmp)
             If lsvEmployeeList.Items.Count > 0 Then
@@ -556,7 +556,7 @@ Public Class frmEmployeeList
     End Sub  'AddOrUpdate
 
     ''' <summary>
-    ''' txtNote is cleared here too, since selectItemOfListView never sets it.
+    ''' txtNote is cleared here too.
     ''' </summary>
     Private Sub clearDetailInfo()
         Me.txtID.Text = String.Empty
@@ -570,7 +570,7 @@ Public Class frmEmployeeList
     End Sub
 
     ''' <summary>
-    ''' An empty ID leaves the fields untouched. txtNote is never filled here.
+    ''' An empty ID leaves the fields untouched.
     ''' </summary>
     Private Sub selectItemOfListView(ByVal _strID As String)
 
@@ -585,6 +585,7 @@ Public Class frmEmployeeList
         Me.txtEmail.Text = objEmp.Email
         Me.txtFax.Text = objEmp.Fax
         Me.txtName.Text = objEmp.Name
+        Me.txtNote.Text = objEmp.Note
         Me.txtTaxCode.Text = objEmp.TaxCode
         Me.txtTel.Text = objEmp.Tel
     End Sub
