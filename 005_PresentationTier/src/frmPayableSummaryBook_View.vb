@@ -281,10 +281,10 @@ Public Class frmPayableSummaryBook_View
             ' Clear keeps the schema and the grid binding, so ImportRow can refill the same table
             ' the grid already shows.
             mDTShow.Clear()
-            ' Single quotes are doubled so a name with an apostrophe does not break the filter
-            ' expression. No wildcard is added, so the text must match a whole name unless it
-            ' contains LIKE wildcards itself.
-            Dim strRowFinds As DataRow() = mDTAll_ReportData.Select("Name like '" & txtObjectName.Text.Replace("'", "''") & "'")
+            ' Single quotes are doubled and LIKE wildcard characters are bracketed so a name with
+            ' an apostrophe or a bracket does not break the filter expression. No wildcard is
+            ' added, so the text must match a whole name.
+            Dim strRowFinds As DataRow() = mDTAll_ReportData.Select("Name like '" & mEscapeLikeText(txtObjectName.Text.Replace("'", "''")) & "'")
 
             Dim dr As DataRow
             For Each dr In strRowFinds
@@ -364,6 +364,19 @@ Public Class frmPayableSummaryBook_View
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Call DataShow_Bind()
     End Sub
+
+    ' Brackets LIKE's wildcard characters so the typed text matches as it is.
+    Private Function mEscapeLikeText(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
 
     Private Sub cboStorebind()
         '-- #+1: LOAD STORE
