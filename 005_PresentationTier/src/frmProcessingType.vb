@@ -473,6 +473,7 @@ Public Class frmProcessingType
     Private Sub ExportExcel()
         Dim xlWorkBook As Excel.Workbook = Nothing
         Dim xlApp As New Excel.ApplicationClass
+        Dim bSysInfoSet As Boolean = False
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -505,6 +506,7 @@ Public Class frmProcessingType
 
             'STEP 2: Open file, fill data
             mSetSystemInfo_E()
+            bSysInfoSet = True
 
             'START EXCEL AND GET APPLICATION OBJECT
             xlWorkBook = xlApp.Workbooks.Open(strFilePath)
@@ -554,6 +556,7 @@ Public Class frmProcessingType
             mSetSystemInfo_V()
 
         Catch ex As Exception
+            If bSysInfoSet Then mSetSystemInfo_V()
             If xlWorkBook IsNot Nothing Then
                 xlWorkBook.Close(False)
                 mReleaseComObject(xlWorkBook)

@@ -16,6 +16,7 @@ Partial Public Class frmProductList
     Private Sub ExportProductsToExcel()
         Dim excelApp As New Excel.ApplicationClass
         Dim oWb As Excel.Workbook
+        Dim bSysInfoSet As Boolean = False
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -48,6 +49,7 @@ Partial Public Class frmProductList
             End If
 
             mSetSystemInfo_E()
+            bSysInfoSet = True
             oWb = excelApp.Workbooks.Open(strFileExcel)
             Dim Wssama As Excel.Worksheet
             Wssama = oWb.ActiveSheet
@@ -86,6 +88,7 @@ Partial Public Class frmProductList
             System.Diagnostics.Process.Start(strFileExcel)
             mSetSystemInfo_V()
         Catch ex As Exception
+            If bSysInfoSet Then mSetSystemInfo_V()
             Try
                 If oWb IsNot Nothing Then
                     oWb.Close(False)

@@ -299,6 +299,7 @@ Public Class frmProductSalePrice
     Private Sub ExcelToSQL()
         Dim excelApp As New Excel.ApplicationClass
         Dim excelWorkbook As Excel.Workbook = Nothing
+        Dim bSysInfoSet As Boolean = False
         Try
 #Region "Declare"
 
@@ -341,6 +342,7 @@ Public Class frmProductSalePrice
                 Exit Sub
             End If
             Call mSetSystemInfo_E()
+            bSysInfoSet = True
             excelWorkbook = excelApp.Workbooks.Open(FullFileName)   'open excel fine de ghi
             excelWorksheet = excelWorkbook.ActiveSheet
             strNameSheet = String.Empty
@@ -378,6 +380,7 @@ Public Class frmProductSalePrice
             System.Diagnostics.Process.Start(FullFileName)
             Call mSetSystemInfo_V()
         Catch ex As Exception
+            If bSysInfoSet Then Call mSetSystemInfo_V()
             If excelWorkbook IsNot Nothing Then
                 excelWorkbook.Close(False)
                 mReleaseComObject(excelWorkbook)
