@@ -44,6 +44,8 @@ Public Class frmOldDebt_Customer
     
     'the Report OldDebt
     Private Sub btnPrint_Click()
+        Dim lRpt_Report_OldDebt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim lFrm_ReportViewer As frmReportViewer = Nothing
         Try
             ' Shows the waiting form before the closing receivable refresh and the report queries,
             ' so it is visible during the slow steps.
@@ -53,8 +55,8 @@ Public Class frmOldDebt_Customer
             BussinessTier.GlobalBus.UpdateCloseReceivable(datToDate.Value.Month, datToDate.Value.Year)
 
             Dim lStrDestination As String = Get_RadioCheck()
-            Dim lRpt_Report_OldDebt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim lFrm_ReportViewer As New frmReportViewer
+            lRpt_Report_OldDebt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            lFrm_ReportViewer = New frmReportViewer
             Dim ldst_Report As New DataSet
             Dim lstrSelrpt As String = String.Empty
 
@@ -76,6 +78,8 @@ Public Class frmOldDebt_Customer
             Call SMmodule.SMmodule.mShowReportViewer(lRpt_Report_OldDebt, lStrDestination, lFrm_ReportViewer)
 
         Catch ex As Exception
+            If lFrm_ReportViewer IsNot Nothing Then lFrm_ReportViewer.Dispose()
+            If lRpt_Report_OldDebt IsNot Nothing Then lRpt_Report_OldDebt.Close() : lRpt_Report_OldDebt.Dispose()
             SMmodule.SMmodule.mShowException(ex)
         Finally
             ' Runs on success and on failure, so the waiting form never stays on screen; it is

@@ -155,6 +155,8 @@ Public Class frmAdvanceDetailBook
 
 #Region " Execute Report "
     Private Sub ExecreportAdvanceDetailBook()
+        Dim cr As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frm As frmReportViewer = Nothing
         Try
             If SMmodule.mFrmWaiting Is Nothing Then
                 SMmodule.mFrmWaiting = New frmWaiting
@@ -166,8 +168,8 @@ Public Class frmAdvanceDetailBook
             Application.DoEvents()
 
             Dim titleReport As String = GetReportTitleName()
-            Dim cr As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim frm As New frmReportViewer
+            cr = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            frm = New frmReportViewer
 
             '1. Add Relation table and other object such as Formulas and Parameters
             Dim dsRpt As New DataSet
@@ -188,6 +190,8 @@ Public Class frmAdvanceDetailBook
             frm.CrystalReportViewer1.ReportSource = cr
             SMmodule.mShowReportViewer(cr, titleReport, frm)
         Catch ex As Exception
+            If frm IsNot Nothing Then frm.Dispose()
+            If cr IsNot Nothing Then cr.Close() : cr.Dispose()
             SMmodule.mShowException(ex)
         Finally
             ' Runs on success and failure alike, so the waiting form never stays on screen.

@@ -80,7 +80,7 @@ Public Class frmApportionCostDetailBook
             Dim toYear As Integer
             Dim strFor As String
             Dim i As Integer
-            Dim frm As frmReportViewer
+            Dim frm As frmReportViewer = Nothing
 
             Try
                 If mFrmWaiting Is Nothing Then
@@ -127,6 +127,7 @@ Public Class frmApportionCostDetailBook
                 mShowReportViewer(mrptApportionCostDetailBook, strFor, frm)
 
             Catch ex As Exception
+                If frm IsNot Nothing Then frm.Dispose()
                 mShowException(ex)
             End Try
         Finally

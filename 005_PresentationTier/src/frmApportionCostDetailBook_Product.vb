@@ -87,6 +87,7 @@ Public Class frmApportionCostDetailBook_Product
 #Region "Function And Handle Rettmlls"
 
     Private Sub mShowReport()
+        Dim frm As frmReportViewer = Nothing
         Try
 
             If mFrmWaiting Is Nothing Then
@@ -106,7 +107,7 @@ Public Class frmApportionCostDetailBook_Product
                 curFromMonth = curFromMonth.AddMonths(1)
             Loop
             Dim report As String = mGetDetailChoice()
-            Dim frm As New frmReportViewer
+            frm = New frmReportViewer
             Dim ds As New DataSet
 
             ' Each table is copied because a DataTable can belong to only one DataSet.
@@ -136,6 +137,7 @@ Public Class frmApportionCostDetailBook_Product
             frm.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, report, frm)
         Catch ex As Exception
+            If frm IsNot Nothing Then frm.Dispose()
             mShowException(ex)
         Finally
             ' Hidden rather than disposed so that the next run reuses the same waiting form.

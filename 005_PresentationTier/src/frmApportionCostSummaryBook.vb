@@ -86,10 +86,10 @@ Public Class frmApportionCostSummaryBook
 #Region "Call Report"
     Private Sub mCallReport()
         'Call report
+        Dim myReportViewer As frmReportViewer = Nothing
         Try
 
             Dim myDataSet As DataSet
-            Dim myReportViewer As frmReportViewer
             Dim strDetailReport As String
             Dim i As Integer
             Dim mFromMonth As Integer
@@ -136,6 +136,7 @@ Public Class frmApportionCostSummaryBook
             myReportViewer.CrystalReportViewer1.ReportSource = myRpt
             mShowReportViewer(myRpt, strDetailReport, myReportViewer)
         Catch ex As Exception
+            If myReportViewer IsNot Nothing Then myReportViewer.Dispose()
             mShowException(ex)
         Finally
             If mFrmWaiting IsNot Nothing Then mFrmWaiting.Hide()

@@ -55,6 +55,8 @@ Public Class frmCashBook
 #Region "------ Other Sub ------"
     Private Sub PrintReport()
 
+        Dim RptDocO As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim Frm As frmReportViewer = Nothing
         Try
 
             If mFrmWaiting Is Nothing Then
@@ -71,8 +73,8 @@ Public Class frmCashBook
 
             Dim strFilePath As String
             strFilePath = PrintoutOK()
-            Dim RptDocO As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim Frm As New frmReportViewer
+            RptDocO = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Frm = New frmReportViewer
             Dim dtsReport As New DataSet
 
             ' First
@@ -88,6 +90,8 @@ Public Class frmCashBook
             mShowReportViewer(RptDocO, strFilePath, Frm)
 
         Catch ex As Exception
+            If Frm IsNot Nothing Then Frm.Dispose()
+            If RptDocO IsNot Nothing Then RptDocO.Close() : RptDocO.Dispose()
             mShowException(ex)
         Finally
             ' Only hidden, not closed, because the same waiting form is reused on the next print.

@@ -77,6 +77,8 @@ Public Class frmCashInBank
 #Region "Method Listing"
 
     Private Sub PrintReport()
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frm As frmReportViewer = Nothing
         Try
             ' The waiting form is reused across prints. DoEvents lets it paint before the report
             ' query blocks the UI thread.
@@ -89,8 +91,8 @@ Public Class frmCashInBank
             Application.DoEvents()
 
             Dim _strFormulaGrouping As String = Me.GetStrGrouping()
-            Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim frm As New frmReportViewer
+            rpt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            frm = New frmReportViewer
             Dim ds As New DataSet
             Dim strReportFile As String = String.Empty
             ' Tables are copied because DataSet.Tables.Add throws if a table already belongs to
@@ -105,6 +107,8 @@ Public Class frmCashInBank
             frm.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, _strFormulaGrouping, frm)
         Catch ex As Exception
+            If frm IsNot Nothing Then frm.Dispose()
+            If rpt IsNot Nothing Then rpt.Close() : rpt.Dispose()
             mShowException(ex)
         Finally
             ' Hidden in Finally so a failed load never leaves the waiting form on screen.

@@ -49,6 +49,8 @@ Public Class frmContractorPaidDetailBook
         retContractorID = frmChoice.retContractorID
     End Sub
     Private Sub Preview()
+        Dim crp As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim viewer As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then 'Process running, waiting help...
                 mFrmWaiting = New frmWaiting
@@ -62,8 +64,8 @@ Public Class frmContractorPaidDetailBook
             ' any data is read, so the report reflects current closings.
             BussinessTier.GlobalBus.UpdateClosePayable(datToDate.Value.Month, datToDate.Value.Year)
             Dim PrintChoice As String = GetPrintChoice()
-            Dim crp As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim viewer As New frmReportViewer
+            crp = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            viewer = New frmReportViewer
             Dim ds As New DataSet
             Dim ReportFile As String = String.Empty
             Dim strRpt As String = String.Empty
@@ -98,6 +100,8 @@ Public Class frmContractorPaidDetailBook
             mShowReportViewer(crp, PrintChoice, viewer)
             Exit Sub
         Catch ex As Exception
+            If viewer IsNot Nothing Then viewer.Dispose()
+            If crp IsNot Nothing Then crp.Close() : crp.Dispose()
             Call mShowException(ex)
         Finally
             If Not mFrmWaiting Is Nothing Then

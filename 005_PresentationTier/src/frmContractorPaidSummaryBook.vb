@@ -63,6 +63,8 @@ Public Class frmContractorPaidSummaryBook
 
 #Region "Function"
     Private Sub Print()
+        Dim _Report As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim _FrmReportViewer As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New PresentationTier.frmWaiting
@@ -78,8 +80,8 @@ Public Class frmContractorPaidSummaryBook
             GlobalBus.UpdateClosePayable(datToDate.Value.Month, datToDate.Value.Year)
 
             Dim _StrOption As String = GetRadioChoice()
-            Dim _Report As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim _FrmReportViewer As New frmReportViewer
+            _Report = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            _FrmReportViewer = New frmReportViewer
 
             Dim _Dset As New DataSet
 
@@ -116,6 +118,8 @@ Public Class frmContractorPaidSummaryBook
                 mShowReportViewer(_Report, _StrOption, _FrmReportViewer)
             End If
         Catch ex As Exception
+            If _FrmReportViewer IsNot Nothing Then _FrmReportViewer.Dispose()
+            If _Report IsNot Nothing Then _Report.Close() : _Report.Dispose()
             mShowException(ex)
         Finally
             ' Runs on success and on failure, so the waiting form is never left on screen.

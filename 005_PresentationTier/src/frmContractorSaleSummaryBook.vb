@@ -61,6 +61,8 @@ Public Class frmContractorSaleSummaryBook
 
 #Region "printing process"
     Private Sub mPrint()
+        Dim _rpt As ReportDocument = Nothing
+        Dim _frmView As frmReportViewer = Nothing
         Try
             ' The waiting form is shared and only hidden in Finally, so it is shown again on later
             ' prints instead of being recreated.
@@ -76,8 +78,8 @@ Public Class frmContractorSaleSummaryBook
             ' before the report data is read, so the report sees the updated closing.
             BussinessTier.GlobalBus.UpdateClosePayable(datToDate.Value.Month, datToDate.Value.Year)
             Dim _formulaBalance As String = mGetPrintFormulaBalance()
-            Dim _rpt As New ReportDocument
-            Dim _frmView As New frmReportViewer
+            _rpt = New ReportDocument
+            _frmView = New frmReportViewer
             Dim _ds As New DataSet
             Dim _rptFilePath As String = String.Empty
             Dim _orderByFieldName As String = String.Empty
@@ -98,6 +100,8 @@ Public Class frmContractorSaleSummaryBook
             _frmView.CrystalReportViewer1.ReportSource = _rpt
             mShowReportViewer(_rpt, _formulaBalance, _frmView)
         Catch ex As Exception
+            If _frmView IsNot Nothing Then _frmView.Dispose()
+            If _rpt IsNot Nothing Then _rpt.Close() : _rpt.Dispose()
             mShowException(ex)
         Finally
             If Not mFrmWaiting Is Nothing Then

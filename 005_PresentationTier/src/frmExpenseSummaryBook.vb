@@ -60,6 +60,8 @@ Public Class frmExpenseSummaryBook
 #End Region
 
     Private Sub btnExit_Click()
+        Dim rpt As ReportDocument = Nothing
+        Dim frmView As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -75,8 +77,8 @@ Public Class frmExpenseSummaryBook
             UpdateClosePayable(updateMonth, datToDate.Value.Year)
             Dim commandStr As String = GetconditionPrintOut()
 
-            Dim rpt As New ReportDocument
-            Dim frmView As New frmReportViewer
+            rpt = New ReportDocument
+            frmView = New frmReportViewer
             Dim ds As New DataSet
             Dim rptName As String = String.Empty
             Dim whatFilter As String = String.Empty
@@ -107,6 +109,8 @@ Public Class frmExpenseSummaryBook
             frmView.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, commandStr, frmView)
         Catch ex As Exception
+            If frmView IsNot Nothing Then frmView.Dispose()
+            If rpt IsNot Nothing Then rpt.Close() : rpt.Dispose()
             mShowException(ex)
         Finally
             ' Hidden, not disposed, so the next print can reuse it, whether or not it failed.

@@ -61,6 +61,8 @@ Public Class frmImportDetailBook
     End Sub
 
     Private Sub print_report()
+        Dim myReportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim myReport As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -73,8 +75,8 @@ Public Class frmImportDetailBook
 
             Dim mRptDesc As String = String.Empty
             Dim mOutputPrint As String = Get_OutputPrint() 'print to
-            Dim myReportDocument As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim myReport As New frmReportViewer
+            myReportDocument = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            myReport = New frmReportViewer
             Dim myDataSet As New DataSet
 
             ' Each table is copied because a DataTable can belong to only one DataSet. The company
@@ -138,6 +140,8 @@ Public Class frmImportDetailBook
             If mFrmWaiting IsNot Nothing Then
                 mFrmWaiting.Hide()
             End If
+            If myReport IsNot Nothing Then myReport.Dispose()
+            If myReportDocument IsNot Nothing Then myReportDocument.Close() : myReportDocument.Dispose()
             mShowException(ex)
         End Try
     End Sub

@@ -68,6 +68,8 @@ Public Class frmIncomeStatement
     ''' the report over the whole range.
     ''' </summary>
     Private Sub PrintReport()
+        Dim rptIncomeStatement As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frmReportViewer As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting()
@@ -82,8 +84,8 @@ Public Class frmIncomeStatement
             Call GlobalBus.UpdateCloseInventories(datToDate.Value.Month, datToDate.Value.Year)
 
             Dim RptName As String = GetPrintType()
-            Dim rptIncomeStatement As New CrystalDecisions.CrystalReports.Engine.ReportDocument()
-            Dim frmReportViewer As New frmReportViewer()
+            rptIncomeStatement = New CrystalDecisions.CrystalReports.Engine.ReportDocument()
+            frmReportViewer = New frmReportViewer()
             Dim ds As New DataSet()
 
             Dim report As String = String.Empty
@@ -110,6 +112,8 @@ Public Class frmIncomeStatement
             mShowReportViewer(rptIncomeStatement, RptName, frmReportViewer)
 
         Catch ex As Exception
+            If frmReportViewer IsNot Nothing Then frmReportViewer.Dispose()
+            If rptIncomeStatement IsNot Nothing Then rptIncomeStatement.Close() : rptIncomeStatement.Dispose()
             mShowException(ex)
         Finally
             ' Runs on success and failure. The form is hidden, not disposed, so the next print

@@ -62,6 +62,8 @@ Public Class frmIncomeStatement_Date
     End Sub
 
     Private Sub PrintReport()
+        Dim rptDocument As ReportDocument = Nothing
+        Dim frmViewer As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting()
@@ -77,8 +79,8 @@ Public Class frmIncomeStatement_Date
             GlobalBus.UpdateCloseInventories(datToDate.Value.Month, datToDate.Value.Year)
             Dim strPrintType As String = GetPrintType()
 
-            Dim rptDocument As New ReportDocument
-            Dim frmViewer As New frmReportViewer
+            rptDocument = New ReportDocument
+            frmViewer = New frmReportViewer
             Dim dtsReports As New DataSet()
 
             Dim strReportFileName As String = String.Empty
@@ -108,6 +110,8 @@ Public Class frmIncomeStatement_Date
             frmViewer.CrystalReportViewer1.ReportSource = rptDocument
             mShowReportViewer(rptDocument, strPrintType, frmViewer)
         Catch ex As Exception
+            If frmViewer IsNot Nothing Then frmViewer.Dispose()
+            If rptDocument IsNot Nothing Then rptDocument.Close() : rptDocument.Dispose()
             mShowException(ex)
         Finally
             ' Hides the shared waiting form even when the report fails. It is kept for reuse.

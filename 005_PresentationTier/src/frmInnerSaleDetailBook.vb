@@ -57,6 +57,8 @@ Public Class frmInnerSaleDetailBook
 
 #Region "Private void PrintReport"
     Private Sub PrintReport()
+        Dim objReport As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frmView As frmReportViewer = Nothing
         Try
             ' The waiting form is created once and reused; this method hides it only when an
             ' exception is caught.
@@ -74,8 +76,8 @@ Public Class frmInnerSaleDetailBook
             Dim strFileNameResource As String = String.Empty
 
             Dim strTitle As String = mGetRptTitle()
-            Dim objReport As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim frmView As New frmReportViewer
+            objReport = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            frmView = New frmReportViewer
             Dim ds As New DataSet
 
             ' Each table is added as a copy because a DataTable can belong to only one DataSet.
@@ -115,6 +117,8 @@ Public Class frmInnerSaleDetailBook
             If mFrmWaiting IsNot Nothing Then
                 mFrmWaiting.Hide()
             End If
+            If frmView IsNot Nothing Then frmView.Dispose()
+            If objReport IsNot Nothing Then objReport.Close() : objReport.Dispose()
             mShowException(ex)
         End Try
     End Sub

@@ -48,6 +48,8 @@ Public Class frmInventoryDetail
     ''' waiting form is hidden either way.
     ''' </summary>
     Private Sub mTake_Report()
+        Dim mReport As ReportDocument = Nothing
+        Dim frmReportViewer As frmReportViewer = Nothing
         Try
             ' The waiting form is shared through SMmodule and only hidden afterwards, so later
             ' calls reuse the same instance.
@@ -66,8 +68,8 @@ Public Class frmInventoryDetail
 
             Dim mReportName As String = String.Empty
             Dim mDetailLine As String = mTime_Of_Report()
-            Dim mReport As New ReportDocument
-            Dim frmReportViewer As New frmReportViewer
+            mReport = New ReportDocument
+            frmReportViewer = New frmReportViewer
             Dim ds As New DataSet
             ' The company info table for the chosen range goes in first. The report data table is
             ' added after it, and both reach the report through SetDataSource.
@@ -168,6 +170,8 @@ Public Class frmInventoryDetail
             frmReportViewer.CrystalReportViewer1.ReportSource = mReport
             SMmodule.mShowReportViewer(mReport, mDetailLine, frmReportViewer)
         Catch ex As Exception
+            If frmReportViewer IsNot Nothing Then frmReportViewer.Dispose()
+            If mReport IsNot Nothing Then mReport.Close() : mReport.Dispose()
             SMmodule.mShowException(ex)
 
         Finally

@@ -65,6 +65,8 @@ Public Class frmInventorySummary
         PrintReport()
     End Sub
     Private Sub PrintReport()
+        Dim mRpt As ReportDocument = Nothing
+        Dim mFrmViewRpt As frmReportViewer = Nothing
         Try
             ' A single waiting form is created once and shown again on later prints. Here it is
             ' hidden only when printing fails.
@@ -83,8 +85,8 @@ Public Class frmInventorySummary
             ''Init variable
             Dim mReportRecord As DataTable
             Dim myDataSet As New DataSet
-            Dim mRpt As New ReportDocument
-            Dim mFrmViewRpt As New frmReportViewer
+            mRpt = New ReportDocument
+            mFrmViewRpt = New frmReportViewer
             Dim mReportHeader As String = String.Empty
             Dim mReportCaption As String = String.Empty
             ' Fill Data
@@ -176,6 +178,8 @@ Public Class frmInventorySummary
             mShowReportViewer(mRpt, mReportCaption, mFrmViewRpt)
         Catch ex As Exception
             If Not mFrmWaiting Is Nothing Then mFrmWaiting.Hide()
+            If mFrmViewRpt IsNot Nothing Then mFrmViewRpt.Dispose()
+            If mRpt IsNot Nothing Then mRpt.Close() : mRpt.Dispose()
             mShowException(ex)
         End Try
     End Sub

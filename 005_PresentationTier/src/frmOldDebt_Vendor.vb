@@ -39,6 +39,8 @@ Public Class frmOldDebt_Vendor
     End Sub
 
     Private Sub PrintPayableIncurredDateDetail()
+        Dim ReportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frmViewReportTmp As PresentationTier.frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -56,8 +58,8 @@ Public Class frmOldDebt_Vendor
             Dim TitleRpt As String
             TitleRpt = GetReportTitlePrintChoice()
 
-            Dim ReportDocument As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim frmViewReportTmp As New PresentationTier.frmReportViewer
+            ReportDocument = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            frmViewReportTmp = New PresentationTier.frmReportViewer
             Dim ds As New DataSet
             Dim NameReport As String = String.Empty
 
@@ -77,6 +79,8 @@ Public Class frmOldDebt_Vendor
             mShowReportViewer(ReportDocument, TitleRpt, frmViewReportTmp)
 
         Catch ex As Exception
+            If frmViewReportTmp IsNot Nothing Then frmViewReportTmp.Dispose()
+            If ReportDocument IsNot Nothing Then ReportDocument.Close() : ReportDocument.Dispose()
             mShowException(ex)
         Finally
             ' Hidden in Finally so the waiting form also goes away when the report fails. It is

@@ -46,6 +46,8 @@ Public Class frmPayableDetailBook
         mVendorID = frm.retVendorID
     End Sub
     Private Sub mPrint()
+        Dim cRpt As ReportDocument = Nothing
+        Dim oFrm As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -60,8 +62,8 @@ Public Class frmPayableDetailBook
             ' tables fetched below see current balances.
             Call GlobalBus.UpdateClosePayable(datToDate.Value.Month, datToDate.Value.Year)
             Dim pOutput As String = ltOutputType()
-            Dim cRpt As New ReportDocument
-            Dim oFrm As New frmReportViewer
+            cRpt = New ReportDocument
+            oFrm = New frmReportViewer
             Dim ds As New DataSet
 
             Dim sSubReportPath As String = String.Empty
@@ -106,6 +108,8 @@ Public Class frmPayableDetailBook
             oFrm.CrystalReportViewer1.ReportSource = cRpt
             mShowReportViewer(cRpt, pOutput, oFrm)
         Catch ex As Exception
+            If oFrm IsNot Nothing Then oFrm.Dispose()
+            If cRpt IsNot Nothing Then cRpt.Close() : cRpt.Dispose()
             mShowException(ex)
         Finally
             If Not mFrmWaiting Is Nothing Then mFrmWaiting.Hide()

@@ -491,6 +491,8 @@ Public Class frmPayableDetailBook_View
         frmPayableDetailBook_Report()
     End Sub
     Private Sub frmPayableDetailBook_Report()
+        Dim reportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frm As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -502,10 +504,9 @@ Public Class frmPayableDetailBook_View
             ' Finally hides it even when loading fails.
             Application.DoEvents()
             Dim myDataSet As DataSet
-            Dim frm As frmReportViewer
             Dim strTitle As String = "Sổ chi tiết tài khoản"
             Dim strRPTName As String
-            Dim reportDocument As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            reportDocument = New CrystalDecisions.CrystalReports.Engine.ReportDocument
             frm = New frmReportViewer
             myDataSet = New DataSet
             strRPTName = String.Empty
@@ -527,6 +528,8 @@ Public Class frmPayableDetailBook_View
             mShowReportViewer(reportDocument, "screen", frm)
 
         Catch ex As Exception
+            If frm IsNot Nothing Then frm.Dispose()
+            If reportDocument IsNot Nothing Then reportDocument.Close() : reportDocument.Dispose()
             mShowException(ex)
         Finally
             If Not mFrmWaiting Is Nothing Then

@@ -76,6 +76,8 @@ Public Class frmPayableSummaryBook
 
 #Region "Form's Private Functions."
     Private Sub btnPrintClick()
+        Dim _reportDoc As ReportDocument = Nothing
+        Dim _frm As frmReportViewer = Nothing
         Try
             If SMmodule.mFrmWaiting Is Nothing Then
                 SMmodule.mFrmWaiting = New frmWaiting()
@@ -87,8 +89,6 @@ Public Class frmPayableSummaryBook
             System.Windows.Forms.Application.DoEvents()
 
 
-            Dim _reportDoc As ReportDocument
-            Dim _frm As frmReportViewer
             Dim _ds As DataSet
             Dim _fileName As String
             Dim _title As String
@@ -152,6 +152,8 @@ Public Class frmPayableSummaryBook
                 SMmodule.mShowReportViewer(_reportDoc, _printType, _frm)
             End If
         Catch ex As Exception
+            If _frm IsNot Nothing Then _frm.Dispose()
+            If _reportDoc IsNot Nothing Then _reportDoc.Close() : _reportDoc.Dispose()
             SMmodule.mShowException(ex)
         Finally
             ' The waiting form is shared and reused, so it is only hidden, even after an error.

@@ -194,6 +194,8 @@ Public Class frmPayableSummaryBook_View
     End Sub
 
     Private Sub RPT()
+        Dim _rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim _frm As frmReportViewer = Nothing
         Try
             '--Wating --
             If mFrmWaiting Is Nothing Then
@@ -205,8 +207,8 @@ Public Class frmPayableSummaryBook_View
             Windows.Forms.Application.DoEvents()
             Dim strReportName As String = "ReportTitle_VI_EN.rpt"
             '-- Khai bao 1 bien Crystal Report
-            Dim _rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim _frm As New frmReportViewer
+            _rpt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            _frm = New frmReportViewer
 
             '-- Khai bao 1 dataset
             Dim _ds As System.Data.DataSet
@@ -229,6 +231,8 @@ Public Class frmPayableSummaryBook_View
             mShowReportViewer(_rpt, "screen", _frm)
 
         Catch ex As Exception
+            If _frm IsNot Nothing Then _frm.Dispose()
+            If _rpt IsNot Nothing Then _rpt.Close() : _rpt.Dispose()
             mShowException(ex)
         Finally
             If mFrmWaiting IsNot Nothing Then

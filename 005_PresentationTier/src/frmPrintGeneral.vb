@@ -243,9 +243,9 @@ Public Class frmPrintGeneral
         ' mShowException itself.
         Try
             Dim dsReport As DataSet
-            Dim _objFrmReport As frmReportViewer
+            Dim _objFrmReport As frmReportViewer = Nothing
             Dim _outputType As String
-            Dim _reportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Dim _reportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
             Dim _screen As String
             Try
                 ' The waiting form is created once and then reused. DoEvents lets it paint before
@@ -589,6 +589,8 @@ Public Class frmPrintGeneral
             Catch ex As Exception
                 ' Errors from loading a report file or fetching data are shown to the user and not
                 ' rethrown. The dialog stays open so the user can retry or change the target.
+                If _objFrmReport IsNot Nothing Then _objFrmReport.Dispose()
+                If _reportDocument IsNot Nothing Then _reportDocument.Close() : _reportDocument.Dispose()
                 mShowException(ex)
             End Try
         Finally

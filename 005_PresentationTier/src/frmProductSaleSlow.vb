@@ -48,6 +48,8 @@ Public Class frmProductSaleSlow
     Private Sub ShowProductSaleSlow()
         Dim lStrReportType As String 'Lưu kiểu in ấn, xem qua thành phần Control Báo cáo 
 
+        Dim lObjReportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim lFrmReportViewer As frmReportViewer = Nothing
         Try
             'Hiển thị biểu tượng 
             If mFrmWaiting Is Nothing Then
@@ -61,8 +63,8 @@ Public Class frmProductSaleSlow
 
             lStrReportType = GetReportType() 'Lấy kiểu báo cáo
 
-            Dim lObjReportDocument As New CrystalDecisions.CrystalReports.Engine.ReportDocument 'Đối tượng báo cáo
-            Dim lFrmReportViewer As New frmReportViewer 'Form hiển thị báo cáo
+            lObjReportDocument = New CrystalDecisions.CrystalReports.Engine.ReportDocument 'Đối tượng báo cáo
+            lFrmReportViewer = New frmReportViewer 'Form hiển thị báo cáo
 
             Dim lDstReport As New DataSet
             Dim lStrReportName As String = String.Empty 'Chứa tên báo cáo
@@ -86,6 +88,8 @@ Public Class frmProductSaleSlow
             Call mShowReportViewer(lObjReportDocument, lStrReportType, lFrmReportViewer)
 
         Catch ex As Exception
+            If lFrmReportViewer IsNot Nothing Then lFrmReportViewer.Dispose()
+            If lObjReportDocument IsNot Nothing Then lObjReportDocument.Close() : lObjReportDocument.Dispose()
             Call mShowException(ex)
         Finally
             ' Runs on success and on failure, so the shared waiting form is always hidden, never

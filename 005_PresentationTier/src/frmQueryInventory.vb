@@ -241,6 +241,8 @@ Public Class frmQueryInventory
     ''' The waiting form is hidden here only when an exception is caught.
     ''' </summary>
     Private Sub mPrint()
+        Dim myReportDocument As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frmReporter As frmReportViewer = Nothing
         Try
             If Not mFrmWaiting Is Nothing Then
                 mFrmWaiting.Show()
@@ -254,8 +256,8 @@ Public Class frmQueryInventory
 
             '-Khai bao bien-'
             Dim reportName As String = String.Empty
-            Dim myReportDocument As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim frmReporter As New frmReportViewer
+            myReportDocument = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            frmReporter = New frmReportViewer
             Dim dsReportResource As New DataSet
 
             ' Copies are added because a DataTable can belong to only one DataSet at a time.
@@ -284,6 +286,8 @@ Public Class frmQueryInventory
             If Not mFrmWaiting Is Nothing Then
                 mFrmWaiting.Hide()
             End If
+            If frmReporter IsNot Nothing Then frmReporter.Dispose()
+            If myReportDocument IsNot Nothing Then myReportDocument.Close() : myReportDocument.Dispose()
             mShowException(ex)
         End Try
     End Sub

@@ -53,6 +53,8 @@ Public Class frmReceivableCustomerRetailBook
 
 #Region "Processing Methods"
     Private Sub PrintViewReport()
+        Dim _report As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim _views As frmReportViewer = Nothing
         Try
             If (mFrmWaiting Is Nothing) Then
                 mFrmWaiting = New PresentationTier.frmWaiting()
@@ -64,8 +66,8 @@ Public Class frmReceivableCustomerRetailBook
             Application.DoEvents()
 
             Dim _outputType As String = GetOutputPrint()
-            Dim _report As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim _views As New frmReportViewer
+            _report = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            _views = New frmReportViewer
             Dim _dsRpt_ReceivableCutomerRetailBook_Detail As New DataSet
             Dim _viewsName As String = String.Empty
             Dim _storeIDList As String = String.Empty
@@ -104,6 +106,8 @@ Public Class frmReceivableCustomerRetailBook
             _views.CrystalReportViewer1.ReportSource = _report
             mShowReportViewer(_report, _outputType, _views)
         Catch ex As Exception
+            If _views IsNot Nothing Then _views.Dispose()
+            If _report IsNot Nothing Then _report.Close() : _report.Dispose()
             mShowException(ex)
         Finally
             ' The form is hidden, not closed, so the next run reuses it.

@@ -53,6 +53,8 @@ Public Class frmReceivableDetailBook
 
 #End Region
     Private Sub btnPrint_Click()
+        Dim objReceiveableDetailBook As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frm As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -72,8 +74,8 @@ Public Class frmReceivableDetailBook
             Dim strPrintChoice As String
             strPrintChoice = kxs()
 
-            Dim objReceiveableDetailBook As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim frm As New frmReportViewer
+            objReceiveableDetailBook = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            frm = New frmReportViewer
 
             Dim myDataSet As New DataSet
 
@@ -122,6 +124,8 @@ Public Class frmReceivableDetailBook
             frm.CrystalReportViewer1.ReportSource = objReceiveableDetailBook
             mShowReportViewer(objReceiveableDetailBook, strPrintChoice, frm)
         Catch ex As Exception
+            If frm IsNot Nothing Then frm.Dispose()
+            If objReceiveableDetailBook IsNot Nothing Then objReceiveableDetailBook.Close() : objReceiveableDetailBook.Dispose()
             mShowException(ex)
         Finally
             ' This runs on every path, including the early Return and exceptions. The waiting form

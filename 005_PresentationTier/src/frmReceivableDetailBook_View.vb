@@ -522,6 +522,8 @@ Public Class frmReceivableDetailBook_View
         End If
     End Sub
     Private Sub PrintToExcelFile()
+        Dim rpt As ReportDocument = Nothing
+        Dim frm As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -532,10 +534,9 @@ Public Class frmReceivableDetailBook_View
             ' DoEvents lets the waiting form paint before the blocking work starts.
             Application.DoEvents()
             Dim ds As DataSet
-            Dim frm As frmReportViewer
             Dim strTitle As String = "Sổ chi tiết công nợ phải thu"
             Dim strFileName As String
-            Dim rpt As New ReportDocument
+            rpt = New ReportDocument
             frm = New frmReportViewer
             ds = New DataSet
             strFileName = String.Empty
@@ -549,6 +550,8 @@ Public Class frmReceivableDetailBook_View
             frm.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, "screen", frm)
         Catch ex As Exception
+            If frm IsNot Nothing Then frm.Dispose()
+            If rpt IsNot Nothing Then rpt.Close() : rpt.Dispose()
             mShowException(ex)
         Finally
             ' The waiting form is shared, so it is hidden rather than disposed, even after a

@@ -63,6 +63,8 @@ Public Class frmReceivableSummaryBook
     End Sub
 
     Private Sub showReport()
+        Dim objReportDocument As ReportDocument = Nothing
+        Dim objReportViewer As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -79,8 +81,8 @@ Public Class frmReceivableSummaryBook
             GlobalBus.UpdateCloseReceivable(datToDate.Value.Month, datToDate.Value.Year)
 
             Dim strTypeExport As String = ExportValue()
-            Dim objReportDocument As New ReportDocument
-            Dim objReportViewer As New frmReportViewer
+            objReportDocument = New ReportDocument
+            objReportViewer = New frmReportViewer
             Dim objDataset As New DataSet
             Dim strReportFileName As String = String.Empty
             Dim strStoreIDList As String = String.Empty
@@ -132,6 +134,8 @@ Public Class frmReceivableSummaryBook
                 mShowReportViewer(objReportDocument, strTypeExport, objReportViewer)
             End If
         Catch ex As Exception
+            If objReportViewer IsNot Nothing Then objReportViewer.Dispose()
+            If objReportDocument IsNot Nothing Then objReportDocument.Close() : objReportDocument.Dispose()
             mShowException(ex)
 
         Finally

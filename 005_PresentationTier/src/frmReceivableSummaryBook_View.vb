@@ -188,6 +188,8 @@ Public Class frmReceivableSummaryBook_View
         btnPrint_Click()
     End Sub
     Private Sub btnPrint_Click()
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim frmView As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -197,10 +199,9 @@ Public Class frmReceivableSummaryBook_View
             End If
             Application.DoEvents()
             Dim dsData As DataSet
-            Dim frmView As frmReportViewer
             Dim strReportMaterial As String = "lang307"
             Dim strReportName As String
-            Dim rpt As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            rpt = New CrystalDecisions.CrystalReports.Engine.ReportDocument
             frmView = New frmReportViewer
             dsData = New DataSet
             strReportName = String.Empty
@@ -220,6 +221,8 @@ Public Class frmReceivableSummaryBook_View
             frmView.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, "screen", frmView)
         Catch ex As Exception
+            If frmView IsNot Nothing Then frmView.Dispose()
+            If rpt IsNot Nothing Then rpt.Close() : rpt.Dispose()
             mShowException(ex)
         Finally
             If mFrmWaiting IsNot Nothing Then

@@ -71,6 +71,8 @@ Public Class frmRemindImport
 #Region "Ham in"
 
     Private Sub _ProcessPreview()
+        Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument = Nothing
+        Dim ReportViewerScreen As frmReportViewer = Nothing
         Try
             ' Loading...
             If mFrmWaiting Is Nothing Then
@@ -86,8 +88,8 @@ Public Class frmRemindImport
             Dim strDestination As String
             strDestination = _ReturnOption()
 
-            Dim report As New CrystalDecisions.CrystalReports.Engine.ReportDocument
-            Dim ReportViewerScreen As New frmReportViewer
+            report = New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            ReportViewerScreen = New frmReportViewer
 
             ' Init DataSet - Parameter
             Dim ds As New DataSet
@@ -110,6 +112,8 @@ Public Class frmRemindImport
             mShowReportViewer(report, strDestination, ReportViewerScreen)
 
         Catch ex As Exception
+            If ReportViewerScreen IsNot Nothing Then ReportViewerScreen.Dispose()
+            If report IsNot Nothing Then report.Close() : report.Dispose()
             mShowException(ex)
         Finally
 

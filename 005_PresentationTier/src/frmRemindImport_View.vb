@@ -108,6 +108,8 @@ Public Class frmRemindImport_View
         btnPrint_Click()
     End Sub
     Private Sub btnPrint_Click()
+        Dim rpt As ReportDocument = Nothing
+        Dim frmReport As frmReportViewer = Nothing
         Try
             If mFrmWaiting Is Nothing Then
                 mFrmWaiting = New frmWaiting
@@ -118,10 +120,9 @@ Public Class frmRemindImport_View
             ' Lets the waiting form paint before the blocking report or data work starts.
             Application.DoEvents()
             Dim tbReport As DataSet
-            Dim frmReport As frmReportViewer
             Dim sreportName As String = "rptRemindImportView.rpt"
             Dim sreportPath As String
-            Dim rpt As New ReportDocument
+            rpt = New ReportDocument
             frmReport = New frmReportViewer
             tbReport = New DataSet
             sreportPath = String.Empty
@@ -135,6 +136,8 @@ Public Class frmRemindImport_View
             frmReport.CrystalReportViewer1.ReportSource = rpt
             mShowReportViewer(rpt, "screen", frmReport)
         Catch ex As Exception
+            If frmReport IsNot Nothing Then frmReport.Dispose()
+            If rpt IsNot Nothing Then rpt.Close() : rpt.Dispose()
             mShowException(ex)
         Finally
             ' The waiting form is hidden, not disposed, so it is reused on the next call,
