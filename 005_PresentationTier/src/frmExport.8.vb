@@ -20,7 +20,7 @@ Partial Public Class frmExport
     ''' <summary>
     ''' Merges the header cells over columns 12 and 13 under the menu caption.
     ''' </summary>
-    Private Sub tsp_MergeRow(ByVal e As Object, ByVal be As System.Windows.Forms.PaintEventArgs) Handles MyBase.Load
+    Private Sub tsp_MergeRow(ByVal e As Object, ByVal be As System.Windows.Forms.PaintEventArgs) Handles dgvExport.Paint
         Try
             Call mMergeHeader(dgvExport, e, be, 12, 13, mGetStringByLang("PresentationTier.frmProduct", "TextMenu"), mBackColorString, mColorString, True)
 

@@ -414,7 +414,7 @@ Partial Public Class frmOrder
     ''' The grid reuses one editing TextBox across columns, so every branch sets AutoCompleteMode,
     ''' and other columns turn it off.
     ''' </summary>
-    Private Sub dgv_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles MyBase.Load
+    Private Sub dgv_EditingControlShowing(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewEditingControlShowingEventArgs) Handles dgvThread.EditingControlShowing
         Dim strColumnName As String = Me.dgvThread.Columns(Me.dgvThread.CurrentCell.ColumnIndex).Name
         If strColumnName.Equals(g.ax(736426012)) Then
             Dim txt As TextBox = TryCast(e.Control, TextBox)
