@@ -115,14 +115,14 @@ Partial Public Class frmInnerExport
                         Dim localAmount As Double = 0
 
                         'kiểm tra tính giá theo loại tiền hay theo giá
-                        If mcurrRow.Cells(colUnitID1.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or mcurrRow.Cells(colUnitID1.Name).Value & String.Empty.ToUpper = g.ax(736397594) Then
+                        If (mcurrRow.Cells(colUnitID1.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (mcurrRow.Cells(colUnitID1.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594) Then
                             'tính số lượng
                             mcurrRow.Cells(Me.colPrice.Name).Value = mFormatNumber(mExchangeRate, mIntDigit_Price)
 
                             'tính thành tiền
                             localAmount = Math.Round(mExchangeRate * localCurrencyConvert, mIntDigit_Amount, MidpointRounding.AwayFromZero)
                             mcurrRow.Cells(Me.colAmount.Name).Value = mFormatNumber(localAmount, mIntDigit_Amount)
-                        ElseIf (mcurrRow.Cells(colUnitID2.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or mcurrRow.Cells(colUnitID2.Name).Value & String.Empty.ToUpper = g.ax(736397594)) And localCurrencyConvert <> 0 Then
+                        ElseIf ((mcurrRow.Cells(colUnitID2.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (mcurrRow.Cells(colUnitID2.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594)) And localCurrencyConvert <> 0 Then
                             'tính số lượng
                             Dim localQuantity2 As Double = mGetNumberDouble(mcurrRow.Cells(colConvert.Name).Value)
                             'tính thành tiền
@@ -225,14 +225,14 @@ Partial Public Class frmInnerExport
                     Dim localPrice As Double = 0
 
                     'kiểm tra tính giá theo loại tiền hay theo giá
-                    If mcurrRow.Cells(colUnitID1.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or mcurrRow.Cells(colUnitID1.Name).Value & String.Empty.ToUpper = g.ax(736397594) Then
+                    If (mcurrRow.Cells(colUnitID1.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (mcurrRow.Cells(colUnitID1.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594) Then
                         'tính số lượng
                         mcurrRow.Cells(Me.colPrice.Name).Value = mFormatNumber(mExchangeRate, mIntDigit_Price)
 
                         'tính thành tiền
                         localAmount = Math.Round(mExchangeRate * localCurrencyConvert, mIntDigit_Amount, MidpointRounding.AwayFromZero)
                         mcurrRow.Cells(colAmount.Name).Value = mFormatNumber(localAmount, mIntDigit_Amount)
-                    ElseIf (mcurrRow.Cells(colUnitID2.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or mcurrRow.Cells(colUnitID2.Name).Value & String.Empty.ToUpper = g.ax(736397594)) And localCurrencyConvert <> 0 Then
+                    ElseIf ((mcurrRow.Cells(colUnitID2.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (mcurrRow.Cells(colUnitID2.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594)) And localCurrencyConvert <> 0 Then
                         'tính số lượng
                         Dim localQuantity2 As Double = mGetNumberDouble(mcurrRow.Cells(colConvert.Name).Value)
                         'tính thành tiền
@@ -288,11 +288,11 @@ Partial Public Class frmInnerExport
                     ' set is kept, and only the amount is recomputed from it.
                     If GetPrice = 0.0 Then
                         'kiểm tra tính giá theo loại tiền hay theo giá
-                        If mcurrRow.Cells(colUnitID1.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or mcurrRow.Cells(colUnitID1.Name).Value & String.Empty.ToUpper = g.ax(736397594) Then
+                        If (mcurrRow.Cells(colUnitID1.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (mcurrRow.Cells(colUnitID1.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594) Then
                             mcurrRow.Cells(colPrice.Name).Value = mFormatNumber(mExchangeRate, mIntDigit_Price)
                             Dim amount As Double = Math.Round(mExchangeRate * localQuantity, mIntDigit_Amount, MidpointRounding.AwayFromZero)
                             mcurrRow.Cells(colAmount.Name).Value = mFormatNumber(amount, mIntDigit_Amount)
-                        ElseIf (mcurrRow.Cells(colUnitID2.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or mcurrRow.Cells(colUnitID2.Name).Value & String.Empty.ToUpper = g.ax(736397594)) And localQuantity <> 0 Then
+                        ElseIf ((mcurrRow.Cells(colUnitID2.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (mcurrRow.Cells(colUnitID2.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594)) And localQuantity <> 0 Then
                             Dim localQuantity2 As Double = mGetNumberDouble(mcurrRow.Cells(colConvert.Name).Value)
                             Dim amount As Double = Math.Round(mExchangeRate * localQuantity2, mIntDigit_Amount, MidpointRounding.AwayFromZero)
                             GetPrice = Math.Round(amount / localQuantity, mIntDigit_Price, MidpointRounding.AwayFromZero)

@@ -142,9 +142,9 @@ Partial Public Class frmInnerExport
         lRowQuantity2 = mGetNumberDouble(dr.Cells(clnSoLuong2.Name).Value)
         ' This is the per-unit price copied to the related lines. If neither unit column matches,
         ' it is 0 and those lines are priced at 0.
-        If ((dr.Cells(clnDonViTinh.Name).Value & String.Empty.ToUpper) = "DVT1" Or (dr.Cells(clnDonViTinh.Name).Value & String.Empty.ToUpper) = "DVT2") And lRowQuantity <> 0 Then
+        If ((dr.Cells(clnDonViTinh.Name).Value & String.Empty).ToString.ToUpper = "DVT1" Or (dr.Cells(clnDonViTinh.Name).Value & String.Empty).ToString.ToUpper = "DVT2") And lRowQuantity <> 0 Then
             mSumIN_QuantityProduct = Math.Round(lMoneyInPut / lRowQuantity, mIntDigit_Price, MidpointRounding.AwayFromZero)
-        ElseIf ((dr.Cells(clnDonViTinh2.Name).Value & String.Empty.ToUpper) = "DVT1" Or (dr.Cells(clnDonViTinh2.Name).Value & String.Empty.ToUpper) = "DVT2") And lRowQuantity2 <> 0 Then
+        ElseIf ((dr.Cells(clnDonViTinh2.Name).Value & String.Empty).ToString.ToUpper = "DVT1" Or (dr.Cells(clnDonViTinh2.Name).Value & String.Empty).ToString.ToUpper = "DVT2") And lRowQuantity2 <> 0 Then
             mSumIN_QuantityProduct = Math.Round(lMoneyInPut / lRowQuantity2, mIntDigit_Price, MidpointRounding.AwayFromZero)
         Else
             mSumIN_QuantityProduct = 0
@@ -156,10 +156,10 @@ Partial Public Class frmInnerExport
         For Each r In grdPhuPhi.Rows
             lRowQuantity = mGetNumberDouble(r.Cells(clnPP_SoLuong.Name).Value)
             lRowQuantity2 = mGetNumberDouble(r.Cells(clnPP_SoLuong2.Name).Value)
-            If (r.Cells(clnPP_DonViTinh.Name).Value & String.Empty.ToUpper) = "DVT1" Or (r.Cells(clnPP_DonViTinh.Name).Value & String.Empty.ToUpper) = "DVT2" Then
+            If (r.Cells(clnPP_DonViTinh.Name).Value & String.Empty).ToString.ToUpper = "DVT1" Or (r.Cells(clnPP_DonViTinh.Name).Value & String.Empty).ToString.ToUpper = "DVT2" Then
                 r.Cells(clnPP_DonGia.Name).Value = mFormatNumber(mSumIN_QuantityProduct, mIntDigit_Price)
                 r.Cells(clnPP_ThanhTien.Name).Value = mFormatNumber(Math.Round(mSumIN_QuantityProduct * lRowQuantity, mIntDigit_Amount, MidpointRounding.AwayFromZero), mIntDigit_Amount)
-            ElseIf ((r.Cells(clnPP_DonViTinh2.Name).Value & String.Empty.ToUpper) = "DVT1" Or (r.Cells(clnPP_DonViTinh2.Name).Value & String.Empty.ToUpper) = "DVT2") And lRowQuantity <> 0 Then
+            ElseIf ((r.Cells(clnPP_DonViTinh2.Name).Value & String.Empty).ToString.ToUpper = "DVT1" Or (r.Cells(clnPP_DonViTinh2.Name).Value & String.Empty).ToString.ToUpper = "DVT2") And lRowQuantity <> 0 Then
                 ' The amount uses the second quantity, and the unit price is then found by
                 ' dividing back by the first quantity.
                 lMoneyInPut = Math.Round(mSumIN_QuantityProduct * lRowQuantity2, mIntDigit_Amount, MidpointRounding.AwayFromZero)

@@ -227,12 +227,12 @@ Partial Public Class frmInnerExport2
                     Dim DocQuantity As Double = mGetNumberDouble(row.Cells(dgcAmount.Name).Value)
                     Dim UnitPrice As Double = 0
                     Dim PostPrice As Double = 0
-                    If row.Cells(dgcUnit.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or row.Cells(dgcUnit.Name).Value & String.Empty.ToUpper = g.ax(736397594) Then
+                    If (row.Cells(dgcUnit.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (row.Cells(dgcUnit.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594) Then
                         row.Cells(dgcUnitPrice.Name).Value = mFormatNumber(mDefaultPrice, mIntDigit_Price)
                         UnitPrice = Math.Round(mDefaultPrice * DocQuantity, mIntDigit_Amount, MidpointRounding.AwayFromZero)
                         row.Cells(dgcTotal.Name).Value = mFormatNumber(UnitPrice, mIntDigit_Amount)
 
-                    ElseIf (row.Cells(dgcUnitID.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or row.Cells(dgcUnitID.Name).Value & String.Empty.ToUpper = g.ax(736397594)) And DocQuantity <> 0 Then
+                    ElseIf ((row.Cells(dgcUnitID.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (row.Cells(dgcUnitID.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594)) And DocQuantity <> 0 Then
 
                         Dim QuantityDocument2 As Double = mGetNumberDouble(row.Cells(dgcAmount2.Name).Value)
                         UnitPrice = Math.Round(mDefaultPrice * QuantityDocument2, mIntDigit_Amount, MidpointRounding.AwayFromZero)
@@ -282,12 +282,12 @@ Partial Public Class frmInnerExport2
                     ' A zero price is treated as not yet set and is filled from mDefaultPrice. A
                     ' non-zero price is kept, and only the total is recomputed.
                     If UnitPrice = 0 Then
-                        If row.Cells(dgcUnit.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or row.Cells(dgcUnit.Name).Value & String.Empty.ToUpper = g.ax(736397594) Then
+                        If (row.Cells(dgcUnit.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (row.Cells(dgcUnit.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594) Then
                             row.Cells(dgcUnitPrice.Name).Value = mFormatNumber(mDefaultPrice, mIntDigit_Price)
                             Dim UnitPrice2 As Double = Math.Round(mDefaultPrice * documentQuantity1, mIntDigit_Amount, MidpointRounding.AwayFromZero)
                             row.Cells(dgcTotal.Name).Value = mFormatNumber(UnitPrice2, mIntDigit_Amount)
 
-                        ElseIf (row.Cells(dgcUnitID.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or row.Cells(dgcUnitID.Name).Value & String.Empty.ToUpper = g.ax(736397594)) And documentQuantity1 <> 0 Then
+                        ElseIf ((row.Cells(dgcUnitID.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (row.Cells(dgcUnitID.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594)) And documentQuantity1 <> 0 Then
                             Dim DocumentQuantity2 As Double = mGetNumberDouble(row.Cells(dgcAmount2.Name).Value)
                             Dim UnitPrice2 As Double = Math.Round(mDefaultPrice * DocumentQuantity2, mIntDigit_Amount, MidpointRounding.AwayFromZero)
                             Dim price As Double = Math.Round(UnitPrice2 / documentQuantity1, mIntDigit_Price, MidpointRounding.AwayFromZero)

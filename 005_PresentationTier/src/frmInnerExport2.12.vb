@@ -141,10 +141,10 @@ Partial Public Class frmInnerExport2
         rowQuantity = SMmodule.mGetNumberDouble(row.Cells(Me.fef.Name).Value)
         rowQuantity2 = SMmodule.mGetNumberDouble(row.Cells(Me.feb.Name).Value)
 
-        If (row.Cells(Me.fbc.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or row.Cells(Me.fbc.Name).Value & String.Empty.ToUpper = g.ax(736397594)) And rowQuantity <> 0 Then
+        If ((row.Cells(Me.fbc.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (row.Cells(Me.fbc.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594)) And rowQuantity <> 0 Then
             ' The price is recomputed from the rounded amount, not taken from unitPrice.
             fcs = System.Math.Round(amount / rowQuantity, SMmodule.SMmodule.mIntDigit_Price, MidpointRounding.AwayFromZero)
-        ElseIf (row.Cells(Me.fdd.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or row.Cells(Me.fdd.Name).Value & String.Empty.ToUpper = g.ax(736397594)) And rowQuantity2 <> 0 Then
+        ElseIf ((row.Cells(Me.fdd.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (row.Cells(Me.fdd.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594)) And rowQuantity2 <> 0 Then
             fcs = System.Math.Round(amount / rowQuantity2, SMmodule.SMmodule.mIntDigit_Price, MidpointRounding.AwayFromZero)
         Else
             fcs = 0
@@ -156,10 +156,10 @@ Partial Public Class frmInnerExport2
         For Each detailRow In dtgExportDetail.Rows
             rowQuantity = SMmodule.mGetNumberDouble(detailRow.Cells(faz.Name).Value)
             rowQuantity2 = SMmodule.mGetNumberDouble(detailRow.Cells(fba.Name).Value)
-            If detailRow.Cells(fca.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or detailRow.Cells(fca.Name).Value & String.Empty.ToUpper = g.ax(736397594) Then
+            If (detailRow.Cells(fca.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (detailRow.Cells(fca.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594) Then
                 detailRow.Cells(fce.Name).Value = SMmodule.mFormatNumber(fcs, SMmodule.SMmodule.mIntDigit_Price)
                 detailRow.Cells(fcc.Name).Value = SMmodule.mFormatNumber(System.Math.Round(fcs * rowQuantity, SMmodule.SMmodule.mIntDigit_Amount, MidpointRounding.AwayFromZero), SMmodule.SMmodule.mIntDigit_Amount)
-            ElseIf (detailRow.Cells(fcb.Name).Value & String.Empty.ToUpper = g.ax(736397621) Or detailRow.Cells(fcb.Name).Value & String.Empty.ToUpper = g.ax(736397594)) And rowQuantity <> 0 Then
+            ElseIf ((detailRow.Cells(fcb.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397621) Or (detailRow.Cells(fcb.Name).Value & String.Empty).ToString.ToUpper = g.ax(736397594)) And rowQuantity <> 0 Then
                 amount = System.Math.Round(fcs * rowQuantity2, SMmodule.SMmodule.mIntDigit_Amount, MidpointRounding.AwayFromZero)
                 detailRow.Cells(fce.Name).Value = SMmodule.mFormatNumber(System.Math.Round(amount / rowQuantity, SMmodule.SMmodule.mIntDigit_Price, MidpointRounding.AwayFromZero), SMmodule.SMmodule.mIntDigit_Price)
                 detailRow.Cells(fcc.Name).Value = SMmodule.mFormatNumber(amount, SMmodule.SMmodule.mIntDigit_Amount)
