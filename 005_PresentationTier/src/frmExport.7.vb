@@ -322,9 +322,9 @@ Partial Public Class frmExport
                     ' A processing formula "n/d" sets the conversion rate to n/d (4 decimals) and
                     ' Quantity2 to n × quantity / d. For example, "3/2" with quantity 10 gives
                     ' rate 1.5000 and Quantity2 15. The part before the last slash must convert
-                    ' with CInt. A denominator of zero or less leaves both cells unchanged.
+                    ' with CDbl. A denominator of zero or less leaves both cells unchanged.
                     If lorCode2.Contains("/") Then
-                        Dim nume As Integer = CInt(lorCode2.Substring(0, lorCode2.LastIndexOf("/")))
+                        Dim nume As Double = CDbl(lorCode2.Substring(0, lorCode2.LastIndexOf("/")))
                         Dim deno As Double = CDbl(lorCode2.Substring(lorCode2.LastIndexOf("/") + 1, lorCode2.Length - (lorCode2.LastIndexOf("/") + 1)))
                         If deno > 0 Then
                             current.Cells(colConvertionRate.Name).Value = mFormatNumber(nume / deno, 4)

@@ -364,9 +364,9 @@ Partial Public Class frmExport2
                     ' QuantityOut 3 × 4 / 2 = 6. A denominator of zero or less leaves both cells
                     ' unchanged and quantityOutTotal at 0.
                     If unitID.Contains("/") Then
-                        ' CInt throws on a non-integer numerator. The exception is shown by the
+                        ' CDbl throws on a non-numeric numerator. The exception is shown by the
                         ' catch below and the rest of the row is not updated.
-                        Dim numerator As Integer = CInt(unitID.Substring(0, unitID.LastIndexOf("/")))
+                        Dim numerator As Double = CDbl(unitID.Substring(0, unitID.LastIndexOf("/")))
                         Dim denominator As Double = CDbl(unitID.Substring(unitID.LastIndexOf("/") + 1, unitID.Length - (unitID.LastIndexOf("/") + 1)))
 
                         If denominator > 0 Then
@@ -441,7 +441,7 @@ Partial Public Class frmExport2
                     End If
 
                     If formula.Contains("/") Then
-                        Dim numerator As Integer = CInt(formula.Substring(0, formula.LastIndexOf("/")))
+                        Dim numerator As Double = CDbl(formula.Substring(0, formula.LastIndexOf("/")))
                         Dim denominator As Double = CDbl(formula.Substring(formula.LastIndexOf("/") + 1, formula.Length - (formula.LastIndexOf("/") + 1)))
 
                         If denominator > 0 Then
