@@ -276,8 +276,8 @@ Partial Public Class frmExport
                     Dim tmpRUnitID As String
                     tmpRUnitID = current.Cells(colUnit.Name).Value & String.Empty
                     tmpRUnitID = tmpRUnitID.ToString.ToUpper
-                    ' This is read before colUnit2 is rewritten below, so the conversion gets the
-                    ' secondary unit as it stood before this edit.
+                    ' This is read again after colUnit2 is rewritten below, so the conversion gets
+                    ' the secondary unit just written.
                     Dim tmpRUnitID2 As String = current.Cells(colUnit2.Name).Value & String.Empty
                     ' With an empty unit, only the stock figure is refreshed; conversion and
                     ' UpdateDataGridSP are skipped.
@@ -287,6 +287,7 @@ Partial Public Class frmExport
 
                     ElseIf obj.UnitID <> obj.UnitID2 Then
                         current.Cells(colUnit2.Name).Value = IIf(obj.UnitID = tmpRUnitID, obj.UnitID2, obj.UnitID)
+                        tmpRUnitID2 = current.Cells(colUnit2.Name).Value & String.Empty
                         '---
                         convertion = mGetConvertionQuantity(obj.ID, (current.Cells(colLorCode.Name).Value) & String.Empty _
                             , quantity2, tmpRUnitID, tmpRUnitID2, ctlDate_od_Edit.Text)
@@ -357,6 +358,7 @@ Partial Public Class frmExport
 
                     ElseIf obj.UnitID <> obj.UnitID2 And tmpRUnitID2 <> String.Empty Then
                         current.Cells(colUnit2.Name).Value = IIf(obj.UnitID = rUnitID, obj.UnitID2, obj.UnitID)
+                        tmpRUnitID2 = current.Cells(colUnit2.Name).Value & String.Empty
                         '---
                         convertion = mGetConvertionQuantity(obj.ID, (current.Cells(colLorCode.Name).Value) & String.Empty _
                             , tmp, rUnitID, tmpRUnitID2, ctlDate_od_Edit.Text)
@@ -422,6 +424,7 @@ Partial Public Class frmExport
                         Dim intQuantity2 As Double = mGetNumberDouble(current.Cells(colQuantity2.Name).Value)
                         If obj.UnitID <> obj.UnitID2 Then
                             current.Cells(colUnit2.Name).Value = IIf(obj.UnitID = rUnitID, obj.UnitID2, obj.UnitID)
+                            rUnitID2 = current.Cells(colUnit2.Name).Value & String.Empty
                             '---
                             convertion = mGetConvertionQuantity(obj.ID, (current.Cells(colLorCode.Name).Value) & String.Empty _
                                 , intQuantity2, rUnitID, rUnitID2, ctlDate_od_Edit.Text)

@@ -217,8 +217,9 @@ Partial Public Class frmImExportDirect
 
                     If obj.UnitID <> obj.UnitID2 Then
                         dr.Cells(colUnit2.Name).Value = IIf(obj.UnitID = UnitID, obj.UnitID2, obj.UnitID)
-                        ' UnitID_Preference was read before the line above rewrote colUnit2, so
-                        ' the quantity converts into the second unit as it stood before this edit.
+                        UnitID_Preference = dr.Cells(colUnit2.Name).Value & String.Empty
+                        ' UnitID_Preference is read again once colUnit2 is rewritten, so the
+                        ' quantity converts into the second unit just written.
                         dblConvertion = mGetConvertionQuantity(obj.ID, String.Empty, dblSumQtyOrder, UnitID, UnitID_Preference, txtRequestDate.Text)
                         dr.Cells(colStock.Name).Value = mFormatNumber(dblConvertion, mIntDigit_Quantity)
                     End If

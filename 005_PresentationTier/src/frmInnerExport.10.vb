@@ -269,11 +269,12 @@ Partial Public Class frmInnerExport
                     Dim mUnitID As String = (mcurrRow.Cells(colUnitID1.Name).Value & String.Empty).ToString.ToUpper
                     Dim mUnit2 As String = CStr(mcurrRow.Cells(colUnitID2.Name).Value & String.Empty)
 
-                    ' mUnit2 was read before the next line rewrites colUnitID2, so the conversion
-                    ' uses the cell's previous unit 2.
+                    ' mUnit2 is read again once colUnitID2 is rewritten, so the conversion uses
+                    ' the cell's new unit 2.
                     If pro IsNot Nothing AndAlso pro.UnitID <> pro.UnitID2 Then
                         'WORLD 2.5.2 Cập nhật lại số lượng chuyển đổi
                         mcurrRow.Cells(colUnitID2.Name).Value = IIf(pro.UnitID = mUnitID, pro.UnitID2, pro.UnitID)
+                        mUnit2 = CStr(mcurrRow.Cells(colUnitID2.Name).Value & String.Empty)
                         Dim intNumber As Double = mGetConvertionQuantity(pro.ID, _
                                                 String.Empty, _
                                                 localQuantity, _

@@ -211,6 +211,7 @@ Partial Public Class frmInnerExport
 
                     If objProductEntity.UnitID <> objProductEntity.UnitID2 Then
                         drwSelected.Cells(colUnitID2.Name).Value = IIf(objProductEntity.UnitID = strUnitID, objProductEntity.UnitID2, objProductEntity.UnitID)
+                        UnitID2 = drwSelected.Cells(colUnitID2.Name).Value & String.Empty
                         Dim Quantity2 As Double = SM.mGetConvertionQuantity(objProductEntity.ID, String.Empty, intQuantity, strUnitID, UnitID2, dtpFromDate.Text)
                         drwSelected.Cells(colQuantity.Name).Value = SM.mFormatNumber(Quantity2, SM.mIntDigit_Quantity)
                     End If
@@ -261,6 +262,7 @@ Partial Public Class frmInnerExport
 
                     If objProductEntity.UnitID <> objProductEntity.UnitID2 Then
                         drwSelected.Cells(colUnitID2.Name).Value = IIf(objProductEntity.UnitID = strUnitIDCloumn, objProductEntity.UnitID2, objProductEntity.UnitID)
+                        strUnitIDColumn2 = drwSelected.Cells(colUnitID2.Name).Value & String.Empty
                         ' This is the only conversion that passes the row's code instead of an
                         ' empty string.
                         Dim dblQuantity As Double = SM.mGetConvertionQuantity(objProductEntity.ID, drwSelected.Cells(colCode.Name).Value & String.Empty, dblOrderQuantity, strUnitIDCloumn, strUnitIDColumn2, dtpFromDate.Text)

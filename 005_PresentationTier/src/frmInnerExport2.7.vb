@@ -203,9 +203,10 @@ Partial Public Class frmInnerExport2
 
                     If objProductEntity.UnitID <> objProductEntity.UnitID2 Then
                         dr.Cells(UnitID2.Name).Value = IIf(objProductEntity.UnitID = strUnitID, objProductEntity.UnitID2, objProductEntity.UnitID)
+                        strUnitID2 = dr.Cells(UnitID2.Name).Value & String.Empty
                         Dim dblQuantityNew As Double
-                        ' strUnitID2 was read before the UnitID2 cell was rewritten above, so this
-                        ' conversion targets the second unit as it stood when editing began.
+                        ' strUnitID2 is read again from the rewritten UnitID2 cell, so this
+                        ' conversion targets the second unit just written.
                         dblQuantityNew = SMmodule.mGetConvertionQuantity(objProductEntity.ID, String.Empty, dblQuantity, strUnitID, strUnitID2, CDate(txtDate.Text))
                         dr.Cells(ColumnQuantity2.Name).Value = mFormatNumber(dblQuantityNew, mIntDigit_Quantity)
                     End If
@@ -256,6 +257,7 @@ Partial Public Class frmInnerExport2
                         dblQuantity2 = SMmodule.mGetNumberDouble(dr.Cells(ColumnQuantity.Name).Value)
                         If objProdcut IsNot Nothing AndAlso objProdcut.UnitID <> objProdcut.UnitID2 Then
                             dr.Cells(UnitID2.Name).Value = IIf(objProdcut.UnitID = strUnitID, objProdcut.UnitID2, objProdcut.UnitID)
+                            strUnitID2 = dr.Cells(UnitID2.Name).Value & String.Empty
                             Dim dblQuantityNew As Double
                             ' Only this branch passes the row's code to the conversion. The others
                             ' pass an empty code.
