@@ -958,6 +958,21 @@ Public Module SMmodule
         strTitle = strTitle.Replace(mChrDecimal, ".")
         Return strTitle
     End Function
+    ''' <summary>
+    ''' Text for a DataTable.Select LIKE pattern: the wildcard characters [ ] * % are bracketed, so
+    ''' the typed text matches as it is.
+    ''' </summary>
+    Public Function mEscapeLikeText(ByVal s As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each c As Char In s
+            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
+                sb.Append("[").Append(c).Append("]")
+            Else
+                sb.Append(c)
+            End If
+        Next
+        Return sb.ToString()
+    End Function
     ''' -----------------------------------------------------------------------------
     ''' <summary>
     ''' Get Double value

@@ -369,19 +369,6 @@ Public Class frmPayableSummaryBook_View
         Call DataShow_Bind()
     End Sub
 
-    ' Brackets LIKE's wildcard characters so the typed text matches as it is.
-    Private Function mEscapeLikeText(ByVal s As String) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each c As Char In s
-            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
-                sb.Append("[").Append(c).Append("]")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub cboStorebind()
         '-- #+1: LOAD STORE
         Dim objStores As ArrayList

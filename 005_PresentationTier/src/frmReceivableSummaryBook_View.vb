@@ -332,18 +332,6 @@ Public Class frmReceivableSummaryBook_View
         btnSearch_Click()
     End Sub
 
-    Private Function mEscapeLikeText(ByVal s As String) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each c As Char In s
-            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
-                sb.Append("[").Append(c).Append("]")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub txtObjectName_SelectedValueChanged()
     End Sub
 

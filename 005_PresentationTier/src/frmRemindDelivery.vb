@@ -278,19 +278,6 @@ Partial Public Class frmRemindDelivery
 
     End Sub
 
-    ' Brackets LIKE's wildcard characters so the typed text matches as it is.
-    Private Function mEscapeLikeText(ByVal s As String) As String
-        Dim sb As New System.Text.StringBuilder
-        For Each c As Char In s
-            If c = "["c OrElse c = "]"c OrElse c = "*"c OrElse c = "%"c Then
-                sb.Append("[").Append(c).Append("]")
-            Else
-                sb.Append(c)
-            End If
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub SearchImport()
         Dim dr As DataRow
         Dim arrRows() As DataRow
