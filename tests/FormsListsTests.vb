@@ -174,6 +174,7 @@ Public Class FormsListsTests
     <TestCase("frmContractorList", "0211")>
     <TestCase("frmCustomerList", "0210")>
     <TestCase("frmEmployeeList", "0213")>
+    <TestCase("frmVendorList", "0212")>
     Public Sub List_AddedRowCancelledThenDeleted(ByVal formName As String, ByVal menuItem As String)
         mItemID = menuItem
         Dim shown As String = "T16" & formName.Substring(3, 4).ToUpper() & "A"
@@ -239,65 +240,32 @@ Public Class FormsListsTests
         CollectionAssert.AreEquivalent(ticked, BussinessTier.Vendor_StoreBus.ListByVendorID("T15VS").Cast(Of EntityTier.Vendor_StoreEntity).Select(Function(s) s.StoreID))
     End Sub
 
-    ''' <summary>frmVendorList: a vendor shown, edited and saved keeps its note.</summary>
-    <Test>
-    Public Sub VendorList_EditKeepsTheNote()
-        BussinessTier.VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = "T15VN", .Name = "Nhà cung cấp", .Note = "Giao buổi sáng"})
-        mItemID = "0212"
-        Dim frm As Form = Open("frmVendorList")
-        SelectRow(frm, "T15VN")
+    ''' <summary>A vendor, customer or employee shown, edited and saved keeps its note.</summary>
+    <TestCase("frmVendorList", "0212")>
+    <TestCase("frmCustomerList", "0210")>
+    <TestCase("frmEmployeeList", "0213")>
+    Public Sub List_EditKeepsTheNote(ByVal formName As String, ByVal menuItem As String)
+        Dim id As String = "T15N" & formName.Substring(3, 4).ToUpper()
+        Dim note As Func(Of String)
+        Select Case formName
+            Case "frmVendorList"
+                BussinessTier.VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = id, .Name = "Tên", .Note = "Giao buổi sáng"})
+                note = Function() BussinessTier.VendorBus.GetItemByKey(id).Note
+            Case "frmCustomerList"
+                BussinessTier.CustomerBus.AddNew(New EntityTier.CustomerEntity With {.ID = id, .Name = "Tên", .Note = "Giao buổi sáng"})
+                note = Function() BussinessTier.CustomerBus.GetItemByKey(id).Note
+            Case Else
+                BussinessTier.EmployeeBus.AddNew(New EntityTier.EmployeeEntity With {.ID = id, .Name = "Tên", .Note = "Giao buổi sáng"})
+                note = Function() BussinessTier.EmployeeBus.GetItemByKey(id).Note
+        End Select
+        mItemID = menuItem
+        Dim frm As Form = Open(formName)
+        SelectRow(frm, id)
         Click(frm, "btnEdit")
-        Ctl(Of TextBox)(frm, "txtName").Text = "Nhà cung cấp mới"
+        Ctl(Of TextBox)(frm, "txtName").Text = "Tên mới"
         CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
         frm.Close()
-        Assert.AreEqual("Giao buổi sáng", BussinessTier.VendorBus.GetItemByKey("T15VN").Note)
-    End Sub
-
-    ''' <summary>frmCustomerList: a customer shown, edited and saved keeps its note.</summary>
-    <Test>
-    Public Sub CustomerList_EditKeepsTheNote()
-        BussinessTier.CustomerBus.AddNew(New EntityTier.CustomerEntity With {.ID = "T15CN", .Name = "Khách hàng", .Note = "Giao buổi sáng"})
-        mItemID = "0210"
-        Dim frm As Form = Open("frmCustomerList")
-        SelectRow(frm, "T15CN")
-        Click(frm, "btnEdit")
-        Ctl(Of TextBox)(frm, "txtName").Text = "Khách hàng mới"
-        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
-        frm.Close()
-        Assert.AreEqual("Giao buổi sáng", BussinessTier.CustomerBus.GetItemByKey("T15CN").Note)
-    End Sub
-
-    ''' <summary>frmEmployeeList: an employee shown, edited and saved keeps its note.</summary>
-    <Test>
-    Public Sub EmployeeList_EditKeepsTheNote()
-        BussinessTier.EmployeeBus.AddNew(New EntityTier.EmployeeEntity With {.ID = "T15EN", .Name = "Nhân viên", .Note = "Giao buổi sáng"})
-        mItemID = "0213"
-        Dim frm As Form = Open("frmEmployeeList")
-        SelectRow(frm, "T15EN")
-        Click(frm, "btnEdit")
-        Ctl(Of TextBox)(frm, "txtName").Text = "Nhân viên mới"
-        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
-        frm.Close()
-        Assert.AreEqual("Giao buổi sáng", BussinessTier.EmployeeBus.GetItemByKey("T15EN").Note)
-    End Sub
-
-    ''' <summary>frmVendorList: after a vendor is added, Edit then Cancel shows it again, so Delete deletes it, not the vendor shown before.</summary>
-    <Test>
-    Public Sub VendorList_DeleteAfterAddEditCancelDeletesTheAddedVendor()
-        BussinessTier.VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = "T15VA", .Name = "Nhà cung cấp A"})
-        mItemID = "0212"
-        Dim frm As Form = Open("frmVendorList")
-        SelectRow(frm, "T15VA")
-        Click(frm, "btnAdd")
-        Ctl(Of TextBox)(frm, "txtID").Text = "T15VB"
-        Ctl(Of TextBox)(frm, "txtName").Text = "Nhà cung cấp B"
-        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
-        Click(frm, "btnEdit")
-        Click(frm, "btnExit")
-        Assert.AreEqual(1, Click(frm, "btnDelete").Count)
-        frm.Close()
-        Assert.IsNotNull(BussinessTier.VendorBus.GetItemByKey("T15VA"))
-        Assert.IsNull(BussinessTier.VendorBus.GetItemByKey("T15VB"))
+        Assert.AreEqual("Giao buổi sáng", note())
     End Sub
 
     ''' <summary>frmIncomeList: its modes rest on hidden strings, so a row added through IncomeBus is listed, searched and deleted.</summary>

@@ -34,11 +34,13 @@ Public Class FormsSplit1Tests
         mSetSystemInfo_V()
     End Sub
 
-    ''' <summary>Runs act, answering each message box it shows with answer.</summary>
-    Private Shared Sub Answering(act As Action, Optional answer As DialogResult = DialogResult.OK)
+    ''' <summary>Runs act, answering each message box it shows with answer; gives how many it answered.</summary>
+    Private Shared Function Answering(act As Action, Optional answer As DialogResult = DialogResult.OK) As Integer
+        Dim shown As New HashSet(Of Form)
         Using t As New Timer With {.Interval = 100}
             AddHandler t.Tick, Sub()
                                    For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray()
+                                       shown.Add(f)
                                        f.DialogResult = answer
                                    Next
                                End Sub
@@ -46,7 +48,8 @@ Public Class FormsSplit1Tests
             act()
             Application.DoEvents()
         End Using
-    End Sub
+        Return shown.Count
+    End Function
 
     Private Shared Function Opened(Of T As Form)(frm As T) As T
         Answering(AddressOf frm.Show)
@@ -278,23 +281,6 @@ Public Class FormsSplit1Tests
         End Using
     End Sub
 
-    ''' <summary>The message boxes act shows (each answered OK), counted.</summary>
-    Private Shared Function BoxesShownBy(act As Action) As Integer
-        Dim shown As New HashSet(Of Form)
-        Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub()
-                                   For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToArray()
-                                       shown.Add(f)
-                                       f.DialogResult = DialogResult.OK
-                                   Next
-                               End Sub
-            t.Start()
-            act()
-            Application.DoEvents()
-        End Using
-        Return shown.Count
-    End Function
-
     ''' <summary>A quantity typed on a new quotation's line before its product shows no error.</summary>
     <Test>
     Public Sub Quotation_AQuantityTypedBeforeTheProduct_ShowsNoError()
@@ -302,7 +288,7 @@ Public Class FormsSplit1Tests
             Click(frm, "btnAdd")
             Dim grid = Member(Of DataGridView)(frm, "dgDetail")
             Raise(grid, "OnEnter", EventArgs.Empty)
-            Assert.AreEqual(0, BoxesShownBy(Sub()
+            Assert.AreEqual(0, Answering(Sub()
                                                 grid.CurrentCell = grid.Rows(0).Cells("colQuantity")
                                                 grid.BeginEdit(False)
                                                 grid.EditingControl.Text = "2"
