@@ -139,11 +139,11 @@ Public Class frmPayableSummaryBook
             _fileName = "rptPayableSummaryBook.rpt"
 
             If _printType.ToLower = "form" Then
-                _reportDoc.Dispose()
-                _frm.Dispose()
                 Dim _frmPayableSummaryBook_A As New frmPayableSummaryBook_View(_ds.Tables(1), datFromDate.Value.Date, datToDate.Value.Date, String.Empty, String.Empty, mstrReportName, strStoreID)
                 _frmPayableSummaryBook_A.strStoreID = strStoreID
                 SMmodule.mShowMDI(_frmPayableSummaryBook_A, Me.ParentForm)
+                _reportDoc.Dispose()
+                _frm.Dispose()
             Else
                 _reportDoc.Load(String.Concat(SMmodule.mStrReportFolder, SMmodule.mGetRPTNameByRPTid(SMmodule.RPTidEnum.rptPayableSummaryBook), _fileName))
                 _reportDoc.SetDataSource(_ds)
