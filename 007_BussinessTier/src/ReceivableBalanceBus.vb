@@ -37,9 +37,11 @@ Public Class ReceivableBalanceBus
     If Not ds Is Nothing Then
       For Each dr As DataRow In ds.Tables(0).Rows
         Dim obj As ReceivableBalanceEntity = New ReceivableBalanceEntity(dr)
-        ' The store is not part of the key, so the same customer and year in two stores makes Add
-        ' throw.
-        ht.Add(obj.CustomerID.ToUpper & obj.Year, obj)
+        ' The store is not part of the key, so for the same customer and year in two stores only
+        ' the first row is kept.
+        If Not ht.ContainsKey(obj.CustomerID.ToUpper & obj.Year) Then
+          ht.Add(obj.CustomerID.ToUpper & obj.Year, obj)
+        End If
       Next
     End If
 
