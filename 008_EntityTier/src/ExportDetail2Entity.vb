@@ -38,6 +38,7 @@ Public Class ExportDetail2Entity
         m_note = _note
         m_qty1 = _Qty1
         m_qty2 = _Qty2
+        m_description = _description
     End Sub
     ''' <summary>
     ''' A database null in any of these columns becomes Nothing, not DBNull, so callers test with Is
