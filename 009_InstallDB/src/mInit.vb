@@ -330,7 +330,9 @@ Public Module mInit
             ' borders stay visible.
             r.Height = r.Height / 2 - 2
             r.Width -= 2
-            e.Graphics.FillRectangle(New SolidBrush(backgroundColor), r)
+            Using bgBrush As New SolidBrush(backgroundColor)
+                e.Graphics.FillRectangle(bgBrush, r)
+            End Using
 
             Dim format As New StringFormat()
             format.Alignment = StringAlignment.Center
@@ -342,7 +344,11 @@ Public Module mInit
             Else
                 f = dg.ColumnHeadersDefaultCellStyle.Font
             End If
-            e.Graphics.DrawString(text, f, New SolidBrush(fontColor), r, format)
+            Using fgBrush As New SolidBrush(fontColor)
+                e.Graphics.DrawString(text, f, fgBrush, r, format)
+            End Using
+            format.Dispose()
+            If fontBold = True Then f.Dispose()
 
 
         Catch ex As Exception
@@ -420,6 +426,9 @@ Public Module mInit
         ElseIf _srtT.Substring(_index + 1).Length = 5 Then
             donVi = 100000
             lenP2 = CType(_srtT.Substring(_index + 1), Double) / donVi
+        ElseIf _srtT.Substring(_index + 1).Length > 5 Then
+            donVi = Math.Pow(10, _srtT.Substring(_index + 1).Length)
+            lenP2 = CType(_srtT.Substring(_index + 1), Double) / donVi
         Else
             lenP2 = 0
         End If
@@ -445,7 +454,7 @@ Public Module mInit
         If obj Is Nothing Then
             Return ""
         End If
-        If obj = "" Then
+        If obj.ToString = "" Then
             Return ""
         End If
 
@@ -476,7 +485,7 @@ Public Module mInit
         strResult = strResult & Right("0" & Now.Minute.ToString, 2)
         strResult = strResult & Right("0" & Now.Second.ToString, 2)
 
-        Dim AAA As Random = New Random
+        Static AAA As Random = New Random
         ' The upper bound of Random.Next is exclusive, so this yields 0 to 98.
         Dim numRandom As Integer = AAA.Next(0, 99)
         Dim strRandom As String = Right("0" & numRandom.ToString, 2)
