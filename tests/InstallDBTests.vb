@@ -35,6 +35,8 @@ Public Class InstallDBTests
     <Test>
     Public Sub Install_ServerRefusing_WritesNothing()
         Assert.IsFalse(New InstallDB.frmInstallDB().Install("127.0.0.1,1", "solrifen", "solrifen", "solrifen", "inst2", "pw"))
+        ' A password holding ";" breaks the connection string.
+        Assert.IsFalse(New InstallDB.frmInstallDB().Install("127.0.0.1", "solrifen", "solrifen", "sol;rifen", "inst2", "pw"))
         Assert.IsFalse(File.Exists(connFile))
     End Sub
 

@@ -26,12 +26,13 @@ Public Class BaseData
     End Sub
     Public Function checkConnection() As Boolean
         Try
+            If con IsNot Nothing Then con.Close()
             con = New SqlConnection(strConnect)
             con.Open()
             Return True
         Catch ex As Exception
             strConnect = ""
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             con = Nothing
             Return False
         End Try
