@@ -105,6 +105,8 @@ CREATE OR REPLACE FUNCTION spCheckUser(p_cUser VARCHAR(20), p_cPass VARCHAR(50))
         Assert.IsTrue(New BaseData().checkConnection())
         BaseData.strConnect = Connect.Replace("pwd=solrifen_test", "pwd=wrong")
         Assert.IsFalse(New BaseData().checkConnection())
+        BaseData.strConnect = Connect.Replace("pwd=solrifen_test", "pwd=sol;rifen")
+        Assert.IsFalse(New BaseData().checkConnection())
     End Sub
 
 End Class

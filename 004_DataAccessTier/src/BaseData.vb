@@ -34,12 +34,13 @@ Public Class BaseData
     Public Function checkConnection() As Boolean
         'checkconnection to Server Sucess?
         Try
+            If con IsNot Nothing Then con.Close()
             con = New SqlConnection(strConnect)
             con.Open()
             Return True
         Catch ex As Exception
             strConnect = String.Empty
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             con = Nothing
             Return False
         End Try
