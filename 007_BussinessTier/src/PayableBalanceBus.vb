@@ -39,8 +39,8 @@ Public Class PayableBalanceBus
 
     ''' <summary>
     ''' Keys are the upper-cased VendorID followed by Year. For example, vendor "abc" and year
-    ''' 2023 give "ABC2023". Hashtable.Add throws ArgumentException if two rows produce the same
-    ''' key, and a Nothing VendorID makes ToUpper throw.
+    ''' 2023 give "ABC2023". The store is not part of the key, so for the same vendor and year in
+    ''' two stores only the first row is kept. A Nothing VendorID makes ToUpper throw.
     ''' </summary>
     Public Shared Function GetListHash() As Hashtable
 
@@ -53,7 +53,9 @@ Public Class PayableBalanceBus
         If Not ds Is Nothing Then
             For Each row As DataRow In ds.Tables(0).Rows
                 Dim objItem As New PayableBalanceEntity(row)
-                result.Add(objItem.VendorID.ToUpper & objItem.Year, objItem)
+                If Not result.ContainsKey(objItem.VendorID.ToUpper & objItem.Year) Then
+                    result.Add(objItem.VendorID.ToUpper & objItem.Year, objItem)
+                End If
             Next
         End If
 
