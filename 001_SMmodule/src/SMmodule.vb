@@ -918,7 +918,9 @@ Public Module SMmodule
             ' The band takes the upper half of the header less margins, so a 40-pixel header gives
             ' an 18-pixel band.
             Rect.Height = Rect.Height / 2 - 2 : Rect.Width -= 2
-            e.Graphics.FillRectangle(New System.Drawing.SolidBrush(backgroundColor), Rect)
+            Using bgBrush As New System.Drawing.SolidBrush(backgroundColor)
+                e.Graphics.FillRectangle(bgBrush, Rect)
+            End Using
             Dim format As New System.Drawing.StringFormat
             format.Alignment = System.Drawing.StringAlignment.Center
             format.LineAlignment = System.Drawing.StringAlignment.Center
@@ -928,7 +930,11 @@ Public Module SMmodule
             Else
                 oFont = dg.ColumnHeadersDefaultCellStyle.Font
             End If
-            e.Graphics.DrawString(text, oFont, New System.Drawing.SolidBrush(fontColor), Rect, format)
+            Using fgBrush As New System.Drawing.SolidBrush(fontColor)
+                e.Graphics.DrawString(text, oFont, fgBrush, Rect, format)
+            End Using
+            format.Dispose()
+            If fontBold Then oFont.Dispose()
         Catch ex As Exception
             Throw ex
         End Try
@@ -1006,9 +1012,8 @@ Public Module SMmodule
         End If
         Dim double_3 As Double
         Dim double_1 As Double
-        ' Only one to five fractional digits are read, each length divided by its own power of
-        ' ten. A longer fraction counts as 0. Example: "1.234,56" becomes 1234 + 56 / 100 =
-        ' 1234.56.
+        ' The fractional digits are divided by the power of ten of their count. Example:
+        ' "1.234,56" becomes 1234 + 56 / 100 = 1234.56.
         If strDouble.Substring(indexDecimal + 1).Length = 1 Then
             decimalStand = 10 * 1.0F
             double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
@@ -1023,6 +1028,9 @@ Public Module SMmodule
             double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length = 5 Then
             decimalStand = 100000 * 1.0F
+            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+        ElseIf strDouble.Substring(indexDecimal + 1).Length > 5 Then
+            decimalStand = Math.Pow(10, strDouble.Substring(indexDecimal + 1).Length)
             double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         Else
             double_3 = 0
@@ -1052,7 +1060,7 @@ Public Module SMmodule
         If obj Is Nothing Then
             Return String.Empty
         End If
-        If obj = String.Empty Then
+        If obj.ToString = String.Empty Then
             Return String.Empty
         End If
         Dim strObj As String = String.Empty
