@@ -63,6 +63,14 @@ Public Class FormsListsTests
         Return shown
     End Function
 
+    ''' <summary>Add, the code and the name typed, Save: gives the texts of the messages shown.</summary>
+    Private Shared Function AddRow(ByVal frm As Form, ByVal id As String, ByVal name As String) As List(Of String)
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtID").Text = id
+        Ctl(Of TextBox)(frm, "txtName").Text = name
+        Return Click(frm, "btnEdit")
+    End Function
+
     ''' <summary>The list view's rows as "ID|Name".</summary>
     Private Shared Function Rows(ByVal frm As Form) As List(Of String)
         Dim lsv As ListView = FindList(frm)
@@ -106,10 +114,7 @@ Public Class FormsListsTests
         mItemID = menuItem
         Dim id As String = "T15" & formName.Substring(3, 4).ToUpper()
         Dim frm As Form = Open(formName)
-        Click(frm, "btnAdd")
-        Ctl(Of TextBox)(frm, "txtID").Text = id
-        Ctl(Of TextBox)(frm, "txtName").Text = "Tên một"
-        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        CollectionAssert.IsEmpty(AddRow(frm, id, "Tên một"))
         frm.Close()
 
         frm = Open(formName)
@@ -145,18 +150,12 @@ Public Class FormsListsTests
         mItemID = menuItem
         Dim id As String = "T16" & formName.Substring(3, 4).ToUpper()
         Dim frm As Form = Open(formName)
-        Click(frm, "btnAdd")
-        Ctl(Of TextBox)(frm, "txtID").Text = id & "A"
-        Ctl(Of TextBox)(frm, "txtName").Text = "Tên một"
-        Click(frm, "btnEdit")
+        AddRow(frm, id & "A", "Tên một")
         frm.Close()
 
         frm = Open(formName)
         Dim before As List(Of String) = Rows(frm)
-        Click(frm, "btnAdd")
-        Ctl(Of TextBox)(frm, "txtID").Text = id
-        Ctl(Of TextBox)(frm, "txtName").Text = "Tên một"
-        Click(frm, "btnEdit")
+        AddRow(frm, id, "Tên một")
         Click(frm, "btnEdit")
         Ctl(Of TextBox)(frm, "txtName").Text = "Tên hai"
         Click(frm, "btnEdit")
@@ -180,18 +179,12 @@ Public Class FormsListsTests
         Dim shown As String = "T16" & formName.Substring(3, 4).ToUpper() & "A"
         Dim added As String = "T16" & formName.Substring(3, 4).ToUpper() & "B"
         Dim frm As Form = Open(formName)
-        Click(frm, "btnAdd")
-        Ctl(Of TextBox)(frm, "txtID").Text = shown
-        Ctl(Of TextBox)(frm, "txtName").Text = "Trước"
-        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        CollectionAssert.IsEmpty(AddRow(frm, shown, "Trước"))
         frm.Close()
 
         frm = Open(formName)
         SelectRow(frm, shown)
-        Click(frm, "btnAdd")
-        Ctl(Of TextBox)(frm, "txtID").Text = added
-        Ctl(Of TextBox)(frm, "txtName").Text = "Mới"
-        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        CollectionAssert.IsEmpty(AddRow(frm, added, "Mới"))
         Click(frm, "btnEdit")
         Click(frm, "btnExit")
         Assert.AreEqual(added, Ctl(Of TextBox)(frm, "txtID").Text)
@@ -210,10 +203,7 @@ Public Class FormsListsTests
         mItemID = "0203"
         Dim frm As Form = Open("frmStoreList")
         SelectRow(frm, "T15SA")
-        Click(frm, "btnAdd")
-        Ctl(Of TextBox)(frm, "txtID").Text = "T15SB"
-        Ctl(Of TextBox)(frm, "txtName").Text = "Kho B"
-        CollectionAssert.IsEmpty(Click(frm, "btnEdit"))
+        CollectionAssert.IsEmpty(AddRow(frm, "T15SB", "Kho B"))
         Assert.AreEqual(1, Click(frm, "btnDelete").Count)
         Dim listed As List(Of String) = Rows(frm)
         frm.Close()
