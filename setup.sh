@@ -24,7 +24,7 @@ for f in $(LC_ALL=C ls database/*.sql); do
 done
 echo "database $db loaded from database/*.sql"
 # The program's connection file beside SOLRIFEN.exe, written by its own frmInfo (when it is built).
-bin=003_SOLRIFEN/src/bin/Debug
+bin=SOLRIFEN/src/bin/Debug
 if [ -f $bin/SOLRIFEN.exe ]; then
   csharp -r:System.Windows.Forms -r:$bin/SOLRIFEN.exe -r:$bin/DataAccessTier.dll -r:$bin/SMcommon.dll -e \
     "DataAccessTier.BaseData.filePath = \"$bin/conn.txt\"; SOLRIFEN.frmInfo.WriteConnectionFile(\"127.0.0.1\", \"$db\", \"solrifen\", \"solrifen\");"

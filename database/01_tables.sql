@@ -2,7 +2,7 @@
 -- Loaded by /setup.sh into an empty database, in file-name order with the other database/*.sql.
 --
 -- Column names are the names the code reads: the entity DataRow constructors (EntityTier) and the
--- SQL in 002_SMcomponents.  Where an entity reads its column through a constant that the code
+-- SQL in SMcomponents.  Where an entity reads its column through a constant that the code
 -- lacks, the column is named after the entity property.  Where an entity reads an odd name, that
 -- name is the column (Payment: Ph_ID, Den_tieger, Foryo_Amount ...; ProcessingType: Ph_ID, Pr_*;
 -- InnerExport: iID, vSign, dDate ...; Quotation: QuoteID; Import: Num, ObjectID, VendorName,
@@ -18,7 +18,7 @@
 -- reserved).  MariaDB on Linux compares table names case-sensitively: write them as here.
 --
 -- Menu and rights: one row per menu item, whichever code reads it.
---   PARENT_Code is the menu.  002's DynamicMenu and ToolBar read it with their own SQL
+--   PARENT_Code is the menu.  SMcomponents' DynamicMenu and ToolBar read it with their own SQL
 --   (AD, Item_Number, Function, TEXT, Image, ImageButton and the text column whose name the
 --   caller passes: frmMain passes "prompt", DynamicMenu's defaults are Text_EN and Text_ES).
 --   MenuProcedure reads and writes the same rows under MenuEntity's names:

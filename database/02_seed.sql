@@ -15,7 +15,7 @@ INSERT INTO `Store` (`ID`, `Name`, `Address`, `Note`, `Tel`, `IsDefault`, `Sign`
   ('CH01', 'Cửa hàng chính', '', '', '', 1, 'CH');
 INSERT INTO `User_Store` (`UserID`, `StoreID`, `IsPrimary`) VALUES ('admin', 'CH01', 1);
 
--- The menu: one row per public method of 002's Command (`Function` = the method name), under
+-- The menu: one row per public method of SMcomponents' Command (`Function` = the method name), under
 -- eight top-level menus (Item_Number '0').  ImageButton '1' also puts the item on the toolbar.
 INSERT INTO `PARENT_Code` (`AD`, `Item_Number`, `prompt`, `Function`, `TEXT`, `ImageButton`, `ActionValue`) VALUES
   ('01', '0', 'System', '', 1, '0', 0),

@@ -6,7 +6,7 @@
 -- (the forms send the To date with its time of day).  A list parameter (@St_KH, @St_SP, @Store_ID
 -- ...) holds one code or several joined by ",", ";" or "|" (the pickers and forms join them so,
 -- some quoted: A','B); empty or NULL means all (fn_rpt_InList).  Only current vouchers count
--- (Status 1).  Column names follow the typed DataSets of 003_SOLRIFEN (spRpt_IncomeStatement) and,
+-- (Status 1).  Column names follow the typed DataSets of SOLRIFEN (spRpt_IncomeStatement) and,
 -- where none exists, their style; the contractor books have the columns of
 -- frmPayableSummaryBook_View's grid, where the forms show them.
 

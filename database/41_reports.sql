@@ -5,7 +5,7 @@
 -- frmProductSaleSlow) and the voucher prints of frmPrintGeneral (Rpt_<voucher>).
 -- Conventions as in 05_start.sql: @X of the client is p_X here, every parameter any ReportBus
 -- function sends to the procedure is declared (unsent ones arrive NULL); each returns one result
--- set.  Where a typed DataSet of 003_SOLRIFEN describes the table (ds*.Designer.vb), its columns
+-- set.  Where a typed DataSet of SOLRIFEN describes the table (ds*.Designer.vb), its columns
 -- are returned; where a form binds or reads other names, those are returned beside them.
 -- Lists of IDs (@St_CH, @Store_ID, @St_KH, @St_SP, @St_Cat, @St_NV) come as the forms join them:
 -- "A,B", "A, B" or "A','B" (fn_rpt2_InList); an empty list is no filter.  Dates are whole days.

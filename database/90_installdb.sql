@@ -1,4 +1,4 @@
--- 90_installdb.sql: the procedures 009_InstallDB calls (its own names, beside the main program's
+-- 90_installdb.sql: the procedures InstallDB calls (its own names, beside the main program's
 -- _Config_GetAction, ControlText_Update_Insert_Select and spd_Global), on the same tables.
 -- A parameter @X of the client is p_X here; unsent ones arrive NULL.
 

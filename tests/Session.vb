@@ -10,7 +10,7 @@ Public Module Session
         ' The program's settings file stands beside the program; here the program is the runner.
         Dim config = Application.StartupPath & "\AppConfigs.xml"
         If Not IO.File.Exists(config) Then
-            IO.File.Copy(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "003_SOLRIFEN", "src", "AppConfigs.xml"), config)
+            IO.File.Copy(IO.Path.Combine(TestContext.CurrentContext.TestDirectory, "..", "..", "..", "SOLRIFEN", "src", "AppConfigs.xml"), config)
         End If
         mInitHasControlText()
         mInitHasMessage()

@@ -1,4 +1,4 @@
-' The named values that report forms of 005 use and no piece declares: each form's own, kept
+' The named values that report forms of PresentationTier use and no piece declares: each form's own, kept
 ' inside it. The output names are those SMmodule.mShowReportViewer reads (screen, printer, excel,
 ' word, pdf); a picker's flag is the one frmStoreChoice, frmCategoriesChoice and frmVendorChoice
 ' fill their whole list with (""); the separator joins the IDs of a list as the report procedures
