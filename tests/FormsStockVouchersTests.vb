@@ -12,7 +12,7 @@ Imports PresentationTier
 ''' answered by the test. Keys and texts of their own (T17...).
 ''' </summary>
 <TestFixture>
-Public Class FormsSplit2Tests
+Public Class FormsStockVouchersTests
     Private main As Form
 
     <OneTimeSetUp>

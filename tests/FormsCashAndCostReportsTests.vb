@@ -10,7 +10,7 @@ Imports SMmodule.SMmodule
 ''' report's rows in frmReportViewer (database/40_reports.sql computes them); "excel" writes them.
 ''' </summary>
 <TestFixture>
-Public Class FormsReports1Tests
+Public Class FormsCashAndCostReportsTests
     Const S As String = "R1-S"
     Private main As Form
     Private messages As List(Of String)

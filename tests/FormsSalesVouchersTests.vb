@@ -12,7 +12,7 @@ Imports SMmodule.SMmodule
 ''' frmOrder's store-sign setting (so these run without a current store), frmSaleReturn's save.
 ''' </summary>
 <TestFixture>
-Public Class FormsSplit1Tests
+Public Class FormsSalesVouchersTests
     Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
 
     <OneTimeSetUp>

@@ -12,7 +12,7 @@ Imports SMmodule.SMmodule
 ''' "screen" shows the rows database/41_reports.sql computes in frmReportViewer.
 ''' </summary>
 <TestFixture>
-Public Class FormsReports2Tests
+Public Class FormsStockSalesAndDebtReportsTests
     Const S As String = "R2-S"
     Private main As Form
     Private tempFolder As String

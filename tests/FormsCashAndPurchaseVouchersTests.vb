@@ -10,7 +10,7 @@ Imports SMmodule.SMmodule
 ''' strings is left out (see each form's test).
 ''' </summary>
 <TestFixture>
-Public Class FormsSplit3Tests
+Public Class FormsCashAndPurchaseVouchersTests
     ''' <summary>Answers the message boxes a job shows (Yes) and keeps their texts.</summary>
     Private Class MessageBoxes
         Implements IDisposable
