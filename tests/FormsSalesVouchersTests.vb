@@ -201,7 +201,7 @@ Public Class FormsSalesVouchersTests
                              StringAssert.EndsWith(number, Box(frm, "txtNumber").Text)
                              Box(frm, "txtDat").Text = FirstDay
                              Box(frm, "txtObjectName").Text = "S1 customer 3"
-                             ' The add state frmOrder.4 sets is a hidden string that ChangeAction (frmOrder.3) does not know, so the save button stays disabled.
+                             ' The add state frmOrder.Commands sets is a hidden string that ChangeAction (frmOrder.Display) does not know, so the save button stays disabled.
                              RaiseClick(frm, "btnEdit")
                              Assert.IsTrue(OrderBus.ListByMonth_Year(mDateWorking.Month, mDateWorking.Year, mUserID).Cast(Of OrderEntity).Any(Function(o) o.CustomerName = "S1 customer 3"))
                          End Using

@@ -8,7 +8,7 @@ Imports SMmodule.SMmodule
 ''' do what their names and callers say, and no more.
 ''' </summary>
 Partial Public Class frmExport
-    ''' <summary>Form kinds frmExport.9 compares m_strFormType with (nothing sets that field).</summary>
+    ''' <summary>Form kinds frmExport.StockInfo compares m_strFormType with (nothing sets that field).</summary>
     Private Const sType_Retail As String = "sType_Retail"
     Private Const sType_Transport As String = "sType_Transport"
     Private Const sType_NoMat As String = "sType_NoMat"
@@ -21,7 +21,7 @@ Partial Public Class frmExport
     ''' <summary>How a date shows in the order combo.</summary>
     Private Const ClientDateFormat As String = "dd/MM/yyyy"
 
-    ''' <summary>Boxes and line columns that frmExport.4 clears or locks on Add and Edit; no piece builds them.</summary>
+    ''' <summary>Boxes and line columns that frmExport.VoucherCommands clears or locks on Add and Edit; no piece builds them.</summary>
     Friend WithEvents txtVAT As TextBox
     Friend WithEvents txtLC As TextBox
     Friend WithEvents txtContract As TextBox
@@ -44,7 +44,7 @@ Partial Public Class frmExport
         dgDetail.Columns.AddRange(New DataGridViewColumn() {colDiscountPercent, colTotal, dgrColumnVATAmmount})
     End Sub
 
-    ''' <summary>The sales invoices of the form's export type in its month (frmExport.9 lists them).</summary>
+    ''' <summary>The sales invoices of the form's export type in its month (frmExport.StockInfo lists them).</summary>
     Private Function GetListMaster() As ArrayList
         Return ExportBus.ListByExportTypeID_Month_Year(mIntExportTypeID, month, year, mUserID)
     End Function
@@ -63,7 +63,7 @@ Partial Public Class frmExport
         txtObjectID.SetArrSoucre = list
     End Sub
 
-    ''' <summary>The employees, for the employee box's pick list (frmExport.2 calls it on load).</summary>
+    ''' <summary>The employees, for the employee box's pick list (frmExport.FormLoad calls it on load).</summary>
     Private Sub myTimer()
         Dim list As New ArrayList
         For Each obj As EmployeeEntity In EmployeeBus.GetListArr

@@ -8,7 +8,7 @@ Imports SMmodule.SMmodule
 ''' do what their names and callers say, and no more.
 ''' </summary>
 Partial Public Class frmExport2
-    ''' <summary>The form's modes as its save (frmExport2.6) spells them: adding, editing, viewing.</summary>
+    ''' <summary>The form's modes as its save (frmExport2.Saving) spells them: adding, editing, viewing.</summary>
     Private Class FormMode
         Public Const AddNew As String = "ADD"
         Public Const New_Existed As String = "ADD"
@@ -61,7 +61,7 @@ Partial Public Class frmExport2
     Private Qty1 As New DataColumn("Qty2")
     Private clqFence As New DataColumn("Qty3")
 
-    ''' <summary>Boxes frmExport2.4 clears for a new voucher; no piece builds them.</summary>
+    ''' <summary>Boxes frmExport2.VoucherCommands clears for a new voucher; no piece builds them.</summary>
     Friend WithEvents txtNumberStock As TextBox
     Friend WithEvents txtCurrency As TextBox
     Friend WithEvents txtExchangeRate As TextBox
@@ -102,7 +102,7 @@ Partial Public Class frmExport2
         txtEmployeeID.SetArrSoucre = employees
     End Sub
 
-    ''' <summary>Joins the lines grid to the handlers of frmExport2.6.</summary>
+    ''' <summary>Joins the lines grid to the handlers of frmExport2.Saving.</summary>
     Private Sub AddHandlerGrid()
         AddHandler dgDetail.RowValidating, AddressOf DataGridView1_RowValidated
         AddHandler dgDetail.Enter, AddressOf AddFirstRowIfEmpty
@@ -130,7 +130,7 @@ Partial Public Class frmExport2
     End Sub
 
     ''' <summary>
-    ''' The vouchers of the month (frmExport2.9 reads them so); when they cannot be read (ExportEntity
+    ''' The vouchers of the month (frmExport2.EntryPanel reads them so); when they cannot be read (ExportEntity
     ''' reads its columns by hidden names), the error is shown and the list is empty, as for a month
     ''' without vouchers, so that new ones can still be added to it.
     ''' </summary>

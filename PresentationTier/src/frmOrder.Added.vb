@@ -7,7 +7,7 @@ Imports SMmodule.SMmodule
 ''' held some of it under other names stay out of the build (see the README).
 ''' </summary>
 Partial Public Class frmOrder
-    ''' <summary>Names frmOrder.3 reads: the configuration key that says whether orders carry the store's sign, the number separator, the price columns hidden from users who may not see prices.</summary>
+    ''' <summary>Names frmOrder.Display reads: the configuration key that says whether orders carry the store's sign, the number separator, the price columns hidden from users who may not see prices.</summary>
     Private Class Common
         Public Const gc_CONFIG_MONEY As String = "OrderSign"
         Public Const gc_Number_Sign As String = "-"
@@ -24,7 +24,7 @@ Partial Public Class frmOrder
         Public Const NUMBER As String = "yyyy-MM-dd"
     End Class
 
-    ''' <summary>Boxes frmOrder.4 clears for a new order; no piece builds them.</summary>
+    ''' <summary>Boxes frmOrder.Commands clears for a new order; no piece builds them.</summary>
     Friend WithEvents txtNumberInvoice As TextBox
     Friend WithEvents txtDueTo As TextBox
     Friend WithEvents txtDateDueTo As TextBox

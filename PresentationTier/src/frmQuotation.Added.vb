@@ -4,10 +4,10 @@ Imports SMmodule.SMmodule
 
 ''' <summary>
 ''' What the pieces of frmQuotation built into the form call and no piece has (split1); the piece
-''' that held some of it (frmQuotation.6) stays out of the build (see the README).
+''' that held some of it (frmQuotation.RowTools) stays out of the build (see the README).
 ''' </summary>
 Partial Public Class frmQuotation
-    ''' <summary>The form's states as frmQuotation.2 and .3 spell them.</summary>
+    ''' <summary>The form's states as frmQuotation.Loading and frmQuotation.Commands spell them.</summary>
     Private Class ENUM_STATE
         Public Const INSERT As String = "INSERT"
         Public Const EDIT As String = "EDIT"
@@ -16,7 +16,7 @@ Partial Public Class frmQuotation
     ''' <summary>Goes between a quotation's sign and number.</summary>
     Private Const TagDash As String = "-"
 
-    ''' <summary>A date box frmQuotation.2 clears for a new quotation; no piece builds it.</summary>
+    ''' <summary>A date box frmQuotation.Loading clears for a new quotation; no piece builds it.</summary>
     Friend WithEvents dateCreated As UserCtr.DateTextBox
 
     Private Sub InitializeAddedControls()

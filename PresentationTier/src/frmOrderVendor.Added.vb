@@ -9,12 +9,12 @@ Imports SMmodule.SMmodule
 Partial Public Class frmOrderVendor
     Friend WithEvents btnPrint As System.Windows.Forms.Button
 
-    ' Modes: the voucher piece's (.3) mTypeNumber, as the save piece (.4) and the grid piece (.6) name them.
+    ' Modes: the mTypeNumber of frmOrderVendor.Commands, as frmOrderVendor.Saving and frmOrderVendor.RowTools name them.
     Private Const s13 As String = "VIEW"
     Private Const s155 As String = "EDIT"
     Private Const s156 As String = "ADD"
     Private Const STATE_ADDNEW As String = "ADD"
-    ' The find piece's (.5) own state marker; its mID is never set, so its look-ups always run.
+    ' The own state marker of frmOrderVendor.LineEditing; its mID is never set, so its look-ups always run.
     Private Const ConstNew As String = "NEW"
 
     ' Columns of the order's lines (OrderVendorDetail) as the save piece reads them.

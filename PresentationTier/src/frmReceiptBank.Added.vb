@@ -2,8 +2,8 @@ Imports BussinessTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What no piece of frmReceiptBank has: the modes of the voucher piece (.3) as the look-up piece
-''' (.4) spells them, the message ids and kinds it passes to mShowMessage, the print key of the bank
+''' What no piece of frmReceiptBank has: the modes of frmReceiptBank.Commands as frmReceiptBank.PayerLookup
+''' spells them, the message ids and kinds it passes to mShowMessage, the print key of the bank
 ''' receipt in frmPrintGeneral, and the next number the load asks for.
 ''' </summary>
 Partial Public Class frmReceiptBank
