@@ -1,7 +1,6 @@
 ''' <summary>
-''' Names that frmSearchVoucher and the sales voucher forms read on these entities and that the
-''' entities lacked (split1): member and column names the forms bind or filter by, and the status
-''' keys of the order status list.
+''' Names that frmSearchVoucher and the sales voucher forms read on these entities: member and
+''' column names the forms bind or filter by, and the status keys of the order status list.
 ''' </summary>
 Partial Public Class ObjectForComboBox
     Public Const pro_Value As String = "ValueMember"

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Named constants that the admin tools use and that no file of the project declares. Values: the
-''' column, table and menu names that the database and the other forms use, and plain texts.
+''' Named constants that the admin tools use. Values: the column, table and menu names that the
+''' database and the other forms use, and plain texts.
 ''' </summary>
 Partial Class frmSortVoucherNumber
     ' Members of the ObjectForComboBox items that fill the month and year combos.

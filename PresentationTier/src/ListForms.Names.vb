@@ -1,10 +1,10 @@
 Imports SMmodule.SMmodule
 
-' The named texts, keys and modes that the master-data lists and pickers use and no piece
-' declares: each form's own, kept inside it. Values are what the callers imply: a mode any text
-' distinct and upper case (the forms upper-case it before comparing), a search key the value the
-' search compares with, a message kind one of SMmodule's mCONST_* (the second argument of
-' mShowMessage), a member or column name the one the bound objects and rows have.
+' The named texts, keys and modes that the master-data lists and pickers use: each form's own, kept
+' inside it. Values are what the callers imply: a mode any text distinct and upper case (the forms
+' upper-case it before comparing), a search key the value the search compares with, a message kind
+' one of SMmodule's mCONST_* (the second argument of mShowMessage), a member or column name the one
+' the bound objects and rows have.
 
 Partial Class frmAreaList
     Private Class MessageTitle

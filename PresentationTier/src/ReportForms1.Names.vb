@@ -1,7 +1,7 @@
-' The named values that report forms of PresentationTier use and no piece declares: each form's own, kept
-' inside it. The output names are those SMmodule.mShowReportViewer reads (screen, printer, excel,
-' word, pdf); a form's own "form" output is the name it compares with (lower case); a picker's flag
-' is the one frmStoreChoice, frmCategoriesChoice and frmProductChoice fill their list with ("").
+' The named values that report forms of PresentationTier use: each form's own, kept inside it. The
+' output names are those SMmodule.mShowReportViewer reads (screen, printer, excel, word, pdf); a
+' form's own "form" output is the name it compares with (lower case); a picker's flag is the one
+' frmStoreChoice, frmCategoriesChoice and frmProductChoice fill their list with ("").
 
 Partial Class frmApportionCostDetailBook
     Private Const gc_TitleFrmStoreChoice As String = ""

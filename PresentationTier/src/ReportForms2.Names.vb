@@ -1,8 +1,8 @@
-' The named values that report forms of PresentationTier use and no piece declares: each form's own, kept
-' inside it. The output names are those SMmodule.mShowReportViewer reads (screen, printer, excel,
-' word, pdf); a picker's flag is the one frmStoreChoice, frmCategoriesChoice and frmVendorChoice
-' fill their whole list with (""); the separator joins the IDs of a list as the report procedures
-' read it (database/41_reports.sql); a table key is the name of the table as written.
+' The named values that report forms of PresentationTier use: each form's own, kept inside it. The
+' output names are those SMmodule.mShowReportViewer reads (screen, printer, excel, word, pdf); a
+' picker's flag is the one frmStoreChoice, frmCategoriesChoice and frmVendorChoice fill their whole
+' list with (""); the separator joins the IDs of a list as the report procedures read it
+' (database/41_reports.sql); a table key is the name of the table as written.
 
 Partial Class frmInventorySummary
     Private Const Comma As String = ","
@@ -48,7 +48,7 @@ Partial Class frmProductSaleSlow
 End Class
 
 ' frmPayableDetailBook_View: the search kinds (values of its search combo) and their captions; the
-' members of ObjectForComboBox it binds; the pieces of the DataTable filters it builds; the columns
+' members of ObjectForComboBox it binds; the parts of the DataTable filters it builds; the columns
 ' of rptPayableDetailBook it reads; the menu commands (Command's method names) of the voucher forms
 ' it opens; its link column's name in lower case; its report's folder and file; the report kinds
 ' its Reload compares (the caller passes neither).

@@ -3,9 +3,9 @@ Imports BussinessTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What the pieces of frmExport built into the form call and no piece has (split1). The pieces
-''' that held some of it under other names stay out of the build (see the README): these members
-''' do what their names and callers say, and no more.
+''' Members the compiled parts of frmExport call and do not declare. The parts left out of the
+''' build (see the README) held some of them under other names: these members do what their
+''' names and callers say, and no more.
 ''' </summary>
 Partial Public Class frmExport
     ''' <summary>Form kinds frmExport.9 compares m_strFormType with (nothing sets that field).</summary>
@@ -21,7 +21,7 @@ Partial Public Class frmExport
     ''' <summary>How a date shows in the order combo.</summary>
     Private Const ClientDateFormat As String = "dd/MM/yyyy"
 
-    ''' <summary>Boxes and line columns that frmExport.4 clears or locks on Add and Edit; no piece builds them.</summary>
+    ''' <summary>Boxes and line columns that frmExport.4 clears or locks on Add and Edit (created hidden).</summary>
     Friend WithEvents txtVAT As TextBox
     Friend WithEvents txtLC As TextBox
     Friend WithEvents txtContract As TextBox

@@ -3,9 +3,9 @@ Imports BussinessTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What the pieces of frmExport2 built into the form call and no piece has (split1). The pieces
-''' that held some of it under other names stay out of the build (see the README): these members
-''' do what their names and callers say, and no more.
+''' Members the compiled parts of frmExport2 call and do not declare. The parts left out of the
+''' build (see the README) held some of them under other names: these members do what their
+''' names and callers say, and no more.
 ''' </summary>
 Partial Public Class frmExport2
     ''' <summary>The form's modes as its save (frmExport2.6) spells them: adding, editing, viewing.</summary>
@@ -61,7 +61,7 @@ Partial Public Class frmExport2
     Private Qty1 As New DataColumn("Qty2")
     Private clqFence As New DataColumn("Qty3")
 
-    ''' <summary>Boxes frmExport2.4 clears for a new voucher; no piece builds them.</summary>
+    ''' <summary>Boxes frmExport2.4 clears for a new voucher (created hidden).</summary>
     Friend WithEvents txtNumberStock As TextBox
     Friend WithEvents txtCurrency As TextBox
     Friend WithEvents txtExchangeRate As TextBox

@@ -1,8 +1,8 @@
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What the built pieces of frmExportTransfer call and none of them defines: the names of the
-''' form states, button icons and voucher statuses, two separators, the grid's column names, and
+''' Names and helpers the compiled parts of frmExportTransfer call and do not declare: the names of
+''' the form states, button icons and voucher statuses, two separators, the grid's column names, and
 ''' four small helpers of the detail grid and its info line.
 ''' </summary>
 Partial Public Class frmExportTransfer

@@ -3,13 +3,13 @@ Imports EntityTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What no piece of frmExportVendor has: the designer part that builds the controls the form
-''' declares (no piece has an InitializeComponent), the opening of the month's list, and the
-''' helpers the voucher pieces call (mode switch, grid set-up, list of the vendor's vouchers to
-''' return goods from, blank line, line totals).
+''' The rest of frmExportVendor: the designer part that builds the controls the form declares
+''' (InitializeComponent), the opening of the month's list, and the helpers the voucher code calls
+''' (mode switch, grid set-up, list of the vendor's vouchers to return goods from, blank line, line
+''' totals).
 ''' </summary>
 Partial Public Class frmExportVendor
-    ' Modes the save piece compares with the upper-cased strMode of the voucher piece.
+    ' Modes the save compares with the upper-cased strMode.
     Private Class common
         Public Const ADD_STATE As String = "ADD"
         Public Const EDIT_STATE As String = "EDIT"

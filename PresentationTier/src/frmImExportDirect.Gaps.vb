@@ -4,10 +4,10 @@ Imports SMmodule.SMmodule
 Imports SMcommon.SM
 
 ''' <summary>
-''' What the built pieces of frmImExportDirect call and none of them defines: the form-state and
-''' status names of the save piece, the grid's stock-info keys, the line columns the save writes
-''' (second unit prices and amounts, tax rate) and the helpers that switch the form's state, load
-''' the month's list, add a blank line, total the lines and fill the pick lists.
+''' The rest of frmImExportDirect: the form-state and status names of the save, the grid's
+''' stock-info keys, the line columns the save writes (second unit prices and amounts, tax rate)
+''' and the helpers that switch the form's state, load the month's list, add a blank line, total
+''' the lines and fill the pick lists.
 ''' </summary>
 Partial Public Class frmImExportDirect
     Private Class ModeUpdate

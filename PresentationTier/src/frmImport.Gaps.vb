@@ -1,13 +1,13 @@
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What no piece of frmImport has: the designer part (no piece builds the controls; this one builds
-''' those the pieces use), the named values the pieces read (the states as the pieces name them,
-''' number parts, message texts and kinds, the import lines' columns, the print key of an import in
-''' frmPrintGeneral), and the month picker's handler that lists the month's imports.
+''' The rest of frmImport: the designer part (it builds the controls the form's code uses), the
+''' named values the code reads (the states as the code names them, number parts, message texts and
+''' kinds, the import lines' columns, the print key of an import in frmPrintGeneral), and the month
+''' picker's handler that lists the month's imports.
 ''' </summary>
 Partial Public Class frmImport
-    ' The form's states; every piece compares them upper-cased (StateEnum names).
+    ' The form's states; the code compares them upper-cased (StateEnum names).
     Private Enum StateEnum
         CheckView
         CheckAdd
@@ -37,7 +37,7 @@ Partial Public Class frmImport
     Private Const FORMAT_DDMM As String = "dd/MM"
     Private Const FORMAT_MMYYYY As String = "MM/yyyy"
     Private Const strNull As String = ""
-    ' The setting whose value 1 puts the store's sign in the number (as the load piece reads it).
+    ' The setting whose value 1 puts the store's sign in the number (as the load reads it).
     Private Const KEY_IMA As String = "IsSignStore"
     Private Const VALUE_IMA As String = "1"
 

@@ -3,17 +3,17 @@ Imports EntityTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What the built pieces of frmInnerExport call and none of them defines: the form's modes (the
-''' save piece picks its branch on EDITDRAFT for a new voucher and ADDNEW for a revision), icons,
-''' statuses, line fields and message texts, the controls the voucher piece sets that the layout
-''' lacks (created, not shown), and the helpers that switch the grids and buttons with the mode,
-''' check-and-save, fill the pick lists, add blank lines and total the lines.
+''' The rest of frmInnerExport: the form's modes (the save picks its branch on EDITDRAFT for a new
+''' voucher and ADDNEW for a revision), icons, statuses, line fields and message texts, the
+''' controls the voucher code sets that the layout lacks (created, not shown), and the helpers that
+''' switch the grids and buttons with the mode, check-and-save, fill the pick lists, add blank
+''' lines and total the lines.
 ''' </summary>
 Partial Public Class frmInnerExport
     Private Const MODE_ADD As String = "EDITDRAFT"
     Private Const MODE_EDIT As String = "ADDNEW"
     Private Const MODE_VIEW As String = "VIEW"
-    ' The copy button of the check piece starts a new voucher (EDIT) from the one shown.
+    ' The copy button starts a new voucher (EDIT) from the one shown.
     Private Const EDIT As String = MODE_ADD
     Private Const VIEW As String = MODE_VIEW
 
@@ -58,7 +58,7 @@ Partial Public Class frmInnerExport
     Private Const mColInnerExportDetaiTotalTotQuantity As String = "TotalQuantity"
     Private Const mColInnerExportDetaiPriceBuy As String = "PriceBuy"
 
-    ' Controls the voucher pieces set that the layout has not (created, not shown).
+    ' Controls the voucher code sets that the layout has not (created, not shown).
     Friend WithEvents btnAddProduct As New Button
     Friend WithEvents btnDelProductDetail As New Button
     Friend WithEvents btnDeleteDetail As New Button

@@ -3,11 +3,10 @@ Imports EntityTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What the built pieces of frmInnerExport2 call and none of them defines: the names of the form's
-''' modes (the voucher piece's INITED/ADDEDNEW/EDITED), the line fields the save reads, formats
-''' and message texts, the controls the voucher pieces set that the layout lacks (created, not
-''' shown), and the helpers that open the month's list, fill the pick lists, add blank lines,
-''' total the lines and save.
+''' The rest of frmInnerExport2: the names of the form's modes (INITED/ADDEDNEW/EDITED), the line
+''' fields the save reads, formats and message texts, the controls the voucher code sets that the
+''' layout lacks (created, not shown), and the helpers that open the month's list, fill the pick
+''' lists, add blank lines, total the lines and save.
 ''' </summary>
 Partial Public Class frmInnerExport2
     Private Class gConstAction
@@ -47,7 +46,7 @@ Partial Public Class frmInnerExport2
         Public Const Vendor As String = "frmVendorList"
     End Class
 
-    ''' <summary>The voucher piece's message texts; the alert title is the kind of box (Yes/No).</summary>
+    ''' <summary>The voucher's message texts; the alert title is the kind of box (Yes/No).</summary>
     Private Class rs
         Public Shared Function GetString(ByVal key As String) As String
             If key = "RS_frmAlert_Title" Then Return mCONST_YESNO
@@ -110,7 +109,7 @@ Partial Public Class frmInnerExport2
     Private Const col_UnitID As String = "UnitID"
     Private Const col_UnitID2 As String = "UnitID2"
     Private Const col_ParentID As String = "productIDParent"
-    ' Fields an order line is copied through (the order piece names them so).
+    ' Fields an order line is copied through (the order code names them so).
     Private Const gc_ProductID As String = "ProductID"
     Private Const gc_ProductName As String = "Description"
     Private Const gc_Unit As String = "UnitID"
@@ -122,7 +121,7 @@ Partial Public Class frmInnerExport2
     Private Const gc_hsd As String = "hsd"
     Private Const gc_Discount As String = "Discount"
 
-    ' Controls the voucher pieces set that the layout has not (created, not shown).
+    ' Controls the voucher code sets that the layout has not (created, not shown).
     Friend WithEvents btnInnerExportDelete As New Button
     Friend WithEvents cboCurrencyID As New ComboBox
     Friend WithEvents chkTypeDetail As New CheckBox
@@ -144,7 +143,7 @@ Partial Public Class frmInnerExport2
         End Get
     End Property
 
-    ''' <summary>The voucher is saved by mSaveToDB; no piece of the built copy checks it before.</summary>
+    ''' <summary>The voucher is saved by mSaveToDB, with no check before.</summary>
     Private Function SaveInfo() As Boolean
         mSaveToDB()
         Return True

@@ -3,8 +3,8 @@ Imports BussinessTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What the pieces of frmOrder built into the form call and no piece has (split1); the pieces that
-''' held some of it under other names stay out of the build (see the README).
+''' Members the compiled parts of frmOrder call and do not declare; the parts left out of the build
+''' (see the README) held some of them under other names.
 ''' </summary>
 Partial Public Class frmOrder
     ''' <summary>Names frmOrder.3 reads: the configuration key that says whether orders carry the store's sign, the number separator, the price columns hidden from users who may not see prices.</summary>
@@ -24,7 +24,7 @@ Partial Public Class frmOrder
         Public Const NUMBER As String = "yyyy-MM-dd"
     End Class
 
-    ''' <summary>Boxes frmOrder.4 clears for a new order; no piece builds them.</summary>
+    ''' <summary>Boxes frmOrder.4 clears for a new order (created hidden).</summary>
     Friend WithEvents txtNumberInvoice As TextBox
     Friend WithEvents txtDueTo As TextBox
     Friend WithEvents txtDateDueTo As TextBox

@@ -1,23 +1,23 @@
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What no piece of frmOrderVendor has: the designer part (no piece builds the controls; this one
-''' builds those the pieces use), the print button the print piece needs, the named values the
-''' pieces read (modes, the detail table's columns, the status of an older version), and the
-''' form's named texts (cResourceManager).
+''' The rest of frmOrderVendor: the designer part (it builds the controls the form's code uses),
+''' the print button the print code needs, the named values the code reads (modes, the detail
+''' table's columns, the status of an older version), and the form's named texts
+''' (cResourceManager).
 ''' </summary>
 Partial Public Class frmOrderVendor
     Friend WithEvents btnPrint As System.Windows.Forms.Button
 
-    ' Modes: the voucher piece's (.3) mTypeNumber, as the save piece (.4) and the grid piece (.6) name them.
+    ' Modes: mTypeNumber (frmOrderVendor.3), as frmOrderVendor.4 and .6 name them.
     Private Const s13 As String = "VIEW"
     Private Const s155 As String = "EDIT"
     Private Const s156 As String = "ADD"
     Private Const STATE_ADDNEW As String = "ADD"
-    ' The find piece's (.5) own state marker; its mID is never set, so its look-ups always run.
+    ' frmOrderVendor.5's own state marker; its mID is never set, so its look-ups always run.
     Private Const ConstNew As String = "NEW"
 
-    ' Columns of the order's lines (OrderVendorDetail) as the save piece reads them.
+    ' Columns of the order's lines (OrderVendorDetail) as the save reads them.
     Private Const cProductID As String = "ProductID"
     Private Const cDescription As String = "Description"
     Private Const cDetailClassify As String = "Note"

@@ -1,6 +1,6 @@
 ''' <summary>
-''' What no piece of frmPaymentBank has: the named constants of the look-up piece (.6), the states
-''' as the mode piece (.4) spells them, and the setting that puts the store's sign in the number.
+''' The rest of frmPaymentBank: the named constants of its look-ups (frmPaymentBank.6), the states
+''' as frmPaymentBank.4 spells them, and the setting that puts the store's sign in the number.
 ''' </summary>
 Partial Public Class frmPaymentBank
     Private Const gc_StatusView As String = "DETAIL"

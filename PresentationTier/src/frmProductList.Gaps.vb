@@ -1,10 +1,9 @@
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What no piece of frmProductList has: the named values its pieces read (the modes, the
-''' categories' "all" row, the members the combos bind, the kinds of category (Number, as
-''' frmCategoriesList writes it), message ids and kind) and the steps its load calls, done with the
-''' list and mode pieces' methods.
+''' The rest of frmProductList: the named values its code reads (the modes, the categories' "all"
+''' row, the members the combos bind, the kinds of category (Number, as frmCategoriesList writes
+''' it), message ids and kind) and the steps its load calls, done with the list and mode methods.
 ''' </summary>
 Partial Public Class frmProductList
     Private Const gcModeNothing As String = "VIEW"

@@ -3,8 +3,8 @@ Imports BussinessTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What the pieces of frmQuotation built into the form call and no piece has (split1); the piece
-''' that held some of it (frmQuotation.6) stays out of the build (see the README).
+''' Members the compiled parts of frmQuotation call and do not declare; frmQuotation.6, left out
+''' of the build (see the README), held some of them.
 ''' </summary>
 Partial Public Class frmQuotation
     ''' <summary>The form's states as frmQuotation.2 and .3 spell them.</summary>
@@ -16,7 +16,7 @@ Partial Public Class frmQuotation
     ''' <summary>Goes between a quotation's sign and number.</summary>
     Private Const TagDash As String = "-"
 
-    ''' <summary>A date box frmQuotation.2 clears for a new quotation; no piece builds it.</summary>
+    ''' <summary>A date box frmQuotation.2 clears for a new quotation (created hidden).</summary>
     Friend WithEvents dateCreated As UserCtr.DateTextBox
 
     Private Sub InitializeAddedControls()

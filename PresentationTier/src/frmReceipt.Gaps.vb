@@ -1,11 +1,11 @@
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What no piece of frmReceipt has: its constructor (Command opens it with the menu item) and
-''' Dispose, the declarations of the controls its designer piece builds, the names the pieces read
-''' (modes, receipt types, the export type of a sale, the setting that puts the store's sign in the
-''' number), and the two steps its load calls: the working month and the month's receipts with the
-''' form made ready for a new one.
+''' The rest of frmReceipt: its constructor (Command opens it with the menu item) and Dispose, the
+''' declarations of the controls its designer part builds, the names the code reads (modes, receipt
+''' types, the export type of a sale, the setting that puts the store's sign in the number), and
+''' the two steps its load calls: the working month and the month's receipts with the form made
+''' ready for a new one.
 ''' </summary>
 Partial Public Class frmReceipt
     Private components As System.ComponentModel.IContainer

@@ -2,12 +2,12 @@ Imports BussinessTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What no piece of frmReceiptBank has: the modes of the voucher piece (.3) as the look-up piece
-''' (.4) spells them, the message ids and kinds it passes to mShowMessage, the print key of the bank
-''' receipt in frmPrintGeneral, and the next number the load asks for.
+''' The rest of frmReceiptBank: the modes of frmReceiptBank.3 as frmReceiptBank.4 spells them, the
+''' message ids and kinds it passes to mShowMessage, the print key of the bank receipt in
+''' frmPrintGeneral, and the next number the load asks for.
 ''' </summary>
 Partial Public Class frmReceiptBank
-    ' Two labels of the title bar that the designer piece builds and no piece declares.
+    ' Two labels of the title bar that frmReceiptBank.Designer builds.
     Friend WithEvents Label30, Label31 As System.Windows.Forms.Label
     Private Const mXEM As String = "VIEW"
     Private Const mSINH As String = "ADD"

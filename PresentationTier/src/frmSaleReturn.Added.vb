@@ -3,11 +3,11 @@ Imports BussinessTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What the pieces of frmSaleReturn built into the form call and no piece has (split1); the pieces
-''' that held some of it under other names stay out of the build (see the README).
+''' Members the compiled parts of frmSaleReturn call and do not declare; the parts left out of the
+''' build (see the README) held some of them under other names.
 ''' </summary>
 Partial Public Class frmSaleReturn
-    ''' <summary>Opens on the working month's list (the pieces' Load belonged to other forms).</summary>
+    ''' <summary>Opens on the working month's list.</summary>
     Private Sub frmSaleReturn_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
         mFillTitleControl(Me, mStrLang)
         If mStoreID <> String.Empty Then lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name

@@ -3,7 +3,7 @@ Imports EntityTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What the pieces of frmSearchVoucher call and no piece has (split1): the form's start, the
+''' Members the other parts of frmSearchVoucher call and do not declare: the form's start, the
 ''' buttons' handlers, the captions its fields read and the user filter of the order list.
 ''' </summary>
 Partial Public Class frmSearchVoucher

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Named constants of class g that the stock-voucher forms (frmExportTransfer, frmExportVendor,
-''' frmImExportDirect, frmInnerExport, frmInnerExport2) use and no file defines: form states, the
-''' detail table's column names as the database returns them, message texts and print keys.
+''' frmImExportDirect, frmInnerExport, frmInnerExport2) use: form states, the detail table's column
+''' names as the database returns them, message texts and print keys.
 ''' </summary>
 Partial Public Class g
     ' Form states; the forms compare them after ToUpper.

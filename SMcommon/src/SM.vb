@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The named constants that frmImExportDirect imports from SMcommon.SM: its form states, the
 ''' development user, its message texts (the second argument of mShowMessage is the kind of box)
-''' and its print keys. No file of the project defined them.
+''' and its print keys.
 ''' </summary>
 Public Module SM
     ' Form states; the form compares them after ToUpper.

@@ -1,7 +1,7 @@
 ''' <summary>
-''' Names frmAdvanceDetailBook reads from SMmodule and that it lacks, with the values its code
-''' implies: the output names mShowReportViewer reads, the picker's flag, the members of the
-''' store list (StoreEntity) and of ObjectForComboBox it binds, the separator of code and name.
+''' Names frmAdvanceDetailBook reads from SMmodule, with the values its code implies: the output
+''' names mShowReportViewer reads, the picker's flag, the members of the store list (StoreEntity)
+''' and of ObjectForComboBox it binds, the separator of code and name.
 ''' </summary>
 Partial Public Module SMmodule
     Public Const MSG0228 As String = "screen"

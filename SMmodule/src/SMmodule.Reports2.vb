@@ -1,6 +1,6 @@
 ''' <summary>
-''' Names that report forms of PresentationTier (FrmOldDebt_Customer, frmInventoryDetail, frmPayableSummaryBook)
-''' read from SMmodule and that it lacks, with the values their code implies: the output names
+''' Names that report forms of PresentationTier (FrmOldDebt_Customer, frmInventoryDetail,
+''' frmPayableSummaryBook) read from SMmodule, with the values their code implies: the output names
 ''' mShowReportViewer reads, the flag a picker is opened with (the one frmStoreChoice,
 ''' frmCategoriesChoice and frmProductChoice fill their whole list with: ""), and the folder of a
 ''' report under the report folder.

@@ -1,8 +1,8 @@
 ''' <summary>
 ''' Names the small voucher forms (frmAddDebitEmployee, frmIncomeVoucher, frmAddCash,
-''' frmPayableBalance) read from SMmodule and that it lacks, with the values their callers imply:
-''' form states compared upper-cased, date formats, list members of UserCtr.ObjectForListBox,
-''' config keys, message types of mShowMessage and the texts of messages and buttons.
+''' frmPayableBalance) read from SMmodule, with the values their callers imply: form states
+''' compared upper-cased, date formats, list members of UserCtr.ObjectForListBox, config keys,
+''' message types of mShowMessage and the texts of messages and buttons.
 ''' </summary>
 Partial Public Module SMmodule
     ' frmAddDebitEmployee

@@ -1,9 +1,9 @@
 ''' <summary>
-''' Names frmOrderVendor reads from SMmodule and that it lacks, with the values its code implies:
-''' the states of the order (its voucher piece compares them after ToUpper), the setting that puts
-''' the store's sign in the number (its value equals the key when the sign is on), how the number is
-''' shown (sign, separator, date yyMM without separators, number), the date format of its date
-''' boxes (the program's short date pattern), and the price and amount columns of its line grid.
+''' Names frmOrderVendor reads from SMmodule, with the values its code implies: the states of the
+''' order (its voucher code compares them after ToUpper), the setting that puts the store's sign in
+''' the number (its value equals the key when the sign is on), how the number is shown (sign,
+''' separator, date yyMM without separators, number), the date format of its date boxes (the
+''' program's short date pattern), and the price and amount columns of its line grid.
 ''' </summary>
 Partial Public Module SMmodule
     Public Const mstrOrderVendorStateViewOnly As String = "VIEW"
