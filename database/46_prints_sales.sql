@@ -1,4 +1,4 @@
--- 46_prints_sales.sql (split1): what the sales voucher forms (frmExport, frmExport2, frmOrder,
+-- 46_prints_sales.sql: what the sales voucher forms (frmExport, frmExport2, frmOrder,
 -- frmQuotation, frmSaleReturn) need from the database beyond 20_vouchers.sql.
 -- Their prints, Rpt_Export, Rpt_Order, Rpt_Quotation and Rpt_SaleReturn, stand with the other
 -- voucher prints of frmPrintGeneral in 41_reports.sql.

@@ -1,4 +1,4 @@
--- 48_prints_purchase_cash.sql: what the split purchase and cash voucher forms (frmImport,
+-- 48_prints_purchase_cash.sql: what the purchase and cash voucher forms (frmImport,
 -- frmOrderVendor, frmReceipt, frmReceiptBank, frmPaymentBank) read and no other file holds: the
 -- settings their Load reads by a named key (ConfigBus.GetItemByKey(key).Value; a key without its
 -- row stops the form's Load), whether the store's sign goes into their voucher numbers.  Value '0'

@@ -2,8 +2,6 @@ Imports BussinessTier
 Imports PresentationTier
 Imports SMmodule.SMmodule
 
-' Out of the test build (tests/SOLRIFEN.Tests.vbproj) while frmHistoryVoucher is out of
-' PresentationTier's: it opens the voucher forms (frmReceipt, frmImport, ...) that are not in yet.
 Partial Public Class FormsAdminTests
     ''' <summary>
     ''' frmHistoryVoucher lists the edited vouchers of the chosen month and the versions of the

@@ -4,12 +4,12 @@ Imports BussinessTier
 Imports PresentationTier
 
 ''' <summary>
-''' The stock vouchers built from split pieces (transfer between stores, return to a vendor, direct
-''' purchase delivered to a customer, inner exports) through their forms, opened as Command opens
-''' them (inside an MDI main window, behind Session.LogIn): a new voucher gets a number, takes
-''' lines, is saved through the form's own buttons and read back from the database; shown again,
-''' edited, deleted and printed where the hidden strings allow (see each test). Message boxes are
-''' answered by the test. Keys and texts of their own (T17...).
+''' The stock vouchers (transfer between stores, return to a vendor, direct purchase delivered to a
+''' customer, inner exports) through their forms, opened as Command opens them (inside an MDI main
+''' window, behind Session.LogIn): a new voucher gets a number, takes lines, is saved through the
+''' form's own buttons and read back from the database; shown again, edited, deleted and printed
+''' where the hidden strings allow (see each test). Message boxes are answered by the test. Keys
+''' and texts of their own (T17...).
 ''' </summary>
 <TestFixture>
 Public Class FormsSplit2Tests

@@ -4,10 +4,10 @@ Imports PresentationTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' The split forms of part 3, opened behind the licence check as Command (or the search list) opens
-''' them and driven through their own buttons and fields: the bank receipt, bank payment, cash
-''' receipt, purchase order and goods receipt vouchers, and the product list. What rests on hidden
-''' strings is left out (see each form's test).
+''' The forms of the bank receipt, bank payment, cash receipt, purchase order and goods receipt
+''' vouchers and the product list, opened behind the licence check as Command (or the search list)
+''' opens them and driven through their own buttons and fields. What rests on hidden strings is
+''' left out (see each form's test).
 ''' </summary>
 <TestFixture>
 Public Class FormsSplit3Tests
