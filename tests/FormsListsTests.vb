@@ -73,8 +73,7 @@ Public Class FormsListsTests
 
     ''' <summary>The list view's rows as "ID|Name".</summary>
     Private Shared Function Rows(ByVal frm As Form) As List(Of String)
-        Dim lsv As ListView = FindList(frm)
-        Return lsv.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(0).Text & "|" & i.SubItems(1).Text).ToList()
+        Return FindList(frm).Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(0).Text & "|" & i.SubItems(1).Text).ToList()
     End Function
 
     Private Shared Function FindList(ByVal ctl As Control) As ListView
@@ -87,8 +86,7 @@ Public Class FormsListsTests
     End Function
 
     Private Shared Sub SelectRow(ByVal frm As Form, ByVal id As String)
-        Dim lsv As ListView = FindList(frm)
-        Dim row As ListViewItem = lsv.Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(0).Text = id)
+        Dim row As ListViewItem = FindList(frm).Items.Cast(Of ListViewItem).First(Function(i) i.SubItems(0).Text = id)
         row.Focused = True
         row.Selected = True
         Application.DoEvents()
@@ -402,8 +400,7 @@ Public Class FormsListsTests
         BussinessTier.ProductBus.AddNew(New EntityTier.ProductEntity With {.ID = "T15P", .Name = "Hàng", .CategoryID = "T15G", .UnitID = "KG"})
         Dim frm As Form = Open("frmSalePriceByCategories")
         Click(frm, "btnEdit")
-        Dim dg As DataGridView = Ctl(Of DataGridView)(frm, "dgDetail")
-        dg.Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("colCategoryID").Value & "" = "T15G").Cells("colEditValue1").Value = "1500"
+        Ctl(Of DataGridView)(frm, "dgDetail").Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("colCategoryID").Value & "" = "T15G").Cells("colEditValue1").Value = "1500"
         Click(frm, "btnEdit")
         frm.Close()
         Assert.AreEqual(1500, BussinessTier.ProductBus.GetItemByKey("T15P").SalePrice)

@@ -158,7 +158,7 @@ Public Class FormsSplit3Tests
     Public Sub PaymentBank_AddedAndSaved()
         Dim f = SavedPaymentBank("S3-V1")
         Dim saved = CurrentPaymentBank("S3-V1")
-        Assert.AreEqual({"1", Member(Of TextBox)(f, "txtNumber").Text}, {CStr(saved.PaymentBankType), saved.Number})
+        Assert.AreEqual({"1", Member(Of TextBox)(f, "txtNumber").Text}, {saved.PaymentBankType, saved.Number})
         Assert.AreEqual(2500, CDbl(saved.Amount))
         Assert.AreEqual({"S3 bank", "S3 vendor"}, {saved.BankName, saved.ObjectName})
     End Sub
@@ -256,7 +256,7 @@ Public Class FormsSplit3Tests
         Click(f, "btnEdit")
         Dim edited = CurrentOrders("S3-V2", month).Single()
         Assert.AreEqual({"S3 vendor 2", "1"}, {edited.VendorName, CStr(OrderVendorDetailBus.ListByOrderVendorID(edited.ID).Rows.Count)})
-        Assert.AreEqual(2, CInt(OrderVendorBus.GetItemByKey(oldID).Status))
+        Assert.AreEqual(2, OrderVendorBus.GetItemByKey(oldID).Status)
         Click(f, "btnDelete")
         Assert.IsEmpty(CurrentOrders("S3-V2", month))
     End Sub

@@ -39,7 +39,7 @@ Public Class VoucherTests
 
         Dim found = ExportBus.SearchAll(1, 5, 2031, "admin").Select("ID = 'VT-E1'")
         Assert.AreEqual("0001", found(0)("Number"))
-        Assert.AreEqual(60, CDbl(ExportBus.GetAmountByKey("VT-E1")))
+        Assert.AreEqual(60, ExportBus.GetAmountByKey("VT-E1"))
         Assert.AreEqual(2, ExportDetailBus.ListByExportID("VT-E1").Rows.Count)
         Assert.AreEqual(2, CInt(ExportBus.GetNewNumberExport(1, 5, 2031, Store)))
     End Sub

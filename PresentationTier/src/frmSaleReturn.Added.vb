@@ -51,8 +51,7 @@ Partial Public Class frmSaleReturn
 
     ''' <summary>The customer's sales invoices up to the return's date, for the "by export" list.</summary>
     Private Sub mLoadInvoice(ByVal dateReturn As Date, ByVal customerID As String)
-        Dim invoices As DataTable = ExportBus.ListForSaleReturn(1, dateReturn, customerID)
-        cboExport.DataSource = invoices
+        cboExport.DataSource = ExportBus.ListForSaleReturn(1, dateReturn, customerID)
         cboExport.ValueMember = "ID"
         cboExport.DisplayMember = "Number"
     End Sub

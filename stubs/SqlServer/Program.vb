@@ -15,8 +15,7 @@ Module Program
         listener.Start()
         Console.WriteLine("SqlServer stand-in listening on 127.0.0.1:" & port)
         Do
-            Dim client As TcpClient = listener.AcceptTcpClient()
-            Dim s As New Session(client)
+            Dim s As New Session(listener.AcceptTcpClient())
             Dim t As New Thread(AddressOf s.Run)
             t.IsBackground = True
             t.Start()
