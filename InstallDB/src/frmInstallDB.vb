@@ -14,9 +14,9 @@ Public Class frmInstallDB
     ''' </summary>
     Public Function Install(ByVal server As String, ByVal database As String, ByVal userID As String,
                             ByVal password As String, ByVal user As String, ByVal pass As String) As Boolean
-        Dim ba As New BaseData
+        Dim db As New BaseData
         BaseData.strConnect = "data source=" & server & ";initial catalog=" & database & ";user id=" & userID & ";Password=" & password
-        If Not ba.checkConnection() Then Return False
+        If Not db.checkConnection() Then Return False
         mFrmWaiting = New frmWaiting2
         mFrmWaiting.Show()
         mFrmWaiting.Refresh()

@@ -126,10 +126,10 @@ Partial Public Class frmExportVendor
         Dim shortKeys As ToolStripMenuItem() = {mnuShortKey_Add, mnuShortKey_Edit, mnuShortKey_Delete, mnuShortKey_Copy, _
             mnuShortKey_Pre, mnuShortKey_Next, mnuShortKey_Search, mnuShortKey_App, mnuShortKey_Print, mnuShortKey_Save, _
             mnuShortKey_Cancel, mnuShortKey_Exit, mnuShortKey_OK, mnuShortKey_AddDetail, mnuShortKey_DeleteDetail}
-        Dim keysOf As Keys() = {Keys.N, Keys.M, Keys.D, Keys.Y, Keys.Left, Keys.Right, Keys.F, Keys.A, Keys.P, Keys.S, _
+        Dim shortcuts As Keys() = {Keys.N, Keys.M, Keys.D, Keys.Y, Keys.Left, Keys.Right, Keys.F, Keys.A, Keys.P, Keys.S, _
             Keys.Z, Keys.Q, Keys.K, Keys.F4, Keys.F8}
         For intItem As Integer = 0 To shortKeys.Length - 1
-            shortKeys(intItem).ShortcutKeys = Keys.Control Or keysOf(intItem)
+            shortKeys(intItem).ShortcutKeys = Keys.Control Or shortcuts(intItem)
         Next
         cMenuShortKey.Items.AddRange(shortKeys)
 

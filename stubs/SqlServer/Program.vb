@@ -348,11 +348,11 @@ Class Session
                 Dim bits As Integer() = Decimal.GetBits(m)
                 Dim raw(12) As Byte
                 Buffer.BlockCopy(bits, 0, raw, 0, 12)
-                Dim mag As New Numerics.BigInteger(raw)
-                mag *= Numerics.BigInteger.Pow(10, scale - ((bits(3) >> 16) And &HFF))
+                Dim magnitude As New Numerics.BigInteger(raw)
+                magnitude *= Numerics.BigInteger.Pow(10, scale - ((bits(3) >> 16) And &HFF))
                 Dim b(15) As Byte
-                Dim mb As Byte() = mag.ToByteArray()
-                Array.Copy(mb, b, Math.Min(16, mb.Length))
+                Dim magnitudeBytes As Byte() = magnitude.ToByteArray()
+                Array.Copy(magnitudeBytes, b, Math.Min(16, magnitudeBytes.Length))
                 outBuf.B(17) : outBuf.B(If(m < 0, 0, 1)) : outBuf.Raw(b)
             Case &H2A, &H29
                 Dim ticks As Long, days As Integer
