@@ -4,10 +4,10 @@ Imports PresentationTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' The split forms of part 3, opened behind the licence check as Command (or the search list) opens
-''' them and driven through their own buttons and fields: the bank receipt, bank payment, cash
-''' receipt, purchase order and goods receipt vouchers, and the product list. What rests on hidden
-''' strings is left out (see each form's test).
+''' The forms of the bank receipt, bank payment, cash receipt, purchase order and goods receipt
+''' vouchers and the product list, opened behind the licence check as Command (or the search list)
+''' opens them and driven through their own buttons and fields. What rests on hidden strings is
+''' left out (see each form's test).
 ''' </summary>
 <TestFixture>
 Public Class FormsCashAndPurchaseVouchersTests
@@ -158,7 +158,7 @@ Public Class FormsCashAndPurchaseVouchersTests
     Public Sub PaymentBank_AddedAndSaved()
         Dim f = SavedPaymentBank("S3-V1")
         Dim saved = CurrentPaymentBank("S3-V1")
-        Assert.AreEqual({"1", Member(Of TextBox)(f, "txtNumber").Text}, {CStr(saved.PaymentBankType), saved.Number})
+        Assert.AreEqual({"1", Member(Of TextBox)(f, "txtNumber").Text}, {saved.PaymentBankType, saved.Number})
         Assert.AreEqual(2500, CDbl(saved.Amount))
         Assert.AreEqual({"S3 bank", "S3 vendor"}, {saved.BankName, saved.ObjectName})
     End Sub
@@ -256,7 +256,7 @@ Public Class FormsCashAndPurchaseVouchersTests
         Click(f, "btnEdit")
         Dim edited = CurrentOrders("S3-V2", month).Single()
         Assert.AreEqual({"S3 vendor 2", "1"}, {edited.VendorName, CStr(OrderVendorDetailBus.ListByOrderVendorID(edited.ID).Rows.Count)})
-        Assert.AreEqual(2, CInt(OrderVendorBus.GetItemByKey(oldID).Status))
+        Assert.AreEqual(2, OrderVendorBus.GetItemByKey(oldID).Status)
         Click(f, "btnDelete")
         Assert.IsEmpty(CurrentOrders("S3-V2", month))
     End Sub

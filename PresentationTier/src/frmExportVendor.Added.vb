@@ -3,13 +3,13 @@ Imports EntityTier
 Imports SMmodule.SMmodule
 
 ''' <summary>
-''' What no piece of frmExportVendor has: the designer part that builds the controls the form
-''' declares (no piece has an InitializeComponent), the opening of the month's list, and the
-''' helpers the voucher pieces call (mode switch, grid set-up, list of the vendor's vouchers to
-''' return goods from, blank line, line totals).
+''' The rest of frmExportVendor: the designer part that builds the controls the form declares
+''' (InitializeComponent), the opening of the month's list, and the helpers the voucher code calls
+''' (mode switch, grid set-up, list of the vendor's vouchers to return goods from, blank line, line
+''' totals).
 ''' </summary>
 Partial Public Class frmExportVendor
-    ' Modes the save piece compares with the upper-cased strMode of the voucher piece.
+    ' Modes the save compares with the upper-cased strMode.
     Private Class common
         Public Const ADD_STATE As String = "ADD"
         Public Const EDIT_STATE As String = "EDIT"
@@ -126,10 +126,10 @@ Partial Public Class frmExportVendor
         Dim shortKeys As ToolStripMenuItem() = {mnuShortKey_Add, mnuShortKey_Edit, mnuShortKey_Delete, mnuShortKey_Copy, _
             mnuShortKey_Pre, mnuShortKey_Next, mnuShortKey_Search, mnuShortKey_App, mnuShortKey_Print, mnuShortKey_Save, _
             mnuShortKey_Cancel, mnuShortKey_Exit, mnuShortKey_OK, mnuShortKey_AddDetail, mnuShortKey_DeleteDetail}
-        Dim keysOf As Keys() = {Keys.N, Keys.M, Keys.D, Keys.Y, Keys.Left, Keys.Right, Keys.F, Keys.A, Keys.P, Keys.S, _
+        Dim shortcuts As Keys() = {Keys.N, Keys.M, Keys.D, Keys.Y, Keys.Left, Keys.Right, Keys.F, Keys.A, Keys.P, Keys.S, _
             Keys.Z, Keys.Q, Keys.K, Keys.F4, Keys.F8}
         For intItem As Integer = 0 To shortKeys.Length - 1
-            shortKeys(intItem).ShortcutKeys = Keys.Control Or keysOf(intItem)
+            shortKeys(intItem).ShortcutKeys = Keys.Control Or shortcuts(intItem)
         Next
         cMenuShortKey.Items.AddRange(shortKeys)
 

@@ -1,5 +1,5 @@
 ''' <summary>
-''' What no piece of frmPaymentBank has: the named constants of frmPaymentBank.PayeeLookup, the states
+''' The rest of frmPaymentBank: the named constants of its look-ups (frmPaymentBank.PayeeLookup), the states
 ''' as frmPaymentBank.VoucherLoading spells them, and the setting that puts the store's sign in the number.
 ''' </summary>
 Partial Public Class frmPaymentBank
