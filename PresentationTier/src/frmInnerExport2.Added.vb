@@ -15,10 +15,6 @@ Partial Public Class frmInnerExport2
         Public Const Edit As String = "EDITED"
     End Class
 
-    Private Class c
-        Public Const ADD_ITEM As String = gConstAction.Add
-    End Class
-
     Private Class Consts
         Public Const VIEW_INNER_EXPORT_ENG As String = gConstAction.None
         Public Const ADD_INNER_EXPORT_ENG As String = gConstAction.Add

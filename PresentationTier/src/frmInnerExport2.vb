@@ -189,7 +189,7 @@ Partial Public Class frmInnerExport2
         MyBase.Dispose(disposing)
     End Sub
 
-    Private miMode As String = c.ADD_ITEM
+    Private miMode As String = gConstAction.Add
     Private mObjectID As String = String.Empty
     Private mCurrencyID As String = String.Empty
     ''' <summary>

@@ -9,10 +9,7 @@ Imports SMmodule.SMmodule
 Partial Public Class frmOrderVendor
     Friend WithEvents btnPrint As System.Windows.Forms.Button
 
-    ' Modes: mTypeNumber (frmOrderVendor.Commands), as frmOrderVendor.Saving and frmOrderVendor.RowTools name them.
-    Private Const s13 As String = "VIEW"
-    Private Const s155 As String = "EDIT"
-    Private Const s156 As String = "ADD"
+    ' The add mode of mTypeNumber (frmOrderVendor.Commands), as frmOrderVendor.RowTools names it.
     Private Const STATE_ADDNEW As String = "ADD"
     ' frmOrderVendor.LineEditing's own state marker; its mID is never set, so its look-ups always run.
     Private Const ConstNew As String = "NEW"

@@ -18,7 +18,7 @@ Partial Public Class frmOrderVendor
         ' The grid keeps one trailing row for new entry, added by the edit handlers below. That
         ' last row is removed from the table before the rows are read.
         If mTable.Rows.Count > 0 Then mTable.Rows.RemoveAt(mTable.Rows.Count - 1)
-        If mTypeNumber.ToUpper = s156 Then
+        If mTypeNumber.ToUpper = mstrOrderVendorStateAddNew Then
             'Master
             Dim mItem As New OrderVendorEntity
             With mItem
@@ -118,7 +118,7 @@ Partial Public Class frmOrderVendor
 
             Next
 
-        ElseIf mTypeNumber.ToUpper = s155 Then
+        ElseIf mTypeNumber.ToUpper = mstrOrderVendorStateEdit Then
             'Grid
             If mPosition < 0 Then Exit Sub
             ' Marks the current revision as edited before the new one is added. The edit needs a
@@ -215,8 +215,8 @@ Partial Public Class frmOrderVendor
     End Sub
 
     Private Sub grdVendorDetail_CellBeginEdit(ByVal e As Object, ByVal E1 As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
-        ' In mode s13 no blank row is added.
-        If mTypeNumber = s13 Then Exit Sub
+        ' In mode mstrOrderVendorStateViewOnly no blank row is added.
+        If mTypeNumber = mstrOrderVendorStateViewOnly Then Exit Sub
         ' Starting an edit on the last row appends another row, so a spare row always stays at the
         ' bottom.
         If E1.RowIndex = mTable.Rows.Count - 1 Then
@@ -225,7 +225,7 @@ Partial Public Class frmOrderVendor
     End Sub
 
     Private Sub grdVendorDetail_Enter(ByVal e As Object, ByVal E1 As System.EventArgs) Handles dgDetail.Enter
-        If mTypeNumber = s13 Then Exit Sub
+        If mTypeNumber = mstrOrderVendorStateViewOnly Then Exit Sub
         ' On entering the grid, a first row is added only when the table is empty.
         If mTable.Rows.Count <> 0 Then Exit Sub
         AddDetailRow()

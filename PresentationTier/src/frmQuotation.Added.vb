@@ -58,7 +58,7 @@ Partial Public Class frmQuotation
     End Sub
 
     ''' <summary>Removes the current line (not the last, empty one).</summary>
-    Private Sub iew()
+    Private Sub RemoveCurrentLine()
         If dgDetail.CurrentCell Is Nothing OrElse dgDetail.CurrentCell.RowIndex >= tblData.Rows.Count Then Exit Sub
         tblData.Rows.RemoveAt(dgDetail.CurrentCell.RowIndex)
         CalculateTotal()

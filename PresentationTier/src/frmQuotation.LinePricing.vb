@@ -350,7 +350,7 @@ Partial Public Class frmQuotation
         If mState.ToUpper = g.ax(736423642) Then
             Exit Sub
         End If
-        iew()
+        RemoveCurrentLine()
     End Sub
 #End Region
 
