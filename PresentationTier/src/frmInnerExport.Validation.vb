@@ -18,7 +18,7 @@ Partial Public Class frmInnerExport
 
     Dim euv, euw As DataTable
 
-    Dim eux As Boolean
+    Dim mRefreshingGrid As Boolean
 
 #End Region
 
@@ -163,11 +163,11 @@ Partial Public Class frmInnerExport
     End Sub
 
     Private Function IsValidData() As Boolean
-        ' eux is True only while the grid refreshes, so pending cell state is pushed through
+        ' mRefreshingGrid is True only while the grid refreshes, so pending cell state is pushed through
         ' before the rows are read.
-        eux = True
+        mRefreshingGrid = True
         dgDetail.Refresh()
-        eux = False
+        mRefreshingGrid = False
 
         Dim tableIsClosed As CloseDateEntity = CloseDateBus.GetItemByKey(CDate(txtDat.Text))
         If tableIsClosed IsNot Nothing Then
