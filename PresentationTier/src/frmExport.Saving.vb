@@ -304,7 +304,7 @@ Partial Public Class frmExport
 #End Region
     End Sub
 
-    Private Sub cno(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
+    Private Sub dgDetail_CellBeginEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellCancelEventArgs) Handles dgDetail.CellBeginEdit
         'ChaythisubKhiLoadDuLieulen
         If mStrStatus = g.ax(736423642) Then Exit Sub
         ' Calls dgvList_New_In only when the event row is the last row of mdtDetail. Nothing is done in the mode
@@ -314,7 +314,7 @@ Partial Public Class frmExport
         End If
     End Sub
 
-    Private Sub cnz(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDetail.Enter
+    Private Sub dgDetail_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgDetail.Enter
         If mStrStatus = g.ax(736423642) Then Exit Sub
         ' dgvList_New_In runs only while mdtDetail has no rows.
         If mdtDetail.Rows.Count <> 0 Then
@@ -324,7 +324,7 @@ Partial Public Class frmExport
     End Sub
 
 #Region "validateColumn cua grid view"
-    Private Sub cno(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub dgDetail_CellValueChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Try
             ' Errors from the column lookup or from dgvList_CellValueChanged_CaculatorTotal are shown to the user instead of being
             ' raised.
