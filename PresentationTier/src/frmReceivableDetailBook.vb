@@ -72,7 +72,7 @@ Public Class frmReceivableDetailBook
 
 
             Dim strPrintChoice As String
-            strPrintChoice = kxs()
+            strPrintChoice = GetPrintChoice()
 
             objReceiveableDetailBook = New CrystalDecisions.CrystalReports.Engine.ReportDocument
             frm = New frmReportViewer
@@ -137,7 +137,7 @@ Public Class frmReceivableDetailBook
     ''' Maps the checked output option to the choice string used by mShowReportViewer. It returns an
     ''' empty string when no option is checked. radForm starts checked, so "ac" is the default.
     ''' </summary>
-    Private Function kxs() As String
+    Private Function GetPrintChoice() As String
         Dim strChoice As String = String.Empty
         If Me.radScreen.Checked Then
             strChoice = "screen"
