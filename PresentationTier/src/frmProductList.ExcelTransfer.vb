@@ -11,7 +11,7 @@ Imports System.Data.OleDb
 Partial Public Class frmProductList
     Inherits System.Windows.Forms.Form
 
-    Private hsi As String
+    Private mTextChangeMode As String
 
     Private Sub ExportProductsToExcel()
         Dim excelApp As New Excel.ApplicationClass
@@ -203,8 +203,8 @@ Partial Public Class frmProductList
     End Sub
 #End Region
     Private Sub txtQuantity1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' When hsi holds this value, the handler does nothing.
-        If hsi = "DontChangeText" Then Exit Sub
+        ' When mTextChangeMode holds this value, the handler does nothing.
+        If mTextChangeMode = "DontChangeText" Then Exit Sub
         If mGetNumberDouble(txtSalePrice2.Text) <> 0 And mGetNumberDouble(txtQuantityRate.Text) <> 0 Then
             txtSalePrice2.Text = String.Empty
         End If
