@@ -7,7 +7,7 @@ Imports SMmodule.SMmodule
 Partial Public Class frmOrderVendor
     Inherits Form
 
-    Private gmu As String
+    Private mMenuItemID As String
 
     Private Sub CopyPreviousRow()
         Try
@@ -294,7 +294,7 @@ Partial Public Class frmOrderVendor
         Me._mListOrderVendor = Me.LoadListOrderVendor()
         Me.SetStateBox(Me.mTypeNumber)
         If Me._mListOrderVendor.Count > 0 Then
-            mSetRightForm(Me, Me.gmu)
+            mSetRightForm(Me, Me.mMenuItemID)
             ' Loads the last entry of gmn. For 5 entries gma becomes 4.
             Me.mPosition = Me._mListOrderVendor.Count - 1
             Me.LoadInfo(CType(Me._mListOrderVendor(Me.mPosition), OrderVendorEntity).ID)
