@@ -11,9 +11,9 @@ Partial Public Class frmQuotation
 
 #Region "Member Variables"
     ''' <summary>
-    ''' Compared against a fixed state to block customer lookups, date checks and processing.
+    ''' The voucher type SearchVoucher_Click passes to frmSearchVoucher. Nothing assigns it, so it is 0.
     ''' </summary>
-    Private ieh As Integer
+    Private mSearchVoucherType As Integer
 
 #End Region
 
@@ -328,7 +328,7 @@ Partial Public Class frmQuotation
         End If
     End Sub
     Private Sub SearchVoucher_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.Click
-        Dim searchVoucher As New frmSearchVoucher(g.ax(736383167), ieh, intMonth, intYear)
+        Dim searchVoucher As New frmSearchVoucher(g.ax(736383167), mSearchVoucherType, intMonth, intYear)
         SM.mShowFromDialog(searchVoucher)
         If searchVoucher.retID <> String.Empty Then
             strQuotID = searchVoucher.retID
