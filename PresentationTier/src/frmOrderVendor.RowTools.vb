@@ -47,7 +47,7 @@ Partial Public Class frmOrderVendor
                     End If
 
             End Select
-            ' gnd runs after the Select, even when another tab is selected.
+            ' SetSumColumn runs after the Select, even when another tab is selected.
             Me.SetSumColumn()
         Catch ex As Exception
             mShowException(ex)
@@ -79,7 +79,7 @@ Partial Public Class frmOrderVendor
                 Dim frm As New frmFormula
                 mShowFromDialog(frm)
                 doub = frm.dblResult
-                ' The dialog result is written with mIntDigit_Quantity digits. gmx then gets the
+                ' The dialog result is written with mIntDigit_Quantity digits. ValidateGridCell then gets the
                 ' price column name.
                 currentRow.Cells(colUnitPrice.Name).Value = mFormatNumber(doub, mIntDigit_Quantity)
                 Me.ValidateGridCell(Me.colUnitPrice.Name)
@@ -289,13 +289,13 @@ Partial Public Class frmOrderVendor
         Me.mClearInfo()
         Me.mCurrentMonth = Me.dtpMonth.Value.Month
         Me.mCurrentYear = Me.dtpMonth.Value.Year
-        ' gma stays -1 when gmn is empty.
+        ' mPosition stays -1 when _mListOrderVendor is empty.
         Me.mPosition = -1
         Me._mListOrderVendor = Me.LoadListOrderVendor()
         Me.SetStateBox(Me.mTypeNumber)
         If Me._mListOrderVendor.Count > 0 Then
             mSetRightForm(Me, Me.mMenuItemID)
-            ' Loads the last entry of gmn. For 5 entries gma becomes 4.
+            ' Loads the last entry of _mListOrderVendor. For 5 entries mPosition becomes 4.
             Me.mPosition = Me._mListOrderVendor.Count - 1
             Me.LoadInfo(CType(Me._mListOrderVendor(Me.mPosition), OrderVendorEntity).ID)
         Else
@@ -381,7 +381,7 @@ Partial Public Class frmOrderVendor
 
                         rowIndex = dgDetail.CurrentCell.RowIndex
                         ' The blank DataTable row goes in at the current index and pushes the
-                        ' current row down. Rows 0 and up must be bound to gms for the index to
+                        ' current row down. Rows 0 and up must be bound to mTable for the index to
                         ' match.
                         Me.mTable.Rows.InsertAt(Me.mTable.NewRow, CInt(rowIndex))
                         dgDetail.Rows(CInt(rowIndex)).Cells(0).Selected = True
