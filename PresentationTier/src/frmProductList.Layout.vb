@@ -7,8 +7,8 @@ Partial Class frmProductList
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         ' Builds the whole screen when the constructors call it.
-        ' DebuggerStepThrough makes Step Into pass over this method. The hpc container has to
-        ' exist before CMProductList, which is constructed with it further down.
+        ' DebuggerStepThrough makes Step Into pass over this method. The components container has to
+        ' exist before cMenuShortKey, which is constructed with it further down.
         Me.components = New System.ComponentModel.Container
         Me.panTop = New System.Windows.Forms.Panel
         Me.lblProductList = New System.Windows.Forms.Label
@@ -916,12 +916,12 @@ Partial Class frmProductList
         Me.txtSearch.Size = New System.Drawing.Size(144, 22)
         Me.txtSearch.TabIndex = 2
         '
-        'CMProductList
+        'cMenuShortKey
         '
         Me.cMenuShortKey.DropShadowEnabled = False
         Me.cMenuShortKey.Font = New System.Drawing.Font("Tahoma", 9.0!)
         Me.cMenuShortKey.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuShortKey_Add, Me.mnuShortKey_Edit, Me.mnuShortKey_Delete, Me.mnuShortKey_Copy, Me.mnuShortKey_Pre, Me.mnuShortKey_Next, Me.mnuShortKey_Search, Me.mnuShortKey_App, Me.mnuShortKey_Print, Me.mnuShortKey_Save, Me.mnuShortKey_Cancel, Me.mnuShortKey_Exit, Me.mnuShortKey_OK, Me.mnuShortKey_AddDetail, Me.mnuShortKey_DeleteDetail})
-        ' The strip's Name, "ContextMenuStrip1", differs from the field name CMProductList, so a
+        ' The strip's Name, "ContextMenuStrip1", differs from the field name cMenuShortKey, so a
         ' lookup by Name has to use the former.
         Me.cMenuShortKey.Name = "ContextMenuStrip1"
         ' 334 px is 15 items of 22 px (330) plus 4 px of border; adding or removing an item
