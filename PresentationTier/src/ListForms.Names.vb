@@ -15,10 +15,6 @@ Partial Class frmAreaList
         Public Const Inputing As String = "Nhập liệu"
         Public Const Validate As String = "Kiểm tra"
     End Class
-    Private Class MessageIcon
-        Public Const Exclamation As MessageBoxIcon = MessageBoxIcon.Exclamation
-        Public Const Information As MessageBoxIcon = MessageBoxIcon.Information
-    End Class
 End Class
 
 Partial Class frmBankList
@@ -236,9 +232,6 @@ Partial Class frmEmployeeList
     Private Const UnLockFormEdit As String = "EDIT"
     Private Const _BranchID As String = "ID"
     Private Const mStrCaptionInfomation As String = "Thông báo"
-    Private Const ImageInformation As MessageBoxIcon = MessageBoxIcon.Information
-    Private Const Info As MessageBoxIcon = MessageBoxIcon.Information
-    Private Const ImageQuestion As MessageBoxIcon = MessageBoxIcon.Question
     Private Const msgExisted As String = "Mã nhân viên này đã có."
     Private Const msgpleaseEnter As String = "Phải nhập mã nhân viên."
     Private Const msgThisStringMustPureString As String = "Mã nhân viên không được có dấu."

@@ -346,14 +346,14 @@ Public Class frmAreaList
         ' Exact match on "ADD". EDIT has no checks, so an empty name or note is accepted.
         If strTag = "ADD" Then
             If txtID.Text.Trim() = String.Empty Then      'Mã khu vực = rỗng?
-                mShowMessage("Phải nhập mã khu vực.", MessageTitle.Invalid, MessageCaption.Inputing, MessageIcon.Exclamation)
+                mShowMessage("Phải nhập mã khu vực.", MessageTitle.Invalid, MessageCaption.Inputing, MessageBoxIcon.Exclamation)
                 txtID.Focus()
                 Return False
             End If
             ' Checked again here because txtID_Validated only warns and returns focus. It does not
             ' stop the save.
             If BussinessTier.AreaBus.isExist(txtID.Text.Trim()) Then
-                mShowMessage("Mã khu vực này đã có,phải nhập mã khác.", MessageTitle.Invalid, MessageCaption.Inputing, MessageIcon.Exclamation)
+                mShowMessage("Mã khu vực này đã có,phải nhập mã khác.", MessageTitle.Invalid, MessageCaption.Inputing, MessageBoxIcon.Exclamation)
                 txtID.Focus()
                 Return False
             End If
@@ -459,7 +459,7 @@ Public Class frmAreaList
                    ByVal e As System.EventArgs) Handles txtID.Validated
         If strTag.ToUpper() = "ADD" Then 'Add mới
             If BussinessTier.AreaBus.isExist(txtID.Text.Trim()) Then      'Check existed
-                mShowMessage("Mã khu vực này đã có,phải nhập mã khác.", MessageTitle.Invalid, MessageCaption.Validate, MessageIcon.Information)
+                mShowMessage("Mã khu vực này đã có,phải nhập mã khác.", MessageTitle.Invalid, MessageCaption.Validate, MessageBoxIcon.Information)
                 txtID.Focus()
             End If
         End If
@@ -467,7 +467,7 @@ Public Class frmAreaList
         ' Any difference between the ID and its converted form counts as accented input. Only a
         ' message is shown, and the text is kept.
         If txtID.Text.Trim <> mConvertNvarcharToVarchar(txtID.Text.Trim) Then
-            mShowMessage("Bạn không được nhập tiếng việt có dấu", MessageTitle.Invalid, MessageCaption.Inputing, MessageIcon.Information)
+            mShowMessage("Bạn không được nhập tiếng việt có dấu", MessageTitle.Invalid, MessageCaption.Inputing, MessageBoxIcon.Information)
             Me.txtID.Focus()
         End If
 

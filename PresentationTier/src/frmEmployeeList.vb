@@ -365,7 +365,7 @@ Public Class frmEmployeeList
     ''' </summary>
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
 
-        Dim DialogResult As DialogResult = mShowMessage(msgDialogWarningDelete, mCONST_YESNO, ImageQuestion, mStrCaptionMessage)
+        Dim DialogResult As DialogResult = mShowMessage(msgDialogWarningDelete, mCONST_YESNO, MessageBoxIcon.Question, mStrCaptionMessage)
         If DialogResult = Windows.Forms.DialogResult.Yes Then
             Dim employee As New EmployeeEntity
             employee.ID = txtID.Text
@@ -448,14 +448,14 @@ Public Class frmEmployeeList
         'Check existed 
         If _strStateOfForm.ToUpper = UnLockFormAdd Then
             If EmployeeBus.isExist(txtID.Text.Trim) Then
-                mShowMessage(msgExisted, "Mã nhân viên", ImageInformation, mStrCaptionInfomation)
+                mShowMessage(msgExisted, "Mã nhân viên", MessageBoxIcon.Information, mStrCaptionInfomation)
                 Me.txtID.Focus()
             End If
         End If
 
         ' Check String
         If txtID.Text.Trim <> mConvertNvarcharToVarchar(txtID.Text.Trim) Then
-            mShowMessage(msgThisStringMustPureString, "Mã nhân viên", Info, mStrCaptionInfomation)
+            mShowMessage(msgThisStringMustPureString, "Mã nhân viên", MessageBoxIcon.Information, mStrCaptionInfomation)
             Me.txtID.Focus()
             Return
         End If
@@ -480,13 +480,13 @@ Public Class frmEmployeeList
         If _strStateOfForm = UnLockFormAdd Then
             'Check enter 
             If txtID.Text.Trim = String.Empty Then
-                mShowMessage(msgpleaseEnter, String.Empty, ImageInformation, mStrCaptionInfomation)
+                mShowMessage(msgpleaseEnter, String.Empty, MessageBoxIcon.Information, mStrCaptionInfomation)
                 Me.txtID.Focus()
                 Return False
             End If
             'Check Existed 
             If EmployeeBus.isExist(txtID.Text.Trim) Then
-                mShowMessage(msgExisted, "Mã nhân viên", ImageInformation, mStrCaptionInfomation)
+                mShowMessage(msgExisted, "Mã nhân viên", MessageBoxIcon.Information, mStrCaptionInfomation)
                 Me.txtID.Focus()
                 Return False
             End If
