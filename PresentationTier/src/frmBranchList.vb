@@ -123,7 +123,7 @@ Public Class frmBranchList
             Me.lsvBranchList.Items.Add(lsvItem)
 
             ' i starts at 0, so rows alternate: 0 and 2 are White, 1 and 3 are AliceBlue.
-            If (CType(i, Integer) Mod 2 = 0) Then
+            If (i Mod 2 = 0) Then
                 lsvItem.BackColor = Color.White
             Else
                 lsvItem.BackColor = Color.AliceBlue
@@ -147,7 +147,7 @@ Public Class frmBranchList
             Dim lsvItem As New ListViewItem(itemLsv)
             Me.lsvBranchList.Items.Add(lsvItem)
 
-            If (CType(i, Integer) Mod 2 = 0) Then
+            If (i Mod 2 = 0) Then
                 lsvItem.BackColor = Color.White
             Else
                 lsvItem.BackColor = Color.AliceBlue

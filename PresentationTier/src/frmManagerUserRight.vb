@@ -391,8 +391,8 @@ Public Class frmManagerUserRight
                         AuthoritiesBus.AddNew(entity)
 
                         ' insert menu cha
-                        If hash.Contains(CType(enitySystem, MenuEntity)) Then
-                            Dim entitySystem2 As MenuEntity = CType(hash.Item(CType(enitySystem, MenuEntity)), MenuEntity)
+                        If hash.Contains(enitySystem) Then
+                            Dim entitySystem2 As MenuEntity = CType(hash.Item(enitySystem), MenuEntity)
                             entity = New AuthoritiesEntity()
                             entity.userID = Me.mstrUserID
                             entity.itemID = entitySystem2.itemID
