@@ -368,7 +368,7 @@ Public Class frmAddCashInBank
 
             ' Delete is a status change to 0. The row is kept in storage and only removed from the
             ' list.
-            AddCashInBankBus.UpdateStatus(_cashinbankID, 0)
+            AddCashInBankBus.UpdateStatus(_cashinbankID, LEntityStatus.DA_XOA)
             _cashinbankID = String.Empty
             If _rowNo < lsv.Items.Count Then
                 lsv.Items.RemoveAt(_rowNo)
@@ -487,7 +487,7 @@ Public Class frmAddCashInBank
                     .StoreID = addcash.StoreID & String.Empty
                 End With
                 '1. Cập nhật trạng thái bản ghi cũ.
-                AddCashInBankBus.UpdateStatus(_cashinbankID, 2)
+                AddCashInBankBus.UpdateStatus(_cashinbankID, LEntityStatus.LICH_SU)
                 '2. Thêm mới bản ghi.
                 AddCashInBankBus.AddNew(addcash)
 

@@ -373,7 +373,7 @@ Public Class frmAddDebitCustomer
             initControl()
             ' Status 0 marks the voucher deleted. The grid row is then removed by index without
             ' reloading the month.
-            AddDebitCustomerBus.UpdateStatus(strCurrentID, 0)
+            AddDebitCustomerBus.UpdateStatus(strCurrentID, LEntityStatus.DA_XOA)
             strCurrentID = String.Empty
             ' intRowIndex can point past the end of the list, so the removal is guarded.
             If intRowIndex < lsv.Items.Count Then
@@ -517,7 +517,7 @@ Public Class frmAddDebitCustomer
                     ' store.
                     .StoreID = objEntity.StoreID & String.Empty
                 End With
-                AddDebitCustomerBus.UpdateStatus(strCurrentID, 2)
+                AddDebitCustomerBus.UpdateStatus(strCurrentID, LEntityStatus.LICH_SU)
                 AddDebitCustomerBus.AddNew(objEntity)
                 ' Point the form at the new copy so a following edit, print or delete acts on the
                 ' current version and not on the status-2 row.

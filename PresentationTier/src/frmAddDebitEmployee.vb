@@ -447,7 +447,7 @@ Public Class frmAddDebitEmployee
         If SMmodule.SMmodule.mShowMessage("Hỏi", SMmodule.SMmodule.mCONST_YESNO, "Bạn có muốn xóa chứng từ này ra khỏi danh sách hay không ?" & Me.txtNumber.Text & Chr(13) & "Dữ liệu liên quan sẽ không còn.  Yes để xóa, No để bỏ qua.", SMmodule.SMmodule.mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
             ' Delete is a status change to 0, not a physical removal. Rows with that status are
             ' expected to drop out of ListByMonthYear.
-            AddDebitEmployeeBus.UpdateStatus(Me._itemIDSelected, 0)
+            AddDebitEmployeeBus.UpdateStatus(Me._itemIDSelected, SMmodule.SMmodule.LEntityStatus.DA_XOA)
 
             'chuyen dong do
             If Me._number < Me.lsv.Items.Count Then
@@ -761,7 +761,7 @@ Public Class frmAddDebitEmployee
                 End With
 
                 ''update old bill
-                AddDebitEmployeeBus.UpdateStatus(Me._itemIDSelected, 2)
+                AddDebitEmployeeBus.UpdateStatus(Me._itemIDSelected, SMmodule.SMmodule.LEntityStatus.LICH_SU)
 
                 AddDebitEmployeeBus.AddNew(addDebitEmployeeOld)
                 ' Later edits, prints and cancels must target the new version, because the old ID

@@ -356,7 +356,7 @@ Public Class frmAddDebitVendor
             ' does not change the message.
             btnCancel_Click()
             ' The record is not removed. Its status is set to 0, and only the list row is dropped.
-            AddDebitVendorBus.UpdateStatus(strItemID, 0)
+            AddDebitVendorBus.UpdateStatus(strItemID, LEntityStatus.DA_XOA)
             strItemID = String.Empty
 
             ' Guards against a selectedPos that no longer fits the list.
@@ -481,7 +481,7 @@ Public Class frmAddDebitVendor
                 End With
                 ' The old version is set to status 2 before the new one is inserted, so the active
                 ' list shows only the newest version.
-                AddDebitVendorBus.UpdateStatus(strItemID, 2)
+                AddDebitVendorBus.UpdateStatus(strItemID, LEntityStatus.LICH_SU)
                 AddDebitVendorBus.AddNew(CurrentDebt)
                 ' From here on the form works with the new version, so a later edit, print or
                 ' apportion uses the new ID, not the superseded one.

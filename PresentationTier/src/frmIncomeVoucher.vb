@@ -464,7 +464,7 @@ Public Class frmIncomeVoucher
                         mStrCaptionMessage) = DialogResult.Yes Then
             ' Deleting only sets status 0 and the row stays in the table. Add writes status 1, and
             ' an edit retires the old row with status 2.
-            IncomeVoucherBus.UpdateStatus(Me.strCustomerID, 0)
+            IncomeVoucherBus.UpdateStatus(Me.strCustomerID, LEntityStatus.DA_XOA)
             ' This guard skips the removal when the remembered index is past the end of the list.
             If intSelectedIndexListView < lsv.Items.Count Then
                 lsv.Items.RemoveAt(intSelectedIndexListView)
@@ -633,11 +633,11 @@ Public Class frmIncomeVoucher
                 ' Editing never overwrites a row. The old row is set to status 2 first, then a
                 ' copy with a new ID and the same RootID is inserted, so each voucher's history
                 ' stays as a chain of rows sharing one RootID.
-                IncomeVoucherBus.UpdateStatus(Me.strCustomerID, 2)
+                IncomeVoucherBus.UpdateStatus(Me.strCustomerID, LEntityStatus.LICH_SU)
                 Try
                     IncomeVoucherBus.AddNew(objInfo)
                 Catch
-                    IncomeVoucherBus.UpdateStatus(Me.strCustomerID, 1)
+                    IncomeVoucherBus.UpdateStatus(Me.strCustomerID, LEntityStatus.DANG_SU_DUNG)
                     Throw
                 End Try
 

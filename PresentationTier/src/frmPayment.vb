@@ -428,7 +428,7 @@ Public Class frmPayment
             SetControlWhenClear()
             ' Delete is a status change to 0, not a row removal. The list row is removed only if
             ' intDongLTC still points inside the list.
-            PaymentBus.UpdateStatus(strID, 0)
+            PaymentBus.UpdateStatus(strID, LEntityStatus.DA_XOA)
             If intDongLTC < lsv.Items.Count Then
                 lsv.Items.RemoveAt(intDongLTC)
             End If
@@ -595,7 +595,7 @@ Public Class frmPayment
                 ' An edit never changes the row in place. The old row is marked 2 first, and then
                 ' a new row is added with a new ID and the same RootID, so the history of a
                 ' voucher can be followed through RootID.
-                PaymentBus.UpdateStatus(strID, 2)
+                PaymentBus.UpdateStatus(strID, LEntityStatus.LICH_SU)
                 PaymentBus.AddNew(objPaymentEntity_Old)
                 ' strID and the hidden ID column must move to the new version. Later edits,
                 ' deletes and apportions look the record up by this ID.
