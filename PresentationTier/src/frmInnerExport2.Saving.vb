@@ -309,7 +309,7 @@ Partial Public Class frmInnerExport2
             If Me.chkIsDelivery.Checked Then
                 mEntity.DeliveryStatus = 1
             Else
-                mEntity.DeliveryStatus = 0
+                mEntity.DeliveryStatus = Enums.DeliveryStatus.CHUA_XUAT
             End If
             BussinessTier.OrderBus.Update(mEntity)
         End If
