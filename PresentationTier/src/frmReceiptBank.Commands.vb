@@ -6,10 +6,10 @@ Imports UserCtr
 Partial Public Class frmReceiptBank
     Inherits System.Windows.Forms.Form
 
-    Private imx As String = mXEM
-    Private imy As String
-    Private imz As Integer
-    Private ina As String
+    Private mState As String = mXEM
+    Private mCurrentID As String
+    Private mSelectedIndex As Integer
+    Private mNumberPrefix As String
     Private inc As String
     Private ind As String
     Private ine As String
@@ -18,7 +18,7 @@ Partial Public Class frmReceiptBank
     Private inh As String
     Private ini As String
     Private inj As String
-    Private ink As String
+    Private mSeparator As String
     ''' <summary>
     ''' Fills the form from the stored voucher. A missing ID leaves the form unchanged, and errors
     ''' are shown rather than thrown.
@@ -93,8 +93,8 @@ Partial Public Class frmReceiptBank
                 If mNeedAdd Then
                     mitem = New ObjectForComboBox
                     mitem.ValueMember = sentry.ID
-                    mitem.TextVN = "Số phiếu xuất kho: " & sentry.Sign & ink & sentry.Number & ink & "Ngày " & CStr(sentry.Date.ToString("dd/MM/yyyy")) & ink & sentry.CustomerName
-                    mitem.TextEN = "Số phiếu xuất kho: " & sentry.Sign & ink & sentry.Number & ink & "Ngày " & CStr(sentry.Date.ToString("dd/MM/yyyy")) & ink & sentry.CustomerName
+                    mitem.TextVN = "Số phiếu xuất kho: " & sentry.Sign & mSeparator & sentry.Number & mSeparator & "Ngày " & CStr(sentry.Date.ToString("dd/MM/yyyy")) & mSeparator & sentry.CustomerName
+                    mitem.TextEN = "Số phiếu xuất kho: " & sentry.Sign & mSeparator & sentry.Number & mSeparator & "Ngày " & CStr(sentry.Date.ToString("dd/MM/yyyy")) & mSeparator & sentry.CustomerName
                     mlist.Add(mitem)
                     mLoadComboBox(cboExport, mlist, "ValueMember", "TextVN", "TextEN")
                 End If
@@ -112,30 +112,30 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
     Private Sub lvwReceiptBank_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv.SelectedIndexChanged
-        ' Selection changes load a record only when imx equals mXEM, so clicking the list during
+        ' Selection changes load a record only when mState equals mXEM, so clicking the list during
         ' add or edit does not overwrite what is being typed.
-        If imx <> mXEM Then
+        If mState <> mXEM Then
             Exit Sub
         End If
         Dim id As String
         Dim k As ListViewItem
         id = String.Empty
-        ' Only the first selected row is used. imz remembers its position so Save and delete can
+        ' Only the first selected row is used. mSelectedIndex remembers its position so Save and delete can
         ' update or remove that row.
         For Each k In lsv.SelectedItems
             id = k.SubItems(0).Text & String.Empty
-            imz = k.Index
+            mSelectedIndex = k.Index
             Exit For
         Next
         If id = String.Empty Then
             Exit Sub
         End If
-        imy = id
+        mCurrentID = id
         loadInfo(id)
     End Sub
     Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
-        imx = mSINH
-        SetDisplayButtons(imx)
+        mState = mSINH
+        SetDisplayButtons(mState)
         ClearDetail()
 
         dtpDate.Focus()
@@ -144,14 +144,14 @@ Partial Public Class frmReceiptBank
         btnEdit.Enabled = True
         mSetCaptionForButton(btnExit, ini, inj)
         mSetIconButton(btnExit, 2)
-        ' The number is ina, then inb and ink when inb is not empty, then the date as yyMM, then
-        ' the next sequence. For example, ina "PT" with an empty inb gives "PT" + "2403" +
+        ' The number is mNumberPrefix, then strHistoryStoreSign and mSeparator when it is not empty, then the date as yyMM, then
+        ' the next sequence. For example, mNumberPrefix "PT" with an empty strHistoryStoreSign gives "PT" + "2403" +
         ' sequence. The sequence is counted from the month and year fields, not from dtpDate.
-        txtNumber.Text = CStr(ina & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ink) & dtpDate.Value.ToString("yyMM").Replace("/", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID))
+        txtNumber.Text = CStr(mNumberPrefix & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & mSeparator) & dtpDate.Value.ToString("yyMM").Replace("/", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID))
     End Sub
 
     Private Sub offSelectEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
-        If imx = mXEM Then
+        If mState = mXEM Then
             If lsv.Items.Count = 0 Then
                 Exit Sub
             End If
@@ -165,16 +165,16 @@ Partial Public Class frmReceiptBank
                     Exit Sub
                 End If
             End If
-            If imy <> String.Empty Then
+            If mCurrentID <> String.Empty Then
                 ' Appending String.Empty turns a Nothing StoreID into "". A voucher can be edited
                 ' only from the store that created it.
-                If ReceiptBankBus.GetItemByKey(imy).StoreID & String.Empty <> mStoreID Then
+                If ReceiptBankBus.GetItemByKey(mCurrentID).StoreID & String.Empty <> mStoreID Then
                     mShowMessage(String.Empty, String.Empty, "Bạn không thể sửa phiếu của cơ sở khác tạo ra.", mStrCaptionMessage)
                     Exit Sub
                 End If
             End If
-            imx = mSUA
-            SetDisplayButtons(imx)
+            mState = mSUA
+            SetDisplayButtons(mState)
             mSetCaptionForButton(btnEdit, ine, inf)
             mSetIconButton(btnEdit, 2)
             mSetCaptionForButton(btnExit, ini, inj)
@@ -184,15 +184,15 @@ Partial Public Class frmReceiptBank
             If radCashToBank.Checked Or radIncome.Checked Then
                 txtObjectID.ReadOnly = True
             End If
-        ElseIf imx = mSINH Or imx = mSUA Then
+        ElseIf mState = mSINH Or mState = mSUA Then
             If Not IsValidUserReceiptBank() Then
                 Exit Sub
             End If
             ' Save catches its own exceptions. After a failed save the form still switches back to
             ' mXEM and refreshes.
             Save()
-            imx = mXEM
-            SetDisplayButtons(imx)
+            mState = mXEM
+            SetDisplayButtons(mState)
             mSetCaptionForButton(btnEdit, inc, ind)
             mSetIconButton(btnEdit, 1)
             mSetCaptionForButton(btnExit, ing, inh)
@@ -202,16 +202,16 @@ Partial Public Class frmReceiptBank
     End Sub
 
     Private Sub closDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        ' imx is compared in upper case here and in Save.
-        If imx.ToUpper = mXEM Then
+        ' mState is compared in upper case here and in Save.
+        If mState.ToUpper = mXEM Then
             Me.Close()
         Else
-            imx = mXEM
+            mState = mXEM
             ClearDetail()
-            SetDisplayButtons(imx)
+            SetDisplayButtons(mState)
 
-            ' Cancelling reloads imy to restore the values the edit replaced.
-            loadInfo(imy)
+            ' Cancelling reloads mCurrentID to restore the values the edit replaced.
+            loadInfo(mCurrentID)
             mSetCaptionForButton(btnEdit, inc, ind)
             mSetIconButton(btnEdit, 1)
             mSetCaptionForButton(btnExit, ing, inh)
@@ -232,8 +232,8 @@ Partial Public Class frmReceiptBank
                 Exit Sub
             End If
         End If
-        If imy <> String.Empty Then
-            If ReceiptBankBus.GetItemByKey(imy).StoreID & String.Empty <> mStoreID Then
+        If mCurrentID <> String.Empty Then
+            If ReceiptBankBus.GetItemByKey(mCurrentID).StoreID & String.Empty <> mStoreID Then
                 mShowMessage(String.Empty, String.Empty, "Bạn không thể xoá phiếu của cơ sở khác tạo ra.", mStrCaptionMessage)
                 Exit Sub
             End If
@@ -242,11 +242,11 @@ Partial Public Class frmReceiptBank
             ClearDetail()
             ' The record is kept and its status set to 0 instead of being removed. The form is
             ' cleared first, so nothing of the deleted voucher stays on screen.
-            ReceiptBankBus.UpdateStatus(imy, 0)
-            ' imz can point past the end if the list has been reloaded since it was set, so the
+            ReceiptBankBus.UpdateStatus(mCurrentID, 0)
+            ' mSelectedIndex can point past the end if the list has been reloaded since it was set, so the
             ' row is removed only while the index is still in range.
-            If imz < lsv.Items.Count Then
-                lsv.Items.RemoveAt(imz)
+            If mSelectedIndex < lsv.Items.Count Then
+                lsv.Items.RemoveAt(mSelectedIndex)
             End If
             If lsv.Items.Count > 0 Then
                 lsv.Focus()
@@ -259,7 +259,7 @@ Partial Public Class frmReceiptBank
     End Sub
 
     Private Sub btnReload_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
-        If imy <> String.Empty Then
+        If mCurrentID <> String.Empty Then
             Call printReceiptBank()
         End If
     End Sub
@@ -269,7 +269,7 @@ Partial Public Class frmReceiptBank
         mGridName = TonKho
         Dim mExportID As String
         mExportID = TonKho
-        frm = New frmPrintGeneral(mGridName, imy, mExportID, dtpDate.Value.Date)
+        frm = New frmPrintGeneral(mGridName, mCurrentID, mExportID, dtpDate.Value.Date)
         frm.MdiParent = Me.ParentForm
         mShowForm(frm)
     End Sub
@@ -315,12 +315,12 @@ Partial Public Class frmReceiptBank
             cboIncome.DroppedDown = True
             Return False
         End If
-        If imx = mSINH Then
+        If mState = mSINH Then
             ' A duplicate number is replaced with a fresh one and validation still returns True,
             ' so the save goes ahead under the replacement number.
             If ReceiptBankBus.IsExistNumber(txtNumber.Text, month, year, mStoreID) Then
                 mShowMessage(mTitleMessageError, mTitleMessageWarning, "Đã tồn tại số  " & txtNumber.Text & " trong cơ sở dữ liệu.", mStrCaptionMessage)
-                txtNumber.Text = ina & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ink) & dtpDate.Value.ToString("yyMM").Replace("/", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
+                txtNumber.Text = mNumberPrefix & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & mSeparator) & dtpDate.Value.ToString("yyMM").Replace("/", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
             End If
         End If
         ' An empty amount is stored as "0" so mGetNumBerSQL and the list column get a number.
@@ -335,7 +335,7 @@ Partial Public Class frmReceiptBank
 
     Private Sub Save()
         Try
-            If imx.ToUpper = mSINH Then
+            If mState.ToUpper = mSINH Then
                 Dim r As ReceiptBankEntity
                 r = New ReceiptBankEntity
                 With r
@@ -378,23 +378,23 @@ Partial Public Class frmReceiptBank
                 ' VB array bounds are inclusive, so this has seven slots. Slots 0 to 5 follow the
                 ' column order that the edit branch also writes.
                 Dim eadded(6) As String
-                ' imy follows the saved record so print, cancel and edit act on it.
-                imy = r.ID
-                eadded(0) = imy
+                ' mCurrentID follows the saved record so print, cancel and edit act on it.
+                mCurrentID = r.ID
+                eadded(0) = mCurrentID
                 eadded(1) = txtNumber.Text
                 eadded(2) = dtpDate.Text
                 eadded(3) = txtObjectName.Text
                 eadded(4) = txtDescription.Text
                 eadded(5) = txtAmount.Text
                 escreationdate = New ListViewItem(eadded)
-                ' The new row goes to the top and imz is set to 0, so an edit straight after this
+                ' The new row goes to the top and mSelectedIndex is set to 0, so an edit straight after this
                 ' save updates this row.
                 lsv.Items.Insert(0, escreationdate)
-                imz = 0
+                mSelectedIndex = 0
                 lblCount.Text = lsv.Items.Count & " phiếu"
-            ElseIf imx.ToUpper = mSUA Then
+            ElseIf mState.ToUpper = mSUA Then
                 Dim r As ReceiptBankEntity
-                r = ReceiptBankBus.GetItemByKey(imy)
+                r = ReceiptBankBus.GetItemByKey(mCurrentID)
                 With r
                     .RootID = .RootID
                     ' An edit never overwrites the stored row. A new record with a fresh ID and
@@ -436,10 +436,10 @@ Partial Public Class frmReceiptBank
                 ' versions.
                 ReceiptBankBus.UpdateStatusByRootID(r.RootID, 2)
                 ReceiptBankBus.AddNew(r)
-                imy = r.ID
-                If imz < lsv.Items.Count Then
+                mCurrentID = r.ID
+                If mSelectedIndex < lsv.Items.Count Then
                     Dim item As ListViewItem
-                    item = lsv.Items(imz)
+                    item = lsv.Items(mSelectedIndex)
                     ' Column 0 holds the ID that the selection handler loads. Moving it to the new
                     ' version's ID means the next click loads the latest version, not the one
                     ' marked with status 2.
@@ -472,8 +472,8 @@ Partial Public Class frmReceiptBank
         Else
             storeID = cboStore.SelectedValue & String.Empty
         End If
-        Call SetDisplayButtons(imx)
-        imy = String.Empty
+        Call SetDisplayButtons(mState)
+        mCurrentID = String.Empty
         Call ClearDetail()
         ' The month and year fields set here drive number generation and the duplicate check.
         month = Me.dtpThang.Value.Month
@@ -491,8 +491,8 @@ Partial Public Class frmReceiptBank
             Dim adataSources As ArrayList
             adataSources = New ArrayList
             For Each agregateEntity In elistEntity
-                ' Each entry shows the ID and name joined by ink, with the ID as the value.
-                asmallEntity = New ObjectForListBox(agregateEntity.ID, agregateEntity.ID & ink & agregateEntity.Name)
+                ' Each entry shows the ID and name joined by mSeparator, with the ID as the value.
+                asmallEntity = New ObjectForListBox(agregateEntity.ID, agregateEntity.ID & mSeparator & agregateEntity.Name)
                 adataSources.Add(asmallEntity)
             Next
             txtObjectID.ValueMember = "ID"

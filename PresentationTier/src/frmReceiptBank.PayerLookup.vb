@@ -20,9 +20,9 @@ Partial Public Class frmReceiptBank
             Dim arrItem As New ArrayList
             Dim arrsearch As New ArrayList
             For Each V In arr
-                ' Search entries show the ID and name joined by ink; the ID is the value that is
+                ' Search entries show the ID and name joined by mSeparator; the ID is the value that is
                 ' stored.
-                Dim o As New ObjectForListBox(V.ID, V.ID & ink & V.Name)
+                Dim o As New ObjectForListBox(V.ID, V.ID & mSeparator & V.Name)
                 arrsearch.Add(o)
             Next
             txtObjectID.ValueMember = "ID"
@@ -43,7 +43,7 @@ Partial Public Class frmReceiptBank
             Dim arrItem As New ArrayList
             Dim arrsearch As New ArrayList
             For Each E In arr
-                Dim o As New ObjectForListBox(E.ID, E.ID & ink & E.Name)
+                Dim o As New ObjectForListBox(E.ID, E.ID & mSeparator & E.Name)
                 arrsearch.Add(o)
             Next
             txtObjectID.ValueMember = "ID"
@@ -79,7 +79,7 @@ Partial Public Class frmReceiptBank
             Dim arrItem As New ArrayList
             Dim arrsearch As New ArrayList
             For Each V In arr
-                Dim o As New ObjectForListBox(V.ID, V.ID & ink & V.Name)
+                Dim o As New ObjectForListBox(V.ID, V.ID & mSeparator & V.Name)
                 arrsearch.Add(o)
             Next
             txtBankID.ValueMember = "ID"
@@ -104,7 +104,7 @@ Partial Public Class frmReceiptBank
         ElseIf e.KeyCode = Keys.F4 Then
             ' F4 opens the master list for the chosen payer type, then reloads the combo so
             ' entries added there can be picked. F5 only reloads. Neither works in VIEW mode.
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             If radCustomer.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand("Customer")
                 Dim frm As New frmCustomerList(item.itemID)
@@ -125,7 +125,7 @@ Partial Public Class frmReceiptBank
             End If
 
         ElseIf e.KeyCode = Keys.F5 Then
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             If radCustomer.Checked Then
                 loadExportInfo()
             ElseIf radEmployee.Checked Then
@@ -144,7 +144,7 @@ Partial Public Class frmReceiptBank
             ' No lookup runs while the drop-down list is open, so the name is filled only after a
             ' code is chosen.
             If txtObjectID.blnShowList Then Exit Sub
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             inr(txtObjectID.Text)
         Catch ex As Exception
             SMModule.mShowException(ex)
@@ -217,7 +217,7 @@ Partial Public Class frmReceiptBank
         ElseIf e.KeyCode = Keys.Up And Not Me.txtBankID.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             Dim item As MenuEntity = MenuBus.GetItemByCommand("Bank")
 
             Dim frm As New frmBankList(item.itemID)
@@ -225,7 +225,7 @@ Partial Public Class frmReceiptBank
             inz()
 
         ElseIf e.KeyCode = Keys.F5 Then
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             inz()
         End If
     End Sub
@@ -234,7 +234,7 @@ Partial Public Class frmReceiptBank
         Try
 
             If txtBankID.blnShowList Then Exit Sub
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             Dim bank As BankEntity
             bank = BankBus.GetItemByKey(txtBankID.Text)
             If bank IsNot Nothing Then
@@ -253,7 +253,7 @@ Partial Public Class frmReceiptBank
 
 
     Private Sub iob(ByVal sender As Object, ByVal e As System.EventArgs) Handles radCustomer.CheckedChanged, radEmployee.CheckedChanged, radVendor.CheckedChanged, radIncome.CheckedChanged, radOther.CheckedChanged, radCashToBank.CheckedChanged
-        If imx = "VIEW" Then Exit Sub
+        If mState = "VIEW" Then Exit Sub
         ' Each payer type clears the payer fields and the serial. The receivable account combo is
         ' enabled only for customers, the department combo only for miscellaneous income.
         ' Miscellaneous and other make the code read-only.
@@ -335,39 +335,39 @@ Partial Public Class frmReceiptBank
         lblSum_value.Text = mFormatNumber(_moneyForListView, 0)
     End Sub
     Private Sub ioc(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx = "VIEW" And txtObjectID.Enabled Then ins(sender, e)
+        If mState = "VIEW" And txtObjectID.Enabled Then ins(sender, e)
     End Sub
 
     Private Sub iod(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If imx = "VIEW" And txtBankID.Enabled Then inu(sender, e)
+        If mState = "VIEW" And txtBankID.Enabled Then inu(sender, e)
     End Sub
 
     Private Sub ioe(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If imx = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
+        If mState = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
     End Sub
 
     Private Sub iof(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
+        If mState = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
     End Sub
 
     Private Sub iog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx <> "VIEW" And txtBankID.Enabled Then inu(sender, e)
+        If mState <> "VIEW" And txtBankID.Enabled Then inu(sender, e)
     End Sub
 
     Private Sub ioh(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx <> "VIEW" And cboExport.Enabled Then inv(sender, e)
+        If mState <> "VIEW" And cboExport.Enabled Then inv(sender, e)
     End Sub
 
     Private Sub ioi(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx = "VIEW" And cboExport.Enabled Then inv(sender, e)
+        If mState = "VIEW" And cboExport.Enabled Then inv(sender, e)
     End Sub
 
     Private Sub ioj(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.LostFocus
         ' The number and the account list are rebuilt only while adding; in other modes a date
         ' change keeps the existing number.
-        If imx = "ADD" Then
+        If mState = "ADD" Then
             ' The closed-period lookup uses only the date part, so the time on the picker has no
             ' effect.
             Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(dtpDate.Value.Date)
@@ -383,11 +383,11 @@ Partial Public Class frmReceiptBank
 
             End If
 
-            ' The receipt number is the prefix ina, then inb with a trailing "." only when inb is
+            ' The receipt number is the prefix mNumberPrefix, then strHistoryStoreSign with a trailing "." only when it is
             ' not empty, then the picked date as yyMM, then the next number for the form's month,
-            ' year and store. With ina "PT", inb empty, a two-digit year 24 and month 03, the
+            ' year and store. With mNumberPrefix "PT", strHistoryStoreSign empty, a two-digit year 24 and month 03, the
             ' result is "PT2403" followed by the sequence value.
-            txtNumber.Text = ina & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ".") & dtpDate.Value.ToString("yyMM").Replace(".", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
+            txtNumber.Text = mNumberPrefix & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ".") & dtpDate.Value.ToString("yyMM").Replace(".", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
             inq(dtpDate.Value.Date)
 
         End If
@@ -436,7 +436,7 @@ Partial Public Class frmReceiptBank
             ' The month picker is moved to the receipt's date before its row is searched for.
             dtpThang.Value = BankReceipt.Date
         End If
-        imy = ID
+        mCurrentID = ID
         For Each item As ListViewItem In lsv.Items
             ' Every row whose first column equals the ID is selected, not only the first one.
             If item.SubItems(0).Text = ID Then
@@ -458,8 +458,8 @@ Partial Public Class frmReceiptBank
             For Each r As DataRow In dttbl.Rows
                 Dim str1 As String = r("ID") & String.Empty
                 ' The display text joins Contra, InvoiceNumber, the invoice date as dd/MM/yyyy and
-                ' CustomerID, with ink between the parts.
-                Dim str2 As String = r("Sign") & " - " & r("Number") & ink & "NgÃ y ch»n tี: " & CDate(r("Date")).ToString("dd/MM/yyyy") & ink & r("CustomerID")
+                ' CustomerID, with mSeparator between the parts.
+                Dim str2 As String = r("Sign") & " - " & r("Number") & mSeparator & "NgÃ y ch»n tี: " & CDate(r("Date")).ToString("dd/MM/yyyy") & mSeparator & r("CustomerID")
 
                 Dim o As New ObjectForComboBox(str1, str2, str2)
                 arrAccuontID.Add(o)
@@ -486,7 +486,7 @@ Partial Public Class frmReceiptBank
 
     Private Sub iol(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Nothing happens before the account list has finished loading, or in VIEW mode.
-        If Not inp Or imx = "VIEW" Then Exit Sub
+        If Not inp Or mState = "VIEW" Then Exit Sub
         ' Appending String.Empty turns a Nothing SelectedValue into "", so the empty check below
         ' also covers no selection.
         Dim AccountID As String = cboExport.SelectedValue & String.Empty
