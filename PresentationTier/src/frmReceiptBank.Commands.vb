@@ -10,14 +10,14 @@ Partial Public Class frmReceiptBank
     Private mCurrentID As String
     Private mSelectedIndex As Integer
     Private mNumberPrefix As String
-    Private inc As String
-    Private ind As String
-    Private ine As String
-    Private inf As String
-    Private ing As String
-    Private inh As String
-    Private ini As String
-    Private inj As String
+    Private mCaptionEditVN As String
+    Private mCaptionEditEN As String
+    Private mCaptionSaveVN As String
+    Private mCaptionSaveEN As String
+    Private mCaptionExitVN As String
+    Private mCaptionExitEN As String
+    Private mCaptionCancelVN As String
+    Private mCaptionCancelEN As String
     Private mSeparator As String
     ''' <summary>
     ''' Fills the form from the stored voucher. A missing ID leaves the form unchanged, and errors
@@ -139,10 +139,10 @@ Partial Public Class frmReceiptBank
         ClearDetail()
 
         dtpDate.Focus()
-        mSetCaptionForButton(btnEdit, ine, inf)
+        mSetCaptionForButton(btnEdit, mCaptionSaveVN, mCaptionSaveEN)
         mSetIconButton(btnEdit, 2)
         btnEdit.Enabled = True
-        mSetCaptionForButton(btnExit, ini, inj)
+        mSetCaptionForButton(btnExit, mCaptionCancelVN, mCaptionCancelEN)
         mSetIconButton(btnExit, 2)
         ' The number is mNumberPrefix, then strHistoryStoreSign and mSeparator when it is not empty, then the date as yyMM, then
         ' the next sequence. For example, mNumberPrefix "PT" with an empty strHistoryStoreSign gives "PT" + "2403" +
@@ -175,9 +175,9 @@ Partial Public Class frmReceiptBank
             End If
             mState = mSUA
             SetDisplayButtons(mState)
-            mSetCaptionForButton(btnEdit, ine, inf)
+            mSetCaptionForButton(btnEdit, mCaptionSaveVN, mCaptionSaveEN)
             mSetIconButton(btnEdit, 2)
-            mSetCaptionForButton(btnExit, ini, inj)
+            mSetCaptionForButton(btnExit, mCaptionCancelVN, mCaptionCancelEN)
             mSetIconButton(btnExit, 2)
             txtDescription.Focus()
             ' Lend and income vouchers keep the object ID read-only while editing.
@@ -193,9 +193,9 @@ Partial Public Class frmReceiptBank
             Save()
             mState = mXEM
             SetDisplayButtons(mState)
-            mSetCaptionForButton(btnEdit, inc, ind)
+            mSetCaptionForButton(btnEdit, mCaptionEditVN, mCaptionEditEN)
             mSetIconButton(btnEdit, 1)
-            mSetCaptionForButton(btnExit, ing, inh)
+            mSetCaptionForButton(btnExit, mCaptionExitVN, mCaptionExitEN)
             mSetIconButton(btnExit, 1)
             ioa()
         End If
@@ -212,9 +212,9 @@ Partial Public Class frmReceiptBank
 
             ' Cancelling reloads mCurrentID to restore the values the edit replaced.
             loadInfo(mCurrentID)
-            mSetCaptionForButton(btnEdit, inc, ind)
+            mSetCaptionForButton(btnEdit, mCaptionEditVN, mCaptionEditEN)
             mSetIconButton(btnEdit, 1)
-            mSetCaptionForButton(btnExit, ing, inh)
+            mSetCaptionForButton(btnExit, mCaptionExitVN, mCaptionExitEN)
             mSetIconButton(btnExit, 1)
 
         End If
