@@ -7,11 +7,11 @@ Imports System.Windows.Forms.ListView
 Partial Public Class frmReceiptBank
     Inherits System.Windows.Forms.Form
 
-    Dim inl As System.Drawing.Color
-    Dim inm As System.Drawing.Color
+    Dim mColorLocked As System.Drawing.Color
+    Dim mColorEditable As System.Drawing.Color
 
 
-    Dim ino As Boolean
+    Dim mStoreComboLoaded As Boolean
     Private Sub inw()
         Try
 
@@ -34,7 +34,7 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
 
-    Dim inp As Boolean
+    Dim mExportComboLoaded As Boolean
     Private Sub inx()
         Try
 
@@ -416,9 +416,9 @@ Partial Public Class frmReceiptBank
     End Sub
 
     Private Sub iok(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' Store changes are ignored until ino is True, so filling the combo does not reload the
+        ' Store changes are ignored until mStoreComboLoaded is True, so filling the combo does not reload the
         ' list.
-        If Not ino Then Exit Sub
+        If Not mStoreComboLoaded Then Exit Sub
         Dim storeID As String
         ' Index 0 is the "All" entry added in iob; an empty store ID lists every store.
         If cboStore.SelectedIndex = 0 Then
@@ -449,9 +449,9 @@ Partial Public Class frmReceiptBank
 
     Private Sub inq(ByVal e As Date)
         Try
-            ' inp stays False while the account combo is reloaded, so iol ignores the selection
+            ' mExportComboLoaded stays False while the account combo is reloaded, so iol ignores the selection
             ' changes that the reload raises.
-            inp = False
+            mExportComboLoaded = False
             Dim dttbl As DataTable = ExportBus.ListForReceipt(1, e, mUserID)
 
             Dim arrAccuontID As New ArrayList
@@ -470,7 +470,7 @@ Partial Public Class frmReceiptBank
             arrAccuontID.Insert(0, o1)
             mLoadComboBox(cboExport, arrAccuontID, "ValueMember", "TextVN", "TextEN")
             cboExport.SelectedIndex = -1
-            inp = True
+            mExportComboLoaded = True
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -486,7 +486,7 @@ Partial Public Class frmReceiptBank
 
     Private Sub iol(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Nothing happens before the account list has finished loading, or in VIEW mode.
-        If Not inp Or mState = "VIEW" Then Exit Sub
+        If Not mExportComboLoaded Or mState = "VIEW" Then Exit Sub
         ' Appending String.Empty turns a Nothing SelectedValue into "", so the empty check below
         ' also covers no selection.
         Dim AccountID As String = cboExport.SelectedValue & String.Empty
@@ -496,16 +496,16 @@ Partial Public Class frmReceiptBank
         If AccountID = String.Empty Then
             If Not radIncome.Checked Then
                 txtObjectID.ReadOnly = False
-                txtObjectID.BackColor = inm
+                txtObjectID.BackColor = mColorEditable
                 txtObjectName.ReadOnly = False
-                txtObjectName.BackColor = inm
+                txtObjectName.BackColor = mColorEditable
             End If
         Else
             ins(AccountID)
             txtObjectID.ReadOnly = True
-            txtObjectID.BackColor = inl
+            txtObjectID.BackColor = mColorLocked
             txtObjectName.ReadOnly = True
-            txtObjectName.BackColor = inl
+            txtObjectName.BackColor = mColorLocked
         End If
 
 
