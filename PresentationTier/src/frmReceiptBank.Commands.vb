@@ -42,12 +42,12 @@ Partial Public Class frmReceiptBank
                 radEmployee.Checked = True
                 cboIncome.Enabled = False
                 cboIncome.SelectedIndex = -1
-                Call inx()
+                Call LoadEmployeeList()
             ElseIf k.ReceiptBankType = 3 Then
                 radVendor.Checked = True
                 cboIncome.Enabled = False
                 cboIncome.SelectedIndex = -1
-                Call inw()
+                Call LoadVendorList()
             ElseIf k.ReceiptBankType = 4 Then
                 radIncome.Checked = True
                 cboIncome.SelectedValue = k.IncomeID

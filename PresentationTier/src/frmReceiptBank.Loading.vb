@@ -26,9 +26,9 @@ Partial Public Class frmReceiptBank
                 strHistoryStoreSign = String.Empty
             End If
         End If
-        inz()
+        LoadBankList()
 
-        Call iny()
+        Call LoadIncomeCombo()
         Me.inq(Me.dtpThang.Value.Date)
         Call GetMaterialMaxNumber()
         ' Month and year must be set before the form loads; a month outside 1 to 12 or an invalid

@@ -12,7 +12,7 @@ Partial Public Class frmReceiptBank
 
 
     Dim mStoreComboLoaded As Boolean
-    Private Sub inw()
+    Private Sub LoadVendorList()
         Try
 
             Dim V As VendorEntity
@@ -35,7 +35,7 @@ Partial Public Class frmReceiptBank
     End Sub
 
     Dim mExportComboLoaded As Boolean
-    Private Sub inx()
+    Private Sub LoadEmployeeList()
         Try
 
             Dim E As EmployeeEntity
@@ -55,7 +55,7 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
 
-    Private Sub iny()
+    Private Sub LoadIncomeCombo()
         Try
             Dim arrIncome As ArrayList = IncomeBus.GetListArr
             ' An empty income list leaves the department combo bound to whatever it held before.
@@ -71,7 +71,7 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
 
-    Private Sub inz()
+    Private Sub LoadBankList()
         Try
 
             Dim V As BankEntity
@@ -114,14 +114,14 @@ Partial Public Class frmReceiptBank
                 Dim item As MenuEntity = MenuBus.GetItemByCommand("Employee")
                 Dim frm As New frmEmployeeList(item.itemID)
                 mShowFromDialog(frm)
-                inx()
+                LoadEmployeeList()
             ElseIf radVendor.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand("Vendor")
                 Dim frm As New frmVendorList(item.itemID)
                 mShowFromDialog(frm)
-                inw()
+                LoadVendorList()
             ElseIf radIncome.Checked Then
-                iny()
+                LoadIncomeCombo()
             End If
 
         ElseIf e.KeyCode = Keys.F5 Then
@@ -129,29 +129,29 @@ Partial Public Class frmReceiptBank
             If radCustomer.Checked Then
                 loadExportInfo()
             ElseIf radEmployee.Checked Then
-                inx()
+                LoadEmployeeList()
             ElseIf radVendor.Checked Then
-                inw()
+                LoadVendorList()
             ElseIf radIncome.Checked Then
-                iny()
+                LoadIncomeCombo()
             ElseIf radOther.Checked Then
             End If
         End If
     End Sub
 
-    Private Sub inz(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtObjectID.Leave
+    Private Sub txtObjectID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtObjectID.Leave
         Try
             ' No lookup runs while the drop-down list is open, so the name is filled only after a
             ' code is chosen.
             If txtObjectID.blnShowList Then Exit Sub
             If mState = "VIEW" Then Exit Sub
-            inr(txtObjectID.Text)
+            FillObjectInfo(txtObjectID.Text)
         Catch ex As Exception
             SMModule.mShowException(ex)
         End Try
     End Sub
 
-    Private Sub inr(ByVal CustomerID As String)
+    Private Sub FillObjectInfo(ByVal CustomerID As String)
         If radCustomer.Checked Then
             Dim Customer As CustomerEntity
             Customer = CustomerBus.GetItemByKey(CustomerID)
@@ -222,11 +222,11 @@ Partial Public Class frmReceiptBank
 
             Dim frm As New frmBankList(item.itemID)
             mShowFromDialog(frm)
-            inz()
+            LoadBankList()
 
         ElseIf e.KeyCode = Keys.F5 Then
             If mState = "VIEW" Then Exit Sub
-            inz()
+            LoadBankList()
         End If
     End Sub
 
@@ -269,7 +269,7 @@ Partial Public Class frmReceiptBank
             cboIncome.Enabled = False
             cboIncome.SelectedIndex = -1
         ElseIf radVendor.Checked Then
-            inw()
+            LoadVendorList()
             txtObjectID.ReadOnly = False
             txtObjectID.Text = [String].Empty
             txtObjectName.Text = [String].Empty
@@ -301,7 +301,7 @@ Partial Public Class frmReceiptBank
             cboIncome.SelectedIndex = -1
 
         ElseIf radEmployee.Checked Then
-            inx()
+            LoadEmployeeList()
             txtObjectID.ReadOnly = False
             txtObjectID.Text = [String].Empty
             txtObjectName.Text = [String].Empty
@@ -312,7 +312,7 @@ Partial Public Class frmReceiptBank
             cboIncome.Enabled = False
             cboIncome.SelectedIndex = -1
         ElseIf radCashToBank.Checked Then
-            inx()
+            LoadEmployeeList()
             txtObjectID.ReadOnly = False
             txtObjectID.Text = [String].Empty
             txtObjectName.Text = [String].Empty
@@ -345,11 +345,11 @@ Partial Public Class frmReceiptBank
 
     Private Sub ioe(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If mState = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
+        If mState = "VIEW" And txtObjectID.Enabled Then txtObjectID_Leave(sender, e)
     End Sub
 
     Private Sub iof(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mState = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
+        If mState = "VIEW" And txtObjectID.Enabled Then txtObjectID_Leave(sender, e)
     End Sub
 
     Private Sub iog(ByVal sender As Object, ByVal e As System.EventArgs)
