@@ -197,7 +197,7 @@ Partial Public Class frmReceiptBank
             mSetIconButton(btnEdit, 1)
             mSetCaptionForButton(btnExit, mCaptionExitVN, mCaptionExitEN)
             mSetIconButton(btnExit, 1)
-            ioa()
+            ShowListTotal()
         End If
     End Sub
 

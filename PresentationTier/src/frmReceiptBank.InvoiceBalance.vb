@@ -8,7 +8,7 @@ Partial Public Class frmReceiptBank
 
 #Region "  Private "
 
-	Private Sub ins(ByVal e As String)
+	Private Sub ShowInvoiceBalance(ByVal e As String)
 		Try
 			Dim ItemInfo As EntityTier.ExportEntity = BussinessTier.ExportBus.GetItemByKey(e)
 			Dim intCusTotal As Double 'Tonnage cua Order

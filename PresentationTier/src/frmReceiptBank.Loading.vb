@@ -29,7 +29,7 @@ Partial Public Class frmReceiptBank
         LoadBankList()
 
         Call LoadIncomeCombo()
-        Me.inq(Me.dtpThang.Value.Date)
+        Me.LoadExportCombo(Me.dtpThang.Value.Date)
         Call GetMaterialMaxNumber()
         ' Month and year must be set before the form loads; a month outside 1 to 12 or an invalid
         ' year makes this Date constructor throw.
@@ -38,7 +38,7 @@ Partial Public Class frmReceiptBank
 
         ' isLoading is False only while this one handler runs; once loading ends it stays True.
         Me.isLoading = False
-        Me.iob(Nothing, Nothing)
+        Me.ObjectType_CheckedChanged(Nothing, Nothing)
         Me.isLoading = True
 
     End Sub

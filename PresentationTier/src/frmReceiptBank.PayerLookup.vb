@@ -91,7 +91,7 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
 
-    Private Sub ins(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtObjectID_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Enter moves to the next control, and suppressing the key stops the Enter key from also
         ' reaching the combo.
         If e.KeyCode = Keys.Enter Then
@@ -208,7 +208,7 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub inu(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtBankID_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -230,7 +230,7 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub ioa(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBankID.Leave
+    Private Sub txtBankID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBankID.Leave
         Try
 
             If txtBankID.blnShowList Then Exit Sub
@@ -252,7 +252,7 @@ Partial Public Class frmReceiptBank
 
 
 
-    Private Sub iob(ByVal sender As Object, ByVal e As System.EventArgs) Handles radCustomer.CheckedChanged, radEmployee.CheckedChanged, radVendor.CheckedChanged, radIncome.CheckedChanged, radOther.CheckedChanged, radCashToBank.CheckedChanged
+    Private Sub ObjectType_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radCustomer.CheckedChanged, radEmployee.CheckedChanged, radVendor.CheckedChanged, radIncome.CheckedChanged, radOther.CheckedChanged, radCashToBank.CheckedChanged
         If mState = "VIEW" Then Exit Sub
         ' Each payer type clears the payer fields and the serial. The receivable account combo is
         ' enabled only for customers, the department combo only for miscellaneous income.
@@ -325,7 +325,7 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub ioa()
+    Private Sub ShowListTotal()
         Dim _moneyForListView As Double = 0
         For Each _lvItem As ListViewItem In lsv.Items
             ' Column 5 holds the amount. The sum is shown with no decimals, so 1200.4 and 300.3
@@ -334,13 +334,13 @@ Partial Public Class frmReceiptBank
         Next
         lblSum_value.Text = mFormatNumber(_moneyForListView, 0)
     End Sub
-    Private Sub ioc(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mState = "VIEW" And txtObjectID.Enabled Then ins(sender, e)
+    Private Sub OnObjectIDKeyDownInView(ByVal sender As Object, ByVal e As System.EventArgs)
+        If mState = "VIEW" And txtObjectID.Enabled Then txtObjectID_KeyDown(sender, e)
     End Sub
 
-    Private Sub iod(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnBankIDKeyDownInView(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If mState = "VIEW" And txtBankID.Enabled Then inu(sender, e)
+        If mState = "VIEW" And txtBankID.Enabled Then txtBankID_KeyDown(sender, e)
     End Sub
 
     Private Sub ioe(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -352,19 +352,19 @@ Partial Public Class frmReceiptBank
         If mState = "VIEW" And txtObjectID.Enabled Then txtObjectID_Leave(sender, e)
     End Sub
 
-    Private Sub iog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mState <> "VIEW" And txtBankID.Enabled Then inu(sender, e)
+    Private Sub OnBankIDKeyDownInEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+        If mState <> "VIEW" And txtBankID.Enabled Then txtBankID_KeyDown(sender, e)
     End Sub
 
-    Private Sub ioh(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mState <> "VIEW" And cboExport.Enabled Then inv(sender, e)
+    Private Sub OnExportKeyDownInEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+        If mState <> "VIEW" And cboExport.Enabled Then cboExport_KeyDown(sender, e)
     End Sub
 
-    Private Sub ioi(ByVal sender As Object, ByVal e As System.EventArgs)
-        If mState = "VIEW" And cboExport.Enabled Then inv(sender, e)
+    Private Sub OnExportKeyDownInView(ByVal sender As Object, ByVal e As System.EventArgs)
+        If mState = "VIEW" And cboExport.Enabled Then cboExport_KeyDown(sender, e)
     End Sub
 
-    Private Sub ioj(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.LostFocus
+    Private Sub dtpDate_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.LostFocus
         ' The number and the account list are rebuilt only while adding; in other modes a date
         ' change keeps the existing number.
         If mState = "ADD" Then
@@ -388,12 +388,12 @@ Partial Public Class frmReceiptBank
             ' year and store. With mNumberPrefix "PT", strHistoryStoreSign empty, a two-digit year 24 and month 03, the
             ' result is "PT2403" followed by the sequence value.
             txtNumber.Text = mNumberPrefix & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ".") & dtpDate.Value.ToString("yyMM").Replace(".", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
-            inq(dtpDate.Value.Date)
+            LoadExportCombo(dtpDate.Value.Date)
 
         End If
     End Sub
 
-    Private Sub iob()
+    Private Sub LoadStoreCombo()
         Dim arr As ArrayList = StoreBus.ListByUserID(mUserID)
         Dim item As New StoreEntity
         ' This "0000" item is not a real store; it is inserted first to stand for all stores.
@@ -415,12 +415,12 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub iok(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboStore_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Store changes are ignored until mStoreComboLoaded is True, so filling the combo does not reload the
         ' list.
         If Not mStoreComboLoaded Then Exit Sub
         Dim storeID As String
-        ' Index 0 is the "All" entry added in iob; an empty store ID lists every store.
+        ' Index 0 is the "All" entry added in LoadStoreCombo; an empty store ID lists every store.
         If cboStore.SelectedIndex = 0 Then
             storeID = String.Empty
         Else
@@ -447,12 +447,12 @@ Partial Public Class frmReceiptBank
 
     End Sub
 
-    Private Sub inq(ByVal e As Date)
+    Private Sub LoadExportCombo(ByVal receiptDate As Date)
         Try
-            ' mExportComboLoaded stays False while the account combo is reloaded, so iol ignores the selection
+            ' mExportComboLoaded stays False while the account combo is reloaded, so cboExport_SelectionChanged ignores the selection
             ' changes that the reload raises.
             mExportComboLoaded = False
-            Dim dttbl As DataTable = ExportBus.ListForReceipt(1, e, mUserID)
+            Dim dttbl As DataTable = ExportBus.ListForReceipt(1, receiptDate, mUserID)
 
             Dim arrAccuontID As New ArrayList
             For Each r As DataRow In dttbl.Rows
@@ -465,7 +465,7 @@ Partial Public Class frmReceiptBank
                 arrAccuontID.Add(o)
             Next
             ' The blank first entry lets the user choose no linked account, which unlocks the
-            ' customer fields in iol.
+            ' customer fields in cboExport_SelectionChanged.
             Dim o1 As New ObjectForComboBox(String.Empty, String.Empty, String.Empty)
             arrAccuontID.Insert(0, o1)
             mLoadComboBox(cboExport, arrAccuontID, "ValueMember", "TextVN", "TextEN")
@@ -476,7 +476,7 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
 
-    Private Sub inv(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboExport_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -484,7 +484,7 @@ Partial Public Class frmReceiptBank
 
     End Sub
 
-    Private Sub iol(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboExport_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Nothing happens before the account list has finished loading, or in VIEW mode.
         If Not mExportComboLoaded Or mState = "VIEW" Then Exit Sub
         ' Appending String.Empty turns a Nothing SelectedValue into "", so the empty check below
@@ -501,7 +501,7 @@ Partial Public Class frmReceiptBank
                 txtObjectName.BackColor = mColorEditable
             End If
         Else
-            ins(AccountID)
+            ShowInvoiceBalance(AccountID)
             txtObjectID.ReadOnly = True
             txtObjectID.BackColor = mColorLocked
             txtObjectName.ReadOnly = True
