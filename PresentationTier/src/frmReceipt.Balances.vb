@@ -7,17 +7,17 @@ Partial Public Class frmReceipt
     Inherits System.Windows.Forms.Form
 
 #Region "Local"
-    Dim ijd As System.Drawing.Color
-    Dim ije As System.Drawing.Color
-    Dim ijg As Boolean
-    Dim ijh As Boolean
+    Dim mColorLocked As System.Drawing.Color
+    Dim mColorEditable As System.Drawing.Color
+    Dim mExportComboLoaded As Boolean
+    Dim mStoreComboLoaded As Boolean
 
 #End Region
 
 #Region "Private Function"
     Private Sub LoadExportCombo(ByVal e As System.DateTime)
         Try
-            ijg = False
+            mExportComboLoaded = False
             Dim table As DataTable = BussinessTier.ExportBus.ListForReceipt(1, e, SMmodule.SMmodule.mUserID)
             Dim items As New ArrayList
             For Each row As DataRow In table.Rows
@@ -38,7 +38,7 @@ Partial Public Class frmReceipt
             With cbxExport
                 mLoadComboBox(cbxExport, items, g.ax(736407298), g.ax(736425232), g.ax(736425229))
                 .SelectedIndex = -1
-                ijg = True
+                mExportComboLoaded = True
             End With
         Catch ex As Exception
             mShowException(ex)
@@ -53,15 +53,15 @@ Partial Public Class frmReceipt
         End If
     End Sub
     Private Sub cboExport_SelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cbxExport.SelectedIndexChanged
-        ' ijg is False while LoadExportCombo refills the list, so selections raised by the reload
+        ' mExportComboLoaded is False while LoadExportCombo refills the list, so selections raised by the reload
         ' do not load invoice details.
-        If Not ijg Or mState = g.ax(736423642) Then Exit Sub
+        If Not mExportComboLoaded Or mState = g.ax(736423642) Then Exit Sub
         Dim exportID As String = cbxExport.SelectedValue & String.Empty
         If exportID <> String.Empty Then
             txtCustomerID.ReadOnly = True
-            txtCustomerID.BackColor = ijd
+            txtCustomerID.BackColor = mColorLocked
             txtObjectName.ReadOnly = True
-            txtObjectName.BackColor = ijd
+            txtObjectName.BackColor = mColorLocked
             ShowExportInfo(exportID)
             txtCustomerID.Focus()
             txtDoccument.Focus()
@@ -69,9 +69,9 @@ Partial Public Class frmReceipt
             ' With rbExport checked, clearing the invoice keeps number and name read-only.
             If rdInputType4.Checked Then Exit Sub
             txtCustomerID.ReadOnly = False
-            txtCustomerID.BackColor = ije
+            txtCustomerID.BackColor = mColorEditable
             txtObjectName.ReadOnly = False
-            txtObjectName.BackColor = ije
+            txtObjectName.BackColor = mColorEditable
         End If
     End Sub
     Private Sub ShowExportInfo(ByVal e As String)
@@ -109,7 +109,7 @@ Partial Public Class frmReceipt
                 dtpDate.Focus()
             End If
 
-            ' The slip number is iis, then iit and a separator when iit is set, then the formatted
+            ' The slip number is mNumberPrefix, then mNumberGroup and a separator when it is set, then the formatted
             ' date with every occurrence of one string removed. It ends with the next number for
             ' the month and year fields and the user's store.
             txtNumber.Text = mNumberPrefix & IIf(mNumberGroup = String.Empty, String.Empty, mNumberGroup _
@@ -120,7 +120,7 @@ Partial Public Class frmReceipt
     End Sub
 
     ''' <summary>
-    ''' The Changed handlers act only in the iip mode tested here, and the Edited handlers only
+    ''' The Changed handlers act only in the browse mode tested here, and the Edited handlers only
     ''' outside it. A disabled combo never triggers a reload.
     ''' </summary>
     Private Sub OnInvoiceChanged(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -230,7 +230,7 @@ Partial Public Class frmReceipt
     End Sub
 
     Private Sub cboStore_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
-        If Not ijh Then Exit Sub
+        If Not mStoreComboLoaded Then Exit Sub
         Dim storeID As String
 
         ' The allStore entry inserted at index 0 is passed on as an empty store ID, not as its own
@@ -269,8 +269,8 @@ Partial Public Class frmReceipt
                     ElseIf rdInputType2.Checked Then
                         amountAfter = 0
                     End If
-                    ' Payments or receipts after voucher iiq are taken off, then the amount is
-                    ' added at 275. For example, balance 1,000, later 300 and amount 200 give 900.
+                    ' Payments or receipts after voucher mEntityID are taken off, then the amount is
+                    ' added in closeAmount below. For example, balance 1,000, later 300 and amount 200 give 900.
                     balance = balance - amountAfter
                 ElseIf mState = g.ax(736421666) Then
                     If rdInputType1.Checked Or rdInputType2.Checked Then
@@ -280,7 +280,7 @@ Partial Public Class frmReceipt
                     End If
                     lblCloseAmount.Text = SMmodule.SMmodule.mFormatNumber(balance, 0)
                     amountAfter = 0
-                    ' Subtracting the amount here and adding it back at 275 leaves the label equal
+                    ' Subtracting the amount here and adding it back in closeAmount leaves the label equal
                     ' to the balance. For example, balance 500 and amount 200 give 500 - 0 - 200 =
                     ' 300, then 300 + 200 = 500.
                     balance = balance - amountAfter - amount
@@ -295,7 +295,7 @@ Partial Public Class frmReceipt
                         End If
                     End If
                     ' Here later amounts are added instead. For example, balance 1,000, later 300
-                    ' and amount 200 give 1,500. With iiq empty nothing is added.
+                    ' and amount 200 give 1,500. With mEntityID empty nothing is added.
                     balance = balance + amountAfter
                 End If
                 closeAmount = balance + amount
@@ -313,7 +313,7 @@ Partial Public Class frmReceipt
     Public Sub SelectListViewItem(ByVal ID As String)
         Dim receipt As ReceiptEntity
         receipt = BussinessTier.ReceiptBus.GetItemByKey(ID)
-        ' The listing date follows the voucher only when it exists. iiq is set either way, and
+        ' The listing date follows the voucher only when it exists. mEntityID is set either way, and
         ' every row whose first column matches is selected.
         If Not receipt Is Nothing Then
             dtpMonthYear.Value = receipt.Date

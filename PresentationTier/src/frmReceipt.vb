@@ -84,13 +84,13 @@ Partial Public Class frmReceipt
             btnDelete.Enabled = True
             btnPrint.Enabled = True
             btnSave.Enabled = True
-            txtObjectAddress.BackColor = ijd
-            txtObjectName.BackColor = ijd
-            txtDoccument.BackColor = ijd
-            txtDescription.BackColor = ijd
-            txtNumber.BackColor = ijd
-            CType(txtAmount, SMControl.NumberTextBox).BackColor = ijd
-            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = ijd
+            txtObjectAddress.BackColor = mColorLocked
+            txtObjectName.BackColor = mColorLocked
+            txtDoccument.BackColor = mColorLocked
+            txtDescription.BackColor = mColorLocked
+            txtNumber.BackColor = mColorLocked
+            CType(txtAmount, SMControl.NumberTextBox).BackColor = mColorLocked
+            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = mColorLocked
             rdInputType1.Enabled = False
             rdInputType2.Enabled = False
             rdInputType3.Enabled = False
@@ -128,13 +128,13 @@ Partial Public Class frmReceipt
             btnAdd.Enabled = False
             btnDelete.Enabled = False
             btnPrint.Enabled = False
-            txtObjectAddress.BackColor = ije
+            txtObjectAddress.BackColor = mColorEditable
 
-            txtObjectName.BackColor = ije
-            txtDoccument.BackColor = ije
-            txtDescription.BackColor = ije
-            CType(txtAmount, SMControl.NumberTextBox).BackColor = ije
-            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = ije
+            txtObjectName.BackColor = mColorEditable
+            txtDoccument.BackColor = mColorEditable
+            txtDescription.BackColor = mColorEditable
+            CType(txtAmount, SMControl.NumberTextBox).BackColor = mColorEditable
+            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = mColorEditable
             ' rdInputType5 is never enabled or disabled by this method. It keeps whatever state it
             ' already had.
             rdInputType1.Enabled = True
@@ -177,12 +177,12 @@ Partial Public Class frmReceipt
             btnAdd.Enabled = False
             btnDelete.Enabled = False
             btnPrint.Enabled = False
-            txtObjectAddress.BackColor = ije
-            txtObjectName.BackColor = ije
-            txtDoccument.BackColor = ije
-            txtDescription.BackColor = ije
-            CType(txtAmount, SMControl.NumberTextBox).BackColor = ije
-            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = ije
+            txtObjectAddress.BackColor = mColorEditable
+            txtObjectName.BackColor = mColorEditable
+            txtDoccument.BackColor = mColorEditable
+            txtDescription.BackColor = mColorEditable
+            CType(txtAmount, SMControl.NumberTextBox).BackColor = mColorEditable
+            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = mColorEditable
 
             rdInputType1.Enabled = True
             rdInputType2.Enabled = True
