@@ -52,8 +52,8 @@ Partial Public Class frmReceipt
         txtDoccument.Text = String.Empty
         txtDescription.Text = String.Empty
         txtNumber.Text = String.Empty
-        CType(txtCustomerID, SMControl.MaskTextBox).Text = String.Empty
-        CType(txtAmount, SMControl.NumberTextBox).Text = String.Empty
+        txtCustomerID.Text = String.Empty
+        txtAmount.Text = String.Empty
         lblObjectName2.Text = String.Empty
         dtpDate.Value = SMmodule.mStrDefaultDateByMonthYear(month, year)
         ' The object combo must hold at least one item, or index 0 throws. The export combo is
@@ -68,12 +68,12 @@ Partial Public Class frmReceipt
         ' applies the toolbar, history and closed-period rules below.
         If Mode.ToUpper = DatabaseMode.Browse.ToString.ToUpper Then
             txtObjectAddress.ReadOnly = True
-            CType(txtCustomerID, SMControl.MaskTextBox).ReadOnly = True
+            txtCustomerID.ReadOnly = True
             txtObjectName.ReadOnly = True
             txtDoccument.ReadOnly = True
             txtDescription.ReadOnly = True
             txtNumber.ReadOnly = True
-            CType(txtAmount, SMControl.NumberTextBox).ReadOnly = True
+            txtAmount.ReadOnly = True
             dtpDate.Enabled = False
             ' The month picker is enabled only in Browse mode, so the month cannot change while a
             ' receipt is being edited.
@@ -89,20 +89,20 @@ Partial Public Class frmReceipt
             txtDoccument.BackColor = mColorLocked
             txtDescription.BackColor = mColorLocked
             txtNumber.BackColor = mColorLocked
-            CType(txtAmount, SMControl.NumberTextBox).BackColor = mColorLocked
-            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = mColorLocked
+            txtAmount.BackColor = mColorLocked
+            txtCustomerID.BackColor = mColorLocked
             rdInputType1.Enabled = False
             rdInputType2.Enabled = False
             rdInputType3.Enabled = False
             rdInputType4.Enabled = False
         ElseIf Mode.ToUpper = DatabaseMode.Update.ToString.ToUpper Then
             txtObjectAddress.ReadOnly = False
-            CType(txtCustomerID, SMControl.MaskTextBox).ReadOnly = False
+            txtCustomerID.ReadOnly = False
             txtObjectName.ReadOnly = False
             txtDoccument.ReadOnly = False
             txtDescription.ReadOnly = False
             txtNumber.ReadOnly = False
-            CType(txtAmount, SMControl.NumberTextBox).ReadOnly = False
+            txtAmount.ReadOnly = False
             dtpDate.Enabled = True
             Me.dtpMonthYear.Enabled = False
             ' Only Type4 enables cbxExport and makes the customer ID read-only. Only Type1 enables
@@ -133,8 +133,8 @@ Partial Public Class frmReceipt
             txtObjectName.BackColor = mColorEditable
             txtDoccument.BackColor = mColorEditable
             txtDescription.BackColor = mColorEditable
-            CType(txtAmount, SMControl.NumberTextBox).BackColor = mColorEditable
-            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = mColorEditable
+            txtAmount.BackColor = mColorEditable
+            txtCustomerID.BackColor = mColorEditable
             ' rdInputType5 is never enabled or disabled by this method. It keeps whatever state it
             ' already had.
             rdInputType1.Enabled = True
@@ -144,11 +144,11 @@ Partial Public Class frmReceipt
         ElseIf Mode.ToUpper = DatabaseMode.Insert.ToString.ToUpper Then
             txtObjectAddress.ReadOnly = False
             txtObjectName.ReadOnly = False
-            CType(txtCustomerID, SMControl.MaskTextBox).ReadOnly = False
+            txtCustomerID.ReadOnly = False
             txtDoccument.ReadOnly = False
             txtDescription.ReadOnly = False
             txtNumber.ReadOnly = False
-            CType(txtAmount, SMControl.NumberTextBox).ReadOnly = False
+            txtAmount.ReadOnly = False
             dtpDate.Enabled = True
             Me.dtpMonthYear.Enabled = False
 
@@ -181,8 +181,8 @@ Partial Public Class frmReceipt
             txtObjectName.BackColor = mColorEditable
             txtDoccument.BackColor = mColorEditable
             txtDescription.BackColor = mColorEditable
-            CType(txtAmount, SMControl.NumberTextBox).BackColor = mColorEditable
-            CType(txtCustomerID, SMControl.MaskTextBox).BackColor = mColorEditable
+            txtAmount.BackColor = mColorEditable
+            txtCustomerID.BackColor = mColorEditable
 
             rdInputType1.Enabled = True
             rdInputType2.Enabled = True
@@ -310,7 +310,7 @@ Partial Public Class frmReceipt
             txtDescription.Text = obj.Description
             txtDoccument.Text = obj.Doccument
             txtAmount.Text = obj.Amount
-            CType(txtCustomerID, SMControl.MaskTextBox).Text = obj.CustomerID
+            txtCustomerID.Text = obj.CustomerID
             CalculateCloseAmount()
             If Not obj.StoreID = String.Empty Then
                 lblStoreName.Text = CType(StoreBus.GetItemByKey(obj.StoreID), StoreEntity).Name
