@@ -93,8 +93,8 @@ Partial Public Class frmReceiptBank
                 If mNeedAdd Then
                     mitem = New ObjectForComboBox
                     mitem.ValueMember = sentry.ID
-                    mitem.TextVN = "Số phiếu xuất kho: " & sentry.Sign & mSeparator & sentry.Number & mSeparator & "Ngày " & CStr(sentry.Date.ToString("dd/MM/yyyy")) & mSeparator & sentry.CustomerName
-                    mitem.TextEN = "Số phiếu xuất kho: " & sentry.Sign & mSeparator & sentry.Number & mSeparator & "Ngày " & CStr(sentry.Date.ToString("dd/MM/yyyy")) & mSeparator & sentry.CustomerName
+                    mitem.TextVN = "Số phiếu xuất kho: " & sentry.Sign & mSeparator & sentry.Number & mSeparator & "Ngày " & sentry.Date.ToString("dd/MM/yyyy") & mSeparator & sentry.CustomerName
+                    mitem.TextEN = "Số phiếu xuất kho: " & sentry.Sign & mSeparator & sentry.Number & mSeparator & "Ngày " & sentry.Date.ToString("dd/MM/yyyy") & mSeparator & sentry.CustomerName
                     mlist.Add(mitem)
                     mLoadComboBox(cboExport, mlist, "ValueMember", "TextVN", "TextEN")
                 End If

@@ -49,8 +49,8 @@ Partial Public Class frmReceiptBank
         Me.txtNumber.Text = String.Empty
         Me.txtObjectAddress.Text = String.Empty
         Me.txtAmount.Text = String.Empty
-        CType(Me.txtDoccument, TextBox).Text = String.Empty
-        CType(Me.txtDescription, TextBox).Text = String.Empty
+        Me.txtDoccument.Text = String.Empty
+        Me.txtDescription.Text = String.Empty
         CType(Me.txtBankID, TextBox).Text = String.Empty
         Me.txtBankName.Text = String.Empty
         ' Resets to the default date for the form's month and year, not to today.
@@ -66,12 +66,12 @@ Partial Public Class frmReceiptBank
     Private Sub SetDisplayButtons(ByVal enable As String)
         If enable.ToUpper = g.ax(736423642) Then
             Me.txtObjectID.ReadOnly = True
-            CType(Me.txtDoccument, TextBox).ReadOnly = True
+            Me.txtDoccument.ReadOnly = True
             Me.txtObjectName.ReadOnly = True
             Me.txtNumber.ReadOnly = True
             Me.txtObjectAddress.ReadOnly = True
             Me.txtAmount.ReadOnly = True
-            CType(Me.txtDescription, TextBox).ReadOnly = True
+            Me.txtDescription.ReadOnly = True
             Me.dtpDate.Enabled = False
             Me.dtpThang.Enabled = True
             Me.cboStore.Enabled = True
@@ -84,8 +84,8 @@ Partial Public Class frmReceiptBank
             Me.txtNumber.BackColor = Me.CTRLNOTYETCOLOR
             Me.txtObjectAddress.BackColor = Me.CTRLNOTYETCOLOR
             Me.txtAmount.BackColor = Me.CTRLNOTYETCOLOR
-            CType(Me.txtDescription, TextBox).BackColor = Me.CTRLNOTYETCOLOR
-            CType(Me.txtDoccument, TextBox).BackColor = Me.CTRLNOTYETCOLOR
+            Me.txtDescription.BackColor = Me.CTRLNOTYETCOLOR
+            Me.txtDoccument.BackColor = Me.CTRLNOTYETCOLOR
 
             CType(Me.txtBankID, TextBox).ReadOnly = True
             CType(Me.txtBankID, TextBox).BackColor = Me.CTRLNOTYETCOLOR
@@ -104,12 +104,12 @@ Partial Public Class frmReceiptBank
 
         ElseIf enable.ToUpper = g.ax(736421666) Then
             Me.txtObjectID.ReadOnly = False
-            CType(Me.txtDoccument, TextBox).ReadOnly = False
+            Me.txtDoccument.ReadOnly = False
             Me.txtObjectName.ReadOnly = False
             Me.txtNumber.ReadOnly = False
             Me.txtObjectAddress.ReadOnly = False
             Me.txtAmount.ReadOnly = False
-            CType(Me.txtDescription, TextBox).ReadOnly = False
+            Me.txtDescription.ReadOnly = False
             Me.dtpDate.Enabled = True
             Me.dtpThang.Enabled = False
             Me.cboStore.Enabled = False
@@ -120,8 +120,8 @@ Partial Public Class frmReceiptBank
             Me.txtObjectName.BackColor = Me.CTRLNEEDINPUTCOLOR
             Me.txtNumber.BackColor = Me.CTRLNEEDINPUTCOLOR
             Me.txtObjectAddress.BackColor = Me.CTRLNEEDINPUTCOLOR
-            CType(Me.txtDescription, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
-            CType(Me.txtDoccument, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
+            Me.txtDescription.BackColor = Me.CTRLNEEDINPUTCOLOR
+            Me.txtDoccument.BackColor = Me.CTRLNEEDINPUTCOLOR
 
             CType(Me.txtBankID, TextBox).ReadOnly = False
             CType(Me.txtBankID, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
@@ -149,7 +149,7 @@ Partial Public Class frmReceiptBank
                 Me.cboIncome.Enabled = True
                 Me.cboExport.Enabled = False
                 ' Income overrides the unlock above: RefNo stays read-only in this mode.
-                CType(Me.txtDoccument, TextBox).ReadOnly = True
+                Me.txtDoccument.ReadOnly = True
 
             ElseIf Me.radOther.Checked = True Then
                 Me.cboIncome.Enabled = False
@@ -172,25 +172,25 @@ Partial Public Class frmReceiptBank
             If Me.cboExport.SelectedValue & String.Empty <> String.Empty Then
                 Me.txtObjectID.ReadOnly = True
                 Me.txtObjectName.ReadOnly = True
-                CType(Me.txtDoccument, TextBox).ReadOnly = True
+                Me.txtDoccument.ReadOnly = True
 
                 Me.txtObjectID.BackColor = Me.CTRLNOTYETCOLOR
                 Me.txtObjectName.BackColor = Me.CTRLNOTYETCOLOR
-                CType(Me.txtDoccument, TextBox).BackColor = Me.CTRLNOTYETCOLOR
+                Me.txtDoccument.BackColor = Me.CTRLNOTYETCOLOR
             Else
                 Me.txtObjectID.ReadOnly = False
                 Me.txtObjectName.ReadOnly = False
-                CType(Me.txtDoccument, TextBox).ReadOnly = False
+                Me.txtDoccument.ReadOnly = False
 
                 Me.txtObjectID.BackColor = Me.CTRLNEEDINPUTCOLOR
                 Me.txtObjectName.BackColor = Me.CTRLNEEDINPUTCOLOR
-                CType(Me.txtDoccument, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
+                Me.txtDoccument.BackColor = Me.CTRLNEEDINPUTCOLOR
             End If
 
             Me.txtNumber.ReadOnly = False
             Me.txtObjectAddress.ReadOnly = False
             Me.txtAmount.ReadOnly = False
-            CType(Me.txtDescription, TextBox).ReadOnly = False
+            Me.txtDescription.ReadOnly = False
             Me.dtpDate.Enabled = True
             Me.dtpThang.Enabled = False
             Me.cboStore.Enabled = False
@@ -199,7 +199,7 @@ Partial Public Class frmReceiptBank
 
             Me.txtNumber.BackColor = Me.CTRLNEEDINPUTCOLOR
             Me.txtObjectAddress.BackColor = Me.CTRLNEEDINPUTCOLOR
-            CType(Me.txtDescription, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
+            Me.txtDescription.BackColor = Me.CTRLNEEDINPUTCOLOR
 
             CType(Me.txtBankID, TextBox).ReadOnly = False
             CType(Me.txtBankID, TextBox).BackColor = Me.CTRLNEEDINPUTCOLOR
@@ -228,7 +228,7 @@ Partial Public Class frmReceiptBank
 
                 ' This must come after the export branch above: an income receipt always gets a
                 ' read-only RefNo, even when no export is selected.
-                CType(Me.txtDoccument, TextBox).ReadOnly = True
+                Me.txtDoccument.ReadOnly = True
 
             ElseIf Me.radOther.Checked = True Then
                 Me.cboIncome.Enabled = False
