@@ -124,7 +124,7 @@ Partial Public Class frmReceipt
         If mShowMessage(g.ax(736420196), g.ax(736420190), g.ax(736378837) & txtNumber.Text & g.ax(736420345), mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
 
             ClearWhenLoadForm()
-            ReceiptBus.UpdateStatus(mEntityID, 0)
+            ReceiptBus.UpdateStatus(mEntityID, LEntityStatus.DA_XOA)
 
             ' The index may point past the list after it changes, so it is checked before removal.
             If mIndexListBox < lstInformation.Items.Count Then

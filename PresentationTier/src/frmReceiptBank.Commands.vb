@@ -242,7 +242,7 @@ Partial Public Class frmReceiptBank
             ClearDetail()
             ' The record is kept and its status set to 0 instead of being removed. The form is
             ' cleared first, so nothing of the deleted voucher stays on screen.
-            ReceiptBankBus.UpdateStatus(mCurrentID, 0)
+            ReceiptBankBus.UpdateStatus(mCurrentID, LEntityStatus.DA_XOA)
             ' mSelectedIndex can point past the end if the list has been reloaded since it was set, so the
             ' row is removed only while the index is still in range.
             If mSelectedIndex < lsv.Items.Count Then
