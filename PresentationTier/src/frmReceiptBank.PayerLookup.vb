@@ -7,12 +7,12 @@ Imports System.Windows.Forms.ListView
 Partial Public Class frmReceiptBank
     Inherits System.Windows.Forms.Form
 
-    Dim inl As System.Drawing.Color
-    Dim inm As System.Drawing.Color
+    Dim mColorLocked As System.Drawing.Color
+    Dim mColorEditable As System.Drawing.Color
 
 
-    Dim ino As Boolean
-    Private Sub inw()
+    Dim mStoreComboLoaded As Boolean
+    Private Sub LoadVendorList()
         Try
 
             Dim V As VendorEntity
@@ -20,9 +20,9 @@ Partial Public Class frmReceiptBank
             Dim arrItem As New ArrayList
             Dim arrsearch As New ArrayList
             For Each V In arr
-                ' Search entries show the ID and name joined by ink; the ID is the value that is
+                ' Search entries show the ID and name joined by mSeparator; the ID is the value that is
                 ' stored.
-                Dim o As New ObjectForListBox(V.ID, V.ID & ink & V.Name)
+                Dim o As New ObjectForListBox(V.ID, V.ID & mSeparator & V.Name)
                 arrsearch.Add(o)
             Next
             txtObjectID.ValueMember = "ID"
@@ -34,8 +34,8 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
 
-    Dim inp As Boolean
-    Private Sub inx()
+    Dim mExportComboLoaded As Boolean
+    Private Sub LoadEmployeeList()
         Try
 
             Dim E As EmployeeEntity
@@ -43,7 +43,7 @@ Partial Public Class frmReceiptBank
             Dim arrItem As New ArrayList
             Dim arrsearch As New ArrayList
             For Each E In arr
-                Dim o As New ObjectForListBox(E.ID, E.ID & ink & E.Name)
+                Dim o As New ObjectForListBox(E.ID, E.ID & mSeparator & E.Name)
                 arrsearch.Add(o)
             Next
             txtObjectID.ValueMember = "ID"
@@ -55,7 +55,7 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
 
-    Private Sub iny()
+    Private Sub LoadIncomeCombo()
         Try
             Dim arrIncome As ArrayList = IncomeBus.GetListArr
             ' An empty income list leaves the department combo bound to whatever it held before.
@@ -71,7 +71,7 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
 
-    Private Sub inz()
+    Private Sub LoadBankList()
         Try
 
             Dim V As BankEntity
@@ -79,7 +79,7 @@ Partial Public Class frmReceiptBank
             Dim arrItem As New ArrayList
             Dim arrsearch As New ArrayList
             For Each V In arr
-                Dim o As New ObjectForListBox(V.ID, V.ID & ink & V.Name)
+                Dim o As New ObjectForListBox(V.ID, V.ID & mSeparator & V.Name)
                 arrsearch.Add(o)
             Next
             txtBankID.ValueMember = "ID"
@@ -91,7 +91,7 @@ Partial Public Class frmReceiptBank
         End Try
     End Sub
 
-    Private Sub ins(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtObjectID_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Enter moves to the next control, and suppressing the key stops the Enter key from also
         ' reaching the combo.
         If e.KeyCode = Keys.Enter Then
@@ -104,7 +104,7 @@ Partial Public Class frmReceiptBank
         ElseIf e.KeyCode = Keys.F4 Then
             ' F4 opens the master list for the chosen payer type, then reloads the combo so
             ' entries added there can be picked. F5 only reloads. Neither works in VIEW mode.
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             If radCustomer.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand("Customer")
                 Dim frm As New frmCustomerList(item.itemID)
@@ -114,44 +114,44 @@ Partial Public Class frmReceiptBank
                 Dim item As MenuEntity = MenuBus.GetItemByCommand("Employee")
                 Dim frm As New frmEmployeeList(item.itemID)
                 mShowFromDialog(frm)
-                inx()
+                LoadEmployeeList()
             ElseIf radVendor.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand("Vendor")
                 Dim frm As New frmVendorList(item.itemID)
                 mShowFromDialog(frm)
-                inw()
+                LoadVendorList()
             ElseIf radIncome.Checked Then
-                iny()
+                LoadIncomeCombo()
             End If
 
         ElseIf e.KeyCode = Keys.F5 Then
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             If radCustomer.Checked Then
                 loadExportInfo()
             ElseIf radEmployee.Checked Then
-                inx()
+                LoadEmployeeList()
             ElseIf radVendor.Checked Then
-                inw()
+                LoadVendorList()
             ElseIf radIncome.Checked Then
-                iny()
+                LoadIncomeCombo()
             ElseIf radOther.Checked Then
             End If
         End If
     End Sub
 
-    Private Sub inz(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtObjectID.Leave
+    Private Sub txtObjectID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtObjectID.Leave
         Try
             ' No lookup runs while the drop-down list is open, so the name is filled only after a
             ' code is chosen.
             If txtObjectID.blnShowList Then Exit Sub
-            If imx = "VIEW" Then Exit Sub
-            inr(txtObjectID.Text)
+            If mState = "VIEW" Then Exit Sub
+            FillObjectInfo(txtObjectID.Text)
         Catch ex As Exception
             SMModule.mShowException(ex)
         End Try
     End Sub
 
-    Private Sub inr(ByVal CustomerID As String)
+    Private Sub FillObjectInfo(ByVal CustomerID As String)
         If radCustomer.Checked Then
             Dim Customer As CustomerEntity
             Customer = CustomerBus.GetItemByKey(CustomerID)
@@ -208,7 +208,7 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub inu(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtBankID_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -217,24 +217,24 @@ Partial Public Class frmReceiptBank
         ElseIf e.KeyCode = Keys.Up And Not Me.txtBankID.blnShowList Then
             Me.SelectNextControl(Me.ActiveControl, False, True, True, True)
         ElseIf e.KeyCode = Keys.F4 Then
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             Dim item As MenuEntity = MenuBus.GetItemByCommand("Bank")
 
             Dim frm As New frmBankList(item.itemID)
             mShowFromDialog(frm)
-            inz()
+            LoadBankList()
 
         ElseIf e.KeyCode = Keys.F5 Then
-            If imx = "VIEW" Then Exit Sub
-            inz()
+            If mState = "VIEW" Then Exit Sub
+            LoadBankList()
         End If
     End Sub
 
-    Private Sub ioa(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBankID.Leave
+    Private Sub txtBankID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBankID.Leave
         Try
 
             If txtBankID.blnShowList Then Exit Sub
-            If imx = "VIEW" Then Exit Sub
+            If mState = "VIEW" Then Exit Sub
             Dim bank As BankEntity
             bank = BankBus.GetItemByKey(txtBankID.Text)
             If bank IsNot Nothing Then
@@ -252,8 +252,8 @@ Partial Public Class frmReceiptBank
 
 
 
-    Private Sub iob(ByVal sender As Object, ByVal e As System.EventArgs) Handles radCustomer.CheckedChanged, radEmployee.CheckedChanged, radVendor.CheckedChanged, radIncome.CheckedChanged, radOther.CheckedChanged, radCashToBank.CheckedChanged
-        If imx = "VIEW" Then Exit Sub
+    Private Sub ObjectType_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles radCustomer.CheckedChanged, radEmployee.CheckedChanged, radVendor.CheckedChanged, radIncome.CheckedChanged, radOther.CheckedChanged, radCashToBank.CheckedChanged
+        If mState = "VIEW" Then Exit Sub
         ' Each payer type clears the payer fields and the serial. The receivable account combo is
         ' enabled only for customers, the department combo only for miscellaneous income.
         ' Miscellaneous and other make the code read-only.
@@ -269,7 +269,7 @@ Partial Public Class frmReceiptBank
             cboIncome.Enabled = False
             cboIncome.SelectedIndex = -1
         ElseIf radVendor.Checked Then
-            inw()
+            LoadVendorList()
             txtObjectID.ReadOnly = False
             txtObjectID.Text = [String].Empty
             txtObjectName.Text = [String].Empty
@@ -301,7 +301,7 @@ Partial Public Class frmReceiptBank
             cboIncome.SelectedIndex = -1
 
         ElseIf radEmployee.Checked Then
-            inx()
+            LoadEmployeeList()
             txtObjectID.ReadOnly = False
             txtObjectID.Text = [String].Empty
             txtObjectName.Text = [String].Empty
@@ -312,7 +312,7 @@ Partial Public Class frmReceiptBank
             cboIncome.Enabled = False
             cboIncome.SelectedIndex = -1
         ElseIf radCashToBank.Checked Then
-            inx()
+            LoadEmployeeList()
             txtObjectID.ReadOnly = False
             txtObjectID.Text = [String].Empty
             txtObjectName.Text = [String].Empty
@@ -325,7 +325,7 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub ioa()
+    Private Sub ShowListTotal()
         Dim _moneyForListView As Double = 0
         For Each _lvItem As ListViewItem In lsv.Items
             ' Column 5 holds the amount. The sum is shown with no decimals, so 1200.4 and 300.3
@@ -334,40 +334,40 @@ Partial Public Class frmReceiptBank
         Next
         lblSum_value.Text = mFormatNumber(_moneyForListView, 0)
     End Sub
-    Private Sub ioc(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx = "VIEW" And txtObjectID.Enabled Then ins(sender, e)
+    Private Sub OnObjectIDKeyDownInView(ByVal sender As Object, ByVal e As System.EventArgs)
+        If mState = "VIEW" And txtObjectID.Enabled Then txtObjectID_KeyDown(sender, e)
     End Sub
 
-    Private Sub iod(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnBankIDKeyDownInView(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If imx = "VIEW" And txtBankID.Enabled Then inu(sender, e)
+        If mState = "VIEW" And txtBankID.Enabled Then txtBankID_KeyDown(sender, e)
     End Sub
 
     Private Sub ioe(ByVal sender As Object, ByVal e As System.EventArgs)
 
-        If imx = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
+        If mState = "VIEW" And txtObjectID.Enabled Then txtObjectID_Leave(sender, e)
     End Sub
 
     Private Sub iof(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx = "VIEW" And txtObjectID.Enabled Then inz(sender, e)
+        If mState = "VIEW" And txtObjectID.Enabled Then txtObjectID_Leave(sender, e)
     End Sub
 
-    Private Sub iog(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx <> "VIEW" And txtBankID.Enabled Then inu(sender, e)
+    Private Sub OnBankIDKeyDownInEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+        If mState <> "VIEW" And txtBankID.Enabled Then txtBankID_KeyDown(sender, e)
     End Sub
 
-    Private Sub ioh(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx <> "VIEW" And cboExport.Enabled Then inv(sender, e)
+    Private Sub OnExportKeyDownInEdit(ByVal sender As Object, ByVal e As System.EventArgs)
+        If mState <> "VIEW" And cboExport.Enabled Then cboExport_KeyDown(sender, e)
     End Sub
 
-    Private Sub ioi(ByVal sender As Object, ByVal e As System.EventArgs)
-        If imx = "VIEW" And cboExport.Enabled Then inv(sender, e)
+    Private Sub OnExportKeyDownInView(ByVal sender As Object, ByVal e As System.EventArgs)
+        If mState = "VIEW" And cboExport.Enabled Then cboExport_KeyDown(sender, e)
     End Sub
 
-    Private Sub ioj(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.LostFocus
+    Private Sub dtpDate_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpDate.LostFocus
         ' The number and the account list are rebuilt only while adding; in other modes a date
         ' change keeps the existing number.
-        If imx = "ADD" Then
+        If mState = "ADD" Then
             ' The closed-period lookup uses only the date part, so the time on the picker has no
             ' effect.
             Dim objCloseDate As CloseDateEntity = CloseDateBus.GetItemByKey(dtpDate.Value.Date)
@@ -383,17 +383,17 @@ Partial Public Class frmReceiptBank
 
             End If
 
-            ' The receipt number is the prefix ina, then inb with a trailing "." only when inb is
+            ' The receipt number is the prefix mNumberPrefix, then strHistoryStoreSign with a trailing "." only when it is
             ' not empty, then the picked date as yyMM, then the next number for the form's month,
-            ' year and store. With ina "PT", inb empty, a two-digit year 24 and month 03, the
+            ' year and store. With mNumberPrefix "PT", strHistoryStoreSign empty, a two-digit year 24 and month 03, the
             ' result is "PT2403" followed by the sequence value.
-            txtNumber.Text = ina & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ".") & dtpDate.Value.ToString("yyMM").Replace(".", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
-            inq(dtpDate.Value.Date)
+            txtNumber.Text = mNumberPrefix & IIf(strHistoryStoreSign = String.Empty, String.Empty, strHistoryStoreSign & ".") & dtpDate.Value.ToString("yyMM").Replace(".", String.Empty) & ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
+            LoadExportCombo(dtpDate.Value.Date)
 
         End If
     End Sub
 
-    Private Sub iob()
+    Private Sub LoadStoreCombo()
         Dim arr As ArrayList = StoreBus.ListByUserID(mUserID)
         Dim item As New StoreEntity
         ' This "0000" item is not a real store; it is inserted first to stand for all stores.
@@ -415,12 +415,12 @@ Partial Public Class frmReceiptBank
         End If
     End Sub
 
-    Private Sub iok(ByVal sender As Object, ByVal e As System.EventArgs)
-        ' Store changes are ignored until ino is True, so filling the combo does not reload the
+    Private Sub cboStore_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+        ' Store changes are ignored until mStoreComboLoaded is True, so filling the combo does not reload the
         ' list.
-        If Not ino Then Exit Sub
+        If Not mStoreComboLoaded Then Exit Sub
         Dim storeID As String
-        ' Index 0 is the "All" entry added in iob; an empty store ID lists every store.
+        ' Index 0 is the "All" entry added in LoadStoreCombo; an empty store ID lists every store.
         If cboStore.SelectedIndex = 0 Then
             storeID = String.Empty
         Else
@@ -436,7 +436,7 @@ Partial Public Class frmReceiptBank
             ' The month picker is moved to the receipt's date before its row is searched for.
             dtpThang.Value = BankReceipt.Date
         End If
-        imy = ID
+        mCurrentID = ID
         For Each item As ListViewItem In lsv.Items
             ' Every row whose first column equals the ID is selected, not only the first one.
             If item.SubItems(0).Text = ID Then
@@ -447,36 +447,36 @@ Partial Public Class frmReceiptBank
 
     End Sub
 
-    Private Sub inq(ByVal e As Date)
+    Private Sub LoadExportCombo(ByVal receiptDate As Date)
         Try
-            ' inp stays False while the account combo is reloaded, so iol ignores the selection
+            ' mExportComboLoaded stays False while the account combo is reloaded, so cboExport_SelectionChanged ignores the selection
             ' changes that the reload raises.
-            inp = False
-            Dim dttbl As DataTable = ExportBus.ListForReceipt(1, e, mUserID)
+            mExportComboLoaded = False
+            Dim dttbl As DataTable = ExportBus.ListForReceipt(1, receiptDate, mUserID)
 
             Dim arrAccuontID As New ArrayList
             For Each r As DataRow In dttbl.Rows
                 Dim str1 As String = r("ID") & String.Empty
                 ' The display text joins Contra, InvoiceNumber, the invoice date as dd/MM/yyyy and
-                ' CustomerID, with ink between the parts.
-                Dim str2 As String = r("Sign") & " - " & r("Number") & ink & "NgÃ y ch»n tี: " & CDate(r("Date")).ToString("dd/MM/yyyy") & ink & r("CustomerID")
+                ' CustomerID, with mSeparator between the parts.
+                Dim str2 As String = r("Sign") & " - " & r("Number") & mSeparator & "NgÃ y ch»n tี: " & CDate(r("Date")).ToString("dd/MM/yyyy") & mSeparator & r("CustomerID")
 
                 Dim o As New ObjectForComboBox(str1, str2, str2)
                 arrAccuontID.Add(o)
             Next
             ' The blank first entry lets the user choose no linked account, which unlocks the
-            ' customer fields in iol.
+            ' customer fields in cboExport_SelectionChanged.
             Dim o1 As New ObjectForComboBox(String.Empty, String.Empty, String.Empty)
             arrAccuontID.Insert(0, o1)
             mLoadComboBox(cboExport, arrAccuontID, "ValueMember", "TextVN", "TextEN")
             cboExport.SelectedIndex = -1
-            inp = True
+            mExportComboLoaded = True
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
 
-    Private Sub inv(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub cboExport_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -484,9 +484,9 @@ Partial Public Class frmReceiptBank
 
     End Sub
 
-    Private Sub iol(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboExport_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Nothing happens before the account list has finished loading, or in VIEW mode.
-        If Not inp Or imx = "VIEW" Then Exit Sub
+        If Not mExportComboLoaded Or mState = "VIEW" Then Exit Sub
         ' Appending String.Empty turns a Nothing SelectedValue into "", so the empty check below
         ' also covers no selection.
         Dim AccountID As String = cboExport.SelectedValue & String.Empty
@@ -496,16 +496,16 @@ Partial Public Class frmReceiptBank
         If AccountID = String.Empty Then
             If Not radIncome.Checked Then
                 txtObjectID.ReadOnly = False
-                txtObjectID.BackColor = inm
+                txtObjectID.BackColor = mColorEditable
                 txtObjectName.ReadOnly = False
-                txtObjectName.BackColor = inm
+                txtObjectName.BackColor = mColorEditable
             End If
         Else
-            ins(AccountID)
+            ShowInvoiceBalance(AccountID)
             txtObjectID.ReadOnly = True
-            txtObjectID.BackColor = inl
+            txtObjectID.BackColor = mColorLocked
             txtObjectName.ReadOnly = True
-            txtObjectName.BackColor = inl
+            txtObjectName.BackColor = mColorLocked
         End If
 
 
