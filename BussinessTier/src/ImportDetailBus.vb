@@ -6,13 +6,13 @@ Public Class ImportDetailBus
     ''' These fields are shared by every caller. Each method overwrites them before it calls the
     ''' data layer, so they only hold the values from the most recent call.
     ''' </summary>
-    Private Shared eg As ImportDetailEntity
-    Private Shared ef As String = String.Empty
+    Private Shared objEntity As ImportDetailEntity
+    Private Shared strAction As String = String.Empty
 
     Public Shared Function GetListArr() As ArrayList
         Dim Lst As New ArrayList
-        ef = "GetAllItem"
-        Dim ds As DataSet = ImportDetailDataAccess.GetAction(ef, Nothing)
+        strAction = "GetAllItem"
+        Dim ds As DataSet = ImportDetailDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing Then
             ' A non-null DataSet is assumed to hold at least one table.
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -24,8 +24,8 @@ Public Class ImportDetailBus
     End Function
     Public Shared Function GetListTable() As DataTable
         Dim td As New DataTable
-        ef = "GetAllItem"
-        Dim ds As DataSet = ImportDetailDataAccess.GetAction(ef, Nothing)
+        strAction = "GetAllItem"
+        Dim ds As DataSet = ImportDetailDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             td = ds.Tables(0)
             ' The name is set on the DataSet's own table. With no data the result is an unnamed
@@ -39,7 +39,7 @@ Public Class ImportDetailBus
 
     Public Shared Function GetListHash() As Hashtable
         Dim has As New Hashtable
-        ef = "GetAllItem"
+        strAction = "GetAllItem"
         Dim ds As DataSet = ImportDetailDataAccess.GetAction("GetAllItem", Nothing)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -54,10 +54,10 @@ Public Class ImportDetailBus
 
     Public Shared Function ListByImportID(ByVal ImportID As String) As DataTable
         Dim Lst As New ArrayList
-        ef = "ListByImportID"
-        eg = New ImportDetailEntity
-        eg.ImportID = ImportID
-        Dim ds As DataSet = ImportDetailDataAccess.GetAction(ef, eg)
+        strAction = "ListByImportID"
+        objEntity = New ImportDetailEntity
+        objEntity.ImportID = ImportID
+        Dim ds As DataSet = ImportDetailDataAccess.GetAction(strAction, objEntity)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         Else
@@ -67,10 +67,10 @@ Public Class ImportDetailBus
         End If
     End Function
     Public Shared Function GetItemByKey(ByVal ID As String) As ImportDetailEntity
-        eg = New ImportDetailEntity
-        eg.ID = ID
+        objEntity = New ImportDetailEntity
+        objEntity.ID = ID
 
-        Dim ds As DataSet = ImportDetailDataAccess.GetAction("GetItemByKey", eg)
+        Dim ds As DataSet = ImportDetailDataAccess.GetAction("GetItemByKey", objEntity)
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return New ImportDetailEntity(ds.Tables(0).Rows(0))
         Else
@@ -79,25 +79,25 @@ Public Class ImportDetailBus
 
     End Function
     Public Shared Function AddNew(ByVal obj As ImportDetailEntity) As Integer
-        ef = "AddNew"
-        ImportDetailDataAccess.GetAction(ef, obj)
+        strAction = "AddNew"
+        ImportDetailDataAccess.GetAction(strAction, obj)
         ' This always returns 1, whatever the data layer did. A failure shows up only as an
         ' exception from GetAction.
         Return 1
     End Function
     Public Shared Function Update(ByVal obj As ImportDetailEntity) As Integer
-        ef = "Update"
-        ImportDetailDataAccess.GetAction(ef, obj)
+        strAction = "Update"
+        ImportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Save(ByVal obj As ImportDetailEntity) As Integer
-        ef = "Save"
-        ImportDetailDataAccess.GetAction(ef, obj)
+        strAction = "Save"
+        ImportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Delete(ByVal obj As ImportDetailEntity) As Integer
-        ef = "Delete"
-        ImportDetailDataAccess.GetAction(ef, obj)
+        strAction = "Delete"
+        ImportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     ''' <summary>
@@ -113,12 +113,12 @@ Public Class ImportDetailBus
     End Function
     Public Shared Function ListInTimePeriod(ByVal fromDate As DateTime, ByVal toDate As DateTime) As DataTable
         Dim td As New DataTable
-        ef = "ListInTimePeriod"
+        strAction = "ListInTimePeriod"
         Dim arrValue As New ArrayList
         arrValue.Add(New SqlParamValueEntity("@FromDate", fromDate))
         arrValue.Add(New SqlParamValueEntity("@ToDate", toDate))
 
-        Dim ds As DataSet = ImportDetailDataAccess.GetActionByAr(ef, arrValue)
+        Dim ds As DataSet = ImportDetailDataAccess.GetActionByAr(strAction, arrValue)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             td = ds.Tables(0)
             td.TableName = "Table_ImportDetail"
@@ -128,10 +128,10 @@ Public Class ImportDetailBus
         End If
     End Function
     Public Shared Function GetItemByProductID_Code(ByVal productID As String, ByVal code As String) As ImportDetailEntity
-        eg = New ImportDetailEntity
-        eg.ProductID = productID
-        eg.Code = code
-        Dim ds As DataSet = ImportDetailDataAccess.GetAction("GetItemByProductID_Code", eg)
+        objEntity = New ImportDetailEntity
+        objEntity.ProductID = productID
+        objEntity.Code = code
+        Dim ds As DataSet = ImportDetailDataAccess.GetAction("GetItemByProductID_Code", objEntity)
         ' Only the first matching row is used, and Nothing is returned when none match.
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return New ImportDetailEntity(ds.Tables(0).Rows(0))

@@ -2,13 +2,13 @@ Imports EntityTier
 Imports DataAccessTier
 Imports System.Data.SqlClient
 Public Class ImportTypeBus
-    Private Shared ei As ImportTypeEntity
-    Private Shared eh As String = String.Empty
+    Private Shared objEntity As ImportTypeEntity
+    Private Shared strAction As String = String.Empty
 
     Public Shared Function GetListArr() As ArrayList
         Dim Lst As New ArrayList
-        eh = "GetAllItem"
-        Dim ds As DataSet = ImportTypeDataAccess.GetAction(eh, Nothing)
+        strAction = "GetAllItem"
+        Dim ds As DataSet = ImportTypeDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
                 Dim se As New ImportTypeEntity(dr)
@@ -19,8 +19,8 @@ Public Class ImportTypeBus
     End Function
     Public Shared Function GetListTable() As DataTable
         Dim td As New DataTable
-        eh = "GetAllItem"
-        Dim ds As DataSet = ImportTypeDataAccess.GetAction(eh, Nothing)
+        strAction = "GetAllItem"
+        Dim ds As DataSet = ImportTypeDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             td = ds.Tables(0)
             ' With no data the result is an unnamed empty table.
@@ -33,7 +33,7 @@ Public Class ImportTypeBus
 
     Public Shared Function GetListHash() As Hashtable
         Dim has As New Hashtable
-        eh = "GetAllItem"
+        strAction = "GetAllItem"
         Dim ds As DataSet = ImportTypeDataAccess.GetAction("GetAllItem", Nothing)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -49,10 +49,10 @@ Public Class ImportTypeBus
     ''' no row matches.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID) As ImportTypeEntity
-        ei = New ImportTypeEntity
-        ei.ID = ID
+        objEntity = New ImportTypeEntity
+        objEntity.ID = ID
 
-        Dim ds As DataSet = ImportTypeDataAccess.GetAction("GetItemByKey", ei)
+        Dim ds As DataSet = ImportTypeDataAccess.GetAction("GetItemByKey", objEntity)
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return New ImportTypeEntity(ds.Tables(0).Rows(0))
         Else
@@ -60,24 +60,24 @@ Public Class ImportTypeBus
         End If
     End Function
     Public Shared Function AddNew(ByVal obj As ImportTypeEntity) As Integer
-        eh = "AddNew"
-        ImportTypeDataAccess.GetAction(eh, obj)
+        strAction = "AddNew"
+        ImportTypeDataAccess.GetAction(strAction, obj)
         ' This always returns 1. A failing GetAction shows up only as an exception.
         Return 1
     End Function
     Public Shared Function Update(ByVal obj As ImportTypeEntity) As Integer
-        eh = "Update"
-        ImportTypeDataAccess.GetAction(eh, obj)
+        strAction = "Update"
+        ImportTypeDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Save(ByVal obj As ImportTypeEntity) As Integer
-        eh = "Save"
-        ImportTypeDataAccess.GetAction(eh, obj)
+        strAction = "Save"
+        ImportTypeDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Delete(ByVal obj As ImportTypeEntity) As Integer
-        eh = "Delete"
-        ImportTypeDataAccess.GetAction(eh, obj)
+        strAction = "Delete"
+        ImportTypeDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     ''' <summary>

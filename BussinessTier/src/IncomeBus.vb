@@ -2,16 +2,16 @@ Imports EntityTier
 Imports DataAccessTier
 Imports System.Data.SqlClient
 Public Class IncomeBus
-    Private Shared ek As IncomeEntity
+    Private Shared objEntity As IncomeEntity
     ''' <summary>
     ''' This state is shared and is overwritten by every call.
     ''' </summary>
-    Private Shared ej As String = String.Empty
+    Private Shared strAction As String = String.Empty
 
     Public Shared Function GetListArr() As ArrayList
         Dim Lst As New ArrayList
-        ej = "GetAllItem"
-        Dim ds As DataSet = IncomeDataAccess.GetAction(ej, Nothing)
+        strAction = "GetAllItem"
+        Dim ds As DataSet = IncomeDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
                 Dim se As New IncomeEntity(dr)
@@ -22,8 +22,8 @@ Public Class IncomeBus
     End Function
     Public Shared Function GetListTable() As DataTable
         Dim td As New DataTable
-        ej = "GetAllItem"
-        Dim ds As DataSet = IncomeDataAccess.GetAction(ej, Nothing)
+        strAction = "GetAllItem"
+        Dim ds As DataSet = IncomeDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             td = ds.Tables(0)
             td.TableName = "Table_Income"
@@ -35,7 +35,7 @@ Public Class IncomeBus
 
     Public Shared Function GetListHash() As Hashtable
         Dim has As New Hashtable
-        ej = "GetAllItem"
+        strAction = "GetAllItem"
         Dim ds As DataSet = IncomeDataAccess.GetAction("GetAllItem", Nothing)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -47,10 +47,10 @@ Public Class IncomeBus
         Return has
     End Function
     Public Shared Function GetItemByKey(ByVal ID As String) As IncomeEntity
-        ek = New IncomeEntity
-        ek.ID = ID
+        objEntity = New IncomeEntity
+        objEntity.ID = ID
 
-        Dim ds As DataSet = IncomeDataAccess.GetAction("GetItemByKey", ek)
+        Dim ds As DataSet = IncomeDataAccess.GetAction("GetItemByKey", objEntity)
         ' A non-null DataSet must hold a table, because the rows are read without checking the
         ' table count. Returns Nothing when there is no row.
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
@@ -60,24 +60,24 @@ Public Class IncomeBus
         End If
     End Function
     Public Shared Function AddNew(ByVal obj As IncomeEntity) As Integer
-        ej = "AddNew"
-        IncomeDataAccess.GetAction(ej, obj)
+        strAction = "AddNew"
+        IncomeDataAccess.GetAction(strAction, obj)
         ' This always returns 1. A failure shows up only as an exception.
         Return 1
     End Function
     Public Shared Function Update(ByVal obj As IncomeEntity) As Integer
-        ej = "Update"
-        IncomeDataAccess.GetAction(ej, obj)
+        strAction = "Update"
+        IncomeDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Save(ByVal obj As IncomeEntity) As Integer
-        ej = "Save"
-        IncomeDataAccess.GetAction(ej, obj)
+        strAction = "Save"
+        IncomeDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Delete(ByVal obj As IncomeEntity) As Integer
-        ej = "Delete"
-        IncomeDataAccess.GetAction(ej, obj)
+        strAction = "Delete"
+        IncomeDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     ''' <summary>
@@ -97,10 +97,10 @@ Public Class IncomeBus
     ''' </summary>
     Public Shared Function SearchByID(ByVal ID As String) As ArrayList
         Dim Lst As New ArrayList
-        ej = "SearchByID"
-        ek = New IncomeEntity
-        ek.ID = ID
-        Dim ds As DataSet = IncomeDataAccess.GetAction(ej, ek)
+        strAction = "SearchByID"
+        objEntity = New IncomeEntity
+        objEntity.ID = ID
+        Dim ds As DataSet = IncomeDataAccess.GetAction(strAction, objEntity)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
                 Dim se As New IncomeEntity(dr)
@@ -111,11 +111,11 @@ Public Class IncomeBus
     End Function
     Public Shared Function SearchByName(ByVal name As String) As ArrayList
         Dim Lst As New ArrayList
-        ej = "SearchByName"
-        ek = New IncomeEntity
+        strAction = "SearchByName"
+        objEntity = New IncomeEntity
         ' Only Name is set on the probe entity, and its other fields keep their defaults.
-        ek.Name = name
-        Dim ds As DataSet = IncomeDataAccess.GetAction(ej, ek)
+        objEntity.Name = name
+        Dim ds As DataSet = IncomeDataAccess.GetAction(strAction, objEntity)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
                 Dim se As New IncomeEntity(dr)

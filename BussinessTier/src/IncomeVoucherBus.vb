@@ -5,13 +5,13 @@ Public Class IncomeVoucherBus
     ''' <summary>
     ''' This state is shared and is overwritten by every call.
     ''' </summary>
-    Private Shared em As IncomeVoucherEntity
-    Private Shared el As String = String.Empty
+    Private Shared objEntity As IncomeVoucherEntity
+    Private Shared strAction As String = String.Empty
 
     Public Shared Function GetListArr() As ArrayList
         Dim Lst As New ArrayList
-        el = "GetAllItem"
-        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction(el, Nothing)
+        strAction = "GetAllItem"
+        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
                 Dim se As New IncomeVoucherEntity(dr)
@@ -23,8 +23,8 @@ Public Class IncomeVoucherBus
 
     Public Shared Function GetListTable() As DataTable
         Dim td As New DataTable
-        el = "GetAllItem"
-        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction(el, Nothing)
+        strAction = "GetAllItem"
+        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             td = ds.Tables(0)
             td.TableName = "Table_IncomeVoucher"
@@ -36,7 +36,7 @@ Public Class IncomeVoucherBus
 
     Public Shared Function GetListHash() As Hashtable
         Dim has As New Hashtable
-        el = "GetAllItem"
+        strAction = "GetAllItem"
         Dim ds As DataSet = IncomeVoucherDataAccess.GetAction("GetAllItem", Nothing)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -50,8 +50,8 @@ Public Class IncomeVoucherBus
 
     Public Shared Function GetArrListActive() As ArrayList
         Dim Lst As New ArrayList
-        el = "ListActive"
-        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction(el, Nothing)
+        strAction = "ListActive"
+        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
                 Dim se As New IncomeVoucherEntity(dr)
@@ -62,11 +62,11 @@ Public Class IncomeVoucherBus
     End Function
     Public Shared Function ListByMonthYear(ByVal month As Integer, ByVal year As Integer) As ArrayList
         Dim Lst As New ArrayList
-        el = "ListByMonthYear"
+        strAction = "ListByMonthYear"
         Dim arrValue As New ArrayList
         arrValue.Add(New SqlParamValueEntity("@Month", month))
         arrValue.Add(New SqlParamValueEntity("@Year", year))
-        Dim ds As DataSet = IncomeVoucherDataAccess.GetActionByAr(el, arrValue)
+        Dim ds As DataSet = IncomeVoucherDataAccess.GetActionByAr(strAction, arrValue)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
                 Dim se As New IncomeVoucherEntity(dr)
@@ -78,8 +78,8 @@ Public Class IncomeVoucherBus
 
     Public Shared Function GetTableListActive() As DataTable
         Dim Lst As New ArrayList
-        el = "ListActive"
-        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction(el, Nothing)
+        strAction = "ListActive"
+        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction(strAction, Nothing)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         Else
@@ -89,10 +89,10 @@ Public Class IncomeVoucherBus
         End If
     End Function
     Public Shared Function GetItemByKey(ByVal ID As String) As IncomeVoucherEntity
-        em = New IncomeVoucherEntity
-        em.ID = ID
+        objEntity = New IncomeVoucherEntity
+        objEntity.ID = ID
 
-        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction("GetItemByKey", em)
+        Dim ds As DataSet = IncomeVoucherDataAccess.GetAction("GetItemByKey", objEntity)
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return New IncomeVoucherEntity(ds.Tables(0).Rows(0))
         Else
@@ -100,14 +100,14 @@ Public Class IncomeVoucherBus
         End If
     End Function
     Public Shared Function IsExistNumber(ByVal Number As String, ByVal month As Integer, ByVal year As Integer) As Boolean
-        el = "IsExistNumber"
+        strAction = "IsExistNumber"
         Dim arrValue As New ArrayList
         arrValue.Add(New SqlParamValueEntity("@Number", Number))
         arrValue.Add(New SqlParamValueEntity("@Month", month))
         arrValue.Add(New SqlParamValueEntity("@Year", year))
-        em = New IncomeVoucherEntity
-        em.Number = Number
-        Dim ds As DataSet = IncomeVoucherDataAccess.GetActionByAr(el, arrValue)
+        objEntity = New IncomeVoucherEntity
+        objEntity.Number = Number
+        Dim ds As DataSet = IncomeVoucherDataAccess.GetActionByAr(strAction, arrValue)
         ' Any returned row means the number is already taken for that month and year.
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return True
@@ -116,33 +116,33 @@ Public Class IncomeVoucherBus
         End If
     End Function
     Public Shared Function AddNew(ByVal obj As IncomeVoucherEntity) As Integer
-        el = "AddNew"
-        IncomeVoucherDataAccess.GetAction(el, obj)
+        strAction = "AddNew"
+        IncomeVoucherDataAccess.GetAction(strAction, obj)
         ' This always returns 1. A failure shows up only as an exception.
         Return 1
     End Function
     Public Shared Function Update(ByVal obj As IncomeVoucherEntity) As Integer
-        el = "Update"
-        IncomeVoucherDataAccess.GetAction(el, obj)
+        strAction = "Update"
+        IncomeVoucherDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Save(ByVal obj As IncomeVoucherEntity) As Integer
-        el = "Save"
-        IncomeVoucherDataAccess.GetAction(el, obj)
+        strAction = "Save"
+        IncomeVoucherDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Delete(ByVal obj As IncomeVoucherEntity) As Integer
-        el = "Delete"
-        IncomeVoucherDataAccess.GetAction(el, obj)
+        strAction = "Delete"
+        IncomeVoucherDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function UpdateStatus(ByVal ID As String, ByVal Status As Object) As Integer
-        el = "UpdateStatus"
-        em = New IncomeVoucherEntity
-        em.ID = ID
+        strAction = "UpdateStatus"
+        objEntity = New IncomeVoucherEntity
+        objEntity.ID = ID
         ' Status is untyped and is assigned to the entity as it is. Only ID and Status are set.
-        em.Status = Status
-        IncomeVoucherDataAccess.GetAction("UpdateStatus", em)
+        objEntity.Status = Status
+        IncomeVoucherDataAccess.GetAction("UpdateStatus", objEntity)
         Return 1
     End Function
     Public Shared Function isExist(ByVal ID As String) As Boolean
@@ -156,14 +156,14 @@ Public Class IncomeVoucherBus
     Public Shared Function GetNewNumberIncomeVoucher(ByVal month As Integer, ByVal year As Integer, ByVal storeID As String) As String
         Try
             Dim numberFinal As String = String.Empty
-            el = "GetNewNumberIncomeVoucher"
+            strAction = "GetNewNumberIncomeVoucher"
             Dim arrValue As New ArrayList
             arrValue.Add(New SqlParamValueEntity("@Month", month))
             arrValue.Add(New SqlParamValueEntity("@Year", year))
             ' Numbering is looked up per month, year and store, and these parameter names must
             ' match those the command expects.
             arrValue.Add(New SqlParamValueEntity("@StoreID", storeID))
-            Dim ds As DataSet = IncomeVoucherDataAccess.GetActionByAr(el, arrValue)
+            Dim ds As DataSet = IncomeVoucherDataAccess.GetActionByAr(strAction, arrValue)
             If ds Is Nothing Then
                 Return String.Empty
             End If
@@ -200,12 +200,12 @@ Public Class IncomeVoucherBus
     End Function
     Public Shared Function ListInTimePeriod(ByVal fromDate As DateTime, ByVal toDate As DateTime) As DataTable
         Dim td As New DataTable
-        el = "ListInTimePeriod"
+        strAction = "ListInTimePeriod"
         Dim arrValue As New ArrayList
         arrValue.Add(New SqlParamValueEntity("@FromDate", fromDate))
         arrValue.Add(New SqlParamValueEntity("@ToDate", toDate))
 
-        Dim ds As DataSet = IncomeVoucherDataAccess.GetActionByAr(el, arrValue)
+        Dim ds As DataSet = IncomeVoucherDataAccess.GetActionByAr(strAction, arrValue)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             td = ds.Tables(0)
             ' With no data the result is an unnamed empty table.

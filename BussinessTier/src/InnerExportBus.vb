@@ -6,16 +6,16 @@ Imports EntityTier
 ''' Readers give an empty result rather than Nothing, except GetItemByKey.
 ''' </summary>
 Public Class InnerExportBus
-    Shared eo As InnerExportEntity
-    Shared en As String = String.Empty
+    Shared objEntity As InnerExportEntity
+    Shared strAction As String = String.Empty
     ''' <summary>
     ''' One InnerExportEntity per row of the first result table. Gives an empty ArrayList when
     ''' the data layer returns Nothing.
     ''' </summary>
     Public Shared Function GetListArr() As ArrayList
         Dim listData As New ArrayList
-        en = "spr_InnerExport_GetList"
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetAction(en, Nothing)
+        strAction = "spr_InnerExport_GetList"
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetAction(strAction, Nothing)
 
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -35,8 +35,8 @@ Public Class InnerExportBus
     Public Shared Function GetListTable() As DataTable
         Dim data As New DataTable
         Dim ds As DataSet
-        en = "spr_InnerExport_GetList"
-        ds = DataAccessTier.InnerExportDataAccess.GetAction(en, Nothing)
+        strAction = "spr_InnerExport_GetList"
+        ds = DataAccessTier.InnerExportDataAccess.GetAction(strAction, Nothing)
 
         If Not ds Is Nothing Then
             If ds.Tables.Count > 0 Then
@@ -60,11 +60,11 @@ Public Class InnerExportBus
     Public Shared Function ListInTimePeriod(ByVal fromDate As DateTime, ByVal toDate As DateTime) As DataTable
         Dim data As New DataTable
         Dim ds As DataSet
-        en = "spr_InnerExport_ListInTimePeriod"
+        strAction = "spr_InnerExport_ListInTimePeriod"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("FromDate", fromDate))
         listParam.Add(New SqlParamValueEntity("ToDate", toDate))
-        ds = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        ds = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
 
         If Not ds Is Nothing Then
             If ds.Tables.Count > 0 Then
@@ -86,7 +86,7 @@ Public Class InnerExportBus
     Public Shared Function GetListHash() As Hashtable
         Dim listDataHash As New Hashtable
         Dim ds As DataSet
-        en = "spr_InnerExport_GetList"
+        strAction = "spr_InnerExport_GetList"
         ds = DataAccessTier.InnerExportDataAccess.GetAction("spr_InnerExport_GetList", Nothing)
 
         If Not ds Is Nothing Then
@@ -102,8 +102,8 @@ Public Class InnerExportBus
 
     Public Shared Function GetArrListActive() As ArrayList
         Dim listData As New ArrayList
-        en = "spr_InnerExport_GetListActive"
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetAction(en, Nothing)
+        strAction = "spr_InnerExport_GetListActive"
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetAction(strAction, Nothing)
 
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -121,13 +121,13 @@ Public Class InnerExportBus
     ''' </summary>
     Public Shared Function ListByMonth_Year(ByVal InnerExportTypeID As String, ByVal month As Integer, ByVal year As Integer, ByVal userID As String) As ArrayList
         Dim listData As New ArrayList
-        en = "spr_InnerExport_ListByMonth_Year"
+        strAction = "spr_InnerExport_ListByMonth_Year"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("InnerExportTypeID", InnerExportTypeID))
         listParam.Add(New SqlParamValueEntity("month", month))
         listParam.Add(New SqlParamValueEntity("year", year))
         listParam.Add(New SqlParamValueEntity("UserID", userID))
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
                 Dim itm As New EntityTier.InnerExportEntity(dr)
@@ -141,8 +141,8 @@ Public Class InnerExportBus
 
     Public Shared Function GetTableListActive() As DataTable
         Dim listData As New ArrayList
-        en = "spr_InnerExport_GetListActive"
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetAction(en, Nothing)
+        strAction = "spr_InnerExport_GetListActive"
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetAction(strAction, Nothing)
 
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
@@ -154,10 +154,10 @@ Public Class InnerExportBus
     ''' the entity sent as the parameter.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID As String) As EntityTier.InnerExportEntity
-        eo = New InnerExportEntity
-        eo.ID = ID
+        objEntity = New InnerExportEntity
+        objEntity.ID = ID
 
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetAction("spr_InnerExport_GetItemByKey", eo)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetAction("spr_InnerExport_GetItemByKey", objEntity)
         If Not ds Is Nothing Then
             If ds.Tables(0).Rows.Count > 0 Then
                 Dim dr As DataRow = ds.Tables(0).Rows(0)
@@ -173,13 +173,13 @@ Public Class InnerExportBus
     ''' the number, so the check is scoped by them and not only by the number.
     ''' </summary>
     Public Shared Function IsExistNumber(ByVal Number As String, ByVal month As Integer, ByVal year As Integer, ByVal InnerExportTypeID As String) As Boolean
-        en = "spr_InnerExport_IsExistByNumber"
+        strAction = "spr_InnerExport_IsExistByNumber"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("Number", Number))
         listParam.Add(New SqlParamValueEntity("month", month))
         listParam.Add(New SqlParamValueEntity("year", year))
         listParam.Add(New SqlParamValueEntity("InnerExportTypeID", InnerExportTypeID))
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return True
         End If
@@ -190,26 +190,26 @@ Public Class InnerExportBus
     ''' return value carries no outcome.
     ''' </summary>
     Public Shared Function AddNew(ByVal obj As EntityTier.InnerExportEntity) As Integer
-        en = "spr_InnerExport_AddNew"
-        DataAccessTier.InnerExportDataAccess.GetAction(en, obj)
+        strAction = "spr_InnerExport_AddNew"
+        DataAccessTier.InnerExportDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Update(ByVal obj As EntityTier.InnerExportEntity) As Integer
-        en = "spr_InnerExport_Update"
-        DataAccessTier.InnerExportDataAccess.GetAction(en, obj)
+        strAction = "spr_InnerExport_Update"
+        DataAccessTier.InnerExportDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Save(ByVal obj As EntityTier.InnerExportEntity) As Integer
-        en = "spr_InnerExport_Save"
-        DataAccessTier.InnerExportDataAccess.GetAction(en, obj)
+        strAction = "spr_InnerExport_Save"
+        DataAccessTier.InnerExportDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Delete(ByVal obj As EntityTier.InnerExportEntity) As Integer
-        en = "spr_InnerExport_Delete"
-        DataAccessTier.InnerExportDataAccess.GetAction(en, obj)
+        strAction = "spr_InnerExport_Delete"
+        DataAccessTier.InnerExportDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
@@ -218,12 +218,12 @@ Public Class InnerExportBus
     ''' value.
     ''' </summary>
     Public Shared Function UpdateStatus(ByVal ID As String, ByVal Status As Object) As Integer
-        en = "spr_InnerExport_UpdateStatus"
-        eo = New InnerExportEntity
-        eo.ID = ID
-        eo.Status = Status
+        strAction = "spr_InnerExport_UpdateStatus"
+        objEntity = New InnerExportEntity
+        objEntity.ID = ID
+        objEntity.Status = Status
 
-        DataAccessTier.InnerExportDataAccess.GetAction("spr_InnerExport_UpdateStatus", eo)
+        DataAccessTier.InnerExportDataAccess.GetAction("spr_InnerExport_UpdateStatus", objEntity)
         Return 1
     End Function
 
@@ -231,12 +231,12 @@ Public Class InnerExportBus
     ''' Keyed by RootID instead of ID. Only RootID and Status are set on the entity.
     ''' </summary>
     Public Shared Function UpdateStatusByRootID(ByVal rootID As String, ByVal Status As Object) As Integer
-        en = "spr_InnerExport_UpdateStatusByRootID"
-        eo = New InnerExportEntity
-        eo.RootID = rootID
-        eo.Status = Status
+        strAction = "spr_InnerExport_UpdateStatusByRootID"
+        objEntity = New InnerExportEntity
+        objEntity.RootID = rootID
+        objEntity.Status = Status
 
-        DataAccessTier.InnerExportDataAccess.GetAction("spr_InnerExport_UpdateStatusByRootID", eo)
+        DataAccessTier.InnerExportDataAccess.GetAction("spr_InnerExport_UpdateStatusByRootID", objEntity)
         Return 1
     End Function
 
@@ -261,14 +261,14 @@ Public Class InnerExportBus
         Try
             Dim strBack As String = String.Empty
 
-            en = "spr_InnerExport_GetNewNumber"
+            strAction = "spr_InnerExport_GetNewNumber"
 
             Dim listParam As New ArrayList
             listParam.Add(New SqlParamValueEntity("month", month))
             listParam.Add(New SqlParamValueEntity("year", year))
             listParam.Add(New SqlParamValueEntity("InnerExportTypeID", InnerExportTypeID))
 
-            Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+            Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
             If ds Is Nothing Then
                 Return String.Empty
             End If
@@ -310,12 +310,12 @@ Public Class InnerExportBus
     ''' </summary>
     Public Shared Function SearchAll(ByVal month As Integer, ByVal year As Integer, ByVal userID As String) As DataTable
         Dim listData As New ArrayList
-        en = "spr_InnerExport_SearchAll"
+        strAction = "spr_InnerExport_SearchAll"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("month", month))
         listParam.Add(New SqlParamValueEntity("year", year))
         listParam.Add(New SqlParamValueEntity("UserID", userID))
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -327,13 +327,13 @@ Public Class InnerExportBus
     ''' </summary>
     Public Shared Function SearchByDate(ByVal month As Integer, ByVal year As Integer, ByVal strSearch As DateTime, ByVal userID As String) As DataTable
         Dim listData As New ArrayList
-        en = "spr_InnerExport_SearchByDate"
+        strAction = "spr_InnerExport_SearchByDate"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("month", month))
         listParam.Add(New SqlParamValueEntity("year", year))
         listParam.Add(New SqlParamValueEntity("strSearch", strSearch))
         listParam.Add(New SqlParamValueEntity("UserID", userID))
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -341,13 +341,13 @@ Public Class InnerExportBus
     End Function
     Public Shared Function SearchByObjectName(ByVal month As Integer, ByVal year As Integer, ByVal strSearch As String, ByVal userID As String) As DataTable
         Dim listData As New ArrayList
-        en = "spr_InnerExport_SearchByObjectName"
+        strAction = "spr_InnerExport_SearchByObjectName"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("month", month))
         listParam.Add(New SqlParamValueEntity("year", year))
         listParam.Add(New SqlParamValueEntity("strSearch", strSearch))
         listParam.Add(New SqlParamValueEntity("UserID", userID))
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -358,13 +358,13 @@ Public Class InnerExportBus
     ''' </summary>
     Public Shared Function SearchByTotalAmount(ByVal month As Integer, ByVal year As Integer, ByVal strSearch As String, ByVal userID As String) As DataTable
         Dim listData As New ArrayList
-        en = "spr_InnerExport_SearchByTotalAmount"
+        strAction = "spr_InnerExport_SearchByTotalAmount"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("month", month))
         listParam.Add(New SqlParamValueEntity("year", year))
         listParam.Add(New SqlParamValueEntity("strSearch", strSearch))
         listParam.Add(New SqlParamValueEntity("UserID", userID))
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -372,13 +372,13 @@ Public Class InnerExportBus
     End Function
     Public Shared Function SearchByDetailAmount(ByVal month As Integer, ByVal year As Integer, ByVal strSearch As String, ByVal userID As String) As DataTable
         Dim listData As New ArrayList
-        en = "spr_InnerExport_SearchByDetailAmount"
+        strAction = "spr_InnerExport_SearchByDetailAmount"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("month", month))
         listParam.Add(New SqlParamValueEntity("year", year))
         listParam.Add(New SqlParamValueEntity("strSearch", strSearch))
         listParam.Add(New SqlParamValueEntity("UserID", userID))
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -386,13 +386,13 @@ Public Class InnerExportBus
     End Function
     Public Shared Function SearchByDescription(ByVal month As Integer, ByVal year As Integer, ByVal strSearch As String, ByVal userID As String) As DataTable
         Dim listData As New ArrayList
-        en = "spr_InnerExport_SearchByDescription"
+        strAction = "spr_InnerExport_SearchByDescription"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("month", month))
         listParam.Add(New SqlParamValueEntity("year", year))
         listParam.Add(New SqlParamValueEntity("strSearch", strSearch))
         listParam.Add(New SqlParamValueEntity("UserID", userID))
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -400,13 +400,13 @@ Public Class InnerExportBus
     End Function
     Public Shared Function SearchByDetailDescription(ByVal month As Integer, ByVal year As Integer, ByVal strSearch As String, ByVal userID As String) As DataTable
         Dim listData As New ArrayList
-        en = "spr_InnerExport_SearchByDetailDescription"
+        strAction = "spr_InnerExport_SearchByDetailDescription"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("month", month))
         listParam.Add(New SqlParamValueEntity("year", year))
         listParam.Add(New SqlParamValueEntity("strSearch", strSearch))
         listParam.Add(New SqlParamValueEntity("UserID", userID))
-        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        Dim ds As DataSet = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -416,11 +416,11 @@ Public Class InnerExportBus
     ''' Replaces OrderID with NewOrderID through the procedure. Always returns 1.
     ''' </summary>
     Public Shared Function UpdateOrderID(ByVal orderID As String, ByVal NewOrderID As String) As Integer
-        en = "spr_InnerExport_UpdateOrderID"
+        strAction = "spr_InnerExport_UpdateOrderID"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("OrderID", orderID))
         listParam.Add(New SqlParamValueEntity("NewOrderID", NewOrderID))
-        DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam)
+        DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam)
         Return 1
     End Function
     ''' <summary>
@@ -430,10 +430,10 @@ Public Class InnerExportBus
     ''' </summary>
     Public Shared Function GetAmountByKey(ByVal ID As String) As Double
         Try
-            en = "spr_InnerExport_GetAmountByKey"
+            strAction = "spr_InnerExport_GetAmountByKey"
             Dim listParam As New ArrayList
             listParam.Add(New SqlParamValueEntity("ID", ID))
-            Dim data As DataTable = DataAccessTier.InnerExportDataAccess.GetActionByAr(en, listParam).Tables(0)
+            Dim data As DataTable = DataAccessTier.InnerExportDataAccess.GetActionByAr(strAction, listParam).Tables(0)
             If data.Rows.Count > 0 Then
                 Return CDbl(data.Rows(0)(0))
             End If

@@ -7,12 +7,12 @@ Imports EntityTier
 ''' give Nothing.
 ''' </summary>
 Public Class InnerExportDetailBus
-    Shared eq As InnerExportDetailEntity
-    Shared ep As String = String.Empty
+    Shared objEntity As InnerExportDetailEntity
+    Shared strAction As String = String.Empty
     Public Shared Function GetListArr() As ArrayList
         Dim listData As New ArrayList
-        ep = "spr_InnerExportDetail_GetList"
-        Dim ds As DataSet = DataAccessTier.InnerExportDetailDataAccess.GetAction(ep, Nothing)
+        strAction = "spr_InnerExportDetail_GetList"
+        Dim ds As DataSet = DataAccessTier.InnerExportDetailDataAccess.GetAction(strAction, Nothing)
 
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -28,8 +28,8 @@ Public Class InnerExportDetailBus
     Public Shared Function GetListTable() As DataTable
         Dim data As New DataTable
         Dim ds As DataSet
-        ep = "spr_InnerExportDetail_GetList"
-        ds = DataAccessTier.InnerExportDetailDataAccess.GetAction(ep, Nothing)
+        strAction = "spr_InnerExportDetail_GetList"
+        ds = DataAccessTier.InnerExportDetailDataAccess.GetAction(strAction, Nothing)
 
         If Not ds Is Nothing Then
             If ds.Tables.Count > 0 Then
@@ -51,7 +51,7 @@ Public Class InnerExportDetailBus
     Public Shared Function GetListHash() As Hashtable
         Dim listDataHash As New Hashtable
         Dim ds As DataSet
-        ep = "spr_InnerExportDetail_GetList"
+        strAction = "spr_InnerExportDetail_GetList"
         ds = DataAccessTier.InnerExportDetailDataAccess.GetAction("spr_InnerExportDetail_GetList", Nothing)
 
         If Not ds Is Nothing Then
@@ -70,10 +70,10 @@ Public Class InnerExportDetailBus
     ''' </summary>
     Public Shared Function ListByInnerExportID(ByVal InnerExportID As String) As DataTable
         Dim listData As New ArrayList
-        ep = "spr_InnerExportDetail_ListByInnerExportID"
-        eq = New InnerExportDetailEntity
-        eq.InnerExportID = InnerExportID
-        Dim ds As DataSet = DataAccessTier.InnerExportDetailDataAccess.GetAction(ep, eq)
+        strAction = "spr_InnerExportDetail_ListByInnerExportID"
+        objEntity = New InnerExportDetailEntity
+        objEntity.InnerExportID = InnerExportID
+        Dim ds As DataSet = DataAccessTier.InnerExportDetailDataAccess.GetAction(strAction, objEntity)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -83,10 +83,10 @@ Public Class InnerExportDetailBus
     ''' Gives Nothing when no detail line has this ID. Only ID is set on the parameter entity.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID As String) As EntityTier.InnerExportDetailEntity
-        eq = New InnerExportDetailEntity
-        eq.ID = ID
+        objEntity = New InnerExportDetailEntity
+        objEntity.ID = ID
 
-        Dim ds As DataSet = DataAccessTier.InnerExportDetailDataAccess.GetAction("spr_InnerExportDetail_GetItemByKey", eq)
+        Dim ds As DataSet = DataAccessTier.InnerExportDetailDataAccess.GetAction("spr_InnerExportDetail_GetItemByKey", objEntity)
         If Not ds Is Nothing Then
             If ds.Tables(0).Rows.Count > 0 Then
                 Dim dr As DataRow = ds.Tables(0).Rows(0)
@@ -103,26 +103,26 @@ Public Class InnerExportDetailBus
     ''' outcome.
     ''' </summary>
     Public Shared Function AddNew(ByVal obj As EntityTier.InnerExportDetailEntity) As Integer
-        ep = "spr_InnerExportDetail_AddNew"
-        DataAccessTier.InnerExportDetailDataAccess.GetAction(ep, obj)
+        strAction = "spr_InnerExportDetail_AddNew"
+        DataAccessTier.InnerExportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Update(ByVal obj As EntityTier.InnerExportDetailEntity) As Integer
-        ep = "spr_InnerExportDetail_Update"
-        DataAccessTier.InnerExportDetailDataAccess.GetAction(ep, obj)
+        strAction = "spr_InnerExportDetail_Update"
+        DataAccessTier.InnerExportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Save(ByVal obj As EntityTier.InnerExportDetailEntity) As Integer
-        ep = "spr_InnerExportDetail_Save"
-        DataAccessTier.InnerExportDetailDataAccess.GetAction(ep, obj)
+        strAction = "spr_InnerExportDetail_Save"
+        DataAccessTier.InnerExportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Delete(ByVal obj As EntityTier.InnerExportDetailEntity) As Integer
-        ep = "spr_InnerExportDetail_Delete"
-        DataAccessTier.InnerExportDetailDataAccess.GetAction(ep, obj)
+        strAction = "spr_InnerExportDetail_Delete"
+        DataAccessTier.InnerExportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     ''' <summary>
@@ -139,11 +139,11 @@ Public Class InnerExportDetailBus
     Public Shared Function ListInTimePeriod(ByVal fromDate As DateTime, ByVal toDate As DateTime) As DataTable
         Dim data As New DataTable
         Dim ds As DataSet
-        ep = "spr_InnerExportDetail_ListInTimePeriod"
+        strAction = "spr_InnerExportDetail_ListInTimePeriod"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("FromDate", fromDate))
         listParam.Add(New SqlParamValueEntity("ToDate", toDate))
-        ds = DataAccessTier.InnerExportDetailDataAccess.GetActionByAr(ep, listParam)
+        ds = DataAccessTier.InnerExportDetailDataAccess.GetActionByAr(strAction, listParam)
 
         If Not ds Is Nothing Then
             If ds.Tables.Count > 0 Then

@@ -7,12 +7,12 @@ Imports EntityTier
 ''' GetItemByKey, which give Nothing.
 ''' </summary>
 Public Class InnerExportImportDetailBus
-    Shared es As InnerExportImportDetailEntity
-    Shared er As String = String.Empty
+    Shared objEntity As InnerExportImportDetailEntity
+    Shared strAction As String = String.Empty
     Public Shared Function GetListArr() As ArrayList
         Dim listData As New ArrayList
-        er = "spr_InnerExportImportDetail_GetList"
-        Dim ds As DataSet = DataAccessTier.InnerExportImportDetailDataAccess.GetAction(er, Nothing)
+        strAction = "spr_InnerExportImportDetail_GetList"
+        Dim ds As DataSet = DataAccessTier.InnerExportImportDetailDataAccess.GetAction(strAction, Nothing)
 
         If Not ds Is Nothing Then
             For Each dr As DataRow In ds.Tables(0).Rows
@@ -28,8 +28,8 @@ Public Class InnerExportImportDetailBus
     Public Shared Function GetListTable() As DataTable
         Dim data As New DataTable
         Dim ds As DataSet
-        er = "spr_InnerExportImportDetail_GetList"
-        ds = DataAccessTier.InnerExportImportDetailDataAccess.GetAction(er, Nothing)
+        strAction = "spr_InnerExportImportDetail_GetList"
+        ds = DataAccessTier.InnerExportImportDetailDataAccess.GetAction(strAction, Nothing)
 
         If Not ds Is Nothing Then
             If ds.Tables.Count > 0 Then
@@ -51,7 +51,7 @@ Public Class InnerExportImportDetailBus
     Public Shared Function GetListHash() As Hashtable
         Dim listDataHash As New Hashtable
         Dim ds As DataSet
-        er = "spr_InnerExportImportDetail_GetList"
+        strAction = "spr_InnerExportImportDetail_GetList"
         ds = DataAccessTier.InnerExportImportDetailDataAccess.GetAction("spr_InnerExportImportDetail_GetList", Nothing)
 
         If Not ds Is Nothing Then
@@ -70,10 +70,10 @@ Public Class InnerExportImportDetailBus
     ''' </summary>
     Public Shared Function ListByInnerExportID(ByVal InnerExportID As String) As DataTable
         Dim listData As New ArrayList
-        er = "spr_InnerExportImportDetail_ListByInnerExportID"
-        es = New InnerExportImportDetailEntity
-        es.InnerExportID = InnerExportID
-        Dim ds As DataSet = DataAccessTier.InnerExportImportDetailDataAccess.GetAction(er, es)
+        strAction = "spr_InnerExportImportDetail_ListByInnerExportID"
+        objEntity = New InnerExportImportDetailEntity
+        objEntity.InnerExportID = InnerExportID
+        Dim ds As DataSet = DataAccessTier.InnerExportImportDetailDataAccess.GetAction(strAction, objEntity)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -83,10 +83,10 @@ Public Class InnerExportImportDetailBus
     ''' Gives Nothing when no line has this ID. Only ID is set on the parameter entity.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID As String) As EntityTier.InnerExportImportDetailEntity
-        es = New InnerExportImportDetailEntity
-        es.ID = ID
+        objEntity = New InnerExportImportDetailEntity
+        objEntity.ID = ID
 
-        Dim ds As DataSet = DataAccessTier.InnerExportImportDetailDataAccess.GetAction("spr_InnerExportImportDetail_GetItemByKey", es)
+        Dim ds As DataSet = DataAccessTier.InnerExportImportDetailDataAccess.GetAction("spr_InnerExportImportDetail_GetItemByKey", objEntity)
         If Not ds Is Nothing Then
             If ds.Tables(0).Rows.Count > 0 Then
                 Dim dr As DataRow = ds.Tables(0).Rows(0)
@@ -103,26 +103,26 @@ Public Class InnerExportImportDetailBus
     ''' outcome.
     ''' </summary>
     Public Shared Function AddNew(ByVal obj As EntityTier.InnerExportImportDetailEntity) As Integer
-        er = "spr_InnerExportImportDetail_AddNew"
-        DataAccessTier.InnerExportImportDetailDataAccess.GetAction(er, obj)
+        strAction = "spr_InnerExportImportDetail_AddNew"
+        DataAccessTier.InnerExportImportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Update(ByVal obj As EntityTier.InnerExportImportDetailEntity) As Integer
-        er = "spr_InnerExportImportDetail_Update"
-        DataAccessTier.InnerExportImportDetailDataAccess.GetAction(er, obj)
+        strAction = "spr_InnerExportImportDetail_Update"
+        DataAccessTier.InnerExportImportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Save(ByVal obj As EntityTier.InnerExportImportDetailEntity) As Integer
-        er = "spr_InnerExportImportDetail_Save"
-        DataAccessTier.InnerExportImportDetailDataAccess.GetAction(er, obj)
+        strAction = "spr_InnerExportImportDetail_Save"
+        DataAccessTier.InnerExportImportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Delete(ByVal obj As EntityTier.InnerExportImportDetailEntity) As Integer
-        er = "spr_InnerExportImportDetail_Delete"
-        DataAccessTier.InnerExportImportDetailDataAccess.GetAction(er, obj)
+        strAction = "spr_InnerExportImportDetail_Delete"
+        DataAccessTier.InnerExportImportDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     ''' <summary>
@@ -139,11 +139,11 @@ Public Class InnerExportImportDetailBus
     Public Shared Function ListInTimePeriod(ByVal fromDate As DateTime, ByVal toDate As DateTime) As DataTable
         Dim data As New DataTable
         Dim ds As DataSet
-        er = "spr_InnerExportImportDetail_ListInTimePeriod"
+        strAction = "spr_InnerExportImportDetail_ListInTimePeriod"
         Dim listParam As New ArrayList
         listParam.Add(New SqlParamValueEntity("FromDate", fromDate))
         listParam.Add(New SqlParamValueEntity("ToDate", toDate))
-        ds = DataAccessTier.InnerExportImportDetailDataAccess.GetActionByAr(er, listParam)
+        ds = DataAccessTier.InnerExportImportDetailDataAccess.GetActionByAr(strAction, listParam)
 
         If Not ds Is Nothing Then
             If ds.Tables.Count > 0 Then

@@ -8,11 +8,11 @@ Public Class InventoriesBus
     ''' Shared parameter entity rebuilt by each keyed call, so every caller and thread works on the
     ''' same instance.
     ''' </summary>
-    Private Shared eu As InventoriesEntity
+    Private Shared objEntity As InventoriesEntity
     ''' <summary>
     ''' Holds the name of the last procedure called by any method of this class.
     ''' </summary>
-    Private Shared et As String = String.Empty
+    Private Shared strAction As String = String.Empty
 
     ''' <summary>
     ''' Expects a DataSet that is not Nothing to have at least one table. Rows keep the order the
@@ -20,8 +20,8 @@ Public Class InventoriesBus
     ''' </summary>
     Public Shared Function GetListArr() As ArrayList
         Dim ds As DataSet, dr As DataRow, rtn As New ArrayList, obj As InventoriesEntity
-        et = "sp_Inventories_GetAction"
-        ds = DataAccessTier.InventoriesDataAccess.GetAction(et, Nothing)
+        strAction = "sp_Inventories_GetAction"
+        ds = DataAccessTier.InventoriesDataAccess.GetAction(strAction, Nothing)
         If (Not ds Is Nothing) Then
             For Each dr In ds.Tables(0).Rows
                 obj = New InventoriesEntity(dr)
@@ -37,7 +37,7 @@ Public Class InventoriesBus
     ''' </summary>
     Public Shared Function GetListHash() As Hashtable
         Dim ds As DataSet, dr As DataRow, rtn As New Hashtable, obj As InventoriesEntity
-        et = "sp_Inventories_GetAction"
+        strAction = "sp_Inventories_GetAction"
         ds = DataAccessTier.InventoriesDataAccess.GetAction("sp_Inventories_GetAction", Nothing)
         If (Not ds Is Nothing) Then
             For Each dr In ds.Tables(0).Rows
@@ -54,8 +54,8 @@ Public Class InventoriesBus
     ''' </summary>
     Public Shared Function GetListTable() As DataTable
         Dim rtn As New DataTable, ds As DataSet
-        et = "sp_Inventories_GetAction"
-        ds = DataAccessTier.InventoriesDataAccess.GetAction(et, Nothing)
+        strAction = "sp_Inventories_GetAction"
+        ds = DataAccessTier.InventoriesDataAccess.GetAction(strAction, Nothing)
         If (Not ds Is Nothing AndAlso ds.Tables.Count > 0) Then
             rtn = ds.Tables(0)
             rtn.TableName = "Inventories"
@@ -69,12 +69,12 @@ Public Class InventoriesBus
     ''' Returns the first matching row only, or Nothing when the result set is empty.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal StoreID As String, ByVal ProductID As String, ByVal year As Integer, ByVal code As String) As InventoriesEntity
-        eu = New InventoriesEntity
-        eu.StoreID = StoreID
-        eu.ProductID = ProductID
-        eu.Year = year
-        eu.Code = code
-        Dim ds As DataSet = DataAccessTier.InventoriesDataAccess.GetAction("sp_Inventories_GetByKey", eu)
+        objEntity = New InventoriesEntity
+        objEntity.StoreID = StoreID
+        objEntity.ProductID = ProductID
+        objEntity.Year = year
+        objEntity.Code = code
+        Dim ds As DataSet = DataAccessTier.InventoriesDataAccess.GetAction("sp_Inventories_GetByKey", objEntity)
         If (Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0) Then
             Return New InventoriesEntity(ds.Tables(0).Rows(0))
         End If
@@ -86,26 +86,26 @@ Public Class InventoriesBus
     ''' Like Update, Delete and Save, always returns 1, whatever the procedure did.
     ''' </summary>
     Public Shared Function AddNew(ByVal obj As InventoriesEntity) As Integer
-        et = "sp_Inventories_AddNew"
-        DataAccessTier.InventoriesDataAccess.GetAction(et, obj)
+        strAction = "sp_Inventories_AddNew"
+        DataAccessTier.InventoriesDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Update(ByVal obj As InventoriesEntity) As Integer
-        et = "sp_Inventories_Update"
-        DataAccessTier.InventoriesDataAccess.GetAction(et, obj)
+        strAction = "sp_Inventories_Update"
+        DataAccessTier.InventoriesDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Delete(ByVal obj As InventoriesEntity) As Integer
-        et = "sp_Inventories_Delete"
-        DataAccessTier.InventoriesDataAccess.GetAction(et, obj)
+        strAction = "sp_Inventories_Delete"
+        DataAccessTier.InventoriesDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
     Public Shared Function Save(ByVal obj As InventoriesEntity) As Integer
-        et = "sp_Inventories_Save"
-        DataAccessTier.InventoriesDataAccess.GetAction(et, obj)
+        strAction = "sp_Inventories_Save"
+        DataAccessTier.InventoriesDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
@@ -113,11 +113,11 @@ Public Class InventoriesBus
     ''' Returns an empty table when no result set comes back, so callers need no null check.
     ''' </summary>
     Public Shared Function ListByStoreID(ByVal storeID As String, ByVal year As Integer) As DataTable
-        et = "stp_inventories_listByStoreID"
-        eu = New InventoriesEntity
-        eu.StoreID = storeID
-        eu.Year = year
-        Dim ds As DataSet = DataAccessTier.InventoriesDataAccess.GetAction("stp_inventories_listByStoreID", eu)
+        strAction = "stp_inventories_listByStoreID"
+        objEntity = New InventoriesEntity
+        objEntity.StoreID = storeID
+        objEntity.Year = year
+        Dim ds As DataSet = DataAccessTier.InventoriesDataAccess.GetAction("stp_inventories_listByStoreID", objEntity)
         If (Not ds Is Nothing) AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -125,11 +125,11 @@ Public Class InventoriesBus
     End Function
 
     Public Shared Function ListForExportExcel(ByVal storeID As String, ByVal year As Integer) As DataTable
-        et = "sp_Inventories_ForExportExcel"
-        eu = New InventoriesEntity
-        eu.StoreID = storeID
-        eu.Year = year
-        Dim ds As DataSet = DataAccessTier.InventoriesDataAccess.GetAction("sp_Inventories_ForExportExcel", eu)
+        strAction = "sp_Inventories_ForExportExcel"
+        objEntity = New InventoriesEntity
+        objEntity.StoreID = storeID
+        objEntity.Year = year
+        Dim ds As DataSet = DataAccessTier.InventoriesDataAccess.GetAction("sp_Inventories_ForExportExcel", objEntity)
         If (Not ds Is Nothing) AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -138,14 +138,14 @@ Public Class InventoriesBus
 
 
     Public Shared Function DeleteInventoriesTemp() As Integer
-        et = "del_inventoriesTemp"
-        DataAccessTier.InventoriesDataAccess.GetAction(et, Nothing)
+        strAction = "del_inventoriesTemp"
+        DataAccessTier.InventoriesDataAccess.GetAction(strAction, Nothing)
         Return 1
     End Function
 
     Public Shared Function TempToInventories() As Integer
-        et = "stp_inventories_tempToInventories"
-        DataAccessTier.InventoriesDataAccess.GetAction(et, Nothing)
+        strAction = "stp_inventories_tempToInventories"
+        DataAccessTier.InventoriesDataAccess.GetAction(strAction, Nothing)
         Return 1
     End Function
 End Class

@@ -6,12 +6,11 @@ Imports System.Collections.Generic
 Public Class MenuBus
 
 
-    Private Shared ey As MenuEntity
+    Private Shared objEntity As MenuEntity
     ''' <summary>
-    ''' Holds the name of the last procedure called. Inside each Catch, the local ex hides this
-    ''' field.
+    ''' Holds the name of the last procedure called.
     ''' </summary>
-    Private Shared ex As String = String.Empty
+    Private Shared strAction As String = String.Empty
 
 
     '----------------------Get func
@@ -20,19 +19,19 @@ Public Class MenuBus
         ' callers must tell the two apart. A repeated itemID makes Add throw, which also yields
         ' Nothing.
         Try
-            ex = "sp_sysmenu_GetByOnPropertiesAll"
+            strAction = "sp_sysmenu_GetByOnPropertiesAll"
             Dim ht As Hashtable
             ht = New Hashtable
-            ey = New MenuEntity
-            ey.parentID = pID
+            objEntity = New MenuEntity
+            objEntity.parentID = pID
             Dim rtn As DataSet
-            rtn = DataAccessTier.MenuDataAccess.GetAction(ex, ey)
+            rtn = DataAccessTier.MenuDataAccess.GetAction(strAction, objEntity)
             If (Not rtn Is Nothing) Then
                 For Each dr As DataRow In rtn.Tables(0).Rows
-                    ' ey is reused for each row, so after the loop the Shared field holds the last
+                    ' objEntity is reused for each row, so after the loop the Shared field holds the last
                     ' row's entity, not the parent filter.
-                    ey = New MenuEntity(dr)
-                    ht.Add(ey.itemID, ey)
+                    objEntity = New MenuEntity(dr)
+                    ht.Add(objEntity.itemID, objEntity)
                 Next
             End If
             Return ht
@@ -47,16 +46,16 @@ Public Class MenuBus
     Public Shared Function getListMenuByParentID_UserID(ByVal parentID As String, ByVal UserID As String) As Hashtable
 
         Try
-            ex = "sp_sysmenu_GetByParentIDAndUserID"
+            strAction = "sp_sysmenu_GetByParentIDAndUserID"
             Dim ht As Hashtable
             ht = New Hashtable
 
             Dim rtn As DataSet
-            rtn = DataAccessTier.MenuDataAccess.GetAction_ParentID_UserID(ex, parentID, UserID)
+            rtn = DataAccessTier.MenuDataAccess.GetAction_ParentID_UserID(strAction, parentID, UserID)
             If (Not rtn Is Nothing) Then
                 For Each dr As DataRow In rtn.Tables(0).Rows
-                    ey = New MenuEntity(dr)
-                    ht.Add(ey.itemID, ey)
+                    objEntity = New MenuEntity(dr)
+                    ht.Add(objEntity.itemID, objEntity)
                 Next
             End If
             Return ht
@@ -71,11 +70,11 @@ Public Class MenuBus
     ''' </summary>
     Public Shared Function getListMenuByParentID_(ByVal pID As String) As DataTable
         Try
-            ex = "sp_sysmenu_GetByOnPropertiesAll"
+            strAction = "sp_sysmenu_GetByOnPropertiesAll"
             Dim dt As New DataTable
-            ey = New MenuEntity
-            ey.parentID = pID
-            Dim rtn As DataSet = DataAccessTier.MenuDataAccess.GetAction(ex, ey)
+            objEntity = New MenuEntity
+            objEntity.parentID = pID
+            Dim rtn As DataSet = DataAccessTier.MenuDataAccess.GetAction(strAction, objEntity)
             If (Not rtn Is Nothing) Then
                 dt = rtn.Tables(0)
             End If
@@ -91,12 +90,12 @@ Public Class MenuBus
     ''' </summary>
     Public Shared Function GetItemByCommand(ByVal command As String) As MenuEntity
         Try
-            ex = "sp_sysmenu_GetByEach_WH"
+            strAction = "sp_sysmenu_GetByEach_WH"
 
             Dim ar As New ArrayList
             ar.Add(New SqlParamValueEntity("@command", command))
 
-            Dim rtn As DataSet = DataAccessTier.MenuDataAccess.GetActionByAr(ex, ar)
+            Dim rtn As DataSet = DataAccessTier.MenuDataAccess.GetActionByAr(strAction, ar)
             If (Not rtn Is Nothing AndAlso rtn.Tables(0).Rows.Count > 0) Then
                 Return New MenuEntity(rtn.Tables(0).Rows(0))
             End If
@@ -108,43 +107,43 @@ Public Class MenuBus
 
 
     Public Shared Sub AddNew(ByVal obj As MenuEntity)
-        ex = "sp_sysmenu_AddNew"
-        DataAccessTier.MenuDataAccess.GetAction(ex, obj)
+        strAction = "sp_sysmenu_AddNew"
+        DataAccessTier.MenuDataAccess.GetAction(strAction, obj)
     End Sub
 
     Public Shared Sub Update(ByVal obj As MenuEntity)
-        ex = "sp_sysmenu_Update"
-        DataAccessTier.MenuDataAccess.GetAction(ex, obj)
+        strAction = "sp_sysmenu_Update"
+        DataAccessTier.MenuDataAccess.GetAction(strAction, obj)
     End Sub
 
     Public Shared Sub Delete(ByVal pitemID As String)
         Try
-            ex = "sp_sysmenu_Delete"
-            ey = New MenuEntity
-            ey.itemID = pitemID
-            DataAccessTier.MenuDataAccess.GetAction("sp_sysmenu_Delete", ey)
+            strAction = "sp_sysmenu_Delete"
+            objEntity = New MenuEntity
+            objEntity.itemID = pitemID
+            DataAccessTier.MenuDataAccess.GetAction("sp_sysmenu_Delete", objEntity)
         Catch ex As Exception
             Throw ex
         End Try
     End Sub
 
     Public Shared Function ListData() As DataTable
-        ex = "sp_sysmenu_getAll"
-        Dim ds As DataSet = DataAccessTier.MenuDataAccess.GetAction(ex, Nothing)
+        strAction = "sp_sysmenu_getAll"
+        Dim ds As DataSet = DataAccessTier.MenuDataAccess.GetAction(strAction, Nothing)
         Return ds.Tables(0)
     End Function
 
     Public Shared Function ListDataLimit() As DataTable
-        ex = "sp_sysmenu_getAll_limit"
-        Dim ds As DataSet = DataAccessTier.MenuDataAccess.GetAction(ex, Nothing)
+        strAction = "sp_sysmenu_getAll_limit"
+        Dim ds As DataSet = DataAccessTier.MenuDataAccess.GetAction(strAction, Nothing)
         Return ds.Tables(0)
     End Function
 
     Public Shared Function ListDataByKey(ByVal pitemID As String) As DataSet
-        ex = "sp_sysmenu_GetBykey"
-        ey = New MenuEntity
-        ey.itemID = pitemID
-        Return DataAccessTier.MenuDataAccess.GetAction(ex, ey)
+        strAction = "sp_sysmenu_GetBykey"
+        objEntity = New MenuEntity
+        objEntity.itemID = pitemID
+        Return DataAccessTier.MenuDataAccess.GetAction(strAction, objEntity)
     End Function
 
     ''' <summary>
@@ -161,27 +160,27 @@ Public Class MenuBus
 
 
     Public Shared Function ListByIDParent(ByVal IDparentItem As String) As DataSet
-        ex = "sp_sysmenu_GetByOnPropertiesAll"
-        ey = New MenuEntity
-        ey.parentID = IDparentItem
-        Return DataAccessTier.MenuDataAccess.GetAction(ex, ey)
+        strAction = "sp_sysmenu_GetByOnPropertiesAll"
+        objEntity = New MenuEntity
+        objEntity.parentID = IDparentItem
+        Return DataAccessTier.MenuDataAccess.GetAction(strAction, objEntity)
     End Function
 
     Public Shared Function ListByIDParent_UserID(ByVal parentID As String, ByVal UserID As String) As DataSet
-        ex = "sp_sysmenu_GetByParentIDAndUserID"
-        Return DataAccessTier.MenuDataAccess.GetAction_ParentID_UserID(ex, parentID, UserID)
+        strAction = "sp_sysmenu_GetByParentIDAndUserID"
+        Return DataAccessTier.MenuDataAccess.GetAction_ParentID_UserID(strAction, parentID, UserID)
     End Function
 
 
     Public Shared Function GetNewItemIDByParentID(ByVal parentID As String) As String
         Try
-            ex = "sp_sysmenu_GetItemIDByParentID"
-            ey = New MenuEntity
-            ey.parentID = parentID
+            strAction = "sp_sysmenu_GetItemIDByParentID"
+            objEntity = New MenuEntity
+            objEntity.parentID = parentID
             Dim ds As DataSet
             Dim rtn As String = String.Empty
             Dim i As Integer = 0
-            ds = DataAccessTier.MenuDataAccess.GetAction(ex, ey)
+            ds = DataAccessTier.MenuDataAccess.GetAction(strAction, objEntity)
             ' An empty first result set yields parentID & "01".
             If (ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0) Then
                 Return parentID & "01"
@@ -215,13 +214,13 @@ Public Class MenuBus
     ''' </summary>
     Public Shared Function GetNewOrderDisplayByParentID(ByVal parentID As String) As Integer
         Try
-            ex = "sp_sysmenu_GetMaxOrderDisplayByParentID"
-            ey = New MenuEntity
-            ey.parentID = parentID
+            strAction = "sp_sysmenu_GetMaxOrderDisplayByParentID"
+            objEntity = New MenuEntity
+            objEntity.parentID = parentID
 
             Dim ds As DataSet
             Dim rtn As Integer = 1
-            ds = DataAccessTier.MenuDataAccess.GetAction(ex, ey)
+            ds = DataAccessTier.MenuDataAccess.GetAction(strAction, objEntity)
 
             If ds.Tables.Count = 0 OrElse ds.Tables(0).Rows.Count = 0 Then
                 Return 1

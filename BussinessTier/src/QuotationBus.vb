@@ -17,7 +17,7 @@ Public Class QuotationBus
     ''' This is shared by every caller of the class. Each method that uses it builds a new one, so
     ''' nothing carries over between calls.
     ''' </summary>
-    Private Shared _qe As QuotationEntity
+    Private Shared _objEntity As QuotationEntity
     ''' <summary>
     ''' This holds the action of the most recent call. Every method assigns it before passing it on.
     ''' </summary>
@@ -137,9 +137,9 @@ Public Class QuotationBus
     ''' Only the first returned row is used. Returns Nothing when no row comes back.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID As String) As QuotationEntity
-        _qe = New QuotationEntity
-        _qe.ID = ID
-        Dim ds As DataSet = QuotationDataAccess.GetAction("ItemByKey", _qe)
+        _objEntity = New QuotationEntity
+        _objEntity.ID = ID
+        Dim ds As DataSet = QuotationDataAccess.GetAction("ItemByKey", _objEntity)
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return New QuotationEntity(ds.Tables(0).Rows(0))
         End If
@@ -160,8 +160,8 @@ Public Class QuotationBus
         arrPr.Add(New SqlParamValueEntity("@Year", year))
 
 
-        _qe = New QuotationEntity
-        _qe.Number = Number
+        _objEntity = New QuotationEntity
+        _objEntity.Number = Number
         Dim ds As DataSet = QuotationDataAccess.GetActionByAr(_strAction, arrPr)
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return True
@@ -202,10 +202,10 @@ Public Class QuotationBus
     ''' </summary>
     Public Shared Function UpdateStatus(ByVal ID As String, ByVal Status As Object) As Integer
         _strAction = "UpdateStatus"
-        _qe = New QuotationEntity
-        _qe.ID = ID
-        _qe.Status = CInt(Status)
-        Dim ds As DataSet = QuotationDataAccess.GetAction("UpdateStatus", _qe)
+        _objEntity = New QuotationEntity
+        _objEntity.ID = ID
+        _objEntity.Status = CInt(Status)
+        Dim ds As DataSet = QuotationDataAccess.GetAction("UpdateStatus", _objEntity)
         Return 1
     End Function
 
@@ -215,10 +215,10 @@ Public Class QuotationBus
     ''' </summary>
     Public Shared Function UpdateStatusByRootID(ByVal rootID As String, ByVal Status As Object) As Integer
         _strAction = "UpdateStatusByRootID"
-        _qe = New QuotationEntity
-        _qe.RootID = rootID
-        _qe.Status = CInt(Status)
-        Dim ds As DataSet = QuotationDataAccess.GetAction("UpdateStatusByRootID", _qe)
+        _objEntity = New QuotationEntity
+        _objEntity.RootID = rootID
+        _objEntity.Status = CInt(Status)
+        Dim ds As DataSet = QuotationDataAccess.GetAction("UpdateStatusByRootID", _objEntity)
         Return 1
     End Function
 

@@ -14,7 +14,7 @@ Public Class QuotationDetail2Bus
     ''' <summary>
     ''' This is shared across all callers. Each method that uses it builds a new one.
     ''' </summary>
-    Private Shared _ge As QuotationDetail2Entity
+    Private Shared _objEntity As QuotationDetail2Entity
     Private Shared _strAction As String = String.Empty
 
 #End Region
@@ -83,9 +83,9 @@ Public Class QuotationDetail2Bus
     Public Shared Function ListByQuotationDetailID(ByVal QuotationDetailID As String) As DataTable
         Dim arr As New ArrayList
         _strAction = "ListByQuotationDetailID"
-        _ge = New QuotationDetail2Entity
-        _ge.QuotationDetailID = QuotationDetailID
-        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction(_strAction, _ge)
+        _objEntity = New QuotationDetail2Entity
+        _objEntity.QuotationDetailID = QuotationDetailID
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction(_strAction, _objEntity)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -96,9 +96,9 @@ Public Class QuotationDetail2Bus
     ''' Only the first returned row is used. Returns Nothing when no row comes back.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID As String) As QuotationDetail2Entity
-        _ge = New QuotationDetail2Entity
-        _ge.ID = ID
-        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction("ItemByKey", _ge)
+        _objEntity = New QuotationDetail2Entity
+        _objEntity.ID = ID
+        Dim ds As DataSet = QuotationDetail2DataAccess.GetAction("ItemByKey", _objEntity)
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return New QuotationDetail2Entity(ds.Tables(0).Rows(0))
         End If

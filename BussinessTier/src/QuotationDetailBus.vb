@@ -14,7 +14,7 @@ Public Class QuotationDetailBus
     ''' <summary>
     ''' This is shared across all callers. Each method that uses it builds a new one.
     ''' </summary>
-    Private Shared _ge As QuotationDetailEntity
+    Private Shared _objEntity As QuotationDetailEntity
     Private Shared _strAction As String = String.Empty
 
 #End Region
@@ -83,9 +83,9 @@ Public Class QuotationDetailBus
     Public Shared Function ListByQuotationID(ByVal QuotationID As String) As DataTable
         Dim arr As New ArrayList
         _strAction = "ListByQuotationID"
-        _ge = New QuotationDetailEntity
-        _ge.QuotationID = QuotationID
-        Dim ds As DataSet = QuotationDetailDataAccess.GetAction(_strAction, _ge)
+        _objEntity = New QuotationDetailEntity
+        _objEntity.QuotationID = QuotationID
+        Dim ds As DataSet = QuotationDetailDataAccess.GetAction(_strAction, _objEntity)
         If Not ds Is Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -96,9 +96,9 @@ Public Class QuotationDetailBus
     ''' Only the first returned row is used. Returns Nothing when no row comes back.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID As String) As QuotationDetailEntity
-        _ge = New QuotationDetailEntity
-        _ge.ID = ID
-        Dim ds As DataSet = QuotationDetailDataAccess.GetAction("ItemByKey", _ge)
+        _objEntity = New QuotationDetailEntity
+        _objEntity.ID = ID
+        Dim ds As DataSet = QuotationDetailDataAccess.GetAction("ItemByKey", _objEntity)
         If Not ds Is Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return New QuotationDetailEntity(ds.Tables(0).Rows(0))
         End If

@@ -3,7 +3,7 @@ Imports EntityTier
 Imports DataAccessTier
 
 Public Class RightBus
-    Private Shared gl As String
+    Private Shared strAction As String
 
     Public Shared Function getItemRightByValue(value As Integer) As RightEntity
         Dim obj = New RightEntity(value)
@@ -14,10 +14,10 @@ Public Class RightBus
     ''' The returned reader stays open after this call; the caller must read and close it.
     ''' </summary>
     Public Shared Function ListData() As SqlDataReader
-        gl = "sp_Right_GetAll"
+        strAction = "sp_Right_GetAll"
 
 
-        Return RightDataAccess.GetDataReader(gl, Nothing)
+        Return RightDataAccess.GetDataReader(strAction, Nothing)
     End Function
 
 End Class

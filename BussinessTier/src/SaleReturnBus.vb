@@ -3,18 +3,18 @@ Imports DataAccessTier
 Imports System.Data.SqlClient
 Public Class SaleReturnBus
     ''' <summary>
-    ''' gm and gn are shared by every method and reassigned on each call. They carry no state from
+    ''' strAction and objEntity are shared by every method and reassigned on each call. They carry no state from
     ''' one call to the next.
     ''' </summary>
-    Private Shared gm As String = String.Empty, gn As SaleReturnEntity
+    Private Shared strAction As String = String.Empty, objEntity As SaleReturnEntity
     ''' <summary>
     ''' One entity per row of the first table. The list is empty when the data layer returns
     ''' Nothing. A set with no tables makes Tables(0) throw.
     ''' </summary>
     Public Shared Function GetListArr() As ArrayList
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_GetAll"
-        ds = SaleReturnDataAccess.GetAction(gm, Nothing)
+        strAction = "sp_SaleReturn_GetAll"
+        ds = SaleReturnDataAccess.GetAction(strAction, Nothing)
         If (ds IsNot Nothing) Then
             For Each dr In ds.Tables(0).Rows
                 obj = New SaleReturnEntity(dr)
@@ -29,8 +29,8 @@ Public Class SaleReturnBus
     ''' </summary>
     Public Shared Function GetListTable() As DataTable
         Dim ds As DataSet, dt As New DataTable
-        gm = "sp_SaleReturn_GetAll"
-        ds = SaleReturnDataAccess.GetAction(gm, Nothing)
+        strAction = "sp_SaleReturn_GetAll"
+        ds = SaleReturnDataAccess.GetAction(strAction, Nothing)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             dt = ds.Tables(0)
             dt.TableName = "SaleReturn"
@@ -45,11 +45,11 @@ Public Class SaleReturnBus
     ''' </summary>
     Public Shared Function ListInTimePeriod(ByVal fromDate As Date, ByVal toDate As Date) As DataTable
         Dim dt As New DataTable
-        gm = "sp_SaleReturn_ListInTimePeriod"
+        strAction = "sp_SaleReturn_ListInTimePeriod"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@fromDate", fromDate))
         arParams.Add(New SqlParamValueEntity("@toDate", toDate))
-        Dim ds As DataSet = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        Dim ds As DataSet = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             dt = ds.Tables(0)
             dt.TableName = "SaleReturn"
@@ -65,7 +65,7 @@ Public Class SaleReturnBus
     ''' </summary>
     Public Shared Function GetListHash() As Hashtable
         Dim ht As New Hashtable, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_GetAll"
+        strAction = "sp_SaleReturn_GetAll"
         ds = SaleReturnDataAccess.GetAction("sp_SaleReturn_GetAll", Nothing)
         If (ds IsNot Nothing) Then
             For Each dr In ds.Tables(0).Rows
@@ -77,8 +77,8 @@ Public Class SaleReturnBus
     End Function
     Public Shared Function GetArrListActive() As ArrayList
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_GetActive"
-        ds = SaleReturnDataAccess.GetAction(gm, Nothing)
+        strAction = "sp_SaleReturn_GetActive"
+        ds = SaleReturnDataAccess.GetAction(strAction, Nothing)
         If (ds IsNot Nothing) Then
             For Each dr In ds.Tables(0).Rows
                 obj = New SaleReturnEntity(dr)
@@ -92,12 +92,12 @@ Public Class SaleReturnBus
     ''' </summary>
     Public Shared Function ListBy_Month_Year(ByVal month As Integer, ByVal year As Integer, ByVal userID As String) As ArrayList
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_ListBy_Month_Year"
+        strAction = "sp_SaleReturn_ListBy_Month_Year"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@month", month))
         arParams.Add(New SqlParamValueEntity("@year", year))
         arParams.Add(New SqlParamValueEntity("@userID", userID))
-        ds = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        ds = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If (ds IsNot Nothing) Then
             For Each dr In ds.Tables(0).Rows
                 obj = New SaleReturnEntity(dr)
@@ -111,8 +111,8 @@ Public Class SaleReturnBus
     ''' </summary>
     Public Shared Function GetTableListActive() As DataTable
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_GetActive"
-        ds = SaleReturnDataAccess.GetAction(gm, Nothing)
+        strAction = "sp_SaleReturn_GetActive"
+        ds = SaleReturnDataAccess.GetAction(strAction, Nothing)
         If (ds IsNot Nothing AndAlso ds.Tables.Count > 0) Then
             Return ds.Tables(0)
         End If
@@ -123,10 +123,10 @@ Public Class SaleReturnBus
     ''' entity sent.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID As String) As SaleReturnEntity
-        gn = New SaleReturnEntity
-        gn.ID = ID
+        objEntity = New SaleReturnEntity
+        objEntity.ID = ID
         Dim ds As DataSet
-        ds = SaleReturnDataAccess.GetAction("sp_SaleReturn_GetItemByKey", gn)
+        ds = SaleReturnDataAccess.GetAction("sp_SaleReturn_GetItemByKey", objEntity)
         If ds IsNot Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return New SaleReturnEntity(ds.Tables(0).Rows(0))
         End If
@@ -137,14 +137,14 @@ Public Class SaleReturnBus
     ''' year and store as GetNewNumberSaleReturn.
     ''' </summary>
     Public Shared Function IsExistNumber(ByVal Number As String, ByVal month As Integer, ByVal year As Integer, ByVal storeID As String) As Boolean
-        gm = "sp_SaleReturn_IsExistByNumber"
+        strAction = "sp_SaleReturn_IsExistByNumber"
         Dim ar As New ArrayList
         ar.Add(New SqlParamValueEntity("@Number", Number))
         ar.Add(New SqlParamValueEntity("@month", month))
         ar.Add(New SqlParamValueEntity("@year", year))
         ar.Add(New SqlParamValueEntity("@storeID", storeID))
 
-        Dim ds As DataSet = SaleReturnDataAccess.GetActionByAr(gm, ar)
+        Dim ds As DataSet = SaleReturnDataAccess.GetActionByAr(strAction, ar)
         If ds IsNot Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return True
         End If
@@ -154,34 +154,34 @@ Public Class SaleReturnBus
     ''' Always returns 1. The returned DataSet is not inspected, so the result carries no row count.
     ''' </summary>
     Public Shared Function AddNew(ByVal obj As SaleReturnEntity) As Integer
-        gm = "sp_SaleReturn_Insert"
+        strAction = "sp_SaleReturn_Insert"
         Dim ds As DataSet
-        ds = SaleReturnDataAccess.GetAction(gm, obj)
+        ds = SaleReturnDataAccess.GetAction(strAction, obj)
 
         Return 1
     End Function
     Public Shared Function Update(ByVal obj As SaleReturnEntity) As Integer
-        gm = "sp_SaleReturn_Update"
+        strAction = "sp_SaleReturn_Update"
         Dim ds As DataSet
-        ds = SaleReturnDataAccess.GetAction(gm, obj)
+        ds = SaleReturnDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     ''' <summary>
     ''' Same contract as AddNew: the result is always 1.
     ''' </summary>
     Public Shared Function Save(ByVal obj As SaleReturnEntity) As Integer
-        gm = "sp_SaleReturn_Save"
+        strAction = "sp_SaleReturn_Save"
         Dim ds As DataSet
-        ds = SaleReturnDataAccess.GetAction(gm, obj)
+        ds = SaleReturnDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     ''' <summary>
     ''' Same contract as AddNew: the result is always 1.
     ''' </summary>
     Public Shared Function Delete(ByVal obj As SaleReturnEntity) As Integer
-        gm = "sp_SaleReturn_Delete"
+        strAction = "sp_SaleReturn_Delete"
         Dim ds As DataSet
-        ds = SaleReturnDataAccess.GetAction(gm, obj)
+        ds = SaleReturnDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     ''' <summary>
@@ -189,12 +189,12 @@ Public Class SaleReturnBus
     ''' type the caller passes.
     ''' </summary>
     Public Shared Function UpdateStatus(ByVal ID As String, ByVal Status As Object) As Integer
-        gm = "sp_SaleReturn_UpdateStatus"
+        strAction = "sp_SaleReturn_UpdateStatus"
         Dim ds As DataSet
-        gn = New SaleReturnEntity
-        gn.ID = ID
-        gn.Status = Status
-        ds = SaleReturnDataAccess.GetAction("sp_SaleReturn_UpdateStatus", gn)
+        objEntity = New SaleReturnEntity
+        objEntity.ID = ID
+        objEntity.Status = Status
+        ds = SaleReturnDataAccess.GetAction("sp_SaleReturn_UpdateStatus", objEntity)
         Return 1
     End Function
 
@@ -218,12 +218,12 @@ Public Class SaleReturnBus
             Dim strNumber As String = String.Empty
             Dim dt As DataTable
             Dim ds As DataSet
-            gm = "sp_SaleReturn_GetLastNumber"
+            strAction = "sp_SaleReturn_GetLastNumber"
             Dim ar As New ArrayList
             ar.Add(New SqlParamValueEntity("@month", month))
             ar.Add(New SqlParamValueEntity("@year", year))
             ar.Add(New SqlParamValueEntity("@storeID", storeID))
-            ds = SaleReturnDataAccess.GetActionByAr(gm, ar)
+            ds = SaleReturnDataAccess.GetActionByAr(strAction, ar)
             If ds Is Nothing Then
                 Return String.Empty
             End If
@@ -259,13 +259,13 @@ Public Class SaleReturnBus
     ''' </summary>
     Public Shared Function SearchByNumber(ByVal month As Integer, ByVal year As Integer, strSearch As String, ByVal userID As String) As DataTable
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_SearchByNumber"
+        strAction = "sp_SaleReturn_SearchByNumber"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@month", month))
         arParams.Add(New SqlParamValueEntity("@year", year))
         arParams.Add(New SqlParamValueEntity("@strSearch", strSearch))
         arParams.Add(New SqlParamValueEntity("@userID", userID))
-        ds = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        ds = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -276,13 +276,13 @@ Public Class SaleReturnBus
     ''' </summary>
     Public Shared Function SearchByDate(ByVal month As Integer, ByVal year As Integer, strSearch As DateTime, ByVal userID As String) As DataTable
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_SearchByDate"
+        strAction = "sp_SaleReturn_SearchByDate"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@month", month))
         arParams.Add(New SqlParamValueEntity("@year", year))
         arParams.Add(New SqlParamValueEntity("@strSearch", strSearch))
         arParams.Add(New SqlParamValueEntity("@userID", userID))
-        ds = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        ds = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -290,13 +290,13 @@ Public Class SaleReturnBus
     End Function
     Public Shared Function SearchByObjectName(ByVal month As Integer, ByVal year As Integer, strSearch As String, ByVal userID As String) As DataTable
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_SearchByObjectName"
+        strAction = "sp_SaleReturn_SearchByObjectName"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@month", month))
         arParams.Add(New SqlParamValueEntity("@year", year))
         arParams.Add(New SqlParamValueEntity("@strSearch", strSearch))
         arParams.Add(New SqlParamValueEntity("@userID", userID))
-        ds = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        ds = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -307,13 +307,13 @@ Public Class SaleReturnBus
     ''' </summary>
     Public Shared Function SearchByTotalAmount(ByVal month As Integer, ByVal year As Integer, strSearch As String, ByVal userID As String) As DataTable
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_SearchByTotalAmount"
+        strAction = "sp_SaleReturn_SearchByTotalAmount"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@month", month))
         arParams.Add(New SqlParamValueEntity("@year", year))
         arParams.Add(New SqlParamValueEntity("@strSearch", strSearch))
         arParams.Add(New SqlParamValueEntity("@userID", userID))
-        ds = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        ds = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -321,13 +321,13 @@ Public Class SaleReturnBus
     End Function
     Public Shared Function SearchByDetailAmount(ByVal month As Integer, ByVal year As Integer, strSearch As String, ByVal userID As String) As DataTable
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_SearchByDetailAmount"
+        strAction = "sp_SaleReturn_SearchByDetailAmount"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@month", month))
         arParams.Add(New SqlParamValueEntity("@year", year))
         arParams.Add(New SqlParamValueEntity("@strSearch", strSearch))
         arParams.Add(New SqlParamValueEntity("@userID", userID))
-        ds = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        ds = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -335,13 +335,13 @@ Public Class SaleReturnBus
     End Function
     Public Shared Function SearchByDescription(ByVal month As Integer, ByVal year As Integer, strSearch As String, ByVal userID As String) As DataTable
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_SearchByDescription"
+        strAction = "sp_SaleReturn_SearchByDescription"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@month", month))
         arParams.Add(New SqlParamValueEntity("@year", year))
         arParams.Add(New SqlParamValueEntity("@strSearch", strSearch))
         arParams.Add(New SqlParamValueEntity("@userID", userID))
-        ds = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        ds = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -349,13 +349,13 @@ Public Class SaleReturnBus
     End Function
     Public Shared Function SearchByDetailDescription(ByVal month As Integer, ByVal year As Integer, strSearch As String, ByVal userID As String) As DataTable
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_SearchByDetailDescription"
+        strAction = "sp_SaleReturn_SearchByDetailDescription"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@month", month))
         arParams.Add(New SqlParamValueEntity("@year", year))
         arParams.Add(New SqlParamValueEntity("@strSearch", strSearch))
         arParams.Add(New SqlParamValueEntity("@userID", userID))
-        ds = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        ds = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -367,12 +367,12 @@ Public Class SaleReturnBus
     ''' </summary>
     Public Shared Function SearchAll(ByVal month As Integer, ByVal year As Integer, ByVal userID As String) As DataTable
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnEntity
-        gm = "sp_SaleReturn_SearchAll"
+        strAction = "sp_SaleReturn_SearchAll"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@month", month))
         arParams.Add(New SqlParamValueEntity("@year", year))
         arParams.Add(New SqlParamValueEntity("@userID", userID))
-        ds = SaleReturnDataAccess.GetActionByAr(gm, arParams)
+        ds = SaleReturnDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -384,11 +384,11 @@ Public Class SaleReturnBus
     ''' throws on a DBNull value.
     ''' </summary>
     Public Shared Function GetAmountByKey(ByVal ID As String) As String
-        gm = "sp_SaleReturn_GetAmountByKey"
-        gn = New SaleReturnEntity
-        gn.ID = ID
+        strAction = "sp_SaleReturn_GetAmountByKey"
+        objEntity = New SaleReturnEntity
+        objEntity.ID = ID
         Dim ds As DataSet
-        ds = SaleReturnDataAccess.GetAction(gm, gn)
+        ds = SaleReturnDataAccess.GetAction(strAction, objEntity)
         If ds IsNot Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return CStr(ds.Tables(0).Rows(0).Item(0))
         End If
@@ -398,11 +398,11 @@ Public Class SaleReturnBus
     ''' Sends the old and new export ID to the procedure. The result is always 1.
     ''' </summary>
     Public Shared Function UpdateExportID(ByVal exportID As String, ByVal newExportID As String) As Integer
-        gm = "sp_SaleReturn_UpdateExportID"
+        strAction = "sp_SaleReturn_UpdateExportID"
         Dim arParam As New ArrayList
         arParam.Add(New SqlParamValueEntity("@exportID", exportID))
         arParam.Add(New SqlParamValueEntity("@newExportID", newExportID))
-        Dim ds As DataSet = SaleReturnDataAccess.GetActionByAr(gm, arParam)
+        Dim ds As DataSet = SaleReturnDataAccess.GetActionByAr(strAction, arParam)
         Return 1
     End Function
 

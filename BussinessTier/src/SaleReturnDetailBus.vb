@@ -3,13 +3,13 @@ Imports DataAccessTier
 Imports System.Data.SqlClient
 Public Class SaleReturnDetailBus
     ''' <summary>
-    ''' go and gp are reassigned by every method and carry no state between calls.
+    ''' strAction and objEntity are reassigned by every method and carry no state between calls.
     ''' </summary>
-    Private Shared go As String = String.Empty, gp As SaleReturnDetailEntity
+    Private Shared strAction As String = String.Empty, objEntity As SaleReturnDetailEntity
     Public Shared Function GetListArr() As ArrayList
         Dim ar As New ArrayList, ds As DataSet, dr As DataRow, obj As SaleReturnDetailEntity
-        go = "sp_SaleReturnDetail_GetAll"
-        ds = SaleReturnDetailDataAccess.GetAction(go, Nothing)
+        strAction = "sp_SaleReturnDetail_GetAll"
+        ds = SaleReturnDetailDataAccess.GetAction(strAction, Nothing)
         If (ds IsNot Nothing) Then
             For Each dr In ds.Tables(0).Rows
                 obj = New SaleReturnDetailEntity(dr)
@@ -24,8 +24,8 @@ Public Class SaleReturnDetailBus
     ''' </summary>
     Public Shared Function GetListTable() As DataTable
         Dim ds As DataSet, dt As New DataTable
-        go = "sp_SaleReturnDetail_GetAll"
-        ds = SaleReturnDetailDataAccess.GetAction(go, Nothing)
+        strAction = "sp_SaleReturnDetail_GetAll"
+        ds = SaleReturnDetailDataAccess.GetAction(strAction, Nothing)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             dt = ds.Tables(0)
             dt.TableName = "SaleReturnDetail"
@@ -37,11 +37,11 @@ Public Class SaleReturnDetailBus
     End Function
     Public Shared Function ListInTimePeriod(ByVal fromDate As Date, ByVal toDate As Date) As DataTable
         Dim dt As New DataTable
-        go = "sp_SaleReturnDetail_ListInTimePeriod"
+        strAction = "sp_SaleReturnDetail_ListInTimePeriod"
         Dim arParams As New ArrayList
         arParams.Add(New SqlParamValueEntity("@fromDate", fromDate))
         arParams.Add(New SqlParamValueEntity("@toDate", toDate))
-        Dim ds As DataSet = SaleReturnDetailDataAccess.GetActionByAr(go, arParams)
+        Dim ds As DataSet = SaleReturnDetailDataAccess.GetActionByAr(strAction, arParams)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             dt = ds.Tables(0)
             dt.TableName = "SaleReturnDetail"
@@ -56,7 +56,7 @@ Public Class SaleReturnDetailBus
     ''' </summary>
     Public Shared Function GetListHash() As Hashtable
         Dim ht As New Hashtable, ds As DataSet, dr As DataRow, obj As SaleReturnDetailEntity
-        go = "sp_SaleReturnDetail_GetAll"
+        strAction = "sp_SaleReturnDetail_GetAll"
         ds = SaleReturnDetailDataAccess.GetAction("sp_SaleReturnDetail_GetAll", Nothing)
         If (ds IsNot Nothing) Then
             For Each dr In ds.Tables(0).Rows
@@ -73,10 +73,10 @@ Public Class SaleReturnDetailBus
     ''' </summary>
     Public Shared Function ListBySaleReturnID(ByVal SaleReturnID As String) As DataTable
         Dim ar As New ArrayList, ds As DataSet
-        go = "sp_SaleReturnDetail_ListBySaleReturnID"
-        gp = New SaleReturnDetailEntity
-        gp.SaleReturnID = SaleReturnID
-        ds = SaleReturnDetailDataAccess.GetAction(go, gp)
+        strAction = "sp_SaleReturnDetail_ListBySaleReturnID"
+        objEntity = New SaleReturnDetailEntity
+        objEntity.SaleReturnID = SaleReturnID
+        ds = SaleReturnDetailDataAccess.GetAction(strAction, objEntity)
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
         End If
@@ -88,10 +88,10 @@ Public Class SaleReturnDetailBus
     ''' Tables(0) throws.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID As String) As SaleReturnDetailEntity
-        gp = New SaleReturnDetailEntity
-        gp.ID = ID
+        objEntity = New SaleReturnDetailEntity
+        objEntity.ID = ID
         Dim ds As DataSet
-        ds = SaleReturnDetailDataAccess.GetAction("sp_SaleReturnDetail_GetItemByKey", gp)
+        ds = SaleReturnDetailDataAccess.GetAction("sp_SaleReturnDetail_GetItemByKey", objEntity)
         If ds IsNot Nothing AndAlso ds.Tables(0).Rows.Count > 0 Then
             Return New SaleReturnDetailEntity(ds.Tables(0).Rows(0))
         End If
@@ -101,28 +101,28 @@ Public Class SaleReturnDetailBus
     ''' Always returns 1. Insert, update, save and delete all ignore the returned set.
     ''' </summary>
     Public Shared Function AddNew(ByVal obj As SaleReturnDetailEntity) As Integer
-        go = "sp_SaleReturnDetail_Insert"
+        strAction = "sp_SaleReturnDetail_Insert"
         Dim ds As DataSet
-        ds = SaleReturnDetailDataAccess.GetAction(go, obj)
+        ds = SaleReturnDetailDataAccess.GetAction(strAction, obj)
 
         Return 1
     End Function
     Public Shared Function Update(ByVal obj As SaleReturnDetailEntity) As Integer
-        go = "sp_SaleReturnDetail_Update"
+        strAction = "sp_SaleReturnDetail_Update"
         Dim ds As DataSet
-        ds = SaleReturnDetailDataAccess.GetAction(go, obj)
+        ds = SaleReturnDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Save(ByVal obj As SaleReturnDetailEntity) As Integer
-        go = "sp_SaleReturnDetail_Save"
+        strAction = "sp_SaleReturnDetail_Save"
         Dim ds As DataSet
-        ds = SaleReturnDetailDataAccess.GetAction(go, obj)
+        ds = SaleReturnDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
     Public Shared Function Delete(ByVal obj As SaleReturnDetailEntity) As Integer
-        go = "sp_SaleReturnDetail_Delete"
+        strAction = "sp_SaleReturnDetail_Delete"
         Dim ds As DataSet
-        ds = SaleReturnDetailDataAccess.GetAction(go, obj)
+        ds = SaleReturnDetailDataAccess.GetAction(strAction, obj)
         Return 1
     End Function
 
