@@ -4,7 +4,7 @@ Public Class ExportBus
     ''' <summary>
     ''' Shared by all callers. Methods that build a parameter entity overwrite it on every call.
     ''' </summary>
-    Private Shared ex As ExportEntity
+    Private Shared objEntity As ExportEntity
     ''' <summary>
     ''' Shared procedure name. Each method assigns it before the call it makes.
     ''' </summary>
@@ -144,10 +144,10 @@ Public Class ExportBus
     ''' Nothing when there is none.
     ''' </summary>
     Public Shared Function GetItemByKey(ByVal ID As String) As ExportEntity
-        ex = New ExportEntity
-        ex.ID = ID
+        objEntity = New ExportEntity
+        objEntity.ID = ID
 
-        Dim _ds As DataSet = ExportDataAccess.GetAction("GetItemBy_key_ExportSTD", ex)
+        Dim _ds As DataSet = ExportDataAccess.GetAction("GetItemBy_key_ExportSTD", objEntity)
 
         If _ds IsNot Nothing AndAlso _ds.Tables(0).Rows.Count > 0 Then
             Return New ExportEntity(_ds.Tables(0).Rows(0))
@@ -221,11 +221,11 @@ Public Class ExportBus
     Public Shared Function UpdateStatus(ByVal ID As String, ByVal Status As Object) As Integer
         strSQL = "UpdateStatusExportSTD"
 
-        ex = New ExportEntity
-        ex.ID = ID
-        ex.Status = Status
+        objEntity = New ExportEntity
+        objEntity.ID = ID
+        objEntity.Status = Status
 
-        ExportDataAccess.GetAction("UpdateStatusExportSTD", ex)
+        ExportDataAccess.GetAction("UpdateStatusExportSTD", objEntity)
 
         Return 1
     End Function
@@ -544,11 +544,11 @@ Public Class ExportBus
     Public Shared Function UpdateStatusByRootID(ByVal rootID As String, ByVal Status As Object) As Integer
         strSQL = "UpStatexbyRootID"
 
-        ex = New ExportEntity
-        ex.RootID = rootID
-        ex.Status = Status
+        objEntity = New ExportEntity
+        objEntity.RootID = rootID
+        objEntity.Status = Status
 
-        ExportDataAccess.GetAction("UpStatexbyRootID", ex)
+        ExportDataAccess.GetAction("UpStatexbyRootID", objEntity)
 
         Return 1
     End Function

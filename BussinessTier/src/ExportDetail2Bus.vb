@@ -6,7 +6,7 @@ Imports EntityTier
 ''' ExportDetail2DataAccess and map the rows to ExportDetail2Entity.
 ''' </summary>
 Public Class ExportDetail2Bus
-    Private Shared ex As ExportDetail2Entity
+    Private Shared objEntity As ExportDetail2Entity
     Private Shared strSQL As String = String.Empty
 
 
@@ -71,10 +71,10 @@ Public Class ExportDetail2Bus
         strSQL = "FSFI_ListByExportDetailID"
 
         ' Only exportDetailID is set on the entity sent to the procedure.
-        ex = New ExportDetail2Entity
-        ex.exportDetailID = ExportDetailID
+        objEntity = New ExportDetail2Entity
+        objEntity.exportDetailID = ExportDetailID
 
-        Dim ds As DataSet = ExportDetail2DataAccess.GetAction(strSQL, ex)
+        Dim ds As DataSet = ExportDetail2DataAccess.GetAction(strSQL, objEntity)
 
         If ds IsNot Nothing AndAlso ds.Tables.Count > 0 Then
             Return ds.Tables(0)
@@ -83,10 +83,10 @@ Public Class ExportDetail2Bus
         Return Nothing
     End Function
     Public Shared Function GetItemByKey(ByVal ID As String) As ExportDetail2Entity
-        ex = New ExportDetail2Entity
-        ex.ID = ID
+        objEntity = New ExportDetail2Entity
+        objEntity.ID = ID
 
-        Dim _ds As DataSet = ExportDetail2DataAccess.GetAction("GetItemBy_key_ExportSTD", ex)
+        Dim _ds As DataSet = ExportDetail2DataAccess.GetAction("GetItemBy_key_ExportSTD", objEntity)
 
         If _ds IsNot Nothing AndAlso _ds.Tables(0).Rows.Count > 0 Then
             Return New ExportDetail2Entity(_ds.Tables(0).Rows(0))

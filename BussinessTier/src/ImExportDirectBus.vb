@@ -14,17 +14,17 @@ Public Class HistoryVoucherBus
     ''' <param name="year"></param>
     ''' <returns> tùy thuộc vào từng mục đích hiển thị mà chỉnh sữa hàm</returns>
     ''' <remarks>2 kết quả ListAllHisroty là DataTable: dự thảo và  ListHisroty lịch sử </remarks>
-    Private Shared ds As String = String.Empty
+    Private Shared strAction As String = String.Empty
     'ImportRequest
     Public Shared Function ListAll(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListAll
+            strAction = myConst.HistoryVoucher.ListAll
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
             ' Only the first table of the DataSet is returned. Any further result sets the
             ' procedure produces are dropped.
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -43,11 +43,11 @@ Public Class HistoryVoucherBus
     'ImportRequest
     Public Shared Function ListReceipt(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListReceipt
+            strAction = myConst.HistoryVoucher.ListReceipt
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -58,11 +58,11 @@ Public Class HistoryVoucherBus
     End Function
      Public Shared Function ListPayment(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListPayment
+            strAction = myConst.HistoryVoucher.ListPayment
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -81,11 +81,11 @@ Public Class HistoryVoucherBus
     'ImportRequest
     Public Shared Function ListImport(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListImport
+            strAction = myConst.HistoryVoucher.ListImport
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -104,11 +104,11 @@ Public Class HistoryVoucherBus
     'ImportRequest
     Public Shared Function ListExport(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListExport
+            strAction = myConst.HistoryVoucher.ListExport
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -120,11 +120,11 @@ Public Class HistoryVoucherBus
   'ListOrder
     Public Shared Function ListOrder(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListOrder
+            strAction = myConst.HistoryVoucher.ListOrder
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -135,11 +135,11 @@ Public Class HistoryVoucherBus
     End Function
 Public Shared Function ListAddDebitVendor(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListAddDebitVendor
+            strAction = myConst.HistoryVoucher.ListAddDebitVendor
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -150,11 +150,11 @@ Public Shared Function ListAddDebitVendor(ByVal month As Integer, ByVal year As 
     End Function
  Public Shared Function ListAddDebitCustomer(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListAddDebitCustomer
+            strAction = myConst.HistoryVoucher.ListAddDebitCustomer
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -165,11 +165,11 @@ Public Shared Function ListAddDebitVendor(ByVal month As Integer, ByVal year As 
     End Function
  Public Shared Function ListSaleReturn(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListSaleReturn
+            strAction = myConst.HistoryVoucher.ListSaleReturn
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -180,11 +180,11 @@ Public Shared Function ListAddDebitVendor(ByVal month As Integer, ByVal year As 
     End Function
  Public Shared Function ListExportVendor(ByVal month As Integer, ByVal year As Integer) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListExportVendor
+            strAction = myConst.HistoryVoucher.ListExportVendor
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Month, month))
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.Year, year))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
@@ -196,13 +196,13 @@ Public Shared Function ListAddDebitVendor(ByVal month As Integer, ByVal year As 
 'ListVoucher
     Public Shared Function ListVoucherModifyByRootID_TableName(ByVal rootID As String, ByVal tableName As String) As DataTable
         Try
-            ds = myConst.HistoryVoucher.ListVoucherModifyByRootID_TableName
+            strAction = myConst.HistoryVoucher.ListVoucherModifyByRootID_TableName
             Dim arrParam As New ArrayList
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.RootID, rootID))
             ' The table name is sent as an ordinary parameter value; this method does not
             ' check it against any list.
             arrParam.Add(New SqlParamValueEntity(myConst.SqlParamvalue.tableName, tableName))
-            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(ds, arrParam)
+            Dim dst As DataSet = HistoryVoucherDataAccess.GetActionByAr(strAction, arrParam)
             If Not dst Is Nothing Then
                 Return dst.Tables(0)
             End If
