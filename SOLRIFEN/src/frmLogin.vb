@@ -66,8 +66,8 @@ Public Class frmLogin
                     Dim objUserItem As UserEntity = UserBus.GetItemByKey(txtUser.Text)
                     If EmployeeBus.GetItemByKey(objUserItem.userID) Is Nothing Then
                         Dim objEmp As New EmployeeEntity
-                        CType(objEmp, BaseEntity).ID = objUserItem.userID.ToUpper
-                        CType(objEmp, BaseEntity).Name = objUserItem.userName
+                        objEmp.ID = objUserItem.userID.ToUpper
+                        objEmp.Name = objUserItem.userName
                         EmployeeBus.Save(objEmp)
                     End If
                 End If
@@ -87,8 +87,8 @@ Public Class frmLogin
             Else
                 mShowMessage("", "", "Lưu ý: người dùng này chưa thuộc về cửa hàng nào", mStrCaptionMessage)
             End If
-            Dim frmLogin As New frmMain(txtUser.Text, txtPass.Text)
-            frmLogin.ShowDialog()
+            Dim frm As New frmMain(txtUser.Text, txtPass.Text)
+            frm.ShowDialog()
             Me.Close()
         Catch ex As Exception
             MsgBox(ex.ToString)
