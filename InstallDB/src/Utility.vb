@@ -39,7 +39,7 @@ Public Class Utility
     Private mCryptoService As SymmetricAlgorithm
     Private mEncryptor As ICryptoTransform
     Private mDecryptor As ICryptoTransform
-    Dim DES As New TripleDESCryptoServiceProvider
+    Dim tripleDes As New TripleDESCryptoServiceProvider
     Dim MD5 As New MD5CryptoServiceProvider
     Public Shared mstrLang As String = "VN"
 
@@ -78,18 +78,18 @@ Public Class Utility
 
     Public Function EncryptMD5(ByVal str As String, Optional ByVal key As String = "") As Object
 
-        DES.Key = MD5Hash(key)
-        DES.Mode = CipherMode.ECB
+        tripleDes.Key = MD5Hash(key)
+        tripleDes.Mode = CipherMode.ECB
         Dim Buffer As Byte() = Encoding.ASCII.GetBytes(str)
 
-        Return Convert.ToBase64String(DES.CreateEncryptor().TransformFinalBlock(Buffer, 0, Buffer.Length))
+        Return Convert.ToBase64String(tripleDes.CreateEncryptor().TransformFinalBlock(Buffer, 0, Buffer.Length))
 
     End Function
 
     Public Function DecryptMD5(ByVal str As String, Optional ByVal key As String = "") As Object
         Try
-            DES.Key = MD5Hash(key)
-            DES.Mode = CipherMode.ECB
+            tripleDes.Key = MD5Hash(key)
+            tripleDes.Mode = CipherMode.ECB
             Dim Buffer As Byte()
             Try
                 Buffer = Convert.FromBase64String(str)
@@ -97,7 +97,7 @@ Public Class Utility
                 Return "0"
             End Try
 
-            Return Encoding.ASCII.GetString(DES.CreateDecryptor().TransformFinalBlock(Buffer, 0, Buffer.Length))
+            Return Encoding.ASCII.GetString(tripleDes.CreateDecryptor().TransformFinalBlock(Buffer, 0, Buffer.Length))
 
         Catch ex As Exception
 
@@ -172,17 +172,17 @@ Public Class Utility
     Public Function GetLegalKey(ByVal Key As String) As Byte()
         Dim sTemp As String = Key
         If mCryptoService.LegalKeySizes.Length > 0 Then
-            Dim moreSize As Integer = mCryptoService.LegalKeySizes(0).MinSize
+            Dim lessSize As Integer = mCryptoService.LegalKeySizes(0).MinSize
             ' key sizes are in bits
             If sTemp.Length * 8 > mCryptoService.LegalKeySizes(0).MaxSize Then
                 sTemp = sTemp.Substring(0, CInt(mCryptoService.LegalKeySizes(0).MaxSize / 8))
-            ElseIf sTemp.Length * 8 < moreSize Then
+            ElseIf sTemp.Length * 8 < lessSize Then
                 If mCryptoService.LegalKeySizes(0).SkipSize = 0 Then
-                    sTemp = sTemp.PadRight(CInt(moreSize / 8), " "c)
+                    sTemp = sTemp.PadRight(CInt(lessSize / 8), " "c)
                 Else
-                    Do While sTemp.Length * 8 > moreSize
-                        moreSize += mCryptoService.LegalKeySizes(0).SkipSize
-                        sTemp = sTemp.PadRight(CInt(moreSize / 8), " "c)
+                    Do While sTemp.Length * 8 > lessSize
+                        lessSize += mCryptoService.LegalKeySizes(0).SkipSize
+                        sTemp = sTemp.PadRight(CInt(lessSize / 8), " "c)
                     Loop
                 End If
             End If
