@@ -410,38 +410,38 @@ Public Module mInit
                 Return CType(_srtT, Double)
             End If
         End If
-        Dim lenP2 As Double
+        Dim fractionPart As Double
         If _srtT.Substring(_index + 1).Length = 1 Then
             donVi = 10
-            lenP2 = CType(_srtT.Substring(_index + 1), Double) / donVi
+            fractionPart = CType(_srtT.Substring(_index + 1), Double) / donVi
         ElseIf _srtT.Substring(_index + 1).Length = 2 Then
             donVi = 100
-            lenP2 = CType(_srtT.Substring(_index + 1), Double) / donVi
+            fractionPart = CType(_srtT.Substring(_index + 1), Double) / donVi
         ElseIf _srtT.Substring(_index + 1).Length = 3 Then
             donVi = 1000
-            lenP2 = CType(_srtT.Substring(_index + 1), Double) / donVi
+            fractionPart = CType(_srtT.Substring(_index + 1), Double) / donVi
         ElseIf _srtT.Substring(_index + 1).Length = 4 Then
             donVi = 10000
-            lenP2 = CType(_srtT.Substring(_index + 1), Double) / donVi
+            fractionPart = CType(_srtT.Substring(_index + 1), Double) / donVi
         ElseIf _srtT.Substring(_index + 1).Length = 5 Then
             donVi = 100000
-            lenP2 = CType(_srtT.Substring(_index + 1), Double) / donVi
+            fractionPart = CType(_srtT.Substring(_index + 1), Double) / donVi
         ElseIf _srtT.Substring(_index + 1).Length > 5 Then
             donVi = Math.Pow(10, _srtT.Substring(_index + 1).Length)
-            lenP2 = CType(_srtT.Substring(_index + 1), Double) / donVi
+            fractionPart = CType(_srtT.Substring(_index + 1), Double) / donVi
         Else
-            lenP2 = 0
+            fractionPart = 0
         End If
-        Dim lenP1 As Double
+        Dim integerPart As Double
         If _index = 0 Then
-            lenP1 = 0
+            integerPart = 0
         Else
-            lenP1 = CType(_srtT.Substring(0, _index), Double)
+            integerPart = CType(_srtT.Substring(0, _index), Double)
         End If
         If strObj.ToString.IndexOf("-") >= 0 Then
-            Return (lenP1 + lenP2) * -1
+            Return (integerPart + fractionPart) * -1
         End If
-        Return lenP1 + lenP2
+        Return integerPart + fractionPart
     End Function
 
     ''' <summary>
@@ -603,12 +603,9 @@ Public Module mInit
         ' December is handled separately because month + 1 would be 13, which the Date constructor
         ' rejects.
         If month = 12 Then
-            Dim daply As Date = New Date(year, month, 31)
-            Return daply
+            Return New Date(year, month, 31)
         End If
-        Dim daplyT As Date = New Date(year, month + 1, 1)
-        Dim daply2 As Date = daplyT
-        Return daply2.AddDays(-1)
+        Return New Date(year, month + 1, 1).AddDays(-1)
 
     End Function
 
@@ -728,13 +725,13 @@ Public Module mInit
 
             Dim sum1 As Integer = 0
             Dim sum2 As Integer = 0
-            Dim checkDigit As Long = 0
+            Dim sum As Long = 0
             ' The first nine digits are weighted 31, 29, 23, 19, 17, 13, 7, 5, 3, and the tenth
             ' digit must equal 10 minus the weighted sum mod 11. Example: 1234567893 sums to 513,
             ' and 513 mod 11 = 7, so 10 - 7 = 3 and the code passes. A remainder of 0 calls for
             ' 10, which no single digit matches, so such codes always fail.
-            checkDigit = 31 * a1 + 29 * a2 + 23 * a3 + 19 * a4 + 17 * a5 + 13 * a6 + 7 * a7 + 5 * a8 + 3 * a9
-            If a10 <> (10 - checkDigit Mod 11) Then
+            sum = 31 * a1 + 29 * a2 + 23 * a3 + 19 * a4 + 17 * a5 + 13 * a6 + 7 * a7 + 5 * a8 + 3 * a9
+            If a10 <> (10 - sum Mod 11) Then
                 Return False
             End If
 

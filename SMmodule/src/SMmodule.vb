@@ -1010,41 +1010,41 @@ Public Module SMmodule
                 Return CType(strDouble, Double)
             End If
         End If
-        Dim double_3 As Double
-        Dim double_1 As Double
+        Dim fractionPart As Double
+        Dim integerPart As Double
         ' The fractional digits are divided by the power of ten of their count. Example:
         ' "1.234,56" becomes 1234 + 56 / 100 = 1234.56.
         If strDouble.Substring(indexDecimal + 1).Length = 1 Then
             decimalStand = 10 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length = 2 Then
             decimalStand = 100 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length = 3 Then
             decimalStand = 1000 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length = 4 Then
             decimalStand = 10000 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length = 5 Then
             decimalStand = 100000 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length > 5 Then
             decimalStand = Math.Pow(10, strDouble.Substring(indexDecimal + 1).Length)
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         Else
-            double_3 = 0
+            fractionPart = 0
         End If
         ' A leading decimal mark, as in ",5", gives 0 + 0.5.
         If indexDecimal = 0 Then
-            double_1 = 0
+            integerPart = 0
         Else
-            double_1 = CType(strDouble.Substring(0, indexDecimal), Double)
+            integerPart = CType(strDouble.Substring(0, indexDecimal), Double)
         End If
         If strObj.ToString.IndexOf("-") >= 0 Then
-            Return (double_1 + double_3) * -1
+            Return (integerPart + fractionPart) * -1
         End If
-        Return (double_1 + double_3)
+        Return (integerPart + fractionPart)
     End Function
     ''' -----------------------------------------------------------------------------
     ''' <summary>
