@@ -80,10 +80,9 @@ Public Module DynamicMenu
         End Sub
 
         Public Sub LoadMenuStrip(ByVal objMenuStrip As MenuStrip, ByVal objToolStrip As ToolStrip, ByVal user As String, ByVal lang As String)
-            Dim objDynMenu As DynMenu = Me
             ' This must run before the loop below, because AddSubMenuItems filters the rows it
             ' loads.
-            objDynMenu.LoadMenuItems(user)
+            LoadMenuItems(user)
             objMenuStrip.Items.Clear()
             DynamicMenu.currentMenuStrip = objMenuStrip
             objToolStrip.Items.Clear()
@@ -119,13 +118,13 @@ Public Module DynamicMenu
             Dim oDtlTable As DataTable = ds.Tables(0)
 
             For Each row As DataRow In oDtlTable.Rows
-                Dim strLang As String = row.Item(textColumn).ToString
-                Dim ToolStripMenuItemobj As New ToolStripMenuItem(strLang)
+                Dim itemText As String = row.Item(textColumn).ToString
+                Dim ToolStripMenuItemobj As New ToolStripMenuItem(itemText)
                 ToolStripMenuItemobj.Name = row.Item(codeColumn).ToString
                 ToolStripMenuItemobj.Tag = row.Item(functionColumn).ToString
                 AddHandler ToolStripMenuItemobj.Click, AddressOf subMenuClick
                 objMenuStrip.Items.Add(ToolStripMenuItemobj)
-                objDynMenu.AddSubMenuItems(CType(ToolStripMenuItemobj, ToolStripItem), row.Item(codeColumn).ToString, user)
+                AddSubMenuItems(ToolStripMenuItemobj, row.Item(codeColumn).ToString, user)
             Next
 
         End Sub
@@ -138,7 +137,7 @@ Public Module DynamicMenu
             Dim menuItm As ToolStripMenuItem
             menuItm = mnuItem
             Dim dtr() As DataRow
-            Dim lang As String
+            Dim itemText As String
 
             If user.ToLower = "sa" Then
                 ' Doubling single quotes keeps a quote inside the value from ending the
@@ -152,19 +151,19 @@ Public Module DynamicMenu
             End If
 
             For Each drw As DataRow In dtr
-                lang = drw.Item(textColumn).ToString
+                itemText = drw.Item(textColumn).ToString
 
 
                 ' A text of "-" becomes a separator, with no click handler and no children.
-                If lang = "-" Then
-                    menuItm.DropDownItems.Add(lang)
+                If itemText = "-" Then
+                    menuItm.DropDownItems.Add(itemText)
                 Else
-                    Dim ToolStripMenuItemobj As New ToolStripMenuItem(lang)
+                    Dim ToolStripMenuItemobj As New ToolStripMenuItem(itemText)
                     ToolStripMenuItemobj.Name = drw.Item(codeColumn).ToString
                     ToolStripMenuItemobj.Tag = drw.Item(functionColumn).ToString
                     AddHandler ToolStripMenuItemobj.Click, AddressOf subMenuClick
                     menuItm.DropDownItems.Add(ToolStripMenuItemobj)
-                    AddSubMenuItems(CType(ToolStripMenuItemobj, ToolStripItem), drw.Item(codeColumn).ToString, user)
+                    AddSubMenuItems(ToolStripMenuItemobj, drw.Item(codeColumn).ToString, user)
                 End If
 
             Next

@@ -76,7 +76,7 @@ Public Class ToolBar
             AddHandler tsbtnButton.Click, AddressOf subButtonClick
             ' Adding the string "-" creates a separator, so a separator precedes every button.
             ts.Items.Add("-")
-            ts.Items.Add(CType(tsbtnButton, ToolStripItem))
+            ts.Items.Add(tsbtnButton)
         Loop
         Finally
         If sdrReader IsNot Nothing Then sdrReader.Close()
