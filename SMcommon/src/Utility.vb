@@ -204,8 +204,8 @@ Public Class Utility
 
         doc.XmlResolver = Nothing
         doc.Load(Application.StartupPath + strPath)
-        Dim nodeName As XmlNodeList = doc.DocumentElement.ChildNodes
-        For Each nodeResource In nodeName
+        Dim nodeList As XmlNodeList = doc.DocumentElement.ChildNodes
+        For Each nodeResource In nodeList
             Dim ctrName As String = nodeResource.Name
             If ctrName.ToUpper = name.ToUpper Then
                 value = nodeResource.InnerText
