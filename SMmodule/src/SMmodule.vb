@@ -155,11 +155,9 @@ Public Module SMmodule
             aryChildNodeList = xmlDoc.SelectNodes("AppInfos")
             For Each Childnode In aryChildNodeList
                 For Each node As Xml.XmlNode In Childnode.ChildNodes
-                    Dim tam As String
-                    tam = node.Name
                     ' Element names are matched case-insensitively, and unknown elements are
                     ' ignored.
-                    Select Case tam.ToUpper
+                    Select Case node.Name.ToUpper
                         Case "MDECIMAL"
                             mChrDecimal = node.InnerText
                         Case "MDIGITGROUP"
@@ -840,17 +838,17 @@ Public Module SMmodule
                     End If
                     strFirst = strFirst.Substring(0, Len(strFirst) - 3)
                 End While
-                If CInt(arrStr.Length - 1) > 0 And etc > 0 And Len(strFirst) > 0 Then
+                If arrStr.Length - 1 > 0 And etc > 0 And Len(strFirst) > 0 Then
                     ' The fraction is padded with zeros and then cut to etc digits, so it is
                     ' truncated, not rounded. Example: 3.14159 with etc = 2 gives "3,14", and 2.5
                     ' with etc = 3 gives "2,500". At most the fraction's own length plus eleven
                     ' digits can come out.
                     strAbs = strFirst & strTemp & mChrDecimal & Microsoft.VisualBasic.Left(arrStr(1) & "00000000000", etc)
-                ElseIf CInt(arrStr.Length - 1) > 0 And etc > 0 And Len(strFirst) = 0 Then
+                ElseIf arrStr.Length - 1 > 0 And etc > 0 And Len(strFirst) = 0 Then
                     strAbs = Microsoft.VisualBasic.Right(strTemp, Len(strTemp) - 1) & mChrDecimal & Microsoft.VisualBasic.Left(arrStr(1) & "00000000000", etc)
-                ElseIf CInt(arrStr.Length - 1) > 0 And etc = 0 And Len(strFirst) > 0 Then
+                ElseIf arrStr.Length - 1 > 0 And etc = 0 And Len(strFirst) > 0 Then
                     strAbs = strFirst & strTemp
-                ElseIf CInt(arrStr.Length - 1) > 0 And etc = 0 And Len(strFirst) = 0 Then
+                ElseIf arrStr.Length - 1 > 0 And etc = 0 And Len(strFirst) = 0 Then
                     strAbs = Microsoft.VisualBasic.Right(strTemp, Len(strTemp) - 1)
                 End If
 
@@ -1230,9 +1228,7 @@ Public Module SMmodule
         Return dt.ToString("MM/dd/yyyy")
     End Function
     Public Function myyMM(ByVal _date As Date) As String
-        Dim kq As String = String.Empty
-        kq = _date.ToString("yy-MM")
-        Return kq
+        Return _date.ToString("yy-MM")
     End Function
     Public Sub mShowReportViewer(ByVal rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, Optional ByVal typePrintout As String = "screen", Optional ByVal frmViewer As Form = Nothing)
         Try
@@ -1837,11 +1833,9 @@ Public Module SMmodule
         Return TheName
     End Function
     Public Function roundd(ByVal dec As Decimal)
-        Dim roundd1 As Decimal
-        roundd1 = dec
         ' Rounds up to two decimals toward positive infinity, so 1.231 gives 1.24 and -1.239 gives
         ' -1.23.
-        roundd = (Decimal.Ceiling(roundd1 * 100)) / 100
+        roundd = (Decimal.Ceiling(dec * 100)) / 100
         Return roundd
     End Function
 End Module
