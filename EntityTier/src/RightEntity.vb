@@ -9,8 +9,7 @@ Public Class RightEntity
     Private _IsPrint1 As Boolean = False
     Private _value As Integer
     ''' <summary>
-    ''' These bit values must match the literals subtracted in the constructor, which does not read
-    ''' these fields.
+    ''' The bit value of each flag. The constructor takes them off the value it is given.
     ''' </summary>
     Private _addValue As Integer = 1
     Private _deleteValue As Integer = 2
@@ -38,16 +37,16 @@ Public Class RightEntity
         Dim temp_Value As Integer = value
         ' Every positive remainder matches one branch and shrinks, so the loop always ends.
         While (temp_Value > 0)
-            If (temp_Value >= 8) Then
+            If (temp_Value >= _printValue) Then
                 _IsPrint1 = True
-                temp_Value = temp_Value - 8
-            ElseIf (temp_Value >= 4) Then
+                temp_Value = temp_Value - _printValue
+            ElseIf (temp_Value >= _editValue) Then
                 _IsEdit1 = True
-                temp_Value = temp_Value - 4
-            ElseIf (temp_Value >= 2) Then
+                temp_Value = temp_Value - _editValue
+            ElseIf (temp_Value >= _deleteValue) Then
                 _IsDelete1 = True
-                temp_Value = temp_Value - 2
-            ElseIf (temp_Value = 1) Then
+                temp_Value = temp_Value - _deleteValue
+            ElseIf (temp_Value = _addValue) Then
                 _IsAdd1 = True
                 temp_Value = 0
             End If
