@@ -155,11 +155,9 @@ Public Module SMmodule
             aryChildNodeList = xmlDoc.SelectNodes("AppInfos")
             For Each Childnode In aryChildNodeList
                 For Each node As Xml.XmlNode In Childnode.ChildNodes
-                    Dim tam As String
-                    tam = node.Name
                     ' Element names are matched case-insensitively, and unknown elements are
                     ' ignored.
-                    Select Case tam.ToUpper
+                    Select Case node.Name.ToUpper
                         Case "MDECIMAL"
                             mChrDecimal = node.InnerText
                         Case "MDIGITGROUP"
@@ -840,17 +838,17 @@ Public Module SMmodule
                     End If
                     strFirst = strFirst.Substring(0, Len(strFirst) - 3)
                 End While
-                If CInt(arrStr.Length - 1) > 0 And etc > 0 And Len(strFirst) > 0 Then
+                If arrStr.Length - 1 > 0 And etc > 0 And Len(strFirst) > 0 Then
                     ' The fraction is padded with zeros and then cut to etc digits, so it is
                     ' truncated, not rounded. Example: 3.14159 with etc = 2 gives "3,14", and 2.5
                     ' with etc = 3 gives "2,500". At most the fraction's own length plus eleven
                     ' digits can come out.
                     strAbs = strFirst & strTemp & mChrDecimal & Microsoft.VisualBasic.Left(arrStr(1) & "00000000000", etc)
-                ElseIf CInt(arrStr.Length - 1) > 0 And etc > 0 And Len(strFirst) = 0 Then
+                ElseIf arrStr.Length - 1 > 0 And etc > 0 And Len(strFirst) = 0 Then
                     strAbs = Microsoft.VisualBasic.Right(strTemp, Len(strTemp) - 1) & mChrDecimal & Microsoft.VisualBasic.Left(arrStr(1) & "00000000000", etc)
-                ElseIf CInt(arrStr.Length - 1) > 0 And etc = 0 And Len(strFirst) > 0 Then
+                ElseIf arrStr.Length - 1 > 0 And etc = 0 And Len(strFirst) > 0 Then
                     strAbs = strFirst & strTemp
-                ElseIf CInt(arrStr.Length - 1) > 0 And etc = 0 And Len(strFirst) = 0 Then
+                ElseIf arrStr.Length - 1 > 0 And etc = 0 And Len(strFirst) = 0 Then
                     strAbs = Microsoft.VisualBasic.Right(strTemp, Len(strTemp) - 1)
                 End If
 
@@ -1010,41 +1008,41 @@ Public Module SMmodule
                 Return CType(strDouble, Double)
             End If
         End If
-        Dim double_3 As Double
-        Dim double_1 As Double
+        Dim fractionPart As Double
+        Dim integerPart As Double
         ' The fractional digits are divided by the power of ten of their count. Example:
         ' "1.234,56" becomes 1234 + 56 / 100 = 1234.56.
         If strDouble.Substring(indexDecimal + 1).Length = 1 Then
             decimalStand = 10 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length = 2 Then
             decimalStand = 100 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length = 3 Then
             decimalStand = 1000 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length = 4 Then
             decimalStand = 10000 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length = 5 Then
             decimalStand = 100000 * 1.0F
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         ElseIf strDouble.Substring(indexDecimal + 1).Length > 5 Then
             decimalStand = Math.Pow(10, strDouble.Substring(indexDecimal + 1).Length)
-            double_3 = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
+            fractionPart = CType(strDouble.Substring(indexDecimal + 1), Double) / decimalStand
         Else
-            double_3 = 0
+            fractionPart = 0
         End If
         ' A leading decimal mark, as in ",5", gives 0 + 0.5.
         If indexDecimal = 0 Then
-            double_1 = 0
+            integerPart = 0
         Else
-            double_1 = CType(strDouble.Substring(0, indexDecimal), Double)
+            integerPart = CType(strDouble.Substring(0, indexDecimal), Double)
         End If
         If strObj.ToString.IndexOf("-") >= 0 Then
-            Return (double_1 + double_3) * -1
+            Return (integerPart + fractionPart) * -1
         End If
-        Return (double_1 + double_3)
+        Return (integerPart + fractionPart)
     End Function
     ''' -----------------------------------------------------------------------------
     ''' <summary>
@@ -1230,9 +1228,7 @@ Public Module SMmodule
         Return dt.ToString("MM/dd/yyyy")
     End Function
     Public Function myyMM(ByVal _date As Date) As String
-        Dim kq As String = String.Empty
-        kq = _date.ToString("yy-MM")
-        Return kq
+        Return _date.ToString("yy-MM")
     End Function
     Public Sub mShowReportViewer(ByVal rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument, Optional ByVal typePrintout As String = "screen", Optional ByVal frmViewer As Form = Nothing)
         Try
@@ -1837,11 +1833,9 @@ Public Module SMmodule
         Return TheName
     End Function
     Public Function roundd(ByVal dec As Decimal)
-        Dim roundd1 As Decimal
-        roundd1 = dec
         ' Rounds up to two decimals toward positive infinity, so 1.231 gives 1.24 and -1.239 gives
         ' -1.23.
-        roundd = (Decimal.Ceiling(roundd1 * 100)) / 100
+        roundd = (Decimal.Ceiling(dec * 100)) / 100
         Return roundd
     End Function
 End Module
