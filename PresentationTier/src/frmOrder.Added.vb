@@ -94,7 +94,7 @@ Partial Public Class frmOrder
     End Sub
 
     ''' <summary>Editing an order starts with an empty line to type new lines in.</summary>
-    Private Sub ggr()
+    Private Sub AddEntryRow()
         If mDtbData IsNot Nothing Then AddRow()
     End Sub
 

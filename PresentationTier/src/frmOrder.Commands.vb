@@ -15,10 +15,10 @@ Partial Public Class frmOrder
     Dim gfp As String
     Dim gfq As String
     Dim gfr As String
-    Dim gfs As String
-    Dim gft As String    '-Used for add new invoice
-    Dim ggd As Date
-    Private Sub ggj()
+    Dim mNumberPrefix As String
+    Dim mStoreSign As String    '-Used for add new invoice
+    Dim mDefaultDate As Date
+    Private Sub ClearVoucher()
         txtAddress.Text = String.Empty
         txtDocument.Text = String.Empty
         txtReceiver.Text = String.Empty
@@ -30,8 +30,8 @@ Partial Public Class frmOrder
         txtDueTo.Text = String.Empty
         txtDateDueTo.Text = String.Empty
         chkIsDelivery.Checked = False
-        ' Resets the invoice date to ggd, and the exchange date follows it.
-        txtDat.Text = ggd
+        ' Resets the invoice date to mDefaultDate, and the exchange date follows it.
+        txtDat.Text = mDefaultDate
         txtDeliveryDate.Text = txtDat.Text
 
         lblSumAmount_value.Text = g.ax(736420043)
@@ -46,15 +46,15 @@ Partial Public Class frmOrder
             'Define pre status
             mStrAction = g.ax(736421666)
             'Set invoice default
-            ggj()
-            ' When mStoreID is empty, lblStoreName_value and gft keep their earlier values.
+            ClearVoucher()
+            ' When mStoreID is empty, lblStoreName_value and mStoreSign keep their earlier values.
             If mStoreID <> String.Empty Then
                 lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
                 ' Appending String.Empty makes a Nothing config value compare as an empty string.
                 If ConfigBus.GetItemByKey(g.ax(736421691)).Value & String.Empty = g.ax(736422086) Then
-                    gft = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty  '-Used for add new invoice
+                    mStoreSign = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty  '-Used for add new invoice
                 Else
-                    gft = String.Empty  '-Used for add new invoice
+                    mStoreSign = String.Empty  '-Used for add new invoice
                 End If
             End If
             mDtbData.Rows.Clear()
@@ -84,10 +84,10 @@ Partial Public Class frmOrder
             mSetIconButton(Me.btnCopy, 2)
             '----------------------------------------------------
             mStrOldNumber = OrderBus.GetNewNumberOrder(month, year, mStoreID)
-            ' The store-sign segment and its separator are added only when gft is non-empty. The
+            ' The store-sign segment and its separator are added only when mStoreSign is non-empty. The
             ' date part comes from txtDat, but the counter mStrOldNumber is requested for the form's
             ' month and year fields.
-            txtNumber.Text = gfs & g.ax(736421853) & IIf(gft = String.Empty, String.Empty, gft & g.ax(736421853)) & CDate(txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mStrOldNumber
+            txtNumber.Text = mNumberPrefix & g.ax(736421853) & IIf(mStoreSign = String.Empty, String.Empty, mStoreSign & g.ax(736421853)) & CDate(txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mStrOldNumber
             dgDetail.Refresh()
             txtDat.Focus()
             '----------------------------------------------------------------------------------------
@@ -95,7 +95,7 @@ Partial Public Class frmOrder
             mShowException(ex)
         End Try
     End Sub
-    Private Sub ggf(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
+    Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         Try
 
 
@@ -145,7 +145,7 @@ Partial Public Class frmOrder
                     mSetCaptionForButton(Me.btnCopy, gfq, gfr)
                     mSetIconButton(Me.btnCopy, 2)
                     '------------------------------------------------------
-                    ggr()
+                    AddEntryRow()
                     '----------------------------------------------------
                     txtDocument.Focus()
 
@@ -160,7 +160,7 @@ Partial Public Class frmOrder
                         End If
                         ' Lets the waiting form paint before the save work blocks the UI thread.
                         Application.DoEvents()
-                        ' If kwz returns False, nothing is saved and the form stays in its add or
+                        ' If mCheckInput returns False, nothing is saved and the form stays in its add or
                         ' edit state. The Finally block still hides the waiting form.
                         If mCheckInput() = False Then Exit Sub
                         mInsertDetail()
@@ -187,7 +187,7 @@ Partial Public Class frmOrder
         Catch ex As Exception : mShowException(ex)
         End Try
     End Sub
-    Private Sub ggg(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
 
 
         Try
@@ -226,7 +226,7 @@ Partial Public Class frmOrder
                     ' An empty list is marked by mIntPosition = -1 and cleared fields, and no order is
                     ' loaded.
                     mIntPosition = -1
-                    ggj()
+                    ClearVoucher()
 
                 End If
                 If mIntPosition >= 0 Then
@@ -239,7 +239,7 @@ Partial Public Class frmOrder
         Catch ex As Exception : mShowException(ex)
         End Try
     End Sub
-    Private Sub ggh(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' In view state this closes the form. In add or edit it drops the changes and reloads the
         ' current order.
         Select Case mStrAction.ToUpper
@@ -252,14 +252,14 @@ Partial Public Class frmOrder
                 mSetIconButton(Me.btnAdd, 1)
                 mSetCaptionForButton(Me.btnCopy, gfo, gfp)
                 mSetIconButton(Me.btnCopy, 1)
-                ggj()
+                ClearVoucher()
                 If mIntPosition >= 0 Then
                     LoadInfo(CType(mArrList(mIntPosition), OrderEntity).ID)
                 End If
                 mcheckButtonInport()
         End Select
     End Sub
-    Private Sub ggi(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPre.Click ' Back
+    Private Sub btnPre_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPre.Click ' Back
 
         ' Back never moves below index 0.
         If mIntPosition > 0 Then
@@ -268,7 +268,7 @@ Partial Public Class frmOrder
         End If
         mcheckButtonInport()
     End Sub
-    Private Sub ggj(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click ' Next
+    Private Sub btnNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnNext.Click ' Next
         ' With an empty list, mIntPosition = -1 and Count - 1 = -1, so Next does nothing.
         If mIntPosition < mArrList.Count - 1 Then
             mIntPosition = mIntPosition + 1
@@ -276,7 +276,7 @@ Partial Public Class frmOrder
         End If
         mcheckButtonInport()
     End Sub
-    Private Sub ggk(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopy.Click
+    Private Sub btnCopy_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopy.Click
 
 
         Dim closeDate As CloseDateEntity
@@ -308,14 +308,14 @@ Partial Public Class frmOrder
         mSetCaptionForButton(Me.btnCopy, gfq, gfr)
         mSetIconButton(Me.btnCopy, 2)
         mStrOldNumber = OrderBus.GetNewNumberOrder(month, year, mStoreID)
-        ' Same number layout as in Add, but gft keeps whatever value the last Add set.
-        txtNumber.Text = gfs & g.ax(736421853) & IIf(gft = String.Empty, String.Empty, gft & g.ax(736421853)) & CDate(txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mStrOldNumber
+        ' Same number layout as in Add, but mStoreSign keeps whatever value the last Add set.
+        txtNumber.Text = mNumberPrefix & g.ax(736421853) & IIf(mStoreSign = String.Empty, String.Empty, mStoreSign & g.ax(736421853)) & CDate(txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & mStrOldNumber
         txtDat.Focus()
     End Sub
-    Private Sub ggl(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
-        ggk()
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+        PrintOrder()
     End Sub
-    Private Sub ggk()
+    Private Sub PrintOrder()
         Dim reportName As String
         Dim printForm As frmPrintGeneral
         Dim reportTitle As String = g.ax(736400809)
@@ -325,18 +325,18 @@ Partial Public Class frmOrder
         printForm.MdiParent = Me.ParentForm
         mShowForm(printForm)
     End Sub
-    Private Sub ggm(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowCustomerList(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Dim menu As MenuEntity = MenuBus.GetItemByCommand(g.ax(736419993))
             Dim customerList As New frmCustomerList(menu.itemID)
             mShowFromDialog(customerList)
-            ggf(txtObjectID.Text)
+            ShowCustomer(txtObjectID.Text)
             txtObjectID.Focus()
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub ggf(ByVal strID As String)
+    Private Sub ShowCustomer(ByVal strID As String)
         Dim customer As CustomerEntity = CustomerBus.GetItemByKey(strID)
         If customer IsNot Nothing Then
             txtObjectName.Text = customer.Name
@@ -356,17 +356,17 @@ Partial Public Class frmOrder
             txtTaxCode.BackColor = mColorEnable
         End If
     End Sub
-    Private Sub ggn(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIsDelivery.CheckedChanged
+    Private Sub chkIsDelivery_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkIsDelivery.CheckedChanged
         ' Checking exchange clears close-invoice. Checking close-invoice does not clear exchange.
         If chkIsDelivery.Checked = True Then
             chkIsCancel.Checked = False
         End If
     End Sub
-    Private Sub ggo(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectDatePart(ByVal sender As Object, ByVal e As System.EventArgs)
         ' Selects the first two characters of the date text so they can be overtyped.
         txtDat.Select(0, 2)
     End Sub
-    Private Sub gge(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDat.KeyDown
+    Private Sub txtDat_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtDat.KeyDown
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -376,11 +376,11 @@ Partial Public Class frmOrder
         End If
 
     End Sub
-    Private Sub ggf(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub Unused_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
 
 
     End Sub
-    Private Sub ggg(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub GoToGrid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
 
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             dgDetail.Focus()
@@ -390,7 +390,7 @@ Partial Public Class frmOrder
         End If
 
     End Sub
-    Private Sub ggh(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEmployeeID.KeyDown
+    Private Sub txtEmployeeID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtEmployeeID.KeyDown
         If e.KeyCode = Keys.Enter Then
             e.SuppressKeyPress = True
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
@@ -404,13 +404,13 @@ Partial Public Class frmOrder
             Dim menu As MenuEntity = MenuBus.GetItemByCommand(g.ax(736427120))
             Dim employeeList As New frmEmployeeList(menu.itemID)
             mShowFromDialog(employeeList)
-            ggp(sender, e)
+            txtEmployeeID_Leave(sender, e)
         ElseIf e.KeyCode = Keys.F5 Then
             If mStrAction = g.ax(736423642) Then Exit Sub
-            ggp(sender, e)
+            txtEmployeeID_Leave(sender, e)
         End If
     End Sub
-    Private Sub ggp(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEmployeeID.Leave
+    Private Sub txtEmployeeID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtEmployeeID.Leave
         Try
             ' No lookup while the list is open or the form is in view state. Clearing the ID
             ' clears the name.
