@@ -59,14 +59,12 @@ Partial Public Class frmOrder
             End If
             mDtbData.Rows.Clear()
             '------------------------------------
-            Dim grid As UserCtr.DataGridView = Me.dgDetail
-            grid.ReadOnly = False
-            grid.AllowUserToAddRows = False
-            grid.Columns(colProductID.Name).ReadOnly = False
-            grid.Columns(colQuantity.Name).ReadOnly = False
-            grid.Columns(colProductName.Name).ReadOnly = True
-            grid.Columns(colNote.Name).ReadOnly = True
-            grid = Nothing
+            dgDetail.ReadOnly = False
+            dgDetail.AllowUserToAddRows = False
+            dgDetail.Columns(colProductID.Name).ReadOnly = False
+            dgDetail.Columns(colQuantity.Name).ReadOnly = False
+            dgDetail.Columns(colProductName.Name).ReadOnly = True
+            dgDetail.Columns(colNote.Name).ReadOnly = True
 
             Dim employee As EmployeeEntity = EmployeeBus.GetItemByKey(mUserID)
             If (employee IsNot Nothing) Then
@@ -123,14 +121,12 @@ Partial Public Class frmOrder
                     If OrderBus.IsInExport(strIDMaster) = True Then
                         mShowMessage(String.Empty, String.Empty, g.ax(736380188), mStrCaptionMessage)
                     End If
-                    Dim grid As UserCtr.DataGridView = Me.dgDetail
-                    grid.ReadOnly = False
-                    grid.AllowUserToAddRows = False
-                    grid.Columns(colProductID.Name).ReadOnly = False
-                    grid.Columns(colQuantity.Name).ReadOnly = False
-                    grid.Columns(colProductName.Name).ReadOnly = True
-                    grid.Columns(colNote.Name).ReadOnly = True
-                    grid = Nothing
+                    dgDetail.ReadOnly = False
+                    dgDetail.AllowUserToAddRows = False
+                    dgDetail.Columns(colProductID.Name).ReadOnly = False
+                    dgDetail.Columns(colQuantity.Name).ReadOnly = False
+                    dgDetail.Columns(colProductName.Name).ReadOnly = True
+                    dgDetail.Columns(colNote.Name).ReadOnly = True
 
                     ' A blank entry row is appended only when rows already exist, because
                     ' AllowUserToAddRows is off.
@@ -289,15 +285,13 @@ Partial Public Class frmOrder
         End If
         ' Duplicate works in the add state, so saving it creates a new order with a fresh number.
         mStrAction = g.ax(736421666)
-        Dim grid As UserCtr.DataGridView = Me.dgDetail
-        grid.ReadOnly = False
-        grid.AllowUserToAddRows = False
-        grid.Columns(colProductID.Name).ReadOnly = False
-        grid.Columns(colQuantity.Name).ReadOnly = False
+        dgDetail.ReadOnly = False
+        dgDetail.AllowUserToAddRows = False
+        dgDetail.Columns(colProductID.Name).ReadOnly = False
+        dgDetail.Columns(colQuantity.Name).ReadOnly = False
         ' Here the description column becomes editable, while add and edit lock it. colNote keeps
         ' whatever state it had before.
-        grid.Columns(colProductName.Name).ReadOnly = False
-        grid = Nothing
+        dgDetail.Columns(colProductName.Name).ReadOnly = False
         If mDtbData.Rows.Count > 0 Then mDtbData.Rows.Add(mDtbData.NewRow)
         'Gan lai trang thai cua form
         ChangeAction(mStrAction)
@@ -318,10 +312,9 @@ Partial Public Class frmOrder
     Private Sub PrintOrder()
         Dim reportName As String
         Dim printForm As frmPrintGeneral
-        Dim reportTitle As String = g.ax(736400809)
         reportName = g.ax(736400809)
         ' Prints the order held in strIDMaster. The report name and title use the same value.
-        printForm = New frmPrintGeneral(reportName, Me.strIDMaster, reportTitle, CType(txtDat.Text, Date))
+        printForm = New frmPrintGeneral(reportName, Me.strIDMaster, reportName, CType(txtDat.Text, Date))
         printForm.MdiParent = Me.ParentForm
         mShowForm(printForm)
     End Sub
@@ -422,9 +415,8 @@ Partial Public Class frmOrder
                 End If
                 Exit Sub
             End If
-            Dim creatorID As String = txtEmployeeID.Text
             ' If no employee matches, the name is cleared.
-            Dim creator As BaseEntity = EmployeeBus.GetItemByKey(creatorID)
+            Dim creator As BaseEntity = EmployeeBus.GetItemByKey(txtEmployeeID.Text)
             txtEmployeeName.Text = If(creator Is Nothing, String.Empty, creator.Name)
         Catch ex As Exception : mShowException(ex)
         End Try
