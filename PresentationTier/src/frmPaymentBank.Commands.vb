@@ -11,10 +11,10 @@ Partial Public Class frmPaymentBank
     Private hhu As String
     Private hhv As String
     Private hhw As String
-    Private hhx As Boolean
+    Private blnFilterLoaded As Boolean
 #End Region
 #Region "Control"
-    Private Sub hie(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv.SelectedIndexChanged
+    Private Sub lsv_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv.SelectedIndexChanged
         ' Selecting in the list has no effect unless hhl equals g.ax(736423642). This keeps a
         ' voucher being added or edited from being overwritten by LoadInfo.
         If Not strStatus = g.ax(736423642) Then
@@ -38,7 +38,7 @@ Partial Public Class frmPaymentBank
             LoadInfo(selectedID)
         End If
     End Sub
-    Private Sub hif(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         strStatus = g.ax(736421666)
         rdb_Click(sender, e)
         mSetAccessRight(strStatus)
@@ -59,7 +59,7 @@ Partial Public Class frmPaymentBank
         ' the listed month, year and store.
         Me.txtNumber.Text = strNumberPrefix & IIf(strStoreCode = String.Empty, String.Empty, strStoreCode & g.ax(736421853)) & Me.dtpDate.Value.ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & BussinessTier.PaymentBankBus.GetNewNumberPaymentBank(month, year, mStoreID)
     End Sub
-    Private Sub hig(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
+    Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         If strStatus = g.ax(736423642) Then
             If lsv.Items.Count = 0 Then
                 Return
@@ -88,8 +88,8 @@ Partial Public Class frmPaymentBank
             If Me.radOther.Checked Then
                 Me.txtObjectID.ReadOnly = True
             End If
-        ElseIf (strStatus = g.ax(736421666) Or strStatus = g.ax(736421660)) AndAlso kxg() Then
-            hig()
+        ElseIf (strStatus = g.ax(736421666) Or strStatus = g.ax(736421660)) AndAlso IsInputValid() Then
+            SaveVoucher()
             strStatus = g.ax(736423642)
             mSetAccessRight(strStatus)
             mSetCaptionForButton(Me.btnEdit, hhp, hhq)
@@ -99,7 +99,7 @@ Partial Public Class frmPaymentBank
             CalculateTotal()
         End If
     End Sub
-    Private Sub hih(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
         ' When hhl equals g.ax(736423642) this button closes the form. Otherwise it drops the
         ' unsaved input and reloads strID from storage.
         If strStatus.ToUpper = g.ax(736423642) Then
@@ -115,7 +115,7 @@ Partial Public Class frmPaymentBank
             mSetIconButton(Me.btnExit, 1)
         End If
     End Sub
-    Private Sub hii(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         If lsv.Items.Count = 0 Then
             Return
         End If
@@ -144,15 +144,15 @@ Partial Public Class frmPaymentBank
             Me.lblCount.Text = lsv.Items.Count & g.ax(736421655)
         End If
     End Sub
-    Private Sub hij(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         ' Printing needs a voucher chosen; with an empty strID nothing happens.
         If strID <> String.Empty Then
-            hif()
+            PrintVoucher()
         End If
     End Sub
 #End Region
 #Region "Function"
-    Private Sub hif()
+    Private Sub PrintVoucher()
         Dim reportKey As String = g.ax(736384088)
         Dim reportName As String
         reportName = g.ax(736384088)
@@ -160,7 +160,7 @@ Partial Public Class frmPaymentBank
         pt.MdiParent = Me.ParentForm
         mShowForm(pt)
     End Sub
-    Private Function kxg() As Boolean
+    Private Function IsInputValid() As Boolean
         ' A date with no close-date record is treated as open. Only an existing record with
         ' IsClosed set blocks the save.
         Dim entCloseDate As EntityTier.CloseDateEntity = BussinessTier.CloseDateBus.GetItemByKey(dtpDate.Value.Date)
@@ -201,7 +201,7 @@ Partial Public Class frmPaymentBank
 
         Return True
     End Function
-    Private Sub hig()
+    Private Sub SaveVoucher()
         Try
             If strStatus.ToUpper = g.ax(736421666) Then
                 Dim ent As New EntityTier.PaymentBankEntity
@@ -353,7 +353,7 @@ Partial Public Class frmPaymentBank
             mShowException(ex)
         End Try
     End Sub
-    Private Sub hie(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SelectNext_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Enter and Down move focus to the next control. SuppressKeyPress keeps the key from also
         ' reaching the current control.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
@@ -361,7 +361,7 @@ Partial Public Class frmPaymentBank
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
         End If
     End Sub
-    Private Sub hik(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged, dtpThang.ValueChanged
+    Private Sub Filter_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged, dtpThang.ValueChanged
         Dim selectedValue As String
         ' Index 0 of ComboBox3 sends an empty store value to the list load.
         If Me.cboStore.SelectedIndex = 0 Then
@@ -372,17 +372,17 @@ Partial Public Class frmPaymentBank
         mSetAccessRight(strStatus)
         ' The first call keeps any strID already set. Every later change of the filter clears it,
         ' so no voucher from another month or store stays selected.
-        If hhx = True Then
+        If blnFilterLoaded = True Then
             strID = String.Empty
         Else
-            hhx = True
+            blnFilterLoaded = True
         End If
         mResetInfo()
         Me.month = Me.dtpThang.Value.Month
         Me.year = Me.dtpThang.Value.Year
         DisplayList(Me.dtpThang.Value.Month, Me.dtpThang.Value.Year, selectedValue)
     End Sub
-    Private Sub hih()
+    Private Sub LoadVendorList()
         Try
 
             Dim ab As ArrayList
@@ -404,7 +404,7 @@ Partial Public Class frmPaymentBank
             mShowException(ex)
         End Try
     End Sub
-    Private Sub hii()
+    Private Sub LoadEmployeeList()
         Try
 
             Dim ab As ArrayList
@@ -425,7 +425,7 @@ Partial Public Class frmPaymentBank
             mShowException(ex)
         End Try
     End Sub
-    Private Sub hij()
+    Private Sub LoadCustomerList()
         Try
 
             Dim ab As ArrayList
@@ -446,7 +446,7 @@ Partial Public Class frmPaymentBank
             mShowException(ex)
         End Try
     End Sub
-    Private Sub hik()
+    Private Sub LoadBankList()
         Try
 
             Dim ab As ArrayList

@@ -33,26 +33,26 @@ Partial Public Class frmPaymentBank
                 Dim frm As New frmCustomerList(item.itemID)
                 mShowFromDialog(frm)
                 ' Reloading after the dialog closes picks up entries added or changed there.
-                Me.hij()
+                Me.LoadCustomerList()
             ElseIf radEmployee.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand(gc_CommandEmployeeList)
                 Dim frm As New frmEmployeeList(item.itemID)
                 mShowFromDialog(frm)
-                Me.hii()
+                Me.LoadEmployeeList()
             ElseIf radVendor.Checked Then
                 Dim item As MenuEntity = MenuBus.GetItemByCommand(gc_CommandVendorList)
                 Dim frm As New frmVendorList(item.itemID)
                 mShowFromDialog(frm)
-                Me.hih()
+                Me.LoadVendorList()
             End If
         ElseIf e.KeyCode = Keys.F5 Then
             If Me.strStatus = gc_StatusView Then Exit Sub
             If radCustomer.Checked Then
-                Me.hij()
+                Me.LoadCustomerList()
             ElseIf radEmployee.Checked Then
-                Me.hii()
+                Me.LoadEmployeeList()
             ElseIf radVendor.Checked Then
-                Me.hih()
+                Me.LoadVendorList()
             ElseIf radOther.Checked Then
 
             End If
@@ -129,10 +129,10 @@ Partial Public Class frmPaymentBank
             Dim item As MenuEntity = MenuBus.GetItemByCommand(gc_CommandBankList)
             Dim frm As New frmBankList(item.itemID)
             mShowFromDialog(frm)
-            Me.hik()
+            Me.LoadBankList()
         ElseIf e.KeyCode = Keys.F5 Then
             If Me.strStatus = gc_StatusView Then Exit Sub
-            Me.hik()
+            Me.LoadBankList()
         End If
     End Sub
     Private Sub txtBankID_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtBankID.Leave
@@ -171,7 +171,7 @@ Partial Public Class frmPaymentBank
         ' Changing payee type in view mode leaves the shown record untouched.
         If Me.strStatus = gc_StatusView Then Exit Sub
         If radCustomer.Checked Then
-            Me.hij()
+            Me.LoadCustomerList()
             txtObjectID.blnShowList = False
             txtObjectID.ReadOnly = False
             txtObjectID.BackColor = Me.backColorEdit
@@ -183,7 +183,7 @@ Partial Public Class frmPaymentBank
             ' other types clear and disable it.
             cboExpense.Enabled = False
         ElseIf radVendor.Checked Then
-            Me.hih()
+            Me.LoadVendorList()
             txtObjectID.blnShowList = False
             txtObjectID.ReadOnly = False
             txtObjectID.BackColor = Me.backColorEdit
@@ -204,7 +204,7 @@ Partial Public Class frmPaymentBank
             cboExpense.SelectedIndex = -1
             cboExpense.Enabled = False
         ElseIf radEmployee.Checked Then
-            Me.hii()
+            Me.LoadEmployeeList()
             txtObjectID.blnShowList = False
             txtObjectID.ReadOnly = False
             txtObjectID.BackColor = Me.backColorEdit
@@ -223,7 +223,7 @@ Partial Public Class frmPaymentBank
             cboExpense.SelectedIndex = -1
             cboExpense.Enabled = False
         ElseIf radExpense.Checked Then
-            Me.hii()
+            Me.LoadEmployeeList()
             txtObjectID.blnShowList = False
             txtObjectID.ReadOnly = False
             txtObjectID.BackColor = Me.backColorEdit

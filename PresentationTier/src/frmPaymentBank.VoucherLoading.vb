@@ -28,7 +28,7 @@ Partial Public Class frmPaymentBank
         End If
 
         'Load Bank combobox
-        hik()
+        LoadBankList()
 
         'Load cause plus, minus combobox
         LoadExpenses()
@@ -284,16 +284,16 @@ Partial Public Class frmPaymentBank
             ' list for this type.
             If tmp.PaymentBankType = 1 Then
                 radVendor.Checked = True
-                hik()
+                LoadBankList()
             ElseIf tmp.PaymentBankType = 2 Then
                 radExpense.Checked = True
                 LoadExpenses()
             ElseIf tmp.PaymentBankType = 3 Then
                 radCustomer.Checked = True
-                hij()
+                LoadCustomerList()
             ElseIf tmp.PaymentBankType = 4 Then
                 radEmployee.Checked = True
-                hii()
+                LoadEmployeeList()
             ElseIf tmp.PaymentBankType = 5 Then
                 radOther.Checked = True
             ElseIf tmp.PaymentBankType = 6 Then
