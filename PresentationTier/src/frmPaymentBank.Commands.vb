@@ -386,20 +386,20 @@ Partial Public Class frmPaymentBank
         Try
 
             Dim ab As ArrayList
-            Dim aso As ArrayList
+            Dim items As ArrayList
             Dim tam As EntityTier.VendorEntity
             Dim item As ObjectForListBox
             ab = BussinessTier.VendorBus.GetListArrByUserID(mUserID)
             Dim abNew As New ArrayList
-            aso = New ArrayList
+            items = New ArrayList
             For Each tam In ab
                 ' The list shows the ID, hhy and the name, while the ID alone is the value kept.
                 item = New ObjectForListBox(tam.ID, tam.ID & strSeparator & tam.Name)
-                aso.Add(item)
+                items.Add(item)
             Next
             Me.txtObjectID.ValueMember = g.ax(736420035)
             Me.txtObjectID.DisplayMember = g.ax(736420021)
-            Me.txtObjectID.SetArrSoucre = aso
+            Me.txtObjectID.SetArrSoucre = items
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -408,19 +408,19 @@ Partial Public Class frmPaymentBank
         Try
 
             Dim ab As ArrayList
-            Dim aso As ArrayList
+            Dim items As ArrayList
             Dim tam As EntityTier.EmployeeEntity
             Dim item As ObjectForListBox
             ab = BussinessTier.EmployeeBus.GetListArr()
             Dim abNew As New ArrayList
-            aso = New ArrayList
+            items = New ArrayList
             For Each tam In ab
                 item = New ObjectForListBox(tam.ID, tam.ID & strSeparator & tam.Name)
-                aso.Add(item)
+                items.Add(item)
             Next
             Me.txtObjectID.ValueMember = g.ax(736420035)
             Me.txtObjectID.DisplayMember = g.ax(736420021)
-            Me.txtObjectID.SetArrSoucre = aso
+            Me.txtObjectID.SetArrSoucre = items
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -429,19 +429,19 @@ Partial Public Class frmPaymentBank
         Try
 
             Dim ab As ArrayList
-            Dim aso As ArrayList
+            Dim items As ArrayList
             Dim tam As EntityTier.CustomerEntity
             Dim item As ObjectForListBox
             ab = BussinessTier.CustomerBus.GetListArr()
             Dim abNew As New ArrayList
-            aso = New ArrayList
+            items = New ArrayList
             For Each tam In ab
                 item = New ObjectForListBox(tam.ID, tam.ID & strSeparator & tam.Name)
-                aso.Add(item)
+                items.Add(item)
             Next
             Me.txtObjectID.ValueMember = g.ax(736420035)
             Me.txtObjectID.DisplayMember = g.ax(736420021)
-            Me.txtObjectID.SetArrSoucre = aso
+            Me.txtObjectID.SetArrSoucre = items
         Catch ex As Exception
             mShowException(ex)
         End Try
@@ -450,19 +450,19 @@ Partial Public Class frmPaymentBank
         Try
 
             Dim ab As ArrayList
-            Dim aso As ArrayList
+            Dim items As ArrayList
             Dim tam As EntityTier.BankEntity
             Dim item As ObjectForListBox
             ab = BussinessTier.BankBus.GetListArr()
             Dim abNew As New ArrayList
-            aso = New ArrayList
+            items = New ArrayList
             For Each tam In ab
                 item = New ObjectForListBox(tam.ID, tam.ID & strSeparator & tam.Name)
-                aso.Add(item)
+                items.Add(item)
             Next
             Me.txtBankID.ValueMember = g.ax(736420035)
             Me.txtBankID.DisplayMember = g.ax(736420021)
-            Me.txtBankID.SetArrSoucre = aso
+            Me.txtBankID.SetArrSoucre = items
         Catch ex As Exception
             mShowException(ex)
         End Try
