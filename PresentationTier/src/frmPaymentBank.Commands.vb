@@ -3,14 +3,14 @@ Imports UserCtr
 Partial Public Class frmPaymentBank
     Inherits System.Windows.Forms.Form
 #Region "Variable"
-    Private hhp As String
-    Private hhq As String
-    Private hhr As String
-    Private hhs As String
-    Private hht As String
-    Private hhu As String
-    Private hhv As String
-    Private hhw As String
+    Private strEditCaptionVN As String
+    Private strEditCaptionEN As String
+    Private strSaveCaptionVN As String
+    Private strSaveCaptionEN As String
+    Private strCloseCaptionVN As String
+    Private strCloseCaptionEN As String
+    Private strCancelCaptionVN As String
+    Private strCancelCaptionEN As String
     Private blnFilterLoaded As Boolean
 #End Region
 #Region "Control"
@@ -48,10 +48,10 @@ Partial Public Class frmPaymentBank
         End If
         Me.dtpDate.Focus()
 
-        mSetCaptionForButton(Me.btnEdit, hhr, hhs)
+        mSetCaptionForButton(Me.btnEdit, strSaveCaptionVN, strSaveCaptionEN)
         mSetIconButton(Me.btnEdit, 2)
         btnEdit.Enabled = True
-        mSetCaptionForButton(Me.btnExit, hhv, hhw)
+        mSetCaptionForButton(Me.btnExit, strCancelCaptionVN, strCancelCaptionEN)
         mSetIconButton(Me.btnExit, 2)
 
         ' The voucher number is hhn, then hho plus a separator when hho is not empty, then the
@@ -80,9 +80,9 @@ Partial Public Class frmPaymentBank
             If Me.radVendor.Checked Then
                 Me.cboExpense.Enabled = False
             End If
-            mSetCaptionForButton(Me.btnEdit, hhr, hhs)
+            mSetCaptionForButton(Me.btnEdit, strSaveCaptionVN, strSaveCaptionEN)
             mSetIconButton(Me.btnEdit, 2)
-            mSetCaptionForButton(Me.btnExit, hhv, hhw)
+            mSetCaptionForButton(Me.btnExit, strCancelCaptionVN, strCancelCaptionEN)
             mSetIconButton(Me.btnExit, 2)
             Me.txtDescription.Focus()
             If Me.radOther.Checked Then
@@ -92,9 +92,9 @@ Partial Public Class frmPaymentBank
             SaveVoucher()
             strStatus = g.ax(736423642)
             mSetAccessRight(strStatus)
-            mSetCaptionForButton(Me.btnEdit, hhp, hhq)
+            mSetCaptionForButton(Me.btnEdit, strEditCaptionVN, strEditCaptionEN)
             mSetIconButton(Me.btnEdit, 1)
-            mSetCaptionForButton(Me.btnExit, hht, hhu)
+            mSetCaptionForButton(Me.btnExit, strCloseCaptionVN, strCloseCaptionEN)
             mSetIconButton(Me.btnExit, 1)
             CalculateTotal()
         End If
@@ -109,9 +109,9 @@ Partial Public Class frmPaymentBank
             mResetInfo()
             mSetAccessRight(strStatus)
             LoadInfo(strID)
-            mSetCaptionForButton(Me.btnEdit, hhp, hhq)
+            mSetCaptionForButton(Me.btnEdit, strEditCaptionVN, strEditCaptionEN)
             mSetIconButton(Me.btnEdit, 1)
-            mSetCaptionForButton(Me.btnExit, hht, hhu)
+            mSetCaptionForButton(Me.btnExit, strCloseCaptionVN, strCloseCaptionEN)
             mSetIconButton(Me.btnExit, 1)
         End If
     End Sub
