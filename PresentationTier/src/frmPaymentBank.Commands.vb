@@ -15,7 +15,7 @@ Partial Public Class frmPaymentBank
 #End Region
 #Region "Control"
     Private Sub lsv_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv.SelectedIndexChanged
-        ' Selecting in the list has no effect unless hhl equals g.ax(736423642). This keeps a
+        ' Selecting in the list has no effect unless strStatus equals g.ax(736423642). This keeps a
         ' voucher being added or edited from being overwritten by LoadInfo.
         If Not strStatus = g.ax(736423642) Then
             Return
@@ -24,7 +24,7 @@ Partial Public Class frmPaymentBank
         Dim selectedItems As ListView.SelectedListViewItemCollection = Me.lsv.SelectedItems
         Dim item As ListViewItem
         selectedID = String.Empty
-        ' Only the first selected item is used. Its index is kept in hhm so a later save or cancel
+        ' Only the first selected item is used. Its index is kept in intSelectedIndex so a later save or cancel
         ' can update or remove that same row.
         For Each item In selectedItems
             ' Appending String.Empty turns a Nothing text into an empty string, so the comparison
@@ -54,7 +54,7 @@ Partial Public Class frmPaymentBank
         mSetCaptionForButton(Me.btnExit, strCancelCaptionVN, strCancelCaptionEN)
         mSetIconButton(Me.btnExit, 2)
 
-        ' The voucher number is hhn, then hho plus a separator when hho is not empty, then the
+        ' The voucher number is strNumberPrefix, then strStoreCode plus a separator when strStoreCode is not empty, then the
         ' formatted voucher date with some characters removed, then the next sequence number for
         ' the listed month, year and store.
         Me.txtNumber.Text = strNumberPrefix & IIf(strStoreCode = String.Empty, String.Empty, strStoreCode & g.ax(736421853)) & Me.dtpDate.Value.ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & BussinessTier.PaymentBankBus.GetNewNumberPaymentBank(month, year, mStoreID)
@@ -100,7 +100,7 @@ Partial Public Class frmPaymentBank
         End If
     End Sub
     Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        ' When hhl equals g.ax(736423642) this button closes the form. Otherwise it drops the
+        ' When strStatus equals g.ax(736423642) this button closes the form. Otherwise it drops the
         ' unsaved input and reloads strID from storage.
         If strStatus.ToUpper = g.ax(736423642) Then
             Me.Close()
@@ -131,7 +131,7 @@ Partial Public Class frmPaymentBank
             mResetInfo()
             ' Cancelling only sets the status to 0; the voucher row stays in storage.
             BussinessTier.PaymentBankBus.UpdateStatus(Me.strID, 0)
-            ' hhm is the index recorded on the last selection or insert. The bounds check keeps a
+            ' intSelectedIndex is the index recorded on the last selection or insert. The bounds check keeps a
             ' stale index from throwing.
             If intSelectedIndex < lsv.Items.Count Then
                 lsv.Items.RemoveAt(intSelectedIndex)
@@ -272,7 +272,7 @@ Partial Public Class frmPaymentBank
                 tam(6) = ent.addCol
 
                 Dim lvi As New ListViewItem(tam)
-                ' The new voucher is put at the top, which is why hhm is set to 0 just after.
+                ' The new voucher is put at the top, which is why intSelectedIndex is set to 0 just after.
                 lsv.Items.Insert(0, lvi)
                 Me.intSelectedIndex = 0
                 Me.lblCount.Text = lsv.Items.Count & g.ax(736421655)
@@ -335,7 +335,7 @@ Partial Public Class frmPaymentBank
                 ' and the original RootID, so the earlier versions are kept.
                 BussinessTier.PaymentBankBus.AddNew(ent)
                 strID = ent.ID
-                ' The list row is only refreshed when hhm still points inside the list; otherwise
+                ' The list row is only refreshed when intSelectedIndex still points inside the list; otherwise
                 ' the saved edit shows up only after the list is reloaded.
                 If intSelectedIndex < lsv.Items.Count Then
                     With lsv.Items.Item(intSelectedIndex)
@@ -393,7 +393,7 @@ Partial Public Class frmPaymentBank
             Dim abNew As New ArrayList
             items = New ArrayList
             For Each tam In ab
-                ' The list shows the ID, hhy and the name, while the ID alone is the value kept.
+                ' The list shows the ID, strSeparator and the name, while the ID alone is the value kept.
                 item = New ObjectForListBox(tam.ID, tam.ID & strSeparator & tam.Name)
                 items.Add(item)
             Next
