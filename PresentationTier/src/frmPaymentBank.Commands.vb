@@ -175,7 +175,7 @@ Partial Public Class frmPaymentBank
             Me.cboExpense.Focus()
             Return False
         End If
-        ' The voucher date must be in the month and year shown by DateTimePicker1. The month and
+        ' The voucher date must be in the month and year shown by dtpThang. The month and
         ' year fields come from that picker and drive both numbering and the duplicate check.
         If Not Me.dtpDate.Value.Month = Me.dtpThang.Value.Month Or Not Me.dtpDate.Value.Year = Me.dtpThang.Value.Year Then
             mShowMessage(g.ax(736420196), g.ax(736420445), g.ax(736427363), mStrCaptionMessage)
@@ -363,7 +363,7 @@ Partial Public Class frmPaymentBank
     End Sub
     Private Sub Filter_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged, dtpThang.ValueChanged
         Dim selectedValue As String
-        ' Index 0 of ComboBox3 sends an empty store value to the list load.
+        ' Index 0 of cboStore sends an empty store value to the list load.
         If Me.cboStore.SelectedIndex = 0 Then
             selectedValue = String.Empty
         Else

@@ -79,7 +79,7 @@ Partial Public Class frmPaymentBank
                 txtObjectName.Text = item.Name
                 txtObjectAddress.Text = item.Address
             Else
-                ' An unknown key clears only the ID; txtName and txtAddress keep what they held.
+                ' An unknown key clears only the ID; txtObjectName and txtObjectAddress keep what they held.
                 ' The bank lookup, by contrast, clears both fields.
                 txtObjectID.Text = String.Empty
             End If
@@ -309,7 +309,7 @@ Partial Public Class frmPaymentBank
     End Sub
 #End Region
     Private Sub lvDATA_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        ' The apportionment dialog takes the amount from txtDebt. The row is refreshed after it
+        ' The apportionment dialog takes the amount from txtAmount. The row is refreshed after it
         ' closes because the dialog may change the payment's addCol.
         Dim frm As New frmApportionFromPayment(mGetNumberDouble(txtAmount.Text), strID, 2, String.Empty)
         mShowFromDialog(frm)

@@ -19,7 +19,7 @@ Partial Public Class frmPaymentBank
         If mStoreID <> String.Empty Then
             lblStoreName_value.Text = StoreBus.GetItemByKey(mStoreID).Name
             ' Appending String.Empty lets a Nothing config value compare as an empty string.
-            ' strPrefix is only assigned when mStoreID is set.
+            ' strStoreCode is only assigned when mStoreID is set.
             If ConfigBus.GetItemByKey(mStoreName).Value & String.Empty = mConfPrefixNumberDP Then
                 strStoreCode = StoreBus.GetItemByKey(mStoreID).Sign & String.Empty
             Else
@@ -39,7 +39,7 @@ Partial Public Class frmPaymentBank
         'Default date = day1/month/year
         dtpThang.Value = New DateTime(year, month, 1)
 
-        ' The handler runs while IsInitialized is False, and the flag is only set True afterwards.
+        ' The handler runs while blnLoaded is False, and the flag is only set True afterwards.
         ' Any code that checks the flag treats this first call as part of form setup.
         blnLoaded = False
         rdb_Click(Nothing, Nothing)
@@ -63,7 +63,7 @@ Partial Public Class frmPaymentBank
 
     ''' <summary>
     ''' type is matched case-insensitively. An unrecognised value changes no control in the
-    ''' branches, but the history and closed-period overrides below still apply. ButtonCopy is
+    ''' branches, but the history and closed-period overrides below still apply. btnApportion is
     ''' changed only in DETAIL and by those overrides.
     ''' </summary>
     Private Sub mSetAccessRight(ByVal type As String)
@@ -184,7 +184,7 @@ Partial Public Class frmPaymentBank
         End If
 
         Dim tmpCloseBook As EntityTier.CloseBookEntity
-        ' The period comes from the search month in LinkLabelSearchDate, not from the date of the
+        ' The period comes from the search month in dtpThang, not from the date of the
         ' loaded entry. A Status of True blocks Update, Delete and Copy, but Print stays as the
         ' mode set it.
         tmpCloseBook = CloseBookBus.GetItemByKey(Me.dtpThang.Value.Month, Me.dtpThang.Value.Year)
@@ -280,7 +280,7 @@ Partial Public Class frmPaymentBank
             If tmp Is Nothing Then Exit Sub
             ' Type codes 1 to 7 each pick a radio button and reload the matching list. Any other
             ' code leaves the radios as they were. These reloads run before
-            ' ComboBoxExpenseList.SelectedValue is set below, so the value is matched against the
+            ' cboExpense.SelectedValue is set below, so the value is matched against the
             ' list for this type.
             If tmp.PaymentBankType = 1 Then
                 radVendor.Checked = True
