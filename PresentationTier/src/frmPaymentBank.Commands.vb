@@ -130,7 +130,7 @@ Partial Public Class frmPaymentBank
         If mShowMessage(g.ax(736420196), g.ax(736420190), g.ax(736420170) & txtNumber.Text & g.ax(736420345), mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
             mResetInfo()
             ' Cancelling only sets the status to 0; the voucher row stays in storage.
-            BussinessTier.PaymentBankBus.UpdateStatus(Me.strID, 0)
+            BussinessTier.PaymentBankBus.UpdateStatus(Me.strID, LEntityStatus.DA_XOA)
             ' intSelectedIndex is the index recorded on the last selection or insert. The bounds check keeps a
             ' stale index from throwing.
             If intSelectedIndex < lsv.Items.Count Then
@@ -153,10 +153,9 @@ Partial Public Class frmPaymentBank
 #End Region
 #Region "Function"
     Private Sub PrintVoucher()
-        Dim reportKey As String = g.ax(736384088)
         Dim reportName As String
         reportName = g.ax(736384088)
-        Dim pt As New PresentationTier.frmPrintGeneral(reportName, Me.strID, reportKey, Me.dtpDate.Value.Date)
+        Dim pt As New PresentationTier.frmPrintGeneral(reportName, Me.strID, reportName, Me.dtpDate.Value.Date)
         pt.MdiParent = Me.ParentForm
         mShowForm(pt)
     End Sub
