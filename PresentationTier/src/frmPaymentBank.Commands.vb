@@ -3,19 +3,19 @@ Imports UserCtr
 Partial Public Class frmPaymentBank
     Inherits System.Windows.Forms.Form
 #Region "Variable"
-    Private hhp As String
-    Private hhq As String
-    Private hhr As String
-    Private hhs As String
-    Private hht As String
-    Private hhu As String
-    Private hhv As String
-    Private hhw As String
-    Private hhx As Boolean
+    Private strEditCaptionVN As String
+    Private strEditCaptionEN As String
+    Private strSaveCaptionVN As String
+    Private strSaveCaptionEN As String
+    Private strCloseCaptionVN As String
+    Private strCloseCaptionEN As String
+    Private strCancelCaptionVN As String
+    Private strCancelCaptionEN As String
+    Private blnFilterLoaded As Boolean
 #End Region
 #Region "Control"
-    Private Sub hie(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv.SelectedIndexChanged
-        ' Selecting in the list has no effect unless hhl equals g.ax(736423642). This keeps a
+    Private Sub lsv_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lsv.SelectedIndexChanged
+        ' Selecting in the list has no effect unless strStatus equals g.ax(736423642). This keeps a
         ' voucher being added or edited from being overwritten by LoadInfo.
         If Not strStatus = g.ax(736423642) Then
             Return
@@ -24,7 +24,7 @@ Partial Public Class frmPaymentBank
         Dim selectedItems As ListView.SelectedListViewItemCollection = Me.lsv.SelectedItems
         Dim item As ListViewItem
         selectedID = String.Empty
-        ' Only the first selected item is used. Its index is kept in hhm so a later save or cancel
+        ' Only the first selected item is used. Its index is kept in intSelectedIndex so a later save or cancel
         ' can update or remove that same row.
         For Each item In selectedItems
             ' Appending String.Empty turns a Nothing text into an empty string, so the comparison
@@ -38,7 +38,7 @@ Partial Public Class frmPaymentBank
             LoadInfo(selectedID)
         End If
     End Sub
-    Private Sub hif(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+    Private Sub btnAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnAdd.Click
         strStatus = g.ax(736421666)
         rdb_Click(sender, e)
         mSetAccessRight(strStatus)
@@ -48,18 +48,18 @@ Partial Public Class frmPaymentBank
         End If
         Me.dtpDate.Focus()
 
-        mSetCaptionForButton(Me.btnEdit, hhr, hhs)
+        mSetCaptionForButton(Me.btnEdit, strSaveCaptionVN, strSaveCaptionEN)
         mSetIconButton(Me.btnEdit, 2)
         btnEdit.Enabled = True
-        mSetCaptionForButton(Me.btnExit, hhv, hhw)
+        mSetCaptionForButton(Me.btnExit, strCancelCaptionVN, strCancelCaptionEN)
         mSetIconButton(Me.btnExit, 2)
 
-        ' The voucher number is hhn, then hho plus a separator when hho is not empty, then the
+        ' The voucher number is strNumberPrefix, then strStoreCode plus a separator when strStoreCode is not empty, then the
         ' formatted voucher date with some characters removed, then the next sequence number for
         ' the listed month, year and store.
         Me.txtNumber.Text = strNumberPrefix & IIf(strStoreCode = String.Empty, String.Empty, strStoreCode & g.ax(736421853)) & Me.dtpDate.Value.ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & BussinessTier.PaymentBankBus.GetNewNumberPaymentBank(month, year, mStoreID)
     End Sub
-    Private Sub hig(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
+    Private Sub btnEdit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnEdit.Click
         If strStatus = g.ax(736423642) Then
             If lsv.Items.Count = 0 Then
                 Return
@@ -80,27 +80,27 @@ Partial Public Class frmPaymentBank
             If Me.radVendor.Checked Then
                 Me.cboExpense.Enabled = False
             End If
-            mSetCaptionForButton(Me.btnEdit, hhr, hhs)
+            mSetCaptionForButton(Me.btnEdit, strSaveCaptionVN, strSaveCaptionEN)
             mSetIconButton(Me.btnEdit, 2)
-            mSetCaptionForButton(Me.btnExit, hhv, hhw)
+            mSetCaptionForButton(Me.btnExit, strCancelCaptionVN, strCancelCaptionEN)
             mSetIconButton(Me.btnExit, 2)
             Me.txtDescription.Focus()
             If Me.radOther.Checked Then
                 Me.txtObjectID.ReadOnly = True
             End If
-        ElseIf (strStatus = g.ax(736421666) Or strStatus = g.ax(736421660)) AndAlso kxg() Then
-            hig()
+        ElseIf (strStatus = g.ax(736421666) Or strStatus = g.ax(736421660)) AndAlso IsInputValid() Then
+            SaveVoucher()
             strStatus = g.ax(736423642)
             mSetAccessRight(strStatus)
-            mSetCaptionForButton(Me.btnEdit, hhp, hhq)
+            mSetCaptionForButton(Me.btnEdit, strEditCaptionVN, strEditCaptionEN)
             mSetIconButton(Me.btnEdit, 1)
-            mSetCaptionForButton(Me.btnExit, hht, hhu)
+            mSetCaptionForButton(Me.btnExit, strCloseCaptionVN, strCloseCaptionEN)
             mSetIconButton(Me.btnExit, 1)
             CalculateTotal()
         End If
     End Sub
-    Private Sub hih(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
-        ' When hhl equals g.ax(736423642) this button closes the form. Otherwise it drops the
+    Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnExit.Click
+        ' When strStatus equals g.ax(736423642) this button closes the form. Otherwise it drops the
         ' unsaved input and reloads strID from storage.
         If strStatus.ToUpper = g.ax(736423642) Then
             Me.Close()
@@ -109,13 +109,13 @@ Partial Public Class frmPaymentBank
             mResetInfo()
             mSetAccessRight(strStatus)
             LoadInfo(strID)
-            mSetCaptionForButton(Me.btnEdit, hhp, hhq)
+            mSetCaptionForButton(Me.btnEdit, strEditCaptionVN, strEditCaptionEN)
             mSetIconButton(Me.btnEdit, 1)
-            mSetCaptionForButton(Me.btnExit, hht, hhu)
+            mSetCaptionForButton(Me.btnExit, strCloseCaptionVN, strCloseCaptionEN)
             mSetIconButton(Me.btnExit, 1)
         End If
     End Sub
-    Private Sub hii(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+    Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         If lsv.Items.Count = 0 Then
             Return
         End If
@@ -130,8 +130,8 @@ Partial Public Class frmPaymentBank
         If mShowMessage(g.ax(736420196), g.ax(736420190), g.ax(736420170) & txtNumber.Text & g.ax(736420345), mStrCaptionMessage) = Windows.Forms.DialogResult.Yes Then
             mResetInfo()
             ' Cancelling only sets the status to 0; the voucher row stays in storage.
-            BussinessTier.PaymentBankBus.UpdateStatus(Me.strID, 0)
-            ' hhm is the index recorded on the last selection or insert. The bounds check keeps a
+            BussinessTier.PaymentBankBus.UpdateStatus(Me.strID, LEntityStatus.DA_XOA)
+            ' intSelectedIndex is the index recorded on the last selection or insert. The bounds check keeps a
             ' stale index from throwing.
             If intSelectedIndex < lsv.Items.Count Then
                 lsv.Items.RemoveAt(intSelectedIndex)
@@ -144,23 +144,22 @@ Partial Public Class frmPaymentBank
             Me.lblCount.Text = lsv.Items.Count & g.ax(736421655)
         End If
     End Sub
-    Private Sub hij(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
+    Private Sub btnPrint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPrint.Click
         ' Printing needs a voucher chosen; with an empty strID nothing happens.
         If strID <> String.Empty Then
-            hif()
+            PrintVoucher()
         End If
     End Sub
 #End Region
 #Region "Function"
-    Private Sub hif()
-        Dim reportKey As String = g.ax(736384088)
+    Private Sub PrintVoucher()
         Dim reportName As String
         reportName = g.ax(736384088)
-        Dim pt As New PresentationTier.frmPrintGeneral(reportName, Me.strID, reportKey, Me.dtpDate.Value.Date)
+        Dim pt As New PresentationTier.frmPrintGeneral(reportName, Me.strID, reportName, Me.dtpDate.Value.Date)
         pt.MdiParent = Me.ParentForm
         mShowForm(pt)
     End Sub
-    Private Function kxg() As Boolean
+    Private Function IsInputValid() As Boolean
         ' A date with no close-date record is treated as open. Only an existing record with
         ' IsClosed set blocks the save.
         Dim entCloseDate As EntityTier.CloseDateEntity = BussinessTier.CloseDateBus.GetItemByKey(dtpDate.Value.Date)
@@ -175,7 +174,7 @@ Partial Public Class frmPaymentBank
             Me.cboExpense.Focus()
             Return False
         End If
-        ' The voucher date must be in the month and year shown by DateTimePicker1. The month and
+        ' The voucher date must be in the month and year shown by dtpThang. The month and
         ' year fields come from that picker and drive both numbering and the duplicate check.
         If Not Me.dtpDate.Value.Month = Me.dtpThang.Value.Month Or Not Me.dtpDate.Value.Year = Me.dtpThang.Value.Year Then
             mShowMessage(g.ax(736420196), g.ax(736420445), g.ax(736427363), mStrCaptionMessage)
@@ -201,7 +200,7 @@ Partial Public Class frmPaymentBank
 
         Return True
     End Function
-    Private Sub hig()
+    Private Sub SaveVoucher()
         Try
             If strStatus.ToUpper = g.ax(736421666) Then
                 Dim ent As New EntityTier.PaymentBankEntity
@@ -272,7 +271,7 @@ Partial Public Class frmPaymentBank
                 tam(6) = ent.addCol
 
                 Dim lvi As New ListViewItem(tam)
-                ' The new voucher is put at the top, which is why hhm is set to 0 just after.
+                ' The new voucher is put at the top, which is why intSelectedIndex is set to 0 just after.
                 lsv.Items.Insert(0, lvi)
                 Me.intSelectedIndex = 0
                 Me.lblCount.Text = lsv.Items.Count & g.ax(736421655)
@@ -335,7 +334,7 @@ Partial Public Class frmPaymentBank
                 ' and the original RootID, so the earlier versions are kept.
                 BussinessTier.PaymentBankBus.AddNew(ent)
                 strID = ent.ID
-                ' The list row is only refreshed when hhm still points inside the list; otherwise
+                ' The list row is only refreshed when intSelectedIndex still points inside the list; otherwise
                 ' the saved edit shows up only after the list is reloaded.
                 If intSelectedIndex < lsv.Items.Count Then
                     With lsv.Items.Item(intSelectedIndex)
@@ -353,7 +352,7 @@ Partial Public Class frmPaymentBank
             mShowException(ex)
         End Try
     End Sub
-    Private Sub hie(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub SelectNext_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Enter and Down move focus to the next control. SuppressKeyPress keeps the key from also
         ' reaching the current control.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
@@ -361,9 +360,9 @@ Partial Public Class frmPaymentBank
             Me.SelectNextControl(Me.ActiveControl, True, True, True, True)
         End If
     End Sub
-    Private Sub hik(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged, dtpThang.ValueChanged
+    Private Sub Filter_Changed(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboStore.SelectedIndexChanged, dtpThang.ValueChanged
         Dim selectedValue As String
-        ' Index 0 of ComboBox3 sends an empty store value to the list load.
+        ' Index 0 of cboStore sends an empty store value to the list load.
         If Me.cboStore.SelectedIndex = 0 Then
             selectedValue = String.Empty
         Else
@@ -372,97 +371,97 @@ Partial Public Class frmPaymentBank
         mSetAccessRight(strStatus)
         ' The first call keeps any strID already set. Every later change of the filter clears it,
         ' so no voucher from another month or store stays selected.
-        If hhx = True Then
+        If blnFilterLoaded = True Then
             strID = String.Empty
         Else
-            hhx = True
+            blnFilterLoaded = True
         End If
         mResetInfo()
         Me.month = Me.dtpThang.Value.Month
         Me.year = Me.dtpThang.Value.Year
         DisplayList(Me.dtpThang.Value.Month, Me.dtpThang.Value.Year, selectedValue)
     End Sub
-    Private Sub hih()
+    Private Sub LoadVendorList()
         Try
 
             Dim ab As ArrayList
-            Dim aso As ArrayList
+            Dim items As ArrayList
             Dim tam As EntityTier.VendorEntity
             Dim item As ObjectForListBox
             ab = BussinessTier.VendorBus.GetListArrByUserID(mUserID)
             Dim abNew As New ArrayList
-            aso = New ArrayList
+            items = New ArrayList
             For Each tam In ab
-                ' The list shows the ID, hhy and the name, while the ID alone is the value kept.
+                ' The list shows the ID, strSeparator and the name, while the ID alone is the value kept.
                 item = New ObjectForListBox(tam.ID, tam.ID & strSeparator & tam.Name)
-                aso.Add(item)
+                items.Add(item)
             Next
             Me.txtObjectID.ValueMember = g.ax(736420035)
             Me.txtObjectID.DisplayMember = g.ax(736420021)
-            Me.txtObjectID.SetArrSoucre = aso
+            Me.txtObjectID.SetArrSoucre = items
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub hii()
+    Private Sub LoadEmployeeList()
         Try
 
             Dim ab As ArrayList
-            Dim aso As ArrayList
+            Dim items As ArrayList
             Dim tam As EntityTier.EmployeeEntity
             Dim item As ObjectForListBox
             ab = BussinessTier.EmployeeBus.GetListArr()
             Dim abNew As New ArrayList
-            aso = New ArrayList
+            items = New ArrayList
             For Each tam In ab
                 item = New ObjectForListBox(tam.ID, tam.ID & strSeparator & tam.Name)
-                aso.Add(item)
+                items.Add(item)
             Next
             Me.txtObjectID.ValueMember = g.ax(736420035)
             Me.txtObjectID.DisplayMember = g.ax(736420021)
-            Me.txtObjectID.SetArrSoucre = aso
+            Me.txtObjectID.SetArrSoucre = items
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub hij()
+    Private Sub LoadCustomerList()
         Try
 
             Dim ab As ArrayList
-            Dim aso As ArrayList
+            Dim items As ArrayList
             Dim tam As EntityTier.CustomerEntity
             Dim item As ObjectForListBox
             ab = BussinessTier.CustomerBus.GetListArr()
             Dim abNew As New ArrayList
-            aso = New ArrayList
+            items = New ArrayList
             For Each tam In ab
                 item = New ObjectForListBox(tam.ID, tam.ID & strSeparator & tam.Name)
-                aso.Add(item)
+                items.Add(item)
             Next
             Me.txtObjectID.ValueMember = g.ax(736420035)
             Me.txtObjectID.DisplayMember = g.ax(736420021)
-            Me.txtObjectID.SetArrSoucre = aso
+            Me.txtObjectID.SetArrSoucre = items
         Catch ex As Exception
             mShowException(ex)
         End Try
     End Sub
-    Private Sub hik()
+    Private Sub LoadBankList()
         Try
 
             Dim ab As ArrayList
-            Dim aso As ArrayList
+            Dim items As ArrayList
             Dim tam As EntityTier.BankEntity
             Dim item As ObjectForListBox
             ab = BussinessTier.BankBus.GetListArr()
             Dim abNew As New ArrayList
-            aso = New ArrayList
+            items = New ArrayList
             For Each tam In ab
                 item = New ObjectForListBox(tam.ID, tam.ID & strSeparator & tam.Name)
-                aso.Add(item)
+                items.Add(item)
             Next
             Me.txtBankID.ValueMember = g.ax(736420035)
             Me.txtBankID.DisplayMember = g.ax(736420021)
-            Me.txtBankID.SetArrSoucre = aso
+            Me.txtBankID.SetArrSoucre = items
         Catch ex As Exception
             mShowException(ex)
         End Try
