@@ -8,6 +8,7 @@ Imports DataAccessTier
 Partial Public Class frmOrder
     Inherits System.Windows.Forms.Form
 
+    Dim gfk As String
     Dim gfl As String
     Dim gfm As String
     Dim gfn As String
@@ -164,7 +165,7 @@ Partial Public Class frmOrder
                         mStrAction = g.ax(736423642)
                         ChangeAction(mStrAction)
                         '--Set enabled and text to button..
-                        mSetCaptionForButton(Me.btnAdd, mStrSign, gfl)
+                        mSetCaptionForButton(Me.btnAdd, gfk, gfl)
                         mSetIconButton(Me.btnAdd, 1)
                         mSetCaptionForButton(Me.btnCopy, gfo, gfp)
                         mSetIconButton(Me.btnCopy, 1)
@@ -244,7 +245,7 @@ Partial Public Class frmOrder
             Case g.ax(736421660), g.ax(736421666)
                 mStrAction = g.ax(736423642)
                 ChangeAction(mStrAction)
-                mSetCaptionForButton(Me.btnAdd, mStrSign, gfl)
+                mSetCaptionForButton(Me.btnAdd, gfk, gfl)
                 mSetIconButton(Me.btnAdd, 1)
                 mSetCaptionForButton(Me.btnCopy, gfo, gfp)
                 mSetIconButton(Me.btnCopy, 1)
