@@ -64,7 +64,7 @@ Partial Public Class frmExport
     End Sub
 
     ''' <summary>The employees, for the employee box's pick list (frmExport.FormLoad calls it on load).</summary>
-    Private Sub myTimer()
+    Private Sub LoadEmployeeList()
         Dim list As New ArrayList
         For Each obj As EmployeeEntity In EmployeeBus.GetListArr
             list.Add(New UserCtr.ObjectForListBox(obj.ID, obj.ID & INVENTORY_NAME_SPLITER & obj.Name))

@@ -31,7 +31,7 @@ Partial Public Class frmExport
         End If
         GetListOrder()
         GetListCustomerInMonth()
-        myTimer()
+        LoadEmployeeList()
         ' The caller must set year (1-9999) and month (1-12) before showing the form. Left at 0,
         ' New Date throws here.
         Me.dtpMonth.Value = New Date(year, month, 1)

@@ -157,7 +157,7 @@ Partial Public Class frmInnerExport2
     End Sub
 
     ''' <summary>The totals of the lines under the grid.</summary>
-    Private Sub addColumnDetail()
+    Private Sub ShowLineTotals()
         Dim dblQty As Double = 0, dblAmount As Double = 0
         For Each row As DataGridViewRow In dgDetail.Rows
             dblQty += mGetNumberDouble(row.Cells(colQuantity.Name).Value)

@@ -49,7 +49,7 @@ Partial Public Class frmInnerExport2
 
         End If
         loadComboBoxData()
-        addColumnDetail()
+        ShowLineTotals()
         ' Runs after the slip is loaded, for the month and year of dtpMonth.
         GlobalBus.UpdateCloseInventories2(dtpMonth.Value.Month, dtpMonth.Value.Year)
     End Sub
@@ -189,7 +189,7 @@ Partial Public Class frmInnerExport2
         ' A trailing blank row is kept for typing a new line.
         tmpDetailRow = mDtbDetail.NewRow
         mDtbDetail.Rows.Add(tmpDetailRow)
-        addColumnDetail()
+        ShowLineTotals()
     End Sub
 
     ''' <summary>
@@ -269,7 +269,7 @@ Partial Public Class frmInnerExport2
             lblRemain_value.Focus()
         End If
 
-        addColumnDetail()
+        ShowLineTotals()
 
     End Sub
 
@@ -289,7 +289,7 @@ Partial Public Class frmInnerExport2
         ' Example: 500,000 debit less 200,000 deposit shows 300,000. The result can go negative.
         Dim remainInnerExport As Double = mGetNumberDouble(lblSumAmount_value.Text) - mGetNumberDouble(txtDeposit.Text)
         lblRemain_value.Text = mFormatNumber(remainInnerExport)
-        addColumnDetail()
+        ShowLineTotals()
     End Sub
 
     Public Sub addItems(ByVal col As AutoCompleteStringCollection, ByVal col2 As AutoCompleteStringCollection)

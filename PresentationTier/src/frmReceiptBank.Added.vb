@@ -17,10 +17,10 @@ Partial Public Class frmReceiptBank
     Private Const mDescriptionDelete As String = mCONST_YESNO
     Private Const mTitleMessageWarning As String = mCONST_WARN
     Private Const mTitleMessageError As String = mCONST_ERROR
-    Private Const TonKho As String = "receiptbank"
+    Private Const ReceiptBankPrintKey As String = "receiptbank"
 
     ''' <summary>The next number of the working month and store (btnAdd_Click builds it alike).</summary>
-    Private Sub GetMaterialMaxNumber()
+    Private Sub GetNewReceiptNumber()
         vReceiptNumber = ReceiptBankBus.GetNewNumberReceiptBank(month, year, mStoreID)
     End Sub
 End Class

@@ -266,9 +266,9 @@ Partial Public Class frmReceiptBank
     Private Sub printReceiptBank()
         Dim frm As frmPrintGeneral
         Dim mGridName As String
-        mGridName = TonKho
+        mGridName = ReceiptBankPrintKey
         Dim mExportID As String
-        mExportID = TonKho
+        mExportID = ReceiptBankPrintKey
         frm = New frmPrintGeneral(mGridName, mCurrentID, mExportID, dtpDate.Value.Date)
         frm.MdiParent = Me.ParentForm
         mShowForm(frm)

@@ -30,7 +30,7 @@ Partial Public Class frmReceiptBank
 
         Call LoadIncomeCombo()
         Me.LoadExportCombo(Me.dtpThang.Value.Date)
-        Call GetMaterialMaxNumber()
+        Call GetNewReceiptNumber()
         ' Month and year must be set before the form loads; a month outside 1 to 12 or an invalid
         ' year makes this Date constructor throw.
         Me.dtpThang.Value = New Date(Me.year, Me.month, 1)

@@ -66,7 +66,7 @@ Partial Public Class frmSaleReturn
     End Sub
 
     ''' <summary>An empty line at the end of the lines, for typing the next one.</summary>
-    Private Sub AddErrorForDataGridView()
+    Private Sub AddEmptyLine()
         mTableDataGridView.Rows.Add(mTableDataGridView.NewRow)
     End Sub
 

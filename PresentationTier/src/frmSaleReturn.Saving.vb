@@ -243,7 +243,7 @@ Partial Public Class frmSaleReturn
         End If
         ' This runs only when editing starts on the last row of the table.
         If e.RowIndex = mTableDataGridView.Rows.Count - 1 Then
-            AddErrorForDataGridView()
+            AddEmptyLine()
         End If
     End Sub
 
@@ -253,7 +253,7 @@ Partial Public Class frmSaleReturn
         End If
         ' This runs only when the table has no rows left.
         If mTableDataGridView.Rows.Count = 0 Then
-            AddErrorForDataGridView()
+            AddEmptyLine()
         End If
     End Sub
 End Class
