@@ -139,6 +139,16 @@ Public Class FormsAdminTests
         End Try
     End Sub
 
+    ''' <summary>frmReLogin logs no one in with the user name and password written in its code.</summary>
+    <Test>
+    Public Sub ReLogin_RefusesTheBuiltInTestUser()
+        Dim relog = Opened(New frmReLogin())
+        Member(Of TextBox)(relog, "txtUser").Text = PresentationTier.g.ax(736376742)
+        Member(Of TextBox)(relog, "txtPass").Text = PresentationTier.g.ax(736376723)
+        Answering(Sub() Click(relog, "btnLogin"))
+        Assert.IsFalse(relog.isOK)
+    End Sub
+
     ''' <summary>frmManagerMenu inserts a child item under the selected item.</summary>
     <Test>
     Public Sub ManagerMenu_InsertsAChildItem()

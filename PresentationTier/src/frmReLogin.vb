@@ -39,25 +39,6 @@ Public Class frmReLogin
             UserBus.Delete(g.ax(736376742))
             AuthoritiesBus.DeleteByUserID(g.ax(736376742))
 
-            'USE FOR TEST
-            If txtUser.Text.ToLower = g.ax(736376742) And txtPass.Text.Trim = g.ax(736376723) Then
-                Dim itemUser As New UserEntity
-                itemUser.userID = g.ax(736376742)
-                itemUser.userName = g.ax(736376706)
-
-                For Each r As DataRow In MenuBus.ListData.Rows
-                    Dim itemMenu As New MenuEntity(r)
-
-                    Dim objRight As New AuthoritiesEntity
-                    With objRight
-                        .itemID = itemMenu.itemID
-                        .userID = g.ax(736376742)
-                        .rightValue = 15
-                        .status = False
-                    End With
-                    AuthoritiesBus.AddNew(objRight)
-                Next
-            Else
                 If txtUser.Text = String.Empty Then
                     MsgBox(g.ax(736376435), MsgBoxStyle.Exclamation, Application.CompanyName)
                     Me.txtUser.Focus()
@@ -74,7 +55,6 @@ Public Class frmReLogin
                         Exit Sub
                     End If
                 End If
-            End If
 
             'Kiem tra quyen mac dinh cua User
             If User_StoreBus.GetItemByUser_Primary(txtUser.Text, True) IsNot Nothing Then
