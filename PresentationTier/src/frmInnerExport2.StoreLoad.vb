@@ -21,11 +21,7 @@ Partial Public Class frmInnerExport2
     Inherits System.Windows.Forms.Form
 
     Dim mImportDetail As String
-    ''' <summary>
-    ''' This handler runs on form load and again on every key press in txtImportDate, so each step
-    ''' below repeats at both times.
-    ''' </summary>
-    Private Sub frmInnerExport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load, txtImportDate.KeyDown
+    Private Sub frmInnerExport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         mFillTitleControl(Me, mStrLang)
 
         FindRole()
