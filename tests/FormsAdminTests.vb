@@ -103,6 +103,26 @@ Public Class FormsAdminTests
         Assert.AreNotEqual(0, CheckUser("T9U5", "pw5"))
     End Sub
 
+    ''' <summary>mSetRightForm, for a user with neither add nor edit right, turns off the menu strip's Save item only.</summary>
+    <Test>
+    Public Sub SetRightForm_NoAddOrEditRight_TurnsOffTheMenuSaveItemOnly()
+        AuthoritiesBus.AddNew(New AuthoritiesEntity("T9U6", "T9RIGHT", True, 8))
+        Dim save As New ToolStripMenuItem("Save") With {.Tag = "Save"}
+        Dim other As New ToolStripMenuItem("Other")
+        Dim strip As New MenuStrip()
+        strip.Items.AddRange({save, other})
+        Dim frm As New Form()
+        frm.Controls.Add(strip)
+        Dim user = mUserID
+        mUserID = "T9U6"
+        Try
+            mSetRightForm(frm, "T9RIGHT")
+        Finally
+            mUserID = user
+        End Try
+        Assert.AreEqual({True, True, False}, {strip.Enabled, other.Enabled, save.Enabled})
+    End Sub
+
     ''' <summary>
     ''' frmChangePassWord refuses a wrong old password, saying so, and stores the new one (with mKey);
     ''' frmReLogin then logs the user in with the new password only.

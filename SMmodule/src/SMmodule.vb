@@ -446,9 +446,9 @@ Public Module SMmodule
                     Select Case menu.Tag & String.Empty
                         Case "Save"
                             If right.isAdd Or right.isEdit Then
-                                ctrl.Enabled = True
+                                menu.Enabled = True
                             Else
-                                ctrl.Enabled = False
+                                menu.Enabled = False
                             End If
                         Case "Add", "Addnew"
                             menu.Enabled = right.isAdd
@@ -468,9 +468,9 @@ Public Module SMmodule
                     Select Case mni.Tag & String.Empty
                         Case "Save"
                             If right.isAdd Or right.isEdit Then
-                                ctrl.Enabled = True
+                                mni.Enabled = True
                             Else
-                                ctrl.Enabled = False
+                                mni.Enabled = False
                             End If
                         Case "Add", "Addnew"
                             mni.Enabled = right.isAdd
