@@ -222,7 +222,7 @@ Public Class frmImportListForApportion
                 dgDetail.DataSource = dtbMainCopy
             Case cObjectNamePP
                 For Each rowData In dtbMain.Rows
-                    If (rowData("Description") & String.Empty).ToString.ToLower.IndexOf(txtSearch.Text.ToLower) >= 0 Then
+                    If (rowData("ObjectID") & String.Empty).ToString.ToLower.IndexOf(txtSearch.Text.ToLower) >= 0 Then
                         dtbMainCopy.ImportRow(rowData)
                     End If
                 Next
