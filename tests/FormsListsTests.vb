@@ -405,6 +405,32 @@ Public Class FormsListsTests
         frm.Close()
         Assert.AreEqual(1500, BussinessTier.ProductBus.GetItemByKey("T15P").SalePrice)
     End Sub
+    ''' <summary>
+    ''' frmInventories: a new price typed on a line that has a quantity and an amount works the amount
+    ''' out again (price × quantity). The store combo's members are hidden strings: the list shows no
+    ''' rows, and picking mStoreID in it stops the Load (so mStoreID is left empty); the line is typed
+    ''' in the add state.
+    ''' </summary>
+    <Test>
+    Public Sub Inventories_NewPriceWorksTheAmountOutAgain()
+        BussinessTier.ProductBus.AddNew(New EntityTier.ProductEntity With {.ID = "T15INV", .Name = "Hàng tồn", .UnitID = "KG", .UnitID2 = "KG"})
+        mItemID = "0501"
+        Dim store = mStoreID
+        mStoreID = String.Empty
+        Dim frm As Form = Open("frmInventories")
+        mStoreID = store
+        Click(frm, "btnAdd")
+        Dim dg As DataGridView = Ctl(Of DataGridView)(frm, "dg")
+        For Each cell In {"colProductID=T15INV", "colQuantity=4", "colAmount=40", "colPrice=12"}
+            dg.CurrentCell = dg.Rows(0).Cells(cell.Split("="c)(0))
+            dg.BeginEdit(False)
+            dg.EditingControl.Text = cell.Split("="c)(1)
+            dg.EndEdit()
+        Next
+        Assert.AreEqual(48, mGetNumberDouble(dg.Rows(0).Cells("colAmount").Value))
+        Click(frm, "btnExit")
+        frm.Close()
+    End Sub
     ''' <summary>The pickers (as the voucher and report forms open them, with their one-choice flag) list the rows and hand back the chosen one.</summary>
     <TestCase("frmCategoriesChoice", "2", "retCategoriesID")>
     <TestCase("frmContractorChoice", "getcontractorinfo", "retContractorID")>

@@ -468,10 +468,10 @@ Public Class frmInventories
                 n_Exchange = mGetNumberDouble(r.Cells(colQuantity.Name).Value)
                 n_QtySold = mGetNumberDouble(r.Cells(colAmount.Name).Value)
                 Dim n_Price As Double = mGetNumberDouble(r.Cells(colPrice.Name).Value)
-                ' The amount is computed only when the quantity is nonzero and no amount exists
-                ' yet. Every other case, including an amount already present, sets the amount cell
-                ' to the same value used to reset the total label.
-                If n_Exchange <> 0 And n_QtySold = 0 Then
+                ' The amount is computed whenever the quantity is nonzero, replacing any amount
+                ' already present. A zero quantity sets the amount cell to the same value used to
+                ' reset the total label.
+                If n_Exchange <> 0 Then
                     n_QtySold = n_Price * n_Exchange
                     r.Cells(colAmount.Name).Value = mFormatNumber(n_QtySold, mIntDigit_Amount)
                 Else
