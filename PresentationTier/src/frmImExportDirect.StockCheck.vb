@@ -185,9 +185,9 @@ Partial Public Class frmImExportDirect
         mintidx = -1
         mobjArray = ListID()
         DoKeySearchChanging(mstrAction)
+        mSetRightForm(Me, mRightForm)
 
         If mobjArray.Count > 0 Then
-            mSetRightForm(Me, mRightForm)
             ' The form opens on the last entry in the list.
             mintidx = mobjArray.Count - 1
             LoadInfo(CType(mobjArray.Item(mintidx), ImExportDirectEntity).ID)

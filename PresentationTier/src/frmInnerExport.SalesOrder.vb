@@ -150,8 +150,8 @@ Partial Public Class frmInnerExport
         mintCurrentRecord = -1
         mlistInnerExport = mGetListInnerExport()
         mEmtileDataGridView(strState)
+        mSetRightForm(Me, _ResourceFileName)
         If mlistInnerExport.Count > 0 Then
-            mSetRightForm(Me, _ResourceFileName)
             ' The last export in the date list is the one shown first.
             mintCurrentRecord = mlistInnerExport.Count - 1
             LoadInfo(CType(mlistInnerExport(mintCurrentRecord), InnerExportEntity).ID)
