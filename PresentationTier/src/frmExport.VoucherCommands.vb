@@ -71,7 +71,7 @@ Partial Public Class frmExport
 
                 txtDocument.Text = .Doccument
                 txtNumber.Text = ExportTypeBus.GetItemByKey(mIntExportTypeID).Name & g.ax(736421853) & _
-                    IIf(.Sign & String.Empty = String.Empty, String.Empty, .Sign & g.ax(736421853)) & CDate(txtDat.Text).ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & .Number
+                    IIf(.Sign & String.Empty = String.Empty, String.Empty, .Sign & g.ax(736421853)) & .Date.ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & .Number
                 txtObjectID.Text = .CustomerID
                 txtObjectName.Text = .CustomerName
                 txtAddress.Text = .CustomerAddress
