@@ -387,8 +387,8 @@ Partial Public Class frmInnerExport
         dtpInvoiceReceiveDate.Text = mstrDefaultDate
         dtpFinish.Text = mstrDefaultDate
 
-        ' Both detail tables must already exist. They are first assigned in LoadInfo, so clearing
-        ' before any voucher has loaded throws.
+        ' Both detail tables must already exist. LoadForm assigns them on open, through LoadInfo or,
+        ' when the date has no export, as the empty lists, so they exist here.
         mdtbInnerExportDetail.Rows.Clear()
         mdtbInnerExportImportDetail.Rows.Clear()
     End Sub
