@@ -192,6 +192,32 @@ Public Class FormsSalesVouchersTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' A sale whose first line is left without a product and whose second carries sub-measurements
+    ''' (the table the spec dialog, left out of this build, keeps in the grid row's Tag): the
+    ''' sub-measurements are saved under the second line.
+    ''' </summary>
+    <Test>
+    Public Sub Export2_TheSubMeasurementsOfALineAfterAnEmptyLine_AreSavedUnderIt()
+        Using frm = Opened(New frmExport2(FromMenu("frmExport2")))
+            Click(frm, "btnAdd")
+            Box(frm, "txtObjectName").Text = "S1 customer 5"
+            Dim grid = Member(Of DataGridView)(frm, "dgDetail")
+            Raise(grid, "OnEnter", EventArgs.Empty)
+            Raise(grid, "OnRowValidating", New DataGridViewCellCancelEventArgs(0, 0))
+            Type(grid, 1, "colProductID", "S1-P1") : Type(grid, 1, "colQuantity", "3")
+            Dim subLines = ExportDetail2Bus.ListByExportDetailID(String.Empty)
+            Dim subLine = subLines.NewRow()
+            subLine("Note") = "S1 sub 1" : subLine("Qty1") = 2 : subLine("Qty2") = 1.5 : subLine("Qty3") = 1
+            subLines.Rows.Add(subLine)
+            grid.Rows(1).Tag = subLines
+            Click(frm, "btnEdit")
+        End Using
+        Dim saved = Exports(3).Select("CustomerName = 'S1 customer 5'")
+        Dim line = ExportDetailBus.ListByExportID(CStr(saved(0)("ID"))).Rows(0)
+        Assert.AreEqual({"S1 sub 1"}, ExportDetail2Bus.ListByExportDetailID(CStr(line("ID"))).Rows.Cast(Of DataRow).Select(Function(r) r("Note")).ToArray())
+    End Sub
+
     <Test>
     Public Sub Order_NewOrder_IsNumbered_Saved_AndListedInItsMonth()
         WithoutStore(Sub()

@@ -113,10 +113,9 @@ Partial Public Class frmExport2
         ExportDetailBus.AddNew(ExportDetailEnt)
         'Add data Export Detail 2
         Dim drGrid As System.Windows.Forms.DataGridViewRow
-        ' The sub-measurements come from the grid row at detailIndex - 1, which counts only rows
-        ' with a product. They match the right line only while no product-less row comes before a
-        ' filled one.
-        drGrid = Me.dgDetail.Rows(detailIndex - 1)
+        ' The sub-measurements come from the grid row bound to this data row, whatever rows come
+        ' before it and however the grid is sorted.
+        drGrid = Me.dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(g) TypeOf g.DataBoundItem Is DataRowView AndAlso CType(g.DataBoundItem, DataRowView).Row Is r)
         If drGrid.Tag IsNot Nothing Then
           Dim dtsAccount As DataTable = CType(drGrid.Tag, DataTable)
 
@@ -253,7 +252,7 @@ Partial Public Class frmExport2
 
         'Add data Export Detail 2
         Dim drGrid As System.Windows.Forms.DataGridViewRow
-        drGrid = Me.dgDetail.Rows(detailIndex - 1)
+        drGrid = Me.dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(g) TypeOf g.DataBoundItem Is DataRowView AndAlso CType(g.DataBoundItem, DataRowView).Row Is r)
         If drGrid.Tag IsNot Nothing Then
           Dim dtsAccount As DataTable = CType(drGrid.Tag, DataTable)
 
