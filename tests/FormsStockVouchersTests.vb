@@ -162,6 +162,32 @@ Public Class FormsStockVouchersTests
     End Sub
 
     ''' <summary>
+    ''' A return to a vendor whose blank entry line is deleted (the grid's Delete key) before the
+    ''' save: its one typed line is still saved.
+    ''' </summary>
+    <Test>
+    Public Sub VendorReturnWithItsBlankLineDeleted_SavesItsLastLine()
+        VendorBus.AddNew(New EntityTier.VendorEntity With {.ID = "T17X", .Name = "T17 vendor 2"})
+        ImExportDirectBus.AddNew(New EntityTier.ImExportDirectEntity With {.ID = "T17D3", .Sign = "T17", .Number = "0009",
+            .Date = Date.Today, .VendorID = "T17X", .Status = 1, .RootID = "T17D3", .UserID = mUserID, .UpdateTime = Date.Today})
+        Dim frm As Form = Open(GetType(frmExportVendor), "0403")
+        Click(frm, "btnAdd")
+        Ctl(Of TextBox)(frm, "txtObjectID").Text = "T17X"
+        Ctl(Of TextBox)(frm, "txtContent").Text = "T17 return 2"
+        TypeLine(frm, "dgDetail", 0, {{"colProductID", "T17P"}, {"colProductName", "T17 product"}, {"colQuantity", 3}, {"colUnitPrice", 4}})
+        Dim dg As DataGridView = Ctl(Of DataGridView)(frm, "dgDetail")
+        dg.CurrentCell = dg.Rows(1).Cells("colProductID")
+        dg.Rows(1).Selected = True
+        GetType(DataGridView).GetMethod("ProcessDeleteKey", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(dg, {Keys.Delete})
+        Assert.That(dg.Rows.Count, [Is].EqualTo(1))
+        Click(frm, "btnEdit")
+        Dim head As DataRow = Find(ExportVendorBus.GetListTable(), "Description", "T17 return 2")
+        Dim lines As DataTable = ExportVendorDetailBus.ListByExportVendorID(head("ID").ToString())
+        Assert.That(lines.Rows.Cast(Of DataRow).Select(Function(r) r("ProductID")), [Is].EqualTo({"T17P"}))
+        frm.Close()
+    End Sub
+
+    ''' <summary>
     ''' An inner export through frmInnerExport2 on the 15th: new number, two lines typed on each tab
     ''' (each grid gives itself its rows; a product's amount is worked out), saved and read back,
     ''' shown again (the date as the program writes and reads it, MM/dd/yyyy), edited (a new version

@@ -25,10 +25,10 @@ Partial Public Class frmExportVendor
         Dim myInvoiceDetail As ExportVendorDetailEntity
         Dim dataRowCur As DataRow
         Dim strIdDetail As String = String.Empty
-        ' The grid always ends with a blank entry row. It is dropped here so it is never saved;
-        ' AcceptChanges then marks the remaining rows as unchanged.
+        ' The grid usually ends with a blank entry row. A last row without a product is dropped
+        ' here so it is never saved; AcceptChanges then marks the remaining rows as unchanged.
         If tbl.Rows.Count > 0 Then
-            tbl.Rows.RemoveAt(tbl.Rows.Count - 1)
+            If tbl.Rows(tbl.Rows.Count - 1)(colProductID.DataPropertyName) & String.Empty = String.Empty Then tbl.Rows.RemoveAt(tbl.Rows.Count - 1)
             tbl.AcceptChanges()
         End If
         If strMode.ToUpper = common.ADD_STATE Then
