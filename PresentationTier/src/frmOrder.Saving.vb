@@ -136,9 +136,9 @@ Partial Public Class frmOrder
                     strIDDeleted += .ID
                 End With
                 BussinessTier.OrderDetailBus.AddNew(objEntiDetail)
-                ' The grid row is found from the count of saved lines, not from the table row's
-                ' own position.
-                Dim row As Windows.Forms.DataGridViewRow = dgDetail.Rows(j - 1)
+                ' The grid row is the one bound to this table row, whatever rows come before it
+                ' and however the grid is sorted.
+                Dim row As Windows.Forms.DataGridViewRow = dgDetail.Rows.Cast(Of Windows.Forms.DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is drw)
                 If row.Tag Is Nothing Then GoTo NextRow
 
                 ' The grid row's Tag holds that line's sub-lines as a DataTable.
@@ -236,7 +236,7 @@ NextRow:
                     strIDDeleted += .ID
                 End With
                 BussinessTier.OrderDetailBus.AddNew(objEntiDetail)
-                Dim row As Windows.Forms.DataGridViewRow = dgDetail.Rows(j - 1)
+                Dim row As Windows.Forms.DataGridViewRow = dgDetail.Rows.Cast(Of Windows.Forms.DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is drw)
                 If row.Tag Is Nothing Then GoTo NextRow2
 
                 Dim tblChild As DataTable = row.Tag

@@ -103,10 +103,9 @@ Partial Public Class frmQuotation
                 QuotationDetailBus.AddNew(iDetailEntity)
 
                 'QA2
-                Dim iGridRow As DataGridViewRow = dgDetail.Rows(I - 1)
-                ' The grid row at the same position as the DataRow is read, which relies on the
-                ' grid order matching the tblData order. Its Tag, when set, holds the table of
-                ' sub-quantities for that line.
+                Dim iGridRow As DataGridViewRow = dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is r)
+                ' The grid row bound to the DataRow is read, however the grid is sorted. Its Tag,
+                ' when set, holds the table of sub-quantities for that line.
                 If iGridRow.Tag Is Nothing = False Then
                     Dim iDT2 As DataTable = iGridRow.Tag
                     Dim J As Integer = 1 'Index Row
@@ -216,7 +215,7 @@ Partial Public Class frmQuotation
                 QuotationDetailBus.AddNew(iDetailEntity)
 
                 'QA2
-                Dim iGridRow As DataGridViewRow = dgDetail.Rows(I - 1)
+                Dim iGridRow As DataGridViewRow = dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is r)
                 If iGridRow.Tag Is Nothing = False Then
                     Dim iDT2 As DataTable = iGridRow.Tag
                     Dim J As Integer = 1 'Index Row
