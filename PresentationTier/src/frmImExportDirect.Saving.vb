@@ -81,10 +81,10 @@ Partial Public Class frmImExportDirect
     End Function
     Private Sub Update()
         Dim ImExportDirectDetailIDString As String = String.Empty       ' Chuỗi các ID chi tiết đã tạo
-        ' Drops the trailing blank entry row from mdtbData itself before saving. The grid no
-        ' longer has that row afterwards.
+        ' Drops the trailing blank entry row (a last row without a product) from mdtbData itself
+        ' before saving. The grid no longer has that row afterwards.
         If mdtbData.Rows.Count > 0 Then
-            mdtbData.Rows.RemoveAt(mdtbData.Rows.Count - 1)
+            If mdtbData.Rows(mdtbData.Rows.Count - 1)(colProductID.Name) & String.Empty = String.Empty Then mdtbData.Rows.RemoveAt(mdtbData.Rows.Count - 1)
         End If
         If mstrAction.ToUpper() = ModeUpdate.xAddNew Then 'ADD
             Dim objImExportDirect As New ImExportDirectEntity

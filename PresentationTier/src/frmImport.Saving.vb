@@ -18,10 +18,10 @@ Partial Public Class frmImport
     Private Sub mAddNew()
         Dim strArrAllID As String = String.Empty
 
-        ' The last row of the detail table is dropped and committed before anything is saved, so
-        ' whatever it holds is never written.
+        ' The last row of the detail table is dropped when it has no product, and the table
+        ' committed, before anything is saved.
         If dtb.Rows.Count > 0 Then
-            dtb.Rows.RemoveAt((dtb.Rows.Count - 1))
+            If (dtb.Rows(dtb.Rows.Count - 1).Item("ProductID") & String.Empty) = String.Empty Then dtb.Rows.RemoveAt((dtb.Rows.Count - 1))
             dtb.AcceptChanges()
         End If
 

@@ -31,7 +31,7 @@ Partial Public Class frmInnerExport
         ' In view mode no rows are added.
         If strState = "View" Then Exit Sub
         ' Beginning an edit in the last row of mdtbInnerExportDetail calls grvList_AddNewRow. Save later
-        ' drops the last row.
+        ' drops the last row when it has no product.
         If e.RowIndex = mdtbInnerExportDetail.Rows.Count - 1 Then
             grvList_AddNewRow()
         End If
@@ -40,9 +40,9 @@ Partial Public Class frmInnerExport
     Private Sub Save()
         Dim oValue As String = String.Empty
         If mdtbInnerExportDetail.Rows.Count > 0 Then
-            ' The last row of the export table is always dropped before saving, even if it holds
-            ' data. The import table is not trimmed and relies only on the empty-ProductID skip.
-            mdtbInnerExportDetail.Rows.RemoveAt(mdtbInnerExportDetail.Rows.Count - 1)
+            ' The last row of the export table is dropped before saving when it has no product.
+            ' The import table is not trimmed and relies only on the empty-ProductID skip.
+            If mdtbInnerExportDetail.Rows(mdtbInnerExportDetail.Rows.Count - 1)(F.ProductID) & String.Empty = String.Empty Then mdtbInnerExportDetail.Rows.RemoveAt(mdtbInnerExportDetail.Rows.Count - 1)
         End If
         ' This comparison ignores case, while the "View" check at the start of
         ' grvList_CellBeginEdit does not.

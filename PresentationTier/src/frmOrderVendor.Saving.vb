@@ -15,9 +15,9 @@ Partial Public Class frmOrderVendor
     Private Sub SaveDetailTable()
         Dim mIDDetails As String = String.Empty
 
-        ' The grid keeps one trailing row for new entry, added by the edit handlers below. That
-        ' last row is removed from the table before the rows are read.
-        If mTable.Rows.Count > 0 Then mTable.Rows.RemoveAt(mTable.Rows.Count - 1)
+        ' The grid keeps one trailing row for new entry, added by the edit handlers below. A last
+        ' row without a product is removed from the table before the rows are read.
+        If mTable.Rows.Count > 0 AndAlso mTable.Rows(mTable.Rows.Count - 1)(cProductID) & String.Empty = String.Empty Then mTable.Rows.RemoveAt(mTable.Rows.Count - 1)
         If mTypeNumber.ToUpper = mstrOrderVendorStateAddNew Then
             'Master
             Dim mItem As New OrderVendorEntity

@@ -19,10 +19,10 @@ Partial Public Class frmQuotation
         ' new ID can be checked against all the earlier ones.
         Dim iDetailID As String = String.Empty
         If tblData.Rows.Count > 0 Then
-            ' The grid always keeps one trailing blank row (see grdView_CellLeave), so it is
-            ' dropped here so that it is not saved. It is removed from tblData itself, so it stays
-            ' removed even if the Edit branch exits early.
-            tblData.Rows.RemoveAt(tblData.Rows.Count - 1)
+            ' The grid keeps one trailing blank row (see grdView_CellLeave), so a last row without
+            ' a product is dropped here so that it is not saved. It is removed from tblData
+            ' itself, so it stays removed even if the Edit branch exits early.
+            If tblData.Rows(tblData.Rows.Count - 1)("ProductID") & String.Empty = String.Empty Then tblData.Rows.RemoveAt(tblData.Rows.Count - 1)
         End If
 
         If mState.ToUpper = "INSERT" Then

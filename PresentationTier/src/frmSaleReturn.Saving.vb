@@ -34,7 +34,7 @@ Partial Public Class frmSaleReturn
 
         If mModeForm = "ADD" Or mModeForm = "EDIT" Then
             ' The loop stops one row short, so the last row of the table is never checked.
-            ' InsertUpdateData drops that same last row before saving.
+            ' InsertUpdateData drops that same last row before saving when it has no product.
             For i = 0 To mTableDataGridView.Rows.Count - 2
                 myDataRow = mTableDataGridView.Rows(i)
                 ' Appending String.Empty turns DBNull into "", so a null cell and a blank cell
@@ -67,9 +67,10 @@ Partial Public Class frmSaleReturn
     Private Sub InsertUpdateData()
         Dim lSeriSQL As String = String.Empty
         If mTableDataGridView.Rows.Count > 0 Then
-            ' This removes the trailing row that CheckKey skipped. AcceptChanges then commits the
-            ' table so its rows are no longer marked as changed. An empty table is left as it is.
-            mTableDataGridView.Rows.RemoveAt(mTableDataGridView.Rows.Count - 1)
+            ' This removes the trailing row that CheckKey skipped when it has no product.
+            ' AcceptChanges then commits the table so its rows are no longer marked as changed. An
+            ' empty table is left as it is.
+            If mTableDataGridView.Rows(mTableDataGridView.Rows.Count - 1)("ProductID") & String.Empty = String.Empty Then mTableDataGridView.Rows.RemoveAt(mTableDataGridView.Rows.Count - 1)
             mTableDataGridView.AcceptChanges()
         End If
 
