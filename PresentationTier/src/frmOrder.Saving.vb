@@ -69,7 +69,7 @@ Partial Public Class frmOrder
         If mDtbData.Rows.Count > 0 Then
             ' Drops the trailing blank entry row (a last row without a product) from the table
             ' before saving. An empty table is left as it is.
-            If mDtbData.Rows(mDtbData.Rows.Count - 1)(g.ax(736426046)) & String.Empty = String.Empty Then mDtbData.Rows.RemoveAt(mDtbData.Rows.Count - 1)
+            If mDtbData.Rows(mDtbData.Rows.Count - 1).RowState = DataRowState.Deleted OrElse mDtbData.Rows(mDtbData.Rows.Count - 1)(g.ax(736426046)) & String.Empty = String.Empty Then mDtbData.Rows.RemoveAt(mDtbData.Rows.Count - 1)
         End If
         If mStrAction.ToUpper = g.ax(736421666) Then
             Dim objEntiMaster As New EntityTier.OrderEntity

@@ -22,7 +22,7 @@ Partial Public Class frmQuotation
             ' The grid keeps one trailing blank row (see grdView_CellLeave), so a last row without
             ' a product is dropped here so that it is not saved. It is removed from tblData
             ' itself, so it stays removed even if the Edit branch exits early.
-            If tblData.Rows(tblData.Rows.Count - 1)("ProductID") & String.Empty = String.Empty Then tblData.Rows.RemoveAt(tblData.Rows.Count - 1)
+            If tblData.Rows(tblData.Rows.Count - 1).RowState = DataRowState.Deleted OrElse tblData.Rows(tblData.Rows.Count - 1)("ProductID") & String.Empty = String.Empty Then tblData.Rows.RemoveAt(tblData.Rows.Count - 1)
         End If
 
         If mState.ToUpper = "INSERT" Then
