@@ -129,7 +129,7 @@ Partial Public Class frmExport
                 End With
                 ExportDetailBus.AddNew(eDetail)
                 'detail 2
-                Dim detailRow As DataGridViewRow = dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is dRow)
+                Dim detailRow As DataGridViewRow = mGetGridRowOfDataRow(dgDetail, dRow)
                 If Not detailRow.Tag Is Nothing Then
                     Dim dtDetail2 As DataTable = CType(detailRow.Tag, DataTable)
                     ' Sub-line numbering restarts at 1 for every line item.
@@ -261,7 +261,7 @@ Partial Public Class frmExport
                 End With
                 ExportDetailBus.AddNew(eDetail)
                 'detail 2
-                Dim detailRow As DataGridViewRow = dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is dRow)
+                Dim detailRow As DataGridViewRow = mGetGridRowOfDataRow(dgDetail, dRow)
                 If Not detailRow.Tag Is Nothing Then
                     Dim dtDetail2 As DataTable = CType(detailRow.Tag, DataTable)
                     Dim collectDetail2 As Int32 = 1

@@ -115,7 +115,7 @@ Partial Public Class frmExport2
         Dim drGrid As System.Windows.Forms.DataGridViewRow
         ' The sub-measurements come from the grid row bound to this data row, whatever rows come
         ' before it and however the grid is sorted.
-        drGrid = Me.dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is r)
+        drGrid = mGetGridRowOfDataRow(Me.dgDetail, r)
         If drGrid.Tag IsNot Nothing Then
           Dim dtsAccount As DataTable = CType(drGrid.Tag, DataTable)
 
@@ -252,7 +252,7 @@ Partial Public Class frmExport2
 
         'Add data Export Detail 2
         Dim drGrid As System.Windows.Forms.DataGridViewRow
-        drGrid = Me.dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is r)
+        drGrid = mGetGridRowOfDataRow(Me.dgDetail, r)
         If drGrid.Tag IsNot Nothing Then
           Dim dtsAccount As DataTable = CType(drGrid.Tag, DataTable)
 

@@ -28,7 +28,7 @@ Partial Public Class frmExportVendor
         ' The grid usually ends with a blank entry row. A last row without a product is dropped
         ' here so it is never saved; AcceptChanges then marks the remaining rows as unchanged.
         If tbl.Rows.Count > 0 Then
-            If tbl.Rows(tbl.Rows.Count - 1).RowState = DataRowState.Deleted OrElse tbl.Rows(tbl.Rows.Count - 1)(colProductID.DataPropertyName) & String.Empty = String.Empty Then tbl.Rows.RemoveAt(tbl.Rows.Count - 1)
+            If mIsBlankLastRow(tbl, colProductID.DataPropertyName) Then tbl.Rows.RemoveAt(tbl.Rows.Count - 1)
             tbl.AcceptChanges()
         End If
         If strMode.ToUpper = common.ADD_STATE Then

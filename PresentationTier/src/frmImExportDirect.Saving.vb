@@ -84,7 +84,7 @@ Partial Public Class frmImExportDirect
         ' Drops the trailing blank entry row (a last row without a product) from mdtbData itself
         ' before saving. The grid no longer has that row afterwards.
         If mdtbData.Rows.Count > 0 Then
-            If mdtbData.Rows(mdtbData.Rows.Count - 1).RowState = DataRowState.Deleted OrElse mdtbData.Rows(mdtbData.Rows.Count - 1)(colProductID.Name) & String.Empty = String.Empty Then mdtbData.Rows.RemoveAt(mdtbData.Rows.Count - 1)
+            If mIsBlankLastRow(mdtbData, colProductID.Name) Then mdtbData.Rows.RemoveAt(mdtbData.Rows.Count - 1)
         End If
         If mstrAction.ToUpper() = ModeUpdate.xAddNew Then 'ADD
             Dim objImExportDirect As New ImExportDirectEntity

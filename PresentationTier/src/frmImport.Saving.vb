@@ -21,7 +21,7 @@ Partial Public Class frmImport
         ' The last row of the detail table is dropped when it has no product, and the table
         ' committed, before anything is saved.
         If dtb.Rows.Count > 0 Then
-            If dtb.Rows(dtb.Rows.Count - 1).RowState = DataRowState.Deleted OrElse (dtb.Rows(dtb.Rows.Count - 1).Item("ProductID") & String.Empty) = String.Empty Then dtb.Rows.RemoveAt((dtb.Rows.Count - 1))
+            If mIsBlankLastRow(dtb, "ProductID") Then dtb.Rows.RemoveAt((dtb.Rows.Count - 1))
             dtb.AcceptChanges()
         End If
 

@@ -42,7 +42,7 @@ Partial Public Class frmInnerExport
         If mdtbInnerExportDetail.Rows.Count > 0 Then
             ' The last row of the export table is dropped before saving when it has no product.
             ' The import table is not trimmed and relies only on the empty-ProductID skip.
-            If mdtbInnerExportDetail.Rows(mdtbInnerExportDetail.Rows.Count - 1).RowState = DataRowState.Deleted OrElse mdtbInnerExportDetail.Rows(mdtbInnerExportDetail.Rows.Count - 1)(F.ProductID) & String.Empty = String.Empty Then mdtbInnerExportDetail.Rows.RemoveAt(mdtbInnerExportDetail.Rows.Count - 1)
+            If mIsBlankLastRow(mdtbInnerExportDetail, F.ProductID) Then mdtbInnerExportDetail.Rows.RemoveAt(mdtbInnerExportDetail.Rows.Count - 1)
         End If
         ' This comparison ignores case, while the "View" check at the start of
         ' grvList_CellBeginEdit does not.

@@ -18,7 +18,7 @@ Partial Public Class frmInnerExport2
         ' A last row without a product is removed from the shared table itself, before either
         ' branch runs, so it is never saved. It stays removed even when the revised-save branch
         ' exits early.
-        If mDtbDetail.Rows.Count > 0 AndAlso (mDtbDetail.Rows(mDtbDetail.Rows.Count - 1).RowState = DataRowState.Deleted OrElse mDtbDetail.Rows(mDtbDetail.Rows.Count - 1)(col_ProductID) & String.Empty = String.Empty) Then mDtbDetail.Rows.RemoveAt(mDtbDetail.Rows.Count - 1) 'Bỏ Dòng Nhập Hàng Cuối Cùng
+        If mDtbDetail.Rows.Count > 0 AndAlso mIsBlankLastRow(mDtbDetail, col_ProductID) Then mDtbDetail.Rows.RemoveAt(mDtbDetail.Rows.Count - 1) 'Bỏ Dòng Nhập Hàng Cuối Cùng
         If mAction.ToUpper = gc_AddNew Then
             Dim mEntity As New EntityTier.InnerExportEntity
             With mEntity

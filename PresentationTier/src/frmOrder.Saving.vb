@@ -69,7 +69,7 @@ Partial Public Class frmOrder
         If mDtbData.Rows.Count > 0 Then
             ' Drops the trailing blank entry row (a last row without a product) from the table
             ' before saving. An empty table is left as it is.
-            If mDtbData.Rows(mDtbData.Rows.Count - 1).RowState = DataRowState.Deleted OrElse mDtbData.Rows(mDtbData.Rows.Count - 1)(g.ax(736426046)) & String.Empty = String.Empty Then mDtbData.Rows.RemoveAt(mDtbData.Rows.Count - 1)
+            If mIsBlankLastRow(mDtbData, g.ax(736426046)) Then mDtbData.Rows.RemoveAt(mDtbData.Rows.Count - 1)
         End If
         If mStrAction.ToUpper = g.ax(736421666) Then
             Dim objEntiMaster As New EntityTier.OrderEntity
@@ -138,7 +138,7 @@ Partial Public Class frmOrder
                 BussinessTier.OrderDetailBus.AddNew(objEntiDetail)
                 ' The grid row is the one bound to this table row, whatever rows come before it
                 ' and however the grid is sorted.
-                Dim row As Windows.Forms.DataGridViewRow = dgDetail.Rows.Cast(Of Windows.Forms.DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is drw)
+                Dim row As Windows.Forms.DataGridViewRow = mGetGridRowOfDataRow(dgDetail, drw)
                 If row.Tag Is Nothing Then GoTo NextRow
 
                 ' The grid row's Tag holds that line's sub-lines as a DataTable.
@@ -236,7 +236,7 @@ NextRow:
                     strIDDeleted += .ID
                 End With
                 BussinessTier.OrderDetailBus.AddNew(objEntiDetail)
-                Dim row As Windows.Forms.DataGridViewRow = dgDetail.Rows.Cast(Of Windows.Forms.DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is drw)
+                Dim row As Windows.Forms.DataGridViewRow = mGetGridRowOfDataRow(dgDetail, drw)
                 If row.Tag Is Nothing Then GoTo NextRow2
 
                 Dim tblChild As DataTable = row.Tag

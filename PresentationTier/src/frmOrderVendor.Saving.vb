@@ -17,7 +17,7 @@ Partial Public Class frmOrderVendor
 
         ' The grid keeps one trailing row for new entry, added by the edit handlers below. A last
         ' row without a product is removed from the table before the rows are read.
-        If mTable.Rows.Count > 0 AndAlso (mTable.Rows(mTable.Rows.Count - 1).RowState = DataRowState.Deleted OrElse mTable.Rows(mTable.Rows.Count - 1)(cProductID) & String.Empty = String.Empty) Then mTable.Rows.RemoveAt(mTable.Rows.Count - 1)
+        If mTable.Rows.Count > 0 AndAlso mIsBlankLastRow(mTable, cProductID) Then mTable.Rows.RemoveAt(mTable.Rows.Count - 1)
         If mTypeNumber.ToUpper = mstrOrderVendorStateAddNew Then
             'Master
             Dim mItem As New OrderVendorEntity

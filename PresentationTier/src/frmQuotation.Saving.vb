@@ -22,7 +22,7 @@ Partial Public Class frmQuotation
             ' The grid keeps one trailing blank row (see grdView_CellLeave), so a last row without
             ' a product is dropped here so that it is not saved. It is removed from tblData
             ' itself, so it stays removed even if the Edit branch exits early.
-            If tblData.Rows(tblData.Rows.Count - 1).RowState = DataRowState.Deleted OrElse tblData.Rows(tblData.Rows.Count - 1)("ProductID") & String.Empty = String.Empty Then tblData.Rows.RemoveAt(tblData.Rows.Count - 1)
+            If SMmodule.mIsBlankLastRow(tblData, "ProductID") Then tblData.Rows.RemoveAt(tblData.Rows.Count - 1)
         End If
 
         If mState.ToUpper = "INSERT" Then
@@ -103,7 +103,7 @@ Partial Public Class frmQuotation
                 QuotationDetailBus.AddNew(iDetailEntity)
 
                 'QA2
-                Dim iGridRow As DataGridViewRow = dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is r)
+                Dim iGridRow As DataGridViewRow = SMmodule.mGetGridRowOfDataRow(dgDetail, r)
                 ' The grid row bound to the DataRow is read, however the grid is sorted. Its Tag,
                 ' when set, holds the table of sub-quantities for that line.
                 If iGridRow.Tag Is Nothing = False Then
@@ -215,7 +215,7 @@ Partial Public Class frmQuotation
                 QuotationDetailBus.AddNew(iDetailEntity)
 
                 'QA2
-                Dim iGridRow As DataGridViewRow = dgDetail.Rows.Cast(Of DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is r)
+                Dim iGridRow As DataGridViewRow = SMmodule.mGetGridRowOfDataRow(dgDetail, r)
                 If iGridRow.Tag Is Nothing = False Then
                     Dim iDT2 As DataTable = iGridRow.Tag
                     Dim J As Integer = 1 'Index Row

@@ -70,7 +70,7 @@ Partial Public Class frmSaleReturn
             ' This removes the trailing row that CheckKey skipped when it has no product.
             ' AcceptChanges then commits the table so its rows are no longer marked as changed. An
             ' empty table is left as it is.
-            If mTableDataGridView.Rows(mTableDataGridView.Rows.Count - 1).RowState = DataRowState.Deleted OrElse mTableDataGridView.Rows(mTableDataGridView.Rows.Count - 1)("ProductID") & String.Empty = String.Empty Then mTableDataGridView.Rows.RemoveAt(mTableDataGridView.Rows.Count - 1)
+            If mIsBlankLastRow(mTableDataGridView, "ProductID") Then mTableDataGridView.Rows.RemoveAt(mTableDataGridView.Rows.Count - 1)
             mTableDataGridView.AcceptChanges()
         End If
 

@@ -765,6 +765,18 @@ Public Module SMmodule
             MsgBox(ex.ToString)
         End Try
     End Sub
+    ''' <summary>The grid row bound to a row of the grid's data table, however the grid is sorted.</summary>
+    Public Function mGetGridRowOfDataRow(ByVal grid As DataGridView, ByVal row As DataRow) As DataGridViewRow
+        Return grid.Rows.Cast(Of DataGridViewRow)().First(Function(gr) TypeOf gr.DataBoundItem Is DataRowView AndAlso CType(gr.DataBoundItem, DataRowView).Row Is row)
+    End Function
+    ''' <summary>
+    ''' True when a detail table's last row is the blank entry line (its product column empty) or a
+    ''' deleted row, which the voucher saves drop before saving.
+    ''' </summary>
+    Public Function mIsBlankLastRow(ByVal table As DataTable, ByVal productColumn As String) As Boolean
+        Dim last As DataRow = table.Rows(table.Rows.Count - 1)
+        Return last.RowState = DataRowState.Deleted OrElse last(productColumn) & String.Empty = String.Empty
+    End Function
     ''' -----------------------------------------------------------------------------
     ''' <summary>
     ''' Get string according to Lang
