@@ -203,13 +203,14 @@ Public Class FormsCashAndPurchaseVouchersTests
         Assert.AreEqual({"S3 customer", "S3-C1"}, {Member(Of TextBox)(f, "txtObjectName").Text, Member(Of TextBox)(f, "txtCustomerID").Text})
     End Sub
 
-    ''' <summary>An order of the month shown (its list is the month's), added through the form.</summary>
-    Private Shared Function SavedOrderVendor(vendorID As String, month As Date) As frmOrderVendor
+    ''' <summary>An order of the month shown (its list is the month's), added through the form (dated dat if given).</summary>
+    Private Shared Function SavedOrderVendor(vendorID As String, month As Date, Optional dat As String = Nothing) As frmOrderVendor
         ProductBus.Save(New ProductEntity With {.ID = "S3-P1", .Name = "S3 product", .UnitID = "KG", .UnitID2 = "KG", .UnitIn = "KG", .UnitOut = "KG"})
         Dim f = Shown(New frmOrderVendor("0401"))
         Member(Of DateTimePicker)(f, "dtpMonth").Value = month
         Click(f, "btnAdd")
         Fill(f, "txtObjectID", vendorID, "txtObjectName", "S3 vendor")
+        If dat IsNot Nothing Then Fill(f, "txtDat", dat)
         Dim lines = CType(Member(Of DataGridView)(f, "dgDetail").DataSource, DataTable)
         Dim line = lines.NewRow()
         line("ProductID") = "S3-P1" : line("Quantity") = 3 : line("UnitPrice") = 100 : line("Amount") = 300
@@ -259,6 +260,23 @@ Public Class FormsCashAndPurchaseVouchersTests
         Assert.AreEqual(2, OrderVendorBus.GetItemByKey(oldID).Status)
         Click(f, "btnDelete")
         Assert.IsEmpty(CurrentOrders("S3-V2", month))
+    End Sub
+
+    ''' <summary>
+    ''' Add checks the closing date of the new order's date (the month's default), not that of the
+    ''' order shown: with the default day closed and the order shown dated another day, Add is
+    ''' refused with a message and the order stays shown.
+    ''' </summary>
+    <Test>
+    Public Sub OrderVendor_AddOnAClosedDefaultDay_Refused()
+        Dim month = #5/1/2041#
+        Dim defaultDay = CDate(mStrDefaultDateByMonthYear(month.Month, month.Year))
+        Dim f = SavedOrderVendor("S3-V3", month, defaultDay.AddDays(If(defaultDay.Day = 1, 1, -1)).ToString("MM/dd/yyyy"))
+        Dim shownDay = Member(Of TextBox)(f, "txtDat").Text
+        CloseDateBus.AddNew(New CloseDateEntity With {.Date = defaultDay, .IsClosed = True})
+        boxes.Texts.Clear()
+        Click(f, "btnAdd")
+        Assert.AreEqual({shownDay, "1"}, {Member(Of TextBox)(f, "txtDat").Text, CStr(boxes.Texts.Count)})
     End Sub
 
     ''' <summary>

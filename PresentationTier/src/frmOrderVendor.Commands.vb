@@ -56,9 +56,9 @@ Partial Public Class frmOrderVendor
 
         Try
             Dim mCloseDate As EntityTier.CloseDateEntity
-            ' Checks the closing date for the date shown when the button is pressed, before the
-            ' form is cleared.
-            mCloseDate = BussinessTier.CloseDateBus.GetItemByKey(txtDat.Text)
+            ' Checks the closing date for the new order's date, the working month's default that
+            ' mClearInfo puts in txtDat below, before the form is cleared.
+            mCloseDate = BussinessTier.CloseDateBus.GetItemByKey(mStrDefaultDateByMonthYear(mCurrentMonth, mCurrentYear))
             If Not mCloseDate Is Nothing Then
                 If mCloseDate.IsClosed = True Then
                     mShowMessage(String.Empty, String.Empty, "Dữ liệu bị trùng với ngày chốt số liệu : " + mCloseDate.Date.ToString("dd/MM/yyyy") + ".", mStrCaptionMessage)
