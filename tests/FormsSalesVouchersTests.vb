@@ -331,4 +331,25 @@ Public Class FormsSalesVouchersTests
             StringAssert.EndsWith(number, Box(frm, "txtNumber").Text)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' An edited sale return's new version keeps the deliverer shown. The save's edit path is run as
+    ''' Save runs it in edit mode (the form's mode names and its shown date's format are hidden
+    ''' strings, so the mode is set and the date typed).
+    ''' </summary>
+    <Test>
+    Public Sub SaleReturn_Edited_KeepsTheDeliverer()
+        Dim day = #4/10/2038#
+        SaleReturnBus.AddNew(New SaleReturnEntity With {.ID = "S1-SR1", .Sign = "S1", .Number = "0001", .Date = day, .ObjectID = "S1-C",
+            .ObjectName = "S1 customer", .Deliverer = "S1 deliverer", .Status = 1, .RootID = "S1-SR1", .StoreID = mStoreID, .UserID = mUserID, .UpdateTime = day})
+        Using frm = Opened(New frmSaleReturn(FromMenu("frmSaleReturn")))
+            Answering(Sub() Member(Of DateTimePicker)(frm, "dtpMonth").Value = day)
+            Assert.AreEqual("S1 deliverer", Box(frm, "txtDeliverer").Text)
+            Box(frm, "txtDat").Text = day.ToShortDateString()
+            GetType(frmSaleReturn).GetField("mModeForm", Flags).SetValue(frm, "EDIT")
+            Answering(Sub() GetType(frmSaleReturn).GetMethod("InsertUpdateData", Flags).Invoke(frm, Nothing))
+            Dim edited = SaleReturnBus.ListBy_Month_Year(day.Month, day.Year, mUserID).Cast(Of SaleReturnEntity).Single()
+            Assert.AreEqual({"S1-SR1", "S1 deliverer"}, {edited.RootID, edited.Deliverer})
+        End Using
+    End Sub
 End Class

@@ -122,6 +122,7 @@ Partial Public Class frmExportVendor
                 ' Sign, RootID and StoreID are read from the old version while strIDMaster still
                 ' names it. They must be read before strIDMaster is reassigned below.
                 .Sign = ExportVendorBus.GetItemByKey(strIDMaster).Sign
+                .Deliverer = txtDeliverer.Text
                 .ImportID = cboImport.SelectedValue & String.Empty
                 .UserID = mUserID
                 .UpdateTime = getServerDatetime

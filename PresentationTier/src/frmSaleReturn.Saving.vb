@@ -170,6 +170,7 @@ Partial Public Class frmSaleReturn
                 ' These three reads use the old strIDMaster, so they must run before strIDMaster
                 ' is reassigned below.
                 .Sign = SaleReturnBus.GetItemByKey(strIDMaster).Sign
+                .Deliverer = txtDeliverer.Text
                 .ExportID = cboExport.SelectedValue & String.Empty
                 .UserID = SMmodule.SMmodule.mUserID
                 .UpdateTime = GlobalBus.getServerDatetime()
