@@ -304,6 +304,32 @@ Public Class FormsCashAndPurchaseVouchersTests
         Assert.AreEqual(mFormatNumber(5, mIntDigit_Quantity), grid.Rows(0).Cells(quantity.Index).FormattedValue)
     End Sub
 
+    ''' <summary>
+    ''' Two goods receipts of a month (put in by SQL, as ImportBus's other actions are hidden): from
+    ''' the last one, Previous goes to the first, where Next is offered and Previous is not.
+    ''' </summary>
+    <Test>
+    Public Sub Import_PreviousToTheFirstOffersNext()
+        For Each id In {"S3-I1", "S3-I2"}
+            Using cmd As New SqlClient.SqlCommand("INSERT INTO Import (ID, RootID, Status, Num, Date, ObjectID, StoreID) VALUES (@ID, @ID, 1, @ID, @Date, 'S3-V1', @S)", DataAccessTier.BaseData.OpenConnection())
+                cmd.Parameters.AddWithValue("@ID", id)
+                cmd.Parameters.AddWithValue("@Date", #5/10/2042#)
+                cmd.Parameters.AddWithValue("@S", mStoreID)
+                cmd.ExecuteNonQuery()
+            End Using
+        Next
+        Dim working = mDateWorking
+        mDateWorking = #5/15/2042#
+        Try
+            Dim f = Shown(New frmImport("0402"))
+            Click(f, "btnPre")
+            Assert.IsTrue(Member(Of Button)(f, "btnNext").Enabled)
+            Assert.IsFalse(Member(Of Button)(f, "btnPre").Enabled)
+        Finally
+            mDateWorking = working
+        End Try
+    End Sub
+
     Private Shared Function ProductList(productID As String) As frmProductList
         CategoriesBus.Save(New CategoriesEntity With {.ID = "S3-CAT", .Name = "S3 category", .Number = "BALO", .UnitID = "KG", .UnitID2 = "KG", .UnitIn = "KG", .UnitOut = "KG"})
         ProductBus.AddNew(New ProductEntity With {.ID = productID, .Name = "S3 first", .CategoryID = "S3-CAT", .UnitID = "KG", .UnitID2 = "KG"})

@@ -246,4 +246,45 @@ Public Class FormsStockVouchersTests
     Private Shared Function InnerExports() As IEnumerable(Of EntityTier.InnerExportEntity)
         Return InnerExportBus.GetListArr().Cast(Of EntityTier.InnerExportEntity)
     End Function
+
+    ''' <summary>
+    ''' Two direct purchases of the month: from the last one, Previous walks back to the first,
+    ''' where Next is offered and Previous is not.
+    ''' </summary>
+    <Test>
+    Public Sub DirectVoucherList_OffersNextOnTheFirst()
+        For Each id As String In {"T17D4", "T17D5"}
+            ImExportDirectBus.AddNew(New EntityTier.ImExportDirectEntity With {.ID = id, .Sign = "T17", .Number = "000" & id.Substring(4),
+                .Date = Date.Today, .VendorID = "T17Y", .Status = 1, .RootID = id, .UserID = mUserID, .UpdateTime = Date.Today})
+        Next
+        Dim frm As Form = Open(GetType(frmImExportDirect), "0404")
+        For i As Integer = 2 To ImExportDirectBus.ListByMonth_Year(Date.Today.Month, Date.Today.Year).Count
+            Click(frm, "btnPre")
+        Next
+        Assert.That(Ctl(Of Button)(frm, "btnNext").Enabled, [Is].True)
+        Assert.That(Ctl(Of Button)(frm, "btnPre").Enabled, [Is].False)
+        frm.Close()
+        ImExportDirectBus.UpdateStatus("T17D4", 0)
+        ImExportDirectBus.UpdateStatus("T17D5", 0)
+    End Sub
+
+    ''' <summary>
+    ''' frmInnerExport2 on a month with no inner export: Add, then Cancel, leaves Add and Close
+    ''' usable.
+    ''' </summary>
+    <Test>
+    Public Sub InnerExport2OnAnEmptyMonth_KeepsAddAndClose()
+        Dim working As Date = mDateWorking
+        mDateWorking = #3/15/2043#
+        Try
+            Dim frm As Form = Open(GetType(frmInnerExport2), "0307")
+            Click(frm, "btnAdd")
+            Click(frm, "btnExit")
+            Assert.That(Ctl(Of Button)(frm, "btnAdd").Enabled, [Is].True)
+            Assert.That(Ctl(Of Button)(frm, "btnExit").Enabled, [Is].True)
+            frm.Close()
+        Finally
+            mDateWorking = working
+        End Try
+    End Sub
 End Class

@@ -170,11 +170,11 @@ Partial Public Class frmImExportDirect
             Me.btnCopy.Enabled = True
             Me.btnSearch.Enabled = True
         ElseIf Me.mintidx = 0 Then '-- first record
-            btnNext.Enabled = False
-            btnPre.Enabled = True
-        ElseIf Me.mintidx = (Me.mobjArray.Count - 1) Then '-- last record
             btnNext.Enabled = True
             btnPre.Enabled = False
+        ElseIf Me.mintidx = (Me.mobjArray.Count - 1) Then '-- last record
+            btnNext.Enabled = False
+            btnPre.Enabled = True
             Me.btnCopy.Enabled = True
             Me.btnSearch.Enabled = True
         Else

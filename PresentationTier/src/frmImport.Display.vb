@@ -417,15 +417,15 @@ Partial Public Class frmImport
                 btnDelete.Enabled = True
 
             Else 'có nhiều hơn 1 đơn hàng
-                ' Index 0 is the end where only Previous is offered. The last index is the end
-                ' where only Next is offered.
+                ' Index 0 is the end where only Next is offered. The last index is the end
+                ' where only Previous is offered.
                 If recordIndex = 0 Then
-                    btnNext.Enabled = False
-                    btnPre.Enabled = True
+                    btnNext.Enabled = True
+                    btnPre.Enabled = False
                 Else
                     If recordIndex = lst.Count - 1 Then
-                        btnNext.Enabled = True
-                        btnPre.Enabled = False
+                        btnNext.Enabled = False
+                        btnPre.Enabled = True
                         btnCopy.Enabled = False
                         btnDelete.Enabled = True
                     Else

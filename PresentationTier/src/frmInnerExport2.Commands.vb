@@ -38,16 +38,16 @@ Partial Public Class frmInnerExport2
             Exit Sub
         End If
 
-        ' With no vouchers, every button is disabled, including Close.
+        ' With no vouchers, Add and Close stay enabled; Edit, Print, Delete and navigation are disabled.
         If mListInnerExport.Count = 0 Then
             btnPre.Enabled = False
             btnNext.Enabled = False
             btnEdit.Enabled = False
-            btnAdd.Enabled = False
+            btnAdd.Enabled = True
             btnPrint.Enabled = False
             btnEdit.Enabled = False
             btnDelete.Enabled = False
-            btnExit.Enabled = False
+            btnExit.Enabled = True
 
         ElseIf mListInnerExport.Count = 1 Then
             btnPre.Enabled = False
