@@ -343,6 +343,12 @@ Partial Public Class frmImport
         End If
         Dim key As New Protect.KeyNew
         key.testOK(txtDat.Text)
+        ' Text that is not a date is refused the same way, before CDate below could raise.
+        If Not IsDate(txtDat.Text) Then
+            mShowMessage(gc(736397568), gc(736419948), gc(736397813), mStrCaptionMessage)
+            txtDat.Focus()
+            Exit Sub
+        End If
         'kiem tra ngay hop le cho viec khoa so hay khong do
         If action = gc(736421666) Then
             'hoa don da khoa, tra ve date cuoi roi thong bao nguoi dung thay doi date cua phieu xuat
@@ -360,7 +366,6 @@ Partial Public Class frmImport
 
         End If
         ' Set after any closed-period replacement above, so it holds the date finally accepted.
-        ' CDate raises on unparseable text, and this handler has no Try.
         dateEndDay = CDate(txtDat.Text)
 
     End Sub
