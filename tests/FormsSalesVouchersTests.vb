@@ -331,4 +331,28 @@ Public Class FormsSalesVouchersTests
             StringAssert.EndsWith(number, Box(frm, "txtNumber").Text)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' Orders (of a month of their own) shown by LoadInfo whose quotation is no longer there, or is
+    ''' not in the quotation list (the working month's): each is shown with its fields and no error box.
+    ''' </summary>
+    <Test>
+    Public Sub Order_AnOrderWhoseQuotationIsGoneOrOfAnotherMonth_IsShown()
+        Dim otherMonth = #6/15/2041#
+        QuotationBus.AddNew(New QuotationEntity With {.ID = "S1-Q1", .RootID = "S1-Q1", .Status = 1, .Number = "9992", .Date = otherMonth, .EndDate = otherMonth,
+            .CustomerName = "S1 customer 7", .UserID = mUserID, .UpdateTime = Now})
+        For Each quotation In {"S1-NO-QUOTATION", "S1-Q1"}
+            OrderBus.AddNew(New OrderEntity With {.ID = "S1-O-" & quotation, .RootID = "S1-O-" & quotation, .Status = 1, .Number = "9991", .Date = otherMonth,
+                .QuotationID = quotation, .CustomerName = "S1 customer 6 " & quotation, .UserID = mUserID, .UpdateTime = Now})
+        Next
+        WithoutStore(Sub()
+                         For Each quotation In {"S1-NO-QUOTATION", "S1-Q1"}
+                             Using frm = Opened(New frmOrder(FromMenu("frmOrder")))
+                                 Assert.AreEqual(0, Answering(Sub() frm.LoadInfo("S1-O-" & quotation)), quotation)
+                                 Assert.AreEqual("S1 customer 6 " & quotation, Box(frm, "txtObjectName").Text)
+                             End Using
+                         Next
+                     End Sub)
+    End Sub
+
 End Class

@@ -318,14 +318,15 @@ Partial Public Class frmOrder
                     Dim _objResult As New ObjectForComboBox
                     Dim _boolAddObject As Boolean = True
                     ' The order's quotation may be missing from the combo list. In that case it is
-                    ' appended and the combo is rebound so that SelectedValue can find it.
+                    ' appended, if it is still found, and the combo is rebound so that SelectedValue
+                    ' can find it.
                     For Each _objResult In arrObj
                         If _objResult.ValueMember = .QuotationID Then
                             _boolAddObject = False
                             Exit For
                         End If
                     Next
-                    If _boolAddObject = True Then
+                    If _boolAddObject = True And Not objQuotation Is Nothing Then
                         _objResult = New ObjectForComboBox
                         _objResult.ValueMember = objQuotation.ID
                         ' The display text is built as sign, number sign, number, separator, date,
@@ -333,7 +334,7 @@ Partial Public Class frmOrder
                         _objResult.TextVN = objQuotation.Sign & Common.gc_Number_Sign & objQuotation.Number & mStrTypeWork & objQuotation.Date.ToString(DateFormat.SHORT) & mStrTypeWork & objQuotation.CustomerName
                         _objResult.TextEN = objQuotation.Sign & Common.gc_Number_Sign & objQuotation.Number & mStrTypeWork & objQuotation.Date.ToString(DateFormat.SHORT) & mStrTypeWork & objQuotation.CustomerName
                         arrObj.Add(_objResult)
-                        mLoadComboBox(Me.cboQuotation, arrObj, "Value", "Text", "Display")
+                        mLoadComboBox(Me.cboQuotation, arrObj, "ValueMember", "TextVN", "TextEN")
                     End If
                     Me.cboQuotation.SelectedValue = .QuotationID & String.Empty
                 Else
