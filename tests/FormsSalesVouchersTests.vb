@@ -355,4 +355,17 @@ Public Class FormsSalesVouchersTests
                      End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Edit from the locked view state (here the one a cancelled Add leaves, whose Edit button is
+    ''' off, so its click is raised) unlocks the telephone box as the others.
+    ''' </summary>
+    <Test>
+    Public Sub Quotation_EditFromTheLockedView_UnlocksTheTelephone()
+        Using frm = Opened(New frmQuotation(FromMenu("frmQuotation")))
+            Click(frm, "btnAdd")
+            Click(frm, "btnExit")
+            RaiseClick(frm, "btnEdit")
+            Assert.AreEqual({False, False}, {CType(Box(frm, "txtAddress"), TextBox).ReadOnly, CType(Box(frm, "txtTel"), TextBox).ReadOnly})
+        End Using
+    End Sub
 End Class

@@ -199,6 +199,7 @@ Partial Public Class frmQuotation
                 Me.txtObjectID.ReadOnly = False
                 Me.txtObjectName.ReadOnly = False
                 Me.txtDat.ReadOnly = False
+                Me.txtTel.ReadOnly = False
                 Me.txtEndDate.ReadOnly = False
                 Me.txtNote.ReadOnly = False
                 Me.txtFax.ReadOnly = False
