@@ -190,20 +190,20 @@ Partial Public Class frmExport
                 btnPre.Enabled = False
                 btnPre.Enabled = False
                 btnNext.Enabled = False
-                btnNext.Enabled = True
+                btnNext.Enabled = False
             Else
                 If mIntRowIndex = 0 Then
                     btnPre.Enabled = False
-                    btnPre.Enabled = True
+                    btnNext.Enabled = True
                 ElseIf mIntRowIndex = arListObject.Count - 1 Then
                     btnPre.Enabled = True
-                    btnPre.Enabled = False
+                    btnPre.Enabled = True
                     btnNext.Enabled = False
-                    btnNext.Enabled = True
+                    btnNext.Enabled = False
                 Else
                     btnPre.Enabled = True
                     btnPre.Enabled = True
-                    btnNext.Enabled = False
+                    btnNext.Enabled = True
                     btnNext.Enabled = True
                 End If
             End If
