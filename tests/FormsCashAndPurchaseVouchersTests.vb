@@ -203,6 +203,23 @@ Public Class FormsCashAndPurchaseVouchersTests
         Assert.AreEqual({"S3 customer", "S3-C1"}, {Member(Of TextBox)(f, "txtObjectName").Text, Member(Of TextBox)(f, "txtCustomerID").Text})
     End Sub
 
+    ''' <summary>
+    ''' A bank payment whose amount is already apportioned to purchase lines (Payment_impdt) is not
+    ''' opened for editing: the warning is shown and the voucher stays as saved.
+    ''' </summary>
+    <Test>
+    Public Sub PaymentBank_ApportionedToPurchases_IsNotEdited()
+        VendorBus.Save(New VendorEntity With {.ID = "S3-V3", .Name = "S3 vendor"})
+        Dim f = SavedPaymentBank("S3-V3")
+        Dim id = CurrentPaymentBank("S3-V3").ID
+        Payment_impdtBus.AddNew(New Payment_impdtEntity With {.PaymentID = id, .ImportDetailID = "S3-ID1", .Amount = 500, .PaymentType = 2})
+        Click(f, "btnEdit")
+        Fill(f, "txtAmount", "2700")
+        Click(f, "btnEdit")
+        Assert.AreEqual(id, CurrentPaymentBank("S3-V3").ID)
+        Assert.AreEqual(2500, CDbl(CurrentPaymentBank("S3-V3").Amount))
+    End Sub
+
     ''' <summary>An order of the month shown (its list is the month's), added through the form.</summary>
     Private Shared Function SavedOrderVendor(vendorID As String, month As Date) As frmOrderVendor
         ProductBus.Save(New ProductEntity With {.ID = "S3-P1", .Name = "S3 product", .UnitID = "KG", .UnitID2 = "KG", .UnitIn = "KG", .UnitOut = "KG"})

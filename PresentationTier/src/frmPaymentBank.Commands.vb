@@ -74,6 +74,7 @@ Partial Public Class frmPaymentBank
             End If
             If BussinessTier.Payment_impdtBus.IsExistPayment(Me.strID) Then
                 mShowMessage(String.Empty, String.Empty, g.ax(736427902), mStrCaptionMessage)
+                Return
             End If
             strStatus = g.ax(736421660)
             mSetAccessRight(strStatus)
