@@ -220,6 +220,26 @@ Public Class FormsCashAndPurchaseVouchersTests
         Assert.AreEqual(2500, CDbl(CurrentPaymentBank("S3-V3").Amount))
     End Sub
 
+    ''' <summary>
+    ''' A customer receipt shown after the form has had an income chosen (its start picks the first)
+    ''' shows no income: only other-income receipts (type 4) carry one.
+    ''' </summary>
+    <Test>
+    Public Sub Receipt_CustomerReceiptShown_ShowsNoIncome()
+        IncomeBus.AddNew(New IncomeEntity With {.ID = "S3-I2", .Name = "S3 income 2"})
+        ReceiptBus.AddNew(New ReceiptEntity With {.ID = "S3-R2", .RootID = "S3-R2", .Number = "S3R0002", .Date = mDateWorking, .Status = 1,
+            .CustomerID = "S3-C1", .ObjectName = "S3 customer", .Amount = 700, .StoreID = mStoreID, .ReceiptType = "1", .UserID = mUserID})
+        Dim f = Shown(New frmReceipt("0601"))
+        Dim listed = Member(Of ListView)(f, "lstInformation").Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "S3-R2")
+        Click(f, "btnCancel")
+        Assert.AreEqual(0, Member(Of ComboBox)(f, "cbxObjectName").SelectedIndex)
+        listed.Selected = False
+        listed.Selected = True
+        Application.DoEvents()
+        Assert.AreEqual("S3 customer", Member(Of TextBox)(f, "txtObjectName").Text)
+        Assert.AreEqual(-1, Member(Of ComboBox)(f, "cbxObjectName").SelectedIndex)
+    End Sub
+
     ''' <summary>An order of the month shown (its list is the month's), added through the form.</summary>
     Private Shared Function SavedOrderVendor(vendorID As String, month As Date) As frmOrderVendor
         ProductBus.Save(New ProductEntity With {.ID = "S3-P1", .Name = "S3 product", .UnitID = "KG", .UnitID2 = "KG", .UnitIn = "KG", .UnitOut = "KG"})

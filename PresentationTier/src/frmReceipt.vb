@@ -303,6 +303,8 @@ Partial Public Class frmReceipt
                 cbxExport.Enabled = False
                 cbxExport.SelectedIndex = -1
             End If
+            ' Only a Type4 receipt carries an income, so the income combo is cleared for the others.
+            If obj.ReceiptType <> InputType.Type4 Then cbxObjectName.SelectedIndex = -1
             txtNumber.Text = obj.Number
             dtpDate.Value = obj.Date
             txtObjectName.Text = obj.ObjectName
