@@ -221,6 +221,25 @@ Public Class FormsCashAndPurchaseVouchersTests
     End Sub
 
     ''' <summary>
+    ''' A bank payment the data layer does not store (an amount of 17 digits, more than its column
+    ''' holds) is not taken for saved: the form stays in adding, with the amount typed, and lists
+    ''' nothing new.
+    ''' </summary>
+    <Test>
+    Public Sub PaymentBank_NotStored_StaysInAdding()
+        BankMasters()
+        Dim f = Shown(New frmPaymentBank("0604"))
+        Dim listed = Member(Of ListView)(f, "lsv").Items.Count
+        Click(f, "btnAdd")
+        Dim adding = Member(Of String)(f, "strStatus")
+        Typed(f, "txtBankID", "S3-B1", "txtObjectID", "S3-V1")
+        Fill(f, "txtAmount", "10000000000000000")
+        Click(f, "btnEdit")
+        Assert.AreEqual({adding, "10000000000000000"}, {Member(Of String)(f, "strStatus"), Member(Of TextBox)(f, "txtAmount").Text})
+        Assert.AreEqual(listed, Member(Of ListView)(f, "lsv").Items.Count)
+    End Sub
+
+    ''' <summary>
     ''' A customer receipt shown after the form has had an income chosen (its start picks the first)
     ''' shows no income: only other-income receipts (type 4) carry one.
     ''' </summary>

@@ -90,7 +90,7 @@ Partial Public Class frmPaymentBank
                 Me.txtObjectID.ReadOnly = True
             End If
         ElseIf (strStatus = g.ax(736421666) Or strStatus = g.ax(736421660)) AndAlso IsInputValid() Then
-            SaveVoucher()
+            If Not SaveVoucher() Then Return
             strStatus = g.ax(736423642)
             mSetAccessRight(strStatus)
             mSetCaptionForButton(Me.btnEdit, strEditCaptionVN, strEditCaptionEN)
@@ -201,7 +201,7 @@ Partial Public Class frmPaymentBank
 
         Return True
     End Function
-    Private Sub SaveVoucher()
+    Private Function SaveVoucher() As Boolean
         Try
             If strStatus.ToUpper = g.ax(736421666) Then
                 Dim ent As New EntityTier.PaymentBankEntity
@@ -351,8 +351,10 @@ Partial Public Class frmPaymentBank
             End If
         Catch ex As Exception
             mShowException(ex)
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
     Private Sub SelectNext_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         ' Enter and Down move focus to the next control. SuppressKeyPress keeps the key from also
         ' reaching the current control.

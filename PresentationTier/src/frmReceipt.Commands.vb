@@ -61,7 +61,7 @@ Partial Public Class frmReceipt
     End Sub
     Private Sub btnAddNew_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
         ' This button is Edit while browsing and Save while creating or editing; failed validation
-        ' keeps the form in its current state so input is not lost.
+        ' or a failed save keeps the form in its current state so input is not lost.
         If mState = g.ax(736423642) Then
             If lstInformation.Items.Count = 0 Then Exit Sub
             ' Editing is blocked on a closed date, and for a receipt of another store; a receipt
@@ -84,7 +84,7 @@ Partial Public Class frmReceipt
             mSetIconButton(btnCancel, 2)
             dtpDate.Focus()
         ElseIf (mState = g.ax(736421666) Or mState = g.ax(736421660)) AndAlso ValidateData() Then
-            UpdateData()
+            If Not UpdateData() Then Exit Sub
             mState = g.ax(736423642)
             ValueOfUpdateMode(mState)
             mSetCaptionForButton(btnSave, mCaptionEdit, mKeyEdit)
@@ -181,7 +181,7 @@ Partial Public Class frmReceipt
         End If
         Return True
     End Function
-    Private Sub UpdateData()
+    Private Function UpdateData() As Boolean
         Try
             If (mState.ToUpper = g.ax(736421666)) Then ' Create a record
                 Dim obj As New ReceiptEntity
@@ -294,8 +294,12 @@ Partial Public Class frmReceipt
             End If
         Catch ex As Exception
             mShowException(ex)
+            ' A failed edit gives the shown version back its status 1, which the versioning above took.
+            If mState.ToUpper = g.ax(736421660) Then ReceiptBus.UpdateStatus(mEntityID, 1)
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
     Private Sub txt_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             ' Suppressing the key press keeps Enter from reaching the control after focus moves.

@@ -188,9 +188,8 @@ Partial Public Class frmReceiptBank
             If Not IsValidUserReceiptBank() Then
                 Exit Sub
             End If
-            ' Save catches its own exceptions. After a failed save the form still switches back to
-            ' mXEM and refreshes.
-            Save()
+            ' Save catches its own exceptions. After a failed save the form stays in mSINH or mSUA.
+            If Not Save() Then Exit Sub
             mState = mXEM
             SetDisplayButtons(mState)
             mSetCaptionForButton(btnEdit, mCaptionEditVN, mCaptionEditEN)
@@ -333,7 +332,7 @@ Partial Public Class frmReceiptBank
     End Function
 
 
-    Private Sub Save()
+    Private Function Save() As Boolean
         Try
             If mState.ToUpper = mSINH Then
                 Dim r As ReceiptBankEntity
@@ -453,8 +452,10 @@ Partial Public Class frmReceiptBank
             End If
         Catch ex As Exception
             mShowException(ex)
+            Return False
         End Try
-    End Sub
+        Return True
+    End Function
     Private Sub frmReceiptBank_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If (e.KeyCode = Keys.Enter) Or (e.KeyCode = Keys.Down) Then
             ' SuppressKeyPress stops Enter or Down from also acting on the focused control. Focus
