@@ -203,6 +203,62 @@ Public Class FormsCashAndPurchaseVouchersTests
         Assert.AreEqual({"S3 customer", "S3-C1"}, {Member(Of TextBox)(f, "txtObjectName").Text, Member(Of TextBox)(f, "txtCustomerID").Text})
     End Sub
 
+    ''' <summary>
+    ''' A bank payment whose amount is already apportioned to purchase lines (Payment_impdt) is not
+    ''' opened for editing: the warning is shown and the voucher stays as saved.
+    ''' </summary>
+    <Test>
+    Public Sub PaymentBank_ApportionedToPurchases_IsNotEdited()
+        VendorBus.Save(New VendorEntity With {.ID = "S3-V3", .Name = "S3 vendor"})
+        Dim f = SavedPaymentBank("S3-V3")
+        Dim id = CurrentPaymentBank("S3-V3").ID
+        Payment_impdtBus.AddNew(New Payment_impdtEntity With {.PaymentID = id, .ImportDetailID = "S3-ID1", .Amount = 500, .PaymentType = 2})
+        Click(f, "btnEdit")
+        Fill(f, "txtAmount", "2700")
+        Click(f, "btnEdit")
+        Assert.AreEqual(id, CurrentPaymentBank("S3-V3").ID)
+        Assert.AreEqual(2500, CDbl(CurrentPaymentBank("S3-V3").Amount))
+    End Sub
+
+    ''' <summary>
+    ''' A bank payment the data layer does not store (an amount of 17 digits, more than its column
+    ''' holds) is not taken for saved: the form stays in adding, with the amount typed, and lists
+    ''' nothing new.
+    ''' </summary>
+    <Test>
+    Public Sub PaymentBank_NotStored_StaysInAdding()
+        BankMasters()
+        Dim f = Shown(New frmPaymentBank("0604"))
+        Dim listed = Member(Of ListView)(f, "lsv").Items.Count
+        Click(f, "btnAdd")
+        Dim adding = Member(Of String)(f, "strStatus")
+        Typed(f, "txtBankID", "S3-B1", "txtObjectID", "S3-V1")
+        Fill(f, "txtAmount", "10000000000000000")
+        Click(f, "btnEdit")
+        Assert.AreEqual({adding, "10000000000000000"}, {Member(Of String)(f, "strStatus"), Member(Of TextBox)(f, "txtAmount").Text})
+        Assert.AreEqual(listed, Member(Of ListView)(f, "lsv").Items.Count)
+    End Sub
+
+    ''' <summary>
+    ''' A customer receipt shown after the form has had an income chosen (its start picks the first)
+    ''' shows no income: only other-income receipts (type 4) carry one.
+    ''' </summary>
+    <Test>
+    Public Sub Receipt_CustomerReceiptShown_ShowsNoIncome()
+        IncomeBus.AddNew(New IncomeEntity With {.ID = "S3-I2", .Name = "S3 income 2"})
+        ReceiptBus.AddNew(New ReceiptEntity With {.ID = "S3-R2", .RootID = "S3-R2", .Number = "S3R0002", .Date = mDateWorking, .Status = 1,
+            .CustomerID = "S3-C1", .ObjectName = "S3 customer", .Amount = 700, .StoreID = mStoreID, .ReceiptType = "1", .UserID = mUserID})
+        Dim f = Shown(New frmReceipt("0601"))
+        Dim listed = Member(Of ListView)(f, "lstInformation").Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "S3-R2")
+        Click(f, "btnCancel")
+        Assert.AreEqual(0, Member(Of ComboBox)(f, "cbxObjectName").SelectedIndex)
+        listed.Selected = False
+        listed.Selected = True
+        Application.DoEvents()
+        Assert.AreEqual("S3 customer", Member(Of TextBox)(f, "txtObjectName").Text)
+        Assert.AreEqual(-1, Member(Of ComboBox)(f, "cbxObjectName").SelectedIndex)
+    End Sub
+
     ''' <summary>An order of the month shown (its list is the month's), added through the form (dated dat if given).</summary>
     Private Shared Function SavedOrderVendor(vendorID As String, month As Date, Optional dat As String = Nothing) As frmOrderVendor
         ProductBus.Save(New ProductEntity With {.ID = "S3-P1", .Name = "S3 product", .UnitID = "KG", .UnitID2 = "KG", .UnitIn = "KG", .UnitOut = "KG"})
