@@ -298,9 +298,10 @@ Public Class frmAddDebitVendor
                 End If
             End If
 
-            ' An existing payment only raises a warning, and editing still goes ahead.
+            ' An entry already apportioned to purchases is not edited: the user is told why.
             If Payment_impdtBus.IsExistPayment(strItemID) Then
                 SMmodule.mShowMessage(String.Empty, String.Empty, g.ax(736427902), SMmodule.mStrCaptionMessage)
+                Exit Sub
             End If
             strTask = g.ax(736421660)
             SetEnableControls(Me.strTask)

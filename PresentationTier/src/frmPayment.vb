@@ -370,9 +370,10 @@ Public Class frmPayment
                     Exit Sub
                 End If
             End If
-            ' This only warns the user. The edit still goes ahead.
+            ' A voucher already apportioned to purchases is not edited: the user is told why.
             If Payment_impdtBus.IsExistPayment(strID) Then
                 mShowMessage(String.Empty, String.Empty, g.ax(736427902), mStrCaptionMessage)
+                Exit Sub
             End If
             hndPo = g.ax(736421660)
             SetStatusForControl(hndPo)
