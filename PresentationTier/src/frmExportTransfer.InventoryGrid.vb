@@ -36,6 +36,12 @@ Partial Public Class frmExportTransfer
         End If
         Dim objCheck As New Protect.KeyNew
         objCheck.testOK(txtExecuteDate.Text)
+        ' Text that is not a date is refused the same way, before CDate below could raise.
+        If Not IsDate(txtExecuteDate.Text) Then
+            mShowMessage(g.ax(736397568), g.ax(736419948), g.ax(736397813), g.ax(736413063))
+            txtExecuteDate.Focus()
+            Return
+        End If
         If cyw = g.ax(736421666) Then 'mode Add
             ' In add mode a date inside a closed period is not accepted. The user is warned and
             ' the date moves to the day after the closing date, so a closing date of 31 March
