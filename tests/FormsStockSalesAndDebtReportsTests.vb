@@ -72,6 +72,14 @@ Public Class FormsStockSalesAndDebtReportsTests
         Return table
     End Function
 
+    ''' <summary>The layout file the last print loaded into its frmReportViewer (closed after).</summary>
+    Private Shared Function LayoutShown() As String
+        Dim viewer As frmReportViewer = Application.OpenForms.OfType(Of frmReportViewer)().Last()
+        Dim file As String = CType(viewer.CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument).FileName
+        viewer.Close()
+        Return file
+    End Function
+
     ''' <summary>
     ''' Opens the form as Command does (with its menu item), sets March 2042, lets choose set its
     ''' other boxes, checks the output and clicks Print.
@@ -310,6 +318,34 @@ Public Class FormsStockSalesAndDebtReportsTests
         Dim row As DataRow = Shown().Rows(0)
         Assert.AreEqual("R2-P", row("Ma_hang"))
         Assert.AreEqual({3D, 90D, 20D, 500D, 570D}, Values(row, "So_luong", "So_tien", "Tra_ky_nay", "No_ky_truoc", "So_du_no"))
+    End Sub
+
+    ''' <summary>
+    ''' The hide-import-price setting picks the layout: frmInventoryDetail loads another file with it
+    ''' off than on; the inner transfer's print loads its HideImportPrice layout only with it on.
+    ''' </summary>
+    <Test>
+    Public Sub HideImportPrice_PicksTheLayout()
+        Dim saved As Boolean = mIsHideImportPrice
+        Dim detail As New List(Of String)
+        Dim transfer As New List(Of String)
+        Try
+            For Each hide As Boolean In {True, False}
+                mIsHideImportPrice = hide
+                Print("frmInventoryDetail")
+                detail.Add(LayoutShown())
+                Dim frm As New frmPrintGeneral("innerexport", "R2-IX", "innerexport")
+                frm.Show()
+                Ctl(Of Button)(frm, "btnAccept").PerformClick()
+                frm.Close()
+                transfer.Add(LayoutShown())
+            Next
+        Finally
+            mIsHideImportPrice = saved
+        End Try
+        Assert.AreNotEqual(detail(0), detail(1))
+        StringAssert.EndsWith("OutputInnerTransferHideImportPrice.rpt", transfer(0))
+        StringAssert.EndsWith("OutputInnerTransfer.rpt", transfer(1))
     End Sub
 
     ''' <summary>

@@ -160,10 +160,11 @@ Public Class frmInventoryDetail
 
             If SMmodule.mIsHideImportPrice Then
                 ' The file loaded is the report folder plus "\Inv_" plus the name, for example
-                ' Inv_InventoryDetail_Product.rpt.
+                ' Inv_InventoryDetail_Product.rpt; with import prices shown, the same name from the
+                ' ShowImportPrice subfolder, as frmInventorySummary does.
                 mReport.Load(SMmodule.mStrReportFolder & "\Inv_" & mReportName)
             Else
-                mReport.Load(SMmodule.mStrReportFolder & "\Inv_" & mReportName)
+                mReport.Load(SMmodule.mStrReportFolder & "\ShowImportPrice\Inv_" & mReportName)
             End If
 
             mReport.SetDataSource(ds)

@@ -555,10 +555,10 @@ Public Class frmPrintGeneral
                             BussinessTier.ReportBus.TableRpt_InnerExport(Me.strIDMaster).Copy)
                         If mIsHideImportPrice Then
                             _reportDocument.Load(mStrReportFolder & _
-                                                                       "OutputInnerTransfer.rpt")
+                                                                       "OutputInnerTransferHideImportPrice.rpt")
                         Else
                             _reportDocument.Load(mStrReportFolder & _
-                                                                       "OutputInnerTransferHideImportPrice.rpt")
+                                                                       "OutputInnerTransfer.rpt")
                         End If
                         _reportDocument.SetDataSource(dsReport)
                         _objFrmReport.CrystalReportViewer1.ReportSource = _reportDocument
