@@ -186,6 +186,19 @@ Public Class MasterDataTests
         Assert.AreEqual(0, ProductSalePriceBus.GetListDateByCustomerID("T8D").Rows.Count)
     End Sub
 
+    ''' <summary>
+    ''' The opening stocks' list by key keeps each row: two codes of one store, product and year, and
+    ''' a store and product whose IDs run together as another pair's (T8S + 1P, T8S1 + P).
+    ''' </summary>
+    <Test>
+    Public Sub Inventories_ListHash_KeepsEveryRow()
+        For Each row In {({"T8S", "1P", ""}), ({"T8S", "1P", "C2"}), ({"T8S1", "P", ""})}
+            InventoriesBus.AddNew(New InventoriesEntity With {.StoreID = row(0), .ProductID = row(1), .Year = 2031, .Code = row(2), .OpenQty = 1, .OpenAmt = 1})
+        Next
+        Dim listed = InventoriesBus.GetListHash().Values.Cast(Of InventoriesEntity)().Where(Function(i) i.StoreID.StartsWith("T8S"))
+        Assert.AreEqual(3, listed.Count())
+    End Sub
+
     ''' <summary>frmProcessingType: add, edit, search by name, not in use, delete.</summary>
     <Test>
     Public Sub ProcessingType_AddUpdateSearchDelete()

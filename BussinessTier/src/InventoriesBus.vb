@@ -32,7 +32,8 @@ Public Class InventoriesBus
     End Function
 
     ''' <summary>
-    ''' Keys are the upper-cased StoreID and ProductID followed by Year, so "a", "b", 7 gives "AB7".
+    ''' Keys are the upper-cased StoreID and ProductID, Year and Code, joined by "|", so "a", "b", 7,
+    ''' "c" gives "A|B|7|c".
     ''' Hashtable.Add throws on a repeated key.
     ''' </summary>
     Public Shared Function GetListHash() As Hashtable
@@ -42,7 +43,7 @@ Public Class InventoriesBus
         If (Not ds Is Nothing) Then
             For Each dr In ds.Tables(0).Rows
                 obj = New InventoriesEntity(dr)
-                rtn.Add(obj.StoreID.ToUpper() & obj.ProductID.ToUpper() & obj.Year, obj)
+                rtn.Add(obj.StoreID.ToUpper() & "|" & obj.ProductID.ToUpper() & "|" & obj.Year & "|" & obj.Code, obj)
             Next
         End If
         Return rtn
