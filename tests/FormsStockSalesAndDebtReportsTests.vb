@@ -344,8 +344,8 @@ Public Class FormsStockSalesAndDebtReportsTests
             mIsHideImportPrice = saved
         End Try
         Assert.AreNotEqual(detail(0), detail(1))
-        StringAssert.EndsWith("OutputInnerTransferHideImportPrice.rpt", transfer(0))
-        StringAssert.EndsWith("OutputInnerTransfer.rpt", transfer(1))
+        StringAssert.EndsWith("Reports\OutputInnerTransferHideImportPrice.rpt", transfer(0))
+        StringAssert.EndsWith("Reports\OutputInnerTransfer.rpt", transfer(1))
     End Sub
 
     ''' <summary>

@@ -83,8 +83,9 @@ Public Module SMmodule
     Public Function mInitHasIcon() As Hashtable
         Try
 
-            ' This also sets mStrReportFolder, so report paths depend on this method having run.
-            mStrReportFolder = Application.StartupPath + "\Reports"
+            ' This also sets mStrReportFolder, so report paths depend on this method having run. It
+            ' ends with a separator, as the prints that join a file name straight to it need.
+            mStrReportFolder = Application.StartupPath + "\Reports\"
             Dim pathIcon As String = Application.StartupPath + "\Images\"
             Dim lstControlText As ArrayList
             Dim oControlText As EntityTier.ControlTextEntity
