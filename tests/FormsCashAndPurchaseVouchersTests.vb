@@ -184,8 +184,10 @@ Public Class FormsCashAndPurchaseVouchersTests
 
     ''' <summary>
     ''' The cash receipt opens ready for a new receipt with the month's next number and lists the
-    ''' month's receipts; a listed receipt is shown again. Saving stops at the income list, which
-    ''' the form binds through hidden member names (the load needs at least one income).
+    ''' month's receipts; a listed receipt is shown again, a customer receipt with no income though
+    ''' the form's start picked the first (only other-income receipts, type 4, carry one). Saving
+    ''' stops at the income list, which the form binds through hidden member names (the load needs
+    ''' at least one income).
     ''' </summary>
     <Test>
     Public Sub Receipt_NewNumberListedAndShownAgain()
@@ -197,10 +199,12 @@ Public Class FormsCashAndPurchaseVouchersTests
         StringAssert.EndsWith(number, Member(Of TextBox)(f, "txtNumber").Text)
         Dim listed = Member(Of ListView)(f, "lstInformation").Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "S3-R1")
         Click(f, "btnCancel")
+        Assert.AreEqual(0, Member(Of ComboBox)(f, "cbxObjectName").SelectedIndex)
         listed.Selected = False
         listed.Selected = True
         Application.DoEvents()
         Assert.AreEqual({"S3 customer", "S3-C1"}, {Member(Of TextBox)(f, "txtObjectName").Text, Member(Of TextBox)(f, "txtCustomerID").Text})
+        Assert.AreEqual(-1, Member(Of ComboBox)(f, "cbxObjectName").SelectedIndex)
     End Sub
 
     ''' <summary>
@@ -237,26 +241,6 @@ Public Class FormsCashAndPurchaseVouchersTests
         Click(f, "btnEdit")
         Assert.AreEqual({adding, "10000000000000000"}, {Member(Of String)(f, "strStatus"), Member(Of TextBox)(f, "txtAmount").Text})
         Assert.AreEqual(listed, Member(Of ListView)(f, "lsv").Items.Count)
-    End Sub
-
-    ''' <summary>
-    ''' A customer receipt shown after the form has had an income chosen (its start picks the first)
-    ''' shows no income: only other-income receipts (type 4) carry one.
-    ''' </summary>
-    <Test>
-    Public Sub Receipt_CustomerReceiptShown_ShowsNoIncome()
-        IncomeBus.AddNew(New IncomeEntity With {.ID = "S3-I2", .Name = "S3 income 2"})
-        ReceiptBus.AddNew(New ReceiptEntity With {.ID = "S3-R2", .RootID = "S3-R2", .Number = "S3R0002", .Date = mDateWorking, .Status = 1,
-            .CustomerID = "S3-C1", .ObjectName = "S3 customer", .Amount = 700, .StoreID = mStoreID, .ReceiptType = "1", .UserID = mUserID})
-        Dim f = Shown(New frmReceipt("0601"))
-        Dim listed = Member(Of ListView)(f, "lstInformation").Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "S3-R2")
-        Click(f, "btnCancel")
-        Assert.AreEqual(0, Member(Of ComboBox)(f, "cbxObjectName").SelectedIndex)
-        listed.Selected = False
-        listed.Selected = True
-        Application.DoEvents()
-        Assert.AreEqual("S3 customer", Member(Of TextBox)(f, "txtObjectName").Text)
-        Assert.AreEqual(-1, Member(Of ComboBox)(f, "cbxObjectName").SelectedIndex)
     End Sub
 
     ''' <summary>An order of the month shown (its list is the month's), added through the form (dated dat if given).</summary>
