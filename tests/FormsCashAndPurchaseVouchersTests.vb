@@ -225,6 +225,27 @@ Public Class FormsCashAndPurchaseVouchersTests
     End Sub
 
     ''' <summary>
+    ''' A bank payment whose number another payment takes before it is saved gets the month's next
+    ''' number on saving, built as Add builds it (with the date part).
+    ''' </summary>
+    <Test>
+    Public Sub PaymentBank_NumberTakenMeanwhile_GetsTheNextWithItsDate()
+        For Each id In {"S3-V4", "S3-V5"}
+            VendorBus.Save(New VendorEntity With {.ID = id, .Name = "S3 vendor"})
+        Next
+        BankMasters()
+        Dim f = Shown(New frmPaymentBank("0604"))
+        Click(f, "btnAdd")
+        Dim number = Member(Of TextBox)(f, "txtNumber").Text
+        Typed(f, "txtBankID", "S3-B1", "txtObjectID", "S3-V4")
+        Fill(f, "txtAmount", "2500")
+        Assert.AreEqual(number, Member(Of TextBox)(SavedPaymentBank("S3-V5"), "txtNumber").Text)
+        Dim expected = number.Remove(number.Length - 4) & PaymentBankBus.GetNewNumberPaymentBank(mDateWorking.Month, mDateWorking.Year, mStoreID)
+        Click(f, "btnEdit")
+        Assert.AreEqual(expected, CurrentPaymentBank("S3-V4").Number)
+    End Sub
+
+    ''' <summary>
     ''' A bank payment the data layer does not store (an amount of 17 digits, more than its column
     ''' holds) is not taken for saved: the form stays in adding, with the amount typed, and lists
     ''' nothing new.

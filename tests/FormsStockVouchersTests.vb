@@ -131,6 +131,28 @@ Public Class FormsStockVouchersTests
     End Sub
 
     ''' <summary>
+    ''' A direct purchase (the month's last) that a return to the vendor names is not opened for
+    ''' editing: the warning is shown, its lines stay read-only and the form stays in review.
+    ''' </summary>
+    <Test>
+    Public Sub DirectVoucherLinkedToAVendorReturn_IsNotEdited()
+        Dim today As Date = Date.Today
+        ImExportDirectBus.AddNew(New EntityTier.ImExportDirectEntity With {.ID = "T17D6", .Sign = "T17", .Number = "0010",
+            .Date = New Date(today.Year, today.Month, Date.DaysInMonth(today.Year, today.Month)), .VendorID = "T17V",
+            .Status = 1, .RootID = "T17D6", .UserID = mUserID, .UpdateTime = today})
+        ExportVendorBus.AddNew(New EntityTier.ExportVendorEntity With {.ID = "T17E6", .ImportID = "T17D6", .Date = today,
+            .Description = "T17 return 6", .Status = 1, .RootID = "T17E6", .UserID = mUserID, .UpdateTime = today})
+        Dim frm As Form = Open(GetType(frmImExportDirect), "0404")
+        Assert.That(Ctl(Of TextBox)(frm, "txtNumber").Text, [Is].EqualTo("T17/0010"))
+        Click(frm, "btnEdit")
+        Assert.That(Ctl(Of DataGridView)(frm, "dgDetail").ReadOnly, [Is].True)
+        Assert.That(Member(Of String)(frm, "mstrAction"), [Is].EqualTo(SMcommon.SM.gc_ACTION_REVIEW))
+        frm.Close()
+        ExportVendorBus.UpdateStatus("T17E6", 0)
+        ImExportDirectBus.UpdateStatus("T17D6", 0)
+    End Sub
+
+    ''' <summary>
     ''' A return to a vendor, from one of his direct purchases: new number, the vendor's purchases
     ''' offered, two lines typed after Add (it gives the grid its first row), saved and read back,
     ''' printed. Showing it again, editing and deleting read ExportVendorEntity, whose columns are

@@ -279,6 +279,7 @@ Partial Public Class frmImExportDirect
 
                     If ImExportDirectBus.GetExportVendorID(Me.mstrID) <> String.Empty Then
                         mShowMessage(String.Empty, gc_MESSAGE_DO_NOT_FIX, gc_MESSAGE_Export_Vendor, String.Empty)
+                        Exit Sub
                     End If
 
                     With Me.dgDetail
@@ -474,8 +475,8 @@ Partial Public Class frmImExportDirect
         mSetIconButton(Me.btnDelete, 2)
 
         Me.mstrNumber = ImExportDirectBus.GetNewNumberImExportDirect(mintMonth, mintYear)
-        ' Unlike btnAdd_Click, no "/" goes between the prefix and yyMM here.
-        Me.txtNumber.Text = Me.mstrPrefixNumber & CDate(Me.txtDat.Text).ToString("yyMM").Replace("/", String.Empty) & mstrNumber
+        ' As in btnAdd_Click, Chr(47) ("/") goes between the prefix and yyMM.
+        Me.txtNumber.Text = Me.mstrPrefixNumber & Chr(47) & CDate(Me.txtDat.Text).ToString("yyMM").Replace("/", String.Empty) & mstrNumber
         Me.txtDat.Focus()
     End Sub
 

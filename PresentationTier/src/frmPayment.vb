@@ -482,7 +482,7 @@ Public Class frmPayment
         ' It is not rejected.
         If hndPo = g.ax(736421666) AndAlso PaymentBus.IsExistNumber(txtNumber.Text, month, year, mStoreID) Then
             mShowMessage(g.ax(736419960), g.ax(736419948), g.ax(736419943) & txtNumber.Text & g.ax(736419910), mStrCaptionMessage)
-            txtNumber.Text = strStartCode & IIf(strStoreSign = String.Empty, String.Empty, strStoreSign & g.ax(736421853)) & PaymentBus.GetNewNumberPayment(month, year, mStoreID)
+            txtNumber.Text = strStartCode & IIf(strStoreSign = String.Empty, String.Empty, strStoreSign & g.ax(736421853)) & dtpDate.Value.ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & PaymentBus.GetNewNumberPayment(month, year, mStoreID)
         End If
         If txtAmount.Text = String.Empty Then
             txtAmount.Text = g.ax(736420043)

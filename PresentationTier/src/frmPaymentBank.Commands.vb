@@ -191,7 +191,7 @@ Partial Public Class frmPaymentBank
         ' box and saving goes on without stopping.
         If strStatus = g.ax(736421666) AndAlso BussinessTier.PaymentBankBus.IsExistNumber(txtNumber.Text, month, year, mStoreID) Then
             mShowMessage(g.ax(736419960), g.ax(736419948), g.ax(736419943) & txtNumber.Text & g.ax(736419910), mStrCaptionMessage)
-            txtNumber.Text = strNumberPrefix & IIf(strStoreCode = String.Empty, String.Empty, strStoreCode & g.ax(736421853)) & BussinessTier.PaymentBankBus.GetNewNumberPaymentBank(month, year, mStoreID)
+            txtNumber.Text = strNumberPrefix & IIf(strStoreCode = String.Empty, String.Empty, strStoreCode & g.ax(736421853)) & Me.dtpDate.Value.ToString(g.ax(736421845)).Replace(g.ax(736421825), String.Empty) & BussinessTier.PaymentBankBus.GetNewNumberPaymentBank(month, year, mStoreID)
         End If
         ' An empty amount is filled with a default before saving, so mGetNumBerSQL is never given
         ' an empty string.
