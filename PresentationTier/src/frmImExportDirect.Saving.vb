@@ -74,7 +74,7 @@ Partial Public Class frmImExportDirect
             If ImExportDirectBus.IsExistNumber(mstrNumber, mintMonth, mintYear) = True Then
                 mShowMessage("Số phiếu đã được xử dụng cho chứng từ khác!", "Cảnh báo", "Số phiếu " & txtNumber.Text & " đã tồn tại. Bạn hãy tạo số phiếu mới cho phiếu nhập này", mStrCaptionMessage)
                 mstrNumber = ImExportDirectBus.GetNewNumberImExportDirect(mintMonth, mintYear)
-                txtNumber.Text = mstrPrefixNumber & "-" & mstrNumber
+                txtNumber.Text = mstrPrefixNumber & Chr(47) & CDate(txtDat.Text).ToString("yyMM").Replace("/", String.Empty) & mstrNumber
             End If
         End If
         Return True
