@@ -398,7 +398,8 @@ BEGIN
   ELSE
     CALL sp_cash_Balance(v_kind, 'ReceivableBalance', 'CustomerID', 'Customer',
       ', SUM(b.`OpenDebit`) AS `ReceivableBalance`, SUM(b.`OpenCredit`) AS `ReceivedInAdvance`',
-      p_CustomerID, p_Year, p_StoreID, p_Action = 'listByYear_StoreID', IF(p_Action = 'SearchByID', p_StrSearch, NULL),
+      p_CustomerID, p_Year, p_StoreID, p_Action IN ('listByYear_StoreID', 'SearchByID', 'SearchByName'),
+      IF(p_Action = 'SearchByID', p_StrSearch, NULL),
       IF(p_Action = 'SearchByName', p_StrSearch, NULL), p_OpenDebit, p_OpenCredit, p_Debit01, p_Debit02, p_Debit03,
       p_Debit04, p_Debit05, p_Debit06, p_Debit07, p_Debit08, p_Debit09, p_Debit10, p_Debit11, p_Debit12, p_Credit01,
       p_Credit02, p_Credit03, p_Credit04, p_Credit05, p_Credit06, p_Credit07, p_Credit08, p_Credit09, p_Credit10,
@@ -428,7 +429,8 @@ BEGIN
     CALL sp_UnknownAction('spr_PayableBalance', p_Action);
   ELSE
     CALL sp_cash_Balance(v_kind, 'PayableBalance', 'VendorID', 'Vendor', '',
-      p_VendorID, p_Year, p_StoreID, p_Action = 'PayableBalance_ListByYear_StoreID',
+      p_VendorID, p_Year, p_StoreID,
+      p_Action IN ('PayableBalance_ListByYear_StoreID', 'PayableBalance_SearchByID', 'PayableBalance_SearchByName'),
       IF(p_Action = 'PayableBalance_SearchByID', p_StrSearch, NULL),
       IF(p_Action = 'PayableBalance_SearchByName', p_StrSearch, NULL), p_OpenDebit, p_OpenCredit, p_Debit01,
       p_Debit02, p_Debit03, p_Debit04, p_Debit05, p_Debit06, p_Debit07, p_Debit08, p_Debit09, p_Debit10, p_Debit11,

@@ -409,7 +409,7 @@ Public Class FormsListsTests
     ''' frmInventories: a new price typed on a line that has a quantity and an amount works the amount
     ''' out again (price × quantity). The store combo's members are hidden strings: the list shows no
     ''' rows, and picking mStoreID in it stops the Load (so mStoreID is left empty); the line is typed
-    ''' in the add state.
+    ''' in the add state, where the year picker is off (a new year would load the grid again).
     ''' </summary>
     <Test>
     Public Sub Inventories_NewPriceWorksTheAmountOutAgain()
@@ -428,6 +428,30 @@ Public Class FormsListsTests
             dg.EndEdit()
         Next
         Assert.AreEqual(48, mGetNumberDouble(dg.Rows(0).Cells("colAmount").Value))
+        Assert.IsFalse(Ctl(Of DateTimePicker)(frm, "dtpYear").Enabled)
+        Click(frm, "btnExit")
+        frm.Close()
+    End Sub
+    ''' <summary>
+    ''' frmInventories: a product name typed that is part of another product's name too takes the
+    ''' product named so, with its ID and unit (opened as Inventories_NewPriceWorksTheAmountOutAgain).
+    ''' </summary>
+    <Test>
+    Public Sub Inventories_TypedNameTakesTheProductNamedSo()
+        BussinessTier.ProductBus.AddNew(New EntityTier.ProductEntity With {.ID = "T15NM1", .Name = "T15 bolt", .UnitID = "KG", .UnitID2 = "KG"})
+        BussinessTier.ProductBus.AddNew(New EntityTier.ProductEntity With {.ID = "T15NM2", .Name = "T15 bolt long", .UnitID = "BOX", .UnitID2 = "BOX"})
+        mItemID = "0501"
+        Dim store = mStoreID
+        mStoreID = String.Empty
+        Dim frm As Form = Open("frmInventories")
+        mStoreID = store
+        Click(frm, "btnAdd")
+        Dim dg As DataGridView = Ctl(Of DataGridView)(frm, "dg")
+        dg.CurrentCell = dg.Rows(0).Cells("colProductName")
+        dg.BeginEdit(False)
+        dg.EditingControl.Text = "t15 BOLT"
+        dg.EndEdit()
+        Assert.AreEqual({"T15NM1", "T15 bolt", "KG"}, {"colProductID", "colProductName", "colUnit"}.Select(Function(c) dg.Rows(0).Cells(c).Value & "").ToArray())
         Click(frm, "btnExit")
         frm.Close()
     End Sub

@@ -268,6 +268,27 @@ Public Class FormsSmallVouchersTests
                     Function() ReceivableBalanceBus.GetItemByKey("SV-C3", Now.Year, "CH01"))
     End Sub
 
+    ''' <summary>
+    ''' A customer searched by ID, with balances in the selected store (CH01) and in another, is listed
+    ''' with the store's balance, and an edit saved with nothing changed leaves both as they were.
+    ''' </summary>
+    <Test>
+    Public Sub ReceivableBalance_SearchedAndSaved_KeepsEachStoresBalance()
+        CustomerBus.AddNew(New CustomerEntity With {.ID = "SV-C4", .Name = "Customer"})
+        ReceivableBalanceBus.AddNew(New ReceivableBalanceEntity With {.CustomerID = "SV-C4", .Year = Now.Year, .StoreID = "CH01", .OpenDebit = 100})
+        ReceivableBalanceBus.AddNew(New ReceivableBalanceEntity With {.CustomerID = "SV-C4", .Year = Now.Year, .StoreID = "SV-S2", .OpenDebit = 200})
+        Dim f As New frmReceivableBalance("0611")
+        f.Show()
+        Application.DoEvents()
+        Ctl(Of ComboBox)(f, "cboSearch").SelectedIndex = 0
+        Ctl(Of TextBox)(f, "txtSearch").Text = "SV-C4"
+        Click(f, "btnSearch")
+        Click(f, "btnEdit")
+        Click(f, "btnEdit")
+        f.Close()
+        Assert.AreEqual({100, 200}, {"CH01", "SV-S2"}.Select(Function(s) CDbl(ReceivableBalanceBus.GetItemByKey("SV-C4", Now.Year, s).OpenDebit)).ToArray())
+    End Sub
+
     <Test>
     Public Sub PayableBalance_Jobs()
         VendorBus.AddNew(New VendorEntity With {.ID = "SV-V3", .Name = "Vendor"})

@@ -199,6 +199,16 @@ Public Class MasterDataTests
         Assert.AreEqual(3, listed.Count())
     End Sub
 
+    ''' <summary>The customers' opening balances by key keep a customer's balances of one year in two stores.</summary>
+    <Test>
+    Public Sub ReceivableBalance_ListHash_KeepsEveryStore()
+        For Each store In {"T8S", "T8S1"}
+            ReceivableBalanceBus.AddNew(New ReceivableBalanceEntity With {.CustomerID = "T8C", .Year = 2031, .StoreID = store, .OpenDebit = 1})
+        Next
+        Dim listed = ReceivableBalanceBus.GetListHash().Values.Cast(Of ReceivableBalanceEntity)().Where(Function(b) b.CustomerID = "T8C")
+        Assert.AreEqual(2, listed.Count())
+    End Sub
+
     ''' <summary>frmProcessingType: add, edit, search by name, not in use, delete.</summary>
     <Test>
     Public Sub ProcessingType_AddUpdateSearchDelete()

@@ -38,9 +38,9 @@ Public Class PayableBalanceBus
     End Function
 
     ''' <summary>
-    ''' Keys are the upper-cased VendorID followed by Year. For example, vendor "abc" and year
-    ''' 2023 give "ABC2023". The store is not part of the key, so for the same vendor and year in
-    ''' two stores only the first row is kept. A Nothing VendorID makes ToUpper throw.
+    ''' Keys are the upper-cased VendorID, Year and StoreID, joined by "|". For example, vendor
+    ''' "abc", year 2023 and store "CH01" give "ABC|2023|CH01", so the same vendor and year in two
+    ''' stores keep a row each. A Nothing VendorID makes ToUpper throw.
     ''' </summary>
     Public Shared Function GetListHash() As Hashtable
 
@@ -53,8 +53,8 @@ Public Class PayableBalanceBus
         If Not ds Is Nothing Then
             For Each row As DataRow In ds.Tables(0).Rows
                 Dim objItem As New PayableBalanceEntity(row)
-                If Not result.ContainsKey(objItem.VendorID.ToUpper & objItem.Year) Then
-                    result.Add(objItem.VendorID.ToUpper & objItem.Year, objItem)
+                If Not result.ContainsKey(objItem.VendorID.ToUpper & "|" & objItem.Year & "|" & objItem.StoreID) Then
+                    result.Add(objItem.VendorID.ToUpper & "|" & objItem.Year & "|" & objItem.StoreID, objItem)
                 End If
             Next
         End If
@@ -149,15 +149,16 @@ Public Class PayableBalanceBus
 
     ''' <summary>
     ''' strSearch is passed through unchanged, so how it matches is decided inside the
-    ''' procedure.
+    ''' procedure. The store narrows the list, as in ListByYear_StoreID.
     ''' </summary>
-    Public Shared Function SearchByID(ByVal year As Integer, ByVal userID As String, ByVal strSearch As String) As DataTable
+    Public Shared Function SearchByID(ByVal year As Integer, ByVal userID As String, ByVal strSearch As String, ByVal storeID As String) As DataTable
         spName = "PayableBalance_SearchByID"
 
         Dim sqlList As New ArrayList
         sqlList.Add(New SqlParamValueEntity("@Year", year))
         sqlList.Add(New SqlParamValueEntity("@UserID", userID))
         sqlList.Add(New SqlParamValueEntity("@StrSearch", strSearch))
+        sqlList.Add(New SqlParamValueEntity("@StoreID", storeID))
 
         Dim ds As DataSet = PayableBalanceDataAccess.GetActionByAr(spName, sqlList)
 
@@ -168,13 +169,14 @@ Public Class PayableBalanceBus
         End If
     End Function
 
-    Public Shared Function SearchByName(ByVal year As Integer, ByVal userID As String, ByVal strSearch As String) As DataTable
+    Public Shared Function SearchByName(ByVal year As Integer, ByVal userID As String, ByVal strSearch As String, ByVal storeID As String) As DataTable
         spName = "PayableBalance_SearchByName"
 
         Dim sqlList As New ArrayList
         sqlList.Add(New SqlParamValueEntity("@Year", year))
         sqlList.Add(New SqlParamValueEntity("@UserID", userID))
         sqlList.Add(New SqlParamValueEntity("@StrSearch", strSearch))
+        sqlList.Add(New SqlParamValueEntity("@StoreID", storeID))
 
         Dim ds As DataSet = PayableBalanceDataAccess.GetActionByAr(spName, sqlList)
 

@@ -27,8 +27,9 @@ Public Class ReceivableBalanceBus
   End Function
 
   ''' <summary>
-  ''' The key is the upper-cased customer ID followed by the year. For example, customer "c01" in
-  ''' year 2023 gives the key "C012023". Lookups must build the key the same way.
+  ''' The key is the upper-cased customer ID, the year and the store, joined by "|". For example,
+  ''' customer "c01" in year 2023 and store "CH01" gives the key "C01|2023|CH01". Lookups must build
+  ''' the key the same way.
   ''' </summary>
   Public Overloads Shared Function GetListHash() As Hashtable
     Dim ht As Hashtable = New Hashtable()
@@ -37,10 +38,10 @@ Public Class ReceivableBalanceBus
     If Not ds Is Nothing Then
       For Each dr As DataRow In ds.Tables(0).Rows
         Dim obj As ReceivableBalanceEntity = New ReceivableBalanceEntity(dr)
-        ' The store is not part of the key, so for the same customer and year in two stores only
-        ' the first row is kept.
-        If Not ht.ContainsKey(obj.CustomerID.ToUpper & obj.Year) Then
-          ht.Add(obj.CustomerID.ToUpper & obj.Year, obj)
+        ' The store is part of the key, so the same customer and year in two stores keep a row
+        ' each.
+        If Not ht.ContainsKey(obj.CustomerID.ToUpper & "|" & obj.Year & "|" & obj.StoreID) Then
+          ht.Add(obj.CustomerID.ToUpper & "|" & obj.Year & "|" & obj.StoreID, obj)
         End If
       Next
     End If
@@ -126,13 +127,15 @@ Public Class ReceivableBalanceBus
 
   ''' <summary>
   ''' The search text goes to the command as a parameter, and the matching rule lives in SearchByID.
+  ''' The store narrows it, as in ListByYear_StoreID.
   ''' </summary>
-  Public Overloads Shared Function SearchByID(ByVal year As Integer, ByVal userID As String, ByVal strSearch As String) As DataTable
+  Public Overloads Shared Function SearchByID(ByVal year As Integer, ByVal userID As String, ByVal strSearch As String, ByVal storeID As String) As DataTable
     SQLCommand = CommandText.SearchByID
     Dim arrParValue As ArrayList = New ArrayList()
     arrParValue.Add(New SqlParamValueEntity(ColumnNames.YearID, year))
     arrParValue.Add(New SqlParamValueEntity(ColumnNames.UserID, userID))
     arrParValue.Add(New SqlParamValueEntity(ColumnNames.StrSearch, strSearch))
+    arrParValue.Add(New SqlParamValueEntity(ColumnNames.StoreID, storeID))
     Dim ds As DataSet = ReceivableBalanceDataAccess.GetActionByAr(SQLCommand, arrParValue)
     If Not ds Is Nothing Then
       If ds.Tables.Count > 0 Then
@@ -145,12 +148,13 @@ Public Class ReceivableBalanceBus
   ''' <summary>
   ''' Same as SearchByID, but uses the SearchByName command.
   ''' </summary>
-  Public Overloads Shared Function SearchByName(ByVal year As Integer, ByVal userID As String, ByVal strSearch As String) As DataTable
+  Public Overloads Shared Function SearchByName(ByVal year As Integer, ByVal userID As String, ByVal strSearch As String, ByVal storeID As String) As DataTable
     SQLCommand = CommandText.SearchByName
     Dim arrParValue As ArrayList = New ArrayList()
     arrParValue.Add(New SqlParamValueEntity(ColumnNames.YearID, year))
     arrParValue.Add(New SqlParamValueEntity(ColumnNames.UserID, userID))
     arrParValue.Add(New SqlParamValueEntity(ColumnNames.StrSearch, strSearch))
+    arrParValue.Add(New SqlParamValueEntity(ColumnNames.StoreID, storeID))
     Dim ds As DataSet = ReceivableBalanceDataAccess.GetActionByAr(SQLCommand, arrParValue)
     If Not ds Is Nothing Then
       If ds.Tables.Count > 0 Then

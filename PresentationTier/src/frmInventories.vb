@@ -99,6 +99,7 @@ Public Class frmInventories
 
                 cboStore.Enabled = True
                 cboStore.BackColor = UnLockColor
+                dtpYear.Enabled = True
 
                 txtSearch.ReadOnly = False
                 txtSearch.BackColor = UnLockColor
@@ -120,6 +121,7 @@ Public Class frmInventories
                 txtSearch.BackColor = LockColor
                 cboStore.Enabled = False
                 cboStore.BackColor = LockColor
+                dtpYear.Enabled = False
                 cboSearch.Enabled = False
                 cboSearch.BackColor = LockColor
                 With dg
@@ -143,6 +145,7 @@ Public Class frmInventories
                 txtSearch.BackColor = LockColor
                 cboStore.Enabled = False
                 cboStore.BackColor = LockColor
+                dtpYear.Enabled = False
 
                 cboSearch.Enabled = False
                 cboSearch.BackColor = LockColor
@@ -418,12 +421,17 @@ Public Class frmInventories
                     Dim arrProductName As New ArrayList
                     arrProductName = ProductBus.SearchByName(CStr(r.Cells(cName).Value & String.Empty))
 
-                    ' Every match overwrites the ID, so the last product returned wins. No match
-                    ' leaves the previous ID. Name and unit cells are not refreshed here.
+                    ' The name matches by part, so the product taken is the only match or the first
+                    ' one named exactly as typed (in any case); its ID, name and units fill the row.
+                    ' No match, or several none named so, leaves the previous ID.
                     For Each objProductName As ProductEntity In arrProductName
-
-                        r.Cells(colProductID.Name).Value = objProductName.ID
-
+                        If arrProductName.Count = 1 Or (objProductName.Name & String.Empty).ToUpper = CStr(r.Cells(cName).Value).ToUpper Then
+                            r.Cells(colProductID.Name).Value = objProductName.ID
+                            r.Cells(colProductName.Name).Value = objProductName.Name
+                            r.Cells(colUnit.Name).Value = objProductName.UnitID
+                            r.Cells(colUnit2.Name).Value = If(objProductName.UnitID = objProductName.UnitID2, String.Empty, objProductName.UnitID2)
+                            Exit For
+                        End If
                     Next
 
                 End If
@@ -704,8 +712,8 @@ Public Class frmInventories
     End Sub
 
     Private Sub dtpYear_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dtpYear.ValueChanged
-        ' The year picker stays enabled in every state. Changing it clears the search text and
-        ' replaces dtTemp, dropping edits not yet saved.
+        ' SetStatForm enables the year picker only in the list state, as it does the store combo.
+        ' Changing it clears the search text and replaces dtTemp.
         cboStore_SelectedIndexChanged(sender, e)
     End Sub
     Public Sub addItems(ByVal col As AutoCompleteStringCollection, ByVal col2 As AutoCompleteStringCollection)

@@ -183,11 +183,11 @@ Public Class frmPayableBalance
 
         ' Index 0 filters by ID and index 1 by name, in the order fillCboSearch adds them. With
         ' any other index tblBalance is left as it was and is bound again. These searches are
-        ' given no store ID.
+        ' given the selected store, as Load_Grid is, the one SavePayableBalance writes to.
         If Me.cboSearch.SelectedIndex = 0 Then
-            tblBalance = BussinessTier.PayableBalanceBus.SearchByID(iYear, mUserID, Me.txtSearch.Text.Trim)
+            tblBalance = BussinessTier.PayableBalanceBus.SearchByID(iYear, mUserID, Me.txtSearch.Text.Trim, CStr(Me.cboStore.SelectedValue & String.Empty))
         ElseIf Me.cboSearch.SelectedIndex = 1 Then
-            tblBalance = BussinessTier.PayableBalanceBus.SearchByName(iYear, mUserID, Me.txtSearch.Text.Trim)
+            tblBalance = BussinessTier.PayableBalanceBus.SearchByName(iYear, mUserID, Me.txtSearch.Text.Trim, CStr(Me.cboStore.SelectedValue & String.Empty))
         End If
 
         Me.dg.AutoGenerateColumns = False

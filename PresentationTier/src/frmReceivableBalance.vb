@@ -151,11 +151,11 @@ Public Class frmReceivableBalance
             ' The search type is picked by its position in cboSearch. Any other index leaves
             ' tblData as it was and just rebinds it.
             If cboSearch.SelectedIndex = 0 Then
-                ' The searches take no store ID, so unlike LoadGrid they are not limited to the
-                ' selected store.
-                tblData = BussinessTier.ReceivableBalanceBus.SearchByID(intYear, SMmodule.mUserID, txtSearch.Text.Trim)
+                ' The searches, as LoadGrid, are limited to the selected store, the one saveItem
+                ' writes the rows to.
+                tblData = BussinessTier.ReceivableBalanceBus.SearchByID(intYear, SMmodule.mUserID, txtSearch.Text.Trim, cboStore.SelectedValue & String.Empty)
             ElseIf cboSearch.SelectedIndex = 1 Then
-                tblData = BussinessTier.ReceivableBalanceBus.SearchByName(intYear, SMmodule.mUserID, txtSearch.Text.Trim)
+                tblData = BussinessTier.ReceivableBalanceBus.SearchByName(intYear, SMmodule.mUserID, txtSearch.Text.Trim, cboStore.SelectedValue & String.Empty)
             End If
             dg.AutoGenerateColumns = False
             dg.DataSource = tblData
