@@ -257,6 +257,17 @@ Public Class FormsCashAndCostReportsTests
         Assert.AreEqual({"R1-ID"}, detail.Rows.Cast(Of DataRow).Select(Function(r) r("DetailID").ToString()).ToArray())
     End Sub
 
+    ''' <summary>Another product picked in the by-product view, then the by-stock view: it lists the cost apportioned to R1-P.</summary>
+    <Test>
+    Public Sub ApportionCostByStock_ProductPickedBeforeIsDropped()
+        ProductBus.AddNew(New ProductEntity With {.ID = "R1-P2", .Name = "R1 product 2", .UnitID = "KG"})
+        Dim pickThenStock As Action(Of Form) = Sub(f)
+                                                   Choosing(Sub() Ctl(Of RadioButton)(f, "radSome").PerformClick(), "lsvProduct", "R1-P2")
+                                                   Ctl(Of RadioButton)(f, "radStock").Checked = True
+                                               End Sub
+        Assert.AreEqual(1, Report("frmApportionCostDetailBook_Product", #2/1/2041#, #2/28/2041#, pickThenStock).Select("PaymentID = 'R1-PC4'").Length)
+    End Sub
+
     <Test>
     Public Sub ExpensesOtherIncomeAndInternalSales()
         Assert.AreEqual(40D, Report("frmExpenseDetail", #2/1/2041#, #2/28/2041#).Select("ma_kho = 'R1-S'").Sum(Function(r) CDec(r("so_tien"))))

@@ -226,7 +226,8 @@ Public Class FormsStockSalesAndDebtReportsTests
 
     ''' <summary>
     ''' Customer: 500 + 150 - (20 + 100) = 530 owed; vendor: 300 - 120 = 180 owed to him; their
-    ''' books in the forms' own views; the old debt; the store's vouchers by day.
+    ''' books in the forms' own views (the vendor's searched for the add-debit voucher of 300) and the
+    ''' payable book's own layout; the old debt; the store's vouchers by day.
     ''' </summary>
     <Test>
     Public Sub Debts_CloseOnOpeningPlusDebitLessCredit()
@@ -245,7 +246,13 @@ Public Class FormsStockSalesAndDebtReportsTests
         Dim payable As Form = main.MdiChildren.OfType(Of frmPayableDetailBook_View)().Single()
         Ctl(Of ComboBox)(payable, "cboObject").SelectedValue = "R2-V"
         Assert.AreEqual({"120", "300", "180"}, {"lblArisingDebit_value", "lblArisingCredit_value", "lblRemain_value"}.Select(Function(n) Ctl(Of Label)(payable, n).Text).ToArray())
+        Ctl(Of ComboBox)(payable, "cboSearch").SelectedValue = "GD_AddDebit_13"
+        Ctl(Of Control)(payable, "txtSearchAmount").Text = "300"
+        Ctl(Of Button)(payable, "btnSearch").PerformClick()
+        Assert.AreEqual({"R2-DV"}, CType(Ctl(Of DataGridView)(payable, "dgResult").DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) CStr(r("ID"))).ToArray())
         payable.Close()
+        Print("frmPayableDetailBook")
+        StringAssert.EndsWith("\Accounting\PayableDetailBook.rpt", LayoutShown())
 
         Assert.AreEqual(530D, CDec(Report("frmOldDebt_Customer").Select("ma_doi_tuong = 'R2-C'")(0)("so_tien_no")))
         Dim journal As DataTable = Report("frmJournalBook", Sub(f) Ctl(Of ComboBox)(f, "cboStore").SelectedValue = S)

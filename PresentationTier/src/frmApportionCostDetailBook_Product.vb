@@ -113,9 +113,10 @@ Public Class frmApportionCostDetailBook_Product
             ' Each table is copied because a DataTable can belong to only one DataSet.
             ds.Tables.Add(mInitTable_CompanyInfo(datFromDate.Value, datToDate.Value).Copy)
             If radStock.Checked = True Then
+                ' The stock view never filters by product, so a product chosen earlier in the
+                ' product view is cleared, and Detail also clears the store filter.
+                mProductID = String.Empty
                 If radAll.Checked = True Then
-                    ' In the stock view, Detail clears the store filter, and the product filter is
-                    ' passed as it stands.
                     mStoreID = String.Empty
                 End If
                 ds.Tables.Add(ReportBus.TableRpt_ApportionCostDetailBook_Product(datFromDate.Value, datToDate.Value, mStoreID, mProductID).Copy)

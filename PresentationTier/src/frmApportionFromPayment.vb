@@ -195,6 +195,7 @@ Public Class frmApportionFromPayment
                             DetailRow(ConstColumnInNumber) = dr(ConstColumnInNumber)
                             DetailRow(ConstColumnObjectName) = dr(ConstColumnObjectName)
                             DetailRow(ConstColumnProductName) = dr(ConstColumnProductName)
+                            DetailRow("Quantity") = dr("Quantity")
                             DetailRow(ConstColumnAmount) = dr(ConstColumnAmount)
                             ' Lines added here start with no share and with Progress set to the
                             ' amount already apportioned to that line.

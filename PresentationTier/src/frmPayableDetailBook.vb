@@ -87,10 +87,10 @@ Public Class frmPayableDetailBook
             ds.Tables.Add(mInitTable_CompanyInfo(datFromDate.Value, datToDate.Value).Copy)
             If radAll.Checked = True Then
                 ds.Tables.Add(ReportBus.TableRpt_PayableDetailBook_All(datFromDate.Value.Date, datToDate.Value.Date, mUserID, rSelectionParam).Copy)
-                sSubReportPath = "~/SalesDetailBook" & ".rpt"
+                sSubReportPath = "Accounting\PayableDetailBook" & ".rpt"
             Else
                 ds.Tables.Add(ReportBus.TableRpt_PayableDetailBook_Some(datFromDate.Value, datToDate.Value, mVendorID, mUserID, rSelectionParam).Copy)
-                sSubReportPath = "~/SalesDetailBook" & ".rpt"
+                sSubReportPath = "Accounting\PayableDetailBook" & ".rpt"
             End If
             ' The grid output opens its own window and returns before any report is loaded;
             ' Finally still hides the waiting form.

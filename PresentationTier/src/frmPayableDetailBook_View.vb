@@ -468,7 +468,7 @@ Public Class frmPayableDetailBook_View
                 dgResult.AutoGenerateColumns = False
                 dgResult.DataSource = mDtbCut
             Case strType_AddDebit
-                For Each drrResult In mDtb.Select(gc_FieldAmount & gc_equal & txtSearchAmount.Text & gc_AND & gc_FieldStoreIDType & gc_equal & gc_sq & txtSearchAmount.Text & gc_sq)
+                For Each drrResult In mDtb.Select(gc_FieldAmount & gc_equal & txtSearchAmount.Text & gc_AND & gc_FieldVoucherType & gc_equal & gc_sq & gc_VoucherType_AddDebit & gc_sq)
                     mDtbCut.ImportRow(drrResult)
                 Next
                 dgResult.AutoGenerateColumns = False
