@@ -381,6 +381,23 @@ Public Class FormsAdminTests
         Assert.AreEqual({True, False}, {ReceiptBus.GetItemByKey("T9R5") Is Nothing, ReceiptBus.GetItemByKey("T9R6") Is Nothing})
     End Sub
 
+    ''' <summary>With radAll checked, frmDeleteData deletes the vouchers of every date, not the pickers' period.</summary>
+    <Test>
+    Public Sub DeleteData_All_DeletesOutsideThePickersPeriod()
+        AddReceipt("T9R8", #6/5/2033#)
+        Dim frm = Opened(New frmDeleteData())
+        Member(Of RadioButton)(frm, "radAll").Checked = True
+        Member(Of DateTimePicker)(frm, "datFromDate").Value = #7/1/2033#
+        Member(Of DateTimePicker)(frm, "datToDate").Value = #7/31/2033#
+        Answering(Sub() Click(frm, "btnAccept"), DialogResult.Yes,
+                  Sub(confirm)
+                      Member(Of TextBox)(confirm, "txtPass").Text = mPass
+                      Click(confirm, "btnAccept")
+                  End Sub)
+        frm.Close()
+        Assert.IsNull(ReceiptBus.GetItemByKey("T9R8"))
+    End Sub
+
     ''' <summary>
     ''' frmDeleteAllData compares the typed password with the logged-in user's: a wrong one is
     ''' refused with the MsgBox_PassInvalid text, the right one deletes every voucher.

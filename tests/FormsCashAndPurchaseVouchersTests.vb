@@ -303,6 +303,28 @@ Public Class FormsCashAndPurchaseVouchersTests
     End Sub
 
     ''' <summary>
+    ''' A product typed on a purchase order's line takes its incoming unit, and its second unit is
+    ''' the product's other unit.
+    ''' </summary>
+    <Test>
+    Public Sub OrderVendor_AProductsSecondUnit_IsNotItsIncomingUnit()
+        CategoriesBus.Save(New CategoriesEntity With {.ID = "S3-CAT2", .Name = "S3 boxed category", .UnitID = "BOX", .UnitID2 = "PCS"})
+        ProductBus.Save(New ProductEntity With {.ID = "S3-P2", .Name = "S3 boxed", .CategoryID = "S3-CAT2", .UnitID = "BOX", .UnitID2 = "PCS", .UnitIn = "PCS", .UnitOut = "BOX"})
+        Dim f = Shown(New frmOrderVendor("0401"))
+        Click(f, "btnAdd")
+        Dim grid = Member(Of DataGridView)(f, "dgDetail")
+        Dim lines = CType(grid.DataSource, DataTable)
+        lines.Rows.Add(lines.NewRow())
+        ' The cell is filled and its edit ended as the grid ends it, without the focus leaving the
+        ' date box (its Validated is a licence check).
+        Dim cell = grid.Rows(0).Cells("colProductID")
+        grid.CurrentCell = cell
+        cell.Value = "S3-P2"
+        GetType(DataGridView).GetMethod("OnCellEndEdit", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(cell.ColumnIndex, 0)})
+        Assert.AreEqual({"PCS", "BOX"}, {grid.Rows(0).Cells("colUnit").Value, grid.Rows(0).Cells("colUnit2").Value})
+    End Sub
+
+    ''' <summary>
     ''' Add checks the closing date of the new order's date (the month's default), not that of the
     ''' order shown: with the default day closed and the order shown dated another day, Add is
     ''' refused with a message and the order stays shown.

@@ -307,7 +307,10 @@ Public Class FormsSalesVouchersTests
         End Using
     End Sub
 
-    ''' <summary>A quantity typed on a new quotation's line before its product shows no error.</summary>
+    ''' <summary>
+    ''' A quantity typed on a new quotation's line before its product shows no error; the product
+    ''' then typed gives the line its amount and the form its total.
+    ''' </summary>
     <Test>
     Public Sub Quotation_AQuantityTypedBeforeTheProduct_ShowsNoError()
         Using frm = Opened(New frmQuotation(FromMenu("frmQuotation")))
@@ -320,6 +323,8 @@ Public Class FormsSalesVouchersTests
                                                 grid.EditingControl.Text = "2"
                                                 grid.EndEdit()
                                             End Sub))
+            Type(grid, 0, "colProductID", "S1-P1")
+            Assert.AreEqual(mFormatNumber(220, mIntDigit_Amount), Box(frm, "lblSumAmount_value").Text)
         End Using
     End Sub
 

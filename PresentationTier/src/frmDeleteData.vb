@@ -111,10 +111,11 @@ Public Class frmDeleteData
                 If Me.xmlStr <> String.Empty Then _mCopyData(Me.xmlStr)
                 '-- Confirm Delete Data
                 objConfirmDeleteData = New frmConfirmDeleteData( _
-                    CDate(Me.datFromDate.Value.Date), _
-                    CDate(Me.datToDate.Value.Date))
-                ' The delete itself is left to frmConfirmDeleteData, which is shown modally. Both
-                ' bounds have the time of day removed by .Date.
+                    CDate(IIf(radAll.Checked, Me.datFromDate.MinDate, Me.datFromDate.Value.Date)), _
+                    CDate(IIf(radAll.Checked, Me.datToDate.MaxDate, Me.datToDate.Value.Date)))
+                ' The delete itself is left to frmConfirmDeleteData, which is shown modally. With
+                ' radAll the range is the pickers' whole range, as the copy takes whole tables;
+                ' otherwise both bounds have the time of day removed by .Date.
                 objConfirmDeleteData.ShowDialog()
             End If
         Catch ex As Exception

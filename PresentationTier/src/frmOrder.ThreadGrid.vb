@@ -324,9 +324,12 @@ Partial Public Class frmOrder
         ' the saved lines, so unsaved edits are not lost.
         If dr.Tag IsNot Nothing Then
             tb2 = CType(dr.Tag, DataTable)
-        Else
+        ElseIf dr.Index < CType(Me.dgvThread.DataSource, DataTable).Rows.Count Then
             ' The grid row index is used to read the detail ID from the bound table.
             tb2 = BussinessTier.OrderDetail2Bus.ListByOrderDetailID(CStr((CType(Me.dgvThread.DataSource, DataTable)).Rows(dr.Index).Item(g.ax(736422635)) & String.Empty))
+        Else
+            ' The grid's new row has no table row yet, so it starts with no spec lines.
+            tb2 = BussinessTier.OrderDetail2Bus.ListByOrderDetailID(String.Empty)
         End If
         Dim aProduct As ProductEntity
         aProduct = BussinessTier.ProductBus.GetItemByKey(dr.Cells(Me.colProductID.Name).Value & String.Empty)

@@ -97,9 +97,9 @@ Partial Public Class frmOrderVendor
                     If objProduct.UnitID = objProduct.UnitID2 Then
                         dr.Cells(Me.colUnit2.Name).Value = String.Empty
                     ElseIf objProduct.UnitID <> objProduct.UnitID2 Then
-                        ' The second unit is whichever one is not the outgoing unit; with UnitID
-                        ' "BOX", UnitID2 "PCS" and UnitOut "BOX" it becomes "PCS".
-                        dr.Cells(Me.colUnit2.Name).Value = IIf(objProduct.UnitID = objProduct.UnitOut, objProduct.UnitID2, objProduct.UnitID)
+                        ' The second unit is whichever one is not the incoming unit; with UnitID
+                        ' "BOX", UnitID2 "PCS" and UnitIn "BOX" it becomes "PCS".
+                        dr.Cells(Me.colUnit2.Name).Value = IIf(objProduct.UnitID = objProduct.UnitIn, objProduct.UnitID2, objProduct.UnitID)
                         ' The unit and second unit cells must be filled before this call. A
                         ' txtDate that CDate cannot parse throws, and the handler below reports
                         ' it.
@@ -155,7 +155,7 @@ Partial Public Class frmOrderVendor
                     End If
                     If objProductUnit.UnitID <> objProductUnit.UnitID2 Then
                         ' Here the second unit is simply the other one of the pair from the chosen
-                        ' unit, not chosen by the outgoing unit.
+                        ' unit, not chosen by the incoming unit.
                         dr.Cells(Me.colUnit2.Name).Value = IIf(objProductUnit.UnitID = unitID, objProductUnit.UnitID2, objProductUnit.UnitID)
                         convQuantityUnit = mGetConvertionQuantity(objProductUnit.ID, Nothing, mGetNumberDouble(dr.Cells(Me.colQuantity.Name).Value), CStr(dr.Cells(Me.colUnit.Name).Value), CStr(dr.Cells(Me.colUnit2.Name).Value), CDate(Me.txtDat.Text))
                         dr.Cells(Me.colQuantity2.Name).Value = mFormatNumber(convQuantityUnit, mIntDigit_Quantity)

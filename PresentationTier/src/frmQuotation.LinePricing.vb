@@ -103,6 +103,7 @@ Partial Public Class frmQuotation
                         Dim quantity2 As Double = SM.mGetConvertionQuantity(product.ID, String.Empty, SM.mGetNumberDouble(row.Cells(colQuantity.Name).Value), row.Cells(colUnit.Name).Value, row.Cells(colUnit2.Name).Value, CDate(txtDat.Text))
                         row.Cells(colQuantity2.Name).Value = SM.mFormatNumber(quantity2, SM.mIntDigit_Quantity)
                     End If
+                    CalculateTotal()
                 Case colUnit.Name.ToLower
                     If row.Cells(colProductID.Name).Value & String.Empty = String.Empty Then
                         row.Cells(colUnit.Name).Value = String.Empty
