@@ -478,4 +478,36 @@ Public Class FormsListsTests
         StringAssert.StartsWith("ID,Name,Address,Tel", vendors(0))
         Assert.IsTrue(vendors.Skip(1).Any(Function(l) l.StartsWith("T15XL,Nhà cung cấp Excel,,0909")))
     End Sub
+    ''' <summary>
+    ''' SMmodule's table export writes the rows into the program's Temp folder, and a save that
+    ''' fails gives the user's culture back before the error reaches the caller.
+    ''' </summary>
+    <Test>
+    Public Sub DataTableExport_WritesIntoTempAndGivesTheCultureBackOnAFailure()
+        Dim table As New DataTable
+        table.Columns.Add("ID")
+        table.Rows.Add("T46XL")
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Dim written As String() = WrittenIntoTemp(Sub()
+                                                          Try
+                                                              mExportDataTableToExcel(table)
+                                                          Catch ex As ComponentModel.Win32Exception
+                                                              ' No program here opens the saved workbook.
+                                                          End Try
+                                                      End Sub)
+            StringAssert.Contains("T46XL", File.ReadAllText(written.Single()))
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+            Dim folder As String = mTempFolder
+            mTempFolder = Path.Combine(TestContext.CurrentContext.TestDirectory, "NoSuchFolder")
+            Try
+                Assert.Catch(Sub() mExportDataTableToExcel(table))
+            Finally
+                mTempFolder = folder
+            End Try
+            Assert.AreEqual("vi-VN", Threading.Thread.CurrentThread.CurrentCulture.Name)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
 End Class

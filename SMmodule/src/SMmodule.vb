@@ -1397,64 +1397,76 @@ Public Module SMmodule
     Public Function mExportDataTableToExcel(ByVal dt As DataTable) As String
         Dim xls As New Excel.ApplicationClass
         Dim wbook As Excel.Workbook
-        ' Culture is switched to en-US before any workbook call. mSetSystemInfo_V at the end is
-        ' the only place it returns to vi-VN, so the whole Excel session runs under en-US.
+        ' Culture is switched to en-US before any workbook call. mSetSystemInfo_V at the end, or
+        ' the Catch when a call fails, returns it to vi-VN, so the whole Excel session runs under
+        ' en-US.
         mSetSystemInfo_E()
-        wbook = xls.Workbooks.Add()
-        Dim wsheet As Excel.Worksheet = wbook.ActiveSheet()
-        Dim dr As DataRow
-        Dim dc As DataColumn
-
-        Dim colIndex As Int32 = 0
-        Dim rowIndex As Int32 = 0
-        ' Excel's "@" format stores the first three columns as text, so codes with leading zeros
-        ' keep them.
-        xls.Columns("A").NumberFormat = "@"
-        xls.Columns("B").NumberFormat = "@"
-        xls.Columns("C").NumberFormat = "@"
-        ' Rows start at sheet row 1, one cell at a time. No header row with column names is
-        ' written.
-        For Each dr In dt.Rows
-            rowIndex += 1
-            colIndex = 0
-            For Each dc In dt.Columns
-                colIndex += 1
-                xls.Cells(rowIndex, colIndex) = dr(dc.ColumnName)
-            Next
-        Next
-        wsheet.Columns.AutoFit()
-        ' The name joins time parts without zero padding. A path starting with a backslash
-        ' resolves against the root of the current drive, not against mTempFolder.
-        Dim strFileName As String = "\Temp\" & Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Millisecond.ToString & ".xls"
-        Dim fs As IO.FileStream
-        Dim canWrite As Boolean = False
         Try
-            ' OpenWrite creates the file if it is missing. The file is then deleted so SaveCopyAs
-            ' writes to a fresh path.
-            fs = IO.File.OpenWrite(strFileName)
-            fs.Close()
-        Catch ex As Exception
-            canWrite = False
+            wbook = xls.Workbooks.Add()
+            Dim wsheet As Excel.Worksheet = wbook.ActiveSheet()
+            Dim dr As DataRow
+            Dim dc As DataColumn
+
+            Dim colIndex As Int32 = 0
+            Dim rowIndex As Int32 = 0
+            ' Excel's "@" format stores the first three columns as text, so codes with leading zeros
+            ' keep them.
+            xls.Columns("A").NumberFormat = "@"
+            xls.Columns("B").NumberFormat = "@"
+            xls.Columns("C").NumberFormat = "@"
+            ' Rows start at sheet row 1, one cell at a time. No header row with column names is
+            ' written.
+            For Each dr In dt.Rows
+                rowIndex += 1
+                colIndex = 0
+                For Each dc In dt.Columns
+                    colIndex += 1
+                    xls.Cells(rowIndex, colIndex) = dr(dc.ColumnName)
+                Next
+            Next
+            wsheet.Columns.AutoFit()
+            ' The name joins time parts without zero padding, in mTempFolder as the other exports.
+            Dim strFileName As String = mTempFolder & "\" & Now.Year.ToString & Now.Month.ToString & Now.Day.ToString & Now.Hour.ToString & Now.Minute.ToString & Now.Millisecond.ToString & ".xls"
+            Dim fs As IO.FileStream
+            Dim canWrite As Boolean = False
+            Try
+                ' OpenWrite creates the file if it is missing. The file is then deleted so SaveCopyAs
+                ' writes to a fresh path.
+                fs = IO.File.OpenWrite(strFileName)
+                fs.Close()
+            Catch ex As Exception
+                canWrite = False
+            End Try
+            If IO.File.Exists(strFileName) Then
+                IO.File.Delete(strFileName)
+            End If
+
+            wbook.SaveCopyAs(strFileName)
+            ' The workbook is closed and released before Quit, then the application object. The
+            ' collection that follows drops remaining runtime wrappers so Excel can exit.
+            wbook.Close(False, strFileName)
+            mReleaseComObject(wbook)
+            xls.Quit()
+            mReleaseComObject(xls)
+            System.GC.WaitForPendingFinalizers()
+            System.GC.Collect()
+            System.Windows.Forms.Application.DoEvents()
+            ' Opens the saved file with the program associated with .xls.
+            System.Diagnostics.Process.Start(strFileName)
+
+            mSetSystemInfo_V()
+            Return strFileName
+        Catch
+            ' A failed call gives the culture back and closes Excel, then goes on to the caller.
+            mSetSystemInfo_V()
+            Try
+                If wbook IsNot Nothing Then wbook.Close(False)
+                xls.Quit()
+                mReleaseComObject(xls)
+            Catch
+            End Try
+            Throw
         End Try
-        If IO.File.Exists(strFileName) Then
-            IO.File.Delete(strFileName)
-        End If
-
-        wbook.SaveCopyAs(strFileName)
-        ' The workbook is closed and released before Quit, then the application object. The
-        ' collection that follows drops remaining runtime wrappers so Excel can exit.
-        wbook.Close(False, strFileName)
-        mReleaseComObject(wbook)
-        xls.Quit()
-        mReleaseComObject(xls)
-        System.GC.WaitForPendingFinalizers()
-        System.GC.Collect()
-        System.Windows.Forms.Application.DoEvents()
-        ' Opens the saved file with the program associated with .xls.
-        System.Diagnostics.Process.Start(strFileName)
-
-        mSetSystemInfo_V()
-        Return strFileName
     End Function
     ''' -----------------------------------------------------------------------------
     ''' <summary>
