@@ -320,6 +320,27 @@ Public Class FormsCashAndPurchaseVouchersTests
     End Sub
 
     ''' <summary>
+    ''' A product name typed on an order line (its name cell is open when an order is copied) that is
+    ''' part of another product's name too takes the product named so, in any case, not the last
+    ''' one the search returns.
+    ''' </summary>
+    <Test>
+    Public Sub OrderVendor_TypedNameTakesTheProductNamedSo()
+        ProductBus.Save(New ProductEntity With {.ID = "S3-NM1", .Name = "T46 bolt", .UnitID = "KG", .UnitID2 = "KG"})
+        ProductBus.Save(New ProductEntity With {.ID = "S3-NM2", .Name = "T46 bolt long", .UnitID = "KG", .UnitID2 = "KG"})
+        Dim f = SavedOrderVendor("S3-V4", #7/1/2043#)
+        Click(f, "btnCopy")
+        Dim grid = Member(Of DataGridView)(f, "dgDetail")
+        Dim name = Member(Of DataGridViewColumn)(f, "colProductName").Index
+        ' The text is put in the cell and its edit ended without focusing the grid: leaving the date
+        ' box that Copy focuses checks the licence.
+        grid.CurrentCell = grid.Rows(0).Cells(name)
+        grid.CurrentCell.Value = "t46 BOLT"
+        GetType(DataGridView).GetMethod("OnCellEndEdit", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(name, 0)})
+        Assert.AreEqual("S3-NM1", grid.Rows(0).Cells(Member(Of DataGridViewColumn)(f, "colProductID").Index).Value & "")
+    End Sub
+
+    ''' <summary>
     ''' The goods receipt opens as the search list opens it and lists the month's imports (the one
     ''' ImportBus action that is not a hidden string); Add starts a purchase whose number begins
     ''' with the import type's name. Saving, showing, deleting and printing go through ImportBus's

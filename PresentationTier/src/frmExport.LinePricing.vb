@@ -145,12 +145,16 @@ Partial Public Class frmExport
                     If (current.Cells(e).Value & String.Empty) = String.Empty Then
                         Exit Sub
                     End If
-                    ' Each product matching the name overwrites the product ID in turn, so the
-                    ' last match is kept. No match leaves the ID unchanged.
+                    ' The name matches by part, so the product ID taken is the only match's or
+                    ' that of the first product named exactly as typed (in any case). No match, or
+                    ' several none named so, leaves the ID unchanged.
                     Dim List As New ArrayList
                     List = ProductBus.SearchByName(current.Cells(e).Value)
                     For Each item As ProductEntity In List
-                        current.Cells(colProductID.Name).Value = item.ID
+                        If List.Count = 1 Or (item.Name & String.Empty).ToUpper = CStr(current.Cells(e).Value).ToUpper Then
+                            current.Cells(colProductID.Name).Value = item.ID
+                            Exit For
+                        End If
                     Next
 
                     '-------------------------------------------------

@@ -143,10 +143,14 @@ Partial Public Class frmExport2
                     Dim list As New ArrayList
                     list = ProductBus.SearchByName(row.Cells(e).Value)
 
-                    ' Each match overwrites the product ID, so the last search result wins. No
-                    ' match leaves it unchanged.
+                    ' The name matches by part, so the product ID taken is the only result's or
+                    ' that of the first product named exactly as typed (in any case). No match, or
+                    ' several none named so, leaves it unchanged.
                     For Each item As ProductEntity In list
-                        row.Cells(colProductID.Name).Value = item.ID
+                        If list.Count = 1 Or (item.Name & String.Empty).ToUpper = CStr(row.Cells(e).Value).ToUpper Then
+                            row.Cells(colProductID.Name).Value = item.ID
+                            Exit For
+                        End If
                     Next
 
                 Case colUnit.Name.ToLower

@@ -223,10 +223,14 @@ Partial Public Class frmExportTransfer
                     If (objRow.Cells(e).Value & String.Empty) = String.Empty Then Exit Select
                     Dim collection As New ArrayList()
                     collection = ProductBus.SearchByName(CStr(objRow.Cells(e).Value))
-                    ' Each match overwrites the product code, so the last match wins. With no
-                    ' match the code stays as it was.
+                    ' The name matches by part, so the product code taken is the only match's or
+                    ' that of the first product named exactly as typed (in any case). With no
+                    ' match, or several none named so, the code stays as it was.
                     For Each objProduct In collection
-                        objRow.Cells(colProduct.Name).Value = objProduct.ID
+                        If collection.Count = 1 Or (objProduct.Name & String.Empty).ToUpper = CStr(objRow.Cells(e).Value).ToUpper Then
+                            objRow.Cells(colProduct.Name).Value = objProduct.ID
+                            Exit For
+                        End If
                     Next
                 Case colQuantityByInvoice.Name.ToLower
                     ' Quantity by invoice

@@ -309,11 +309,15 @@ Partial Public Class frmExportVendor
                     End If
                     'Choice product when many kind of product with the same Name
                     Dim arrChoiceList As ArrayList = New ArrayList
-                    ' When several products share the name, the last match is written to the row.
-                    ' When there is no match, the cell keeps its value.
+                    ' The name matches by part, so the only match, or else the first product named
+                    ' exactly as typed (in any case), is written to the row. When there is no
+                    ' match, or several none named so, the cell keeps its value.
                     arrChoiceList = ProductBus.SearchByName(DtrTmp.Cells(ctrName).Value)
                     For Each obj As ProductEntity In arrChoiceList
-                        DtrTmp.Cells(colProductName.name).Value = obj.ID
+                        If arrChoiceList.Count = 1 Or (obj.Name & String.Empty).ToUpper = CStr(DtrTmp.Cells(ctrName).Value).ToUpper Then
+                            DtrTmp.Cells(colProductName.name).Value = obj.ID
+                            Exit For
+                        End If
                     Next
                 Case colUnit.name.ToLower
                     If DtrTmp.Cells(colProductName.name).Value & String.Empty = String.Empty Then

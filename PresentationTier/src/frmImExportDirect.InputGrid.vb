@@ -118,10 +118,15 @@ Partial Public Class frmImExportDirect
                     If dr.Cells(fieldName).Value & String.Empty = String.Empty Then Exit Sub
                     Dim arr2 As New ArrayList
                     arr2 = ProductBus.SearchByName(dr.Cells(fieldName).Value)
-                    ' Every match overwrites the product cell, so the last match wins, and no
-                    ' match leaves it unchanged; only the ID is set here, not the rest of the row.
+                    ' The name matches by part, so the product cell takes the only match or the
+                    ' first product named exactly as typed (in any case); no match, or several none
+                    ' named so, leaves it unchanged. Only the ID is set here, not the rest of the
+                    ' row.
                     For Each obj As ProductEntity In arr2
-                        dr.Cells(colItemName.Name).Value = obj.ID
+                        If arr2.Count = 1 Or (obj.Name & String.Empty).ToUpper = CStr(dr.Cells(fieldName).Value).ToUpper Then
+                            dr.Cells(colItemName.Name).Value = obj.ID
+                            Exit For
+                        End If
                     Next
 
                 Case colUnit.Name.ToLower

@@ -139,10 +139,14 @@ Partial Public Class frmImport
                     If curRow.Cells(colName).Value & String.Empty = String.Empty Then Exit Sub
                     Dim lstProduct As New ArrayList
                     lstProduct = ProductBus.SearchByName(curRow.Cells(colName).Value)
-                    ' When several products match, the last match's ID wins. With no match, the
-                    ' product cell keeps its value.
+                    ' The name matches by part, so the ID taken is the only match's or that of the
+                    ' first product named exactly as typed (in any case). With no match, or several
+                    ' none named so, the product cell keeps its value.
                     For Each objProduct As ProductEntity In lstProduct
-                        curRow.Cells(colProductID.Name).Value = objProduct.ID
+                        If lstProduct.Count = 1 Or (objProduct.Name & String.Empty).ToUpper = CStr(curRow.Cells(colName).Value).ToUpper Then
+                            curRow.Cells(colProductID.Name).Value = objProduct.ID
+                            Exit For
+                        End If
                     Next
 
                 Case colUnit.Name.ToLower

@@ -83,10 +83,14 @@ Partial Public Class frmOrder
                     End If
                     Dim lstProduct As New ArrayList
                     lstProduct = ProductBus.SearchByName(dtr.Cells(strColumnName).Value)
-                    ' If several products match the name, the row ends up with the last one's ID.
-                    ' With no match, the ID is left unchanged.
+                    ' The name matches by part, so the row takes the only match's ID or that of the
+                    ' first product named exactly as typed (in any case). With no match, or several
+                    ' none named so, the ID is left unchanged.
                     For Each p As ProductEntity In lstProduct
-                        dtr.Cells(colProductID.Name).Value = p.ID
+                        If lstProduct.Count = 1 Or (p.Name & String.Empty).ToUpper = CStr(dtr.Cells(strColumnName).Value).ToUpper Then
+                            dtr.Cells(colProductID.Name).Value = p.ID
+                            Exit For
+                        End If
                     Next
                     decPrice = mGetNumberDouble(dtr.Cells(colPrice.Name).Value)
                     decValue = mGetNumberDouble(dtr.Cells(colQuantity.Name).Value)

@@ -118,10 +118,14 @@ Partial Public Class frmOrderVendor
                     If dr.Cells(columnName).Value & String.Empty = String.Empty Then Exit Sub
                     productList = New ArrayList
                     productList = ProductBus.SearchByName(CStr(dr.Cells(columnName).Value))
-                    ' Each match overwrites the ID, so the last product returned wins, and an
-                    ' empty result leaves the ID cell unchanged.
+                    ' The name matches by part, so the ID taken is that of the only product returned
+                    ' or of the first one named exactly as typed (in any case), and an empty result,
+                    ' or several none named so, leaves the ID cell unchanged.
                     For Each objItem As ProductEntity In productList
-                        dr.Cells(Me.colProductID.Name).Value = objItem.ID
+                        If productList.Count = 1 Or (objItem.Name & String.Empty).ToUpper = CStr(dr.Cells(columnName).Value).ToUpper Then
+                            dr.Cells(Me.colProductID.Name).Value = objItem.ID
+                            Exit For
+                        End If
                     Next
 
                 Case Me.colUnit.Name.ToLower

@@ -94,11 +94,15 @@ Partial Public Class frmSaleReturn
                 If rowCurrent.Cells(columnName).Value & String.Empty = String.Empty Then Exit Sub
                 Dim li As New ArrayList
                 li = BussinessTier.ProductBus.SearchByName(CStr(rowCurrent.Cells(columnName).Value))
-                ' With several matches the key cell ends up holding the last match's ID. With
-                ' none, the key is left as it was, and no product details or stock are refreshed
-                ' here.
+                ' The name matches by part, so the key cell takes the only match's ID or that of
+                ' the first product named exactly as typed (in any case). With none, or several
+                ' none named so, the key is left as it was, and no product details or stock are
+                ' refreshed here.
                 For Each it As ProductEntity In li
-                    rowCurrent.Cells(colProductKey.Name).Value = it.ID
+                    If li.Count = 1 Or (it.Name & String.Empty).ToUpper = CStr(rowCurrent.Cells(columnName).Value).ToUpper Then
+                        rowCurrent.Cells(colProductKey.Name).Value = it.ID
+                        Exit For
+                    End If
                 Next
                 Exit Sub
             ElseIf columnKey = colUnitID.Name.ToLower Then
