@@ -8,7 +8,7 @@ bash setup.sh
 bash stubs/SqlServer/start.sh
 export MONO_IOMAP=all
 run() {
-  xvfb-run -a timeout 300 mono ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe \
+  xvfb-run -a timeout -k 30 300 mono ~/.nuget/packages/nunit.consolerunner/3.16.3/tools/nunit3-console.exe \
     tests/bin/Debug/SOLRIFEN.Tests.dll --noresult --inprocess --workers=1 --timeout=300000 "$@"
 }
 # libgdiplus 6.1 now and then aborts in a font's finalizer (GdipDeleteFont: double free), and
