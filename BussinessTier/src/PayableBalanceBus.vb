@@ -53,8 +53,9 @@ Public Class PayableBalanceBus
         If Not ds Is Nothing Then
             For Each row As DataRow In ds.Tables(0).Rows
                 Dim objItem As New PayableBalanceEntity(row)
-                If Not result.ContainsKey(objItem.VendorID.ToUpper & "|" & objItem.Year & "|" & objItem.StoreID) Then
-                    result.Add(objItem.VendorID.ToUpper & "|" & objItem.Year & "|" & objItem.StoreID, objItem)
+                Dim key As String = objItem.VendorID.ToUpper & "|" & objItem.Year & "|" & objItem.StoreID
+                If Not result.ContainsKey(key) Then
+                    result.Add(key, objItem)
                 End If
             Next
         End If

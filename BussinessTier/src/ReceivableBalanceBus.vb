@@ -40,8 +40,9 @@ Public Class ReceivableBalanceBus
         Dim obj As ReceivableBalanceEntity = New ReceivableBalanceEntity(dr)
         ' The store is part of the key, so the same customer and year in two stores keep a row
         ' each.
-        If Not ht.ContainsKey(obj.CustomerID.ToUpper & "|" & obj.Year & "|" & obj.StoreID) Then
-          ht.Add(obj.CustomerID.ToUpper & "|" & obj.Year & "|" & obj.StoreID, obj)
+        Dim key As String = obj.CustomerID.ToUpper & "|" & obj.Year & "|" & obj.StoreID
+        If Not ht.ContainsKey(key) Then
+          ht.Add(key, obj)
         End If
       Next
     End If

@@ -151,7 +151,7 @@ Partial Public Class frmExport
                     Dim List As New ArrayList
                     List = ProductBus.SearchByName(current.Cells(e).Value)
                     For Each item As ProductEntity In List
-                        If List.Count = 1 Or (item.Name & String.Empty).ToUpper = CStr(current.Cells(e).Value).ToUpper Then
+                        If mIsProductNamed(List, item, current.Cells(e).Value) Then
                             current.Cells(colProductID.Name).Value = item.ID
                             Exit For
                         End If

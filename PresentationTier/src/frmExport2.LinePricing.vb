@@ -147,7 +147,7 @@ Partial Public Class frmExport2
                     ' that of the first product named exactly as typed (in any case). No match, or
                     ' several none named so, leaves it unchanged.
                     For Each item As ProductEntity In list
-                        If list.Count = 1 Or (item.Name & String.Empty).ToUpper = CStr(row.Cells(e).Value).ToUpper Then
+                        If mIsProductNamed(list, item, row.Cells(e).Value) Then
                             row.Cells(colProductID.Name).Value = item.ID
                             Exit For
                         End If

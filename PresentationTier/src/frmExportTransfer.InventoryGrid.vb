@@ -227,7 +227,7 @@ Partial Public Class frmExportTransfer
                     ' that of the first product named exactly as typed (in any case). With no
                     ' match, or several none named so, the code stays as it was.
                     For Each objProduct In collection
-                        If collection.Count = 1 Or (objProduct.Name & String.Empty).ToUpper = CStr(objRow.Cells(e).Value).ToUpper Then
+                        If mIsProductNamed(collection, objProduct, objRow.Cells(e).Value) Then
                             objRow.Cells(colProduct.Name).Value = objProduct.ID
                             Exit For
                         End If

@@ -314,7 +314,7 @@ Partial Public Class frmExportVendor
                     ' match, or several none named so, the cell keeps its value.
                     arrChoiceList = ProductBus.SearchByName(DtrTmp.Cells(ctrName).Value)
                     For Each obj As ProductEntity In arrChoiceList
-                        If arrChoiceList.Count = 1 Or (obj.Name & String.Empty).ToUpper = CStr(DtrTmp.Cells(ctrName).Value).ToUpper Then
+                        If mIsProductNamed(arrChoiceList, obj, DtrTmp.Cells(ctrName).Value) Then
                             DtrTmp.Cells(colProductName.name).Value = obj.ID
                             Exit For
                         End If

@@ -123,7 +123,7 @@ Partial Public Class frmImExportDirect
                     ' named so, leaves it unchanged. Only the ID is set here, not the rest of the
                     ' row.
                     For Each obj As ProductEntity In arr2
-                        If arr2.Count = 1 Or (obj.Name & String.Empty).ToUpper = CStr(dr.Cells(fieldName).Value).ToUpper Then
+                        If mIsProductNamed(arr2, obj, dr.Cells(fieldName).Value) Then
                             dr.Cells(colItemName.Name).Value = obj.ID
                             Exit For
                         End If

@@ -143,7 +143,7 @@ Partial Public Class frmImport
                     ' first product named exactly as typed (in any case). With no match, or several
                     ' none named so, the product cell keeps its value.
                     For Each objProduct As ProductEntity In lstProduct
-                        If lstProduct.Count = 1 Or (objProduct.Name & String.Empty).ToUpper = CStr(curRow.Cells(colName).Value).ToUpper Then
+                        If mIsProductNamed(lstProduct, objProduct, curRow.Cells(colName).Value) Then
                             curRow.Cells(colProductID.Name).Value = objProduct.ID
                             Exit For
                         End If

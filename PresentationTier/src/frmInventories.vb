@@ -425,7 +425,7 @@ Public Class frmInventories
                     ' one named exactly as typed (in any case); its ID, name and units fill the row.
                     ' No match, or several none named so, leaves the previous ID.
                     For Each objProductName As ProductEntity In arrProductName
-                        If arrProductName.Count = 1 Or (objProductName.Name & String.Empty).ToUpper = CStr(r.Cells(cName).Value).ToUpper Then
+                        If mIsProductNamed(arrProductName, objProductName, r.Cells(cName).Value) Then
                             r.Cells(colProductID.Name).Value = objProductName.ID
                             r.Cells(colProductName.Name).Value = objProductName.Name
                             r.Cells(colUnit.Name).Value = objProductName.UnitID

@@ -87,7 +87,7 @@ Partial Public Class frmOrder
                     ' first product named exactly as typed (in any case). With no match, or several
                     ' none named so, the ID is left unchanged.
                     For Each p As ProductEntity In lstProduct
-                        If lstProduct.Count = 1 Or (p.Name & String.Empty).ToUpper = CStr(dtr.Cells(strColumnName).Value).ToUpper Then
+                        If mIsProductNamed(lstProduct, p, dtr.Cells(strColumnName).Value) Then
                             dtr.Cells(colProductID.Name).Value = p.ID
                             Exit For
                         End If

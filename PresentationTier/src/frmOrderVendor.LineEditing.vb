@@ -122,7 +122,7 @@ Partial Public Class frmOrderVendor
                     ' or of the first one named exactly as typed (in any case), and an empty result,
                     ' or several none named so, leaves the ID cell unchanged.
                     For Each objItem As ProductEntity In productList
-                        If productList.Count = 1 Or (objItem.Name & String.Empty).ToUpper = CStr(dr.Cells(columnName).Value).ToUpper Then
+                        If mIsProductNamed(productList, objItem, dr.Cells(columnName).Value) Then
                             dr.Cells(Me.colProductID.Name).Value = objItem.ID
                             Exit For
                         End If

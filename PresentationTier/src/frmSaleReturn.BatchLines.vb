@@ -99,7 +99,7 @@ Partial Public Class frmSaleReturn
                 ' none named so, the key is left as it was, and no product details or stock are
                 ' refreshed here.
                 For Each it As ProductEntity In li
-                    If li.Count = 1 Or (it.Name & String.Empty).ToUpper = CStr(rowCurrent.Cells(columnName).Value).ToUpper Then
+                    If mIsProductNamed(li, it, rowCurrent.Cells(columnName).Value) Then
                         rowCurrent.Cells(colProductKey.Name).Value = it.ID
                         Exit For
                     End If

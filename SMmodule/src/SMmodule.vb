@@ -778,6 +778,14 @@ Public Module SMmodule
         Dim last As DataRow = table.Rows(table.Rows.Count - 1)
         Return last.RowState = DataRowState.Deleted OrElse last(productColumn) & String.Empty = String.Empty
     End Function
+    ''' <summary>
+    ''' True when the product is the one a name typed on a voucher line stands for, among the
+    ''' products whose names hold that text (ProductBus.SearchByName): the only one, or one named
+    ''' exactly so, in any case.
+    ''' </summary>
+    Public Function mIsProductNamed(ByVal matches As ArrayList, ByVal product As EntityTier.ProductEntity, ByVal typed As Object) As Boolean
+        Return matches.Count = 1 Or (product.Name & String.Empty).ToUpper = (typed & String.Empty).ToUpper
+    End Function
     ''' -----------------------------------------------------------------------------
     ''' <summary>
     ''' Get string according to Lang
