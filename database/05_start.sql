@@ -294,8 +294,7 @@ BEGIN
     UPDATE `PARENT_Code` SET `TEXT` = `TEXT` + 1
     WHERE `Item_Number` = v_parent AND `TEXT` >= p_newOrder AND `TEXT` < p_oldOrder AND `AD` <> IFNULL(p_itemID, '');
   ELSEIF p_Action = 'sp_sysmenu_UpdateByDrapDrop' THEN
-    -- moves item @itemID to code @newItemID under @newParentID (MenuBus sends only the new
-    -- values, so without @itemID no row matches)
+    -- moves item @itemID to code @newItemID under @newParentID
     UPDATE `PARENT_Language` SET `AD` = p_newItemID WHERE `AD` = p_itemID;
     UPDATE `PARENT_Code` SET `AD` = p_newItemID, `Item_Number` = fn_MenuParent(p_newParentID) WHERE `AD` = p_itemID;
   ELSE

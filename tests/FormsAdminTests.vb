@@ -103,16 +103,22 @@ Public Class FormsAdminTests
         Assert.AreNotEqual(0, CheckUser("T9U5", "pw5"))
     End Sub
 
-    ''' <summary>mSetRightForm, for a user with neither add nor edit right, turns off the menu strip's Save item only.</summary>
+    ''' <summary>
+    ''' mSetRightForm, for a user with neither add nor edit right, turns off the Save items only: the
+    ''' menu strip's, and a Save button in a split container placed on the form.
+    ''' </summary>
     <Test>
-    Public Sub SetRightForm_NoAddOrEditRight_TurnsOffTheMenuSaveItemOnly()
+    Public Sub SetRightForm_NoAddOrEditRight_TurnsOffTheSaveItemsOnly()
         AuthoritiesBus.AddNew(New AuthoritiesEntity("T9U6", "T9RIGHT", True, 8))
         Dim save As New ToolStripMenuItem("Save") With {.Tag = "Save"}
         Dim other As New ToolStripMenuItem("Other")
         Dim strip As New MenuStrip()
         strip.Items.AddRange({save, other})
+        Dim split As New SplitContainer()
+        Dim saveButton As New Button() With {.Tag = "Save"}
+        split.Panel1.Controls.Add(saveButton)
         Dim frm As New Form()
-        frm.Controls.Add(strip)
+        frm.Controls.AddRange({strip, split})
         Dim user = mUserID
         mUserID = "T9U6"
         Try
@@ -120,7 +126,7 @@ Public Class FormsAdminTests
         Finally
             mUserID = user
         End Try
-        Assert.AreEqual({True, True, False}, {strip.Enabled, other.Enabled, save.Enabled})
+        Assert.AreEqual({True, True, False, False}, {strip.Enabled, other.Enabled, save.Enabled, saveButton.Enabled})
     End Sub
 
     ''' <summary>
@@ -211,6 +217,34 @@ Public Class FormsAdminTests
         frm.Close()
         Dim children = MenuBus.ListByIDParent(parentID).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) New MenuEntity(r)).OrderBy(Function(m) m.orderDisplay)
         Assert.AreEqual({"T9 first:1", "T9 child 1:2", "T9 child 2:3"}, children.Select(Function(m) m.prompt & ":" & m.orderDisplay).ToArray())
+    End Sub
+
+    ''' <summary>
+    ''' An item dragged onto an item of another parent lands after it under that parent: the new
+    ''' parent's later items move down one place, and the old parent's close up behind it.
+    ''' </summary>
+    <Test>
+    Public Sub ManagerMenu_DragOntoAnotherParentsItem_RenumbersBothParents()
+        Dim top = New MenuEntity(MenuBus.ListByIDParent(String.Empty).Tables(0).Rows(0)).itemID
+        Dim parents As New List(Of String)
+        For Each p In {"T9 from", "T9 to"}
+            Dim id = MenuBus.GetNewItemIDByParentID(top)
+            MenuBus.AddNew(New MenuEntity With {.itemID = id, .parentID = top, .prompt = p, .orderDisplay = 98, .type = 0, .actionValue = 0, .formID = ""})
+            parents.Add(id)
+            For i = 1 To If(p = "T9 from", 3, 2)
+                MenuBus.AddNew(New MenuEntity With {.itemID = MenuBus.GetNewItemIDByParentID(id), .parentID = id, .prompt = p & " " & i, .orderDisplay = i, .type = 0, .actionValue = 0, .formID = ""})
+            Next
+        Next
+        Dim frm = Opened(New frmManagerMenu())
+        Dim trv = Member(Of TreeView)(frm, "trv")
+        Dim items = trv.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) CType(n.Tag, MenuEntity).itemID = top) _
+            .Nodes.Cast(Of TreeNode).SelectMany(Function(n) n.Nodes.Cast(Of TreeNode)).ToArray()
+        Dim dragged = items.Single(Function(n) n.Text = "T9 from 2")
+        Answering(Sub() trv.SelectedNode = items.Single(Function(n) n.Text = "T9 to 1"))
+        Answering(Sub() GetType(Control).GetMethod("OnDragDrop", Flags).Invoke(trv, {New DragEventArgs(New DataObject(dragged), 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)}))
+        frm.Close()
+        Dim orders = Function(id As String) String.Join(",", MenuBus.ListByIDParent(id).Tables(0).Rows.Cast(Of DataRow).Select(Function(r) New MenuEntity(r)).OrderBy(Function(m) m.orderDisplay).Select(Function(m) m.prompt & ":" & m.orderDisplay))
+        Assert.AreEqual({"T9 from 1:1,T9 from 3:2", "T9 to 1:1,T9 from 2:2,T9 to 2:3"}, parents.Select(orders).ToArray())
     End Sub
 
     ''' <summary>frmManagerUserRight stores the ticked menu items (a ticked item ticks its sub-items) for the user.</summary>

@@ -254,7 +254,7 @@ Public Class MenuBus
     End Sub
 
     Public Shared Sub UpdateByDrapDrop(ByVal _itemID As String, ByVal newItemID As String, ByVal newParentiD As String)
-        DataAccessTier.MenuDataAccess.GetAction_("sp_sysmenu_UpdateByDrapDrop", newItemID, newParentiD)
+        DataAccessTier.MenuDataAccess.GetAction_("sp_sysmenu_UpdateByDrapDrop", _itemID, newItemID, newParentiD)
     End Sub
 
 End Class

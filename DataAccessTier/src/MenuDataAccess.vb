@@ -69,13 +69,14 @@ Public Class MenuDataAccess
         Return ds
 
     End Function
-    Public Shared Function GetAction_(ByVal Action As String, ByVal newItemID As String, ByVal newParentID As String) As DataSet
+    Public Shared Function GetAction_(ByVal Action As String, ByVal itemID As String, ByVal newItemID As String, ByVal newParentID As String) As DataSet
         Dim sql As New SqlClient.SqlCommand
         sql.CommandText = "MenuProcedure"
         sql.CommandType = Data.CommandType.StoredProcedure
         sql.Connection = OpenConnection()
         sql.CommandTimeout = 1000
         sql.Parameters.AddWithValue("@Action", Action)
+        sql.Parameters.AddWithValue("@itemID", itemID)
         sql.Parameters.AddWithValue("@newItemID", newItemID)
         sql.Parameters.AddWithValue("@newParentID", newParentID)
 

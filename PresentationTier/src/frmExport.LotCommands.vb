@@ -164,7 +164,7 @@ Partial Public Class frmExport
         ' Selecting the first two characters lets typing replace that part of the date at once.
         CType(Me.txtDate, TextBoxBase).Select(0, 2)
     End Sub
-    Private Sub txtNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+    Private Sub txtNo_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtNo.KeyDown
         ' Enter or Down moves forward and Up moves back. SuppressKeyPress stops the key reaching
         ' the text box.
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then

@@ -105,7 +105,7 @@ Partial Public Class frmExport2
         ' Selects the first two characters when the field is entered.
         txtDocumentNo.Select(0, 2)
     End Sub
-    Private Sub grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.Load
+    Private Sub grid_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         If e.KeyCode = Keys.Enter Or e.KeyCode = Keys.Down Then
             e.SuppressKeyPress = True
             SelectNextControl(ActiveControl, True, True, True, True)

@@ -54,7 +54,7 @@ Partial Public Class frmInnerExport2
         End Try
     End Sub
 
-    Private Sub fcu(ByVal warehouseID As String, ByVal productKey As String, ByVal row As System.Windows.Forms.DataGridViewRow) Handles MyBase.Load
+    Private Sub fcu(ByVal warehouseID As String, ByVal productKey As String, ByVal row As System.Windows.Forms.DataGridViewRow)
         Dim quantity As Double = SMmodule.mGetNumberDouble(row.Cells(Me.fef.Name).Value)
 
         Dim product As EntityTier.ProductEntity = BussinessTier.ProductBus.GetItemByKey(productKey)

@@ -477,7 +477,7 @@ Public Class frmManagerMenu
 
     'e la nguon (Node A...)
     'target la dich den (Node B)
-    Private Sub UpdateParentByNode(ByVal e As TreeNode, ByVal target As TreeNode)
+    Private Sub UpdateParentByNode(ByVal e As TreeNode, ByVal target As TreeNode, ByVal oldParent As TreeNode)
         Try
             Dim objEntTree As EntityTier.MenuEntity
             Dim objEntTargetMenu As EntityTier.MenuEntity
@@ -538,6 +538,25 @@ Public Class frmManagerMenu
                         UpdateParentByNodeLevel(Tnode)
                     Next
                 End If
+                ' The old parent's items after the item's old place move up one place, and the
+                ' new parent's items from its new place on move down one, so neither parent is
+                ' left with a gap or a repeated order number.
+                For Each oldSibling As TreeNode In oldParent.Nodes
+                    objEntMenu = CType(oldSibling.Tag, EntityTier.MenuEntity)
+                    If (objEntMenu.orderDisplay > parent_origin) Then
+                        objEntMenu.orderDisplay = objEntMenu.orderDisplay - 1
+                        BussinessTier.MenuBus.Update(objEntMenu)
+                    End If
+                Next
+                Dim newSibling As TreeNode = e.NextNode
+                Do While (newSibling IsNot Nothing)
+                    objEntMenu = CType(newSibling.Tag, EntityTier.MenuEntity)
+                    If (objEntMenu.orderDisplay >= parent_current) Then
+                        objEntMenu.orderDisplay = objEntMenu.orderDisplay + 1
+                        BussinessTier.MenuBus.Update(objEntMenu)
+                    End If
+                    newSibling = newSibling.NextNode
+                Loop
 
             Else
                 'Truong hop nay ta se xu ly sap xep (Leuo) thu tu giong TREE
@@ -647,6 +666,7 @@ Public Class frmManagerMenu
         ' cursor.
         Dim targetNode As TreeNode = CType(sender, TreeView).SelectedNode
 
+        Dim oldParent As TreeNode = draggedNode.Parent
         'xoa Node nay
         draggedNode.Remove()
 
@@ -669,7 +689,7 @@ Public Class frmManagerMenu
             targetNode.Parent.Nodes.Insert(targetNode.Index + 1, draggedNode)
             ' This must run after the insert above, because the order shifting walks PrevNode and
             ' NextNode from the node's new position.
-            UpdateParentByNode(draggedNode, targetNode)
+            UpdateParentByNode(draggedNode, targetNode, oldParent)
         End If
         '-------------------------------------------
 

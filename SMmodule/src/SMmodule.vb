@@ -490,6 +490,8 @@ Public Module SMmodule
                 mSetRightContainer(ctrl)
             ElseIf TypeOf ctrl Is GroupBox Then
                 mSetRightContainer(ctrl)
+            ElseIf TypeOf ctrl Is SplitContainer Then
+                mSetRightContainer(ctrl)
             ElseIf TypeOf ctrl Is SplitterPanel Then
                 mSetRightContainer(ctrl)
             ElseIf TypeOf ctrl Is TabControl Then
